@@ -1,0 +1,328 @@
+Imports System.Data
+Imports KNet.BioNet
+Imports System.IO.Ports
+Imports MySql.Data.MySqlClient
+
+Partial Public Class form1
+    Inherits System.Windows.Forms.Form
+
+    Dim acc_4_ok As Boolean
+    Dim APBDF_4 As String
+    Public imagen_u_t_4() As Byte
+    Dim fecha_limite4 As Date
+
+    Dim b2enprocesoa4 As Boolean
+    Dim b4enprocesoa3 As Boolean
+    Dim tipo4 As String
+
+    Dim puerta4 As Integer
+    Dim max_acc_dia_4, max_acc_mes_4 As Integer
+
+    Dim pass_usu_term4 As String
+
+    ''' <summary>
+    ''' Looks up the person by id and decides the passage. Returns True only when the passage is
+    ''' accepted; a refusal, a failed query or an id with no row returns False.
+    ''' </summary>
+    Private Function CodeSearch4(ByVal xSearch As String, ByVal nombre As String) As Boolean
+        Dim Row As Integer
+        Dim lector As IDataReader
+        Dim retardo As Integer
+        Dim dbcmd As MySqlCommand
+
+
+        ' "----" marks a reading with no identified person, so no query is made and the result
+        ' stays False.
+        If id_usu_term4 = "----" Then
+            nom_usu_term4 = "Usuario No Identificado"
+            Exit Function
+        End If
+
+        insertar_notificacion("CodeSearch4 " & xSearch, "0")
+
+        dbcmd = New MySqlCommand()
+
+        ' Closing first means the connection is always freshly opened for this lookup.
+        If Not dbCon Is Nothing Then dbCon.Close()
+        dbCon.Open()
+
+        dbcmd.Connection = dbCon
+        dbcmd.CommandText = "SELECT * FROM usuarios where id = @id"
+        dbcmd.Parameters.AddWithValue("@id", xSearch)
+        dbcmd.CommandType = CommandType.Text
+
+        Try
+            lector = dbcmd.ExecuteReader()
+
+        Catch ex As Exception
+            insertar_notificacion("Error " & ex.ToString, "0")
+            Exit Function
+        End Try
+
+        ' No row for the id means the loop never runs, so nothing is shown on the terminal and the
+        ' result is False.
+        While lector.Read
+
+            Try
+                ' A null or unreadable end date becomes Date.MinValue, which is earlier than
+                ' today, so the end-date check below refuses the person.
+                fecha_limite4 = lector.Item("fecha_limite")
+            Catch ex As Exception
+                fecha_limite4 = Nothing
+            End Try
+
+            Try
+                imagen_u_t_4 = DirectCast(lector.Item("imagen"), Byte())
+
+            Catch ex As Exception
+                imagen_u_t_4 = Nothing
+            End Try
+
+            ' If the column can't be read, the value left by the previous lookup stays, because
+            ' these are form-level fields.
+            Try
+                max_acc_dia_4 = CInt(lector.Item("Numero_Accesos_maximos_dia"))
+            Catch ex As Exception
+            End Try
+
+            ' Grace days extend the end date. For example, an end date on day 10 with
+            ' pases_fuera_fecha 3 allows access through day 13. If the column can't be read, the
+            ' end date stays as it is.
+            Try
+                retardo = CInt(lector.Item("pases_fuera_fecha"))
+
+                fecha_limite4 = fecha_limite4.AddDays(retardo)
+            Catch ex As Exception
+                'no hace falta hacer nada
+            End Try
+
+            Try
+                max_acc_mes_4 = CInt(lector.Item("Numero_Accesos_maximos_mes"))
+            Catch ex As Exception
+            End Try
+
+            pass_usu_term4 = CStr(lector.Item("password"))
+
+            Try
+                textcompro2.Text = CStr(lector.Item("nombre")) & " " & CStr(lector.Item("apellidos"))
+
+                nom_usu_term4 = CStr(lector.Item("nombre")) & " " & CStr(lector.Item("apellidos"))
+                id_usu_term4 = xSearch
+
+            Catch ex As Exception
+                ' This only sets the result. The loop goes on and the remaining columns are still
+                ' read.
+                CodeSearch4 = False
+            End Try
+
+            ' These reads have no Try, so a null in any of these columns ends the call with an
+            ' exception.
+            nhorariora = CInt(lector.Item("HORARIO"))
+
+            siaccz1 = CInt(lector.Item("az1"))
+            haccz1 = CStr(lector.Item("hz1"))
+
+            siaccz2 = CInt(lector.Item("az2"))
+            haccz2 = CStr(lector.Item("hz2"))
+            siaccz3 = CInt(lector.Item("az3"))
+            haccz3 = CStr(lector.Item("hz3"))
+
+            siaccz4 = CInt(lector.Item("az4"))
+            haccz4 = CStr(lector.Item("hz4"))
+            siaccz5 = CInt(lector.Item("az5"))
+            haccz5 = CStr(lector.Item("hz5"))
+
+            siaccz6 = CInt(lector.Item("az6"))
+            haccz6 = CStr(lector.Item("hz6"))
+
+
+            siaccz7 = CInt(lector.Item("az7"))
+            haccz7 = CStr(lector.Item("hz7"))
+            siaccz8 = CInt(lector.Item("az8"))
+            haccz8 = CStr(lector.Item("hz8"))
+
+            siaccz9 = CInt(lector.Item("az9"))
+            haccz9 = CStr(lector.Item("hz9"))
+
+
+            siaccz10 = CInt(lector.Item("az10"))
+            haccz10 = CStr(lector.Item("hz10"))
+            siaccz11 = CInt(lector.Item("az11"))
+            haccz11 = CStr(lector.Item("hz11"))
+
+            siaccz12 = CInt(lector.Item("az12"))
+            haccz12 = CStr(lector.Item("hz12"))
+
+            siaccz13 = CInt(lector.Item("az13"))
+            haccz13 = CStr(lector.Item("hz13"))
+            siaccz14 = CInt(lector.Item("az14"))
+            haccz14 = CStr(lector.Item("hz14"))
+            siaccz15 = CInt(lector.Item("az15"))
+            haccz15 = CStr(lector.Item("hz15"))
+            Row = CInt(lector.Item("activo"))
+
+            APBDF_4 = CStr(lector.Item("apbdf"))
+
+            ' Only activo = 0 counts as inactive. Any other value passes this check.
+            If Row = 0 Then
+                Dim ad2 As String = StringLen20("     USUARIO     ")
+                Dim ad1 As String = StringLen20("     INACTIVO    ")
+                Dim st3 As Byte
+                st3 = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
+                st3 = KBIOMAXctl4.WriteDisplay(ad2 + ad1)
+
+                ToolStripStatusLabel1.Text = "Usuario inactivo intentando fichar: " + nom_usu_term4 + " a las " + Now.TimeOfDay.ToString
+                CodeSearch4 = False
+                b4enprocesoa3 = True
+            Else
+                ' The comparison is strict against today's date, so the end day itself still
+                ' allows access.
+                If fecha_limite4 < Now.Date Then
+                    Dim ad2 As String = StringLen20("   FECHA DE BAJA   ")
+                    Dim ad1 As String = StringLen20("    SOBREPASADA    ")
+                    Dim st3 As Byte
+                    st3 = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
+                    st3 = KBIOMAXctl4.WriteDisplay(ad2 + ad1)
+
+                    ToolStripStatusLabel1.Text = "Usuario DE BAJA intentando fichar: " + nom_usu_term4 + " a las " + Now.TimeOfDay.ToString
+                    CodeSearch4 = False
+                    b2enprocesoa4 = True
+
+                Else
+
+                    ' With anti-passback off, the passage is always recorded directly, whatever
+                    ' tipo4 was.
+                    If My.Settings.act_antipassback = "1" Then
+                        Dim point_txt As String
+                        point_txt = ""
+
+                        ' Door 0 skips both the anti-passback and the capacity checks and goes
+                        ' straight to acceptance.
+                        If puerta4 <> "0" And puerta4 <> 0 Then
+
+                            ' The es1–es15 text of the door decides its direction. A door outside
+                            ' 1–15 leaves point_txt empty, so none of the checks below match and
+                            ' access is accepted.
+                            Select Case puerta4
+                                Case "1"
+                                    point_txt = es1.Text
+                                Case "2"
+                                    point_txt = es2.Text
+                                Case "3"
+                                    point_txt = es3.Text
+                                Case "4"
+                                    point_txt = es4.Text
+                                Case "5"
+                                    point_txt = es5.Text
+                                Case "6"
+                                    point_txt = es6.Text
+                                Case "7"
+                                    point_txt = es7.Text
+                                Case "8"
+                                    point_txt = es8.Text
+                                Case "9"
+                                    point_txt = es9.Text
+                                Case "10"
+                                    point_txt = es10.Text
+                                Case "11"
+                                    point_txt = es11.Text
+                                Case "12"
+                                    point_txt = es12.Text
+                                Case "13"
+                                    point_txt = es13.Text
+                                Case "14"
+                                    point_txt = es14.Text
+                                Case "15"
+                                    point_txt = es15.Text
+                            End Select
+
+                            ' An "E" door refuses when apbdf is "D" (shown as already inside). An
+                            ' "S" door refuses when apbdf is "F" (shown as already outside).
+                            If point_txt = "E" And APBDF_4 = "D" Then
+                                Dim ad2 As String = StringLen20("USTED YA ESTA DENTRO")
+                                Dim ad1 As String = StringLen20("  DEBE SALIR ANTES  ")
+                                Dim st3 As Byte
+                                st3 = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
+                                st3 = KBIOMAXctl4.WriteDisplay(ad2 + ad1)
+
+                                ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " + nom_usu_term4 + " a las " + Now.TimeOfDay.ToString
+
+                                CodeSearch4 = False
+                                b2enprocesoa4 = True
+
+                            ElseIf point_txt = "S" And APBDF_4 = "F" Then
+
+
+                                Dim ad2 As String = StringLen20(" USTED YA ESTA FUERA")
+                                Dim ad1 As String = StringLen20("  DEBE ENTRAR ANTES ")
+                                Dim st3 As Byte
+                                st3 = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
+                                st3 = KBIOMAXctl4.WriteDisplay(ad2 + ad1)
+
+                                ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " + nom_usu_term4 + " a las " + Now.TimeOfDay.ToString
+                                CodeSearch4 = False
+                                b2enprocesoa4 = True
+
+                            ElseIf (My.Settings.aforo_max <> 0) And (Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max) And point_txt = "E" Then
+
+                                Dim ad2 As String = StringLen20("  ACCESO DENEGADO   ")
+                                Dim ad1 As String = StringLen20("AFORO MAX. ALCANZADO")
+
+                                Dim st3 As Byte
+                                st3 = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
+                                st3 = KBIOMAXctl4.WriteDisplay(ad2 + ad1)
+
+                                ToolStripStatusLabel1.Text = "Aforo maximo alcanzado, acceso denegado: " + nom_usu_term4 + " a las " + Now.TimeOfDay.ToString
+
+                                insertar_notificacion("Aforo maximo alcanzado, acceso denegado: " + nom_usu_term4 + " a las " + Now.TimeOfDay.ToString, "0")
+
+                                CodeSearch4 = False
+                                b2enprocesoa4 = True
+                            Else
+                                CodeSearch4 = True
+                                ' "Comprobacion" only shows the verification panel and returns
+                                ' True without recording the passage. Any other tipo4 records it.
+                                Select Case tipo4
+                                    Case Is = "Comprobacion"
+                                        GroupBox1.Visible = True
+                                    Case Else
+                                        acc_4_ok = True
+                                        anotar_fichaje4(xSearch)
+                                        Exit Function
+                                End Select
+
+                            End If
+                        Else
+                            CodeSearch4 = True
+                            Select Case tipo4
+                                Case Is = "Comprobacion"
+                                    GroupBox1.Visible = True
+                                Case Else
+                                    acc_4_ok = True
+                                    anotar_fichaje4(xSearch)
+                                    Exit Function
+                            End Select
+
+                        End If
+
+                    Else
+                        CodeSearch4 = True
+                        ' tipo4 is overwritten here, so it reads "Fichaje" afterwards.
+                        tipo4 = "Fichaje"
+                        acc_4_ok = True
+                        anotar_fichaje4(xSearch)
+                        dbCon.Close()
+                        Exit Function
+
+                    End If
+                End If
+            End If
+        End While
+
+        lector.Close()
+        lector = Nothing
+        dbCon.Close()
+
+    End Function
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class dise_tarj2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripComboBox15 As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Barra_menu As System.Windows.Forms.ToolStrip
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents FotoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents foto As System.Windows.Forms.PictureBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents nom2 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents imagenred As System.Windows.Forms.PictureBox
+    Friend WithEvents ResetPosicionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetPosicionToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetPosicionToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetPosicionToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetPosicionToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetPosicionToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetPosicionToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetPosicionToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetPosicionToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetPosicionToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetPosicionToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CoordenadaXToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripTextBox1 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents CoordenadaYToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripTextBox2 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator35 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem43 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripTextBox17 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem44 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripTextBox18 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator36 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem45 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripTextBox19 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem46 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripTextBox20 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator29 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem31 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripTextBox5 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem32 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripTextBox6 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem33 As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,1901 @@
+Imports System.Data.SqlClient
+Imports System.Security.Cryptography
+Imports MySql.Data.MySqlClient
+Imports System.DirectoryServices
+Imports System.Web
+Imports System.Drawing.Printing
+Imports NITGEN.SDK.NBioBSP
+Imports System.Math
+Imports Microsoft.Win32
+
+Partial Public Class form1
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Handles the outcome of an identification at terminal 3, driven by num_menu_term_3. It builds
+    ''' the caption and, for a granted door access, opens the door's relay and updates antipassback.
+    ''' For door and denied results it writes an accesos row. On every path except the early exit it
+    ''' updates the status bar, the last-access window and the reader display, then resets the
+    ''' terminal state and raises a notification.
+    ''' </summary>
+    Private Sub ShowWelcome3(ByVal sUserName As String)
+
+        Dim result As Byte
+
+
+        Dim TextCaption3 As String
+        Dim eS3, eS4, eS5, eS6, eS7, eS8, eS9, eS10, eS11, eS13, eS14, eS15, eS16, eS17, eS18 As String
+        ' The state string selects the outcome. Only "0,1,2,si" (door access) and "0,1,2,no"
+        ' (denied) touch the database. Any state not listed leaves TextCaption3 as Nothing and
+        ' skips logging.
+        Select Case num_menu_term_3
+            Case "0,0,2,1"
+                ' This state returns at once. Nothing is logged or displayed, and num_menu_term_3,
+                ' puerta3, tipo3 and the user fields keep their values for the next call.
+                Exit Sub
+            Case "0,0,2,1,1"
+                ' The incident and clock-in states only build a caption. They write no accesos row
+                ' and open no door, and puerta3 normally stays "0", so the caption is shown as is
+                ' below.
+                TextCaption3 = estinciden_term3 & " Inci N" & inci_term3 & ": " & nom_usu_term3
+            Case "0,0b,2,1,1"
+                TextCaption3 = estinciden_term3 & " N" & inci_term3 & ": " & nom_usu_term3
+            Case "0,2,1"
+                TextCaption3 = tiempo_fichaje_term3 & " " & Estado3 & ": " & nom_usu_term3
+            Case "0,2,2,2,si"
+                TextCaption3 = tiempo_fichaje_term3 & " " & Estado3 & ": " & nom_usu_term3
+                ' Resetting seg_fich3 here ensures the end-of-method reset block runs and clears
+                ' the access code and user id.
+                seg_fich3 = "0"
+            Case "0,1,2,si"
+                ' This loop exists only for the door "0" re-dispatch. Every other case leaves with
+                ' Exit Do, so the body runs at most twice. A new door case without Exit Do would
+                ' loop forever.
+                Do
+
+                    Select Case puerta3
+
+                        Case "0"
+                            ' Door "0" is rewritten to door "3", and the Do loop runs the Select
+                            ' again, so it takes the door 3 branch below. puerta3 keeps "3"
+                            ' afterwards, so the log row, status texts and antipassback lookup all
+                            ' report door 3.
+                            puerta3 = "3"
+
+                        Case "1"  '' PUERTA 1
+
+                            ' estinip1 = "1" marks the door as blocked. Then no relay fires, the
+                            ' ventcontrol slot is not touched and antipassback is not updated;
+                            ' only the "Puerta Bloqueada" caption is produced.
+                            If estinip1.Text <> "1" Then
+                                ' The slot's timer is started before the name and photo are filled
+                                ' in. Both steps happen only when access is granted.
+                                ventcontrol.Timer1.Enabled = True
+
+                                ventcontrol.usu1.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img1)
+                                    End If
+                                Catch ex As Exception
+                                    ' If the photo fails to load, the slot is cleared so it never
+                                    ' keeps showing the previous user's picture next to this
+                                    ' user's name.
+                                    ventcontrol.img1.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                ' ipp1 picks which of the 15 controllers gets the relay command.
+                                ' If it holds anything other than "1".."15", no relay is
+                                ' activated. The caption still reads "Apertura Concedida" and
+                                ' antipassback still runs.
+                                If ipp1.Text = "1" Then
+                                    ' The relay number is entered 1-based and passed 0-based, and
+                                    ' the opening time is scaled by 10. For example, rp1 = "2" and
+                                    ' segaper = "3" give ActivateRelay(1, 30). Val of an empty or
+                                    ' non-numeric field is 0, which gives relay -1 and time 0.
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+                                If ipp1.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    ' At this point puerta3 always equals this branch's door
+                                    ' number, so this lookup reads es1 here, es2 in the door 2
+                                    ' branch, and so on. If puerta3 matches no case, eS4 stays
+                                    ' Nothing and no state change follows.
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS4 = es1.Text
+                                        Case "2"
+                                            eS4 = es2.Text
+                                        Case "3"
+                                            eS4 = es3.Text
+                                        Case "4"
+                                            eS4 = es4.Text
+                                        Case "5"
+                                            eS4 = es5.Text
+                                        Case "6"
+                                            eS4 = es6.Text
+                                        Case "7"
+                                            eS4 = es7.Text
+                                        Case "8"
+                                            eS4 = es8.Text
+                                        Case "9"
+                                            eS4 = es9.Text
+                                        Case "10"
+                                            eS4 = es10.Text
+                                        Case "11"
+                                            eS4 = es11.Text
+                                        Case "12"
+                                            eS4 = es12.Text
+                                        Case "13"
+                                            eS4 = es13.Text
+                                        Case "14"
+                                            eS4 = es14.Text
+                                        Case "15"
+                                            eS4 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    ' An "S" setting on the door records state "F" for the user,
+                                    ' and an "E" setting records "D". Any other value, including
+                                    ' empty, leaves the user's antipassback state unchanged.
+                                    Select Case eS4
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        ' Doors 2 to 15 below repeat the door 1 steps with their own estinip, ipp,
+                        ' rp, segaper and ventcontrol slot. Only the eS variable differs.
+                        Case "2" '' PUERTA 2
+
+                            If estinip2.Text <> "1" Then
+                                ventcontrol.Timer2.Enabled = True
+
+                                ventcontrol.usu2.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img2)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img2.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp2.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+                                If ipp2.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS3 = es1.Text
+                                        Case "2"
+                                            eS3 = es2.Text
+                                        Case "3"
+                                            eS3 = es3.Text
+                                        Case "4"
+                                            eS3 = es4.Text
+                                        Case "5"
+                                            eS3 = es5.Text
+                                        Case "6"
+                                            eS3 = es6.Text
+                                        Case "7"
+                                            eS3 = es7.Text
+                                        Case "8"
+                                            eS3 = es8.Text
+                                        Case "9"
+                                            eS3 = es9.Text
+                                        Case "10"
+                                            eS3 = es10.Text
+                                        Case "11"
+                                            eS3 = es11.Text
+                                        Case "12"
+                                            eS3 = es12.Text
+                                        Case "13"
+                                            eS3 = es13.Text
+                                        Case "14"
+                                            eS3 = es14.Text
+                                        Case "15"
+                                            eS3 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS3
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "3" '' PUERTA 3
+
+                            If estinip3.Text <> "1" Then
+                                ventcontrol.Timer3.Enabled = True
+                                ventcontrol.usu3.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img3)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img3.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp3.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+                                If ipp3.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS5 = es1.Text
+                                        Case "2"
+                                            eS5 = es2.Text
+                                        Case "3"
+                                            eS5 = es3.Text
+                                        Case "4"
+                                            eS5 = es4.Text
+                                        Case "5"
+                                            eS5 = es5.Text
+                                        Case "6"
+                                            eS5 = es6.Text
+                                        Case "7"
+                                            eS5 = es7.Text
+                                        Case "8"
+                                            eS5 = es8.Text
+                                        Case "9"
+                                            eS5 = es9.Text
+                                        Case "10"
+                                            eS5 = es10.Text
+                                        Case "11"
+                                            eS5 = es11.Text
+                                        Case "12"
+                                            eS5 = es12.Text
+                                        Case "13"
+                                            eS5 = es13.Text
+                                        Case "14"
+                                            eS5 = es14.Text
+                                        Case "15"
+                                            eS5 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS5
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "4" '' PUERTA 4
+
+                            If estinip4.Text <> "1" Then
+                                ventcontrol.Timer4.Enabled = True
+                                ventcontrol.usu4.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img4)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img4.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp4.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If ipp4.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                                End If
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS6 = es1.Text
+                                        Case "2"
+                                            eS6 = es2.Text
+                                        Case "3"
+                                            eS6 = es3.Text
+                                        Case "4"
+                                            eS6 = es4.Text
+                                        Case "5"
+                                            eS6 = es5.Text
+                                        Case "6"
+                                            eS6 = es6.Text
+                                        Case "7"
+                                            eS6 = es7.Text
+                                        Case "8"
+                                            eS6 = es8.Text
+                                        Case "9"
+                                            eS6 = es9.Text
+                                        Case "10"
+                                            eS6 = es10.Text
+                                        Case "11"
+                                            eS6 = es11.Text
+                                        Case "12"
+                                            eS6 = es12.Text
+                                        Case "13"
+                                            eS6 = es13.Text
+                                        Case "14"
+                                            eS6 = es14.Text
+                                        Case "15"
+                                            eS6 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS6
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "5" '' PUERTA 5
+
+                            If estinip5.Text <> "1" Then
+                                ventcontrol.Timer5.Enabled = True
+                                ventcontrol.usu5.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img5)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img5.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp5.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+                                If ipp5.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS7 = es1.Text
+                                        Case "2"
+                                            eS7 = es2.Text
+                                        Case "3"
+                                            eS7 = es3.Text
+                                        Case "4"
+                                            eS7 = es4.Text
+                                        Case "5"
+                                            eS7 = es5.Text
+                                        Case "6"
+                                            eS7 = es6.Text
+                                        Case "7"
+                                            eS7 = es7.Text
+                                        Case "8"
+                                            eS7 = es8.Text
+                                        Case "9"
+                                            eS7 = es9.Text
+                                        Case "10"
+                                            eS7 = es10.Text
+                                        Case "11"
+                                            eS7 = es11.Text
+                                        Case "12"
+                                            eS7 = es12.Text
+                                        Case "13"
+                                            eS7 = es13.Text
+                                        Case "14"
+                                            eS7 = es14.Text
+                                        Case "15"
+                                            eS7 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS7
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "6" '' PUERTA 6
+
+                            If estinip6.Text <> "1" Then
+                                ventcontrol.Timer6.Enabled = True
+                                ventcontrol.usu6.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img6)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img6.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp6.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+                                If ipp6.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS8 = es1.Text
+                                        Case "2"
+                                            eS8 = es2.Text
+                                        Case "3"
+                                            eS8 = es3.Text
+                                        Case "4"
+                                            eS8 = es4.Text
+                                        Case "5"
+                                            eS8 = es5.Text
+                                        Case "6"
+                                            eS8 = es6.Text
+                                        Case "7"
+                                            eS8 = es7.Text
+                                        Case "8"
+                                            eS8 = es8.Text
+                                        Case "9"
+                                            eS8 = es9.Text
+                                        Case "10"
+                                            eS8 = es10.Text
+                                        Case "11"
+                                            eS8 = es11.Text
+                                        Case "12"
+                                            eS8 = es12.Text
+                                        Case "13"
+                                            eS8 = es13.Text
+                                        Case "14"
+                                            eS8 = es14.Text
+                                        Case "15"
+                                            eS8 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS8
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "7" '' PUERTA 7
+
+                            If estinip7.Text <> "1" Then
+                                ventcontrol.Timer7.Enabled = True
+                                ventcontrol.usu7.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img7)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img7.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp7.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+                                If ipp7.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS9 = es1.Text
+                                        Case "2"
+                                            eS9 = es2.Text
+                                        Case "3"
+                                            eS9 = es3.Text
+                                        Case "4"
+                                            eS9 = es4.Text
+                                        Case "5"
+                                            eS9 = es5.Text
+                                        Case "6"
+                                            eS9 = es6.Text
+                                        Case "7"
+                                            eS9 = es7.Text
+                                        Case "8"
+                                            eS9 = es8.Text
+                                        Case "9"
+                                            eS9 = es9.Text
+                                        Case "10"
+                                            eS9 = es10.Text
+                                        Case "11"
+                                            eS9 = es11.Text
+                                        Case "12"
+                                            eS9 = es12.Text
+                                        Case "13"
+                                            eS9 = es13.Text
+                                        Case "14"
+                                            eS9 = es14.Text
+                                        Case "15"
+                                            eS9 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS9
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "8" '' PUERTA 8
+
+                            If estinip8.Text <> "1" Then
+                                ventcontrol.Timer8.Enabled = True
+                                ventcontrol.usu8.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img8)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img8.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp8.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+                                If ipp8.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS10 = es1.Text
+                                        Case "2"
+                                            eS10 = es2.Text
+                                        Case "3"
+                                            eS10 = es3.Text
+                                        Case "4"
+                                            eS10 = es4.Text
+                                        Case "5"
+                                            eS10 = es5.Text
+                                        Case "6"
+                                            eS10 = es6.Text
+                                        Case "7"
+                                            eS10 = es7.Text
+                                        Case "8"
+                                            eS10 = es8.Text
+                                        Case "9"
+                                            eS10 = es9.Text
+                                        Case "10"
+                                            eS10 = es10.Text
+                                        Case "11"
+                                            eS10 = es11.Text
+                                        Case "12"
+                                            eS10 = es12.Text
+                                        Case "13"
+                                            eS10 = es13.Text
+                                        Case "14"
+                                            eS10 = es14.Text
+                                        Case "15"
+                                            eS10 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS10
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "9" '' PUERTA 9
+
+                            If estinip9.Text <> "1" Then
+                                ventcontrol.Timer9.Enabled = True
+                                ventcontrol.usu9.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img9)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img9.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp9.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+                                If ipp9.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS11 = es1.Text
+                                        Case "2"
+                                            eS11 = es2.Text
+                                        Case "3"
+                                            eS11 = es3.Text
+                                        Case "4"
+                                            eS11 = es4.Text
+                                        Case "5"
+                                            eS11 = es5.Text
+                                        Case "6"
+                                            eS11 = es6.Text
+                                        Case "7"
+                                            eS11 = es7.Text
+                                        Case "8"
+                                            eS11 = es8.Text
+                                        Case "9"
+                                            eS11 = es9.Text
+                                        Case "10"
+                                            eS11 = es10.Text
+                                        Case "11"
+                                            eS11 = es11.Text
+                                        Case "12"
+                                            eS11 = es12.Text
+                                        Case "13"
+                                            eS11 = es13.Text
+                                        Case "14"
+                                            eS11 = es14.Text
+                                        Case "15"
+                                            eS11 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS11
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "10" '' PUERTA 10
+
+                            If estinip10.Text <> "1" Then
+                                ventcontrol.Timer10.Enabled = True
+                                ventcontrol.usu10.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img10)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img10.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp10.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+                                If ipp10.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS13 = es1.Text
+                                        Case "2"
+                                            eS13 = es2.Text
+                                        Case "3"
+                                            eS13 = es3.Text
+                                        Case "4"
+                                            eS13 = es4.Text
+                                        Case "5"
+                                            eS13 = es5.Text
+                                        Case "6"
+                                            eS13 = es6.Text
+                                        Case "7"
+                                            eS13 = es7.Text
+                                        Case "8"
+                                            eS13 = es8.Text
+                                        Case "9"
+                                            eS13 = es9.Text
+                                        Case "10"
+                                            eS13 = es10.Text
+                                        Case "11"
+                                            eS13 = es11.Text
+                                        Case "12"
+                                            eS13 = es12.Text
+                                        Case "13"
+                                            eS13 = es13.Text
+                                        Case "14"
+                                            eS13 = es14.Text
+                                        Case "15"
+                                            eS13 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS13
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "11" '' PUERTA 11
+
+                            If estinip11.Text <> "1" Then
+                                ventcontrol.Timer11.Enabled = True
+                                ventcontrol.usu11.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img11)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img11.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp11.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+                                If ipp11.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS14 = es1.Text
+                                        Case "2"
+                                            eS14 = es2.Text
+                                        Case "3"
+                                            eS14 = es3.Text
+                                        Case "4"
+                                            eS14 = es4.Text
+                                        Case "5"
+                                            eS14 = es5.Text
+                                        Case "6"
+                                            eS14 = es6.Text
+                                        Case "7"
+                                            eS14 = es7.Text
+                                        Case "8"
+                                            eS14 = es8.Text
+                                        Case "9"
+                                            eS14 = es9.Text
+                                        Case "10"
+                                            eS14 = es10.Text
+                                        Case "11"
+                                            eS14 = es11.Text
+                                        Case "12"
+                                            eS14 = es12.Text
+                                        Case "13"
+                                            eS14 = es13.Text
+                                        Case "14"
+                                            eS14 = es14.Text
+                                        Case "15"
+                                            eS14 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS14
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "12" '' PUERTA 12
+
+                            If estinip12.Text <> "1" Then
+                                ventcontrol.Timer12.Enabled = True
+                                ventcontrol.usu12.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img12)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img12.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp12.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+                                If ipp12.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS15 = es1.Text
+                                        Case "2"
+                                            eS15 = es2.Text
+                                        Case "3"
+                                            eS15 = es3.Text
+                                        Case "4"
+                                            eS15 = es4.Text
+                                        Case "5"
+                                            eS15 = es5.Text
+                                        Case "6"
+                                            eS15 = es6.Text
+                                        Case "7"
+                                            eS15 = es7.Text
+                                        Case "8"
+                                            eS15 = es8.Text
+                                        Case "9"
+                                            eS15 = es9.Text
+                                        Case "10"
+                                            eS15 = es10.Text
+                                        Case "11"
+                                            eS15 = es11.Text
+                                        Case "12"
+                                            eS15 = es12.Text
+                                        Case "13"
+                                            eS15 = es13.Text
+                                        Case "14"
+                                            eS15 = es14.Text
+                                        Case "15"
+                                            eS15 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS15
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "13" '' PUERTA 13
+
+                            If estinip13.Text <> "1" Then
+                                ventcontrol.Timer13.Enabled = True
+                                ventcontrol.usu13.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img13)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img13.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp13.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+                                If ipp13.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS16 = es1.Text
+                                        Case "2"
+                                            eS16 = es2.Text
+                                        Case "3"
+                                            eS16 = es3.Text
+                                        Case "4"
+                                            eS16 = es4.Text
+                                        Case "5"
+                                            eS16 = es5.Text
+                                        Case "6"
+                                            eS16 = es6.Text
+                                        Case "7"
+                                            eS16 = es7.Text
+                                        Case "8"
+                                            eS16 = es8.Text
+                                        Case "9"
+                                            eS16 = es9.Text
+                                        Case "10"
+                                            eS16 = es10.Text
+                                        Case "11"
+                                            eS16 = es11.Text
+                                        Case "12"
+                                            eS16 = es12.Text
+                                        Case "13"
+                                            eS16 = es13.Text
+                                        Case "14"
+                                            eS16 = es14.Text
+                                        Case "15"
+                                            eS16 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS16
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "14" '' PUERTA 14
+
+                            If estinip14.Text <> "1" Then
+                                ventcontrol.Timer14.Enabled = True
+                                ventcontrol.usu14.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img14)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img14.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp14.Text = "1" Then
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+                                If ipp14.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS17 = es1.Text
+                                        Case "2"
+                                            eS17 = es2.Text
+                                        Case "3"
+                                            eS17 = es3.Text
+                                        Case "4"
+                                            eS17 = es4.Text
+                                        Case "5"
+                                            eS17 = es5.Text
+                                        Case "6"
+                                            eS17 = es6.Text
+                                        Case "7"
+                                            eS17 = es7.Text
+                                        Case "8"
+                                            eS17 = es8.Text
+                                        Case "9"
+                                            eS17 = es9.Text
+                                        Case "10"
+                                            eS17 = es10.Text
+                                        Case "11"
+                                            eS17 = es11.Text
+                                        Case "12"
+                                            eS17 = es12.Text
+                                        Case "13"
+                                            eS17 = es13.Text
+                                        Case "14"
+                                            eS17 = es14.Text
+                                        Case "15"
+                                            eS17 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS17
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+                        Case "15" '' PUERTA 15
+
+                            If estinip15.Text <> "1" Then
+                                ventcontrol.Timer15.Enabled = True
+                                ventcontrol.usu15.Text = nom_usu_term3
+                                Try
+                                    If My.Settings.no_Foto = "1" Then
+                                    Else
+                                        Bytes_imagen(imagen_u_t_3, "imagen", ventcontrol.img15)
+                                    End If
+                                Catch ex As Exception
+                                    ventcontrol.img15.Image = Nothing
+                                End Try
+                                TextCaption3 = "Apertura Concedida, " & nom_usu_term3
+                                If ipp15.Text = "1" Then
+
+                                    result = KBIOMAXctl1.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+
+                                End If
+                                If ipp15.Text = "2" Then
+                                    result = KBIOMAXctl2.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "3" Then
+                                    result = KBIOMAXctl3.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "4" Then
+                                    result = KBIOMAXctl4.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "5" Then
+                                    result = KBIOMAXctl5.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "6" Then
+                                    result = KBIOMAXctl6.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "7" Then
+                                    result = KBIOMAXctl7.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "8" Then
+                                    result = KBIOMAXctl8.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "9" Then
+                                    result = KBIOMAXctl9.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "10" Then
+                                    result = KBIOMAXctl10.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "11" Then
+                                    result = KBIOMAXctl11.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "12" Then
+                                    result = KBIOMAXctl12.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "13" Then
+                                    result = KBIOMAXctl13.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "14" Then
+                                    result = KBIOMAXctl14.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+                                If ipp15.Text = "15" Then
+                                    result = KBIOMAXctl15.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                                End If
+
+                                If My.Settings.act_antipassback = "1" Then
+
+                                    Select Case puerta3
+                                        Case "1"
+                                            eS18 = es1.Text
+                                        Case "2"
+                                            eS18 = es2.Text
+                                        Case "3"
+                                            eS18 = es3.Text
+                                        Case "4"
+                                            eS18 = es4.Text
+                                        Case "5"
+                                            eS18 = es5.Text
+                                        Case "6"
+                                            eS18 = es6.Text
+                                        Case "7"
+                                            eS18 = es7.Text
+                                        Case "8"
+                                            eS18 = es8.Text
+                                        Case "9"
+                                            eS18 = es9.Text
+                                        Case "10"
+                                            eS18 = es10.Text
+                                        Case "11"
+                                            eS18 = es11.Text
+                                        Case "12"
+                                            eS18 = es12.Text
+                                        Case "13"
+                                            eS18 = es13.Text
+                                        Case "14"
+                                            eS18 = es14.Text
+                                        Case "15"
+                                            eS18 = es15.Text
+                                        Case Else
+
+                                    End Select
+                                    Select Case eS18
+
+                                        Case "S"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
+                                        Case "E"
+                                            CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "D")
+
+                                    End Select
+                                End If
+                            Else
+                                TextCaption3 = "Puerta Bloqueada,   " & nom_usu_term3
+                            End If
+                            Exit Do
+
+                        Case Else
+                            ' A door number outside "0".."15" opens nothing and is logged as
+                            ' "Puerta Erronea".
+                            TextCaption3 = "Puerta Erronea,     " & nom_usu_term3
+                            Exit Do
+                    End Select
+                Loop
+
+                ' In .NET custom formats, "/" is replaced by the current culture's date separator.
+                ' The stored fecha therefore follows the machine's regional settings.
+                Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+                ' Every status prefix is padded to exactly 20 characters, so keeping the first 20
+                ' stores only the status in Resultado and drops the name. For example, "Apertura
+                ' Concedida, " + name keeps "Apertura Concedida, ", and "Puerta Bloqueada,   " +
+                ' name keeps "Puerta Bloqueada,   ". Changing a prefix's length changes what gets
+                ' logged.
+                Dim montexto As String = Mid(TextCaption3, 1, 20)
+
+                ' Open on a connection that is already open throws, so the connection is closed
+                ' first. The access row is written synchronously on the UI thread before any
+                ' status text changes. A database failure here propagates out of this method, and
+                ' none of the display updates below it run.
+                If dbCon Is Nothing = False Then dbCon.Close()
+                dbCon.Open()
+                Dim comd As New MySqlCommand
+                comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                ' If(x, "") substitutes an empty string when the variable is Nothing, so each
+                ' parameter always carries a string value.
+                comd.Parameters.AddWithValue("@codusuario", If(id_usu_term3, ""))
+                comd.Parameters.AddWithValue("@usuario", If(nom_usu_term3, ""))
+                comd.Parameters.AddWithValue("@fecha", fecha)
+                ' TimeSpan.ToString gives hh:mm:ss followed by seven fractional-second digits, for
+                ' example "14:03:07.1234567". The hora column receives that full text.
+                comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                comd.Parameters.AddWithValue("@puerta", If(puerta3, ""))
+                comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
+                comd.CommandType = CommandType.Text
+                comd.Connection = dbCon
+                comd.ExecuteNonQuery()
+                dbCon.Close()
+
+                ' Now is concatenated in the current culture's general date and time format.
+                ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta3 & " por " & nom_usu_term3 & " a las " & Now & ", resultado: " & TextCaption3
+                NotifyIcon1.BalloonTipTitle = "GarriNo - Acceso"
+                NotifyIcon1.BalloonTipText = "Puerta Nº " & puerta3 & " por " & nom_usu_term3 & " a las " & Now & ", resultado: " & TextCaption3
+                ' The balloon text is always updated, but the balloon is shown only when no_globos
+                ' is not "1".
+                If My.Settings.no_globos = "1" Then Else NotifyIcon1.ShowBalloonTip(10)
+            ' Denied access opens no relay and leaves the antipassback state alone, but it is
+            ' logged and announced the same way as the door cases above.
+            Case "0,1,2,no"
+                ' The padding makes the prefix exactly 20 characters, so only "ACCESO DENEGADO,"
+                ' plus spaces reaches Resultado.
+                TextCaption3 = "ACCESO DENEGADO,    " & nom_usu_term3
+
+                Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim montexto As String = Mid(TextCaption3, 1, 20)
+
+                If dbCon Is Nothing = False Then dbCon.Close()
+                dbCon.Open()
+                Dim comd As New MySqlCommand
+                comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                comd.Parameters.AddWithValue("@codusuario", If(id_usu_term3, ""))
+                comd.Parameters.AddWithValue("@usuario", If(nom_usu_term3, ""))
+                comd.Parameters.AddWithValue("@fecha", fecha)
+                comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                comd.Parameters.AddWithValue("@puerta", If(puerta3, ""))
+                comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
+                comd.CommandType = CommandType.Text
+                comd.Connection = dbCon
+                comd.ExecuteNonQuery()
+                dbCon.Close()
+
+                ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta3 & " por " & nom_usu_term3 & " a las " & Now & ", resultado: " & TextCaption3
+                NotifyIcon1.BalloonTipTitle = "GarriNo - Acceso"
+                ' Same texts as the granted case, so denied events look alike in the status bar
+                ' and the tray.
+                NotifyIcon1.BalloonTipText = "Puerta Nº " & puerta3 & " por " & nom_usu_term3 & " a las " & Now & ", resultado: " & TextCaption3
+                If My.Settings.no_globos = "1" Then Else NotifyIcon1.ShowBalloonTip(10)
+        End Select
+
+        tTOutFinMis = 10
+
+        ' When no user name is known, the access code is shown instead. The date, terminal, type
+        ' and photo fields then keep the previous event's values.
+        If nom_usu_term3 <> "" Then
+            ult_Acceso.usu_e.Text = nom_usu_term3
+            ult_Acceso.fecha_E.Text = Now
+            usu_e.Text = nom_usu_term3
+            ult_Acceso.t_e.Text = desc3.Text
+            ' tipo3 still holds its value from entry here; it is set to "Acceso" only further
+            ' down. So the last-access window shows the previous type, normally "Fichaje" from the
+            ' reset at the end of the previous call.
+            ult_Acceso.tipo_e.Text = tipo3
+            Try
+                If My.Settings.no_Foto = "1" Then
+                Else
+                    Bytes_imagen(imagen_u_t_3, "imagen", ult_Acceso.foto_e)
+                End If
+            Catch
+            End Try
+        Else
+            ult_Acceso.usu_e.Text = cod_acc_term_3
+            usu_e.Text = cod_acc_term_3
+        End If
+
+        ' puerta3 "0" means no door was involved (clock-in or incident), so only the caption is
+        ' shown. The And operator evaluates both comparisons.
+        If puerta3 <> "0" And puerta3 <> 0 Then
+            If TextCaption3 <> "" Then
+                ult_Acceso.datos_e.Text = "Puerta Nº " & puerta3 & " resultado: " & TextCaption3
+            Else
+                ' If a door is set but no caption was built, the event is reported as denied.
+                ult_Acceso.datos_e.Text = "Puerta Nº " & puerta3 & " resultado: ACCESO DENEGADO"
+            End If
+        Else
+            ult_Acceso.datos_e.Text = TextCaption3
+        End If
+        reubicacion_De_Datos()
+
+        usu_mostrar = nom_usu_term3
+        If puerta3 <> "0" And puerta3 <> 0 Then
+            ' tipo3 is "Acceso" only from here until the reset at the end of the method. The check
+            ' on tt3 below depends on that.
+            tipo3 = "Acceso"
+            ' Same rule as the last-access window above, so both views show identical text.
+            If TextCaption3 <> "" Then
+                datos_mostrar = "Puerta Nº " & puerta3 & " resultado: " & TextCaption3
+            Else
+                datos_mostrar = "Puerta Nº " & puerta3 & " resultado: ACCESO DENEGADO"
+            End If
+        Else
+            datos_mostrar = TextCaption3
+        End If
+        fecha_mostrar = CStr(Now)
+        term_mostrar = desc3.Text
+        tipo_mostrar = tipo3
+        ' The photo bytes are passed along as they are; they are not reloaded for the
+        ' notification.
+        imagen_mostrar = imagen_u_t_3
+
+        ' The caption always goes to the terminal 3 reader, whichever controller opened the door.
+        ' A Nothing caption compares equal to "", so unmatched menu states write nothing to it.
+        If TextCaption3 <> "" Then result = KBIOMAXctl3.WriteDisplay2(TextCaption3, 35, 2)
+        ' The menu state is reset on every path that reaches here, including when seg_fich3 is
+        ' "1".
+        num_menu_term_3 = "0"
+
+        ' When seg_fich3 is "1", Timer4 is not started and the access code and user id are kept
+        ' for the next step of the clock-in.
+        If seg_fich3 <> "1" Then
+            Timer4.Enabled = True
+            num_menu_term_3 = "0"
+            cod_acc_term_3 = ""
+            ' The user id is kept only for a door access on a terminal whose tt3 is "2". In every
+            ' other case it is replaced with "----" so the next identification cannot reuse it.
+            If tt3.Text = "2" And tipo3 = "Acceso" Then
+            Else
+                id_usu_term3 = "----"
+            End If
+        Else
+        End If
+        ' These resets run last because the display and notification values above still need the
+        ' door number and type. The next call then starts with no door and type "Fichaje".
+        tipo3 = "Fichaje"
+        puerta3 = "0"
+        ' datos_mostrar was built before puerta3 was reset, so the notification still names the
+        ' door.
+        insertar_notificacion("Terminal 3 - " & datos_mostrar & " - " & TextCaption3, "1")
+    End Sub
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents EmpleadosEnIncidenciaActualementeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HorariosToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NuevoHorarioToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListadoDeHorariosToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AcercaDeDCPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AyudaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RegistrarDCPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfiguracionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TerminalBiometricoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnviarMensajeAlTerminalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents distri As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents DistribuidorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SLKServicioLocalizacionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents estinip1 As System.Windows.Forms.TextBox
+    Friend WithEvents estinip2 As System.Windows.Forms.TextBox
+    Friend WithEvents estinip3 As System.Windows.Forms.TextBox
+    Friend WithEvents estinip4 As System.Windows.Forms.TextBox
+    Friend WithEvents segaper As System.Windows.Forms.TextBox
+    Friend WithEvents codusu As System.Windows.Forms.TextBox
+    Friend WithEvents PuertasYAccesosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VerEstadoDePuertasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ip3 As System.Windows.Forms.TextBox
+    Friend WithEvents ip4 As System.Windows.Forms.TextBox
+    Friend WithEvents ip5 As System.Windows.Forms.TextBox
+    Friend WithEvents ip2 As System.Windows.Forms.TextBox
+    Friend WithEvents ip1 As System.Windows.Forms.TextBox
+    Friend WithEvents codadmin As System.Windows.Forms.TextBox
+    Friend WithEvents Timer3 As System.Windows.Forms.Timer
+    Friend WithEvents Timer4 As System.Windows.Forms.Timer
+    Friend WithEvents Timer5 As System.Windows.Forms.Timer
+    Friend WithEvents Timer6 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripProgressBar1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Timer7 As System.Windows.Forms.Timer
+    Friend WithEvents ModificarCodigoAdministradorYUsuarioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents Timer8 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Timer9 As System.Windows.Forms.Timer
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents segaper2 As System.Windows.Forms.TextBox
+    Friend WithEvents segaper3 As System.Windows.Forms.TextBox
+    Friend WithEvents segaper4 As System.Windows.Forms.TextBox
+    Friend WithEvents VerVentanaEventosInicioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TiposDeIncidenciasTemporizadasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Timer10 As System.Windows.Forms.Timer
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,4 @@
+Partial Class listusu
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,255 @@
+Imports MySql.Data.MySqlClient
+
+Public Class principalTermiplus
+   ''' <summary>
+   ''' Main terminal screen. The text of the conn label ('1', '2' or '3') drives the status line and
+   ''' the backup merge.
+   ''' </summary>
+   Public id_usuario As String
+   Public usuario As String
+   Public es_admin As String
+   Public pass_usu As String
+
+   Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+      termi_login.ShowDialog()
+
+   End Sub
+
+   Private Sub conn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles conn.Click
+
+   End Sub
+
+   ''' <summary>
+   ''' Copies every ticket in tickets_temp, and its lines in l_tickets_temp, from the backup server
+   ''' into tickets and L_tickets, then empties both backup tables.
+   ''' </summary>
+   Sub actualizar_cambios_ser()
+      'FUNCION PARA ACTUALIZAR LAS MESAS EN CASO DE ESTAR DESCONECTADO
+      Dim noerror As Boolean
+      Dim sql As String
+      Dim cmd As MySqlCommand
+      Dim reader As IDataReader
+      Dim reader2 As IDataReader
+
+      Dim numero As String
+      Dim num_ga As String
+      Dim actualizada As Boolean = False
+
+      ' There is only something to merge when a backup server is set and it is a different host
+      ' from the main one.
+      If form1.server.Text = form1.server2.Text Then
+         Exit Sub
+
+      ElseIf form1.server2.Text = "" Then
+         Exit Sub
+      Else
+         Dim server2 As String
+         Try
+            ' The schema name comes from the bd label on this form, so that label must hold it
+            ' before this runs.
+            server2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & bd.Text
+
+            ' Two connections to the backup are needed because the tickets_temp reader stays open
+            ' on dbCon4 while each ticket's lines are read on dbCon5. A MySQL connection can only
+            ' have one open reader at a time.
+            form1.dbCon4 = New MySqlConnection(server2)
+            form1.dbCon5 = New MySqlConnection(server2)
+
+
+            form1.dbCon5.Open()
+            form1.dbCon4.Open()
+
+         Catch myerror As MySqlException
+            form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message.ToString, "0")
+            MsgBox(myerror.Message.ToString)
+            form1.gestion_de_error(myerror.Message.ToString)
+            noerror = False
+            Exit Sub
+         End Try
+      End If
+
+      cmd = New MySqlCommand
+      Dim cmd1 As New MySqlCommand
+
+      cmd.Connection = form1.dbCon4
+      cmd.CommandText = "SELECT * FROM tickets_temp"
+      cmd.CommandType = 1
+
+      If form1.dbCon2 IsNot Nothing Then
+         form1.dbCon2.Close()
+      End If
+      form1.dbCon2.Open()
+
+      Try
+         reader = cmd.ExecuteReader
+      Catch myerror As MySqlException
+         form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message.ToString, "0")
+         MsgBox(myerror.Message.ToString)
+         form1.gestion_de_error(myerror.Message.ToString)
+      End Try
+
+      Dim numero_mio As String
+
+      While reader.Read
+
+         num_ga = reader("n_Ticket")
+         ' The date is sent as yyyy/MM/dd text, and MySQL accepts that form for a date.
+         Dim codigo_barras As String = Format(reader("fecha"), "yyyy/MM/dd")
+
+         ' importe_devuelto is always written as '0' and is not copied from the backup.
+         sql = "INSERT INTO tickets (N_ticket,local,tpv,sesion,vendedor,cliente,f_pago,fecha,hora,importe_entregado_fp1,importe_entregado_fp2,importe_devuelto,importe_total,tipo,comedor,mesa) values( @N_ticket,@local,@tpv,@sesion,@vendedor,@cliente,@f_pago,@fecha,@hora,@importe_entregado_fp1,@importe_entregado_fp2,'0',@importe_total,@tipo,@comedor,@mesa)"
+         cmd1 = New MySqlCommand
+         cmd1.CommandText = sql
+         cmd1.CommandType = 1
+         cmd1.Connection = form1.dbCon2
+         ' The main server gets numero_mio as the ticket number, not the backup number. num_ga
+         ' keeps the backup number only to find this ticket's lines, and the lines get the same
+         ' numero_mio so they stay tied to the new ticket.
+         cmd1.Parameters.AddWithValue("@N_ticket", numero_mio & "")
+         cmd1.Parameters.AddWithValue("@local", reader("local"))
+         cmd1.Parameters.AddWithValue("@tpv", reader("tpv"))
+         cmd1.Parameters.AddWithValue("@sesion", numero & "")
+         cmd1.Parameters.AddWithValue("@vendedor", reader("vendedor"))
+         cmd1.Parameters.AddWithValue("@cliente", reader("cliente"))
+         cmd1.Parameters.AddWithValue("@f_pago", reader("f_pago"))
+         cmd1.Parameters.AddWithValue("@fecha", codigo_barras)
+         cmd1.Parameters.AddWithValue("@hora", reader("hora"))
+         cmd1.Parameters.AddWithValue("@importe_entregado_fp1", reader("importe_entregado_fp1"))
+         cmd1.Parameters.AddWithValue("@importe_entregado_fp2", reader("importe_entregado_fp2"))
+         cmd1.Parameters.AddWithValue("@importe_total", reader("importe_total"))
+         cmd1.Parameters.AddWithValue("@tipo", reader("tipo"))
+         cmd1.Parameters.AddWithValue("@comedor", reader("comedor"))
+         cmd1.Parameters.AddWithValue("@mesa", reader("mesa"))
+         Try
+            cmd1.ExecuteNonQuery()
+            actualizada = True
+         Catch myerror As MySqlException
+            form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.ToString, "0")
+            MsgBox(myerror.Message.ToString)
+            form1.gestion_de_error(myerror.Message.ToString)
+            actualizada = False
+         End Try
+
+         cmd = New MySqlCommand
+         cmd1 = New MySqlCommand
+         cmd.Connection = form1.dbCon5
+         cmd.CommandText = "SELECT * FROM l_tickets_temp where N_ticket = @N_ticket;"
+         cmd.CommandType = 1
+         ' Lines are looked up by the ticket number as it was on the backup.
+         cmd.Parameters.AddWithValue("@N_ticket", num_ga)
+
+         If form1.dbCon3 IsNot Nothing Then
+            form1.dbCon3.Close()
+         End If
+         form1.dbCon3.Open()
+
+         Try
+            reader2 = cmd.ExecuteReader
+            actualizada = True
+         Catch myerror As MySqlException
+            form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message.ToString, "0")
+            MsgBox(myerror.Message.ToString)
+            form1.gestion_de_error(myerror.Message.ToString)
+            actualizada = False
+         End Try
+         While reader2.Read
+            Dim codigo_barras_l As String = Format(reader2("fecha"), "yyyy/MM/dd")
+
+            'insert linea de ticket con cunato servidor, y mysql local (terminal que este conectandose) 
+
+            sql = "INSERT INTO L_tickets (N_ticket,cod_art,desc_Art,num_Art,Cod_cliente,Nombre_cliente,fecha,hora,Cod_Camarero,Nombre_camarero,tarifa,precio_SIVA,precio_CIVA,dto,TOTAL_IMPORTE_SDTO,TOTAL_IMPORTE) values( @N_ticket,@cod_art,@desc_Art,@num_Art,@Cod_cliente,@Nombre_cliente,@fecha,@hora,@Cod_Camarero,@Nombre_camarero,@tarifa,'0',@precio_CIVA,'0','0',@TOTAL_IMPORTE )"
+            ' precio_SIVA, dto and TOTAL_IMPORTE_SDTO are written as '0'. The precio_CIVA column
+            ' takes the backup's precio_sIva value.
+            cmd1 = New MySqlCommand
+            cmd1.CommandText = sql
+            cmd1.CommandType = 1
+            cmd1.Connection = form1.dbCon3
+            cmd1.Parameters.AddWithValue("@N_ticket", numero_mio & "")
+            cmd1.Parameters.AddWithValue("@cod_art", reader2("cod_Art"))
+            cmd1.Parameters.AddWithValue("@desc_Art", reader2("desc_Art"))
+            cmd1.Parameters.AddWithValue("@num_Art", reader2("num_art"))
+            cmd1.Parameters.AddWithValue("@Cod_cliente", reader2("cod_cliente"))
+            cmd1.Parameters.AddWithValue("@Nombre_cliente", reader2("nombre_cliente"))
+            cmd1.Parameters.AddWithValue("@fecha", codigo_barras_l)
+            cmd1.Parameters.AddWithValue("@hora", reader2("hora"))
+            cmd1.Parameters.AddWithValue("@Cod_Camarero", reader2("cod_camarero"))
+            cmd1.Parameters.AddWithValue("@Nombre_camarero", reader2("nombre_camarero"))
+            cmd1.Parameters.AddWithValue("@tarifa", reader2("tarifa"))
+            cmd1.Parameters.AddWithValue("@precio_CIVA", reader2("precio_sIva"))
+            cmd1.Parameters.AddWithValue("@TOTAL_IMPORTE", reader2("total_importe"))
+            Try
+               cmd1.ExecuteNonQuery()
+               actualizada = True
+            Catch myerror As MySqlException
+               form1.insertar_notificacion("Actualizar Cambios servidor - Error " & myerror.Message.ToString, "0")
+               MsgBox(myerror.Message.ToString)
+               form1.gestion_de_error(myerror.Message.ToString)
+               actualizada = False
+            End Try
+         End While
+         reader2.Close()
+         ' Val reads the leading number, so "41" becomes 42 for the next ticket copied.
+         numero_mio = Val(numero_mio) + 1
+      End While
+      reader.Close()
+      ' actualizada is overwritten by every insert and read, so this tests only the last one. An
+      ' empty tickets_temp leaves it False, and the truncates are skipped.
+      If actualizada = False Then
+         Exit Sub
+      Else
+         sql = "truncate table l_tickets_temp"
+         cmd1 = New MySqlCommand
+         cmd1.CommandText = sql
+         cmd1.CommandType = 1
+         cmd1.Connection = form1.dbCon4
+         Try
+            cmd1.ExecuteNonQuery()
+         Catch myerror As MySqlException
+            form1.gestion_de_error(myerror.Message.ToString)
+         End Try
+
+         sql = "truncate table tickets_temp"
+         cmd1 = New MySqlCommand
+         cmd1.CommandText = sql
+         cmd1.CommandType = 1
+         cmd1.Connection = form1.dbCon4
+         Try
+            cmd1.ExecuteNonQuery()
+         Catch myerror As MySqlException
+            form1.gestion_de_error(myerror.Message.ToString)
+         End Try
+      End If
+
+      form1.dbCon4.Close()
+      form1.dbCon2.Close()
+      form1.dbCon5.Close()
+      form1.dbCon3.Close()
+
+   End Sub
+
+   Private Sub conn_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles conn.TextChanged
+      Dim valor As String
+      valor = conn.Text
+      ' Any other text leaves the status line as it was.
+      Select Case valor
+         Case "1"
+            serv_num.Text = "Servidor Principal"
+            serv_num.ForeColor = Color.Green
+            ' Going back to the main server runs the merge before the change is logged.
+            Call actualizar_cambios_ser()
+            form1.insertar_notificacion("Cambio de Conexion - Conexion Actual '1'", "0")
+         Case "2"
+            serv_num.Text = "Servidor Local"
+            serv_num.ForeColor = Color.Yellow
+            form1.insertar_notificacion("Cambio de conexion - Conexion Actual '2'", "0")
+         Case "3"
+            serv_num.Text = "Sin Servidor"
+            serv_num.ForeColor = Color.Red
+            form1.insertar_notificacion("Cambio de conexion - Conexion Actual '3'", "0")
+      End Select
+
+   End Sub
+
+   Private Sub principalTermiplus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+   End Sub
+End Class

@@ -1,0 +1,22 @@
+Imports DxVBLib
+
+Module resolucion
+
+    Public DirectX As DirectX7
+    Public DirectDraw As DirectDraw7
+    Public Sub Main()
+        DirectX = New DxVBLib.DirectX7
+        DirectDraw = DirectX.DirectDrawCreate("")
+
+
+        ' True selects 1024x600, False selects 1024x768, both in 32-bit colour.
+        If My.Settings.resolucion = True Then
+            ' A refresh rate of 0 keeps the adapter's default rate.
+            DirectDraw.SetDisplayMode(1024, 600, 32, 0, CONST_DDSDMFLAGS.DDSDM_STANDARDVGAMODE)
+        Else
+            DirectDraw.SetDisplayMode(1024, 768, 32, 0, CONST_DDSDMFLAGS.DDSDM_STANDARDVGAMODE)
+        End If
+
+    End Sub
+
+End Module

@@ -1,0 +1,5 @@
+Partial Class tipo_term
+    Inherits System.Windows.Forms.Form
+
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class ventcontrol
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,71 @@
+Partial Class frmKSearch
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cIdioma07 As System.Windows.Forms.PictureBox
+    Friend WithEvents cIdioma06 As System.Windows.Forms.PictureBox
+    Friend WithEvents cIdioma05 As System.Windows.Forms.PictureBox
+    Friend WithEvents cIdioma04 As System.Windows.Forms.PictureBox
+    Friend WithEvents cIdioma03 As System.Windows.Forms.PictureBox
+    Friend WithEvents cIdioma02 As System.Windows.Forms.PictureBox
+    Friend WithEvents cIdioma01 As System.Windows.Forms.PictureBox
+    Friend WithEvents autofill As System.Windows.Forms.CheckBox
+    Friend WithEvents lclasse As System.Windows.Forms.Label
+    Friend WithEvents m_cFlexGrid1 As System.Windows.Forms.DataGridView
+    Friend WithEvents dllversion As System.Windows.Forms.Label
+
+    Public WithEvents SSTab1 As System.Windows.Forms.TabControl
+    Public WithEvents SSTab1_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents cFrame_1 As System.Windows.Forms.GroupBox
+    Public WithEvents eParBackUpHost As System.Windows.Forms.TextBox
+    Public WithEvents cFrame_2 As System.Windows.Forms.GroupBox
+    Public WithEvents eParTOutTCP As System.Windows.Forms.TextBox
+    Public WithEvents chkComAllHost As System.Windows.Forms.CheckBox
+    Public WithEvents lLabel_11 As System.Windows.Forms.Label
+    Public WithEvents eParRemTCP As System.Windows.Forms.TextBox
+    Public WithEvents eParRemUDP As System.Windows.Forms.TextBox
+    Public WithEvents eParRemHost As System.Windows.Forms.TextBox
+    Public WithEvents eParRemKSP As System.Windows.Forms.TextBox
+    Public WithEvents lLabel_7 As System.Windows.Forms.Label
+    Public WithEvents lLabel_9 As System.Windows.Forms.Label
+    Public WithEvents lLabel_8 As System.Windows.Forms.Label
+    Public WithEvents lLabel_6 As System.Windows.Forms.Label
+    Public WithEvents lLabel_10 As System.Windows.Forms.Label
+    Public WithEvents cFrame_0 As System.Windows.Forms.GroupBox
+    Public WithEvents cFrame_3 As System.Windows.Forms.GroupBox
+    Friend WithEvents networkcards As System.Windows.Forms.ComboBox
+    Friend WithEvents autoconfig As System.Windows.Forms.Button
+    Public WithEvents eParDescrip As System.Windows.Forms.TextBox
+    Public WithEvents opDinamicIP As System.Windows.Forms.RadioButton
+    Public WithEvents opStaticIP As System.Windows.Forms.RadioButton
+    Public WithEvents eParNodeID As System.Windows.Forms.TextBox
+    Public WithEvents eParGateWay As System.Windows.Forms.TextBox
+    Public WithEvents eParNetMask As System.Windows.Forms.TextBox
+    Public WithEvents eParIPAddr As System.Windows.Forms.TextBox
+    Public WithEvents lLabel_5 As System.Windows.Forms.Label
+    Public WithEvents lLabel_4 As System.Windows.Forms.Label
+    Public WithEvents lLabel_3 As System.Windows.Forms.Label
+    Public WithEvents lLabel_2 As System.Windows.Forms.Label
+    Public WithEvents lLabel_1 As System.Windows.Forms.Label
+    Public WithEvents cmdSaveCFG As System.Windows.Forms.Button
+    Public WithEvents cmdLoadCFG As System.Windows.Forms.Button
+    Public WithEvents cmdFactoryCFG As System.Windows.Forms.Button
+    Public WithEvents cmdAplica As System.Windows.Forms.Button
+    Public WithEvents chkCheckCfg As System.Windows.Forms.CheckBox
+    Public WithEvents txtStatus As System.Windows.Forms.Label
+    Public WithEvents lVersion As System.Windows.Forms.Label
+    Public WithEvents cmdCancel As System.Windows.Forms.Button
+    Public WithEvents cmdBuscar As System.Windows.Forms.Button
+    Public WithEvents chkBroadCast As System.Windows.Forms.CheckBox
+    Public WithEvents Picture2 As System.Windows.Forms.Panel
+    Public WithEvents Picture1 As System.Windows.Forms.PictureBox
+    Public WithEvents lBravero As System.Windows.Forms.Label
+    Public WithEvents lLabel_0 As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ksp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ip As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents mac As System.Windows.Forms.DataGridViewTextBoxColumn
+
+End Class
