@@ -79,9 +79,9 @@ Partial Public Class frmKSearch
         If (clickedrow <> "") And (clickedrow <> "-1") Then
             ' Column 5 holds the MAC and column 3 the description, matching the order set in
             ' AddInfo.
-            GetSelMAC = m_cFlexGrid1.Item(5, clickedrow).Value
+            GetSelMAC = m_cFlexGrid1.Item(5, CInt(clickedrow)).Value
             ' This also sets terminaldescripton as a side effect for the caller.
-            terminaldescripton = m_cFlexGrid1.Item(3, clickedrow).Value
+            terminaldescripton = m_cFlexGrid1.Item(3, CInt(clickedrow)).Value
             If GetSelMAC = "" Then
                 MsgBox("Please select a device from the list!", MsgBoxStyle.Information)
             End If
@@ -300,7 +300,7 @@ Partial Public Class frmKSearch
 
         sPath = My.Application.Info.DirectoryPath
         ' Root paths such as "C:\" already end in a backslash, so only longer paths get one added.
-        If Len(sPath) > 3 Then sPath = sPath & "\"
+        If Len(sPath) > 3 Then sPath = sPath & IO.Path.DirectorySeparatorChar
 
         ' Files are read from the highest number down, so slot 0 holds the highest-numbered
         ' language found, not file 01. GetMis and SetFlag both index by slot.

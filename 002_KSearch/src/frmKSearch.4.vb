@@ -127,7 +127,7 @@ Partial Public Class frmKSearch
             eParRemTCP.Enabled = True
             eParRemKSP.Enabled = True
             Dim tx As String
-            tx = m_cFlexGrid1.Item(2, clickedrow).Value
+            tx = m_cFlexGrid1.Item(2, CInt(clickedrow)).Value
             ' The node ID is the grid text from its fourth character on. clickedrow is a
             ' string used as the row index.
             eParNodeID.Text = Mid(tx, 4, tx.Length)
@@ -590,7 +590,7 @@ Salida:
                 MsgBox("Detected more than one Network Interface!Please select one!", MsgBoxStyle.Information, "Network Interfaces")
             Else
                 ' Grid column 3 gives the description and column 4 gives the device address.
-                eParDescrip.Text = m_cFlexGrid1.Item(3, clickedrow).Value.ToString
+                eParDescrip.Text = m_cFlexGrid1.Item(3, CInt(clickedrow)).Value.ToString
                 eParGateWay.Text = langateways(0)
                 eParRemHost.Text = laninterfaces(0)
                 eParNetMask.Text = "0.0.0.0"
@@ -599,7 +599,7 @@ Salida:
                 eParRemUDP.Text = "5501"
                 eParRemTCP.Text = "0"
                 eParRemKSP.Text = "6001"
-                eParIPAddr.Text = m_cFlexGrid1.Item(4, clickedrow).Value.ToString
+                eParIPAddr.Text = m_cFlexGrid1.Item(4, CInt(clickedrow)).Value.ToString
                 eParRemHost.BackColor = System.Drawing.Color.Yellow
                 eParNetMask.BackColor = System.Drawing.Color.Yellow
                 eParIPAddr.BackColor = System.Drawing.Color.Yellow
