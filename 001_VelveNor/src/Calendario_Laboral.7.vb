@@ -321,19 +321,19 @@ Partial Public Class Calendario_Laboral
 
     End Sub
 
-    Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button37.Click
         form1.llenar_tramo_horario(26)
         Modificar_tramo_horario.ShowDialog()
 
     End Sub
 
-    Private Sub Button38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button38.Click
         form1.llenar_tramo_horario(27)
         Modificar_tramo_horario.ShowDialog()
 
     End Sub
 
-    Private Sub Button39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button39.Click
         form1.llenar_tramo_horario(28)
         Modificar_tramo_horario.ShowDialog()
 

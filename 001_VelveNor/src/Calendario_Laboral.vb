@@ -2,6 +2,7 @@ Option Explicit On
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Calendario_Laboral
     Inherits System.Windows.Forms.Form
+    Public dbCon As MySql.Data.MySqlClient.MySqlConnection
 
     ''' <summary>
     ''' WithEvents fields have no initializer and hold Nothing until assigned, so keep this call

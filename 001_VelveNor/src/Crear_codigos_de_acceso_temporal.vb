@@ -194,7 +194,7 @@ Dim existe_cod As Integer
         Next
         ' Only type "C" adds a till line. It is one line for the whole run, priced quantity ×
         ' Precio, so 3 × 2,5 gives 7,5. It must run before cantidad is cleared on the next line.
-        If tipo.Text = "C" Then tpv.añadir_linea("C_AC_" & cod.Text, descripcion.Text, cantidad.Text, CDbl(cantidad.Text) * (CDbl(Precio.Text) + 0), "0", opciones.iva.SelectedIndex, "0", "0")
+        If tipo.Text = "C" Then tpv.añadir_linea("C_AC_" & cod.Text, descripcion.Text, cantidad.Text, CDbl(cantidad.Text) * (CDbl(Precio.Text) + 0), "0", opciones.TaxRateBox.SelectedIndex, "0", "0")
         ' Clearing here leaves the keypad ready for the next sale.
         cantidad.Text = ""
         form1.insertar_notificacion("Creado codigo de acceso temporal e impreso", "0")
@@ -738,7 +738,7 @@ Dim existe_cod As Integer
             form1.nuevo_codigo_acceso(el_codigo)
 
         Next
-        If tipo.Text = "C" Then tpv.añadir_linea("C_AC_" & cod.Text, descripcion.Text, cantidad.Text, CDbl(cantidad.Text) * (CDbl(Precio.Text) + 0), "0", opciones.iva.SelectedIndex, "0", "0")
+        If tipo.Text = "C" Then tpv.añadir_linea("C_AC_" & cod.Text, descripcion.Text, cantidad.Text, CDbl(cantidad.Text) * (CDbl(Precio.Text) + 0), "0", opciones.TaxRateBox.SelectedIndex, "0", "0")
         cantidad.Text = ""
         form1.insertar_notificacion("Creado codigo de acceso temporal sin imprimir", "0")
     End Sub
@@ -771,7 +771,7 @@ Dim existe_cod As Integer
 
         Next
         ' Same single till line as the other create buttons: quantity × Precio, only for type "C".
-        If tipo.Text = "C" Then tpv.añadir_linea("C_AC_" & cod.Text, descripcion.Text, cantidad.Text, CDbl(cantidad.Text) * (CDbl(Precio.Text) + 0), "0", opciones.iva.SelectedIndex, "0", "0")
+        If tipo.Text = "C" Then tpv.añadir_linea("C_AC_" & cod.Text, descripcion.Text, cantidad.Text, CDbl(cantidad.Text) * (CDbl(Precio.Text) + 0), "0", opciones.TaxRateBox.SelectedIndex, "0", "0")
         cantidad.Text = ""
         form1.insertar_notificacion("Creado codigo de acceso temporal y entradas", "0")
     End Sub

@@ -22,7 +22,7 @@ Partial Public Class form1
     ''' comma-separated path: "0" is idle, "0,0" to "0,3" are the five items of the main menu, and
     ''' deeper paths are sub-steps. Every branch that drops back to "0" also re-enables Timer20.
     ''' </summary>
-    Private Sub KBIOMAXctl14_OnKey(ByVal Key As String)
+    Private Sub KBIOMAXctl14_OnKey(ByVal Key As String) Handles KBIOMAXctl14.OnKey
 
         ' Any key press resets these counters and stops Timer20, so the terminal does not time out
         ' while someone is typing. Any branch that ends the interaction must turn Timer20 back on.

@@ -21,7 +21,7 @@ Partial Public Class form1
     ''' acc_9_ok are shared with UserIdentifytarjeta9, so the order in which they are set below
     ''' matters.
     ''' </summary>
-    Private Sub KBIOMAXctl9_OnTrack(ByVal Track As String)
+    Private Sub KBIOMAXctl9_OnTrack(ByVal Track As String) Handles KBIOMAXctl9.OnTrack
         timeout_t4 = 0
         insertar_notificacion("Terminal 9 Recibio trama OnTrack: " & Track, "1")
         Dim tramavalida As Boolean

@@ -44,6 +44,7 @@ Partial Public Class form1
                 End If
             Case 2
                 If puerto = "" Or puerto = "0" Then puerto = "5502"
+                If KBIOMAXctl2 Is Nothing Then KBIOMAXctl2 = New KNet.BioNet
                 nRet = KBIOMAXctl2.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -51,6 +52,7 @@ Partial Public Class form1
                 End If
             Case 3
                 If puerto = "" Or puerto = "0" Then puerto = "5503"
+                If KBIOMAXctl3 Is Nothing Then KBIOMAXctl3 = New KNet.BioNet
                 nRet = KBIOMAXctl3.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -58,6 +60,7 @@ Partial Public Class form1
                 End If
             Case 4
                 If puerto = "" Or puerto = "0" Then puerto = "5504"
+                If KBIOMAXctl4 Is Nothing Then KBIOMAXctl4 = New KNet.BioNet
                 nRet = KBIOMAXctl4.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -65,6 +68,7 @@ Partial Public Class form1
                 End If
             Case 5
                 If puerto = "" Or puerto = "0" Then puerto = "5505"
+                If KBIOMAXctl5 Is Nothing Then KBIOMAXctl5 = New KNet.BioNet
                 nRet = KBIOMAXctl5.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -72,6 +76,7 @@ Partial Public Class form1
                 End If
             Case 6
                 If puerto = "" Or puerto = "0" Then puerto = "5506"
+                If KBIOMAXctl6 Is Nothing Then KBIOMAXctl6 = New KNet.BioNet
                 nRet = KBIOMAXctl6.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -79,6 +84,7 @@ Partial Public Class form1
                 End If
             Case 7
                 If puerto = "" Or puerto = "0" Then puerto = "5507"
+                If KBIOMAXctl7 Is Nothing Then KBIOMAXctl7 = New KNet.BioNet
                 nRet = KBIOMAXctl7.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -86,6 +92,7 @@ Partial Public Class form1
                 End If
             Case 8
                 If puerto = "" Or puerto = "0" Then puerto = "5508"
+                If KBIOMAXctl8 Is Nothing Then KBIOMAXctl8 = New KNet.BioNet
                 nRet = KBIOMAXctl8.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -93,6 +100,7 @@ Partial Public Class form1
                 End If
             Case 9
                 If puerto = "" Or puerto = "0" Then puerto = "5509"
+                If KBIOMAXctl9 Is Nothing Then KBIOMAXctl9 = New KNet.BioNet
                 nRet = KBIOMAXctl9.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -100,6 +108,7 @@ Partial Public Class form1
                 End If
             Case 10
                 If puerto = "" Or puerto = "0" Then puerto = "5510"
+                If KBIOMAXctl10 Is Nothing Then KBIOMAXctl10 = New KNet.BioNet
                 nRet = KBIOMAXctl10.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -107,6 +116,7 @@ Partial Public Class form1
                 End If
             Case 11
                 If puerto = "" Or puerto = "0" Then puerto = "5511"
+                If KBIOMAXctl11 Is Nothing Then KBIOMAXctl11 = New KNet.BioNet
                 nRet = KBIOMAXctl11.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -114,6 +124,7 @@ Partial Public Class form1
                 End If
             Case 12
                 If puerto = "" Or puerto = "0" Then puerto = "5512"
+                If KBIOMAXctl12 Is Nothing Then KBIOMAXctl12 = New KNet.BioNet
                 nRet = KBIOMAXctl12.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -121,6 +132,7 @@ Partial Public Class form1
                 End If
             Case 13
                 If puerto = "" Or puerto = "0" Then puerto = "5513"
+                If KBIOMAXctl13 Is Nothing Then KBIOMAXctl13 = New KNet.BioNet
                 nRet = KBIOMAXctl13.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -128,6 +140,7 @@ Partial Public Class form1
                 End If
             Case 14
                 If puerto = "" Or puerto = "0" Then puerto = "5514"
+                If KBIOMAXctl14 Is Nothing Then KBIOMAXctl14 = New KNet.BioNet
                 nRet = KBIOMAXctl14.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True
@@ -135,6 +148,7 @@ Partial Public Class form1
                 End If
             Case 15
                 If puerto = "" Or puerto = "0" Then puerto = "5515"
+                If KBIOMAXctl15 Is Nothing Then KBIOMAXctl15 = New KNet.BioNet
                 nRet = KBIOMAXctl15.OpenPortUDP(ip, 5500, CInt(puerto))
                 If (nRet = 0) Then
                     m_bOpenPort = True

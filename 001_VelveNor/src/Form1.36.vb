@@ -58,59 +58,59 @@ Partial Public Class form1
     End Sub
     Private Sub llenarterminales()
         With parametros
-            .dt1.Items.Clear()
-            .dt2.Items.Clear()
-            .dt3.Items.Clear()
-            .dt4.Items.Clear()
-            .dt5.Items.Clear()
-            .dt6.Items.Clear()
-            .dt7.Items.Clear()
-            .dt8.Items.Clear()
-            .dt9.Items.Clear()
-            .dt10.Items.Clear()
-            .dt11.Items.Clear()
-            .dt12.Items.Clear()
-            .dt13.Items.Clear()
-            .dt14.Items.Clear()
-            .dt15.Items.Clear()
+            .DtComboBox1.Items.Clear()
+            .DtComboBox2.Items.Clear()
+            .DtComboBox3.Items.Clear()
+            .DtComboBox4.Items.Clear()
+            .DtComboBox5.Items.Clear()
+            .DtComboBox6.Items.Clear()
+            .DtComboBox7.Items.Clear()
+            .DtComboBox8.Items.Clear()
+            .DtComboBox9.Items.Clear()
+            .DtComboBox10.Items.Clear()
+            .DtComboBox11.Items.Clear()
+            .DtComboBox12.Items.Clear()
+            .DtComboBox13.Items.Clear()
+            .DtComboBox14.Items.Clear()
+            .DtComboBox15.Items.Clear()
 
-            .dt1.Items.Add("Escoja Terminal")
-            .dt2.Items.Add("Escoja Terminal")
-            .dt3.Items.Add("Escoja Terminal")
-            .dt4.Items.Add("Escoja Terminal")
-            .dt5.Items.Add("Escoja Terminal")
-            .dt6.Items.Add("Escoja Terminal")
-            .dt7.Items.Add("Escoja Terminal")
-            .dt8.Items.Add("Escoja Terminal")
-            .dt9.Items.Add("Escoja Terminal")
-            .dt10.Items.Add("Escoja Terminal")
-            .dt11.Items.Add("Escoja Terminal")
-            .dt12.Items.Add("Escoja Terminal")
-            .dt13.Items.Add("Escoja Terminal")
-            .dt14.Items.Add("Escoja Terminal")
-            .dt15.Items.Add("Escoja Terminal")
+            .DtComboBox1.Items.Add("Escoja Terminal")
+            .DtComboBox2.Items.Add("Escoja Terminal")
+            .DtComboBox3.Items.Add("Escoja Terminal")
+            .DtComboBox4.Items.Add("Escoja Terminal")
+            .DtComboBox5.Items.Add("Escoja Terminal")
+            .DtComboBox6.Items.Add("Escoja Terminal")
+            .DtComboBox7.Items.Add("Escoja Terminal")
+            .DtComboBox8.Items.Add("Escoja Terminal")
+            .DtComboBox9.Items.Add("Escoja Terminal")
+            .DtComboBox10.Items.Add("Escoja Terminal")
+            .DtComboBox11.Items.Add("Escoja Terminal")
+            .DtComboBox12.Items.Add("Escoja Terminal")
+            .DtComboBox13.Items.Add("Escoja Terminal")
+            .DtComboBox14.Items.Add("Escoja Terminal")
+            .DtComboBox15.Items.Add("Escoja Terminal")
 
-            .dt1.SelectedIndex = 0
-            .dt2.SelectedIndex = 0
-            .dt3.SelectedIndex = 0
-            .dt4.SelectedIndex = 0
+            .DtComboBox1.SelectedIndex = 0
+            .DtComboBox2.SelectedIndex = 0
+            .DtComboBox3.SelectedIndex = 0
+            .DtComboBox4.SelectedIndex = 0
 
             .ComboBox9.SelectedIndex = 0
             .ComboBox10.SelectedIndex = 0
             .ComboBox11.SelectedIndex = 0
             .ComboBox12.SelectedIndex = 0
 
-            .dt5.SelectedIndex = 0
-            .dt6.SelectedIndex = 0
-            .dt7.SelectedIndex = 0
-            .dt8.SelectedIndex = 0
-            .dt9.SelectedIndex = 0
-            .dt10.SelectedIndex = 0
-            .dt11.SelectedIndex = 0
-            .dt12.SelectedIndex = 0
-            .dt13.SelectedIndex = 0
-            .dt14.SelectedIndex = 0
-            .dt15.SelectedIndex = 0
+            .DtComboBox5.SelectedIndex = 0
+            .DtComboBox6.SelectedIndex = 0
+            .DtComboBox7.SelectedIndex = 0
+            .DtComboBox8.SelectedIndex = 0
+            .DtComboBox9.SelectedIndex = 0
+            .DtComboBox10.SelectedIndex = 0
+            .DtComboBox11.SelectedIndex = 0
+            .DtComboBox12.SelectedIndex = 0
+            .DtComboBox13.SelectedIndex = 0
+            .DtComboBox14.SelectedIndex = 0
+            .DtComboBox15.SelectedIndex = 0
 
             If Not dbCon Is Nothing Then
                 dbCon.Close()
@@ -128,22 +128,22 @@ Partial Public Class form1
                 Return
             End Try
             While reader.Read()
-                .dt1.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt2.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt3.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt4.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox1.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox2.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox3.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox4.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
 
-                .dt5.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt6.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt7.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt8.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt9.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt10.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt11.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt12.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt13.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt14.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
-                .dt15.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox5.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox6.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox7.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox8.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox9.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox10.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox11.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox12.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox13.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox14.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
+                .DtComboBox15.Items.Add(CStr(reader("id")) & " - " & CStr(reader("descripcion")))
             End While
             reader = Nothing
             dbCon.Close()

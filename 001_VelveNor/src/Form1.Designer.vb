@@ -1019,4 +1019,53 @@ Partial Class form1
         Me.InitializeComponentPart8()
         Me.InitializeComponentPart9()
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents listview1 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents simbolo_moneda As System.Windows.Forms.TextBox
+    Friend WithEvents IVA_s As System.Windows.Forms.TextBox
+    Friend WithEvents index_iva_d As System.Windows.Forms.TextBox
+    Friend WithEvents serverl As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents dise_per As System.Windows.Forms.TextBox
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents initpv As System.Windows.Forms.Button
+    Friend WithEvents stpv As System.Windows.Forms.TextBox
+    Friend WithEvents Timer23 As System.Windows.Forms.Timer
+    Friend WithEvents Timer24 As System.Windows.Forms.Timer
+    Friend WithEvents Timer25 As System.Windows.Forms.Timer
+    Friend WithEvents Timer26 As System.Windows.Forms.Timer
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents estadoterminales As System.Windows.Forms.GroupBox
+    Friend WithEvents e_p15 As System.Windows.Forms.Panel
+    Friend WithEvents e_p14 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents ConfiguracionToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator29 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NotificacionesInternasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EnviarEmailsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator33 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ListadoDeEventosEspecialesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CalendariosPruebasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator31 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents UltimosRegistrosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -17,6 +17,7 @@ Partial Public Class Tarjetas_KRD13M
     Public WithEvents Picture4 As System.Windows.Forms.PictureBox
     Public WithEvents cKimaldi As System.Windows.Forms.Label
     Public WithEvents Picture3 As System.Windows.Forms.Panel
+    Public WithEvents cBravero As System.Windows.Forms.Label
     Public WithEvents Button11 As System.Windows.Forms.Button
     Friend WithEvents Timer2 As System.Windows.Forms.Timer
     Friend WithEvents Label52 As System.Windows.Forms.Label

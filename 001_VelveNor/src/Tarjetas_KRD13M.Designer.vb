@@ -319,6 +319,7 @@ Partial Class Tarjetas_KRD13M
         Me.cVersion = New System.Windows.Forms.Label
         Me.cKimaldi = New System.Windows.Forms.Label
         Me.Picture3 = New System.Windows.Forms.Panel
+        Me.cBravero = New System.Windows.Forms.Label
         Me.Picture4 = New System.Windows.Forms.PictureBox
         Me.cIdioma07 = New System.Windows.Forms.PictureBox
         Me.cIdioma06 = New System.Windows.Forms.PictureBox

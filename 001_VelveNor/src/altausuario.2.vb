@@ -7,9 +7,9 @@ Partial Public Class altausuario
     ''' Only keys that SoloNumeros returns as non-zero reach the box. A zero result marks the key as
     ''' handled, so it is dropped.
     ''' </summary>
-    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
         Dim numero As Short = Asc(e.KeyChar)
-        numero = SoloNumeros(numero)
+        numero = listusu.SoloNumeros(numero)
         If numero = 0 Then
             e.Handled = True
         End If
@@ -18,13 +18,13 @@ Partial Public Class altausuario
 
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
 
     End Sub
 
-    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
         Dim numero As Short = Asc(e.KeyChar)
-        numero = SoloNumeros(numero)
+        numero = listusu.SoloNumeros(numero)
         If numero = 0 Then
             e.Handled = True
         End If
@@ -34,7 +34,7 @@ Partial Public Class altausuario
 
     End Sub
 
-    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
     End Sub
 
     Private Sub CheckBox10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -45,7 +45,7 @@ Partial Public Class altausuario
     ''' every field for the next sign-up. Each failed check shows a message, logs a notification
     ''' with code "0" and returns before anything is saved or printed.
     ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         'Comprobar que hay nombre
         If nombrealta.Text = "" Then
 
@@ -380,20 +380,20 @@ Partial Public Class altausuario
     ''' <summary>
     ''' The sign-up date is picked from the MC1 calendar, which this click makes visible.
     ''' </summary>
-    Private Sub faltaalta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub faltaalta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles faltaalta.Click
         MC1.Visible = True
     End Sub
 
-    Private Sub faltaalta_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub faltaalta_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles faltaalta.KeyPress
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub faltaalta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub faltaalta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles faltaalta.TextChanged
 
     End Sub
 
 
-    Private Sub Label24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label24.Click
 
     End Sub
 

@@ -278,12 +278,12 @@ Partial Public Class altausuario
         e.HasMorePages = False
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
 
     End Sub
 
-    Private Sub Button7_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button7_Click_1(sender As Object, e As EventArgs) Handles Button7.Click
 
     End Sub
 
@@ -342,16 +342,16 @@ Partial Public Class altausuario
         ntarjeta2.Text = cadena_38
     End Sub
 
-    Private Sub Button8_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button8_Click(sender As System.Object, e As System.EventArgs) Handles Button8.Click
 
     End Sub
 
-    Private Sub calendario_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub calendario_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles calendario.KeyPress
         ' Typed keys are swallowed, so the calendar name changes only by picking from the list.
         e.KeyChar = vbNullChar
     End Sub
 
-    Private Sub calendario_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub calendario_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calendario.SelectedIndexChanged
         Try
             ' A real name is resolved to its code by form1. The placeholder maps to code "0000",
             ' which the code handler treats as no calendar.

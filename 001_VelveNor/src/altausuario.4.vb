@@ -227,39 +227,39 @@ Partial Public Class altausuario
         End Try
     End Sub
 
-    Private Sub phn_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub phn_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles phn.KeyPress
         Dim ch As Short = CShort(Asc(e.KeyChar))
-        ch = SoloNumeros(ch)
+        ch = listusu.SoloNumeros(ch)
         ' A 0 from SoloNumeros marks a rejected key, and setting Handled drops it before it
         ' reaches the box.
         If (ch = 0) Then
             e.Handled = True
         End If
     End Sub
-    Private Sub phn_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub phn_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles phn.TextChanged
 
     End Sub
-    Private Sub phe_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub phe_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles phe.KeyPress
         Dim ch As Short = CShort(Asc(e.KeyChar))
-        ch = SoloNumeros(ch)
+        ch = listusu.SoloNumeros(ch)
         If (ch = 0) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub Ntarjeta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Ntarjeta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ntarjeta.TextChanged
 
     End Sub
 
-    Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         MC1.Visible = True
     End Sub
 
-    Private Sub Button6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         MC2.Visible = True
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox2_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
         If CheckBox2.Checked = True Then
             GroupBox2.Visible = True
             ' Unchecking only hides the group, and Button2 keeps whatever enabled state it had.
@@ -324,25 +324,25 @@ Partial Public Class altausuario
     End Sub
 
 
-    Private Sub MC2_DateChanged_1(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs)
+    Private Sub MC2_DateChanged_1(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles MC2.DateChanged
         ' Stored as yyyy-MM-dd text, the same format MC1 writes into fecha_hasta.
         faltaalta.Text = e.Start.ToString("yyyy-MM-dd")
     End Sub
 
-    Private Sub MC2_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MC2_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles MC2.LostFocus
         ' The calendar acts as a pop-up and is hidden again as soon as it loses focus.
         MC2.Visible = False
     End Sub
 
-    Private Sub MC1_DateChanged_1(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs)
+    Private Sub MC1_DateChanged_1(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles MC1.DateChanged
         fecha_hasta.Text = e.Start.ToString("yyyy-MM-dd")
     End Sub
 
-    Private Sub MC1_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MC1_LostFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles MC1.LostFocus
         MC1.Visible = False
     End Sub
 
-    Private Sub departamentoALTA_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub departamentoALTA_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles departamentoALTA.SelectedIndexChanged
         ' Index 0 is the placeholder entry. It is shown in red as unfilled and does not reload
         ' sections. Any other department refills the section list through
         ' form1.llenarseccionesalta2.
@@ -360,7 +360,7 @@ Partial Public Class altausuario
     End Sub
 
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         form1.tarj_kerd()
     End Sub
 
@@ -374,7 +374,7 @@ Partial Public Class altausuario
 
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         imprimir() 'IMPRIMIR HOJA DE ALTA
     End Sub
 
@@ -507,7 +507,7 @@ Partial Public Class altausuario
         e.HasMorePages = False
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
 
         ' ShowDialog blocks until the capture window closes. Its Label2 is then read as the path
         ' of the captured picture.
@@ -544,7 +544,7 @@ Partial Public Class altausuario
 
     End Sub
 
-    Private Sub nombrealta_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nombrealta_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nombrealta.TextChanged
         ' An empty name is marked LightCoral as a missing required field.
         If nombrealta.Text = "" Then
             nombrealta.BackColor = Color.LightCoral
@@ -553,7 +553,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub apellidosalta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub apellidosalta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles apellidosalta.TextChanged
         If apellidosalta.Text = "" Then
             apellidosalta.BackColor = Color.LightCoral
         Else
@@ -568,7 +568,7 @@ Partial Public Class altausuario
             fecha_hasta.BackColor = Color.White
         End If
     End Sub
-    Private Sub seccionalta_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub seccionalta_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles seccionalta.SelectedIndexChanged
         ' Index 0 is the unselected placeholder and is flagged red like the other required fields.
         If seccionalta.SelectedIndex = 0 Then
             seccionalta.BackColor = Color.LightCoral
@@ -577,7 +577,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub horarioALTA_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub horarioALTA_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles horarioALTA.SelectedIndexChanged
         ' Index 0 is the unselected placeholder and is flagged red as a missing schedule.
         If horarioALTA.SelectedIndex = 0 Then
             horarioALTA.BackColor = Color.LightCoral
@@ -586,7 +586,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         ' The filter allows only jpg, bmp and gif files, all with three-letter extensions, which
         ' the "mini" naming below relies on.
         OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif"

@@ -2,8 +2,8 @@ Partial Public Class dise_tarj2
     Inherits System.Windows.Forms.Form
 
     ' Constantes usadas para modificar el estilo de un control.
-    Private Const GWL_STYLE = (-16)
-    Private Const WS_THICKFRAME = &H40000
+    'Private Const GWL_STYLE = (-16)   ' repeat of dise_tarj2.vb
+    'Private Const WS_THICKFRAME = &H40000   ' repeat of dise_tarj2.vb
 
     Private Sub Panel1_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs)
 

@@ -21,7 +21,7 @@ Partial Public Class form1
     ''' path string such as "0,2,2,1", and each branch redraws both display lines and sets the next
     ''' state. A state ending in "si" follows a correct password, and "no" follows a wrong one.
     ''' </summary>
-    Sub KBIOMAXctl8_OnKey(ByVal Key As String)
+    Sub KBIOMAXctl8_OnKey(ByVal Key As String) Handles KBIOMAXctl8.OnKey
         ' Every key press clears the idle counters and stops Timer14, so the terminal does not
         ' return to idle while someone is typing. Each branch that ends a flow re-enables Timer14.
         timeout_t8 = 0

@@ -12,7 +12,7 @@ Partial Public Class form1
     ''' reader that sent it, normalises the card number, then runs the access check once or twice
     ''' depending on the terminal mode in tt8.
     ''' </summary>
-    Private Sub KBIOMAXctl8_OnTrack(ByVal Track As String)
+    Private Sub KBIOMAXctl8_OnTrack(ByVal Track As String) Handles KBIOMAXctl8.OnTrack
 
         ' Cleared before any parsing, so every read resets it, whatever the frame's format.
         timeout_t8 = 0

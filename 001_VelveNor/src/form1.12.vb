@@ -185,61 +185,61 @@ Partial Public Class form1
 
             ' Keys 35 to 45 feed i5 to i15 in order, one key per reader slot.
             recuperar_configuracion(35)
-            .i5.SelectedIndex = Val(tvalor)
+            .ItemComboBox5.SelectedIndex = Val(tvalor)
             recuperar_configuracion(36)
-            .i6.SelectedIndex = Val(tvalor)
+            .ItemComboBox6.SelectedIndex = Val(tvalor)
             recuperar_configuracion(37)
-            .i7.SelectedIndex = Val(tvalor)
+            .ItemComboBox7.SelectedIndex = Val(tvalor)
             recuperar_configuracion(38)
-            .i8.SelectedIndex = Val(tvalor)
+            .ItemComboBox8.SelectedIndex = Val(tvalor)
             recuperar_configuracion(39)
-            .i9.SelectedIndex = Val(tvalor)
+            .ItemComboBox9.SelectedIndex = Val(tvalor)
             recuperar_configuracion(40)
-            .i10.SelectedIndex = Val(tvalor)
+            .ItemComboBox10.SelectedIndex = Val(tvalor)
             recuperar_configuracion(41)
-            .i11.SelectedIndex = Val(tvalor)
+            .ItemComboBox11.SelectedIndex = Val(tvalor)
             recuperar_configuracion(42)
-            .i12.SelectedIndex = Val(tvalor)
+            .ItemComboBox12.SelectedIndex = Val(tvalor)
             recuperar_configuracion(43)
-            .i13.SelectedIndex = Val(tvalor)
+            .ItemComboBox13.SelectedIndex = Val(tvalor)
             recuperar_configuracion(44)
-            .i14.SelectedIndex = Val(tvalor)
+            .ItemComboBox14.SelectedIndex = Val(tvalor)
             recuperar_configuracion(45)
-            .i15.SelectedIndex = Val(tvalor)
+            .ItemComboBox15.SelectedIndex = Val(tvalor)
 
 
             ' dt1 to dt4 use keys 12 to 15, but dt5 to dt15 continue from key 46. Renumbering
             ' either range moves settings to other slots.
             recuperar_configuracion(12)
-            .dt1.SelectedIndex = Val(tvalor)
+            .DtComboBox1.SelectedIndex = Val(tvalor)
             recuperar_configuracion(13)
-            .dt2.SelectedIndex = Val(tvalor)
+            .DtComboBox2.SelectedIndex = Val(tvalor)
             recuperar_configuracion(14)
-            .dt3.SelectedIndex = Val(tvalor)
+            .DtComboBox3.SelectedIndex = Val(tvalor)
             recuperar_configuracion(15)
-            .dt4.SelectedIndex = Val(tvalor)
+            .DtComboBox4.SelectedIndex = Val(tvalor)
             recuperar_configuracion(46)
-            .dt5.SelectedIndex = Val(tvalor)
+            .DtComboBox5.SelectedIndex = Val(tvalor)
             recuperar_configuracion(47)
-            .dt6.SelectedIndex = Val(tvalor)
+            .DtComboBox6.SelectedIndex = Val(tvalor)
             recuperar_configuracion(48)
-            .dt7.SelectedIndex = Val(tvalor)
+            .DtComboBox7.SelectedIndex = Val(tvalor)
             recuperar_configuracion(49)
-            .dt8.SelectedIndex = Val(tvalor)
+            .DtComboBox8.SelectedIndex = Val(tvalor)
             recuperar_configuracion(50)
-            .dt9.SelectedIndex = Val(tvalor)
+            .DtComboBox9.SelectedIndex = Val(tvalor)
             recuperar_configuracion(51)
-            .dt10.SelectedIndex = Val(tvalor)
+            .DtComboBox10.SelectedIndex = Val(tvalor)
             recuperar_configuracion(52)
-            .dt11.SelectedIndex = Val(tvalor)
+            .DtComboBox11.SelectedIndex = Val(tvalor)
             recuperar_configuracion(53)
-            .dt12.SelectedIndex = Val(tvalor)
+            .DtComboBox12.SelectedIndex = Val(tvalor)
             recuperar_configuracion(54)
-            .dt13.SelectedIndex = Val(tvalor)
+            .DtComboBox13.SelectedIndex = Val(tvalor)
             recuperar_configuracion(55)
-            .dt14.SelectedIndex = Val(tvalor)
+            .DtComboBox14.SelectedIndex = Val(tvalor)
             recuperar_configuracion(56)
-            .dt15.SelectedIndex = Val(tvalor)
+            .DtComboBox15.SelectedIndex = Val(tvalor)
 
 
             ' Keys 16 to 19 feed ComboBox5 to ComboBox8, then keys 57 to 67 feed rl5 to rl15.
@@ -253,27 +253,27 @@ Partial Public Class form1
             .ComboBox8.SelectedIndex = Val(tvalor)
 
             recuperar_configuracion(57)
-            .rl5.SelectedIndex = Val(tvalor)
+            .RlComboBox5.SelectedIndex = Val(tvalor)
             recuperar_configuracion(58)
-            .rl6.SelectedIndex = Val(tvalor)
+            .RlComboBox6.SelectedIndex = Val(tvalor)
             recuperar_configuracion(59)
-            .rl7.SelectedIndex = Val(tvalor)
+            .RlComboBox7.SelectedIndex = Val(tvalor)
             recuperar_configuracion(60)
-            .rl8.SelectedIndex = Val(tvalor)
+            .RlComboBox8.SelectedIndex = Val(tvalor)
             recuperar_configuracion(61)
-            .rl9.SelectedIndex = Val(tvalor)
+            .RlComboBox9.SelectedIndex = Val(tvalor)
             recuperar_configuracion(62)
-            .rl10.SelectedIndex = Val(tvalor)
+            .RlComboBox10.SelectedIndex = Val(tvalor)
             recuperar_configuracion(63)
-            .rl11.SelectedIndex = Val(tvalor)
+            .RlComboBox11.SelectedIndex = Val(tvalor)
             recuperar_configuracion(64)
-            .rl12.SelectedIndex = Val(tvalor)
+            .RlComboBox12.SelectedIndex = Val(tvalor)
             recuperar_configuracion(65)
-            .rl13.SelectedIndex = Val(tvalor)
+            .RlComboBox13.SelectedIndex = Val(tvalor)
             recuperar_configuracion(66)
-            .rl14.SelectedIndex = Val(tvalor)
+            .RlComboBox14.SelectedIndex = Val(tvalor)
             recuperar_configuracion(67)
-            .rl15.SelectedIndex = Val(tvalor)
+            .RlComboBox15.SelectedIndex = Val(tvalor)
 
             ' Keys 23 to 25 feed TextBox2 to TextBox4 as raw text, then keys 68 to 78 feed s5 to
             ' s15.
@@ -285,27 +285,27 @@ Partial Public Class form1
             .TextBox4.Text = tvalor
 
             recuperar_configuracion(68)
-            .s5.Text = tvalor
+            .TextBox52.Text = tvalor
             recuperar_configuracion(69)
-            .s6.Text = tvalor
+            .TextBox6.Text = tvalor
             recuperar_configuracion(70)
-            .s7.Text = tvalor
+            .TextBox7.Text = tvalor
             recuperar_configuracion(71)
-            .s8.Text = tvalor
+            .TextBox8.Text = tvalor
             recuperar_configuracion(72)
-            .s9.Text = tvalor
+            .TextBox9.Text = tvalor
             recuperar_configuracion(73)
-            .s10.Text = tvalor
+            .TextBox10.Text = tvalor
             recuperar_configuracion(74)
-            .s11.Text = tvalor
+            .TextBox11.Text = tvalor
             recuperar_configuracion(75)
-            .s12.Text = tvalor
+            .TextBox12.Text = tvalor
             recuperar_configuracion(76)
-            .s13.Text = tvalor
+            .TextBox13.Text = tvalor
             recuperar_configuracion(77)
-            .s14.Text = tvalor
+            .TextBox14.Text = tvalor
             recuperar_configuracion(78)
-            .s15.Text = tvalor
+            .TextBox15.Text = tvalor
 
 
         End With

@@ -12,7 +12,7 @@ Imports System.Management.ManagementObjectSearcher
 Partial Public Class form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub KBIOMAXctl10_OnKey(ByVal Key As String)
+    Private Sub KBIOMAXctl10_OnKey(ByVal Key As String) Handles KBIOMAXctl10.OnKey
         ' Every key press clears the inactivity counters and stops Timer16. Branches that end a
         ' flow turn Timer16 back on.
         timeout_t10 = 0

@@ -15,7 +15,7 @@ Partial Public Class form1
     ''' hex-converted, trimmed from 11 to 10 characters, and then identified once or twice depending
     ''' on tt10.
     ''' </summary>
-    Private Sub KBIOMAXctl10_OnTrack(ByVal Track As String)
+    Private Sub KBIOMAXctl10_OnTrack(ByVal Track As String) Handles KBIOMAXctl10.OnTrack
 
         ' Reset before anything else, so every frame resets it, including frames that map to no
         ' door or fail the hex conversion.

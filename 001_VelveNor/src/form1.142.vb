@@ -13,11 +13,11 @@ Partial Public Class form1
 
 
 #Region " Codigo tornos molinetes Ambas direcciones "
-    Private Sub KBIOMAXctl11_AnsInputFP(ByVal Ins As String, ByVal Data As String)
+    Private Sub KBIOMAXctl11_AnsInputFP(ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl11.AnsInputFP
         TrataFP11(Ins, Data)
     End Sub
 
-    Private Sub KBIOMAXctl11_AnsInputUART(ByVal NumUART As Byte, ByVal Ins As String, ByVal Data As String)
+    Private Sub KBIOMAXctl11_AnsInputUART(ByVal NumUART As Byte, ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl11.AnsInputUART
 
 
         ' DoEvents runs queued UI messages first, so another reader event can be handled before

@@ -16,7 +16,7 @@ Partial Public Class form1
     ''' down, A selects and B goes back. In entry states F clears the buffer and other keys are
     ''' appended.
     ''' </summary>
-    Private Sub KBIOMAXctl11_OnKey(ByVal Key As String)
+    Private Sub KBIOMAXctl11_OnKey(ByVal Key As String) Handles KBIOMAXctl11.OnKey
 
         Dim recvBuf As String = Nothing
         Dim recvBuf1 As String

@@ -21,7 +21,7 @@ Partial Public Class form1
     ''' marker ($, &amp;, * or #) before the card code. The code is reshaped here and then passed to
     ''' UserIdentifytarjeta11 in the mode set by tt11.
     ''' </summary>
-    Private Sub KBIOMAXctl11_OnTrack(ByVal Track As String)
+    Private Sub KBIOMAXctl11_OnTrack(ByVal Track As String) Handles KBIOMAXctl11.OnTrack
 
         ' Reset on every frame received, before any parsing or logging.
         timeout_t11 = 0

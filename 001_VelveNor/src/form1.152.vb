@@ -24,7 +24,7 @@ Partial Public Class form1
     ''' A confirms, B goes back or ends the session, C and D move up and down, and F clears an entry
     ''' while one is being typed.
     ''' </summary>
-    Private Sub KBIOMAXctl12_OnKey(ByVal Key As String)
+    Private Sub KBIOMAXctl12_OnKey(ByVal Key As String) Handles KBIOMAXctl12.OnKey
         Dim estado12 As Byte
         Dim Cadena12 As String
         Dim CodeEscritura12 As String

@@ -16,7 +16,7 @@ Partial Public Class form1
     ''' and the rest is the card number. The handler picks the door for this read, puts the card
     ''' number into a fixed form, and then runs identification in the mode set by tt12.
     ''' </summary>
-    Private Sub KBIOMAXctl12_OnTrack(ByVal Track As String)
+    Private Sub KBIOMAXctl12_OnTrack(ByVal Track As String) Handles KBIOMAXctl12.OnTrack
         ' Cleared before any other step, so every frame resets it, even one from an unknown
         ' reader.
         timeout_t12 = 0

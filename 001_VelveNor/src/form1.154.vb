@@ -17,7 +17,7 @@ Partial Public Class form1
     ''' comma path ("0" is idle, "0,0" is the first menu item, "0,1,2,1" is ID entry for a door).
     ''' Every branch either changes that path or leaves it for the next key.
     ''' </summary>
-    Private Sub KBIOMAXctl13_OnKey(ByVal Key As String)
+    Private Sub KBIOMAXctl13_OnKey(ByVal Key As String) Handles KBIOMAXctl13.OnKey
         Dim time_out As Integer
         Dim abort_f As Byte
         Dim result As String

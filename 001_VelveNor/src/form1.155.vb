@@ -13,7 +13,7 @@ Partial Public Class form1
     ''' optionally converts and trims the number, then hands it to UserIdentifytarjeta13 once or
     ''' twice depending on tt13.
     ''' </summary>
-    Private Sub KBIOMAXctl13_OnTrack(ByVal Track As String)
+    Private Sub KBIOMAXctl13_OnTrack(ByVal Track As String) Handles KBIOMAXctl13.OnTrack
 
         ' This is reset on every received track, before any parsing, so it happens even for frames
         ' that match no door.

@@ -10,7 +10,7 @@ Partial Public Class form1
     ''' Handles one card frame from terminal 14; the frame's first character names the reader and
     ''' the rest is the card number.
     ''' </summary>
-    Private Sub KBIOMAXctl14_OnTrack(Track As String)
+    Private Sub KBIOMAXctl14_OnTrack(Track As String) Handles KBIOMAXctl14.OnTrack
 
         timeout_t14 = 0
         insertar_notificacion("Terminal 14 Recibio trama OnTrack: " + Track, "1")

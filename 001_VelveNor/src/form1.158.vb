@@ -1,10 +1,10 @@
 Partial Public Class form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub KBIOMAXctl15_AnsInputFP(Ins As String, Data As String)
+    Private Sub KBIOMAXctl15_AnsInputFP(Ins As String, Data As String) Handles KBIOMAXctl15.AnsInputFP
         TrataFP15(Ins, Data)
     End Sub
-    Private Sub KBIOMAXctl15_AnsInputUART(NumUART As Byte, Ins As String, Data As String)
+    Private Sub KBIOMAXctl15_AnsInputUART(NumUART As Byte, Ins As String, Data As String) Handles KBIOMAXctl15.AnsInputUART
         Application.DoEvents()
         ' Only the exact text "1" turns on card checking; empty or any other value sends serial
         ' input to fingerprint handling.

@@ -17,7 +17,7 @@ Partial Public Class form1
     ''' the path of choices taken, e.g. "0,2,2,1" for Fichaje &gt; Por Password &gt; ID entry, and
     ''' each branch redraws the display and sets the next state.
     ''' </summary>
-    Private Sub KBIOMAXctl15_OnKey(ByVal Key As String)
+    Private Sub KBIOMAXctl15_OnKey(ByVal Key As String) Handles KBIOMAXctl15.OnKey
 
         Dim bitResult As Byte
         Dim cadena_inicial As String

@@ -77,35 +77,35 @@ Partial Public Class form1
                     ' the door relay further down.
                     Select Case puerta
                         Case "1"
-                            id_terminal_web_link = parametros.Id_s_w_l_1.Text
+                            id_terminal_web_link = parametros.ParamInput1.Text
                         Case "2"
-                            id_terminal_web_link = parametros.Id_s_w_l_2.Text
+                            id_terminal_web_link = parametros.ParamInput2.Text
                         Case "3"
-                            id_terminal_web_link = parametros.Id_s_w_l_3.Text
+                            id_terminal_web_link = parametros.ParamInput3.Text
                         Case "4"
-                            id_terminal_web_link = parametros.Id_s_w_l_4.Text
+                            id_terminal_web_link = parametros.ParamInput4.Text
                         Case "5"
-                            id_terminal_web_link = parametros.Id_s_w_l_5.Text
+                            id_terminal_web_link = parametros.ParamInput5.Text
                         Case "6"
-                            id_terminal_web_link = parametros.Id_s_w_l_6.Text
+                            id_terminal_web_link = parametros.ParamInput6.Text
                         Case "7"
-                            id_terminal_web_link = parametros.Id_s_w_l_7.Text
+                            id_terminal_web_link = parametros.ParamInput7.Text
                         Case "8"
-                            id_terminal_web_link = parametros.Id_s_w_l_8.Text
+                            id_terminal_web_link = parametros.ParamInput8.Text
                         Case "9"
-                            id_terminal_web_link = parametros.Id_s_w_l_9.Text
+                            id_terminal_web_link = parametros.ParamInput9.Text
                         Case "10"
-                            id_terminal_web_link = parametros.Id_s_w_l_10.Text
+                            id_terminal_web_link = parametros.ParamInput10.Text
                         Case "11"
-                            id_terminal_web_link = parametros.Id_s_w_l_11.Text
+                            id_terminal_web_link = parametros.ParamInput11.Text
                         Case "12"
-                            id_terminal_web_link = parametros.Id_s_w_l_12.Text
+                            id_terminal_web_link = parametros.ParamInput12.Text
                         Case "13"
-                            id_terminal_web_link = parametros.Id_s_w_l_13.Text
+                            id_terminal_web_link = parametros.ParamInput13.Text
                         Case "14"
-                            id_terminal_web_link = parametros.Id_s_w_l_14.Text
+                            id_terminal_web_link = parametros.ParamInput14.Text
                         Case "15"
-                            id_terminal_web_link = parametros.Id_s_w_l_15.Text
+                            id_terminal_web_link = parametros.ParamInput15.Text
                     End Select
 
                     ' In Visual Basic, Nothing compares equal to "". So a puerta outside 1 to 15,

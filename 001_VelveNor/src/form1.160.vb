@@ -14,7 +14,7 @@ Partial Public Class form1
     ''' Handles a card frame from terminal 15. It maps the reader prefix to a door slot, normalises
     ''' the card number, then identifies the holder according to the terminal mode in tt15.
     ''' </summary>
-    Private Sub KBIOMAXctl15_OnTrack(ByVal Track As String)
+    Private Sub KBIOMAXctl15_OnTrack(ByVal Track As String) Handles KBIOMAXctl15.OnTrack
         ' This is reset before any parsing, so every frame counts, including one that maps to no
         ' door or cannot be converted.
         timeout_t15 = 0

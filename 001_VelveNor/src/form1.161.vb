@@ -104,7 +104,7 @@ Partial Public Class form1
         End If
     End Sub
 
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         Dim pre As String
         Dim desc2 As String
         If Timer_revision_timers.Enabled = True Then
@@ -134,7 +134,7 @@ Partial Public Class form1
     End Sub
 
 
-    Private Sub Timer26_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer26_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer26.Tick
         If Timer_revision_timers.Enabled = True Then
             tu_26.BackColor = Color.DarkGreen
             Me.Refresh()

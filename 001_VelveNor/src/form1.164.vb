@@ -516,7 +516,7 @@ Partial Public Class form1
 
     End Sub
 
-    Private Sub NuevaFamiliaToolStripMenuItem_Click_1(sender As System.Object, e As System.EventArgs)
+    Private Sub NuevaFamiliaToolStripMenuItem_Click_1(sender As System.Object, e As System.EventArgs) Handles NuevaFamiliaToolStripMenuItem.Click
 
 
     End Sub

@@ -124,7 +124,7 @@ Partial Public Class form1
         Listado_Eventos_especiales.ShowDialog()
     End Sub
 
-    Private Sub Timer_reconexiones_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer_reconexiones_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer27.Tick
         If Timer_revision_timers.Enabled Then tu_27.BackColor = Color.DarkGreen : Refresh()
         If My.Settings.es_visor_RFID3 Then
             solo_Estado_terminales()

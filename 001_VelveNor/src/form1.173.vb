@@ -537,7 +537,7 @@ Partial Public Class form1
         opciones.serie_f.Text = My.Settings.Serie_facturas
         ' If iva_defecto cannot be converted or is out of range, iva keeps its current selection.
         Try
-            opciones.iva.SelectedIndex = (Int(My.Settings.iva_defecto))
+            opciones.TaxRateBox.SelectedIndex = (Int(My.Settings.iva_defecto))
         Catch ex As Exception
 
         End Try

@@ -124,35 +124,35 @@ Partial Public Class form1
                     ' leaves flagConsulta empty, which the check below turns into "1".
                     Select Case puerta
                         Case "1"
-                            flagConsulta = parametros.Id_s_w_l_1.Text
+                            flagConsulta = parametros.ParamInput1.Text
                         Case "2"
-                            flagConsulta = parametros.Id_s_w_l_2.Text
+                            flagConsulta = parametros.ParamInput2.Text
                         Case "3"
-                            flagConsulta = parametros.Id_s_w_l_3.Text
+                            flagConsulta = parametros.ParamInput3.Text
                         Case "4"
-                            flagConsulta = parametros.Id_s_w_l_4.Text
+                            flagConsulta = parametros.ParamInput4.Text
                         Case "5"
-                            flagConsulta = parametros.Id_s_w_l_5.Text
+                            flagConsulta = parametros.ParamInput5.Text
                         Case "6"
-                            flagConsulta = parametros.Id_s_w_l_6.Text
+                            flagConsulta = parametros.ParamInput6.Text
                         Case "7"
-                            flagConsulta = parametros.Id_s_w_l_7.Text
+                            flagConsulta = parametros.ParamInput7.Text
                         Case "8"
-                            flagConsulta = parametros.Id_s_w_l_8.Text
+                            flagConsulta = parametros.ParamInput8.Text
                         Case "9"
-                            flagConsulta = parametros.Id_s_w_l_9.Text
+                            flagConsulta = parametros.ParamInput9.Text
                         Case "10"
-                            flagConsulta = parametros.Id_s_w_l_10.Text
+                            flagConsulta = parametros.ParamInput10.Text
                         Case "11"
-                            flagConsulta = parametros.Id_s_w_l_11.Text
+                            flagConsulta = parametros.ParamInput11.Text
                         Case "12"
-                            flagConsulta = parametros.Id_s_w_l_12.Text
+                            flagConsulta = parametros.ParamInput12.Text
                         Case "13"
-                            flagConsulta = parametros.Id_s_w_l_13.Text
+                            flagConsulta = parametros.ParamInput13.Text
                         Case "14"
-                            flagConsulta = parametros.Id_s_w_l_14.Text
+                            flagConsulta = parametros.ParamInput14.Text
                         Case "15"
-                            flagConsulta = parametros.Id_s_w_l_15.Text
+                            flagConsulta = parametros.ParamInput15.Text
                     End Select
 
                     ' An empty or "0" terminal id is replaced by "1", so the request always

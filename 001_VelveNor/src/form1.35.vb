@@ -226,7 +226,7 @@ Partial Public Class form1
 
 
                             TarjetaOK = False
-                            b2enproceso5 = True
+                            b2enprocesoa5 = True
 
                         ElseIf entrada_o_salida = "S" And APBDF_5 = "F" Then
 

@@ -11,7 +11,7 @@ Partial Public Class form1
     ''' recuperar_configuracion call leaves its result in the shared tvalor, so every value has to
     ''' be read before the next call overwrites it.
     ''' </summary>
-    Public Sub iniciar_todo_termi()
+    Public Sub iniciar_todo_termi() Handles Me.Load
         Try
             ' MkDir throws when the folder already exists, so the empty Catch lets this run on
             ' every start.
@@ -248,7 +248,7 @@ ir:
                 tvalor = "ES"
             End If
             es1.Text = tvalor
-            parametros.es1.Text = tvalor
+            parametros.Group1Label.Text = tvalor
             Try
                 recuperar_configuracion(116)
                 otp1.Text = tvalor

@@ -151,31 +151,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS4 = es2.Text
                                         Case "3"
-                                            eS4 = es3.Text
+                                            eS4 = Me.es3.Text
                                         Case "4"
-                                            eS4 = es4.Text
+                                            eS4 = Me.es4.Text
                                         Case "5"
-                                            eS4 = es5.Text
+                                            eS4 = Me.es5.Text
                                         Case "6"
-                                            eS4 = es6.Text
+                                            eS4 = Me.es6.Text
                                         Case "7"
-                                            eS4 = es7.Text
+                                            eS4 = Me.es7.Text
                                         Case "8"
-                                            eS4 = es8.Text
+                                            eS4 = Me.es8.Text
                                         Case "9"
-                                            eS4 = es9.Text
+                                            eS4 = Me.es9.Text
                                         Case "10"
-                                            eS4 = es10.Text
+                                            eS4 = Me.es10.Text
                                         Case "11"
-                                            eS4 = es11.Text
+                                            eS4 = Me.es11.Text
                                         Case "12"
                                             eS4 = es12.Text
                                         Case "13"
-                                            eS4 = es13.Text
+                                            eS4 = Me.es13.Text
                                         Case "14"
-                                            eS4 = es14.Text
+                                            eS4 = Me.es14.Text
                                         Case "15"
-                                            eS4 = es15.Text
+                                            eS4 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -266,31 +266,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS3 = es2.Text
                                         Case "3"
-                                            eS3 = es3.Text
+                                            eS3 = Me.es3.Text
                                         Case "4"
-                                            eS3 = es4.Text
+                                            eS3 = Me.es4.Text
                                         Case "5"
-                                            eS3 = es5.Text
+                                            eS3 = Me.es5.Text
                                         Case "6"
-                                            eS3 = es6.Text
+                                            eS3 = Me.es6.Text
                                         Case "7"
-                                            eS3 = es7.Text
+                                            eS3 = Me.es7.Text
                                         Case "8"
-                                            eS3 = es8.Text
+                                            eS3 = Me.es8.Text
                                         Case "9"
-                                            eS3 = es9.Text
+                                            eS3 = Me.es9.Text
                                         Case "10"
-                                            eS3 = es10.Text
+                                            eS3 = Me.es10.Text
                                         Case "11"
-                                            eS3 = es11.Text
+                                            eS3 = Me.es11.Text
                                         Case "12"
                                             eS3 = es12.Text
                                         Case "13"
-                                            eS3 = es13.Text
+                                            eS3 = Me.es13.Text
                                         Case "14"
-                                            eS3 = es14.Text
+                                            eS3 = Me.es14.Text
                                         Case "15"
-                                            eS3 = es15.Text
+                                            eS3 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -376,31 +376,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS5 = es2.Text
                                         Case "3"
-                                            eS5 = es3.Text
+                                            eS5 = Me.es3.Text
                                         Case "4"
-                                            eS5 = es4.Text
+                                            eS5 = Me.es4.Text
                                         Case "5"
-                                            eS5 = es5.Text
+                                            eS5 = Me.es5.Text
                                         Case "6"
-                                            eS5 = es6.Text
+                                            eS5 = Me.es6.Text
                                         Case "7"
-                                            eS5 = es7.Text
+                                            eS5 = Me.es7.Text
                                         Case "8"
-                                            eS5 = es8.Text
+                                            eS5 = Me.es8.Text
                                         Case "9"
-                                            eS5 = es9.Text
+                                            eS5 = Me.es9.Text
                                         Case "10"
-                                            eS5 = es10.Text
+                                            eS5 = Me.es10.Text
                                         Case "11"
-                                            eS5 = es11.Text
+                                            eS5 = Me.es11.Text
                                         Case "12"
                                             eS5 = es12.Text
                                         Case "13"
-                                            eS5 = es13.Text
+                                            eS5 = Me.es13.Text
                                         Case "14"
-                                            eS5 = es14.Text
+                                            eS5 = Me.es14.Text
                                         Case "15"
-                                            eS5 = es15.Text
+                                            eS5 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -484,31 +484,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS6 = es2.Text
                                         Case "3"
-                                            eS6 = es3.Text
+                                            eS6 = Me.es3.Text
                                         Case "4"
-                                            eS6 = es4.Text
+                                            eS6 = Me.es4.Text
                                         Case "5"
-                                            eS6 = es5.Text
+                                            eS6 = Me.es5.Text
                                         Case "6"
-                                            eS6 = es6.Text
+                                            eS6 = Me.es6.Text
                                         Case "7"
-                                            eS6 = es7.Text
+                                            eS6 = Me.es7.Text
                                         Case "8"
-                                            eS6 = es8.Text
+                                            eS6 = Me.es8.Text
                                         Case "9"
-                                            eS6 = es9.Text
+                                            eS6 = Me.es9.Text
                                         Case "10"
-                                            eS6 = es10.Text
+                                            eS6 = Me.es10.Text
                                         Case "11"
-                                            eS6 = es11.Text
+                                            eS6 = Me.es11.Text
                                         Case "12"
                                             eS6 = es12.Text
                                         Case "13"
-                                            eS6 = es13.Text
+                                            eS6 = Me.es13.Text
                                         Case "14"
-                                            eS6 = es14.Text
+                                            eS6 = Me.es14.Text
                                         Case "15"
-                                            eS6 = es15.Text
+                                            eS6 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -593,31 +593,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS7 = es2.Text
                                         Case "3"
-                                            eS7 = es3.Text
+                                            eS7 = Me.es3.Text
                                         Case "4"
-                                            eS7 = es4.Text
+                                            eS7 = Me.es4.Text
                                         Case "5"
-                                            eS7 = es5.Text
+                                            eS7 = Me.es5.Text
                                         Case "6"
-                                            eS7 = es6.Text
+                                            eS7 = Me.es6.Text
                                         Case "7"
-                                            eS7 = es7.Text
+                                            eS7 = Me.es7.Text
                                         Case "8"
-                                            eS7 = es8.Text
+                                            eS7 = Me.es8.Text
                                         Case "9"
-                                            eS7 = es9.Text
+                                            eS7 = Me.es9.Text
                                         Case "10"
-                                            eS7 = es10.Text
+                                            eS7 = Me.es10.Text
                                         Case "11"
-                                            eS7 = es11.Text
+                                            eS7 = Me.es11.Text
                                         Case "12"
                                             eS7 = es12.Text
                                         Case "13"
-                                            eS7 = es13.Text
+                                            eS7 = Me.es13.Text
                                         Case "14"
-                                            eS7 = es14.Text
+                                            eS7 = Me.es14.Text
                                         Case "15"
-                                            eS7 = es15.Text
+                                            eS7 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -702,31 +702,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS8 = es2.Text
                                         Case "3"
-                                            eS8 = es3.Text
+                                            eS8 = Me.es3.Text
                                         Case "4"
-                                            eS8 = es4.Text
+                                            eS8 = Me.es4.Text
                                         Case "5"
-                                            eS8 = es5.Text
+                                            eS8 = Me.es5.Text
                                         Case "6"
-                                            eS8 = es6.Text
+                                            eS8 = Me.es6.Text
                                         Case "7"
-                                            eS8 = es7.Text
+                                            eS8 = Me.es7.Text
                                         Case "8"
-                                            eS8 = es8.Text
+                                            eS8 = Me.es8.Text
                                         Case "9"
-                                            eS8 = es9.Text
+                                            eS8 = Me.es9.Text
                                         Case "10"
-                                            eS8 = es10.Text
+                                            eS8 = Me.es10.Text
                                         Case "11"
-                                            eS8 = es11.Text
+                                            eS8 = Me.es11.Text
                                         Case "12"
                                             eS8 = es12.Text
                                         Case "13"
-                                            eS8 = es13.Text
+                                            eS8 = Me.es13.Text
                                         Case "14"
-                                            eS8 = es14.Text
+                                            eS8 = Me.es14.Text
                                         Case "15"
-                                            eS8 = es15.Text
+                                            eS8 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -811,31 +811,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS9 = es2.Text
                                         Case "3"
-                                            eS9 = es3.Text
+                                            eS9 = Me.es3.Text
                                         Case "4"
-                                            eS9 = es4.Text
+                                            eS9 = Me.es4.Text
                                         Case "5"
-                                            eS9 = es5.Text
+                                            eS9 = Me.es5.Text
                                         Case "6"
-                                            eS9 = es6.Text
+                                            eS9 = Me.es6.Text
                                         Case "7"
-                                            eS9 = es7.Text
+                                            eS9 = Me.es7.Text
                                         Case "8"
-                                            eS9 = es8.Text
+                                            eS9 = Me.es8.Text
                                         Case "9"
-                                            eS9 = es9.Text
+                                            eS9 = Me.es9.Text
                                         Case "10"
-                                            eS9 = es10.Text
+                                            eS9 = Me.es10.Text
                                         Case "11"
-                                            eS9 = es11.Text
+                                            eS9 = Me.es11.Text
                                         Case "12"
                                             eS9 = es12.Text
                                         Case "13"
-                                            eS9 = es13.Text
+                                            eS9 = Me.es13.Text
                                         Case "14"
-                                            eS9 = es14.Text
+                                            eS9 = Me.es14.Text
                                         Case "15"
-                                            eS9 = es15.Text
+                                            eS9 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -920,31 +920,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS10 = es2.Text
                                         Case "3"
-                                            eS10 = es3.Text
+                                            eS10 = Me.es3.Text
                                         Case "4"
-                                            eS10 = es4.Text
+                                            eS10 = Me.es4.Text
                                         Case "5"
-                                            eS10 = es5.Text
+                                            eS10 = Me.es5.Text
                                         Case "6"
-                                            eS10 = es6.Text
+                                            eS10 = Me.es6.Text
                                         Case "7"
-                                            eS10 = es7.Text
+                                            eS10 = Me.es7.Text
                                         Case "8"
-                                            eS10 = es8.Text
+                                            eS10 = Me.es8.Text
                                         Case "9"
-                                            eS10 = es9.Text
+                                            eS10 = Me.es9.Text
                                         Case "10"
-                                            eS10 = es10.Text
+                                            eS10 = Me.es10.Text
                                         Case "11"
-                                            eS10 = es11.Text
+                                            eS10 = Me.es11.Text
                                         Case "12"
                                             eS10 = es12.Text
                                         Case "13"
-                                            eS10 = es13.Text
+                                            eS10 = Me.es13.Text
                                         Case "14"
-                                            eS10 = es14.Text
+                                            eS10 = Me.es14.Text
                                         Case "15"
-                                            eS10 = es15.Text
+                                            eS10 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -1029,31 +1029,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS11 = es2.Text
                                         Case "3"
-                                            eS11 = es3.Text
+                                            eS11 = Me.es3.Text
                                         Case "4"
-                                            eS11 = es4.Text
+                                            eS11 = Me.es4.Text
                                         Case "5"
-                                            eS11 = es5.Text
+                                            eS11 = Me.es5.Text
                                         Case "6"
-                                            eS11 = es6.Text
+                                            eS11 = Me.es6.Text
                                         Case "7"
-                                            eS11 = es7.Text
+                                            eS11 = Me.es7.Text
                                         Case "8"
-                                            eS11 = es8.Text
+                                            eS11 = Me.es8.Text
                                         Case "9"
-                                            eS11 = es9.Text
+                                            eS11 = Me.es9.Text
                                         Case "10"
-                                            eS11 = es10.Text
+                                            eS11 = Me.es10.Text
                                         Case "11"
-                                            eS11 = es11.Text
+                                            eS11 = Me.es11.Text
                                         Case "12"
                                             eS11 = es12.Text
                                         Case "13"
-                                            eS11 = es13.Text
+                                            eS11 = Me.es13.Text
                                         Case "14"
-                                            eS11 = es14.Text
+                                            eS11 = Me.es14.Text
                                         Case "15"
-                                            eS11 = es15.Text
+                                            eS11 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -1138,31 +1138,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS13 = es2.Text
                                         Case "3"
-                                            eS13 = es3.Text
+                                            eS13 = Me.es3.Text
                                         Case "4"
-                                            eS13 = es4.Text
+                                            eS13 = Me.es4.Text
                                         Case "5"
-                                            eS13 = es5.Text
+                                            eS13 = Me.es5.Text
                                         Case "6"
-                                            eS13 = es6.Text
+                                            eS13 = Me.es6.Text
                                         Case "7"
-                                            eS13 = es7.Text
+                                            eS13 = Me.es7.Text
                                         Case "8"
-                                            eS13 = es8.Text
+                                            eS13 = Me.es8.Text
                                         Case "9"
-                                            eS13 = es9.Text
+                                            eS13 = Me.es9.Text
                                         Case "10"
-                                            eS13 = es10.Text
+                                            eS13 = Me.es10.Text
                                         Case "11"
-                                            eS13 = es11.Text
+                                            eS13 = Me.es11.Text
                                         Case "12"
                                             eS13 = es12.Text
                                         Case "13"
-                                            eS13 = es13.Text
+                                            eS13 = Me.es13.Text
                                         Case "14"
-                                            eS13 = es14.Text
+                                            eS13 = Me.es14.Text
                                         Case "15"
-                                            eS13 = es15.Text
+                                            eS13 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -1247,31 +1247,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS14 = es2.Text
                                         Case "3"
-                                            eS14 = es3.Text
+                                            eS14 = Me.es3.Text
                                         Case "4"
-                                            eS14 = es4.Text
+                                            eS14 = Me.es4.Text
                                         Case "5"
-                                            eS14 = es5.Text
+                                            eS14 = Me.es5.Text
                                         Case "6"
-                                            eS14 = es6.Text
+                                            eS14 = Me.es6.Text
                                         Case "7"
-                                            eS14 = es7.Text
+                                            eS14 = Me.es7.Text
                                         Case "8"
-                                            eS14 = es8.Text
+                                            eS14 = Me.es8.Text
                                         Case "9"
-                                            eS14 = es9.Text
+                                            eS14 = Me.es9.Text
                                         Case "10"
-                                            eS14 = es10.Text
+                                            eS14 = Me.es10.Text
                                         Case "11"
-                                            eS14 = es11.Text
+                                            eS14 = Me.es11.Text
                                         Case "12"
                                             eS14 = es12.Text
                                         Case "13"
-                                            eS14 = es13.Text
+                                            eS14 = Me.es13.Text
                                         Case "14"
-                                            eS14 = es14.Text
+                                            eS14 = Me.es14.Text
                                         Case "15"
-                                            eS14 = es15.Text
+                                            eS14 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -1356,31 +1356,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS15 = es2.Text
                                         Case "3"
-                                            eS15 = es3.Text
+                                            eS15 = Me.es3.Text
                                         Case "4"
-                                            eS15 = es4.Text
+                                            eS15 = Me.es4.Text
                                         Case "5"
-                                            eS15 = es5.Text
+                                            eS15 = Me.es5.Text
                                         Case "6"
-                                            eS15 = es6.Text
+                                            eS15 = Me.es6.Text
                                         Case "7"
-                                            eS15 = es7.Text
+                                            eS15 = Me.es7.Text
                                         Case "8"
-                                            eS15 = es8.Text
+                                            eS15 = Me.es8.Text
                                         Case "9"
-                                            eS15 = es9.Text
+                                            eS15 = Me.es9.Text
                                         Case "10"
-                                            eS15 = es10.Text
+                                            eS15 = Me.es10.Text
                                         Case "11"
-                                            eS15 = es11.Text
+                                            eS15 = Me.es11.Text
                                         Case "12"
                                             eS15 = es12.Text
                                         Case "13"
-                                            eS15 = es13.Text
+                                            eS15 = Me.es13.Text
                                         Case "14"
-                                            eS15 = es14.Text
+                                            eS15 = Me.es14.Text
                                         Case "15"
-                                            eS15 = es15.Text
+                                            eS15 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -1465,31 +1465,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS16 = es2.Text
                                         Case "3"
-                                            eS16 = es3.Text
+                                            eS16 = Me.es3.Text
                                         Case "4"
-                                            eS16 = es4.Text
+                                            eS16 = Me.es4.Text
                                         Case "5"
-                                            eS16 = es5.Text
+                                            eS16 = Me.es5.Text
                                         Case "6"
-                                            eS16 = es6.Text
+                                            eS16 = Me.es6.Text
                                         Case "7"
-                                            eS16 = es7.Text
+                                            eS16 = Me.es7.Text
                                         Case "8"
-                                            eS16 = es8.Text
+                                            eS16 = Me.es8.Text
                                         Case "9"
-                                            eS16 = es9.Text
+                                            eS16 = Me.es9.Text
                                         Case "10"
-                                            eS16 = es10.Text
+                                            eS16 = Me.es10.Text
                                         Case "11"
-                                            eS16 = es11.Text
+                                            eS16 = Me.es11.Text
                                         Case "12"
                                             eS16 = es12.Text
                                         Case "13"
-                                            eS16 = es13.Text
+                                            eS16 = Me.es13.Text
                                         Case "14"
-                                            eS16 = es14.Text
+                                            eS16 = Me.es14.Text
                                         Case "15"
-                                            eS16 = es15.Text
+                                            eS16 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -1574,31 +1574,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS17 = es2.Text
                                         Case "3"
-                                            eS17 = es3.Text
+                                            eS17 = Me.es3.Text
                                         Case "4"
-                                            eS17 = es4.Text
+                                            eS17 = Me.es4.Text
                                         Case "5"
-                                            eS17 = es5.Text
+                                            eS17 = Me.es5.Text
                                         Case "6"
-                                            eS17 = es6.Text
+                                            eS17 = Me.es6.Text
                                         Case "7"
-                                            eS17 = es7.Text
+                                            eS17 = Me.es7.Text
                                         Case "8"
-                                            eS17 = es8.Text
+                                            eS17 = Me.es8.Text
                                         Case "9"
-                                            eS17 = es9.Text
+                                            eS17 = Me.es9.Text
                                         Case "10"
-                                            eS17 = es10.Text
+                                            eS17 = Me.es10.Text
                                         Case "11"
-                                            eS17 = es11.Text
+                                            eS17 = Me.es11.Text
                                         Case "12"
                                             eS17 = es12.Text
                                         Case "13"
-                                            eS17 = es13.Text
+                                            eS17 = Me.es13.Text
                                         Case "14"
-                                            eS17 = es14.Text
+                                            eS17 = Me.es14.Text
                                         Case "15"
-                                            eS17 = es15.Text
+                                            eS17 = Me.es15.Text
                                         Case Else
 
                                     End Select
@@ -1685,31 +1685,31 @@ Partial Public Class form1
                                         Case "2"
                                             eS18 = es2.Text
                                         Case "3"
-                                            eS18 = es3.Text
+                                            eS18 = Me.es3.Text
                                         Case "4"
-                                            eS18 = es4.Text
+                                            eS18 = Me.es4.Text
                                         Case "5"
-                                            eS18 = es5.Text
+                                            eS18 = Me.es5.Text
                                         Case "6"
-                                            eS18 = es6.Text
+                                            eS18 = Me.es6.Text
                                         Case "7"
-                                            eS18 = es7.Text
+                                            eS18 = Me.es7.Text
                                         Case "8"
-                                            eS18 = es8.Text
+                                            eS18 = Me.es8.Text
                                         Case "9"
-                                            eS18 = es9.Text
+                                            eS18 = Me.es9.Text
                                         Case "10"
-                                            eS18 = es10.Text
+                                            eS18 = Me.es10.Text
                                         Case "11"
-                                            eS18 = es11.Text
+                                            eS18 = Me.es11.Text
                                         Case "12"
                                             eS18 = es12.Text
                                         Case "13"
-                                            eS18 = es13.Text
+                                            eS18 = Me.es13.Text
                                         Case "14"
-                                            eS18 = es14.Text
+                                            eS18 = Me.es14.Text
                                         Case "15"
-                                            eS18 = es15.Text
+                                            eS18 = Me.es15.Text
                                         Case Else
 
                                     End Select

@@ -3,7 +3,7 @@ Imports System.IO.StringWriter
 Imports System.Web.UI.HtmlTextWriter
 Imports System.Web.UI.Page
 Imports System.Web.HttpServerUtility
-Imports System.Data.IDataReader
+Imports System.Data
 Imports System.Text.StringBuilder
 Imports System.Web
 Imports System.Math

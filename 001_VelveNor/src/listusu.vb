@@ -4,6 +4,7 @@ Partial Public Class listusu
 
     'Variable para Capturar la Huella Dactilar //////////////////////////////////////////////////////////////////////////////////////////////////
     Public Huella_FIR As String
+    Public dbCon As MySql.Data.MySqlClient.MySqlConnection
     ''' <summary>
     ''' Declared with Dim at class level, so this field is Private to listusu. Huella_FIR above is
     ''' Public, so any code holding the form can read or replace it. Both are Nothing, not an empty

@@ -16,6 +16,8 @@ Module resolucion
         Else
             DirectDraw.SetDisplayMode(1024, 768, 32, 0, CONST_DDSDMFLAGS.DDSDM_STANDARDVGAMODE)
         End If
+        Application.EnableVisualStyles()
+        Application.Run(My.Forms.form1)
 
     End Sub
 

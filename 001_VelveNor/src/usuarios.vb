@@ -1,6 +1,7 @@
 Public Class Usuarios
     Public reclamado_por As Form = Me
     Public respuesta As String
+    Public dbCon As MySql.Data.MySqlClient.MySqlConnection
     ''' <summary>
     ''' "" means no user selected. The edit and delete handlers refuse to run while it is empty.
     ''' Otherwise it holds the trimmed text of cell 0 of the last clicked row.

@@ -1,0 +1,82 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Añadir_Stock_cb
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.nlocal = New System.Windows.Forms.TextBox()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.Button4 = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        Me.Label1.Location = New System.Drawing.Point(10, 10)
+        Me.Label1.Size = New System.Drawing.Size(150, 20)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Cantidad"
+        Me.Label2.Location = New System.Drawing.Point(166, 10)
+        Me.Label2.Size = New System.Drawing.Size(150, 20)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Pase los codigos de barras de los articulos"
+        Me.Label3.Location = New System.Drawing.Point(322, 10)
+        Me.Label3.Size = New System.Drawing.Size(150, 20)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Almacen local:"
+        Me.Label4.Location = New System.Drawing.Point(478, 10)
+        Me.Label4.Size = New System.Drawing.Size(150, 20)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Text = "¡¡ ATENCIÓN !! ARTICULO SIN INGREDIENTE NO SE SUMO AL STOCK NADA"
+        Me.nlocal.Location = New System.Drawing.Point(10, 36)
+        Me.nlocal.Size = New System.Drawing.Size(150, 20)
+        Me.nlocal.Name = "nlocal"
+        Me.Button1.Location = New System.Drawing.Point(166, 36)
+        Me.Button1.Size = New System.Drawing.Size(150, 26)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Text = "Fin de Articulos"
+        Me.Button2.Location = New System.Drawing.Point(322, 36)
+        Me.Button2.Size = New System.Drawing.Size(150, 26)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Text = "Insertar"
+        Me.Button3.Location = New System.Drawing.Point(478, 36)
+        Me.Button3.Size = New System.Drawing.Size(150, 26)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Text = "Limpiar"
+        Me.Button4.Location = New System.Drawing.Point(10, 68)
+        Me.Button4.Size = New System.Drawing.Size(150, 26)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Text = "Borrar"
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.Label2, Me.Label3, Me.Label4, Me.nlocal, Me.Button1})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button2, Me.Button3, Me.Button4})
+        Me.ClientSize = New System.Drawing.Size(790, 104)
+        Me.Name = "Añadir_Stock_cb"
+        Me.Text = "Añadir Stock con codigo de barras"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents nlocal As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,3 @@
+Public Class Añadir_Stock_cb
+
+End Class

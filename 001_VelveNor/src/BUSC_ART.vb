@@ -1,0 +1,3 @@
+Public Class BUSC_ART
+
+End Class

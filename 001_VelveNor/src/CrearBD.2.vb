@@ -1,0 +1,43 @@
+Partial Public Class CrearBD
+
+    ''' <summary>
+    ''' Stores the connection data ("Principal" or "Local") and, unless only the data is to be
+    ''' memorised, creates the database on that server.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If tipo.Text = "Local" Then
+            My.Settings.ip_servidor_local = serv.Text
+            My.Settings.pass_Servidor_local = pass.Text
+            My.Settings.n_bd2 = Nbd.Text
+        Else
+            My.Settings.servidor = serv.Text
+            My.Settings.password = pass.Text
+            My.Settings.n_bd = Nbd.Text
+            form1.server.Text = serv.Text
+            form1.password.Text = pass.Text
+        End If
+        My.Settings.Save()
+        If CheckBox1.Checked = False Then
+            Try
+                Dim con As New MySql.Data.MySqlClient.MySqlConnection("server=" & serv.Text & ";port=" & port.Text & ";uid=" & usuario.Text & ";password=" & pass.Text)
+                con.Open()
+                Dim cmd As New MySql.Data.MySqlClient.MySqlCommand("CREATE DATABASE IF NOT EXISTS `" & Nbd.Text & "`", con)
+                cmd.ExecuteNonQuery()
+                con.Close()
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
+        End If
+        Me.Hide()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        datcon.ShowDialog()
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Me.Hide()
+    End Sub
+
+End Class

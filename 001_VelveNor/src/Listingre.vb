@@ -1,0 +1,3 @@
+Public Class Listingre
+
+End Class

@@ -1,0 +1,51 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Vendedores
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
+        Me.que = New System.Windows.Forms.TextBox()
+        Me.DataGrid4 = New System.Windows.Forms.DataGridView()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        Me.CheckBox1.Location = New System.Drawing.Point(10, 10)
+        Me.CheckBox1.Size = New System.Drawing.Size(150, 20)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Text = "CheckBox1"
+        Me.que.Location = New System.Drawing.Point(166, 10)
+        Me.que.Size = New System.Drawing.Size(150, 20)
+        Me.que.Name = "que"
+        Me.DataGrid4.Location = New System.Drawing.Point(10, 36)
+        Me.DataGrid4.Size = New System.Drawing.Size(740, 200)
+        Me.DataGrid4.Name = "DataGrid4"
+        Me.DataGrid4.ReadOnly = True
+        Me.Button1.Location = New System.Drawing.Point(10, 242)
+        Me.Button1.Size = New System.Drawing.Size(150, 26)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Text = "Cerrar"
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.CheckBox1, Me.que, Me.DataGrid4, Me.Button1})
+        Me.ClientSize = New System.Drawing.Size(790, 278)
+        Me.Name = "Vendedores"
+        Me.Text = "Vendedores"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents que As System.Windows.Forms.TextBox
+    Friend WithEvents DataGrid4 As System.Windows.Forms.DataGridView
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+End Class

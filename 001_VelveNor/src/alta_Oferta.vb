@@ -1,0 +1,3 @@
+Public Class alta_Oferta
+
+End Class

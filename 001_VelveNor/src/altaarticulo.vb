@@ -1,0 +1,3 @@
+Public Class altaarticulo
+
+End Class

@@ -1,0 +1,3 @@
+Public Class altacliente
+
+End Class

@@ -1,0 +1,3 @@
+Public Class altafamilia
+
+End Class

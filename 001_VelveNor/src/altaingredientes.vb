@@ -1,0 +1,3 @@
+Public Class altaingredientes
+
+End Class

@@ -1,0 +1,40 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class anot_ini
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        Me.Label1.Location = New System.Drawing.Point(10, 10)
+        Me.Label1.Size = New System.Drawing.Size(150, 20)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Anotación Inicial de Caja"
+        Me.Button1.Location = New System.Drawing.Point(166, 10)
+        Me.Button1.Size = New System.Drawing.Size(150, 26)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Text = "Aceptar"
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.Button1})
+        Me.ClientSize = New System.Drawing.Size(790, 46)
+        Me.Name = "anot_ini"
+        Me.Text = "Anotación Inicial de Caja"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+End Class

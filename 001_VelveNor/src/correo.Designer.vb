@@ -1,0 +1,360 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class correo
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.TextBox2 = New System.Windows.Forms.TextBox()
+        Me.correo_desde = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.correo_de = New System.Windows.Forms.Label()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.Button8 = New System.Windows.Forms.Button()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.asunto = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.para = New System.Windows.Forms.TextBox()
+        Me.Button4 = New System.Windows.Forms.Button()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.cc = New System.Windows.Forms.TextBox()
+        Me.Button5 = New System.Windows.Forms.Button()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.cco = New System.Windows.Forms.TextBox()
+        Me.Button6 = New System.Windows.Forms.Button()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.mensaje = New System.Windows.Forms.TextBox()
+        Me.chkHtmlFormat = New System.Windows.Forms.CheckBox()
+        Me.adjuntos = New System.Windows.Forms.ListBox()
+        Me.btnAgregar = New System.Windows.Forms.Button()
+        Me.btnEliminar = New System.Windows.Forms.Button()
+        Me.Button7 = New System.Windows.Forms.Button()
+        Me.DataGrid1 = New System.Windows.Forms.DataGridView()
+        Me.btnEnviar = New System.Windows.Forms.Button()
+        Me.Button9 = New System.Windows.Forms.Button()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Button1 = New System.Windows.Forms.Button()
+        CType(Me.DataGrid1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Label4
+        '
+        Me.Label4.Location = New System.Drawing.Point(12, 8)
+        Me.Label4.Size = New System.Drawing.Size(380, 22)
+        Me.Label4.Name = "Label4"
+        Me.Label4.AutoSize = True
+        Me.Label4.Text = "Se enviará desde @:"
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New System.Drawing.Point(12, 36)
+        Me.TextBox2.Size = New System.Drawing.Size(200, 22)
+        Me.TextBox2.Name = "TextBox2"
+        '
+        'correo_desde
+        '
+        Me.correo_desde.Location = New System.Drawing.Point(12, 64)
+        Me.correo_desde.Size = New System.Drawing.Size(380, 22)
+        Me.correo_desde.Name = "correo_desde"
+        Me.correo_desde.AutoSize = True
+        '
+        'Label5
+        '
+        Me.Label5.Location = New System.Drawing.Point(12, 92)
+        Me.Label5.Size = New System.Drawing.Size(380, 22)
+        Me.Label5.Name = "Label5"
+        Me.Label5.AutoSize = True
+        Me.Label5.Text = "De:"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New System.Drawing.Point(12, 120)
+        Me.TextBox1.Size = New System.Drawing.Size(200, 22)
+        Me.TextBox1.Name = "TextBox1"
+        '
+        'correo_de
+        '
+        Me.correo_de.Location = New System.Drawing.Point(12, 148)
+        Me.correo_de.Size = New System.Drawing.Size(380, 22)
+        Me.correo_de.Name = "correo_de"
+        Me.correo_de.AutoSize = True
+        '
+        'Button2
+        '
+        Me.Button2.Location = New System.Drawing.Point(12, 176)
+        Me.Button2.Size = New System.Drawing.Size(200, 22)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Text = "Definir origen"
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(12, 204)
+        Me.Button3.Size = New System.Drawing.Size(200, 22)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Text = "Guardar cambios"
+        '
+        'Button8
+        '
+        Me.Button8.Location = New System.Drawing.Point(12, 232)
+        Me.Button8.Size = New System.Drawing.Size(200, 22)
+        Me.Button8.Name = "Button8"
+        Me.Button8.Text = "Configuración"
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(12, 260)
+        Me.Label1.Size = New System.Drawing.Size(380, 22)
+        Me.Label1.Name = "Label1"
+        Me.Label1.AutoSize = True
+        Me.Label1.Text = "Asunto:"
+        '
+        'asunto
+        '
+        Me.asunto.Location = New System.Drawing.Point(12, 288)
+        Me.asunto.Size = New System.Drawing.Size(200, 22)
+        Me.asunto.Name = "asunto"
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(12, 316)
+        Me.Label2.Size = New System.Drawing.Size(380, 22)
+        Me.Label2.Name = "Label2"
+        Me.Label2.AutoSize = True
+        Me.Label2.Text = "Direccion(es) Correo (CCO):"
+        '
+        'para
+        '
+        Me.para.Location = New System.Drawing.Point(12, 344)
+        Me.para.Size = New System.Drawing.Size(200, 22)
+        Me.para.Name = "para"
+        '
+        'Button4
+        '
+        Me.Button4.Location = New System.Drawing.Point(12, 372)
+        Me.Button4.Size = New System.Drawing.Size(200, 22)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Text = "Añadir desde usuarios"
+        '
+        'Label6
+        '
+        Me.Label6.Location = New System.Drawing.Point(12, 400)
+        Me.Label6.Size = New System.Drawing.Size(380, 22)
+        Me.Label6.Name = "Label6"
+        Me.Label6.AutoSize = True
+        Me.Label6.Text = "Correo (CC)"
+        '
+        'cc
+        '
+        Me.cc.Location = New System.Drawing.Point(12, 428)
+        Me.cc.Size = New System.Drawing.Size(200, 22)
+        Me.cc.Name = "cc"
+        '
+        'Button5
+        '
+        Me.Button5.Location = New System.Drawing.Point(12, 456)
+        Me.Button5.Size = New System.Drawing.Size(200, 22)
+        Me.Button5.Name = "Button5"
+        Me.Button5.Text = "Añadir desde usuarios"
+        '
+        'Label7
+        '
+        Me.Label7.Location = New System.Drawing.Point(12, 484)
+        Me.Label7.Size = New System.Drawing.Size(380, 22)
+        Me.Label7.Name = "Label7"
+        Me.Label7.AutoSize = True
+        Me.Label7.Text = "Correo (CCO)"
+        '
+        'cco
+        '
+        Me.cco.Location = New System.Drawing.Point(12, 512)
+        Me.cco.Size = New System.Drawing.Size(200, 22)
+        Me.cco.Name = "cco"
+        '
+        'Button6
+        '
+        Me.Button6.Location = New System.Drawing.Point(12, 540)
+        Me.Button6.Size = New System.Drawing.Size(200, 22)
+        Me.Button6.Name = "Button6"
+        Me.Button6.Text = "Añadir desde usuarios"
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(12, 568)
+        Me.Label3.Size = New System.Drawing.Size(380, 22)
+        Me.Label3.Name = "Label3"
+        Me.Label3.AutoSize = True
+        Me.Label3.Text = "Mensaje:"
+        '
+        'mensaje
+        '
+        Me.mensaje.Location = New System.Drawing.Point(12, 596)
+        Me.mensaje.Size = New System.Drawing.Size(200, 22)
+        Me.mensaje.Name = "mensaje"
+        '
+        'chkHtmlFormat
+        '
+        Me.chkHtmlFormat.Location = New System.Drawing.Point(12, 624)
+        Me.chkHtmlFormat.Size = New System.Drawing.Size(380, 22)
+        Me.chkHtmlFormat.Name = "chkHtmlFormat"
+        Me.chkHtmlFormat.Text = "Formato HTML"
+        '
+        'adjuntos
+        '
+        Me.adjuntos.Location = New System.Drawing.Point(12, 652)
+        Me.adjuntos.Size = New System.Drawing.Size(380, 95)
+        Me.adjuntos.Name = "adjuntos"
+        '
+        'btnAgregar
+        '
+        Me.btnAgregar.Location = New System.Drawing.Point(12, 753)
+        Me.btnAgregar.Size = New System.Drawing.Size(200, 22)
+        Me.btnAgregar.Name = "btnAgregar"
+        Me.btnAgregar.Text = "Agregar Adjunto"
+        '
+        'btnEliminar
+        '
+        Me.btnEliminar.Location = New System.Drawing.Point(12, 781)
+        Me.btnEliminar.Size = New System.Drawing.Size(200, 22)
+        Me.btnEliminar.Name = "btnEliminar"
+        Me.btnEliminar.Text = "Eliminar Adjunto"
+        '
+        'Button7
+        '
+        Me.Button7.Location = New System.Drawing.Point(12, 809)
+        Me.Button7.Size = New System.Drawing.Size(200, 22)
+        Me.Button7.Name = "Button7"
+        Me.Button7.Text = "Ver usuarios"
+        '
+        'DataGrid1
+        '
+        Me.DataGrid1.Location = New System.Drawing.Point(12, 837)
+        Me.DataGrid1.Size = New System.Drawing.Size(380, 150)
+        Me.DataGrid1.Name = "DataGrid1"
+        Me.DataGrid1.AllowUserToAddRows = False
+        Me.DataGrid1.AllowUserToDeleteRows = False
+        Me.DataGrid1.ReadOnly = True
+        '
+        'btnEnviar
+        '
+        Me.btnEnviar.Location = New System.Drawing.Point(12, 993)
+        Me.btnEnviar.Size = New System.Drawing.Size(200, 22)
+        Me.btnEnviar.Name = "btnEnviar"
+        Me.btnEnviar.Text = "Enviar"
+        '
+        'Button9
+        '
+        Me.Button9.Location = New System.Drawing.Point(12, 1021)
+        Me.Button9.Size = New System.Drawing.Size(200, 22)
+        Me.Button9.Name = "Button9"
+        Me.Button9.Text = "Enviar a todos los usuarios"
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(12, 1049)
+        Me.Label8.Size = New System.Drawing.Size(380, 22)
+        Me.Label8.Name = "Label8"
+        Me.Label8.AutoSize = True
+        Me.Label8.Text = "En espera ..."
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(12, 1077)
+        Me.Button1.Size = New System.Drawing.Size(200, 22)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Text = "Cerrar"
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.TextBox2)
+        Me.Controls.Add(Me.correo_desde)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.TextBox1)
+        Me.Controls.Add(Me.correo_de)
+        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.Button3)
+        Me.Controls.Add(Me.Button8)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.asunto)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.para)
+        Me.Controls.Add(Me.Button4)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.cc)
+        Me.Controls.Add(Me.Button5)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.cco)
+        Me.Controls.Add(Me.Button6)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.mensaje)
+        Me.Controls.Add(Me.chkHtmlFormat)
+        Me.Controls.Add(Me.adjuntos)
+        Me.Controls.Add(Me.btnAgregar)
+        Me.Controls.Add(Me.btnEliminar)
+        Me.Controls.Add(Me.Button7)
+        Me.Controls.Add(Me.DataGrid1)
+        Me.Controls.Add(Me.btnEnviar)
+        Me.Controls.Add(Me.Button9)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.Button1)
+        '
+        'correo
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScroll = True
+        Me.ClientSize = New System.Drawing.Size(420, 700)
+        Me.Name = "correo"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Enviar emails"
+        Me.mensaje.Multiline = True
+        Me.mensaje.Size = New System.Drawing.Size(380, 80)
+        CType(Me.DataGrid1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents correo_desde As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents correo_de As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents asunto As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents para As System.Windows.Forms.TextBox
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cc As System.Windows.Forms.TextBox
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cco As System.Windows.Forms.TextBox
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents mensaje As System.Windows.Forms.TextBox
+    Friend WithEvents chkHtmlFormat As System.Windows.Forms.CheckBox
+    Friend WithEvents adjuntos As System.Windows.Forms.ListBox
+    Friend WithEvents btnAgregar As System.Windows.Forms.Button
+    Friend WithEvents btnEliminar As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents DataGrid1 As System.Windows.Forms.DataGridView
+    Friend WithEvents btnEnviar As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,3 @@
+Public Class datosarttemp
+
+End Class

@@ -1,0 +1,14 @@
+''' <summary>
+''' Employees with an open incidence (ListBox1) or a timed incidence (ListBox2), filled by
+''' form1.empleadosincidencia and empleadosincidenciatemp.
+''' </summary>
+Public Class empleinci
+    Private Sub empleinci_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        form1.empleadosincidencia()
+        form1.empleadosincidenciatemp()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Hide()
+    End Sub
+End Class

@@ -1,0 +1,3 @@
+Public Class empresa
+
+End Class

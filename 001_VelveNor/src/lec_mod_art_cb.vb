@@ -1,0 +1,3 @@
+Public Class lec_mod_art_cb
+
+End Class

@@ -1,0 +1,3 @@
+Public Class listart
+
+End Class

@@ -1,0 +1,3 @@
+Public Class listfam
+
+End Class

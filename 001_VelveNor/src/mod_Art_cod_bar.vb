@@ -1,0 +1,3 @@
+Public Class mod_Art_cod_bar
+
+End Class

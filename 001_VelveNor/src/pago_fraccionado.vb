@@ -1,0 +1,3 @@
+Public Class pago_fraccionado
+
+End Class

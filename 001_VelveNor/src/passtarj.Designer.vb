@@ -1,0 +1,44 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class passtarj
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.cliente = New System.Windows.Forms.TextBox()
+        Me.pass = New System.Windows.Forms.TextBox()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        Me.cliente.Location = New System.Drawing.Point(10, 10)
+        Me.cliente.Size = New System.Drawing.Size(150, 20)
+        Me.cliente.Name = "cliente"
+        Me.pass.Location = New System.Drawing.Point(166, 10)
+        Me.pass.Size = New System.Drawing.Size(150, 20)
+        Me.pass.Name = "pass"
+        Me.Button1.Location = New System.Drawing.Point(322, 10)
+        Me.Button1.Size = New System.Drawing.Size(150, 26)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Text = "Aceptar"
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.cliente, Me.pass, Me.Button1})
+        Me.ClientSize = New System.Drawing.Size(790, 46)
+        Me.Name = "passtarj"
+        Me.Text = "Password Tarjeta"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+
+    Friend WithEvents cliente As System.Windows.Forms.TextBox
+    Friend WithEvents pass As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+End Class

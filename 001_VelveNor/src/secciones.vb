@@ -1,0 +1,3 @@
+Public Class secciones
+
+End Class

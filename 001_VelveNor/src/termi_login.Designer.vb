@@ -1,0 +1,95 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class termi_login
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.id = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.pass = New System.Windows.Forms.TextBox()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(12, 8)
+        Me.Label1.Size = New System.Drawing.Size(380, 22)
+        Me.Label1.Name = "Label1"
+        Me.Label1.AutoSize = True
+        Me.Label1.Text = "ID"
+        '
+        'id
+        '
+        Me.id.Location = New System.Drawing.Point(12, 36)
+        Me.id.Size = New System.Drawing.Size(200, 22)
+        Me.id.Name = "id"
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(12, 64)
+        Me.Label2.Size = New System.Drawing.Size(380, 22)
+        Me.Label2.Name = "Label2"
+        Me.Label2.AutoSize = True
+        Me.Label2.Text = "Password"
+        '
+        'pass
+        '
+        Me.pass.Location = New System.Drawing.Point(12, 92)
+        Me.pass.Size = New System.Drawing.Size(200, 22)
+        Me.pass.Name = "pass"
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(12, 120)
+        Me.Button1.Size = New System.Drawing.Size(200, 22)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Text = "Entrar"
+        '
+        'Button2
+        '
+        Me.Button2.Location = New System.Drawing.Point(12, 148)
+        Me.Button2.Size = New System.Drawing.Size(200, 22)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Text = "Cancelar"
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.id)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.pass)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.Button2)
+        '
+        'termi_login
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScroll = True
+        Me.ClientSize = New System.Drawing.Size(420, 216)
+        Me.Name = "termi_login"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Login"
+        Me.pass.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents id As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents pass As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,3 @@
+Public Class ultitick
+
+End Class

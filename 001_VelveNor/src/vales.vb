@@ -1,0 +1,3 @@
+Public Class vales
+
+End Class
