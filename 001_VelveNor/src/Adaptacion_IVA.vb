@@ -128,11 +128,11 @@ Public Class Adaptacion_IVA
                 ' The iva column holds an index into listfam.ComboBox1, not a percentage. The rate
                 ' is the item text at that index, and an index outside the list makes
                 ' SelectedIndex throw.
-                form1.listfam.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                listfam.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 ' Price plus price/100*rate, rounded to decimales. For example, 10 at rate "21"
                 ' gives 12.1, which is 12 with 0 decimals and 12.1 with 1 or 2. Math.Round sends
                 ' an exact .5 to the even digit, so 12.5 becomes 12.
-                update = Math.Round(CDbl(objResult.Item("precio_s_iva")) + CDbl(objResult.Item("precio_s_iva")) / 100 * CDbl(form1.listfam.ComboBox1.Text), decimales)
+                update = Math.Round(CDbl(objResult.Item("precio_s_iva")) + CDbl(objResult.Item("precio_s_iva")) / 100 * CDbl(listfam.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update familias set precio_c_iva = @importe Where ID = @id"
@@ -201,8 +201,8 @@ Public Class Adaptacion_IVA
             If (CStr(objResult.Item("ps1")) <> "0") And (CStr(objResult.Item("ps1")) <> "") Then
                 ' Every level uses the same row's iva, so all nine levels of an article get the
                 ' same rate.
-                form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
-                update = Math.Round(CDbl(objResult.Item("ps1")) + CDbl(objResult.Item("ps1")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                update = Math.Round(CDbl(objResult.Item("ps1")) + CDbl(objResult.Item("ps1")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update articulos set pc1 = @importe Where ID = @id"
@@ -221,8 +221,8 @@ Public Class Adaptacion_IVA
             ' This level is checked on its own. A zero ps1 does not stop ps2..ps9 from being
             ' updated.
             If (objResult.Item("ps2") <> "0") And (objResult.Item("ps2") <> "") Then
-                form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
-                update = Math.Round(CDbl(objResult.Item("ps2")) + CDbl(objResult.Item("ps2")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                update = Math.Round(CDbl(objResult.Item("ps2")) + CDbl(objResult.Item("ps2")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update articulos set pc2 = @importe Where ID = @id"
@@ -239,8 +239,8 @@ Public Class Adaptacion_IVA
             End If
 
             If (objResult.Item("ps3") <> "0") And (objResult.Item("ps3") <> "") Then
-                form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
-                update = Math.Round(CDbl(objResult.Item("ps3")) + CDbl(objResult.Item("ps3")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                update = Math.Round(CDbl(objResult.Item("ps3")) + CDbl(objResult.Item("ps3")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update articulos set pc3 = @importe Where ID = @id"
@@ -257,8 +257,8 @@ Public Class Adaptacion_IVA
             End If
 
             If (objResult.Item("ps4") <> "0") And (objResult.Item("ps4") <> "") Then
-                form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
-                update = Math.Round(CDbl(objResult.Item("ps4")) + CDbl(objResult.Item("ps4")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                update = Math.Round(CDbl(objResult.Item("ps4")) + CDbl(objResult.Item("ps4")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update articulos set pc4 = @importe Where ID = @id"
@@ -275,8 +275,8 @@ Public Class Adaptacion_IVA
             End If
 
             If (objResult.Item("ps5") <> "0") And (objResult.Item("ps5") <> "") Then
-                form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
-                update = Math.Round(CDbl(objResult.Item("ps5")) + CDbl(objResult.Item("ps5")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                update = Math.Round(CDbl(objResult.Item("ps5")) + CDbl(objResult.Item("ps5")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update articulos set pc5 = @importe Where ID = @id"
@@ -293,8 +293,8 @@ Public Class Adaptacion_IVA
             End If
 
             If (objResult.Item("ps6") <> "0") And (objResult.Item("ps6") <> "") Then
-                form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
-                update = Math.Round(CDbl(objResult.Item("ps6")) + CDbl(objResult.Item("ps6")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                update = Math.Round(CDbl(objResult.Item("ps6")) + CDbl(objResult.Item("ps6")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update articulos set pc6 = @importe Where ID = @id"
@@ -311,8 +311,8 @@ Public Class Adaptacion_IVA
             End If
 
             If (objResult.Item("ps7") <> "0") And (objResult.Item("ps7") <> "") Then
-                form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
-                update = Math.Round(CDbl(objResult.Item("ps7")) + CDbl(objResult.Item("ps7")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                update = Math.Round(CDbl(objResult.Item("ps7")) + CDbl(objResult.Item("ps7")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update articulos set pc7 = @importe Where ID = @id"
@@ -329,8 +329,8 @@ Public Class Adaptacion_IVA
             End If
 
             If (objResult.Item("ps8") <> "0") And (objResult.Item("ps8") <> "") Then
-                form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
-                update = Math.Round(CDbl(objResult.Item("ps8")) + CDbl(objResult.Item("ps8")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                update = Math.Round(CDbl(objResult.Item("ps8")) + CDbl(objResult.Item("ps8")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update articulos set pc8 = @importe Where ID = @id"
@@ -347,8 +347,8 @@ Public Class Adaptacion_IVA
             End If
 
             If (objResult.Item("ps9") <> "0") And (objResult.Item("ps9") <> "") Then
-                form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
-                update = Math.Round(CDbl(objResult.Item("ps9")) + CDbl(objResult.Item("ps9")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                update = Math.Round(CDbl(objResult.Item("ps9")) + CDbl(objResult.Item("ps9")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update articulos set pc9 = @importe Where ID = @id"
@@ -375,7 +375,7 @@ Public Class Adaptacion_IVA
 
     ''' <summary>
     ''' Same nine-level scheme as the articles, for the ingredientes table. The rate is read from
-    ''' form1.listart.ComboBox1, the same list the articles use.
+    ''' listart.ComboBox1, the same list the articles use.
     ''' </summary>
     Sub actualizar_ingredientes()
         Dim update As String
@@ -416,14 +416,14 @@ Public Class Adaptacion_IVA
                 ' A stored iva of "16" is not used as an index: it always selects item 1. Every
                 ' other value is used as an index, as for articles.
                 If objResult.Item("iva") = "16" Then
-                    form1.listart.ComboBox1.SelectedIndex = 1
+                    listart.ComboBox1.SelectedIndex = 1
                 Else
-                    form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                    listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 End If
 
                 ' With decimales 2, ps 4.35 at rate "10" gives 4.35 + 0.435 = 4.785, which rounds
                 ' to 4.78 or 4.79 depending on how 4.785 is held as a Double.
-                update = Math.Round(CDbl(objResult.Item("ps1")) + CDbl(objResult.Item("ps1")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                update = Math.Round(CDbl(objResult.Item("ps1")) + CDbl(objResult.Item("ps1")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update ingredientes set pc1 = @importe Where ID = @id"
@@ -441,11 +441,11 @@ Public Class Adaptacion_IVA
 
             If (objResult.Item("ps2") <> "0") And (objResult.Item("ps2") <> "") Then
                 If objResult.Item("iva") = "16" Then
-                    form1.listart.ComboBox1.SelectedIndex = 1
+                    listart.ComboBox1.SelectedIndex = 1
                 Else
-                    form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                    listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 End If
-                update = Math.Round(CDbl(objResult.Item("ps2")) + CDbl(objResult.Item("ps2")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                update = Math.Round(CDbl(objResult.Item("ps2")) + CDbl(objResult.Item("ps2")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update ingredientes set pc2 = @importe Where ID = @id"
@@ -463,11 +463,11 @@ Public Class Adaptacion_IVA
 
             If (objResult.Item("ps3") <> "0") And (objResult.Item("ps3") <> "") Then
                 If objResult.Item("iva") = "16" Then
-                    form1.listart.ComboBox1.SelectedIndex = 1
+                    listart.ComboBox1.SelectedIndex = 1
                 Else
-                    form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                    listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 End If
-                update = Math.Round(CDbl(objResult.Item("ps3")) + CDbl(objResult.Item("ps3")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                update = Math.Round(CDbl(objResult.Item("ps3")) + CDbl(objResult.Item("ps3")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update ingredientes set pc3 = @importe Where ID = @id"
@@ -485,11 +485,11 @@ Public Class Adaptacion_IVA
 
             If (objResult.Item("ps4") <> "0") And (objResult.Item("ps4") <> "") Then
                 If objResult.Item("iva") = "16" Then
-                    form1.listart.ComboBox1.SelectedIndex = 1
+                    listart.ComboBox1.SelectedIndex = 1
                 Else
-                    form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                    listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 End If
-                update = Math.Round(CDbl(objResult.Item("ps4")) + CDbl(objResult.Item("ps4")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                update = Math.Round(CDbl(objResult.Item("ps4")) + CDbl(objResult.Item("ps4")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update ingredientes set pc4 = @importe Where ID = @id"
@@ -507,11 +507,11 @@ Public Class Adaptacion_IVA
 
             If (objResult.Item("ps5") <> "0") And (objResult.Item("ps5") <> "") Then
                 If objResult.Item("iva") = "16" Then
-                    form1.listart.ComboBox1.SelectedIndex = 1
+                    listart.ComboBox1.SelectedIndex = 1
                 Else
-                    form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                    listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 End If
-                update = Math.Round(CDbl(objResult.Item("ps5")) + CDbl(objResult.Item("ps5")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                update = Math.Round(CDbl(objResult.Item("ps5")) + CDbl(objResult.Item("ps5")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update ingredientes set pc5 = @importe Where ID = @id"
@@ -529,11 +529,11 @@ Public Class Adaptacion_IVA
 
             If (objResult.Item("ps6") <> "0") And (objResult.Item("ps6") <> "") Then
                 If objResult.Item("iva") = "16" Then
-                    form1.listart.ComboBox1.SelectedIndex = 1
+                    listart.ComboBox1.SelectedIndex = 1
                 Else
-                    form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                    listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 End If
-                update = Math.Round(CDbl(objResult.Item("ps6")) + CDbl(objResult.Item("ps6")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                update = Math.Round(CDbl(objResult.Item("ps6")) + CDbl(objResult.Item("ps6")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update ingredientes set pc6 = @importe Where ID = @id"
@@ -551,11 +551,11 @@ Public Class Adaptacion_IVA
 
             If (objResult.Item("ps7") <> "0") And (objResult.Item("ps7") <> "") Then
                 If objResult.Item("iva") = "16" Then
-                    form1.listart.ComboBox1.SelectedIndex = 1
+                    listart.ComboBox1.SelectedIndex = 1
                 Else
-                    form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                    listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 End If
-                update = Math.Round(CDbl(objResult.Item("ps7")) + CDbl(objResult.Item("ps7")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                update = Math.Round(CDbl(objResult.Item("ps7")) + CDbl(objResult.Item("ps7")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update ingredientes set pc7 = @importe Where ID = @id"
@@ -573,11 +573,11 @@ Public Class Adaptacion_IVA
 
             If (objResult.Item("ps8") <> "0") And (objResult.Item("ps8") <> "") Then
                 If objResult.Item("iva") = "16" Then
-                    form1.listart.ComboBox1.SelectedIndex = 1
+                    listart.ComboBox1.SelectedIndex = 1
                 Else
-                    form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                    listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 End If
-                update = Math.Round(CDbl(objResult.Item("ps8")) + CDbl(objResult.Item("ps8")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                update = Math.Round(CDbl(objResult.Item("ps8")) + CDbl(objResult.Item("ps8")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update ingredientes set pc8 = @importe Where ID = @id"
@@ -595,11 +595,11 @@ Public Class Adaptacion_IVA
 
             If (objResult.Item("ps9") <> "0") And (objResult.Item("ps9") <> "") Then
                 If objResult.Item("iva") = "16" Then
-                    form1.listart.ComboBox1.SelectedIndex = 1
+                    listart.ComboBox1.SelectedIndex = 1
                 Else
-                    form1.listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
+                    listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 End If
-                update = Math.Round(CDbl(objResult.Item("ps9")) + CDbl(objResult.Item("ps9")) / 100 * CDbl(form1.listart.ComboBox1.Text), decimales)
+                update = Math.Round(CDbl(objResult.Item("ps9")) + CDbl(objResult.Item("ps9")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
 
                 sql = "update ingredientes set pc9 = @importe Where ID = @id"

@@ -280,4 +280,17 @@ Partial Public Class dise_tarj2
         End If
 
     End Sub
+    ''' <summary>
+    ''' Fills the font-family boxes of the toolbar editors with the installed fonts, once.
+    ''' </summary>
+    Public Sub cargar_fuentes()
+        Dim fuentes As New System.Drawing.Text.InstalledFontCollection
+        For Each combo As ToolStripComboBox In New ToolStripComboBox() {ToolStripComboBox2, ToolStripComboBox3, ToolStripComboBox5, ToolStripComboBox7, ToolStripComboBox9, ToolStripComboBox11, ToolStripComboBox13, ToolStripComboBox15, ToolStripComboBox17, ToolStripComboBox19}
+            If combo.Items.Count = 0 Then
+                For Each familia As FontFamily In fuentes.Families
+                    combo.Items.Add(familia.Name)
+                Next
+            End If
+        Next
+    End Sub
 End Class

@@ -166,7 +166,7 @@ Partial Public Class Tarjetas_KRD13M
             bKeyNum = CByte(Val(cSelKeyNum01.Text))
             bKeyType = 0
             ' A key type ending in "B" sends 1; every other choice sends 0.
-            If Right(cSelKeyType01.Text, 1) = "B" Then bKeyType = 1
+            If Microsoft.VisualBasic.Right(cSelKeyType01.Text, 1) = "B" Then bKeyType = 1
             bResult = LoginCard(bBlock, bKeyType, bKeyNum)
         End If
 
@@ -212,7 +212,7 @@ Partial Public Class Tarjetas_KRD13M
             bBlock = CByte(GetSector(cSelSector02) * 4)
             bKeyNum = CByte(Val(cSelKeyNum02.Text))
             bKeyType = 0
-            If Right(cSelKeyType02.Text, 1) = "B" Then bKeyType = 1
+            If Microsoft.VisualBasic.Right(cSelKeyType02.Text, 1) = "B" Then bKeyType = 1
             bResult = LoginCard(bBlock, bKeyType, bKeyNum)
         End If
 
@@ -236,7 +236,7 @@ Partial Public Class Tarjetas_KRD13M
             bBlock = CByte(GetSector(cSelSector03) * 4)
             bKeyNum = CByte(Val(cSelKeyNum03.Text))
             bKeyType = 0
-            If Right(cSelKeyType03.Text, 1) = "B" Then bKeyType = 1
+            If Microsoft.VisualBasic.Right(cSelKeyType03.Text, 1) = "B" Then bKeyType = 1
             bResult = LoginCard(bBlock, bKeyType, bKeyNum)
         End If
 

@@ -85,7 +85,7 @@ Partial Public Class Tarjetas_KRD13M
     '  Funcion completada sólo si se puede enviar mensajes en hilos distintos a lo que el entorno permite
     '
     '
-    Delegate Sub AddInfoLine_CallBack(ByVal strString As String)
+    Delegate Sub AddInfoLine_CallBack(ByRef strString As String)
 
     ''' <summary>
     ''' m_oTimer_Elapsed calls this, and a System.Timers.Timer may run it off the UI thread. Invoke

@@ -27,10 +27,7 @@ Partial Class configsalas
         Me.Label5 = New System.Windows.Forms.Label()
         Me.DataGrid2 = New System.Windows.Forms.DataGridView()
         Me.Button1 = New System.Windows.Forms.Button()
-        Me.Button1 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
-        Me.guardep = New System.Windows.Forms.Button()
         Me.guardep = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         Me.coddepartamento.Location = New System.Drawing.Point(10, 10)
@@ -73,30 +70,18 @@ Partial Class configsalas
         Me.Button1.Size = New System.Drawing.Size(150, 26)
         Me.Button1.Name = "Button1"
         Me.Button1.Text = "Añadir"
-        Me.Button1.Location = New System.Drawing.Point(166, 294)
-        Me.Button1.Size = New System.Drawing.Size(150, 26)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Text = "Añadir"
-        Me.Button2.Location = New System.Drawing.Point(322, 294)
+        Me.Button2.Location = New System.Drawing.Point(166, 294)
         Me.Button2.Size = New System.Drawing.Size(150, 26)
         Me.Button2.Name = "Button2"
         Me.Button2.Text = "Cerrar"
-        Me.Button2.Location = New System.Drawing.Point(478, 294)
-        Me.Button2.Size = New System.Drawing.Size(150, 26)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Text = "Cerrar"
-        Me.guardep.Location = New System.Drawing.Point(10, 326)
-        Me.guardep.Size = New System.Drawing.Size(150, 26)
-        Me.guardep.Name = "guardep"
-        Me.guardep.Text = "Modificar Pabellón"
-        Me.guardep.Location = New System.Drawing.Point(166, 326)
+        Me.guardep.Location = New System.Drawing.Point(322, 294)
         Me.guardep.Size = New System.Drawing.Size(150, 26)
         Me.guardep.Name = "guardep"
         Me.guardep.Text = "Modificar Pabellón"
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.coddepartamento, Me.coddepartamenton, Me.descdepartamento, Me.descdepartamenton, Me.Label1, Me.Label2})
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label3, Me.Label4, Me.Label5, Me.DataGrid2, Me.Button1, Me.Button1})
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button2, Me.Button2, Me.guardep, Me.guardep})
-        Me.ClientSize = New System.Drawing.Size(790, 362)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label3, Me.Label4, Me.Label5, Me.DataGrid2, Me.Button1, Me.Button2})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.guardep})
+        Me.ClientSize = New System.Drawing.Size(790, 330)
         Me.Name = "configsalas"
         Me.Text = "Configuración de Pabellones"
         Me.ResumeLayout(False)
@@ -114,9 +99,6 @@ Partial Class configsalas
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents DataGrid2 As System.Windows.Forms.DataGridView
     Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents guardep As System.Windows.Forms.Button
     Friend WithEvents guardep As System.Windows.Forms.Button
 End Class

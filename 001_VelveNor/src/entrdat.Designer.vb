@@ -23,7 +23,7 @@ Partial Class entrdat
         Me.Label1.Location = New System.Drawing.Point(10, 10)
         Me.Label1.Size = New System.Drawing.Size(150, 20)
         Me.Label1.Name = "Label1"
-        Me.Label1.Text = "Label1"
+        Me.Label1.Text = ""
         Me.TextBox1.Location = New System.Drawing.Point(166, 10)
         Me.TextBox1.Size = New System.Drawing.Size(150, 20)
         Me.TextBox1.Name = "TextBox1"

@@ -9,13 +9,14 @@ Public Class entrdat
         campo = c
         modo = m
         TextBox1.Text = IIf(m = 1, "", c.Text)
+        If Controls.Count < 10 Then crear_teclas()
         For Each b As Control In Controls
             If TypeOf b Is Button AndAlso b IsNot Button1 Then b.Visible = Not modo_numeros Or IsNumeric(b.Text) Or b.Text = ","
         Next
         Me.ShowDialog()
     End Sub
 
-    Private Sub entrdat_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub crear_teclas()
         Dim teclas As String = "1234567890QWERTYUIOPASDFGHJKLÑZXCVBNM@.,-_ "
         For i As Integer = 0 To teclas.Length - 1
             Dim b As New Button

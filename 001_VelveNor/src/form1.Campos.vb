@@ -418,5 +418,18 @@ Partial Public Class form1
     Public versionbd As String
     Public id_usuario_licencia As String
     Public m As Integer
+    Dim x As Integer
+
+    ' Aparecen al declarar los anteriores (terminales 2, 6, 8 a 13)
+    Dim DNI_usu_deID2 As String
+    Dim Estado8 As String
+    Dim acchorario8, acchorario11, acchorario12, acchorario13 As String
+    Dim accporhora8, accporhora11, accporhora12, accporhora13 As Boolean
+    Dim estadoinc8, estadoinc11, estadoinc12, estadoinc13 As String
+    Dim inci_term8, estinciden_term8 As String
+    Dim inci_act_term8, inci_act_term11, inci_act_term12, inci_act_term13 As String
+    Dim nhorariora_usu_term8, nhorariora_usu_term11, nhorariora_usu_term12, nhorariora_usu_term13 As String
+    Dim tiemp_inci_term8, tiemp_inci_term9, tiemp_inci_term11, tiemp_inci_term12, tiemp_inci_term13 As String
+    Dim tiempo_fichaje_term2, tiempo_fichaje_term6, tiempo_fichaje_term8, tiempo_fichaje_term10 As String
 
 End Class

@@ -79,7 +79,7 @@ Partial Class listclie
         Me.modi.Location = New System.Drawing.Point(10, 375)
         Me.modi.Size = New System.Drawing.Size(150, 26)
         Me.modi.Name = "modi"
-        Me.modi.Text = "modi"
+        Me.modi.Text = "Modificar"
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.apellidos, Me.CheckBox1, Me.direccion, Me.DNI, Me.email, Me.imagenred})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.NCUENTA, Me.nom2, Me.nombre, Me.ntarjeta, Me.pw1, Me.Tcli})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.telefono, Me.DataGrid1, Me.modi})

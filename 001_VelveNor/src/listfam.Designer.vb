@@ -16,13 +16,14 @@ Partial Class listfam
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.ComboBox1, = New System.Windows.Forms.ComboBox()
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
         Me.DataGrid1 = New System.Windows.Forms.DataGridView()
         Me.Button5 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
-        Me.ComboBox1,.Location = New System.Drawing.Point(10, 10)
-        Me.ComboBox1,.Size = New System.Drawing.Size(150, 21)
-        Me.ComboBox1,.Name = "ComboBox1,"
+        Me.ComboBox1.Location = New System.Drawing.Point(10, 10)
+        Me.ComboBox1.Size = New System.Drawing.Size(150, 21)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.Items.AddRange(New Object() {"0", "4", "10", "21"})
         Me.DataGrid1.Location = New System.Drawing.Point(10, 37)
         Me.DataGrid1.Size = New System.Drawing.Size(740, 200)
         Me.DataGrid1.Name = "DataGrid1"
@@ -31,7 +32,7 @@ Partial Class listfam
         Me.Button5.Size = New System.Drawing.Size(150, 26)
         Me.Button5.Name = "Button5"
         Me.Button5.Text = "Button5"
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ComboBox1,, Me.DataGrid1, Me.Button5})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ComboBox1, Me.DataGrid1, Me.Button5})
         Me.ClientSize = New System.Drawing.Size(790, 279)
         Me.Name = "listfam"
         Me.Text = "listfam"
@@ -39,7 +40,7 @@ Partial Class listfam
         Me.PerformLayout()
     End Sub
 
-    Friend WithEvents ComboBox1, As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
     Friend WithEvents DataGrid1 As System.Windows.Forms.DataGridView
     Friend WithEvents Button5 As System.Windows.Forms.Button
 End Class

@@ -3751,6 +3751,18 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")> _
+        Public Property servidor_correo() As String
+            Get
+                Return CType(Me("servidor_correo"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("servidor_correo") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("")> _
         Public Property v_cod_acc_Temp() As String
             Get
