@@ -40,4 +40,20 @@ Partial Public Class CrearBD
         Me.Hide()
     End Sub
 
+    ' Los datos de conexion "Principal" parten de los actuales (termi_configuracion rellena los de "Local").
+    Private Sub CrearBD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If tipo.Text = "Principal" And form1.server.Text <> "" Then
+            serv.Text = form1.server.Text
+            pass.Text = form1.password.Text
+        End If
+    End Sub
+
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
+        If CheckBox1.Checked Then
+            Button1.Text = "Memorizar datos de conexión"
+        Else
+            Button1.Text = "Crear Base de Datos y Memorizar datos de conexión"
+        End If
+    End Sub
+
 End Class

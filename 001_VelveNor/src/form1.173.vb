@@ -380,14 +380,14 @@ Partial Public Class form1
         End If
     End Sub
 
-    Private Sub NuevoLocalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoLocalToolStripMenuItem.Click
+    Private Sub NuevoLocalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoLocalToolStripMenuItem.Click, LocalesToolStripMenuItem.Click
         locales.cod.Text = ultloc()
         showgridlocales()
 
         locales.ShowDialog()
     End Sub
 
-    Private Sub NuevaTPVToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevaTPVToolStripMenuItem.Click
+    Private Sub NuevaTPVToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevaTPVToolStripMenuItem.Click, TPVSToolStripMenuItem.Click
         llenarlocales()
         llenarfamtpv()
         tpvs.codseccion.Text = ulttpv()
@@ -444,7 +444,7 @@ Partial Public Class form1
         etiquetas.ShowDialog()
     End Sub
 
-    Private Sub SeleccionLocalYNªTPVToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeleccionLocalYNªTPVToolStripMenuItem.Click
+    Private Sub SeleccionLocalYNªTPVToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeleccionLocalYNªTPVToolStripMenuItem.Click, SeleccionLocalTPVToolStripMenuItem.Click
         llenarlocales()
         selectpv.ShowDialog()
     End Sub
