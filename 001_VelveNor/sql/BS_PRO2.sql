@@ -770,6 +770,15 @@ CREATE TABLE IF NOT EXISTS `reservas_maquinas` (
   PRIMARY KEY (`id`)
 );
 
+CREATE TABLE IF NOT EXISTS `sanciones` (
+  `id` INT NOT NULL AUTO_INCREMENT,
+  `id_usuario` VARCHAR(100) NOT NULL DEFAULT '',
+  `nombre_usuario` VARCHAR(100) NOT NULL DEFAULT '',
+  `id_reserva` VARCHAR(100) NOT NULL DEFAULT '',
+  `fecha` DATE NULL,
+  PRIMARY KEY (`id`)
+);
+
 CREATE TABLE IF NOT EXISTS `Tags_numeros` (
   `ID` INT NOT NULL AUTO_INCREMENT,
   `ID_Articulo` VARCHAR(100) NOT NULL DEFAULT '',
@@ -1008,8 +1017,15 @@ CREATE TABLE IF NOT EXISTS `l_tickets_temp` (
 );
 
 CREATE TABLE IF NOT EXISTS `Ofertas` (
+  `id` INT NOT NULL AUTO_INCREMENT,
+  `id_articulo` VARCHAR(100) NOT NULL DEFAULT '',
+  `articulo` VARCHAR(100) NOT NULL DEFAULT '',
   `Fecha_desde` DATE NULL,
-  `fecha_hasta` DATE NULL
+  `fecha_hasta` DATE NULL,
+  `precio_c_iva` DOUBLE NOT NULL DEFAULT 0,
+  `precio_s_iva` DOUBLE NOT NULL DEFAULT 0,
+  `iva` VARCHAR(100) NOT NULL DEFAULT '',
+  PRIMARY KEY (`id`)
 );
 
 CREATE TABLE IF NOT EXISTS `recargas_KRD13M` (
@@ -1023,7 +1039,26 @@ CREATE TABLE IF NOT EXISTS `recargas_KRD13M` (
 );
 
 CREATE TABLE IF NOT EXISTS `anotaciones_de_caja` (
-  `fecha` DATE NULL
+  `id` INT NOT NULL AUTO_INCREMENT,
+  `fecha` DATE NULL,
+  `hora` VARCHAR(40) NOT NULL DEFAULT '',
+  `local` VARCHAR(100) NOT NULL DEFAULT '',
+  `tpv` VARCHAR(100) NOT NULL DEFAULT '',
+  `sesion` VARCHAR(100) NOT NULL DEFAULT '',
+  `vendedor` VARCHAR(100) NOT NULL DEFAULT '',
+  `concepto` VARCHAR(255) NOT NULL DEFAULT '',
+  `importe` DOUBLE NOT NULL DEFAULT 0,
+  PRIMARY KEY (`id`)
+);
+
+CREATE TABLE IF NOT EXISTS `empresa` (
+  `id` INT NOT NULL AUTO_INCREMENT,
+  `nempresa` VARCHAR(100) NOT NULL DEFAULT '',
+  `nif` VARCHAR(100) NOT NULL DEFAULT '',
+  `direccion` VARCHAR(255) NOT NULL DEFAULT '',
+  `telefono` VARCHAR(100) NOT NULL DEFAULT '',
+  `email` VARCHAR(100) NOT NULL DEFAULT '',
+  PRIMARY KEY (`id`)
 );
 
 CREATE TABLE IF NOT EXISTS `D_TAR2` (

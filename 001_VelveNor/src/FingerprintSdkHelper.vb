@@ -123,14 +123,18 @@ Module NSDK
         End Try
     End Function
 
-    ' Captura una huella en el lector USB. Sin lector abierto devuelve "".
+    ' Captura una huella en el lector USB: devuelve su plantilla (FIR en texto), o "" si no hay
+    ' lector o no se puso el dedo a tiempo.
     Public Function NDSK_GetHuella() As String
         Try
             Dim bsp As New NBioBSPCOMLib.NBioBSPClass
             Dim dev As NBioBSPCOMLib.IDevice = CType(bsp.Device, NBioBSPCOMLib.IDevice)
+            Dim ext As NBioBSPCOMLib.IExtraction = CType(bsp.Extraction, NBioBSPCOMLib.IExtraction)
             dev.Open(255)
             If dev.ErrorCode <> 0 Then Return ""
+            ext.Capture()
             dev.Close(dev.OpenedDeviceID)
+            If ext.ErrorCode = 0 Then Return ext.TextEncodeFIR
         Catch
         End Try
         Return ""

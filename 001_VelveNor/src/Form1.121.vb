@@ -46,11 +46,11 @@ Partial Public Class form1
         With listusu
         .DataGrid1.DataSource = Nothing
         mytable = New DataTable
-        mytable.Columns.Add("ID", Type.GetType("System.String"))
-        mytable.Columns.Add("Descripcion", Type.GetType("System.String"))
-        mytable.Columns.Add("Fecha_Desde", Type.GetType("System.String"))
-        mytable.Columns.Add("Fecha_Hasta", Type.GetType("System.String"))
-        mytable.Columns.Add("Importe", Type.GetType("System.String"))
+        mytable.Columns.Add("ID", GetType(String))
+        mytable.Columns.Add("Descripcion", GetType(String))
+        mytable.Columns.Add("Fecha_Desde", GetType(String))
+        mytable.Columns.Add("Fecha_Hasta", GetType(String))
+        mytable.Columns.Add("Importe", GetType(String))
 
         ' The combo index itself, not the item text, is what gets bound as @id_curso, and index 0
         ' means every course.

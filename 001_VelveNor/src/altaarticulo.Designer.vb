@@ -95,6 +95,7 @@ Partial Class altaarticulo
         Me.Button15 = New System.Windows.Forms.Button()
         Me.Button16 = New System.Windows.Forms.Button()
         Me.Precio = New System.Windows.Forms.TabControl()
+        Me.DataGrid4 = New System.Windows.Forms.DataGridView()
         Me.SuspendLayout()
         Me.CheckBox1.Location = New System.Drawing.Point(10, 10)
         Me.CheckBox1.Size = New System.Drawing.Size(150, 20)
@@ -396,7 +397,13 @@ Partial Class altaarticulo
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button5, Me.Button6, Me.Button7, Me.Button8, Me.Button9, Me.Button10})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button11, Me.Button12, Me.Button13, Me.Button14, Me.Button15, Me.Button16})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Precio})
-        Me.ClientSize = New System.Drawing.Size(790, 638)
+        Me.DataGrid4.Location = New System.Drawing.Point(10, 640)
+        Me.DataGrid4.Size = New System.Drawing.Size(770, 150)
+        Me.DataGrid4.Name = "DataGrid4"
+        Me.DataGrid4.ReadOnly = True
+        Me.DataGrid4.AllowUserToAddRows = False
+        Me.Controls.Add(Me.DataGrid4)
+        Me.ClientSize = New System.Drawing.Size(790, 800)
         Me.Name = "altaarticulo"
         Me.Text = "Nuevo Articulo"
         Me.ResumeLayout(False)
@@ -482,4 +489,5 @@ Partial Class altaarticulo
     Friend WithEvents Button15 As System.Windows.Forms.Button
     Friend WithEvents Button16 As System.Windows.Forms.Button
     Friend WithEvents Precio As System.Windows.Forms.TabControl
+    Friend WithEvents DataGrid4 As System.Windows.Forms.DataGridView
 End Class

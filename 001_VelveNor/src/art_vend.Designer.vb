@@ -28,6 +28,7 @@ Partial Class art_vend
         Me.Button3 = New System.Windows.Forms.Button()
         Me.Button4 = New System.Windows.Forms.Button()
         Me.Button5 = New System.Windows.Forms.Button()
+        Me.DataGrid4 = New System.Windows.Forms.DataGridView()
         Me.SuspendLayout()
         Me.ComboBox1.Location = New System.Drawing.Point(10, 10)
         Me.ComboBox1.Size = New System.Drawing.Size(150, 21)
@@ -73,9 +74,15 @@ Partial Class art_vend
         Me.Button5.Size = New System.Drawing.Size(150, 26)
         Me.Button5.Name = "Button5"
         Me.Button5.Text = "Exportar a Excel"
+        Me.DataGrid4.Location = New System.Drawing.Point(10, 95)
+        Me.DataGrid4.Size = New System.Drawing.Size(770, 360)
+        Me.DataGrid4.Name = "DataGrid4"
+        Me.DataGrid4.ReadOnly = True
+        Me.DataGrid4.AllowUserToAddRows = False
+        Me.Controls.Add(Me.DataGrid4)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ComboBox1, Me.ComboBox2, Me.fechalistados1, Me.fechalistados2, Me.Label2, Me.Label3})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label4, Me.Label5, Me.Button1, Me.Button3, Me.Button4, Me.Button5})
-        Me.ClientSize = New System.Drawing.Size(790, 99)
+        Me.ClientSize = New System.Drawing.Size(790, 465)
         Me.Name = "art_vend"
         Me.Text = "Informe de Articulos vendidos"
         Me.ResumeLayout(False)
@@ -94,4 +101,5 @@ Partial Class art_vend
     Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents Button4 As System.Windows.Forms.Button
     Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents DataGrid4 As System.Windows.Forms.DataGridView
 End Class

@@ -80,7 +80,7 @@ Partial Public Class form1
         End Try
         ' ini is closed before the last kill because that name can match this program's own
         ' process, and once it is killed nothing further runs.
-        ini.Close()
+        inicio.Close()
         Try
             Dim ps6 As Diagnostics.Process
 

@@ -19,6 +19,7 @@ Partial Class listfam
         Me.ComboBox1 = New System.Windows.Forms.ComboBox()
         Me.DataGrid1 = New System.Windows.Forms.DataGridView()
         Me.Button5 = New System.Windows.Forms.Button()
+        Me.ComboBox2 = New System.Windows.Forms.ComboBox()
         Me.SuspendLayout()
         Me.ComboBox1.Location = New System.Drawing.Point(10, 10)
         Me.ComboBox1.Size = New System.Drawing.Size(150, 21)
@@ -32,7 +33,11 @@ Partial Class listfam
         Me.Button5.Size = New System.Drawing.Size(150, 26)
         Me.Button5.Name = "Button5"
         Me.Button5.Text = "Button5"
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ComboBox1, Me.DataGrid1, Me.Button5})
+        Me.ComboBox2.Location = New System.Drawing.Point(166, 10)
+        Me.ComboBox2.Size = New System.Drawing.Size(150, 21)
+        Me.ComboBox2.Name = "ComboBox2"
+        Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ComboBox1, Me.DataGrid1, Me.Button5, Me.ComboBox2})
         Me.ClientSize = New System.Drawing.Size(790, 279)
         Me.Name = "listfam"
         Me.Text = "listfam"
@@ -43,4 +48,5 @@ Partial Class listfam
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
     Friend WithEvents DataGrid1 As System.Windows.Forms.DataGridView
     Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
 End Class
