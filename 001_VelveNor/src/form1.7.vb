@@ -53,6 +53,8 @@ Partial Public Class form1
         ult_Acceso.af_max.Text = My.Settings.aforo_max
         server.Text = My.Settings.servidor
         SERV = server.Text
+        port_bd.Text = My.Settings.port_servidor_principal
+        usu_bd.Text = My.Settings.usuario_principal
         ' Most of these settings are strings where only "1" counts as on. Usar_calendario is
         ' compared as a Boolean instead.
         If My.Settings.con_hex_alta = "1" Then

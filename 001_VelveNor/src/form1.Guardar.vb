@@ -35,7 +35,7 @@ Partial Public Class form1
     End Function
 
     Private Sub mostrar_tabla(ByVal grid As DataGridView, ByVal tabla As String)
-        Dim adaptador As New MySqlDataAdapter("SELECT * FROM " & tabla, dbCon.Clone())
+        Dim adaptador As New MySqlDataAdapter("SELECT * FROM " & tabla, CType(dbCon.Clone(), MySqlConnection))
         Dim dSet As New DataSet
         Try
             adaptador.Fill(dSet)
@@ -349,7 +349,7 @@ Partial Public Class form1
         dise_tarj2.disenos.Items.Add("Escoja Diseño")
         dise_tarj2.disenos.SelectedIndex = 0
         Dim tabla As New DataTable
-        Dim adaptador As New MySqlDataAdapter("SELECT id, nombre FROM D_TAR2", dbCon.Clone())
+        Dim adaptador As New MySqlDataAdapter("SELECT id, nombre FROM D_TAR2", CType(dbCon.Clone(), MySqlConnection))
         Try
             adaptador.Fill(tabla)
         Catch ex As Exception
