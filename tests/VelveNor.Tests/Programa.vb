@@ -19,7 +19,7 @@ Friend Module Programa
             Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
             SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
             f.server.Text = VelveNor.My.MySettings.Default.servidor
-            f.port_bd.Text = VelveNor.My.MySettings.Default.port_servidor_principal
+            f.port_bd.Text = If(Environment.GetEnvironmentVariable("VELVENOR_DB_PORT"), VelveNor.My.MySettings.Default.port_servidor_principal)
             f.usu_bd.Text = VelveNor.My.MySettings.Default.usuario_principal
             f.password.Text = VelveNor.My.MySettings.Default.password
             f.Conexion()
