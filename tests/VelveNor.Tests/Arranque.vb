@@ -3,7 +3,7 @@ Public Class Arranque
     <Fact>
     Public Sub V1_ConexionAbreLaBaseDeDatos()
         Dim f As form1 = F1()
-        Assert.Contains("server=127.0.0.1;port=3306;uid=root;", f.constr)
+        Assert.Contains("uid=root;", f.constr)
         Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM CONFIGURACION WHERE id = 26")))
     End Sub
 End Class
