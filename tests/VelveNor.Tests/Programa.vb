@@ -48,4 +48,36 @@ Friend Module Programa
             Return cmd.ExecuteScalar()
         End Using
     End Function
+
+    ''' <summary>Runs accion as a user would go through it: each modal window it opens (a dialog or a
+    ''' message box) is handed to respuesta, which may fill it and click its buttons, and is closed
+    ''' if still open. Returns the text of each such window: its title and its controls' texts.</summary>
+    Public Function Responder(ByVal accion As Action, Optional ByVal respuesta As Action(Of Form) = Nothing) As List(Of String)
+        Dim vistos As New List(Of String)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Modal AndAlso f.Visible Then
+                                       t.Stop()
+                                       Dim oMsg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       vistos.Add(f.Text & ": " & If(oMsg IsNot Nothing, oMsg.GetValue(f) & " ", "") & Textos(f))
+                                       If respuesta IsNot Nothing Then respuesta(f)
+                                       If f.Visible Then f.Close()
+                                       t.Start()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return vistos
+    End Function
+
+    Private Function Textos(ByVal c As Control) As String
+        Return String.Join(" ", c.Controls.Cast(Of Control).Select(Function(h) (h.Text & " " & Textos(h)).Trim()).Where(Function(s) s <> ""))
+    End Function
 End Module
