@@ -19,7 +19,7 @@ Partial Public Class form1
 
     ' El texto queda en c:\infobspr2\Mensaje.txt para el display de los terminales.
     Private Sub EnviarMensajeAlTerminalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnviarMensajeAlTerminalToolStripMenuItem.Click
-        Escribir_mensaje_Display(InputBox("Mensaje para el display de los terminales", "GarriNo PRO 2"))
+        Escribir_mensaje_Display(InputBox("Mensaje para el display de los terminales", Me.Text))
     End Sub
 
     Private Sub ModificarCodigoAdministradorYUsuarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModificarCodigoAdministradorYUsuarioToolStripMenuItem.Click
