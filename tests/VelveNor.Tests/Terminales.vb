@@ -1,0 +1,190 @@
+' V5, V8, V9, V28: access control at the terminals, through the stand-in terminal (stubs/Terminal):
+' a card, key or finger is presented on its control port (UDP 5599) and reaches form1's KBIOMAXctlN
+' handlers; what the program sends back (relay pulses, display lines) is read from its console.
+Public Class Terminales
+    Implements IClassFixture(Of Terminales.Terminal)
+
+    ''' <summary>The stand-in terminal, started once for the tests of this class.</summary>
+    Public Class Terminal
+        Implements IDisposable
+        Public ReadOnly Proceso As Process
+        Public ReadOnly Lineas As New List(Of String)
+
+        Public Sub New()
+            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+            Proceso = Process.Start(New ProcessStartInfo("mono", "Terminal.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True})
+            AddHandler Proceso.OutputDataReceived, Sub(s, e)
+                                                       SyncLock Lineas
+                                                           Lineas.Add(e.Data)
+                                                       End SyncLock
+                                                   End Sub
+            Proceso.BeginOutputReadLine()
+            Thread.Sleep(1500)
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If Not Proceso.HasExited Then Proceso.Kill()
+        End Sub
+    End Class
+
+    Private ReadOnly m_oT As Terminal
+    Private ReadOnly f As form1
+
+    Public Sub New(ByVal oT As Terminal)
+        m_oT = oT
+        f = F1()
+        If f.KBIOMAXctl1 Is Nothing Then
+            ' As the start does: terminal 1 is created, then the configured terminals are opened.
+            Sql("UPDATE confiterminales SET descripcion = CONCAT('Puerta ', id), ip = '127.0.0.1' WHERE id IN (1, 9)")
+            f.KBIOMAXctl1 = New KNet.BioNet
+            f.recuperar_confiterminales()
+        End If
+        ' What the start reads from CONFIGURACION 27, 12, 16, 5 (form1.7.vb): access mode, door 1 on terminal 1, relay 1, 3 s.
+        f.tt1.Text = "1" : f.ipp1.Text = "1" : f.rp1.Text = "1" : f.segaper.Text = "3"
+        f.tt9.Text = "1" : f.ipp9.Text = "9" : f.rp9.Text = "2" : f.segaper9.Text = "2"
+        Sql("DELETE FROM usuarios") : Sql("DELETE FROM accesos")
+        Horario("'00:00:01', '23:59:59'")
+        Socio(1, "1234567890")
+        SyncLock m_oT.Lineas
+            m_oT.Lineas.Clear()
+        End SyncLock
+    End Sub
+
+    ''' <summary>Schedule 1: every day a working day, first window sVentana1 (he1, hs1), second window closed.</summary>
+    Private Sub Horario(ByVal sVentana1 As String)
+        Sql("DELETE FROM horarios")
+        Sql("INSERT INTO horarios (id, " & String.Join(", ", "lmxjvsd".Select(Function(d) d & "he1, " & d & "hs1, " & d & "he2, " & d & "hs2, " & d & "l")) & ") VALUES (1, " &
+            String.Join(", ", Enumerable.Repeat(sVentana1 & ", '00:00:00', '00:00:00', 1", 7)) & ")")
+    End Sub
+
+    ''' <summary>An active member with card sTarjeta, allowed on every door with schedule 1.</summary>
+    Private Sub Socio(ByVal id As Integer, ByVal sTarjeta As String)
+        Sql("INSERT INTO usuarios (id, nombre, apellidos, tarjeta, activo, fecha_limite, password, horario, az1, hz1, az9, hz9, APBDF) VALUES (@p0, 'Juan', 'Prueba', @p1, 1, @p2, '1111', 1, 1, 1, 1, 1, 'F')",
+            id, sTarjeta, Now.Date.AddDays(30))
+    End Sub
+
+    ''' <summary>A line typed on the stand-in terminal's control port.</summary>
+    Private Sub Presentar(ByVal sLinea As String)
+        Using u As New Net.Sockets.UdpClient
+            Dim b() As Byte = Text.Encoding.UTF8.GetBytes(sLinea)
+            u.Send(b, b.Length, "127.0.0.1", 5599)
+        End Using
+    End Sub
+
+    ''' <summary>Pumps the program's messages until bHecho or 8 s; returns the terminal's output so far.</summary>
+    Private Function Esperar(ByVal bHecho As Func(Of String, Boolean)) As String
+        Dim dFin As Date = Now.AddSeconds(8), sSalida As String = ""
+        Do
+            Application.DoEvents()
+            Thread.Sleep(20)
+            SyncLock m_oT.Lineas
+                sSalida = String.Join(vbLf, m_oT.Lineas)
+            End SyncLock
+        Loop Until bHecho(sSalida) OrElse Now > dFin
+        IO.File.AppendAllText("/tmp/g3_term.txt", "----\n" & sSalida & vbLf) ' DEBUG
+        Return sSalida
+    End Function
+
+    <Fact>
+    Public Sub V8_TarjetaEnElTerminal1AbreLaPuertaYAnotaElAcceso()
+        Presentar("card 1 $1234567890")
+        Dim s As String = Esperar(Function(x) x.Contains("RELAY") AndAlso x.Contains("DISPLAY"))
+        Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+        Assert.Contains("Juan Prueba", s)
+        Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+    End Sub
+
+    ''' <summary>Presents a card at terminal N and returns what the terminal printed once the display was written.</summary>
+    Private Function Tarjeta(ByVal N As Integer, ByVal sTrack As String) As String
+        Presentar("card " & N & " " & sTrack)
+        Return Esperar(Function(x) x.Contains("DISPLAY"))
+    End Function
+
+    <Fact>
+    Public Sub V8_TarjetaEnElTerminal9LlegaASuManejadorYAnotaElAcceso()
+        Dim s As String = Tarjeta(9, "$1234567890")
+        Assert.Contains("[T9] RELAY 1 pulse 2.0 s", s)
+        Assert.Contains("Apertura Concedida, ", s)
+        Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+    End Sub
+
+    <Fact>
+    Public Sub TarjetaDesconocidaNoAbreYLoDiceEnElDisplay()
+        Dim s As String = Tarjeta(1, "$9999999999")
+        Assert.DoesNotContain("RELAY", s)
+        Assert.Contains("USUARIO DESCONOCIDO", s)
+        Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM accesos")))
+    End Sub
+
+    <Fact>
+    Public Sub SocioInactivoNoAbre()
+        Sql("UPDATE usuarios SET activo = 0")
+        Dim s As String = Tarjeta(1, "$1234567890")
+        Assert.DoesNotContain("RELAY", s)
+        Assert.Contains("INACTIVO", s)
+    End Sub
+
+    <Fact>
+    Public Sub SocioConFechaDeBajaPasadaNoAbre()
+        Sql("UPDATE usuarios SET fecha_limite = @p0", Now.Date.AddDays(-1))
+        Dim s As String = Tarjeta(1, "$1234567890")
+        Assert.DoesNotContain("RELAY", s)
+        Assert.Contains("FECHA DE BAJA", s)
+    End Sub
+
+    <Fact>
+    Public Sub AntipassbackNoDejaEntrarAQuienYaEstaDentro()
+        Sql("UPDATE usuarios SET APBDF = 'D'")
+        f.es1.Text = "E"
+        VelveNor.My.MySettings.Default.act_antipassback = "1"
+        Try
+            Dim s As String = Tarjeta(1, "$1234567890")
+            Assert.DoesNotContain("RELAY", s)
+            Assert.Contains("USTED YA ESTA DENTRO", s)
+        Finally
+            VelveNor.My.MySettings.Default.act_antipassback = ""
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AforoCompletoNoDejaEntrar()
+        f.es1.Text = "E"
+        Formularios.ult_Acceso.af_act.Text = "5"
+        VelveNor.My.MySettings.Default.act_antipassback = "1"
+        VelveNor.My.MySettings.Default.aforo_max = 5
+        Try
+            Dim s As String = Tarjeta(1, "$1234567890")
+            Assert.DoesNotContain("RELAY", s)
+            Assert.Contains("AFORO MAX. ALCANZADO", s)
+        Finally
+            VelveNor.My.MySettings.Default.act_antipassback = ""
+            VelveNor.My.MySettings.Default.aforo_max = 0
+            Formularios.ult_Acceso.af_act.Text = "0"
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FueraDeHorarioNoAbre()
+        Horario("'00:00:01', '00:00:02'")
+        Dim s As String = Tarjeta(1, "$1234567890")
+        Assert.DoesNotContain("RELAY", s)
+        Assert.Contains("ACCESO DENEGADO", s)
+    End Sub
+
+    <Fact>
+    Public Sub DiaNoLaborableEnElCalendarioNoAbre()
+        ' Calendar 1 (the member's hz1) marks today with slot code 5, i.e. TRAMO_HORARIO 6, a non-working day.
+        Dim sMes As String = {"ENERO", "FEBRERO", "MARZO", "ABRIL", "MAYO", "JUNIO", "JULIO", "AGOSTO", "SEPTIEMBRE", "OCTUBRE", "NOVIEMBRE", "DICIEMBRE"}(Now.Month - 1)
+        Sql("DELETE FROM CALENDARIO")
+        Sql("INSERT INTO CALENDARIO (CODIGO_CALENDARIO, MES, ANO, L___1, LN___1) VALUES ('1', @p0, @p1, @p2, 'c5')", sMes, CStr(Now.Year), CStr(Now.Day))
+        Sql("UPDATE TRAMO_HORARIO SET he1 = '00:00:01', hs1 = '23:59:59', he2 = '00:00:00', hs2 = '00:00:00', lABORABLE = '0' WHERE ID = 6")
+        VelveNor.My.MySettings.Default.Usar_calendario = True
+        Try
+            Dim s As String = Tarjeta(1, "$1234567890")
+            Assert.DoesNotContain("RELAY", s)
+            Assert.Contains("ACCESO DENEGADO", s)
+        Finally
+            VelveNor.My.MySettings.Default.Usar_calendario = False
+        End Try
+    End Sub
+End Class
