@@ -40,6 +40,7 @@ Public Class Terminales
             f.recuperar_confiterminales()
         End If
         ' What the start reads from CONFIGURACION 27, 12, 16, 5 (form1.7.vb): access mode, door 1 on terminal 1, relay 1, 3 s.
+        f.tipo = "Fichaje"
         f.tt1.Text = "1" : f.ipp1.Text = "1" : f.rp1.Text = "1" : f.segaper.Text = "3"
         f.tt9.Text = "1" : f.ipp9.Text = "9" : f.rp9.Text = "2" : f.segaper9.Text = "2"
         Sql("DELETE FROM usuarios") : Sql("DELETE FROM accesos")
@@ -185,6 +186,38 @@ Public Class Terminales
             Assert.Contains("ACCESO DENEGADO", s)
         Finally
             VelveNor.My.MySettings.Default.Usar_calendario = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V5_ComprobacionDeTarjetaDiceDeQuienEs()
+        Dim sResultado As String = ""
+        Responder(Sub() f.ComprobacionDeTarjetasToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim c As comprobacion_tarjeta = dlg
+                      c.TextBox1.Text = "1234567890"
+                      c.Button1.PerformClick()
+                      sResultado = c.Label2.Text
+                  End Sub)
+        Assert.StartsWith("1 - Juan Prueba  (Activo", sResultado)
+    End Sub
+
+    <Fact>
+    Public Sub V5_ComprobacionDeHuellaEnElLectorUSB()
+        ' The member's finger is in the search base, as enrolment leaves it; the same finger is put on the USB reader.
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("0123456789ABCDEF", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sFichero, sPlantilla)
+        Presentar("usb @" & sFichero)
+        Esperar(Function(x) x.Contains("[USB]"))
+        Try
+            f.ComprobacionDeHuellasToolStripMenuItem1.PerformClick()
+            Assert.Equal("1", f.textcompro.Text)
+            Assert.Equal("Juan Prueba", f.textcompro2.Text)
+            Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM accesos")))
+        Finally
+            NSDK.NSDK_DelUser(1)
         End Try
     End Sub
 End Class
