@@ -13,14 +13,14 @@ Partial Public Class form1
     ''' </summary>
     Private m_bOpenPort As Boolean
     Private m_bSetUp As Boolean
-    Friend WithEvents KBIOMAXctl8 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl9 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl10 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl11 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl12 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl13 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl14 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl15 As KNet.BioNet
+    Friend WithEvents KBIOMAXctl8 As New KNet.BioNet
+    Friend WithEvents KBIOMAXctl9 As New KNet.BioNet
+    Friend WithEvents KBIOMAXctl10 As New KNet.BioNet
+    Friend WithEvents KBIOMAXctl11 As New KNet.BioNet
+    Friend WithEvents KBIOMAXctl12 As New KNet.BioNet
+    Friend WithEvents KBIOMAXctl13 As New KNet.BioNet
+    Friend WithEvents KBIOMAXctl14 As New KNet.BioNet
+    Friend WithEvents KBIOMAXctl15 As New KNet.BioNet
     ''' <summary>
     ''' Opens the UDP link for terminal disp (1 to 15); any other value does nothing. There is no
     ''' return value and no exception on a nonzero result, so callers carry on with setup and

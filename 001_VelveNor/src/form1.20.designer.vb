@@ -19,10 +19,10 @@ Partial Class form1
     'Private WithEvents socketCliente_5 As ClaseClienteSocket   ' repeat of form1.164.vb
     'Private WithEvents socketCliente_6 As ClaseClienteSocket   ' repeat of form1.164.vb
     Friend WithEvents KBIOMAXctl1 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl2 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl3 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl4 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl5 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl6 As KNet.BioNet
-    Friend WithEvents KBIOMAXctl7 As KNet.BioNet
+    Friend WithEvents KBIOMAXctl2 As New KNet.BioNet
+    Friend WithEvents KBIOMAXctl3 As New KNet.BioNet
+    Friend WithEvents KBIOMAXctl4 As New KNet.BioNet
+    Friend WithEvents KBIOMAXctl5 As New KNet.BioNet
+    Friend WithEvents KBIOMAXctl6 As New KNet.BioNet
+    Friend WithEvents KBIOMAXctl7 As New KNet.BioNet
 End Class

@@ -19,11 +19,14 @@ Public Class Terminales
                                                        End SyncLock
                                                    End Sub
             Proceso.BeginOutputReadLine()
+            ' No tray balloons: Mono's NotifyIcon balloon can crash the test domain's unload.
+            VelveNor.My.MySettings.Default.no_globos = "1"
             Thread.Sleep(1500)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
             If Not Proceso.HasExited Then Proceso.Kill()
+            VelveNor.My.MySettings.Default.no_globos = ""
         End Sub
     End Class
 
@@ -216,6 +219,44 @@ Public Class Terminales
             Assert.Equal("1", f.textcompro.Text)
             Assert.Equal("Juan Prueba", f.textcompro2.Text)
             Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM accesos")))
+        Finally
+            NSDK.NSDK_DelUser(1)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V8_IdYPasswordEnElTecladoAbreLaPuerta()
+        f.num_menu_term_1 = "0"
+        Presentar("key 1 C1A1111A")
+        Dim s As String = Esperar(Function(x) x.Contains("RELAY") OrElse x.Contains("Incorrect"))
+        Assert.Contains("Introduzca su ID:", s)
+        Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+        Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+    End Sub
+
+    <Fact>
+    Public Sub PasswordEquivocadoNoAbre()
+        f.num_menu_term_1 = "0"
+        Presentar("key 1 C1A2222A")
+        Dim s As String = Esperar(Function(x) x.Contains("RELAY") OrElse x.Contains("Incorrect"))
+        Assert.Contains("Password Incorrecto", s)
+        Assert.DoesNotContain("RELAY", s)
+    End Sub
+
+    <Fact>
+    Public Sub V8_HuellaEnElTerminalAbreLaPuerta()
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("FEDCBA9876543210", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sFichero, sPlantilla)
+        Try
+            f.num_menu_term_1 = "0"
+            Presentar("key 1 A")
+            Esperar(Function(x) x.Contains("FIM16"))
+            Presentar("finger 1 @" & sFichero)
+            Dim s As String = Esperar(Function(x) x.Contains("RELAY"))
+            Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+            Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
         Finally
             NSDK.NSDK_DelUser(1)
         End Try
