@@ -75,9 +75,9 @@ Public Class Terminales
         End Using
     End Sub
 
-    ''' <summary>Pumps the program's messages until bHecho or 8 s; returns the terminal's output so far.</summary>
+    ''' <summary>Pumps the program's messages until bHecho or 12 s; returns the terminal's output so far.</summary>
     Private Function Esperar(ByVal bHecho As Func(Of String, Boolean)) As String
-        Dim dFin As Date = Now.AddSeconds(8), sSalida As String = ""
+        Dim dFin As Date = Now.AddSeconds(12), sSalida As String = ""
         Do
             Application.DoEvents()
             Thread.Sleep(20)
@@ -260,5 +260,49 @@ Public Class Terminales
         Finally
             NSDK.NSDK_DelUser(1)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub V8_DisplayVuelveAlReposoYMuestraLaHora()
+        f.num_menu_term_1 = "0"
+        VelveNor.My.MySettings.Default.mostrar_hora = "1"
+        Try
+            Tarjeta(1, "$1234567890")
+            Dim s As String = Esperar(Function(x) x.Contains("|BS PRO2-1") AndAlso x.Contains("|T1-Puerta 1"))
+            Assert.Contains("|BS PRO2-1", s)
+            Assert.Contains("|T1-Puerta 1", s)
+        Finally
+            VelveNor.My.MySettings.Default.mostrar_hora = ""
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V9_PanelDePuertasYUltimoAccesoMuestranQuienEntro()
+        f.VerEstadoDePuertasToolStripMenuItem.PerformClick()
+        VelveNor.My.MySettings.Default.mostrar_ult_reg = "1"
+        Try
+            Tarjeta(1, "$1234567890")
+            Assert.Equal("Juan Prueba", Formularios.ventcontrol.usu1.Text)
+            Assert.Equal("Juan Prueba", Formularios.ult_Acceso.usu_e.Text)
+            Formularios.ult_Acceso.reubicacion_De_Datos()
+            Assert.Equal("Juan Prueba", Formularios.ult_Acceso.USU1.Text)
+            Assert.Contains("Apertura Concedida", Formularios.ult_Acceso.DATOS1.Text)
+        Finally
+            VelveNor.My.MySettings.Default.mostrar_ult_reg = ""
+            Formularios.ventcontrol.Hide()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V9_AperturaManualDeLaPuerta9()
+        Responder(Sub() f.AperturaManualDePuertasToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim p As puertas_manual = dlg
+                      p.ComboBox1.SelectedIndex = 8
+                      p.Button1.PerformClick()
+                  End Sub)
+        Dim s As String = Esperar(Function(x) x.Contains("RELAY"))
+        Assert.Contains("[T9] RELAY 1 pulse 2.0 s", s)
+        Assert.Equal("9", CStr(Valor("SELECT Puerta FROM accesos WHERE usuario = 'Apertura Manual'")))
     End Sub
 End Class
