@@ -777,6 +777,7 @@ Partial Public Class form1
 
             Dim tag_actual As String
 
+            If Configuracion.direc_tarj.Text = "" Then Configuracion.direc_tarj.Text = "C:\infoBSPR2\tarjetas\"
             Try
 
                 Dim pos As Integer = 0

@@ -211,6 +211,9 @@ ir:
         Else
             estadoterminales.Visible = False
         End If
+        ' File modes: the tag and card files are read back by Timer30 / Timer31.
+        If My.Settings.Modo_Archivo_RFID = "1" Then Timer30.Enabled = True
+        If My.Settings.Modo_Archivo_RFID_normal = "1" Then Timer31.Enabled = True
         iad.Text = "I.A.D.: Cargando Configuracion distribuidor ..."
         recuperar_configuracion(2)
         ' Empty or "0" means the value was never configured, so the default distributor text is

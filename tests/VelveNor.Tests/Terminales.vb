@@ -85,7 +85,6 @@ Public Class Terminales
                 sSalida = String.Join(vbLf, m_oT.Lineas)
             End SyncLock
         Loop Until bHecho(sSalida) OrElse Now > dFin
-        IO.File.AppendAllText("/tmp/g3_term.txt", "----\n" & sSalida & vbLf) ' DEBUG
         Return sSalida
     End Function
 
@@ -304,5 +303,39 @@ Public Class Terminales
         Dim s As String = Esperar(Function(x) x.Contains("RELAY"))
         Assert.Contains("[T9] RELAY 1 pulse 2.0 s", s)
         Assert.Equal("9", CStr(Valor("SELECT Puerta FROM accesos WHERE usuario = 'Apertura Manual'")))
+    End Sub
+
+    <Fact>
+    Public Sub V28_ArchivoDeTarjetaSeImportaComoUnaLectura()
+        ' In file mode a card read is kept as a file "N_<track>" (Escribir_Archivo_tag_normal); Timer31, started with the mode, reads it back.
+        Dim sCarpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "g3_tarjetas")
+        IO.Directory.CreateDirectory(sCarpeta)
+        IO.File.WriteAllText(IO.Path.Combine(sCarpeta, "1.dp"), "1_$1234567890")
+        Formularios.Configuracion.direc_tarj.Text = sCarpeta & "/"
+        VelveNor.My.MySettings.Default.Modo_Archivo_RFID_normal = "1"
+        f.Timer31.Enabled = True
+        Try
+            Dim s As String = Esperar(Function(x) x.Contains("RELAY"))
+            Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+            Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+            Assert.Empty(IO.Directory.GetFiles(sCarpeta))
+        Finally
+            f.Timer31.Enabled = False
+            VelveNor.My.MySettings.Default.Modo_Archivo_RFID_normal = ""
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V28_TerminalSyrisPorSocket()
+        Sql("UPDATE confiterminales SET descripcion = 'Syris', ip = '127.0.0.1', tipo = '1' WHERE id = 2")
+        Try
+            f.recuperar_confiterminales()
+            f.enviar_mensaje("PRUEBA")
+            Dim s As String = Esperar(Function(x) x.Contains("<- PRUEBA"))
+            Assert.Contains("[Syris 9000] link from", s)
+            Assert.Contains("[Syris 9000] <- PRUEBA", s)
+        Finally
+            Sql("UPDATE confiterminales SET descripcion = '', ip = '', tipo = '' WHERE id = 2")
+        End Try
     End Sub
 End Class
