@@ -1,0 +1,341 @@
+' V5, V8, V9, V28: access control at the terminals, through the stand-in terminal (stubs/Terminal):
+' a card, key or finger is presented on its control port (UDP 5599) and reaches form1's KBIOMAXctlN
+' handlers; what the program sends back (relay pulses, display lines) is read from its console.
+Public Class Terminales
+    Implements IClassFixture(Of Terminales.Terminal)
+
+    ''' <summary>The stand-in terminal, started once for the tests of this class.</summary>
+    Public Class Terminal
+        Implements IDisposable
+        Public ReadOnly Proceso As Process
+        Public ReadOnly Lineas As New List(Of String)
+
+        Public Sub New()
+            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+            Proceso = Process.Start(New ProcessStartInfo("mono", "Terminal.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True})
+            AddHandler Proceso.OutputDataReceived, Sub(s, e)
+                                                       SyncLock Lineas
+                                                           Lineas.Add(e.Data)
+                                                       End SyncLock
+                                                   End Sub
+            Proceso.BeginOutputReadLine()
+            ' No tray balloons: Mono's NotifyIcon balloon can crash the test domain's unload.
+            VelveNor.My.MySettings.Default.no_globos = "1"
+            Thread.Sleep(1500)
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If Not Proceso.HasExited Then Proceso.Kill()
+            VelveNor.My.MySettings.Default.no_globos = ""
+        End Sub
+    End Class
+
+    Private ReadOnly m_oT As Terminal
+    Private ReadOnly f As form1
+
+    Public Sub New(ByVal oT As Terminal)
+        m_oT = oT
+        f = F1()
+        If f.KBIOMAXctl1 Is Nothing Then
+            ' As the start does: terminal 1 is created, then the configured terminals are opened.
+            Sql("UPDATE confiterminales SET descripcion = CONCAT('Puerta ', id), ip = '127.0.0.1' WHERE id IN (1, 9)")
+            f.KBIOMAXctl1 = New KNet.BioNet
+            f.recuperar_confiterminales()
+        End If
+        ' What the start reads from CONFIGURACION 27, 12, 16, 5 (form1.7.vb): access mode, door 1 on terminal 1, relay 1, 3 s.
+        f.tipo = "Fichaje"
+        f.tt1.Text = "1" : f.ipp1.Text = "1" : f.rp1.Text = "1" : f.segaper.Text = "3"
+        f.tt9.Text = "1" : f.ipp9.Text = "9" : f.rp9.Text = "2" : f.segaper9.Text = "2"
+        Sql("DELETE FROM usuarios") : Sql("DELETE FROM accesos")
+        Horario("'00:00:01', '23:59:59'")
+        Socio(1, "1234567890")
+        SyncLock m_oT.Lineas
+            m_oT.Lineas.Clear()
+        End SyncLock
+    End Sub
+
+    ''' <summary>Schedule 1: every day a working day, first window sVentana1 (he1, hs1), second window closed.</summary>
+    Private Sub Horario(ByVal sVentana1 As String)
+        Sql("DELETE FROM horarios")
+        Sql("INSERT INTO horarios (id, " & String.Join(", ", "lmxjvsd".Select(Function(d) d & "he1, " & d & "hs1, " & d & "he2, " & d & "hs2, " & d & "l")) & ") VALUES (1, " &
+            String.Join(", ", Enumerable.Repeat(sVentana1 & ", '00:00:00', '00:00:00', 1", 7)) & ")")
+    End Sub
+
+    ''' <summary>An active member with card sTarjeta, allowed on every door with schedule 1.</summary>
+    Private Sub Socio(ByVal id As Integer, ByVal sTarjeta As String)
+        Sql("INSERT INTO usuarios (id, nombre, apellidos, tarjeta, activo, fecha_limite, password, horario, az1, hz1, az9, hz9, APBDF) VALUES (@p0, 'Juan', 'Prueba', @p1, 1, @p2, '1111', 1, 1, 1, 1, 1, 'F')",
+            id, sTarjeta, Now.Date.AddDays(30))
+    End Sub
+
+    ''' <summary>A line typed on the stand-in terminal's control port.</summary>
+    Private Sub Presentar(ByVal sLinea As String)
+        Using u As New Net.Sockets.UdpClient
+            Dim b() As Byte = Text.Encoding.UTF8.GetBytes(sLinea)
+            u.Send(b, b.Length, "127.0.0.1", 5599)
+        End Using
+    End Sub
+
+    ''' <summary>Pumps the program's messages until bHecho or 12 s; returns the terminal's output so far.</summary>
+    Private Function Esperar(ByVal bHecho As Func(Of String, Boolean)) As String
+        Dim dFin As Date = Now.AddSeconds(12), sSalida As String = ""
+        Do
+            Application.DoEvents()
+            Thread.Sleep(20)
+            SyncLock m_oT.Lineas
+                sSalida = String.Join(vbLf, m_oT.Lineas)
+            End SyncLock
+        Loop Until bHecho(sSalida) OrElse Now > dFin
+        Return sSalida
+    End Function
+
+    <Fact>
+    Public Sub V8_TarjetaEnElTerminal1AbreLaPuertaYAnotaElAcceso()
+        Presentar("card 1 $1234567890")
+        Dim s As String = Esperar(Function(x) x.Contains("RELAY") AndAlso x.Contains("DISPLAY"))
+        Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+        Assert.Contains("Juan Prueba", s)
+        Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+    End Sub
+
+    ''' <summary>Presents a card at terminal N and returns what the terminal printed once the display was written.</summary>
+    Private Function Tarjeta(ByVal N As Integer, ByVal sTrack As String) As String
+        Presentar("card " & N & " " & sTrack)
+        Return Esperar(Function(x) x.Contains("DISPLAY"))
+    End Function
+
+    <Fact>
+    Public Sub V8_TarjetaEnElTerminal9LlegaASuManejadorYAnotaElAcceso()
+        Dim s As String = Tarjeta(9, "$1234567890")
+        Assert.Contains("[T9] RELAY 1 pulse 2.0 s", s)
+        Assert.Contains("Apertura Concedida, ", s)
+        Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+    End Sub
+
+    <Fact>
+    Public Sub TarjetaDesconocidaNoAbreYLoDiceEnElDisplay()
+        Dim s As String = Tarjeta(1, "$9999999999")
+        Assert.DoesNotContain("RELAY", s)
+        Assert.Contains("USUARIO DESCONOCIDO", s)
+        Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM accesos")))
+    End Sub
+
+    <Fact>
+    Public Sub SocioInactivoNoAbre()
+        Sql("UPDATE usuarios SET activo = 0")
+        Dim s As String = Tarjeta(1, "$1234567890")
+        Assert.DoesNotContain("RELAY", s)
+        Assert.Contains("INACTIVO", s)
+    End Sub
+
+    <Fact>
+    Public Sub SocioConFechaDeBajaPasadaNoAbre()
+        Sql("UPDATE usuarios SET fecha_limite = @p0", Now.Date.AddDays(-1))
+        Dim s As String = Tarjeta(1, "$1234567890")
+        Assert.DoesNotContain("RELAY", s)
+        Assert.Contains("FECHA DE BAJA", s)
+    End Sub
+
+    <Fact>
+    Public Sub AntipassbackNoDejaEntrarAQuienYaEstaDentro()
+        Sql("UPDATE usuarios SET APBDF = 'D'")
+        f.es1.Text = "E"
+        VelveNor.My.MySettings.Default.act_antipassback = "1"
+        Try
+            Dim s As String = Tarjeta(1, "$1234567890")
+            Assert.DoesNotContain("RELAY", s)
+            Assert.Contains("USTED YA ESTA DENTRO", s)
+        Finally
+            VelveNor.My.MySettings.Default.act_antipassback = ""
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AforoCompletoNoDejaEntrar()
+        f.es1.Text = "E"
+        Formularios.ult_Acceso.af_act.Text = "5"
+        VelveNor.My.MySettings.Default.act_antipassback = "1"
+        VelveNor.My.MySettings.Default.aforo_max = 5
+        Try
+            Dim s As String = Tarjeta(1, "$1234567890")
+            Assert.DoesNotContain("RELAY", s)
+            Assert.Contains("AFORO MAX. ALCANZADO", s)
+        Finally
+            VelveNor.My.MySettings.Default.act_antipassback = ""
+            VelveNor.My.MySettings.Default.aforo_max = 0
+            Formularios.ult_Acceso.af_act.Text = "0"
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FueraDeHorarioNoAbre()
+        Horario("'00:00:01', '00:00:02'")
+        Dim s As String = Tarjeta(1, "$1234567890")
+        Assert.DoesNotContain("RELAY", s)
+        Assert.Contains("ACCESO DENEGADO", s)
+    End Sub
+
+    <Fact>
+    Public Sub DiaNoLaborableEnElCalendarioNoAbre()
+        ' Calendar 1 (the member's hz1) marks today with slot code 5, i.e. TRAMO_HORARIO 6, a non-working day.
+        Dim sMes As String = {"ENERO", "FEBRERO", "MARZO", "ABRIL", "MAYO", "JUNIO", "JULIO", "AGOSTO", "SEPTIEMBRE", "OCTUBRE", "NOVIEMBRE", "DICIEMBRE"}(Now.Month - 1)
+        Sql("DELETE FROM CALENDARIO")
+        Sql("INSERT INTO CALENDARIO (CODIGO_CALENDARIO, MES, ANO, L___1, LN___1) VALUES ('1', @p0, @p1, @p2, 'c5')", sMes, CStr(Now.Year), CStr(Now.Day))
+        Sql("UPDATE TRAMO_HORARIO SET he1 = '00:00:01', hs1 = '23:59:59', he2 = '00:00:00', hs2 = '00:00:00', lABORABLE = '0' WHERE ID = 6")
+        VelveNor.My.MySettings.Default.Usar_calendario = True
+        Try
+            Dim s As String = Tarjeta(1, "$1234567890")
+            Assert.DoesNotContain("RELAY", s)
+            Assert.Contains("ACCESO DENEGADO", s)
+        Finally
+            VelveNor.My.MySettings.Default.Usar_calendario = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V5_ComprobacionDeTarjetaDiceDeQuienEs()
+        Dim sResultado As String = ""
+        Responder(Sub() f.ComprobacionDeTarjetasToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim c As comprobacion_tarjeta = dlg
+                      c.TextBox1.Text = "1234567890"
+                      c.Button1.PerformClick()
+                      sResultado = c.Label2.Text
+                  End Sub)
+        Assert.StartsWith("1 - Juan Prueba  (Activo", sResultado)
+    End Sub
+
+    <Fact>
+    Public Sub V5_ComprobacionDeHuellaEnElLectorUSB()
+        ' The member's finger is in the search base, as enrolment leaves it; the same finger is put on the USB reader.
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("0123456789ABCDEF", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sFichero, sPlantilla)
+        Presentar("usb @" & sFichero)
+        Esperar(Function(x) x.Contains("[USB]"))
+        Try
+            f.ComprobacionDeHuellasToolStripMenuItem1.PerformClick()
+            Assert.Equal("1", f.textcompro.Text)
+            Assert.Equal("Juan Prueba", f.textcompro2.Text)
+            Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM accesos")))
+        Finally
+            NSDK.NSDK_DelUser(1)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V8_IdYPasswordEnElTecladoAbreLaPuerta()
+        f.num_menu_term_1 = "0"
+        Presentar("key 1 C1A1111A")
+        Dim s As String = Esperar(Function(x) x.Contains("RELAY") OrElse x.Contains("Incorrect"))
+        Assert.Contains("Introduzca su ID:", s)
+        Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+        Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+    End Sub
+
+    <Fact>
+    Public Sub PasswordEquivocadoNoAbre()
+        f.num_menu_term_1 = "0"
+        Presentar("key 1 C1A2222A")
+        Dim s As String = Esperar(Function(x) x.Contains("RELAY") OrElse x.Contains("Incorrect"))
+        Assert.Contains("Password Incorrecto", s)
+        Assert.DoesNotContain("RELAY", s)
+    End Sub
+
+    <Fact>
+    Public Sub V8_HuellaEnElTerminalAbreLaPuerta()
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("FEDCBA9876543210", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sFichero, sPlantilla)
+        Try
+            f.num_menu_term_1 = "0"
+            Presentar("key 1 A")
+            Esperar(Function(x) x.Contains("FIM16"))
+            Presentar("finger 1 @" & sFichero)
+            Dim s As String = Esperar(Function(x) x.Contains("RELAY"))
+            Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+            Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+        Finally
+            NSDK.NSDK_DelUser(1)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V8_DisplayVuelveAlReposoYMuestraLaHora()
+        f.num_menu_term_1 = "0"
+        VelveNor.My.MySettings.Default.mostrar_hora = "1"
+        Try
+            Tarjeta(1, "$1234567890")
+            Dim s As String = Esperar(Function(x) x.Contains("|BS PRO2-1") AndAlso x.Contains("|T1-Puerta 1"))
+            Assert.Contains("|BS PRO2-1", s)
+            Assert.Contains("|T1-Puerta 1", s)
+        Finally
+            VelveNor.My.MySettings.Default.mostrar_hora = ""
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V9_PanelDePuertasYUltimoAccesoMuestranQuienEntro()
+        f.VerEstadoDePuertasToolStripMenuItem.PerformClick()
+        VelveNor.My.MySettings.Default.mostrar_ult_reg = "1"
+        Try
+            Tarjeta(1, "$1234567890")
+            Assert.Equal("Juan Prueba", Formularios.ventcontrol.usu1.Text)
+            Assert.Equal("Juan Prueba", Formularios.ult_Acceso.usu_e.Text)
+            Formularios.ult_Acceso.reubicacion_De_Datos()
+            Assert.Equal("Juan Prueba", Formularios.ult_Acceso.USU1.Text)
+            Assert.Contains("Apertura Concedida", Formularios.ult_Acceso.DATOS1.Text)
+        Finally
+            VelveNor.My.MySettings.Default.mostrar_ult_reg = ""
+            Formularios.ventcontrol.Hide()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V9_AperturaManualDeLaPuerta9()
+        Responder(Sub() f.AperturaManualDePuertasToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim p As puertas_manual = dlg
+                      p.ComboBox1.SelectedIndex = 8
+                      p.Button1.PerformClick()
+                  End Sub)
+        Dim s As String = Esperar(Function(x) x.Contains("RELAY"))
+        Assert.Contains("[T9] RELAY 1 pulse 2.0 s", s)
+        Assert.Equal("9", CStr(Valor("SELECT Puerta FROM accesos WHERE usuario = 'Apertura Manual'")))
+    End Sub
+
+    <Fact>
+    Public Sub V28_ArchivoDeTarjetaSeImportaComoUnaLectura()
+        ' In file mode a card read is kept as a file "N_<track>" (Escribir_Archivo_tag_normal); Timer31, started with the mode, reads it back.
+        Dim sCarpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "g3_tarjetas")
+        IO.Directory.CreateDirectory(sCarpeta)
+        IO.File.WriteAllText(IO.Path.Combine(sCarpeta, "1.dp"), "1_$1234567890")
+        Formularios.Configuracion.direc_tarj.Text = sCarpeta & "/"
+        VelveNor.My.MySettings.Default.Modo_Archivo_RFID_normal = "1"
+        f.Timer31.Enabled = True
+        Try
+            Dim s As String = Esperar(Function(x) x.Contains("RELAY"))
+            Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+            Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+            Assert.Empty(IO.Directory.GetFiles(sCarpeta))
+        Finally
+            f.Timer31.Enabled = False
+            VelveNor.My.MySettings.Default.Modo_Archivo_RFID_normal = ""
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V28_TerminalSyrisPorSocket()
+        Sql("UPDATE confiterminales SET descripcion = 'Syris', ip = '127.0.0.1', tipo = '1' WHERE id = 2")
+        Try
+            f.recuperar_confiterminales()
+            f.enviar_mensaje("PRUEBA")
+            Dim s As String = Esperar(Function(x) x.Contains("<- PRUEBA"))
+            Assert.Contains("[Syris 9000] link from", s)
+            Assert.Contains("[Syris 9000] <- PRUEBA", s)
+        Finally
+            Sql("UPDATE confiterminales SET descripcion = '', ip = '', tipo = '' WHERE id = 2")
+        End Try
+    End Sub
+End Class
