@@ -23,6 +23,8 @@ Friend Module Programa
             f.usu_bd.Text = VelveNor.My.MySettings.Default.usuario_principal
             f.password.Text = VelveNor.My.MySettings.Default.password
             f.Conexion()
+            ' No tray balloons: Mono's NotifyIcon balloon can crash the test domain's unload.
+            VelveNor.My.MySettings.Default.no_globos = "1"
         End If
         Return f
     End Function

@@ -19,14 +19,11 @@ Public Class Terminales
                                                        End SyncLock
                                                    End Sub
             Proceso.BeginOutputReadLine()
-            ' No tray balloons: Mono's NotifyIcon balloon can crash the test domain's unload.
-            VelveNor.My.MySettings.Default.no_globos = "1"
             Thread.Sleep(1500)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
             If Not Proceso.HasExited Then Proceso.Kill()
-            VelveNor.My.MySettings.Default.no_globos = ""
         End Sub
     End Class
 
