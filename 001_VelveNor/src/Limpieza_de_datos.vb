@@ -31,7 +31,7 @@ Public Class Limpieza_de_datos
 
             ' The password and database texts are concatenated without quoting, so a ';' inside
             ' them would split the connection string into extra keys.
-            constr = "server=" & form1.server.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
+            constr = "server=" & form1.server.Text & ";port=" & form1.port_bd.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
             constr2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
             constr3 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
 
@@ -103,7 +103,7 @@ Public Class Limpieza_de_datos
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If MessageBox.Show("¿Desea eliminar TODOS los datos de Arqueos ? ", "GarriNo PRO 2  - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
 
-            constr = "server=" & form1.server.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
+            constr = "server=" & form1.server.Text & ";port=" & form1.port_bd.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
             constr2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
             constr3 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
 
@@ -135,7 +135,7 @@ Public Class Limpieza_de_datos
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If MessageBox.Show("¿Desea eliminar TODOS los datos de usuarios ? ", "GarriNo PRO 2  - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
 
-            constr = "server=" & form1.server.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
+            constr = "server=" & form1.server.Text & ";port=" & form1.port_bd.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
             constr2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
             constr3 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
 
@@ -169,7 +169,7 @@ Public Class Limpieza_de_datos
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         If MessageBox.Show("¿Desea eliminar TODOS los datos de Articulos ? ", "GarriNo PRO 2  - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
 
-            constr = "server=" & form1.server.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
+            constr = "server=" & form1.server.Text & ";port=" & form1.port_bd.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
             constr2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
             constr3 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
 
@@ -198,7 +198,7 @@ Public Class Limpieza_de_datos
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         If MessageBox.Show("¿Desea eliminar TODOS los datos de Ingredientes ? ", "GarriNo PRO 2  - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
 
-            constr = "server=" & form1.server.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
+            constr = "server=" & form1.server.Text & ";port=" & form1.port_bd.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
             constr2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
             constr3 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
 
@@ -232,7 +232,7 @@ Public Class Limpieza_de_datos
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         If MessageBox.Show("¿Desea eliminar TODOS los cursos y abonos vendidos ? ", "GarriNo PRO 2  - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
 
-            constr = "server=" & form1.server.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
+            constr = "server=" & form1.server.Text & ";port=" & form1.port_bd.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
             constr2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
             constr3 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
 
@@ -265,7 +265,7 @@ Public Class Limpieza_de_datos
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         If MessageBox.Show("¿Desea eliminar TODOS los codigos de acceso temporal generados ? ", "GarriNo PRO 2  - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
 
-            constr = "server=" & form1.server.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
+            constr = "server=" & form1.server.Text & ";port=" & form1.port_bd.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
             constr2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
             constr3 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
 
@@ -293,7 +293,7 @@ Public Class Limpieza_de_datos
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         If MessageBox.Show("¿Desea eliminar TODOS los accesos ? ", "GarriNo PRO 2  - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
 
-            constr = "server=" & form1.server.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
+            constr = "server=" & form1.server.Text & ";port=" & form1.port_bd.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
             constr2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
             constr3 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
 
@@ -321,7 +321,7 @@ Public Class Limpieza_de_datos
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         If MessageBox.Show("¿Desea eliminar TODOS los fichajes ? ", "GarriNo PRO 2  - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
 
-            constr = "server=" & form1.server.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
+            constr = "server=" & form1.server.Text & ";port=" & form1.port_bd.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
             constr2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
             constr3 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
 
@@ -353,7 +353,7 @@ Public Class Limpieza_de_datos
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         If MessageBox.Show("¿Desea eliminar TODAS las incidencias ? ", "GarriNo PRO 2  - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
 
-            constr = "server=" & form1.server.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
+            constr = "server=" & form1.server.Text & ";port=" & form1.port_bd.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
             constr2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
             constr3 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
 
@@ -381,7 +381,7 @@ Public Class Limpieza_de_datos
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         If MessageBox.Show("¿Desea eliminar TODAS las Facturas ? ", "GarriNo PRO 2  - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
 
-            constr = "server=" & form1.server.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
+            constr = "server=" & form1.server.Text & ";port=" & form1.port_bd.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
             constr2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
             constr3 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
 
@@ -411,7 +411,7 @@ Public Class Limpieza_de_datos
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         If MessageBox.Show("¿Desea eliminar TODAS las Sesiones ? ", "GarriNo PRO 2  - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
 
-            constr = "server=" & form1.server.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
+            constr = "server=" & form1.server.Text & ";port=" & form1.port_bd.Text & ";uid=root;password=" & form1.password.Text & ";database=" & form1.nbd.Text
             constr2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
             constr3 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & form1.nbd.Text
 

@@ -20,6 +20,7 @@ Partial Class Vendedores
         Me.que = New System.Windows.Forms.TextBox()
         Me.DataGrid4 = New System.Windows.Forms.DataGridView()
         Me.Button1 = New System.Windows.Forms.Button()
+        Me.Button2 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         Me.CheckBox1.Location = New System.Drawing.Point(10, 10)
         Me.CheckBox1.Size = New System.Drawing.Size(150, 20)
@@ -36,7 +37,11 @@ Partial Class Vendedores
         Me.Button1.Size = New System.Drawing.Size(150, 26)
         Me.Button1.Name = "Button1"
         Me.Button1.Text = "Cerrar"
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.CheckBox1, Me.que, Me.DataGrid4, Me.Button1})
+        Me.Button2.Location = New System.Drawing.Point(166, 242)
+        Me.Button2.Size = New System.Drawing.Size(150, 26)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Text = "Nuevo Vendedor"
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.CheckBox1, Me.que, Me.DataGrid4, Me.Button1, Me.Button2})
         Me.ClientSize = New System.Drawing.Size(790, 278)
         Me.Name = "Vendedores"
         Me.Text = "Vendedores"
@@ -48,4 +53,5 @@ Partial Class Vendedores
     Friend WithEvents que As System.Windows.Forms.TextBox
     Friend WithEvents DataGrid4 As System.Windows.Forms.DataGridView
     Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
 End Class

@@ -243,6 +243,8 @@ Partial Public Class form1
         Else
             BD = "BS_PRO2"
         End If
+        ' La barra de estado muestra la base de datos; Limpieza_de_datos y copia_servidor la leen de ahi.
+        nbd.Text = BD
         USU = "root"
         USU = "root"
         ' With server "srv1", port "3306" and no n_bd setting, this gives

@@ -13,7 +13,7 @@ Partial Public Class form1
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub NotificacionesInternasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NotificacionesInternasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NotificacionesInternasToolStripMenuItem.Click
         cargar_notificaciones()
     End Sub
 
@@ -111,7 +111,7 @@ Partial Public Class form1
     End Sub
 
 
-    Private Sub EnviarEmailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EnviarEmailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnviarEmailsToolStripMenuItem.Click
         correo.TextBox2.Text = My.Settings.correo_desde
         correo.TextBox1.Text = My.Settings.nombre_correo_desde
         correo.correo_desde.Text = correo.TextBox2.Text

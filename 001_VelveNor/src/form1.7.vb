@@ -410,6 +410,8 @@ ir:
             iadok.Visible = True
 
         End If
+        ' Cargado: desde aqui el menu Idioma guarda el idioma elegido.
+        postcarga = True
         Me.Hide()
     End Sub
 

@@ -1,9 +1,141 @@
-' V1: the start, behind the licence check: settings give the connection and the database answers.
+' V1: the start, behind the licence check: settings give the connection and the database answers;
+' the licence check itself refuses. V2: login/logout and menu permissions. V3: staff list/new/edit.
 Public Class Arranque
     <Fact>
     Public Sub V1_ConexionAbreLaBaseDeDatos()
         Dim f As form1 = F1()
+        f.Conexion()
         Assert.Contains("uid=root;", f.constr)
+        Assert.True(f.Timer7.Enabled)
+        Assert.True(f.NotifyIcon1.Visible)
         Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM CONFIGURACION WHERE id = 26")))
+    End Sub
+
+    <Fact>
+    Public Sub V1_SinBaseDeDatosAbreCrearBD()
+        Dim f As form1 = F1()
+        Dim puerto As String = f.port_bd.Text
+        f.port_bd.Text = "1"
+        Try
+            Dim vistos = Responder(Sub() f.Conexion())
+            Assert.Single(vistos)
+            Assert.StartsWith(Formularios.CrearBD.Text & ":", vistos(0))
+        Finally
+            f.port_bd.Text = puerto
+            f.Conexion()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V1_ConLosAjustesPorDefectoNoHayRegistroNiPrueba()
+        Assert.NotEqual("1", VelveNor.My.MySettings.Default.registrado)
+        Assert.NotEqual("1", VelveNor.My.MySettings.Default.prueba)
+    End Sub
+
+    <Fact>
+    Public Sub V1_ElServidorDeLicenciasRechazaLaActivacion()
+        F1()
+        Dim r As registro = Formularios.registro
+        Dim vistos = Responder(Sub() r.ShowDialog(), Sub(dlg)
+                                                          r.nserie.Text = r.Label9.Text
+                                                          r.nmaquina.Text = "PC1"
+                                                          r.registradoa.Text = "Empresa"
+                                                          r.email.Text = "a@b.c"
+                                                          Dim msg = Responder(Sub() r.Button1.PerformClick())
+                                                          Assert.Contains("No coinciden con ninguna de las licencias", String.Join("|", msg))
+                                                      End Sub)
+        Assert.Single(vistos)
+        Assert.NotEqual("1", VelveNor.My.MySettings.Default.registrado)
+    End Sub
+
+    <Fact>
+    Public Sub V2_LoginDaLosMenusDelVendedorYLogoutLosQuita()
+        Dim f As form1 = F1()
+        Sql("DELETE FROM camareros WHERE usuario = 'ana'")
+        Sql("INSERT INTO camareros (id, usuario, nombre, apellidos, activo, encargado, gestion, password, filename, configuracion, ventas) VALUES (901, 'ana', 'Ana', 'Ruiz', '1', '0', '0', 'pw', 'x.jpg', 1, 0)")
+        f.LoginToolStripMenuItem.Text = "Login"
+        f.MenuStrip1.Enabled = True
+        Responder(Sub() f.LoginToolStripMenuItem.PerformClick(), Sub(dlg)
+                                                                      Formularios.Identificacion.usuario.Text = "ana"
+                                                                      Formularios.Identificacion.password.Text = "pw"
+                                                                      Formularios.Identificacion.Button1.PerformClick()
+                                                                  End Sub)
+        Assert.Equal("Logout", f.LoginToolStripMenuItem.Text)
+        Assert.Equal("ana", f.UsuarioToolStripMenuItem.Text)
+        Assert.True(f.ConfiguracionToolStripMenuItem.Enabled)
+        Assert.False(f.VentasToolStripMenuItem.Enabled)
+        f.LoginToolStripMenuItem.PerformClick()
+        Assert.Equal("Login", f.LoginToolStripMenuItem.Text)
+        Assert.False(f.ConfiguracionToolStripMenuItem.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub V2_PasswordErroneoOVendedorInactivoNoEntran()
+        Dim f As form1 = F1()
+        Sql("DELETE FROM camareros WHERE usuario IN ('luis', 'eva')")
+        Sql("INSERT INTO camareros (id, usuario, activo, password, filename) VALUES (902, 'luis', '1', 'bien', 'x.jpg'), (903, 'eva', '0', 'pw', 'x.jpg')")
+        f.LoginToolStripMenuItem.Text = "Login"
+        f.MenuStrip1.Enabled = True
+        For Each intento In {({"luis", "mal"}), ({"eva", "pw"})}
+            Dim msg As New List(Of String)
+            Responder(Sub() f.LoginToolStripMenuItem.PerformClick(), Sub(dlg)
+                                                                          Formularios.Identificacion.usuario.Text = intento(0)
+                                                                          Formularios.Identificacion.password.Text = intento(1)
+                                                                          msg = Responder(Sub() Formularios.Identificacion.Button1.PerformClick())
+                                                                      End Sub)
+            Assert.Contains("Usuario o password incorrecto", String.Join("|", msg))
+            Assert.Equal("Login", f.LoginToolStripMenuItem.Text)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub V3_AltaYModificacionDeVendedorDesdeLaLista()
+        Dim f As form1 = F1()
+        Sql("DELETE FROM camareros WHERE usuario = 'pepe'")
+        f.MenuStrip1.Enabled = True
+        f.usuariosCamarerosToolStripMenuItem.Enabled = True
+        Dim v As Vendedores = Formularios.Vendedores
+        Responder(Sub() f.usuariosCamarerosToolStripMenuItem.PerformClick(), Sub(dlg)
+                                                                                  Responder(Sub() v.Button2.PerformClick(), Sub(alta)
+                                                                                                                               With Formularios.altacama
+                                                                                                                                   .nombrealta.Text = "Pepe"
+                                                                                                                                   .apellidosalta.Text = "Gil"
+                                                                                                                                   .usuario.Text = "pepe"
+                                                                                                                                   .pw1.Text = "1234"
+                                                                                                                                   .pw2.Text = "1234"
+                                                                                                                                   .CheckBox1.Checked = True
+                                                                                                                                   .v_conf.Checked = True
+                                                                                                                                   .Button1.PerformClick()
+                                                                                                                                   .Button2.PerformClick()
+                                                                                                                               End With
+                                                                                                                           End Sub)
+                                                                                  Dim fila As Integer = v.DataGrid4.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nombre").Value) = "Pepe").Index
+                                                                                  Responder(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.DataGrid4, {New DataGridViewCellEventArgs(0, fila)}),
+                                                                                            Sub(edita)
+                                                                                                Formularios.listcama.nombre.Text = "José"
+                                                                                                Responder(Sub() Formularios.listcama.guar.PerformClick())
+                                                                                            End Sub)
+                                                                              End Sub)
+        Assert.Equal("José", CStr(Valor("SELECT nombre FROM camareros WHERE usuario = 'pepe'")))
+        Assert.Equal("1234", CStr(Valor("SELECT password FROM camareros WHERE usuario = 'pepe'")))
+        Assert.Equal(1, CInt(Valor("SELECT configuracion FROM camareros WHERE usuario = 'pepe'")))
+    End Sub
+
+    <Fact>
+    Public Sub V3_PasswordsDistintosNoDanDeAlta()
+        F1()
+        Sql("DELETE FROM camareros WHERE usuario = 'rosa'")
+        Dim msg As New List(Of String)
+        Responder(Sub() Formularios.altacama.ShowDialog(), Sub(alta)
+                                                               With Formularios.altacama
+                                                                   .ncod.Text = "950"
+                                                                   .usuario.Text = "rosa"
+                                                                   .pw1.Text = "a"
+                                                                   .pw2.Text = "b"
+                                                                   msg = Responder(Sub() .Button1.PerformClick())
+                                                               End With
+                                                           End Sub)
+        Assert.Contains("Los passwords no coinciden", String.Join("|", msg))
+        Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM camareros WHERE usuario = 'rosa'")))
     End Sub
 End Class
