@@ -413,6 +413,8 @@ ir:
             iadok.Visible = True
 
         End If
+        ' Cargado: desde aqui el menu Idioma guarda el idioma elegido.
+        postcarga = True
         Me.Hide()
     End Sub
 
