@@ -244,7 +244,7 @@ CREATE TABLE IF NOT EXISTS `incidencias` (
   `hora_inicio` VARCHAR(40) NOT NULL DEFAULT '',
   `incidencia` VARCHAR(100) NOT NULL DEFAULT '',
   `Nombre_incidencia` VARCHAR(100) NOT NULL DEFAULT '',
-  `Fecha_Final` DATE NULL,
+  `Fecha_Final` VARCHAR(40) NULL,
   PRIMARY KEY (`id`)
 );
 

@@ -1,15 +1,15 @@
 Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Automatic clock-in written by the employee monitoring alarms (form1.accion_alarma_*): an exit
-''' (ES "S") for a late exit, an entry (ES "E") for a late entry; tipo "A" as the terminals' ones.
+''' (ES "Salida") for a late exit, an entry (ES "Entrada") for a late entry; tipo "A" as the terminals' ones.
 ''' </summary>
 Module Mod_salida_emple
     Public Sub insertar_nuevo_fichaje_alarma(ByVal id_Empleado As String, ByVal nombre As String, ByVal fecha As String, ByVal hora As String)
-        insertar(id_Empleado, nombre, fecha, hora, "S")
+        insertar(id_Empleado, nombre, fecha, hora, "Salida")
     End Sub
 
     Public Sub insertar_nuevo_fichaje_alarma_entrada(ByVal id_Empleado As String, ByVal nombre As String, ByVal fecha As String, ByVal hora As String)
-        insertar(id_Empleado, nombre, fecha, hora, "E")
+        insertar(id_Empleado, nombre, fecha, hora, "Entrada")
     End Sub
 
     Private Sub insertar(ByVal id_Empleado As String, ByVal nombre As String, ByVal fecha As String, ByVal hora As String, ByVal es As String)

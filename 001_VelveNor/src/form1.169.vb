@@ -119,7 +119,7 @@ Partial Public Class form1
         correo.ShowDialog()
     End Sub
 
-    Private Sub ListadoDeEventosEspecialesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListadoDeEventosEspecialesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadoDeEventosEspecialesToolStripMenuItem.Click
         llenarusuarios()
         Listado_Eventos_especiales.ShowDialog()
     End Sub

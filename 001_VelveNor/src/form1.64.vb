@@ -230,7 +230,7 @@ Partial Public Class form1
     End Sub
     Private Sub showgrid6()
 
-        Dim file As New Listadoinci
+        Dim file As Listadoinci = Listadoinci
 
         Dim mysql As New MySqlCommand
         If Not dbCon Is Nothing Then

@@ -76,10 +76,12 @@ Partial Public Class form1
     End Sub
 
     Private Sub TiposDeIncidenciasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TiposDeIncidenciasToolStripMenuItem.Click
+        SHOWDATAinci()
         tipoinici.ShowDialog()
     End Sub
 
     Private Sub TiposDeIncidenciasTemporizadasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TiposDeIncidenciasTemporizadasToolStripMenuItem.Click
+        SHOWDATAincitemp()
         tipincitemp.ShowDialog()
     End Sub
 

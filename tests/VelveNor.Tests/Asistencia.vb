@@ -1,0 +1,204 @@
+' V7 terminals, V10 attendance, V11 access listing: run from form1's menus on the test database.
+Public Class Asistencia
+    ' Employee 901 "Ana Ruiz" with no clock-ins, incidences, accesses or events; staff member g4,
+    ' with every permission, logged in.
+    Private Function Empleado() As String
+        Sql("DELETE FROM camareros WHERE usuario = 'g4'")
+        Sql("INSERT INTO camareros(usuario, nombre, apellidos, activo, encargado, gestion, password, filename, usuarios, configuracion, vendedores, departamentos, fichajes, incidencias, accesos, horarios, codigos, familias, ofertas, reservas, ventas, locales, configuracion_tpv) VALUES('g4', 'G', 'Cuatro', '1', '1', '1', '', '', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)")
+        F1().MenuStrip1.Enabled = True ' as the end of the start leaves it (form1.7.vb:404)
+        F1().identificacion_usuario("g4")
+        For Each t As String In {"fichajes", "incidencias", "accesos", "eventos_especiales", "monitorizacion", "monitorizacion_ent"}
+            Sql("DELETE FROM " & t & " WHERE codusuario = 901")
+        Next
+        Sql("DELETE FROM usuarios WHERE id = 901")
+        Sql("INSERT INTO usuarios(id, nombre, apellidos, horario, activo, df, departamento, seccion) VALUES(901, 'Ana', 'Ruiz', 0, 1, '', '0', '0')")
+        Return "901 - Ana Ruiz"
+    End Function
+
+    Private Sub Fichaje(ByVal fecha As String, ByVal hora As String, ByVal es As String)
+        Sql("INSERT INTO fichajes(codusuario, usuario, fecha, hora, ES) VALUES(901, 'Ana Ruiz', @p0, @p1, @p2)", fecha, hora, es)
+    End Sub
+
+    Private Shared Function Filas(ByVal g As DataGridView) As Integer
+        Return CType(g.DataSource, DataView).Count
+    End Function
+
+    <Fact>
+    Public Sub V10_ListadoDeFichajesPorUsuarioYFechas()
+        Dim usu As String = Empleado()
+        Fichaje("2024-03-05", "09:00:00", "Entrada")
+        Fichaje("2024-03-05", "17:00:00", "Salida")
+        Fichaje("2024-04-02", "09:00:00", "Entrada")
+        Dim n As Integer = -1
+        Responder(Sub() F1().ListadoDeFichajesToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim f As listfich = Formularios.listfich
+                      f.usuarioslistados.SelectedItem = usu
+                      f.fechalistados1.Text = "2024-03-01"
+                      f.fechalistados2.Text = "2024-03-31"
+                      f.Button1.PerformClick()
+                      n = Filas(f.DataGrid4)
+                  End Sub)
+        Assert.Equal(2, n)
+    End Sub
+
+    <Fact>
+    Public Sub V10_FichajesTotalesSumanLasHorasDeCadaPar()
+        Empleado()
+        Fichaje("2024-03-05", "09:00:00", "Entrada")
+        Fichaje("2024-03-05", "13:30:00", "Salida")
+        Fichaje("2024-03-06", "08:00:00", "Entrada")
+        Fichaje("2024-03-06", "12:15:00", "Salida")
+        Responder(Sub() F1().ListadoDeFichajesTotalesToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim f As fichtotal = Formularios.fichtotal
+                      f.fechalistadosemp1.Text = "2024-03-01"
+                      f.fechalistadosemp2.Text = "2024-03-31"
+                      f.Button1.PerformClick()
+                  End Sub)
+        Assert.Equal("08:45:00", Valor("SELECT Horas_Trabajadas FROM temporal_total WHERE codusuario = '901'"))
+    End Sub
+
+    <Fact>
+    Public Sub V10_FichajesEmparejados()
+        Dim usu As String = Empleado()
+        Fichaje("2024-03-05", "09:00:00", "Entrada")
+        Fichaje("2024-03-05", "17:00:00", "Salida")
+        Responder(Sub() F1().ListadoDeFichajesEmparejadosToolStripMenuItem1.PerformClick(),
+                  Sub(dlg)
+                      Dim f As fichemp = Formularios.fichemp
+                      f.usuariosempa.SelectedItem = usu
+                      f.fechalistadosemp1.Value = New Date(2024, 3, 1)
+                      f.fechalistadosemp2.Value = New Date(2024, 3, 31)
+                      f.Button1.PerformClick()
+                  End Sub)
+        Assert.Equal("8:00:00", Valor("SELECT Horas_Trabajadas FROM temporal WHERE Hora_Entrada = '09:00:00'"))
+        Assert.Equal("08:00:00", Valor("SELECT Total_Horas_Trabajadas FROM temporal WHERE Usuario LIKE '%Total%'"))
+    End Sub
+
+    <Fact>
+    Public Sub V10_FichajeEIncidenciaManuales()
+        Dim usu As String = Empleado()
+        Responder(Sub() F1().FichajesEIncidenciasManualesToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim f As fich_man = Formularios.fich_man
+                      f.usuarioslistados.SelectedItem = usu
+                      f.fechalistados3.Value = New Date(2024, 3, 5)
+                      f.hora.Value = New Date(2024, 3, 5, 9, 0, 0)
+                      f.Button1.PerformClick()
+                      f.linci.SelectedIndex = 2
+                      f.Button3.PerformClick()
+                      f.hora.Value = New Date(2024, 3, 5, 10, 30, 0)
+                      f.Button4.PerformClick()
+                  End Sub)
+        Assert.Equal("Entrada M 09:00:00", Valor("SELECT CONCAT(ES, ' ', tipo, ' ', hora) FROM fichajes WHERE codusuario = 901"))
+        Assert.Equal("2 Finalizada 09:00:00 10:30:00", Valor("SELECT CONCAT(incidencia, ' ', estado, ' ', hora_inicio, ' ', hora_final) FROM incidencias WHERE codusuario = 901"))
+    End Sub
+
+    <Fact>
+    Public Sub V10_TiposDeIncidenciaSeLeenYSeGuardan()
+        F1()
+        Sql("UPDATE tipos_incidencia SET descripcion = CONCAT('Tipo ', id)")
+        Responder(Sub() F1().TiposDeIncidenciasToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim f As tipoinici = Formularios.tipoinici
+                      f.t3.Text = "Medico"
+                      f.Button1.PerformClick()
+                  End Sub)
+        Assert.Equal("Tipo 1|Medico|Tipo 9", Valor("SELECT CONCAT_WS('|', (SELECT descripcion FROM tipos_incidencia WHERE id = 1), (SELECT descripcion FROM tipos_incidencia WHERE id = 3), (SELECT descripcion FROM tipos_incidencia WHERE id = 9))"))
+    End Sub
+
+    <Fact>
+    Public Sub V10_ListadoDeIncidenciasDeUnEmpleado()
+        Dim usu As String = Empleado()
+        Sql("INSERT INTO incidencias(codusuario, usuario, fecha, hora_inicio, Fecha_Final, hora_final, incidencia, estado) VALUES(901, 'Ana Ruiz', '2024-03-05', '09:00:00', '2024-03-05', '10:30:00', '2', 'Finalizada')")
+        Dim n As Integer = -1
+        Responder(Sub() F1().ListadoDeIncidenciasToolStripMenuItem1.PerformClick(),
+                  Sub(dlg)
+                      Dim f As Listadoinci = Formularios.Listadoinci
+                      f.usuariosempa.SelectedItem = usu
+                      f.fechalistadosemp1.Value = New Date(2024, 3, 1)
+                      f.fechalistadosemp2.Value = New Date(2024, 3, 31)
+                      f.Button1.PerformClick()
+                      n = Filas(f.DataGrid4)
+                  End Sub)
+        Assert.Equal(1, n)
+    End Sub
+
+    <Fact>
+    Public Sub V10_IncidenciasTotales()
+        Empleado()
+        Sql("INSERT INTO incidencias(codusuario, usuario, fecha, hora_inicio, Fecha_Final, hora_final, incidencia, estado) VALUES(901, 'Ana Ruiz', '2024-03-05', '09:00:00', '2024-03-05', '10:30:00', '2', 'Finalizada')")
+        Sql("INSERT INTO incidencias(codusuario, usuario, fecha, hora_inicio, Fecha_Final, hora_final, incidencia, estado) VALUES(901, 'Ana Ruiz', '2024-03-06', '12:00:00', '2024-03-06', '12:20:00', '2', 'Finalizada')")
+        Dim n As Integer = -1
+        Responder(Sub() F1().ListadoDeIncidenciasTotalesToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim f As inctotsl = Formularios.inctotsl
+                      f.fechalistadosemp1.Value = New Date(2024, 3, 1)
+                      f.fechalistadosemp2.Value = New Date(2024, 3, 31)
+                      f.Button1.PerformClick()
+                      n = Filas(f.DataGrid4)
+                  End Sub)
+        Assert.True(n >= 1)
+    End Sub
+
+    <Fact>
+    Public Sub V10_EmpleadosEnIncidencia()
+        Empleado()
+        Sql("UPDATE tipos_incidencia SET descripcion = 'Medico' WHERE id = 2")
+        Sql("INSERT INTO incidencias(codusuario, usuario, fecha, hora_inicio, incidencia, estado) VALUES(901, 'Ana Ruiz', CURDATE(), '09:00:00', '2', 'Iniciada')")
+        Dim vistos As String = ""
+        Responder(Sub() F1().EmpleadosEnIncidenciaActualementeToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      ' No window manager under Xvfb: the window is activated as a desktop would.
+                      GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dlg, {EventArgs.Empty})
+                      vistos = String.Join("|", Formularios.empleinci.ListBox1.Items.Cast(Of Object))
+                  End Sub)
+        Assert.Equal("Ana Ruiz" & vbTab & "Medico", vistos)
+    End Sub
+
+    <Fact>
+    Public Sub V10_ListadoDeEventosEspeciales()
+        Dim usu As String = Empleado()
+        Sql("INSERT INTO eventos_especiales(lafecha, codusuario, fecha, ID_USUARIO, USUARIO, EVENTO) VALUES('2024-03-05', '901', '2024-03-05', '901', 'Ana Ruiz', 'Salida tarde')")
+        Dim n As Integer = -1
+        Responder(Sub() F1().ListadoDeEventosEspecialesToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim f As Listado_Eventos_especiales = Formularios.Listado_Eventos_especiales
+                      f.usuarioslistados.SelectedItem = usu
+                      f.fechalistados1.Text = "2024-03-01"
+                      f.fechalistados2.Text = "2024-03-31"
+                      f.Button1.PerformClick()
+                      n = Filas(f.DataGrid4)
+                  End Sub)
+        Assert.Equal(1, n)
+    End Sub
+
+    <Fact>
+    Public Sub V10_EmpleadosTrabajandoMuestraLasSalidasTardias()
+        Empleado()
+        Sql("INSERT INTO monitorizacion(codusuario, retraso, usuario, fecha, hora) VALUES('901', '25', 'Ana Ruiz', CURDATE(), '17:00')")
+        Dim n As Integer = -1
+        Responder(Sub() F1().EmpleadosTrabajandoActualmenteToolStripMenuItem1.PerformClick(),
+                  Sub(dlg) n = Filas(Formularios.Monitorizazion_de_Empleados.DataGrid4))
+        Assert.Equal(1, n)
+    End Sub
+
+    <Fact>
+    Public Sub V11_ListadoDeAccesos()
+        Dim usu As String = Empleado()
+        Sql("INSERT INTO accesos(codusuario, usuario, fecha, hora, puerta, resultado) VALUES('901', 'Ana Ruiz', '2024-03-05', '09:00:00', '1', 'Permitido')")
+        Sql("INSERT INTO accesos(codusuario, usuario, fecha, hora, puerta, resultado) VALUES('901', 'Ana Ruiz', '2024-04-05', '09:00:00', '1', 'Permitido')")
+        Dim n As Integer = -1
+        Responder(Sub() F1().ListadoDeAccesosToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim f As listacc = Formularios.listacc
+                      f.usuarioslistados.SelectedItem = usu
+                      f.fechalistados1.Value = New Date(2024, 3, 1)
+                      f.fechalistados2.Value = New Date(2024, 3, 31)
+                      f.Button1.PerformClick()
+                      n = Filas(f.DataGrid4)
+                  End Sub)
+        Assert.Equal(1, n)
+    End Sub
+End Class
