@@ -16,6 +16,8 @@ Partial Class Añadir_Stock_cb
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.cantidad = New System.Windows.Forms.TextBox()
+        Me.codigo_de_barras = New System.Windows.Forms.TextBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
@@ -63,6 +65,14 @@ Partial Class Añadir_Stock_cb
         Me.Button4.Text = "Borrar"
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.Label2, Me.Label3, Me.Label4, Me.nlocal, Me.Button1})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button2, Me.Button3, Me.Button4})
+        Me.cantidad.Location = New System.Drawing.Point(166, 68)
+        Me.cantidad.Size = New System.Drawing.Size(150, 20)
+        Me.cantidad.Name = "cantidad"
+        Me.cantidad.Text = "1"
+        Me.codigo_de_barras.Location = New System.Drawing.Point(322, 68)
+        Me.codigo_de_barras.Size = New System.Drawing.Size(150, 20)
+        Me.codigo_de_barras.Name = "codigo_de_barras"
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.cantidad, Me.codigo_de_barras})
         Me.ClientSize = New System.Drawing.Size(790, 104)
         Me.Name = "Añadir_Stock_cb"
         Me.Text = "Añadir Stock con codigo de barras"
@@ -79,4 +89,6 @@ Partial Class Añadir_Stock_cb
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents cantidad As System.Windows.Forms.TextBox
+    Friend WithEvents codigo_de_barras As System.Windows.Forms.TextBox
 End Class

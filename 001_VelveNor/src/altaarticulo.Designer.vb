@@ -16,6 +16,15 @@ Partial Class altaarticulo
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.desc = New System.Windows.Forms.TextBox()
+        Me.Fabricante = New System.Windows.Forms.TextBox()
+        Me.codigo_de_barras = New System.Windows.Forms.TextBox()
+        Me.medida = New System.Windows.Forms.TextBox()
+        Me.ps1 = New System.Windows.Forms.TextBox()
+        Me.pc1 = New System.Windows.Forms.TextBox()
+        Me.PAG = New System.Windows.Forms.TextBox()
+        Me.POS = New System.Windows.Forms.TextBox()
+        Me.cant_ingre = New System.Windows.Forms.TextBox()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
         Me.CheckBox2 = New System.Windows.Forms.CheckBox()
         Me.cod = New System.Windows.Forms.TextBox()
@@ -403,7 +412,35 @@ Partial Class altaarticulo
         Me.DataGrid4.ReadOnly = True
         Me.DataGrid4.AllowUserToAddRows = False
         Me.Controls.Add(Me.DataGrid4)
-        Me.ClientSize = New System.Drawing.Size(790, 800)
+        Me.desc.Location = New System.Drawing.Point(10, 800)
+        Me.desc.Size = New System.Drawing.Size(150, 20)
+        Me.desc.Name = "desc"
+        Me.Fabricante.Location = New System.Drawing.Point(166, 800)
+        Me.Fabricante.Size = New System.Drawing.Size(150, 20)
+        Me.Fabricante.Name = "Fabricante"
+        Me.codigo_de_barras.Location = New System.Drawing.Point(322, 800)
+        Me.codigo_de_barras.Size = New System.Drawing.Size(150, 20)
+        Me.codigo_de_barras.Name = "codigo_de_barras"
+        Me.medida.Location = New System.Drawing.Point(478, 800)
+        Me.medida.Size = New System.Drawing.Size(150, 20)
+        Me.medida.Name = "medida"
+        Me.ps1.Location = New System.Drawing.Point(10, 826)
+        Me.ps1.Size = New System.Drawing.Size(150, 20)
+        Me.ps1.Name = "ps1"
+        Me.pc1.Location = New System.Drawing.Point(166, 826)
+        Me.pc1.Size = New System.Drawing.Size(150, 20)
+        Me.pc1.Name = "pc1"
+        Me.PAG.Location = New System.Drawing.Point(322, 826)
+        Me.PAG.Size = New System.Drawing.Size(150, 20)
+        Me.PAG.Name = "PAG"
+        Me.POS.Location = New System.Drawing.Point(478, 826)
+        Me.POS.Size = New System.Drawing.Size(150, 20)
+        Me.POS.Name = "POS"
+        Me.cant_ingre.Location = New System.Drawing.Point(10, 852)
+        Me.cant_ingre.Size = New System.Drawing.Size(150, 20)
+        Me.cant_ingre.Name = "cant_ingre"
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.desc, Me.Fabricante, Me.codigo_de_barras, Me.medida, Me.ps1, Me.pc1, Me.PAG, Me.POS, Me.cant_ingre})
+        Me.ClientSize = New System.Drawing.Size(790, 880)
         Me.Name = "altaarticulo"
         Me.Text = "Nuevo Articulo"
         Me.ResumeLayout(False)
@@ -490,4 +527,13 @@ Partial Class altaarticulo
     Friend WithEvents Button16 As System.Windows.Forms.Button
     Friend WithEvents Precio As System.Windows.Forms.TabControl
     Friend WithEvents DataGrid4 As System.Windows.Forms.DataGridView
+    Friend WithEvents desc As System.Windows.Forms.TextBox
+    Friend WithEvents Fabricante As System.Windows.Forms.TextBox
+    Friend WithEvents codigo_de_barras As System.Windows.Forms.TextBox
+    Friend WithEvents medida As System.Windows.Forms.TextBox
+    Friend WithEvents ps1 As System.Windows.Forms.TextBox
+    Friend WithEvents pc1 As System.Windows.Forms.TextBox
+    Friend WithEvents PAG As System.Windows.Forms.TextBox
+    Friend WithEvents POS As System.Windows.Forms.TextBox
+    Friend WithEvents cant_ingre As System.Windows.Forms.TextBox
 End Class

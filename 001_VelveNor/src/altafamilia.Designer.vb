@@ -16,6 +16,11 @@ Partial Class altafamilia
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.cod = New System.Windows.Forms.TextBox()
+        Me.desc = New System.Windows.Forms.TextBox()
+        Me.ps = New System.Windows.Forms.TextBox()
+        Me.pc = New System.Windows.Forms.TextBox()
+        Me.iva = New System.Windows.Forms.ComboBox()
         Me.cobro_unico = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
@@ -127,7 +132,24 @@ Partial Class altafamilia
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label7, Me.Label8, Me.Label9, Me.Label10, Me.Label11, Me.Label12})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label14, Me.Label15, Me.Label16, Me.mostrar_carta, Me.pag, Me.pos})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button1, Me.Button2, Me.Button3, Me.GroupBox1})
-        Me.ClientSize = New System.Drawing.Size(790, 248)
+        Me.cod.Location = New System.Drawing.Point(10, 250)
+        Me.cod.Size = New System.Drawing.Size(150, 20)
+        Me.cod.Name = "cod"
+        Me.desc.Location = New System.Drawing.Point(166, 250)
+        Me.desc.Size = New System.Drawing.Size(150, 20)
+        Me.desc.Name = "desc"
+        Me.ps.Location = New System.Drawing.Point(322, 250)
+        Me.ps.Size = New System.Drawing.Size(150, 20)
+        Me.ps.Name = "ps"
+        Me.pc.Location = New System.Drawing.Point(478, 250)
+        Me.pc.Size = New System.Drawing.Size(150, 20)
+        Me.pc.Name = "pc"
+        Me.iva.Location = New System.Drawing.Point(10, 276)
+        Me.iva.Size = New System.Drawing.Size(150, 21)
+        Me.iva.Name = "iva"
+        Me.iva.Items.AddRange(New Object() {"0", "4", "10", "21"})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.cod, Me.desc, Me.ps, Me.pc, Me.iva})
+        Me.ClientSize = New System.Drawing.Size(790, 306)
         Me.Name = "altafamilia"
         Me.Text = "Nueva Familia"
         Me.ResumeLayout(False)
@@ -156,4 +178,9 @@ Partial Class altafamilia
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cod As System.Windows.Forms.TextBox
+    Friend WithEvents desc As System.Windows.Forms.TextBox
+    Friend WithEvents ps As System.Windows.Forms.TextBox
+    Friend WithEvents pc As System.Windows.Forms.TextBox
+    Friend WithEvents iva As System.Windows.Forms.ComboBox
 End Class

@@ -16,6 +16,11 @@ Partial Class altaingredientes
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.desc = New System.Windows.Forms.TextBox()
+        Me.stock = New System.Windows.Forms.TextBox()
+        Me.ps1 = New System.Windows.Forms.TextBox()
+        Me.pc1 = New System.Windows.Forms.TextBox()
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
         Me.avisar = New System.Windows.Forms.TextBox()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
         Me.cod = New System.Windows.Forms.TextBox()
@@ -108,7 +113,24 @@ Partial Class altaingredientes
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.avisar, Me.CheckBox1, Me.cod, Me.Label2, Me.Label3, Me.Label4})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label5, Me.Label6, Me.Label7, Me.Label8, Me.Label9, Me.Label10})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label11, Me.Label21, Me.Label31, Me.Button1, Me.Button2, Me.Button4})
-        Me.ClientSize = New System.Drawing.Size(790, 156)
+        Me.desc.Location = New System.Drawing.Point(10, 156)
+        Me.desc.Size = New System.Drawing.Size(150, 20)
+        Me.desc.Name = "desc"
+        Me.stock.Location = New System.Drawing.Point(166, 156)
+        Me.stock.Size = New System.Drawing.Size(150, 20)
+        Me.stock.Name = "stock"
+        Me.ps1.Location = New System.Drawing.Point(322, 156)
+        Me.ps1.Size = New System.Drawing.Size(150, 20)
+        Me.ps1.Name = "ps1"
+        Me.pc1.Location = New System.Drawing.Point(478, 156)
+        Me.pc1.Size = New System.Drawing.Size(150, 20)
+        Me.pc1.Name = "pc1"
+        Me.ComboBox1.Location = New System.Drawing.Point(10, 182)
+        Me.ComboBox1.Size = New System.Drawing.Size(150, 21)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.Items.AddRange(New Object() {"0", "4", "10", "21"})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.desc, Me.stock, Me.ps1, Me.pc1, Me.ComboBox1})
+        Me.ClientSize = New System.Drawing.Size(790, 212)
         Me.Name = "altaingredientes"
         Me.Text = "Nuevo Ingrediente"
         Me.ResumeLayout(False)
@@ -133,4 +155,9 @@ Partial Class altaingredientes
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents desc As System.Windows.Forms.TextBox
+    Friend WithEvents stock As System.Windows.Forms.TextBox
+    Friend WithEvents ps1 As System.Windows.Forms.TextBox
+    Friend WithEvents pc1 As System.Windows.Forms.TextBox
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
 End Class

@@ -517,8 +517,8 @@ Partial Public Class form1
     End Sub
 
     Private Sub NuevaFamiliaToolStripMenuItem_Click_1(sender As System.Object, e As System.EventArgs) Handles NuevaFamiliaToolStripMenuItem.Click
-
-
+        altafamilia.cod.Text = ultfam()
+        altafamilia.ShowDialog()
     End Sub
 
     Private Sub ListadoDeFamiliasToolStripMenuItem_Click_1(sender As System.Object, e As System.EventArgs)

@@ -16,6 +16,7 @@ Partial Class mod_Art_cod_bar
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.Button1 = New System.Windows.Forms.Button()
         Me.c1 = New System.Windows.Forms.TextBox()
         Me.c2 = New System.Windows.Forms.TextBox()
         Me.c3 = New System.Windows.Forms.TextBox()
@@ -589,7 +590,12 @@ Partial Class mod_Art_cod_bar
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.tps2, Me.tps3, Me.tps4, Me.tps5, Me.tps6, Me.tps7})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.tps8, Me.tps9, Me.Unidades})
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(790, 700)
+        Me.Button1.Location = New System.Drawing.Point(10, 670)
+        Me.Button1.Size = New System.Drawing.Size(150, 26)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Text = "Guardar"
+        Me.Controls.Add(Me.Button1)
+        Me.ClientSize = New System.Drawing.Size(790, 706)
         Me.Name = "mod_Art_cod_bar"
         Me.Text = "mod_Art_cod_bar"
         Me.ResumeLayout(False)
@@ -731,4 +737,5 @@ Partial Class mod_Art_cod_bar
     Friend WithEvents tps8 As System.Windows.Forms.TextBox
     Friend WithEvents tps9 As System.Windows.Forms.TextBox
     Friend WithEvents Unidades As System.Windows.Forms.RadioButton
+    Friend WithEvents Button1 As System.Windows.Forms.Button
 End Class
