@@ -132,6 +132,8 @@ Public Class Reservas_maquinas
     End Sub
 
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
+        ' Mono clears the selection on SelectedItem = 0 (the resets below), where .NET left it.
+        If ComboBox2.SelectedIndex < 0 Then Exit Sub
 
         Dim letra_un As String
         Dim i As Integer

@@ -19,6 +19,7 @@ Public Class busqu_cli
                 Reservas_maquinas.id_usu.Text = .Cells("id").Value
                 Reservas_maquinas.usu.Text = .Cells("nombre").Value
                 Reservas_maquinas.apell_usu.Text = .Cells("apellidos").Value
+                Reservas_maquinas.n_sanc.Text = form1.sanciones_usuario(.Cells("id").Value)
             End With
         End If
         Me.Hide()

@@ -55,6 +55,7 @@ Partial Public Class form1
         SERV = server.Text
         port_bd.Text = My.Settings.port_servidor_principal
         usu_bd.Text = My.Settings.usuario_principal
+        opciones.max_sanciones.Text = My.Settings.maximas_sanciones
         ' Most of these settings are strings where only "1" counts as on. Usar_calendario is
         ' compared as a Boolean instead.
         If My.Settings.con_hex_alta = "1" Then

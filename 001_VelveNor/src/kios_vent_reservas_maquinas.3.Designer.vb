@@ -514,6 +514,7 @@ Partial Class kios_vent_reservas_maquinas
         '
         'Timer1
         '
+        Me.Timer1.Enabled = True
         Me.Timer1.Interval = 30000
         '
         'Panel1

@@ -1,4 +1,4 @@
-' What every VelveNor test stands on: the program's own default instances (My.Forms), started as
+﻿' What every VelveNor test stands on: the program's own default instances (My.Forms), started as
 ' iniciar_todo_termi goes on past the licence check (from "ir:"), on the test database BS_PRO2
 ' that build-and-test.sh loads fresh from 001_VelveNor/sql/BS_PRO2.sql before the tests.
 Friend Module Programa
@@ -54,18 +54,30 @@ Friend Module Programa
     ''' if still open. Returns the text of each such window: its title and its controls' texts.</summary>
     Public Function Responder(ByVal accion As Action, Optional ByVal respuesta As Action(Of Form) = Nothing) As List(Of String)
         Dim vistos As New List(Of String)
+        Responder(accion, respuesta, vistos, New HashSet(Of Form))
+        Return vistos
+    End Function
+
+    ' A window opened from inside respuesta (a nested modal loop) is answered by the same respuesta
+    ' through a new timer: the running one does not tick again until respuesta returns.
+    Private Sub Responder(ByVal accion As Action, ByVal respuesta As Action(Of Form), ByVal vistos As List(Of String), ByVal enCurso As HashSet(Of Form))
         Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal AndAlso f.Visible Then
-                                       t.Stop()
-                                       Dim oMsg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                       vistos.Add(f.Text & ": " & If(oMsg IsNot Nothing, oMsg.GetValue(f) & " ", "") & Textos(f))
-                                       If respuesta IsNot Nothing Then respuesta(f)
-                                       If f.Visible Then f.Close()
-                                       t.Start()
-                                   End If
+                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso Not enCurso.Contains(x))
+                               If f Is Nothing Then Exit Sub
+                               t.Stop()
+                               enCurso.Add(f)
+                               Dim oMsg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                               vistos.Add(f.Text & ": " & If(oMsg IsNot Nothing, oMsg.GetValue(f) & " ", "") & Textos(f))
+                               If respuesta IsNot Nothing Then Responder(Sub() respuesta(f), respuesta, vistos, enCurso)
+                               If f.Visible Then f.Close()
+                               ' Mono leaves a dialog that had a dialog of its own disabled, and Close passes it by.
+                               If f.Visible Then f.Hide()
+                               enCurso.Remove(f)
+                               For Each o As Form In enCurso
+                                   o.Enabled = True
                                Next
+                               t.Start()
                            End Sub
         t.Start()
         Try
@@ -74,8 +86,7 @@ Friend Module Programa
             t.Stop()
             t.Dispose()
         End Try
-        Return vistos
-    End Function
+    End Sub
 
     Private Function Textos(ByVal c As Control) As String
         Return String.Join(" ", c.Controls.Cast(Of Control).Select(Function(h) (h.Text & " " & Textos(h)).Trim()).Where(Function(s) s <> ""))
