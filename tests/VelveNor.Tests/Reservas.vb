@@ -133,4 +133,27 @@ Public Class ReservasYKiosko
         Assert.Equal("Lucia Prueba", k.u1.Text)
         Assert.Equal(tipo, k.idtm1.Text)
     End Sub
+
+    <Fact>
+    Public Sub V17_HuecoDeMaquinaLlenoNoSeReservaDosVeces()
+        F1()
+        Formularios.opciones.max_sanciones.Text = "3"
+        Dim tipo As String = Maquina("Bici", "1")
+        Socio("Elena")
+        Socio("Jaime")
+        ReservarMaquina(tipo, "Elena", "2300", "1")
+        Assert.Contains("Pruebe con otra hora", ReservarMaquina(tipo, "Jaime", "2310", "1"))
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM reservas_maquinas WHERE Tipo_maquina = @p0", tipo)))
+    End Sub
+
+    <Fact>
+    Public Sub V17_SocioConMasSancionesQueElMaximoNoReserva()
+        F1()
+        Formularios.opciones.max_sanciones.Text = "1"
+        Dim tipo As String = Maquina("Eliptica", "5")
+        Dim id As String = Socio("Sancho")
+        Sql("INSERT INTO sanciones (id_usuario, id_reserva, fecha) VALUES (@p0, 'x1', CURDATE()), (@p0, 'x2', CURDATE())", id)
+        Assert.Contains("sobrepaso las sanciones", ReservarMaquina(tipo, "Sancho", "2200", "1"))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM reservas_maquinas WHERE cod_cliente = @p0", id)))
+    End Sub
 End Class
