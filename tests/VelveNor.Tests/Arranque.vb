@@ -95,27 +95,33 @@ Public Class Arranque
         f.MenuStrip1.Enabled = True
         f.usuariosCamarerosToolStripMenuItem.Enabled = True
         Dim v As Vendedores = Formularios.Vendedores
-        Responder(Sub() f.usuariosCamarerosToolStripMenuItem.PerformClick(), Sub(dlg)
-                                                                                  Responder(Sub() v.Button2.PerformClick(), Sub(alta)
-                                                                                                                               With Formularios.altacama
-                                                                                                                                   .nombrealta.Text = "Pepe"
-                                                                                                                                   .apellidosalta.Text = "Gil"
-                                                                                                                                   .usuario.Text = "pepe"
-                                                                                                                                   .pw1.Text = "1234"
-                                                                                                                                   .pw2.Text = "1234"
-                                                                                                                                   .CheckBox1.Checked = True
-                                                                                                                                   .v_conf.Checked = True
-                                                                                                                                   .Button1.PerformClick()
-                                                                                                                                   .Button2.PerformClick()
-                                                                                                                               End With
-                                                                                                                           End Sub)
-                                                                                  Dim fila As Integer = v.DataGrid4.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nombre").Value) = "Pepe").Index
-                                                                                  Responder(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.DataGrid4, {New DataGridViewCellEventArgs(0, fila)}),
-                                                                                            Sub(edita)
-                                                                                                Formularios.listcama.nombre.Text = "José"
-                                                                                                Responder(Sub() Formularios.listcama.guar.PerformClick())
-                                                                                            End Sub)
-                                                                              End Sub)
+        Dim msg As New List(Of String)
+        Assert.Single(Responder(Sub() f.usuariosCamarerosToolStripMenuItem.PerformClick()))
+        v.Show()
+        Try
+            Responder(Sub() v.Button2.PerformClick(), Sub(alta)
+                                                          With Formularios.altacama
+                                                              .nombrealta.Text = "Pepe"
+                                                              .apellidosalta.Text = "Gil"
+                                                              .usuario.Text = "pepe"
+                                                              .pw1.Text = "1234"
+                                                              .pw2.Text = "1234"
+                                                              .CheckBox1.Checked = True
+                                                              .v_conf.Checked = True
+                                                              msg = Responder(Sub() .Button1.PerformClick())
+                                                              .Button2.PerformClick()
+                                                          End With
+                                                      End Sub)
+            Dim fila As Integer = v.DataGrid4.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nombre").Value) = "Pepe").Index
+            Responder(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.DataGrid4, {New DataGridViewCellEventArgs(0, fila)}),
+                      Sub(edita)
+                          Formularios.listcama.nombre.Text = "José"
+                          Responder(Sub() Formularios.listcama.guar.PerformClick())
+                      End Sub)
+        Finally
+            v.Hide()
+        End Try
+        Assert.Empty(msg)
         Assert.Equal("José", CStr(Valor("SELECT nombre FROM camareros WHERE usuario = 'pepe'")))
         Assert.Equal("1234", CStr(Valor("SELECT password FROM camareros WHERE usuario = 'pepe'")))
         Assert.Equal(1, CInt(Valor("SELECT configuracion FROM camareros WHERE usuario = 'pepe'")))
