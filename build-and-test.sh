@@ -10,6 +10,8 @@ bash 001_VelveNor/sql/setup-db.sh
 mariadb -e "DROP DATABASE IF EXISTS BS_PRO2" && mariadb < 001_VelveNor/sql/BS_PRO2.sql
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 export MONO_IOMAP=all
+# The tests keep My.Settings (user.config) in a folder of their own, fresh for each run.
+export XDG_DATA_HOME=$(mktemp -d)
 rm -f /tmp/velvenor-tests.log
 for t in KSearch VelveNor; do
   (cd tests/$t.Tests/bin/Debug/net48 && xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
