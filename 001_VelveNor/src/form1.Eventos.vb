@@ -14,6 +14,7 @@ Partial Public Class form1
     End Sub
 
     Private Sub TerminalBiometricoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TerminalBiometricoToolStripMenuItem.Click
+        showgridterminales()
         confiterminal.ShowDialog()
     End Sub
 

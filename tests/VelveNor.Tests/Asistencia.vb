@@ -6,6 +6,7 @@ Public Class Asistencia
         Sql("DELETE FROM camareros WHERE usuario = 'g4'")
         Sql("INSERT INTO camareros(usuario, nombre, apellidos, activo, encargado, gestion, password, filename, usuarios, configuracion, vendedores, departamentos, fichajes, incidencias, accesos, horarios, codigos, familias, ofertas, reservas, ventas, locales, configuracion_tpv) VALUES('g4', 'G', 'Cuatro', '1', '1', '1', '', '', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)")
         F1().MenuStrip1.Enabled = True ' as the end of the start leaves it (form1.7.vb:404)
+        If F1().KBIOMAXctl1 Is Nothing Then F1().KBIOMAXctl1 = New KNet.BioNet ' as the start makes it (form1.7.vb:28)
         F1().identificacion_usuario("g4")
         For Each t As String In {"fichajes", "incidencias", "accesos", "eventos_especiales", "monitorizacion", "monitorizacion_ent"}
             Sql("DELETE FROM " & t & " WHERE codusuario = 901")
@@ -200,5 +201,73 @@ Public Class Asistencia
                       n = Filas(f.DataGrid4)
                   End Sub)
         Assert.Equal(1, n)
+    End Sub
+
+    <Fact>
+    Public Sub V7_AltaYModificacionDeTerminal()
+        Empleado()
+        Sql("UPDATE confiterminales SET descripcion = '', ip = '', mac = '', tipo = '', puerto = '', RSSI = '', ID_T_web_lin = '', tarjmaspass = ''")
+        Dim cargado As String = ""
+        Responder(Sub() F1().TerminalBiometricoToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim f As confiterminal = Formularios.confiterminal
+                      f.coddepartamento.Text = ""
+                      f.descdepartamento.Text = "Puerta principal"
+                      f.TextBox1.Text = "127.0.0.1"
+                      f.puerto.Text = "1001"
+                      f.ComboBox1.SelectedIndex = 0
+                      f.Button3.PerformClick()
+                      ' A click on the first terminal of the list loads it for editing.
+                      GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DataGrid2, {New DataGridViewCellEventArgs(0, 0)})
+                      cargado = f.coddepartamenton.Text & " " & f.TextBox2.Text
+                      f.descdepartamenton.Text = "Puerta norte"
+                      f.puerto_m.Text = "1002"
+                      f.guardep.PerformClick()
+                  End Sub)
+        Assert.Equal("1 127.0.0.1", cargado)
+        Assert.Equal("Puerta norte 127.0.0.1 1002", Valor("SELECT CONCAT(descripcion, ' ', ip, ' ', puerto) FROM confiterminales WHERE id = 1"))
+    End Sub
+
+    <Fact>
+    Public Sub V7_TipoDeTerminalSeGuarda()
+        Empleado()
+        Responder(Sub() F1().TerminalBiometricoToolStripMenuItem.PerformClick(),
+                  Sub(dlg) Responder(Sub() Formularios.confiterminal.Button1.PerformClick(),
+                                     Sub(d2)
+                                         Formularios.tipo_term.ComboBox3.SelectedIndex = 1
+                                         Responder(Sub() Formularios.tipo_term.Button1.PerformClick())
+                                     End Sub))
+        Assert.Equal("1", Valor("SELECT valor FROM configuracion WHERE id = 29"))
+    End Sub
+
+    <Fact>
+    Public Sub V7_ParametrosDePuertasSeLeenYSeGuardan()
+        Empleado()
+        Sql("UPDATE configuracion SET valor = '7' WHERE id = 5")
+        Sql("UPDATE configuracion SET valor = '3' WHERE id = 23")
+        Dim leido As String = ""
+        Responder(Sub() F1().ParametrosToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim f As parametros = Formularios.parametros
+                      leido = f.TextBox1.Text
+                      f.TextBox2.Text = "9"
+                      Responder(Sub() f.Button1.PerformClick())
+                  End Sub)
+        Formularios.parametros.Dispose() ' else Mono's finalizer fails on it when the tests end
+        Assert.Equal("7", leido)
+        Assert.Equal("7|9", Valor("SELECT CONCAT((SELECT valor FROM configuracion WHERE id = 5), '|', (SELECT valor FROM configuracion WHERE id = 23))"))
+    End Sub
+
+    <Fact>
+    Public Sub V7_MensajeAlTerminal()
+        F1()
+        Dim ruta As String = "c:\infobspr2\Mensaje.txt"
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(ruta)) ' the program's data folder
+        Responder(Sub() F1().EnviarMensajeAlTerminalToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      dlg.Controls.OfType(Of TextBox).First().Text = "Cerrado a las 20h"
+                      dlg.AcceptButton.PerformClick()
+                  End Sub)
+        Assert.Equal("Cerrado a las 20h", IO.File.ReadAllText(ruta))
     End Sub
 End Class
