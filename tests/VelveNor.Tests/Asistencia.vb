@@ -270,4 +270,34 @@ Public Class Asistencia
                   End Sub)
         Assert.Equal("Cerrado a las 20h", IO.File.ReadAllText(ruta))
     End Sub
+
+    ' Late exit: an employee still in (df "d") past the end of today's shift plus the tolerance
+    ' goes to the monitoring list the program's Timer26 rebuilds; one whose shift ends later doesn't.
+    <Fact>
+    Public Sub V10_SalidaTardiaSeDetectaPasadaLaTolerancia()
+        Empleado()
+        Sql("UPDATE usuarios SET df = 'd', horario = 901 WHERE id = 901")
+        Sql("DELETE FROM horarios WHERE id IN (901, 902)")
+        Dim dias As String() = {"l", "m", "x", "j", "v", "s", "d"}
+        Dim cols As String = String.Join(", ", dias.Select(Function(d) d & "he1, " & d & "hs1, " & d & "he2, " & d & "hs2, " & d & "l"))
+        Dim turno As String = String.Join(", ", dias.Select(Function(d) "'00:00', @p0, '00:00', '00:00', '1'"))
+        Sql("INSERT INTO horarios(id, " & cols & ") VALUES(901, " & turno & ")", "00:01")
+        Sql("INSERT INTO horarios(id, " & cols & ") VALUES(902, " & turno & ")", "23:59")
+        Sql("INSERT INTO usuarios(id, nombre, apellidos, horario, activo, df) VALUES(902, 'Luis', 'Gil', 902, 1, 'd') ON DUPLICATE KEY UPDATE horario = 902, df = 'd'")
+        Dim cultura = Thread.CurrentThread.CurrentCulture
+        Dim calendario As Boolean = VelveNor.My.MySettings.Default.Usar_calendario
+        Try
+            Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+            VelveNor.My.MySettings.Default.Usar_calendario = False
+            Formularios.Configuracion.TextBox1.Text = "0"
+            Formularios.Configuracion.TextBox5.Text = "-1"
+            Formularios.Configuracion.TextBox6.Text = "-1"
+            F1().monitorizar_salidas()
+        Finally
+            Thread.CurrentThread.CurrentCulture = cultura
+            VelveNor.My.MySettings.Default.Usar_calendario = calendario
+            Sql("DELETE FROM usuarios WHERE id = 902")
+        End Try
+        Assert.Equal("901", String.Join(",", Valor("SELECT GROUP_CONCAT(codusuario) FROM monitorizacion")))
+    End Sub
 End Class
