@@ -1,9 +1,9 @@
-' V16 room bookings, V17 machines and their bookings, V18 courses and passes, V25 kiosk.
+﻿' V16 room bookings, V17 machines and their bookings, V18 courses and passes, V25 kiosk.
 Public Class ReservasYKiosko
 
     ' A member the booking tests choose; returns the id.
     Private Function Socio(ByVal nombre As String) As String
-        Sql("INSERT INTO usuarios (nombre, apellidos, activo) VALUES (@p0, 'Prueba', 1)", nombre)
+        Sql("INSERT INTO usuarios (nombre, apellidos, activo, fechaalta, fecha_limite, departamento, seccion, horario) VALUES (@p0, 'Prueba', 1, CURDATE(), CURDATE(), '0', '0', '0')", nombre)
         Return Valor("SELECT MAX(id) FROM usuarios").ToString
     End Function
 
@@ -155,5 +155,81 @@ Public Class ReservasYKiosko
         Sql("INSERT INTO sanciones (id_usuario, id_reserva, fecha) VALUES (@p0, 'x1', CURDATE()), (@p0, 'x2', CURDATE())", id)
         Assert.Contains("sobrepaso las sanciones", ReservarMaquina(tipo, "Sancho", "2200", "1"))
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM reservas_maquinas WHERE cod_cliente = @p0", id)))
+    End Sub
+    ' Course type made through its menu (tipos_de_cursos); returns its id.
+    Private Function TipoCurso(ByVal desc As String, ByVal precio As String, ByVal dias As String) As String
+        Responder(Sub() F1.NuevoCursosToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If TypeOf d Is tipos_de_cursos Then
+                          Dim t As tipos_de_cursos = d
+                          t.descripcion.Text = desc
+                          t.precio.Text = precio
+                          t.dias.Text = dias
+                          t.Button1.PerformClick()
+                      End If
+                  End Sub)
+        Return Valor("SELECT id FROM tipos_de_cursos WHERE descripcion = @p0", desc).ToString
+    End Function
+
+    ' Member id enrolled in course type tipo from the member's card (usuarios > Modificar > listusu
+    ' Button1 > Apuntar_usuario_acurso); the ticket closes when the dialog does. Amounts are
+    ' written with a decimal comma (poner_ceros_importes), as on the Spanish desks it runs on.
+    Private Sub Apuntar(ByVal id As String, ByVal tipo As String)
+        Dim cultura = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            Responder(Sub() F1.AltaUsuariosToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If TypeOf d Is usuarios Then
+                          CType(d, usuarios).a_modificar = id
+                          CType(d, usuarios).Button2.PerformClick()
+                      ElseIf TypeOf d Is listusu Then
+                          Dim l As listusu = d
+                          Dim fin As Date = Now.AddSeconds(10)
+                          While l.Timer1.Enabled AndAlso Now < fin
+                              Application.DoEvents()
+                          End While
+                          l.Button1.PerformClick()
+                      ElseIf TypeOf d Is Apuntar_usuario_acurso Then
+                          Dim a As Apuntar_usuario_acurso = d
+                          a.CURSO.SelectedIndex = a.CURSO.FindString(tipo & " ")
+                          a.Button1.PerformClick()
+                      End If
+                  End Sub)
+        Finally
+            Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V18_SocioSeApuntaACursoYSeCobraEnUnTicket()
+        F1()
+        VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja = "0"
+        Dim tipo As String = TipoCurso("Pilates", "35", "30")
+        Dim id As String = Socio("Ines")
+        Apuntar(id, tipo)
+        Assert.Equal(35.0, CDbl(Valor("SELECT precio_curso FROM cursos WHERE id_usuario = @p0 AND id_Curso = @p1", id, tipo)))
+        Assert.Equal(35.0, CDbl(Valor("SELECT t.importe_total FROM tickets t JOIN l_tickets l ON l.N_ticket = t.N_ticket WHERE t.cliente = @p0 AND l.cod_art = @p1", id, "Curso_" & tipo)))
+        Dim li As Listado_de_Cursos_Abonos = Formularios.Listado_de_Cursos_Abonos
+        Responder(Sub() F1.ListadoDeCursosAbonosToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If TypeOf d Is Listado_de_Cursos_Abonos Then li.Button1.PerformClick()
+                  End Sub)
+        Assert.Contains(li.DataGrid4.Rows.Cast(Of DataGridViewRow), Function(r) r.Cells("id_usuario").Value & "" = id)
+    End Sub
+
+    <Fact>
+    Public Sub V18_CursoDuraSusDiasYAlargaLaBajaDelSocioSinAcortarla()
+        F1()
+        VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja = "1"
+        Dim tipo As String = TipoCurso("Spinning", "20", "10")
+        Dim corto As String = Socio("Olga")
+        Dim largo As String = Socio("Raul")
+        Sql("UPDATE usuarios SET fecha_limite = CURDATE() + INTERVAL 1 YEAR WHERE id = @p0", largo)
+        Apuntar(corto, tipo)
+        Apuntar(largo, tipo)
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM cursos WHERE id_usuario = @p0 AND Fecha_desde = CURDATE() AND FECHA_HASTA = CURDATE() + INTERVAL 10 DAY", corto)))
+        Assert.Equal(Today.AddDays(10), CDate(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", corto)))
+        Assert.Equal(Today.AddYears(1), CDate(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", largo)))
     End Sub
 End Class
