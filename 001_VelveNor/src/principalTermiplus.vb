@@ -47,7 +47,7 @@ Public Class principalTermiplus
          Try
             ' The schema name comes from the bd label on this form, so that label must hold it
             ' before this runs.
-            server2 = "server=" & form1.server2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & bd.Text
+            server2 = "server=" & form1.server2.Text & ";port=" & form1.port_bd2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & bd.Text
 
             ' Two connections to the backup are needed because the tickets_temp reader stays open
             ' on dbCon4 while each ticket's lines are read on dbCon5. A MySQL connection can only
@@ -88,7 +88,8 @@ Public Class principalTermiplus
          form1.gestion_de_error(myerror.Message.ToString)
       End Try
 
-      Dim numero_mio As String
+      Dim numero_mio As String = form1.ultticket()
+      numero = form1.ultsesion()
 
       While reader.Read
 

@@ -232,4 +232,177 @@ Public Class ReservasYKiosko
         Assert.Equal(Today.AddDays(10), CDate(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", corto)))
         Assert.Equal(Today.AddYears(1), CDate(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", largo)))
     End Sub
+    ' Waits (running the program's timers) until hecho holds or 10 s pass.
+    Private Function Esperar(ByVal hecho As Func(Of Boolean)) As Boolean
+        Dim fin As Date = Now.AddSeconds(10)
+        While Not hecho() AndAlso Now < fin
+            Application.DoEvents()
+        End While
+        Return hecho()
+    End Function
+
+    ' The kiosk from its home screen: identification by code and password; true if the member's data show.
+    Private Function EntrarEnKiosko(ByVal id As String, ByVal pass As String) As Boolean
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name.ToLower.StartsWith("kiosko_") Then f.Hide()
+        Next
+        Formularios.Kiosko_inicio.Show()
+        Formularios.Kiosko_inicio.Button1.PerformClick()
+        Dim k As Kiosko_identificacion = Formularios.Kiosko_identificacion
+        k.ID.Text = id
+        k.password.Text = pass
+        k.Button1.PerformClick()
+        Return Formularios.kiosko_datos_de_usuario.Visible
+    End Function
+
+    ' A member with a kiosk password pays course type tipo: the payment page opens; returns the operation.
+    Private Function PagarCuota(ByVal nombre As String, ByVal tipo As String) As String
+        Dim id As String = Socio(nombre)
+        Sql("UPDATE usuarios SET password = '1234' WHERE id = @p0", id)
+        Assert.True(EntrarEnKiosko(id, "1234"), "entrar")
+        Formularios.kiosko_datos_de_usuario.Button2.PerformClick()
+        Dim c As Kiosko_pagar_Cuota = Formularios.Kiosko_pagar_Cuota
+        Assert.True(c.Visible, "cuotas")
+        c.ListBox1.SelectedIndex = c.ListBox1.FindString(tipo & " ")
+        c.Button3.PerformClick()
+        Assert.True(Formularios.Kiosko_Navegador.Visible, "pasarela")
+        Return Formularios.Kiosko_Navegador.NOP.Text
+    End Function
+
+    <Fact>
+    Public Sub V25_CuotaPagadaEnLaPasarelaTerminaEnOperacionRealizada()
+        F1()
+        Dim tipo As String = TipoCurso("Yoga", "12", "30")
+        Dim op As String = PagarCuota("Kira", tipo)
+        Assert.Equal("Kira", Valor("SELECT nombre_cliente FROM Cursos_a_pagar_por_webs WHERE id = @p0 AND id_curso = @p1 AND pagado = 0", op, tipo))
+        ' The payment page stand-in never pays: the kiosk keeps waiting.
+        Dim fin As Date = Now.AddSeconds(3)
+        While Now < fin
+            Application.DoEvents()
+        End While
+        Assert.True(Formularios.Kiosko_Navegador.Visible)
+        Assert.False(Formularios.Kiosko_operacion_realizada.Visible)
+        ' As the real payment page does once paid.
+        Sql("UPDATE Cursos_a_pagar_por_webs SET pagado = 1 WHERE id = @p0", op)
+        Assert.True(Esperar(Function() Formularios.Kiosko_operacion_realizada.Visible), "pagado")
+        Assert.False(Formularios.Kiosko_Navegador.Visible)
+        Formularios.Kiosko_operacion_realizada.Button1.PerformClick()
+        Assert.True(Formularios.Kiosko_inicio.Visible, "inicio")
+        Formularios.Kiosko_inicio.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub V25_PagoCanceladoQuedaSinPagar()
+        F1()
+        Dim tipo As String = TipoCurso("Zumba", "15", "30")
+        Dim op As String = PagarCuota("Luz", tipo)
+        Formularios.Kiosko_Navegador.Button1.PerformClick()
+        Assert.True(Formularios.Kiosko_operacion_cancelada.Visible)
+        Assert.False(Formularios.Kiosko_Navegador.Timer2.Enabled)
+        Assert.Equal(0, CInt(Valor("SELECT pagado FROM Cursos_a_pagar_por_webs WHERE id = @p0", op)))
+        Formularios.Kiosko_operacion_cancelada.Button3.PerformClick()
+        Assert.True(Formularios.Kiosko_identificacion.Visible)
+        Formularios.Kiosko_identificacion.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub V25_KioskoRechazaPasswordErroneo()
+        F1()
+        Dim id As String = Socio("Mar")
+        Sql("UPDATE usuarios SET password = '1234' WHERE id = @p0", id)
+        Assert.False(EntrarEnKiosko(id, "9999"))
+        Assert.Equal("Usuario o password incorrecto", Formularios.Kiosko_identificacion.resp.Text)
+        Assert.False(EntrarEnKiosko("99999", ""))
+        Formularios.Kiosko_identificacion.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub V25_ReservaDeMaquinaEnElKiosko()
+        F1()
+        Formularios.opciones.max_sanciones.Text = "3"
+        Dim tipo As String = Maquina("Step", "1")
+        Dim id As String = Socio("Nuria")
+        Sql("UPDATE usuarios SET password = '1234' WHERE id = @p0", id)
+        Assert.True(EntrarEnKiosko(id, "1234"))
+        Formularios.kiosko_datos_de_usuario.Button5.PerformClick()
+        Dim r As kiosko_reserva_maquina = Formularios.kiosko_reserva_maquina
+        Assert.True(r.Visible)
+        r.Label2.Text = "0"
+        r.ListBox1.SelectedIndex = r.ListBox1.FindString(tipo & " ")
+        r.ListBox2.SelectedIndex = 0
+        r.Button1.PerformClick()
+        Assert.True(Formularios.Kiosko_operacion_realizada.Visible, r.aviso.Text)
+        Assert.Equal("Nuria", Valor("SELECT nombre_cliente FROM reservas_maquinas WHERE cod_cliente = @p0 AND Tipo_maquina = @p1 AND fecha = CURDATE()", id, tipo))
+        Formularios.Kiosko_operacion_realizada.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub V25_CodigoTemporalCompradoEnElKiosko()
+        F1()
+        Sql("INSERT INTO Tipos_Codigos_de_Acceso_Temporales (descripcion, precio, tipo_limite, valor_limite, puerta) VALUES ('Dia', 5, 'Dias', '1', '1')")
+        Dim tipo As String = Valor("SELECT MAX(id) FROM Tipos_Codigos_de_Acceso_Temporales").ToString
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name.ToLower.StartsWith("kiosko_") Then f.Hide()
+        Next
+        Formularios.Kiosko_inicio.Show()
+        Formularios.Kiosko_inicio.Button2.PerformClick()
+        Dim c As Kiosko_Comprar_Codigo_Acceso_Temporal = Formularios.Kiosko_Comprar_Codigo_Acceso_Temporal
+        Assert.True(c.Visible)
+        Dim cultura = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            c.ListBox1.SelectedIndex = c.ListBox1.FindString(tipo & " ")
+            c.Button4.PerformClick()
+        Finally
+            Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Dim op As String = Formularios.Kiosko_Navegador.NOP.Text
+        Assert.Equal(c.el_codigo, Valor("SELECT codigo FROM Codigos_de_Acceso_Temporales_a_pagar_por_webs WHERE id = @p0 AND pagado = 0", op))
+        ' The payment page gets the operation and the amount in cents; a paid pass would print its
+        ' code ticket, which needs a printer this host lacks, so the buyer cancels here.
+        Assert.Contains("IDOperacion=" & op & "&importeOperacion=500&tipo=codigo", Formularios.Kiosko_Navegador.WebBrowser1.Url)
+        Assert.True(Formularios.Kiosko_Navegador.Timer2.Enabled)
+        Formularios.Kiosko_Navegador.Button1.PerformClick()
+        Assert.True(Formularios.Kiosko_operacion_cancelada.Visible)
+        Formularios.Kiosko_operacion_cancelada.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub V25_IdentificacionPorHuellaEnElKiosko()
+        F1()
+        Dim id As String = Socio("Pilar")
+        Dim plantilla As String = String.Concat(Enumerable.Repeat("A1B2C3D4E5F60789", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(plantilla, CInt(id))
+        Try
+            EntrarEnKiosko("", "")
+            Formularios.Kiosko_identificacion.Button2.PerformClick()
+            Assert.True(Formularios.Kiosko_identificacion_huella.Visible)
+            ' The finger laid on the USB reader (the fingerprint SDK stand-in's reader file).
+            IO.File.WriteAllText(IO.Path.Combine(IO.Path.GetTempPath(), "NBioBSP.finger"), plantilla)
+            Formularios.Kiosko_identificacion_huella.Button1.PerformClick()
+            Assert.True(Formularios.kiosko_datos_de_usuario.Visible)
+            Assert.Equal("Pilar", Formularios.kiosko_datos_de_usuario.Nombre.Text)
+            Formularios.kiosko_datos_de_usuario.Hide()
+        Finally
+            NSDK.NSDK_DelUser(CInt(id))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V25_TicketsDelTerminalSinConexionPasanAlServidor()
+        Dim f As form1 = F1()
+        Sql("INSERT INTO tickets_temp (n_Ticket, fecha, local, tpv, cliente, f_pago, hora, importe_total, tipo) VALUES ('7', CURDATE(), '1', '1', '5', 'Contado', '10:00:00', 9.5, 'Venta')")
+        Sql("INSERT INTO l_tickets_temp (N_ticket, fecha, cod_Art, desc_Art, num_art, hora, precio_sIva, total_importe) VALUES ('7', CURDATE(), '3', 'Agua', '1', '10:00:00', 9.5, 9.5)")
+        Dim siguiente As String = f.ultticket()
+        Dim p As principalTermiplus = Formularios.principalTermiplus
+        ' The terminal was on its local server ("2"); the main server answers again ("1").
+        f.server2.Text = "localhost" : f.port_bd2.Text = f.port_bd.Text : f.password2.Text = f.password.Text
+        p.bd.Text = "BS_PRO2"
+        p.conn.Text = "2"
+        p.conn.Text = "1"
+        Assert.Equal("Servidor Principal", p.serv_num.Text)
+        Assert.Equal(9.5, CDbl(Valor("SELECT importe_total FROM tickets WHERE n_ticket = @p0", siguiente)))
+        Assert.Equal("Agua", Valor("SELECT desc_Art FROM l_tickets WHERE N_ticket = @p0", siguiente))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM tickets_temp")))
+    End Sub
 End Class
