@@ -179,23 +179,20 @@ Public Class ReservasYKiosko
         Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
         Try
             Responder(Sub() F1.AltaUsuariosToolStripMenuItem.PerformClick(),
-                  Sub(d)
-                      If TypeOf d Is usuarios Then
-                          CType(d, usuarios).a_modificar = id
-                          CType(d, usuarios).Button2.PerformClick()
-                      ElseIf TypeOf d Is listusu Then
-                          Dim l As listusu = d
-                          Dim fin As Date = Now.AddSeconds(10)
-                          While l.Timer1.Enabled AndAlso Now < fin
-                              Application.DoEvents()
-                          End While
-                          l.Button1.PerformClick()
-                      ElseIf TypeOf d Is Apuntar_usuario_acurso Then
-                          Dim a As Apuntar_usuario_acurso = d
-                          a.CURSO.SelectedIndex = a.CURSO.FindString(tipo & " ")
-                          a.Button1.PerformClick()
-                      End If
-                  End Sub)
+                      Sub(d)
+                          If TypeOf d Is usuarios Then
+                              CType(d, usuarios).a_modificar = id
+                              CType(d, usuarios).Button2.PerformClick()
+                          ElseIf TypeOf d Is listusu Then
+                              Dim l As listusu = d
+                              Esperar(Function() Not l.Timer1.Enabled)
+                              l.Button1.PerformClick()
+                          ElseIf TypeOf d Is Apuntar_usuario_acurso Then
+                              Dim a As Apuntar_usuario_acurso = d
+                              a.CURSO.SelectedIndex = a.CURSO.FindString(tipo & " ")
+                              a.Button1.PerformClick()
+                          End If
+                      End Sub)
         Finally
             Thread.CurrentThread.CurrentCulture = cultura
         End Try
@@ -395,14 +392,35 @@ Public Class ReservasYKiosko
         Sql("INSERT INTO l_tickets_temp (N_ticket, fecha, cod_Art, desc_Art, num_art, hora, precio_sIva, total_importe) VALUES ('7', CURDATE(), '3', 'Agua', '1', '10:00:00', 9.5, 9.5)")
         Dim siguiente As String = f.ultticket()
         Dim p As principalTermiplus = Formularios.principalTermiplus
-        ' The terminal was on its local server ("2"); the main server answers again ("1").
+        ' A terminal install was on its local server ("2"); on reconnecting the main server answers ("1").
         f.server2.Text = "localhost" : f.port_bd2.Text = f.port_bd.Text : f.password2.Text = f.password.Text
-        p.bd.Text = "BS_PRO2"
         p.conn.Text = "2"
-        p.conn.Text = "1"
+        VelveNor.My.MySettings.Default.es_Term = True
+        Try
+            f.Conexion()
+        Finally
+            VelveNor.My.MySettings.Default.es_Term = False
+        End Try
         Assert.Equal("Servidor Principal", p.serv_num.Text)
         Assert.Equal(9.5, CDbl(Valor("SELECT importe_total FROM tickets WHERE n_ticket = @p0", siguiente)))
         Assert.Equal("Agua", Valor("SELECT desc_Art FROM l_tickets WHERE N_ticket = @p0", siguiente))
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM tickets_temp")))
+    End Sub
+
+    <Fact>
+    Public Sub V25_SocioCambiaSusDatosEnElKiosko()
+        F1()
+        Dim id As String = Socio("Sara")
+        Sql("UPDATE usuarios SET password = '1234' WHERE id = @p0", id)
+        Assert.True(EntrarEnKiosko(id, "1234"))
+        Dim d As kiosko_datos_de_usuario = Formularios.kiosko_datos_de_usuario
+        d.Telefono.Text = "600111222"
+        d.password2.Text = "5678"
+        Assert.Contains(Responder(Sub() d.Button1.PerformClick()), Function(v) v.Contains("no coinciden"))
+        d.password.Text = "5678"
+        d.Button1.PerformClick()
+        Assert.Equal("600111222", Valor("SELECT telefono FROM usuarios WHERE id = @p0", id))
+        Assert.Equal("5678", Valor("SELECT password FROM usuarios WHERE id = @p0", id))
+        d.Hide()
     End Sub
 End Class
