@@ -1,9 +1,9 @@
-' V16 room bookings, V17 machines and their bookings, V18 courses and passes, V25 kiosk.
+﻿' V16 room bookings, V17 machines and their bookings, V18 courses and passes, V25 kiosk.
 Public Class ReservasYKiosko
 
     ' A member the booking tests choose; returns the id.
     Private Function Socio(ByVal nombre As String) As String
-        Sql("INSERT INTO usuarios (nombre, apellidos, activo) VALUES (@p0, 'Prueba', 1)", nombre)
+        Sql("INSERT INTO usuarios (nombre, apellidos, activo, fechaalta, fecha_limite, departamento, seccion, horario) VALUES (@p0, 'Prueba', 1, CURDATE(), CURDATE(), '0', '0', '0')", nombre)
         Return Valor("SELECT MAX(id) FROM usuarios").ToString
     End Function
 
@@ -155,5 +155,272 @@ Public Class ReservasYKiosko
         Sql("INSERT INTO sanciones (id_usuario, id_reserva, fecha) VALUES (@p0, 'x1', CURDATE()), (@p0, 'x2', CURDATE())", id)
         Assert.Contains("sobrepaso las sanciones", ReservarMaquina(tipo, "Sancho", "2200", "1"))
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM reservas_maquinas WHERE cod_cliente = @p0", id)))
+    End Sub
+    ' Course type made through its menu (tipos_de_cursos); returns its id.
+    Private Function TipoCurso(ByVal desc As String, ByVal precio As String, ByVal dias As String) As String
+        Responder(Sub() F1.NuevoCursosToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If TypeOf d Is tipos_de_cursos Then
+                          Dim t As tipos_de_cursos = d
+                          t.descripcion.Text = desc
+                          t.precio.Text = precio
+                          t.dias.Text = dias
+                          t.Button1.PerformClick()
+                      End If
+                  End Sub)
+        Return Valor("SELECT id FROM tipos_de_cursos WHERE descripcion = @p0", desc).ToString
+    End Function
+
+    ' Member id enrolled in course type tipo from the member's card (usuarios > Modificar > listusu
+    ' Button1 > Apuntar_usuario_acurso); the ticket closes when the dialog does. Amounts are
+    ' written with a decimal comma (poner_ceros_importes), as on the Spanish desks it runs on.
+    Private Sub Apuntar(ByVal id As String, ByVal tipo As String)
+        Dim cultura = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            Responder(Sub() F1.AltaUsuariosToolStripMenuItem.PerformClick(),
+                      Sub(d)
+                          If TypeOf d Is usuarios Then
+                              CType(d, usuarios).a_modificar = id
+                              CType(d, usuarios).Button2.PerformClick()
+                          ElseIf TypeOf d Is listusu Then
+                              Dim l As listusu = d
+                              Esperar(Function() Not l.Timer1.Enabled)
+                              l.Button1.PerformClick()
+                          ElseIf TypeOf d Is Apuntar_usuario_acurso Then
+                              Dim a As Apuntar_usuario_acurso = d
+                              a.CURSO.SelectedIndex = a.CURSO.FindString(tipo & " ")
+                              a.Button1.PerformClick()
+                          End If
+                      End Sub)
+        Finally
+            Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V18_SocioSeApuntaACursoYSeCobraEnUnTicket()
+        F1()
+        VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja = "0"
+        Dim tipo As String = TipoCurso("Pilates", "35", "30")
+        Dim id As String = Socio("Ines")
+        Apuntar(id, tipo)
+        Assert.Equal(35.0, CDbl(Valor("SELECT precio_curso FROM cursos WHERE id_usuario = @p0 AND id_Curso = @p1", id, tipo)))
+        Assert.Equal(35.0, CDbl(Valor("SELECT t.importe_total FROM tickets t JOIN l_tickets l ON l.N_ticket = t.N_ticket WHERE t.cliente = @p0 AND l.cod_art = @p1", id, "Curso_" & tipo)))
+        Dim li As Listado_de_Cursos_Abonos = Formularios.Listado_de_Cursos_Abonos
+        Responder(Sub() F1.ListadoDeCursosAbonosToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If TypeOf d Is Listado_de_Cursos_Abonos Then li.Button1.PerformClick()
+                  End Sub)
+        Assert.Contains(li.DataGrid4.Rows.Cast(Of DataGridViewRow), Function(r) r.Cells("id_usuario").Value & "" = id)
+    End Sub
+
+    <Fact>
+    Public Sub V18_CursoDuraSusDiasYAlargaLaBajaDelSocioSinAcortarla()
+        F1()
+        VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja = "1"
+        Dim tipo As String = TipoCurso("Spinning", "20", "10")
+        Dim corto As String = Socio("Olga")
+        Dim largo As String = Socio("Raul")
+        Sql("UPDATE usuarios SET fecha_limite = CURDATE() + INTERVAL 1 YEAR WHERE id = @p0", largo)
+        Apuntar(corto, tipo)
+        Apuntar(largo, tipo)
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM cursos WHERE id_usuario = @p0 AND Fecha_desde = CURDATE() AND FECHA_HASTA = CURDATE() + INTERVAL 10 DAY", corto)))
+        Assert.Equal(Today.AddDays(10), CDate(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", corto)))
+        Assert.Equal(Today.AddYears(1), CDate(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", largo)))
+    End Sub
+    ' Waits (running the program's timers) until hecho holds or 10 s pass.
+    Private Function Esperar(ByVal hecho As Func(Of Boolean)) As Boolean
+        Dim fin As Date = Now.AddSeconds(10)
+        While Not hecho() AndAlso Now < fin
+            Application.DoEvents()
+        End While
+        Return hecho()
+    End Function
+
+    ' The kiosk from its home screen: identification by code and password; true if the member's data show.
+    Private Function EntrarEnKiosko(ByVal id As String, ByVal pass As String) As Boolean
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name.ToLower.StartsWith("kiosko_") Then f.Hide()
+        Next
+        Formularios.Kiosko_inicio.Show()
+        Formularios.Kiosko_inicio.Button1.PerformClick()
+        Dim k As Kiosko_identificacion = Formularios.Kiosko_identificacion
+        k.ID.Text = id
+        k.password.Text = pass
+        k.Button1.PerformClick()
+        Return Formularios.kiosko_datos_de_usuario.Visible
+    End Function
+
+    ' A member with a kiosk password pays course type tipo: the payment page opens; returns the operation.
+    Private Function PagarCuota(ByVal nombre As String, ByVal tipo As String) As String
+        Dim id As String = Socio(nombre)
+        Sql("UPDATE usuarios SET password = '1234' WHERE id = @p0", id)
+        Assert.True(EntrarEnKiosko(id, "1234"), "entrar")
+        Formularios.kiosko_datos_de_usuario.Button2.PerformClick()
+        Dim c As Kiosko_pagar_Cuota = Formularios.Kiosko_pagar_Cuota
+        Assert.True(c.Visible, "cuotas")
+        c.ListBox1.SelectedIndex = c.ListBox1.FindString(tipo & " ")
+        c.Button3.PerformClick()
+        Assert.True(Formularios.Kiosko_Navegador.Visible, "pasarela")
+        Return Formularios.Kiosko_Navegador.NOP.Text
+    End Function
+
+    <Fact>
+    Public Sub V25_CuotaPagadaEnLaPasarelaTerminaEnOperacionRealizada()
+        F1()
+        Dim tipo As String = TipoCurso("Yoga", "12", "30")
+        Dim op As String = PagarCuota("Kira", tipo)
+        Assert.Equal("Kira", Valor("SELECT nombre_cliente FROM Cursos_a_pagar_por_webs WHERE id = @p0 AND id_curso = @p1 AND pagado = 0", op, tipo))
+        ' The payment page stand-in never pays: the kiosk keeps waiting.
+        Dim fin As Date = Now.AddSeconds(3)
+        While Now < fin
+            Application.DoEvents()
+        End While
+        Assert.True(Formularios.Kiosko_Navegador.Visible)
+        Assert.False(Formularios.Kiosko_operacion_realizada.Visible)
+        ' As the real payment page does once paid.
+        Sql("UPDATE Cursos_a_pagar_por_webs SET pagado = 1 WHERE id = @p0", op)
+        Assert.True(Esperar(Function() Formularios.Kiosko_operacion_realizada.Visible), "pagado")
+        Assert.False(Formularios.Kiosko_Navegador.Visible)
+        Formularios.Kiosko_operacion_realizada.Button1.PerformClick()
+        Assert.True(Formularios.Kiosko_inicio.Visible, "inicio")
+        Formularios.Kiosko_inicio.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub V25_PagoCanceladoQuedaSinPagar()
+        F1()
+        Dim tipo As String = TipoCurso("Zumba", "15", "30")
+        Dim op As String = PagarCuota("Luz", tipo)
+        Formularios.Kiosko_Navegador.Button1.PerformClick()
+        Assert.True(Formularios.Kiosko_operacion_cancelada.Visible)
+        Assert.False(Formularios.Kiosko_Navegador.Timer2.Enabled)
+        Assert.Equal(0, CInt(Valor("SELECT pagado FROM Cursos_a_pagar_por_webs WHERE id = @p0", op)))
+        Formularios.Kiosko_operacion_cancelada.Button3.PerformClick()
+        Assert.True(Formularios.Kiosko_identificacion.Visible)
+        Formularios.Kiosko_identificacion.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub V25_KioskoRechazaPasswordErroneo()
+        F1()
+        Dim id As String = Socio("Mar")
+        Sql("UPDATE usuarios SET password = '1234' WHERE id = @p0", id)
+        Assert.False(EntrarEnKiosko(id, "9999"))
+        Assert.Equal("Usuario o password incorrecto", Formularios.Kiosko_identificacion.resp.Text)
+        Assert.False(EntrarEnKiosko("99999", ""))
+        Formularios.Kiosko_identificacion.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub V25_ReservaDeMaquinaEnElKiosko()
+        F1()
+        Formularios.opciones.max_sanciones.Text = "3"
+        Dim tipo As String = Maquina("Step", "1")
+        Dim id As String = Socio("Nuria")
+        Sql("UPDATE usuarios SET password = '1234' WHERE id = @p0", id)
+        Assert.True(EntrarEnKiosko(id, "1234"))
+        Formularios.kiosko_datos_de_usuario.Button5.PerformClick()
+        Dim r As kiosko_reserva_maquina = Formularios.kiosko_reserva_maquina
+        Assert.True(r.Visible)
+        r.Label2.Text = "0"
+        r.ListBox1.SelectedIndex = r.ListBox1.FindString(tipo & " ")
+        r.ListBox2.SelectedIndex = 0
+        r.Button1.PerformClick()
+        Assert.True(Formularios.Kiosko_operacion_realizada.Visible, r.aviso.Text)
+        Assert.Equal("Nuria", Valor("SELECT nombre_cliente FROM reservas_maquinas WHERE cod_cliente = @p0 AND Tipo_maquina = @p1 AND fecha = CURDATE()", id, tipo))
+        Formularios.Kiosko_operacion_realizada.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub V25_CodigoTemporalCompradoEnElKiosko()
+        F1()
+        Sql("INSERT INTO Tipos_Codigos_de_Acceso_Temporales (descripcion, precio, tipo_limite, valor_limite, puerta) VALUES ('Dia', 5, 'Dias', '1', '1')")
+        Dim tipo As String = Valor("SELECT MAX(id) FROM Tipos_Codigos_de_Acceso_Temporales").ToString
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name.ToLower.StartsWith("kiosko_") Then f.Hide()
+        Next
+        Formularios.Kiosko_inicio.Show()
+        Formularios.Kiosko_inicio.Button2.PerformClick()
+        Dim c As Kiosko_Comprar_Codigo_Acceso_Temporal = Formularios.Kiosko_Comprar_Codigo_Acceso_Temporal
+        Assert.True(c.Visible)
+        Dim cultura = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            c.ListBox1.SelectedIndex = c.ListBox1.FindString(tipo & " ")
+            c.Button4.PerformClick()
+        Finally
+            Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Dim op As String = Formularios.Kiosko_Navegador.NOP.Text
+        Assert.Equal(c.el_codigo, Valor("SELECT codigo FROM Codigos_de_Acceso_Temporales_a_pagar_por_webs WHERE id = @p0 AND pagado = 0", op))
+        ' The payment page gets the operation and the amount in cents; a paid pass would print its
+        ' code ticket, which needs a printer this host lacks, so the buyer cancels here.
+        Assert.Contains("IDOperacion=" & op & "&importeOperacion=500&tipo=codigo", Formularios.Kiosko_Navegador.WebBrowser1.Url)
+        Assert.True(Formularios.Kiosko_Navegador.Timer2.Enabled)
+        Formularios.Kiosko_Navegador.Button1.PerformClick()
+        Assert.True(Formularios.Kiosko_operacion_cancelada.Visible)
+        Formularios.Kiosko_operacion_cancelada.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub V25_IdentificacionPorHuellaEnElKiosko()
+        F1()
+        Dim id As String = Socio("Pilar")
+        Dim plantilla As String = String.Concat(Enumerable.Repeat("A1B2C3D4E5F60789", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(plantilla, CInt(id))
+        Try
+            EntrarEnKiosko("", "")
+            Formularios.Kiosko_identificacion.Button2.PerformClick()
+            Assert.True(Formularios.Kiosko_identificacion_huella.Visible)
+            ' The finger laid on the USB reader (the fingerprint SDK stand-in's reader file).
+            IO.File.WriteAllText(IO.Path.Combine(IO.Path.GetTempPath(), "NBioBSP.finger"), plantilla)
+            Formularios.Kiosko_identificacion_huella.Button1.PerformClick()
+            Assert.True(Formularios.kiosko_datos_de_usuario.Visible)
+            Assert.Equal("Pilar", Formularios.kiosko_datos_de_usuario.Nombre.Text)
+            Formularios.kiosko_datos_de_usuario.Hide()
+        Finally
+            NSDK.NSDK_DelUser(CInt(id))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V25_TicketsDelTerminalSinConexionPasanAlServidor()
+        Dim f As form1 = F1()
+        Sql("INSERT INTO tickets_temp (n_Ticket, fecha, local, tpv, cliente, f_pago, hora, importe_total, tipo) VALUES ('7', CURDATE(), '1', '1', '5', 'Contado', '10:00:00', 9.5, 'Venta')")
+        Sql("INSERT INTO l_tickets_temp (N_ticket, fecha, cod_Art, desc_Art, num_art, hora, precio_sIva, total_importe) VALUES ('7', CURDATE(), '3', 'Agua', '1', '10:00:00', 9.5, 9.5)")
+        Dim siguiente As String = f.ultticket()
+        Dim p As principalTermiplus = Formularios.principalTermiplus
+        ' A terminal install was on its local server ("2"); on reconnecting the main server answers ("1").
+        f.server2.Text = "localhost" : f.port_bd2.Text = f.port_bd.Text : f.password2.Text = f.password.Text
+        p.conn.Text = "2"
+        VelveNor.My.MySettings.Default.es_Term = True
+        Try
+            f.Conexion()
+        Finally
+            VelveNor.My.MySettings.Default.es_Term = False
+        End Try
+        Assert.Equal("Servidor Principal", p.serv_num.Text)
+        Assert.Equal(9.5, CDbl(Valor("SELECT importe_total FROM tickets WHERE n_ticket = @p0", siguiente)))
+        Assert.Equal("Agua", Valor("SELECT desc_Art FROM l_tickets WHERE N_ticket = @p0", siguiente))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM tickets_temp")))
+    End Sub
+
+    <Fact>
+    Public Sub V25_SocioCambiaSusDatosEnElKiosko()
+        F1()
+        Dim id As String = Socio("Sara")
+        Sql("UPDATE usuarios SET password = '1234' WHERE id = @p0", id)
+        Assert.True(EntrarEnKiosko(id, "1234"))
+        Dim d As kiosko_datos_de_usuario = Formularios.kiosko_datos_de_usuario
+        d.Telefono.Text = "600111222"
+        d.password2.Text = "5678"
+        Assert.Contains(Responder(Sub() d.Button1.PerformClick()), Function(v) v.Contains("no coinciden"))
+        d.password.Text = "5678"
+        d.Button1.PerformClick()
+        Assert.Equal("600111222", Valor("SELECT telefono FROM usuarios WHERE id = @p0", id))
+        Assert.Equal("5678", Valor("SELECT password FROM usuarios WHERE id = @p0", id))
+        d.Hide()
     End Sub
 End Class
