@@ -130,7 +130,7 @@ Partial Public Class form1
 #Region "Opcion Menu Configuracion"
 
     ' Opcion de  configuracion con los nuevos codigos de configuracion
-    Private Sub ConfiguracionToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ConfiguracionToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfiguracionToolStripMenuItem1.Click
         configuracion_c()
     End Sub
     Public Sub configuracion_c()
@@ -143,7 +143,7 @@ Partial Public Class form1
     ''' <summary>
     ''' Both lists are loaded before the modal dialog opens, so it shows them already filled.
     ''' </summary>
-    Private Sub CalendariosPruebasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CalendariosPruebasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalendariosPruebasToolStripMenuItem.Click
         llenar_listado_calendarios()
         llenar_tramos_horarios()
         Calendario_Laboral.ShowDialog()

@@ -84,7 +84,7 @@ Partial Public Class form1
 
     End Sub
 
-    Private Sub UltimosRegistrosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UltimosRegistrosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UltimosRegistrosToolStripMenuItem.Click
         ult_Acceso.TopMost = True
         ult_Acceso.Show()
     End Sub

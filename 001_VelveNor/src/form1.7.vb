@@ -414,6 +414,8 @@ ir:
 
         End If
         Me.Hide()
+        ' Lector de huellas USB (Hamster II): si se abre, su bucle de fichajes sigue hasta salir.
+        iniciar_bar()
     End Sub
 
     ''' <summary>

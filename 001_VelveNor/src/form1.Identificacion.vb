@@ -1759,6 +1759,8 @@ Partial Public Class form1
             ult_Acceso.datos_e.Text = TextCaption1
         End If
         reubicacion_De_Datos()
+        ' La ventana del ultimo acceso: la cierra el reloj del terminal 1 (Timer22) al volver al reposo.
+        If My.Settings.mostrar_ult_reg = "1" Then ult_Acceso_2.Show()
 
         usu_mostrar = nom_usu_term1
         If puerta <> "0" And puerta <> 0 Then

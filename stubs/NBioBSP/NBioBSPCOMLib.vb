@@ -37,9 +37,10 @@ Namespace NBioBSPCOMLib
             _ErrorCode = 0
         End Sub
 
-        ''' <summary>Nonzero while a finger lies on the reader.</summary>
+        ''' <summary>Nonzero while a finger lies on the reader; a look at an empty reader takes 20 ms, like the USB round trip.</summary>
         Public ReadOnly Property CheckFinger As Integer
             Get
+                If Not HayDedo() Then Threading.Thread.Sleep(20)
                 Return If(HayDedo(), 1, 0)
             End Get
         End Property

@@ -335,4 +335,61 @@ Public Class Terminales
             Sql("UPDATE confiterminales SET descripcion = '', ip = '', tipo = '' WHERE id = 2")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub V9_UltimosRegistrosDesdeElMenu()
+        f.UltimosRegistrosToolStripMenuItem.PerformClick()
+        Try
+            Assert.True(Formularios.ult_Acceso.Visible)
+            Assert.True(Formularios.ult_Acceso.TopMost)
+        Finally
+            Formularios.ult_Acceso.Hide()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V9_VentanaDelUltimoAccesoHastaQueElTerminal1VuelveAlReposo()
+        f.num_menu_term_1 = "0"
+        VelveNor.My.MySettings.Default.mostrar_ult_reg = "1"
+        VelveNor.My.MySettings.Default.mostrar_hora = "1"
+        Try
+            Tarjeta(1, "$1234567890")
+            Assert.True(Formularios.ult_Acceso_2.Visible)
+            Assert.Equal("Juan Prueba", Formularios.ult_Acceso_2.usu_e.Text)
+            Assert.Contains("Apertura Concedida", Formularios.ult_Acceso_2.datos_e.Text)
+            Esperar(Function(x) x.Contains("|T1-Puerta 1"))
+            Assert.False(Formularios.ult_Acceso_2.Visible)
+        Finally
+            VelveNor.My.MySettings.Default.mostrar_ult_reg = ""
+            VelveNor.My.MySettings.Default.mostrar_hora = ""
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V28_BucleDelLectorUSBFichaCadaHuella()
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("00112233445566778899", 41)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName(), sDedo As String = IO.Path.Combine(IO.Path.GetTempPath(), "NBioBSP.finger")
+        IO.File.WriteAllText(sFichero, sPlantilla)
+        ' Nothing in the program ends the loop (CancelCapture, checked once a finger is on the reader):
+        ' once the clock-in is written the test sets it and lays a finger that the debounce (Timer29) leaves alone.
+        Dim dFin As Date = Now.AddSeconds(20), t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               If CLng(Valor("SELECT COUNT(*) FROM accesos")) > 0 OrElse Now > dFin Then
+                                   t.Stop()
+                                   GetType(form1).GetField("CancelCapture", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, True)
+                                   f.Timer29.Enabled = True
+                                   IO.File.WriteAllText(sDedo, "0")
+                               End If
+                           End Sub
+        Presentar("usb @" & sFichero)
+        t.Start()
+        Try
+            f.iniciar_bar()
+            Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+        Finally
+            IO.File.Delete(sDedo)
+            NSDK.NSDK_DelUser(1)
+        End Try
+    End Sub
 End Class
