@@ -55,6 +55,7 @@ Partial Public Class form1
         SERV = server.Text
         port_bd.Text = My.Settings.port_servidor_principal
         usu_bd.Text = My.Settings.usuario_principal
+        opciones.max_sanciones.Text = My.Settings.maximas_sanciones
         ' Most of these settings are strings where only "1" counts as on. Usar_calendario is
         ' compared as a Boolean instead.
         If My.Settings.con_hex_alta = "1" Then
@@ -413,6 +414,8 @@ ir:
             iadok.Visible = True
 
         End If
+        ' Cargado: desde aqui el menu Idioma guarda el idioma elegido.
+        postcarga = True
         Me.Hide()
         ' Lector de huellas USB (Hamster II): si se abre, su bucle de fichajes sigue hasta salir.
         iniciar_bar()
