@@ -384,10 +384,14 @@ Public Class Terminales
                            End Sub
         Presentar("usb @" & sFichero)
         t.Start()
+        Dim oCultura = Thread.CurrentThread.CurrentCulture
         Try
+            ' The clock-in reads today's date as text the Spanish way (anotar_fichaje).
+            Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
             f.iniciar_bar()
             Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
         Finally
+            Thread.CurrentThread.CurrentCulture = oCultura
             IO.File.Delete(sDedo)
             NSDK.NSDK_DelUser(1)
         End Try
