@@ -417,6 +417,8 @@ ir:
         ' Cargado: desde aqui el menu Idioma guarda el idioma elegido.
         postcarga = True
         Me.Hide()
+        ' Lector de huellas USB (Hamster II): si se abre, su bucle de fichajes sigue hasta salir.
+        iniciar_bar()
     End Sub
 
     ''' <summary>
