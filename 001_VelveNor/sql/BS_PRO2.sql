@@ -917,7 +917,7 @@ CREATE TABLE IF NOT EXISTS `notificaciones` (
   `usuario` VARCHAR(100) NOT NULL DEFAULT '',
   `N_IAD` VARCHAR(100) NOT NULL DEFAULT '',
   `Notificacion` TEXT NOT NULL DEFAULT '',
-  `fecha` DATE NULL,
+  `fecha` VARCHAR(100) NULL,
   `version` VARCHAR(100) NOT NULL DEFAULT '',
   `lafecha` DATE NULL,
   PRIMARY KEY (`ID`)

@@ -392,6 +392,7 @@ Partial Class altaarticulo
         Me.Precio.Location = New System.Drawing.Point(10, 568)
         Me.Precio.Size = New System.Drawing.Size(740, 60)
         Me.Precio.Name = "Precio"
+        Me.Precio.TabPages.AddRange(New System.Windows.Forms.TabPage() {New System.Windows.Forms.TabPage("Precio"), New System.Windows.Forms.TabPage("Combina con ..."), New System.Windows.Forms.TabPage("Chupito"), New System.Windows.Forms.TabPage("Copa"), New System.Windows.Forms.TabPage("Ingrediente / Medidas"), New System.Windows.Forms.TabPage("Datos Carta Virtual")})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.CheckBox1, Me.CheckBox2, Me.cod, Me.ComboBox1, Me.ComboBox2, Me.ComboBox3})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ComboBox4, Me.ComboBox5, Me.ComboBox6, Me.ComboBox7, Me.ComboBox8, Me.ComboBox9})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ComboBox10, Me.ComboBox11, Me.ComboBox13, Me.ComboBox14, Me.ComboBox15, Me.ComboBox16})

@@ -11,10 +11,12 @@ Public Class datcon
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         My.Settings.n_bd = nbd.Text
         My.Settings.pass_Servidor_principal = pass.Text
+        My.Settings.password = pass.Text
         My.Forms.form1.password.Text = pass.Text
         My.Settings.pass_Servidor_local = pass2.Text
         My.Forms.form1.password2.Text = pass2.Text
         My.Settings.ip_servidor_principal = serv.Text
+        My.Settings.servidor = serv.Text
         My.Forms.form1.server.Text = serv.Text
         My.Settings.n_bd2 = nbd2.Text
         My.Settings.ip_servidor_local = serv2.Text

@@ -16,7 +16,7 @@ Partial Public Class form1
         Try
             con.Open()
             Dim sentencia As String = ""
-            For Each linea As String In IO.File.ReadAllLines(IO.Path.Combine(Application.StartupPath, "BS_PRO2.sql"))
+            For Each linea As String In IO.File.ReadAllLines(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(form1).Assembly.Location), "BS_PRO2.sql"))
                 If Not linea.StartsWith("--") Then
                     sentencia = sentencia & linea & vbLf
                     If linea.TrimEnd.EndsWith(";") Then

@@ -37,14 +37,15 @@ Public Class Arranque
         F1()
         Dim r As registro = Formularios.registro
         Dim vistos = Responder(Sub() r.ShowDialog(), Sub(dlg)
+                                                          If dlg IsNot r Then Exit Sub
                                                           r.nserie.Text = r.Label9.Text
                                                           r.nmaquina.Text = "PC1"
                                                           r.registradoa.Text = "Empresa"
                                                           r.email.Text = "a@b.c"
-                                                          Dim msg = Responder(Sub() r.Button1.PerformClick())
-                                                          Assert.Contains("No coinciden con ninguna de las licencias", String.Join("|", msg))
+                                                          r.Button1.PerformClick()
                                                       End Sub)
-        Assert.Single(vistos)
+        Assert.Equal(2, vistos.Count)
+        Assert.Contains("No coinciden con ninguna de las licencias", vistos(1))
         Assert.NotEqual("1", VelveNor.My.MySettings.Default.registrado)
     End Sub
 
@@ -77,12 +78,12 @@ Public Class Arranque
         f.LoginToolStripMenuItem.Text = "Login"
         f.MenuStrip1.Enabled = True
         For Each intento In {({"luis", "mal"}), ({"eva", "pw"})}
-            Dim msg As New List(Of String)
-            Responder(Sub() f.LoginToolStripMenuItem.PerformClick(), Sub(dlg)
-                                                                          Formularios.Identificacion.usuario.Text = intento(0)
-                                                                          Formularios.Identificacion.password.Text = intento(1)
-                                                                          msg = Responder(Sub() Formularios.Identificacion.Button1.PerformClick())
-                                                                      End Sub)
+            Dim msg = Responder(Sub() f.LoginToolStripMenuItem.PerformClick(), Sub(dlg)
+                                                                                    If dlg IsNot Formularios.Identificacion Then Exit Sub
+                                                                                    Formularios.Identificacion.usuario.Text = intento(0)
+                                                                                    Formularios.Identificacion.password.Text = intento(1)
+                                                                                    Formularios.Identificacion.Button1.PerformClick()
+                                                                                End Sub)
             Assert.Contains("Usuario o password incorrecto", String.Join("|", msg))
             Assert.Equal("Login", f.LoginToolStripMenuItem.Text)
         Next
@@ -99,29 +100,31 @@ Public Class Arranque
         Assert.Single(Responder(Sub() f.usuariosCamarerosToolStripMenuItem.PerformClick()))
         v.Show()
         Try
-            Responder(Sub() v.Button2.PerformClick(), Sub(alta)
-                                                          With Formularios.altacama
-                                                              .nombrealta.Text = "Pepe"
-                                                              .apellidosalta.Text = "Gil"
-                                                              .usuario.Text = "pepe"
-                                                              .pw1.Text = "1234"
-                                                              .pw2.Text = "1234"
-                                                              .CheckBox1.Checked = True
-                                                              .v_conf.Checked = True
-                                                              msg = Responder(Sub() .Button1.PerformClick())
-                                                              .Button2.PerformClick()
-                                                          End With
-                                                      End Sub)
+            msg = Responder(Sub() v.Button2.PerformClick(), Sub(alta)
+                                                                If alta IsNot Formularios.altacama Then Exit Sub
+                                                                With Formularios.altacama
+                                                                    .nombrealta.Text = "Pepe"
+                                                                    .apellidosalta.Text = "Gil"
+                                                                    .usuario.Text = "pepe"
+                                                                    .pw1.Text = "1234"
+                                                                    .pw2.Text = "1234"
+                                                                    .CheckBox1.Checked = True
+                                                                    .v_conf.Checked = True
+                                                                    .Button1.PerformClick()
+                                                                    .Button2.PerformClick()
+                                                                End With
+                                                            End Sub)
             Dim fila As Integer = v.DataGrid4.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nombre").Value) = "Pepe").Index
             Responder(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.DataGrid4, {New DataGridViewCellEventArgs(0, fila)}),
                       Sub(edita)
+                          If edita IsNot Formularios.listcama Then Exit Sub
                           Formularios.listcama.nombre.Text = "José"
-                          Responder(Sub() Formularios.listcama.guar.PerformClick())
+                          Formularios.listcama.guar.PerformClick()
                       End Sub)
         Finally
             v.Hide()
         End Try
-        Assert.Empty(msg)
+        Assert.Single(msg)
         Assert.Equal("José", CStr(Valor("SELECT nombre FROM camareros WHERE usuario = 'pepe'")))
         Assert.Equal("1234", CStr(Valor("SELECT password FROM camareros WHERE usuario = 'pepe'")))
         Assert.Equal(1, CInt(Valor("SELECT configuracion FROM camareros WHERE usuario = 'pepe'")))
@@ -131,16 +134,16 @@ Public Class Arranque
     Public Sub V3_PasswordsDistintosNoDanDeAlta()
         F1()
         Sql("DELETE FROM camareros WHERE usuario = 'rosa'")
-        Dim msg As New List(Of String)
-        Responder(Sub() Formularios.altacama.ShowDialog(), Sub(alta)
-                                                               With Formularios.altacama
-                                                                   .ncod.Text = "950"
-                                                                   .usuario.Text = "rosa"
-                                                                   .pw1.Text = "a"
-                                                                   .pw2.Text = "b"
-                                                                   msg = Responder(Sub() .Button1.PerformClick())
-                                                               End With
-                                                           End Sub)
+        Dim msg = Responder(Sub() Formularios.altacama.ShowDialog(), Sub(alta)
+                                                                         If alta IsNot Formularios.altacama Then Exit Sub
+                                                                         With Formularios.altacama
+                                                                             .ncod.Text = "950"
+                                                                             .usuario.Text = "rosa"
+                                                                             .pw1.Text = "a"
+                                                                             .pw2.Text = "b"
+                                                                             .Button1.PerformClick()
+                                                                         End With
+                                                                     End Sub)
         Assert.Contains("Los passwords no coinciden", String.Join("|", msg))
         Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM camareros WHERE usuario = 'rosa'")))
     End Sub

@@ -1,8 +1,9 @@
 Imports System.Net
 Imports System.Net.Sockets
 
-' V26: database create / backup / cleaning; V27: settings and service (configuration, language,
-' notifications, console, e-mail to members through a mail server stand-in on 127.0.0.1, help).
+' V26: database create / backup / cleaning / connection data; V27: settings and service
+' (configuration, language, distributor, notifications, console, e-mail to members through a mail
+' server stand-in on 127.0.0.1, update check, help).
 Public Class Servicio
     Private ReadOnly Property Ajustes As VelveNor.My.MySettings
         Get
@@ -10,30 +11,274 @@ Public Class Servicio
         End Get
     End Property
 
-    ' Pulsa el boton "Si" de un MessageBox.
+    ' Pulsa el boton "Si" de un MessageBox (Mono's has no DialogResult on it, only its text).
     Private Shared Sub Si(ByVal dlg As Form)
-        dlg.Controls.OfType(Of Button).First(Function(b) b.DialogResult = DialogResult.Yes).PerformClick()
+        dlg.Controls.OfType(Of Button).First(Function(b) b.DialogResult = DialogResult.Yes OrElse b.Text = "Yes").PerformClick()
     End Sub
 
     Private Function Menu(ByVal f As form1) As form1
         f.MenuStrip1.Enabled = True
         f.ConfiguracionToolStripMenuItem.Enabled = True
+        f.ToolStripMenuItem2.Enabled = True
+        ' The installation's folder for the settings files (insertar_Configuracion).
+        IO.Directory.CreateDirectory("c:/infobspr2/configuracion")
         Return f
     End Function
+
+    <Fact>
+    Public Sub V26_CrearBaseDeDatosDesdeElMenu()
+        Dim f As form1 = Menu(F1())
+        Dim nbd As String = Ajustes.n_bd
+        Sql("DROP DATABASE IF EXISTS BS_G1_NUEVA")
+        Try
+            Responder(Sub() f.CrearBaseDeDatosToolStripMenuItem1.PerformClick(), Sub(dlg)
+                                                                                     If dlg IsNot Formularios.CrearBD Then Exit Sub
+                                                                                     With Formularios.CrearBD
+                                                                                         .port.Text = f.port_bd.Text
+                                                                                         .usuario.Text = f.usu_bd.Text
+                                                                                         .Nbd.Text = "BS_G1_NUEVA"
+                                                                                         .CheckBox1.Checked = False
+                                                                                         .Button1.PerformClick()
+                                                                                     End With
+                                                                                 End Sub)
+            Assert.Equal("BS_G1_NUEVA", Ajustes.n_bd)
+            Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = 'BS_G1_NUEVA' AND table_name = 'camareros'")))
+            Assert.Equal(CLng(Valor("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = 'BS_PRO2'")), CLng(Valor("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = 'BS_G1_NUEVA'")))
+        Finally
+            Ajustes.n_bd = nbd
+            Sql("DROP DATABASE IF EXISTS BS_G1_NUEVA")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V26_SoloMemorizarDatosNoCreaLaBaseDeDatos()
+        Dim f As form1 = Menu(F1())
+        Dim nbd As String = Ajustes.n_bd
+        Sql("DROP DATABASE IF EXISTS BS_G1_OTRA")
+        Try
+            Responder(Sub() f.CrearBaseDeDatosToolStripMenuItem1.PerformClick(), Sub(dlg)
+                                                                                     If dlg IsNot Formularios.CrearBD Then Exit Sub
+                                                                                     Formularios.CrearBD.Nbd.Text = "BS_G1_OTRA"
+                                                                                     Formularios.CrearBD.CheckBox1.Checked = True
+                                                                                     Formularios.CrearBD.Button1.PerformClick()
+                                                                                 End Sub)
+            Assert.Equal("BS_G1_OTRA", Ajustes.n_bd)
+            Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM information_schema.schemata WHERE schema_name = 'BS_G1_OTRA'")))
+        Finally
+            Formularios.CrearBD.CheckBox1.Checked = False
+            Ajustes.n_bd = nbd
+        End Try
+    End Sub
 
     <Fact>
     Public Sub V26_CopiaDeSeguridadDesdeElMenu()
         Dim f As form1 = Menu(F1())
         Dim ruta As String = IO.Path.Combine(IO.Path.GetTempPath(), "g1_copia.sql")
         IO.File.Delete(ruta)
-        Dim msg As New List(Of String)
-        Responder(Sub() f.CopiaDeSeguridadDeLaBaseDeDatosToolStripMenuItem.PerformClick(), Sub(dlg)
-                                                                                               Formularios.copia.TextBox1.Text = ruta
-                                                                                               Formularios.copia.TextBox2.Text = ""
-                                                                                               msg = Responder(Sub() Formularios.copia.Button1.PerformClick())
-                                                                                           End Sub)
-        Assert.Contains("Copia de seguridad creada", String.Join("|", msg))
+        Dim vistos = Responder(Sub() f.CopiaDeSeguridadDeLaBaseDeDatosToolStripMenuItem.PerformClick(), Sub(dlg)
+                                                                                                            If dlg IsNot Formularios.copia Then Exit Sub
+                                                                                                            Formularios.copia.TextBox1.Text = ruta
+                                                                                                            Formularios.copia.TextBox2.Text = ""
+                                                                                                            Formularios.copia.Button1.PerformClick()
+                                                                                                        End Sub)
+        Assert.Contains("Copia de seguridad creada", String.Join("|", vistos))
         Assert.Contains("CREATE TABLE `camareros`", IO.File.ReadAllText(ruta))
+    End Sub
+
+    <Fact>
+    Public Sub V26_LimpiezaVaciaLosArqueosSoloSiSeConfirma()
+        Dim f As form1 = Menu(F1())
+        Sql("INSERT INTO arqueos (local, tpv) VALUES ('g1', '1')")
+        For Each confirma As Boolean In {False, True}
+            Responder(Sub() f.LimpiezaDeDatosToolStripMenuItem.PerformClick(), Sub(dlg)
+                                                                                   If dlg Is Formularios.Limpieza_de_datos Then
+                                                                                       Formularios.Limpieza_de_datos.Button2.PerformClick()
+                                                                                   ElseIf confirma Then
+                                                                                       Si(dlg)
+                                                                                   End If
+                                                                               End Sub)
+            Assert.Equal(CLng(If(confirma, 0, 1)), CLng(Valor("SELECT COUNT(*) FROM arqueos")))
+        Next
+        Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM notificaciones WHERE Notificacion = 'Limpiada y vaciada tabla Arqueos'")))
+    End Sub
+
+    ' The data saved is what the next start reads (servidor, password, port, user, database).
+    <Fact>
+    Public Sub V26_DatosDeConexionQuedanParaElArranque()
+        Dim f As form1 = Menu(F1())
+        Dim antes = {Ajustes.servidor, Ajustes.password, Ajustes.port_servidor_principal, Ajustes.usuario_principal, Ajustes.n_bd}
+        Try
+            Responder(Sub() f.DatosDeConexionToolStripMenuItem.PerformClick(), Sub(dlg)
+                                                                                   If dlg IsNot Formularios.datcon Then Exit Sub
+                                                                                   With Formularios.datcon
+                                                                                       .serv.Text = "127.0.0.1"
+                                                                                       .pass.Text = "clave"
+                                                                                       .port.Text = f.port_bd.Text
+                                                                                       .usuario.Text = "root"
+                                                                                       .nbd.Text = "BS_PRO2"
+                                                                                       .Button1.PerformClick()
+                                                                                   End With
+                                                                               End Sub)
+            Assert.Equal({"127.0.0.1", "clave", f.port_bd.Text, "root", "BS_PRO2"}, {Ajustes.servidor, Ajustes.password, Ajustes.port_servidor_principal, Ajustes.usuario_principal, Ajustes.n_bd})
+            Assert.Equal("clave", f.password.Text)
+        Finally
+            Ajustes.servidor = antes(0) : Ajustes.password = antes(1) : Ajustes.port_servidor_principal = antes(2) : Ajustes.usuario_principal = antes(3) : Ajustes.n_bd = antes(4)
+            f.password.Text = antes(1)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V27_ConfiguracionEstableceElAforo()
+        Dim f As form1 = Menu(F1())
+        Dim aforo As String = Ajustes.aforo_max
+        Try
+            Responder(Sub() f.ConfiguracionToolStripMenuItem1.PerformClick(), Sub(dlg)
+                                                                                  If dlg IsNot Formularios.Configuracion Then Exit Sub
+                                                                                  With Formularios.Configuracion
+                                                                                      .TabControl1.SelectedTab = .TabPage2
+                                                                                      .TextBox4.Text = "77"
+                                                                                      .Button4.PerformClick()
+                                                                                  End With
+                                                                              End Sub)
+            Assert.Equal("77", Ajustes.aforo_max)
+            Assert.Equal("77", Formularios.ult_Acceso.af_max.Text)
+        Finally
+            Ajustes.aforo_max = aforo
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V27_IdiomaEspañolGuardaYRotula()
+        Dim f As form1 = Menu(F1())
+        ' The start sets postcarga last: only then does the menu save the language.
+        GetType(form1).GetField("postcarga", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, True)
+        Dim idioma As String = Ajustes.idioma
+        Try
+            Ajustes.idioma = "2"
+            f.EnglishToolStripMenuItem.Checked = True
+            Formularios.Actualizacion.Text = "x"
+            f.EspañolToolStripMenuItem.PerformClick()
+            Assert.Equal("2", Ajustes.idioma)
+            f.EspañolToolStripMenuItem.PerformClick()
+            Assert.True(f.EspañolToolStripMenuItem.Checked)
+            Assert.Equal("1", Ajustes.idioma)
+            Assert.False(f.EnglishToolStripMenuItem.Checked)
+            Assert.Equal("     Actualización", Formularios.Actualizacion.Text)
+        Finally
+            Ajustes.idioma = idioma
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V27_DistribuidorMuestraLaEmpresa()
+        Dim f As form1 = Menu(F1())
+        Dim empresa As String = Ajustes.empresa
+        Try
+            Ajustes.empresa = "Distribuciones g1"
+            Dim vistos = Responder(Sub() f.DistribuidorToolStripMenuItem.PerformClick())
+            Assert.Contains("Distribuciones g1", String.Join("|", vistos))
+        Finally
+            Ajustes.empresa = empresa
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub V27_NotificacionesInternasBuscaLasDeHoy()
+        Dim f As form1 = Menu(F1())
+        f.insertar_notificacion("Prueba g1 notificacion", "0")
+        Responder(Sub() f.NotificacionesInternasToolStripMenuItem.PerformClick(), Sub(dlg)
+                                                                                      If dlg IsNot Formularios.notificaciones Then Exit Sub
+                                                                                      With Formularios.notificaciones
+                                                                                          .fechalistados1.Text = Format(Now.Date, "yyyy-MM-dd")
+                                                                                          .fechalistados2.Text = Format(Now.Date, "yyyy-MM-dd")
+                                                                                          .que.Text = "Prueba g1"
+                                                                                          .Button1.PerformClick()
+                                                                                      End With
+                                                                                  End Sub)
+        Dim filas = Formularios.notificaciones.Datagrid1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+        Assert.Single(filas)
+        Assert.Equal("Prueba g1 notificacion", CStr(filas(0).Cells("Notificacion").Value))
+    End Sub
+
+    ' A mail server stand-in on 127.0.0.1:25 (servidor_correo): answers 220/250/354/221 and keeps the message.
+    Private Function ServidorDeCorreo(ByVal recibido As Text.StringBuilder) As TcpListener
+        Dim escucha As New TcpListener(IPAddress.Loopback, 25)
+        escucha.Start()
+        Dim hilo As New Thread(Sub()
+                                   Try
+                                       Using c As TcpClient = escucha.AcceptTcpClient(), s = c.GetStream(), r As New IO.StreamReader(s), w As New IO.StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                           w.WriteLine("220 localhost")
+                                           Dim datos As Boolean = False
+                                           Do
+                                               Dim l As String = r.ReadLine()
+                                               If l Is Nothing Then Exit Do
+                                               SyncLock recibido
+                                                   recibido.AppendLine(l)
+                                               End SyncLock
+                                               If datos Then
+                                                   If l = "." Then datos = False : w.WriteLine("250 OK")
+                                               ElseIf l.StartsWith("DATA") Then
+                                                   datos = True : w.WriteLine("354 Go")
+                                               ElseIf l.StartsWith("QUIT") Then
+                                                   w.WriteLine("221 Bye") : Exit Do
+                                               Else
+                                                   w.WriteLine("250 OK")
+                                               End If
+                                           Loop
+                                       End Using
+                                   Catch ex As Exception
+                                   End Try
+                               End Sub) With {.IsBackground = True}
+        hilo.Start()
+        Return escucha
+    End Function
+
+    <Fact>
+    Public Sub V27_CorreoASociosPorElServidorDeCorreo()
+        Dim f As form1 = Menu(F1())
+        f.UsuariosToolStripMenuItem1.Enabled = True
+        Dim recibido As New Text.StringBuilder
+        Dim escucha As TcpListener = ServidorDeCorreo(recibido)
+        Try
+            Responder(Sub() f.EnviarEmailsToolStripMenuItem.PerformClick(), Sub(dlg)
+                                                                                If dlg IsNot Formularios.correo Then Exit Sub
+                                                                                With Formularios.correo
+                                                                                    .TextBox2.Text = "club@example.org"
+                                                                                    .TextBox1.Text = "Club"
+                                                                                    .Button3.PerformClick()
+                                                                                    .para.Text = "socio@example.org"
+                                                                                    .asunto.Text = "Aviso g1"
+                                                                                    .mensaje.Text = "Hola"
+                                                                                    .btnEnviar.PerformClick()
+                                                                                End With
+                                                                            End Sub)
+        Finally
+            escucha.Stop()
+        End Try
+        Assert.Equal("Enviado", Formularios.correo.Label8.Text)
+        Assert.Equal("club@example.org", Ajustes.correo_desde)
+        SyncLock recibido
+            Assert.Contains("RCPT TO:<socio@example.org>", recibido.ToString())
+            Assert.Contains("Aviso g1", recibido.ToString())
+        End SyncLock
+    End Sub
+
+    ' The update server is outside and refuses: no update is offered.
+    <Fact>
+    Public Sub V27_BuscarActualizacionesSinServidorNoOfreceNinguna()
+        Dim f As form1 = Menu(F1())
+        f.ToolStripMenuItem1.Enabled = True
+        f.P_Act.Visible = True
+        f.BuscarActualizacionesToolStripMenuItem.PerformClick()
+        Assert.False(f.P_Act.Visible)
+        Formularios.Actualizacion.ver.Text = ""
+        Formularios.Actualizacion.Show()
+        Try
+            Dim vistos = Responder(Sub() Formularios.Actualizacion.Button1.PerformClick())
+            Assert.Contains("No hay ninguna actualización disponible", String.Join("|", vistos))
+        Finally
+            Formularios.Actualizacion.Hide()
+        End Try
     End Sub
 
     <Fact>
