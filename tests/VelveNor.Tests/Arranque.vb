@@ -1,6 +1,16 @@
 ' V1: the start, behind the licence check: settings give the connection and the database answers;
 ' the licence check itself refuses. V2: login/logout and menu permissions. V3: staff list/new/edit.
 Public Class Arranque
+    Implements IDisposable
+
+    ' Mono gives each dialog the active form as owner; left to the finalizers at unload, the owners'
+    ' layout throws (GDI+) and the run fails: the ties are undone after each test.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Owner = Nothing
+        Next
+    End Sub
+
     <Fact>
     Public Sub V1_ConexionAbreLaBaseDeDatos()
         Dim f As form1 = F1()

@@ -5,6 +5,16 @@ Imports System.Net.Sockets
 ' (configuration, language, distributor, notifications, console, e-mail to members through a mail
 ' server stand-in on 127.0.0.1, update check, help).
 Public Class Servicio
+    Implements IDisposable
+
+    ' Mono gives each dialog the active form as owner; left to the finalizers at unload, the owners'
+    ' layout throws (GDI+) and the run fails: the ties are undone after each test.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Owner = Nothing
+        Next
+    End Sub
+
     Private ReadOnly Property Ajustes As VelveNor.My.MySettings
         Get
             Return VelveNor.My.MySettings.Default
