@@ -4,9 +4,18 @@ Public Class Arranque
     Implements IDisposable
 
     ' Mono gives each dialog the active form as owner; left to the finalizers at unload, the owners'
-    ' layout throws (GDI+) and the run fails: the ties are undone after each test.
+    ' layout throws (GDI+) and the run fails: the ties of the program's forms are undone after each test.
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+        SoltarDueños()
+    End Sub
+
+    Friend Shared Sub SoltarDueños()
+        For Each c As Reflection.FieldInfo In Formularios.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
+            Dim f As Form = TryCast(c.GetValue(Formularios), Form)
+            If f Is Nothing Then Continue For
+            For Each o As Form In f.OwnedForms
+                o.Owner = Nothing
+            Next
             f.Owner = Nothing
         Next
     End Sub

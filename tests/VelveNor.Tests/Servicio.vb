@@ -7,12 +7,8 @@ Imports System.Net.Sockets
 Public Class Servicio
     Implements IDisposable
 
-    ' Mono gives each dialog the active form as owner; left to the finalizers at unload, the owners'
-    ' layout throws (GDI+) and the run fails: the ties are undone after each test.
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Owner = Nothing
-        Next
+        Arranque.SoltarDueños()
     End Sub
 
     Private ReadOnly Property Ajustes As VelveNor.My.MySettings
@@ -53,7 +49,8 @@ Public Class Servicio
                                                                                  End Sub)
             Assert.Equal("BS_G1_NUEVA", Ajustes.n_bd)
             Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = 'BS_G1_NUEVA' AND table_name = 'camareros'")))
-            Assert.Equal(CLng(Valor("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = 'BS_PRO2'")), CLng(Valor("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = 'BS_G1_NUEVA'")))
+            Dim tablas As Integer = Split(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BS_PRO2.sql")), "CREATE TABLE IF NOT EXISTS").Length - 1
+            Assert.Equal(CLng(tablas), CLng(Valor("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = 'BS_G1_NUEVA'")))
         Finally
             Ajustes.n_bd = nbd
             Sql("DROP DATABASE IF EXISTS BS_G1_NUEVA")
