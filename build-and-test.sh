@@ -12,12 +12,17 @@ packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //'
 export MONO_IOMAP=all
 # The tests keep My.Settings (user.config) in a folder of their own, fresh for each run.
 export XDG_DATA_HOME=$(mktemp -d)
-rm -f /tmp/velvenor-tests.log
+results=$(mktemp -d)
 for t in KSearch VelveNor; do
-  (cd tests/$t.Tests/bin/Debug/net48 && xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-    $t.Tests.dll -noshadow -parallel none) | tee -a /tmp/velvenor-tests.log || status=1
+  # Mono may crash while unloading WinForms objects after the last test: the results file, not the
+  # runner's exit code, tells how the tests went.
+  # VelveNor reads and writes amounts and dates the Spanish way (comma decimals, dd/MM/yyyy).
+  lang=C.UTF-8; [ $t = VelveNor ] && lang=es_ES.UTF-8
+  (cd tests/$t.Tests/bin/Debug/net48 && LANG=$lang xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+    $t.Tests.dll -noshadow -parallel none -appdomains denied -xml "$results/$t.xml") || true
+  [ -s "$results/$t.xml" ] || { echo "$t: no results"; status=1; }
 done
 # The closing line: N passed, N failed.
-sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' /tmp/velvenor-tests.log |
-  awk '{p+=$1-$2-$3-$4; f+=$2+$3} END {print p " passed, " f " failed"}'
+cat "$results"/*.xml | grep -o '<assembly [^>]*>' | sed 's/.* total="\([0-9]*\)" passed="\([0-9]*\)" failed="\([0-9]*\)" skipped="\([0-9]*\)".* errors="\([0-9]*\)".*/\2 \3 \5/' |
+  awk '{p+=$1; f+=$2+$3} END {print p " passed, " f " failed"; exit (f > 0)}' || status=1
 exit ${status:-0}

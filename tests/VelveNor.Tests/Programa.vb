@@ -22,7 +22,9 @@ Friend Module Programa
             f.port_bd.Text = If(Environment.GetEnvironmentVariable("VELVENOR_DB_PORT"), VelveNor.My.MySettings.Default.port_servidor_principal)
             f.usu_bd.Text = VelveNor.My.MySettings.Default.usuario_principal
             f.password.Text = VelveNor.My.MySettings.Default.password
+            f.KBIOMAXctl1 = New KNet.BioNet
             f.Conexion()
+            f.MenuStrip1.Enabled = True
             ' No tray balloons: Mono's NotifyIcon balloon can crash the test domain's unload.
             VelveNor.My.MySettings.Default.no_globos = "1"
         End If
