@@ -704,7 +704,7 @@ CREATE TABLE IF NOT EXISTS `Tipos_Codigos_de_Acceso_Temporales` (
   `valor_adicional` VARCHAR(100) NOT NULL DEFAULT '',
   `puerta` VARCHAR(100) NOT NULL DEFAULT '',
   `puerta_2` VARCHAR(100) NOT NULL DEFAULT '',
-  `calendario_horario` INT NOT NULL DEFAULT 0,
+  `calendario_horario` VARCHAR(100) NOT NULL DEFAULT '0',
   `Maximos_digitos_codigo` VARCHAR(100) NOT NULL DEFAULT '',
   `No_crear_codigo` VARCHAR(100) NOT NULL DEFAULT '',
   PRIMARY KEY (`id`)

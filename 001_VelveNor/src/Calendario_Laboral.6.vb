@@ -762,7 +762,7 @@ Partial Public Class Calendario_Laboral
 
             ' Guardar_como_Nuevo_Calendario stays visible whenever an insert fails, because the
             ' Catch skips this line.
-            Guardar_como_Nuevo_Calendario.Hide()
+            Guardar_como_Nuevo_Calendario.Close()
 
         Catch ex As Exception
             ' Closes the connection whether the failure came from an insert or from the reopen.

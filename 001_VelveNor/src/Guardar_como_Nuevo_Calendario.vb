@@ -18,7 +18,7 @@ Public Class Guardar_como_Nuevo_Calendario
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
         ' Hiding keeps the form and its field values for reuse.
-        Me.Hide()
+        Me.Close()
 
     End Sub
 End Class

@@ -213,7 +213,7 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         Me.cod.Enabled = False
         Me.Panel1.Size = New System.Drawing.Size(390, 120)
         Me.Calendario_az1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
-        Me.tipo_limitacion.Items.AddRange(New Object() {"Pases", "Días", "Pases y Días"})
+        Me.tipo_limitacion.Items.AddRange(New Object() {"Pases", "Dias", "Pases y Dias"})
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -62,10 +62,10 @@ Public Class Modificar_tipo_de_codigo_de_Acceso_temporal
         form1.dbCon.Close()
         form1.insertar_notificacion("Modificado tipo de codigo de acceso temporal " & cod.Text, "0")
         form1.showgrid_tipos_codigos_De_acceso()
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

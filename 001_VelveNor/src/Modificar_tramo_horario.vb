@@ -3,7 +3,7 @@ Public Class Modificar_tramo_horario
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Hide keeps this instance and its field values for the next time it is shown. Nothing is
         ' written.
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -67,7 +67,7 @@ Public Class Modificar_tramo_horario
         MsgBox("Cambios Guardados")
         ' The connection stays open until after the notice and the list refresh.
         form1.dbCon.Close()
-        Me.Hide()
+        Me.Close()
     End Sub
 
 

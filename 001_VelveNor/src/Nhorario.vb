@@ -6,10 +6,10 @@ Public Class Nhorario
         If ali.Text = "" Then MsgBox("Introduzca Alias del Horario") : Exit Sub
         form1.insertnhorario()
         form1.insertar_notificacion("Nuevo horario " & ali.Text, "0")
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

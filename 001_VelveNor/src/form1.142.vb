@@ -143,7 +143,7 @@ Partial Public Class form1
     ''' <summary>
     ''' Both lists are loaded before the modal dialog opens, so it shows them already filled.
     ''' </summary>
-    Private Sub CalendariosPruebasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CalendariosPruebasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalendariosPruebasToolStripMenuItem.Click
         llenar_listado_calendarios()
         llenar_tramos_horarios()
         Calendario_Laboral.ShowDialog()

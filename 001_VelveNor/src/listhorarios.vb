@@ -27,8 +27,8 @@ Public Class listhorarios
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        If ali.Text = "" Then MsgBox("Introduzca Alias del Horario") : Exit Sub
-        form1.insertnhorario()
+        ' form1.insertnhorario guarda el formulario Nhorario: "Nuevo" lo abre, como el menu Nuevo Horario.
+        Nhorario.ShowDialog()
         form1.llenarnumhorarios()
     End Sub
 

@@ -55,9 +55,10 @@ Friend Module Programa
     Public Function Responder(ByVal accion As Action, Optional ByVal respuesta As Action(Of Form) = Nothing) As List(Of String)
         Dim vistos As New List(Of String)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+        Dim antes As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList()
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal AndAlso f.Visible Then
+                                   If f.Modal AndAlso f.Visible AndAlso Not antes.Contains(f) Then
                                        t.Stop()
                                        Dim oMsg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                        vistos.Add(f.Text & ": " & If(oMsg IsNot Nothing, oMsg.GetValue(f) & " ", "") & Textos(f))

@@ -1,0 +1,223 @@
+' V12 calendarios, tramos y horarios; V13 codigos de acceso temporal: por los menus de form1 y los
+' botones de sus ventanas, con los dialogos que abren contestados por Responder.
+Public Class Calendarios
+
+    ' Un clic en un control que no tiene PerformClick (paneles op_, celdas de la rejilla).
+    Private Shared Sub Pulsar(ByVal c As Control, ByVal metodo As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    ' Abre el editor desde Horarios / Calendarios > Calendarios Laborales / Acceso (menu habilitado como tras el login).
+    Private Shared Function Editor(ByVal respuesta As Action(Of Calendario_Laboral)) As List(Of String)
+        F1().MenuStrip1.Enabled = True
+        F1().HorariosToolStripMenuItem1.Enabled = True
+        Return Responder(Sub() F1().CalendariosPruebasToolStripMenuItem.PerformClick(), Sub(f) respuesta(DirectCast(f, Calendario_Laboral)))
+    End Function
+
+    ' Elige el calendario en la lista y espera a que Timer1 (COLOREAR) pinte sus dias.
+    Private Shared Sub Elegir(ByVal c As Calendario_Laboral, ByVal nombre As String)
+        c.calendario.SelectedItem = nombre
+        Dim fin As Date = Now.AddSeconds(10)
+        While c.Timer1.Enabled AndAlso Now < fin
+            Application.DoEvents()
+        End While
+    End Sub
+
+    ' Guardar como Nuevo Calendario sobre el calendario mostrado (o ninguno), para 2016.
+    Private Shared Function NuevoCalendario(ByVal c As Calendario_Laboral, ByVal nombre As String) As List(Of String)
+        Dim vistos As New List(Of String)
+        Responder(Sub() c.Button13.PerformClick(), Sub(g)
+                                                        Formularios.Guardar_como_Nuevo_Calendario.calendario.Text = nombre
+                                                        Formularios.Guardar_como_Nuevo_Calendario.año_Calendario.Text = "2016"
+                                                        vistos.AddRange(Responder(Sub() Formularios.Guardar_como_Nuevo_Calendario.Button1.PerformClick()))
+                                                    End Sub)
+        Return vistos
+    End Function
+
+    Private Shared Function Codigo(ByVal nombre As String) As String
+        Return CStr(Valor("SELECT codigo_calendario FROM listado_calendarios WHERE nombre_Calendario = @p0", nombre))
+    End Function
+
+    <Fact>
+    Public Sub V12_GuardarComoNuevoCalendarioCopiaLosDias()
+        Editor(Sub(c) NuevoCalendario(c, "Base V12"))
+        Editor(Sub(c)
+                   Elegir(c, "Base V12")
+                   Pulsar(c.op_3, "OnClick", EventArgs.Empty)
+                   Pulsar(c.datagrid1, "OnCellClick", New DataGridViewCellEventArgs(15, 0))
+                   NuevoCalendario(c, "Copia V12")
+               End Sub)
+        Assert.Equal(CLng(12), CLng(Valor("SELECT COUNT(*) FROM calendario WHERE codigo_calendario = @p0 AND ANO = '2016'", Codigo("Copia V12"))))
+        ' 4-1-2016 (LN___2) pintado con el tramo 4 pasa a la copia; el resto guarda los dias del original (1-1 festivo).
+        Assert.Equal("H3", Valor("SELECT LN___2 FROM calendario WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("Copia V12")))
+        Assert.Equal("H0", Valor("SELECT VN___1 FROM calendario WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("Copia V12")))
+        Assert.Equal("H1", Valor("SELECT LN___2 FROM calendario WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("Base V12")))
+    End Sub
+
+    <Fact>
+    Public Sub V12_NombreRepetidoNoCreaOtroCalendario()
+        Dim vistos As List(Of String) = Nothing
+        Editor(Sub(c)
+                   NuevoCalendario(c, "Unico V12")
+                   vistos = NuevoCalendario(c, "Unico V12")
+               End Sub)
+        Assert.Contains(vistos, Function(s) s.Contains("Ya existe un Calendario con ese Nombre"))
+        Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM listado_calendarios WHERE nombre_Calendario = 'Unico V12'")))
+    End Sub
+
+    <Fact>
+    Public Sub V12_DiaPintadoSeGuardaYSeLeeDeNuevo()
+        Dim color, leido As System.Drawing.Color
+        Editor(Sub(c) NuevoCalendario(c, "Pintado V12"))
+        Editor(Sub(c)
+                   Elegir(c, "Pintado V12")
+                   Pulsar(c.op_2, "OnClick", EventArgs.Empty)
+                   Pulsar(c.datagrid1, "OnCellClick", New DataGridViewCellEventArgs(15, 0))
+                   Responder(Sub() c.Button11.PerformClick())
+                   color = c.op_2.BackColor
+               End Sub)
+        Assert.Equal("H2", Valor("SELECT LN___2 FROM calendario WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("Pintado V12")))
+        Assert.Equal("H0", Valor("SELECT VN___1 FROM calendario WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("Pintado V12")))
+        Editor(Sub(c)
+                   Elegir(c, "Pintado V12")
+                   leido = c.datagrid1.Rows(0).Cells(15).Style.BackColor
+               End Sub)
+        Assert.Equal(color, leido)
+    End Sub
+
+    <Fact>
+    Public Sub V12_ModificarTramoHorarioDesdeElCalendario()
+        Dim alias_en_calendario As String = Nothing
+        Editor(Sub(c)
+                   Responder(Sub() c.Button2.PerformClick(), Sub(m)
+                                                                  Formularios.Modificar_tramo_horario.ali.Text = "Manana"
+                                                                  Formularios.Modificar_tramo_horario.hentr1_0.Text = "08:00"
+                                                                  Formularios.Modificar_tramo_horario.hsal1_0.Text = "14:00"
+                                                                  Formularios.Modificar_tramo_horario.labo_0.Checked = True
+                                                                  Responder(Sub() Formularios.Modificar_tramo_horario.Button1.PerformClick())
+                                                              End Sub)
+                   alias_en_calendario = c.desc_op_1.Text
+               End Sub)
+        Assert.Equal("Manana|08:00|14:00|1", Valor("SELECT CONCAT_WS('|', alias, he1, hs1, laborable) FROM tramo_horario WHERE id = 2"))
+        Assert.Equal("Manana", alias_en_calendario)
+    End Sub
+
+    <Fact>
+    Public Sub V12_MigrarCalendarioCopiaLosDiasSobreOtro()
+        Dim vistos As List(Of String) = Nothing
+        Editor(Sub(c)
+                   NuevoCalendario(c, "Origen V12")
+                   NuevoCalendario(c, "Destino V12")
+                   Sql("UPDATE calendario SET LN___2 = 'H5' WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("Origen V12"))
+                   Responder(Sub() c.Button19.PerformClick(), Sub(m)
+                                                                   Formularios.migracion_Calendario.calendario.SelectedItem = "Origen V12"
+                                                                   Formularios.migracion_Calendario.calendario2.SelectedItem = "Destino V12"
+                                                                   vistos = Responder(Sub() Formularios.migracion_Calendario.Button1.PerformClick(), Sub(d) d.DialogResult = DialogResult.Yes)
+                                                               End Sub)
+               End Sub)
+        Assert.Contains(vistos, Function(s) s.Contains("Migración finalizada"))
+        Assert.Equal("H5", Valor("SELECT LN___2 FROM calendario WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("Destino V12")))
+    End Sub
+
+    <Fact>
+    Public Sub V12_HorarioNuevoYModificadoDesdeElListado()
+        Dim leido As String = Nothing
+        F1().MenuStrip1.Enabled = True
+        F1().HorariosToolStripMenuItem1.Enabled = True
+        Responder(Sub() F1().ListadoDeHorariosToolStripMenuItem1.PerformClick(), Sub(l)
+                                                                                     Responder(Sub() Formularios.listhorarios.Button1.PerformClick(), Sub(n)
+                                                                                                                                                          Formularios.Nhorario.ali.Text = "Turno V12"
+                                                                                                                                                          Formularios.Nhorario.hentr1_0.Text = "09:00"
+                                                                                                                                                          Formularios.Nhorario.labo_0.Checked = True
+                                                                                                                                                          Formularios.Nhorario.Button1.PerformClick()
+                                                                                                                                                      End Sub)
+                                                                                     Dim lh = Formularios.listhorarios
+                                                                                     lh.snhorario.SelectedIndex = lh.snhorario.Items.Count - 1
+                                                                                     leido = lh.hentr1_0.Text
+                                                                                     lh.hsal1_0.Text = "13:00"
+                                                                                     lh.labo_6.Checked = True
+                                                                                     lh.Button2.PerformClick()
+                                                                                 End Sub)
+        Assert.Equal("09:00", leido)
+        Assert.Equal("09:00|13:00|1|1", Valor("SELECT CONCAT_WS('|', lhe1, lhs1, ll, dl) FROM horarios WHERE alias = 'Turno V12'"))
+    End Sub
+
+    ' ---- V13 ----
+
+    ' Alta de un tipo desde Codigos de Acceso Temporal > Tipos de Codigos > Añadir, con un horario.
+    Private Shared Function NuevoTipo(ByVal descripcion As String, ByVal limite As String, ByVal cuantos As String) As String
+        Sql("INSERT INTO horarios (alias) VALUES ('Horario V13')")
+        Responder(Sub() F1().TiposDeCodigosDeAccesoTemporalToolStripMenuItem.PerformClick(), Sub(t)
+                                                                                               Responder(Sub() Formularios.Tipos_de_codigos_de_acceso_temporal.Button1.PerformClick(), Sub(a)
+                                                                                                                                                                                             With Formularios.Alta_tipo_de_codigo_de_Acceso_temporal
+                                                                                                                                                                                                 .descripcion.Text = descripcion
+                                                                                                                                                                                                 .Precio.Text = "2,50"
+                                                                                                                                                                                                 .puerta_1.SelectedIndex = 1
+                                                                                                                                                                                                 .tipo_limitacion.SelectedItem = limite
+                                                                                                                                                                                                 .valor_limitacion.Text = cuantos
+                                                                                                                                                                                                 .hz1.SelectedIndex = .hz1.Items.Count - 1
+                                                                                                                                                                                                 Responder(Sub() .Button1.PerformClick())
+                                                                                                                                                                                             End With
+                                                                                                                                                                                         End Sub)
+                                                                                           End Sub)
+        Return CStr(Valor("SELECT id FROM Tipos_Codigos_de_Acceso_Temporales WHERE descripcion = @p0", descripcion))
+    End Function
+
+    <Fact>
+    Public Sub V13_AltaDeTipoDeCodigoDesdeElMenu()
+        Dim id As String = NuevoTipo("Bono V13", "Pases", "10")
+        Assert.Equal("Pases|10|1|2.5", Valor("SELECT CONCAT_WS('|', tipo_limite, valor_limite, puerta, precio) FROM Tipos_Codigos_de_Acceso_Temporales WHERE id = @p0", id))
+        Assert.Equal(CStr(Valor("SELECT MAX(id) FROM horarios")), CStr(Valor("SELECT calendario_horario FROM Tipos_Codigos_de_Acceso_Temporales WHERE id = @p0", id)))
+    End Sub
+
+    ' Modificar un tipo conserva su clase de limite tal como la lee el control de acceso ("Dias").
+    <Fact>
+    Public Sub V13_ModificarTipoConservaElLimite()
+        Dim id As String = NuevoTipo("Semana V13", "Dias", "7")
+        Responder(Sub() F1().TiposDeCodigosDeAccesoTemporalToolStripMenuItem.PerformClick(), Sub(t)
+                                                                                               Dim g As DataGridView = Formularios.Tipos_de_codigos_de_acceso_temporal.DataGrid4
+                                                                                               Pulsar(g, "OnCellClick", New DataGridViewCellEventArgs(0, g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = id).Index))
+                                                                                               Responder(Sub() Formularios.Tipos_de_codigos_de_acceso_temporal.Button2.PerformClick(), Sub(m)
+                                                                                                                                                                                             Dim fin As Date = Now.AddSeconds(5)
+                                                                                                                                                                                             While Formularios.Modificar_tipo_de_codigo_de_Acceso_temporal.Timer1.Enabled AndAlso Now < fin
+                                                                                                                                                                                                 Application.DoEvents()
+                                                                                                                                                                                             End While
+                                                                                                                                                                                             Formularios.Modificar_tipo_de_codigo_de_Acceso_temporal.valor_limite.Text = "14"
+                                                                                                                                                                                             Formularios.Modificar_tipo_de_codigo_de_Acceso_temporal.Button1.PerformClick()
+                                                                                                                                                                                         End Sub)
+                                                                                           End Sub)
+        Assert.Equal("Dias|14", Valor("SELECT CONCAT_WS('|', tipo_limite, valor_limite) FROM Tipos_Codigos_de_Acceso_Temporales WHERE id = @p0", id))
+    End Sub
+
+    <Fact>
+    Public Sub V13_CrearCodigosEnLaTpvConLosLimitesDelTipo()
+        Dim id As String = NuevoTipo("Entrada V13", "Pases y Dias", "3")
+        Dim codigos As New List(Of String)
+        Responder(Sub() Pulsar(Formularios.tpv.Button33, "OnClick", EventArgs.Empty), Sub(c)
+                                                                     With Formularios.Crear_codigos_de_acceso_temporal
+                                                                         .ListBox1.SelectedItem = .ListBox1.Items.Cast(Of String).First(Function(s) s.StartsWith(id & " "))
+                                                                         .Button9.PerformClick()
+                                                                         .Button7.PerformClick()
+                                                                         codigos.AddRange(.ListBox2.Items.Cast(Of String))
+                                                                     End With
+                                                                 End Sub)
+        Dim nuevos = codigos.Skip(codigos.Count - 2).ToList()
+        Assert.Equal(2, nuevos.Distinct().Count())
+        For Each cod As String In nuevos
+            Assert.Equal(10, cod.Length)
+            Assert.Equal("Pases y Dias|3|1|0", Valor("SELECT CONCAT_WS('|', tipo_limite, valor_limite, puerta, pases_consumidos) FROM Codigos_de_Acceso_Temporales WHERE codigo = @p0", cod))
+        Next
+        Assert.Contains(Formularios.tpv.DataGridView1.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "C_AC_" & id AndAlso CDbl(r.Cells(3).Value) = 5)
+    End Sub
+
+    <Fact>
+    Public Sub V13_ListadoDeCodigosPorFecha()
+        Sql("INSERT INTO Codigos_de_Acceso_Temporales (codigo, fecha, tipo_limite, valor_limite) VALUES ('LST13', CURDATE(), 'Pases', '1')")
+        Dim filas As Integer = 0
+        Responder(Sub() F1().CodigosDeAccesosTemporalesToolStripMenuItem.PerformClick(), Sub(l)
+                                                                                            Formularios.Listado_de_codigos_De_acceso_temporal.Button1.PerformClick()
+                                                                                            filas = Formularios.Listado_de_codigos_De_acceso_temporal.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("codigo").Value) = "LST13")
+                                                                                        End Sub)
+        Assert.Equal(1, filas)
+    End Sub
+End Class
