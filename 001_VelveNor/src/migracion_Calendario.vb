@@ -5,11 +5,11 @@ Imports MySql.Data.MySqlClient
 ''' </summary>
 Public Class migracion_Calendario
     Private Sub calendario_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calendario.SelectedIndexChanged
-        form1.busqu_calendarios_calendario_nombre_mig(calendario.Text)
+        If calendario.SelectedIndex > 0 Then form1.busqu_calendarios_calendario_nombre_mig(calendario.Text)
     End Sub
 
     Private Sub calendario2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calendario2.SelectedIndexChanged
-        form1.busqu_calendarios_calendario_nombre_mig2(calendario2.Text)
+        If calendario2.SelectedIndex > 0 Then form1.busqu_calendarios_calendario_nombre_mig2(calendario2.Text)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -193,6 +193,10 @@ Public Class Calendarios
     Public Sub V13_CrearCodigosEnLaTpvConLosLimitesDelTipo()
         Dim id As String = NuevoTipo("Entrada V13", "Pases y Dias", "3")
         Dim codigos As New List(Of String)
+        ' Los importes del programa llevan coma decimal (poner_ceros_importes): se vende con la cultura es-ES.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
         Responder(Sub() Pulsar(Formularios.tpv.Button33, "OnClick", EventArgs.Empty), Sub(c)
                                                                      With Formularios.Crear_codigos_de_acceso_temporal
                                                                          .ListBox1.SelectedItem = .ListBox1.Items.Cast(Of String).First(Function(s) s.StartsWith(id & " "))
@@ -208,6 +212,9 @@ Public Class Calendarios
             Assert.Equal("Pases y Dias|3|1|0", Valor("SELECT CONCAT_WS('|', tipo_limite, valor_limite, puerta, pases_consumidos) FROM Codigos_de_Acceso_Temporales WHERE codigo = @p0", cod))
         Next
         Assert.Contains(Formularios.tpv.DataGridView1.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "C_AC_" & id AndAlso CDbl(r.Cells(3).Value) = 5)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
     End Sub
 
     <Fact>
