@@ -66,8 +66,9 @@ Friend Module Programa
     ' through a new timer: the running one does not tick again until respuesta returns.
     Private Sub Responder(ByVal accion As Action, ByVal respuesta As Action(Of Form), ByVal vistos As List(Of String), ByVal enCurso As HashSet(Of Form))
         Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+        Dim antes As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList()
         AddHandler t.Tick, Sub()
-                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso Not enCurso.Contains(x))
+                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso Not enCurso.Contains(x) AndAlso Not antes.Contains(x))
                                If f Is Nothing Then Exit Sub
                                t.Stop()
                                enCurso.Add(f)
