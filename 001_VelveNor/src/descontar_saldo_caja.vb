@@ -25,10 +25,10 @@ Public Class descontar_saldo_caja
         form1.dbCon.Close()
         TextBox2.Text = ""
         form1.show_anotacion_act_caja()
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

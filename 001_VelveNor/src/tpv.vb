@@ -50,7 +50,7 @@ Public Class tpv
         Dim idart() As Label = {idart1, idart2, idart3, idart4, idart5, idart6, idart7, idart8, idart9, idart10, idart11, idart12, idart13, idart14, idart15, idart16, idart17, idart18, idart19, idart20, _
                                 idart21, idart22, idart23, idart24, idart25, idart26, idart27, idart28, idart29, idart30, idart31, idart32, idart33, idart34, idart35, idart36, idart37, idart38, idart39}
         For i As Integer = 0 To 38
-            art(i).Text = "" : idart(i).Text = ""
+            art(i).Text = "" : idart(i).Text = "" : art(i).Visible = False
         Next
         If Not form1.dbCon Is Nothing Then form1.dbCon.Close()
         form1.dbCon.Open()
@@ -63,6 +63,7 @@ Public Class tpv
                 If dr("familia" & k) & "" = nfamilia.Text And dr("pagina" & k) & "" = Npagart.Text And p >= 1 And p <= 39 Then
                     art(p - 1).Text = dr("descripcion") & ""
                     idart(p - 1).Text = dr("ID") & ""
+                    art(p - 1).Visible = True
                 End If
             Next
         End While
@@ -288,5 +289,18 @@ Public Class tpv
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Close()
+    End Sub
+
+    ' Arqueos / Saldo Caja: Ver Saldo Caja, Añadir y Descontar Anotacion Saldo Caja.
+    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
+        comsal.ShowDialog()
+    End Sub
+
+    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
+        añadir_saldo_caja.ShowDialog()
+    End Sub
+
+    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
+        descontar_saldo_caja.ShowDialog()
     End Sub
 End Class

@@ -1,0 +1,158 @@
+' V19-V21: the till (tpv) and its sales, reports and configuration, from form1's button and menus.
+Public Class Ventas
+    ' A site with one till, a family on page 1 and two articles in it (tariff 1 and 2 prices).
+    Private Sub Tienda()
+        Sql("DELETE FROM locales") : Sql("DELETE FROM tpv") : Sql("DELETE FROM familias") : Sql("DELETE FROM articulos")
+        Sql("DELETE FROM tickets") : Sql("DELETE FROM l_tickets")
+        Sql("INSERT INTO locales (ID, descripcion) VALUES (1, 'Local Centro')")
+        Sql("INSERT INTO tpv (ID, descripcion, N_Local) VALUES (1, 'Caja 1', 1)")
+        Sql("INSERT INTO familias (id, descripcion, pagina, posicion) VALUES (1, 'Bebidas', '1', '1')")
+        Sql("INSERT INTO articulos (ID, descripcion, familia, pagina, posicion, pc1, pc2, iva) VALUES (1, 'Agua', '1', '1', '1', 1.5, 2, 0), (2, 'Zumo', '1', '1', '2', 2.25, 3, 0)")
+        F1()
+        Formularios.tpv.ntarifa.Text = "1"
+        Formularios.tpv.ndto.Text = "0"
+    End Sub
+
+    Private Shared Sub Pulsar(ByVal b As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, New Object() {EventArgs.Empty})
+    End Sub
+
+    ' Like Responder, for a dialog opened from inside another one: only the window of type T is answered.
+    Private Shared Sub Contestar(Of T As Form)(ByVal accion As Action, ByVal respuesta As Action(Of T))
+        Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                Dim d = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                                If d Is Nothing OrElse tm.Tag IsNot Nothing Then Exit Sub
+                                tm.Tag = d ' keeps ticking: Mono's modal loop ends only on a message
+                                respuesta(d)
+                                If d.Visible Then d.Close()
+                            End Sub
+        tm.Start()
+        Try
+            accion()
+        Finally
+            tm.Dispose()
+        End Try
+    End Sub
+
+    ' Opens the till from form1's button as the user does (the opening-notes dialog first) and runs accion on it.
+    Private Shared Sub EnLaTpv(ByVal accion As Action(Of tpv))
+        Dim f As form1 = F1()
+        f.ntpv.Text = "1"
+        f.Nlocal.Text = "1"
+        Responder(Sub() Pulsar(f.Button1), Sub(d)
+                                               Dim t = TryCast(d, tpv)
+                                               If t Is Nothing Then Exit Sub
+                                               accion(t)
+                                               t.Button1.PerformClick()
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub V19_VentaDeDosArticulosCierraElTicketQueListaListtick()
+        Tienda()
+        Dim f As form1 = F1()
+        f.ntpv.Text = ""
+        Responder(Sub() Pulsar(f.Button1), Sub(d)
+                                               Dim s = CType(d, selectpv)
+                                               s.depsec.SelectedIndex = 1
+                                               s.ComboBox1.SelectedIndex = 1
+                                               s.Button1.PerformClick()
+                                           End Sub)
+        Assert.Equal("1", f.ntpv.Text)
+        EnLaTpv(Sub(t)
+                    t.fam1.PerformClick()
+                    t.art1.PerformClick()
+                    t.art2.PerformClick()
+                    Contestar(Of fpago)(Sub() t.Button54.PerformClick(), Sub(p) p.Button1.PerformClick())
+                End Sub)
+        Assert.Equal(3.75, CDbl(Valor("SELECT importe_total FROM tickets")))
+        Assert.Equal(CLng(2), CLng(Valor("SELECT COUNT(*) FROM l_tickets")))
+        Dim v As System.Data.DataView = Nothing
+        Responder(Sub() f.ListadoDeTicketsVentasToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                    Dim l = CType(d, listtick)
+                                                                                    l.fechalistados1.Text = Format(Now, "yyyy/MM/dd")
+                                                                                    l.fechalistados2.Text = Format(Now, "yyyy/MM/dd")
+                                                                                    l.Button1.PerformClick()
+                                                                                    v = CType(l.DataGrid4.DataSource, System.Data.DataView)
+                                                                                End Sub)
+        Assert.Equal(1, v.Count)
+        Assert.Equal(3.75, CDbl(v(0)("importe_total")))
+    End Sub
+
+    ' Tariff 2 of the till, 10 % next-line discount and 21 % VAT (listart.ComboBox1 index 3).
+    <Fact>
+    Public Sub V19_TarifaDeLaTpvDescuentoEIvaDelTicket()
+        Tienda()
+        Sql("UPDATE articulos SET iva = 3 WHERE ID = 1")
+        Dim total As String = ""
+        EnLaTpv(Sub(t)
+                    t.ntarifa.Text = "2"
+                    t.ndto.Text = "10"
+                    t.fam1.PerformClick()
+                    t.art1.PerformClick()
+                    total = t.total.Text
+                    t.accion_Cerrar_Ticket()
+                End Sub)
+        Assert.Equal(1.8, CDbl(total))
+        Assert.Equal(1.8, CDbl(Valor("SELECT importe_total FROM tickets")))
+        Assert.Equal(1.49, CDbl(Valor("SELECT precio_SIVA FROM l_tickets")))
+        Assert.Equal(2.0, CDbl(Valor("SELECT TOTAL_IMPORTE_SDTO FROM l_tickets")))
+    End Sub
+
+    ' Ver / Añadir / Descontar Anotacion Saldo Caja: the cash balance is the sum of the notes of the till.
+    <Fact>
+    Public Sub V19_AnotacionesDeCajaDesdeLaTpvDanElSaldo()
+        Tienda()
+        Sql("DELETE FROM anotaciones_de_caja")
+        EnLaTpv(Sub(t)
+                    t.TabControl1.SelectedTab = t.TabPage2
+                    Contestar(Of añadir_saldo_caja)(Sub() t.Button26.PerformClick(), Sub(a)
+                                                                                         a.TextBox2.Text = "50"
+                                                                                         a.Button1.PerformClick()
+                                                                                     End Sub)
+                    Contestar(Of descontar_saldo_caja)(Sub() t.Button27.PerformClick(), Sub(a)
+                                                                                            a.TextBox2.Text = "20"
+                                                                                            a.Button1.PerformClick()
+                                                                                        End Sub)
+                    Contestar(Of comsal)(Sub() t.Button25.PerformClick(), Sub(c) Application.DoEvents())
+                End Sub)
+        Assert.Equal(30.0, CDbl(Formularios.comsal.Label2.Text))
+        Assert.Equal(CLng(2), CLng(Valor("SELECT COUNT(*) FROM anotaciones_de_caja WHERE local = '1' AND tpv = '1'")))
+    End Sub
+
+    <Fact>
+    Public Sub V20_AnotacionesDeCajaEnSuListado()
+        Sql("DELETE FROM anotaciones_de_caja")
+        Sql("INSERT INTO anotaciones_de_caja (fecha, hora, local, tpv, concepto, importe) VALUES (CURDATE(), '10:00:00', '1', '1', 'Monedas', 40)")
+        Dim f As form1 = F1()
+        f.AnotacionesDeCajaToolStripMenuItem.PerformClick()
+        Dim l As list_anot_caja = Formularios.list_anot_caja
+        l.fechalistados1.Text = Format(Now, "yyyy/MM/dd")
+        l.fechalistados2.Text = Format(Now, "yyyy/MM/dd")
+        l.Button1.PerformClick()
+        Dim v = CType(l.DataGrid4.DataSource, System.Data.DataView)
+        l.Button2.PerformClick()
+        Assert.Equal(1, v.Count)
+        Assert.Equal(40.0, CDbl(v(0)("importe")))
+    End Sub
+
+    ' A new customer type gives its discount to the till when a member of that type is the customer.
+    <Fact>
+    Public Sub V21_TipoDeClienteNuevoDaSuDescuentoEnLaTpv()
+        Sql("DELETE FROM tipo_cliente")
+        Dim f As form1 = F1()
+        Responder(Sub() f.TiposDeusuariosToolStripMenuItem.PerformClick(), Sub(d)
+                                                                              Dim c = CType(d, tipcli)
+                                                                              c.desc.Text = "Socio"
+                                                                              c.descu.Text = "15"
+                                                                              c.Button1.PerformClick()
+                                                                          End Sub)
+        Dim id = Valor("SELECT ID FROM tipo_cliente WHERE descripcion = 'Socio'")
+        Assert.NotNull(id)
+        Formularios.tpv.tcli.Text = CStr(id)
+        Formularios.tpv.comprobar_tipo_cliente()
+        Assert.Equal("15", Formularios.tpv.ndto.Text)
+        Formularios.tpv.cliente_Defecto()
+    End Sub
+End Class
