@@ -8,6 +8,14 @@ Public Class listtick
         realizar_busqueda()
     End Sub
 
+    ' A ticket of the list opens in modtick, to view its lines or delete it.
+    Private Sub DataGrid4_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
+        modtick.nticket.Text = DataGrid4.Rows(e.RowIndex).Cells("n_ticket").Value & ""
+        modtick.llenar_ltickect()
+        modtick.ShowDialog()
+    End Sub
+
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Hide()
     End Sub

@@ -18,10 +18,10 @@ Public Class Ventas
     End Sub
 
     ' Like Responder, for a dialog opened from inside another one: only the window of type T is answered.
-    Private Shared Sub Contestar(Of T As Form)(ByVal accion As Action, ByVal respuesta As Action(Of T))
+    Private Shared Sub Contestar(Of T As Form)(ByVal accion As Action, ByVal respuesta As Action(Of T), Optional ByVal cual As Func(Of T, Boolean) = Nothing)
         Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler tm.Tick, Sub()
-                                Dim d = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                                Dim d = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible AndAlso (cual Is Nothing OrElse cual(x)))
                                 If d Is Nothing OrElse tm.Tag IsNot Nothing Then Exit Sub
                                 tm.Tag = d ' keeps ticking: Mono's modal loop ends only on a message
                                 respuesta(d)
@@ -78,6 +78,40 @@ Public Class Ventas
                                                                                 End Sub)
         Assert.Equal(1, v.Count)
         Assert.Equal(3.75, CDbl(v(0)("importe_total")))
+    End Sub
+
+    ' modtick, from a double click on the tickets listing: a manager deletes the ticket and its lines.
+    <Fact>
+    Public Sub V19_EncargadoEliminaElTicketDesdeElListado()
+        Tienda()
+        Sql("DELETE FROM camareros")
+        Sql("INSERT INTO camareros (usuario, password, nombre, encargado) VALUES ('jefe', '1234', 'Jefe', '1')")
+        Sql("INSERT INTO tickets (n_ticket, local, tpv, f_pago, fecha, hora, importe_total, anulado) VALUES ('7', '1', '1', 'Contado', CURDATE(), '10:00:00', 3.5, 0)")
+        Sql("INSERT INTO l_tickets (N_ticket, cod_art, desc_Art, num_Art, fecha, TOTAL_IMPORTE) VALUES ('7', '1', 'Agua', 1, CURDATE(), 3.5)")
+        Dim lineas As Integer = -1, quedan As Integer = -1
+        Responder(Sub() F1().ListadoDeTicketsVentasToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                       Dim l = TryCast(d, listtick)
+                                                                                       If l Is Nothing Then Exit Sub
+                                                                                       l.fechalistados1.Text = Format(Now, "yyyy/MM/dd")
+                                                                                       l.fechalistados2.Text = Format(Now, "yyyy/MM/dd")
+                                                                                       l.Button1.PerformClick()
+                                                                                       Contestar(Of modtick)(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l.DataGrid4, New Object() {New DataGridViewCellEventArgs(0, 0)}),
+                                                                                           Sub(m)
+                                                                                               lineas = CType(m.DataGridView1.DataSource, System.Data.DataView).Count
+                                                                                               Contestar(Of Form)(Sub() Contestar(Of IDentificacion_encargado)(Sub() m.Button5.PerformClick(),
+                                                                                                                                                                  Sub(i)
+                                                                                                                                                                      i.usuario.Text = "jefe"
+                                                                                                                                                                      i.password.Text = "1234"
+                                                                                                                                                                      i.Button1.PerformClick()
+                                                                                                                                                                  End Sub), Sub(mb) mb.Close(), Function(x) x.Modal AndAlso Not TypeOf x Is modtick AndAlso Not TypeOf x Is listtick)
+                                                                                           End Sub)
+                                                                                       quedan = CType(l.DataGrid4.DataSource, System.Data.DataView).Count
+                                                                                   End Sub)
+        Formularios.modtick.Dispose() ' now, not in Mono's finalizer at the end (it throws there with an owner set)
+        Assert.Equal(1, lineas)
+        Assert.Equal(0, quedan)
+        Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM tickets WHERE n_ticket = '7'")))
+        Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM l_tickets WHERE N_ticket = '7'")))
     End Sub
 
     ' Tariff 2 of the till, 10 % next-line discount and 21 % VAT (listart.ComboBox1 index 3).
