@@ -291,6 +291,20 @@ Public Class tpv
         Me.Close()
     End Sub
 
+    ' Arquear y Cerrar Sesion: the cash count of the till (arqueos, read by the Listado de Arqueos) ends the session.
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        If Not form1.dbCon Is Nothing Then form1.dbCon.Close()
+        form1.dbCon.Open()
+        Dim cmd As New MySqlCommand("INSERT INTO arqueos (fecha_Arqueo, local, tpv, empleado) values(@fecha, @local, @tpv, @empleado)", form1.dbCon)
+        cmd.Parameters.AddWithValue("@fecha", Format(Now, "yyyy/MM/dd"))
+        cmd.Parameters.AddWithValue("@local", Nlocal.Text)
+        cmd.Parameters.AddWithValue("@tpv", Ntpv.Text)
+        cmd.Parameters.AddWithValue("@empleado", codcam.Text)
+        cmd.ExecuteNonQuery()
+        form1.dbCon.Close()
+        Nsesion.Text = form1.ultsesion()
+    End Sub
+
     ' Arqueos / Saldo Caja: Ver Saldo Caja, Añadir y Descontar Anotacion Saldo Caja.
     Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
         comsal.ShowDialog()

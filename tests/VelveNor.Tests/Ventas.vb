@@ -155,6 +155,44 @@ Public Class Ventas
         Assert.Equal(CLng(2), CLng(Valor("SELECT COUNT(*) FROM anotaciones_de_caja WHERE local = '1' AND tpv = '1'")))
     End Sub
 
+    ' After a sale the till is counted (Arquear y Cerrar Sesion): the cash-count listing shows it and
+    ' the articles-sold report adds up the units.
+    <Fact>
+    Public Sub V20_ArqueoYArticulosVendidosTrasUnaVenta()
+        Tienda()
+        Sql("DELETE FROM arqueos")
+        Dim sesion As String = ""
+        EnLaTpv(Sub(t)
+                    t.fam1.PerformClick()
+                    t.art1.PerformClick()
+                    t.art1.PerformClick()
+                    t.accion_Cerrar_Ticket()
+                    t.TabControl1.SelectedTab = t.TabPage2
+                    t.Button3.PerformClick()
+                    sesion = t.Nsesion.Text
+                End Sub)
+        Assert.Equal("2", sesion)
+        Dim arqueos As Integer = -1
+        Dim hoy As String = Format(Now, "yyyy/MM/dd")
+        Responder(Sub() F1().ListadoDeArqueosToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                  Dim l = CType(d, listarqueos)
+                                                                                  l.fechalistados1.Text = hoy : l.fechalistados2.Text = hoy
+                                                                                  l.Button1.PerformClick()
+                                                                                  arqueos = CType(l.DataGrid4.DataSource, System.Data.DataView).Count
+                                                                              End Sub)
+        Assert.Equal(1, arqueos)
+        Dim v As System.Data.DataView = Nothing
+        Responder(Sub() F1().InformeArticulosVendidosToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                          Dim a = CType(d, art_vend)
+                                                                                          a.fechalistados1.Text = hoy : a.fechalistados2.Text = hoy
+                                                                                          a.Button1.PerformClick()
+                                                                                          v = CType(a.DataGrid4.DataSource, System.Data.DataView)
+                                                                                      End Sub)
+        Assert.Equal(1, v.Count)
+        Assert.Equal(2.0, CDbl(v(0)("unidades")))
+        Assert.Equal(3.0, CDbl(v(0)("importe")))
+    End Sub
+
     <Fact>
     Public Sub V20_AnotacionesDeCajaEnSuListado()
         Sql("DELETE FROM anotaciones_de_caja")
