@@ -209,6 +209,45 @@ Public Class Ventas
         Assert.Equal(40.0, CDbl(v(0)("importe")))
     End Sub
 
+    ' A new site, a till in it (with its tariff table: 7 days x 24 hours at tariff 1) that the till picker
+    ' lists, and the company data that heads the till.
+    <Fact>
+    Public Sub V21_LocalTpvYEmpresaNuevos()
+        Sql("TRUNCATE locales") : Sql("TRUNCATE tpv") : Sql("DELETE FROM empresa") ' the site number is its place in the lists
+        Dim f As form1 = F1()
+        Responder(Sub() f.NuevoLocalToolStripMenuItem.PerformClick(), Sub(d)
+                                                                         Dim l = CType(d, locales)
+                                                                         l.descdepartamento.Text = "Local Norte"
+                                                                         l.Button1.PerformClick()
+                                                                     End Sub)
+        Dim idlocal = Valor("SELECT ID FROM locales WHERE descripcion = 'Local Norte'")
+        Assert.NotNull(idlocal)
+        Dim idtpv As String = ""
+        Responder(Sub() f.NuevaTPVToolStripMenuItem.PerformClick(), Sub(d)
+                                                                       Dim t = CType(d, tpvs)
+                                                                       idtpv = t.codseccion.Text
+                                                                       t.depsec.SelectedIndex = 1
+                                                                       t.descseccion.Text = "Barra"
+                                                                       t.Button1.PerformClick()
+                                                                   End Sub)
+        Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM tpv WHERE descripcion = 'Barra' AND N_Local = @p0", idlocal)))
+        Assert.Equal(CLng(168), CLng(Valor("SELECT COUNT(*) FROM tpv" & idtpv & " WHERE tarifa = '1'")))
+        Dim cajas As New List(Of String)
+        Responder(Sub() f.SeleccionLocalYNªTPVToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                   Dim s = CType(d, selectpv)
+                                                                                   s.depsec.SelectedIndex = 1
+                                                                                   cajas.AddRange(s.ComboBox1.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+                                                                               End Sub)
+        Assert.Contains("Barra", cajas)
+        Responder(Sub() f.EmpresaToolStripMenuItem.PerformClick(), Sub(d)
+                                                                      Dim em = CType(d, empresa)
+                                                                      em.nempresa.Text = "Gimnasio Sur"
+                                                                      em.nif.Text = "B12345678"
+                                                                  End Sub)
+        f.showempresaventa()
+        Assert.Equal("Gimnasio Sur", Formularios.tpv.nempresa.Text)
+    End Sub
+
     ' A new customer type gives its discount to the till when a member of that type is the customer.
     <Fact>
     Public Sub V21_TipoDeClienteNuevoDaSuDescuentoEnLaTpv()
