@@ -1,17 +1,245 @@
-' V14, V15, V22, V23, V24: catalogue, offers and stock, labels, card design, KRD13M module.
+' V14, V15, V22, V23, V24: catalogue, offers and stock, labels and barcodes, card design, KRD13M module.
 Public Class Catalogo
+    Private Function Id(ByVal sql As String, ByVal ParamArray v() As Object) As Integer
+        Return CInt(Valor(sql, v))
+    End Function
+
     <Fact>
-    Public Sub Explorar()
+    Public Sub V14_NuevaFamiliaDesdeElMenuYSuListado()
         Dim f As form1 = F1()
-        Dim salida As New List(Of String)
-        For Each m As ToolStripMenuItem In {f.ListadoDeFamiliasToolStripMenuItem, f.GruposDeFamiliasToolStripMenuItem, f.NuevoArticuloToolStripMenuItem, f.ListadoDeArticulosToolStripMenuItem, f.BuscarArticuloPorCodigoDeBarrasToolStripMenuItem, f.NuevoIngredienteToolStripMenuItem, f.ListadoDeIngredientesToolStripMenuItem, f.NuevaOfertaToolStripMenuItem, f.AñadirStockDeIngredientesToolStripMenuItem, f.ToolStripMenuItem4, f.EtiquetasToolStripMenuItem, f.TarjetaDeusuariosToolStripMenuItem, f.ModuloTarjetasKRD13MToolStripMenuItem}
-            Try
-                Dim r = Responder(Sub() m.PerformClick(), Sub(d) If TypeOf d Is dise_tarj2 Then d.Hide())
-                IO.File.AppendAllText("/tmp/g6/prog.txt", m.Name & vbLf) : salida.Add(m.Name & " OK: " & String.Join(" | ", r))
-            Catch ex As Exception
-                salida.Add(m.Name & " EXC: " & ex.ToString())
-            End Try
-        Next
-        IO.File.WriteAllLines("/tmp/g6/explorar.txt", salida)
+        Responder(Sub() f.NuevaFamiliaToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      Dim a = DirectCast(d, altafamilia)
+                      a.desc.Text = "Bebidas V14" : a.pag.Text = "1" : a.pos.Text = "2"
+                      a.ps.Text = "10" : a.pc.Text = "12,1" : a.iva.SelectedIndex = 3
+                      a.Button2.PerformClick()
+                  End Sub)
+        Assert.Equal(CDbl(12.1), CDbl(Valor("SELECT precio_c_iva FROM familias WHERE descripcion = 'Bebidas V14' AND pagina = '1' AND posicion = '2' AND iva = 3")))
+        Dim filas As Integer = 0
+        Responder(Sub() f.ListadoDeFamiliasToolStripMenuItem.PerformClick(), Sub(d) filas = Formularios.listfam.DataGrid1.Rows.Count)
+        Assert.True(filas >= 1)
+    End Sub
+
+    <Fact>
+    Public Sub V14_GrupoDeFamiliasNuevoYModificado()
+        Dim f As form1 = F1()
+        Responder(Sub() f.GruposDeFamiliasToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      Dim g = Formularios.grupos
+                      g.descdepartamento.Text = "Refrescos V14" : g.Button1.PerformClick()
+                  End Sub)
+        Dim idg As Integer = Id("SELECT ID FROM grupo WHERE descripcion = 'Refrescos V14'")
+        Responder(Sub() f.GruposDeFamiliasToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      Dim g = Formularios.grupos
+                      g.coddepartamenton.Text = CStr(idg) : g.descdepartamenton.Text = "Zumos V14" : g.guardep.PerformClick()
+                  End Sub)
+        Assert.Equal("Zumos V14", Valor("SELECT descripcion FROM grupo WHERE ID = @p0", idg))
+    End Sub
+
+    <Fact>
+    Public Sub V14_NuevoArticuloConFamiliaEIngrediente()
+        Sql("INSERT INTO familias (descripcion) VALUES ('Cafes V14')")
+        Sql("INSERT INTO ingredientes (descripcion) VALUES ('Cafe molido V14')")
+        Dim fam As Integer = Id("SELECT MAX(id) FROM familias")
+        Dim f As form1 = F1()
+        Responder(Sub() f.NuevoArticuloToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      Dim a = Formularios.altaarticulo
+                      Assert.Equal(Valor("SELECT COUNT(*) FROM articulos") + 1, CLng(a.cod.Text))
+                      a.desc.Text = "Cortado V14" : a.codigo_de_barras.Text = "8400000000147" : a.pc1.Text = "1,5"
+                      a.fam1.SelectedIndex = a.fam1.FindStringExact(fam & " - Cafes V14")
+                      a.ComboBox2.SelectedIndex = a.ComboBox2.Items.Count - 1 : a.cant_ingre.Text = "2"
+                      a.Button2.PerformClick()
+                  End Sub)
+        Assert.Equal(CStr(fam), Valor("SELECT familia FROM articulos WHERE codigo_de_barras = '8400000000147'"))
+        Assert.Equal(Id("SELECT COUNT(*) FROM ingredientes"), Id("SELECT ingrediente FROM articulos WHERE descripcion = 'Cortado V14'"))
+        Responder(Sub() f.ListadoDeArticulosToolStripMenuItem.PerformClick(), Sub(d) Assert.True(Formularios.listart.DataGrid1.Rows.Count >= 1))
+    End Sub
+
+    <Fact>
+    Public Sub V14_NuevoIngredienteYSuListado()
+        Dim f As form1 = F1()
+        Responder(Sub() f.NuevoIngredienteToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      Dim a = Formularios.altaingredientes
+                      a.desc.Text = "Leche V14" : a.stock.Text = "30" : a.Button2.PerformClick()
+                  End Sub)
+        Assert.Equal("30", Valor("SELECT stock FROM ingredientes WHERE descripcion = 'Leche V14'"))
+        Dim textos As String = ""
+        Responder(Sub() f.ListadoDeIngredientesToolStripMenuItem.PerformClick(),
+                  Sub(d) textos = String.Join("|", Formularios.Listingre.DataGrid1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("descripcion").Value))))
+        Assert.Contains("Leche V14", textos)
+    End Sub
+
+    <Fact>
+    Public Sub V14_ArticuloPorCodigoDeBarrasSeModifica()
+        Sql("INSERT INTO articulos (descripcion, codigo_de_barras, familia, pc1) VALUES ('Tostada V14', '8400000000222', '7', 2)")
+        Dim f As form1 = F1()
+        Dim l = Formularios.lec_mod_art_cb, m = Formularios.mod_Art_cod_bar
+        Assert.Contains(Responder(Sub() f.BuscarArticuloPorCodigoDeBarrasToolStripMenuItem.PerformClick()), Function(s) s.StartsWith(l.Text))
+        l.codigo_de_barras.Text = "8400000000222"
+        Responder(Sub() l.Button1.PerformClick(), Sub(d) m.pc1.Text = "2.4")
+        Assert.Equal("Tostada V14", m.desc.Text)
+        Dim r = Responder(Sub() m.Button1.PerformClick())
+        Assert.Contains(r, Function(s) s.Contains("Datos Guardados"))
+        Assert.Equal(CDbl(2.4), CDbl(Valor("SELECT pc1 FROM articulos WHERE codigo_de_barras = '8400000000222' AND familia = '7'")))
+    End Sub
+
+    <Fact>
+    Public Sub V14_FamiliaSinDescripcionNoSeGuarda()
+        Dim a = Formularios.altafamilia
+        Dim antes As Long = Valor("SELECT COUNT(*) FROM familias")
+        a.desc.Text = ""
+        Dim r = Responder(Sub() a.Button2.PerformClick())
+        Assert.Contains(r, Function(s) s.Contains("Introduzca Descripcion de la Familia"))
+        Assert.Equal(antes, CLng(Valor("SELECT COUNT(*) FROM familias")))
+    End Sub
+
+    <Fact>
+    Public Sub V15_OfertaDeUnArticuloDeUnaFamilia()
+        Sql("INSERT INTO familias (descripcion) VALUES ('Bolleria V15')")
+        Dim fam As Integer = Id("SELECT MAX(id) FROM familias")
+        Sql("INSERT INTO articulos (descripcion, familia, pc1, ps1, iva) VALUES ('Croissant V15', @p0, 1.21, 1, 3)", CStr(fam))
+        Dim f As form1 = F1()
+        Responder(Sub() f.NuevaOfertaToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      Dim o = Formularios.alta_Oferta
+                      o.ComboBox2.SelectedIndex = o.ComboBox2.FindStringExact(fam & " - Bolleria V15")
+                      o.ComboBox1.SelectedIndex = 1
+                      Assert.Equal("1.21", Replace(o.pc1.Text, ",", "."))
+                      o.fechalistados1.Text = "2026-01-01" : o.fechalistados2.Text = "2026-01-31"
+                      o.pco1.Text = "0,99" : o.pso1.Text = "0,82"
+                      o.Button1.PerformClick()
+                  End Sub)
+        Assert.Equal(CDbl(0.99), CDbl(Valor("SELECT precio_c_iva FROM ofertas WHERE articulo = 'Croissant V15' AND Fecha_desde = '2026-01-01' AND fecha_hasta = '2026-01-31'")))
+    End Sub
+
+    <Fact>
+    Public Sub V15_OfertaSinArticuloNoSeGuarda()
+        F1.llenarfamaOfertasw()
+        Dim antes As Long = Valor("SELECT COUNT(*) FROM ofertas")
+        Dim r = Responder(Sub() Formularios.alta_Oferta.Button1.PerformClick())
+        Assert.Contains(r, Function(s) s.Contains("Escoja Articulo"))
+        Assert.Equal(antes, CLng(Valor("SELECT COUNT(*) FROM ofertas")))
+    End Sub
+
+    <Fact>
+    Public Sub V15_StockSumadoPorCodigoDeBarrasEnElLocalYConsultado()
+        Sql("INSERT INTO ingredientes (descripcion, stock, stock2) VALUES ('Agua V15', '5', '5')")
+        Dim ing As Integer = Id("SELECT MAX(id) FROM ingredientes")
+        Sql("INSERT INTO articulos (descripcion, codigo_de_barras, ingrediente, cant_ingrediente) VALUES ('Pack agua V15', '8400000000505', @p0, '6')", ing)
+        Dim f As form1 = F1()
+        f.Nlocal.Text = "2"
+        Responder(Sub() f.AñadirStockDeIngredientesToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      Dim s = Formularios.Añadir_Stock_cb
+                      s.cantidad.Text = "2" : s.codigo_de_barras.Text = "8400000000505" : s.Button2.PerformClick()
+                  End Sub)
+        Assert.Equal("17", Valor("SELECT stock2 FROM ingredientes WHERE id = @p0", ing))
+        Assert.Equal("5", Valor("SELECT stock FROM ingredientes WHERE id = @p0", ing))
+        Dim visto As String = ""
+        Responder(Sub() f.ToolStripMenuItem4.PerformClick(),
+                  Sub(d)
+                      Formularios.cons_stock.que.Text = "Agua V15" : Formularios.cons_stock.Button22.PerformClick()
+                      visto = CStr(Formularios.cons_stock.DataGrid5.Rows(0).Cells("stock2").Value)
+                  End Sub)
+        Assert.Equal("17", visto)
+    End Sub
+
+    <Fact>
+    Public Sub V15_ArticuloSinIngredienteNoSumaStock()
+        Sql("INSERT INTO articulos (descripcion, codigo_de_barras) VALUES ('Suelto V15', '8400000000600')")
+        Dim antes As String = Valor("SELECT GROUP_CONCAT(stock) FROM ingredientes")
+        Formularios.Añadir_Stock_cb.codigo_de_barras.Text = "8400000000600"
+        Dim r = Responder(Sub() Formularios.Añadir_Stock_cb.Button2.PerformClick())
+        Assert.Contains(r, Function(s) s.Contains("SIN INGREDIENTE"))
+        Assert.Equal(antes, Valor("SELECT GROUP_CONCAT(stock) FROM ingredientes"))
+    End Sub
+
+    <Fact>
+    Public Sub V22_Code128CDigitoDeControl()
+        ' 1234 in set C: start C (105) + 12x1 + 34x2 = 185; 185 mod 103 = 82.
+        Dim b As String = New BarCode128().GenerarBarrasImpresora("1234", BarCode128.eTipoDeCódigo128.CODIGO_AUTOMATICO, -1, -1, 10, 250, False, "System", 4)
+        Assert.Equal("211232" & "112232" & "131123" & "121241" & "2331112", b)
+        Assert.Equal(b, Formularios.etiquetas.tomate)
+    End Sub
+
+    <Fact>
+    Public Sub V22_Code128BDigitoDeControl()
+        ' PJJ123C in set B: 104 + 48 + 42x2 + 42x3 + 17x4 + 18x5 + 19x6 + 35x7 = 879; 879 mod 103 = 55.
+        Dim b As String = New BarCode128().GenerarBarrasImpresora("PJJ123C", BarCode128.eTipoDeCódigo128.cC128_B, -1, -1, 10, 250, False, "System", 4)
+        Assert.StartsWith("211214", b)
+        Assert.EndsWith("311321" & "2331112", b)
+        Assert.Equal(6 * 9 + 7, b.Length)
+    End Sub
+
+    <Fact>
+    Public Sub V22_EtiquetasListaFamiliasYColaDeImpresion()
+        Sql("INSERT INTO familias (descripcion) VALUES ('Etiquetas V22')")
+        Sql("INSERT INTO cola_impresion (id_articulo) VALUES ('1')")
+        Dim items As New List(Of String), cola As Integer = 0
+        Responder(Sub() F1.EtiquetasToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      items.AddRange(Formularios.etiquetas.ComboBox2.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+                      cola = Formularios.etiquetas.DataGrid1.Rows.Count
+                  End Sub)
+        Assert.Contains(items, Function(s) s.EndsWith("Etiquetas V22"))
+        Assert.True(cola >= 1)
+    End Sub
+
+    <Fact>
+    Public Sub V23_DisenoDeTarjetaGuardadoYListado()
+        Dim f As form1 = F1()
+        Dim d2 = Formularios.dise_tarj2
+        d2.N_N_DISE.Text = "Diseño V23"
+        Responder(Sub() d2.GuardarToolStripMenuItem.PerformClick())
+        Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM D_TAR2 WHERE nombre = 'Diseño V23'")))
+        Dim lista As New List(Of String)
+        Responder(Sub() f.TarjetaDeusuariosToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If TypeOf d Is dise_tarj2 Then lista.AddRange(d2.disenos.Items.Cast(Of Object).Select(Function(o) CStr(o))) : d.Hide()
+                  End Sub)
+        Assert.Contains(lista, Function(s) s.EndsWith("Diseño V23"))
+    End Sub
+
+    <Fact>
+    Public Sub V24_SaldoLeidoDeLaTarjetaYRecarga()
+        Dim t = Formularios.Tarjetas_KRD13M
+        t.Button8.PerformClick()
+        ' The reader's answer to the balance block read, low byte first: 0x2710 = 10000.
+        t.saldo = "10270000"
+        Dim fin As Date = Now.AddSeconds(5)
+        While t.consul_saldo.Text <> "10000" And Now < fin
+            Application.DoEvents()
+        End While
+        Assert.Equal("10000", t.s_a.Text)
+        t.s_r.Text = "500"
+        t.Button14.PerformClick()
+        Assert.Equal("10500", t.n_s.Text)
+        t.cmdStop.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub V24_ListadoDeRecargas()
+        F1.añadir_recarga_kerd13m("Recarga", "10000", "500", "10500", "TARJ-V24")
+        Dim l = Formularios.list_reckrd13m
+        l.fechalistados1.Text = Now.ToString("yyyy-MM-dd") : l.fechalistados2.Text = Now.ToString("yyyy-MM-dd")
+        Dim filas As Integer = 0
+        Responder(Sub() Formularios.Tarjetas_KRD13M.Button10.PerformClick(),
+                  Sub(d)
+                      l.Button1.PerformClick()
+                      filas = l.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("tarjeta").Value) = "TARJ-V24")
+                  End Sub)
+        Assert.Equal(1, filas)
+        Assert.Equal(CDbl(10500), CDbl(Valor("SELECT saldo_nuevo FROM recargas_KRD13M WHERE tarjeta = 'TARJ-V24'")))
+    End Sub
+
+    <Fact>
+    Public Sub V24_RecargaSinConsultarSaldoAvisa()
+        Dim t = Formularios.Tarjetas_KRD13M
+        t.s_a.Text = "-"
+        Dim r = Responder(Sub() t.Button14.PerformClick())
+        Assert.Contains(r, Function(s) s.Contains("Primero consulte el saldo"))
     End Sub
 End Class
