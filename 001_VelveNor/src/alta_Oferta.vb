@@ -22,7 +22,7 @@ Public Class alta_Oferta
         cmd.Parameters.AddWithValue("@articulo", nom_art.Text)
         cmd.Parameters.AddWithValue("@desde", CDate(fechalistados1.Text))
         cmd.Parameters.AddWithValue("@hasta", CDate(fechalistados2.Text))
-        cmd.Parameters.AddWithValue("@pco", CDbl(pco1.Text))
+        cmd.Parameters.AddWithValue("@pco", Val(Replace(pco1.Text, ",", ".")))
         cmd.Parameters.AddWithValue("@pso", Val(Replace(pso1.Text, ",", ".")))
         cmd.Parameters.AddWithValue("@iva", iva.Text)
         cmd.ExecuteNonQuery()

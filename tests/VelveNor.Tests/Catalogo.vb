@@ -4,6 +4,16 @@ Public Class Catalogo
         Return CInt(Valor(sql, v))
     End Function
 
+    ' A button on a tab page clicks only while its page is the one shown, as for a user.
+    Private Sub Pulsar(ByVal b As Button)
+        Dim c As Control = b
+        While c.Parent IsNot Nothing
+            If TypeOf c.Parent Is TabPage Then DirectCast(c.Parent.Parent, TabControl).SelectedTab = c.Parent
+            c = c.Parent
+        End While
+        b.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub V14_NuevaFamiliaDesdeElMenuYSuListado()
         Dim f As form1 = F1()
@@ -76,12 +86,13 @@ Public Class Catalogo
     Public Sub V14_ArticuloPorCodigoDeBarrasSeModifica()
         Sql("INSERT INTO articulos (descripcion, codigo_de_barras, familia, pc1) VALUES ('Tostada V14', '8400000000222', '7', 2)")
         Dim f As form1 = F1()
-        Dim l = Formularios.lec_mod_art_cb, m = Formularios.mod_Art_cod_bar
-        Assert.Contains(Responder(Sub() f.BuscarArticuloPorCodigoDeBarrasToolStripMenuItem.PerformClick()), Function(s) s.StartsWith(l.Text))
-        l.codigo_de_barras.Text = "8400000000222"
-        Responder(Sub() l.Button1.PerformClick(), Sub(d) m.pc1.Text = "2.4")
-        Assert.Equal("Tostada V14", m.desc.Text)
-        Dim r = Responder(Sub() m.Button1.PerformClick())
+        Dim l = Formularios.lec_mod_art_cb, m = Formularios.mod_Art_cod_bar, desc As String = ""
+        Dim r = Responder(Sub() f.BuscarArticuloPorCodigoDeBarrasToolStripMenuItem.PerformClick(),
+                          Sub(d)
+                              If d Is l Then l.codigo_de_barras.Text = "8400000000222" : l.Button1.PerformClick()
+                              If d Is m Then desc = m.desc.Text : m.pc1.Text = "2.4" : m.Button1.PerformClick()
+                          End Sub)
+        Assert.Equal("Tostada V14", desc)
         Assert.Contains(r, Function(s) s.Contains("Datos Guardados"))
         Assert.Equal(CDbl(2.4), CDbl(Valor("SELECT pc1 FROM articulos WHERE codigo_de_barras = '8400000000222' AND familia = '7'")))
     End Sub
@@ -90,8 +101,7 @@ Public Class Catalogo
     Public Sub V14_FamiliaSinDescripcionNoSeGuarda()
         Dim a = Formularios.altafamilia
         Dim antes As Long = Valor("SELECT COUNT(*) FROM familias")
-        a.desc.Text = ""
-        Dim r = Responder(Sub() a.Button2.PerformClick())
+        Dim r = Responder(Sub() F1.NuevaFamiliaToolStripMenuItem.PerformClick(), Sub(d) If d Is a Then a.desc.Text = "" : a.Button2.PerformClick())
         Assert.Contains(r, Function(s) s.Contains("Introduzca Descripcion de la Familia"))
         Assert.Equal(antes, CLng(Valor("SELECT COUNT(*) FROM familias")))
     End Sub
@@ -117,9 +127,8 @@ Public Class Catalogo
 
     <Fact>
     Public Sub V15_OfertaSinArticuloNoSeGuarda()
-        F1.llenarfamaOfertasw()
         Dim antes As Long = Valor("SELECT COUNT(*) FROM ofertas")
-        Dim r = Responder(Sub() Formularios.alta_Oferta.Button1.PerformClick())
+        Dim r = Responder(Sub() F1.NuevaOfertaToolStripMenuItem.PerformClick(), Sub(d) If d Is Formularios.alta_Oferta Then Formularios.alta_Oferta.ComboBox1.SelectedIndex = 0 : Formularios.alta_Oferta.Button1.PerformClick())
         Assert.Contains(r, Function(s) s.Contains("Escoja Articulo"))
         Assert.Equal(antes, CLng(Valor("SELECT COUNT(*) FROM ofertas")))
     End Sub
@@ -151,8 +160,8 @@ Public Class Catalogo
     Public Sub V15_ArticuloSinIngredienteNoSumaStock()
         Sql("INSERT INTO articulos (descripcion, codigo_de_barras) VALUES ('Suelto V15', '8400000000600')")
         Dim antes As String = Valor("SELECT GROUP_CONCAT(stock) FROM ingredientes")
-        Formularios.Añadir_Stock_cb.codigo_de_barras.Text = "8400000000600"
-        Dim r = Responder(Sub() Formularios.Añadir_Stock_cb.Button2.PerformClick())
+        Dim a = Formularios.Añadir_Stock_cb
+        Dim r = Responder(Sub() F1.AñadirStockDeIngredientesToolStripMenuItem.PerformClick(), Sub(d) If d Is a Then a.codigo_de_barras.Text = "8400000000600" : a.Button2.PerformClick())
         Assert.Contains(r, Function(s) s.Contains("SIN INGREDIENTE"))
         Assert.Equal(antes, Valor("SELECT GROUP_CONCAT(stock) FROM ingredientes"))
     End Sub
@@ -205,29 +214,38 @@ Public Class Catalogo
 
     <Fact>
     Public Sub V24_SaldoLeidoDeLaTarjetaYRecarga()
-        Dim t = Formularios.Tarjetas_KRD13M
-        t.Button8.PerformClick()
-        ' The reader's answer to the balance block read, low byte first: 0x2710 = 10000.
-        t.saldo = "10270000"
-        Dim fin As Date = Now.AddSeconds(5)
-        While t.consul_saldo.Text <> "10000" And Now < fin
-            Application.DoEvents()
-        End While
-        Assert.Equal("10000", t.s_a.Text)
-        t.s_r.Text = "500"
-        t.Button14.PerformClick()
-        Assert.Equal("10500", t.n_s.Text)
-        t.cmdStop.PerformClick()
+        Dim leido As String = "", nuevo As String = ""
+        Responder(Sub() F1.ModuloTarjetasKRD13MToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If Not TypeOf d Is Tarjetas_KRD13M Then Exit Sub
+                      Dim t = DirectCast(d, Tarjetas_KRD13M)
+                      Pulsar(t.Button8)
+                      ' The reader's answer to the balance block read, low byte first: 0x2710 = 10000.
+                      t.saldo = "10270000"
+                      Dim fin As Date = Now.AddSeconds(5)
+                      While t.s_a.Text <> "10000" And Now < fin
+                          Application.DoEvents()
+                      End While
+                      leido = t.consul_saldo.Text
+                      t.s_r.Text = "500"
+                      Pulsar(t.Button14)
+                      nuevo = t.n_s.Text
+                      Pulsar(t.cmdStop)
+                  End Sub)
+        Assert.Equal("10000", leido)
+        Assert.Equal("10500", nuevo)
     End Sub
 
     <Fact>
     Public Sub V24_ListadoDeRecargas()
         F1.añadir_recarga_kerd13m("Recarga", "10000", "500", "10500", "TARJ-V24")
-        Dim l = Formularios.list_reckrd13m
-        l.fechalistados1.Text = Now.ToString("yyyy-MM-dd") : l.fechalistados2.Text = Now.ToString("yyyy-MM-dd")
         Dim filas As Integer = 0
-        Responder(Sub() Formularios.Tarjetas_KRD13M.Button10.PerformClick(),
+        Responder(Sub() F1.ModuloTarjetasKRD13MToolStripMenuItem.PerformClick(),
                   Sub(d)
+                      If TypeOf d Is Tarjetas_KRD13M Then Pulsar(DirectCast(d, Tarjetas_KRD13M).Button10)
+                      If Not TypeOf d Is list_reckrd13m Then Exit Sub
+                      Dim l = DirectCast(d, list_reckrd13m)
+                      l.fechalistados1.Text = Now.ToString("yyyy-MM-dd") : l.fechalistados2.Text = Now.ToString("yyyy-MM-dd")
                       l.Button1.PerformClick()
                       filas = l.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("tarjeta").Value) = "TARJ-V24")
                   End Sub)
@@ -237,9 +255,8 @@ Public Class Catalogo
 
     <Fact>
     Public Sub V24_RecargaSinConsultarSaldoAvisa()
-        Dim t = Formularios.Tarjetas_KRD13M
-        t.s_a.Text = "-"
-        Dim r = Responder(Sub() t.Button14.PerformClick())
+        Dim r = Responder(Sub() F1.ModuloTarjetasKRD13MToolStripMenuItem.PerformClick(),
+                          Sub(d) If TypeOf d Is Tarjetas_KRD13M Then DirectCast(d, Tarjetas_KRD13M).s_a.Text = "-" : Pulsar(DirectCast(d, Tarjetas_KRD13M).Button14))
         Assert.Contains(r, Function(s) s.Contains("Primero consulte el saldo"))
     End Sub
 End Class
