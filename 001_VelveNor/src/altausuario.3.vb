@@ -365,7 +365,7 @@ Partial Public Class altausuario
         End Try
     End Sub
 
-    Private Sub cod_calendario_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cod_calendario_TextChanged(sender As System.Object, e As System.EventArgs) Handles cod_calendario.TextChanged
         ' Only a full 4-character code other than "0000" is looked up. A shorter code, such as one
         ' still being typed, resets the name to the placeholder. This handler and the name handler
         ' write to each other's control, so the placeholder text and "0000" must stay matched in
@@ -380,7 +380,7 @@ Partial Public Class altausuario
 
     End Sub
 
-    Private Sub ComboBox5_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ComboBox5_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Calendario_az5.SelectedIndexChanged
         Try
             ' Handles Calendario_az5 despite the handler's name. Same name-to-code rule as the
             ' main calendario handler.
@@ -395,7 +395,7 @@ Partial Public Class altausuario
     End Sub
 
 
-    Private Sub cod_Calendario_az1_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cod_Calendario_az1_TextChanged(sender As System.Object, e As System.EventArgs) Handles cod_Calendario_az1.TextChanged
         ' Same code-to-name rule as cod_calendario, for zone 1.
         If Len(cod_Calendario_az1.Text) = 4 And cod_Calendario_az1.Text <> "0000" Then
             Dim cod As String
@@ -406,7 +406,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub Calendario_az1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub Calendario_az1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Calendario_az1.SelectedIndexChanged
         Try
             ' Same name-to-code rule as calendario, for zone 1.
             If Calendario_az1.Text <> "Seleccione Calendario" Then
@@ -420,7 +420,7 @@ Partial Public Class altausuario
     End Sub
 
 
-    Private Sub cod_Calendario_az2_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cod_Calendario_az2_TextChanged(sender As System.Object, e As System.EventArgs) Handles cod_Calendario_az2.TextChanged
         If Len(cod_Calendario_az2.Text) = 4 And cod_Calendario_az2.Text <> "0000" Then
             Dim cod As String
             cod = cod_Calendario_az2.Text
@@ -431,7 +431,7 @@ Partial Public Class altausuario
 
     End Sub
 
-    Private Sub Calendario_az2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub Calendario_az2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Calendario_az2.SelectedIndexChanged
         Try
             If Calendario_az2.Text <> "Seleccione Calendario" Then
                 form1.busqu_calendarios_calendario_nombre_alta_usuario_Az2(Calendario_az2.Text)
@@ -443,7 +443,7 @@ Partial Public Class altausuario
         End Try
     End Sub
 
-    Private Sub cod_Calendario_az3_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cod_Calendario_az3_TextChanged(sender As System.Object, e As System.EventArgs) Handles cod_Calendario_az3.TextChanged
         If Len(cod_Calendario_az3.Text) = 4 And cod_Calendario_az3.Text <> "0000" Then
             Dim cod As String
             cod = cod_Calendario_az3.Text
@@ -453,7 +453,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub Calendario_az3_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub Calendario_az3_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Calendario_az3.SelectedIndexChanged
         Try
             If Calendario_az3.Text <> "Seleccione Calendario" Then
                 form1.busqu_calendarios_calendario_nombre_alta_usuario_Az3(Calendario_az3.Text)
@@ -465,7 +465,7 @@ Partial Public Class altausuario
         End Try
     End Sub
 
-    Private Sub cod_Calendario_az4_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cod_Calendario_az4_TextChanged(sender As System.Object, e As System.EventArgs) Handles cod_Calendario_az4.TextChanged
         If Len(cod_Calendario_az4.Text) = 4 And cod_Calendario_az4.Text <> "0000" Then
             Dim cod As String
             cod = cod_Calendario_az4.Text
@@ -475,7 +475,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub Calendario_az4_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub Calendario_az4_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Calendario_az4.SelectedIndexChanged
         Try
             If Calendario_az4.Text <> "Seleccione Calendario" Then
                 form1.busqu_calendarios_calendario_nombre_alta_usuario_Az4(Calendario_az4.Text)
@@ -487,7 +487,7 @@ Partial Public Class altausuario
         End Try
     End Sub
 
-    Private Sub cod_Calendario_az5_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cod_Calendario_az5_TextChanged(sender As System.Object, e As System.EventArgs) Handles cod_Calendario_az5.TextChanged
         If Len(cod_Calendario_az5.Text) = 4 And cod_Calendario_az5.Text <> "0000" Then
             Dim cod As String
             cod = cod_Calendario_az5.Text
@@ -498,7 +498,7 @@ Partial Public Class altausuario
     End Sub
 
 
-    Private Sub Calendario_az6_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub Calendario_az6_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Calendario_az6.SelectedIndexChanged
         Try
             If Calendario_az6.Text <> "Seleccione Calendario" Then
                 form1.busqu_calendarios_calendario_nombre_alta_usuario_Az6(Calendario_az6.Text)
@@ -511,7 +511,7 @@ Partial Public Class altausuario
     End Sub
 
 
-    Private Sub cod_Calendario_az6_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cod_Calendario_az6_TextChanged(sender As System.Object, e As System.EventArgs) Handles cod_Calendario_az6.TextChanged
         If Len(cod_Calendario_az6.Text) = 4 And cod_Calendario_az6.Text <> "0000" Then
             Dim cod As String
             cod = cod_Calendario_az6.Text
@@ -522,7 +522,7 @@ Partial Public Class altausuario
     End Sub
 
 
-    Private Sub Calendario_az7_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub Calendario_az7_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Calendario_az7.SelectedIndexChanged
         Try
             If Calendario_az7.Text <> "Seleccione Calendario" Then
                 form1.busqu_calendarios_calendario_nombre_alta_usuario_Az7(Calendario_az7.Text)

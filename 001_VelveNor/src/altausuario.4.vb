@@ -1,7 +1,7 @@
 Partial Public Class altausuario
     Inherits System.Windows.Forms.Form
 
-    Private Sub cod_Calendario_az7_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cod_Calendario_az7_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cod_Calendario_az7.TextChanged
 
         ' A lookup runs only for a complete four-character code other than "0000". Partial input
         ' while typing, and the "0000" no-calendar code, put the placeholder text back in the
@@ -18,7 +18,7 @@ Partial Public Class altausuario
     ''' This is the reverse of cod_Calendario_az8_TextChanged: a name selects a calendar, and the
     ''' placeholder maps back to code "0000".
     ''' </summary>
-    Private Sub Calendario_az8_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calendario_az8_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calendario_az8.SelectedIndexChanged
         Try
             If Calendario_az8.Text <> "Seleccione Calendario" Then
                 Dim mensaje As String = ""
@@ -42,7 +42,7 @@ Partial Public Class altausuario
     ''' Slots az8 to az15 repeat the az7 rule, and each pair of handlers calls its own numbered
     ''' form1 method.
     ''' </summary>
-    Private Sub cod_Calendario_az8_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cod_Calendario_az8_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod_Calendario_az8.TextChanged
         If Len(cod_Calendario_az8.Text) = 4 And cod_Calendario_az8.Text <> "0000" Then
             Dim code_calendario As String = cod_Calendario_az8.Text
             form1.busqu_calendario_calendario_alta_usuario_az8(code_calendario)
@@ -51,7 +51,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub cod_Calendario_az9_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cod_Calendario_az9_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod_Calendario_az9.TextChanged
         If Len(cod_Calendario_az9.Text) = 4 And cod_Calendario_az9.Text <> "0000" Then
             Dim code_calendario As String = cod_Calendario_az9.Text
             form1.busqu_calendario_calendario_alta_usuario_az9(code_calendario)
@@ -60,7 +60,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub Calendario_az9_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calendario_az9_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calendario_az9.SelectedIndexChanged
         Try
             If Calendario_az9.Text <> "Seleccione Calendario" Then
                 Dim mensaje As String = ""
@@ -76,7 +76,7 @@ Partial Public Class altausuario
         End Try
     End Sub
 
-    Private Sub cod_Calendario_az10_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cod_Calendario_az10_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod_Calendario_az10.TextChanged
         If Len(cod_Calendario_az10.Text) = 4 And cod_Calendario_az10.Text <> "0000" Then
             Dim code_calendario As String = cod_Calendario_az10.Text
             form1.busqu_calendario_calendario_alta_usuario_az10(code_calendario)
@@ -86,7 +86,7 @@ Partial Public Class altausuario
     End Sub
 
 
-    Private Sub Calendario_az10_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calendario_az10_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calendario_az10.SelectedIndexChanged
         Try
             If Calendario_az10.Text <> "Seleccione Calendario" Then
                 Dim mensaje As String = ""
@@ -101,7 +101,7 @@ Partial Public Class altausuario
             m = ex
         End Try
     End Sub
-    Private Sub cod_Calendario_az11_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cod_Calendario_az11_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod_Calendario_az11.TextChanged
         If Len(cod_Calendario_az11.Text) = 4 And cod_Calendario_az11.Text <> "0000" Then
             Dim code_calendario As String = cod_Calendario_az11.Text
             form1.busqu_calendario_calendario_alta_usuario_az11(code_calendario)
@@ -110,7 +110,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub Calendario_az11_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calendario_az11_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calendario_az11.SelectedIndexChanged
         Try
             If Calendario_az11.Text <> "Seleccione Calendario" Then
                 Dim mensaje As String = ""
@@ -125,7 +125,7 @@ Partial Public Class altausuario
             m = ex
         End Try
     End Sub
-    Private Sub cod_Calendario_az12_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cod_Calendario_az12_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod_Calendario_az12.TextChanged
 
         If Len(cod_Calendario_az12.Text) = 4 And cod_Calendario_az12.Text <> "0000" Then
             Dim code_calendario As String = cod_Calendario_az12.Text
@@ -135,7 +135,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub Calendario_az12_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calendario_az12_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calendario_az12.SelectedIndexChanged
         Try
             If Calendario_az12.Text <> "Seleccione Calendario" Then
                 Dim mensaje As String = ""
@@ -151,7 +151,7 @@ Partial Public Class altausuario
         End Try
     End Sub
 
-    Private Sub cod_Calendario_az13_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cod_Calendario_az13_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod_Calendario_az13.TextChanged
 
         If Len(cod_Calendario_az13.Text) = 4 And cod_Calendario_az13.Text <> "0000" Then
             Dim code_calendario As String = cod_Calendario_az13.Text
@@ -161,7 +161,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub Calendario_az13_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calendario_az13_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calendario_az13.SelectedIndexChanged
         Try
             If Calendario_az13.Text <> "Seleccione Calendario" Then
                 Dim mensaje As String = ""
@@ -177,7 +177,7 @@ Partial Public Class altausuario
         End Try
     End Sub
 
-    Private Sub cod_Calendario_az14_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cod_Calendario_az14_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod_Calendario_az14.TextChanged
         If Len(cod_Calendario_az14.Text) = 4 And cod_Calendario_az14.Text <> "0000" Then
             Dim code_calendario As String = cod_Calendario_az14.Text
             form1.busqu_calendario_calendario_alta_usuario_az14(code_calendario)
@@ -186,7 +186,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub Calendario_az14_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calendario_az14_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calendario_az14.SelectedIndexChanged
         Try
             If Calendario_az14.Text <> "Seleccione Calendario" Then
                 Dim mensaje As String = ""
@@ -202,7 +202,7 @@ Partial Public Class altausuario
         End Try
     End Sub
 
-    Private Sub cod_Calendario_az15_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cod_Calendario_az15_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod_Calendario_az15.TextChanged
         If Len(cod_Calendario_az15.Text) = 4 And cod_Calendario_az15.Text <> "0000" Then
             Dim code_calendario As String = cod_Calendario_az15.Text
             form1.busqu_calendario_calendario_alta_usuario_az15(code_calendario)
@@ -211,7 +211,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub Calendario_az15_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Calendario_az15_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calendario_az15.SelectedIndexChanged
         Try
             If Calendario_az15.Text <> "Seleccione Calendario" Then
                 Dim mensaje As String = ""
@@ -269,7 +269,7 @@ Partial Public Class altausuario
         End If
     End Sub
 
-    Private Sub Button7_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Dim bits As Integer
         Dim resultado As String
         Dim result As String = Ntarjeta.Text
@@ -298,7 +298,7 @@ Partial Public Class altausuario
         Ntarjeta.Text = resultado
     End Sub
 
-    Private Sub Button8_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Dim bits As Integer
         Dim resultado As String
         Dim result As String = ntarjeta2.Text

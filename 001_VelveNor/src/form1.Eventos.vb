@@ -46,11 +46,13 @@ Partial Public Class form1
     End Sub
 
     Private Sub DepartamentoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DepartamentoToolStripMenuItem.Click
+        showgriddepartamentos()
         departamentos.ShowDialog()
     End Sub
 
     Private Sub SeccionesToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeccionesToolStripMenuItem1.Click
         llenardepartamentos()
+        showgridsecciones()
         secciones.ShowDialog()
     End Sub
 

@@ -30,6 +30,11 @@ Partial Public Class form1
         Return DBNull.Value
     End Function
 
+    ' Control de un formulario por su nombre (los campos Friend no los ve CallByName).
+    Private Function control_de(ByVal f As Form, ByVal nombre As String) As Object
+        Return f.GetType().GetProperty(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase).GetValue(f, Nothing)
+    End Function
+
     Private Function uno_cero(ByVal marcado As Boolean) As String
         Return If(marcado, "1", "0")
     End Function
@@ -47,6 +52,10 @@ Partial Public Class form1
 
     Public Sub showgriddepartamentos()
         mostrar_tabla(departamentos.DataGrid2, "departamentos")
+    End Sub
+
+    Public Sub showgridsecciones()
+        mostrar_tabla(secciones.DataGrid3, "secciones")
     End Sub
 
     Public Sub showgridterminales()
@@ -115,18 +124,18 @@ Partial Public Class form1
             ' Acceso (az) y horario o calendario (hz) de las 15 puertas.
             For i As Integer = 1 To 15
                 sql &= ", az" & i & " = @az" & i & ", hz" & i & " = @hz" & i
-                pares.AddRange(New Object() {"@az" & i, uno_cero(CallByName(listusu, "az" & i, CallType.Get).Checked),
-                    "@hz" & i, If(My.Settings.Usar_calendario = "1", CallByName(listusu, "cod_Calendario_az" & i, CallType.Get).Text, CStr(CallByName(listusu, "hz" & i, CallType.Get).SelectedIndex))})
+                pares.AddRange(New Object() {"@az" & i, uno_cero(control_de(listusu, "az" & i).Checked),
+                    "@hz" & i, If(My.Settings.Usar_calendario = "1", control_de(listusu, "cod_Calendario_az" & i).Text, CStr(control_de(listusu, "hz" & i).SelectedIndex))})
             Next
             ' Datos del alta web (casillas "1"/"0" y textos), con el nombre del control igual a la columna.
             For Each c As String In {"acceptedterms", "approve", "overage", "cf_tutor_Acepta", "cf_cuotabonificada", "cf_entrada_1", "cf_bono_s4e", "cf_bono_m5e", "cf_socioim", "cf_socioit", "cf_sociois",
                     "cf_asesora_entrena_pm", "cf_Asesora_entrena_ps", "cf_Asesnutri_pm", "cf_asesnutri_ps", "cf_entrena_pm", "cf_entrena_ps", "cf_sociogm3", "cf_sociogm5", "cf_gruposem", "cf_grupotrim"}
                 sql &= ", " & c & " = @" & c
-                pares.AddRange(New Object() {"@" & c, uno_cero(CallByName(listusu, c, CallType.Get).Checked)})
+                pares.AddRange(New Object() {"@" & c, uno_cero(control_de(listusu, c).Checked)})
             Next
             For Each c As String In {"ip_addr", "cf_tutor", "cf_importe_Abonado", "cf_nombre_Adicional1", "cf_dni_adicional1", "cf_nombre_Adicional2", "cf_dni_Adicional2", "cf_nombre_Adicional3", "cf_dni_adicional3", "cf_nombre_Adicional4", "cf_dni_adicional4", "id_joomla"}
                 sql &= ", " & c & " = @" & c
-                pares.AddRange(New Object() {"@" & c, CallByName(listusu, c, CallType.Get).Text})
+                pares.AddRange(New Object() {"@" & c, control_de(listusu, c).Text})
             Next
             ejecutar_sql(sql & " Where ID = @id", pares.ToArray())
             If condicion = "Si" And .nom2.Text <> "---" Then
@@ -302,6 +311,18 @@ Partial Public Class form1
         showgriddepartamentos()
         llenardepartamentos()
         departamentos.guardep.Enabled = False
+    End Sub
+
+    ' La seccion guarda el ID de su departamento (el numero delante de " - " en la lista).
+    Public Sub nuevaseccion()
+        ejecutar_sql("INSERT INTO secciones (seccion,ndepartamento) values(@seccion,@dep)", "@seccion", secciones.descseccion.Text, "@dep", CStr(Val(secciones.depsec.Text)))
+        showgridsecciones()
+    End Sub
+
+    Public Sub guardarseccion()
+        ejecutar_sql("update secciones set seccion = @seccion, ndepartamento = @dep Where id = @id", "@seccion", secciones.descseccionn.Text, "@dep", CStr(Val(secciones.depsecn.Text)), "@id", secciones.codseccionn.Text)
+        showgridsecciones()
+        secciones.guarsec.Enabled = False
     End Sub
 
     '###############################################

@@ -105,7 +105,13 @@ Partial Public Class listusu
     End Sub
 
     ' Nada que hacer (etiquetas, cambios de texto y de seleccion).
-    Private Sub sin_accion(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label4.Click, Label5.Click, Label6.Click, Label7.Click, Label8.Click, Label9.Click, Label10.Click, Label11.Click, Afechalistados1.TextChanged, fechalistadosemp1.TextChanged, fechalistadosemp2.TextChanged, n_sanc_mes.TextChanged, clase.SelectedIndexChanged, pagado.SelectedIndexChanged, Activo.CheckedChanged, Timer1.Tick
+    Private Sub sin_accion(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label4.Click, Label5.Click, Label6.Click, Label7.Click, Label8.Click, Label9.Click, Label10.Click, Label11.Click, Afechalistados1.TextChanged, fechalistadosemp1.TextChanged, fechalistadosemp2.TextChanged, n_sanc_mes.TextChanged, clase.SelectedIndexChanged, pagado.SelectedIndexChanged, Activo.CheckedChanged
+    End Sub
+
+    ' usuarios deja el ID en cod y arranca Timer1: el primer tick, ya dentro de ShowDialog, carga la ficha.
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Timer1.Enabled = False
+        cargar_datos_usuario(cod.Text)
     End Sub
 
     ' Convertir a HEX: Button9 junto a Ntarjeta, Button8 junto a ntarjeta2 (como en altausuario).
