@@ -19,9 +19,9 @@ Public Class Socios
     Private Shared Function EnUsuarios(ByVal en_usuarios As Action, Optional ByVal respuesta As Action(Of Form) = Nothing) As List(Of String)
         Dim vistos As New List(Of String)
         Ventanas(Sub() F1.AltaUsuariosToolStripMenuItem.PerformClick(),
-                  (Sub(dlg)
+                  Sub(dlg)
                           If respuesta Is Nothing Then en_usuarios() Else vistos.AddRange(Ventanas(en_usuarios, respuesta))
-                      End Sub))
+                      End Sub)
         Return vistos
     End Function
 
@@ -30,7 +30,7 @@ Public Class Socios
         Preparar()
         Dim a = Formularios.altausuario
         Dim dentro As New List(Of String)
-        EnUsuarios(Sub() Formularios.Usuarios.Añadir.PerformClick(), (
+        EnUsuarios(Sub() Formularios.Usuarios.Añadir.PerformClick(),
             Sub(dlg)
                 If dlg IsNot a Then Exit Sub
                 dentro.AddRange(Ventanas(Sub()
@@ -48,7 +48,7 @@ Public Class Socios
                     a.fecha_hasta.Text = "2030-12-31"
                     a.Button4.PerformClick()
                 End Sub))
-            End Sub))
+            End Sub)
         Return String.Join(vbLf, dentro)
     End Function
 
@@ -86,16 +86,18 @@ Public Class Socios
     Public Sub V4_AltaSinSeccionNoSeGuarda()
         Preparar()
         Dim a = Formularios.altausuario
-        Dim textos = String.Join(vbLf, EnUsuarios(Sub() Formularios.Usuarios.Añadir.PerformClick(), (
+        Dim textos As New List(Of String)
+        EnUsuarios(Sub() Formularios.Usuarios.Añadir.PerformClick(),
             Sub(dlg)
                 If dlg IsNot a Then Exit Sub
-                Console.WriteLine(String.Join(vbLf, Ventanas(Sub()
+                textos.AddRange(Ventanas(Sub()
                     a.nombrealta.Text = "Eva"
                     a.departamentoALTA.SelectedIndex = 1
                     a.seccionalta.SelectedIndex = 0
                     a.Button4.PerformClick()
-                End Sub)))
-            End Sub)))
+                End Sub))
+            End Sub)
+        Assert.Contains("Seleccione Seccion", String.Join(vbLf, textos))
         Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM usuarios WHERE nombre = 'Eva'")))
     End Sub
 
@@ -134,13 +136,13 @@ Public Class Socios
                                     ClicCelda(u.DataGrid4, 0)
                                     u.Modificar.PerformClick()
                                 End Sub,
-                                (Sub(dlg)
+                                Sub(dlg)
                                         If dlg IsNot l Then Exit Sub
                                         Esperar(Function() l.nombre.Text = "Gema")
                                         cargado = l.dni.Text
                                         l.apellidos.Text = "Soler"
-                                        Console.WriteLine(String.Join(vbLf, Ventanas(Sub() l.guar.PerformClick())))
-                                    End Sub))
+                                        Ventanas(Sub() l.guar.PerformClick())
+                                    End Sub)
         Assert.Equal("55555555G", cargado)
         Assert.Equal("Soler", Valor("SELECT apellidos FROM usuarios WHERE dni = '55555555G'"))
     End Sub
@@ -155,10 +157,9 @@ Public Class Socios
                        u.CheckBox1.Checked = False : u.CheckBox3.Checked = False
                        u.que.Text = "Hugo"
                        ClicCelda(u.DataGrid4, fila("Quedo"))
-                       Console.WriteLine(String.Join(vbLf, Ventanas(Sub() u.Button3.PerformClick(), (Sub(dlg) Pulsar(dlg, "No")))))
+                       Ventanas(Sub() u.Button3.PerformClick(), Sub(dlg) Pulsar(dlg, "No"))
                        ClicCelda(u.DataGrid4, fila("Borrable"))
-                       Console.WriteLine(u.a_modificar & " " & u.desc_a_modificar)
-                       Console.WriteLine(String.Join(vbLf, Ventanas(Sub() u.Button3.PerformClick(), (Sub(dlg) Pulsar(dlg, "Yes")))))
+                       Ventanas(Sub() u.Button3.PerformClick(), Sub(dlg) Pulsar(dlg, "Yes"))
                    End Sub)
         Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM usuarios WHERE apellidos = 'Borrable'")))
         Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM usuarios WHERE apellidos = 'Quedo'")))
@@ -171,10 +172,15 @@ Public Class Socios
         Dim u = Formularios.Usuarios
         Dim archivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "socios_g2.csv")
         IO.File.Delete(archivo)
-        Console.WriteLine(String.Join(vbLf, EnUsuarios(Sub()
-                                                           u.que.Text = "Ines"
-                                                           u.Button6.PerformClick()
-                                                       End Sub, (Sub(dlg) NombreDeArchivo(dlg, archivo)))))
+        Dim ventana As Form = Nothing
+        EnUsuarios(Sub()
+                       u.que.Text = "Ines"
+                       u.Button6.PerformClick()
+                   End Sub, Sub(dlg)
+                                ventana = dlg
+                                NombreDeArchivo(dlg, archivo)
+                            End Sub)
+        ventana.Dispose() ' Mono's file dialog window, left to the finalizer, fails at exit
         Assert.Contains("Ines;Exportada", IO.File.ReadAllText(archivo))
     End Sub
 
@@ -185,10 +191,10 @@ Public Class Socios
         IO.File.WriteAllText(archivo, "nombre;apellidos;dni;telefono;email" & vbLf & "Juan;Importado;66666666J;600000000;j@x.es" & vbLf)
         Dim i = Formularios.Importar_desde_excel
         EnUsuarios(Sub() Formularios.Usuarios.Button5.PerformClick(),
-                   (Sub(dlg)
+                   Sub(dlg)
                            i.TextBox1.Text = archivo
                            i.Button1.PerformClick()
-                       End Sub))
+                       End Sub)
         Assert.Equal("Importado", Valor("SELECT apellidos FROM usuarios WHERE dni = '66666666J' AND activo = 1"))
     End Sub
 
@@ -198,7 +204,7 @@ Public Class Socios
         Preparar()
         Dim r = Formularios.ALTA_USU_RFID_aCT
         F1.llenardepartamentos()
-        Ventanas(Sub() r.ShowDialog(), (Sub(dlg)
+        Ventanas(Sub() r.ShowDialog(), Sub(dlg)
                                               r.ID.Text = "9001"
                                               r.Nombre.Text = "Furgoneta"
                                               r.apellidos.Text = "Reparto SL"
@@ -208,7 +214,7 @@ Public Class Socios
                                               r.depa.SelectedIndex = 1
                                               r.secc.SelectedIndex = 1
                                               r.Button1.PerformClick()
-                                          End Sub))
+                                          End Sub)
         Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM usuarios WHERE id = 9001 AND tarjeta = '00A1B2C3D4E5F601' AND clase = 2 AND departamento = '1' AND seccion = '1' AND activo = 1")))
     End Sub
 
@@ -218,7 +224,7 @@ Public Class Socios
         Sql("INSERT INTO departamentos (descripcion) VALUES ('Almacen')")
         Dim d = Formularios.departamentos
         Dim alAbrir As New List(Of String)
-        Ventanas(Sub() F1.DepartamentoToolStripMenuItem.PerformClick(), (
+        Ventanas(Sub() F1.DepartamentoToolStripMenuItem.PerformClick(),
             Sub(dlg)
                 alAbrir.AddRange(d.DataGrid2.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)))
                 d.descdepartamento.Text = "Recepcion"
@@ -226,7 +232,7 @@ Public Class Socios
                 ClicCelda(d.DataGrid2, d.DataGrid2.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Recepcion").Index)
                 d.descdepartamenton.Text = "Recepcion Norte"
                 d.guardep.PerformClick()
-            End Sub))
+            End Sub)
         Assert.Contains("Almacen", alAbrir)
         Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM departamentos WHERE descripcion = 'Recepcion Norte'")))
     End Sub
@@ -237,7 +243,7 @@ Public Class Socios
         Sql("INSERT INTO departamentos (descripcion) VALUES ('Piscina')")
         Dim dep As String = CStr(Valor("SELECT MAX(id) FROM departamentos WHERE descripcion = 'Piscina'"))
         Dim s = Formularios.secciones
-        Ventanas(Sub() F1.SeccionesToolStripMenuItem1.PerformClick(), (
+        Ventanas(Sub() F1.SeccionesToolStripMenuItem1.PerformClick(),
             Sub(dlg)
                 s.depsec.SelectedIndex = s.depsec.FindString(dep & " - ")
                 s.descseccion.Text = "Natacion"
@@ -246,7 +252,7 @@ Public Class Socios
                 Assert.Equal(dep & " - Piscina", s.depsecn.Text)
                 s.descseccionn.Text = "Natacion Libre"
                 s.guarsec.PerformClick()
-            End Sub))
+            End Sub)
         Assert.Equal(dep, Valor("SELECT ndepartamento FROM secciones WHERE seccion = 'Natacion Libre'"))
     End Sub
 
@@ -254,12 +260,14 @@ Public Class Socios
     Public Sub V6_SeccionSinDepartamentoNoSeGuarda()
         F1()
         Dim s = Formularios.secciones
-        Dim textos = Ventanas(Sub() F1.SeccionesToolStripMenuItem1.PerformClick(), (
+        Dim textos As New List(Of String)
+        Ventanas(Sub() F1.SeccionesToolStripMenuItem1.PerformClick(),
             Sub(dlg)
                 s.depsec.SelectedIndex = 0
                 s.descseccion.Text = "Huerfana"
-                Console.WriteLine(String.Join(vbLf, Ventanas(Sub() s.Button1.PerformClick())))
-            End Sub))
+                textos.AddRange(Ventanas(Sub() s.Button1.PerformClick()))
+            End Sub)
+        Assert.Contains("Escoja Departamento e introduzca Descripcion", String.Join(vbLf, textos))
         Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM secciones WHERE seccion = 'Huerfana'")))
     End Sub
 
