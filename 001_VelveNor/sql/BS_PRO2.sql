@@ -244,7 +244,7 @@ CREATE TABLE IF NOT EXISTS `incidencias` (
   `hora_inicio` VARCHAR(40) NOT NULL DEFAULT '',
   `incidencia` VARCHAR(100) NOT NULL DEFAULT '',
   `Nombre_incidencia` VARCHAR(100) NOT NULL DEFAULT '',
-  `Fecha_Final` DATE NULL,
+  `Fecha_Final` VARCHAR(40) NULL,
   PRIMARY KEY (`id`)
 );
 
@@ -704,7 +704,7 @@ CREATE TABLE IF NOT EXISTS `Tipos_Codigos_de_Acceso_Temporales` (
   `valor_adicional` VARCHAR(100) NOT NULL DEFAULT '',
   `puerta` VARCHAR(100) NOT NULL DEFAULT '',
   `puerta_2` VARCHAR(100) NOT NULL DEFAULT '',
-  `calendario_horario` INT NOT NULL DEFAULT 0,
+  `calendario_horario` VARCHAR(100) NOT NULL DEFAULT '0',
   `Maximos_digitos_codigo` VARCHAR(100) NOT NULL DEFAULT '',
   `No_crear_codigo` VARCHAR(100) NOT NULL DEFAULT '',
   PRIMARY KEY (`id`)
@@ -917,7 +917,7 @@ CREATE TABLE IF NOT EXISTS `notificaciones` (
   `usuario` VARCHAR(100) NOT NULL DEFAULT '',
   `N_IAD` VARCHAR(100) NOT NULL DEFAULT '',
   `Notificacion` TEXT NOT NULL DEFAULT '',
-  `fecha` DATE NULL,
+  `fecha` VARCHAR(100) NULL,
   `version` VARCHAR(100) NOT NULL DEFAULT '',
   `lafecha` DATE NULL,
   PRIMARY KEY (`ID`)

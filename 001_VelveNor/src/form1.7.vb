@@ -55,6 +55,7 @@ Partial Public Class form1
         SERV = server.Text
         port_bd.Text = My.Settings.port_servidor_principal
         usu_bd.Text = My.Settings.usuario_principal
+        opciones.max_sanciones.Text = My.Settings.maximas_sanciones
         ' Most of these settings are strings where only "1" counts as on. Usar_calendario is
         ' compared as a Boolean instead.
         If My.Settings.con_hex_alta = "1" Then
@@ -211,6 +212,9 @@ ir:
         Else
             estadoterminales.Visible = False
         End If
+        ' File modes: the tag and card files are read back by Timer30 / Timer31.
+        If My.Settings.Modo_Archivo_RFID = "1" Then Timer30.Enabled = True
+        If My.Settings.Modo_Archivo_RFID_normal = "1" Then Timer31.Enabled = True
         iad.Text = "I.A.D.: Cargando Configuracion distribuidor ..."
         recuperar_configuracion(2)
         ' Empty or "0" means the value was never configured, so the default distributor text is
@@ -410,7 +414,11 @@ ir:
             iadok.Visible = True
 
         End If
+        ' Cargado: desde aqui el menu Idioma guarda el idioma elegido.
+        postcarga = True
         Me.Hide()
+        ' Lector de huellas USB (Hamster II): si se abre, su bucle de fichajes sigue hasta salir.
+        iniciar_bar()
     End Sub
 
     ''' <summary>

@@ -14,12 +14,13 @@ Partial Public Class form1
     End Sub
 
     Private Sub TerminalBiometricoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TerminalBiometricoToolStripMenuItem.Click
+        showgridterminales()
         confiterminal.ShowDialog()
     End Sub
 
     ' El texto queda en c:\infobspr2\Mensaje.txt para el display de los terminales.
     Private Sub EnviarMensajeAlTerminalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnviarMensajeAlTerminalToolStripMenuItem.Click
-        Escribir_mensaje_Display(InputBox("Mensaje para el display de los terminales", "GarriNo PRO 2"))
+        Escribir_mensaje_Display(InputBox("Mensaje para el display de los terminales", Me.Text))
     End Sub
 
     Private Sub ModificarCodigoAdministradorYUsuarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModificarCodigoAdministradorYUsuarioToolStripMenuItem.Click
@@ -78,10 +79,12 @@ Partial Public Class form1
     End Sub
 
     Private Sub TiposDeIncidenciasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TiposDeIncidenciasToolStripMenuItem.Click
+        SHOWDATAinci()
         tipoinici.ShowDialog()
     End Sub
 
     Private Sub TiposDeIncidenciasTemporizadasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TiposDeIncidenciasTemporizadasToolStripMenuItem.Click
+        SHOWDATAincitemp()
         tipincitemp.ShowDialog()
     End Sub
 
