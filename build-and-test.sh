@@ -17,9 +17,9 @@ for t in KSearch VelveNor; do
   # Mono may crash while unloading WinForms objects after the last test: the results file, not the
   # runner's exit code, tells how the tests went.
   # VelveNor reads and writes amounts and dates the Spanish way (comma decimals, dd/MM/yyyy).
-  lang=C.UTF-8; [ $t = VelveNor ] && lang=es_ES.UTF-8
+  lang=C.UTF-8; domains=; [ $t = VelveNor ] && lang=es_ES.UTF-8 domains="-appdomains denied"
   (cd tests/$t.Tests/bin/Debug/net48 && LANG=$lang xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-    $t.Tests.dll -noshadow -parallel none -appdomains denied -xml "$results/$t.xml") || true
+    $t.Tests.dll -noshadow -parallel none $domains -xml "$results/$t.xml") || true
   [ -s "$results/$t.xml" ] || { echo "$t: no results"; status=1; }
 done
 # The closing line: N passed, N failed.

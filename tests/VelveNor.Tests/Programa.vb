@@ -16,7 +16,7 @@ Friend Module Programa
         Dim f As form1 = Formularios.form1
         If Not m_bIniciado Then
             m_bIniciado = True
-            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+            Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Programa).Assembly.Location)
             SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
             f.server.Text = VelveNor.My.MySettings.Default.servidor
             f.port_bd.Text = If(Environment.GetEnvironmentVariable("VELVENOR_DB_PORT"), VelveNor.My.MySettings.Default.port_servidor_principal)

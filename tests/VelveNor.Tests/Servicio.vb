@@ -49,7 +49,7 @@ Public Class Servicio
                                                                                  End Sub)
             Assert.Equal("BS_G1_NUEVA", Ajustes.n_bd)
             Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = 'BS_G1_NUEVA' AND table_name = 'camareros'")))
-            Dim tablas As Integer = Split(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BS_PRO2.sql")), "CREATE TABLE IF NOT EXISTS").Length - 1
+            Dim tablas As Integer = Split(IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Programa).Assembly.Location), "BS_PRO2.sql")), "CREATE TABLE IF NOT EXISTS").Length - 1
             Assert.Equal(CLng(tablas), CLng(Valor("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = 'BS_G1_NUEVA'")))
         Finally
             Ajustes.n_bd = nbd

@@ -11,7 +11,7 @@ Public Class Terminales
         Public ReadOnly Lineas As New List(Of String)
 
         Public Sub New()
-            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+            Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Programa).Assembly.Location)
             Proceso = Process.Start(New ProcessStartInfo("mono", "Terminal.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True})
             AddHandler Proceso.OutputDataReceived, Sub(s, e)
                                                        SyncLock Lineas
