@@ -18,7 +18,7 @@ for t in KSearch VelveNor; do
   # runner's exit code, tells how the tests went.
   # VelveNor reads and writes amounts and dates the Spanish way (comma decimals, dd/MM/yyyy).
   lang=C.UTF-8; domains=; [ $t = VelveNor ] && lang=es_ES.UTF-8 domains="-appdomains denied"
-  (cd tests/$t.Tests/bin/Debug/net48 && LANG=$lang xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+  (cd tests/$t.Tests/bin/Debug/net48 && LANG=$lang timeout 1800 xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
     $t.Tests.dll -noshadow -parallel none $domains -xml "$results/$t.xml") || true
   [ -s "$results/$t.xml" ] || { echo "$t: no results"; status=1; }
 done
