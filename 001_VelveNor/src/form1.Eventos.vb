@@ -5,6 +5,9 @@ Partial Public Class form1
 
     Private Sub form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         salir()
+        ' salir ends by killing the program's own process by its Windows name, which it doesn't have
+        ' under Mono; End does that here (the USB reader loop started at the start never returns).
+        End
     End Sub
 
     ' ---- Menu ----

@@ -17,6 +17,15 @@ Module resolucion
             DirectDraw.SetDisplayMode(1024, 768, 32, 0, CONST_DDSDMFLAGS.DDSDM_STANDARDVGAMODE)
         End If
         Application.EnableVisualStyles()
+        ' Under Mono a dialog that ends with Hide leaves the window that opened it disabled: once no
+        ' dialog is open, every window can be used again.
+        AddHandler Application.Idle, Sub()
+                                         If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f.Visible) Then
+                                             For Each f As Form In Application.OpenForms
+                                                 f.Enabled = True
+                                             Next
+                                         End If
+                                     End Sub
         Application.Run(My.Forms.form1)
 
     End Sub
