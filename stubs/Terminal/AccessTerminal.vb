@@ -229,7 +229,7 @@ Module AccessTerminal
                 Console.WriteLine(sT & sNombre & " " & Join(s.Skip(1).ToArray, " "))
                 If iExtra = 2 Then Evento(oT, "NodeConnected", 98, 1)
             Case "ActivateRelay"
-                Console.WriteLine(sT & "RELAY " & s(1) & " pulse " & (CInt(s(2)) / 10).ToString("0.0") & " s")
+                Console.WriteLine(sT & "RELAY " & s(1) & " pulse " & (CInt(s(2)) / 10).ToString("0.0", Globalization.CultureInfo.InvariantCulture) & " s")
                 Evento(oT, "AnsActivateRelay")
             Case "ActivateDigitalOutput"
                 Console.WriteLine(sT & "DIGITAL OUTPUT " & s(1) & " on, time " & s(2))

@@ -1,24 +1,7 @@
 ' V1: the start, behind the licence check: settings give the connection and the database answers;
 ' the licence check itself refuses. V2: login/logout and menu permissions. V3: staff list/new/edit.
 Public Class Arranque
-    Implements IDisposable
-
-    ' Mono gives each dialog the active form as owner; left to the finalizers at unload, the owners'
-    ' layout throws (GDI+) and the run fails: the ties of the program's forms are undone after each test.
-    Public Sub Dispose() Implements IDisposable.Dispose
-        SoltarDueños()
-    End Sub
-
-    Friend Shared Sub SoltarDueños()
-        For Each c As Reflection.FieldInfo In Formularios.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
-            Dim f As Form = TryCast(c.GetValue(Formularios), Form)
-            If f Is Nothing Then Continue For
-            For Each o As Form In f.OwnedForms
-                o.Owner = Nothing
-            Next
-            f.Owner = Nothing
-        Next
-    End Sub
+    Inherits Prueba
 
     <Fact>
     Public Sub V1_ConexionAbreLaBaseDeDatos()

@@ -1,5 +1,6 @@
 ' V7 terminals, V10 attendance, V11 access listing: run from form1's menus on the test database.
 Public Class Asistencia
+    Inherits Prueba
     ' Employee 901 "Ana Ruiz" with no clock-ins, incidences, accesses or events; staff member g4,
     ' with every permission, logged in.
     Private Function Empleado() As String

@@ -1,6 +1,7 @@
 ' V12 calendarios, tramos y horarios; V13 codigos de acceso temporal: por los menus de form1 y los
 ' botones de sus ventanas, con los dialogos que abren contestados por Responder.
 Public Class Calendarios
+    Inherits Prueba
 
     ' Un clic en un control que no tiene PerformClick (paneles op_, celdas de la rejilla).
     Private Shared Sub Pulsar(ByVal c As Control, ByVal metodo As String, ByVal e As EventArgs)

@@ -1,5 +1,6 @@
 ' V14, V15, V22, V23, V24: catalogue, offers and stock, labels and barcodes, card design, KRD13M module.
 Public Class Catalogo
+    Inherits Prueba
     Private Function Id(ByVal sql As String, ByVal ParamArray v() As Object) As Integer
         Return CInt(Valor(sql, v))
     End Function

@@ -3,6 +3,55 @@
 ' that build-and-test.sh loads fresh from 001_VelveNor/sql/BS_PRO2.sql before the tests.
 Friend Module Programa
     Private m_bIniciado As Boolean
+    ' What the start leaves: the settings, form1's connection fields, the culture.
+    Private ReadOnly m_oAjustes As New Dictionary(Of String, Object)
+    Private m_oConexion As String(), m_oCultura As Globalization.CultureInfo
+
+    Private Function Conexion(ByVal f As form1) As String()
+        Return {f.server.Text, f.port_bd.Text, f.usu_bd.Text, f.password.Text, f.server2.Text, f.port_bd2.Text, f.usu_bd2.Text, f.password2.Text, f.constr}
+    End Function
+
+    ''' <summary>Puts back what a test may have changed and the next one relies on, as F1 left it:
+    ''' the settings, the database connection, the culture; and the windows a failed test left open.</summary>
+    Public Sub Restablecer()
+        Dim f As form1 = F1()
+        For Each p In m_oAjustes
+            If Not Equals(VelveNor.My.MySettings.Default(p.Key), p.Value) Then VelveNor.My.MySettings.Default(p.Key) = p.Value
+        Next
+        If Not Conexion(f).SequenceEqual(m_oConexion) Then
+            f.server.Text = m_oConexion(0) : f.port_bd.Text = m_oConexion(1) : f.usu_bd.Text = m_oConexion(2) : f.password.Text = m_oConexion(3)
+            f.server2.Text = m_oConexion(4) : f.port_bd2.Text = m_oConexion(5) : f.usu_bd2.Text = m_oConexion(6) : f.password2.Text = m_oConexion(7)
+            f.Conexion()
+        End If
+        Thread.CurrentThread.CurrentCulture = m_oCultura
+        ' A modal window still open here was left by a failed test (no modal loop runs between tests):
+        ' the program gets a new one at its next use.
+        For Each c As Reflection.PropertyInfo In Formularios.GetType().GetProperties()
+            Dim v As Form = TryCast(Formularios.GetType().GetField("m_" & c.Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)?.GetValue(Formularios), Form)
+            If v IsNot Nothing AndAlso v IsNot f AndAlso Not v.IsDisposed AndAlso v.Modal Then
+                SoltarDueños()
+                c.SetValue(Formularios, Nothing)
+            End If
+        Next
+        For Each v As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+            v.Owner = Nothing
+            v.Dispose()
+        Next
+        f.Enabled = True
+    End Sub
+
+    ''' <summary>Mono gives each dialog the active form as owner; left to the finalizers at the end, the
+    ''' owners' layout throws (GDI+) and the run fails: the ties of the program's forms are undone.</summary>
+    Public Sub SoltarDueños()
+        For Each c As Reflection.FieldInfo In Formularios.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
+            Dim f As Form = TryCast(c.GetValue(Formularios), Form)
+            If f Is Nothing Then Continue For
+            For Each o As Form In f.OwnedForms
+                o.Owner = Nothing
+            Next
+            f.Owner = Nothing
+        Next
+    End Sub
 
     ''' <summary>The program's forms, as its own code reaches them.</summary>
     Public ReadOnly Property Formularios As VelveNor.My.MyProject.MyForms
@@ -27,6 +76,11 @@ Friend Module Programa
             f.MenuStrip1.Enabled = True
             ' No tray balloons: Mono's NotifyIcon balloon can crash the test domain's unload.
             VelveNor.My.MySettings.Default.no_globos = "1"
+            For Each p As Configuration.SettingsProperty In VelveNor.My.MySettings.Default.Properties
+                m_oAjustes(p.Name) = VelveNor.My.MySettings.Default(p.Name)
+            Next
+            m_oConexion = Conexion(f)
+            m_oCultura = Thread.CurrentThread.CurrentCulture
         End If
         Return f
     End Function
@@ -97,3 +151,17 @@ Friend Module Programa
         Return String.Join(" ", c.Controls.Cast(Of Control).Select(Function(h) (h.Text & " " & Textos(h)).Trim()).Where(Function(s) s <> ""))
     End Function
 End Module
+
+''' <summary>Every test class: each test starts from the state the start leaves (Restablecer) and
+''' undoes the ties between windows when it ends.</summary>
+Public MustInherit Class Prueba
+    Implements IDisposable
+
+    Public Sub New()
+        Restablecer()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        SoltarDueños()
+    End Sub
+End Class

@@ -1,5 +1,6 @@
 ﻿' V16 room bookings, V17 machines and their bookings, V18 courses and passes, V25 kiosk.
 Public Class ReservasYKiosko
+    Inherits Prueba
 
     ' A member the booking tests choose; returns the id.
     Private Function Socio(ByVal nombre As String) As String

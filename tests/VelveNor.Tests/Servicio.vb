@@ -5,11 +5,7 @@ Imports System.Net.Sockets
 ' (configuration, language, distributor, notifications, console, e-mail to members through a mail
 ' server stand-in on 127.0.0.1, update check, help).
 Public Class Servicio
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Arranque.SoltarDueños()
-    End Sub
+    Inherits Prueba
 
     Private ReadOnly Property Ajustes As VelveNor.My.MySettings
         Get

@@ -1,6 +1,7 @@
 ' V4 Members (usuarios, altausuario, listusu, ALTA_USU_RFID_aCT) and V6 departments and sections,
 ' run from form1's menu "Usuarios" / "Departamentos" as a user runs them.
 Public Class Socios
+    Inherits Prueba
 
     ' Department 1 "Sala" with section 1 "Musculacion" and calendar 0007 "Invierno" (this year).
     Private Shared Sub Preparar()

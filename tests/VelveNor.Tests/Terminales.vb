@@ -2,6 +2,7 @@
 ' a card, key or finger is presented on its control port (UDP 5599) and reaches form1's KBIOMAXctlN
 ' handlers; what the program sends back (relay pulses, display lines) is read from its console.
 Public Class Terminales
+    Inherits Prueba
     Implements IClassFixture(Of Terminales.Terminal)
 
     ''' <summary>The stand-in terminal, started once for the tests of this class.</summary>
@@ -20,6 +21,11 @@ Public Class Terminales
                                                    End Sub
             Proceso.BeginOutputReadLine()
             Thread.Sleep(1500)
+            ' As the start does: the configured terminals are opened, 1 and 9 on their own ports.
+            Restablecer()
+            Sql("UPDATE confiterminales SET descripcion = CONCAT('Puerta ', id), ip = '127.0.0.1', tipo = '', puerto = '' WHERE id IN (1, 9)")
+            F1().KBIOMAXctl1.ClosePort() : F1().KBIOMAXctl9.ClosePort()
+            F1().recuperar_confiterminales()
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -33,17 +39,11 @@ Public Class Terminales
     Public Sub New(ByVal oT As Terminal)
         m_oT = oT
         f = F1()
-        If f.KBIOMAXctl1 Is Nothing Then
-            ' As the start does: terminal 1 is created, then the configured terminals are opened.
-            Sql("UPDATE confiterminales SET descripcion = CONCAT('Puerta ', id), ip = '127.0.0.1' WHERE id IN (1, 9)")
-            f.KBIOMAXctl1 = New KNet.BioNet
-            f.recuperar_confiterminales()
-        End If
         ' What the start reads from CONFIGURACION 27, 12, 16, 5 (form1.7.vb): access mode, door 1 on terminal 1, relay 1, 3 s.
         f.tipo = "Fichaje"
         f.tt1.Text = "1" : f.ipp1.Text = "1" : f.rp1.Text = "1" : f.segaper.Text = "3"
         f.tt9.Text = "1" : f.ipp9.Text = "9" : f.rp9.Text = "2" : f.segaper9.Text = "2"
-        Sql("DELETE FROM usuarios") : Sql("DELETE FROM accesos")
+        Sql("DELETE FROM usuarios") : Sql("DELETE FROM accesos") : Sql("DELETE FROM fichajes")
         Horario("'00:00:01', '23:59:59'")
         Socio(1, "1234567890")
         SyncLock m_oT.Lineas
@@ -369,13 +369,14 @@ Public Class Terminales
     Public Sub V28_BucleDelLectorUSBFichaCadaHuella()
         Dim sPlantilla As String = String.Concat(Enumerable.Repeat("00112233445566778899", 41)).Substring(0, 808)
         NSDK.NSDK_AddFIR(sPlantilla, 1)
+        f.num_menu_term_1 = "0" ' the terminal at rest: a finger is a clock-in
         Dim sFichero As String = IO.Path.GetTempFileName(), sDedo As String = IO.Path.Combine(IO.Path.GetTempPath(), "NBioBSP.finger")
         IO.File.WriteAllText(sFichero, sPlantilla)
         ' Nothing in the program ends the loop (CancelCapture, checked once a finger is on the reader):
         ' once the clock-in is written the test sets it and lays a finger that the debounce (Timer29) leaves alone.
         Dim dFin As Date = Now.AddSeconds(20), t As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
-                               If CLng(Valor("SELECT COUNT(*) FROM accesos")) > 0 OrElse Now > dFin Then
+                               If CLng(Valor("SELECT COUNT(*) FROM fichajes")) > 0 OrElse Now > dFin Then
                                    t.Stop()
                                    GetType(form1).GetField("CancelCapture", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, True)
                                    f.Timer29.Enabled = True
@@ -389,7 +390,7 @@ Public Class Terminales
             ' The clock-in reads today's date as text the Spanish way (anotar_fichaje).
             Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
             f.iniciar_bar()
-            Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+            Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM fichajes WHERE codusuario = '1'")))
         Finally
             Thread.CurrentThread.CurrentCulture = oCultura
             IO.File.Delete(sDedo)

@@ -1,5 +1,6 @@
 ' V19-V21: the till (tpv) and its sales, reports and configuration, from form1's button and menus.
 Public Class Ventas
+    Inherits Prueba
     ' A site with one till, a family on page 1 and two articles in it (tariff 1 and 2 prices).
     Private Sub Tienda()
         Sql("DELETE FROM locales") : Sql("DELETE FROM tpv") : Sql("DELETE FROM familias") : Sql("DELETE FROM articulos")
