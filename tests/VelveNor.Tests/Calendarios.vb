@@ -12,7 +12,7 @@ Public Class Calendarios
     Private Shared Function Editor(ByVal respuesta As Action(Of Calendario_Laboral)) As List(Of String)
         F1().MenuStrip1.Enabled = True
         F1().HorariosToolStripMenuItem1.Enabled = True
-        Return Responder(Sub() F1().CalendariosPruebasToolStripMenuItem.PerformClick(), Sub(f) respuesta(DirectCast(f, Calendario_Laboral)))
+        Return Contestar(Sub() F1().CalendariosPruebasToolStripMenuItem.PerformClick(), respuesta)
     End Function
 
     ' Elige el calendario en la lista y espera a que Timer1 (COLOREAR) pinte sus dias.

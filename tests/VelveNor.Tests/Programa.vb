@@ -112,23 +112,38 @@ Friend Module Programa
     ''' if still open. Returns the text of each such window: its title and its controls' texts.</summary>
     Public Function Responder(ByVal accion As Action, Optional ByVal respuesta As Action(Of Form) = Nothing) As List(Of String)
         Dim vistos As New List(Of String)
-        Responder(accion, respuesta, vistos, New HashSet(Of Form))
+        Responder(accion, respuesta, vistos, New HashSet(Of Form), Function(x) x.Modal)
         Return vistos
     End Function
 
+    ''' <summary>Responder where only the windows of type T, modal or not, are handed to respuesta;
+    ''' the other modal ones are just closed.</summary>
+    Public Function Contestar(Of T As Form)(ByVal accion As Action, ByVal respuesta As Action(Of T)) As List(Of String)
+        Dim vistos As New List(Of String)
+        Responder(accion, Sub(f)
+                              If TypeOf f Is T Then respuesta(DirectCast(f, T))
+                          End Sub, vistos, New HashSet(Of Form), Function(x) x.Modal OrElse TypeOf x Is T)
+        Return vistos
+    End Function
+
+    ' The Responder calls running, the last one innermost: only that one answers a new window.
+    Private ReadOnly m_oEnCurso As New List(Of Object)
+
     ' A window opened from inside respuesta (a nested modal loop) is answered by the same respuesta
-    ' through a new timer: the running one does not tick again until respuesta returns.
-    Private Sub Responder(ByVal accion As Action, ByVal respuesta As Action(Of Form), ByVal vistos As List(Of String), ByVal enCurso As HashSet(Of Form))
+    ' through a new timer (the running one does not tick again until respuesta returns), unless
+    ' respuesta calls Responder itself: then that one answers.
+    Private Sub Responder(ByVal accion As Action, ByVal respuesta As Action(Of Form), ByVal vistos As List(Of String), ByVal enCurso As HashSet(Of Form), ByVal cual As Func(Of Form, Boolean))
         Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
         Dim antes As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList()
         AddHandler t.Tick, Sub()
-                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso Not enCurso.Contains(x) AndAlso Not antes.Contains(x))
+                               If m_oEnCurso.Last() IsNot t Then Exit Sub
+                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) cual(x) AndAlso x.Visible AndAlso Not enCurso.Contains(x) AndAlso Not antes.Contains(x))
                                If f Is Nothing Then Exit Sub
                                t.Stop()
                                enCurso.Add(f)
                                Dim oMsg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                vistos.Add(f.Text & ": " & If(oMsg IsNot Nothing, oMsg.GetValue(f) & " ", "") & Textos(f))
-                               If respuesta IsNot Nothing Then Responder(Sub() respuesta(f), respuesta, vistos, enCurso)
+                               If respuesta IsNot Nothing Then Responder(Sub() respuesta(f), respuesta, vistos, enCurso, cual)
                                If f.Visible Then f.Close()
                                ' Mono leaves a dialog that had a dialog of its own disabled, and Close passes it by.
                                If f.Visible Then f.Hide()
@@ -139,9 +154,11 @@ Friend Module Programa
                                t.Start()
                            End Sub
         t.Start()
+        m_oEnCurso.Add(t)
         Try
             accion()
         Finally
+            m_oEnCurso.Remove(t)
             t.Stop()
             t.Dispose()
         End Try

@@ -18,24 +18,6 @@ Public Class Ventas
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, New Object() {EventArgs.Empty})
     End Sub
 
-    ' Like Responder, for a dialog opened from inside another one: only the window of type T is answered.
-    Private Shared Sub Contestar(Of T As Form)(ByVal accion As Action, ByVal respuesta As Action(Of T), Optional ByVal cual As Func(Of T, Boolean) = Nothing)
-        Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                Dim d = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible AndAlso (cual Is Nothing OrElse cual(x)))
-                                If d Is Nothing OrElse tm.Tag IsNot Nothing Then Exit Sub
-                                tm.Tag = d ' keeps ticking: Mono's modal loop ends only on a message
-                                respuesta(d)
-                                If d.Visible Then d.Close()
-                            End Sub
-        tm.Start()
-        Try
-            accion()
-        Finally
-            tm.Dispose()
-        End Try
-    End Sub
-
     ' Opens the till from form1's button as the user does (the opening-notes dialog first) and runs accion on it.
     Private Shared Sub EnLaTpv(ByVal accion As Action(Of tpv))
         Dim f As form1 = F1()
@@ -99,12 +81,12 @@ Public Class Ventas
                                                                                        Contestar(Of modtick)(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l.DataGrid4, New Object() {New DataGridViewCellEventArgs(0, 0)}),
                                                                                            Sub(m)
                                                                                                lineas = CType(m.DataGridView1.DataSource, System.Data.DataView).Count
-                                                                                               Contestar(Of Form)(Sub() Contestar(Of IDentificacion_encargado)(Sub() m.Button5.PerformClick(),
-                                                                                                                                                                  Sub(i)
-                                                                                                                                                                      i.usuario.Text = "jefe"
-                                                                                                                                                                      i.password.Text = "1234"
-                                                                                                                                                                      i.Button1.PerformClick()
-                                                                                                                                                                  End Sub), Sub(mb) mb.Close(), Function(x) x.Modal AndAlso Not TypeOf x Is modtick AndAlso Not TypeOf x Is listtick)
+                                                                                               Contestar(Of IDentificacion_encargado)(Sub() m.Button5.PerformClick(),
+                                                                                                                                      Sub(i)
+                                                                                                                                          i.usuario.Text = "jefe"
+                                                                                                                                          i.password.Text = "1234"
+                                                                                                                                          i.Button1.PerformClick()
+                                                                                                                                      End Sub)
                                                                                            End Sub)
                                                                                        quedan = CType(l.DataGrid4.DataSource, System.Data.DataView).Count
                                                                                    End Sub)
