@@ -1,6 +1,7 @@
 ' V12 calendarios, tramos y horarios; V13 codigos de acceso temporal: por los menus de form1 y los
 ' botones de sus ventanas, con los dialogos que abren contestados por Responder.
 Public Class Calendarios
+    Inherits Prueba
 
     ' Un clic en un control que no tiene PerformClick (paneles op_, celdas de la rejilla).
     Private Shared Sub Pulsar(ByVal c As Control, ByVal metodo As String, ByVal e As EventArgs)
@@ -11,7 +12,7 @@ Public Class Calendarios
     Private Shared Function Editor(ByVal respuesta As Action(Of Calendario_Laboral)) As List(Of String)
         F1().MenuStrip1.Enabled = True
         F1().HorariosToolStripMenuItem1.Enabled = True
-        Return Responder(Sub() F1().CalendariosPruebasToolStripMenuItem.PerformClick(), Sub(f) respuesta(DirectCast(f, Calendario_Laboral)))
+        Return Contestar(Sub() F1().CalendariosPruebasToolStripMenuItem.PerformClick(), respuesta)
     End Function
 
     ' Elige el calendario en la lista y espera a que Timer1 (COLOREAR) pinte sus dias.
