@@ -91,6 +91,7 @@ Public Class Servicio
     <Fact>
     Public Sub V26_LimpiezaVaciaLosArqueosSoloSiSeConfirma()
         Dim f As form1 = Menu(F1())
+        Sql("DELETE FROM arqueos")
         Sql("INSERT INTO arqueos (local, tpv) VALUES ('g1', '1')")
         For Each confirma As Boolean In {False, True}
             Responder(Sub() f.LimpiezaDeDatosToolStripMenuItem.PerformClick(), Sub(dlg)
