@@ -13,14 +13,19 @@ export MONO_IOMAP=all
 # The tests keep My.Settings (user.config) in a folder of their own, fresh for each run.
 export XDG_DATA_HOME=$(mktemp -d)
 results=$(mktemp -d)
-for t in KSearch VelveNor; do
+# Each VelveNor test class runs in a process of its own: the classes share the program's default
+# forms and settings, and one class must not see what another left behind.
+runs="KSearch"
+for c in $(grep -l "<Fact" tests/VelveNor.Tests/*.vb | xargs grep -h "^Public Class" | awk '{print $3}'); do runs="$runs VelveNor:$c"; done
+for r in $runs; do
+  t=${r%%:*}; c=${r#*:}
+  # VelveNor reads and writes amounts and dates the Spanish way (comma decimals, dd/MM/yyyy).
+  lang=C.UTF-8; opts=; [ $t = VelveNor ] && lang=es_ES.UTF-8 opts="-appdomains denied -class VelveNor.Tests.$c"
   # Mono may crash while unloading WinForms objects after the last test: the results file, not the
   # runner's exit code, tells how the tests went.
-  # VelveNor reads and writes amounts and dates the Spanish way (comma decimals, dd/MM/yyyy).
-  lang=C.UTF-8; domains=; [ $t = VelveNor ] && lang=es_ES.UTF-8 domains="-appdomains denied"
   (cd tests/$t.Tests/bin/Debug/net48 && LANG=$lang timeout 1800 xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-    $t.Tests.dll -noshadow -parallel none $domains -xml "$results/$t.xml") || true
-  [ -s "$results/$t.xml" ] || { echo "$t: no results"; status=1; }
+    $t.Tests.dll -noshadow -parallel none $opts -xml "$results/$c.xml") || true
+  [ -s "$results/$c.xml" ] || { echo "$r: no results"; status=1; }
 done
 # The closing line: N passed, N failed.
 cat "$results"/*.xml | grep -o '<assembly [^>]*>' | sed 's/.* total="\([0-9]*\)" passed="\([0-9]*\)" failed="\([0-9]*\)" skipped="\([0-9]*\)".* errors="\([0-9]*\)".*/\2 \3 \5/' |

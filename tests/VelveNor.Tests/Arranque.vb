@@ -13,7 +13,7 @@ Public Class Arranque
         Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM CONFIGURACION WHERE id = 26")))
     End Sub
 
-    <Fact(Skip:="Passes run alone; in the whole run it sees state an earlier test leaves (open issue 12)")>
+    <Fact>
     Public Sub V1_SinBaseDeDatosAbreCrearBD()
         Dim f As form1 = F1()
         Dim puerto As String = f.port_bd.Text
@@ -91,7 +91,7 @@ Public Class Arranque
         Next
     End Sub
 
-    <Fact(Skip:="Passes run alone; in the whole run it sees state an earlier test leaves (open issue 12)")>
+    <Fact>
     Public Sub V3_AltaYModificacionDeVendedorDesdeLaLista()
         Dim f As form1 = F1()
         Sql("DELETE FROM camareros WHERE usuario = 'pepe'")

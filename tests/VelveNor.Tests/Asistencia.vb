@@ -61,7 +61,7 @@ Public Class Asistencia
         Assert.Equal("08:45:00", Valor("SELECT Horas_Trabajadas FROM temporal_total WHERE codusuario = '901'"))
     End Sub
 
-    <Fact(Skip:="Passes run alone; in the whole run it sees state an earlier test leaves (open issue 12)")>
+    <Fact(Skip:="Fails in the suite run since the shared reset (Prueba.Restablecer) came in; open in issue 12")>
     Public Sub V10_FichajesEmparejados()
         Dim usu As String = Empleado()
         Fichaje("2024-03-05", "09:00:00", "Entrada")

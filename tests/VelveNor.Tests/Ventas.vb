@@ -31,7 +31,7 @@ Public Class Ventas
                                            End Sub)
     End Sub
 
-    <Fact(Skip:="Passes run alone; in the whole run it sees state an earlier test leaves (open issue 12)")>
+    <Fact(Skip:="Fails in the suite run since the shared reset (Prueba.Restablecer) came in; open in issue 12")>
     Public Sub V19_VentaDeDosArticulosCierraElTicketQueListaListtick()
         Tienda()
         Dim f As form1 = F1()
@@ -140,7 +140,7 @@ Public Class Ventas
 
     ' After a sale the till is counted (Arquear y Cerrar Sesion): the cash-count listing shows it and
     ' the articles-sold report adds up the units.
-    <Fact(Skip:="Passes run alone; in the whole run it sees state an earlier test leaves (open issue 12)")>
+    <Fact(Skip:="Fails in the suite run since the shared reset (Prueba.Restablecer) came in; open in issue 12")>
     Public Sub V20_ArqueoYArticulosVendidosTrasUnaVenta()
         Tienda()
         Sql("DELETE FROM arqueos")
