@@ -139,7 +139,8 @@ Partial Public Class form1
         Dim con As New MySqlConnection(dbCon.ConnectionString)
         Try
             con.Open()
-            Dim comm As New MySqlCommand("SELECT MAX(" & columna & ") FROM " & tabla, con)
+            ' + 0 compares the numbers as numbers: in a text column "9" sorts after "10".
+            Dim comm As New MySqlCommand("SELECT MAX(" & columna & " + 0) FROM " & tabla, con)
             UltId = Val(comm.ExecuteScalar().ToString)
         Catch ex As Exception
             insertar_notificacion("Error " & ex.ToString, "0")

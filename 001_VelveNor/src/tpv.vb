@@ -114,7 +114,7 @@ Public Class tpv
         Dim dr As MySqlDataReader = cmd.ExecuteReader
         While dr.Read
             desc = dr("descripcion") & ""
-            precio = Val(dr("pc" & tarifa) & "")
+            precio = Val(Replace(dr("pc" & tarifa) & "", ",", "."))
             iva = dr("iva") & ""
         End While
         dr.Close()
@@ -172,8 +172,7 @@ Public Class tpv
             Dim cant As Double = Val(Replace(r.Cells("num_Art").Value & "", ",", "."))
             Dim importe As Double = CDbl(r.Cells("importe").Value)
             Dim civa As Double = importe / IIf(cant = 0, 1, cant)
-            Dim rate As Double = 0
-            If Val(r.Cells("iva").Value & "") < listart.ComboBox1.Items.Count Then rate = Val(listart.ComboBox1.Items(Val(r.Cells("iva").Value & "")))
+            Dim rate As Double = tasa_iva(r.Cells("iva").Value & "")
             Dim cm As New MySqlCommand("INSERT INTO l_tickets(N_ticket,cod_art,desc_Art,num_Art,Cod_cliente,Nombre_cliente,fecha,hora,Cod_Camarero,Nombre_camarero,tarifa,precio_SIVA,precio_CIVA,dto,TOTAL_IMPORTE_SDTO,TOTAL_IMPORTE) " & _
                                        "values(@N_ticket,@cod_art,@desc_Art,@num_Art,@Cod_cliente,@Nombre_cliente,@fecha,@hora,@Cod_Camarero,@Nombre_camarero,@tarifa,@precio_SIVA,@precio_CIVA,@dto,@sdto,@total)", form1.dbCon)
             cm.Parameters.AddWithValue("@N_ticket", Nticket.Text)
@@ -218,6 +217,48 @@ Public Class tpv
         Nticket.Text = form1.ultticket()
     End Sub
 
+    ' The VAT rate (%) of a line's VAT index (listart.ComboBox1).
+    Private Function tasa_iva(ByVal iva As String) As Double
+        If Val(iva) < listart.ComboBox1.Items.Count Then Return Val(listart.ComboBox1.Items(Val(iva)))
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Crear Factura: the open ticket's invoice (form1.nueva_Factura keeps its number) in
+    ''' crear_factura, its base and VAT taken line by line at each line's rate.
+    ''' </summary>
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        If DataGridView1.Rows.Count = 0 Then Exit Sub
+        calcular_total()
+        Dim base As Double = 0
+        For Each r As DataGridViewRow In DataGridView1.Rows
+            base += CDbl(r.Cells("importe").Value) / (1 + tasa_iva(r.Cells("iva").Value & "") / 100)
+        Next
+        With crear_factura
+            .tipo.Text = "N"
+            .serie_f.Text = My.Settings.Serie_facturas
+            .n_fact.Text = form1.nueva_Factura(Nticket.Text)
+            .comedor.Text = comedor.Text
+            .sala.Text = nsala.Text
+            .total.Text = total.Text
+            .base_i.Text = Format(base, "0.00")
+            .imp_iva.Text = Format(CDbl(total.Text) - Math.Round(base, 2), "0.00")
+        End With
+        crear_factura.ShowDialog()
+    End Sub
+
+    ' Salas: the pavilion and room of the ticket, picked in tpv_salas.
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
+        form1.llenarcomedores()
+        tpv_salas.ShowDialog()
+    End Sub
+
+    ' Vales: a voucher for an amount, numbered after the last one (as Vale_x_importe goes on).
+    Private Sub Button30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button30.Click
+        Vale_x_importe.n_vale.Text = form1.ultvale()
+        Vale_x_importe.ShowDialog()
+    End Sub
+
     ''' <summary>
     ''' Sale paid with the identified member's balance (usuarios.saldo).
     ''' </summary>
@@ -231,7 +272,7 @@ Public Class tpv
         cm.Parameters.AddWithValue("@id", codcli.Text)
         cm.ExecuteNonQuery()
         form1.dbCon.Close()
-        formapago.Text = "Saldo"
+        formapago.Text = "Huella" ' the payment name the cash count and the balances analysis read
         accion_Cerrar_Ticket()
     End Sub
 
