@@ -70,7 +70,7 @@ Public Class Facturacion
     <Fact>
     Public Sub V19_ValePorImporteDesdeLaTpv()
         Tienda()
-        Sql("INSERT INTO vales (n_vale, importe_total) VALUES ('9', 5)")
+        Sql("INSERT INTO vales (n_vale, importe_total) VALUES ('4', 5)")
         EnLaTpv(Sub(t)
                     Dialogo(Of Vale_x_importe)(t, t.Button30, Sub(v)
                                                                                      v.fechalistados2.Text = Format(Now.AddDays(30), "yyyy-MM-dd")
@@ -78,8 +78,8 @@ Public Class Facturacion
                                                                                      v.Button3.PerformClick()
                                                                                  End Sub)
                 End Sub)
-        Assert.Equal(12.0, CDbl(Valor("SELECT importe_total FROM vales WHERE n_vale = '10'")))
-        Assert.Equal("11", Formularios.Vale_x_importe.n_vale.Text)
+        Assert.Equal(12.0, CDbl(Valor("SELECT importe_total FROM vales WHERE n_vale = '5'")))
+        Assert.Equal("6", Formularios.Vale_x_importe.n_vale.Text)
     End Sub
 
     ' Salas: the pavilion and room picked in tpv_salas go with the ticket.
@@ -151,7 +151,40 @@ Public Class Facturacion
         Assert.Equal("¡¡ Perfecto !!", a.como.Text)
     End Sub
 
-    ' Tarifas: an exception day for the till, one row per hour at the tariff chosen, listed by date.
+    ' Balances that don't add up to what was recharged less what was consumed are flagged.
+    <Fact>
+    Public Sub V20_AnalisisDeSaldosSenalaLoQueNoCuadra()
+        Sql("DELETE FROM tickets") : Sql("DELETE FROM usuarios")
+        Sql("INSERT INTO tickets (n_ticket, f_pago, tipo, importe_entregado_fp1, importe_total) VALUES ('1', 'Contado', 'Recarga', 50, 50), ('2', 'Tarjeta', 'Venta', 20, 20)")
+        Sql("INSERT INTO usuarios (id, nombre, saldo) VALUES (7, 'Ana', 40)")
+        Dim a As analisis_Saldos = Nothing
+        Responder(Sub() F1().AnalisisSaldosRecargasConsumosToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                                a = CType(d, analisis_Saldos)
+                                                                                                a.Button1.PerformClick()
+                                                                                            End Sub)
+        Assert.Equal(20.0, CDbl(a.impcom.Text))
+        Assert.Equal(-10.0, CDbl(a.descu.Text))
+        Assert.Equal("¡¡ Posible error en el redondeo de decimales !!", a.como.Text)
+    End Sub
+
+    ' A voucher with no valid-until date is neither printed nor saved.
+    <Fact>
+    Public Sub V19_ValeSinFechaNoSeGuarda()
+        Tienda()
+        Dim vistos As New List(Of String)
+        EnLaTpv(Sub(t)
+                    Dialogo(Of Vale_x_importe)(t, t.Button30, Sub(v)
+                                                                  v.fechalistados2.Text = ""
+                                                                  v.importe_vale.Text = "12"
+                                                                  vistos = Responder(Sub() v.Button3.PerformClick())
+                                                              End Sub)
+                End Sub)
+        Assert.Contains(vistos, Function(x) x.Contains("Introduzca Fecha Valido Hasta"))
+        Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM vales")))
+    End Sub
+
+    ' Tarifas: an exception day for the till, one row per hour at the tariff chosen, listed by date
+    ' and changed from the list.
     <Fact>
     Public Sub V21_ExcepcionDeTarifaDeLaTpv()
         Tienda()
@@ -164,10 +197,14 @@ Public Class Facturacion
                                                                          ta.ComboBox385.SelectedIndex = 1
                                                                          ta.Button1.PerformClick()
                                                                          fechas = CType(ta.DataGridView1.DataSource, System.Data.DataView).Count
+                                                                         ' Then the day picked in the list gets tariff 3 in its first hour.
+                                                                         ta.GetType().GetMethod("DataGridView1_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ta, New Object() {ta.DataGridView1, New DataGridViewCellEventArgs(0, 0)})
+                                                                         ta.ComboBox385.SelectedIndex = 2
+                                                                         ta.Button2.PerformClick()
                                                                      End Sub)
         Assert.Equal(1, fechas)
         Assert.Equal(CLng(24), CLng(Valor("SELECT COUNT(*) FROM excepciones WHERE tpv = '1' AND fecha = '2026-12-24'")))
-        Assert.Equal("2", Valor("SELECT tarifa FROM excepciones WHERE tramo_horario = '0'"))
+        Assert.Equal("3", Valor("SELECT tarifa FROM excepciones WHERE tramo_horario = '0'"))
     End Sub
 
     ' Opciones: the till opened after saving reads them back (no seller identification: its
