@@ -50,12 +50,12 @@ Public Class Facturacion
                     t.art1.PerformClick()
                     t.art2.PerformClick()
                     Dialogo(Of crear_factura)(t, t.Button6, Sub(c)
-                                                                                   c.N_CLI.Text = "Ana"
-                                                                                   c.APE_CLI.Text = "Ruiz"
-                                                                                   c.DNI_CLI.Text = "12345678Z"
-                                                                                   c.Button3.PerformClick()
-                                                                                   c.Button6.PerformClick()
-                                                                               End Sub)
+                                                                c.N_CLI.Text = "Ana"
+                                                                c.APE_CLI.Text = "Ruiz"
+                                                                c.DNI_CLI.Text = "12345678Z"
+                                                                c.Button3.PerformClick()
+                                                                c.Button6.PerformClick()
+                                                            End Sub)
                     t.accion_Cerrar_Ticket()
                 End Sub)
         Dim ticket = Valor("SELECT n_ticket FROM tickets")
@@ -73,10 +73,10 @@ Public Class Facturacion
         Sql("INSERT INTO vales (n_vale, importe_total) VALUES ('4', 5)")
         EnLaTpv(Sub(t)
                     Dialogo(Of Vale_x_importe)(t, t.Button30, Sub(v)
-                                                                                     v.fechalistados2.Text = Format(Now.AddDays(30), "yyyy-MM-dd")
-                                                                                     v.importe_vale.Text = "12"
-                                                                                     v.Button3.PerformClick()
-                                                                                 End Sub)
+                                                                  v.fechalistados2.Text = Format(Now.AddDays(30), "yyyy-MM-dd")
+                                                                  v.importe_vale.Text = "12"
+                                                                  v.Button3.PerformClick()
+                                                              End Sub)
                 End Sub)
         Assert.Equal(12.0, CDbl(Valor("SELECT importe_total FROM vales WHERE n_vale = '5'")))
         Assert.Equal("6", Formularios.Vale_x_importe.n_vale.Text)
@@ -91,10 +91,10 @@ Public Class Facturacion
         Sql("INSERT INTO salas (N_comedor, n_sala, descripcion) VALUES (1, '3', 'Sala Tres')")
         EnLaTpv(Sub(t)
                     Dialogo(Of tpv_salas)(t, t.Button14, Sub(s)
-                                                                                s.ComboBox1.SelectedIndex = 1
-                                                                                Dim m = s.GetType().GetMethod("DataGrid3_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                                                                m.Invoke(s, New Object() {s.DataGrid3, New DataGridViewCellEventArgs(0, 0)})
-                                                                            End Sub)
+                                                             s.ComboBox1.SelectedIndex = 1
+                                                             Dim m = s.GetType().GetMethod("DataGrid3_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                             m.Invoke(s, New Object() {s.DataGrid3, New DataGridViewCellEventArgs(0, 0)})
+                                                         End Sub)
                     t.fam1.PerformClick()
                     t.art2.PerformClick()
                     t.accion_Cerrar_Ticket()
