@@ -330,10 +330,10 @@ Partial Public Class Tarjetas_KRD13M
 
     ''' <summary>
     ''' m_iNumIdioma is 1-based and the first array dimension is 0-based. A value of 0 or above the
-    ''' loaded range throws.
+    ''' loaded range throws. Without the language file (MisI01.dat) every text is empty.
     ''' </summary>
     Public Function GetMis(ByRef iNumMis As Short) As String
-        Return m_sMisApli(m_iNumIdioma - 1, iNumMis)
+        Return m_sMisApli(m_iNumIdioma - 1, iNumMis) & ""
     End Function
 
     Private Sub cIdioma01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cIdioma01.Click

@@ -10,6 +10,10 @@ Public Class TCPClient
     Public Event TCPError(ByVal Number As Integer, ByVal Description As String)
 
     Private m_oEnlace As New Enlace(AddressOf Recibir, AddressOf Cerrado)
+    ' The program's data holds one byte a character in the ANSI code page, as it makes and reads it
+    ' (Chr, Asc); on the link each byte is the character of the same code, as the terminal sends it.
+    Private Shared ReadOnly m_oAnsi As Text.Encoding = Text.Encoding.GetEncoding(Globalization.CultureInfo.CurrentCulture.TextInfo.ANSICodePage)
+    Private Shared ReadOnly m_oByte As Text.Encoding = Text.Encoding.GetEncoding(28591)
 
     Public ReadOnly Property GetVersion As String
         Get
@@ -27,7 +31,7 @@ Public Class TCPClient
     End Function
 
     Public Function SendData(ByVal sData As String) As Byte
-        Return m_oEnlace.Enviar("SendData", sData)
+        Return m_oEnlace.Enviar("SendData", m_oByte.GetString(m_oAnsi.GetBytes(sData)))
     End Function
 
     Private Sub Cerrado(ByVal iNumero As Integer, ByVal sDescripcion As String)
@@ -35,6 +39,6 @@ Public Class TCPClient
     End Sub
 
     Private Sub Recibir(ByVal s() As String)
-        If s(0) = "DataReceived" Then RaiseEvent DataReceived(s(1))
+        If s(0) = "DataReceived" Then RaiseEvent DataReceived(m_oAnsi.GetString(m_oByte.GetBytes(s(1))))
     End Sub
 End Class
