@@ -19,10 +19,12 @@ Public Class termi_configuracion
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         My.Settings.n_bd = nbd.Text
         My.Settings.pass_Servidor_principal = pass.Text
+        My.Settings.password = pass.Text
         form1.password.Text = pass.Text
         My.Settings.pass_Servidor_local = pass2.Text
         form1.password2.Text = pass2.Text
         My.Settings.ip_servidor_principal = serv.Text
+        My.Settings.servidor = serv.Text
         form1.server.Text = serv.Text
         My.Settings.n_bd2 = NBD2.Text
         My.Settings.ip_servidor_local = serv2.Text

@@ -310,4 +310,90 @@ Public Class Servicio
         Dim vistos = Responder(Sub() f.SoporteTécnicoOnlineToolStripMenuItem.PerformClick())
         Assert.Contains("Error intentando arrancar Soporte Tecnico", String.Join("|", vistos))
     End Sub
+
+    ' V7: the kiosk's administrator opens the terminal setup and saves the main server's data: the
+    ' program reconnects, and the server and password stay for the next start.
+    <Fact>
+    Public Sub V7_ConfiguracionDelTerminalDesdeElKiosko()
+        Dim f As form1 = F1()
+        Ajustes.servidor = "x" : Ajustes.password = "y"
+        ' As kiosko_datos_de_usuario's "configuracion" button shows it.
+        Formularios.Kiosko_configuracion.Show()
+        Responder(Sub() Formularios.Kiosko_configuracion.Button1.PerformClick(), Sub(dlg)
+                                                                                     If dlg IsNot Formularios.termi_configuracion Then Exit Sub
+                                                                                     With Formularios.termi_configuracion
+                                                                                         .serv.Text = "127.0.0.1"
+                                                                                         .pass.Text = f.password.Text
+                                                                                         .nbd.Text = "BS_PRO2"
+                                                                                         .Button3.PerformClick()
+                                                                                     End With
+                                                                                 End Sub)
+        Assert.Equal({"127.0.0.1", f.password.Text, "BS_PRO2"}, {Ajustes.servidor, Ajustes.password, Ajustes.n_bd})
+        Assert.Contains("server=127.0.0.1;", f.constr)
+        Assert.False(Formularios.termi_configuracion.Visible)
+        Formularios.Kiosko_configuracion.Hide()
+    End Sub
+
+    ' V10: employee 903 still in (df "d") whose shift ended at 00:01, or 904 not in (df "f") whose
+    ' shift began at 00:01; horario 903/904 the same every day.
+    Private Sub Turno(ByVal id As Integer, ByVal df As String, ByVal he1 As String, ByVal hs1 As String)
+        For Each t As String In {"fichajes", "monitorizacion", "monitorizacion_ent", "eventos_especiales"}
+            Sql("DELETE FROM " & t & " WHERE codusuario = @p0", id)
+        Next
+        Sql("DELETE FROM horarios WHERE id = @p0", id)
+        Dim dias As String() = {"l", "m", "x", "j", "v", "s", "d"}
+        Dim cols As String = String.Join(", ", dias.Select(Function(d) d & "he1, " & d & "hs1, " & d & "he2, " & d & "hs2, " & d & "l"))
+        Sql("INSERT INTO horarios(id, " & cols & ") VALUES(@p0, " & String.Join(", ", dias.Select(Function(d) "@p1, @p2, '00:00', '00:00', '1'")) & ")", id, he1, hs1)
+        Sql("DELETE FROM usuarios WHERE id = @p0", id)
+        Sql("INSERT INTO usuarios(id, nombre, apellidos, horario, activo, df) VALUES(@p0, 'Eva', 'Sanz', @p0, 1, @p1)", id, df)
+        Ajustes.Usar_calendario = False
+        ' Alarms fire only in the minute the delay equals their threshold: keep clear of a minute's end.
+        If Now.Second > 50 Then Thread.Sleep((61 - Now.Second) * 1000)
+    End Sub
+
+    ' Minutes late since 00:01, worked out as the monitoring does (sTiempo_minutos on the time of day).
+    Private Function Retraso() As Integer
+        Return CInt(DateDiff(DateInterval.Minute, CDate("00:01"), CDate(Now.TimeOfDay.ToString)))
+    End Function
+
+    ' One tick of form1's Timer26, the monitoring timer the start enables when monitorizar_salidas is on.
+    Private Sub Timer26(ByVal f As form1)
+        GetType(form1).GetMethod("Timer26_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.Timer26, EventArgs.Empty})
+    End Sub
+
+    ' Late exit: listed once past the tolerance; alarm 1 clocks the employee out only in its own minute.
+    <Fact>
+    Public Sub V10_AlarmaDeSalidaTardiaFichaLaSalida()
+        Dim f As form1 = F1()
+        Turno(903, "d", "00:00", "00:01")
+        With Formularios.Configuracion
+            .CheckBox3.Checked = False : .CheckBox3.Checked = True
+            .CheckBox12.Checked = False : .CheckBox12.Checked = True
+            .TextBox1.Text = "0"
+            .TextBox6.Text = "-1"
+            For Each enSuMinuto As Boolean In {False, True}
+                .TextBox5.Text = CStr(Retraso() + If(enSuMinuto, 0, 5))
+                Timer26(f)
+                Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM monitorizacion WHERE codusuario = '903'")))
+                Assert.Equal(CLng(If(enSuMinuto, 1, 0)), CLng(Valor("SELECT COUNT(*) FROM fichajes WHERE codusuario = 903 AND ES = 'Salida' AND tipo = 'A' AND fecha = CURDATE()")))
+            Next
+        End With
+    End Sub
+
+    ' Late entry (monitorizar_entradas on): alarm 1 of the entries clocks the employee in.
+    <Fact>
+    Public Sub V10_AlarmaDeEntradaTardiaFichaLaEntrada()
+        Dim f As form1 = F1()
+        Turno(904, "f", "00:01", "23:59")
+        Ajustes.monitorizar_entradas = "1"
+        With Formularios.Configuracion
+            .CheckBox43.Checked = False : .CheckBox43.Checked = True
+            .TextBox16.Text = "0"
+            .TextBox14.Text = "-1"
+            .TextBox15.Text = CStr(Retraso())
+        End With
+        Timer26(f)
+        Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM monitorizacion_ent WHERE codusuario = '904'")))
+        Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM fichajes WHERE codusuario = 904 AND ES = 'Entrada' AND tipo = 'A' AND fecha = CURDATE()")))
+    End Sub
 End Class
