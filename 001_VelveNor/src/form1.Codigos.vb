@@ -19,4 +19,9 @@ Partial Public Class form1
         End With
     End Sub
 
+    ' Lo mismo en el quiosco: insertar_codigo_acceso_para_web guarda la posicion de su hz1.
+    Sub llenarnumhorarios_kiosko_codigos_accesp_temporal()
+        llenar_lista(Kiosko_Comprar_Codigo_Acceso_Temporal.hz1, "Escoja Horario", "SELECT * FROM horarios", "alias")
+    End Sub
+
 End Class

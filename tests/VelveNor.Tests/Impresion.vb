@@ -1,0 +1,117 @@
+' Printing: V25 the kiosk's paid pass ticket, V13 temporary code tickets, V23 the member card;
+' V18 enrolment from the till (Apuntase_a_curso).
+' The printer is the stand-in queue "PDF" (001_VelveNor/printer-setup.sh), the default printer:
+' a page printed is a new job on that queue.
+Public Class Impresion
+    Inherits Prueba
+
+    ' The last job id on the queue PDF (0 if none yet).
+    Private Shared Function UltimoTrabajo() As Integer
+        Dim p As Process = Process.Start(New ProcessStartInfo("lpstat", "-W all -o PDF") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s.Split(CChar(vbLf)).Where(Function(l) l.StartsWith("PDF-")).Select(Function(l) CInt(l.Split(" "c)(0).Substring(4))).DefaultIfEmpty(0).Max()
+    End Function
+
+    ' Pass type sold as temporary codes; returns its id.
+    Private Shared Function TipoDeCodigo(ByVal desc As String, ByVal limite As String) As String
+        Sql("INSERT INTO Tipos_Codigos_de_Acceso_Temporales (descripcion, precio, tipo_limite, valor_limite, puerta, calendario_horario, Maximos_digitos_codigo) VALUES (@p0, 5, @p1, '1', '1', '0', '10')", desc, limite)
+        Return Valor("SELECT MAX(id) FROM Tipos_Codigos_de_Acceso_Temporales").ToString
+    End Function
+
+    <Fact>
+    Public Sub V25_PaseTemporalPagadoEnElKioskoImprimeSuCodigo()
+        F1()
+        Dim tipo As String = TipoDeCodigo("Dia kiosko", "Dias")
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name.ToLower.StartsWith("kiosko_") Then f.Hide()
+        Next
+        Formularios.Kiosko_inicio.Show()
+        Formularios.Kiosko_inicio.Button2.PerformClick()
+        Dim c As Kiosko_Comprar_Codigo_Acceso_Temporal = Formularios.Kiosko_Comprar_Codigo_Acceso_Temporal
+        c.ListBox1.SelectedIndex = c.ListBox1.FindString(tipo & " ")
+        c.Button4.PerformClick()
+        Dim antes As Integer = UltimoTrabajo()
+        ' As the payment page does once paid: the kiosk prints the code's ticket and says done.
+        Sql("UPDATE Codigos_de_Acceso_Temporales_a_pagar_por_webs SET pagado = 1 WHERE id = @p0", Formularios.Kiosko_Navegador.NOP.Text)
+        Dim fin As Date = Now.AddSeconds(10)
+        While Not Formularios.Kiosko_operacion_realizada.Visible AndAlso Now < fin
+            Application.DoEvents()
+        End While
+        Assert.True(Formularios.Kiosko_operacion_realizada.Visible)
+        Assert.Equal(antes + 1, UltimoTrabajo())
+        Formularios.Kiosko_operacion_realizada.Hide()
+    End Sub
+
+    ' Clicks a control of a window not shown (the till's buttons), as its OnClick does.
+    Private Shared Sub Pulsar(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub V13_CrearEImprimirImprimeUnTicketPorCodigo()
+        Dim tipo As String = TipoDeCodigo("Bono tpv", "Pases")
+        Dim antes As Integer = UltimoTrabajo()
+        Dim cultura As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            Responder(Sub() Pulsar(Formularios.tpv.Button33),
+                      Sub(d)
+                          With Formularios.Crear_codigos_de_acceso_temporal
+                              .ListBox1.SelectedIndex = .ListBox1.FindString(tipo & " ")
+                              .Button9.PerformClick()
+                              .Button3.PerformClick()
+                          End With
+                      End Sub)
+        Finally
+            Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM Codigos_de_Acceso_Temporales WHERE fecha = CURDATE() AND tipo_limite = 'Pases'")))
+        Assert.Equal(antes + 2, UltimoTrabajo())
+    End Sub
+
+    <Fact>
+    Public Sub V23_ImpresoraElegidaEnElDisenoImprimeLaTarjetaDePrueba()
+        Dim f As form1 = F1()
+        Dim d As dise_tarj2 = Formularios.dise_tarj2
+        Dim antes As Integer = 0
+        Responder(Sub() f.TarjetaDeusuariosToolStripMenuItem.PerformClick(),
+                  Sub(v)
+                      If v Is d Then
+                          Responder(Sub() d.ToolStripButton4.PerformClick(), Sub(p) p.AcceptButton.PerformClick())
+                          antes = UltimoTrabajo()
+                          d.ToolStripButton3.PerformClick()
+                          d.Hide()
+                      End If
+                  End Sub)
+        Assert.Equal("PDF", VelveNor.My.MySettings.Default.impresora)
+        Assert.Equal("PDF", d.impre.Text)
+        Assert.Equal(antes + 1, UltimoTrabajo())
+    End Sub
+
+    <Fact>
+    Public Sub V18_ApuntarseACursoDesdeLaTpvLoCobraEnElTicket()
+        F1()
+        Sql("INSERT INTO tipos_de_cursos (descripcion, precio, dias) VALUES ('Natacion', 40, 30)")
+        Dim tipo As String = Valor("SELECT MAX(id) FROM tipos_de_cursos").ToString
+        Sql("INSERT INTO usuarios (nombre, apellidos, activo, fechaalta, fecha_limite, departamento, seccion, horario) VALUES ('Teo', 'Prueba', 1, CURDATE(), CURDATE(), '0', '0', '0')")
+        Dim id As String = Valor("SELECT MAX(id) FROM usuarios").ToString
+        Dim cultura As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            Contestar(Of Apuntase_a_curso)(Sub() Pulsar(Formularios.tpv.Button20),
+                      Sub(a)
+                          a.que.Text = "Teo"
+                          a.Button4.PerformClick()
+                          GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a.DataGrid1, {New DataGridViewCellEventArgs(0, 0)})
+                          a.CURSO.SelectedIndex = a.CURSO.FindString(tipo & " ")
+                          a.Button1.PerformClick()
+                      End Sub)
+        Finally
+            Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Assert.Equal(40.0, CDbl(Valor("SELECT precio_curso FROM cursos WHERE id_usuario = @p0 AND id_Curso = @p1 AND Fecha_desde = CURDATE() AND FECHA_HASTA = CURDATE() + INTERVAL 30 DAY", id, tipo)))
+        Assert.Contains(Formularios.tpv.DataGridView1.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "Curso_" & tipo)
+        Assert.Equal(id, Formularios.tpv.codcli.Text)
+    End Sub
+End Class
