@@ -7,10 +7,30 @@ Public Class Impresion
 
     ' The last job id on the queue PDF (0 if none yet).
     Private Shared Function UltimoTrabajo() As Integer
-        Dim p As Process = Process.Start(New ProcessStartInfo("lpstat", "-W all -o PDF") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Return Ejecutar("lpstat", "-W all -o PDF").Split(CChar(vbLf)).Where(Function(l) l.StartsWith("PDF-")).Select(Function(l) CInt(l.Split(" "c)(0).Substring(4))).DefaultIfEmpty(0).Max()
+    End Function
+
+    ' The text of the pages of the jobs after job antes, once printed: the queue writes each job to
+    ' ~/PDF as a file ending "job_N.pdf", which Ghostscript reads back as text.
+    Private Shared Function Impreso(ByVal antes As Integer) As String
+        Dim texto As String = ""
+        For n As Integer = antes + 1 To UltimoTrabajo()
+            Dim fin As Date = Now.AddSeconds(30)
+            While Not Ejecutar("lpstat", "-W completed -o PDF").Contains("PDF-" & n & " ") AndAlso Now < fin
+                Thread.Sleep(200)
+            End While
+            For Each f As String In IO.Directory.GetFiles(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*job_" & n & ".pdf")
+                texto &= Ejecutar("gs", "-q -sDEVICE=txtwrite -o - " & f)
+            Next
+        Next
+        Return texto
+    End Function
+
+    Private Shared Function Ejecutar(ByVal programa As String, ByVal args As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo(programa, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim s As String = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
-        Return s.Split(CChar(vbLf)).Where(Function(l) l.StartsWith("PDF-")).Select(Function(l) CInt(l.Split(" "c)(0).Substring(4))).DefaultIfEmpty(0).Max()
+        Return s
     End Function
 
     ' Pass type sold as temporary codes; returns its id.
@@ -40,6 +60,9 @@ Public Class Impresion
         End While
         Assert.True(Formularios.Kiosko_operacion_realizada.Visible)
         Assert.Equal(antes + 1, UltimoTrabajo())
+        Dim ticket As String = Impreso(antes)
+        Assert.Contains(c.el_codigo, ticket)
+        Assert.Contains("Valido para: 1 Dias", ticket)
         Formularios.Kiosko_operacion_realizada.Hide()
     End Sub
 
@@ -66,8 +89,12 @@ Public Class Impresion
         Finally
             Thread.CurrentThread.CurrentCulture = cultura
         End Try
+        Dim codigos = Formularios.Crear_codigos_de_acceso_temporal.ListBox2.Items.Cast(Of String).ToList()
         Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM Codigos_de_Acceso_Temporales WHERE fecha = CURDATE() AND tipo_limite = 'Pases'")))
         Assert.Equal(antes + 2, UltimoTrabajo())
+        Dim tickets As String = Impreso(antes)
+        Assert.Contains(codigos(codigos.Count - 2), tickets)
+        Assert.Contains(codigos(codigos.Count - 1), tickets)
     End Sub
 
     <Fact>
@@ -87,6 +114,25 @@ Public Class Impresion
         Assert.Equal("PDF", VelveNor.My.MySettings.Default.impresora)
         Assert.Equal("PDF", d.impre.Text)
         Assert.Equal(antes + 1, UltimoTrabajo())
+    End Sub
+
+    ' The member's card (altausuario, "Imprimir tarjeta") goes to the printer chosen in the card design
+    ' and shows the fields the design makes visible; with none chosen it asks for one and prints nothing.
+    <Fact>
+    Public Sub V23_TarjetaDelSocioSoloSeImprimeEnLaImpresoraElegida()
+        F1()
+        Dim a As altausuario = Formularios.altausuario
+        a.nombrealta.Text = "Vera"
+        Dim antes As Integer = UltimoTrabajo()
+        VelveNor.My.MySettings.Default.impresora = ""
+        Assert.Contains(Responder(Sub() Pulsar(a.dd)), Function(v) v.Contains("primero seleccione impresora"))
+        Assert.Equal(antes, UltimoTrabajo())
+        With VelveNor.My.MySettings.Default
+            .impresora = "PDF"
+            .visi_nom = True : .t_fuen_nom = "Arial" : .tama_fuen_nom = "12" : .nom_x = "10" : .nom_y = "10"
+        End With
+        Assert.Empty(Responder(Sub() Pulsar(a.dd)))
+        Assert.Contains("Vera", Impreso(antes))
     End Sub
 
     <Fact>
