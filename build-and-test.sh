@@ -1,12 +1,13 @@
 #!/bin/bash
 # Builds everything (KNet and the other stand-ins, the stand-in terminal, KSearch, VelveNor and the
 # tests) and runs the tests under Mono, in Xvfb, VelveNor's on a fresh BS_PRO2 test database in the
-# local MariaDB (set up by 001_VelveNor/sql/setup-db.sh; run as root).
+# local MariaDB (set up by 001_VelveNor/sql/setup-db.sh; run as root), printing to the printer stand-in (001_VelveNor/printer-setup.sh).
 set -eo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/KSearch.Tests/KSearch.Tests.vbproj
 dotnet build tests/VelveNor.Tests/VelveNor.Tests.vbproj
 bash 001_VelveNor/sql/setup-db.sh
+bash 001_VelveNor/printer-setup.sh
 mariadb -e "DROP DATABASE IF EXISTS BS_PRO2" && mariadb < 001_VelveNor/sql/BS_PRO2.sql
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 export MONO_IOMAP=all
