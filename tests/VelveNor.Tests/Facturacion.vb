@@ -82,6 +82,36 @@ Public Class Facturacion
         Assert.Equal("6", Formularios.Vale_x_importe.n_vale.Text)
     End Sub
 
+    ' Imprimir Factura: the invoice goes to the invoice printer the till keeps (the printer stand-in's
+    ' queue PDF, 001_VelveNor/printer-setup.sh) with its number and customer; the printed page is read
+    ' back from the file the queue writes (~/PDF/...job_N.pdf).
+    <Fact>
+    Public Sub V19_ImprimirFacturaEnLaImpresoraDeFacturas()
+        Tienda()
+        VelveNor.My.MySettings.Default.impresora_facturas = "PDF"
+        Dim ejecutar = Function(p As String, a As String) Process.Start(New ProcessStartInfo(p, a) With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+        Dim ultimo = Function() ejecutar("lpstat", "-W all -o PDF").Split(CChar(vbLf)).Where(Function(l) l.StartsWith("PDF-")).Select(Function(l) CInt(l.Split(" "c)(0).Substring(4))).DefaultIfEmpty(0).Max()
+        Dim antes As Integer = ultimo()
+        EnLaTpv(Sub(t)
+                    t.fam1.PerformClick()
+                    t.art1.PerformClick()
+                    Dialogo(Of crear_factura)(t, t.Button6, Sub(c)
+                                                                c.N_CLI.Text = "Ana"
+                                                                c.APE_CLI.Text = "Ruiz"
+                                                                c.Button4.PerformClick()
+                                                                c.Button5.PerformClick()
+                                                            End Sub)
+                End Sub)
+        Assert.Equal(antes + 1, ultimo())
+        Dim fin As Date = Now.AddSeconds(30)
+        Do While Not ejecutar("lpstat", "-W completed -o PDF").Contains("PDF-" & (antes + 1) & " ") AndAlso Now < fin
+            Thread.Sleep(200)
+        Loop
+        Dim texto As String = ejecutar("gs", "-q -sDEVICE=txtwrite -o - " & IO.Directory.GetFiles(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*job_" & (antes + 1) & ".pdf")(0))
+        Assert.Contains("Ana Ruiz", texto)
+        Assert.Contains(Formularios.crear_factura.n_fact.Text, texto)
+    End Sub
+
     ' Salas: the pavilion and room picked in tpv_salas go with the ticket.
     <Fact>
     Public Sub V16_SalaDeLaTpvVaEnElTicket()
