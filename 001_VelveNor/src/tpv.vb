@@ -114,7 +114,7 @@ Public Class tpv
         Dim dr As MySqlDataReader = cmd.ExecuteReader
         While dr.Read
             desc = dr("descripcion") & ""
-            precio = Val(dr("pc" & tarifa) & "")
+            precio = CDbl(dr("pc" & tarifa))
             iva = dr("iva") & ""
         End While
         dr.Close()

@@ -117,7 +117,7 @@ Public Class Arranque
                                                                 End With
                                                             End Sub)
             Dim fila As Integer = v.DataGrid4.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nombre").Value) = "Pepe").Index
-            Responder(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.DataGrid4, {New DataGridViewCellEventArgs(0, fila)}),
+            Responder(Sub() Pulsar(v.DataGrid4, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, fila)),
                       Sub(edita)
                           If edita IsNot Formularios.listcama Then Exit Sub
                           Formularios.listcama.nombre.Text = "José"

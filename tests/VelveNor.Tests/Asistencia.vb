@@ -61,7 +61,7 @@ Public Class Asistencia
         Assert.Equal("08:45:00", Valor("SELECT Horas_Trabajadas FROM temporal_total WHERE codusuario = '901'"))
     End Sub
 
-    <Fact(Skip:="Fails in the suite run since the shared reset (Prueba.Restablecer) came in; open in issue 12")>
+    <Fact>
     Public Sub V10_FichajesEmparejados()
         Dim usu As String = Empleado()
         Fichaje("2024-03-05", "09:00:00", "Entrada")
@@ -153,7 +153,7 @@ Public Class Asistencia
         Responder(Sub() F1().EmpleadosEnIncidenciaActualementeToolStripMenuItem.PerformClick(),
                   Sub(dlg)
                       ' No window manager under Xvfb: the window is activated as a desktop would.
-                      GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dlg, {EventArgs.Empty})
+                      Pulsar(dlg, "OnActivated")
                       vistos = String.Join("|", Formularios.empleinci.ListBox1.Items.Cast(Of Object))
                   End Sub)
         Assert.Equal("Ana Ruiz" & vbTab & "Medico", vistos)
@@ -219,7 +219,7 @@ Public Class Asistencia
                       f.ComboBox1.SelectedIndex = 0
                       f.Button3.PerformClick()
                       ' A click on the first terminal of the list loads it for editing.
-                      GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DataGrid2, {New DataGridViewCellEventArgs(0, 0)})
+                      Pulsar(f.DataGrid2, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
                       cargado = f.coddepartamenton.Text & " " & f.TextBox2.Text
                       f.descdepartamenton.Text = "Puerta norte"
                       f.puerto_m.Text = "1002"
@@ -277,14 +277,14 @@ Public Class Asistencia
     <Fact>
     Public Sub V10_SalidaTardiaSeDetectaPasadaLaTolerancia()
         Empleado()
-        Sql("UPDATE usuarios SET df = 'd', horario = 901 WHERE id = 901")
-        Sql("DELETE FROM horarios WHERE id IN (901, 902)")
         Dim dias As String() = {"l", "m", "x", "j", "v", "s", "d"}
         Dim cols As String = String.Join(", ", dias.Select(Function(d) d & "he1, " & d & "hs1, " & d & "he2, " & d & "hs2, " & d & "l"))
         Dim turno As String = String.Join(", ", dias.Select(Function(d) "'00:00', @p0, '00:00', '00:00', '1'"))
-        Sql("INSERT INTO horarios(id, " & cols & ") VALUES(901, " & turno & ")", "00:01")
-        Sql("INSERT INTO horarios(id, " & cols & ") VALUES(902, " & turno & ")", "23:59")
-        Sql("INSERT INTO usuarios(id, nombre, apellidos, horario, activo, df) VALUES(902, 'Luis', 'Gil', 902, 1, 'd') ON DUPLICATE KEY UPDATE horario = 902, df = 'd'")
+        ' Numbered as the program numbers them (one after the other): code types keep a timetable's place in the list.
+        Sql("INSERT INTO horarios(" & cols & ") VALUES(" & turno & ")", "00:01")
+        Sql("UPDATE usuarios SET df = 'd', horario = (SELECT MAX(id) FROM horarios) WHERE id = 901")
+        Sql("INSERT INTO horarios(" & cols & ") VALUES(" & turno & ")", "23:59")
+        Sql("INSERT INTO usuarios(id, nombre, apellidos, horario, activo, df) VALUES(902, 'Luis', 'Gil', (SELECT MAX(id) FROM horarios), 1, 'd') ON DUPLICATE KEY UPDATE horario = VALUES(horario), df = 'd'")
         Dim cultura = Thread.CurrentThread.CurrentCulture
         Dim calendario As Boolean = VelveNor.My.MySettings.Default.Usar_calendario
         Try

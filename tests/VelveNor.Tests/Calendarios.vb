@@ -3,11 +3,6 @@
 Public Class Calendarios
     Inherits Prueba
 
-    ' Un clic en un control que no tiene PerformClick (paneles op_, celdas de la rejilla).
-    Private Shared Sub Pulsar(ByVal c As Control, ByVal metodo As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
     ' Abre el editor desde Horarios / Calendarios > Calendarios Laborales / Acceso (menu habilitado como tras el login).
     Private Shared Function Editor(ByVal respuesta As Action(Of Calendario_Laboral)) As List(Of String)
         F1().MenuStrip1.Enabled = True
@@ -44,7 +39,7 @@ Public Class Calendarios
         Editor(Sub(c) NuevoCalendario(c, "Base V12"))
         Editor(Sub(c)
                    Elegir(c, "Base V12")
-                   Pulsar(c.op_3, "OnClick", EventArgs.Empty)
+                   Pulsar(c.op_3)
                    Pulsar(c.datagrid1, "OnCellClick", New DataGridViewCellEventArgs(15, 0))
                    NuevoCalendario(c, "Copia V12")
                End Sub)
@@ -72,7 +67,7 @@ Public Class Calendarios
         Editor(Sub(c) NuevoCalendario(c, "Pintado V12"))
         Editor(Sub(c)
                    Elegir(c, "Pintado V12")
-                   Pulsar(c.op_2, "OnClick", EventArgs.Empty)
+                   Pulsar(c.op_2)
                    Pulsar(c.datagrid1, "OnCellClick", New DataGridViewCellEventArgs(15, 0))
                    Responder(Sub() c.Button11.PerformClick())
                    color = c.op_2.BackColor
@@ -164,7 +159,7 @@ Public Class Calendarios
         Return CStr(Valor("SELECT id FROM Tipos_Codigos_de_Acceso_Temporales WHERE descripcion = @p0", descripcion))
     End Function
 
-    <Fact(Skip:="Fails in the suite run since the shared reset (Prueba.Restablecer) came in; open in issue 12")>
+    <Fact>
     Public Sub V13_AltaDeTipoDeCodigoDesdeElMenu()
         Dim id As String = NuevoTipo("Bono V13", "Pases", "10")
         Assert.Equal("Pases|10|1|2.5", Valor("SELECT CONCAT_WS('|', tipo_limite, valor_limite, puerta, precio) FROM Tipos_Codigos_de_Acceso_Temporales WHERE id = @p0", id))
@@ -172,7 +167,7 @@ Public Class Calendarios
     End Sub
 
     ' Modificar un tipo conserva su clase de limite tal como la lee el control de acceso ("Dias").
-    <Fact(Skip:="Fails in the suite run since the shared reset (Prueba.Restablecer) came in; open in issue 12")>
+    <Fact>
     Public Sub V13_ModificarTipoConservaElLimite()
         Dim id As String = NuevoTipo("Semana V13", "Dias", "7")
         Responder(Sub() F1().TiposDeCodigosDeAccesoTemporalToolStripMenuItem.PerformClick(), Sub(t)
@@ -198,7 +193,7 @@ Public Class Calendarios
         Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
         Try
-        Responder(Sub() Pulsar(Formularios.tpv.Button33, "OnClick", EventArgs.Empty), Sub(c)
+        Responder(Sub() Pulsar(Formularios.tpv.Button33), Sub(c)
                                                                      With Formularios.Crear_codigos_de_acceso_temporal
                                                                          .ListBox1.SelectedItem = .ListBox1.Items.Cast(Of String).First(Function(s) s.StartsWith(id & " "))
                                                                          .Button9.PerformClick()

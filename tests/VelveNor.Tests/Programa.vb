@@ -145,12 +145,12 @@ Friend Module Programa
                                vistos.Add(f.Text & ": " & If(oMsg IsNot Nothing, oMsg.GetValue(f) & " ", "") & Textos(f))
                                If respuesta IsNot Nothing Then Responder(Sub() respuesta(f), respuesta, vistos, enCurso, cual)
                                If f.Visible Then f.Close()
-                               ' Mono leaves a dialog that had a dialog of its own disabled, and Close passes it by.
+                               ' Mono leaves a dialog that had a dialog of its own disabled, and Close passes it by (it is enabled again below).
                                If f.Visible Then f.Hide()
-                               enCurso.Remove(f)
                                For Each o As Form In enCurso
                                    o.Enabled = True
                                Next
+                               enCurso.Remove(f)
                                t.Start()
                            End Sub
         t.Start()
@@ -162,6 +162,13 @@ Friend Module Programa
             t.Stop()
             t.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>A click (or another event: metodo, e) as the user's hand gives it, where PerformClick
+    ''' does not reach (a window not shown, a panel, a grid cell).</summary>
+    Public Sub Pulsar(ByVal c As Control, Optional ByVal metodo As String = "OnClick", Optional ByVal e As EventArgs = Nothing)
+        e = If(e, EventArgs.Empty)
+        c.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
     Private Function Textos(ByVal c As Control) As String

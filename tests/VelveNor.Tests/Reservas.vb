@@ -334,10 +334,13 @@ Public Class ReservasYKiosko
         Formularios.Kiosko_operacion_realizada.Hide()
     End Sub
 
-    <Fact(Skip:="Fails in the suite run since the shared reset (Prueba.Restablecer) came in; open in issue 12")>
+    <Fact>
     Public Sub V25_CodigoTemporalCompradoEnElKiosko()
         F1()
-        Sql("INSERT INTO Tipos_Codigos_de_Acceso_Temporales (descripcion, precio, tipo_limite, valor_limite, puerta) VALUES ('Dia', 5, 'Dias', '1', '1')")
+        ' Its timetable is the place of the last one in the list (hz1), as the type's form saves it.
+        Sql("INSERT INTO horarios (alias) VALUES ('Horario V25')")
+        Dim horario As String = Valor("SELECT COUNT(*) FROM horarios").ToString
+        Sql("INSERT INTO Tipos_Codigos_de_Acceso_Temporales (descripcion, precio, tipo_limite, valor_limite, puerta, calendario_horario) VALUES ('Dia', 5, 'Dias', '1', '1', @p0)", horario)
         Dim tipo As String = Valor("SELECT MAX(id) FROM Tipos_Codigos_de_Acceso_Temporales").ToString
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType.Name.ToLower.StartsWith("kiosko_") Then f.Hide()
@@ -355,7 +358,7 @@ Public Class ReservasYKiosko
             Thread.CurrentThread.CurrentCulture = cultura
         End Try
         Dim op As String = Formularios.Kiosko_Navegador.NOP.Text
-        Assert.Equal(c.el_codigo, Valor("SELECT codigo FROM Codigos_de_Acceso_Temporales_a_pagar_por_webs WHERE id = @p0 AND pagado = 0", op))
+        Assert.Equal(c.el_codigo & "|" & horario, Valor("SELECT CONCAT_WS('|', codigo, calendario_horario) FROM Codigos_de_Acceso_Temporales_a_pagar_por_webs WHERE id = @p0 AND pagado = 0", op))
         ' The payment page gets the operation and the amount in cents; a paid pass would print its
         ' code ticket, which needs a printer this host lacks, so the buyer cancels here.
         Assert.Contains("IDOperacion=" & op & "&importeOperacion=500&tipo=codigo", Formularios.Kiosko_Navegador.WebBrowser1.Url)

@@ -19,9 +19,9 @@ Public Class Socios
     ' Usuarios opened from the menu; en_usuarios runs inside it, the windows it opens answered by respuesta.
     Private Shared Function EnUsuarios(ByVal en_usuarios As Action, Optional ByVal respuesta As Action(Of Form) = Nothing) As List(Of String)
         Dim vistos As New List(Of String)
-        Ventanas(Sub() F1.AltaUsuariosToolStripMenuItem.PerformClick(),
+        Responder(Sub() F1.AltaUsuariosToolStripMenuItem.PerformClick(),
                   Sub(dlg)
-                          If respuesta Is Nothing Then en_usuarios() Else vistos.AddRange(Ventanas(en_usuarios, respuesta))
+                          If respuesta Is Nothing Then en_usuarios() Else vistos.AddRange(Responder(en_usuarios, respuesta))
                       End Sub)
         Return vistos
     End Function
@@ -34,7 +34,7 @@ Public Class Socios
         EnUsuarios(Sub() Formularios.Usuarios.Añadir.PerformClick(),
             Sub(dlg)
                 If dlg IsNot a Then Exit Sub
-                dentro.AddRange(Ventanas(Sub()
+                dentro.AddRange(Responder(Sub()
                     a.nombrealta.Text = nombre
                     a.apellidosalta.Text = "Ruiz"
                     a.dni.Text = dni
@@ -91,7 +91,7 @@ Public Class Socios
         EnUsuarios(Sub() Formularios.Usuarios.Añadir.PerformClick(),
             Sub(dlg)
                 If dlg IsNot a Then Exit Sub
-                textos.AddRange(Ventanas(Sub()
+                textos.AddRange(Responder(Sub()
                     a.nombrealta.Text = "Eva"
                     a.departamentoALTA.SelectedIndex = 1
                     a.seccionalta.SelectedIndex = 0
@@ -142,7 +142,7 @@ Public Class Socios
                                         Esperar(Function() l.nombre.Text = "Gema")
                                         cargado = l.dni.Text
                                         l.apellidos.Text = "Soler"
-                                        Ventanas(Sub() l.guar.PerformClick())
+                                        Responder(Sub() l.guar.PerformClick())
                                     End Sub)
         Assert.Equal("55555555G", cargado)
         Assert.Equal("Soler", Valor("SELECT apellidos FROM usuarios WHERE dni = '55555555G'"))
@@ -158,9 +158,9 @@ Public Class Socios
                        u.CheckBox1.Checked = False : u.CheckBox3.Checked = False
                        u.que.Text = "Hugo"
                        ClicCelda(u.DataGrid4, fila("Quedo"))
-                       Ventanas(Sub() u.Button3.PerformClick(), Sub(dlg) Pulsar(dlg, "No"))
+                       Responder(Sub() u.Button3.PerformClick(), Sub(dlg) Pulsar(dlg, "No"))
                        ClicCelda(u.DataGrid4, fila("Borrable"))
-                       Ventanas(Sub() u.Button3.PerformClick(), Sub(dlg) Pulsar(dlg, "Yes"))
+                       Responder(Sub() u.Button3.PerformClick(), Sub(dlg) Pulsar(dlg, "Yes"))
                    End Sub)
         Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM usuarios WHERE apellidos = 'Borrable'")))
         Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM usuarios WHERE apellidos = 'Quedo'")))
@@ -205,7 +205,7 @@ Public Class Socios
         Preparar()
         Dim r = Formularios.ALTA_USU_RFID_aCT
         F1.llenardepartamentos()
-        Ventanas(Sub() r.ShowDialog(), Sub(dlg)
+        Responder(Sub() r.ShowDialog(), Sub(dlg)
                                               r.ID.Text = "9001"
                                               r.Nombre.Text = "Furgoneta"
                                               r.apellidos.Text = "Reparto SL"
@@ -225,7 +225,7 @@ Public Class Socios
         Sql("INSERT INTO departamentos (descripcion) VALUES ('Almacen')")
         Dim d = Formularios.departamentos
         Dim alAbrir As New List(Of String)
-        Ventanas(Sub() F1.DepartamentoToolStripMenuItem.PerformClick(),
+        Responder(Sub() F1.DepartamentoToolStripMenuItem.PerformClick(),
             Sub(dlg)
                 alAbrir.AddRange(d.DataGrid2.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)))
                 d.descdepartamento.Text = "Recepcion"
@@ -244,7 +244,7 @@ Public Class Socios
         Sql("INSERT INTO departamentos (descripcion) VALUES ('Piscina')")
         Dim dep As String = CStr(Valor("SELECT MAX(id) FROM departamentos WHERE descripcion = 'Piscina'"))
         Dim s = Formularios.secciones
-        Ventanas(Sub() F1.SeccionesToolStripMenuItem1.PerformClick(),
+        Responder(Sub() F1.SeccionesToolStripMenuItem1.PerformClick(),
             Sub(dlg)
                 s.depsec.SelectedIndex = s.depsec.FindString(dep & " - ")
                 s.descseccion.Text = "Natacion"
@@ -262,11 +262,11 @@ Public Class Socios
         F1()
         Dim s = Formularios.secciones
         Dim textos As New List(Of String)
-        Ventanas(Sub() F1.SeccionesToolStripMenuItem1.PerformClick(),
+        Responder(Sub() F1.SeccionesToolStripMenuItem1.PerformClick(),
             Sub(dlg)
                 s.depsec.SelectedIndex = 0
                 s.descseccion.Text = "Huerfana"
-                textos.AddRange(Ventanas(Sub() s.Button1.PerformClick()))
+                textos.AddRange(Responder(Sub() s.Button1.PerformClick()))
             End Sub)
         Assert.Contains("Escoja Departamento e introduzca Descripcion", String.Join(vbLf, textos))
         Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM secciones WHERE seccion = 'Huerfana'")))
@@ -274,49 +274,9 @@ Public Class Socios
 
     ' ---- How a user's hand is played here ----
 
-    ' Responder for windows opened inside another one: the modal windows already open when accion
-    ' starts are left alone, and each new one is handed to respuesta once, then closed and hidden
-    ' (Mono leaves a closed modal window Visible).
-    ' Mono leaves a closed window out of Application.OpenForms when it is shown again: all windows seen are kept.
-    Private Shared ReadOnly Conocidas As New HashSet(Of Form)
-
-    Private Shared Function Abiertas() As List(Of Form)
-        Conocidas.UnionWith(Application.OpenForms.Cast(Of Form))
-        Return Conocidas.Where(Function(f) Not f.IsDisposed AndAlso f.Modal AndAlso f.Visible).ToList()
-    End Function
-
-    Private Shared Function Ventanas(ByVal accion As Action, Optional ByVal respuesta As Action(Of Form) = Nothing) As List(Of String)
-        Dim hechas As List(Of Form) = Abiertas()
-        ' A window left disabled by a modal child closed early under Mono is enabled again.
-        For Each f As Form In Conocidas.Where(Function(x) Not x.IsDisposed AndAlso Not hechas.Contains(x))
-            f.Enabled = True
-        Next
-        Dim vistos As New List(Of String)
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim f As Form = Abiertas().FirstOrDefault(Function(x) Not hechas.Contains(x))
-                               If f Is Nothing Then Exit Sub
-                               t.Stop()
-                               hechas.Add(f)
-                               Dim oMsg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                               vistos.Add(f.Text & ": " & If(oMsg IsNot Nothing, oMsg.GetValue(f) & " ", "") & String.Join(" ", Todos(f).Select(Function(c) c.Text)))
-                               If respuesta IsNot Nothing Then respuesta(f)
-                               If f.Visible Then f.Close()
-                               If Not f.IsDisposed Then f.Hide()
-                               t.Start()
-                           End Sub
-        t.Start()
-        Try
-            accion()
-        Finally
-            t.Dispose()
-        End Try
-        Return vistos
-    End Function
-
     ' A click on a grid row, as the user makes it (CellClick with that row).
     Private Shared Sub ClicCelda(ByVal grid As DataGridView, ByVal fila As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, fila)})
+        Programa.Pulsar(grid, "OnCellClick", New DataGridViewCellEventArgs(0, fila))
     End Sub
 
     ' Clicks the button of a message box whose caption is texto, if it has one.

@@ -14,10 +14,6 @@ Public Class Ventas
         Formularios.tpv.ndto.Text = "0"
     End Sub
 
-    Private Shared Sub Pulsar(ByVal b As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, New Object() {EventArgs.Empty})
-    End Sub
-
     ' Opens the till from form1's button as the user does (the opening-notes dialog first) and runs accion on it.
     Private Shared Sub EnLaTpv(ByVal accion As Action(Of tpv))
         Dim f As form1 = F1()
@@ -31,7 +27,7 @@ Public Class Ventas
                                            End Sub)
     End Sub
 
-    <Fact(Skip:="Fails in the suite run since the shared reset (Prueba.Restablecer) came in; open in issue 12")>
+    <Fact>
     Public Sub V19_VentaDeDosArticulosCierraElTicketQueListaListtick()
         Tienda()
         Dim f As form1 = F1()
@@ -78,7 +74,7 @@ Public Class Ventas
                                                                                        l.fechalistados1.Text = Format(Now, "yyyy/MM/dd")
                                                                                        l.fechalistados2.Text = Format(Now, "yyyy/MM/dd")
                                                                                        l.Button1.PerformClick()
-                                                                                       Contestar(Of modtick)(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l.DataGrid4, New Object() {New DataGridViewCellEventArgs(0, 0)}),
+                                                                                       Contestar(Of modtick)(Sub() Pulsar(l.DataGrid4, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0)),
                                                                                            Sub(m)
                                                                                                lineas = CType(m.DataGridView1.DataSource, System.Data.DataView).Count
                                                                                                Contestar(Of IDentificacion_encargado)(Sub() m.Button5.PerformClick(),
@@ -140,7 +136,7 @@ Public Class Ventas
 
     ' After a sale the till is counted (Arquear y Cerrar Sesion): the cash-count listing shows it and
     ' the articles-sold report adds up the units.
-    <Fact(Skip:="Fails in the suite run since the shared reset (Prueba.Restablecer) came in; open in issue 12")>
+    <Fact>
     Public Sub V20_ArqueoYArticulosVendidosTrasUnaVenta()
         Tienda()
         Sql("DELETE FROM arqueos")
