@@ -74,7 +74,7 @@ Public Class Asistencia
                       f.fechalistadosemp2.Value = New Date(2024, 3, 31)
                       f.Button1.PerformClick()
                   End Sub)
-        Assert.Equal("8:00:00", Valor("SELECT Horas_Trabajadas FROM temporal WHERE Hora_Entrada = '09:00:00'"))
+        Assert.Equal("8:00:00", Valor("SELECT Horas_Trabajadas FROM temporal WHERE Codusuario = '901'"))
         Assert.Equal("08:00:00", Valor("SELECT Total_Horas_Trabajadas FROM temporal WHERE Usuario LIKE '%Total%'"))
     End Sub
 
