@@ -92,14 +92,14 @@ Public Class Socios
             Sub(dlg)
                 If dlg IsNot a Then Exit Sub
                 textos.AddRange(Responder(Sub()
-                    a.nombrealta.Text = "Eva"
+                    a.nombrealta.Text = "Eva V4"
                     a.departamentoALTA.SelectedIndex = 1
                     a.seccionalta.SelectedIndex = 0
                     a.Button4.PerformClick()
                 End Sub))
             End Sub)
         Assert.Contains("Seleccione Seccion", String.Join(vbLf, textos))
-        Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM usuarios WHERE nombre = 'Eva'")))
+        Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM usuarios WHERE nombre = 'Eva V4'")))
     End Sub
 
     <Fact>
