@@ -4,6 +4,22 @@ Partial Public Class Calendario_Laboral
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' Starts each print job as PrintDocument1_PrintPage expects it: page 1, first row, header to draw,
+    ''' and the grid's total column width to scale the columns by.
+    ''' </summary>
+    Private Sub PrintDocument1_BeginPrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        nTotalWidth = 0
+        For Each oColumn As DataGridViewColumn In datagrid1.Columns
+            nTotalWidth += oColumn.Width
+            ' The grid's cell style, which Windows' column InheritedStyle carries and Mono's leaves out (no font).
+            oColumn.DefaultCellStyle = datagrid1.DefaultCellStyle.Clone()
+        Next
+        nPageNo = 1
+        nRowPos = 0
+        NewPage = True
+    End Sub
+
+    ''' <summary>
     ''' Prints one page per call. nRowPos, nPageNo and NewPage are fields that this handler never
     ''' resets, so a print job must start with nPageNo = 1, nRowPos = 0 and NewPage = True, or the
     ''' header and column titles are not drawn.
