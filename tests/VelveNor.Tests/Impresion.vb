@@ -1,5 +1,5 @@
 ' Printing: V25 the kiosk's paid pass ticket, V13 temporary code tickets, V23 the member card;
-' V18 enrolment from the till (Apuntase_a_curso).
+' V18 enrolment from the till (Apuntase_a_curso) and the direct-debit course listing; V12 the calendar.
 ' The printer is the stand-in queue "PDF" (001_VelveNor/printer-setup.sh), the default printer:
 ' a page printed is a new job on that queue.
 Public Class Impresion
@@ -159,5 +159,50 @@ Public Class Impresion
         Assert.Equal(40.0, CDbl(Valor("SELECT precio_curso FROM cursos WHERE id_usuario = @p0 AND id_Curso = @p1 AND Fecha_desde = CURDATE() AND FECHA_HASTA = CURDATE() + INTERVAL 30 DAY", id, tipo)))
         Assert.Contains(Formularios.tpv.DataGridView1.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "Curso_" & tipo)
         Assert.Equal(id, Formularios.tpv.codcli.Text)
+    End Sub
+    ' Listado de Cursos / Abonos, "Imprimir Domiciliaciones": one block per member with courses in the
+    ' dates (the course, then the member's name and account, then the total) goes to the printer.
+    <Fact>
+    Public Sub V18_ImprimirDomiciliacionesImprimeLosCursosDeCadaSocio()
+        F1()
+        Sql("INSERT INTO usuarios (nombre, apellidos, activo, fechaalta, fecha_limite, departamento, seccion, horario) VALUES ('Irene', 'Domiciliada', 1, CURDATE(), CURDATE(), '0', '0', '0')")
+        Sql("INSERT INTO cursos (Fecha_desde, FECHA_HASTA, id_Curso, renovar, pagado, id_usuario, tipo_Curso, precio_curso) VALUES (CURDATE(), CURDATE(), 1, '1', '0', @p0, 'Aquagym', 25)", Valor("SELECT MAX(id) FROM usuarios"))
+        Dim antes As Integer = UltimoTrabajo()
+        Responder(Sub() F1.ListadoDeCursosAbonosToolStripMenuItem.PerformClick(),
+                  Sub(d) If TypeOf d Is Listado_de_Cursos_Abonos Then Formularios.Listado_de_Cursos_Abonos.Button2.PerformClick())
+        Dim listado As String = Impreso(antes)
+        Assert.Contains("Listado de Cursos / Abonos", listado)
+        Assert.Contains("Aquagym", listado)
+        Assert.Contains("Usuario : Irene Domiciliada", listado)
+        Assert.Contains("Total Usuario", listado)
+    End Sub
+
+    ' Calendario Laboral / Acceso, "Imprimir Calendario" on the calendar chosen: a page headed with its
+    ' code and name.
+    <Fact>
+    Public Sub V12_ImprimirCalendarioImprimeElElegido()
+        F1().HorariosToolStripMenuItem1.Enabled = True
+        Dim antes As Integer = 0
+        Dim cabecera As String = ""
+        Contestar(Of Calendario_Laboral)(Sub() F1().CalendariosPruebasToolStripMenuItem.PerformClick(),
+                  Sub(c) Responder(Sub() c.Button13.PerformClick(),
+                                   Sub(g)
+                                       Formularios.Guardar_como_Nuevo_Calendario.calendario.Text = "Impreso V12"
+                                       Formularios.Guardar_como_Nuevo_Calendario.año_Calendario.Text = "2016"
+                                       Responder(Sub() Formularios.Guardar_como_Nuevo_Calendario.Button1.PerformClick())
+                                   End Sub))
+        Contestar(Of Calendario_Laboral)(Sub() F1().CalendariosPruebasToolStripMenuItem.PerformClick(),
+                  Sub(c)
+                      c.calendario.SelectedItem = "Impreso V12"
+                      Dim fin As Date = Now.AddSeconds(10)
+                      While c.Timer1.Enabled AndAlso Now < fin
+                          Application.DoEvents()
+                      End While
+                      cabecera = c.cod_calendario.Text & " Impreso V12"
+                      antes = UltimoTrabajo()
+                      c.Button14.PerformClick()
+                  End Sub)
+        Assert.Contains(cabecera, Impreso(antes))
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM notificaciones WHERE Notificacion LIKE 'Impreso calendario %Impreso V12%'")))
     End Sub
 End Class
