@@ -56,6 +56,7 @@ Partial Public Class form1
         port_bd.Text = My.Settings.port_servidor_principal
         usu_bd.Text = My.Settings.usuario_principal
         opciones.max_sanciones.Text = My.Settings.maximas_sanciones
+        opciones.ruta_anexo.Text = My.Settings.ruta_anexo
         ' Most of these settings are strings where only "1" counts as on. Usar_calendario is
         ' compared as a Boolean instead.
         If My.Settings.con_hex_alta = "1" Then
