@@ -8,7 +8,6 @@ dotnet build tests/KSearch.Tests/KSearch.Tests.vbproj
 dotnet build tests/VelveNor.Tests/VelveNor.Tests.vbproj
 bash 001_VelveNor/sql/setup-db.sh
 bash 001_VelveNor/printer-setup.sh
-mariadb -e "DROP DATABASE IF EXISTS BS_PRO2" && mariadb < 001_VelveNor/sql/BS_PRO2.sql
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 export MONO_IOMAP=all
 # The tests keep My.Settings (user.config) in a folder of their own, fresh for each run.
@@ -22,6 +21,9 @@ for r in $runs; do
   t=${r%%:*}; c=${r#*:}
   # VelveNor reads and writes amounts and dates the Spanish way (comma decimals, dd/MM/yyyy).
   lang=C.UTF-8; opts=; [ $t = VelveNor ] && lang=es_ES.UTF-8 opts="-appdomains denied -class VelveNor.Tests.$c"
+  # ... and on a fresh BS_PRO2, with the folders the program keeps its files in (as the README makes).
+  [ $t = VelveNor ] && { mariadb -e "DROP DATABASE IF EXISTS BS_PRO2" && mariadb < 001_VelveNor/sql/BS_PRO2.sql
+    mkdir -p tests/VelveNor.Tests/bin/Debug/net48/c:/infobspr2/configuracion tests/VelveNor.Tests/bin/Debug/net48/c:/infobspr2/tarjetas; }
   # Mono may crash while unloading WinForms objects after the last test: the results file, not the
   # runner's exit code, tells how the tests went.
   (cd tests/$t.Tests/bin/Debug/net48 && LANG=$lang timeout 1800 xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
