@@ -89,9 +89,7 @@ Public Class Facturacion
     Public Sub V19_ImprimirFacturaEnLaImpresoraDeFacturas()
         Tienda()
         VelveNor.My.MySettings.Default.impresora_facturas = "PDF"
-        Dim ejecutar = Function(p As String, a As String) Process.Start(New ProcessStartInfo(p, a) With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
-        Dim ultimo = Function() ejecutar("lpstat", "-W all -o PDF").Split(CChar(vbLf)).Where(Function(l) l.StartsWith("PDF-")).Select(Function(l) CInt(l.Split(" "c)(0).Substring(4))).DefaultIfEmpty(0).Max()
-        Dim antes As Integer = ultimo()
+        Dim antes As Integer = UltimoTrabajo()
         EnLaTpv(Sub(t)
                     t.fam1.PerformClick()
                     t.art1.PerformClick()
@@ -102,12 +100,8 @@ Public Class Facturacion
                                                                 c.Button5.PerformClick()
                                                             End Sub)
                 End Sub)
-        Assert.Equal(antes + 1, ultimo())
-        Dim fin As Date = Now.AddSeconds(30)
-        Do While Not ejecutar("lpstat", "-W completed -o PDF").Contains("PDF-" & (antes + 1) & " ") AndAlso Now < fin
-            Thread.Sleep(200)
-        Loop
-        Dim texto As String = ejecutar("gs", "-q -sDEVICE=txtwrite -o - " & IO.Directory.GetFiles(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*job_" & (antes + 1) & ".pdf")(0))
+        Assert.Equal(antes + 1, UltimoTrabajo())
+        Dim texto As String = Impreso(antes)
         Assert.Contains("Ana Ruiz", texto)
         Assert.Contains(Formularios.crear_factura.n_fact.Text, texto)
     End Sub

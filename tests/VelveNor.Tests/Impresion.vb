@@ -5,34 +5,6 @@
 Public Class Impresion
     Inherits Prueba
 
-    ' The last job id on the queue PDF (0 if none yet).
-    Private Shared Function UltimoTrabajo() As Integer
-        Return Ejecutar("lpstat", "-W all -o PDF").Split(CChar(vbLf)).Where(Function(l) l.StartsWith("PDF-")).Select(Function(l) CInt(l.Split(" "c)(0).Substring(4))).DefaultIfEmpty(0).Max()
-    End Function
-
-    ' The text of the pages of the jobs after job antes, once printed: the queue writes each job to
-    ' ~/PDF as a file ending "job_N.pdf", which Ghostscript reads back as text.
-    Private Shared Function Impreso(ByVal antes As Integer) As String
-        Dim texto As String = ""
-        For n As Integer = antes + 1 To UltimoTrabajo()
-            Dim fin As Date = Now.AddSeconds(30)
-            While Not Ejecutar("lpstat", "-W completed -o PDF").Contains("PDF-" & n & " ") AndAlso Now < fin
-                Thread.Sleep(200)
-            End While
-            For Each f As String In IO.Directory.GetFiles(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*job_" & n & ".pdf")
-                texto &= Ejecutar("gs", "-q -sDEVICE=txtwrite -o - " & f)
-            Next
-        Next
-        Return texto
-    End Function
-
-    Private Shared Function Ejecutar(ByVal programa As String, ByVal args As String) As String
-        Dim p As Process = Process.Start(New ProcessStartInfo(programa, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim s As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return s
-    End Function
-
     ' Pass type sold as temporary codes; returns its id.
     Private Shared Function TipoDeCodigo(ByVal desc As String, ByVal limite As String) As String
         Sql("INSERT INTO Tipos_Codigos_de_Acceso_Temporales (descripcion, precio, tipo_limite, valor_limite, puerta, calendario_horario, Maximos_digitos_codigo) VALUES (@p0, 5, @p1, '1', '1', '0', '10')", desc, limite)

@@ -174,6 +174,34 @@ Friend Module Programa
     Private Function Textos(ByVal c As Control) As String
         Return String.Join(" ", c.Controls.Cast(Of Control).Select(Function(h) (h.Text & " " & Textos(h)).Trim()).Where(Function(s) s <> ""))
     End Function
+
+    ' The last job id on the queue PDF (0 if none yet).
+    Public Function UltimoTrabajo() As Integer
+        Return Ejecutar("lpstat", "-W all -o PDF").Split(CChar(vbLf)).Where(Function(l) l.StartsWith("PDF-")).Select(Function(l) CInt(l.Split(" "c)(0).Substring(4))).DefaultIfEmpty(0).Max()
+    End Function
+
+    ' The text of the pages of the jobs after job antes, once printed: the queue writes each job to
+    ' ~/PDF as a file ending "job_N.pdf", which Ghostscript reads back as text.
+    Public Function Impreso(ByVal antes As Integer) As String
+        Dim texto As String = ""
+        For n As Integer = antes + 1 To UltimoTrabajo()
+            Dim fin As Date = Now.AddSeconds(30)
+            While Not Ejecutar("lpstat", "-W completed -o PDF").Contains("PDF-" & n & " ") AndAlso Now < fin
+                Thread.Sleep(200)
+            End While
+            For Each f As String In IO.Directory.GetFiles(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*job_" & n & ".pdf")
+                texto &= Ejecutar("gs", "-q -sDEVICE=txtwrite -o - " & f)
+            Next
+        Next
+        Return texto
+    End Function
+
+    Public Function Ejecutar(ByVal programa As String, ByVal args As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo(programa, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s
+    End Function
 End Module
 
 ''' <summary>Every test class: each test starts from the state the start leaves (Restablecer) and
