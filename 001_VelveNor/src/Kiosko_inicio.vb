@@ -16,7 +16,7 @@ Public Class Kiosko_inicio
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Pass types are listed from the first id, five to a page.
         Kiosko_Comprar_Codigo_Acceso_Temporal.Label2.Text = "1"
-        form1.llenarnumhorarios_kiosko_codigos_accesp_temporal()
+        form1.llenarnumhorarios_crear_codigos_accesp_temporal(Kiosko_Comprar_Codigo_Acceso_Temporal.hz1)
         form1.llenartipos_tipos_codigos_kiosko("1")
         Kiosko_Comprar_Codigo_Acceso_Temporal.Show()
         Me.Hide()
