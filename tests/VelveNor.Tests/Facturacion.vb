@@ -16,23 +16,6 @@ Public Class Facturacion
         Formularios.tpv.cliente_Defecto()
     End Sub
 
-    ' Opens the till from form1's button as the user does (the opening-notes dialog first), runs
-    ' accion on it and leaves it with Salir.
-    Private Shared Sub EnLaTpv(ByVal accion As Action(Of tpv))
-        Dim f As form1 = F1()
-        f.ntpv.Text = "1"
-        f.Nlocal.Text = "1"
-        Formularios.tpv.Enabled = True
-        Responder(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Button1, New Object() {EventArgs.Empty}),
-                  Sub(d)
-                      Dim t = TryCast(d, tpv)
-                      If t Is Nothing Then Exit Sub
-                      accion(t)
-                      t.Enabled = True
-                      t.Button1.PerformClick()
-                  End Sub)
-    End Sub
-
     ' A dialog of the till answered by respuesta; Mono leaves the till disabled after it (closed from here).
     Private Shared Sub Dialogo(Of T As Form)(ByVal tp As tpv, ByVal boton As Button, ByVal respuesta As Action(Of T))
         Contestar(Of T)(Sub() boton.PerformClick(), respuesta)

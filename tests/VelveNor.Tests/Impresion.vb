@@ -15,11 +15,7 @@ Public Class Impresion
     Public Sub V25_PaseTemporalPagadoEnElKioskoImprimeSuCodigo()
         F1()
         Dim tipo As String = TipoDeCodigo("Dia kiosko", "Dias")
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType.Name.ToLower.StartsWith("kiosko_") Then f.Hide()
-        Next
-        Formularios.Kiosko_inicio.Show()
-        Formularios.Kiosko_inicio.Button2.PerformClick()
+        EnElKiosko(Formularios.Kiosko_inicio.Button2)
         Dim c As Kiosko_Comprar_Codigo_Acceso_Temporal = Formularios.Kiosko_Comprar_Codigo_Acceso_Temporal
         c.ListBox1.SelectedIndex = c.ListBox1.FindString(tipo & " ")
         c.Button4.PerformClick()
@@ -36,11 +32,6 @@ Public Class Impresion
         Assert.Contains(c.el_codigo, ticket)
         Assert.Contains("Valido para: 1 Dias", ticket)
         Formularios.Kiosko_operacion_realizada.Hide()
-    End Sub
-
-    ' Clicks a control of a window not shown (the till's buttons), as its OnClick does.
-    Private Shared Sub Pulsar(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
     <Fact>

@@ -175,6 +175,31 @@ Friend Module Programa
         Return String.Join(" ", c.Controls.Cast(Of Control).Select(Function(h) (h.Text & " " & Textos(h)).Trim()).Where(Function(s) s <> ""))
     End Function
 
+    ' Opens the till from form1's button as the user does (the opening-notes dialog first), runs
+    ' accion on it and leaves it with Salir (enabled again: Mono leaves it disabled after a dialog of its own).
+    Public Sub EnLaTpv(ByVal accion As Action(Of tpv))
+        Dim f As form1 = F1()
+        f.ntpv.Text = "1"
+        f.Nlocal.Text = "1"
+        Formularios.tpv.Enabled = True
+        Responder(Sub() Pulsar(f.Button1), Sub(d)
+                                               Dim t = TryCast(d, tpv)
+                                               If t Is Nothing Then Exit Sub
+                                               accion(t)
+                                               t.Enabled = True
+                                               t.Button1.PerformClick()
+                                           End Sub)
+    End Sub
+
+    ' The kiosk's home screen shown alone (the other kiosk windows hidden), then boton of it pressed.
+    Public Sub EnElKiosko(ByVal boton As Button)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name.ToLower.StartsWith("kiosko_") Then f.Hide()
+        Next
+        Formularios.Kiosko_inicio.Show()
+        boton.PerformClick()
+    End Sub
+
     ' The last job id on the queue PDF (0 if none yet).
     Public Function UltimoTrabajo() As Integer
         Return Ejecutar("lpstat", "-W all -o PDF").Split(CChar(vbLf)).Where(Function(l) l.StartsWith("PDF-")).Select(Function(l) CInt(l.Split(" "c)(0).Substring(4))).DefaultIfEmpty(0).Max()

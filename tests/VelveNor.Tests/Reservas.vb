@@ -241,11 +241,7 @@ Public Class ReservasYKiosko
 
     ' The kiosk from its home screen: identification by code and password; true if the member's data show.
     Private Function EntrarEnKiosko(ByVal id As String, ByVal pass As String) As Boolean
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType.Name.ToLower.StartsWith("kiosko_") Then f.Hide()
-        Next
-        Formularios.Kiosko_inicio.Show()
-        Formularios.Kiosko_inicio.Button1.PerformClick()
+        EnElKiosko(Formularios.Kiosko_inicio.Button1)
         Dim k As Kiosko_identificacion = Formularios.Kiosko_identificacion
         k.ID.Text = id
         k.password.Text = pass
@@ -342,11 +338,7 @@ Public Class ReservasYKiosko
         Dim horario As String = Valor("SELECT COUNT(*) FROM horarios").ToString
         Sql("INSERT INTO Tipos_Codigos_de_Acceso_Temporales (descripcion, precio, tipo_limite, valor_limite, puerta, calendario_horario) VALUES ('Dia', 5, 'Dias', '1', '1', @p0)", horario)
         Dim tipo As String = Valor("SELECT MAX(id) FROM Tipos_Codigos_de_Acceso_Temporales").ToString
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType.Name.ToLower.StartsWith("kiosko_") Then f.Hide()
-        Next
-        Formularios.Kiosko_inicio.Show()
-        Formularios.Kiosko_inicio.Button2.PerformClick()
+        EnElKiosko(Formularios.Kiosko_inicio.Button2)
         Dim c As Kiosko_Comprar_Codigo_Acceso_Temporal = Formularios.Kiosko_Comprar_Codigo_Acceso_Temporal
         Assert.True(c.Visible)
         Dim cultura = Thread.CurrentThread.CurrentCulture

@@ -14,19 +14,6 @@ Public Class Ventas
         Formularios.tpv.ndto.Text = "0"
     End Sub
 
-    ' Opens the till from form1's button as the user does (the opening-notes dialog first) and runs accion on it.
-    Private Shared Sub EnLaTpv(ByVal accion As Action(Of tpv))
-        Dim f As form1 = F1()
-        f.ntpv.Text = "1"
-        f.Nlocal.Text = "1"
-        Responder(Sub() Pulsar(f.Button1), Sub(d)
-                                               Dim t = TryCast(d, tpv)
-                                               If t Is Nothing Then Exit Sub
-                                               accion(t)
-                                               t.Button1.PerformClick()
-                                           End Sub)
-    End Sub
-
     <Fact>
     Public Sub V19_VentaDeDosArticulosCierraElTicketQueListaListtick()
         Tienda()
