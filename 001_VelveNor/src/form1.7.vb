@@ -1,4 +1,4 @@
-Imports System.Drawing.Imaging
+﻿Imports System.Drawing.Imaging
 Imports System.IO
 Imports System.Runtime.InteropServices
 
@@ -415,11 +415,14 @@ ir:
             iadok.Visible = True
 
         End If
+        ' The saved language sets the windows' captions, as the Idioma menu does.
+        revisar_idioma()
         ' Cargado: desde aqui el menu Idioma guarda el idioma elegido.
         postcarga = True
         Me.Hide()
-        ' Lector de huellas USB (Hamster II): si se abre, su bucle de fichajes sigue hasta salir.
-        iniciar_bar()
+        ' Lector de huellas USB (Hamster II): si se abre, su bucle de fichajes sigue hasta salir; it
+        ' starts once Load has returned and the message loop runs.
+        BeginInvoke(New MethodInvoker(AddressOf iniciar_bar))
     End Sub
 
     ''' <summary>
