@@ -399,17 +399,17 @@ Partial Public Class Calendario_Laboral
         descripcion_q_Se_inserta.Text = desc_op_o.Text
     End Sub
 
-    Private Sub op_p_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub op_p_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_p.Click
         color_a_insertar.BackColor = op_p.BackColor
         descripcion_q_Se_inserta.Text = desc_op_p.Text
     End Sub
 
-    Private Sub op_q_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub op_q_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_q.Click
         color_a_insertar.BackColor = op_q.BackColor
         descripcion_q_Se_inserta.Text = desc_op_q.Text
     End Sub
 
-    Private Sub op_r_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub op_r_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_r.Click
         color_a_insertar.BackColor = op_r.BackColor
         descripcion_q_Se_inserta.Text = desc_op_r.Text
     End Sub
