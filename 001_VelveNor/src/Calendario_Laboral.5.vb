@@ -80,6 +80,9 @@ Partial Public Class Calendario_Laboral
             Button14.Enabled = True
         Else
             calendario.Text = "Seleccione Calendario"
+            ' A clicked day scrolls Mono's grid to its column, and Mono keeps that scroll once the
+            ' columns are gone, so its next paint indexes a removed column: back to the first cell.
+            If datagrid1.RowCount > 0 Then datagrid1.CurrentCell = datagrid1(0, 0)
             datagrid1.DataSource = Nothing
 
             Button14.Enabled = False
