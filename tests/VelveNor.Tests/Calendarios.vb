@@ -19,12 +19,12 @@ Public Class Calendarios
         End While
     End Sub
 
-    ' Guardar como Nuevo Calendario sobre el calendario mostrado (o ninguno), para 2016.
-    Private Shared Function NuevoCalendario(ByVal c As Calendario_Laboral, ByVal nombre As String) As List(Of String)
+    ' Guardar como Nuevo Calendario sobre el calendario mostrado (o ninguno), para 2016 u otro año.
+    Private Shared Function NuevoCalendario(ByVal c As Calendario_Laboral, ByVal nombre As String, Optional ByVal año As String = "2016") As List(Of String)
         Dim vistos As New List(Of String)
         Responder(Sub() c.Button13.PerformClick(), Sub(g)
                                                         Formularios.Guardar_como_Nuevo_Calendario.calendario.Text = nombre
-                                                        Formularios.Guardar_como_Nuevo_Calendario.año_Calendario.Text = "2016"
+                                                        Formularios.Guardar_como_Nuevo_Calendario.año_Calendario.Text = año
                                                         vistos.AddRange(Responder(Sub() Formularios.Guardar_como_Nuevo_Calendario.Button1.PerformClick()))
                                                     End Sub)
         Return vistos
@@ -81,6 +81,24 @@ Public Class Calendarios
         Assert.Equal(color, leido)
     End Sub
 
+    ' Guardar tras pulsar un dia de la tercera semana (la rejilla se desplaza a su columna) vuelve a
+    ' "Seleccione Calendario" con la rejilla vacia, que se pinta, y avisa de lo guardado.
+    <Fact>
+    Public Sub V12_GuardarTrasPulsarUnDiaVaciaYPintaLaRejilla()
+        Dim vistos As List(Of String) = Nothing
+        Editor(Sub(c) NuevoCalendario(c, "Guardado V12"))
+        Editor(Sub(c)
+                   Elegir(c, "Guardado V12")
+                   c.datagrid1.CurrentCell = c.datagrid1(61, 0)
+                   vistos = Responder(Sub() c.Button11.PerformClick())
+                   Assert.Equal(0, c.datagrid1.ColumnCount)
+                   Using b As New System.Drawing.Bitmap(c.datagrid1.Width, c.datagrid1.Height), g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(b)
+                       Pulsar(c.datagrid1, "OnPaint", New PaintEventArgs(g, c.datagrid1.ClientRectangle))
+                   End Using
+               End Sub)
+        Assert.Contains(vistos, Function(s) s.Contains("Cambios Guardados"))
+    End Sub
+
     <Fact>
     Public Sub V12_ModificarTramoHorarioDesdeElCalendario()
         Dim alias_en_calendario As String = Nothing
@@ -113,6 +131,41 @@ Public Class Calendarios
                End Sub)
         Assert.Contains(vistos, Function(s) s.Contains("Migración finalizada"))
         Assert.Equal("H5", Valor("SELECT LN___2 FROM calendario WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("Destino V12")))
+    End Sub
+
+    ' 4-1-2016 (lunes) pasa al 4-1-2017 (miercoles) de un calendario de 2017 sin filas: se hacen sus 12 meses.
+    <Fact>
+    Public Sub V12_MigrarLlevaCadaDiaASuFechaYHaceLosMeses()
+        Dim vistos As List(Of String) = Nothing
+        Editor(Sub(c)
+                   NuevoCalendario(c, "Origen 2016")
+                   NuevoCalendario(c, "Destino 2017", "2017")
+                   Sql("UPDATE calendario SET LN___2 = 'H5' WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("Origen 2016"))
+                   Responder(Sub() c.Button19.PerformClick(), Sub(m)
+                                                                   Formularios.migracion_Calendario.calendario.SelectedItem = "Origen 2016"
+                                                                   Formularios.migracion_Calendario.calendario2.SelectedItem = "Destino 2017"
+                                                                   vistos = Responder(Sub() Formularios.migracion_Calendario.Button1.PerformClick(), Sub(d) d.DialogResult = DialogResult.Yes)
+                                                               End Sub)
+               End Sub)
+        Assert.Contains(vistos, Function(s) s.Contains("Migración finalizada"))
+        Assert.Equal(CLng(12), CLng(Valor("SELECT COUNT(*) FROM calendario WHERE codigo_calendario = @p0 AND ANO = '2017'", Codigo("Destino 2017"))))
+        Assert.Equal("1 H0|4 H5|5 H1", Valor("SELECT CONCAT_WS('|', CONCAT(D___1, ' ', DN___1), CONCAT(X___2, ' ', XN___2), CONCAT(J___2, ' ', JN___2)) FROM calendario WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("Destino 2017")))
+    End Sub
+
+    ' Los tipos 26 a 28 (op_p, op_q, op_r) se eligen y pintan su dia, que se guarda con su codigo.
+    <Fact>
+    Public Sub V12_TiposVeintiseisAVeintiochoPintanYSeGuardan()
+        Editor(Sub(c) NuevoCalendario(c, "Tipos V12"))
+        Editor(Sub(c)
+                   Elegir(c, "Tipos V12")
+                   Dim tipos() As Panel = {c.op_p, c.op_q, c.op_r}
+                   For i As Integer = 0 To 2
+                       Pulsar(tipos(i))
+                       Pulsar(c.datagrid1, "OnCellClick", New DataGridViewCellEventArgs(15 + 2 * i, 0))
+                   Next
+                   Responder(Sub() c.Button11.PerformClick())
+               End Sub)
+        Assert.Equal("Hp|Hq|Hr", Valor("SELECT CONCAT_WS('|', LN___2, MN___2, XN___2) FROM calendario WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("Tipos V12")))
     End Sub
 
     <Fact>
