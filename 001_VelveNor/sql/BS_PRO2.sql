@@ -1419,3 +1419,5 @@ INSERT IGNORE INTO `TRAMO_HORARIO` (`ID`) VALUES (1), (2), (3), (4), (5), (6), (
 INSERT IGNORE INTO `tipos_incidencia` (`ID`) VALUES (1), (2), (3), (4), (5), (6), (7), (8), (9);
 INSERT IGNORE INTO `tipos_incidencia_temp` (`ID`) VALUES (1), (2), (3), (4), (5), (6), (7), (8), (9);
 INSERT IGNORE INTO `confiterminales` (`id`) VALUES (1), (2), (3), (4), (5), (6), (7), (8), (9), (10), (11), (12), (13), (14), (15);
+-- The first staff member (login "admin", password "admin"), with every permission, for the first login.
+INSERT IGNORE INTO `camareros` (`id`, `usuario`, `nombre`, `activo`, `encargado`, `gestion`, `password`, `usuarios`, `configuracion`, `vendedores`, `departamentos`, `fichajes`, `incidencias`, `accesos`, `horarios`, `codigos`, `familias`, `ofertas`, `reservas`, `ventas`, `locales`, `configuracion_tpv`) VALUES (1, 'admin', 'Administrador', '1', '1', '1', 'admin', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1);
