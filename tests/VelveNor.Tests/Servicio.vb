@@ -174,16 +174,16 @@ Public Class Servicio
     End Sub
 
     <Fact>
-    Public Sub V27_DistribuidorMuestraLaEmpresa()
+    Public Sub V27_DistribuidorMuestraElDistribuidor()
         Dim f As form1 = Menu(F1())
-        Dim empresa As String = Ajustes.empresa
-        Try
-            Ajustes.empresa = "Distribuciones g1"
-            Dim vistos = Responder(Sub() f.DistribuidorToolStripMenuItem.PerformClick())
-            Assert.Contains("Distribuciones g1", String.Join("|", vistos))
-        Finally
-            Ajustes.empresa = empresa
-        End Try
+        ' The distributor as the start loads it (configuration 2 and 3); the licensee is another.
+        f.distri.Text = "Distribuciones g1"
+        f.distrib = "g1.example"
+        Ajustes.empresa = "Empresa licenciataria"
+        Dim vistos = String.Join("|", Responder(Sub() f.DistribuidorToolStripMenuItem.PerformClick()))
+        Assert.Contains("Distribuciones g1", vistos)
+        Assert.Contains("g1.example", vistos)
+        Assert.DoesNotContain("Empresa licenciataria", vistos)
     End Sub
 
     <Fact>
