@@ -122,6 +122,8 @@ Partial Public Class form1
     End Sub
 
     Private Sub RegistrarDCPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistrarDCPToolStripMenuItem.Click
+        ' Desde el menu la prueba ya empezo (o el programa esta registrado): no se empieza otra.
+        registro.Button3.Enabled = False
         registro.ShowDialog()
     End Sub
 

@@ -1,7 +1,71 @@
 ' V1: the start, behind the licence check: settings give the connection and the database answers;
-' the licence check itself refuses. V2: login/logout and menu permissions. V3: staff list/new/edit.
+' the licence check itself refuses; form1's own Load behind a trial; the trial is not begun again.
+' V2: login/logout and menu permissions. V3: staff list/new/edit.
 Public Class Arranque
     Inherits Prueba
+
+    ' form1 started once as resolucion.Main starts it (Show runs its Load): a new user's first start,
+    ' whose licence dialog begins the trial (an e-mail and "Version de Prueba"). The USB reader's
+    ' loop (hamster_II_Activo) then runs until something ends it: a timer notes whether form1's Load
+    ' is still under it and ends it (CancelCapture, and a finger that the debounce Timer29 leaves
+    ' alone). True if Load was under the loop (or the loop never ran).
+    Private Shared s_bLoadBajoElBucle As Boolean?
+
+    Private Shared Function Arrancar() As Boolean
+        If s_bLoadBajoElBucle.HasValue Then Return s_bLoadBajoElBucle.Value
+        Dim f As form1 = F1(), sDedo As String = IO.Path.Combine(IO.Path.GetTempPath(), "NBioBSP.finger")
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim pila = New StackTrace().GetFrames().Select(Function(m) m.GetMethod().Name).ToList()
+                               If Not pila.Contains("hamster_II_Activo") Then Exit Sub
+                               t.Stop()
+                               s_bLoadBajoElBucle = pila.Contains("iniciar_todo_termi")
+                               GetType(form1).GetField("CancelCapture", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, True)
+                               f.Timer29.Enabled = True
+                               IO.File.WriteAllText(sDedo, "0")
+                           End Sub
+        t.Start()
+        Try
+            Responder(Sub() f.Show(), Sub(d)
+                                          If d IsNot Formularios.registro OrElse Not Formularios.registro.Button3.Enabled Then Exit Sub
+                                          Formularios.registro.email.Text = "nuevo@g16.example"
+                                          Formularios.registro.Button3.PerformClick()
+                                      End Sub)
+            Dim dFin As Date = Now.AddSeconds(30)
+            While Not s_bLoadBajoElBucle.HasValue AndAlso Now < dFin
+                Application.DoEvents()
+            End While
+        Finally
+            t.Dispose()
+            IO.File.Delete(sDedo)
+        End Try
+        Return s_bLoadBajoElBucle.GetValueOrDefault(True)
+    End Function
+
+    <Fact>
+    Public Sub V1_LoadDeForm1VuelveYLuegoCorreElLectorUSB()
+        Assert.False(Arrancar())
+    End Sub
+
+    <Fact>
+    Public Sub V1_RegistrarDesdeElMenuNoEmpiezaOtraPrueba()
+        Dim f As form1 = F1()
+        Arrancar()
+        Dim r As registro = Formularios.registro
+        ' A trial begun five days ago in the licence dialog, then Ayuda > Registrar and "Version de Prueba" again.
+        Responder(Sub() r.ShowDialog(), Sub(d)
+                                           If d IsNot r Then Exit Sub
+                                           r.email.Text = "nuevo@g16.example"
+                                           r.Button3.PerformClick()
+                                       End Sub)
+        Dim dInicio As Date = Now.Date.AddDays(-5)
+        VelveNor.My.MySettings.Default.f_prueba = dInicio
+        Responder(Sub() f.RegistrarDCPToolStripMenuItem.PerformClick(), Sub(d)
+                                                                          If d Is r Then r.Button3.PerformClick()
+                                                                      End Sub)
+        Assert.Equal(dInicio, VelveNor.My.MySettings.Default.f_prueba)
+        Assert.Equal("1", VelveNor.My.MySettings.Default.prueba)
+    End Sub
 
     <Fact>
     Public Sub V1_ConexionAbreLaBaseDeDatos()
