@@ -284,6 +284,8 @@ Partial Public Class form1
             ' is opened later by the code that uses it.
             dbCon.Close()
             Timer7.Enabled = True
+            ' Servidor principal conectado: lo leen la importacion (copia_servidor) y su menu.
+            conn.Text = "1"
             If My.Settings.no_hue_alta <> "1" Then
                 ' Timer8 is started only when no_hue_alta is anything other than "1". Timer7
                 ' always starts after a successful connect.
