@@ -17,17 +17,33 @@ Module resolucion
             DirectDraw.SetDisplayMode(1024, 768, 32, 0, CONST_DDSDMFLAGS.DDSDM_STANDARDVGAMODE)
         End If
         Application.EnableVisualStyles()
-        ' Under Mono a dialog that ends with Hide leaves the window that opened it disabled: once no
-        ' dialog is open, every window can be used again.
-        AddHandler Application.Idle, Sub()
-                                         If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f.Visible) Then
-                                             For Each f As Form In Application.OpenForms
-                                                 f.Enabled = True
-                                             Next
-                                         End If
-                                     End Sub
+        Vigilar_dialogos()
         Application.Run(My.Forms.form1)
 
+    End Sub
+
+    ' The modal dialogs shown, in the order they were opened.
+    Private ReadOnly m_oDialogos As New List(Of Form)
+
+    ''' <summary>
+    ''' Under Mono a dialog that ends with Hide ends its ShowDialog, but the windows under it stay
+    ''' disabled. A timer (it ticks in every message loop, DoEvents' too) enables again the
+    ''' innermost dialog still shown, or every window once none is.
+    ''' </summary>
+    Public Sub Vigilar_dialogos()
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               m_oDialogos.RemoveAll(Function(f) Not (f.Modal AndAlso f.Visible))
+                               m_oDialogos.AddRange(Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible AndAlso Not m_oDialogos.Contains(f)).ToList())
+                               If m_oDialogos.Count > 0 Then
+                                   m_oDialogos.Last().Enabled = True
+                               Else
+                                   For Each f As Form In Application.OpenForms
+                                       f.Enabled = True
+                                   Next
+                               End If
+                           End Sub
+        t.Start()
     End Sub
 
 End Module
