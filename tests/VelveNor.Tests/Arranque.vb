@@ -4,11 +4,11 @@
 Public Class Arranque
     Inherits Prueba
 
-    ' form1 started once as resolucion.Main starts it (Show runs its Load): a new user's first start,
-    ' whose licence dialog begins the trial (an e-mail and "Version de Prueba"). The USB reader's
-    ' loop (hamster_II_Activo) then runs until something ends it: a timer notes whether form1's Load
-    ' is still under it and ends it (CancelCapture, and a finger that the debounce Timer29 leaves
-    ' alone). True if Load was under the loop (or the loop never ran).
+    ' form1 started once as resolucion.Main starts it (the dialogs' watch, then Show runs its Load):
+    ' a new user's first start, whose licence dialog begins the trial (an e-mail and "Version de
+    ' Prueba"). The USB reader's loop (hamster_II_Activo) then runs until something ends it: a timer
+    ' notes whether form1's Load is still under it and ends it (CancelCapture, and a finger that the
+    ' debounce Timer29 leaves alone). True if Load was under the loop (or the loop never ran).
     Private Shared s_bLoadBajoElBucle As Boolean?
 
     Private Shared Function Arrancar() As Boolean
@@ -25,6 +25,7 @@ Public Class Arranque
                                IO.File.WriteAllText(sDedo, "0")
                            End Sub
         t.Start()
+        resolucion.Vigilar_dialogos()
         Try
             Responder(Sub() f.Show(), Sub(d)
                                           If d IsNot Formularios.registro OrElse Not Formularios.registro.Button3.Enabled Then Exit Sub
@@ -127,6 +128,11 @@ Public Class Arranque
                                                                       Formularios.Identificacion.password.Text = "pw"
                                                                       Formularios.Identificacion.Button1.PerformClick()
                                                                   End Sub)
+        ' Once form1 is started (Arrancar), the hidden dialog leaves it disabled until the start's watch ticks.
+        Dim dFin As Date = Now.AddSeconds(2)
+        While Not f.Enabled AndAlso Now < dFin
+            Application.DoEvents()
+        End While
         Assert.Equal("Logout", f.LoginToolStripMenuItem.Text)
         Assert.Equal("ana", f.UsuarioToolStripMenuItem.Text)
         Assert.True(f.ConfiguracionToolStripMenuItem.Enabled)
