@@ -43,9 +43,9 @@ Public Class Modificar_maquina
             usuarios_limite.Text = dbReader("usuarios")
 
             Try
-                ' tipo_maquina is used directly as the list position. An out-of-range value keeps
+                ' tipo_maquina is the type id, found by its "id - " item. An unknown id keeps
                 ' index 0.
-                depsec.SelectedIndex = Int(dbReader("tipo_maquina"))
+                depsec.SelectedIndex = Math.Max(0, depsec.FindString(dbReader("tipo_maquina") & " - "))
             Catch
             End Try
 

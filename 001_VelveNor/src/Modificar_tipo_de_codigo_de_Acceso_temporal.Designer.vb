@@ -38,6 +38,11 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.puerta_2 = New System.Windows.Forms.ComboBox()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.n_dig_cod = New System.Windows.Forms.TextBox()
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
         Me.SuspendLayout()
         '
         'cod
@@ -180,6 +185,42 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         'Timer1
         '
         Me.Timer1.Interval = 100
+        '
+        'Label7
+        '
+        Me.Label7.Location = New System.Drawing.Point(220, 148)
+        Me.Label7.Name = "Label7"
+        Me.Label7.AutoSize = True
+        Me.Label7.Text = "Puerta 2"
+        '
+        'puerta_2
+        '
+        Me.puerta_2.Location = New System.Drawing.Point(220, 176)
+        Me.puerta_2.Size = New System.Drawing.Size(83, 22)
+        Me.puerta_2.Name = "puerta_2"
+        Me.puerta_2.Items.AddRange(New Object() {"Seleccione", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15"})
+        Me.puerta_2.Text = "Seleccione"
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(220, 354)
+        Me.Label8.Name = "Label8"
+        Me.Label8.AutoSize = True
+        Me.Label8.Text = "Maximos digitos del codigo"
+        '
+        'n_dig_cod
+        '
+        Me.n_dig_cod.Location = New System.Drawing.Point(220, 382)
+        Me.n_dig_cod.Size = New System.Drawing.Size(42, 22)
+        Me.n_dig_cod.Name = "n_dig_cod"
+        Me.n_dig_cod.Text = "10"
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.Location = New System.Drawing.Point(220, 410)
+        Me.CheckBox1.Size = New System.Drawing.Size(190, 50)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Text = "No generar codigo, solicitar leerlo. ( p.e.: usar tarjeta )"
         Me.Controls.Add(Me.cod)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.descripcion)
@@ -200,6 +241,11 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         Me.Controls.Add(Me.valor_adicional)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.puerta_2)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.n_dig_cod)
+        Me.Controls.Add(Me.CheckBox1)
         '
         'Modificar_tipo_de_codigo_de_Acceso_temporal
         '
@@ -239,4 +285,9 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents puerta_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents n_dig_cod As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
 End Class

@@ -16,18 +16,18 @@ Public Class Modificar_tramo_horario
             MsgBox(" Introduzca alias")
             Exit Sub
         End If
-        ' A time box left as the bare mask placeholder is saved as 00:00 instead of the
-        ' placeholder text.
-        If hentr1_0.Text = "__:__" Then
+        ' A time box left empty (only the mask's ":" in its text) is saved as 00:00 instead of
+        ' the bare mask.
+        If Trim(hentr1_0.Text) = ":" Then
             hentr1_0.Text = "00:00"
         End If
-        If hsal1_0.Text = "__:__" Then
+        If Trim(hsal1_0.Text) = ":" Then
             hsal1_0.Text = "00:00"
         End If
-        If hentr2_0.Text = "__:__" Then
+        If Trim(hentr2_0.Text) = ":" Then
             hentr2_0.Text = "00:00"
         End If
-        If hsal2_0.Text = "__:__" Then
+        If Trim(hsal2_0.Text) = ":" Then
             hsal2_0.Text = "00:00"
         End If
 

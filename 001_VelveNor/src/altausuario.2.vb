@@ -42,10 +42,11 @@ Partial Public Class altausuario
 
     ''' <summary>
     ''' Validates the form, saves the new member, runs the course and top-up dialogs, then resets
-    ''' every field for the next sign-up. Each failed check shows a message, logs a notification
+    ''' every field for the next sign-up. "Guardar Usuario" (Button2) does the same without the
+    ''' course dialog. Each failed check shows a message, logs a notification
     ''' with code "0" and returns before anything is saved or printed.
     ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click, Button2.Click
         'Comprobar que hay nombre
         If nombrealta.Text = "" Then
 
@@ -187,9 +188,11 @@ Partial Public Class altausuario
         form1.Guardaralta(codalta.Text, OpenFileDialog1.FileName)
 
         ' ShowDialog blocks until the course dialog closes. TopMost is raised only for that time.
-        Apuntase_a_curso.TopMost = True
-        Apuntar_usuario_acurso.ShowDialog()
-        Apuntase_a_curso.TopMost = False
+        If sender IsNot Button2 Then
+            Apuntase_a_curso.TopMost = True
+            Apuntar_usuario_acurso.ShowDialog()
+            Apuntase_a_curso.TopMost = False
+        End If
         Try
             'si no esta en modo domiciliacion y el tpv esta disponible
             If My.Settings.modo_domiciliacion = False And My.Settings.usar_tpv = True Then
@@ -397,7 +400,7 @@ Partial Public Class altausuario
 
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dd.Click
+    Friend Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dd.Click
         ' An empty printer setting and "Ninguna" both count as no printer chosen.
         If My.Settings.impresora = "" Or My.Settings.impresora = "Ninguna" Then
             MsgBox("Por favor, primero seleccione impresora")

@@ -380,7 +380,7 @@ Partial Public Class altausuario
 
     ''' <summary>
     ''' Prints the registration sheet, then the conditions document whose path is in
-    ''' opciones.ruta_anexo.
+    ''' opciones.ruta_anexo, when one is set.
     ''' </summary>
     Public Sub imprimir()
 
@@ -389,6 +389,7 @@ Partial Public Class altausuario
         ' The registration sheet goes to the printer first. Then the conditions file is printed
         ' through its associated application with the shell "print" verb.
         prt.Print()
+        If opciones.ruta_anexo.Text = "" Then Exit Sub
         Dim p As New Process
         p.StartInfo.Verb = "print"
         p.StartInfo.CreateNoWindow = True

@@ -321,7 +321,7 @@ Partial Class altausuario
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.FileName = "OpenFileDialog1"
+        Me.OpenFileDialog1.FileName = ""
         '
         'dd
         '

@@ -281,8 +281,8 @@ Partial Public Class altausuario
     Friend WithEvents Button12 As System.Windows.Forms.Button
 
     ''' <summary>
-    ''' Public, so other forms can read or write it directly. Nothing in this file assigns it, so it
-    ''' stays Nothing until some other code sets it; callers must handle that case. Being a String,
+    ''' Public, so other forms can read or write it directly. "Tomar la Huella Dactilar" (Button1)
+    ''' fills it; until then it is Nothing, which callers must handle. Being a String,
     ''' any fingerprint record kept here has to be in text form.
     ''' </summary>
     Public HUELLA_FIR As String

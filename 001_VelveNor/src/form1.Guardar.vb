@@ -106,6 +106,7 @@ Partial Public Class form1
     '###############################################
 
     ' Guarda la ficha editada en listusu (como Guardaralta, pero UPDATE); "Si" guarda tambien la foto.
+    ' Departamento y seccion se guardan por su id (el numero delante de " - "), como los filtra fichemp.
     Public Sub guardarlistusuarios(ByVal ID As Integer, ByVal nombre As String, ByVal condicion As String)
         Dim sql As String = "update usuarios set nombre = @nombre, apellidos = @apellidos, n_socio = @n_socio, telefono = @telefono, email = @email, fechaalta = @fechaalta, CARGO = @cargo, ANACIMIENTO = @anacimiento, INFOEXTRA = @infoextra, " &
             "Numero_Accesos_maximos_dia = @max_dia, Numero_Accesos_maximos_mes = @max_mes, Numero_Accesos_maximos_semana = @max_sema, DEPARTAMENTO = @departamento, seccion = @seccion, activo = @activo, administrador = @administrador, " &
@@ -114,7 +115,7 @@ Partial Public Class form1
         With listusu
             Dim pares As New List(Of Object)(New Object() {"@nombre", .nombre.Text, "@apellidos", .apellidos.Text, "@n_socio", .n_socio.Text, "@telefono", .telefono.Text, "@email", .email.Text,
                 "@fechaalta", fecha_sql(.falta.Text), "@cargo", .CARGO.Text, "@anacimiento", .ANACIMIENTO.Text, "@infoextra", .INFOEXTRA.Text,
-                "@max_dia", .max_Acc_dia.Text, "@max_mes", .max_Acc_mes.Text, "@max_sema", .max_Acc_sema.Text, "@departamento", CStr(.departamento.SelectedIndex), "@seccion", CStr(.seccion.SelectedIndex),
+                "@max_dia", .max_Acc_dia.Text, "@max_mes", .max_Acc_mes.Text, "@max_sema", .max_Acc_sema.Text, "@departamento", CStr(Val(.departamento.Text)), "@seccion", CStr(Val(.seccion.Text)),
                 "@activo", uno_cero(.Activo.Checked), "@administrador", uno_cero(.administrador.Checked),
                 "@horario", If(My.Settings.Usar_calendario = "1", .cod_calendario.Text, CStr(.horario.SelectedIndex)),
                 "@tarjeta", .Ntarjeta.Text, "@tarjeta2", .ntarjeta2.Text, "@fecha_limite", fecha_sql(.fecha_hasta.Text), "@pases", .n_pases.Text,
@@ -210,18 +211,18 @@ Partial Public Class form1
     'MAQUINAS Y RESERVAS
     '###############################################
 
-    ' El tipo de maquina es la posicion en depsec (asi la lee Modificar_maquina).
+    ' El tipo de maquina es su id (el numero delante de " - " en depsec), como lo leen las reservas.
     Public Sub nueva_maquina()
         With Alta_maquina
             ejecutar_sql("INSERT INTO maquinas (tipo_maquina,descripcion,N_maquina,usuarios) values(@tipo,@descripcion,@n_maquina,@usuarios)",
-                "@tipo", .depsec.SelectedIndex, "@descripcion", .descripcion.Text, "@n_maquina", .numero_maquina.Text, "@usuarios", .usuarios_limite.Text)
+                "@tipo", CStr(Val(.depsec.Text)), "@descripcion", .descripcion.Text, "@n_maquina", .numero_maquina.Text, "@usuarios", .usuarios_limite.Text)
         End With
     End Sub
 
     Public Sub update_maquina()
         With Modificar_maquina
             ejecutar_sql("update maquinas set tipo_maquina = @tipo, descripcion = @descripcion, N_maquina = @n_maquina, usuarios = @usuarios Where ID = @id",
-                "@tipo", .depsec.SelectedIndex, "@descripcion", .descripcion.Text, "@n_maquina", .numero_maquina.Text, "@usuarios", .usuarios_limite.Text, "@id", .cod.Text)
+                "@tipo", CStr(Val(.depsec.Text)), "@descripcion", .descripcion.Text, "@n_maquina", .numero_maquina.Text, "@usuarios", .usuarios_limite.Text, "@id", .cod.Text)
         End With
     End Sub
 
@@ -248,7 +249,7 @@ Partial Public Class form1
         With Alta_tipo_de_codigo_de_Acceso_temporal
             ejecutar_sql("INSERT INTO Tipos_Codigos_de_Acceso_Temporales (descripcion,precio,tipo_limite,valor_limite,valor_adicional,puerta,puerta_2,calendario_horario,Maximos_digitos_codigo,No_crear_codigo) values(@descripcion,@precio,@tipo_limite,@valor_limite,@valor_adicional,@puerta,@puerta_2,@cal,@digitos,@no_crear)",
                 "@descripcion", .descripcion.Text, "@precio", Val(Replace(.Precio.Text, ",", ".")), "@tipo_limite", .tipo_limitacion.Text, "@valor_limite", .valor_limitacion.Text,
-                "@valor_adicional", .valor_limitacion_Adicional.Text, "@puerta", .puerta_1.Text, "@puerta_2", .puerta_2.Text,
+                "@valor_adicional", .valor_limitacion_Adicional.Text, "@puerta", .puerta_1.Text, "@puerta_2", If(.puerta_2.SelectedIndex > 0, .puerta_2.Text, ""),
                 "@cal", If(My.Settings.Usar_calendario = "1", .cod_Calendario_az1.Text, CStr(.hz1.SelectedIndex)), "@digitos", .n_dig_cod.Text, "@no_crear", uno_cero(.CheckBox1.Checked))
         End With
     End Sub

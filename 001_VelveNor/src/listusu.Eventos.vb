@@ -177,4 +177,36 @@ Partial Public Class listusu
         form1.Exportar(DataGrid4)
     End Sub
 
+    ' Tarjeta (boton) y hoja de alta (Button10) del usuario mostrado: las imprimen las rutinas del
+    ' alta (altausuario: dd y Button10) sobre una ficha aparte con sus datos (el alta en curso no se toca).
+    Private Function ficha_de_alta() As altausuario
+        Dim a As New altausuario
+        a.codalta.Text = cod.Text
+        a.nombrealta.Text = nombre.Text
+        a.apellidosalta.Text = apellidos.Text
+        a.dni.Text = dni.Text
+        a.direccion.Text = direccion.Text
+        a.poblacion.Text = poblacion.Text
+        a.n_socio.Text = n_socio.Text
+        a.faltaalta.Text = falta.Text
+        a.emailalta.Text = email.Text
+        a.telefonoalta.Text = telefono.Text
+        a.Tcli.Text = Tcli.Text
+        a.Ntarjeta.Text = Ntarjeta.Text
+        a.PictureBox2.Image = PictureBox2.Image
+        Return a
+    End Function
+
+    Private Sub boton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles boton.Click
+        Using a As altausuario = ficha_de_alta()
+            a.Button7_Click(sender, e)
+        End Using
+    End Sub
+
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
+        Using a As altausuario = ficha_de_alta()
+            a.imprimir()
+        End Using
+    End Sub
+
 End Class
