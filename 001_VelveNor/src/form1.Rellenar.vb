@@ -103,7 +103,7 @@ Partial Public Class form1
         If Maquinas.depsec.SelectedIndex <= 0 Then
             llenar_rejilla(Maquinas.DataGrid4, "SELECT * FROM maquinas")
         Else
-            llenar_rejilla(Maquinas.DataGrid4, "SELECT * FROM maquinas where tipo_maquina = @tipo", "@tipo", Maquinas.depsec.SelectedIndex)
+            llenar_rejilla(Maquinas.DataGrid4, "SELECT * FROM maquinas where tipo_maquina = @tipo", "@tipo", Val(Maquinas.depsec.Text))
         End If
     End Sub
 

@@ -98,6 +98,48 @@ Public Class Impresion
         Assert.Contains("Vera", Impreso(antes))
     End Sub
 
+    ' The member shown in listusu (Usuarios > Modificar): "Imprimir Hoja de Alta" prints the sheet (and,
+    ' with no conditions file set, nothing else), "Imprimir Tarjeta" the card, as altausuario does.
+    <Fact>
+    Public Sub V4_FichaDelSocioImprimeSuHojaDeAltaYSuTarjeta()
+        F1()
+        Sql("INSERT INTO usuarios (nombre, apellidos, dni, activo, fechaalta, fecha_limite, departamento, seccion, horario) VALUES ('Nora', 'Impresa', '12121212N', 1, CURDATE(), CURDATE(), '0', '0', '0')")
+        With VelveNor.My.MySettings.Default
+            .impresora = "PDF"
+            .visi_nom = True : .t_fuen_nom = "Arial" : .tama_fuen_nom = "12" : .nom_x = "10" : .nom_y = "10"
+        End With
+        Formularios.opciones.ruta_anexo.Text = ""
+        Dim u As Usuarios = Formularios.Usuarios
+        Dim l As listusu = Formularios.listusu
+        Dim antes, hoja As Integer
+        Dim vistos As New List(Of String)
+        Responder(Sub() F1.AltaUsuariosToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If d IsNot u Then Exit Sub
+                      u.CheckBox1.Checked = False : u.CheckBox3.Checked = False
+                      u.que.Text = "Nora"
+                      Pulsar(u.DataGrid4, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+                      Responder(Sub() u.Modificar.PerformClick(),
+                                Sub(v)
+                                    If v IsNot l Then Exit Sub
+                                    Dim fin As Date = Now.AddSeconds(5)
+                                    While l.nombre.Text <> "Nora" AndAlso Now < fin
+                                        Application.DoEvents()
+                                    End While
+                                    antes = UltimoTrabajo()
+                                    vistos.AddRange(Responder(Sub() l.Button10.PerformClick()))
+                                    hoja = UltimoTrabajo()
+                                    vistos.AddRange(Responder(Sub() l.boton.PerformClick()))
+                                End Sub)
+                  End Sub)
+        Assert.Empty(vistos)
+        Assert.Equal(antes + 1, hoja)
+        Dim hojas As String = Impreso(antes)
+        Assert.Contains("Hoja de alta de Usuario", hojas)
+        Assert.Contains("Nora Impresa con DNI 12121212N", hojas)
+        Assert.Equal(hoja + 1, UltimoTrabajo())
+    End Sub
+
     <Fact>
     Public Sub V18_ApuntarseACursoDesdeLaTpvLoCobraEnElTicket()
         F1()

@@ -135,6 +135,84 @@ Public Class ReservasYKiosko
         Assert.Equal(tipo, k.idtm1.Text)
     End Sub
 
+    ' Alta_maquina and Modificar_maquina store the machine's type as its id, as the bookings read it
+    ' (a type deleted before leaves a gap between the ids and the list positions).
+    <Fact>
+    Public Sub V17_MaquinaGuardaElIdDeSuTipo()
+        F1()
+        Sql("INSERT INTO tipos_de_maquinas (id, descripcion) VALUES (60, 'Borrado V17')")
+        Sql("DELETE FROM tipos_de_maquinas WHERE id = 60")
+        Dim tipo As String = Maquina("Eliptica", "1")
+        Assert.Equal(tipo, Valor("SELECT tipo_maquina FROM maquinas WHERE descripcion = 'Eliptica 1'").ToString)
+        Dim m As Maquinas = Formularios.Maquinas
+        Responder(Sub() F1.MaquinasToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If TypeOf d Is Maquinas Then
+                          m.depsec.SelectedIndex = m.depsec.FindString(tipo & " - ")
+                          Pulsar(m.DataGrid4, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+                          m.Button2.PerformClick()
+                      ElseIf TypeOf d Is Modificar_maquina Then
+                          Dim x As Modificar_maquina = d
+                          Dim fin As Date = Now.AddSeconds(5)
+                          While x.descripcion.Text <> "Eliptica 1" AndAlso Now < fin
+                              Application.DoEvents()
+                          End While
+                          x.descripcion.Text = "Eliptica 2"
+                          x.Button1.PerformClick()
+                      End If
+                  End Sub)
+        Assert.Equal(tipo, Valor("SELECT tipo_maquina FROM maquinas WHERE descripcion = 'Eliptica 2'").ToString)
+    End Sub
+
+    ' The code-type edit window keeps the schedule as its position in the list, as Alta stores it and
+    ' the code screens read it, with door 2, the digits and "no code" (schedule ids with a gap).
+    <Fact>
+    Public Sub V13_ModificarTipoDeCodigoGuardaComoElAlta()
+        F1()
+        VelveNor.My.MySettings.Default.Usar_calendario = False
+        Sql("INSERT INTO horarios (id, alias) VALUES (80, 'Tarde V13')")
+        Dim posicion As Integer
+        Responder(Sub() F1.TiposDeCodigosDeAccesoTemporalToolStripMenuItem.PerformClick(),
+                  Sub(t)
+                      If TypeOf t Is Tipos_de_codigos_de_acceso_temporal Then
+                          Formularios.Tipos_de_codigos_de_acceso_temporal.Button1.PerformClick()
+                      ElseIf TypeOf t Is Alta_tipo_de_codigo_de_Acceso_temporal Then
+                          With Formularios.Alta_tipo_de_codigo_de_Acceso_temporal
+                              .descripcion.Text = "Tarde"
+                              .Precio.Text = "3"
+                              .puerta_1.SelectedIndex = 2
+                              .tipo_limitacion.SelectedItem = "Pases"
+                              .hz1.SelectedIndex = .hz1.FindString("80 ")
+                              posicion = .hz1.SelectedIndex
+                              .n_dig_cod.Text = "6"
+                              .CheckBox1.Checked = True
+                              .Button1.PerformClick()
+                          End With
+                      End If
+                  End Sub)
+        Dim id As String = Valor("SELECT id FROM Tipos_Codigos_de_Acceso_Temporales WHERE descripcion = 'Tarde'").ToString
+        Dim alta As String = Valor("SELECT CONCAT_WS('|', puerta_2, calendario_horario, Maximos_digitos_codigo, No_crear_codigo) FROM Tipos_Codigos_de_Acceso_Temporales WHERE id = @p0", id)
+        Assert.Equal("|" & posicion & "|6|1", alta)
+        Responder(Sub() F1.TiposDeCodigosDeAccesoTemporalToolStripMenuItem.PerformClick(),
+                  Sub(t)
+                      If TypeOf t Is Tipos_de_codigos_de_acceso_temporal Then
+                          Dim g As DataGridView = Formularios.Tipos_de_codigos_de_acceso_temporal.DataGrid4
+                          Pulsar(g, "OnCellClick", New DataGridViewCellEventArgs(0, g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = id).Index))
+                          Formularios.Tipos_de_codigos_de_acceso_temporal.Button2.PerformClick()
+                      ElseIf TypeOf t Is Modificar_tipo_de_codigo_de_Acceso_temporal Then
+                          With Formularios.Modificar_tipo_de_codigo_de_Acceso_temporal
+                              Dim fin As Date = Now.AddSeconds(5)
+                              While .Timer1.Enabled AndAlso Now < fin
+                                  Application.DoEvents()
+                              End While
+                              .descripcion.Text = "Tarde 2"
+                              .Button1.PerformClick()
+                          End With
+                      End If
+                  End Sub)
+        Assert.Equal(alta, Valor("SELECT CONCAT_WS('|', puerta_2, calendario_horario, Maximos_digitos_codigo, No_crear_codigo) FROM Tipos_Codigos_de_Acceso_Temporales WHERE descripcion = 'Tarde 2'"))
+    End Sub
+
     <Fact>
     Public Sub V17_HuecoDeMaquinaLlenoNoSeReservaDosVeces()
         F1()

@@ -102,6 +102,54 @@ Public Class Socios
         Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM usuarios WHERE nombre = 'Eva V4'")))
     End Sub
 
+    ' "Guardar Usuario" saves as Button4 does, without the course dialog: the section list opens with
+    ' the chosen department's, the finger taken on the USB reader is saved, no photo leaves no file name.
+    <Fact>
+    Public Sub V4_GuardarUsuarioConHuellaSinCurso()
+        Preparar()
+        Sql("INSERT INTO secciones (id, seccion, ndepartamento) VALUES (902, 'Otra V4', '2') ON DUPLICATE KEY UPDATE ndepartamento = '2'")
+        Dim plantilla As String = String.Concat(Enumerable.Repeat("5A", 404))
+        Dim a = Formularios.altausuario
+        Dim secciones As List(Of String) = Nothing
+        Dim dentro As New List(Of String)
+        EnUsuarios(Sub() Formularios.Usuarios.Añadir.PerformClick(),
+            Sub(dlg)
+                If dlg IsNot a Then Exit Sub
+                secciones = a.seccionalta.Items.Cast(Of Object).Select(Function(x) CStr(x)).ToList()
+                IO.File.WriteAllText(IO.Path.Combine(IO.Path.GetTempPath(), "NBioBSP.finger"), plantilla)
+                dentro.AddRange(Responder(Sub()
+                    a.nombrealta.Text = "Olga"
+                    a.apellidosalta.Text = "Ruiz"
+                    a.seccionalta.SelectedIndex = 1
+                    a.calendario.SelectedItem = "Invierno"
+                    a.fecha_hasta.Text = "2030-12-31"
+                    a.Button1.PerformClick()
+                    a.Button2.PerformClick()
+                End Sub))
+            End Sub)
+        Assert.Equal({"Escoja Seccion", "1 - Musculacion"}, secciones)
+        Assert.DoesNotContain(dentro, Function(v) v.Contains("Apuntar usuario a curso"))
+        Assert.Equal(plantilla & "||1", Valor("SELECT CONCAT(CAST(UserFIR AS CHAR), '|', filename, '|', seccion) FROM usuarios WHERE nombre = 'Olga'"))
+    End Sub
+
+    <Fact>
+    Public Sub V4_CancelarAltaSaleSinGuardar()
+        Preparar()
+        Dim a = Formularios.altausuario
+        Dim abierta As Boolean = True
+        EnUsuarios(Sub() Formularios.Usuarios.Añadir.PerformClick(),
+            Sub(dlg)
+                If dlg IsNot a Then Exit Sub
+                a.nombrealta.Text = "Pia"
+                a.seccionalta.SelectedIndex = 1
+                a.fecha_hasta.Text = "2030-12-31"
+                a.Button3.PerformClick()
+                abierta = a.Visible
+            End Sub)
+        Assert.False(abierta)
+        Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM usuarios WHERE nombre = 'Pia'")))
+    End Sub
+
     <Fact>
     Public Sub V4_BuscarFiltraPorNombreYPorInactivos()
         Preparar()
@@ -146,6 +194,31 @@ Public Class Socios
                                     End Sub)
         Assert.Equal("55555555G", cargado)
         Assert.Equal("Soler", Valor("SELECT apellidos FROM usuarios WHERE dni = '55555555G'"))
+    End Sub
+
+    ' listusu saves the department and the section (from the department's own list) by their ids,
+    ' as Guardaralta does and fichemp filters.
+    <Fact>
+    Public Sub V4_ModificarSocioGuardaDepartamentoYSeccionPorSuId()
+        Sql("INSERT INTO departamentos (id, descripcion) VALUES (40, 'Spa') ON DUPLICATE KEY UPDATE descripcion = 'Spa'")
+        Sql("INSERT INTO secciones (id, seccion, ndepartamento) VALUES (940, 'Sauna', '40') ON DUPLICATE KEY UPDATE ndepartamento = '40'")
+        Alta("Rita", "77777777R", "991000")
+        Dim u = Formularios.Usuarios
+        Dim l = Formularios.listusu
+        EnUsuarios(Sub()
+                       u.CheckBox1.Checked = False : u.CheckBox3.Checked = False
+                       u.que.Text = "Rita"
+                       ClicCelda(u.DataGrid4, 0)
+                       u.Modificar.PerformClick()
+                   End Sub,
+                   Sub(dlg)
+                       If dlg IsNot l Then Exit Sub
+                       Esperar(Function() l.nombre.Text = "Rita")
+                       l.departamento.SelectedIndex = l.departamento.FindString("40 - ")
+                       l.seccion.SelectedIndex = l.seccion.FindString("940 - ")
+                       Responder(Sub() l.guar.PerformClick())
+                   End Sub)
+        Assert.Equal("40|940", Valor("SELECT CONCAT(departamento, '|', seccion) FROM usuarios WHERE dni = '77777777R'"))
     End Sub
 
     <Fact>
