@@ -136,12 +136,11 @@ Public Class ReservasYKiosko
     End Sub
 
     ' Alta_maquina and Modificar_maquina store the machine's type as its id, as the bookings read it
-    ' (a type deleted before leaves a gap between the ids and the list positions).
+    ' (a type with a higher id than its place in the list makes the two differ).
     <Fact>
     Public Sub V17_MaquinaGuardaElIdDeSuTipo()
         F1()
-        Sql("INSERT INTO tipos_de_maquinas (id, descripcion) VALUES (60, 'Borrado V17')")
-        Sql("DELETE FROM tipos_de_maquinas WHERE id = 60")
+        Sql("INSERT INTO tipos_de_maquinas (id, descripcion) VALUES (60, 'Hueco V17')")
         Dim tipo As String = Maquina("Eliptica", "1")
         Assert.Equal(tipo, Valor("SELECT tipo_maquina FROM maquinas WHERE descripcion = 'Eliptica 1'").ToString)
         Dim m As Maquinas = Formularios.Maquinas
