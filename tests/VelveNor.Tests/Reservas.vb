@@ -163,6 +163,16 @@ Public Class ReservasYKiosko
         Assert.Equal(tipo, Valor("SELECT tipo_maquina FROM maquinas WHERE descripcion = 'Eliptica 2'").ToString)
     End Sub
 
+    ' A time slot ("mañana", 11) changed from the calendar editor: its empty boxes are saved as 00:00.
+    <Fact>
+    Public Sub V12_TramoHorarioConHorasVaciasGuardaCeros()
+        F1().HorariosToolStripMenuItem1.Enabled = True
+        Sql("UPDATE TRAMO_HORARIO SET alias = 'Manana', he1 = '08:00', hs1 = '14:00', he2 = '', hs2 = '' WHERE id = 11")
+        Contestar(Of Calendario_Laboral)(Sub() F1().CalendariosPruebasToolStripMenuItem.PerformClick(),
+                  Sub(c) Responder(Sub() c.Button18.PerformClick(), Sub(m) If TypeOf m Is Modificar_tramo_horario Then CType(m, Modificar_tramo_horario).Button1.PerformClick()))
+        Assert.Equal("08:00|14:00|00:00|00:00", Valor("SELECT CONCAT_WS('|', he1, hs1, he2, hs2) FROM TRAMO_HORARIO WHERE id = 11"))
+    End Sub
+
     ' The code-type edit window keeps the schedule as its position in the list, as Alta stores it and
     ' the code screens read it, with door 2, the digits and "no code" (schedule ids with a gap).
     <Fact>
