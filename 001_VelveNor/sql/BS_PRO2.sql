@@ -9,8 +9,6 @@
 
 CREATE DATABASE IF NOT EXISTS BS_PRO2;
 USE BS_PRO2;
--- usuarios' many VARCHAR(100) columns pass InnoDB's row-size check for a full row: a warning, not an error.
-SET SESSION innodb_strict_mode = 0;
 
 CREATE TABLE IF NOT EXISTS `cursos` (
   `Fecha_desde` DATE NULL,
