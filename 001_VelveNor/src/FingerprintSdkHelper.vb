@@ -1,8 +1,8 @@
 Imports NBioBSPCOMLib
 
 ''' <summary>
-''' Starts the NBioBSP SDK and lists attached readers. Its objects are locals and are not kept after
-''' return.
+''' Starts the NBioBSP SDK and lists attached readers. Its search engine (NSearch) keeps the base of
+''' fingerprints the program identifies against.
 ''' </summary>
 Module NSDK
 
@@ -11,6 +11,9 @@ Module NSDK
     Dim fimuser2 As String
 
     Dim bio As Boolean 'indica si esta conectado el dispositivo biométrico
+
+    ' Base de huellas de busqueda del SDK (id de usuario -> plantilla FIR en texto).
+    Dim NSearch As NBioBSPCOMLib.INSearch
 
 #End Region
 
@@ -27,8 +30,6 @@ Module NSDK
 
         Dim fp As NBioBSPCOMLib.IFPData
 
-        Dim NSearch As NBioBSPCOMLib.INSearch
-
 
         form1.insertar_notificacion("NSDK_ ini inicio", "0")
         NSDK = New NBioBSPCOMLib.NBioBSPClass
@@ -37,6 +38,7 @@ Module NSDK
         form1.insertar_notificacion("NSDK_ ini P1", "0")
         ' All interfaces come from the NBioBSP instance created just above.
         NSearch = CType(NSDK.NSearch, NBioBSPCOMLib.INSearch)
+        NSearch.InitializeEngine()
         form1.insertar_notificacion("NSDK_ ini P2", "0")
         dev = CType(NSDK.Device, NBioBSPCOMLib.IDevice)
         form1.insertar_notificacion("NSDK_ ini P3", "0")
@@ -62,6 +64,9 @@ Module NSDK
         ' caught and reaches the caller.
         dev.Enumerate()
         form1.insertar_notificacion("NSDK_ ini OK", "0")
+        ' La parte .NET del SDK (Sistema_Huellas_nuevo = "1"): lector USB y su base de busqueda.
+        form1.m_NBioAPI = New NITGEN.SDK.NBioBSP.NBioAPI
+        form1.m_IndexSearch = New NITGEN.SDK.NBioBSP.NBioAPI.IndexSearch(form1.m_NBioAPI)
 
         'Proceso Iniciado
 
@@ -72,36 +77,30 @@ Module NSDK
     End Function
 
 
-    ' Base de huellas de busqueda (NSearch): id de usuario -> plantilla FIR en texto.
-    Private huellas As New Dictionary(Of Integer, String)
-
+    ' Vacia la base de huellas (antes de NSDK_Ini no hay motor que vaciar).
     Public Sub NSDK_Fin()
-        huellas.Clear()
+        If NSearch IsNot Nothing Then NSearch.TerminateEngine()
     End Sub
 
     Public Function NSDK_AddFIR(ByVal sFIR As String, ByVal iUserID As Integer) As Integer
         If sFIR = "" Then Return 1
-        huellas(iUserID) = sFIR
-        Return 0
+        NSearch.AddFIR(sFIR, iUserID)
+        Return NSearch.ErrorCode
     End Function
 
     Public Sub NSDK_DelUser(ByVal iUserID As Integer)
-        huellas.Remove(iUserID)
+        NSearch.RemoveUser(iUserID)
     End Sub
 
     Public Function NSDK_GetNumDB() As Integer
-        Return huellas.Count
+        Return NSearch.Count
     End Function
 
-    ' Guarda la base de huellas en el archivo: una linea "id;plantilla" por usuario. 0 = correcto.
+    ' Guarda la base de huellas en el archivo. 0 = correcto.
     Public Function NSDK_SaveDB(ByVal sArchivo As String) As Integer
         Try
-            Dim lineas As New List(Of String)
-            For Each h In huellas
-                lineas.Add(h.Key & ";" & h.Value)
-            Next
-            IO.File.WriteAllLines(sArchivo, lineas)
-            Return 0
+            NSearch.SaveDBToFile(sArchivo)
+            Return NSearch.ErrorCode
         Catch
             Return 1
         End Try
@@ -109,18 +108,8 @@ Module NSDK
 
     ' Carga la base de huellas guardada con NSDK_SaveDB. 0 = correcto.
     Public Function NSDK_LoadDB(ByVal sArchivo As String) As Integer
-        If Not IO.File.Exists(sArchivo) Then Return 1
-        Try
-            Dim nuevas As New Dictionary(Of Integer, String)
-            For Each linea In IO.File.ReadAllLines(sArchivo)
-                Dim p As Integer = InStr(linea, ";")
-                If p > 1 Then nuevas(CInt(Left(linea, p - 1))) = Mid(linea, p + 1)
-            Next
-            huellas = nuevas
-            Return 0
-        Catch
-            Return 1
-        End Try
+        NSearch.LoadDBFromFile(sArchivo)
+        Return NSearch.ErrorCode
     End Function
 
     ' Captura una huella en el lector USB: devuelve su plantilla (FIR en texto), o "" si no hay
@@ -145,20 +134,21 @@ Module NSDK
         Return NDSK_GetHuella()
     End Function
 
-    ' Plantilla de un terminal BioMax2 pasada a plantilla de busqueda. 0 = correcto.
+    ' Plantilla de un terminal BioMax2 pasada a plantilla de busqueda (en este SDK las dos son la
+    ' misma plantilla en texto). 0 = correcto.
     Public Function NDSK_BioMaxFP2NSearchFP(ByVal sBioMaxFP As String, ByRef sNSearchFIR As String) As Integer
         sNSearchFIR = sBioMaxFP
         If sBioMaxFP = "" Then Return 1
         Return 0
     End Function
 
-    ' Busca la plantilla en la base de huellas: devuelve el id del usuario o "" si no esta.
+    ' Busca la plantilla en la base de huellas con el motor del SDK, al nivel de seguridad nivel
+    ' (1-9): devuelve el id del usuario o "" si no esta.
     Public Function NDSK_IdentifyUser(ByVal sFIR As String, Optional ByVal nivel As Integer = 5) As String
         If sFIR = "" Then Return ""
-        For Each h In huellas
-            If h.Value = sFIR Then Return CStr(h.Key)
-        Next
-        Return ""
+        NSearch.IdentifyUser(sFIR, nivel)
+        If NSearch.ErrorCode <> 0 Then Return ""
+        Return CStr(NSearch.UserID)
     End Function
 
     Public Function NDSK_IdentifyUser2(ByVal sFIR As String, Optional ByVal nivel As Integer = 5) As String

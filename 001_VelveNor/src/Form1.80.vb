@@ -11,6 +11,74 @@ Partial Public Class form1
     Inherits System.Windows.Forms.Form
 
 
+    ' Replies of terminals 8, 9, 10, 12, 13 and 14, as those of 11 and 15 (form1.142.vb, form1.158.vb).
+    Private Sub KBIOMAXctl8_AnsInputFP(ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl8.AnsInputFP
+        TrataFP8(Ins, Data)
+    End Sub
+    Private Sub KBIOMAXctl8_AnsInputUART(ByVal NumUART As Byte, ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl8.AnsInputUART
+        Application.DoEvents()
+        If rfact_8.Text = "1" Then
+            gestion_lectura_tag(z_rfid_8.Text, Data, IE_rfid_8.Text, "8")
+        Else
+            TrataFP8(Ins, Data)
+        End If
+    End Sub
+    Private Sub KBIOMAXctl9_AnsInputFP(ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl9.AnsInputFP
+        TrataFP9(Ins, Data)
+    End Sub
+    Private Sub KBIOMAXctl9_AnsInputUART(ByVal NumUART As Byte, ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl9.AnsInputUART
+        Application.DoEvents()
+        If rfact_9.Text = "1" Then
+            gestion_lectura_tag(z_rfid_9.Text, Data, IE_rfid_9.Text, "9")
+        Else
+            TrataFP9(Ins, Data)
+        End If
+    End Sub
+    Private Sub KBIOMAXctl10_AnsInputFP(ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl10.AnsInputFP
+        TrataFP10(Ins, Data)
+    End Sub
+    Private Sub KBIOMAXctl10_AnsInputUART(ByVal NumUART As Byte, ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl10.AnsInputUART
+        Application.DoEvents()
+        If rfact_10.Text = "1" Then
+            gestion_lectura_tag(z_rfid_10.Text, Data, IE_rfid_10.Text, "10")
+        Else
+            TrataFP10(Ins, Data)
+        End If
+    End Sub
+    Private Sub KBIOMAXctl12_AnsInputFP(ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl12.AnsInputFP
+        TrataFP12(Ins, Data)
+    End Sub
+    Private Sub KBIOMAXctl12_AnsInputUART(ByVal NumUART As Byte, ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl12.AnsInputUART
+        Application.DoEvents()
+        If rfact_12.Text = "1" Then
+            gestion_lectura_tag(z_rfid_12.Text, Data, IE_rfid_12.Text, "12")
+        Else
+            TrataFP12(Ins, Data)
+        End If
+    End Sub
+    Private Sub KBIOMAXctl13_AnsInputFP(ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl13.AnsInputFP
+        TrataFP13(Ins, Data)
+    End Sub
+    Private Sub KBIOMAXctl13_AnsInputUART(ByVal NumUART As Byte, ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl13.AnsInputUART
+        Application.DoEvents()
+        If rfact_13.Text = "1" Then
+            gestion_lectura_tag(z_rfid_13.Text, Data, IE_rfid_13.Text, "13")
+        Else
+            TrataFP13(Ins, Data)
+        End If
+    End Sub
+    Private Sub KBIOMAXctl14_AnsInputFP(ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl14.AnsInputFP
+        TrataFP14(Ins, Data)
+    End Sub
+    Private Sub KBIOMAXctl14_AnsInputUART(ByVal NumUART As Byte, ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl14.AnsInputUART
+        Application.DoEvents()
+        If rfact_14.Text = "1" Then
+            gestion_lectura_tag(z_rfid_14.Text, Data, IE_rfid_14.Text, "14")
+        Else
+            TrataFP14(Ins, Data)
+        End If
+    End Sub
+
     ''' <summary>
     ''' Each TrataFPn handles replies from terminal n. The methods differ only in their two template
     ''' slots and their UserIdentifyBioMax2n call, so a change to one usually belongs in all of

@@ -24,6 +24,8 @@ Module Mod_salida_emple
             cmd.Parameters.AddWithValue("@hora", hora)
             cmd.Parameters.AddWithValue("@es", es)
             cmd.ExecuteNonQuery()
+            ' Dentro (d) tras una entrada, fuera (f) tras una salida, como en los terminales.
+            form1.CAMBIAR_eSTADO_USUARIOS_DF(id_Empleado, If(es = "Entrada", "d", "f"))
             form1.insertar_notificacion("Fichaje automatico por alarma (" & es & ") de " & nombre, "0")
         Catch ex As Exception
             form1.insertar_notificacion("Fichaje por alarma - " & ex.Message, "0")

@@ -24,6 +24,8 @@ Public Class fich_man
         cmd.Parameters.AddWithValue("@es", es)
         cmd.ExecuteNonQuery()
         form1.dbCon.Close()
+        ' Dentro (d) tras una entrada, fuera (f) tras una salida, como en los terminales.
+        form1.CAMBIAR_eSTADO_USUARIOS_DF(cod_usuario(), If(es = "Entrada", "d", "f"))
         form1.insertar_notificacion("Fichaje manual " & es & " de " & usuarioslistados.Text, "0")
         form1.showgrid_fi_a("0", cod_usuario())
     End Sub
@@ -38,22 +40,27 @@ Public Class fich_man
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If usuarioslistados.SelectedIndex <= 0 Then MsgBox("Seleccione Usuario") : Exit Sub
-        Dim inci As String
+        Dim tipo As String
         If linci.SelectedIndex > 0 Then
-            inci = Split(linci.Text, " ")(0)
+            tipo = linci.Text
         ElseIf linci2.SelectedIndex > 0 Then
-            inci = Split(linci2.Text, " ")(0)
+            tipo = linci2.Text
         Else
             MsgBox("Seleccione Incidencia") : Exit Sub
         End If
+        ' "id - descripcion": un tipo sin nombre ("3 - ") no es una incidencia.
+        Dim inci As String = Split(tipo, " ")(0)
+        Dim nombre_inci As String = Trim(Mid(tipo, Len(inci) + 4))
+        If nombre_inci = "" Then MsgBox("Seleccione Incidencia") : Exit Sub
         If form1.dbCon IsNot Nothing Then form1.dbCon.Close()
         form1.dbCon.Open()
-        Dim cmd As New MySqlCommand("INSERT INTO incidencias(codusuario,usuario, fecha,hora_inicio,incidencia,estado) values(@codusuario,@usuario,@fecha,@hora_inicio,@incidencia,'Iniciada')", form1.dbCon)
+        Dim cmd As New MySqlCommand("INSERT INTO incidencias(codusuario,usuario, fecha,hora_inicio,incidencia,Nombre_incidencia,estado) values(@codusuario,@usuario,@fecha,@hora_inicio,@incidencia,@nombre,'Iniciada')", form1.dbCon)
         cmd.Parameters.AddWithValue("@codusuario", cod_usuario())
         cmd.Parameters.AddWithValue("@usuario", nombre_usuario())
         cmd.Parameters.AddWithValue("@fecha", fechalistados3.Text)
         cmd.Parameters.AddWithValue("@hora_inicio", hora.Text)
         cmd.Parameters.AddWithValue("@incidencia", inci)
+        cmd.Parameters.AddWithValue("@nombre", nombre_inci)
         cmd.ExecuteNonQuery()
         form1.dbCon.Close()
         form1.insertar_notificacion("Incidencia manual iniciada de " & usuarioslistados.Text, "0")

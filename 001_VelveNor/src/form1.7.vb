@@ -277,6 +277,7 @@ ir:
             ipp1.Text = tvalor
             recuperar_configuracion(16)
             rp1.Text = tvalor
+            recuperar_configuracion_terminales()
         Else
 
         End If
@@ -296,6 +297,9 @@ ir:
                 If My.Settings.usa_puertas = "1" Then
                     estado_puertas()
                     ToolStripStatusLabel1.Text = "Cargado estado puertas"
+                    ' The doors menu (door panel, last records) comes with the doors.
+                    PuertasYAccesosToolStripMenuItem.Visible = True
+                    PuertasYAccesosToolStripMenuItem.Enabled = True
                     If My.Settings.es_kiosko = False And My.Settings.es_Term = False Then
 
                     End If
@@ -420,9 +424,78 @@ ir:
         ' Cargado: desde aqui el menu Idioma guarda el idioma elegido.
         postcarga = True
         Me.Hide()
+        ' A terminal PC opens on its own home screen, as a kiosk on the kiosk's (Timer9).
+        If My.Settings.es_Term = True Then principalTermiplus.Show()
         ' Lector de huellas USB (Hamster II): si se abre, su bucle de fichajes sigue hasta salir; it
         ' starts once Load has returned and the message loop runs.
         BeginInvoke(New MethodInvoker(AddressOf iniciar_bar))
+    End Sub
+
+    ''' <summary>
+    ''' Terminals and doors 2 to 15 read back as terminal 1 is above (type, hex, direction, options,
+    ''' seconds, state, terminal and relay of the door), and for 1 to 15 the RFID tag settings and
+    ''' the reader of each door, at the numbers tipo_term and parametros save them.
+    ''' </summary>
+    Public Sub recuperar_configuracion_terminales()
+        For i As Integer = 1 To 15
+            If i > 1 Then
+                ' Terminals or doors 1 to 4 and 5 to 15 are saved in two ranges.
+                recuperar_configuracion(If(i <= 4, 26, 74) + i)
+                control_de(Me, "tt" & i).Text = tvalor
+                control_de(tipo_term, If(i <= 4, "ComboBox", "tt") & i).SelectedIndex = Int(tvalor)
+                Try
+                    recuperar_configuracion(If(i <= 4, 30, 85) + i)
+                    control_de(Me, "conv_hex_" & i).Text = tvalor
+                    control_de(tipo_term, If(i <= 4, "CheckBox", "ch") & i).Checked = Int(tvalor)
+                Catch ex As Exception
+
+                End Try
+                recuperar_configuracion(100 + i)
+                If tvalor = "0" Or tvalor = "" Then
+                    tvalor = "ES"
+                End If
+                control_de(Me, "es" & i).Text = tvalor
+                control_de(parametros, "Group" & i & "Label").Text = tvalor
+                Try
+                    recuperar_configuracion(115 + i)
+                    control_de(Me, "otp" & i).Text = tvalor
+                    control_de(parametros, "CheckBox" & i).Checked = Int(tvalor)
+                Catch ex As Exception
+
+                End Try
+                recuperar_configuracion(If(i <= 4, 21, 63) + i)
+                control_de(Me, "segaper" & i).Text = tvalor
+                recuperar_configuracion(If(i <= 4, 5, 30) + i)
+                control_de(Me, "estinip" & i).Text = tvalor
+                recuperar_configuracion(If(i <= 4, 11, 41) + i)
+                control_de(Me, "ipp" & i).Text = tvalor
+                recuperar_configuracion(If(i <= 4, 15, 52) + i)
+                control_de(Me, "rp" & i).Text = tvalor
+            End If
+            ' RFID tags (tipo_term): active, zone, inside/outside, relay on, relay and seconds.
+            recuperar_configuracion(147 + i)
+            control_de(Me, "rfact_" & i).Text = tvalor
+            control_de(tipo_term, "rfact_" & i).Checked = Int(tvalor)
+            recuperar_configuracion(162 + i)
+            control_de(Me, "z_rfid_" & i).Text = tvalor
+            control_de(tipo_term, "z_rfid_" & i).SelectedIndex = Int(tvalor)
+            recuperar_configuracion(177 + i)
+            control_de(Me, "IE_rfid_" & i).Text = tvalor
+            control_de(tipo_term, "IE_rfid_" & i).SelectedIndex = Int(tvalor)
+            recuperar_configuracion(192 + i)
+            control_de(tipo_term, "r_rfid_" & i).Checked = Int(tvalor)
+            recuperar_configuracion(207 + i)
+            control_de(tipo_term, "n_r_rfid_" & i).SelectedIndex = Int(tvalor)
+            recuperar_configuracion(222 + i)
+            control_de(tipo_term, "s_r_rfid_" & i).Text = tvalor
+            ' Reader of door i (l1 .. l15, "0" any), looked at by the OnTrack handlers.
+            recuperar_configuracion(132 + i)
+            Me.GetType().GetField("l" & i, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(Me, tvalor)
+            control_de(parametros, "Option" & i & "Combo").SelectedIndex = Int(tvalor)
+        Next
+        recuperar_configuracion(132)
+        control_lectores = (tvalor = "1")
+        parametros.CheckBox16.Checked = control_lectores
     End Sub
 
     ''' <summary>
