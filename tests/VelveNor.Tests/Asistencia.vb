@@ -81,20 +81,23 @@ Public Class Asistencia
     <Fact>
     Public Sub V10_FichajeEIncidenciaManuales()
         Dim usu As String = Empleado()
-        Responder(Sub() F1().FichajesEIncidenciasManualesToolStripMenuItem.PerformClick(),
-                  Sub(dlg)
-                      Dim f As fich_man = Formularios.fich_man
+        Sql("UPDATE tipos_incidencia SET descripcion = IF(ID = 2, 'Medico', '')")
+        Contestar(Of fich_man)(Sub() F1().FichajesEIncidenciasManualesToolStripMenuItem.PerformClick(),
+                  Sub(f)
                       f.usuarioslistados.SelectedItem = usu
                       f.fechalistados3.Value = New Date(2024, 3, 5)
                       f.hora.Value = New Date(2024, 3, 5, 9, 0, 0)
                       f.Button1.PerformClick()
+                      f.linci.SelectedIndex = 3 ' "3 - ", a type with no name: refused
+                      f.Button3.PerformClick()
                       f.linci.SelectedIndex = 2
                       f.Button3.PerformClick()
                       f.hora.Value = New Date(2024, 3, 5, 10, 30, 0)
                       f.Button4.PerformClick()
                   End Sub)
         Assert.Equal("Entrada M 09:00:00", Valor("SELECT CONCAT(ES, ' ', tipo, ' ', hora) FROM fichajes WHERE codusuario = 901"))
-        Assert.Equal("2 Finalizada 09:00:00 10:30:00", Valor("SELECT CONCAT(incidencia, ' ', estado, ' ', hora_inicio, ' ', hora_final) FROM incidencias WHERE codusuario = 901"))
+        Assert.Equal("d", Valor("SELECT DF FROM usuarios WHERE id = 901")) ' in, as after an entry at a terminal
+        Assert.Equal("2 Medico Finalizada 09:00:00 10:30:00", Valor("SELECT GROUP_CONCAT(CONCAT(incidencia, ' ', Nombre_incidencia, ' ', estado, ' ', hora_inicio, ' ', hora_final)) FROM incidencias WHERE codusuario = 901"))
     End Sub
 
     <Fact>
@@ -259,6 +262,23 @@ Public Class Asistencia
         Assert.Equal("7|9", Valor("SELECT CONCAT((SELECT valor FROM configuracion WHERE id = 5), '|', (SELECT valor FROM configuracion WHERE id = 23))"))
     End Sub
 
+    ' What parametros saved for door 2 is back after a restart: the start reads it again.
+    <Fact>
+    Public Sub V7_LaPuerta2VuelveConSuReleYSusSegundosAlArrancar()
+        Empleado()
+        Responder(Sub() F1().ParametrosToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Formularios.parametros.ComboBox6.SelectedIndex = 3
+                      Formularios.parametros.TextBox2.Text = "4"
+                      Responder(Sub() Formularios.parametros.Button1.PerformClick())
+                  End Sub)
+        Formularios.parametros.Dispose()
+        F1().rp2.Text = "" : F1().segaper2.Text = ""
+        F1().recuperar_configuracion_terminales()
+        Formularios.parametros.Dispose()
+        Assert.Equal("3 4", F1().rp2.Text & " " & F1().segaper2.Text)
+    End Sub
+
     <Fact>
     Public Sub V7_MensajeAlTerminal()
         F1()
@@ -300,5 +320,16 @@ Public Class Asistencia
             Sql("DELETE FROM usuarios WHERE id = 902")
         End Try
         Assert.Equal("901", String.Join(",", Valor("SELECT GROUP_CONCAT(codusuario) FROM monitorizacion")))
+    End Sub
+
+    ' Alarm 1 of a late exit (as Timer26's check fires it), set to clock out: a "Salida", and the
+    ' employee is out (f), as after an exit at a terminal.
+    <Fact>
+    Public Sub V10_AlarmaDeSalidaTardiaFichaLaSalida()
+        Empleado()
+        Sql("UPDATE usuarios SET df = 'd' WHERE id = 901")
+        VelveNor.My.MySettings.Default.monitorizar_Salidas_alarma1_op_fichar_sal = "1"
+        F1().accion_alarma_1("901", "Ana Ruiz", "17:00", "30")
+        Assert.Equal("Salida f", Valor("SELECT CONCAT(f.ES, ' ', u.DF) FROM fichajes f JOIN usuarios u ON u.id = f.codusuario WHERE f.codusuario = 901"))
     End Sub
 End Class

@@ -84,6 +84,27 @@ Public Class Tarjetas
         Loop
     End Sub
 
+    ' V5 with the SDK's .NET face (Sistema_Huellas_nuevo "1"): a finger enrolled from the member's
+    ' window (listusu, Button3) on the USB reader is found by the fingerprint check, laid a little apart.
+    <Fact>
+    Public Sub V5_HuellaDelSistemaNuevoSeReconoce()
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("2468ACE013579BDF", 51)).Substring(0, 808)
+        Dim sDedo As String = IO.Path.Combine(IO.Path.GetTempPath(), "NBioBSP.finger") ' the reader (stubs/NBioBSP)
+        Sql("DELETE FROM usuarios WHERE id = 7")
+        Sql("INSERT INTO usuarios (id, nombre, apellidos, activo) VALUES (7, 'Eva', 'Sanz', 1)")
+        VelveNor.My.MySettings.Default.Sistema_Huellas_nuevo = "1"
+        Try
+            IO.File.WriteAllText(sDedo, sPlantilla)
+            Formularios.listusu.cod.Text = "7"
+            Programa.Pulsar(Formularios.listusu.Button3)
+            IO.File.WriteAllText(sDedo, "00000000" & sPlantilla.Substring(8))
+            F1().ComprobacionDeHuellasToolStripMenuItem1.PerformClick()
+            Assert.Equal("7", F1().textcompro.Text)
+        Finally
+            IO.File.Delete(sDedo)
+        End Try
+    End Sub
+
     ' Consultar then Iniciar reads the card's balance; Recargar with 500 then Iniciar writes the new
     ' balance on the card (value, its complement, value) and records the recharge for the list.
     <Fact>

@@ -230,6 +230,26 @@ Public Class Terminales
         Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
     End Sub
 
+    ' Terminal 9's keypad (A: put your finger) and its fingerprint reply; the finger differs from the
+    ' enrolled one in its first bytes, as two reads of one finger do, and is found at level 5.
+    <Fact>
+    Public Sub V8_HuellaEnElTerminal9DesdeSuTecladoAbreLaPuerta()
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("13579BDF02468ACE", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sFichero, "FFFFFFFF" & sPlantilla.Substring(8))
+        Try
+            Presentar("key 9 A")
+            Esperar(Function(x) x.Contains("FIM16"))
+            Presentar("finger 9 @" & sFichero)
+            Dim s As String = Esperar(Function(x) x.Contains("RELAY"))
+            Assert.Contains("[T9] RELAY 1 pulse 2.0 s", s)
+            Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+        Finally
+            NSDK.NSDK_DelUser(1)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub PasswordEquivocadoNoAbre()
         f.num_menu_term_1 = "0"
