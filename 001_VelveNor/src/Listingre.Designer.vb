@@ -26,11 +26,11 @@ Partial Class Listingre
         Me.Button5.Location = New System.Drawing.Point(10, 216)
         Me.Button5.Size = New System.Drawing.Size(150, 26)
         Me.Button5.Name = "Button5"
-        Me.Button5.Text = "Button5"
+        Me.Button5.Text = "Modificar"
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.DataGrid1, Me.Button5})
         Me.ClientSize = New System.Drawing.Size(790, 252)
         Me.Name = "Listingre"
-        Me.Text = "Listingre"
+        Me.Text = "Listado de Ingredientes"
         Me.ResumeLayout(False)
         Me.PerformLayout()
     End Sub

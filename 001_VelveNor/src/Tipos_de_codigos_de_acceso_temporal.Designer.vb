@@ -202,9 +202,10 @@ Partial Class Tipos_de_codigos_de_acceso_temporal
         Me.Button6.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button6.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button6.Image = CType(resources.GetObject("Button6.Image"), System.Drawing.Image)
-        Me.Button6.Location = New System.Drawing.Point(160, 24)
+        Me.Button6.Location = New System.Drawing.Point(209, 24)
         Me.Button6.Name = "Button6"
-        Me.Button6.Size = New System.Drawing.Size(30, 30)
+        Me.Button6.Text = "Exportar a Excel"
+        Me.Button6.Size = New System.Drawing.Size(95, 30)
         Me.Button6.TabIndex = 160
         Me.Button6.Tag = "Filtro"
         Me.Button6.UseVisualStyleBackColor = False
@@ -219,7 +220,8 @@ Partial Class Tipos_de_codigos_de_acceso_temporal
         Me.Button1.Image = CType(resources.GetObject("Button1.Image"), System.Drawing.Image)
         Me.Button1.Location = New System.Drawing.Point(12, 24)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(30, 30)
+        Me.Button1.Text = "Añadir"
+        Me.Button1.Size = New System.Drawing.Size(60, 30)
         Me.Button1.TabIndex = 153
         Me.Button1.UseVisualStyleBackColor = False
         '
@@ -231,9 +233,10 @@ Partial Class Tipos_de_codigos_de_acceso_temporal
         Me.Button3.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button3.Image = CType(resources.GetObject("Button3.Image"), System.Drawing.Image)
-        Me.Button3.Location = New System.Drawing.Point(84, 24)
+        Me.Button3.Location = New System.Drawing.Point(145, 24)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(30, 30)
+        Me.Button3.Text = "Eliminar"
+        Me.Button3.Size = New System.Drawing.Size(60, 30)
         Me.Button3.TabIndex = 155
         Me.Button3.UseVisualStyleBackColor = False
         '
@@ -245,9 +248,10 @@ Partial Class Tipos_de_codigos_de_acceso_temporal
         Me.Button2.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button2.Image = CType(resources.GetObject("Button2.Image"), System.Drawing.Image)
-        Me.Button2.Location = New System.Drawing.Point(48, 24)
+        Me.Button2.Location = New System.Drawing.Point(76, 24)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(30, 30)
+        Me.Button2.Text = "Modificar"
+        Me.Button2.Size = New System.Drawing.Size(65, 30)
         Me.Button2.TabIndex = 154
         Me.Button2.UseVisualStyleBackColor = False
         '

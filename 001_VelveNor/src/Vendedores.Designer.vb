@@ -21,13 +21,19 @@ Partial Class Vendedores
         Me.DataGrid4 = New System.Windows.Forms.DataGridView()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
+        Me.Label1 = New System.Windows.Forms.Label()
         Me.SuspendLayout()
-        Me.CheckBox1.Location = New System.Drawing.Point(10, 10)
-        Me.CheckBox1.Size = New System.Drawing.Size(150, 20)
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(10, 13)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Buscar (Nombre / Apellidos):"
+        Me.Controls.Add(Me.Label1)
+        Me.CheckBox1.Location = New System.Drawing.Point(400, 10)
+        Me.CheckBox1.Size = New System.Drawing.Size(250, 20)
         Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Text = "CheckBox1"
-        Me.que.Location = New System.Drawing.Point(166, 10)
-        Me.que.Size = New System.Drawing.Size(150, 20)
+        Me.CheckBox1.Text = "Incluir Vendedores de Baja"
+        Me.que.Location = New System.Drawing.Point(180, 10)
+        Me.que.Size = New System.Drawing.Size(200, 20)
         Me.que.Name = "que"
         Me.DataGrid4.Location = New System.Drawing.Point(10, 36)
         Me.DataGrid4.Size = New System.Drawing.Size(740, 200)
@@ -54,4 +60,5 @@ Partial Class Vendedores
     Friend WithEvents DataGrid4 As System.Windows.Forms.DataGridView
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
 End Class

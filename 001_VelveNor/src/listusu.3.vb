@@ -403,6 +403,7 @@ Partial Class listusu
         '
         Me.Button2.Location = New System.Drawing.Point(820, 515)
         Me.Button2.Name = "Button2"
+        Me.Button2.Visible = False
         Me.Button2.Size = New System.Drawing.Size(75, 21)
         Me.Button2.TabIndex = 231
         Me.Button2.Text = "Button2"
@@ -600,6 +601,7 @@ Partial Class listusu
         '
         Me.Button4.Location = New System.Drawing.Point(6, 502)
         Me.Button4.Name = "Button4"
+        Me.Button4.Visible = False
         Me.Button4.Size = New System.Drawing.Size(113, 30)
         Me.Button4.TabIndex = 250
         Me.Button4.Text = "Button4"
@@ -609,6 +611,7 @@ Partial Class listusu
         '
         Me.Button5.Location = New System.Drawing.Point(126, 502)
         Me.Button5.Name = "Button5"
+        Me.Button5.Visible = False
         Me.Button5.Size = New System.Drawing.Size(113, 30)
         Me.Button5.TabIndex = 251
         Me.Button5.Text = "Button5"
@@ -618,6 +621,7 @@ Partial Class listusu
         '
         Me.Button12.Location = New System.Drawing.Point(246, 502)
         Me.Button12.Name = "Button12"
+        Me.Button12.Visible = False
         Me.Button12.Size = New System.Drawing.Size(113, 30)
         Me.Button12.TabIndex = 252
         Me.Button12.Text = "Button12"
@@ -627,6 +631,7 @@ Partial Class listusu
         '
         Me.Button13.Location = New System.Drawing.Point(366, 502)
         Me.Button13.Name = "Button13"
+        Me.Button13.Visible = False
         Me.Button13.Size = New System.Drawing.Size(113, 30)
         Me.Button13.TabIndex = 253
         Me.Button13.Text = "Button13"
@@ -636,6 +641,7 @@ Partial Class listusu
         '
         Me.Button14.Location = New System.Drawing.Point(486, 502)
         Me.Button14.Name = "Button14"
+        Me.Button14.Visible = False
         Me.Button14.Size = New System.Drawing.Size(113, 30)
         Me.Button14.TabIndex = 254
         Me.Button14.Text = "Button14"

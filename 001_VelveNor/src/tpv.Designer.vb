@@ -407,6 +407,7 @@ Partial Class tpv
         Me.ToolStripStatusLabel1.BackColor = System.Drawing.Color.Transparent
         Me.ToolStripStatusLabel1.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Right
         Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Visible = False
         Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(125, 19)
         Me.ToolStripStatusLabel1.Text = "ToolStripStatusLabel1"
         '

@@ -182,9 +182,9 @@ Partial Class Usuarios
         '
         'que
         '
-        Me.que.Location = New System.Drawing.Point(654, 35)
+        Me.que.Location = New System.Drawing.Point(615, 35)
         Me.que.Name = "que"
-        Me.que.Size = New System.Drawing.Size(123, 20)
+        Me.que.Size = New System.Drawing.Size(160, 20)
         Me.que.TabIndex = 147
         '
         'DataGrid4
@@ -211,7 +211,7 @@ Partial Class Usuarios
         DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DataGrid4.DefaultCellStyle = DataGridViewCellStyle2
-        Me.DataGrid4.Location = New System.Drawing.Point(2, 62)
+        Me.DataGrid4.Location = New System.Drawing.Point(2, 96)
         Me.DataGrid4.Name = "DataGrid4"
         Me.DataGrid4.ReadOnly = True
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
@@ -222,7 +222,7 @@ Partial Class Usuarios
         DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DataGrid4.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
-        Me.DataGrid4.Size = New System.Drawing.Size(931, 496)
+        Me.DataGrid4.Size = New System.Drawing.Size(931, 462)
         Me.DataGrid4.TabIndex = 140
         '
         'Button8
@@ -233,9 +233,10 @@ Partial Class Usuarios
         Me.Button8.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button8.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button8.Image = CType(resources.GetObject("Button8.Image"), System.Drawing.Image)
-        Me.Button8.Location = New System.Drawing.Point(618, 28)
+        Me.Button8.Location = New System.Drawing.Point(493, 28)
         Me.Button8.Name = "Button8"
-        Me.Button8.Size = New System.Drawing.Size(30, 30)
+        Me.Button8.Text = "Ausencias de Usuarios"
+        Me.Button8.Size = New System.Drawing.Size(115, 30)
         Me.Button8.TabIndex = 154
         Me.Button8.UseVisualStyleBackColor = False
         '
@@ -249,7 +250,7 @@ Partial Class Usuarios
         Me.CheckBox2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.CheckBox2.Image = CType(resources.GetObject("CheckBox2.Image"), System.Drawing.Image)
         Me.CheckBox2.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.CheckBox2.Location = New System.Drawing.Point(493, 28)
+        Me.CheckBox2.Location = New System.Drawing.Point(230, 62)
         Me.CheckBox2.Name = "CheckBox2"
         Me.CheckBox2.Size = New System.Drawing.Size(119, 30)
         Me.CheckBox2.TabIndex = 153
@@ -268,7 +269,7 @@ Partial Class Usuarios
         Me.CheckBox1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.CheckBox1.Image = My.Resources.Resources.user
         Me.CheckBox1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.CheckBox1.Location = New System.Drawing.Point(243, 28)
+        Me.CheckBox1.Location = New System.Drawing.Point(4, 62)
         Me.CheckBox1.Name = "CheckBox1"
         Me.CheckBox1.Size = New System.Drawing.Size(113, 30)
         Me.CheckBox1.TabIndex = 152
@@ -284,15 +285,15 @@ Partial Class Usuarios
         Me.Button7.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
         Me.Button7.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button7.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Button7.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
         Me.Button7.Image = CType(resources.GetObject("Button7.Image"), System.Drawing.Image)
-        Me.Button7.Location = New System.Drawing.Point(158, 28)
+        Me.Button7.Location = New System.Drawing.Point(275, 28)
         Me.Button7.Name = "Button7"
-        Me.Button7.Size = New System.Drawing.Size(30, 30)
+        Me.Button7.Size = New System.Drawing.Size(100, 30)
         Me.Button7.TabIndex = 151
         Me.Button7.Tag = "Filtro"
-        Me.Button7.Text = "2"
-        Me.Button7.TextAlign = System.Drawing.ContentAlignment.BottomRight
+        Me.Button7.Text = "Exportar a Excel 2"
+        Me.Button7.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.Button7.UseVisualStyleBackColor = False
         '
         'Button5
@@ -303,9 +304,10 @@ Partial Class Usuarios
         Me.Button5.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button5.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button5.Image = CType(resources.GetObject("Button5.Image"), System.Drawing.Image)
-        Me.Button5.Location = New System.Drawing.Point(194, 28)
+        Me.Button5.Location = New System.Drawing.Point(379, 28)
         Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(30, 30)
+        Me.Button5.Text = "Importar desde Excel"
+        Me.Button5.Size = New System.Drawing.Size(110, 30)
         Me.Button5.TabIndex = 150
         Me.Button5.Tag = "Filtro"
         Me.Button5.UseVisualStyleBackColor = False
@@ -318,9 +320,10 @@ Partial Class Usuarios
         Me.Button6.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button6.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button6.Image = CType(resources.GetObject("Button6.Image"), System.Drawing.Image)
-        Me.Button6.Location = New System.Drawing.Point(122, 28)
+        Me.Button6.Location = New System.Drawing.Point(181, 28)
         Me.Button6.Name = "Button6"
-        Me.Button6.Size = New System.Drawing.Size(30, 30)
+        Me.Button6.Text = "Exportar a Excel"
+        Me.Button6.Size = New System.Drawing.Size(90, 30)
         Me.Button6.TabIndex = 149
         Me.Button6.Tag = "Filtro"
         Me.Button6.UseVisualStyleBackColor = False
@@ -335,7 +338,8 @@ Partial Class Usuarios
         Me.Button1.Image = CType(resources.GetObject("Button1.Image"), System.Drawing.Image)
         Me.Button1.Location = New System.Drawing.Point(4, 28)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(30, 30)
+        Me.Button1.Text = "Añadir"
+        Me.Button1.Size = New System.Drawing.Size(50, 30)
         Me.Button1.TabIndex = 141
         Me.Button1.UseVisualStyleBackColor = False
         '
@@ -347,9 +351,10 @@ Partial Class Usuarios
         Me.Button3.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button3.Image = CType(resources.GetObject("Button3.Image"), System.Drawing.Image)
-        Me.Button3.Location = New System.Drawing.Point(76, 28)
+        Me.Button3.Location = New System.Drawing.Point(122, 28)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(30, 30)
+        Me.Button3.Text = "Eliminar"
+        Me.Button3.Size = New System.Drawing.Size(55, 30)
         Me.Button3.TabIndex = 143
         Me.Button3.UseVisualStyleBackColor = False
         '
@@ -361,9 +366,10 @@ Partial Class Usuarios
         Me.Button2.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button2.Image = CType(resources.GetObject("Button2.Image"), System.Drawing.Image)
-        Me.Button2.Location = New System.Drawing.Point(40, 28)
+        Me.Button2.Location = New System.Drawing.Point(58, 28)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(30, 30)
+        Me.Button2.Text = "Modificar"
+        Me.Button2.Size = New System.Drawing.Size(60, 30)
         Me.Button2.TabIndex = 142
         Me.Button2.UseVisualStyleBackColor = False
         '
@@ -376,7 +382,7 @@ Partial Class Usuarios
         Me.CheckBox3.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.CheckBox3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.CheckBox3.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.CheckBox3.Location = New System.Drawing.Point(377, 28)
+        Me.CheckBox3.Location = New System.Drawing.Point(130, 62)
         Me.CheckBox3.Name = "CheckBox3"
         Me.CheckBox3.Size = New System.Drawing.Size(84, 30)
         Me.CheckBox3.TabIndex = 155
