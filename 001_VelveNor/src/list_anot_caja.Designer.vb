@@ -21,13 +21,27 @@ Partial Class list_anot_caja
         Me.DataGrid4 = New System.Windows.Forms.DataGridView()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
+        Me.LabelDesde = New System.Windows.Forms.Label()
+        Me.LabelHasta = New System.Windows.Forms.Label()
         Me.SuspendLayout()
-        Me.fechalistados1.Location = New System.Drawing.Point(10, 10)
-        Me.fechalistados1.Size = New System.Drawing.Size(150, 20)
+        Me.LabelHasta.AutoSize = True
+        Me.LabelHasta.Location = New System.Drawing.Point(170, 13)
+        Me.LabelHasta.Name = "LabelHasta"
+        Me.LabelHasta.Text = "Hasta dia:"
+        Me.Controls.Add(Me.LabelHasta)
+        Me.LabelDesde.AutoSize = True
+        Me.LabelDesde.Location = New System.Drawing.Point(10, 13)
+        Me.LabelDesde.Name = "LabelDesde"
+        Me.LabelDesde.Text = "Desde dia:"
+        Me.Controls.Add(Me.LabelDesde)
+        Me.fechalistados1.Location = New System.Drawing.Point(75, 10)
+        Me.fechalistados1.Size = New System.Drawing.Size(80, 20)
         Me.fechalistados1.Name = "fechalistados1"
-        Me.fechalistados2.Location = New System.Drawing.Point(166, 10)
-        Me.fechalistados2.Size = New System.Drawing.Size(150, 20)
+        Me.fechalistados1.Text = Format(Now.Date, "yyyy-MM-dd")
+        Me.fechalistados2.Location = New System.Drawing.Point(235, 10)
+        Me.fechalistados2.Size = New System.Drawing.Size(80, 20)
         Me.fechalistados2.Name = "fechalistados2"
+        Me.fechalistados2.Text = Format(Now.Date, "yyyy-MM-dd")
         Me.DataGrid4.Location = New System.Drawing.Point(10, 36)
         Me.DataGrid4.Size = New System.Drawing.Size(740, 200)
         Me.DataGrid4.Name = "DataGrid4"
@@ -43,7 +57,9 @@ Partial Class list_anot_caja
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.fechalistados1, Me.fechalistados2, Me.DataGrid4, Me.Button1, Me.Button2})
         Me.ClientSize = New System.Drawing.Size(790, 278)
         Me.Name = "list_anot_caja"
-        Me.Text = "list_anot_caja"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.Text = "Anotaciones de Caja"
         Me.ResumeLayout(False)
         Me.PerformLayout()
     End Sub
@@ -53,4 +69,6 @@ Partial Class list_anot_caja
     Friend WithEvents DataGrid4 As System.Windows.Forms.DataGridView
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents LabelDesde As System.Windows.Forms.Label
+    Friend WithEvents LabelHasta As System.Windows.Forms.Label
 End Class

@@ -23,19 +23,45 @@ Partial Class listarqueos
         Me.DataGrid4 = New System.Windows.Forms.DataGridView()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
+        Me.LabelLocal = New System.Windows.Forms.Label()
+        Me.LabelDesv = New System.Windows.Forms.Label()
+        Me.LabelDesde = New System.Windows.Forms.Label()
+        Me.LabelHasta = New System.Windows.Forms.Label()
         Me.SuspendLayout()
-        Me.ComboBox1.Location = New System.Drawing.Point(10, 10)
+        Me.LabelHasta.AutoSize = True
+        Me.LabelHasta.Location = New System.Drawing.Point(530, 13)
+        Me.LabelHasta.Name = "LabelHasta"
+        Me.LabelHasta.Text = "Hasta dia:"
+        Me.Controls.Add(Me.LabelHasta)
+        Me.LabelDesde.AutoSize = True
+        Me.LabelDesde.Location = New System.Drawing.Point(370, 13)
+        Me.LabelDesde.Name = "LabelDesde"
+        Me.LabelDesde.Text = "Desde dia:"
+        Me.Controls.Add(Me.LabelDesde)
+        Me.LabelDesv.AutoSize = True
+        Me.LabelDesv.Location = New System.Drawing.Point(215, 13)
+        Me.LabelDesv.Name = "LabelDesv"
+        Me.LabelDesv.Text = "Desviacion %:"
+        Me.Controls.Add(Me.LabelDesv)
+        Me.LabelLocal.AutoSize = True
+        Me.LabelLocal.Location = New System.Drawing.Point(10, 13)
+        Me.LabelLocal.Name = "LabelLocal"
+        Me.LabelLocal.Text = "Local:"
+        Me.Controls.Add(Me.LabelLocal)
+        Me.ComboBox1.Location = New System.Drawing.Point(55, 10)
         Me.ComboBox1.Size = New System.Drawing.Size(150, 21)
         Me.ComboBox1.Name = "ComboBox1"
-        Me.desv.Location = New System.Drawing.Point(166, 10)
-        Me.desv.Size = New System.Drawing.Size(150, 20)
+        Me.desv.Location = New System.Drawing.Point(300, 10)
+        Me.desv.Size = New System.Drawing.Size(50, 20)
         Me.desv.Name = "desv"
-        Me.fechalistados1.Location = New System.Drawing.Point(322, 10)
-        Me.fechalistados1.Size = New System.Drawing.Size(150, 20)
+        Me.fechalistados1.Location = New System.Drawing.Point(435, 10)
+        Me.fechalistados1.Size = New System.Drawing.Size(80, 20)
         Me.fechalistados1.Name = "fechalistados1"
-        Me.fechalistados2.Location = New System.Drawing.Point(478, 10)
-        Me.fechalistados2.Size = New System.Drawing.Size(150, 20)
+        Me.fechalistados1.Text = Format(Now.Date, "yyyy-MM-dd")
+        Me.fechalistados2.Location = New System.Drawing.Point(595, 10)
+        Me.fechalistados2.Size = New System.Drawing.Size(80, 20)
         Me.fechalistados2.Name = "fechalistados2"
+        Me.fechalistados2.Text = Format(Now.Date, "yyyy-MM-dd")
         Me.DataGrid4.Location = New System.Drawing.Point(10, 37)
         Me.DataGrid4.Size = New System.Drawing.Size(740, 200)
         Me.DataGrid4.Name = "DataGrid4"
@@ -52,7 +78,9 @@ Partial Class listarqueos
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button2})
         Me.ClientSize = New System.Drawing.Size(790, 279)
         Me.Name = "listarqueos"
-        Me.Text = "listarqueos"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.Text = "Listado de Arqueos"
         Me.ResumeLayout(False)
         Me.PerformLayout()
     End Sub
@@ -64,4 +92,8 @@ Partial Class listarqueos
     Friend WithEvents DataGrid4 As System.Windows.Forms.DataGridView
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents LabelLocal As System.Windows.Forms.Label
+    Friend WithEvents LabelDesv As System.Windows.Forms.Label
+    Friend WithEvents LabelDesde As System.Windows.Forms.Label
+    Friend WithEvents LabelHasta As System.Windows.Forms.Label
 End Class
