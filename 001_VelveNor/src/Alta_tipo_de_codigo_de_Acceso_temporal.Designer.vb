@@ -226,7 +226,7 @@ Partial Class Alta_tipo_de_codigo_de_Acceso_temporal
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(93, 13)
         Me.Label3.TabIndex = 63
-        Me.Label3.Text = "Descripcion Curso"
+        Me.Label3.Text = "Descripción Tipo"
         '
         'Label2
         '
@@ -236,7 +236,7 @@ Partial Class Alta_tipo_de_codigo_de_Acceso_temporal
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(70, 13)
         Me.Label2.TabIndex = 62
-        Me.Label2.Text = "Codigo Curso"
+        Me.Label2.Text = "Codigo Tipo"
         '
         'descripcion
         '

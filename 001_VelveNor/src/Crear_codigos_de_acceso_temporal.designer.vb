@@ -346,7 +346,7 @@ Partial Class Crear_codigos_de_acceso_temporal
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(70, 13)
         Me.Label2.TabIndex = 86
-        Me.Label2.Text = "Codigo Curso"
+        Me.Label2.Text = "Codigo Tipo"
         '
         'Label3
         '
@@ -356,7 +356,7 @@ Partial Class Crear_codigos_de_acceso_temporal
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(93, 13)
         Me.Label3.TabIndex = 87
-        Me.Label3.Text = "Descripcion Curso"
+        Me.Label3.Text = "Descripción Tipo"
         '
         'Precio
         '

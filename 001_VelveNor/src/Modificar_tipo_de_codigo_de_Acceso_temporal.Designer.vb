@@ -38,17 +38,35 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.LabelCod = New System.Windows.Forms.Label()
+        Me.LabelValor = New System.Windows.Forms.Label()
+        Me.LabelValorAd = New System.Windows.Forms.Label()
         Me.SuspendLayout()
+        Me.LabelValorAd.AutoSize = True
+        Me.LabelValorAd.Location = New System.Drawing.Point(12, 245)
+        Me.LabelValorAd.Name = "LabelValorAd"
+        Me.LabelValorAd.Text = "Valor de Limitación Adicional Dias"
+        Me.Controls.Add(Me.LabelValorAd)
+        Me.LabelValor.AutoSize = True
+        Me.LabelValor.Location = New System.Drawing.Point(12, 217)
+        Me.LabelValor.Name = "LabelValor"
+        Me.LabelValor.Text = "Valor de Limitación"
+        Me.Controls.Add(Me.LabelValor)
+        Me.LabelCod.AutoSize = True
+        Me.LabelCod.Location = New System.Drawing.Point(12, 11)
+        Me.LabelCod.Name = "LabelCod"
+        Me.LabelCod.Text = "Codigo:"
+        Me.Controls.Add(Me.LabelCod)
         '
         'cod
         '
-        Me.cod.Location = New System.Drawing.Point(12, 8)
+        Me.cod.Location = New System.Drawing.Point(210, 8)
         Me.cod.Size = New System.Drawing.Size(200, 22)
         Me.cod.Name = "cod"
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(12, 36)
+        Me.Label1.Location = New System.Drawing.Point(12, 39)
         Me.Label1.Size = New System.Drawing.Size(380, 22)
         Me.Label1.Name = "Label1"
         Me.Label1.AutoSize = True
@@ -56,13 +74,13 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         '
         'descripcion
         '
-        Me.descripcion.Location = New System.Drawing.Point(12, 64)
+        Me.descripcion.Location = New System.Drawing.Point(210, 36)
         Me.descripcion.Size = New System.Drawing.Size(200, 22)
         Me.descripcion.Name = "descripcion"
         '
         'Label2
         '
-        Me.Label2.Location = New System.Drawing.Point(12, 92)
+        Me.Label2.Location = New System.Drawing.Point(12, 67)
         Me.Label2.Size = New System.Drawing.Size(380, 22)
         Me.Label2.Name = "Label2"
         Me.Label2.AutoSize = True
@@ -70,13 +88,13 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         '
         'precio
         '
-        Me.precio.Location = New System.Drawing.Point(12, 120)
+        Me.precio.Location = New System.Drawing.Point(210, 64)
         Me.precio.Size = New System.Drawing.Size(200, 22)
         Me.precio.Name = "precio"
         '
         'Label3
         '
-        Me.Label3.Location = New System.Drawing.Point(12, 148)
+        Me.Label3.Location = New System.Drawing.Point(12, 95)
         Me.Label3.Size = New System.Drawing.Size(380, 22)
         Me.Label3.Name = "Label3"
         Me.Label3.AutoSize = True
@@ -84,19 +102,19 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         '
         'puerta
         '
-        Me.puerta.Location = New System.Drawing.Point(12, 176)
+        Me.puerta.Location = New System.Drawing.Point(210, 92)
         Me.puerta.Size = New System.Drawing.Size(200, 22)
         Me.puerta.Name = "puerta"
         '
         'Panel1
         '
-        Me.Panel1.Location = New System.Drawing.Point(12, 204)
+        Me.Panel1.Location = New System.Drawing.Point(12, 120)
         Me.Panel1.Size = New System.Drawing.Size(200, 60)
         Me.Panel1.Name = "Panel1"
         '
         'Label4
         '
-        Me.Label4.Location = New System.Drawing.Point(8, 20)
+        Me.Label4.Location = New System.Drawing.Point(0, 3)
         Me.Label4.Size = New System.Drawing.Size(380, 22)
         Me.Label4.Name = "Label4"
         Me.Label4.AutoSize = True
@@ -104,26 +122,26 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         '
         'Calendario_az1
         '
-        Me.Calendario_az1.Location = New System.Drawing.Point(8, 48)
+        Me.Calendario_az1.Location = New System.Drawing.Point(198, 0)
         Me.Calendario_az1.Size = New System.Drawing.Size(200, 22)
         Me.Calendario_az1.Name = "Calendario_az1"
         Me.Calendario_az1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
         'cod_Calendario_az1
         '
-        Me.cod_Calendario_az1.Location = New System.Drawing.Point(8, 76)
-        Me.cod_Calendario_az1.Size = New System.Drawing.Size(200, 22)
+        Me.cod_Calendario_az1.Location = New System.Drawing.Point(198, 28)
+        Me.cod_Calendario_az1.Size = New System.Drawing.Size(60, 22)
         Me.cod_Calendario_az1.Name = "cod_Calendario_az1"
         '
         'año_az1
         '
-        Me.año_az1.Location = New System.Drawing.Point(8, 104)
-        Me.año_az1.Size = New System.Drawing.Size(200, 22)
+        Me.año_az1.Location = New System.Drawing.Point(263, 28)
+        Me.año_az1.Size = New System.Drawing.Size(60, 22)
         Me.año_az1.Name = "año_az1"
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(12, 270)
+        Me.Label5.Location = New System.Drawing.Point(12, 123)
         Me.Label5.Size = New System.Drawing.Size(380, 22)
         Me.Label5.Name = "Label5"
         Me.Label5.AutoSize = True
@@ -131,14 +149,14 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         '
         'hz1
         '
-        Me.hz1.Location = New System.Drawing.Point(12, 298)
+        Me.hz1.Location = New System.Drawing.Point(210, 120)
         Me.hz1.Size = New System.Drawing.Size(200, 22)
         Me.hz1.Name = "hz1"
         Me.hz1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(12, 326)
+        Me.Label6.Location = New System.Drawing.Point(12, 189)
         Me.Label6.Size = New System.Drawing.Size(380, 22)
         Me.Label6.Name = "Label6"
         Me.Label6.AutoSize = True
@@ -146,34 +164,34 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         '
         'tipo_limitacion
         '
-        Me.tipo_limitacion.Location = New System.Drawing.Point(12, 354)
+        Me.tipo_limitacion.Location = New System.Drawing.Point(210, 186)
         Me.tipo_limitacion.Size = New System.Drawing.Size(200, 22)
         Me.tipo_limitacion.Name = "tipo_limitacion"
         Me.tipo_limitacion.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
         'valor_limite
         '
-        Me.valor_limite.Location = New System.Drawing.Point(12, 382)
+        Me.valor_limite.Location = New System.Drawing.Point(210, 214)
         Me.valor_limite.Size = New System.Drawing.Size(200, 22)
         Me.valor_limite.Name = "valor_limite"
         '
         'valor_adicional
         '
-        Me.valor_adicional.Location = New System.Drawing.Point(12, 410)
+        Me.valor_adicional.Location = New System.Drawing.Point(210, 242)
         Me.valor_adicional.Size = New System.Drawing.Size(200, 22)
         Me.valor_adicional.Name = "valor_adicional"
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(12, 438)
-        Me.Button1.Size = New System.Drawing.Size(200, 22)
+        Me.Button1.Location = New System.Drawing.Point(12, 276)
+        Me.Button1.Size = New System.Drawing.Size(150, 24)
         Me.Button1.Name = "Button1"
         Me.Button1.Text = "Guardar"
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(12, 466)
-        Me.Button2.Size = New System.Drawing.Size(200, 22)
+        Me.Button2.Location = New System.Drawing.Point(260, 276)
+        Me.Button2.Size = New System.Drawing.Size(150, 24)
         Me.Button2.Name = "Button2"
         Me.Button2.Text = "Cerrar"
         '
@@ -206,12 +224,13 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(420, 534)
+        Me.ClientSize = New System.Drawing.Size(420, 310)
         Me.Name = "Modificar_tipo_de_codigo_de_Acceso_temporal"
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Modificar tipo de codigo de acceso temporal"
         Me.cod.Enabled = False
-        Me.Panel1.Size = New System.Drawing.Size(390, 120)
+        Me.Panel1.Size = New System.Drawing.Size(400, 60)
         Me.Calendario_az1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.tipo_limitacion.Items.AddRange(New Object() {"Pases", "Dias", "Pases y Dias"})
         Me.ResumeLayout(False)
@@ -239,4 +258,7 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents LabelCod As System.Windows.Forms.Label
+    Friend WithEvents LabelValor As System.Windows.Forms.Label
+    Friend WithEvents LabelValorAd As System.Windows.Forms.Label
 End Class

@@ -64,18 +64,48 @@ Partial Class listhorarios
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.Button3 = New System.Windows.Forms.Button()
+        Me.LabelEntrada1 = New System.Windows.Forms.Label()
+        Me.LabelSalida1 = New System.Windows.Forms.Label()
+        Me.LabelEntrada2 = New System.Windows.Forms.Label()
+        Me.LabelSalida2 = New System.Windows.Forms.Label()
+        Me.LabelHorario = New System.Windows.Forms.Label()
         Me.SuspendLayout()
+        Me.LabelHorario.AutoSize = True
+        Me.LabelHorario.Location = New System.Drawing.Point(12, 11)
+        Me.LabelHorario.Name = "LabelHorario"
+        Me.LabelHorario.Text = "Horario:"
+        Me.Controls.Add(Me.LabelHorario)
+        Me.LabelSalida2.AutoSize = True
+        Me.LabelSalida2.Location = New System.Drawing.Point(310, 68)
+        Me.LabelSalida2.Name = "LabelSalida2"
+        Me.LabelSalida2.Text = "Salida 2"
+        Me.Controls.Add(Me.LabelSalida2)
+        Me.LabelEntrada2.AutoSize = True
+        Me.LabelEntrada2.Location = New System.Drawing.Point(230, 68)
+        Me.LabelEntrada2.Name = "LabelEntrada2"
+        Me.LabelEntrada2.Text = "Entrada 2"
+        Me.Controls.Add(Me.LabelEntrada2)
+        Me.LabelSalida1.AutoSize = True
+        Me.LabelSalida1.Location = New System.Drawing.Point(150, 68)
+        Me.LabelSalida1.Name = "LabelSalida1"
+        Me.LabelSalida1.Text = "Salida 1"
+        Me.Controls.Add(Me.LabelSalida1)
+        Me.LabelEntrada1.AutoSize = True
+        Me.LabelEntrada1.Location = New System.Drawing.Point(70, 68)
+        Me.LabelEntrada1.Name = "LabelEntrada1"
+        Me.LabelEntrada1.Text = "Entrada 1"
+        Me.Controls.Add(Me.LabelEntrada1)
         '
         'snhorario
         '
-        Me.snhorario.Location = New System.Drawing.Point(12, 8)
+        Me.snhorario.Location = New System.Drawing.Point(70, 8)
         Me.snhorario.Size = New System.Drawing.Size(200, 22)
         Me.snhorario.Name = "snhorario"
         Me.snhorario.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(12, 36)
+        Me.Label1.Location = New System.Drawing.Point(12, 39)
         Me.Label1.Size = New System.Drawing.Size(380, 22)
         Me.Label1.Name = "Label1"
         Me.Label1.AutoSize = True
@@ -83,301 +113,301 @@ Partial Class listhorarios
         '
         'ali
         '
-        Me.ali.Location = New System.Drawing.Point(12, 64)
+        Me.ali.Location = New System.Drawing.Point(70, 36)
         Me.ali.Size = New System.Drawing.Size(200, 22)
         Me.ali.Name = "ali"
         '
         'Label2
         '
-        Me.Label2.Location = New System.Drawing.Point(12, 92)
-        Me.Label2.Size = New System.Drawing.Size(380, 22)
+        Me.Label2.Location = New System.Drawing.Point(12, 91)
+        Me.Label2.Size = New System.Drawing.Size(50, 22)
         Me.Label2.Name = "Label2"
         Me.Label2.AutoSize = True
         Me.Label2.Text = "L"
         '
         'hentr1_0
         '
-        Me.hentr1_0.Location = New System.Drawing.Point(12, 120)
-        Me.hentr1_0.Size = New System.Drawing.Size(200, 22)
+        Me.hentr1_0.Location = New System.Drawing.Point(70, 88)
+        Me.hentr1_0.Size = New System.Drawing.Size(70, 22)
         Me.hentr1_0.Name = "hentr1_0"
         '
         'hsal1_0
         '
-        Me.hsal1_0.Location = New System.Drawing.Point(12, 148)
-        Me.hsal1_0.Size = New System.Drawing.Size(200, 22)
+        Me.hsal1_0.Location = New System.Drawing.Point(150, 88)
+        Me.hsal1_0.Size = New System.Drawing.Size(70, 22)
         Me.hsal1_0.Name = "hsal1_0"
         '
         'hentr2_0
         '
-        Me.hentr2_0.Location = New System.Drawing.Point(12, 176)
-        Me.hentr2_0.Size = New System.Drawing.Size(200, 22)
+        Me.hentr2_0.Location = New System.Drawing.Point(230, 88)
+        Me.hentr2_0.Size = New System.Drawing.Size(70, 22)
         Me.hentr2_0.Name = "hentr2_0"
         '
         'hsal2_0
         '
-        Me.hsal2_0.Location = New System.Drawing.Point(12, 204)
-        Me.hsal2_0.Size = New System.Drawing.Size(200, 22)
+        Me.hsal2_0.Location = New System.Drawing.Point(310, 88)
+        Me.hsal2_0.Size = New System.Drawing.Size(70, 22)
         Me.hsal2_0.Name = "hsal2_0"
         '
         'labo_0
         '
-        Me.labo_0.Location = New System.Drawing.Point(12, 232)
-        Me.labo_0.Size = New System.Drawing.Size(380, 22)
+        Me.labo_0.Location = New System.Drawing.Point(390, 88)
+        Me.labo_0.Size = New System.Drawing.Size(100, 22)
         Me.labo_0.Name = "labo_0"
         Me.labo_0.Text = "Laborable"
         '
         'Label3
         '
-        Me.Label3.Location = New System.Drawing.Point(12, 260)
-        Me.Label3.Size = New System.Drawing.Size(380, 22)
+        Me.Label3.Location = New System.Drawing.Point(12, 119)
+        Me.Label3.Size = New System.Drawing.Size(50, 22)
         Me.Label3.Name = "Label3"
         Me.Label3.AutoSize = True
         Me.Label3.Text = "M"
         '
         'hentr1_1
         '
-        Me.hentr1_1.Location = New System.Drawing.Point(12, 288)
-        Me.hentr1_1.Size = New System.Drawing.Size(200, 22)
+        Me.hentr1_1.Location = New System.Drawing.Point(70, 116)
+        Me.hentr1_1.Size = New System.Drawing.Size(70, 22)
         Me.hentr1_1.Name = "hentr1_1"
         '
         'hsal1_1
         '
-        Me.hsal1_1.Location = New System.Drawing.Point(12, 316)
-        Me.hsal1_1.Size = New System.Drawing.Size(200, 22)
+        Me.hsal1_1.Location = New System.Drawing.Point(150, 116)
+        Me.hsal1_1.Size = New System.Drawing.Size(70, 22)
         Me.hsal1_1.Name = "hsal1_1"
         '
         'hentr2_1
         '
-        Me.hentr2_1.Location = New System.Drawing.Point(12, 344)
-        Me.hentr2_1.Size = New System.Drawing.Size(200, 22)
+        Me.hentr2_1.Location = New System.Drawing.Point(230, 116)
+        Me.hentr2_1.Size = New System.Drawing.Size(70, 22)
         Me.hentr2_1.Name = "hentr2_1"
         '
         'hsal2_1
         '
-        Me.hsal2_1.Location = New System.Drawing.Point(12, 372)
-        Me.hsal2_1.Size = New System.Drawing.Size(200, 22)
+        Me.hsal2_1.Location = New System.Drawing.Point(310, 116)
+        Me.hsal2_1.Size = New System.Drawing.Size(70, 22)
         Me.hsal2_1.Name = "hsal2_1"
         '
         'labo_1
         '
-        Me.labo_1.Location = New System.Drawing.Point(12, 400)
-        Me.labo_1.Size = New System.Drawing.Size(380, 22)
+        Me.labo_1.Location = New System.Drawing.Point(390, 116)
+        Me.labo_1.Size = New System.Drawing.Size(100, 22)
         Me.labo_1.Name = "labo_1"
         Me.labo_1.Text = "Laborable"
         '
         'Label4
         '
-        Me.Label4.Location = New System.Drawing.Point(12, 428)
-        Me.Label4.Size = New System.Drawing.Size(380, 22)
+        Me.Label4.Location = New System.Drawing.Point(12, 147)
+        Me.Label4.Size = New System.Drawing.Size(50, 22)
         Me.Label4.Name = "Label4"
         Me.Label4.AutoSize = True
         Me.Label4.Text = "X"
         '
         'hentr1_2
         '
-        Me.hentr1_2.Location = New System.Drawing.Point(12, 456)
-        Me.hentr1_2.Size = New System.Drawing.Size(200, 22)
+        Me.hentr1_2.Location = New System.Drawing.Point(70, 144)
+        Me.hentr1_2.Size = New System.Drawing.Size(70, 22)
         Me.hentr1_2.Name = "hentr1_2"
         '
         'hsal1_2
         '
-        Me.hsal1_2.Location = New System.Drawing.Point(12, 484)
-        Me.hsal1_2.Size = New System.Drawing.Size(200, 22)
+        Me.hsal1_2.Location = New System.Drawing.Point(150, 144)
+        Me.hsal1_2.Size = New System.Drawing.Size(70, 22)
         Me.hsal1_2.Name = "hsal1_2"
         '
         'hentr2_2
         '
-        Me.hentr2_2.Location = New System.Drawing.Point(12, 512)
-        Me.hentr2_2.Size = New System.Drawing.Size(200, 22)
+        Me.hentr2_2.Location = New System.Drawing.Point(230, 144)
+        Me.hentr2_2.Size = New System.Drawing.Size(70, 22)
         Me.hentr2_2.Name = "hentr2_2"
         '
         'hsal2_2
         '
-        Me.hsal2_2.Location = New System.Drawing.Point(12, 540)
-        Me.hsal2_2.Size = New System.Drawing.Size(200, 22)
+        Me.hsal2_2.Location = New System.Drawing.Point(310, 144)
+        Me.hsal2_2.Size = New System.Drawing.Size(70, 22)
         Me.hsal2_2.Name = "hsal2_2"
         '
         'labo_2
         '
-        Me.labo_2.Location = New System.Drawing.Point(12, 568)
-        Me.labo_2.Size = New System.Drawing.Size(380, 22)
+        Me.labo_2.Location = New System.Drawing.Point(390, 144)
+        Me.labo_2.Size = New System.Drawing.Size(100, 22)
         Me.labo_2.Name = "labo_2"
         Me.labo_2.Text = "Laborable"
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(12, 596)
-        Me.Label5.Size = New System.Drawing.Size(380, 22)
+        Me.Label5.Location = New System.Drawing.Point(12, 175)
+        Me.Label5.Size = New System.Drawing.Size(50, 22)
         Me.Label5.Name = "Label5"
         Me.Label5.AutoSize = True
         Me.Label5.Text = "J"
         '
         'hentr1_3
         '
-        Me.hentr1_3.Location = New System.Drawing.Point(12, 624)
-        Me.hentr1_3.Size = New System.Drawing.Size(200, 22)
+        Me.hentr1_3.Location = New System.Drawing.Point(70, 172)
+        Me.hentr1_3.Size = New System.Drawing.Size(70, 22)
         Me.hentr1_3.Name = "hentr1_3"
         '
         'hsal1_3
         '
-        Me.hsal1_3.Location = New System.Drawing.Point(12, 652)
-        Me.hsal1_3.Size = New System.Drawing.Size(200, 22)
+        Me.hsal1_3.Location = New System.Drawing.Point(150, 172)
+        Me.hsal1_3.Size = New System.Drawing.Size(70, 22)
         Me.hsal1_3.Name = "hsal1_3"
         '
         'hentr2_3
         '
-        Me.hentr2_3.Location = New System.Drawing.Point(12, 680)
-        Me.hentr2_3.Size = New System.Drawing.Size(200, 22)
+        Me.hentr2_3.Location = New System.Drawing.Point(230, 172)
+        Me.hentr2_3.Size = New System.Drawing.Size(70, 22)
         Me.hentr2_3.Name = "hentr2_3"
         '
         'hsal2_3
         '
-        Me.hsal2_3.Location = New System.Drawing.Point(12, 708)
-        Me.hsal2_3.Size = New System.Drawing.Size(200, 22)
+        Me.hsal2_3.Location = New System.Drawing.Point(310, 172)
+        Me.hsal2_3.Size = New System.Drawing.Size(70, 22)
         Me.hsal2_3.Name = "hsal2_3"
         '
         'labo_3
         '
-        Me.labo_3.Location = New System.Drawing.Point(12, 736)
-        Me.labo_3.Size = New System.Drawing.Size(380, 22)
+        Me.labo_3.Location = New System.Drawing.Point(390, 172)
+        Me.labo_3.Size = New System.Drawing.Size(100, 22)
         Me.labo_3.Name = "labo_3"
         Me.labo_3.Text = "Laborable"
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(12, 764)
-        Me.Label6.Size = New System.Drawing.Size(380, 22)
+        Me.Label6.Location = New System.Drawing.Point(12, 203)
+        Me.Label6.Size = New System.Drawing.Size(50, 22)
         Me.Label6.Name = "Label6"
         Me.Label6.AutoSize = True
         Me.Label6.Text = "V"
         '
         'hentr1_4
         '
-        Me.hentr1_4.Location = New System.Drawing.Point(12, 792)
-        Me.hentr1_4.Size = New System.Drawing.Size(200, 22)
+        Me.hentr1_4.Location = New System.Drawing.Point(70, 200)
+        Me.hentr1_4.Size = New System.Drawing.Size(70, 22)
         Me.hentr1_4.Name = "hentr1_4"
         '
         'hsal1_4
         '
-        Me.hsal1_4.Location = New System.Drawing.Point(12, 820)
-        Me.hsal1_4.Size = New System.Drawing.Size(200, 22)
+        Me.hsal1_4.Location = New System.Drawing.Point(150, 200)
+        Me.hsal1_4.Size = New System.Drawing.Size(70, 22)
         Me.hsal1_4.Name = "hsal1_4"
         '
         'hentr2_4
         '
-        Me.hentr2_4.Location = New System.Drawing.Point(12, 848)
-        Me.hentr2_4.Size = New System.Drawing.Size(200, 22)
+        Me.hentr2_4.Location = New System.Drawing.Point(230, 200)
+        Me.hentr2_4.Size = New System.Drawing.Size(70, 22)
         Me.hentr2_4.Name = "hentr2_4"
         '
         'hsal2_4
         '
-        Me.hsal2_4.Location = New System.Drawing.Point(12, 876)
-        Me.hsal2_4.Size = New System.Drawing.Size(200, 22)
+        Me.hsal2_4.Location = New System.Drawing.Point(310, 200)
+        Me.hsal2_4.Size = New System.Drawing.Size(70, 22)
         Me.hsal2_4.Name = "hsal2_4"
         '
         'labo_4
         '
-        Me.labo_4.Location = New System.Drawing.Point(12, 904)
-        Me.labo_4.Size = New System.Drawing.Size(380, 22)
+        Me.labo_4.Location = New System.Drawing.Point(390, 200)
+        Me.labo_4.Size = New System.Drawing.Size(100, 22)
         Me.labo_4.Name = "labo_4"
         Me.labo_4.Text = "Laborable"
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(12, 932)
-        Me.Label7.Size = New System.Drawing.Size(380, 22)
+        Me.Label7.Location = New System.Drawing.Point(12, 231)
+        Me.Label7.Size = New System.Drawing.Size(50, 22)
         Me.Label7.Name = "Label7"
         Me.Label7.AutoSize = True
         Me.Label7.Text = "S"
         '
         'hentr1_5
         '
-        Me.hentr1_5.Location = New System.Drawing.Point(12, 960)
-        Me.hentr1_5.Size = New System.Drawing.Size(200, 22)
+        Me.hentr1_5.Location = New System.Drawing.Point(70, 228)
+        Me.hentr1_5.Size = New System.Drawing.Size(70, 22)
         Me.hentr1_5.Name = "hentr1_5"
         '
         'hsal1_5
         '
-        Me.hsal1_5.Location = New System.Drawing.Point(12, 988)
-        Me.hsal1_5.Size = New System.Drawing.Size(200, 22)
+        Me.hsal1_5.Location = New System.Drawing.Point(150, 228)
+        Me.hsal1_5.Size = New System.Drawing.Size(70, 22)
         Me.hsal1_5.Name = "hsal1_5"
         '
         'hentr2_5
         '
-        Me.hentr2_5.Location = New System.Drawing.Point(12, 1016)
-        Me.hentr2_5.Size = New System.Drawing.Size(200, 22)
+        Me.hentr2_5.Location = New System.Drawing.Point(230, 228)
+        Me.hentr2_5.Size = New System.Drawing.Size(70, 22)
         Me.hentr2_5.Name = "hentr2_5"
         '
         'hsal2_5
         '
-        Me.hsal2_5.Location = New System.Drawing.Point(12, 1044)
-        Me.hsal2_5.Size = New System.Drawing.Size(200, 22)
+        Me.hsal2_5.Location = New System.Drawing.Point(310, 228)
+        Me.hsal2_5.Size = New System.Drawing.Size(70, 22)
         Me.hsal2_5.Name = "hsal2_5"
         '
         'labo_5
         '
-        Me.labo_5.Location = New System.Drawing.Point(12, 1072)
-        Me.labo_5.Size = New System.Drawing.Size(380, 22)
+        Me.labo_5.Location = New System.Drawing.Point(390, 228)
+        Me.labo_5.Size = New System.Drawing.Size(100, 22)
         Me.labo_5.Name = "labo_5"
         Me.labo_5.Text = "Laborable"
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(12, 1100)
-        Me.Label8.Size = New System.Drawing.Size(380, 22)
+        Me.Label8.Location = New System.Drawing.Point(12, 259)
+        Me.Label8.Size = New System.Drawing.Size(50, 22)
         Me.Label8.Name = "Label8"
         Me.Label8.AutoSize = True
         Me.Label8.Text = "D"
         '
         'hentr1_6
         '
-        Me.hentr1_6.Location = New System.Drawing.Point(12, 1128)
-        Me.hentr1_6.Size = New System.Drawing.Size(200, 22)
+        Me.hentr1_6.Location = New System.Drawing.Point(70, 256)
+        Me.hentr1_6.Size = New System.Drawing.Size(70, 22)
         Me.hentr1_6.Name = "hentr1_6"
         '
         'hsal1_6
         '
-        Me.hsal1_6.Location = New System.Drawing.Point(12, 1156)
-        Me.hsal1_6.Size = New System.Drawing.Size(200, 22)
+        Me.hsal1_6.Location = New System.Drawing.Point(150, 256)
+        Me.hsal1_6.Size = New System.Drawing.Size(70, 22)
         Me.hsal1_6.Name = "hsal1_6"
         '
         'hentr2_6
         '
-        Me.hentr2_6.Location = New System.Drawing.Point(12, 1184)
-        Me.hentr2_6.Size = New System.Drawing.Size(200, 22)
+        Me.hentr2_6.Location = New System.Drawing.Point(230, 256)
+        Me.hentr2_6.Size = New System.Drawing.Size(70, 22)
         Me.hentr2_6.Name = "hentr2_6"
         '
         'hsal2_6
         '
-        Me.hsal2_6.Location = New System.Drawing.Point(12, 1212)
-        Me.hsal2_6.Size = New System.Drawing.Size(200, 22)
+        Me.hsal2_6.Location = New System.Drawing.Point(310, 256)
+        Me.hsal2_6.Size = New System.Drawing.Size(70, 22)
         Me.hsal2_6.Name = "hsal2_6"
         '
         'labo_6
         '
-        Me.labo_6.Location = New System.Drawing.Point(12, 1240)
-        Me.labo_6.Size = New System.Drawing.Size(380, 22)
+        Me.labo_6.Location = New System.Drawing.Point(390, 256)
+        Me.labo_6.Size = New System.Drawing.Size(100, 22)
         Me.labo_6.Name = "labo_6"
         Me.labo_6.Text = "Laborable"
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(12, 1268)
-        Me.Button1.Size = New System.Drawing.Size(200, 22)
+        Me.Button1.Location = New System.Drawing.Point(12, 290)
+        Me.Button1.Size = New System.Drawing.Size(110, 24)
         Me.Button1.Name = "Button1"
         Me.Button1.Text = "Nuevo"
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(12, 1296)
-        Me.Button2.Size = New System.Drawing.Size(200, 22)
+        Me.Button2.Location = New System.Drawing.Point(136, 290)
+        Me.Button2.Size = New System.Drawing.Size(110, 24)
         Me.Button2.Name = "Button2"
         Me.Button2.Text = "Guardar"
         '
         'Button3
         '
-        Me.Button3.Location = New System.Drawing.Point(12, 1324)
-        Me.Button3.Size = New System.Drawing.Size(200, 22)
+        Me.Button3.Location = New System.Drawing.Point(260, 290)
+        Me.Button3.Size = New System.Drawing.Size(110, 24)
         Me.Button3.Name = "Button3"
         Me.Button3.Text = "Cerrar"
         Me.Controls.Add(Me.snhorario)
@@ -434,8 +464,9 @@ Partial Class listhorarios
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(420, 700)
+        Me.ClientSize = New System.Drawing.Size(500, 330)
         Me.Name = "listhorarios"
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Horarios"
         Me.ResumeLayout(False)
@@ -490,4 +521,9 @@ Partial Class listhorarios
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents LabelEntrada1 As System.Windows.Forms.Label
+    Friend WithEvents LabelSalida1 As System.Windows.Forms.Label
+    Friend WithEvents LabelEntrada2 As System.Windows.Forms.Label
+    Friend WithEvents LabelSalida2 As System.Windows.Forms.Label
+    Friend WithEvents LabelHorario As System.Windows.Forms.Label
 End Class

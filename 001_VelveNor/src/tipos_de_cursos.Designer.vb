@@ -50,13 +50,85 @@ Partial Class tipos_de_cursos
         CType(Me.DataGrid4, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel1.SuspendLayout()
         Me.Panel2.SuspendLayout()
+        Me.LabelCod = New System.Windows.Forms.Label()
+        Me.LabelDesc = New System.Windows.Forms.Label()
+        Me.LabelPrecio = New System.Windows.Forms.Label()
+        Me.LabelDias = New System.Windows.Forms.Label()
+        Me.LabelPuertas = New System.Windows.Forms.Label()
+        Me.LabelHorario = New System.Windows.Forms.Label()
+        Me.LabelCodMod = New System.Windows.Forms.Label()
+        Me.LabelDescMod = New System.Windows.Forms.Label()
+        Me.LabelPrecioMod = New System.Windows.Forms.Label()
+        Me.LabelDiasMod = New System.Windows.Forms.Label()
+        Me.LabelPuertasMod = New System.Windows.Forms.Label()
+        Me.LabelHorarioMod = New System.Windows.Forms.Label()
         Me.SuspendLayout()
+        Me.LabelHorarioMod.AutoSize = True
+        Me.LabelHorarioMod.Location = New System.Drawing.Point(470, 343)
+        Me.LabelHorarioMod.Name = "LabelHorarioMod"
+        Me.LabelHorarioMod.Text = "Horario:"
+        Me.Controls.Add(Me.LabelHorarioMod)
+        Me.LabelPuertasMod.AutoSize = True
+        Me.LabelPuertasMod.Location = New System.Drawing.Point(590, 318)
+        Me.LabelPuertasMod.Name = "LabelPuertasMod"
+        Me.LabelPuertasMod.Text = "Puertas:"
+        Me.Controls.Add(Me.LabelPuertasMod)
+        Me.LabelDiasMod.AutoSize = True
+        Me.LabelDiasMod.Location = New System.Drawing.Point(670, 293)
+        Me.LabelDiasMod.Name = "LabelDiasMod"
+        Me.LabelDiasMod.Text = "Dias:"
+        Me.Controls.Add(Me.LabelDiasMod)
+        Me.LabelPrecioMod.AutoSize = True
+        Me.LabelPrecioMod.Location = New System.Drawing.Point(470, 293)
+        Me.LabelPrecioMod.Name = "LabelPrecioMod"
+        Me.LabelPrecioMod.Text = "Precio:"
+        Me.Controls.Add(Me.LabelPrecioMod)
+        Me.LabelDescMod.AutoSize = True
+        Me.LabelDescMod.Location = New System.Drawing.Point(470, 268)
+        Me.LabelDescMod.Name = "LabelDescMod"
+        Me.LabelDescMod.Text = "Descripcion:"
+        Me.Controls.Add(Me.LabelDescMod)
+        Me.LabelCodMod.AutoSize = True
+        Me.LabelCodMod.Location = New System.Drawing.Point(470, 243)
+        Me.LabelCodMod.Name = "LabelCodMod"
+        Me.LabelCodMod.Text = "Codigo:"
+        Me.Controls.Add(Me.LabelCodMod)
+        Me.LabelHorario.AutoSize = True
+        Me.LabelHorario.Location = New System.Drawing.Point(10, 343)
+        Me.LabelHorario.Name = "LabelHorario"
+        Me.LabelHorario.Text = "Horario:"
+        Me.Controls.Add(Me.LabelHorario)
+        Me.LabelPuertas.AutoSize = True
+        Me.LabelPuertas.Location = New System.Drawing.Point(130, 318)
+        Me.LabelPuertas.Name = "LabelPuertas"
+        Me.LabelPuertas.Text = "Puertas:"
+        Me.Controls.Add(Me.LabelPuertas)
+        Me.LabelDias.AutoSize = True
+        Me.LabelDias.Location = New System.Drawing.Point(210, 293)
+        Me.LabelDias.Name = "LabelDias"
+        Me.LabelDias.Text = "Dias:"
+        Me.Controls.Add(Me.LabelDias)
+        Me.LabelPrecio.AutoSize = True
+        Me.LabelPrecio.Location = New System.Drawing.Point(10, 293)
+        Me.LabelPrecio.Name = "LabelPrecio"
+        Me.LabelPrecio.Text = "Precio:"
+        Me.Controls.Add(Me.LabelPrecio)
+        Me.LabelDesc.AutoSize = True
+        Me.LabelDesc.Location = New System.Drawing.Point(10, 268)
+        Me.LabelDesc.Name = "LabelDesc"
+        Me.LabelDesc.Text = "Descripcion:"
+        Me.Controls.Add(Me.LabelDesc)
+        Me.LabelCod.AutoSize = True
+        Me.LabelCod.Location = New System.Drawing.Point(10, 243)
+        Me.LabelCod.Name = "LabelCod"
+        Me.LabelCod.Text = "Codigo:"
+        Me.Controls.Add(Me.LabelCod)
         '
         'DataGrid4
         '
         Me.DataGrid4.Location = New System.Drawing.Point(10, 10)
         Me.DataGrid4.Name = "DataGrid4"
-        Me.DataGrid4.Size = New System.Drawing.Size(690, 195)
+        Me.DataGrid4.Size = New System.Drawing.Size(900, 195)
         Me.DataGrid4.ReadOnly = True
         Me.DataGrid4.AllowUserToAddRows = False
         Me.DataGrid4.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
@@ -131,7 +203,7 @@ Partial Class tipos_de_cursos
         Me.Panel1.Controls.Add(Me.Calendario_az1)
         Me.Panel1.Controls.Add(Me.cod_Calendario_az1)
         Me.Panel1.Controls.Add(Me.año_az1)
-        Me.Panel1.Location = New System.Drawing.Point(10, 340)
+        Me.Panel1.Location = New System.Drawing.Point(110, 337)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(340, 30)
         '
@@ -159,7 +231,7 @@ Partial Class tipos_de_cursos
         '
         'Label21
         '
-        Me.Label21.Location = New System.Drawing.Point(360, 215)
+        Me.Label21.Location = New System.Drawing.Point(470, 215)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(330, 20)
         Me.Label21.Text = "Modificar el tipo seleccionado"
@@ -167,7 +239,7 @@ Partial Class tipos_de_cursos
         '
         'cod_mod
         '
-        Me.cod_mod.Location = New System.Drawing.Point(460, 240)
+        Me.cod_mod.Location = New System.Drawing.Point(570, 240)
         Me.cod_mod.Name = "cod_mod"
         Me.cod_mod.Size = New System.Drawing.Size(60, 20)
         Me.cod_mod.Text = ""
@@ -175,49 +247,49 @@ Partial Class tipos_de_cursos
         '
         'descripcion_mod
         '
-        Me.descripcion_mod.Location = New System.Drawing.Point(460, 265)
+        Me.descripcion_mod.Location = New System.Drawing.Point(570, 265)
         Me.descripcion_mod.Name = "descripcion_mod"
         Me.descripcion_mod.Size = New System.Drawing.Size(230, 20)
         Me.descripcion_mod.Text = ""
         '
         'precio_mod
         '
-        Me.precio_mod.Location = New System.Drawing.Point(460, 290)
+        Me.precio_mod.Location = New System.Drawing.Point(570, 290)
         Me.precio_mod.Name = "precio_mod"
         Me.precio_mod.Size = New System.Drawing.Size(80, 20)
         Me.precio_mod.Text = "0"
         '
         'dias_mod
         '
-        Me.dias_mod.Location = New System.Drawing.Point(610, 290)
+        Me.dias_mod.Location = New System.Drawing.Point(720, 290)
         Me.dias_mod.Name = "dias_mod"
         Me.dias_mod.Size = New System.Drawing.Size(80, 20)
         Me.dias_mod.Text = "30"
         '
         'activa_permiso_mod
         '
-        Me.activa_permiso_mod.Location = New System.Drawing.Point(360, 315)
+        Me.activa_permiso_mod.Location = New System.Drawing.Point(470, 315)
         Me.activa_permiso_mod.Name = "activa_permiso_mod"
         Me.activa_permiso_mod.Size = New System.Drawing.Size(110, 20)
         Me.activa_permiso_mod.Text = "Activa permiso"
         '
         'puerta_mod
         '
-        Me.puerta_mod.Location = New System.Drawing.Point(540, 315)
+        Me.puerta_mod.Location = New System.Drawing.Point(650, 315)
         Me.puerta_mod.Name = "puerta_mod"
         Me.puerta_mod.Size = New System.Drawing.Size(40, 20)
         Me.puerta_mod.Text = "0"
         '
         'puerta_2_mod
         '
-        Me.puerta_2_mod.Location = New System.Drawing.Point(590, 315)
+        Me.puerta_2_mod.Location = New System.Drawing.Point(700, 315)
         Me.puerta_2_mod.Name = "puerta_2_mod"
         Me.puerta_2_mod.Size = New System.Drawing.Size(40, 20)
         Me.puerta_2_mod.Text = "0"
         '
         'hz1_mod
         '
-        Me.hz1_mod.Location = New System.Drawing.Point(460, 340)
+        Me.hz1_mod.Location = New System.Drawing.Point(570, 340)
         Me.hz1_mod.Name = "hz1_mod"
         Me.hz1_mod.Size = New System.Drawing.Size(230, 21)
         Me.hz1_mod.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
@@ -227,7 +299,7 @@ Partial Class tipos_de_cursos
         Me.Panel2.Controls.Add(Me.Calendario_az1_mod)
         Me.Panel2.Controls.Add(Me.cod_calendario_az1_mod)
         Me.Panel2.Controls.Add(Me.año_az1_mod)
-        Me.Panel2.Location = New System.Drawing.Point(360, 340)
+        Me.Panel2.Location = New System.Drawing.Point(570, 337)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(340, 30)
         '
@@ -262,14 +334,14 @@ Partial Class tipos_de_cursos
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(460, 380)
+        Me.Button2.Location = New System.Drawing.Point(570, 380)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(120, 35)
         Me.Button2.Text = "Modificar"
         '
         'Button4
         '
-        Me.Button4.Location = New System.Drawing.Point(580, 425)
+        Me.Button4.Location = New System.Drawing.Point(790, 425)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(120, 35)
         Me.Button4.Text = "Cerrar"
@@ -278,7 +350,7 @@ Partial Class tipos_de_cursos
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(710, 470)
+        Me.ClientSize = New System.Drawing.Size(920, 470)
         Me.Controls.Add(Me.Button4)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
@@ -304,6 +376,8 @@ Partial Class tipos_de_cursos
         Me.Controls.Add(Me.Label11)
         Me.Controls.Add(Me.DataGrid4)
         Me.Name = "tipos_de_cursos"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Text = "Tipos de cursos / abonos"
         CType(Me.DataGrid4, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Panel1.ResumeLayout(False)
@@ -341,4 +415,16 @@ Partial Class tipos_de_cursos
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents LabelCod As System.Windows.Forms.Label
+    Friend WithEvents LabelDesc As System.Windows.Forms.Label
+    Friend WithEvents LabelPrecio As System.Windows.Forms.Label
+    Friend WithEvents LabelDias As System.Windows.Forms.Label
+    Friend WithEvents LabelPuertas As System.Windows.Forms.Label
+    Friend WithEvents LabelHorario As System.Windows.Forms.Label
+    Friend WithEvents LabelCodMod As System.Windows.Forms.Label
+    Friend WithEvents LabelDescMod As System.Windows.Forms.Label
+    Friend WithEvents LabelPrecioMod As System.Windows.Forms.Label
+    Friend WithEvents LabelDiasMod As System.Windows.Forms.Label
+    Friend WithEvents LabelPuertasMod As System.Windows.Forms.Label
+    Friend WithEvents LabelHorarioMod As System.Windows.Forms.Label
 End Class
