@@ -41,6 +41,11 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         Me.LabelCod = New System.Windows.Forms.Label()
         Me.LabelValor = New System.Windows.Forms.Label()
         Me.LabelValorAd = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.puerta_2 = New System.Windows.Forms.ComboBox()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.n_dig_cod = New System.Windows.Forms.TextBox()
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
         Me.SuspendLayout()
         Me.LabelValorAd.AutoSize = True
         Me.LabelValorAd.Location = New System.Drawing.Point(12, 245)
@@ -103,7 +108,7 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         'puerta
         '
         Me.puerta.Location = New System.Drawing.Point(210, 92)
-        Me.puerta.Size = New System.Drawing.Size(200, 22)
+        Me.puerta.Size = New System.Drawing.Size(80, 22)
         Me.puerta.Name = "puerta"
         '
         'Panel1
@@ -183,14 +188,14 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(12, 276)
+        Me.Button1.Location = New System.Drawing.Point(12, 326)
         Me.Button1.Size = New System.Drawing.Size(150, 24)
         Me.Button1.Name = "Button1"
         Me.Button1.Text = "Guardar"
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(260, 276)
+        Me.Button2.Location = New System.Drawing.Point(300, 326)
         Me.Button2.Size = New System.Drawing.Size(150, 24)
         Me.Button2.Name = "Button2"
         Me.Button2.Text = "Cerrar"
@@ -198,6 +203,42 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         'Timer1
         '
         Me.Timer1.Interval = 100
+        '
+        'Label7
+        '
+        Me.Label7.Location = New System.Drawing.Point(300, 95)
+        Me.Label7.Name = "Label7"
+        Me.Label7.AutoSize = True
+        Me.Label7.Text = "Puerta 2"
+        '
+        'puerta_2
+        '
+        Me.puerta_2.Location = New System.Drawing.Point(355, 92)
+        Me.puerta_2.Size = New System.Drawing.Size(83, 22)
+        Me.puerta_2.Name = "puerta_2"
+        Me.puerta_2.Items.AddRange(New Object() {"Seleccione", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15"})
+        Me.puerta_2.Text = "Seleccione"
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(12, 273)
+        Me.Label8.Name = "Label8"
+        Me.Label8.AutoSize = True
+        Me.Label8.Text = "Maximos digitos del codigo"
+        '
+        'n_dig_cod
+        '
+        Me.n_dig_cod.Location = New System.Drawing.Point(210, 270)
+        Me.n_dig_cod.Size = New System.Drawing.Size(42, 22)
+        Me.n_dig_cod.Name = "n_dig_cod"
+        Me.n_dig_cod.Text = "10"
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.Location = New System.Drawing.Point(12, 296)
+        Me.CheckBox1.Size = New System.Drawing.Size(430, 22)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Text = "No generar codigo, solicitar leerlo. ( p.e.: usar tarjeta )"
         Me.Controls.Add(Me.cod)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.descripcion)
@@ -218,13 +259,18 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
         Me.Controls.Add(Me.valor_adicional)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.puerta_2)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.n_dig_cod)
+        Me.Controls.Add(Me.CheckBox1)
         '
         'Modificar_tipo_de_codigo_de_Acceso_temporal
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(420, 310)
+        Me.ClientSize = New System.Drawing.Size(460, 360)
         Me.Name = "Modificar_tipo_de_codigo_de_Acceso_temporal"
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
@@ -261,4 +307,9 @@ Partial Class Modificar_tipo_de_codigo_de_Acceso_temporal
     Friend WithEvents LabelCod As System.Windows.Forms.Label
     Friend WithEvents LabelValor As System.Windows.Forms.Label
     Friend WithEvents LabelValorAd As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents puerta_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents n_dig_cod As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
 End Class
