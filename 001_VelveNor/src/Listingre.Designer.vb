@@ -30,6 +30,8 @@ Partial Class Listingre
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.DataGrid1, Me.Button5})
         Me.ClientSize = New System.Drawing.Size(790, 252)
         Me.Name = "Listingre"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Text = "Listado de Ingredientes"
         Me.ResumeLayout(False)
         Me.PerformLayout()

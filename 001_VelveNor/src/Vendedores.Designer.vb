@@ -50,6 +50,8 @@ Partial Class Vendedores
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.CheckBox1, Me.que, Me.DataGrid4, Me.Button1, Me.Button2})
         Me.ClientSize = New System.Drawing.Size(790, 278)
         Me.Name = "Vendedores"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Text = "Vendedores"
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -181,6 +181,8 @@ Partial Class listart
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button2})
         Me.ClientSize = New System.Drawing.Size(790, 252)
         Me.Name = "listart"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Text = "Listado de Articulos"
         Me.ResumeLayout(False)
         Me.PerformLayout()

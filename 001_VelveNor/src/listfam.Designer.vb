@@ -47,6 +47,8 @@ Partial Class listfam
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ComboBox1, Me.DataGrid1, Me.Button5, Me.ComboBox2})
         Me.ClientSize = New System.Drawing.Size(790, 279)
         Me.Name = "listfam"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Text = "Listado de Familias"
         Me.ResumeLayout(False)
         Me.PerformLayout()
