@@ -342,7 +342,7 @@ Partial Public Class form1
             .Button2.Text = "Guardar Usuario"
             .Button1.Text = "Tomar Huella Dactilar"
             .dd.Text = "Imprimir Tarjeta"
-            .Button4.Text = "Seleccionar Fotografia"
+            .Button12.Text = "Seleccionar Fotografia"
             .Button3.Text = "Cerrar"
             .Label61.Text = "(*) = Campos Obligatorios"
             ' This sentence only states the rule about taking the fingerprint first. The save
