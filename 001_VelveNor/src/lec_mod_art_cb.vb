@@ -16,12 +16,26 @@ Public Class lec_mod_art_cb
         Dim r As DataRow = fila.Rows(0)
         With mod_Art_cod_bar
             For Each c As DataColumn In fila.Columns
-                If .Controls.ContainsKey(c.ColumnName) AndAlso TypeOf .Controls(c.ColumnName) Is TextBox Then .Controls(c.ColumnName).Text = r(c).ToString
+                ' Prices go in with a decimal point: the save sends the text as it is to the DOUBLE columns.
+                If .Controls.ContainsKey(c.ColumnName) AndAlso TypeOf .Controls(c.ColumnName) Is TextBox Then .Controls(c.ColumnName).Text = If(TypeOf r(c) Is Double, CDbl(r(c)).ToString(Globalization.CultureInfo.InvariantCulture), r(c).ToString)
             Next
             For n As Integer = 2 To 10
                 .Controls("pos" & n).Text = r("posicion" & n).ToString
                 .Controls("pag" & n).Text = r("pagina" & n).ToString
+                Dim f As ComboBox = .Controls("fam" & n)
+                f.SelectedIndex = If(r("familia" & n) = "", 0, f.FindString(r("familia" & n) & " - "))
             Next
+            ' The ingredient lists as the save reads them: ingpos1-9 in ComboBox3-11, ingpos10-17 in ComboBox20 down to 13.
+            For n As Integer = 1 To 17
+                CType(.Controls("ComboBox" & If(n < 10, n + 2, 30 - n)), ComboBox).SelectedIndex = r("ingpos" & n)
+                If n <> 14 Then .Controls("c" & n).Text = r("ingcant" & n).ToString
+            Next
+            .Unidades.Checked = (r("unidad_medida") = "Unidad/es")
+            .ltr.Checked = (r("unidad_medida") = "Ltr/s")
+            .Kg.Checked = (r("unidad_medida") = "Kg/s")
+            .CheckBox2.Checked = (r("combinable") = "1")
+            .CheckBox3.Checked = (r("chupito") = "1")
+            .CheckBox4.Checked = (r("copa") = "1")
             .id_art = r("ID")
             .desc.Text = r("descripcion")
             .Ncod.Text = r("codigo")

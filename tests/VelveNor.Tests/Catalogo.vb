@@ -98,6 +98,32 @@ Public Class Catalogo
         Assert.Equal(CDbl(2.4), CDbl(Valor("SELECT pc1 FROM articulos WHERE codigo_de_barras = '8400000000222' AND familia = '7'")))
     End Sub
 
+    ' Opened by its barcode and saved with no change, the article's row stays as it was.
+    <Fact>
+    Public Sub V14_ArticuloPorCodigoDeBarrasGuardadoSinCambiosQuedaIgual()
+        Sql("INSERT INTO familias (descripcion) VALUES ('Tapas V14')")
+        Sql("INSERT INTO ingredientes (descripcion) VALUES ('Aceite V14')")
+        Dim fam As String = CStr(Id("SELECT MAX(id) FROM familias"))
+        Sql("INSERT INTO articulos (descripcion, fabricante, codigo_de_barras, familia, familia3, pc1, ps2, iva, unidad_medida, ingpos1, ingpos17, ingcant1, ingcant17, chupito, copa, combinable, activo, cpc1) " &
+            "VALUES ('Tapa V14', 'Casa', '8400000000333', @p0, @p0, 1.21, 0.5, 2, 'Kg/s', 1, 1, '2', '3', '1', '1', '1', '1', '1,5')", fam)
+        Dim l = Formularios.lec_mod_art_cb, m = Formularios.mod_Art_cod_bar
+        Dim antes As String = Fila("8400000000333")
+        Responder(Sub() F1.BuscarArticuloPorCodigoDeBarrasToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If d Is l Then l.codigo_de_barras.Text = "8400000000333" : l.Button1.PerformClick()
+                      If d Is m Then m.Button1.PerformClick()
+                  End Sub)
+        Assert.Equal(antes, Fila("8400000000333"))
+    End Sub
+
+    Private Function Fila(ByVal cb As String) As String
+        Dim t As New DataTable
+        Using c As New MySqlConnection(F1.constr)
+            Call New MySqlDataAdapter("SELECT * FROM articulos WHERE codigo_de_barras = '" & cb & "'", c).Fill(t)
+        End Using
+        Return String.Join("|", t.Rows(0).ItemArray)
+    End Function
+
     <Fact>
     Public Sub V14_FamiliaSinDescripcionNoSeGuarda()
         Dim a = Formularios.altafamilia
