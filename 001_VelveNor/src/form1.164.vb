@@ -523,9 +523,9 @@ Partial Public Class form1
 
     Private Sub ListadoDeFamiliasToolStripMenuItem_Click_1(sender As System.Object, e As System.EventArgs)
         Try
-            ' If index_iva_d does not hold a valid number or index, the error is swallowed and the
+            ' If iva_defecto does not hold a valid number or index, the error is swallowed and the
             ' combo keeps its current selection.
-            listfam.ComboBox1.SelectedIndex = Int(index_iva_d.Text)
+            listfam.ComboBox1.SelectedIndex = Int(My.Settings.iva_defecto)
         Catch ex As Exception
         End Try
 
@@ -537,7 +537,7 @@ Partial Public Class form1
 
     Private Sub NuevoArticuloToolStripMenuItem_Click_1(sender As System.Object, e As System.EventArgs)
         Try
-            altaarticulo.ComboBox1.SelectedIndex = Int(index_iva_d.Text)
+            altaarticulo.ComboBox1.SelectedIndex = Int(My.Settings.iva_defecto)
         Catch ex As Exception
         End Try
         ' Label77 is shown only when automatic ingredient creation is set to "1".

@@ -15,13 +15,13 @@ Partial Public Class form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' A non-numeric or out-of-range index_iva_d makes this assignment throw, and the first entry
-    ''' is selected instead.
+    ''' The default VAT chosen in Opciones (iva_defecto, an index in the catalogue's list); a
+    ''' non-numeric or out-of-range one makes this assignment throw, and the first entry is selected instead.
     ''' </summary>
     Private Sub ListadoDeFamiliasToolStripMenuItem_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadoDeFamiliasToolStripMenuItem.Click
         Try
 
-            listfam.ComboBox1.SelectedIndex = (Int(index_iva_d.Text))
+            listfam.ComboBox1.SelectedIndex = (Int(My.Settings.iva_defecto))
         Catch
             listfam.ComboBox1.SelectedIndex = 0
 
@@ -171,7 +171,7 @@ Partial Public Class form1
         Try
             ' Here a failed conversion or an out-of-range index has no fallback. The combo keeps
             ' its current selection.
-            altaarticulo.ComboBox1.SelectedIndex = (Int(index_iva_d.Text))
+            altaarticulo.ComboBox1.SelectedIndex = (Int(My.Settings.iva_defecto))
         Catch ex As Exception
 
         End Try

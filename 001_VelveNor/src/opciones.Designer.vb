@@ -626,7 +626,7 @@ Me.text_def_p_f.Multiline = True
         'TaxRateBox
         '
         Me.TaxRateBox.FormattingEnabled = True
-Me.TaxRateBox.Items.AddRange(New Object() {"21", "10", "4", "0"})
+Me.TaxRateBox.Items.AddRange(New Object() {"0", "4", "10", "21"})
         Me.TaxRateBox.Location = New System.Drawing.Point(12, 198)
         Me.TaxRateBox.Name = "TaxRateBox"
         Me.TaxRateBox.Size = New System.Drawing.Size(100, 21)

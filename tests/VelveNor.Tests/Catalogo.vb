@@ -124,6 +124,16 @@ Public Class Catalogo
         Return String.Join("|", t.Rows(0).ItemArray)
     End Function
 
+    ' The default VAT chosen in Opciones is the one a new article and the family list start with.
+    <Fact>
+    Public Sub V21_IvaPorDefectoDeOpcionesEnElCatalogo()
+        Dim f As form1 = F1(), o = Formularios.opciones, ivas As String = ""
+        Responder(Sub() f.OpcionesToolStripMenuItem.PerformClick(), Sub(d) If d Is o Then o.TaxRateBox.SelectedIndex = o.TaxRateBox.FindStringExact("21") : Pulsar(o.Button5))
+        Responder(Sub() f.NuevoArticuloToolStripMenuItem.PerformClick(), Sub(d) If d Is Formularios.altaarticulo Then ivas &= Formularios.altaarticulo.ComboBox1.Text)
+        Responder(Sub() f.ListadoDeFamiliasToolStripMenuItem.PerformClick(), Sub(d) If d Is Formularios.listfam Then ivas &= " " & Formularios.listfam.ComboBox1.Text)
+        Assert.Equal("21 21", ivas)
+    End Sub
+
     <Fact>
     Public Sub V14_FamiliaSinDescripcionNoSeGuarda()
         Dim a = Formularios.altafamilia
