@@ -1,3 +1,20 @@
+''' <summary>
+''' The ingredientes list (llenaringredientes). With Modificar (Button5, enabled at login) the grid's cells can be
+''' changed, and Modificar writes the changes back to ingredientes through a MySqlCommandBuilder.
+''' </summary>
 Public Class Listingre
+    Private Sub Listingre_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        DataGrid1.ReadOnly = Not Button5.Enabled
+    End Sub
 
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        DataGrid1.EndEdit()
+        BindingContext(DataGrid1.DataSource).EndCurrentEdit()
+        Dim da As New MySql.Data.MySqlClient.MySqlDataAdapter("SELECT * FROM ingredientes", form1.dbCon)
+        Dim cmdb As New MySql.Data.MySqlClient.MySqlCommandBuilder(da)
+        da.Update(CType(DataGrid1.DataSource, DataView).Table)
+        form1.insertar_notificacion("Modificar ingredientes", "0")
+        MsgBox("Datos Guardados")
+        form1.llenaringredientes()
+    End Sub
 End Class

@@ -6,11 +6,17 @@ Imports MySql.Data.MySqlClient
 ''' </summary>
 Public Class lec_mod_art_cb
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Modificar("codigo_de_barras", codigo_de_barras.Text)
+    End Sub
+
+    ''' <summary>Opens on mod_Art_cod_bar the article whose column campo holds valor (its barcode here,
+    ''' its ID from listart's Modificar).</summary>
+    Public Shared Sub Modificar(ByVal campo As String, ByVal valor As Object)
         form1.llenarfamartmod_cb()
         form1.llenarmodaltaart_cb()
         Dim fila As New DataTable
-        Dim cmd As New MySqlCommand("SELECT * FROM articulos WHERE codigo_de_barras = @cb", CType(form1.dbCon.Clone(), MySqlConnection))
-        cmd.Parameters.AddWithValue("@cb", codigo_de_barras.Text)
+        Dim cmd As New MySqlCommand("SELECT * FROM articulos WHERE " & campo & " = @cb", CType(form1.dbCon.Clone(), MySqlConnection))
+        cmd.Parameters.AddWithValue("@cb", valor)
         Call New MySqlDataAdapter(cmd).Fill(fila)
         If fila.Rows.Count = 0 Then MsgBox("No existe articulo con ese codigo de barras") : Exit Sub
         Dim r As DataRow = fila.Rows(0)
