@@ -635,7 +635,16 @@ CREATE TABLE IF NOT EXISTS `arqueos` (
   `fecha_Arqueo` DATE NULL,
   `local` VARCHAR(100) NOT NULL DEFAULT '',
   `tpv` VARCHAR(100) NOT NULL DEFAULT '',
-  `empleado` VARCHAR(100) NOT NULL DEFAULT ''
+  `empleado` VARCHAR(100) NOT NULL DEFAULT '',
+  `sesion` VARCHAR(100) NOT NULL DEFAULT '',
+  `tickets` INT NOT NULL DEFAULT 0,
+  `facturas` INT NOT NULL DEFAULT 0,
+  `ventas_contado` DOUBLE NOT NULL DEFAULT 0,
+  `ventas_tarjeta` DOUBLE NOT NULL DEFAULT 0,
+  `ventas_huella` DOUBLE NOT NULL DEFAULT 0,
+  `ventas_tc` DOUBLE NOT NULL DEFAULT 0,
+  `recargas` DOUBLE NOT NULL DEFAULT 0,
+  `invitaciones` DOUBLE NOT NULL DEFAULT 0
 );
 
 CREATE TABLE IF NOT EXISTS `confiterminales` (

@@ -333,14 +333,27 @@ Public Class tpv
     End Sub
 
     ' Arquear y Cerrar Sesion: the cash count of the till (arqueos, read by the Listado de Arqueos) ends the session.
+    ' sacar_totales_re puts the session's totals on the till's boxes (tot*), then asks for the next seller.
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim empleado As String = codcam.Text
+        form1.sacar_totales_re(Nsesion.Text)
         If Not form1.dbCon Is Nothing Then form1.dbCon.Close()
         form1.dbCon.Open()
-        Dim cmd As New MySqlCommand("INSERT INTO arqueos (fecha_Arqueo, local, tpv, empleado) values(@fecha, @local, @tpv, @empleado)", form1.dbCon)
+        Dim cmd As New MySqlCommand("INSERT INTO arqueos (fecha_Arqueo, local, tpv, empleado, sesion, tickets, facturas, ventas_contado, ventas_tarjeta, ventas_huella, ventas_tc, recargas, invitaciones) " &
+                                    "values(@fecha, @local, @tpv, @empleado, @sesion, @tickets, @facturas, @vc, @vt, @vh, @c, @r, @i)", form1.dbCon)
         cmd.Parameters.AddWithValue("@fecha", Format(Now, "yyyy/MM/dd"))
         cmd.Parameters.AddWithValue("@local", Nlocal.Text)
         cmd.Parameters.AddWithValue("@tpv", Ntpv.Text)
-        cmd.Parameters.AddWithValue("@empleado", codcam.Text)
+        cmd.Parameters.AddWithValue("@empleado", empleado)
+        cmd.Parameters.AddWithValue("@sesion", sesion_arqueo.Text)
+        cmd.Parameters.AddWithValue("@tickets", Val(totti.Text))
+        cmd.Parameters.AddWithValue("@facturas", Val(totfact.Text))
+        cmd.Parameters.AddWithValue("@vc", CDbl(totvc.Text))
+        cmd.Parameters.AddWithValue("@vt", CDbl(totvt.Text))
+        cmd.Parameters.AddWithValue("@vh", CDbl(totvh.Text))
+        cmd.Parameters.AddWithValue("@c", CDbl(totc.Text))
+        cmd.Parameters.AddWithValue("@r", CDbl(totr.Text))
+        cmd.Parameters.AddWithValue("@i", CDbl(toti.Text))
         cmd.ExecuteNonQuery()
         form1.dbCon.Close()
         Nsesion.Text = form1.ultsesion()

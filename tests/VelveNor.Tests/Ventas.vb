@@ -138,6 +138,7 @@ Public Class Ventas
                     sesion = t.Nsesion.Text
                 End Sub)
         Assert.Equal("2", sesion)
+        Assert.Equal("1 1 3", CStr(Valor("SELECT CONCAT_WS(' ', sesion, tickets, ventas_contado) FROM arqueos")))
         Dim arqueos As Integer = -1
         Dim hoy As String = Format(Now, "yyyy/MM/dd")
         Responder(Sub() F1().ListadoDeArqueosToolStripMenuItem.PerformClick(), Sub(d)
