@@ -214,6 +214,29 @@ Public Class Facturacion
         Assert.Equal("3", Valor("SELECT tarifa FROM excepciones WHERE tramo_horario = '0'"))
     End Sub
 
+    ' The exception day as the user fills it: the row of an hour, under the headings Tarifa, Familia and Dto.
+    <Fact>
+    Public Sub V21_ExcepcionCadaValorEnSuColumna()
+        Tienda()
+        Sql("DELETE FROM excepciones")
+        Responder(Sub() F1().TarifasToolStripMenuItem.PerformClick(), Sub(d)
+                                                                         Dim ta = CType(d, tarifas)
+                                                                         ta.ComboBox49.SelectedIndex = 1 : ta.TextBox193.Text = "2026/12/31"
+                                                                         CType(Casilla(ta, "03:00", "Tarifa"), ComboBox).SelectedIndex = 1
+                                                                         CType(Casilla(ta, "03:00", "Familia"), ComboBox).SelectedIndex = 1
+                                                                         Casilla(ta, "03:00", "Dto").Text = "10"
+                                                                         ta.Button1.PerformClick()
+                                                                     End Sub)
+        Assert.Equal("2 1 10", CStr(Valor("SELECT CONCAT_WS(' ', tarifa, familia, dto) FROM excepciones WHERE tramo_horario = '3'")))
+    End Sub
+
+    ' The box in the row labelled hora, under the nearest heading titulo above it.
+    Private Function Casilla(ByVal ta As tarifas, ByVal hora As String, ByVal titulo As String) As Control
+        Dim fila As Label = ta.Controls.OfType(Of Label).First(Function(l) l.Text = hora)
+        Dim cab As Label = ta.Controls.OfType(Of Label).Where(Function(l) l.Text = titulo AndAlso l.Top < fila.Top AndAlso l.Left >= fila.Left).OrderBy(Function(l) fila.Top - l.Top + l.Left).First()
+        Return ta.Controls.Cast(Of Control).First(Function(c) Not TypeOf c Is Label AndAlso c.Left = cab.Left AndAlso Math.Abs(c.Top - fila.Top) < 10)
+    End Function
+
     ' Opciones: the till opened after saving reads them back (no seller identification: its
     ' Vendedor button is off; invoice mandatory).
     <Fact>
