@@ -234,6 +234,25 @@ Public Class Catalogo
         Assert.True(cola >= 1)
     End Sub
 
+    ' Labels: a family chosen lists its articles; a double click on one puts it in the print queue.
+    <Fact>
+    Public Sub V22_FamiliaListaSusArticulosYElElegidoVaALaCola()
+        Sql("INSERT INTO familias (descripcion) VALUES ('Quesos V22')")
+        Dim fam As Integer = Id("SELECT MAX(id) FROM familias")
+        Sql("INSERT INTO articulos (descripcion, familia2) VALUES ('Manchego V22', @p0)", CStr(fam))
+        Dim art As Integer = Id("SELECT MAX(ID) FROM articulos"), filas As Integer = -1
+        Responder(Sub() F1.EtiquetasToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      Dim et = Formularios.etiquetas
+                      If d IsNot et Then Exit Sub
+                      et.ComboBox2.SelectedIndex = et.ComboBox2.FindStringExact(fam & " - Quesos V22")
+                      filas = CType(et.DataGrid5.DataSource, DataView).Count
+                      Programa.Pulsar(et.DataGrid5, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
+                  End Sub)
+        Assert.Equal(1, filas)
+        Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM cola_impresion WHERE id_articulo = @p0", CStr(art))))
+    End Sub
+
     <Fact>
     Public Sub V23_DisenoDeTarjetaGuardadoYListado()
         Dim f As form1 = F1()
