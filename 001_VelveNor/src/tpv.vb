@@ -359,6 +359,38 @@ Public Class tpv
         Nsesion.Text = form1.ultsesion()
     End Sub
 
+    ' Cliente, Ver Saldo, Recargar and Modificar Datos: the customer passes the card or types the number
+    ' (or, with none typed, puts the finger on the reader), and form1's identification goes on with
+    ' tipooperacion: ident, Comprobacion (cont_compo), Recarga (cont_rec), Modificacion (moddatoclitpv).
+    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click, Button8.Click, Button9.Click, Button10.Click
+        tipooperacion.Text = IIf(sender Is Button8, "Comprobacion", IIf(sender Is Button9, "Recarga", IIf(sender Is Button10, "Modificacion", "ident")))
+        entrdat.Label1.Text = "IDENTIFICACION DE CLIENTE - Pase la Tarjeta o teclee su numero"
+        Dim tarjeta As New TextBox
+        entrdat.entdatos(tarjeta, Me, 0)
+        If tarjeta.Text <> "" Then
+            form1.identificacion_cliente_TARJETA(tarjeta.Text)
+        Else
+            Dim huella As String = NSDK.NDSK_GetHuella()
+            If huella <> "" Then form1.UserIdentify_tpv(huella)
+        End If
+    End Sub
+
+    ' Cliente Contado: the ticket goes back to the cash customer.
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
+        cliente_Defecto()
+    End Sub
+
+    ' Alta Cliente: the new member's window, as the members' list opens it.
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+        usuarios.Button1_Click(sender, e)
+    End Sub
+
+    ' Vendedor: the seller passes the card or types the number (form1.identificacion_usuario_TARJETA).
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        entrdat.Label1.Text = "IDENTIFICACION DE VENDEDOR - Pase la Tarjeta o teclee su numero"
+        entrdat.entdatos(nt, Me, 1)
+    End Sub
+
     ' Arqueos / Saldo Caja: Ver Saldo Caja, Añadir y Descontar Anotacion Saldo Caja.
     Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
         comsal.ShowDialog()

@@ -13,7 +13,7 @@ Public Class Usuarios
     ''' </summary>
     Public desc_a_modificar As String
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Public Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' The date is written as year-month-day with zero padding, so the text has a fixed length
         ' and sorts in date order.
         altausuario.faltaalta.Text = Format(Now.Date, "yyyy-MM-dd")
