@@ -1,10 +1,11 @@
 ''' <summary>
 ''' The familias list (llenarfamilias). With Modificar (Button5, enabled at login) the grid's cells can be
-''' changed, and Modificar writes the changes back to familias through a MySqlCommandBuilder.
+''' changed (not rows added), and Modificar writes the changes back to familias through a MySqlCommandBuilder.
 ''' </summary>
 Public Class listfam
     Private Sub listfam_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         DataGrid1.ReadOnly = Not Button5.Enabled
+        DataGrid1.AllowUserToAddRows = False
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
