@@ -166,6 +166,8 @@ Partial Public Class form1
                 passtarj.cliente.Text = moddatoclitpv.nombre.Text
                 passtarj.pass.Text = moddatoclitpv.pw1.Text
                 passtarj.ShowDialog()
+                ' Then the member's data to change, as CodeSearch_tpv opens them after a finger.
+                moddatoclitpv.ShowDialog()
         End Select
         dbCon.Close()
     End Sub
