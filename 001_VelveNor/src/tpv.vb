@@ -333,17 +333,62 @@ Public Class tpv
     End Sub
 
     ' Arquear y Cerrar Sesion: the cash count of the till (arqueos, read by the Listado de Arqueos) ends the session.
+    ' sacar_totales_re puts the session's totals on the till's boxes (tot*), then asks for the next seller.
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim empleado As String = codcam.Text
+        form1.sacar_totales_re(Nsesion.Text)
         If Not form1.dbCon Is Nothing Then form1.dbCon.Close()
         form1.dbCon.Open()
-        Dim cmd As New MySqlCommand("INSERT INTO arqueos (fecha_Arqueo, local, tpv, empleado) values(@fecha, @local, @tpv, @empleado)", form1.dbCon)
+        Dim cmd As New MySqlCommand("INSERT INTO arqueos (fecha_Arqueo, local, tpv, empleado, sesion, tickets, facturas, ventas_contado, ventas_tarjeta, ventas_huella, ventas_tc, recargas, invitaciones) " &
+                                    "values(@fecha, @local, @tpv, @empleado, @sesion, @tickets, @facturas, @vc, @vt, @vh, @c, @r, @i)", form1.dbCon)
         cmd.Parameters.AddWithValue("@fecha", Format(Now, "yyyy/MM/dd"))
         cmd.Parameters.AddWithValue("@local", Nlocal.Text)
         cmd.Parameters.AddWithValue("@tpv", Ntpv.Text)
-        cmd.Parameters.AddWithValue("@empleado", codcam.Text)
+        cmd.Parameters.AddWithValue("@empleado", empleado)
+        cmd.Parameters.AddWithValue("@sesion", sesion_arqueo.Text)
+        cmd.Parameters.AddWithValue("@tickets", Val(totti.Text))
+        cmd.Parameters.AddWithValue("@facturas", Val(totfact.Text))
+        cmd.Parameters.AddWithValue("@vc", CDbl(totvc.Text))
+        cmd.Parameters.AddWithValue("@vt", CDbl(totvt.Text))
+        cmd.Parameters.AddWithValue("@vh", CDbl(totvh.Text))
+        cmd.Parameters.AddWithValue("@c", CDbl(totc.Text))
+        cmd.Parameters.AddWithValue("@r", CDbl(totr.Text))
+        cmd.Parameters.AddWithValue("@i", CDbl(toti.Text))
         cmd.ExecuteNonQuery()
         form1.dbCon.Close()
         Nsesion.Text = form1.ultsesion()
+    End Sub
+
+    ' Cliente, Ver Saldo, Recargar and Modificar Datos: the customer passes the card or types the number
+    ' (or, with none typed, puts the finger on the reader), and form1's identification goes on with
+    ' tipooperacion: ident, Comprobacion (cont_compo), Recarga (cont_rec), Modificacion (moddatoclitpv).
+    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click, Button8.Click, Button9.Click, Button10.Click
+        tipooperacion.Text = IIf(sender Is Button8, "Comprobacion", IIf(sender Is Button9, "Recarga", IIf(sender Is Button10, "Modificacion", "ident")))
+        entrdat.Label1.Text = "IDENTIFICACION DE CLIENTE - Pase la Tarjeta o teclee su numero"
+        Dim tarjeta As New TextBox
+        entrdat.entdatos(tarjeta, Me, 0)
+        If tarjeta.Text <> "" Then
+            form1.identificacion_cliente_TARJETA(tarjeta.Text)
+        Else
+            Dim huella As String = NSDK.NDSK_GetHuella()
+            If huella <> "" Then form1.UserIdentify_tpv(huella)
+        End If
+    End Sub
+
+    ' Cliente Contado: the ticket goes back to the cash customer.
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
+        cliente_Defecto()
+    End Sub
+
+    ' Alta Cliente: the new member's window, as the members' list opens it.
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+        usuarios.Button1_Click(sender, e)
+    End Sub
+
+    ' Vendedor: the seller passes the card or types the number (form1.identificacion_usuario_TARJETA).
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        entrdat.Label1.Text = "IDENTIFICACION DE VENDEDOR - Pase la Tarjeta o teclee su numero"
+        entrdat.entdatos(nt, Me, 1)
     End Sub
 
     ' Arqueos / Saldo Caja: Ver Saldo Caja, Añadir y Descontar Anotacion Saldo Caja.

@@ -98,6 +98,42 @@ Public Class Catalogo
         Assert.Equal(CDbl(2.4), CDbl(Valor("SELECT pc1 FROM articulos WHERE codigo_de_barras = '8400000000222' AND familia = '7'")))
     End Sub
 
+    ' Opened by its barcode and saved with no change, the article's row stays as it was.
+    <Fact>
+    Public Sub V14_ArticuloPorCodigoDeBarrasGuardadoSinCambiosQuedaIgual()
+        Sql("INSERT INTO familias (descripcion) VALUES ('Tapas V14')")
+        Sql("INSERT INTO ingredientes (descripcion) VALUES ('Aceite V14')")
+        Dim fam As String = CStr(Id("SELECT MAX(id) FROM familias"))
+        Sql("INSERT INTO articulos (descripcion, fabricante, codigo_de_barras, familia, familia3, pc1, ps2, iva, unidad_medida, ingpos1, ingpos17, ingcant1, ingcant17, chupito, copa, combinable, activo, cpc1) " &
+            "VALUES ('Tapa V14', 'Casa', '8400000000333', @p0, @p0, 1.21, 0.5, 2, 'Kg/s', 1, 1, '2', '3', '1', '1', '1', '1', '1,5')", fam)
+        Dim l = Formularios.lec_mod_art_cb, m = Formularios.mod_Art_cod_bar
+        Dim antes As String = Fila("8400000000333")
+        Responder(Sub() F1.BuscarArticuloPorCodigoDeBarrasToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If d Is l Then l.codigo_de_barras.Text = "8400000000333" : l.Button1.PerformClick()
+                      If d Is m Then m.Button1.PerformClick()
+                  End Sub)
+        Assert.Equal(antes, Fila("8400000000333"))
+    End Sub
+
+    Private Function Fila(ByVal cb As String) As String
+        Dim t As New DataTable
+        Using c As New MySqlConnection(F1.constr)
+            Call New MySqlDataAdapter("SELECT * FROM articulos WHERE codigo_de_barras = '" & cb & "'", c).Fill(t)
+        End Using
+        Return String.Join("|", t.Rows(0).ItemArray)
+    End Function
+
+    ' The default VAT chosen in Opciones is the one a new article and the family list start with.
+    <Fact>
+    Public Sub V21_IvaPorDefectoDeOpcionesEnElCatalogo()
+        Dim f As form1 = F1(), o = Formularios.opciones, ivas As String = ""
+        Responder(Sub() f.OpcionesToolStripMenuItem.PerformClick(), Sub(d) If d Is o Then o.TaxRateBox.SelectedIndex = o.TaxRateBox.FindStringExact("21") : Pulsar(o.Button5))
+        Responder(Sub() f.NuevoArticuloToolStripMenuItem.PerformClick(), Sub(d) If d Is Formularios.altaarticulo Then ivas &= Formularios.altaarticulo.ComboBox1.Text)
+        Responder(Sub() f.ListadoDeFamiliasToolStripMenuItem.PerformClick(), Sub(d) If d Is Formularios.listfam Then ivas &= " " & Formularios.listfam.ComboBox1.Text)
+        Assert.Equal("21 21", ivas)
+    End Sub
+
     <Fact>
     Public Sub V14_FamiliaSinDescripcionNoSeGuarda()
         Dim a = Formularios.altafamilia
@@ -196,6 +232,25 @@ Public Class Catalogo
                   End Sub)
         Assert.Contains(items, Function(s) s.EndsWith("Etiquetas V22"))
         Assert.True(cola >= 1)
+    End Sub
+
+    ' Labels: a family chosen lists its articles; a double click on one puts it in the print queue.
+    <Fact>
+    Public Sub V22_FamiliaListaSusArticulosYElElegidoVaALaCola()
+        Sql("INSERT INTO familias (descripcion) VALUES ('Quesos V22')")
+        Dim fam As Integer = Id("SELECT MAX(id) FROM familias")
+        Sql("INSERT INTO articulos (descripcion, familia2) VALUES ('Manchego V22', @p0)", CStr(fam))
+        Dim art As Integer = Id("SELECT MAX(ID) FROM articulos"), filas As Integer = -1
+        Responder(Sub() F1.EtiquetasToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      Dim et = Formularios.etiquetas
+                      If d IsNot et Then Exit Sub
+                      et.ComboBox2.SelectedIndex = et.ComboBox2.FindStringExact(fam & " - Quesos V22")
+                      filas = CType(et.DataGrid5.DataSource, DataView).Count
+                      Programa.Pulsar(et.DataGrid5, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
+                  End Sub)
+        Assert.Equal(1, filas)
+        Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM cola_impresion WHERE id_articulo = @p0", CStr(art))))
     End Sub
 
     <Fact>
