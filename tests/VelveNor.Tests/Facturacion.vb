@@ -224,7 +224,7 @@ Public Class Facturacion
                                                                          ta.ComboBox49.SelectedIndex = 1 : ta.TextBox193.Text = "2026/12/31"
                                                                          CType(Casilla(ta, "03:00", "Tarifa"), ComboBox).SelectedIndex = 1
                                                                          CType(Casilla(ta, "03:00", "Familia"), ComboBox).SelectedIndex = 1
-                                                                         Casilla(ta, "03:00", "Dto").Text = "10"
+                                                                         Casilla(ta, "03:00", "Dto.").Text = "10"
                                                                          ta.Button1.PerformClick()
                                                                      End Sub)
         Assert.Equal("2 1 10", CStr(Valor("SELECT CONCAT_WS(' ', tarifa, familia, dto) FROM excepciones WHERE tramo_horario = '3'")))
