@@ -16,10 +16,21 @@ Module resolucion
         Else
             DirectDraw.SetDisplayMode(1024, 768, 32, 0, CONST_DDSDMFLAGS.DDSDM_STANDARDVGAMODE)
         End If
+        Mostrar_dias_calendarios()
         Application.EnableVisualStyles()
         Vigilar_dialogos()
         Application.Run(My.Forms.form1)
 
+    End Sub
+
+    ''' <summary>
+    ''' Mono's MonthCalendar draws its days and day names with a copy of GenericTypographic, whose
+    ''' LineLimit hides every text taller than its cell, as each day is under Mono: the pop-up
+    ''' calendars showed only their header and "Today". Without it they show their day grid (each
+    ''' calendar takes its copy when it is made, so this runs before any form).
+    ''' </summary>
+    Public Sub Mostrar_dias_calendarios()
+        System.Drawing.StringFormat.GenericTypographic.FormatFlags = System.Drawing.StringFormat.GenericTypographic.FormatFlags And Not System.Drawing.StringFormatFlags.LineLimit
     End Sub
 
     ' The modal dialogs shown, in the order they were opened.

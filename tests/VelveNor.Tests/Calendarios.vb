@@ -276,4 +276,30 @@ Public Class Calendarios
                                                                                         End Sub)
         Assert.Equal(1, filas)
     End Sub
+    ' Listado de Fichajes: both dates picked on the pop-up calendars, whose day grid is drawn
+    ' (Mono's showed none), land in their boxes as yyyy-MM-dd, and that day's clock-ins are listed.
+    <Fact>
+    Public Sub V10_DiaElegidoEnElCalendarioDelListadoDeFichajes()
+        Dim d As New Date(Today.Year, Today.Month, If(Today.Day = 10, 11, 10))
+        Sql("DELETE FROM fichajes WHERE codusuario = 902")
+        Sql("DELETE FROM usuarios WHERE id = 902")
+        Sql("INSERT INTO usuarios(id, nombre, apellidos, horario, activo, df, departamento, seccion) VALUES(902, 'Luis', 'Mes', 0, 1, '', '0', '0')")
+        Sql("INSERT INTO fichajes(codusuario, usuario, fecha, hora, ES) VALUES(902, 'Luis Mes', @p0, '09:00:00', 'Entrada'), (902, 'Luis Mes', @p1, '09:00:00', 'Entrada')", d, d.AddDays(1))
+        Dim tinta As Integer = 0, textos As String = "", filas As Integer = -1
+        Responder(Sub() F1().ListadoDeFichajesToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim f As listfich = Formularios.listfich
+                      f.usuarioslistados.SelectedItem = "902 - Luis Mes"
+                      Pulsar(f.fechalistados1)
+                      tinta = ElegirDia(f.MC1, d)
+                      Pulsar(f.fechalistados2)
+                      ElegirDia(f.MC2, d)
+                      textos = f.fechalistados1.Text & " " & f.fechalistados2.Text
+                      f.Button1.PerformClick()
+                      filas = CType(f.DataGrid4.DataSource, DataView).Count
+                  End Sub)
+        Assert.True(tinta > 0, "the day's cell is blank")
+        Assert.Equal(d.ToString("yyyy-MM-dd") & " " & d.ToString("yyyy-MM-dd"), textos)
+        Assert.Equal(1, filas)
+    End Sub
 End Class

@@ -65,6 +65,7 @@ Friend Module Programa
         Dim f As form1 = Formularios.form1
         If Not m_bIniciado Then
             m_bIniciado = True
+            resolucion.Mostrar_dias_calendarios() ' as resolucion.Main does before any form
             Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Programa).Assembly.Location)
             SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
             f.server.Text = VelveNor.My.MySettings.Default.servidor
@@ -171,6 +172,20 @@ Friend Module Programa
         e = If(e, EventArgs.Empty)
         c.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
+
+    ''' <summary>Day d picked on a pop-up calendar as the user's hand picks it: a click on its cell
+    ''' (found by HitTest). Returns the dark pixels the cell showed before: its number, if drawn.</summary>
+    Public Function ElegirDia(ByVal c As MonthCalendar, ByVal d As Date) As Integer
+        Dim celda = (From y In Enumerable.Range(0, c.Height) From x In Enumerable.Range(0, c.Width)
+                     Let h = c.HitTest(x, y) Where h.HitArea = MonthCalendar.HitArea.Date AndAlso h.Time.Date = d Select New Drawing.Point(x, y)).ToList()
+        Dim b As New Drawing.Bitmap(c.Width, c.Height)
+        c.DrawToBitmap(b, New Drawing.Rectangle(0, 0, c.Width, c.Height))
+        Dim tinta As Integer = celda.Where(Function(p) b.GetPixel(p.X, p.Y).GetBrightness() < 0.4).Count()
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, celda(celda.Count \ 2).X, celda(celda.Count \ 2).Y, 0)
+        Pulsar(c, "OnMouseDown", e)
+        Pulsar(c, "OnMouseUp", e)
+        Return tinta
+    End Function
 
     Private Function Textos(ByVal c As Control) As String
         Return String.Join(" ", c.Controls.Cast(Of Control).Select(Function(h) (h.Text & " " & Textos(h)).Trim()).Where(Function(s) s <> ""))
