@@ -20,6 +20,8 @@ Partial Class etiquetas
         Me.fechalistados1 = New System.Windows.Forms.TextBox()
         Me.fechalistados2 = New System.Windows.Forms.TextBox()
         Me.n_Eti = New System.Windows.Forms.TextBox()
+        Me.MC1 = New System.Windows.Forms.MonthCalendar()
+        Me.MC2 = New System.Windows.Forms.MonthCalendar()
         Me.TrackBar1 = New System.Windows.Forms.TrackBar()
         Me.TrackBar2 = New System.Windows.Forms.TrackBar()
         Me.TrackBar3 = New System.Windows.Forms.TrackBar()
@@ -36,6 +38,12 @@ Partial Class etiquetas
         Me.fechalistados2.Location = New System.Drawing.Point(322, 10)
         Me.fechalistados2.Size = New System.Drawing.Size(150, 20)
         Me.fechalistados2.Name = "fechalistados2"
+        Me.MC1.Location = New System.Drawing.Point(166, 32)
+        Me.MC1.Name = "MC1"
+        Me.MC1.Visible = False
+        Me.MC2.Location = New System.Drawing.Point(322, 32)
+        Me.MC2.Name = "MC2"
+        Me.MC2.Visible = False
         Me.n_Eti.Location = New System.Drawing.Point(478, 10)
         Me.n_Eti.Size = New System.Drawing.Size(150, 20)
         Me.n_Eti.Name = "n_Eti"
@@ -60,6 +68,8 @@ Partial Class etiquetas
         Me.DataGrid5.Size = New System.Drawing.Size(740, 200)
         Me.DataGrid5.Name = "DataGrid5"
         Me.DataGrid5.ReadOnly = True
+        Me.Controls.Add(Me.MC1)
+        Me.Controls.Add(Me.MC2)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ComboBox2, Me.fechalistados1, Me.fechalistados2, Me.n_Eti, Me.TrackBar1, Me.TrackBar2})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.TrackBar3, Me.DataGrid1, Me.DataGrid4, Me.DataGrid5})
         Me.AutoScroll = True
@@ -73,6 +83,8 @@ Partial Class etiquetas
     Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents fechalistados1 As System.Windows.Forms.TextBox
     Friend WithEvents fechalistados2 As System.Windows.Forms.TextBox
+    Friend WithEvents MC1 As System.Windows.Forms.MonthCalendar
+    Friend WithEvents MC2 As System.Windows.Forms.MonthCalendar
     Friend WithEvents n_Eti As System.Windows.Forms.TextBox
     Friend WithEvents TrackBar1 As System.Windows.Forms.TrackBar
     Friend WithEvents TrackBar2 As System.Windows.Forms.TrackBar

@@ -259,6 +259,7 @@ Partial Class tarifas
         Me.TextBox191 = New System.Windows.Forms.TextBox()
         Me.TextBox192 = New System.Windows.Forms.TextBox()
         Me.TextBox193 = New System.Windows.Forms.TextBox()
+        Me.MC1 = New System.Windows.Forms.MonthCalendar()
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
@@ -1396,6 +1397,9 @@ Partial Class tarifas
         Me.TextBox193.Location = New System.Drawing.Point(345, 10)
         Me.TextBox193.Size = New System.Drawing.Size(90, 20)
         Me.TextBox193.Name = "TextBox193"
+        Me.MC1.Location = New System.Drawing.Point(345, 32)
+        Me.MC1.Name = "MC1"
+        Me.MC1.Visible = False
         Me.DataGridView1.Location = New System.Drawing.Point(10, 40)
         Me.DataGridView1.Size = New System.Drawing.Size(770, 140)
         Me.DataGridView1.Name = "DataGridView1"
@@ -1412,6 +1416,7 @@ Partial Class tarifas
         Me.Button3.Size = New System.Drawing.Size(150, 26)
         Me.Button3.Name = "Button3"
         Me.Button3.Text = "Cerrar"
+        Me.Controls.Add(Me.MC1)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ComboBox25, Me.ComboBox26, Me.ComboBox27, Me.ComboBox28, Me.ComboBox29, Me.ComboBox30})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ComboBox31, Me.ComboBox32, Me.ComboBox33, Me.ComboBox34, Me.ComboBox35, Me.ComboBox36})
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ComboBox37, Me.ComboBox38, Me.ComboBox39, Me.ComboBox40, Me.ComboBox41, Me.ComboBox42})
@@ -1707,6 +1712,7 @@ Partial Class tarifas
     Friend WithEvents TextBox191 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox192 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox193 As System.Windows.Forms.TextBox
+    Friend WithEvents MC1 As System.Windows.Forms.MonthCalendar
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button

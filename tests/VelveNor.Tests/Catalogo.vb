@@ -315,4 +315,41 @@ Public Class Catalogo
                           Sub(d) If TypeOf d Is Tarjetas_KRD13M Then DirectCast(d, Tarjetas_KRD13M).s_a.Text = "-" : Pulsar(DirectCast(d, Tarjetas_KRD13M).Button14))
         Assert.Contains(r, Function(s) s.Contains("Primero consulte el saldo"))
     End Sub
+    ' Dates picked on the written forms' pop-up calendars reach the SQL as yyyy-MM-dd: Ofertas lists
+    ' the offers between two days; Tarifas saves an exception for a day, lists it and it can be picked.
+    <Fact>
+    Public Sub V21_FechasDeOfertasYExcepcionesDesdeElCalendario()
+        Dim d1 As New Date(Today.Year, Today.Month, If(Today.Day = 10, 11, 10)), d2 As New Date(Today.Year, Today.Month, If(Today.Day = 20, 21, 20))
+        Sql("DELETE FROM ofertas WHERE articulo LIKE '% V21c'")
+        Sql("INSERT INTO ofertas (id_articulo, articulo, Fecha_desde, fecha_hasta, precio_c_iva) VALUES ('1', 'Mes V21c', @p0, @p1, 1), ('2', 'Trimestre V21c', @p2, @p3, 2)",
+            d1.AddDays(-9), d2.AddDays(8), d1.AddMonths(-1), d2.AddMonths(1))
+        Dim ofertas As Integer = -1
+        Responder(Sub() F1.NuevaOfertaToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      Dim o = Formularios.alta_Oferta
+                      If d IsNot o Then Exit Sub
+                      Programa.Pulsar(o.fechalistados1) : ElegirDia(o.Controls.OfType(Of MonthCalendar).Single(Function(m) m.Visible), d1)
+                      Programa.Pulsar(o.fechalistados2) : ElegirDia(o.Controls.OfType(Of MonthCalendar).Single(Function(m) m.Visible AndAlso m.Left > o.fechalistados2.Left - 10), d2)
+                      o.Button3.PerformClick()
+                      ofertas = o.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("articulo").Value) Like "* V21c")
+                  End Sub)
+        Assert.Equal(2, ofertas)
+        Sql("DELETE FROM excepciones")
+        If Valor("SELECT COUNT(*) FROM tpv") = 0 Then Sql("INSERT INTO tpv (descripcion, N_Local) VALUES ('Caja V21c', 1)")
+        Dim fecha As String = "", listadas As Integer = -1, elegida As String = ""
+        Responder(Sub() F1().TarifasToolStripMenuItem.PerformClick(), Sub(d)
+                                                                         Dim ta = CType(d, tarifas)
+                                                                         ta.ComboBox49.SelectedIndex = 1
+                                                                         Programa.Pulsar(ta.TextBox193) : ElegirDia(ta.Controls.OfType(Of MonthCalendar).Single(Function(m) m.Visible), d1)
+                                                                         fecha = ta.TextBox193.Text
+                                                                         ta.Button1.PerformClick()
+                                                                         listadas = CType(ta.DataGridView1.DataSource, DataView).Count
+                                                                         Programa.Pulsar(ta.DataGridView1, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+                                                                         elegida = ta.Label396.Text
+                                                                     End Sub)
+        Assert.Equal(d1.ToString("yyyy-MM-dd"), fecha)
+        Assert.Equal(1, listadas)
+        Assert.Equal(d1.ToString("yyyy/MM/dd"), elegida)
+        Assert.Equal(CLng(24), CLng(Valor("SELECT COUNT(*) FROM excepciones WHERE fecha = @p0", d1)))
+    End Sub
 End Class
