@@ -76,7 +76,7 @@ Public Class Adaptacion_IVA
     ''' </summary>
     Sub actualizar_familias()
 
-        Dim update As String
+        Dim update As Double
 
         ' The progress total is ultfam - 1. The bar is then driven by each row's id, not by a
         ' count of rows read.
@@ -162,7 +162,7 @@ Public Class Adaptacion_IVA
     ''' to pc1..pc9 of the same row. A level whose price is "0" or "" keeps its current pc value.
     ''' </summary>
     Sub actualizar_articulos()
-        Dim update As String
+        Dim update As Double
         artitot.Text = form1.ultart - 1
         Panel3.Visible = True
         ProgressBar2.Maximum = Int(artitot.Text)
@@ -220,7 +220,7 @@ Public Class Adaptacion_IVA
 
             ' This level is checked on its own. A zero ps1 does not stop ps2..ps9 from being
             ' updated.
-            If (objResult.Item("ps2") <> "0") And (objResult.Item("ps2") <> "") Then
+            If (CStr(objResult.Item("ps2")) <> "0") And (CStr(objResult.Item("ps2")) <> "") Then
                 listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 update = Math.Round(CDbl(objResult.Item("ps2")) + CDbl(objResult.Item("ps2")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
@@ -238,7 +238,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps3") <> "0") And (objResult.Item("ps3") <> "") Then
+            If (CStr(objResult.Item("ps3")) <> "0") And (CStr(objResult.Item("ps3")) <> "") Then
                 listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 update = Math.Round(CDbl(objResult.Item("ps3")) + CDbl(objResult.Item("ps3")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
@@ -256,7 +256,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps4") <> "0") And (objResult.Item("ps4") <> "") Then
+            If (CStr(objResult.Item("ps4")) <> "0") And (CStr(objResult.Item("ps4")) <> "") Then
                 listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 update = Math.Round(CDbl(objResult.Item("ps4")) + CDbl(objResult.Item("ps4")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
@@ -274,7 +274,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps5") <> "0") And (objResult.Item("ps5") <> "") Then
+            If (CStr(objResult.Item("ps5")) <> "0") And (CStr(objResult.Item("ps5")) <> "") Then
                 listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 update = Math.Round(CDbl(objResult.Item("ps5")) + CDbl(objResult.Item("ps5")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
@@ -292,7 +292,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps6") <> "0") And (objResult.Item("ps6") <> "") Then
+            If (CStr(objResult.Item("ps6")) <> "0") And (CStr(objResult.Item("ps6")) <> "") Then
                 listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 update = Math.Round(CDbl(objResult.Item("ps6")) + CDbl(objResult.Item("ps6")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
@@ -310,7 +310,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps7") <> "0") And (objResult.Item("ps7") <> "") Then
+            If (CStr(objResult.Item("ps7")) <> "0") And (CStr(objResult.Item("ps7")) <> "") Then
                 listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 update = Math.Round(CDbl(objResult.Item("ps7")) + CDbl(objResult.Item("ps7")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
@@ -328,7 +328,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps8") <> "0") And (objResult.Item("ps8") <> "") Then
+            If (CStr(objResult.Item("ps8")) <> "0") And (CStr(objResult.Item("ps8")) <> "") Then
                 listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 update = Math.Round(CDbl(objResult.Item("ps8")) + CDbl(objResult.Item("ps8")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
@@ -346,7 +346,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps9") <> "0") And (objResult.Item("ps9") <> "") Then
+            If (CStr(objResult.Item("ps9")) <> "0") And (CStr(objResult.Item("ps9")) <> "") Then
                 listart.ComboBox1.SelectedIndex = Int(objResult.Item("iva"))
                 update = Math.Round(CDbl(objResult.Item("ps9")) + CDbl(objResult.Item("ps9")) / 100 * CDbl(listart.ComboBox1.Text), decimales)
                 update = form1.poner_ceros_importes(update)
@@ -378,7 +378,7 @@ Public Class Adaptacion_IVA
     ''' listart.ComboBox1, the same list the articles use.
     ''' </summary>
     Sub actualizar_ingredientes()
-        Dim update As String
+        Dim update As Double
         ingtot.Text = form1.ulting - 1
         Panel4.Visible = True
         ProgressBar3.Maximum = Int(ingtot.Text)
@@ -412,7 +412,7 @@ Public Class Adaptacion_IVA
             form1.dbCon.Open()
 
             'ACTUALIZACION DE PRECIOS
-            If (objResult.Item("ps1") <> "0") And (objResult.Item("ps1") <> "") Then
+            If (CStr(objResult.Item("ps1")) <> "0") And (CStr(objResult.Item("ps1")) <> "") Then
                 ' A stored iva of "16" is not used as an index: it always selects item 1. Every
                 ' other value is used as an index, as for articles.
                 If objResult.Item("iva") = "16" Then
@@ -439,7 +439,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps2") <> "0") And (objResult.Item("ps2") <> "") Then
+            If (CStr(objResult.Item("ps2")) <> "0") And (CStr(objResult.Item("ps2")) <> "") Then
                 If objResult.Item("iva") = "16" Then
                     listart.ComboBox1.SelectedIndex = 1
                 Else
@@ -461,7 +461,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps3") <> "0") And (objResult.Item("ps3") <> "") Then
+            If (CStr(objResult.Item("ps3")) <> "0") And (CStr(objResult.Item("ps3")) <> "") Then
                 If objResult.Item("iva") = "16" Then
                     listart.ComboBox1.SelectedIndex = 1
                 Else
@@ -483,7 +483,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps4") <> "0") And (objResult.Item("ps4") <> "") Then
+            If (CStr(objResult.Item("ps4")) <> "0") And (CStr(objResult.Item("ps4")) <> "") Then
                 If objResult.Item("iva") = "16" Then
                     listart.ComboBox1.SelectedIndex = 1
                 Else
@@ -505,7 +505,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps5") <> "0") And (objResult.Item("ps5") <> "") Then
+            If (CStr(objResult.Item("ps5")) <> "0") And (CStr(objResult.Item("ps5")) <> "") Then
                 If objResult.Item("iva") = "16" Then
                     listart.ComboBox1.SelectedIndex = 1
                 Else
@@ -527,7 +527,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps6") <> "0") And (objResult.Item("ps6") <> "") Then
+            If (CStr(objResult.Item("ps6")) <> "0") And (CStr(objResult.Item("ps6")) <> "") Then
                 If objResult.Item("iva") = "16" Then
                     listart.ComboBox1.SelectedIndex = 1
                 Else
@@ -549,7 +549,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps7") <> "0") And (objResult.Item("ps7") <> "") Then
+            If (CStr(objResult.Item("ps7")) <> "0") And (CStr(objResult.Item("ps7")) <> "") Then
                 If objResult.Item("iva") = "16" Then
                     listart.ComboBox1.SelectedIndex = 1
                 Else
@@ -571,7 +571,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps8") <> "0") And (objResult.Item("ps8") <> "") Then
+            If (CStr(objResult.Item("ps8")) <> "0") And (CStr(objResult.Item("ps8")) <> "") Then
                 If objResult.Item("iva") = "16" Then
                     listart.ComboBox1.SelectedIndex = 1
                 Else
@@ -593,7 +593,7 @@ Public Class Adaptacion_IVA
 
             End If
 
-            If (objResult.Item("ps9") <> "0") And (objResult.Item("ps9") <> "") Then
+            If (CStr(objResult.Item("ps9")) <> "0") And (CStr(objResult.Item("ps9")) <> "") Then
                 If objResult.Item("iva") = "16" Then
                     listart.ComboBox1.SelectedIndex = 1
                 Else

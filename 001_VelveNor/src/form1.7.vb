@@ -317,6 +317,7 @@ ir:
         Catch ex As Exception
 
         End Try
+        adaptaciones()
         num_menu_term_1 = "0"
         iad.Text = "I.A.D.: Reenvio pendiente ..."
         Try
@@ -496,6 +497,29 @@ ir:
         recuperar_configuracion(132)
         control_lectores = (tvalor = "1")
         parametros.CheckBox16.Checked = control_lectores
+    End Sub
+
+    ''' <summary>
+    ''' The menu entries adap_22 hid ("0") stay hidden; adap_22 and the VAT assistant are shown until
+    ''' their own button records them done (adaptado_22, configuration 131).
+    ''' </summary>
+    Public Sub adaptaciones()
+        UsuariosToolStripMenuItem1.Visible = My.Settings.v_usuarios <> "0"
+        DepartamentosToolStripMenuItem1.Visible = My.Settings.v_depa <> "0"
+        FichajesToolStripMenuItem1.Visible = My.Settings.v_lista_fich <> "0"
+        IncidenciasToolStripMenuItem1.Visible = My.Settings.v_lista_inci <> "0"
+        ListadoDeAccesosToolStripMenuItem.Visible = My.Settings.v_lista_Acc <> "0"
+        HorariosToolStripMenuItem1.Visible = My.Settings.v_ho_cal <> "0"
+        ToolStripMenuItem9.Visible = My.Settings.v_cod_acc_Temp <> "0"
+        FamiliasToolStripMenuItem.Visible = My.Settings.v_fam_art <> "0"
+        OfertasStockToolStripMenuItem.Visible = My.Settings.v_of_sto <> "0"
+        ReservasToolStripMenuItem.Visible = My.Settings.v_reser <> "0"
+        VentasToolStripMenuItem.Visible = My.Settings.v_ventas <> "0"
+        LocalesYTPVsToolStripMenuItem.Visible = My.Settings.v_local <> "0"
+        ToolStripMenuItem2.Visible = My.Settings.v_confi_tpv <> "0"
+        If My.Settings.adaptado_22 <> "1" Then adap_22.ShowDialog()
+        recuperar_configuracion(131)
+        If tvalor <> "1" Then Adaptacion_IVA.ShowDialog()
     End Sub
 
     ''' <summary>

@@ -396,4 +396,43 @@ Public Class Servicio
         Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM monitorizacion_ent WHERE codusuario = '904'")))
         Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM fichajes WHERE codusuario = 904 AND ES = 'Entrada' AND tipo = 'A' AND fecha = CURDATE()")))
     End Sub
+
+    ' V27: adap_22 at the start until its Listo: a menu unticked there stays hidden at the next start.
+    <Fact>
+    Public Sub V27_MenuOcultoEnAdap22SigueOcultoTrasReiniciar()
+        Dim f As form1 = F1()
+        Ajustes.adaptado_22 = ""
+        Try
+            Dim vistos As List(Of String) = Contestar(Of adap_22)(Sub() f.adaptaciones(), Sub(d)
+                                                                                              d.v_u.Checked = True : d.v_u.Checked = False
+                                                                                              d.Button1.PerformClick()
+                                                                                          End Sub)
+            ' The next start: a new form1 shows every menu until the start applies the choices.
+            f.UsuariosToolStripMenuItem1.Visible = True
+            vistos.AddRange(Responder(Sub() f.adaptaciones()))
+            Assert.Equal(1, vistos.Where(Function(v) v.StartsWith("Adaptacion a version 2.2")).Count)
+            Assert.False(f.UsuariosToolStripMenuItem1.Available)
+            Assert.True(f.DepartamentosToolStripMenuItem1.Available)
+        Finally
+            f.UsuariosToolStripMenuItem1.Visible = True
+        End Try
+    End Sub
+
+    ' V27: the VAT assistant at the start: "Si", one decimal, Finalizar: an article's price with VAT is
+    ' its price without VAT plus the rate its iva picks (3: 21%), rounded, and 131 records it done.
+    <Fact>
+    Public Sub V27_AsistenteIvaRecalculaElPrecioConIva()
+        Dim f As form1 = F1()
+        Ajustes.adaptado_22 = "1"
+        f.UPDATE_CONFIGURACION("0", 131)
+        Sql("DELETE FROM articulos WHERE ID = 9027")
+        Sql("INSERT INTO articulos (ID, descripcion, ps1, pc1, iva) VALUES (9027, 'Menu V27', 10.33, 0, 3)")
+        Contestar(Of Adaptacion_IVA)(Sub() f.adaptaciones(), Sub(d)
+                                                               d.Button1.PerformClick()
+                                                               d.Button7.PerformClick()
+                                                               d.Button3.PerformClick()
+                                                           End Sub)
+        Assert.Equal(12.5, CDbl(Valor("SELECT pc1 FROM articulos WHERE ID = 9027")))
+        Assert.Equal("1", CStr(Valor("SELECT valor FROM configuracion WHERE id = 131")))
+    End Sub
 End Class
