@@ -3,7 +3,8 @@
 ''' form1.empleadosincidencia and empleadosincidenciatemp.
 ''' </summary>
 Public Class empleinci
-    Private Sub empleinci_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    ' Also on showing: under Mono with no window manager a window shown is not activated.
+    Private Sub empleinci_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.VisibleChanged
         form1.empleadosincidencia()
         form1.empleadosincidenciatemp()
     End Sub

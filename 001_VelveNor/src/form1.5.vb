@@ -81,6 +81,9 @@ Partial Public Class form1
         ' ini is closed before the last kill because that name can match this program's own
         ' process, and once it is killed nothing further runs.
         inicio.Close()
+        ' The tray icon goes now, from this thread: left shown, Mono's finalizer removes it at the End from
+        ' its own thread, waiting for the X server's answer that never reaches it, and the process never ends.
+        NotifyIcon1.Visible = False
         Try
             Dim ps6 As Diagnostics.Process
 

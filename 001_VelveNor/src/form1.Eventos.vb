@@ -128,6 +128,8 @@ Partial Public Class form1
     End Sub
 
     Private Sub VerVentanaEventosInicioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerVentanaEventosInicioToolStripMenuItem.Click
+        ' Timer1 closes it, as at the start.
+        inicio.Timer1.Enabled = True
         inicio.Show()
     End Sub
 

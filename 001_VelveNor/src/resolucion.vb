@@ -28,11 +28,15 @@ Module resolucion
     ''' <summary>
     ''' Under Mono a dialog that ends with Hide ends its ShowDialog, but the windows under it stay
     ''' disabled. A timer (it ticks in every message loop, DoEvents' too) enables again the
-    ''' innermost dialog still shown, or every window once none is.
+    ''' innermost dialog still shown, or every window once none is, and each dialog once it is hidden.
     ''' </summary>
     Public Sub Vigilar_dialogos()
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
+                               ' A dialog hidden while a dialog of its own left it disabled is enabled for its next ShowDialog.
+                               For Each f As Form In m_oDialogos.Where(Function(x) Not (x.Modal AndAlso x.Visible) AndAlso Not x.IsDisposed)
+                                   f.Enabled = True
+                               Next
                                m_oDialogos.RemoveAll(Function(f) Not (f.Modal AndAlso f.Visible))
                                m_oDialogos.AddRange(Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible AndAlso Not m_oDialogos.Contains(f)).ToList())
                                If m_oDialogos.Count > 0 Then
@@ -42,6 +46,12 @@ Module resolucion
                                        f.Enabled = True
                                    Next
                                End If
+                               ' Mono draws no Opacity without a compositor: a window faded out to 0 is hidden instead, at
+                               ' full opacity for its next Show.
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.Opacity = 0).ToList()
+                                   f.Hide()
+                                   f.Opacity = 1
+                               Next
                            End Sub
         t.Start()
     End Sub
