@@ -219,4 +219,25 @@ Public Class Arranque
         Assert.Contains("Los passwords no coinciden", String.Join("|", msg))
         Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM camareros WHERE usuario = 'rosa'")))
     End Sub
+
+    ' V9: Control de Puertas' Cerrar fades it out and shows the main window (loaded by the start): the
+    ' dialogs' watch takes the faded window off the screen; shown again from the menu, it is drawn in full.
+    <Fact>
+    Public Sub V9_CerrarControlDePuertasLaQuitaDeLaPantalla()
+        Dim f As form1 = F1()
+        Arrancar()
+        Dim v As ventcontrol = Formularios.ventcontrol
+        f.VerEstadoDePuertasToolStripMenuItem.PerformClick()
+        v.Button4.PerformClick()
+        Dim dFin As Date = Now.AddSeconds(5)
+        While v.Visible AndAlso Now < dFin
+            Application.DoEvents()
+        End While
+        Assert.False(v.Visible, "Control de Puertas still shown")
+        Assert.True(f.Visible AndAlso f.Enabled)
+        f.VerEstadoDePuertasToolStripMenuItem.PerformClick()
+        Assert.True(v.Visible)
+        Assert.Equal(1.0, v.Opacity)
+        v.Hide()
+    End Sub
 End Class

@@ -155,8 +155,7 @@ Public Class Asistencia
         Dim vistos As String = ""
         Responder(Sub() F1().EmpleadosEnIncidenciaActualementeToolStripMenuItem.PerformClick(),
                   Sub(dlg)
-                      ' No window manager under Xvfb: the window is activated as a desktop would.
-                      Pulsar(dlg, "OnActivated")
+                      ' As shown: no window manager under Xvfb, so no activation.
                       vistos = String.Join("|", Formularios.empleinci.ListBox1.Items.Cast(Of Object))
                   End Sub)
         Assert.Equal("Ana Ruiz" & vbTab & "Medico", vistos)
