@@ -412,8 +412,9 @@ Partial Public Class Tarjetas_KRD13M
         sPath = My.Application.Info.DirectoryPath
 
         iCountLang = 0
-        ' A root path such as "C:\" already ends in a backslash.
-        If Len(sPath) > 3 Then sPath = sPath & "\"
+        ' A root path such as "C:\" already ends in a backslash. The system's separator: the flag is
+        ' opened as a Bitmap, which takes no backslash path under Mono.
+        If Len(sPath) > 3 Then sPath = sPath & IO.Path.DirectorySeparatorChar
 
         ' This loop runs once, with iIdi = 1.
         For iIdi = 1 To 1 Step -1

@@ -5,7 +5,8 @@
 ' cards, keys, fingers and UART frames by typing commands on the console, or by sending the same
 ' lines as UDP datagrams to port 5599 (each answered "ok" or with the error).
 ' Links: UDP 5500 (BioNet), UDP 6001 (BioKSP), TCP 1001 (BioNet over TCP, TCPClient). Messages are
-' text, fields split by tabs, as KNet's stand-in sends them (stubs/KNet/BioNet.vb). A terminal is
+' text, fields split by tabs, as KNet's stand-in sends them (stubs/KNet/BioNet.vb); what a TCPClient
+' link sends goes to the KRD13M card module (ModuloKRD13M.vb). A terminal is
 ' numbered by the program's port: a link from local port 5501 is terminal 1, 5507 terminal 7; TCP
 ' links count from 101. Before the program sends anything, terminal N answers to port 5500+N.
 Module AccessTerminal
@@ -19,6 +20,7 @@ Module AccessTerminal
         "  finger N <name|@file>  a finger on the terminal's fingerprint module (answers its last UART request, FIM16 on UART 1 by default)" & vbLf &
         "  uart N <uart> <ins> <data>   a frame from a UART device (RFID tag ...): uart 1 1 >> E2003412B802011726105C2A" & vbLf &
         "  data N <hex>           raw data to a TCPClient link" & vbLf &
+        "  krd <uid> | krd off    a card put on the KRD13M card module (TCPClient links) or taken off: krd 11223344" & vbLf &
         "  send N <Event> [args]  any other event: send 1 OnDigitalInput 1, send 1 AnsInputFP FIM16 <data>" & vbLf &
         "  usb <name|@file>       a finger on the USB fingerprint reader;  connect <port>: join a BioKSP TCP server" & vbLf &
         "  list, help"
@@ -97,6 +99,7 @@ Module AccessTerminal
             Case "send"
                 Dim a() As String = s(2).Split(" "c)
                 Evento(Terminal(CInt(s(1))), a(0), a.Skip(1).ToArray)
+            Case "krd" : ModuloKRD13M.Ejecutar(s(1))
             Case "usb"
                 IO.File.WriteAllText(FicheroUSB, Plantilla(s(1)))
                 Console.WriteLine("[USB] finger on the reader: " & s(1))
@@ -223,6 +226,7 @@ Module AccessTerminal
             s = {sNombre}.Concat(s.Skip(3)).ToArray
         End If
         Dim sT As String = "[T" & oT.Numero & If(iExtra = 2, " " & oT.App & "." & oT.Nodo, "") & "] "
+        If sNombre = "SendData" AndAlso oT.Tipo = "TCPClient" Then ModuloKRD13M.Recibir(oT, s(1)) : Return
         Select Case sNombre
             Case "OpenPort" : Console.WriteLine(sT & "link open (" & oT.Tipo & ")")
             Case "SetUpBiomax2", "SetUpKBio2", "SetUpGeneric"

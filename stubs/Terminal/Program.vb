@@ -6,7 +6,7 @@ Module Program
     Public Address As String = "127.0.0.1"
 
     ''' <summary>The roles the device plays. To add one, write its module with a Run sub and list it here.</summary>
-    Public Roles As Action() = {AddressOf SearchDevice.Run, AddressOf AccessTerminal.Run, AddressOf SyrisTerminal.Run}
+    Public Roles As Action() = {AddressOf SearchDevice.Run, AddressOf AccessTerminal.Run, AddressOf SyrisTerminal.Run, AddressOf ModuloKRD13M.Run}
 
     Sub Main(ByVal args() As String)
         If args.Length > 0 Then Address = args(0)
