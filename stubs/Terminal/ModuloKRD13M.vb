@@ -9,8 +9,8 @@
 ' keeps its 256 blocks of 16 bytes in memory while the stand-in runs: a new card has its data
 ' blocks at zero and the transport key FFFFFFFFFFFF in its sector trailers, as has every key
 ' position of the module. Once started, the module reports the card in its field (AnsGetUID, 90)
-' every half second until the card is selected; a halted card is reported again only when it is
-' put on anew or woken up.
+' as it is put on and every half second until it is selected; a halted card is reported again only
+' when it is put on anew or woken up.
 Module ModuloKRD13M
     Private Class Tarjeta
         Public Uid() As Byte
@@ -52,6 +52,7 @@ Module ModuloKRD13M
             m_oTarjeta = m_oTarjetas(sArg)
             m_sEstado = "idle"
             Console.WriteLine("[KRD13M] card " & sArg & " on the module")
+            Reportar()
         End SyncLock
     End Sub
 
@@ -95,13 +96,17 @@ Module ModuloKRD13M
         Do
             Thread.Sleep(500)
             SyncLock m_oTarjetas
-                If m_bArrancado AndAlso m_oTarjeta IsNot Nothing AndAlso m_sEstado = "idle" AndAlso m_oEnlace IsNot Nothing Then
-                    ' AnsGetUID: A0h + UID length, ATQA (its UID size bits), UID.
-                    Dim u() As Byte = m_oTarjeta.Uid
-                    Responder(&H90, New Byte() {CByte(&HA0 + u.Length), 0, CByte(4 Or ((u.Length \ 3 - 1) << 6))}.Concat(u).ToArray)
-                End If
+                Reportar()
             End SyncLock
         Loop
+    End Sub
+
+    ''' <summary>AnsGetUID for a card waiting in the field: A0h + UID length, ATQA (its UID size bits), UID.</summary>
+    Private Sub Reportar()
+        If m_bArrancado AndAlso m_oTarjeta IsNot Nothing AndAlso m_sEstado = "idle" AndAlso m_oEnlace IsNot Nothing Then
+            Dim u() As Byte = m_oTarjeta.Uid
+            Responder(&H90, New Byte() {CByte(&HA0 + u.Length), 0, CByte(4 Or ((u.Length \ 3 - 1) << 6))}.Concat(u).ToArray)
+        End If
     End Sub
 
     ''' <summary>What a TCPClient link sends: the bytes as characters; frames may come split or joined.</summary>
