@@ -269,30 +269,6 @@ Public Class Catalogo
     End Sub
 
     <Fact>
-    Public Sub V24_SaldoLeidoDeLaTarjetaYRecarga()
-        Dim leido As String = "", nuevo As String = ""
-        Responder(Sub() F1.ModuloTarjetasKRD13MToolStripMenuItem.PerformClick(),
-                  Sub(d)
-                      If Not TypeOf d Is Tarjetas_KRD13M Then Exit Sub
-                      Dim t = DirectCast(d, Tarjetas_KRD13M)
-                      Pulsar(t.Button8)
-                      ' The reader's answer to the balance block read, low byte first: 0x2710 = 10000.
-                      t.saldo = "10270000"
-                      Dim fin As Date = Now.AddSeconds(5)
-                      While t.s_a.Text <> "10000" And Now < fin
-                          Application.DoEvents()
-                      End While
-                      leido = t.consul_saldo.Text
-                      t.s_r.Text = "500"
-                      Pulsar(t.Button14)
-                      nuevo = t.n_s.Text
-                      Pulsar(t.cmdStop)
-                  End Sub)
-        Assert.Equal("10000", leido)
-        Assert.Equal("10500", nuevo)
-    End Sub
-
-    <Fact>
     Public Sub V24_ListadoDeRecargas()
         F1.añadir_recarga_kerd13m("Recarga", "10000", "500", "10500", "TARJ-V24")
         Dim filas As Integer = 0

@@ -1,34 +1,12 @@
 ' V24: the KRD13M card module (Tarjetas_KRD13M) on its TCP link (KNet's TCPClient) to the stand-in
-' terminal (stubs/Terminal, TCP 1001). The test plays the reader behind it: it reads the frames the
-' program sends (SendData lines on the terminal's console) and answers each on the control port
-' ("data N <hex>"), as a KRD13M does: the command's opcode + 80h, a card's UID when one is waited for.
+' terminal (stubs/Terminal, TCP 1001), which plays the module (ModuloKRD13M.vb) and keeps the card's
+' blocks. The test puts the card on it as a person does at its console ("krd <uid>", here on its
+' control port), once the form waits for a card, and presses Stop once the card is halted.
 Public Class Tarjetas
     Inherits Prueba
 
     Private m_oTerminal As Process
     Private ReadOnly m_oLineas As New List(Of String)
-    ' The balance on the card (block 4 of sector 1) and the frames the program wrote on it.
-    Private ReadOnly m_iSaldo As Integer = 1000
-    Private ReadOnly m_oEscritos As New List(Of String)
-
-    ''' <summary>A reply frame: STX, opcode, argument count, arguments, checksum (sum mod 256), ETX, as hex.</summary>
-    Private Shared Function Trama(ByVal ParamArray b() As Byte) As String
-        Dim s As String = String.Join("", b.Select(Function(x) x.ToString("X2")))
-        Return "02" & s & (b.Sum(Function(x) CInt(x)) Mod 256).ToString("X2") & "03"
-    End Function
-
-    ''' <summary>The terminal's console text of a frame (control bytes as <XX>) back to hex.</summary>
-    Private Shared Function Bytes(ByVal s As String) As String
-        Dim sb As New Text.StringBuilder, i As Integer = 0
-        Do While i < s.Length
-            If s(i) = "<"c AndAlso i + 3 < s.Length AndAlso s(i + 3) = ">"c Then
-                sb.Append(s.Substring(i + 1, 2)) : i += 4
-            Else
-                sb.Append(AscW(s(i)).ToString("X2")) : i += 1
-            End If
-        Loop
-        Return sb.ToString
-    End Function
 
     ''' <summary>A click as the user makes it: the tab pages that hold the button brought to the front first.</summary>
     Private Shared Sub Pulsar(ByVal b As Button)
@@ -40,48 +18,67 @@ Public Class Tarjetas
         b.PerformClick()
     End Sub
 
-    Private Sub Datos(ByVal iT As Integer, ByVal sHex As String)
-        Using u As New Net.Sockets.UdpClient
-            Dim b() As Byte = Text.Encoding.UTF8.GetBytes("data " & iT & " " & sHex)
-            u.Send(b, b.Length, "127.0.0.1", 5599)
-        End Using
+    ''' <summary>The lines of the stand-in's console that hold s.</summary>
+    Private Function Vistas(ByVal s As String) As Integer
+        SyncLock m_oLineas
+            Return m_oLineas.Where(Function(x) x.Contains(s)).Count
+        End SyncLock
+    End Function
+
+    ''' <summary>Iniciar; once the module has read its configuration (the form then waits for a card),
+    ''' the console lines (a card put on, taken off); Stop once the module has halted a card.</summary>
+    Private Sub Pasar(ByVal k As Tarjetas_KRD13M, ByVal ParamArray sLineas() As String)
+        Dim iCfg As Integer = Vistas("KRD13M <- 3A"), iHalt As Integer = Vistas("KRD13M <- 12")
+        Dim oMano As New Thread(Sub()
+                                    Dim fin As Date = Now.AddSeconds(20)
+                                    Do While Vistas("KRD13M <- 3A") = iCfg AndAlso Now < fin
+                                        Thread.Sleep(50)
+                                    Loop
+                                    Thread.Sleep(500)
+                                    For Each sLinea As String In sLineas
+                                        Using u As New Net.Sockets.UdpClient
+                                            Dim b() As Byte = Text.Encoding.UTF8.GetBytes(sLinea)
+                                            u.Send(b, b.Length, "127.0.0.1", 5599)
+                                        End Using
+                                    Next
+                                    Do While Vistas("KRD13M <- 12") = iHalt AndAlso Now < fin
+                                        Thread.Sleep(50)
+                                    Loop
+                                    Thread.Sleep(500)
+                                    k.BeginInvoke(New Action(Sub() k.cmdStop.PerformClick()))
+                                End Sub) With {.IsBackground = True}
+        oMano.Start()
+        Pulsar(k.cmdStart)
+        oMano.Join()
     End Sub
 
-    ''' <summary>The reader: answers every frame of terminal link iT; after a card's Halt it presses Stop on k.</summary>
-    Private Sub Lector(ByVal k As Tarjetas_KRD13M, ByVal iT As Integer)
-        Dim iVisto As Integer = 0
-        Do
-            Dim sLinea As String = Nothing
-            SyncLock m_oLineas
-                If iVisto < m_oLineas.Count Then sLinea = m_oLineas(iVisto) : iVisto += 1
-            End SyncLock
-            If sLinea Is Nothing Then Thread.Sleep(20) : Continue Do
-            Dim p As Integer = sLinea.IndexOf("SendData <02>")
-            If Not sLinea.StartsWith("[T" & iT & "]") OrElse p < 0 Then Continue Do
-            Dim sTrama As String = Bytes(sLinea.Substring(p + 9))
-            Dim iOp As Integer = Convert.ToInt32(sTrama.Substring(2, 2), 16)
-            Select Case iOp
-                Case &H3A : Datos(iT, Trama(&HBA, 2, 7, 0))
-                    Thread.Sleep(500)
-                    Datos(iT, Trama(&H90, 7, &HA4, 0, 4, &H11, &H22, &H33, &H44))  ' a card on the reader
-                Case &H11 : Datos(iT, Trama(&H91, 1, 1))
-                Case &H22
-                    Dim b As New List(Of Byte) From {&HA2, 16}
-                    b.AddRange(BitConverter.GetBytes(m_iSaldo)) : b.AddRange(BitConverter.GetBytes(Not m_iSaldo)) : b.AddRange(BitConverter.GetBytes(m_iSaldo)) : b.AddRange(New Byte() {6, &HF9, 6, &HF9})
-                    Datos(iT, Trama(b.ToArray))
-                Case &H23
-                    SyncLock m_oEscritos
-                        m_oEscritos.Add(sTrama)
-                    End SyncLock
-                    Datos(iT, Trama(&HA3, 1, 0))
-                Case &H12
-                    Datos(iT, Trama(&H92, 1, 0))
-                    Thread.Sleep(300)
-                    k.BeginInvoke(New Action(Sub() k.cmdStop.PerformClick()))
-                Case &H21, &H26 : Datos(iT, Trama(CByte(iOp + &H80), 1, 0))
-                Case Else : Datos(iT, Trama(CByte(iOp + &H80), 0))
-            End Select
-        Loop
+    ''' <summary>The stand-in terminal started, the module's window opened from the menu with its TCP
+    ''' link to 127.0.0.1; hacer runs on it, then Salir.</summary>
+    Private Sub Modulo(ByVal hacer As Action(Of Tarjetas_KRD13M))
+        Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Programa).Assembly.Location)
+        Dim oInicio As New ProcessStartInfo("mono", "Terminal.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
+        oInicio.EnvironmentVariables("LANG") = "C.UTF-8"
+        m_oTerminal = Process.Start(oInicio)
+        AddHandler m_oTerminal.OutputDataReceived, Sub(s, e)
+                                                       SyncLock m_oLineas
+                                                           m_oLineas.Add(e.Data & "")
+                                                       End SyncLock
+                                                   End Sub
+        m_oTerminal.BeginOutputReadLine()
+        Thread.Sleep(1500)
+        Try
+            Responder(Sub() F1().ModuloTarjetasKRD13MToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                          Dim k = TryCast(d, Tarjetas_KRD13M)
+                                                                                          If k Is Nothing Then Exit Sub
+                                                                                          k.txtTCPAddr.Text = "127.0.0.1"
+                                                                                          Pulsar(k.cmdOpenTCP)
+                                                                                          Pulsar(k.clear)
+                                                                                          hacer(k)
+                                                                                          Pulsar(k.Salir)
+                                                                                      End Sub)
+        Finally
+            If Not m_oTerminal.HasExited Then m_oTerminal.Kill()
+        End Try
     End Sub
 
     ' V5 with the SDK's .NET face (Sistema_Huellas_nuevo "1"): a finger enrolled from the member's
@@ -105,50 +102,34 @@ Public Class Tarjetas
         End Try
     End Sub
 
-    ' Consultar then Iniciar reads the card's balance; Recargar with 500 then Iniciar writes the new
-    ' balance on the card (value, its complement, value) and records the recharge for the list.
+    ' A new card reads 0; Establecer 50 encodes it, read back 50; Recargar 10 writes 60 on the card and
+    ' records the recharge; each read is the module's answer from the card's blocks.
     <Fact>
-    Public Sub V24_ConsultaYRecargaDeSaldoEnElLector()
+    Public Sub V24_SaldoEstablecidoYRecargadoEnLaTarjeta()
         Sql("DELETE FROM Recargas_KRD13M")
-        Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Programa).Assembly.Location)
-        ' The frames' bytes as they are printed: UTF-8 both ways.
-        Dim oInicio As New ProcessStartInfo("mono", "Terminal.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
-        oInicio.EnvironmentVariables("LANG") = "C.UTF-8"
-        m_oTerminal = Process.Start(oInicio)
-        AddHandler m_oTerminal.OutputDataReceived, Sub(s, e)
-                                                       SyncLock m_oLineas
-                                                           m_oLineas.Add(e.Data & "")
-                                                       End SyncLock
-                                                   End Sub
-        m_oTerminal.BeginOutputReadLine()
-        Thread.Sleep(1500)
-        Dim sLeido As String = ""
-        Try
-            Responder(Sub() F1().ModuloTarjetasKRD13MToolStripMenuItem.PerformClick(), Sub(d)
-                                                                                          Dim k = TryCast(d, Tarjetas_KRD13M)
-                                                                                          If k Is Nothing Then Exit Sub
-                                                                                          k.txtTCPAddr.Text = "127.0.0.1"
-                                                                                          Pulsar(k.cmdOpenTCP)
-                                                                                          Dim iT As Integer
-                                                                                          Thread.Sleep(500)
-                                                                                          SyncLock m_oLineas
-                                                                                              iT = CInt(m_oLineas.Last(Function(x) x.EndsWith("] TCP link")).Split("]"c)(0).Substring(2))
-                                                                                          End SyncLock
-                                                                                          Dim oLector As New Thread(Sub() Lector(k, iT)) With {.IsBackground = True}
-                                                                                          oLector.Start()
-                                                                                          Pulsar(k.Button8)
-                                                                                          Pulsar(k.cmdStart)
-                                                                                          sLeido = k.s_a.Text
-                                                                                          k.s_r.Text = "500"
-                                                                                          Pulsar(k.Button14)
-                                                                                          Pulsar(k.cmdStart)
-                                                                                          Pulsar(k.Salir)
-                                                                                      End Sub)
-        Finally
-            If Not m_oTerminal.HasExited Then m_oTerminal.Kill()
-        End Try
-        Assert.Equal("1000", sLeido)
-        Assert.Contains("022311" & "05" & "DC05000023FAFFFFDC05000006F906F9", String.Join(",", m_oEscritos))
-        Assert.Equal("1500", CStr(Valor("SELECT saldo_nuevo FROM Recargas_KRD13M WHERE tipo_movimiento = 'Recarga' AND saldo_anterior = '1000'")))
+        Dim leidos As New List(Of String)
+        Modulo(Sub(k)
+                   Pulsar(k.Button8) : Pasar(k, "krd 11223344") : leidos.Add(k.s_a.Text)
+                   k.txtsalval.Text = "50" : Pulsar(k.Button13) : Pasar(k, "krd 11223344")
+                   Pulsar(k.Button8) : Pasar(k, "krd 11223344") : leidos.Add(k.s_a.Text)
+                   k.s_r.Text = "10" : Pulsar(k.Button14) : Pasar(k, "krd 11223344")
+                   Pulsar(k.Button8) : Pasar(k, "krd 11223344") : leidos.Add(k.s_a.Text)
+               End Sub)
+        Assert.Equal({"0", "50", "60"}, leidos)
+        Assert.Equal("60", CStr(Valor("SELECT saldo_nuevo FROM Recargas_KRD13M WHERE tipo_movimiento = 'Recarga' AND saldo_anterior = '50'")))
+    End Sub
+
+    ' A card swept past the module: reported, gone when the form selects it (Select answers 0); the
+    ' form logs its "no card" message (GetMis(245)) and reads nothing.
+    <Fact>
+    Public Sub V24_TarjetaRetiradaAntesDeLeerla()
+        Dim lineas As New List(Of String), sSinTarjeta As String = Nothing
+        Modulo(Sub(k)
+                   Pulsar(k.Button8) : Pasar(k, "krd 11223344", "krd off")
+                   lineas.AddRange(k.listInfo.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+                   sSinTarjeta = k.GetMis(245)
+               End Sub)
+        Assert.Equal(sSinTarjeta, lineas(lineas.IndexOf(">>> AnsSelect: 0x00") + 1))
+        Assert.DoesNotContain(lineas, Function(x) x.StartsWith("--- ReadBlock"))
     End Sub
 End Class
