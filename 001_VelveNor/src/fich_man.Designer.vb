@@ -40,7 +40,7 @@ Partial Class fich_man
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(12, 8)
+        Me.Label1.Location = New System.Drawing.Point(12, 12)
         Me.Label1.Size = New System.Drawing.Size(380, 22)
         Me.Label1.Name = "Label1"
         Me.Label1.AutoSize = True
@@ -48,8 +48,8 @@ Partial Class fich_man
         '
         'usuarioslistados
         '
-        Me.usuarioslistados.Location = New System.Drawing.Point(12, 36)
-        Me.usuarioslistados.Size = New System.Drawing.Size(200, 22)
+        Me.usuarioslistados.Location = New System.Drawing.Point(12, 32)
+        Me.usuarioslistados.Size = New System.Drawing.Size(306, 22)
         Me.usuarioslistados.Name = "usuarioslistados"
         Me.usuarioslistados.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
@@ -63,23 +63,23 @@ Partial Class fich_man
         '
         'fechalistados3
         '
-        Me.fechalistados3.Location = New System.Drawing.Point(12, 92)
-        Me.fechalistados3.Size = New System.Drawing.Size(200, 22)
+        Me.fechalistados3.Location = New System.Drawing.Point(12, 84)
+        Me.fechalistados3.Size = New System.Drawing.Size(150, 22)
         Me.fechalistados3.Name = "fechalistados3"
         Me.fechalistados3.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.fechalistados3.CustomFormat = "yyyy-MM-dd"
         '
         'hora
         '
-        Me.hora.Location = New System.Drawing.Point(12, 120)
-        Me.hora.Size = New System.Drawing.Size(200, 22)
+        Me.hora.Location = New System.Drawing.Point(168, 84)
+        Me.hora.Size = New System.Drawing.Size(150, 22)
         Me.hora.Name = "hora"
         Me.hora.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.hora.CustomFormat = "yyyy-MM-dd"
         '
         'Label3
         '
-        Me.Label3.Location = New System.Drawing.Point(12, 148)
+        Me.Label3.Location = New System.Drawing.Point(12, 116)
         Me.Label3.Size = New System.Drawing.Size(380, 22)
         Me.Label3.Name = "Label3"
         Me.Label3.AutoSize = True
@@ -87,50 +87,50 @@ Partial Class fich_man
         '
         'linci
         '
-        Me.linci.Location = New System.Drawing.Point(12, 176)
-        Me.linci.Size = New System.Drawing.Size(200, 22)
+        Me.linci.Location = New System.Drawing.Point(12, 136)
+        Me.linci.Size = New System.Drawing.Size(150, 22)
         Me.linci.Name = "linci"
         Me.linci.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
         'linci2
         '
-        Me.linci2.Location = New System.Drawing.Point(12, 204)
-        Me.linci2.Size = New System.Drawing.Size(200, 22)
+        Me.linci2.Location = New System.Drawing.Point(168, 136)
+        Me.linci2.Size = New System.Drawing.Size(150, 22)
         Me.linci2.Name = "linci2"
         Me.linci2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(12, 232)
-        Me.Button1.Size = New System.Drawing.Size(200, 22)
+        Me.Button1.Location = New System.Drawing.Point(12, 170)
+        Me.Button1.Size = New System.Drawing.Size(150, 26)
         Me.Button1.Name = "Button1"
         Me.Button1.Text = "Fichar Entrada"
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(12, 260)
-        Me.Button2.Size = New System.Drawing.Size(200, 22)
+        Me.Button2.Location = New System.Drawing.Point(168, 170)
+        Me.Button2.Size = New System.Drawing.Size(150, 26)
         Me.Button2.Name = "Button2"
         Me.Button2.Text = "Fichar Salida"
         '
         'Button3
         '
-        Me.Button3.Location = New System.Drawing.Point(12, 288)
-        Me.Button3.Size = New System.Drawing.Size(200, 22)
+        Me.Button3.Location = New System.Drawing.Point(12, 202)
+        Me.Button3.Size = New System.Drawing.Size(150, 26)
         Me.Button3.Name = "Button3"
         Me.Button3.Text = "Iniciar Incidencia"
         '
         'Button4
         '
-        Me.Button4.Location = New System.Drawing.Point(12, 316)
-        Me.Button4.Size = New System.Drawing.Size(200, 22)
+        Me.Button4.Location = New System.Drawing.Point(168, 202)
+        Me.Button4.Size = New System.Drawing.Size(150, 26)
         Me.Button4.Name = "Button4"
         Me.Button4.Text = "Finalizar Incidencia"
         '
         'DataGridView1
         '
-        Me.DataGridView1.Location = New System.Drawing.Point(12, 344)
-        Me.DataGridView1.Size = New System.Drawing.Size(380, 150)
+        Me.DataGridView1.Location = New System.Drawing.Point(336, 12)
+        Me.DataGridView1.Size = New System.Drawing.Size(480, 150)
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
@@ -138,7 +138,7 @@ Partial Class fich_man
         '
         'Label4
         '
-        Me.Label4.Location = New System.Drawing.Point(12, 500)
+        Me.Label4.Location = New System.Drawing.Point(336, 175)
         Me.Label4.Size = New System.Drawing.Size(380, 22)
         Me.Label4.Name = "Label4"
         Me.Label4.AutoSize = True
@@ -146,23 +146,23 @@ Partial Class fich_man
         '
         'fechalistados4
         '
-        Me.fechalistados4.Location = New System.Drawing.Point(12, 528)
-        Me.fechalistados4.Size = New System.Drawing.Size(200, 22)
+        Me.fechalistados4.Location = New System.Drawing.Point(440, 172)
+        Me.fechalistados4.Size = New System.Drawing.Size(150, 22)
         Me.fechalistados4.Name = "fechalistados4"
         Me.fechalistados4.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.fechalistados4.CustomFormat = "yyyy-MM-dd"
         '
         'Button6
         '
-        Me.Button6.Location = New System.Drawing.Point(12, 556)
-        Me.Button6.Size = New System.Drawing.Size(200, 22)
+        Me.Button6.Location = New System.Drawing.Point(600, 170)
+        Me.Button6.Size = New System.Drawing.Size(150, 26)
         Me.Button6.Name = "Button6"
         Me.Button6.Text = "Buscar Incidencias"
         '
         'DGinci
         '
-        Me.DGinci.Location = New System.Drawing.Point(12, 584)
-        Me.DGinci.Size = New System.Drawing.Size(380, 150)
+        Me.DGinci.Location = New System.Drawing.Point(336, 204)
+        Me.DGinci.Size = New System.Drawing.Size(480, 150)
         Me.DGinci.Name = "DGinci"
         Me.DGinci.AllowUserToAddRows = False
         Me.DGinci.AllowUserToDeleteRows = False
@@ -170,8 +170,8 @@ Partial Class fich_man
         '
         'Button5
         '
-        Me.Button5.Location = New System.Drawing.Point(12, 740)
-        Me.Button5.Size = New System.Drawing.Size(200, 22)
+        Me.Button5.Location = New System.Drawing.Point(666, 362)
+        Me.Button5.Size = New System.Drawing.Size(150, 26)
         Me.Button5.Name = "Button5"
         Me.Button5.Text = "Cerrar"
         Me.Controls.Add(Me.Label1)
@@ -198,9 +198,10 @@ Partial Class fich_man
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(420, 700)
+        Me.ClientSize = New System.Drawing.Size(828, 400)
         Me.Name = "fich_man"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Text = "Fichajes e Incidencias Manuales"
         Me.hora.CustomFormat = "HH:mm:ss"
         Me.hora.ShowUpDown = True
