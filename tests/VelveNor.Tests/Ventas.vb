@@ -233,4 +233,29 @@ Public Class Ventas
         Assert.Equal("15", Formularios.tpv.ndto.Text)
         Formularios.tpv.cliente_Defecto()
     End Sub
+
+    ' modtick, from a double click on the tickets listing: its header shows the ticket's total and seller.
+    <Fact>
+    Public Sub V19_ElListadoAbreElTicketConSuCabecera()
+        Tienda()
+        Sql("DELETE FROM camareros")
+        Sql("INSERT INTO camareros (id, usuario, password, nombre) VALUES (4, 'marta', '1', 'Marta')")
+        Sql("INSERT INTO tickets (n_ticket, local, tpv, vendedor, f_pago, fecha, hora, importe_entregado_fp1, importe_total, tipo, anulado) VALUES ('9', '1', '1', '4', 'Contado', CURDATE(), '10:00:00', 3.75, 3.75, 'Venta', 0)")
+        Dim total As String = "", vendedor As String = ""
+        Responder(Sub() F1().ListadoDeTicketsVentasToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                       Dim l = TryCast(d, listtick)
+                                                                                       If l Is Nothing Then Exit Sub
+                                                                                       l.fechalistados1.Text = Format(Now, "yyyy/MM/dd")
+                                                                                       l.fechalistados2.Text = Format(Now, "yyyy/MM/dd")
+                                                                                       l.Button1.PerformClick()
+                                                                                       Contestar(Of modtick)(Sub() Pulsar(l.DataGrid4, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0)),
+                                                                                           Sub(m)
+                                                                                               total = m.imp_tot.Text
+                                                                                               vendedor = m.vendedor.Text
+                                                                                           End Sub)
+                                                                                   End Sub)
+        Formularios.modtick.Dispose() ' now, not in Mono's finalizer at the end (it throws there with an owner set)
+        Assert.Equal(3.75, CDbl(total))
+        Assert.Equal("Marta", vendedor)
+    End Sub
 End Class
