@@ -23,7 +23,8 @@ for r in $runs; do
   lang=C.UTF-8; opts=; [ $t = VelveNor ] && lang=es_ES.UTF-8 opts="-appdomains denied -class VelveNor.Tests.$c"
   # ... and on a fresh BS_PRO2, with the folders the program keeps its files in (as the README makes).
   [ $t = VelveNor ] && { mariadb -e "DROP DATABASE IF EXISTS BS_PRO2" && mariadb < 001_VelveNor/sql/BS_PRO2.sql
-    mkdir -p tests/VelveNor.Tests/bin/Debug/net48/c:/infobspr2/configuracion tests/VelveNor.Tests/bin/Debug/net48/c:/infobspr2/tarjetas; }
+    mkdir -p tests/VelveNor.Tests/bin/Debug/net48/c:/infobspr2/configuracion tests/VelveNor.Tests/bin/Debug/net48/c:/infobspr2/tarjetas
+    ln -sfn infobspr2 tests/VelveNor.Tests/bin/Debug/net48/c:/infoBSPR2 && ln -sfn c: tests/VelveNor.Tests/bin/Debug/net48/C:; }
   # Mono may crash while unloading WinForms objects after the last test: the results file, not the
   # runner's exit code, tells how the tests went.
   (cd tests/$t.Tests/bin/Debug/net48 && LANG=$lang timeout 1800 xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \

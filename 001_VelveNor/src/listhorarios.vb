@@ -34,6 +34,7 @@ Public Class listhorarios
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If snhorario.SelectedIndex <= 0 Then MsgBox("Escoja Horario") : Exit Sub
+        Nhorario.horas_vacias_a_cero(Me)
         form1.updatehorario(CInt(Split(snhorario.Text, " ")(0)))
         form1.insertar_notificacion("Modificado horario " & snhorario.Text, "0")
     End Sub

@@ -276,4 +276,27 @@ Public Class Calendarios
                                                                                         End Sub)
         Assert.Equal(1, filas)
     End Sub
+
+    ' Una instalacion nueva trae el calendario "General" (2016): se abre, se pinta un dia y se guarda,
+    ' se guarda como nuevo con el nombre y el año que propone, y se migra sobre la copia.
+    <Fact>
+    Public Sub V12_CalendarioInicialSeAbreCopiaYMigra()
+        Dim vistos As List(Of String) = Nothing
+        Editor(Sub(c)
+                   Elegir(c, "General")
+                   Pulsar(c.op_3)
+                   Pulsar(c.datagrid1, "OnCellClick", New DataGridViewCellEventArgs(15, 0))
+                   Responder(Sub() c.Button11.PerformClick())
+                   Elegir(c, "General")
+                   Responder(Sub() c.Button13.PerformClick(), Sub(g) Responder(Sub() Formularios.Guardar_como_Nuevo_Calendario.Button1.PerformClick()))
+                   Responder(Sub() c.Button19.PerformClick(), Sub(m)
+                                                                   Formularios.migracion_Calendario.calendario.SelectedItem = "General"
+                                                                   Formularios.migracion_Calendario.calendario2.SelectedItem = "General_Nuevo"
+                                                                   vistos = Responder(Sub() Formularios.migracion_Calendario.Button1.PerformClick(), Sub(d) d.DialogResult = DialogResult.Yes)
+                                                               End Sub)
+               End Sub)
+        Assert.Equal(CLng(12), CLng(Valor("SELECT COUNT(*) FROM calendario WHERE codigo_calendario = @p0 AND ANO = '2016'", Codigo("General_Nuevo"))))
+        Assert.Equal("H3", Valor("SELECT LN___2 FROM calendario WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("General_Nuevo")))
+        Assert.Contains(vistos, Function(s) s.Contains("Migración finalizada"))
+    End Sub
 End Class

@@ -506,4 +506,16 @@ Public Class ReservasYKiosko
         Assert.Equal("5678", Valor("SELECT password FROM usuarios WHERE id = @p0", id))
         d.Hide()
     End Sub
+
+    ' A new install: the start puts My.Settings.maximas_sanciones in Opciones (form1.7.vb) and
+    ' Comprobar Disponibilidad compares the member's sanctions with it.
+    <Fact>
+    Public Sub V17_MaquinaSeReservaConLosAjustesDeUnaInstalacionNueva()
+        F1()
+        Formularios.opciones.max_sanciones.Text = VelveNor.My.MySettings.Default.maximas_sanciones
+        Dim tipo As String = Maquina("Cinta", "1")
+        Dim id As String = Socio("Nieves")
+        ReservarMaquina(tipo, "Nieves", "2330", "1")
+        Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM reservas_maquinas WHERE cod_cliente = @p0", id)))
+    End Sub
 End Class

@@ -417,4 +417,56 @@ Public Class Terminales
             NSDK.NSDK_DelUser(1)
         End Try
     End Sub
+
+    ' The code spells its data folder c:\infobspr2, c:\infoBSPR2 and C:\infoBSPR2: in file mode a card
+    ' read is written under C:\infoBSPR2\tarjetas (Escribir_Archivo_tag_normal) and Timer31 reads that
+    ' folder (direc_tarj left empty, as on a new install) back as a read of its terminal.
+    <Fact>
+    Public Sub V28_TarjetaEnModoArchivoPasaPorLaCarpetaDeTarjetas()
+        Formularios.Configuracion.direc_tarj.Text = ""
+        VelveNor.My.MySettings.Default.Modo_Archivo_RFID_normal = "1"
+        f.Timer31.Enabled = True
+        Try
+            Presentar("card 1 $1234567890")
+            Dim s As String = Esperar(Function(x) x.Contains("RELAY"))
+            Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+            Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+        Finally
+            f.Timer31.Enabled = False
+            VelveNor.My.MySettings.Default.Modo_Archivo_RFID_normal = ""
+        End Try
+    End Sub
+
+    ' Nuevo Horario with the second shift left empty: a card of a member on that schedule at door 1 opens.
+    <Fact>
+    Public Sub V8_HorarioDeUnSoloTurnoDejaPasarLaTarjeta()
+        f.MenuStrip1.Enabled = True
+        f.HorariosToolStripMenuItem1.Enabled = True
+        Responder(Sub() f.NuevoHorarioToolStripMenuItem1.PerformClick(),
+                  Sub(d)
+                      Dim n As Nhorario = d
+                      n.ali.Text = "Un turno"
+                      For i As Integer = 0 To 6
+                          n.Controls.Find("hentr1_" & i, True)(0).Text = "00:00"
+                          n.Controls.Find("hsal1_" & i, True)(0).Text = "23:59"
+                          CType(n.Controls.Find("labo_" & i, True)(0), CheckBox).Checked = True
+                      Next
+                      n.Button1.PerformClick()
+                  End Sub)
+        Sql("UPDATE usuarios SET hz1 = (SELECT id FROM horarios WHERE alias = 'Un turno')")
+        Assert.Equal("2", CStr(Valor("SELECT hz1 FROM usuarios")))
+        Dim s As String = Tarjeta(1, "$1234567890")
+        Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+        Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+    End Sub
+
+    ' Tipo de Terminales (Configuracion de terminales): Guardar with the boxes as they open stores type 0.
+    <Fact>
+    Public Sub V7_TipoDeTerminalesSinCambiosGuardaElTipoCero()
+        Responder(Sub() Pulsar(Formularios.confiterminal.Button1),
+                  Sub(d)
+                      If TypeOf d Is tipo_term Then CType(d, tipo_term).Button1.PerformClick()
+                  End Sub)
+        Assert.Equal("0|0|0", CStr(Valor("SELECT GROUP_CONCAT(valor ORDER BY id SEPARATOR '|') FROM configuracion WHERE id IN (28, 30, 89)")))
+    End Sub
 End Class

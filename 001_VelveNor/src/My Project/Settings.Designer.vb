@@ -1567,7 +1567,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")> _
         Public Property maximas_sanciones() As String
             Get
                 Return CType(Me("maximas_sanciones"), String)
