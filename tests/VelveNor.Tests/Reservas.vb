@@ -515,7 +515,11 @@ Public Class ReservasYKiosko
         Formularios.opciones.max_sanciones.Text = VelveNor.My.MySettings.Default.maximas_sanciones
         Dim tipo As String = Maquina("Cinta", "1")
         Dim id As String = Socio("Nieves")
-        ReservarMaquina(tipo, "Nieves", "2330", "1")
-        Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM reservas_maquinas WHERE cod_cliente = @p0", id)))
+        ReservarMaquina(tipo, "Nieves", "2358", "1")
+        Try
+            Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM reservas_maquinas WHERE cod_cliente = @p0", id)))
+        Finally
+            Sql("DELETE FROM reservas_maquinas WHERE cod_cliente = @p0", id) ' the kiosk's screen of bookings is another test's
+        End Try
     End Sub
 End Class
