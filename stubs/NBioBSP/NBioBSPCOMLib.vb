@@ -119,9 +119,16 @@ Namespace NBioBSPCOMLib
 
         Public Sub LoadDBFromFile(ByVal FileName As String)
             _ErrorCode = NO_ENCONTRADO
-            If Not IO.File.Exists(FileName) Then Return
+            ' The file is opened, not looked up with File.Exists: under Mono the program's backslash
+            ' paths (c:\infoBSPR2\bshubc.fdb) reach a file when it is opened, File.Exists says False.
+            Dim sLineas() As String
+            Try
+                sLineas = IO.File.ReadAllLines(FileName)
+            Catch ex As IO.IOException
+                Return
+            End Try
             m_oBase.Clear()
-            For Each sLinea As String In IO.File.ReadAllLines(FileName)
+            For Each sLinea As String In sLineas
                 Dim s() As String = sLinea.Split(vbTab)
                 If s.Length = 2 Then m_oBase(CInt(s(0))) = s(1)
             Next

@@ -460,13 +460,29 @@ Public Class Terminales
         Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
     End Sub
 
-    ' Tipo de Terminales (Configuracion de terminales): Guardar with the boxes as they open stores type 0.
+    ' Tipo de Terminales (Configuracion de terminales): Guardar with the boxes as they open stores type 0;
+    ' a type chosen for terminal 2 is what the window shows when it opens again in a new start.
     <Fact>
-    Public Sub V7_TipoDeTerminalesSinCambiosGuardaElTipoCero()
+    Public Sub V7_TipoDeTerminalesSinCambiosGuardaElTipoCeroYElElegidoVuelve()
         Responder(Sub() Pulsar(Formularios.confiterminal.Button1),
                   Sub(d)
                       If TypeOf d Is tipo_term Then CType(d, tipo_term).Button1.PerformClick()
                   End Sub)
         Assert.Equal("0|0|0", CStr(Valor("SELECT GROUP_CONCAT(valor ORDER BY id SEPARATOR '|') FROM configuracion WHERE id IN (28, 30, 89)")))
+        Responder(Sub() Pulsar(Formularios.confiterminal.Button1),
+                  Sub(d)
+                      If TypeOf d Is tipo_term Then CType(d, tipo_term).ComboBox2.SelectedIndex = 2 : CType(d, tipo_term).Button1.PerformClick()
+                  End Sub)
+        Formularios.tipo_term.Dispose()
+        Dim nTipo As Integer = -1
+        Try
+            Responder(Sub() Pulsar(Formularios.confiterminal.Button1),
+                      Sub(d)
+                          If TypeOf d Is tipo_term Then nTipo = CType(d, tipo_term).ComboBox2.SelectedIndex
+                      End Sub)
+            Assert.Equal(2, nTipo)
+        Finally
+            Sql("UPDATE configuracion SET valor = '0' WHERE id = 28")
+        End Try
     End Sub
 End Class
