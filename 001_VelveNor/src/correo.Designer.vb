@@ -47,233 +47,147 @@ Partial Class correo
         Me.btnEnviar = New System.Windows.Forms.Button()
         Me.Button9 = New System.Windows.Forms.Button()
         Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.Label10 = New System.Windows.Forms.Label()
         Me.Button1 = New System.Windows.Forms.Button()
         CType(Me.DataGrid1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'Label4
         '
-        Me.Label4.Location = New System.Drawing.Point(12, 8)
-        Me.Label4.Size = New System.Drawing.Size(380, 22)
+        ' Left: sender, subject, the To/CC/CCO addresses, message and attachments; right: the users'
+        ' addresses, which Enviar a todos los usuarios sends as CCO.
+        Me.Label4.Location = New System.Drawing.Point(12, 15)
+        Me.Label4.Size = New System.Drawing.Size(135, 20)
         Me.Label4.Name = "Label4"
-        Me.Label4.AutoSize = True
         Me.Label4.Text = "Se enviará desde @:"
-        '
-        'TextBox2
-        '
-        Me.TextBox2.Location = New System.Drawing.Point(12, 36)
-        Me.TextBox2.Size = New System.Drawing.Size(200, 22)
+        Me.TextBox2.Location = New System.Drawing.Point(150, 12)
+        Me.TextBox2.Size = New System.Drawing.Size(250, 22)
         Me.TextBox2.Name = "TextBox2"
-        '
-        'correo_desde
-        '
-        Me.correo_desde.Location = New System.Drawing.Point(12, 64)
-        Me.correo_desde.Size = New System.Drawing.Size(380, 22)
+        Me.correo_desde.Location = New System.Drawing.Point(410, 15)
+        Me.correo_desde.Size = New System.Drawing.Size(150, 20)
         Me.correo_desde.Name = "correo_desde"
         Me.correo_desde.AutoSize = True
-        '
-        'Label5
-        '
-        Me.Label5.Location = New System.Drawing.Point(12, 92)
-        Me.Label5.Size = New System.Drawing.Size(380, 22)
+        Me.Label5.Location = New System.Drawing.Point(12, 43)
+        Me.Label5.Size = New System.Drawing.Size(135, 20)
         Me.Label5.Name = "Label5"
-        Me.Label5.AutoSize = True
         Me.Label5.Text = "De:"
-        '
-        'TextBox1
-        '
-        Me.TextBox1.Location = New System.Drawing.Point(12, 120)
-        Me.TextBox1.Size = New System.Drawing.Size(200, 22)
+        Me.TextBox1.Location = New System.Drawing.Point(150, 40)
+        Me.TextBox1.Size = New System.Drawing.Size(250, 22)
         Me.TextBox1.Name = "TextBox1"
-        '
-        'correo_de
-        '
-        Me.correo_de.Location = New System.Drawing.Point(12, 148)
-        Me.correo_de.Size = New System.Drawing.Size(380, 22)
+        Me.correo_de.Location = New System.Drawing.Point(410, 43)
+        Me.correo_de.Size = New System.Drawing.Size(150, 20)
         Me.correo_de.Name = "correo_de"
         Me.correo_de.AutoSize = True
-        '
-        'Button2
-        '
-        Me.Button2.Location = New System.Drawing.Point(12, 176)
-        Me.Button2.Size = New System.Drawing.Size(200, 22)
+        Me.Button2.Location = New System.Drawing.Point(150, 68)
+        Me.Button2.Size = New System.Drawing.Size(120, 24)
         Me.Button2.Name = "Button2"
         Me.Button2.Text = "Definir origen"
-        '
-        'Button3
-        '
-        Me.Button3.Location = New System.Drawing.Point(12, 204)
-        Me.Button3.Size = New System.Drawing.Size(200, 22)
+        Me.Button3.Location = New System.Drawing.Point(280, 68)
+        Me.Button3.Size = New System.Drawing.Size(120, 24)
         Me.Button3.Name = "Button3"
         Me.Button3.Text = "Guardar cambios"
-        '
-        'Button8
-        '
-        Me.Button8.Location = New System.Drawing.Point(12, 232)
-        Me.Button8.Size = New System.Drawing.Size(200, 22)
+        Me.Button8.Location = New System.Drawing.Point(410, 68)
+        Me.Button8.Size = New System.Drawing.Size(150, 24)
         Me.Button8.Name = "Button8"
         Me.Button8.Text = "Configuración"
-        '
-        'Label1
-        '
-        Me.Label1.Location = New System.Drawing.Point(12, 260)
-        Me.Label1.Size = New System.Drawing.Size(380, 22)
+        Me.Label1.Location = New System.Drawing.Point(12, 111)
+        Me.Label1.Size = New System.Drawing.Size(135, 20)
         Me.Label1.Name = "Label1"
-        Me.Label1.AutoSize = True
         Me.Label1.Text = "Asunto:"
-        '
-        'asunto
-        '
-        Me.asunto.Location = New System.Drawing.Point(12, 288)
-        Me.asunto.Size = New System.Drawing.Size(200, 22)
+        Me.asunto.Location = New System.Drawing.Point(150, 108)
+        Me.asunto.Size = New System.Drawing.Size(410, 22)
         Me.asunto.Name = "asunto"
-        '
-        'Label2
-        '
-        Me.Label2.Location = New System.Drawing.Point(12, 316)
-        Me.Label2.Size = New System.Drawing.Size(380, 22)
+        Me.Label9.Location = New System.Drawing.Point(12, 139)
+        Me.Label9.Size = New System.Drawing.Size(135, 20)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Text = "Para:"
+        Me.para.Location = New System.Drawing.Point(150, 136)
+        Me.para.Size = New System.Drawing.Size(250, 22)
+        Me.para.Name = "para"
+        Me.Button4.Location = New System.Drawing.Point(410, 135)
+        Me.Button4.Size = New System.Drawing.Size(150, 24)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Text = "Añadir desde usuarios"
+        Me.Label6.Location = New System.Drawing.Point(12, 167)
+        Me.Label6.Size = New System.Drawing.Size(135, 20)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Text = "Correo (CC)"
+        Me.cc.Location = New System.Drawing.Point(150, 164)
+        Me.cc.Size = New System.Drawing.Size(250, 22)
+        Me.cc.Name = "cc"
+        Me.Button5.Location = New System.Drawing.Point(410, 163)
+        Me.Button5.Size = New System.Drawing.Size(150, 24)
+        Me.Button5.Name = "Button5"
+        Me.Button5.Text = "Añadir desde usuarios"
+        Me.Label7.Location = New System.Drawing.Point(12, 195)
+        Me.Label7.Size = New System.Drawing.Size(135, 20)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Correo (CCO)"
+        Me.cco.Location = New System.Drawing.Point(150, 192)
+        Me.cco.Size = New System.Drawing.Size(250, 22)
+        Me.cco.Name = "cco"
+        Me.Button6.Location = New System.Drawing.Point(410, 191)
+        Me.Button6.Size = New System.Drawing.Size(150, 24)
+        Me.Button6.Name = "Button6"
+        Me.Button6.Text = "Añadir desde usuarios"
+        Me.Label3.Location = New System.Drawing.Point(12, 223)
+        Me.Label3.Size = New System.Drawing.Size(135, 20)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Mensaje:"
+        Me.mensaje.Location = New System.Drawing.Point(150, 220)
+        Me.mensaje.Size = New System.Drawing.Size(410, 150)
+        Me.mensaje.Name = "mensaje"
+        Me.mensaje.Multiline = True
+        Me.chkHtmlFormat.Location = New System.Drawing.Point(150, 376)
+        Me.chkHtmlFormat.Size = New System.Drawing.Size(200, 22)
+        Me.chkHtmlFormat.Name = "chkHtmlFormat"
+        Me.chkHtmlFormat.Text = "Formato HTML"
+        Me.Label10.Location = New System.Drawing.Point(12, 407)
+        Me.Label10.Size = New System.Drawing.Size(135, 20)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Adjuntos:"
+        Me.adjuntos.Location = New System.Drawing.Point(150, 404)
+        Me.adjuntos.Size = New System.Drawing.Size(250, 82)
+        Me.adjuntos.Name = "adjuntos"
+        Me.btnAgregar.Location = New System.Drawing.Point(410, 404)
+        Me.btnAgregar.Size = New System.Drawing.Size(150, 24)
+        Me.btnAgregar.Name = "btnAgregar"
+        Me.btnAgregar.Text = "Agregar Adjunto"
+        Me.btnEliminar.Location = New System.Drawing.Point(410, 432)
+        Me.btnEliminar.Size = New System.Drawing.Size(150, 24)
+        Me.btnEliminar.Name = "btnEliminar"
+        Me.btnEliminar.Text = "Eliminar Adjunto"
+        Me.Label2.Location = New System.Drawing.Point(580, 15)
+        Me.Label2.Size = New System.Drawing.Size(300, 20)
         Me.Label2.Name = "Label2"
         Me.Label2.AutoSize = True
         Me.Label2.Text = "Direccion(es) Correo (CCO):"
-        '
-        'para
-        '
-        Me.para.Location = New System.Drawing.Point(12, 344)
-        Me.para.Size = New System.Drawing.Size(200, 22)
-        Me.para.Name = "para"
-        '
-        'Button4
-        '
-        Me.Button4.Location = New System.Drawing.Point(12, 372)
-        Me.Button4.Size = New System.Drawing.Size(200, 22)
-        Me.Button4.Name = "Button4"
-        Me.Button4.Text = "Añadir desde usuarios"
-        '
-        'Label6
-        '
-        Me.Label6.Location = New System.Drawing.Point(12, 400)
-        Me.Label6.Size = New System.Drawing.Size(380, 22)
-        Me.Label6.Name = "Label6"
-        Me.Label6.AutoSize = True
-        Me.Label6.Text = "Correo (CC)"
-        '
-        'cc
-        '
-        Me.cc.Location = New System.Drawing.Point(12, 428)
-        Me.cc.Size = New System.Drawing.Size(200, 22)
-        Me.cc.Name = "cc"
-        '
-        'Button5
-        '
-        Me.Button5.Location = New System.Drawing.Point(12, 456)
-        Me.Button5.Size = New System.Drawing.Size(200, 22)
-        Me.Button5.Name = "Button5"
-        Me.Button5.Text = "Añadir desde usuarios"
-        '
-        'Label7
-        '
-        Me.Label7.Location = New System.Drawing.Point(12, 484)
-        Me.Label7.Size = New System.Drawing.Size(380, 22)
-        Me.Label7.Name = "Label7"
-        Me.Label7.AutoSize = True
-        Me.Label7.Text = "Correo (CCO)"
-        '
-        'cco
-        '
-        Me.cco.Location = New System.Drawing.Point(12, 512)
-        Me.cco.Size = New System.Drawing.Size(200, 22)
-        Me.cco.Name = "cco"
-        '
-        'Button6
-        '
-        Me.Button6.Location = New System.Drawing.Point(12, 540)
-        Me.Button6.Size = New System.Drawing.Size(200, 22)
-        Me.Button6.Name = "Button6"
-        Me.Button6.Text = "Añadir desde usuarios"
-        '
-        'Label3
-        '
-        Me.Label3.Location = New System.Drawing.Point(12, 568)
-        Me.Label3.Size = New System.Drawing.Size(380, 22)
-        Me.Label3.Name = "Label3"
-        Me.Label3.AutoSize = True
-        Me.Label3.Text = "Mensaje:"
-        '
-        'mensaje
-        '
-        Me.mensaje.Location = New System.Drawing.Point(12, 596)
-        Me.mensaje.Size = New System.Drawing.Size(200, 22)
-        Me.mensaje.Name = "mensaje"
-        '
-        'chkHtmlFormat
-        '
-        Me.chkHtmlFormat.Location = New System.Drawing.Point(12, 624)
-        Me.chkHtmlFormat.Size = New System.Drawing.Size(380, 22)
-        Me.chkHtmlFormat.Name = "chkHtmlFormat"
-        Me.chkHtmlFormat.Text = "Formato HTML"
-        '
-        'adjuntos
-        '
-        Me.adjuntos.Location = New System.Drawing.Point(12, 652)
-        Me.adjuntos.Size = New System.Drawing.Size(380, 95)
-        Me.adjuntos.Name = "adjuntos"
-        '
-        'btnAgregar
-        '
-        Me.btnAgregar.Location = New System.Drawing.Point(12, 753)
-        Me.btnAgregar.Size = New System.Drawing.Size(200, 22)
-        Me.btnAgregar.Name = "btnAgregar"
-        Me.btnAgregar.Text = "Agregar Adjunto"
-        '
-        'btnEliminar
-        '
-        Me.btnEliminar.Location = New System.Drawing.Point(12, 781)
-        Me.btnEliminar.Size = New System.Drawing.Size(200, 22)
-        Me.btnEliminar.Name = "btnEliminar"
-        Me.btnEliminar.Text = "Eliminar Adjunto"
-        '
-        'Button7
-        '
-        Me.Button7.Location = New System.Drawing.Point(12, 809)
-        Me.Button7.Size = New System.Drawing.Size(200, 22)
-        Me.Button7.Name = "Button7"
-        Me.Button7.Text = "Ver usuarios"
-        '
-        'DataGrid1
-        '
-        Me.DataGrid1.Location = New System.Drawing.Point(12, 837)
-        Me.DataGrid1.Size = New System.Drawing.Size(380, 150)
+        Me.DataGrid1.Location = New System.Drawing.Point(580, 40)
+        Me.DataGrid1.Size = New System.Drawing.Size(400, 388)
         Me.DataGrid1.Name = "DataGrid1"
         Me.DataGrid1.AllowUserToAddRows = False
         Me.DataGrid1.AllowUserToDeleteRows = False
         Me.DataGrid1.ReadOnly = True
-        '
-        'btnEnviar
-        '
-        Me.btnEnviar.Location = New System.Drawing.Point(12, 993)
-        Me.btnEnviar.Size = New System.Drawing.Size(200, 22)
-        Me.btnEnviar.Name = "btnEnviar"
-        Me.btnEnviar.Text = "Enviar"
-        '
-        'Button9
-        '
-        Me.Button9.Location = New System.Drawing.Point(12, 1021)
-        Me.Button9.Size = New System.Drawing.Size(200, 22)
+        Me.Button7.Location = New System.Drawing.Point(580, 432)
+        Me.Button7.Size = New System.Drawing.Size(130, 24)
+        Me.Button7.Name = "Button7"
+        Me.Button7.Text = "Ver usuarios"
+        Me.Button9.Location = New System.Drawing.Point(720, 432)
+        Me.Button9.Size = New System.Drawing.Size(180, 24)
         Me.Button9.Name = "Button9"
         Me.Button9.Text = "Enviar a todos los usuarios"
-        '
-        'Label8
-        '
-        Me.Label8.Location = New System.Drawing.Point(12, 1049)
-        Me.Label8.Size = New System.Drawing.Size(380, 22)
+        Me.btnEnviar.Location = New System.Drawing.Point(150, 500)
+        Me.btnEnviar.Size = New System.Drawing.Size(120, 28)
+        Me.btnEnviar.Name = "btnEnviar"
+        Me.btnEnviar.Text = "Enviar"
+        Me.Label8.Location = New System.Drawing.Point(280, 506)
+        Me.Label8.Size = New System.Drawing.Size(150, 20)
         Me.Label8.Name = "Label8"
         Me.Label8.AutoSize = True
         Me.Label8.Text = "En espera ..."
-        '
-        'Button1
-        '
-        Me.Button1.Location = New System.Drawing.Point(12, 1077)
-        Me.Button1.Size = New System.Drawing.Size(200, 22)
+        Me.Button1.Location = New System.Drawing.Point(860, 500)
+        Me.Button1.Size = New System.Drawing.Size(120, 28)
         Me.Button1.Name = "Button1"
         Me.Button1.Text = "Cerrar"
         Me.Controls.Add(Me.Label4)
@@ -308,18 +222,18 @@ Partial Class correo
         Me.Controls.Add(Me.Button9)
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.Label10)
         '
         'correo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(420, 700)
+        Me.ClientSize = New System.Drawing.Size(995, 540)
         Me.Name = "correo"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Enviar emails"
-        Me.mensaje.Multiline = True
-        Me.mensaje.Size = New System.Drawing.Size(380, 80)
         CType(Me.DataGrid1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
@@ -357,4 +271,6 @@ Partial Class correo
     Friend WithEvents Button9 As System.Windows.Forms.Button
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
 End Class

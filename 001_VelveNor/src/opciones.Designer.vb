@@ -71,6 +71,7 @@ Partial Class opciones
         Me.pdea = New System.Windows.Forms.TextBox()
         Me.Button15 = New System.Windows.Forms.Button()
         Me.Label9 = New System.Windows.Forms.Label()
+        Me.Label16 = New System.Windows.Forms.Label()
         Me.RadioButton1 = New System.Windows.Forms.RadioButton()
         Me.RadioButton2 = New System.Windows.Forms.RadioButton()
         Me.diser_per = New System.Windows.Forms.CheckBox()
@@ -171,6 +172,7 @@ Partial Class opciones
         Me.TabPage1.Controls.Add(Me.TextBox4)
         Me.TabPage1.Controls.Add(Me.TextBox5)
         Me.TabPage1.Controls.Add(Me.Button4)
+        Me.TabPage1.Controls.Add(Me.Label16)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
@@ -403,9 +405,16 @@ Me.ComboBox1.Items.AddRange(New Object() {"Seleccionar", "COM1", "COM2", "COM3",
         Me.ComboBox1.Size = New System.Drawing.Size(130, 21)
         Me.ComboBox1.TabIndex = 9
         '
+        'Label16: the five character codes Abrir cajón prints to open the cash drawer
+        '
+        Me.Label16.AutoSize = True
+        Me.Label16.Location = New System.Drawing.Point(12, 232)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Text = "Código de apertura del cajón (ASCII):"
+        '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(12, 229)
+        Me.TextBox1.Location = New System.Drawing.Point(235, 229)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(40, 20)
         Me.TextBox1.TabIndex = 10
@@ -413,7 +422,7 @@ Me.ComboBox1.Items.AddRange(New Object() {"Seleccionar", "COM1", "COM2", "COM3",
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(60, 229)
+        Me.TextBox2.Location = New System.Drawing.Point(280, 229)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(40, 20)
         Me.TextBox2.TabIndex = 11
@@ -421,7 +430,7 @@ Me.ComboBox1.Items.AddRange(New Object() {"Seleccionar", "COM1", "COM2", "COM3",
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(108, 229)
+        Me.TextBox3.Location = New System.Drawing.Point(325, 229)
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.Size = New System.Drawing.Size(40, 20)
         Me.TextBox3.TabIndex = 12
@@ -429,7 +438,7 @@ Me.ComboBox1.Items.AddRange(New Object() {"Seleccionar", "COM1", "COM2", "COM3",
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(156, 229)
+        Me.TextBox4.Location = New System.Drawing.Point(370, 229)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.Size = New System.Drawing.Size(40, 20)
         Me.TextBox4.TabIndex = 13
@@ -437,7 +446,7 @@ Me.ComboBox1.Items.AddRange(New Object() {"Seleccionar", "COM1", "COM2", "COM3",
         '
         'TextBox5
         '
-        Me.TextBox5.Location = New System.Drawing.Point(204, 229)
+        Me.TextBox5.Location = New System.Drawing.Point(415, 229)
         Me.TextBox5.Name = "TextBox5"
         Me.TextBox5.Size = New System.Drawing.Size(40, 20)
         Me.TextBox5.TabIndex = 14
@@ -445,7 +454,7 @@ Me.ComboBox1.Items.AddRange(New Object() {"Seleccionar", "COM1", "COM2", "COM3",
         '
         'Button4
         '
-        Me.Button4.Location = New System.Drawing.Point(252, 229)
+        Me.Button4.Location = New System.Drawing.Point(465, 228)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(110, 23)
         Me.Button4.TabIndex = 15
@@ -1200,6 +1209,7 @@ Me.s_moneda.Items.AddRange(New Object() {"€", "$", "£"})
     Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
     Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents Button7 As System.Windows.Forms.Button
     Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents CheckBox5 As System.Windows.Forms.CheckBox
