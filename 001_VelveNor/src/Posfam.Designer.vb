@@ -187,8 +187,9 @@ Partial Class Posfam
         Me.sig.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
         Me.sig.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.sig.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.sig.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.sig.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.sig.Image = CType(resources.GetObject("sig.Image"), System.Drawing.Image)
+        Me.sig.Text = ">"
         Me.sig.Location = New System.Drawing.Point(745, 30)
         Me.sig.Name = "sig"
         Me.sig.Size = New System.Drawing.Size(35, 70)
@@ -203,8 +204,9 @@ Partial Class Posfam
         Me.ant.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
         Me.ant.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.ant.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ant.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ant.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ant.Image = CType(resources.GetObject("ant.Image"), System.Drawing.Image)
+        Me.ant.Text = "<"
         Me.ant.Location = New System.Drawing.Point(20, 30)
         Me.ant.Name = "ant"
         Me.ant.Size = New System.Drawing.Size(35, 70)

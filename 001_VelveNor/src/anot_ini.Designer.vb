@@ -19,16 +19,18 @@ Partial Class anot_ini
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
-        Me.Label1.Location = New System.Drawing.Point(10, 10)
-        Me.Label1.Size = New System.Drawing.Size(150, 20)
+        Me.Label1.Location = New System.Drawing.Point(10, 15)
+        Me.Label1.Size = New System.Drawing.Size(300, 20)
         Me.Label1.Name = "Label1"
         Me.Label1.Text = "Anotación Inicial de Caja"
-        Me.Button1.Location = New System.Drawing.Point(166, 10)
-        Me.Button1.Size = New System.Drawing.Size(150, 26)
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Button1.Location = New System.Drawing.Point(85, 50)
+        Me.Button1.Size = New System.Drawing.Size(150, 30)
         Me.Button1.Name = "Button1"
         Me.Button1.Text = "Aceptar"
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.Button1})
-        Me.ClientSize = New System.Drawing.Size(790, 46)
+        Me.ClientSize = New System.Drawing.Size(320, 92)
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "anot_ini"
         Me.Text = "Anotación Inicial de Caja"
         Me.ResumeLayout(False)

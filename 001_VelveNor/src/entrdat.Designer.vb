@@ -20,20 +20,21 @@ Partial Class entrdat
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
-        Me.Label1.Location = New System.Drawing.Point(10, 10)
-        Me.Label1.Size = New System.Drawing.Size(150, 20)
+        Me.Label1.Location = New System.Drawing.Point(10, 8)
+        Me.Label1.Size = New System.Drawing.Size(450, 26)
         Me.Label1.Name = "Label1"
         Me.Label1.Text = ""
-        Me.TextBox1.Location = New System.Drawing.Point(166, 10)
-        Me.TextBox1.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox1.Location = New System.Drawing.Point(10, 40)
+        Me.TextBox1.Size = New System.Drawing.Size(300, 20)
         Me.TextBox1.Name = "TextBox1"
-        Me.Button1.Location = New System.Drawing.Point(322, 10)
-        Me.Button1.Size = New System.Drawing.Size(150, 26)
+        Me.Button1.Location = New System.Drawing.Point(320, 37)
+        Me.Button1.Size = New System.Drawing.Size(137, 26)
         Me.Button1.Name = "Button1"
         Me.Button1.Text = "Aceptar"
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.TextBox1, Me.Button1})
-        Me.ClientSize = New System.Drawing.Size(790, 46)
+        Me.ClientSize = New System.Drawing.Size(470, 72)
         Me.Name = "entrdat"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Teclado"
         Me.ResumeLayout(False)
         Me.PerformLayout()
