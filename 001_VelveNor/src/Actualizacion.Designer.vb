@@ -33,91 +33,45 @@ Partial Class Actualizacion
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(12, 8)
-        Me.Label1.Size = New System.Drawing.Size(380, 22)
+        ' Each caption beside its value; the changes and the notice wrap inside the window.
+        Me.Label1.Location = New System.Drawing.Point(12, 12)
+        Me.Label1.Size = New System.Drawing.Size(536, 20)
         Me.Label1.Name = "Label1"
-        Me.Label1.AutoSize = True
-        '
-        'Label2
-        '
-        Me.Label2.Location = New System.Drawing.Point(12, 36)
-        Me.Label2.Size = New System.Drawing.Size(380, 22)
+        Me.Label2.Location = New System.Drawing.Point(12, 40)
+        Me.Label2.Size = New System.Drawing.Size(155, 20)
         Me.Label2.Name = "Label2"
-        Me.Label2.AutoSize = True
-        '
-        'soft
-        '
-        Me.soft.Location = New System.Drawing.Point(12, 64)
-        Me.soft.Size = New System.Drawing.Size(380, 22)
+        Me.soft.Location = New System.Drawing.Point(170, 40)
+        Me.soft.Size = New System.Drawing.Size(378, 20)
         Me.soft.Name = "soft"
-        Me.soft.AutoSize = True
-        '
-        'Label3
-        '
-        Me.Label3.Location = New System.Drawing.Point(12, 92)
-        Me.Label3.Size = New System.Drawing.Size(380, 22)
+        Me.Label3.Location = New System.Drawing.Point(12, 64)
+        Me.Label3.Size = New System.Drawing.Size(155, 20)
         Me.Label3.Name = "Label3"
-        Me.Label3.AutoSize = True
-        '
-        'ver
-        '
-        Me.ver.Location = New System.Drawing.Point(12, 120)
-        Me.ver.Size = New System.Drawing.Size(380, 22)
+        Me.ver.Location = New System.Drawing.Point(170, 64)
+        Me.ver.Size = New System.Drawing.Size(378, 20)
         Me.ver.Name = "ver"
-        Me.ver.AutoSize = True
-        '
-        'Label4
-        '
-        Me.Label4.Location = New System.Drawing.Point(12, 148)
-        Me.Label4.Size = New System.Drawing.Size(380, 22)
+        Me.Label4.Location = New System.Drawing.Point(12, 88)
+        Me.Label4.Size = New System.Drawing.Size(155, 20)
         Me.Label4.Name = "Label4"
-        Me.Label4.AutoSize = True
-        '
-        'fech
-        '
-        Me.fech.Location = New System.Drawing.Point(12, 176)
-        Me.fech.Size = New System.Drawing.Size(380, 22)
+        Me.fech.Location = New System.Drawing.Point(170, 88)
+        Me.fech.Size = New System.Drawing.Size(378, 20)
         Me.fech.Name = "fech"
-        Me.fech.AutoSize = True
-        '
-        'Label5
-        '
-        Me.Label5.Location = New System.Drawing.Point(12, 204)
-        Me.Label5.Size = New System.Drawing.Size(380, 22)
+        Me.Label5.Location = New System.Drawing.Point(12, 112)
+        Me.Label5.Size = New System.Drawing.Size(155, 20)
         Me.Label5.Name = "Label5"
-        Me.Label5.AutoSize = True
-        '
-        'mej
-        '
-        Me.mej.Location = New System.Drawing.Point(12, 232)
-        Me.mej.Size = New System.Drawing.Size(380, 22)
+        Me.mej.Location = New System.Drawing.Point(170, 112)
+        Me.mej.Size = New System.Drawing.Size(378, 100)
         Me.mej.Name = "mej"
-        Me.mej.AutoSize = True
-        '
-        'Label6
-        '
-        Me.Label6.Location = New System.Drawing.Point(12, 260)
-        Me.Label6.Size = New System.Drawing.Size(380, 22)
+        Me.Label6.Location = New System.Drawing.Point(12, 220)
+        Me.Label6.Size = New System.Drawing.Size(536, 45)
         Me.Label6.Name = "Label6"
-        Me.Label6.AutoSize = True
-        '
-        'Button1
-        '
-        Me.Button1.Location = New System.Drawing.Point(12, 288)
-        Me.Button1.Size = New System.Drawing.Size(200, 22)
+        Me.Button1.Location = New System.Drawing.Point(12, 272)
+        Me.Button1.Size = New System.Drawing.Size(260, 28)
         Me.Button1.Name = "Button1"
-        '
-        'Label7
-        '
-        Me.Label7.Location = New System.Drawing.Point(12, 316)
-        Me.Label7.Size = New System.Drawing.Size(380, 22)
+        Me.Label7.Location = New System.Drawing.Point(12, 306)
+        Me.Label7.Size = New System.Drawing.Size(400, 32)
         Me.Label7.Name = "Label7"
-        Me.Label7.AutoSize = True
-        '
-        'Button2
-        '
-        Me.Button2.Location = New System.Drawing.Point(12, 344)
-        Me.Button2.Size = New System.Drawing.Size(200, 22)
+        Me.Button2.Location = New System.Drawing.Point(428, 272)
+        Me.Button2.Size = New System.Drawing.Size(120, 28)
         Me.Button2.Name = "Button2"
         Me.Button2.Text = "Cancelar"
         Me.Controls.Add(Me.Label1)
@@ -139,7 +93,7 @@ Partial Class Actualizacion
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(420, 412)
+        Me.ClientSize = New System.Drawing.Size(560, 345)
         Me.Name = "Actualizacion"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Actualización"
