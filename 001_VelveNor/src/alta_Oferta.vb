@@ -39,30 +39,10 @@ Public Class alta_Oferta
         form1.llenar_dar_art_oferta_cb(InputBox("Codigo de Barras", Me.Text))
     End Sub
 
-    ' The dates come from the MC1 and MC2 pop-up calendars as yyyy-MM-dd, as listfich takes them:
-    ' typed keys are dropped.
-    Private Sub fechalistados1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles fechalistados1.Click
-        MC1.Visible = True
-    End Sub
-
-    Private Sub fechalistados2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles fechalistados2.Click
-        MC2.Visible = True
-    End Sub
-
-    Private Sub fechalistados_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles fechalistados1.KeyPress, fechalistados2.KeyPress
-        e.KeyChar = ""
-    End Sub
-
-    Private Sub MC1_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles MC1.DateChanged
-        fechalistados1.Text = e.Start.ToString("yyyy-MM-dd")
-    End Sub
-
-    Private Sub MC2_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles MC2.DateChanged
-        fechalistados2.Text = e.Start.ToString("yyyy-MM-dd")
-    End Sub
-
-    Private Sub MC_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MC1.LostFocus, MC2.LostFocus
-        CType(sender, Control).Visible = False
+    ' The dates come from the MC1 and MC2 pop-up calendars as yyyy-MM-dd, as listfich takes them.
+    Private Sub Fechas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Fecha_de_calendario(fechalistados1, MC1)
+        Fecha_de_calendario(fechalistados2, MC2)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

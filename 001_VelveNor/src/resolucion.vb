@@ -33,6 +33,18 @@ Module resolucion
         System.Drawing.StringFormat.GenericTypographic.FormatFlags = System.Drawing.StringFormat.GenericTypographic.FormatFlags And Not System.Drawing.StringFormatFlags.LineLimit
     End Sub
 
+    ''' <summary>
+    ''' A date box that takes its date from its pop-up calendar as yyyy-MM-dd, as listfich's do: a click
+    ''' shows the calendar, a day chosen fills the box, typed keys are dropped, the calendar hides when
+    ''' it loses the focus.
+    ''' </summary>
+    Public Sub Fecha_de_calendario(ByVal caja As TextBox, ByVal mc As MonthCalendar)
+        AddHandler caja.Click, Sub() mc.Visible = True
+        AddHandler caja.KeyPress, Sub(s As Object, e As KeyPressEventArgs) e.KeyChar = ""
+        AddHandler mc.DateChanged, Sub(s As Object, e As DateRangeEventArgs) caja.Text = e.Start.ToString("yyyy-MM-dd")
+        AddHandler mc.LostFocus, Sub() mc.Visible = False
+    End Sub
+
     ' The modal dialogs shown, in the order they were opened.
     Private ReadOnly m_oDialogos As New List(Of Form)
 

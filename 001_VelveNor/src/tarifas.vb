@@ -9,22 +9,9 @@ Public Class tarifas
         Label396.Text = Format(DataGridView1.Rows(e.RowIndex).Cells(0).Value, "yyyy/MM/dd")
     End Sub
 
-    ' The exception's date comes from the MC1 pop-up calendar as yyyy-MM-dd, as listfich takes its
-    ' dates: typed keys are dropped.
-    Private Sub TextBox193_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox193.Click
-        MC1.Visible = True
-    End Sub
-
-    Private Sub TextBox193_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox193.KeyPress
-        e.KeyChar = ""
-    End Sub
-
-    Private Sub MC1_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles MC1.DateChanged
-        TextBox193.Text = e.Start.ToString("yyyy-MM-dd")
-    End Sub
-
-    Private Sub MC1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MC1.LostFocus
-        MC1.Visible = False
+    ' The exception's date comes from the MC1 pop-up calendar as yyyy-MM-dd, as listfich takes its dates.
+    Private Sub Fecha_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Fecha_de_calendario(TextBox193, MC1)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
