@@ -407,19 +407,21 @@ ir:
 
         ToolStripStatusLabel1.Text = "Estado Correcto"
 
+        ' With the sports-centre options on (adap_22, Configuracion) the start ends as without them,
+        ' and the staff forms show their boxes for the sports menus.
         If My.Settings.usar_tpv = "1" Then
-
-        Else
-
-            MenuStrip1.Enabled = True
-
-            PictureBox6.Visible = False
-
-            PictureBox7.Visible = True
-            iad.Visible = False
-            iadok.Visible = True
-
+            listcama.GroupBox8.Visible = True
+            altacama.GroupBox8.Visible = True
         End If
+
+        MenuStrip1.Enabled = True
+
+        PictureBox6.Visible = False
+
+        PictureBox7.Visible = True
+        iad.Visible = False
+        iadok.Visible = True
+
         ' The saved language sets the windows' captions, as the Idioma menu does.
         revisar_idioma()
         ' Cargado: desde aqui el menu Idioma guarda el idioma elegido.

@@ -13,34 +13,42 @@ Public Class Arranque
 
     Private Shared Function Arrancar() As Boolean
         If s_bLoadBajoElBucle.HasValue Then Return s_bLoadBajoElBucle.Value
+        resolucion.Vigilar_dialogos()
+        s_bLoadBajoElBucle = Arrancar(Sub() F1().Show(), Sub(d)
+                                                            If d IsNot Formularios.registro OrElse Not Formularios.registro.Button3.Enabled Then Exit Sub
+                                                            Formularios.registro.email.Text = "nuevo@g16.example"
+                                                            Formularios.registro.Button3.PerformClick()
+                                                        End Sub)
+        Return s_bLoadBajoElBucle.GetValueOrDefault(True)
+    End Function
+
+    ' A start (inicio) whose dialogs respuesta answers, and the USB reader's loop it leaves ended as
+    ' above: whether Load was under the loop (Nothing if the loop never ran).
+    Private Shared Function Arrancar(ByVal inicio As Action, ByVal respuesta As Action(Of Form)) As Boolean?
         Dim f As form1 = F1(), sDedo As String = IO.Path.Combine(IO.Path.GetTempPath(), "NBioBSP.finger")
+        Dim bBajo As Boolean? = Nothing
         Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim pila = New StackTrace().GetFrames().Select(Function(m) m.GetMethod().Name).ToList()
                                If Not pila.Contains("hamster_II_Activo") Then Exit Sub
                                t.Stop()
-                               s_bLoadBajoElBucle = pila.Contains("iniciar_todo_termi")
+                               bBajo = pila.Contains("iniciar_todo_termi")
                                GetType(form1).GetField("CancelCapture", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, True)
                                f.Timer29.Enabled = True
                                IO.File.WriteAllText(sDedo, "0")
                            End Sub
         t.Start()
-        resolucion.Vigilar_dialogos()
         Try
-            Responder(Sub() f.Show(), Sub(d)
-                                          If d IsNot Formularios.registro OrElse Not Formularios.registro.Button3.Enabled Then Exit Sub
-                                          Formularios.registro.email.Text = "nuevo@g16.example"
-                                          Formularios.registro.Button3.PerformClick()
-                                      End Sub)
+            Responder(inicio, respuesta)
             Dim dFin As Date = Now.AddSeconds(30)
-            While Not s_bLoadBajoElBucle.HasValue AndAlso Now < dFin
+            While Not bBajo.HasValue AndAlso Now < dFin
                 Application.DoEvents()
             End While
         Finally
             t.Dispose()
             IO.File.Delete(sDedo)
         End Try
-        Return s_bLoadBajoElBucle.GetValueOrDefault(True)
+        Return bBajo
     End Function
 
     <Fact>
@@ -218,6 +226,52 @@ Public Class Arranque
                                                                      End Sub)
         Assert.Contains("Los passwords no coinciden", String.Join("|", msg))
         Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM camareros WHERE usuario = 'rosa'")))
+    End Sub
+
+    ' V30: a later start (the trial running) where adap_22 is answered with "Usar Opciones gestion
+    ' deportiva" ticked and Familias / Articulos ticked then unticked, then Listo: it ends with the
+    ' menu of a new form1 (disabled until then) usable, the loading picture hidden, the sports menus
+    ' as their boxes left them, and Login admin/admin enters.
+    <Fact>
+    Public Sub V30_ArranqueConGestionDeportivaDejaElMenuUsable()
+        Dim f As form1 = F1()
+        Arrancar()
+        VelveNor.My.MySettings.Default.prueba = "1"
+        VelveNor.My.MySettings.Default.f_prueba = Now.Date
+        VelveNor.My.MySettings.Default.adaptado_22 = ""
+        f.MenuStrip1.Enabled = False
+        Try
+            Arrancar(Sub() f.iniciar_todo_termi(), Sub(d)
+                                                       Dim a As adap_22 = TryCast(d, adap_22)
+                                                       If a Is Nothing Then Exit Sub
+                                                       a.CheckBox4.Checked = True
+                                                       a.v_fa.Checked = True : a.v_fa.Checked = False
+                                                       a.Button1.PerformClick()
+                                                   End Sub)
+            ' The window shown (as a double click on the tray icon does) once the dialogs' watch enables it.
+            f.Show()
+            Dim dFin As Date = Now.AddSeconds(2)
+            While Not f.Enabled AndAlso Now < dFin
+                Application.DoEvents()
+            End While
+            Assert.True(f.MenuStrip1.Enabled)
+            Assert.False(f.PictureBox6.Visible)
+            Assert.True(f.iadok.Visible)
+            Assert.False(f.FamiliasToolStripMenuItem.Available)
+            Assert.True(f.VentasToolStripMenuItem.Available)
+            f.LoginToolStripMenuItem.Text = "Login"
+            Responder(Sub() f.LoginToolStripMenuItem.PerformClick(), Sub(d)
+                                                                          If d IsNot Formularios.Identificacion Then Exit Sub
+                                                                          Formularios.Identificacion.usuario.Text = "admin"
+                                                                          Formularios.Identificacion.password.Text = "admin"
+                                                                          Formularios.Identificacion.Button1.PerformClick()
+                                                                      End Sub)
+            Assert.Equal("Logout", f.LoginToolStripMenuItem.Text)
+            f.LoginToolStripMenuItem.PerformClick()
+        Finally
+            f.FamiliasToolStripMenuItem.Visible = True
+            f.MenuStrip1.Enabled = True
+        End Try
     End Sub
 
     ' V9: Control de Puertas' Cerrar fades it out and shows the main window (loaded by the start): the
