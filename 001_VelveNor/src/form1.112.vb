@@ -25,6 +25,7 @@ Partial Public Class form1
 
         Dim dataReader As IDataReader
         Dim command As MySqlCommand
+        Dim articulo As String = ""
         command = New MySqlCommand()
         command.Connection = dbCon
         command.CommandText = "SELECT * FROM Articulos where codigo_de_barras = @cb;"
@@ -59,12 +60,15 @@ Partial Public Class form1
                 alta_Oferta.nom_art.Text = dataReader("descripcion")
                 ' Shows the same "id - descripcion" form used in the other lists, e.g. id 12 with
                 ' "Cafe" gives "12 - Cafe".
-                alta_Oferta.ComboBox1.Text = dataReader("id") & " - " & CStr(dataReader("descripcion"))
+                articulo = dataReader("id") & " - " & CStr(dataReader("descripcion"))
             Catch oEx As Exception
             End Try
         End While
         dataReader = Nothing
         dbCon.Close()
+        ' Set once the reader is closed: choosing the article in the list fills the form again
+        ' through ComboBox1_SelectedIndexChanged, which reopens dbCon.
+        If articulo <> "" Then alta_Oferta.ComboBox1.Text = articulo
     End Sub
 
     Private Sub llenarlocales()

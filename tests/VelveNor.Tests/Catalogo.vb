@@ -162,6 +162,29 @@ Public Class Catalogo
         Assert.Equal(CDbl(0.99), CDbl(Valor("SELECT precio_c_iva FROM ofertas WHERE articulo = 'Croissant V15' AND Fecha_desde = '2026-01-01' AND fecha_hasta = '2026-01-31'")))
     End Sub
 
+    ' Buscar por Codigo de Barras fills the offer form for an article in the family's list (chosen
+    ' there too) and for one that is not.
+    <Fact>
+    Public Sub V15_OfertaPorCodigoDeBarras()
+        Sql("INSERT INTO familias (descripcion) VALUES ('Bebidas V15')")
+        Dim fam As String = CStr(Id("SELECT MAX(id) FROM familias")), o = Formularios.alta_Oferta, cb As String = "", vistos As New List(Of String)
+        Sql("INSERT INTO articulos (descripcion, familia, codigo_de_barras, pc1, ps1, iva) VALUES ('Agua V15', @p0, '8400000001501', 1.21, 1, 3), ('Bocadillo V15', @p0, '8400000001502', 3.63, 3, 3), ('Cafe V15', '0', '8400000001503', 2.42, 2, 3)", fam)
+        Responder(Sub() F1.NuevaOfertaToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If d Is o Then
+                          o.ComboBox2.SelectedIndex = o.ComboBox2.FindStringExact(fam & " - Bebidas V15")
+                          For Each cb In {"8400000001502", "8400000001503"}
+                              o.Button4.PerformClick()
+                              vistos.Add(o.ComboBox1.Text & " " & o.nom_art.Text & " " & o.pc1.Text & " " & o.pco1.Text & " " & o.ps1.Text)
+                          Next
+                      ElseIf d.Controls.OfType(Of TextBox).Any() Then
+                          d.Controls.OfType(Of TextBox).First().Text = cb : d.AcceptButton.PerformClick()
+                      End If
+                  End Sub)
+        Dim b As Integer = Id("SELECT id FROM articulos WHERE descripcion = 'Bocadillo V15'"), c As Integer = Id("SELECT id FROM articulos WHERE descripcion = 'Cafe V15'")
+        Assert.Equal({b & " - Bocadillo V15 Bocadillo V15 3.63 3.63 3", c & " - Cafe V15 Cafe V15 2.42 2.42 2"}, vistos.Select(Function(s) Replace(s, ",", ".")))
+    End Sub
+
     <Fact>
     Public Sub V15_OfertaSinArticuloNoSeGuarda()
         Dim antes As Long = Valor("SELECT COUNT(*) FROM ofertas")
