@@ -19,9 +19,12 @@ Partial Class configuracion_correo
         Me.Label1 = New System.Windows.Forms.Label()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
+        Me.TextBox2 = New System.Windows.Forms.TextBox()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
+        Me.TextBox3 = New System.Windows.Forms.TextBox()
+        Me.TextBox4 = New System.Windows.Forms.TextBox()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
@@ -39,6 +42,10 @@ Partial Class configuracion_correo
         Me.Label2.Name = "Label2"
         Me.Label2.Text = "Puerto salida"
         Me.Controls.Add(Me.Label2)
+        Me.TextBox2.Location = New System.Drawing.Point(160, 40)
+        Me.TextBox2.Size = New System.Drawing.Size(60, 20)
+        Me.TextBox2.Name = "TextBox2"
+        Me.Controls.Add(Me.TextBox2)
         Me.CheckBox1.Location = New System.Drawing.Point(12, 68)
         Me.CheckBox1.Size = New System.Drawing.Size(300, 20)
         Me.CheckBox1.Name = "CheckBox1"
@@ -49,11 +56,20 @@ Partial Class configuracion_correo
         Me.Label3.Name = "Label3"
         Me.Label3.Text = "Usuario"
         Me.Controls.Add(Me.Label3)
+        Me.TextBox3.Location = New System.Drawing.Point(160, 96)
+        Me.TextBox3.Size = New System.Drawing.Size(180, 20)
+        Me.TextBox3.Name = "TextBox3"
+        Me.Controls.Add(Me.TextBox3)
         Me.Label4.Location = New System.Drawing.Point(12, 124)
         Me.Label4.Size = New System.Drawing.Size(140, 20)
         Me.Label4.Name = "Label4"
         Me.Label4.Text = "Password"
         Me.Controls.Add(Me.Label4)
+        Me.TextBox4.Location = New System.Drawing.Point(160, 124)
+        Me.TextBox4.Size = New System.Drawing.Size(180, 20)
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.PasswordChar = "*"c
+        Me.Controls.Add(Me.TextBox4)
         Me.Button1.Location = New System.Drawing.Point(12, 156)
         Me.Button1.Size = New System.Drawing.Size(150, 28)
         Me.Button1.Name = "Button1"
@@ -75,9 +91,12 @@ Partial Class configuracion_correo
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
 End Class

@@ -1,8 +1,9 @@
 Imports System.Net.Mail
 ''' <summary>
 ''' E-mail to members (and the alarm mails of the employee monitoring). The mail server is outside:
-''' its address is the setting servidor_correo (127.0.0.1 here). The sender is the setting
-''' correo_desde with the name nombre_correo_desde.
+''' its address, port and login are those set in configuracion_correo (servidor_correo, 127.0.0.1
+''' here; puerto_correo; autenticacion_correo, usuario_correo, password_correo). The sender is the
+''' setting correo_desde with the name nombre_correo_desde.
 ''' </summary>
 Public Class correo
     ''' <summary>Sends one message; alarms call it with the address from the settings.</summary>
@@ -25,7 +26,8 @@ Public Class correo
             For Each a As String In adjuntos.Items
                 m.Attachments.Add(New Attachment(a))
             Next
-            Dim s As New SmtpClient(My.Settings.servidor_correo)
+            Dim s As New SmtpClient(My.Settings.servidor_correo, CInt(My.Settings.puerto_correo))
+            If My.Settings.autenticacion_correo Then s.Credentials = New System.Net.NetworkCredential(My.Settings.usuario_correo, My.Settings.password_correo)
             s.Send(m)
             m.Dispose()
             Return True
@@ -102,7 +104,7 @@ Public Class correo
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
-        Configuracion.ShowDialog()
+        configuracion_correo.ShowDialog()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

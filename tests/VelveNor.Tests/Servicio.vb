@@ -204,15 +204,16 @@ Public Class Servicio
         Assert.Equal("Prueba g1 notificacion", CStr(filas(0).Cells("Notificacion").Value))
     End Sub
 
-    ' A mail server stand-in on 127.0.0.1:25 (servidor_correo): answers 220/250/354/221 and keeps the message.
+    ' A mail server stand-in on 127.0.0.1, on a free port: offers AUTH LOGIN, answers 220/250/334/235/354/221
+    ' and keeps what it is told.
     Private Function ServidorDeCorreo(ByVal recibido As Text.StringBuilder) As TcpListener
-        Dim escucha As New TcpListener(IPAddress.Loopback, 25)
+        Dim escucha As New TcpListener(IPAddress.Loopback, 0)
         escucha.Start()
         Dim hilo As New Thread(Sub()
                                    Try
                                        Using c As TcpClient = escucha.AcceptTcpClient(), s = c.GetStream(), r As New IO.StreamReader(s), w As New IO.StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
                                            w.WriteLine("220 localhost")
-                                           Dim datos As Boolean = False
+                                           Dim datos As Boolean = False, login As Integer = 0
                                            Do
                                                Dim l As String = r.ReadLine()
                                                If l Is Nothing Then Exit Do
@@ -221,6 +222,12 @@ Public Class Servicio
                                                End SyncLock
                                                If datos Then
                                                    If l = "." Then datos = False : w.WriteLine("250 OK")
+                                               ElseIf l.StartsWith("EHLO") Then
+                                                   w.WriteLine("250-localhost") : w.WriteLine("250 AUTH LOGIN")
+                                               ElseIf l.StartsWith("AUTH LOGIN") Then
+                                                   login = 2 : w.WriteLine("334 VXNlcm5hbWU6")
+                                               ElseIf login > 0 Then
+                                                   login -= 1 : w.WriteLine(If(login > 0, "334 UGFzc3dvcmQ6", "235 OK"))
                                                ElseIf l.StartsWith("DATA") Then
                                                    datos = True : w.WriteLine("354 Go")
                                                ElseIf l.StartsWith("QUIT") Then
@@ -237,6 +244,7 @@ Public Class Servicio
         Return escucha
     End Function
 
+    ' The mail server set in correo's "Configuración" (server, port, login) carries a message with a CC.
     <Fact>
     Public Sub V27_CorreoASociosPorElServidorDeCorreo()
         Dim f As form1 = Menu(F1())
@@ -245,12 +253,25 @@ Public Class Servicio
         Dim escucha As TcpListener = ServidorDeCorreo(recibido)
         Try
             Responder(Sub() f.EnviarEmailsToolStripMenuItem.PerformClick(), Sub(dlg)
+                                                                                If dlg Is Formularios.configuracion_correo Then
+                                                                                    With Formularios.configuracion_correo
+                                                                                        .TextBox1.Text = "127.0.0.1"
+                                                                                        .TextBox2.Text = CStr(CType(escucha.LocalEndpoint, IPEndPoint).Port)
+                                                                                        .CheckBox1.Checked = True
+                                                                                        .TextBox3.Text = "club"
+                                                                                        .TextBox4.Text = "clave"
+                                                                                        .Button1.PerformClick()
+                                                                                        .Button2.PerformClick()
+                                                                                    End With
+                                                                                End If
                                                                                 If dlg IsNot Formularios.correo Then Exit Sub
                                                                                 With Formularios.correo
+                                                                                    .Button8.PerformClick()
                                                                                     .TextBox2.Text = "club@example.org"
                                                                                     .TextBox1.Text = "Club"
                                                                                     .Button3.PerformClick()
                                                                                     .para.Text = "socio@example.org"
+                                                                                    .cc.Text = "copia@example.org"
                                                                                     .asunto.Text = "Aviso g1"
                                                                                     .mensaje.Text = "Hola"
                                                                                     .btnEnviar.PerformClick()
@@ -262,7 +283,9 @@ Public Class Servicio
         Assert.Equal("Enviado", Formularios.correo.Label8.Text)
         Assert.Equal("club@example.org", Ajustes.correo_desde)
         SyncLock recibido
+            Assert.Contains(String.Join(Environment.NewLine, "AUTH LOGIN", "Y2x1Yg==", "Y2xhdmU="), recibido.ToString())
             Assert.Contains("RCPT TO:<socio@example.org>", recibido.ToString())
+            Assert.Contains("RCPT TO:<copia@example.org>", recibido.ToString())
             Assert.Contains("Aviso g1", recibido.ToString())
         End SyncLock
     End Sub

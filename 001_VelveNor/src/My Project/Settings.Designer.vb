@@ -4204,6 +4204,54 @@ Namespace My
                 Me("visi_telefono_empre") = value
             End Set
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("25")> _
+        Public Property puerto_correo() As String
+            Get
+                Return CType(Me("puerto_correo"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("puerto_correo") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")> _
+        Public Property autenticacion_correo() As Boolean
+            Get
+                Return CType(Me("autenticacion_correo"), Boolean)
+            End Get
+            Set(ByVal value As Boolean)
+                Me("autenticacion_correo") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property usuario_correo() As String
+            Get
+                Return CType(Me("usuario_correo"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("usuario_correo") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property password_correo() As String
+            Get
+                Return CType(Me("password_correo"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("password_correo") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
