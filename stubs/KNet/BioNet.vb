@@ -244,10 +244,12 @@ Friend Class Enlace
         m_oUdp = Nothing
         If m_oServidor IsNot Nothing Then m_oServidor.Stop()
         m_oServidor = Nothing
-        For Each oFlujo As IO.Stream In m_oFlujos.ToArray
-            oFlujo.Close()
-        Next
-        m_oFlujos.Clear()
+        SyncLock m_oFlujos ' as RecibirFlujo's: a reader ending as its link is closed finds it gone, raises nothing
+            For Each oFlujo As IO.Stream In m_oFlujos.ToArray
+                oFlujo.Close()
+            Next
+            m_oFlujos.Clear()
+        End SyncLock
         If m_oSerie IsNot Nothing Then m_oSerie.Close()
         m_oSerie = Nothing
         m_bCrudo = False
