@@ -27,8 +27,11 @@ for r in $runs; do
     ln -sfn infobspr2 tests/VelveNor.Tests/bin/Debug/net48/c:/infoBSPR2 && ln -sfn c: tests/VelveNor.Tests/bin/Debug/net48/C:; }
   # Mono may crash while unloading WinForms objects after the last test: the results file, not the
   # runner's exit code, tells how the tests went.
-  (cd tests/$t.Tests/bin/Debug/net48 && LANG=$lang timeout 1800 xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-    $t.Tests.dll -noshadow -parallel none $opts -xml "$results/$c.xml") || true
+  # timeout makes a process group of the class: what its process leaves running (a stand-in terminal
+  # holding its ports) goes with it.
+  (cd tests/$t.Tests/bin/Debug/net48 && LANG=$lang exec timeout 1800 xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+    $t.Tests.dll -noshadow -parallel none $opts -xml "$results/$c.xml") & p=$!
+  wait $p || true; kill -9 -- -$p 2>/dev/null || true
   [ -s "$results/$c.xml" ] || { echo "$r: no results"; status=1; }
 done
 # The closing line: N passed, N failed.

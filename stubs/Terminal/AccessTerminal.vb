@@ -54,6 +54,7 @@ Module AccessTerminal
             End Try
             sLinea = Console.ReadLine()
         Loop
+        If Program.QuitAtEndOfInput Then Diagnostics.Process.GetCurrentProcess().Kill() ' at once: Mono's own exit waits seconds on the listening threads
     End Sub
 
     ''' <summary>The link for terminal N; one nobody has opened yet answers to port 5500+N.</summary>

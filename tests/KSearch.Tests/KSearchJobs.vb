@@ -8,7 +8,7 @@ Public Class KSearchJobs
 
     Public Sub New()
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
-        m_oTerminal = Process.Start(New ProcessStartInfo("mono", "Terminal.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        m_oTerminal = Process.Start(New ProcessStartInfo("mono", "Terminal.exe --stdin") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True})
         Thread.Sleep(1000)
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
         f = New frmKSearch

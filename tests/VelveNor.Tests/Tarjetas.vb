@@ -56,7 +56,7 @@ Public Class Tarjetas
     ''' link to 127.0.0.1; hacer runs on it, then Salir.</summary>
     Private Sub Modulo(ByVal hacer As Action(Of Tarjetas_KRD13M))
         Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Programa).Assembly.Location)
-        Dim oInicio As New ProcessStartInfo("mono", "Terminal.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
+        Dim oInicio As New ProcessStartInfo("mono", "Terminal.exe --stdin") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
         oInicio.EnvironmentVariables("LANG") = "C.UTF-8"
         m_oTerminal = Process.Start(oInicio)
         AddHandler m_oTerminal.OutputDataReceived, Sub(s, e)

@@ -13,7 +13,7 @@ Public Class Terminales
 
         Public Sub New()
             Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Programa).Assembly.Location)
-            Proceso = Process.Start(New ProcessStartInfo("mono", "Terminal.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True})
+            Proceso = Process.Start(New ProcessStartInfo("mono", "Terminal.exe --stdin") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True})
             AddHandler Proceso.OutputDataReceived, Sub(s, e)
                                                        SyncLock Lineas
                                                            Lineas.Add(e.Data)
