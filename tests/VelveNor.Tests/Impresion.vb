@@ -98,6 +98,31 @@ Public Class Impresion
         Assert.Contains("Vera", Impreso(antes))
     End Sub
 
+    ' A fresh install's card (issue 32): Nombre and Apellidos ticked in the card design, its positions
+    ' saved and the printer chosen there, nothing else: the member's card prints both, in the shipped fonts.
+    <Fact>
+    Public Sub V4_TarjetaConNombreYApellidosMarcadosLosImprime()
+        Dim f As form1 = F1()
+        Dim d As dise_tarj2 = Formularios.dise_tarj2
+        Responder(Sub() f.TarjetaDeusuariosToolStripMenuItem.PerformClick(),
+                  Sub(v)
+                      If v IsNot d Then Exit Sub
+                      d.ToolStripMenuItem2.PerformClick()
+                      d.ToolStripMenuItem1.PerformClick()
+                      Responder(Sub() d.ToolStripButton4.PerformClick(), Sub(p) p.AcceptButton.PerformClick())
+                      d.ToolStripButton1.PerformClick()
+                      d.Hide()
+                  End Sub)
+        Dim a As altausuario = Formularios.altausuario
+        a.nombrealta.Text = "Vera"
+        a.apellidosalta.Text = "Lago Ruiz"
+        Dim antes As Integer = UltimoTrabajo()
+        Assert.Empty(Responder(Sub() Pulsar(a.dd)))
+        Dim tarjeta As String = Impreso(antes)
+        Assert.Contains("Vera", tarjeta)
+        Assert.Contains("Lago Ruiz", tarjeta)
+    End Sub
+
     ' The member shown in listusu (Usuarios > Modificar): "Imprimir Hoja de Alta" prints the sheet (and,
     ' with no conditions file set, nothing else), "Imprimir Tarjeta" the card, as altausuario does.
     <Fact>

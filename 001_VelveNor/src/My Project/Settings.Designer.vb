@@ -2803,7 +2803,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Microsoft Sans Serif")> _
         Public Property t_fuen_apell() As String
             Get
                 Return CType(Me("t_fuen_apell"), String)
@@ -2863,7 +2863,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Microsoft Sans Serif")> _
         Public Property t_fuen_email() As String
             Get
                 Return CType(Me("t_fuen_email"), String)
@@ -2887,7 +2887,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Microsoft Sans Serif")> _
         Public Property t_fuen_empre() As String
             Get
                 Return CType(Me("t_fuen_empre"), String)
@@ -2899,7 +2899,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Microsoft Sans Serif")> _
         Public Property t_fuen_esta() As String
             Get
                 Return CType(Me("t_fuen_esta"), String)
@@ -2911,7 +2911,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Microsoft Sans Serif")> _
         Public Property t_fuen_f_alta() As String
             Get
                 Return CType(Me("t_fuen_f_alta"), String)
@@ -2935,7 +2935,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Microsoft Sans Serif")> _
         Public Property t_fuen_id_cli() As String
             Get
                 Return CType(Me("t_fuen_id_cli"), String)
@@ -2983,7 +2983,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Microsoft Sans Serif")> _
         Public Property t_fuen_n_soc() As String
             Get
                 Return CType(Me("t_fuen_n_soc"), String)
@@ -2995,7 +2995,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Microsoft Sans Serif")> _
         Public Property t_fuen_nom() As String
             Get
                 Return CType(Me("t_fuen_nom"), String)
@@ -3031,7 +3031,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Microsoft Sans Serif")> _
         Public Property t_fuen_t_cli() As String
             Get
                 Return CType(Me("t_fuen_t_cli"), String)
@@ -3043,7 +3043,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Microsoft Sans Serif")> _
         Public Property t_fuen_tele() As String
             Get
                 Return CType(Me("t_fuen_tele"), String)
@@ -3079,7 +3079,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("10")> _
         Public Property tama_fuen_apell() As String
             Get
                 Return CType(Me("tama_fuen_apell"), String)
@@ -3139,7 +3139,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("10")> _
         Public Property tama_fuen_email() As String
             Get
                 Return CType(Me("tama_fuen_email"), String)
@@ -3151,7 +3151,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("10")> _
         Public Property tama_fuen_empre() As String
             Get
                 Return CType(Me("tama_fuen_empre"), String)
@@ -3163,7 +3163,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("10")> _
         Public Property tama_fuen_esta() As String
             Get
                 Return CType(Me("tama_fuen_esta"), String)
@@ -3175,7 +3175,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("10")> _
         Public Property tama_fuen_f_alta() As String
             Get
                 Return CType(Me("tama_fuen_f_alta"), String)
@@ -3199,7 +3199,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("10")> _
         Public Property tama_fuen_id_cli() As String
             Get
                 Return CType(Me("tama_fuen_id_cli"), String)
@@ -3247,7 +3247,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("10")> _
         Public Property tama_fuen_n_soc() As String
             Get
                 Return CType(Me("tama_fuen_n_soc"), String)
@@ -3259,7 +3259,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("10")> _
         Public Property tama_fuen_nom() As String
             Get
                 Return CType(Me("tama_fuen_nom"), String)
@@ -3295,7 +3295,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("10")> _
         Public Property tama_fuen_t_cli() As String
             Get
                 Return CType(Me("tama_fuen_t_cli"), String)
@@ -3307,7 +3307,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("10")> _
         Public Property tama_fuen_tele() As String
             Get
                 Return CType(Me("tama_fuen_tele"), String)
