@@ -239,6 +239,18 @@ Partial Public Class dise_tarj2
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim tarjeta As New Bitmap(fondo.Width, fondo.Height)
         fondo.DrawToBitmap(tarjeta, New Rectangle(0, 0, fondo.Width, fondo.Height))
+        ' Mono dibuja solo el panel: cada campo visible se dibuja encima en su sitio, del fondo al frente.
+        Using g As Graphics = Graphics.FromImage(tarjeta)
+            For i As Integer = fondo.Controls.Count - 1 To 0 Step -1
+                Dim campo As Control = fondo.Controls(i)
+                If campo.Visible Then
+                    Using b As New Bitmap(campo.Width, campo.Height)
+                        campo.DrawToBitmap(b, New Rectangle(0, 0, campo.Width, campo.Height))
+                        g.DrawImage(b, campo.Left, campo.Top)
+                    End Using
+                End If
+            Next
+        End Using
         e.Graphics.DrawImage(tarjeta, 0, 0)
     End Sub
 

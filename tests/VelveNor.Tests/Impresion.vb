@@ -123,6 +123,35 @@ Public Class Impresion
         Assert.Contains("Lago Ruiz", tarjeta)
     End Sub
 
+    ' The design's "Imprimir Prueba" prints the card as the designer shows it: Nombre, ticked and set at
+    ' (100, 90), comes out there, dark on the card (the page drawn at 96 dpi: the card from its top left corner,
+    ' pixel for pixel); under Mono the panel's own copy lacked its fields.
+    <Fact>
+    Public Sub V23_ImprimirPruebaMuestraLosCamposDondeElDiseno()
+        Dim f As form1 = F1()
+        Dim d As dise_tarj2 = Formularios.dise_tarj2
+        Dim antes As Integer = 0
+        Dim campo As Drawing.Rectangle
+        Responder(Sub() f.TarjetaDeusuariosToolStripMenuItem.PerformClick(),
+                  Sub(v)
+                      If v IsNot d Then Exit Sub
+                      d.ToolStripMenuItem2.PerformClick()
+                      d.ToolStripTextBox1.Text = "100" : d.ToolStripTextBox2.Text = "90"
+                      d.EstablecerToolStripMenuItem6.PerformClick()
+                      campo = d.Nombre.Bounds
+                      antes = UltimoTrabajo()
+                      d.ToolStripButton3.PerformClick()
+                      d.Hide()
+                  End Sub)
+        Impreso(antes)
+        Dim png As String = IO.Path.GetTempFileName()
+        Ejecutar("gs", "-q -sDEVICE=png16m -r96 -o " & png & " " & IO.Directory.GetFiles(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*job_" & (antes + 1) & ".pdf")(0))
+        Using pagina As New Drawing.Bitmap(png)
+            Assert.Contains((From y In Enumerable.Range(campo.Top, campo.Height) From x In Enumerable.Range(campo.Left, campo.Width) Select p = pagina.GetPixel(x, y)), Function(c As Drawing.Color) c.GetBrightness() < 0.3)
+        End Using
+        IO.File.Delete(png)
+    End Sub
+
     ' The member shown in listusu (Usuarios > Modificar): "Imprimir Hoja de Alta" prints the sheet (and,
     ' with no conditions file set, nothing else), "Imprimir Tarjeta" the card, as altausuario does.
     <Fact>
