@@ -339,8 +339,9 @@ Partial Public Class form1
         dbCmd.Connection = dbCon
         Dim comprlaBasedeDatos As Integer = 0
         Dim rectain1 As New DateTime
-        ' The requested time is built from the hour and minute fields, with seconds fixed at 00.
-        rectain1 = (kiosko_reserva_maquina.hora.Text + ":" + kiosko_reserva_maquina.minuto.Text + ":" + "00")
+        ' The requested time is built from the hour and minute fields, with seconds fixed at 00, on
+        ' today's date, so min_reserva minutes before 00:10 can fall on the day before.
+        rectain1 = Today.Add(CDate(kiosko_reserva_maquina.hora.Text + ":" + kiosko_reserva_maquina.minuto.Text + ":" + "00").TimeOfDay)
 
 
         ' The bounds are kept as strings and converted back to dates in the comparison below.
@@ -364,7 +365,7 @@ Partial Public Class form1
             Exit Function
         End Try
         While mydatareader.Read()
-            Dim nsec As DateTime = CDate(mydatareader("hora"))
+            Dim nsec As DateTime = rectain1.Date.Add(CDate(mydatareader("hora")).TimeOfDay)
 
             ' Both bounds are exclusive. For 10:30 with min_reserva 15, bookings from 10:16 to
             ' 10:44 count, but one at exactly 10:15 or 10:45 does not.

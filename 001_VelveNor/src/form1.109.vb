@@ -48,9 +48,9 @@ Partial Public Class form1
 
         Dim cuantos As Integer
         Dim hora_reserva2 As DateTime
-        ' The text of the hora field is converted implicitly to DateTime. Text that does not parse
-        ' as a date or time raises an exception here, outside any Try.
-        hora_reserva2 = kios_vent_reservas_maquinas.hora.Text
+        ' The hour of the hora field is put on today's date, so half an hour before 00:10 is
+        ' yesterday's 23:40. Text that does not parse as a time raises an exception here, outside any Try.
+        hora_reserva2 = Today.Add(CDate(kios_vent_reservas_maquinas.hora.Text).TimeOfDay)
 
         ' Both bounds are kept as text. With hora 10:00, siguiente1 holds 10:30 and anterior1
         ' holds 09:30, written in the current culture's date format.
@@ -81,7 +81,7 @@ Partial Public Class form1
         ' This loop only fills slots and makes them visible. It never clears or hides one, so
         ' slots above the last number filled keep whatever an earlier call left in them.
         While dataReader.Read()
-            horainicio = dataReader("hora")
+            horainicio = hora_reserva2.Date.Add(CDate(dataReader("hora")).TimeOfDay)
             ' anterior1 is a String, so this compares the DateTime against that text converted
             ' back to a date. The test is strict: with hora 10:00, anterior1 is 09:30, so a
             ' booking at exactly 09:30 is skipped and one at 09:31 is shown.

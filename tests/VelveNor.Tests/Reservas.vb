@@ -417,6 +417,35 @@ Public Class ReservasYKiosko
         Formularios.Kiosko_operacion_realizada.Hide()
     End Sub
 
+    ' Moved with the kiosk's hour buttons to 0:10: the check's half hour before it starts on the day
+    ' before, and the machine's only place, booked at 23:50 of the same day, stays free for it.
+    <Fact>
+    Public Sub V25_ReservaDeMaquinaPasadaLaMedianocheEnElKiosko()
+        F1()
+        Formularios.opciones.max_sanciones.Text = "3"
+        Dim tipo As String = Maquina("Banco", "1")
+        Dim id As String = Socio("Olga")
+        Sql("UPDATE usuarios SET password = '1234' WHERE id = @p0", id)
+        Assert.True(EntrarEnKiosko(id, "1234"))
+        Formularios.kiosko_datos_de_usuario.Button5.PerformClick()
+        Dim r As kiosko_reserva_maquina = Formularios.kiosko_reserva_maquina
+        r.Label2.Text = "0"
+        r.ListBox1.SelectedIndex = r.ListBox1.FindString(tipo & " ")
+        r.ListBox2.SelectedIndex = 0
+        Sql("INSERT INTO reservas_maquinas (maquina, fecha, hora, numero_usuarios) VALUES (@p0, CURDATE(), '23:50:00', 1)", r.cod.Text)
+        Try
+            While r.hora.Text <> "0" : r.Button12.PerformClick() : End While
+            While r.minuto.Text <> "10" : r.Button14.PerformClick() : End While
+            r.Button1.PerformClick()
+            Assert.True(Formularios.Kiosko_operacion_realizada.Visible, r.aviso.Text)
+            Assert.Equal(id, Valor("SELECT cod_cliente FROM reservas_maquinas WHERE maquina = @p0 AND hora = '0:10:00' AND fecha = CURDATE()", r.cod.Text))
+        Finally
+            Sql("DELETE FROM reservas_maquinas WHERE maquina = @p0", r.cod.Text) ' the kiosk's screen of bookings is another test's
+            Formularios.Kiosko_operacion_realizada.Hide()
+            r.Hide()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub V25_CodigoTemporalCompradoEnElKiosko()
         F1()
