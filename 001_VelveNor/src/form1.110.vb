@@ -47,7 +47,8 @@ Partial Public Class form1
         sql2 = New MySql.Data.MySqlClient.MySqlCommand
         sql2.Connection = dbCon
         Dim ho_y_hora As Date
-        ho_y_hora = Reservas_maquinas.hora.Text & ":00"
+        ' On today's date, so min_reserva minutes before 00:10 fall on the day before.
+        ho_y_hora = Today.Add(CDate(Reservas_maquinas.hora.Text & ":00").TimeOfDay)
         ' Window example: hora "10:30" and min_reserva "15" give 10:15 and 10:45. Int drops any
         ' fraction of a minute.
         minMayor = ho_y_hora.AddMinutes(Int(Reservas_maquinas.min_reserva.Text))
@@ -63,7 +64,7 @@ Partial Public Class form1
             GoTo bye
         End Try
         Do While myReader.Read
-            hora = myReader("hora")
+            hora = ho_y_hora.Date.Add(CDate(myReader("hora")).TimeOfDay)
             ' Both bounds are exclusive, so a booking exactly at the window edge is not counted.
             If hora > minmenor And hora < minMayor Then
 

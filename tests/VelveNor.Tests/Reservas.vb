@@ -222,6 +222,7 @@ Public Class ReservasYKiosko
         Assert.Equal(alta, Valor("SELECT CONCAT_WS('|', puerta_2, calendario_horario, Maximos_digitos_codigo, No_crear_codigo) FROM Tipos_Codigos_de_Acceso_Temporales WHERE descripcion = 'Tarde 2'"))
     End Sub
 
+    ' Just after midnight: the half hour before 00:10 starts on the day before, and 00:05 is inside it.
     <Fact>
     Public Sub V17_HuecoDeMaquinaLlenoNoSeReservaDosVeces()
         F1()
@@ -229,8 +230,8 @@ Public Class ReservasYKiosko
         Dim tipo As String = Maquina("Bici", "1")
         Socio("Elena")
         Socio("Jaime")
-        ReservarMaquina(tipo, "Elena", "2300", "1")
-        Assert.Contains("Pruebe con otra hora", ReservarMaquina(tipo, "Jaime", "2310", "1"))
+        ReservarMaquina(tipo, "Elena", "0005", "1")
+        Assert.Contains("Pruebe con otra hora", ReservarMaquina(tipo, "Jaime", "0010", "1"))
         Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM reservas_maquinas WHERE Tipo_maquina = @p0", tipo)))
     End Sub
 
