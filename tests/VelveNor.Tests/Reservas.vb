@@ -398,12 +398,13 @@ Public Class ReservasYKiosko
         Formularios.Kiosko_identificacion.Hide()
     End Sub
 
-    <Fact>
-    Public Sub V25_ReservaDeMaquinaEnElKiosko()
+    ' The kiosk's Reservar Maquina for a new member (password 1234), on a new machine type of one
+    ' place whose machine is chosen; tipo and id are the type's and the member's.
+    Private Function ReservaEnElKiosko(ByVal tipoMaquina As String, ByVal nombre As String, ByRef tipo As String, ByRef id As String) As kiosko_reserva_maquina
         F1()
         Formularios.opciones.max_sanciones.Text = "3"
-        Dim tipo As String = Maquina("Step", "1")
-        Dim id As String = Socio("Nuria")
+        tipo = Maquina(tipoMaquina, "1")
+        id = Socio(nombre)
         Sql("UPDATE usuarios SET password = '1234' WHERE id = @p0", id)
         Assert.True(EntrarEnKiosko(id, "1234"))
         Formularios.kiosko_datos_de_usuario.Button5.PerformClick()
@@ -412,6 +413,13 @@ Public Class ReservasYKiosko
         r.Label2.Text = "0"
         r.ListBox1.SelectedIndex = r.ListBox1.FindString(tipo & " ")
         r.ListBox2.SelectedIndex = 0
+        Return r
+    End Function
+
+    <Fact>
+    Public Sub V25_ReservaDeMaquinaEnElKiosko()
+        Dim tipo As String = "", id As String = ""
+        Dim r As kiosko_reserva_maquina = ReservaEnElKiosko("Step", "Nuria", tipo, id)
         r.Button1.PerformClick()
         Assert.True(Formularios.Kiosko_operacion_realizada.Visible, r.aviso.Text)
         Assert.Equal("Nuria", Valor("SELECT nombre_cliente FROM reservas_maquinas WHERE cod_cliente = @p0 AND Tipo_maquina = @p1 AND fecha = CURDATE()", id, tipo))
@@ -422,17 +430,8 @@ Public Class ReservasYKiosko
     ' before, and the machine's only place, booked at 23:50 of the same day, stays free for it.
     <Fact>
     Public Sub V25_ReservaDeMaquinaPasadaLaMedianocheEnElKiosko()
-        F1()
-        Formularios.opciones.max_sanciones.Text = "3"
-        Dim tipo As String = Maquina("Banco", "1")
-        Dim id As String = Socio("Olga")
-        Sql("UPDATE usuarios SET password = '1234' WHERE id = @p0", id)
-        Assert.True(EntrarEnKiosko(id, "1234"))
-        Formularios.kiosko_datos_de_usuario.Button5.PerformClick()
-        Dim r As kiosko_reserva_maquina = Formularios.kiosko_reserva_maquina
-        r.Label2.Text = "0"
-        r.ListBox1.SelectedIndex = r.ListBox1.FindString(tipo & " ")
-        r.ListBox2.SelectedIndex = 0
+        Dim tipo As String = "", id As String = ""
+        Dim r As kiosko_reserva_maquina = ReservaEnElKiosko("Banco", "Olga", tipo, id)
         Sql("INSERT INTO reservas_maquinas (maquina, fecha, hora, numero_usuarios) VALUES (@p0, CURDATE(), '23:50:00', 1)", r.cod.Text)
         Try
             While r.hora.Text <> "0" : r.Button12.PerformClick() : End While
