@@ -1427,7 +1427,7 @@ INSERT IGNORE INTO `tipos_incidencia` (`ID`) VALUES (1), (2), (3), (4), (5), (6)
 INSERT IGNORE INTO `tipos_incidencia_temp` (`ID`) VALUES (1), (2), (3), (4), (5), (6), (7), (8), (9);
 INSERT IGNORE INTO `confiterminales` (`id`) VALUES (1), (2), (3), (4), (5), (6), (7), (8), (9), (10), (11), (12), (13), (14), (15);
 -- The first staff member (login "admin", password "admin"), with every permission, for the first login.
-INSERT IGNORE INTO `camareros` (`id`, `usuario`, `nombre`, `activo`, `encargado`, `gestion`, `password`, `usuarios`, `configuracion`, `vendedores`, `departamentos`, `fichajes`, `incidencias`, `accesos`, `horarios`, `codigos`, `familias`, `ofertas`, `reservas`, `ventas`, `locales`, `configuracion_tpv`) VALUES (1, 'admin', 'Administrador', '1', '1', '1', 'admin', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1);
+INSERT IGNORE INTO `camareros` (`id`, `usuario`, `nombre`, `activo`, `encargado`, `gestion`, `password`, `usuarios`, `configuracion`, `vendedores`, `departamentos`, `fichajes`, `incidencias`, `accesos`, `horarios`, `codigos`, `familias`, `ofertas`, `reservas`, `ventas`, `locales`, `configuracion_tpv`, `fechaalta`) VALUES (1, 'admin', 'Administrador', '1', '1', '1', 'admin', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, CURDATE());
 
 -- The starting calendar the calendar editor opens while there is none: 'General', code 0001, for
 -- 2016: its listing row and twelve month rows as guardar_nuevo_calendario_en_listados writes a new

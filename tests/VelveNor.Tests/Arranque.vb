@@ -210,6 +210,42 @@ Public Class Arranque
         Assert.Equal(1, CInt(Valor("SELECT configuracion FROM camareros WHERE usuario = 'pepe'")))
     End Sub
 
+    ' V37: the staff member BS_PRO2 ships (admin) opened from Vendedores, its password changed and
+    ' saved in listcama; Login admin with the new one enters.
+    <Fact>
+    Public Sub V37_AdministradorEnviadoSeAbreYCambiaSuPassword()
+        Dim f As form1 = F1()
+        f.MenuStrip1.Enabled = True
+        f.usuariosCamarerosToolStripMenuItem.Enabled = True
+        Dim v As Vendedores = Formularios.Vendedores
+        Responder(Sub() f.usuariosCamarerosToolStripMenuItem.PerformClick())
+        v.Show()
+        Try
+            Dim fila As Integer = v.DataGrid4.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nombre").Value) = "Administrador").Index
+            Responder(Sub() Pulsar(v.DataGrid4, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, fila)),
+                      Sub(edita)
+                          If edita IsNot Formularios.listcama Then Exit Sub
+                          Formularios.listcama.pw1.Text = "nueva37"
+                          Formularios.listcama.pw2.Text = "nueva37"
+                          Formularios.listcama.guar.PerformClick()
+                      End Sub)
+            v.Hide()
+            Assert.Equal("nueva37", CStr(Valor("SELECT password FROM camareros WHERE id = 1 AND usuario = 'admin'")))
+            f.LoginToolStripMenuItem.Text = "Login"
+            Responder(Sub() f.LoginToolStripMenuItem.PerformClick(), Sub(d)
+                                                                          If d IsNot Formularios.Identificacion Then Exit Sub
+                                                                          Formularios.Identificacion.usuario.Text = "admin"
+                                                                          Formularios.Identificacion.password.Text = "nueva37"
+                                                                          Formularios.Identificacion.Button1.PerformClick()
+                                                                      End Sub)
+            Assert.Equal("Logout", f.LoginToolStripMenuItem.Text)
+            f.LoginToolStripMenuItem.PerformClick()
+        Finally
+            v.Hide()
+            Sql("UPDATE camareros SET password = 'admin' WHERE id = 1")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub V3_PasswordsDistintosNoDanDeAlta()
         F1()
