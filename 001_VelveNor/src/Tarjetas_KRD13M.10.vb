@@ -211,6 +211,7 @@ Partial Class Tarjetas_KRD13M
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         chkWriteBlock.Checked = False
+        chkBackup.Checked = False
         chkReadBlock01.Checked = True
         cSelRBlock01.SelectedIndex = 1
         cSelWBlock.SelectedIndex = 0
@@ -265,6 +266,7 @@ Partial Class Tarjetas_KRD13M
         m_bFinBucle = True
         chkWriteBlock.Checked = False
         chkReadBlock01.Checked = False
+        chkBackup.Checked = False
         cSelRBlock01.SelectedIndex = 0
         cSelWBlock.SelectedIndex = 0
         con_Saldo = False

@@ -53,8 +53,8 @@ Public Class Tarjetas
     End Sub
 
     ''' <summary>The stand-in terminal started, the module's window opened from the menu with its TCP
-    ''' link to 127.0.0.1; hacer runs on it, then Salir.</summary>
-    Private Sub Modulo(ByVal hacer As Action(Of Tarjetas_KRD13M))
+    ''' link to 127.0.0.1; hacer runs on it, then Salir; the window opened anew for each hacer given.</summary>
+    Private Sub Modulo(ByVal ParamArray hacer() As Action(Of Tarjetas_KRD13M))
         Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Programa).Assembly.Location)
         Dim oInicio As New ProcessStartInfo("mono", "Terminal.exe --stdin") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
         oInicio.EnvironmentVariables("LANG") = "C.UTF-8"
@@ -67,15 +67,17 @@ Public Class Tarjetas
         m_oTerminal.BeginOutputReadLine()
         Thread.Sleep(1500)
         Try
-            Responder(Sub() F1().ModuloTarjetasKRD13MToolStripMenuItem.PerformClick(), Sub(d)
-                                                                                          Dim k = TryCast(d, Tarjetas_KRD13M)
-                                                                                          If k Is Nothing Then Exit Sub
-                                                                                          k.txtTCPAddr.Text = "127.0.0.1"
-                                                                                          Pulsar(k.cmdOpenTCP)
-                                                                                          Pulsar(k.clear)
-                                                                                          hacer(k)
-                                                                                          Pulsar(k.Salir)
-                                                                                      End Sub)
+            For Each h As Action(Of Tarjetas_KRD13M) In hacer
+                Responder(Sub() F1().ModuloTarjetasKRD13MToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                              Dim k = TryCast(d, Tarjetas_KRD13M)
+                                                                                              If k Is Nothing Then Exit Sub
+                                                                                              k.txtTCPAddr.Text = "127.0.0.1"
+                                                                                              Pulsar(k.cmdOpenTCP)
+                                                                                              Pulsar(k.clear)
+                                                                                              h(k)
+                                                                                              Pulsar(k.Salir)
+                                                                                          End Sub)
+            Next
         Finally
             If Not m_oTerminal.HasExited Then m_oTerminal.Kill()
         End Try
@@ -117,6 +119,25 @@ Public Class Tarjetas
                End Sub)
         Assert.Equal({"0", "50", "60"}, leidos)
         Assert.Equal("60", CStr(Valor("SELECT saldo_nuevo FROM Recargas_KRD13M WHERE tipo_movimiento = 'Recarga' AND saldo_anterior = '50'")))
+    End Sub
+
+    ' Recargar ticks Backup (the balance, block 5, copied to block 6); after Salir the window opens
+    ' with its backup blocks back at 4 -> 5, and a Consultar there copies nothing: the balance stays.
+    <Fact>
+    Public Sub V38_SaldoRecargadoSigueTrasReabrirLaVentana()
+        Dim leidos As New List(Of String), iCopias As Integer
+        Modulo(Sub(k)
+                   k.txtsalval.Text = "50" : Pulsar(k.Button13) : Pasar(k, "krd 04A1B2C3")
+                   Pulsar(k.Button8) : Pasar(k, "krd 04A1B2C3")
+                   iCopias = Vistas("KRD13M <- 26 02 05 06")
+                   k.s_r.Text = "10" : Pulsar(k.Button14) : Pasar(k, "krd 04A1B2C3")
+                   iCopias = Vistas("KRD13M <- 26 02 05 06") - iCopias
+               End Sub, Sub(k)
+                            Pulsar(k.Button8) : Pasar(k, "krd 04A1B2C3") : leidos.Add(k.s_a.Text)
+                            Pulsar(k.Button8) : Pasar(k, "krd 04A1B2C3") : leidos.Add(k.s_a.Text)
+                        End Sub)
+        Assert.Equal(1, iCopias)
+        Assert.Equal({"60", "60"}, leidos)
     End Sub
 
     ' A card swept past the module: reported, gone when the form selects it (Select answers 0); the
