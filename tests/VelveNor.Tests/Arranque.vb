@@ -22,6 +22,18 @@ Public Class Arranque
         Return s_bLoadBajoElBucle.GetValueOrDefault(True)
     End Function
 
+    ' Login from the menu as the user makes it: the dialog (Identificacion) answered with usuario and
+    ' password, Entrar; the messages shown.
+    Private Shared Function Entrar(ByVal f As form1, ByVal sUsuario As String, ByVal sPassword As String) As List(Of String)
+        f.LoginToolStripMenuItem.Text = "Login"
+        Return Responder(Sub() f.LoginToolStripMenuItem.PerformClick(), Sub(d)
+                                                                             If d IsNot Formularios.Identificacion Then Exit Sub
+                                                                             Formularios.Identificacion.usuario.Text = sUsuario
+                                                                             Formularios.Identificacion.password.Text = sPassword
+                                                                             Formularios.Identificacion.Button1.PerformClick()
+                                                                         End Sub)
+    End Function
+
     ' A start (inicio) whose dialogs respuesta answers, and the USB reader's loop it leaves ended as
     ' above: whether Load was under the loop (Nothing if the loop never ran).
     Private Shared Function Arrancar(ByVal inicio As Action, ByVal respuesta As Action(Of Form)) As Boolean?
@@ -129,13 +141,8 @@ Public Class Arranque
         Dim f As form1 = F1()
         Sql("DELETE FROM camareros WHERE usuario = 'ana'")
         Sql("INSERT INTO camareros (id, usuario, nombre, apellidos, activo, encargado, gestion, password, filename, configuracion, ventas) VALUES (901, 'ana', 'Ana', 'Ruiz', '1', '0', '0', 'pw', 'x.jpg', 1, 0)")
-        f.LoginToolStripMenuItem.Text = "Login"
         f.MenuStrip1.Enabled = True
-        Responder(Sub() f.LoginToolStripMenuItem.PerformClick(), Sub(dlg)
-                                                                      Formularios.Identificacion.usuario.Text = "ana"
-                                                                      Formularios.Identificacion.password.Text = "pw"
-                                                                      Formularios.Identificacion.Button1.PerformClick()
-                                                                  End Sub)
+        Entrar(f, "ana", "pw")
         ' Once form1 is started (Arrancar), the hidden dialog leaves it disabled until the start's watch ticks.
         Dim dFin As Date = Now.AddSeconds(2)
         While Not f.Enabled AndAlso Now < dFin
@@ -155,15 +162,9 @@ Public Class Arranque
         Dim f As form1 = F1()
         Sql("DELETE FROM camareros WHERE usuario IN ('luis', 'eva')")
         Sql("INSERT INTO camareros (id, usuario, activo, password, filename) VALUES (902, 'luis', '1', 'bien', 'x.jpg'), (903, 'eva', '0', 'pw', 'x.jpg')")
-        f.LoginToolStripMenuItem.Text = "Login"
         f.MenuStrip1.Enabled = True
         For Each intento In {({"luis", "mal"}), ({"eva", "pw"})}
-            Dim msg = Responder(Sub() f.LoginToolStripMenuItem.PerformClick(), Sub(dlg)
-                                                                                    If dlg IsNot Formularios.Identificacion Then Exit Sub
-                                                                                    Formularios.Identificacion.usuario.Text = intento(0)
-                                                                                    Formularios.Identificacion.password.Text = intento(1)
-                                                                                    Formularios.Identificacion.Button1.PerformClick()
-                                                                                End Sub)
+            Dim msg = Entrar(f, intento(0), intento(1))
             Assert.Contains("Usuario o password incorrecto", String.Join("|", msg))
             Assert.Equal("Login", f.LoginToolStripMenuItem.Text)
         Next
@@ -231,13 +232,7 @@ Public Class Arranque
                       End Sub)
             v.Hide()
             Assert.Equal("nueva37", CStr(Valor("SELECT password FROM camareros WHERE id = 1 AND usuario = 'admin'")))
-            f.LoginToolStripMenuItem.Text = "Login"
-            Responder(Sub() f.LoginToolStripMenuItem.PerformClick(), Sub(d)
-                                                                          If d IsNot Formularios.Identificacion Then Exit Sub
-                                                                          Formularios.Identificacion.usuario.Text = "admin"
-                                                                          Formularios.Identificacion.password.Text = "nueva37"
-                                                                          Formularios.Identificacion.Button1.PerformClick()
-                                                                      End Sub)
+            Entrar(f, "admin", "nueva37")
             Assert.Equal("Logout", f.LoginToolStripMenuItem.Text)
             f.LoginToolStripMenuItem.PerformClick()
         Finally
@@ -295,13 +290,7 @@ Public Class Arranque
             Assert.True(f.iadok.Visible)
             Assert.False(f.FamiliasToolStripMenuItem.Available)
             Assert.True(f.VentasToolStripMenuItem.Available)
-            f.LoginToolStripMenuItem.Text = "Login"
-            Responder(Sub() f.LoginToolStripMenuItem.PerformClick(), Sub(d)
-                                                                          If d IsNot Formularios.Identificacion Then Exit Sub
-                                                                          Formularios.Identificacion.usuario.Text = "admin"
-                                                                          Formularios.Identificacion.password.Text = "admin"
-                                                                          Formularios.Identificacion.Button1.PerformClick()
-                                                                      End Sub)
+            Entrar(f, "admin", "admin")
             Assert.Equal("Logout", f.LoginToolStripMenuItem.Text)
             f.LoginToolStripMenuItem.PerformClick()
         Finally
