@@ -42,6 +42,7 @@ Public Class Adaptacion_IVA
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Panel1.Visible = True
         INCREMENTAR = True
+        Button3.Enabled = False
         Button4.Enabled = False
     End Sub
 
