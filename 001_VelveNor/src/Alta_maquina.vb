@@ -2,8 +2,8 @@ Public Class Alta_maquina
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        ' Only index 0 is rejected here, and after a save the combo is set back to 0.
-        If depsec.SelectedIndex = 0 Then
+        ' Index 0 and no selection are rejected here, and after a save the combo is set back to 0.
+        If depsec.SelectedIndex <= 0 Then
             MsgBox("Seleccione al tipo de maquina al que pertenece.")
             Exit Sub
         End If
