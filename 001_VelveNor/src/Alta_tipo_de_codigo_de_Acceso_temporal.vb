@@ -34,6 +34,9 @@ Public Class Alta_tipo_de_codigo_de_Acceso_temporal
             End If
 
         Catch ex As Exception
+            ' A failed lookup leaves no calendar chosen, so the save check cannot pass.
+            cod_Calendario_az1.Text = "0000"
+            MsgBox("Error al buscar el calendario: " & ex.Message)
         End Try
 
     End Sub
