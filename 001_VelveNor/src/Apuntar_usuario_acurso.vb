@@ -92,7 +92,7 @@ Public Class Apuntar_usuario_acurso
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message.ToString)
         End Try
     End Sub
 
@@ -139,7 +139,7 @@ Public Class Apuntar_usuario_acurso
                 cmd = New MySql.Data.MySqlClient.MySqlCommand
                 cmd.Connection = form1.dbCon
                 cmd.CommandText = "update usuarios set fecha_limite = @fecha_limite Where ID = @id"
-                cmd.Parameters.AddWithValue("@fecha_limite", CStr(fecha2_puesta))
+                cmd.Parameters.AddWithValue("@fecha_limite", Format(fecha2_puesta, "yyyy-MM-dd"))
                 cmd.Parameters.AddWithValue("@id", id_usu)
                 cmd.CommandType = CommandType.Text
                 cmd.ExecuteNonQuery()
@@ -150,7 +150,7 @@ Public Class Apuntar_usuario_acurso
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message.ToString)
         End Try
 
 
