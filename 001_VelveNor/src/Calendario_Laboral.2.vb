@@ -40,6 +40,9 @@ Partial Public Class Calendario_Laboral
         nLeftMargin = e.MarginBounds.Left
 
         If nPageNo = 1 Then
+            nColPos.Clear()
+            nColWid.Clear()
+            ColTypes.Clear()
             For Each oColumn As DataGridViewColumn In datagrid1.Columns
                 ' This reduces to the column width, so nWidth scales it to the printable width: a
                 ' 30 px column, 600 px grid and 650 px margin give Int(32.5) = 32.
@@ -91,9 +94,11 @@ Partial Public Class Calendario_Laboral
                     '======================================================
                     '# Draw Header
                     '======================================================
-                    e.Graphics.DrawString(Header, New Font(datagrid1.Font, FontStyle.Bold), Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top - _
-                        e.Graphics.MeasureString(Header, New Font(datagrid1.Font, FontStyle.Bold), _
-                        e.MarginBounds.Width).Height - 13)
+                    Using oHeaderFont As New Font(datagrid1.Font, FontStyle.Bold)
+                        e.Graphics.DrawString(Header, oHeaderFont, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top - _
+                            e.Graphics.MeasureString(Header, oHeaderFont, _
+                            e.MarginBounds.Width).Height - 13)
+                    End Using
 
                     '======================================================
                     '# Draw Columns
@@ -105,20 +110,26 @@ Partial Public Class Calendario_Laboral
 
                             ' CStr(...) + 40 is added as numbers, so the black fill of the first
                             ' column reaches 40 px past its border.
-                            e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.Black), New Rectangle(nColPos(Count), nTopMargin, CStr(nColWid(Count)) + 40, nHeight - 45))
+                            e.Graphics.FillRectangle(Brushes.Black, New Rectangle(nColPos(Count), nTopMargin, CStr(nColWid(Count)) + 40, nHeight - 45))
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45))
-                            e.Graphics.DrawString("Mes \ Dia", oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45), oStringFormat)
+                            Using oBrush As New SolidBrush(oColumn.InheritedStyle.ForeColor)
+                                e.Graphics.DrawString("Mes \ Dia", oColumn.InheritedStyle.Font, oBrush, New RectangleF(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45), oStringFormat)
+                            End Using
 
                         Else
-                            e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.Black), New Rectangle(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45))
+                            e.Graphics.FillRectangle(Brushes.Black, New Rectangle(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45))
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45))
                             ' Even column indexes take the colour of desc_op_1 and odd ones the
                             ' column's own colour. Only the first letter of each day title is
                             ' printed.
                             If Count Mod 2 = 0 Then
-                                e.Graphics.DrawString(Mid(oColumn.HeaderText, 1, 1), oColumn.InheritedStyle.Font, New SolidBrush(Me.desc_op_1.ForeColor), New RectangleF(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45), oStringFormat)
+                                Using oBrush As New SolidBrush(Me.desc_op_1.ForeColor)
+                                    e.Graphics.DrawString(Mid(oColumn.HeaderText, 1, 1), oColumn.InheritedStyle.Font, oBrush, New RectangleF(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45), oStringFormat)
+                                End Using
                             Else
-                                e.Graphics.DrawString(Mid(oColumn.HeaderText, 1, 1), oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45), oStringFormat)
+                                Using oBrush As New SolidBrush(oColumn.InheritedStyle.ForeColor)
+                                    e.Graphics.DrawString(Mid(oColumn.HeaderText, 1, 1), oColumn.InheritedStyle.Font, oBrush, New RectangleF(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45), oStringFormat)
+                                End Using
                             End If
 
                         End If
@@ -126,7 +137,9 @@ Partial Public Class Calendario_Laboral
                     Next
                     ' Count - 1 is the last column. The hours column is placed 20 px to the right
                     ' of its left edge.
-                    e.Graphics.DrawString("Nº Horas", Me.desc_op_1.Font, New SolidBrush(Me.desc_op_1.ForeColor), New RectangleF(nColPos(Count - 1) + 20, nTopMargin + 5, 250, 20), oStringFormat)
+                    Using oBrush As New SolidBrush(Me.desc_op_1.ForeColor)
+                        e.Graphics.DrawString("Nº Horas", Me.desc_op_1.Font, oBrush, New RectangleF(nColPos(Count - 1) + 20, nTopMargin + 5, 250, 20), oStringFormat)
+                    End Using
                     NewPage = False
                 End If
             End If
@@ -152,21 +165,27 @@ Partial Public Class Calendario_Laboral
                         ' without a check.
                         If Len(oCell.Value.ToString) < 3 Then
                             e.Graphics.DrawString(oCell.Value.ToString, _
-                            oCell.InheritedStyle.Font, New SolidBrush(Drawing.Color.White), _
+                            oCell.InheritedStyle.Font, Brushes.White, _
                             New RectangleF(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45), _
                             oStringFormat)
                         Else
-                            e.Graphics.DrawString(oCell.Value.ToString, _
-                            oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), _
-                            New RectangleF(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45), _
-                            oStringFormat)
+                            Using oBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                                e.Graphics.DrawString(oCell.Value.ToString, _
+                                oCell.InheritedStyle.Font, oBrush, _
+                                New RectangleF(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45), _
+                                oStringFormat)
+                            End Using
                         End If
                     Else
-                        e.Graphics.FillRectangle(New SolidBrush(oCell.InheritedStyle.BackColor), New Rectangle(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45))
-                        e.Graphics.DrawString(oCell.Value.ToString, _
-                            oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), _
-                            New RectangleF(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45), _
-                            oStringFormat)
+                        Using oBackBrush As New SolidBrush(oCell.InheritedStyle.BackColor)
+                            e.Graphics.FillRectangle(oBackBrush, New Rectangle(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45))
+                        End Using
+                        Using oBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                            e.Graphics.DrawString(oCell.Value.ToString, _
+                                oCell.InheritedStyle.Font, oBrush, _
+                                New RectangleF(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45), _
+                                oStringFormat)
+                        End Using
 
                     End If
 
@@ -179,25 +198,31 @@ Partial Public Class Calendario_Laboral
                     Dim bmpButton As New Bitmap(oButton.Width, oButton.Height)
                     oButton.DrawToBitmap(bmpButton, New Rectangle(0, 0, bmpButton.Width, bmpButton.Height))
                     e.Graphics.DrawImage(bmpButton, New Point(nColPos(Count), nTopMargin))
+                    bmpButton.Dispose()
                 ElseIf ColTypes(Count) Is GetType(DataGridViewCheckBoxColumn) Then
                     oCheckbox.Size = New Size(14, 14)
                     oCheckbox.Checked = CType(oCell.Value, Boolean)
                     Dim bmpCheckBox As New Bitmap(nColWid(Count), nHeight - 45)
                     Dim TmpGraph As Graphics = Graphics.FromImage(bmpCheckBox)
                     TmpGraph.FillRectangle(Brushes.White, New Rectangle(0, 0, bmpCheckBox.Width, bmpCheckBox.Height))
+                    TmpGraph.Dispose()
                     ' The 14 px box is centred: a 32 x 20 cell puts it at (9, 3).
                     oCheckbox.DrawToBitmap(bmpCheckBox, New Rectangle((bmpCheckBox.Width - oCheckbox.Width) / 2, (bmpCheckBox.Height - oCheckbox.Height) / 2, oCheckbox.Width, oCheckbox.Height))
                     e.Graphics.DrawImage(bmpCheckBox, New Point(nColPos(Count), nTopMargin))
+                    bmpCheckBox.Dispose()
                 ElseIf ColTypes(Count) Is GetType(DataGridViewComboBoxColumn) Then
                     oComboBox.Size = New Size(nColWid(Count), nHeight - 45)
                     Dim bmpCombo As New Bitmap(oComboBox.Width, oComboBox.Height)
                     oComboBox.DrawToBitmap(bmpCombo, New Rectangle(0, 0, bmpCombo.Width, bmpCombo.Height))
                     e.Graphics.DrawImage(bmpCombo, New Point(nColPos(Count), nTopMargin))
+                    bmpCombo.Dispose()
                     ' The text is inset 1 px and 16 px narrower than the cell, leaving the right
                     ' edge of the drawn combo box uncovered.
-                    e.Graphics.DrawString(oCell.Value.ToString, _
-                    oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), _
-                    New RectangleF(CStr(nColPos(Count)) + 1, nTopMargin, CStr(nColWid(Count)) - 16, nHeight - 45), oStringFormatComboBox)
+                    Using oBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                        e.Graphics.DrawString(oCell.Value.ToString, _
+                        oCell.InheritedStyle.Font, oBrush, _
+                        New RectangleF(CStr(nColPos(Count)) + 1, nTopMargin, CStr(nColWid(Count)) - 16, nHeight - 45), oStringFormatComboBox)
+                    End Using
                 ElseIf ColTypes(Count) Is GetType(DataGridViewImageColumn) Then
                     Dim oCellSize As Rectangle = New Rectangle(nColPos(Count), nTopMargin, nColWid(Count), nHeight - 45)
                     Dim oImageSize As Size = CType(oCell.Value, Image).Size
@@ -266,8 +291,10 @@ Partial Public Class Calendario_Laboral
                 seconds_Str = "0" + seconds_Str
             End If
             valor_devolver = day_Str + ":" + minute_Str + ":" + seconds_Str
-            e.Graphics.DrawString(valor_devolver, Me.desc_op_1.Font, New SolidBrush(Me.desc_op_1.ForeColor), _
-                New RectangleF(nColPos(Count - 1) + 20, nTopMargin + 5, 250, 20), oStringFormat)
+            Using oBrush As New SolidBrush(Me.desc_op_1.ForeColor)
+                e.Graphics.DrawString(valor_devolver, Me.desc_op_1.Font, oBrush, _
+                    New RectangleF(nColPos(Count - 1) + 20, nTopMargin + 5, 250, 20), oStringFormat)
+            End Using
             nRowPos += 1
             ' nRow counts only the rows on this page for the footer, while nRowPos runs across the
             ' whole job.
