@@ -25,6 +25,7 @@ Partial Public Class Calendario_Laboral
             ' Precondition: form1.dbCon must already hold a connection object. The Open call is
             ' not guarded, so a Nothing value would throw here before any month is written.
             form1.dbCon.Open()
+            Try
 
             ' i is both the grid row index and the month index, 0 for January through 11 for
             ' December. The Select Case further down relies on that order.
@@ -2687,7 +2688,7 @@ Partial Public Class Calendario_Laboral
                 codigo = "update calendario set NOMBRE_CALENDARIO=@nombre_calendario,LN___1 = '" & lunes1 & "',MN___1 = '" & martes1 & "',XN___1 = '" & miercoles1 & "',JN___1 = '" & jueves1 & "',VN___1 = '" & viernes1 & "',SN___1 = '" & sabado1 & "',DN___1 = '" & domingo1 & "',LN___2 = '" & lunes2 & "',MN___2 = '" & martes2 & "',XN___2 = '" & miercoles2 & "',JN___2 = '" & jueves2 & "',VN___2 = '" & viernes2 & "',SN___2 = '" & sabado2 & "',DN___2 = '" & domingo2 & "',LN___3 = '" & lunes3 & "',MN___3 = '" & martes3 & "',XN___3 = '" & miercoles3 & "',JN___3 = '" & jueves3 & "',VN___3 = '" & viernes3 & "',SN___3 = '" & sabado3 & "',DN___3 = '" & domingo3 & "',LN___4 = '" & lunes4 & "',MN___4 = '" & martes4 & "',XN___4 = '" & miercoles4 & "',JN___4 = '" & jueves4 & "',VN___4 = '" & viernes4 & "',SN___4 = '" & sabado4 & "',DN___4 = '" & domingo4 & "',LN___5 = '" & lunes5 & "',MN___5 = '" & martes5 & "',XN___5 = '" & miercoles5 & "',JN___5 = '" & jueves5 & "',VN___5 = '" & viernes5 & "',SN___5 = '" & sabado5 & "',DN___5 = '" & domingo5 & "',LN___6 = '" & lunes6 & "',MN___6 = '" & martes6 & "',XN___6 = '" & miercoles6 & "',JN___6 = '" & jueves6 & "',VN___6 = '" & viernes6 & "',SN___6 = '" & sabado6 & "',DN___6 = '" & domingo6 & "' where (CODIGO_CALENDARIO = @codigo_calendario) AND (MES ='" & nombre_mes & "') AND (ANO = @ano_calendario);"
                 ' A new command is built on every pass. Calling AddWithValue on one reused command
                 ' would add a second @nombre_calendario and so on at each pass.
-                Dim comando_mysql As New MySqlCommand
+                Using comando_mysql As New MySqlCommand
                 comando_mysql.CommandText = codigo
                 comando_mysql.CommandType = CommandType.Text
                 ' Runs on the shared connection opened before the loop, so all twelve months use
@@ -2706,15 +2707,18 @@ Partial Public Class Calendario_Laboral
                 ' remaining months keep their old values. The returned row count is not read, so a
                 ' month with no matching row produces no message.
                 comando_mysql.ExecuteNonQuery()
+                End Using
                 ' The Loop Until test runs after this increment, so the last pass has i = 11 and
                 ' the loop leaves with i = 12.
                 i = i + 1
 
 
             Loop Until i > 11
-            ' Reached only when all twelve updates have run without an exception. The connection
-            ' is closed here before the follow-up calls below.
-            form1.dbCon.Close()
+            Finally
+                ' Runs whether or not an update threw, so the connection is always closed here
+                ' before the follow-up calls below. Those calls run only after all twelve updates.
+                form1.dbCon.Close()
+            End Try
             ' Receives the name just saved, read again from the text box after the loop.
             actualizar_nombre_calendario(calendario.Text)
             ' Refreshes the list only after every month has been written, so the list reflects the
