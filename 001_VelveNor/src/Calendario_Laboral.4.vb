@@ -36,6 +36,8 @@ Partial Public Class Calendario_Laboral
         ' One connection serves all twelve updates. It stays open until after the loop, and
         ' nothing inside the loop closes it.
         form1.dbCon.Open()
+        Dim transaccion As MySqlTransaction = form1.dbCon.BeginTransaction()
+        Try
 
 
         ' i is both the grid row and the month index used by the Select Case below. datagrid1 must
@@ -2878,16 +2880,26 @@ Partial Public Class Calendario_Laboral
             ' The command uses the shared connection opened before the loop, which is still open
             ' on every pass.
             MyCommand.Connection = form1.dbCon
+            MyCommand.Transaction = transaccion
             ' The returned row count is not read, so a month with no matching row is passed over
-            ' without notice. An exception here leaves the earlier months written, since no
-            ' transaction wraps the loop. It also skips the close, the refresh and the message
-            ' below.
+            ' without notice. An exception here rolls back the earlier months, since one
+            ' transaction wraps the loop, closes the connection and skips the refresh and the
+            ' message below.
             MyCommand.ExecuteNonQuery()
 
         Next
 
+        transaccion.Commit()
         ' Closed only after all twelve updates have run.
         form1.dbCon.Close()
+        Catch
+            Try
+                transaccion.Rollback()
+            Finally
+                form1.dbCon.Close()
+            End Try
+            Throw
+        End Try
         ' Reached only when every month's update ran without an exception. It receives this form's
         ' calendario text, not the name that was written to the table.
         actualizar_nombre_calendario(calendario.Text)
