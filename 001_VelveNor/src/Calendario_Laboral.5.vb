@@ -25,8 +25,12 @@ Partial Public Class Calendario_Laboral
         cmdDB.Parameters.AddWithValue("@codigo", cod_calendario.Text)
         cmdDB.CommandType = CommandType.Text
         cmdDB.Connection = form1.dbCon
-        cmdDB.ExecuteNonQuery()
-        form1.dbCon.Close()
+        Try
+            cmdDB.ExecuteNonQuery()
+        Finally
+            form1.dbCon.Close()
+            cmdDB.Dispose()
+        End Try
 
     End Sub
 
@@ -64,6 +68,8 @@ Partial Public Class Calendario_Laboral
             End If
 
         Catch ex As Exception
+            espere.Visible = False
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
