@@ -380,8 +380,8 @@ Partial Public Class Calendario_Laboral
     End Sub
 
     Private Sub op_l_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_l.Click
-        color_a_insertar.BackColor = op_k.BackColor
-        descripcion_q_Se_inserta.Text = desc_op_k.Text
+        color_a_insertar.BackColor = op_l.BackColor
+        descripcion_q_Se_inserta.Text = desc_op_l.Text
     End Sub
 
     Private Sub op_m_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_m.Click
