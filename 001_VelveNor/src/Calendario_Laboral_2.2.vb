@@ -37,6 +37,9 @@ Partial Public Class Calendario_Laboral_2
         nLeftMargin = e.MarginBounds.Left
 
         If nPageNo = 1 Then
+            oColumnLefts.Clear()
+            oColumnWidths.Clear()
+            oColumnTypes.Clear()
 
             For Each oColumn In datagrid1.Columns
 
@@ -87,8 +90,10 @@ Partial Public Class Calendario_Laboral_2
                     ' Draw Header
 
 
-                    e.Graphics.DrawString(Header, New Font(datagrid1.Font, FontStyle.Bold), Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top - _
-                        e.Graphics.MeasureString(Header, New Font(datagrid1.Font, FontStyle.Bold), e.MarginBounds.Width).Height - 13)
+                    Using hFont As New Font(datagrid1.Font, FontStyle.Bold)
+                        e.Graphics.DrawString(Header, hFont, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top - _
+                            e.Graphics.MeasureString(Header, hFont, e.MarginBounds.Width).Height - 13)
+                    End Using
 
                     ' Draw Columns
                     nTopMargin = e.MarginBounds.Top
@@ -102,16 +107,18 @@ Partial Public Class Calendario_Laboral_2
 
                             ' The string-plus-number sum evaluates numerically, so this fill is 40
                             ' pixels wider than the outline drawn next.
-                            e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.Black), New Rectangle(oColumnLefts(i), nTopMargin, CType(oColumnWidths(i), String) + 40, nHeight - 45))
+                            e.Graphics.FillRectangle(Brushes.Black, New Rectangle(oColumnLefts(i), nTopMargin, CType(oColumnWidths(i), String) + 40, nHeight - 45))
 
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45))
 
-                            e.Graphics.DrawString("Mes \ Dia", oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45), oStringFormat)
+                            Using oBrush As New SolidBrush(oColumn.InheritedStyle.ForeColor)
+                                e.Graphics.DrawString("Mes \ Dia", oColumn.InheritedStyle.Font, oBrush, New RectangleF(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45), oStringFormat)
+                            End Using
 
 
                         Else
 
-                            e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.Black), New Rectangle(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45))
+                            e.Graphics.FillRectangle(Brushes.Black, New Rectangle(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45))
 
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45))
 
@@ -119,11 +126,15 @@ Partial Public Class Calendario_Laboral_2
                             ' columns are distinguishable.
                             If (i Mod 2) = 0 Then
 
-                                e.Graphics.DrawString(Mid(oColumn.HeaderText, 1, 1), oColumn.InheritedStyle.Font, New SolidBrush(desc_op_1.ForeColor), New RectangleF(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45), oStringFormat)
+                                Using oBrush As New SolidBrush(desc_op_1.ForeColor)
+                                    e.Graphics.DrawString(Mid(oColumn.HeaderText, 1, 1), oColumn.InheritedStyle.Font, oBrush, New RectangleF(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45), oStringFormat)
+                                End Using
 
                             Else
 
-                                e.Graphics.DrawString(Mid(oColumn.HeaderText, 1, 1), oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45), oStringFormat)
+                                Using oBrush As New SolidBrush(oColumn.InheritedStyle.ForeColor)
+                                    e.Graphics.DrawString(Mid(oColumn.HeaderText, 1, 1), oColumn.InheritedStyle.Font, oBrush, New RectangleF(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45), oStringFormat)
+                                End Using
 
                             End If
 
@@ -138,7 +149,9 @@ Partial Public Class Calendario_Laboral_2
 
                     ' After the loop, i - 1 is the last column. The hours heading sits 20 pixels
                     ' right of that column's left edge.
-                    e.Graphics.DrawString("Nº Horas", desc_op_1.Font, New SolidBrush(desc_op_1.ForeColor), New RectangleF(oColumnLefts(i - 1) + 20, nTopMargin + 5, 250, 20), oStringFormat)
+                    Using oBrush As New SolidBrush(desc_op_1.ForeColor)
+                        e.Graphics.DrawString("Nº Horas", desc_op_1.Font, oBrush, New RectangleF(oColumnLefts(i - 1) + 20, nTopMargin + 5, 250, 20), oStringFormat)
+                    End Using
 
                     NewPage = False
 
@@ -156,13 +169,19 @@ Partial Public Class Calendario_Laboral_2
                             ' white and so do not show. Every cell must hold a non-null Value,
                             ' because ToString is called on it.
                             If Len(oCell.Value.ToString) < 3 Then
-                                e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, New SolidBrush(Drawing.Color.White), New RectangleF(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45), oStringFormat)
+                                e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, Brushes.White, New RectangleF(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45), oStringFormat)
                             Else
-                                e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45), oStringFormat)
+                                Using oBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                                    e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, oBrush, New RectangleF(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45), oStringFormat)
+                                End Using
                             End If
                         Else
-                            e.Graphics.FillRectangle(New SolidBrush(oCell.InheritedStyle.BackColor), New Rectangle(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45))
-                            e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45), oStringFormat)
+                            Using oBackBrush As New SolidBrush(oCell.InheritedStyle.BackColor)
+                                e.Graphics.FillRectangle(oBackBrush, New Rectangle(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45))
+                            End Using
+                            Using oBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                                e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, oBrush, New RectangleF(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45), oStringFormat)
+                            End Using
                         End If
 
 
@@ -172,6 +191,7 @@ Partial Public Class Calendario_Laboral_2
                         Bmp = New Bitmap(oButton.Width, oButton.Height)
                         oButton.DrawToBitmap(Bmp, New Rectangle(0, 0, Bmp.Width, Bmp.Height))
                         e.Graphics.DrawImage(Bmp, New Point(oColumnLefts(i), nTopMargin))
+                        Bmp.Dispose()
 
                     ElseIf oColumnTypes(i) Is GetType(DataGridViewCheckBoxColumn) Then
                         oCheckbox.Size = New Size(14, 14)
@@ -183,6 +203,8 @@ Partial Public Class Calendario_Laboral_2
                         ' rounds to even.
                         oCheckbox.DrawToBitmap(bmCheckBox, New Rectangle(CType((bmCheckBox.Width - oCheckbox.Width) / 2, Int32), CType((bmCheckBox.Height - oCheckbox.Height) / 2, Int32), oCheckbox.Width, oCheckbox.Height))
                         e.Graphics.DrawImage(bmCheckBox, New Point(oColumnLefts(i), nTopMargin))
+                        gr_obj.Dispose()
+                        bmCheckBox.Dispose()
 
                     ElseIf oColumnTypes(i) Is GetType(DataGridViewComboBoxColumn) Then
 
@@ -190,9 +212,12 @@ Partial Public Class Calendario_Laboral_2
                         bmCombo = New Bitmap(oComboBox.Width, oComboBox.Height)
                         oComboBox.DrawToBitmap(bmCombo, New Rectangle(0, 0, bmCombo.Width, bmCombo.Height))
                         e.Graphics.DrawImage(bmCombo, New Point(oColumnLefts(i), nTopMargin))
+                        bmCombo.Dispose()
                         ' Inset 1 pixel and narrowed by 16, so the text stays clear of the right
                         ' end of the drawn combo box.
-                        e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(CType(oColumnLefts(i), String) + 1, nTopMargin, CType(oColumnWidths(i), String) - 16, nHeight - 45), oStringFormatComboBox)
+                        Using oBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                            e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, oBrush, New RectangleF(CType(oColumnLefts(i), String) + 1, nTopMargin, CType(oColumnWidths(i), String) - 16, nHeight - 45), oStringFormatComboBox)
+                        End Using
 
                     ElseIf oColumnTypes(i) Is GetType(DataGridViewImageColumn) Then
                         Dim aViewRect = New Rectangle(oColumnLefts(i), nTopMargin, oColumnWidths(i), nHeight - 45)
@@ -298,7 +323,9 @@ Partial Public Class Calendario_Laboral_2
 
 
                 ' Printed beside the last cell, under the "Nº Horas" heading.
-                e.Graphics.DrawString(r, desc_op_1.Font, New SolidBrush(desc_op_1.ForeColor), New RectangleF(oColumnLefts(i - 1) + 20, nTopMargin + 5, 250, 20), oStringFormat)
+                Using oBrush As New SolidBrush(desc_op_1.ForeColor)
+                    e.Graphics.DrawString(r, desc_op_1.Font, oBrush, New RectangleF(oColumnLefts(i - 1) + 20, nTopMargin + 5, 250, 20), oStringFormat)
+                End Using
 
 
                 ' nRowPos counts rows across the whole job. nCurrentRow counts only this page's
