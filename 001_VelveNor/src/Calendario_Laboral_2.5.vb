@@ -76,6 +76,11 @@ Partial Public Class Calendario_Laboral_2
 
         Catch excepcion As Exception
 
+            espere.Visible = False
+            datagrid1.DataSource = Nothing
+            Button14.Enabled = False
+            System.Windows.Forms.MessageBox.Show(excepcion.Message)
+
         End Try
 
     End Sub
