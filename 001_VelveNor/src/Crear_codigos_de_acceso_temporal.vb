@@ -92,6 +92,7 @@ Dim existe_cod As Integer
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         Dim nombre_tipo As String
         Dim poss As Integer = 0
+        If ListBox1.SelectedItem Is Nothing Then Exit Sub
         ' The type name is the text before the first space, so "Curso 1" gives "Curso". Text with
         ' no space leaves nombre_tipo unset when it is passed on.
         For i As Integer = 1 To Len(ListBox1.SelectedItem.ToString)
@@ -208,17 +209,20 @@ Dim existe_cod As Integer
         Dim pd As New System.Drawing.Printing.PrintDocument
         AddHandler pd.PrintPage, AddressOf Me.prt_PrintPage
         pd.Print()
+        pd.Dispose()
     End Sub
 
     Sub imprimircB()
         Dim pd As New System.Drawing.Printing.PrintDocument
         AddHandler pd.PrintPage, AddressOf Me.prt_PrintPage_cb
         pd.Print()
+        pd.Dispose()
     End Sub
     Sub imprimircB_entrada()
         Dim pd As New System.Drawing.Printing.PrintDocument
         AddHandler pd.PrintPage, AddressOf Me.prt_PrintPage_cb_entrada
         pd.Print()
+        pd.Dispose()
     End Sub
     Private Sub prt_PrintPage_cb(ByVal sender As Object, _
        ByVal e As System.Drawing.Printing.PrintPageEventArgs)
@@ -380,12 +384,15 @@ Dim existe_cod As Integer
 
                 Next
             Next
+            al.Dispose() : am.Dispose()
             leftMargin += 65
             e.Graphics.DrawString(el_codigo, newFont_peq, Brushes.Black, 100, leftMargin)
 
         End If
         leftMargin += 10
 
+        newFont_texto.Dispose() : newFont_titulo.Dispose() : newFont_barras.Dispose()
+        newFont_titulo_cb.Dispose() : newFont_peq.Dispose()
         ' One page per code. Each code is printed as a separate document.
         e.HasMorePages = False
     End Sub
@@ -503,6 +510,7 @@ Dim existe_cod As Integer
 
                 Next
             Next
+            al.Dispose() : am.Dispose()
             leftMargin += 75
             e.Graphics.DrawString(el_codigo, newFont_peq, Brushes.Black, 100, leftMargin)
 
@@ -552,6 +560,8 @@ Dim existe_cod As Integer
         e.Graphics.DrawString(Now.ToString, newFont_peq, Brushes.Black, 10, leftMargin)
         leftMargin += 10
 
+        newFont_texto.Dispose() : newFont_titulo.Dispose() : newFont_barras.Dispose()
+        newFont_titulo_cb.Dispose() : newFont_titulo_e.Dispose() : newFont_peq.Dispose()
         e.HasMorePages = False
     End Sub
     Private Sub prt_PrintPage(ByVal sender As Object, _
@@ -704,6 +714,7 @@ Dim existe_cod As Integer
 
                 Next
             Next
+            al.Dispose() : am.Dispose()
             ' Leaves 40 below the bar top for the bars and then prints the code text in small
             ' type.
             leftMargin += 40
@@ -712,6 +723,8 @@ Dim existe_cod As Integer
         End If
         leftMargin += 10
 
+        newFont_texto.Dispose() : newFont_titulo.Dispose() : newFont_barras.Dispose()
+        newFont_titulo_cb.Dispose() : newFont_peq.Dispose()
         e.HasMorePages = False
     End Sub
     ''' <summary>
