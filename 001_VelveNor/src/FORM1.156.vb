@@ -43,8 +43,8 @@ Partial Public Class form1
         If tt14.Text = "1" And num_menu_term_14 <> "0,4" And num_menu_term_14 <> "0,1,2,1" And num_menu_term_14 <> "0,1,2,2" And num_menu_term_14 <> "DNI_1" Then
 
 
-            ' D and C do not exit. After the new state is set, the same key also runs through the
-            ' state switch below. That is why those states ignore it, or take it as typed input.
+            ' D does not exit. After the new state is set, the same key also runs through the
+            ' state switch below. That is why that state ignores it.
             Select Case Key
                 Case "D"
 
@@ -84,6 +84,7 @@ Partial Public Class form1
                     a = KBIOMAXctl14.WriteDisplay(r + z)
 
                     num_menu_term_14 = "0,1,2,1"
+                    Exit Sub
                 ' Any other key starts fingerprint identification at this door. The exit keeps the
                 ' state switch from also handling the key.
                 Case Else
@@ -450,11 +451,10 @@ Partial Public Class form1
                     Case "C"
                         Exit Sub
 
-                    Case "F"
+                    Case "D", "E", "F"
                         Exit Sub
 
-                    ' The door number is one key, so only doors 0 to 9 can be picked. Int() raises
-                    ' InvalidCastException if this key is not a digit, for example D or E.
+                    ' The door number is one key, so only doors 0 to 9 can be picked.
                     Case Else
                         puerta14 = Int(Key)
                         tecla = "Puerta N." + Key + " Escoja:"
@@ -508,7 +508,7 @@ Partial Public Class form1
                 Select Case Key
 
                     Case "B"
-                        tecla = "Puerta N." + puerta + " Escoja:"
+                        tecla = "Puerta N." & puerta14 & " Escoja:"
                         r = StringLen20(tecla)
                         tecla = "1.Hue 2.Cod 3.Tarj"
                         z = StringLen20(tecla)
