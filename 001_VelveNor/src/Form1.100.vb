@@ -112,9 +112,10 @@ Partial Public Class form1
                             Me.Timer12.Enabled = True
                             num_menu_term_6 = "0"
                             cod_acc_term_6 = ""
+                        Else
+                            num_menu_term_6 = "0,1,2"   ' confirma fichaje
+                            UserIdentify_DNI6(cod_acc_term_6)
                         End If
-                        num_menu_term_6 = "0,1,2"   ' confirma fichaje
-                        UserIdentify_DNI6(cod_acc_term_6)
 
                     ' F, E, D and C are ignored so they never become part of the DNI. D must be
                     ' ignored here because it is the key that opened this state in the same press.
@@ -391,6 +392,7 @@ Partial Public Class form1
                     Case "C"
 
                     Case "F"
+                    Case "D", "E"
                     Case Else
 
                         puerta6 = Int(Key)
