@@ -375,9 +375,8 @@ Partial Public Class form1
                         lineaNormal = StringLen20("4.- Fichaje")
                         r = KBIOMAXctl7.WriteDisplay(lineaArriba + lineaNormal)
                         num_menu_term_7 = "0,1"
-                    ' A, C and F are ignored here, but any other non-digit key still reaches Int
-                    ' below.
-                    Case Is = "A", "C", "F"
+                    ' A, C, D, E and F are ignored here, so only digits reach Int below.
+                    Case Is = "A", "C", "D", "E", "F"
                     Case Else
 
                         ' The door number is the single key pressed, so Int only succeeds for a
@@ -436,7 +435,7 @@ Partial Public Class form1
 
                     Case Is = "B"
                         'si pulsamos B borramos el numero
-                        lineaArriba = StringLen20("Puerta N." & puerta & " Escoja:")
+                        lineaArriba = StringLen20("Puerta N." & puerta7 & " Escoja:")
                         lineaNormal = StringLen20("1.Hue 2.Cod 3.Tarj")
                         r = KBIOMAXctl7.WriteDisplay(lineaArriba + lineaNormal)
                         num_menu_term_7 = "0,1,2"
