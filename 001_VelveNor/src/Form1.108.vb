@@ -271,7 +271,7 @@ Partial Public Class form1
 
         Catch ex As Exception
             insertar_notificacion("Error " & Err.Description, "0")
-
+            reservas.occ = True
             Exit Sub
         End Try
         While dataReader.Read()
@@ -304,7 +304,8 @@ Partial Public Class form1
 #Region "MAQUINAS"
     ''' <summary>
     ''' Sums Numero_usuarios over this machine's bookings on the given date that fall within
-    ''' min_reserva minutes either side of the requested time.
+    ''' min_reserva minutes either side of the requested time. If the query fails, the error is
+    ''' logged and passed on to the caller.
     ''' </summary>
     Public Function comprobar_disponibilidad_maquinas() As Integer
         Dim longitudcompleta As Integer
@@ -361,8 +362,7 @@ Partial Public Class form1
 
         Catch ex As Exception
             insertar_notificacion("Error " & Err.Description, "0")
-            ' A failed query returns 0, the same as a slot with no bookings.
-            Exit Function
+            Throw
         End Try
         While mydatareader.Read()
             Dim nsec As DateTime = rectain1.Date.Add(CDate(mydatareader("hora")).TimeOfDay)
