@@ -45,6 +45,7 @@ Partial Public Class form1
             ' Err.Description holds the message of the exception just caught. On failure the lists
             ' keep only their catch-all entry.
             insertar_notificacion("Error " & Err.Description, "0")
+            dbCon.Close()
             Exit Sub
         End Try
 
@@ -82,6 +83,7 @@ Partial Public Class form1
             reader = command.ExecuteReader()
         Catch ex As Exception
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
             Exit Sub
         End Try
 
@@ -106,14 +108,14 @@ Partial Public Class form1
             dbCon.Close()
         End If
 
-        dbCon.Open()
-
         Try
+            dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             insertar_notificacion("Error " & myerror.Message.ToString, "0")
             gestion_de_error(myerror.Message.ToString)
             aux = False
+            Exit Sub
         End Try
 
         Dim command As MySqlCommand
@@ -190,9 +192,10 @@ Partial Public Class form1
             ListadoDeTicketsVentasToolStripMenuItem.Enabled = True
 
 
-            ' This method only ever disables Button1 and shows Label2. It never turns them back,
-            ' so after an inactive user they stay that way.
+            ' An inactive user disables Button1 and shows Label2. An active user enables
+            ' Button1 again; Label2 is shown from the start.
             If activo = "1" Then
+                Button1.Enabled = True
             Else
                 Button1.Enabled = False
                 Label2.Visible = True
@@ -370,14 +373,14 @@ Partial Public Class form1
             dbCon.Close()
         End If
 
-        dbCon.Open()
-
         Try
+            dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             insertar_notificacion("Error " & myerror.Message.ToString, "0")
             gestion_de_error(myerror.Message.ToString)
             aux = False
+            Exit Sub
         End Try
 
         ' Inside this With block, dotted names such as .N_usuario, .activo and .codcam belong to
