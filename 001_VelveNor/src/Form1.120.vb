@@ -93,6 +93,9 @@ Partial Public Class form1
                         consulta31.CommandText = "SELECT * FROM cursos where (id_usuario = @id_usuario) and  (id_Curso = @id_curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) "
 
 
+                    ElseIf curso <> "0" And id_usuario <> "0" And pagado = "T" And renovar <> "T" Then
+                        consulta31.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @id_usuario) and  (id_Curso = @id_curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) "
+
                     ElseIf curso <> "0" And id_usuario <> "0" And pagado <> "T" And renovar = "T" Then
                         consulta31.CommandText = "SELECT * FROM cursos where (pagado = @pagado) and (id_usuario = @id_usuario) and  (id_Curso = @id_curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) "
 
@@ -136,6 +139,9 @@ Partial Public Class form1
 
                     ElseIf curso <> "0" And id_usuario <> "0" And pagado = "T" And renovar = "T" Then
                         consulta31.CommandText = "SELECT * FROM cursos where (id_usuario = @id_usuario) and  (id_Curso = @id_curso)and (FECHA_HASTA between @fecha1 and @fecha2) "
+
+                    ElseIf curso <> "0" And id_usuario <> "0" And pagado = "T" And renovar <> "T" Then
+                        consulta31.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @id_usuario) and  (id_Curso = @id_curso)and (FECHA_HASTA between @fecha1 and @fecha2) "
 
                     ElseIf curso <> "0" And id_usuario <> "0" And pagado <> "T" And renovar = "T" Then
                         consulta31.CommandText = "SELECT * FROM cursos where (pagado = @pagado) and (id_usuario = @id_usuario) and  (id_Curso = @id_curso)and (FECHA_HASTA between @fecha1 and @fecha2) "
