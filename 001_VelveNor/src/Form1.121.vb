@@ -148,6 +148,9 @@ Partial Public Class form1
             ElseIf c = "0" And cota <> "0" And pagado = "T" And renovar = "T" Then
                 'cota y fecha
                 dbCmd3.CommandText = "SELECT * FROM cursos where  (id_usuario = @id_usuario) and ((Fecha_desde between @desde and @hasta)  or (FECHA_HASTA between @desde and @hasta)) "
+            ElseIf c <> "0" And cota <> "0" And pagado = "T" And renovar <> "T" Then
+                'renovar cota curso y fecha
+                dbCmd3.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @id_usuario) and  (id_Curso = @id_curso)and ((Fecha_desde between @desde and @hasta)  or (FECHA_HASTA between @desde and @hasta)) "
             End If
 
         Else
@@ -180,6 +183,8 @@ Partial Public Class form1
                 dbCmd3.CommandText = "SELECT * FROM cursos where (pagado = @pagado) and (FECHA_HASTA between @desde and @hasta) "
             ElseIf c = "0" And cota <> "0" And pagado = "T" And renovar = "T" Then
                 dbCmd3.CommandText = "SELECT * FROM cursos where (id_usuario = @id_usuario) and (FECHA_HASTA between @desde and @hasta) "
+            ElseIf c <> "0" And cota <> "0" And pagado = "T" And renovar <> "T" Then
+                dbCmd3.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @id_usuario) and  (id_Curso = @id_curso)and (FECHA_HASTA between @desde and @hasta) "
             End If
 
         End If
