@@ -231,10 +231,9 @@ Partial Public Class form1
 
             dbCon2.Close()
         End If
-        dbCon2.Open()
 
         Try
-
+            dbCon2.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
 
@@ -247,6 +246,7 @@ Partial Public Class form1
 
 
         End Try
+        If Not MivarWK Then Exit Sub
 
         Dim MysqlCmd As New MySqlCommand
 
