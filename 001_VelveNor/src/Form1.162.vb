@@ -69,25 +69,24 @@ Partial Public Class form1
 
 
             Dim t As Date = Now
-            ' The date goes through a dd/MM/yyyy string and back, so the current culture must
-            ' parse day-first dates.
-            dia_semana = Format(t.Date, "dd/MM/yyyy")
-            ' With FirstDayOfWeek.System the numbering 1 to 7 starts at the machine's first day of
-            ' week. The same date can therefore select a different column group on machines with
-            ' different regional settings.
-            Sdia_semana = Weekday(dia_semana, FirstDayOfWeek.System)
+            ' The date is taken directly, so the current culture does not affect it.
+            dia_semana = t.Date
+            ' With FirstDayOfWeek.Monday the numbering 1 to 7 runs from Monday to Sunday on every
+            ' machine, whatever its regional settings.
+            Sdia_semana = Weekday(dia_semana, FirstDayOfWeek.Monday)
 
-            Dim he1 As String
-            Dim he2 As String
-            Dim hs1 As String
-            Dim hs2 As String
-            Dim salir As String
+            ' Set for each user, so that none keeps the previous user's hours.
+            Dim he1 As String = Nothing
+            Dim he2 As String = Nothing
+            Dim hs1 As String = Nothing
+            Dim hs2 As String = Nothing
+            Dim salir As String = Nothing
             'calendario
             If My.Settings.Usar_calendario = True Then
                 Dim mesactual As String
                 Dim mes As String
                 Dim diaactual As String
-                Dim dia As String
+                Dim dia As String = ""
                 Dim val As String
 
                 ' Month and day are stored without leading zeros, for example March gives "3",
@@ -242,6 +241,7 @@ Partial Public Class form1
                 ' Only the second character of the cell is used. A digit is kept, and the letters
                 ' a to r become 10 to 27.
                 dia = Mid(dia, 2, 1)
+                If String.IsNullOrEmpty(dia) Then Continue While
                 Select Case dia
                     Case "a"
                         dia = "10"
@@ -375,6 +375,8 @@ Partial Public Class form1
                 r2 = Nothing
                 dbCon_monitorizacion2.Close()
             End If
+            ' No schedule row for this user today: nothing to check.
+            If hs1 Is Nothing Then Continue While
             Dim ssfecha As String
             Dim sffecha As Date
             Dim t1 As Date = Now
