@@ -107,14 +107,17 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        ' The body is read only when the reported length is positive. With no
-                        ' length or a zero length, the reply stays empty and the card is denied.
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        ' The body is read unless the reported length is zero (a reply without
+                        ' a length is read too). An empty reply leaves the text empty and the
+                        ' card is denied.
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         ' Only the first character of the reply is kept, so a body such as "10"
                         ' still counts as "1". The full body is logged on the line above before it
@@ -134,14 +137,14 @@ Partial Public Class form1
             If strResponseText = "1" Then
                 ''SI
                 rRet = KBIOMAXctl6.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term6)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term6))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
                 rRet = KBIOMAXctl6.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
                 ''NO
-                rRet = KBIOMAXctl6.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term6, 35, 2)
+                rRet = KBIOMAXctl6.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term6), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             ' When the web link is on, the service's answer alone decides the door. The local path
@@ -228,12 +231,14 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         ' Only the first character of the reply is kept, and only "1" grants
                         ' below.
@@ -248,14 +253,14 @@ Partial Public Class form1
             If strResponseText = "1" Then
                 ''SI
                 rRet7 = KBIOMAXctl7.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term7)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term7))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet7 = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
                 rRet7 = KBIOMAXctl7.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
                 ''NO
-                rRet7 = KBIOMAXctl7.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term7, 35, 2)
+                rRet7 = KBIOMAXctl7.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term7), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             ' With the web link on, the local unknown-card and welcome path below is skipped and
@@ -335,12 +340,14 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         ' Only the first character of the reply is kept, and only "1" grants
                         ' below.
@@ -355,14 +362,14 @@ Partial Public Class form1
             If strResponseText = "1" Then
                 ''SI
                 rRet8 = KBIOMAXctl8.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term8)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term8))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet8 = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
                 rRet8 = KBIOMAXctl8.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
                 ''NO
-                rRet8 = KBIOMAXctl8.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term8, 35, 2)
+                rRet8 = KBIOMAXctl8.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term8), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             ' With the web link on, the function ends here and returns Nothing.
@@ -443,12 +450,14 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         strResponseText = Mid(strResponseText, 1, 1)
                     Catch e As WebException
@@ -461,14 +470,14 @@ Partial Public Class form1
             If strResponseText = "1" Then
                 ''SI
                 rRet10 = KBIOMAXctl10.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term10)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term10))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet10 = KBIOMAXctl10.ActivateDigitalOutput(3, 5)
                 rRet10 = KBIOMAXctl10.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
                 ''NO
-                rRet10 = KBIOMAXctl10.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term10, 35, 2)
+                rRet10 = KBIOMAXctl10.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term10), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             ' With the web link on, the function ends here and returns Nothing.
@@ -550,12 +559,14 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         strResponseText = Mid(strResponseText, 1, 1)
                     Catch e As WebException
@@ -568,14 +579,14 @@ Partial Public Class form1
             If strResponseText = "1" Then
                 ''SI
                 rRet11 = KBIOMAXctl11.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term11)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term11))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet11 = KBIOMAXctl11.ActivateDigitalOutput(3, 5)
                 rRet11 = KBIOMAXctl11.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
                 ''NO
-                rRet11 = KBIOMAXctl11.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term11, 35, 2)
+                rRet11 = KBIOMAXctl11.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term11), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             ' With the web link on, the function ends here and returns Nothing.
