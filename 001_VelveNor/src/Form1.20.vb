@@ -95,8 +95,9 @@ Partial Public Class form1
                 insertar_notificacion("Error " & ex.ToString, "0")
                 Exit Function
             End Try
-            ' If several rows match, the last row's name wins. If none match, nom_usu_term15 keeps
-            ' the previous read's name while the new id is shown.
+            ' If several rows match, the last row's name wins. If none match, nom_usu_term15 is
+            ' empty while the new id is shown.
+            nom_usu_term15 = ""
             While dataReader.Read()
                 textcompro2.Text = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
                 nom_usu_term15 = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
@@ -177,8 +178,9 @@ Partial Public Class form1
                 insertar_notificacion("Error " & ex.ToString, "0")
                 Exit Function
             End Try
-            ' If several rows match, the last name wins. If none match, nom_usu_term12 keeps the
-            ' previous read's name.
+            ' If several rows match, the last name wins. If none match, nom_usu_term12 is
+            ' empty.
+            nom_usu_term12 = ""
             While dataReader.Read()
                 textcompro2.Text = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
                 nom_usu_term12 = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
@@ -256,8 +258,9 @@ Partial Public Class form1
                 insertar_notificacion("Error " & ex.ToString, "0")
                 Exit Function
             End Try
-            ' If several rows match, the last name wins. If none match, nom_usu_term11 keeps the
-            ' previous read's name.
+            ' If several rows match, the last name wins. If none match, nom_usu_term11 is
+            ' empty.
+            nom_usu_term11 = ""
             While dataReader.Read()
                 textcompro2.Text = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
                 nom_usu_term11 = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
@@ -334,6 +337,7 @@ Partial Public Class form1
                 insertar_notificacion("Error " & ex.ToString, "0")
                 Exit Function
             End Try
+            nom_usu_term3 = ""
             While dataReader.Read()
                 textcompro2.Text = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
                 nom_usu_term3 = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
@@ -368,12 +372,14 @@ Partial Public Class form1
 
                         insertar_notificacion("Syltek - Consulta: " & datos.ToString, "0")
                         Dim peticion As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(datos), System.Net.HttpWebRequest)
-                        If peticion.GetResponse.ContentLength > 0 Then
-                            Dim Stread As New System.IO.StreamReader( _
-                                        peticion.GetResponse.GetResponseStream)
-                            recibido = Stread.ReadToEnd()
-                            Stread.Close()
-                        End If
+                        Using respuesta As System.Net.WebResponse = peticion.GetResponse()
+                            If respuesta.ContentLength <> 0 Then
+                                Dim Stread As New System.IO.StreamReader( _
+                                            respuesta.GetResponseStream)
+                                recibido = Stread.ReadToEnd()
+                                Stread.Close()
+                            End If
+                        End Using
                         insertar_notificacion("Syltek - " & recibido, "0")
 
                         ' Only the first character of the reply is kept, and "1" grants entry.
@@ -481,6 +487,7 @@ Partial Public Class form1
                 Exit Function
 
             End Try
+            nom_usu_term4 = ""
             While dataReader.Read()
                 textcompro2.Text = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
                 nom_usu_term4 = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
@@ -514,12 +521,14 @@ Partial Public Class form1
 
 
                         Dim peticion As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(datos), System.Net.HttpWebRequest)
-                        If peticion.GetResponse.ContentLength > 0 Then
-                            Dim Stread As New System.IO.StreamReader( _
-                                        peticion.GetResponse.GetResponseStream)
-                            recibido = Stread.ReadToEnd()
-                            Stread.Close()
-                        End If
+                        Using respuesta As System.Net.WebResponse = peticion.GetResponse()
+                            If respuesta.ContentLength <> 0 Then
+                                Dim Stread As New System.IO.StreamReader( _
+                                            respuesta.GetResponseStream)
+                                recibido = Stread.ReadToEnd()
+                                Stread.Close()
+                            End If
+                        End Using
                         insertar_notificacion("Syltek - " & recibido, "0")
 
                         recibido = Mid(recibido, 1, 1)
@@ -624,6 +633,7 @@ Partial Public Class form1
                 Exit Function
 
             End Try
+            nom_usu_term5 = ""
             While dataReader.Read()
                 textcompro2.Text = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
                 nom_usu_term5 = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
@@ -657,12 +667,14 @@ Partial Public Class form1
 
                         Dim peticion As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(datos), System.Net.HttpWebRequest)
 
-                        If peticion.GetResponse.ContentLength > 0 Then
-                            Dim Stread As New System.IO.StreamReader( _
-                                        peticion.GetResponse.GetResponseStream)
-                            recibido = Stread.ReadToEnd()
-                            Stread.Close()
-                        End If
+                        Using respuesta As System.Net.WebResponse = peticion.GetResponse()
+                            If respuesta.ContentLength <> 0 Then
+                                Dim Stread As New System.IO.StreamReader( _
+                                            respuesta.GetResponseStream)
+                                recibido = Stread.ReadToEnd()
+                                Stread.Close()
+                            End If
+                        End Using
                         insertar_notificacion("Syltek - " & recibido, "0")
 
                         recibido = Mid(recibido, 1, 1)
