@@ -146,8 +146,8 @@ Partial Public Class form1
 
 
             Try
-                textcompro2.Text = CType(dr.Item("nombre"), String) + " " + CType(dr.Item("apellidos"), String)
-                nom_usu_term2 = CType(dr.Item("nombre"), String) + " " + CType(dr.Item("apellidos"), String)
+                textcompro2.Text = Convert.ToString(dr.Item("nombre")) + " " + Convert.ToString(dr.Item("apellidos"))
+                nom_usu_term2 = Convert.ToString(dr.Item("nombre")) + " " + Convert.ToString(dr.Item("apellidos"))
                 id_usu_term2 = xSearch
             Catch ex As Exception
                 ' A missing name only sets the result. The loop goes on, and later steps can still
@@ -416,8 +416,10 @@ Partial Public Class form1
                                 Case Else
                                     ' siga siga
                                     acc_2_ok = True
+                                    dr.Close()
                                     ' CInt throws when the id is not numeric.
                                     anotar_fichaje2(CInt(xSearch))
+                                    dbCon.Close()
                                     Exit Function
 
                             End Select
@@ -438,6 +440,7 @@ Partial Public Class form1
                                 ' siga siga
                                 acc_2_ok = True
                                 anotar_fichaje2(CInt(xSearch))
+                                dbCon.Close()
                                 Exit Function
 
                         End Select
