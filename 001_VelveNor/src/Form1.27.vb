@@ -61,12 +61,14 @@ Partial Public Class form1
             xReader = mycommand.ExecuteReader()
         Catch ex As Exception
             insertar_notificacion("Error " & ex.ToString(), "0")
+            dbCon.Close()
             Exit Function
         End Try
 
 
         ' When no user has this id the loop never runs, and the function returns False without
         ' showing anything on the terminal.
+        Try
         Do While xReader.Read()
             Try
                 fecha_limite10 = xReader("fecha_limite")
@@ -322,11 +324,13 @@ Partial Public Class form1
 
 
         Loop
+        Finally
         xReader.Close()
         xReader = Nothing
 
 
         dbCon.Close()
+        End Try
     End Function
 
 
