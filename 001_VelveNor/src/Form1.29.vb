@@ -48,9 +48,10 @@ Partial Public Class form1
 
             Catch ex As Exception
                 insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon.Close()
 
 
-                ' A failed query is only logged, and the function returns False.
+                ' A failed query is logged, the connection is closed, and the function returns False.
                 Exit Function
             End Try
 
@@ -91,8 +92,8 @@ Partial Public Class form1
                 pass_usu_term14 = CStr(reader("password"))
 
                 Try
-                    textcompro2.Text = CStr(reader("nombre")) & " " & CStr(reader("apellidos"))
-                    nom_usu_term14 = CStr(reader("nombre")) & " " & CStr(reader("apellidos"))
+                    textcompro2.Text = Convert.ToString(reader("nombre")) & " " & Convert.ToString(reader("apellidos"))
+                    nom_usu_term14 = Convert.ToString(reader("nombre")) & " " & Convert.ToString(reader("apellidos"))
                     id_usu_term14 = xSearch
 
                 Catch ex As Exception
@@ -246,6 +247,8 @@ Partial Public Class form1
                                     ' The access is recorded under CInt(xSearch), so the id must
                                     ' be numeric.
                                     anotar_fichaje14(CInt(xSearch))
+                                    reader.Close()
+                                    dbCon.Close()
                                     Exit Function
                             End Select
                         End If
@@ -258,6 +261,8 @@ Partial Public Class form1
 
                                 acc_14_ok = True
                                 anotar_fichaje14(CInt(xSearch))
+                                reader.Close()
+                                dbCon.Close()
                                 Exit Function
                         End Select
                     End If
