@@ -56,11 +56,13 @@ Partial Public Class form1
 
         Catch ex As Exception
             insertar_notificacion("Error " & ex.ToString, "0")
+            dbCon.Close()
             Exit Function
         End Try
 
         ' No row for the id means the loop never runs, so nothing is shown on the terminal and the
         ' result is False.
+        Try
         While lector.Read
 
             Try
@@ -104,9 +106,9 @@ Partial Public Class form1
             pass_usu_term4 = CStr(lector.Item("password"))
 
             Try
-                textcompro2.Text = CStr(lector.Item("nombre")) & " " & CStr(lector.Item("apellidos"))
+                textcompro2.Text = Convert.ToString(lector.Item("nombre")) & " " & Convert.ToString(lector.Item("apellidos"))
 
-                nom_usu_term4 = CStr(lector.Item("nombre")) & " " & CStr(lector.Item("apellidos"))
+                nom_usu_term4 = Convert.ToString(lector.Item("nombre")) & " " & Convert.ToString(lector.Item("apellidos"))
                 id_usu_term4 = xSearch
 
             Catch ex As Exception
@@ -288,6 +290,8 @@ Partial Public Class form1
                                     Case Else
                                         acc_4_ok = True
                                         anotar_fichaje4(xSearch)
+                                        lector.Close()
+                                        dbCon.Close()
                                         Exit Function
                                 End Select
 
@@ -300,6 +304,8 @@ Partial Public Class form1
                                 Case Else
                                     acc_4_ok = True
                                     anotar_fichaje4(xSearch)
+                                    lector.Close()
+                                    dbCon.Close()
                                     Exit Function
                             End Select
 
@@ -318,6 +324,11 @@ Partial Public Class form1
                 End If
             End If
         End While
+        Catch ex As Exception
+            lector.Close()
+            dbCon.Close()
+            Throw
+        End Try
 
         lector.Close()
         lector = Nothing
