@@ -403,6 +403,8 @@ Partial Public Class form1
             Catch ex As Exception
                 MsgBox("Error Guardando datos")
                 insertar_notificacion("Alta Usuario - Error Guardando Datos", "0")
+                dbCon.Close()
+                Exit Sub
             End Try
             dbCon.Close()
             'guardar imagen
@@ -563,7 +565,10 @@ Partial Public Class form1
                     If Not kiosko_datos_de_usuario.NUEVA_HUELLA_FIR = "" Then
                         cmdSaveDB_Click()
                     End If
-                Catch : End Try
+                Catch ex As Exception
+                    MsgBox("Error Guardando huella")
+                    insertar_notificacion("Alta Usuario - Error Guardando Huella " & ex.ToString, "0")
+                End Try
 
 
                 insertar_notificacion("Alta Usuario - Datos Guardados", "0")
