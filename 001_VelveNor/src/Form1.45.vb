@@ -532,9 +532,14 @@ Partial Public Class form1
                 ' The second character of the calendar cell code holds the day's time slot.
                 ' Digits 0 to 9 stand for themselves and letters a to r stand for 10 to 27.
                 ' Adding one gives the TRAMO_HORARIO id: "c" gives 12 and id 13, "4" gives id
-                ' 5. If no cell matched today, or the character is outside that set, Int
-                ' throws on it.
+                ' 5. If no cell matched today, access is refused. A character outside that
+                ' set makes Int throw.
                 diatem = Mid(diatem, 2, 1)
+                If diatem = "" Then
+                    b14enprocesoa = False
+                    b14enprocesoa3 = True
+                    Return
+                End If
 
 
                 If diatem = "a" Then
@@ -918,6 +923,7 @@ Partial Public Class form1
 
                 End If
             End If 'fin cojer puerta
+            If num_menu_term_14 = "0,1,2,si" Then accporhora14 = True
             If accporhora14 = False Then
                 b14enprocesoa = False
                 b14enprocesoa3 = True
@@ -1058,10 +1064,10 @@ Partial Public Class form1
             dr_datos3 = Nothing
             dbCon.Close()
 
-            Dim fechatem As Date = Format(Now.Date, "dd/MM/yyyy")
-            ' Day numbering here follows the system setting for the first day of the week.
+            Dim fechatem As Date = Now.Date
+            ' Day numbering here starts on Monday.
             ' Case 1 reads the l-prefixed columns.
-            Dim diasem3 As String = Weekday(fechatem, FirstDayOfWeek.System)
+            Dim diasem3 As String = Weekday(fechatem, FirstDayOfWeek.Monday)
 
             If My.Settings.Usar_calendario = True Then
                 Dim mes As String = ""
@@ -1248,7 +1254,8 @@ Partial Public Class form1
                 ElseIf diatem = "r" Then
                     diatem = "27"
                 End If
-                diatem = Int(diatem) + 1
+                ' No cell matched today: no slot, and the clocking is stored with no lateness.
+                If diatem <> "" Then diatem = Int(diatem) + 1
                 '-----------------------------------------------------------------
                 If Not dbCon Is Nothing Then
                     dbCon.Close()
@@ -1351,9 +1358,11 @@ Partial Public Class form1
             ' hora_salida, and otherwise against the second slot. sTiempo always gets the
             ' earlier time first. For example, with hora_llegada 08:00 an entry at 08:12 takes
             ' the late branch, timed from 08:00 to 08:12. When neither slot applies, or
-            ' Estado14 is neither value, retraso and anticipo keep the values from the
-            ' previous clocking, and those are what gets inserted.
-            Select Case Estado14
+            ' Estado14 is neither value, retraso and anticipo are both inserted as 00:00.
+            retraso = CDate("00:00")
+            anticipo = CDate("00:00")
+            ' With no slot found for today the hours stay unset, and no case applies.
+            Select Case If(hora_salida Is Nothing, "", Estado14)
                 Case "Entrada"
                     If horaactual < hora_salida Then
                         If horaactual > hora_llegada Then
