@@ -502,13 +502,11 @@ Partial Public Class form1
             dbCon4.Close()
 
             Dim hoyd As Date
-            ' The dd/MM/yyyy string is parsed back into a Date using the current culture, and only
-            ' its weekday is used.
-            hoyd = Format(Now.Date, "dd/MM/yyyy") ' esta es la cadena
-            ' Weekday with FirstDayOfWeek.System numbers days from the machine's first day of the
-            ' week. Case 1 below reads the Monday columns only when that first day is Monday. Then
-            ' Sunday is 7, and Case 0 is never hit on this path.
-            Dim dia_semanad As String = Weekday(hoyd, FirstDayOfWeek.System)
+            ' Only the weekday of today's date is used.
+            hoyd = Now.Date
+            ' Weekday with FirstDayOfWeek.Monday numbers Monday as 1 and Sunday as 7, so Case 1
+            ' below reads the Monday columns, and Case 0 is never hit on this path.
+            Dim dia_semanad As String = Weekday(hoyd, FirstDayOfWeek.Monday)
 
 
             'Buscar tramo horario
@@ -707,7 +705,7 @@ Partial Public Class form1
                     tramohorariod = "27"
 
                 End If
-                tramohorariod = Int(tramohorariod) + 1
+                If tramohorariod <> "" Then tramohorariod = Int(tramohorariod) + 1
 
 
 
@@ -823,9 +821,11 @@ Partial Public Class form1
 
             ' For an Entrada, the first window counts until hs1 and the second until hs2. Inside a
             ' window, arriving after the start is late and arriving at or before it is early.
-            ' After hs2, neither branch runs, and retraso and anticipo keep whatever they held
-            ' before.
-            Select Case Estado
+            ' After hs2, neither branch runs, and retraso and anticipo are both stored as 00:00,
+            ' as they are when no slot was found for today (the hours then stay unset).
+            retraso = CDate("00:00")
+            anticipo = CDate("00:00")
+            Select Case If(hs1d Is Nothing, "", Estado)
                 Case "Entrada"
 
                     If hoy < hs1d Then
@@ -1046,8 +1046,10 @@ Partial Public Class form1
             comando5.Connection = dbCon
             ' DF is updated only after the fichajes insert succeeds. If the insert throws, the
             ' catch skips the flip, and the next reading is classified the same way again.
+            Dim fichaje_guardado As Boolean = False
             Try
                 comando5.ExecuteNonQuery()
+                fichaje_guardado = True
 
                 If dbCon2 IsNot Nothing Then dbCon2.Close()
                 dbCon2.Open()
@@ -1084,8 +1086,12 @@ Partial Public Class form1
 
                 End If
                 dbCon2.Close()
-            Catch
-
+            Catch ex As Exception
+                If Not fichaje_guardado Then
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                    dbCon.Close()
+                    Exit Sub
+                End If
             End Try
 
             dbCon.Close()
@@ -1527,7 +1533,7 @@ Partial Public Class form1
             ' through and the letters a to r become 10 to 27. The +1 below then gives the
             ' TRAMO_HORARIO ID. For example, a second character "7" gives ID 8 and "c" gives 12,
             ' then ID 13. If no cell matched today, or the cell has fewer than two characters,
-            ' this yields an empty string, and Int cannot convert that.
+            ' this yields an empty string, and no slot ID is formed.
             tramohorario = Mid(tramohorario, 2, 1)
 
             If tramohorario = "a" Then
@@ -1570,7 +1576,7 @@ Partial Public Class form1
             End If
             ' The decoded slot is offset by one to form the TRAMO_HORARIO ID. For example, code 0
             ' looks up ID 1.
-            tramohorario = Int(tramohorario) + 1
+            If tramohorario <> "" Then tramohorario = Int(tramohorario) + 1
             insertar_notificacion("Anotar Fichaje: " & x & " Tramo horario busqueda= " & tramohorario, "0")
 
             If dbCon IsNot Nothing Then dbCon.Close()
@@ -1931,8 +1937,8 @@ Partial Public Class form1
 
         End Select
 
-        ' accporhora is not assigned anywhere in this method, so the final decision depends on the
-        ' value set elsewhere, for example while the PIN is handled.
+        ' Access is granted when the time fell inside a window and any password asked was right.
+        accporhora = (num_menu_term_1 = "0,1,2,si")
         If accporhora = False Then
 
             enprocesoa = False
