@@ -321,6 +321,10 @@ Partial Public Class form1
             ' is, and letters a to r stand for 10 to 27, so that character must be a digit or one
             ' of a to r for the Int conversion below.
             dias_tecla_term_1 = Mid(dias_tecla_term_1, 2, 1)
+            ' No calendar cell matched today, so there is no time band and the code is refused.
+            If dias_tecla_term_1 = "" Then
+                Exit Sub
+            End If
             If dias_tecla_term_1 = "a" Then
                 dias_tecla_term_1 = "10"
             ElseIf dias_tecla_term_1 = "b" Then
