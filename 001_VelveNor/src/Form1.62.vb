@@ -203,7 +203,7 @@ Partial Public Class form1
         End If
         dbCon.Open()
         comm2.Connection = dbCon
-        comm2.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
+        comm2.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2) order by fecha, time(hora)"
         comm2.Parameters.AddWithValue("@codusuario", listusu.cod.Text())
         comm2.Parameters.AddWithValue("@fecha1", obj.fechalistadosemp1.Text())
         comm2.Parameters.AddWithValue("@fecha2", obj.fechalistadosemp2.Text())
@@ -218,24 +218,23 @@ Partial Public Class form1
         End Try
         Dim usuarioemp As String
         ' Each row that is not "Entrada" is paired with the latest Entrada values seen before it,
-        ' so the pairs depend on the order in which the reader returns rows. Two exits in a row
-        ' both reuse the same entry.
+        ' so the rows are read by date and time of day (hora is text such as "9:05:00", hence
+        ' time(hora)). Two exits in a row both reuse the same entry.
         While dr2.Read()
 
             usuarioemp = dr2("usuaRIO")
             tipo = dr2("ES")
             fecha = dr2("fecha")
             Try
-                ' If the column cannot be read, totraso keeps the previous row's value, and that
-                ' value is added again.
+                ' If the column cannot be read, totraso is set to zero for this row.
                 totraso = dr2("retraso")
             Catch ex As Exception
-
+                totraso = Nothing
             End Try
             Try
                 totanti = dr2("anticipo")
             Catch ex As Exception
-
+                totanti = Nothing
             End Try
             If tipo = "Entrada" Then
                 horaentrada = dr2("hora")
@@ -272,8 +271,10 @@ Partial Public Class form1
                     tiempo = tiempo.AddHours(0 - tiempo2.Hour)
                     tiempo = tiempo.AddMinutes(0 - tiempo2.Minute)
                     tiempo = tiempo.AddSeconds(0 - tiempo2.Second)
-
-
+                    hortrabajada = tiempo.ToString("H:mm:ss")
+                    horas_tiempo = tiempo.Hour
+                    minutos_tiempo = tiempo.Minute
+                    segundos_tiempo = tiempo.Second
                 End Try
                 totalho = totalho.AddHours(horas_tiempo)
                 totalho = totalho.AddMinutes(minutos_tiempo)
@@ -291,12 +292,13 @@ Partial Public Class form1
                     dbCon3.Close()
                 End If
                 dbCon3.Open()
+                Dim calenok As Boolean = True
                 Try
-                    ' Errors are ignored. The lines below then read fichemp.horas_calen_usu as it
-                    ' stood before the call.
+                    ' On error, the scheduled and extra hours of this row are stored empty.
                     calcular_horas_dia_calendario_emparejado(fechaentrada, fechasalida, horar1)
                 Catch ex As Exception
-
+                    calenok = False
+                    insertar_notificacion("Error " & ex.ToString(), "0")
                 End Try
 
                 ' A time-only literal carries the date DateTime.MinValue, so Day is 1. A failed
@@ -369,8 +371,8 @@ Partial Public Class form1
                 comm4.Parameters.AddWithValue("@fecha_salida", fechasalida)
                 comm4.Parameters.AddWithValue("@hora_salida", CStr(horasalida))
                 comm4.Parameters.AddWithValue("@horas_trabajadas", If(hortrabajada, ""))
-                comm4.Parameters.AddWithValue("@horas_calendario", horcal3)
-                comm4.Parameters.AddWithValue("@horas_extra", totalho2)
+                comm4.Parameters.AddWithValue("@horas_calendario", If(calenok, horcal3, ""))
+                comm4.Parameters.AddWithValue("@horas_extra", If(calenok, totalho2, ""))
                 comm4.CommandType = CommandType.Text
                 comm4.Connection = dbCon3
                 comm4.ExecuteNonQuery()
