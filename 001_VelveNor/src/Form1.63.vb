@@ -527,7 +527,7 @@ Partial Public Class form1
             Try
                 tiempo = sTiempo(finincidencia, horafin)
             Catch ex As Exception
-
+                tiempo = Nothing
             End Try
             ' The running total is a Date that starts at its default of 0001-01-01 00:00, and only
             ' the hour, minute and second parts of tiempo are added. For example, 01:30 plus 02:45
@@ -566,9 +566,10 @@ Partial Public Class form1
         sdr = Nothing
         dbCon.Close()
         showgrid6()
-        ' CType on a Date gives a time-only string while the date part is still 0001-01-01. Once
-        ' the total passes a day, a date part shows up in the text.
-        Listadoinci1.thoras.Text = "Total Horas en Incidencias: " + CType(contadorOBSERVACION, String)
+        ' The total is shown as hours, minutes and seconds elapsed since 0001-01-01 00:00, so whole
+        ' days are counted as 24 hours each.
+        Dim totalInc As TimeSpan = contadorOBSERVACION - Date.MinValue
+        Listadoinci1.thoras.Text = "Total Horas en Incidencias: " + CStr(totalInc.Days * 24 + totalInc.Hours) + ":" + Format(totalInc.Minutes, "00") + ":" + Format(totalInc.Seconds, "00")
         ToolStripStatusLabel3.Text = ""
         Listadoinci1 = Nothing
     End Sub
