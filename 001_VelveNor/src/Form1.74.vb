@@ -1718,13 +1718,15 @@ Partial Public Class form1
                 ' accesos and are told apart only by Resultado.
                 insertSQL.ExecuteNonQuery()
 
-                ' If the insert throws, this Close is skipped and the connection stays open until
-                ' the next call closes it at the top.
-                dbCon.Close()
             Catch exc As Exception
                 ' Errors are reported with flag "0". The routine's normal summary at the end uses
                 ' "1".
                 insertar_notificacion("Error " & exc.ToString, "0")
+            Finally
+                ' Runs whether or not the insert failed, so the connection is not left open.
+                If dbCon IsNot Nothing Then
+                    dbCon.Close()
+                End If
             End Try
 
             ' The status bar and balloon show the full txt including the name, unlike the
@@ -1753,11 +1755,10 @@ Partial Public Class form1
             If dbCon IsNot Nothing Then
                 dbCon.Close()
             End If
-            ' Open is outside the Try in this branch. A connection failure therefore leaves the
-            ' method at once, and no status bar, terminal display, panel update or state reset
-            ' happens for this event.
-            dbCon.Open()
             Try
+                ' Open sits inside the Try, so a connection failure is only reported through
+                ' insertar_notificacion and the updates below still run.
+                dbCon.Open()
                 Dim ab As String
                 ' Keeps the 20-character prefix, so the stored value is "ACCESO DENEGADO,    " for
                 ' every user.
@@ -1813,12 +1814,12 @@ Partial Public Class form1
             ult_Acceso.tipo_e.Text = tipo9
             Try
                 If My.Settings.no_Foto <> "1" Then
-                    ' Photo errors are absorbed, and the last-access photo keeps its previous
-                    ' image.
+                    ' A photo error only blanks the last-access photo, so the previous user's
+                    ' image is not shown next to this name.
                     Call Bytes_imagen(imagen_u_t_9, "imagen", ult_Acceso.foto_e)
                 End If
             Catch ex As Exception
-
+                ult_Acceso.foto_e.Image = Nothing
             End Try
         Else
             ' The code is shown on both the last-access panel and this form's usu_e, so both
