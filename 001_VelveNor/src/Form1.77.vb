@@ -1675,27 +1675,28 @@ revisar_puerta:
             If dbCon IsNot Nothing Then
                 dbCon.Close()
             End If
-            dbCon.Open()
+            Try
+                dbCon.Open()
 
-            comando = New MySqlCommand
-            comando.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-            ' An unset id or name is stored as "" rather than passed on as Nothing.
-            comando.Parameters.AddWithValue("@codusuario", If(id_usu_term4, ""))
-            comando.Parameters.AddWithValue("@usuario", If(nom_usu_term4, ""))
-            comando.Parameters.AddWithValue("@fecha", fecha2)
-            ' TimeSpan's default text includes fractional seconds, as in 14:05:09.1234567. It
-            ' comes from a separate Now call from the date above.
-            comando.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-            ' In this branch puerta4 is never "0" by this point, because the label above has
-            ' already turned it into "4".
-            comando.Parameters.AddWithValue("@puerta", CStr(puerta4))
-            comando.Parameters.AddWithValue("@resultado", If(carac_prepa, ""))
-            comando.CommandType = CommandType.Text
-            comando.Connection = dbCon
-            comando.ExecuteNonQuery()
-            ' Open and ExecuteNonQuery are not wrapped. A database error therefore leaves this
-            ' method before the status bar, last-access panel, terminal display and notification
-            ' are updated.
+                comando = New MySqlCommand
+                comando.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                ' An unset id or name is stored as "" rather than passed on as Nothing.
+                comando.Parameters.AddWithValue("@codusuario", If(id_usu_term4, ""))
+                comando.Parameters.AddWithValue("@usuario", If(nom_usu_term4, ""))
+                comando.Parameters.AddWithValue("@fecha", fecha2)
+                ' TimeSpan's default text includes fractional seconds, as in 14:05:09.1234567. It
+                ' comes from a separate Now call from the date above.
+                comando.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                ' In this branch puerta4 is never "0" by this point, because the label above has
+                ' already turned it into "4".
+                comando.Parameters.AddWithValue("@puerta", CStr(puerta4))
+                comando.Parameters.AddWithValue("@resultado", If(carac_prepa, ""))
+                comando.CommandType = CommandType.Text
+                comando.Connection = dbCon
+                comando.ExecuteNonQuery()
+            Catch ex As Exception
+                insertar_notificacion("Error " & ex.ToString, "0")
+            End Try
             dbCon.Close()
             ' Shows the full resultado, name included, unlike the 20-character log column.
             ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta4 & " por " & nom_usu_term4 & " a las " & Now() & ", resultado: " & resultado
@@ -1720,23 +1721,27 @@ revisar_puerta:
             If dbCon IsNot Nothing Then
                 dbCon.Close()
             End If
-            dbCon.Open()
+            Try
+                dbCon.Open()
 
-            ' "ACCESO DENEGADO," plus four spaces is exactly 20 characters, so the log stores the
-            ' prefix without the name.
-            internat = Mid(resultado, 1, 20)
+                ' "ACCESO DENEGADO," plus four spaces is exactly 20 characters, so the log stores the
+                ' prefix without the name.
+                internat = Mid(resultado, 1, 20)
 
-            comando = New MySqlCommand
-            comando.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-            comando.Parameters.AddWithValue("@codusuario", If(id_usu_term4, ""))
-            comando.Parameters.AddWithValue("@usuario", If(nom_usu_term4, ""))
-            comando.Parameters.AddWithValue("@fecha", interna)
-            comando.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-            comando.Parameters.AddWithValue("@puerta", CStr(puerta4))
-            comando.Parameters.AddWithValue("@resultado", If(internat, ""))
-            comando.CommandType = CommandType.Text
-            comando.Connection = dbCon
-            comando.ExecuteNonQuery()
+                comando = New MySqlCommand
+                comando.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                comando.Parameters.AddWithValue("@codusuario", If(id_usu_term4, ""))
+                comando.Parameters.AddWithValue("@usuario", If(nom_usu_term4, ""))
+                comando.Parameters.AddWithValue("@fecha", interna)
+                comando.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                comando.Parameters.AddWithValue("@puerta", CStr(puerta4))
+                comando.Parameters.AddWithValue("@resultado", If(internat, ""))
+                comando.CommandType = CommandType.Text
+                comando.Connection = dbCon
+                comando.ExecuteNonQuery()
+            Catch ex As Exception
+                insertar_notificacion("Error " & ex.ToString, "0")
+            End Try
             dbCon.Close()
             ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta4 & " por " & nom_usu_term4 & " a las " & Now() & ", resultado: " & resultado
 
@@ -1758,10 +1763,11 @@ revisar_puerta:
 
             Try
                 If My.Settings.no_Foto <> "1" Then
-                    ' Any exception here is swallowed so that the rest of the refresh still runs.
+                    ' Any exception here only blanks the photo so that the rest of the refresh still runs.
                     Bytes_imagen(imagen_u_t_4, "imagen", ult_Acceso.foto_e)
                 End If
             Catch ex As Exception
+                ult_Acceso.foto_e.Image = Nothing
             End Try
         Else
             ult_Acceso.usu_e.Text = cod_acc_term_4
