@@ -27,15 +27,16 @@ Partial Public Class form1
             End Try
         End If
         Dim linea1 As String = valor
-        ' Write errors here are silently dropped. In the display writers below they reach the
-        ' caller.
+        ' Write errors here are logged and not rethrown. In the display writers below they reach
+        ' the caller.
         Try
             Dim archivoW As FileStream
             archivoW = File.Open(archivoConfig, FileMode.OpenOrCreate, FileAccess.Write)
             Dim escritura As New StreamWriter(archivoW)
             escritura.Write(linea1)
             escritura.Close()
-        Catch
+        Catch ex As Exception
+            insertar_notificacion("Error Escribiendo archivo configuración: " & ex.ToString, "0")
             Exit Sub
         End Try
     End Sub
@@ -86,7 +87,7 @@ Partial Public Class form1
                 Escribir_ip_reset(ip1.Text)
                 ' IP and MAC files are written before the empty-MAC check, so an empty MAC still
                 ' overwrites them even though the reset is then skipped.
-                Escribir_mensaje_mac_term(Mac_t_1.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_1.Text) Then Exit Sub
                 If Mac_t_1.Text = "" Then
 
                     Exit Sub
@@ -105,7 +106,7 @@ Partial Public Class form1
                 End If
 
                 Escribir_ip_reset(ip2.Text)
-                Escribir_mensaje_mac_term(Mac_t_2.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_2.Text) Then Exit Sub
                 If Mac_t_2.Text = "" Then
 
                     Exit Sub
@@ -123,7 +124,7 @@ Partial Public Class form1
 
 
                 Escribir_ip_reset(ip3.Text)
-                Escribir_mensaje_mac_term(Mac_t_3.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_3.Text) Then Exit Sub
                 If Mac_t_3.Text = "" Then
 
                     Exit Sub
@@ -145,7 +146,7 @@ Partial Public Class form1
 
                     Exit Sub
                 End If
-                Escribir_mensaje_mac_term(Mac_t_4.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_4.Text) Then Exit Sub
 
                 U_L_RFIDA_4.Text = Now.ToString + "  Reseteado"
                 n_r_t_4.Text = Int(n_r_t_4.Text) + 1
@@ -158,7 +159,7 @@ Partial Public Class form1
 
 
                 Escribir_ip_reset(ip5.Text)
-                Escribir_mensaje_mac_term(Mac_t_5.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_5.Text) Then Exit Sub
                 If Mac_t_5.Text = "" Then
 
                     Exit Sub
@@ -174,7 +175,7 @@ Partial Public Class form1
 
 
                 Escribir_ip_reset(ip6.Text)
-                Escribir_mensaje_mac_term(Mac_t_6.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_6.Text) Then Exit Sub
                 If Mac_t_6.Text = "" Then
 
                     Exit Sub
@@ -186,7 +187,7 @@ Partial Public Class form1
 
                 ' Terminals 7 to 15 have no empty-IP check, so an empty IP is written as is.
                 Escribir_ip_reset(ip7.Text)
-                Escribir_mensaje_mac_term(Mac_t_7.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_7.Text) Then Exit Sub
                 If Mac_t_7.Text = "" Then
 
                     Exit Sub
@@ -197,7 +198,7 @@ Partial Public Class form1
             Case "8"
 
                 Escribir_ip_reset(ip8.Text)
-                Escribir_mensaje_mac_term(Mac_t_8.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_8.Text) Then Exit Sub
                 If Mac_t_8.Text = "" Then
 
                     Exit Sub
@@ -209,7 +210,7 @@ Partial Public Class form1
             Case "9"
 
                 Escribir_ip_reset(ip9.Text)
-                Escribir_mensaje_mac_term(Mac_t_9.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_9.Text) Then Exit Sub
 
                 If Mac_t_9.Text = "" Then
 
@@ -221,7 +222,7 @@ Partial Public Class form1
             Case "10"
 
                 Escribir_ip_reset(ip10.Text)
-                Escribir_mensaje_mac_term(Mac_t_10.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_10.Text) Then Exit Sub
                 If Mac_t_10.Text = "" Then
 
                     Exit Sub
@@ -232,7 +233,7 @@ Partial Public Class form1
             Case "11"
 
                 Escribir_ip_reset(ip11.Text)
-                Escribir_mensaje_mac_term(Mac_t_11.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_11.Text) Then Exit Sub
                 If Mac_t_11.Text = "" Then
 
                     Exit Sub
@@ -243,7 +244,7 @@ Partial Public Class form1
             Case "12"
 
                 Escribir_ip_reset(ip12.Text)
-                Escribir_mensaje_mac_term(Mac_t_12.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_12.Text) Then Exit Sub
                 If Mac_t_12.Text = "" Then
 
                     Exit Sub
@@ -254,7 +255,7 @@ Partial Public Class form1
             Case "13"
 
                 Escribir_ip_reset(ip13.Text)
-                Escribir_mensaje_mac_term(Mac_t_13.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_13.Text) Then Exit Sub
                 If Mac_t_13.Text = "" Then
 
                     Exit Sub
@@ -265,7 +266,7 @@ Partial Public Class form1
             Case "14"
 
                 Escribir_ip_reset(ip14.Text)
-                Escribir_mensaje_mac_term(Mac_t_14.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_14.Text) Then Exit Sub
                 If Mac_t_14.Text = "" Then
 
                     Exit Sub
@@ -276,7 +277,7 @@ Partial Public Class form1
             Case "15"
 
                 Escribir_ip_reset(ip15.Text)
-                Escribir_mensaje_mac_term(Mac_t_15.Text)
+                If Not Escribir_mensaje_mac_term(Mac_t_15.Text) Then Exit Sub
 
                 If Mac_t_15.Text = "" Then
 
@@ -317,9 +318,10 @@ Partial Public Class form1
     End Sub
     ''' <summary>
     ''' Splits a 12-character MAC into six 2-character files. "AABBCCDDEEFF" gives "AA" in MAC_1
-    ''' through "FF" in MAC_6.
+    ''' through "FF" in MAC_6. Returns False, after a notification, when a file cannot be
+    ''' rewritten, so the caller does not run the reset tool with another terminal's MAC.
     ''' </summary>
-    Public Sub Escribir_mensaje_mac_term(ByVal valor As String)
+    Public Function Escribir_mensaje_mac_term(ByVal valor As String) As Boolean
         Dim archivoConfig As String = "c:\infobspr2\MAC_1.txt"
         Dim sMac As String
         ' Each MAC_n file is rewritten only if it already exists. A missing file is never created.
@@ -337,6 +339,8 @@ Partial Public Class form1
                 escritura.Close()
 
             Catch ex As Exception
+                insertar_notificacion("Error Escribiendo archivo MAC: " & ex.ToString, "0")
+                Return False
             End Try
         End If
 
@@ -351,6 +355,8 @@ Partial Public Class form1
                 escritura.Write(sMac)
                 escritura.Close()
             Catch ex As Exception
+                insertar_notificacion("Error Escribiendo archivo MAC: " & ex.ToString, "0")
+                Return False
             End Try
         End If
 
@@ -365,6 +371,8 @@ Partial Public Class form1
                 escritura.Write(sMac)
                 escritura.Close()
             Catch ex As Exception
+                insertar_notificacion("Error Escribiendo archivo MAC: " & ex.ToString, "0")
+                Return False
             End Try
         End If
 
@@ -379,6 +387,8 @@ Partial Public Class form1
                 escritura.Write(sMac)
                 escritura.Close()
             Catch ex As Exception
+                insertar_notificacion("Error Escribiendo archivo MAC: " & ex.ToString, "0")
+                Return False
             End Try
         End If
 
@@ -394,6 +404,8 @@ Partial Public Class form1
                 escritura.Write(sMac)
                 escritura.Close()
             Catch ex As Exception
+                insertar_notificacion("Error Escribiendo archivo MAC: " & ex.ToString, "0")
+                Return False
             End Try
         End If
 
@@ -408,12 +420,15 @@ Partial Public Class form1
                 escritura.Write(sMac)
                 escritura.Close()
             Catch ex As Exception
+                insertar_notificacion("Error Escribiendo archivo MAC: " & ex.ToString, "0")
+                Return False
             End Try
         End If
 
 
 
-    End Sub
+        Return True
+    End Function
     Public Sub Escribir_mensaje_Display_B(ByVal valor As String)
         Dim archivoConfig As String = "c:\infobspr2\MensajeB.txt"
         If File.Exists(archivoConfig) = True Then 'si existe el archivo, lo borro
