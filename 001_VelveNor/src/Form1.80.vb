@@ -475,6 +475,7 @@ Partial Public Class form1
             ' Closing first keeps Open from failing on a connection that is already open.
             If dbCon Is Nothing = False Then dbCon.Close()
             dbCon.Open()
+            Try
             comsql.Connection = dbCon
             If .usuarioslistados.SelectedItem.ToString <> "" Then
                 ' The user code is the text before the first space of the list entry, so "123 ABC"
@@ -512,6 +513,8 @@ Partial Public Class form1
                     .DGinci.Columns(1).Width = 30
 
                 Catch ex As Exception
+                    .DGinci.DataSource = Nothing
+                    MsgBox(ex.Message)
                 End Try
 
                 Dim f As Integer
@@ -546,6 +549,9 @@ Partial Public Class form1
 
                 dbCon.Close()
             End If
+            Finally
+                dbCon.Close()
+            End Try
         End With
     End Sub
 
