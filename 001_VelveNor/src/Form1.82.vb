@@ -359,7 +359,7 @@ Partial Public Class form1
             kiosko_datos_de_usuario.direccion.Text = dr("direccion")
             kiosko_datos_de_usuario.poblacion.Text = dr("poblacion")
             kiosko_datos_de_usuario.Telefono.Text = dr("telefono")
-            kiosko_datos_de_usuario.email.Text = dr("email")
+            kiosko_datos_de_usuario.email.Text = dr("email").ToString()
             kiosko_datos_de_usuario.password.Text = dr("password")
             kiosko_datos_de_usuario.password2.Text = dr("password")
             Try
@@ -415,7 +415,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term3 = dr("id")
             nom_usu_term3 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term3 = Str(dr("password")) ' o rfid
+            pass_usu_term3 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
@@ -487,7 +487,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term4 = dr("id")
             nom_usu_term4 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term4 = Str(dr("password")) ' o rfid
+            pass_usu_term4 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
