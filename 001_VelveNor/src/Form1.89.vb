@@ -88,6 +88,7 @@ Partial Public Class form1
                             Timer5.Enabled = True
                             num_menu_term_4 = "0"
                             cod_acc_term_4 = ""
+                            Exit Sub
                         End If
                         num_menu_term_4 = "0,1,2"
                         UserIdentify_DNI4(cod_acc_term_4)
@@ -295,11 +296,11 @@ Partial Public Class form1
                         Tx2 = StringLen20("4.- Fichaje")
                         ret2 = KBIOMAXctl4.WriteDisplay(Tx1 + Tx2)
                         num_menu_term_4 = "0,1"
-                    Case "A", "D", "C", "F"
+                    Case "A", "D", "C", "F", "E"
 
                     Case Else
                         ' The door number is one key, so pressing "7" selects door 7. B and the
-                        ' letter keys A, C, D and F are handled above.
+                        ' letter keys A, C, D, E and F are handled above.
                         puerta4 = Int(Key)
                         Tx1 = StringLen20("puerta N." & Key & " Escoja:")
                         Tx2 = StringLen20("1.Hue 2.Cod 3.Tarj")
