@@ -26,6 +26,7 @@ Public Class Kiosko_Comprar_Codigo_Acceso_Temporal
         Dim print As New Drawing.Printing.PrintDocument
         AddHandler print.PrintPage, AddressOf Me.prt_PrintPage
         print.Print()
+        print.Dispose()
     End Sub
     Private Sub prt_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim linePosition As Single = e.MarginBounds.Top
@@ -47,13 +48,13 @@ Public Class Kiosko_Comprar_Codigo_Acceso_Temporal
 
 
         If tpv.impri_image.Text = "1" Then
-            Dim X2 As Integer = tpv.PictureBox3.Image.Width
-            Y1 = tpv.PictureBox3.Image.Height
+            Dim X2 As Integer = 100
+            Y1 = 100
             If tpv.impri_image_200.Text <> "1" Then
                 Dim image_center As Integer = (270 - X2) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, image_center, 10, 100, 100)
             Else
-                Dim image_center As Integer = (270 - X2) / 2
+                Dim image_center As Integer = (270 - 200) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, image_center, 10, 200, 100)
             End If
             alto_registro = Y1 + 20
@@ -200,6 +201,8 @@ Public Class Kiosko_Comprar_Codigo_Acceso_Temporal
                     X_par += pitch
                 Next k2
             Next Word
+            penwhite.Dispose()
+            penblack.Dispose()
 
             alto_registro = alto_registro + 40
             e.Graphics.DrawString(el_codigo, font5, Brushes.Black, 100, alto_registro)
@@ -207,6 +210,11 @@ Public Class Kiosko_Comprar_Codigo_Acceso_Temporal
 
         alto_registro += 10
         e.HasMorePages = False
+        font10.Dispose()
+        font16.Dispose()
+        font6.Dispose()
+        font12.Dispose()
+        font5.Dispose()
     End Sub
     Private Sub descripcion_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles descripcion.KeyPress
         e.KeyChar = ChrW(0)
