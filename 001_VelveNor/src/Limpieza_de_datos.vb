@@ -41,8 +41,9 @@ Public Class Limpieza_de_datos
             ' into constr2 and constr3, but they do not decide where the tables are emptied.
             dbCon2 = New MySqlConnection(constr)
             dbCon3 = New MySqlConnection(constr3)
-            ' Open and ExecuteNonQuery are not wrapped in Try. Any exception leaves the handler
-            ' with the connections still open, the label hidden and no notification recorded.
+            ' Open and ExecuteNonQuery run inside Try/Finally, so both connections are closed. Any
+            ' exception still leaves the handler with the label hidden and no notification recorded.
+            Try
             dbCon.Open()
             dbCon2.Open()
 
@@ -86,8 +87,10 @@ Public Class Limpieza_de_datos
             cm.Connection = dbCon2
             cm.ExecuteNonQuery()
 
+            Finally
             dbCon.Close()
             dbCon2.Close()
+            End Try
             l1.Visible = True
             ' This is reached only after all five ticket tables are truncated. A failure part way
             ' through records no notification even though some tables are already empty.
@@ -110,6 +113,7 @@ Public Class Limpieza_de_datos
             dbCon = New MySqlConnection(constr)
             dbCon2 = New MySqlConnection(constr)
             dbCon3 = New MySqlConnection(constr3)
+            Try
             dbCon.Open()
             dbCon2.Open()
 
@@ -120,8 +124,10 @@ Public Class Limpieza_de_datos
             cm.Connection = dbCon2
             cm.ExecuteNonQuery()
 
+            Finally
             dbCon.Close()
             dbCon2.Close()
+            End Try
             l2.Visible = True
             form1.insertar_notificacion("Limpiada y vaciada tabla Arqueos", "0")
         Else
@@ -142,6 +148,7 @@ Public Class Limpieza_de_datos
             dbCon = New MySqlConnection(constr)
             dbCon2 = New MySqlConnection(constr)
             dbCon3 = New MySqlConnection(constr3)
+            Try
             dbCon.Open()
             dbCon2.Open()
 
@@ -152,13 +159,15 @@ Public Class Limpieza_de_datos
             cm.Connection = dbCon2
             cm.ExecuteNonQuery()
 
+            Finally
             dbCon.Close()
             dbCon2.Close()
+            End Try
             ' This runs only after usuarios is already empty and both connections are closed. Kill
-            ' raises an error when no file matches, and then the label and notification below are
-            ' skipped although the rows are gone. The file name is appended directly, so rut_serv
+            ' is called only when the file exists, so the label and notification below still
+            ' appear when it is already gone. The file name is appended directly, so rut_serv
             ' must end with a path separator.
-            Kill(form1.rut_serv.Text & "bshubc.fdb")
+            If System.IO.File.Exists(form1.rut_serv.Text & "bshubc.fdb") Then Kill(form1.rut_serv.Text & "bshubc.fdb")
             l3.Visible = True
             form1.insertar_notificacion("Limpiada y vaciada tabla Usuarios", "0")
         Else
@@ -176,6 +185,7 @@ Public Class Limpieza_de_datos
             dbCon = New MySqlConnection(constr)
             dbCon2 = New MySqlConnection(constr)
             dbCon3 = New MySqlConnection(constr3)
+            Try
             dbCon.Open()
             dbCon2.Open()
 
@@ -186,8 +196,10 @@ Public Class Limpieza_de_datos
             cm.Connection = dbCon2
             cm.ExecuteNonQuery()
 
+            Finally
             dbCon.Close()
             dbCon2.Close()
+            End Try
             l4.Visible = True
             form1.insertar_notificacion("Limpiada y vaciada tabla Articulos", "0")
         Else
@@ -205,6 +217,7 @@ Public Class Limpieza_de_datos
             dbCon = New MySqlConnection(constr)
             dbCon2 = New MySqlConnection(constr)
             dbCon3 = New MySqlConnection(constr3)
+            Try
             dbCon.Open()
             dbCon2.Open()
 
@@ -215,8 +228,10 @@ Public Class Limpieza_de_datos
             cm.Connection = dbCon2
             cm.ExecuteNonQuery()
 
+            Finally
             dbCon.Close()
             dbCon2.Close()
+            End Try
             l5.Visible = True
             form1.insertar_notificacion("Limpiada y vaciada tabla Ingredientes", "0")
         Else
@@ -239,6 +254,7 @@ Public Class Limpieza_de_datos
             dbCon = New MySqlConnection(constr)
             dbCon2 = New MySqlConnection(constr)
             dbCon3 = New MySqlConnection(constr3)
+            Try
             dbCon.Open()
             dbCon2.Open()
 
@@ -249,8 +265,10 @@ Public Class Limpieza_de_datos
             cm.Connection = dbCon2
             cm.ExecuteNonQuery()
 
+            Finally
             dbCon.Close()
             dbCon2.Close()
+            End Try
             ' Labels pair with buttons by screen row, not by number. Button7 at y=232 shows l6 at
             ' y=244, Button8 shows l7, and so on up to Button11 showing l10.
             l6.Visible = True
@@ -272,6 +290,7 @@ Public Class Limpieza_de_datos
             dbCon = New MySqlConnection(constr)
             dbCon2 = New MySqlConnection(constr)
             dbCon3 = New MySqlConnection(constr3)
+            Try
             dbCon.Open()
             dbCon2.Open()
 
@@ -282,8 +301,10 @@ Public Class Limpieza_de_datos
             cm.Connection = dbCon2
             cm.ExecuteNonQuery()
 
+            Finally
             dbCon.Close()
             dbCon2.Close()
+            End Try
             l7.Visible = True
             form1.insertar_notificacion("Limpiada y vaciada tabla codigos de acceso temporal generados", "0")
         Else
@@ -300,6 +321,7 @@ Public Class Limpieza_de_datos
             dbCon = New MySqlConnection(constr)
             dbCon2 = New MySqlConnection(constr)
             dbCon3 = New MySqlConnection(constr3)
+            Try
             dbCon.Open()
             dbCon2.Open()
 
@@ -310,8 +332,10 @@ Public Class Limpieza_de_datos
             cm.Connection = dbCon2
             cm.ExecuteNonQuery()
 
+            Finally
             dbCon.Close()
             dbCon2.Close()
+            End Try
             l8.Visible = True
             form1.insertar_notificacion("Limpiada y vaciada tabla Acessos", "0")
         Else
@@ -328,6 +352,7 @@ Public Class Limpieza_de_datos
             dbCon = New MySqlConnection(constr)
             dbCon2 = New MySqlConnection(constr)
             dbCon3 = New MySqlConnection(constr3)
+            Try
             dbCon.Open()
             dbCon2.Open()
 
@@ -338,8 +363,10 @@ Public Class Limpieza_de_datos
             cm.Connection = dbCon2
             cm.ExecuteNonQuery()
 
+            Finally
             dbCon.Close()
             dbCon2.Close()
+            End Try
             l9.Visible = True
             form1.insertar_notificacion("Limpiada y vaciada tabla Fichajes", "0")
         Else
@@ -360,6 +387,7 @@ Public Class Limpieza_de_datos
             dbCon = New MySqlConnection(constr)
             dbCon2 = New MySqlConnection(constr)
             dbCon3 = New MySqlConnection(constr3)
+            Try
             dbCon.Open()
             dbCon2.Open()
 
@@ -370,8 +398,10 @@ Public Class Limpieza_de_datos
             cm.Connection = dbCon2
             cm.ExecuteNonQuery()
 
+            Finally
             dbCon.Close()
             dbCon2.Close()
+            End Try
             l10.Visible = True
             form1.insertar_notificacion("Limpiada y vaciada tabla Incidencias", "0")
         Else
@@ -388,6 +418,7 @@ Public Class Limpieza_de_datos
             dbCon = New MySqlConnection(constr)
             dbCon2 = New MySqlConnection(constr)
             dbCon3 = New MySqlConnection(constr3)
+            Try
             dbCon.Open()
             dbCon2.Open()
 
@@ -398,8 +429,10 @@ Public Class Limpieza_de_datos
             cm.Connection = dbCon2
             cm.ExecuteNonQuery()
 
+            Finally
             dbCon.Close()
             dbCon2.Close()
+            End Try
             ' Button12 sits at y=108 and l11 at y=120, so l11 is the label beside the Facturas
             ' row.
             l11.Visible = True
@@ -418,6 +451,7 @@ Public Class Limpieza_de_datos
             dbCon = New MySqlConnection(constr)
             dbCon2 = New MySqlConnection(constr)
             dbCon3 = New MySqlConnection(constr3)
+            Try
             dbCon.Open()
             dbCon2.Open()
 
@@ -428,8 +462,10 @@ Public Class Limpieza_de_datos
             cm.Connection = dbCon2
             cm.ExecuteNonQuery()
 
+            Finally
             dbCon.Close()
             dbCon2.Close()
+            End Try
             ' Button13 sits at y=76 and l12 at y=88, so l12 is the label beside the Sesiones row.
             l12.Visible = True
             form1.insertar_notificacion("Limpiada y vaciada tabla Sessiones", "0")
