@@ -33,6 +33,7 @@ Public Class Modificar_maquina
         MyCommand.CommandType = CommandType.Text
         Dim dbReader As IDataReader
         dbReader = MyCommand.ExecuteReader
+        Try
 
         While dbReader.Read()
 
@@ -51,7 +52,11 @@ Public Class Modificar_maquina
 
         End While
 
-        form1.dbCon3.Close()
+        Finally
+            dbReader.Close()
+            MyCommand.Dispose()
+            form1.dbCon3.Close()
+        End Try
 
     End Sub
 
