@@ -144,13 +144,13 @@ Public Class Posfam
             form1.dbCon.Close()
         End If
 
-        form1.dbCon.Open()
         Try
-
-        Catch ex As MySqlException
+            form1.dbCon.Open()
+        Catch ex As Exception
             MsgBox(ex.Message.ToString)
             ret = False
         End Try
+        If Not ret Then Exit Sub
 
         Dim dbCmd As New MySqlCommand
         dbCmd.Connection = form1.dbCon
