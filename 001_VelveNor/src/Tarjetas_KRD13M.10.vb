@@ -91,7 +91,7 @@ Partial Class Tarjetas_KRD13M
         a_ninguno = Convert.ToByte(a_7.Text, 16) 'ninguno de los datos
         a_chk = Convert.ToByte(a_8.Text, 16) ' chk 
 
-        cadena = CStr(a_uni_temp + a_borr_lista)
+        cadena = CStr(CInt(a_uni_temp) + a_borr_lista)
         ' CDbl carries the running sum in Double from here on, so it can pass 255.
         cadena = CStr(CDbl(cadena) + a_tipo_lista + a_tipo_nodo + a_nodo)
         cadena = CStr(CDbl(cadena) + a_tieempo_entr_scan + a_long_trama)
@@ -147,13 +147,13 @@ Partial Class Tarjetas_KRD13M
         c_chk = Convert.ToByte(Mid(c_13.Text, 1, 2), 16)
         c_chk_2 = Convert.ToByte(Mid(c_13.Text, 3, 2), 16)
 
-        cadena = CStr(c_uni_temp + c_borr_lista)
+        cadena = CStr(CInt(c_uni_temp) + c_borr_lista)
         cadena = CStr(CDbl(cadena) + c_tipo_lista + c_tipo_nodo + c_nodo)
         cadena = CStr(CDbl(cadena) + c_tiempo_entr_scan + c_long_trama)
         cadena = CStr(CDbl(cadena) + c_cant_decre_saldo + c_chk + c_chk_2)
         long_hex = Len((Hex(cadena)))
         ' This is the low byte of the sum as two hex digits, as in the installation block.
-        c_14.Text = Mid(Hex(cadena), long_hex - 1, 2)
+        c_14.Text = Strings.Right("0" & Hex(cadena), 2)
 
         txtWriteBlock.Text = c_1.Text & c_2.Text & c_3.Text & c_4.Text & c_5.Text & c_6.Text & c_7.Text & c_8.Text & c_9.Text & c_10.Text & c_11.Text & c_12.Text & c_13.Text & c_14.Text
         cSelKeyNum01.SelectedIndex = 0
