@@ -190,8 +190,9 @@ Partial Public Class Tarjetas_KRD13M
         If bResult = 0 And chkBackupRead.CheckState = CheckState.Checked Then
             bResult = BackupRead()
         End If
-        ' These records are written on every pass while the flag is set, whatever bResult is.
-        If recargando = True Then
+        ' The recharge record is written only when every step above succeeded; the balance record
+        ' is written on every pass while its flag is set, whatever bResult is.
+        If recargando = True And bResult = 0 Then
             form1.añadir_recarga_kerd13m("Recarga", s_a.Text, s_r.Text, n_s.Text, id_tarj.Text)
 
 
