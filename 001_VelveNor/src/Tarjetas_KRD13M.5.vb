@@ -256,6 +256,11 @@ Partial Public Class Tarjetas_KRD13M
         Dim k As Int16
         Dim iRet As Byte
 
+        If ChkValHex(txtIncrValue.Text, 8) = False Then
+            AddInfoLine(GetMis(255))
+            Return 2
+        End If
+
         m_iTimeOut = 20
         m_bAnsDecrement = False
 
@@ -359,9 +364,8 @@ Partial Public Class Tarjetas_KRD13M
     Public Function EnviaTrama(ByRef OpC As Byte, ByRef NA As Byte, ByRef Arg() As Byte) As Byte
         Dim k As Short, sTrama As String
 
-        ' With Resume Next, an error raised while sending skips the assignment and leaves the
-        ' return value at 0.
-        On Error Resume Next
+        ' An error raised while building or sending the frame returns 1.
+        On Error GoTo ErrEnvia
 
         ' 48 is the largest argument count accepted; anything longer returns 2 and nothing is
         ' sent. Arguments are read from Arg(1), so Arg(0) is never sent and the caller's buffer
@@ -375,6 +379,9 @@ Partial Public Class Tarjetas_KRD13M
         Else
             EnviaTrama = 2
         End If
+        Exit Function
+ErrEnvia:
+        EnviaTrama = 1
     End Function
 
     Private Function SendTrama(ByRef sTrama As String) As Byte
