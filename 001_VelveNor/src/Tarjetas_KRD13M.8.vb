@@ -18,6 +18,7 @@ Partial Public Class Tarjetas_KRD13M
     Private m_sDataCom As String
     Private m_sGetAnswer As String    ' Trama de Respuesta
     Private m_bGetAnswer As Boolean
+    Private m_bEnEspera As Boolean    ' Espera de respuesta en curso
     Public m_bEnableButtons As Boolean
 
     Private m_iNumIdioma As Short
@@ -34,23 +35,27 @@ Partial Public Class Tarjetas_KRD13M
         Dim sEspResp As String = ""
         Dim iRet As Short
 
+        ' Sin envio mientras otra llamada espera respuesta
+        If m_bEnEspera Then Return sEspResp
         ' enviar trama
         iRet = SendTrama(sTrama)
         If iRet = 0 Then
             ' Preparar la espera de 1 segundo de respuesta 
             m_bGetAnswer = True
+            m_bEnEspera = True
             ' These are 20 ticks of m_oTimer, so one second holds only with a 50 ms timer
             ' interval.
             m_iTimeOut = 20     ' 1 segundo
             While m_bGetAnswer And m_iTimeOut > 0
-                ' DoEvents lets queued UI events, including button clicks, run during the wait, so
-                ' handlers can re-enter here.
+                ' DoEvents lets queued UI events, including button clicks, run during the wait. A
+                ' handler that calls here meanwhile gets an empty result without sending.
                 Application.DoEvents()
             End While
             ' Si hubiera TimeOut entraría con return de mensaje vacio
             If Not m_bGetAnswer Then sEspResp = m_sGetAnswer
             ' The flag is cleared after a timeout too, so the wait does not stay armed.
             m_bGetAnswer = False
+            m_bEnEspera = False
         End If
 
         Return sEspResp
