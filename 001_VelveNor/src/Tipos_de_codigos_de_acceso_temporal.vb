@@ -50,7 +50,7 @@ Public Class Tipos_de_codigos_de_acceso_temporal
 
         vscan = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         ' A DBNull cell turns into "" here, so such rows leave the previous selection unchanged.
-        If vscan.ToString = "" Then Exit Sub
+        If vscan Is Nothing OrElse vscan.ToString = "" Then Exit Sub
 
         vcodigo = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         ' Str reserves a leading space for the sign of a positive number, so Str(12) gives " 12"
@@ -69,7 +69,7 @@ Public Class Tipos_de_codigos_de_acceso_temporal
         If e.RowIndex < 0 Then Exit Sub
 
         vscan = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If vscan.ToString = "" Then Exit Sub
+        If vscan Is Nothing OrElse vscan.ToString = "" Then Exit Sub
 
         vcodigo = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         a_modificar = Str(vcodigo)
@@ -105,7 +105,7 @@ Public Class Tipos_de_codigos_de_acceso_temporal
         If e.RowIndex < 0 Then Exit Sub
 
         vscan = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If vscan.ToString = "" Then Exit Sub
+        If vscan Is Nothing OrElse vscan.ToString = "" Then Exit Sub
 
         vcodigo = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         a_modificar = Str(vcodigo)
@@ -120,7 +120,7 @@ Public Class Tipos_de_codigos_de_acceso_temporal
         If e.RowIndex < 0 Then Exit Sub
 
         vscan = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If vscan.ToString = "" Then Exit Sub
+        If vscan Is Nothing OrElse vscan.ToString = "" Then Exit Sub
 
         vcodigo = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         a_modificar = Str(vcodigo)
@@ -144,6 +144,7 @@ Public Class Tipos_de_codigos_de_acceso_temporal
         If form1.dbCon IsNot Nothing Then
             form1.dbCon.Close()
         End If
+        Try
         form1.dbCon.Open()
         sel = "DELETE FROM Tipos_Codigos_de_Acceso_Temporales WHERE id = @id;"
         MyCommand = New MySqlCommand
@@ -153,7 +154,13 @@ Public Class Tipos_de_codigos_de_acceso_temporal
         MyCommand.CommandType = CommandType.Text
         MyCommand.Connection = form1.dbCon
         MyCommand.ExecuteNonQuery()
-        form1.dbCon.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        Finally
+            form1.dbCon.Close()
+        End Try
+        a_modificar = ""
         MsgBox("Datos Eliminados")
         ' The grid is reloaded so the deleted row disappears.
         form1.showgrid_tipos_codigos_De_acceso()
