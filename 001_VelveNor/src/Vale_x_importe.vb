@@ -36,8 +36,11 @@ Public Class Vale_x_importe
                 Exit Sub
             Else
 
-                ' Text that is not a number throws here, before anything is printed or saved.
-                importetot = importe_vale.Text
+                ' Text that is not a number is refused here, before anything is printed or saved.
+                If Not Double.TryParse(importe_vale.Text, importetot) Then
+                    MsgBox("Introduzca Importe Vale")
+                    Exit Sub
+                End If
 
                 Dim Longitud As Integer = Len(Int(importetot))
                 Dim I As Integer
@@ -167,15 +170,15 @@ Public Class Vale_x_importe
 
             tamaño = tpv.PictureBox3.Image.Width
             'Obtenemos el alto de la imagen
-            mini = tpv.PictureBox3.Image.Height
+            mini = 100
 
             'Dibujamos la imagen
             If tpv.impri_image_200.Text <> "1" Then
-                ' For a 70-wide image, (270 - 70) / 2 puts the left edge at 100.
-                Dim Centro As Integer = (270 - tamaño) / 2
+                ' The image is drawn 100 wide, so (270 - 100) / 2 puts the left edge at 85.
+                Dim Centro As Integer = (270 - 100) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, Centro, 10, 100, 100)
             Else
-                Dim Centro As Integer = (270 - tamaño) / 2
+                Dim Centro As Integer = (270 - 200) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, Centro, 10, 200, 100)
             End If
 
@@ -268,7 +271,7 @@ Public Class Vale_x_importe
 
             Total = Replace(importetot, ".", "")
 
-            Total = Replace(importetot, ",", "")
+            Total = Replace(Total, ",", "")
 
             ' Fields are left-padded with zeros: local 2, terminal 2, session 4, number 4, total
             ' at least 5. Local 3, tpv 1, session 27, number 15 give 03 01 0027 0015. Longer
