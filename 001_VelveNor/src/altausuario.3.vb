@@ -267,13 +267,22 @@ Partial Public Class altausuario
                     X2 = X2 + Step1
                 Next numero
             Next codigo
+            myPen.Dispose()
+            myPen2.Dispose()
             ' The card number is written 30 units below the top of the bars in the member-number
             ' font.
-            e.Graphics.DrawString(Ntarjeta.Text, fuent_n_soc, Brushes.Black, My.Settings.c_b_ns_x, My.Settings.c_b_ns_y + 30)
+            Try
+                e.Graphics.DrawString(Ntarjeta.Text, fuent_n_soc, Brushes.Black, My.Settings.c_b_ns_x, My.Settings.c_b_ns_y + 30)
+            Catch ex As Exception
+
+            End Try
 
         Else
 
         End If
+        For Each f As Font In New Font() {fuent_nom, fuent_apell, fuent_id_cli, fuent_n_soc, fuent_f_alta, fuent_email, fuent_tele, fuent_t_cli, fuent_empre, fuent_esta}
+            If f IsNot Nothing Then f.Dispose()
+        Next
         ' A card always fits on a single page.
         e.HasMorePages = False
     End Sub
