@@ -39,14 +39,18 @@ Public Class analisis_Saldos
                     form1.dbCon.Close()
                 End If
 
-                form1.dbCon.Open()
                 Try
-
+                    form1.dbCon.Open()
                 Catch ex As MySqlException
                     MsgBox(ex.Message.ToString)
                     form1.gestion_de_error(ex.Message.ToString)
                     consultaBienRealizada = False
                 End Try
+
+                If Not consultaBienRealizada Then
+                    pb1.Visible = False
+                    Exit Sub
+                End If
 
                 Dim cmd As New MySqlCommand
                 cmd.Connection = form1.dbCon
@@ -105,14 +109,18 @@ Public Class analisis_Saldos
             form1.dbCon.Close()
         End If
 
-        form1.dbCon.Open()
         Try
-
+            form1.dbCon.Open()
         Catch ex As MySqlException
             MsgBox(ex.Message.ToString)
             form1.gestion_de_error(ex.Message.ToString)
             consultaBienRealizada = False
         End Try
+
+        If Not consultaBienRealizada Then
+            pb1.Visible = False
+            Exit Sub
+        End If
 
         Dim cmd As New MySqlCommand
         cmd.Connection = form1.dbCon
@@ -130,18 +138,22 @@ Public Class analisis_Saldos
 
         End While
 
+        reader.Close()
+        cmd.Dispose()
+        form1.dbCon.Close()
+
         ncli.Text = numclientes
         impsal.Text = totalsaldo
         ' Mismatch is recharged minus consumed plus balances: 100 recharged, 60 consumed and 40
         ' left in balances gives 0.
         descu.Text = CDbl(impre.Text) - (CDbl(impcom.Text) + CDbl(impsal.Text))
 
-        ' A negative mismatch also falls in the "below 1" branch.
+        ' A negative mismatch is judged by its size, the same as a positive one.
         If CDbl(descu.Text) = 0 Then
 
             como.Text = "¡¡ Perfecto !!"
 
-        ElseIf CDbl(descu.Text) < 1 Then
+        ElseIf Math.Abs(CDbl(descu.Text)) < 1 Then
             como.Text = "¡¡ Posible error en el redondeo de decimales !!"
 
         Else
