@@ -187,6 +187,7 @@ Public Class confiterminal
     Private Sub DataGrid2_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellClick
         Dim selectedRowCount As Integer
         Dim idc As Object
+        If e.RowIndex < 0 Then Return
         idc = DataGrid2.Rows(e.RowIndex).Cells(0).Value()
         selectedRowCount = 1
         Dim boolValue As Boolean
@@ -297,6 +298,7 @@ Public Class confiterminal
     Private Sub DataGrid2_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellContentClick
         Dim selectedRowCount As Integer
         Dim idc As Object
+        If e.RowIndex < 0 Then Return
         idc = DataGrid2.Rows(e.RowIndex).Cells(0).Value()
         selectedRowCount = 1
         Dim boolValue As Boolean
@@ -424,6 +426,7 @@ Public Class confiterminal
     Private Sub DataGrid2_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellContentDoubleClick
         Dim selectedRowCount As Integer
         Dim idc As Object
+        If e.RowIndex < 0 Then Return
         idc = DataGrid2.Rows(e.RowIndex).Cells(0).Value()
         selectedRowCount = 1
         Dim boolValue As Boolean
@@ -520,6 +523,7 @@ Public Class confiterminal
     Private Sub DataGrid2_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellDoubleClick
         Dim selectedRowCount As Integer
         Dim idc As Object
+        If e.RowIndex < 0 Then Return
         idc = DataGrid2.Rows(e.RowIndex).Cells(0).Value()
         selectedRowCount = 1
         Dim boolValue As Boolean
