@@ -16,6 +16,7 @@ Public Class cons_stock
     Dim Filas As Integer
     Dim Columnas As Integer
     Dim datgr As DataGridView
+    Dim pagina As Integer = 1
 
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
         ' Runs the same search as typing in que. The grid is refilled by form1.
@@ -40,7 +41,7 @@ Public Class cons_stock
         Dim topMargin As Single = e.MarginBounds.Top
         Dim leftMargin As Single = e.MarginBounds.Left
         Dim lines As Single
-        Dim counter As Integer = 1
+        Dim counter As Integer = pagina
         Dim pt As New PointF()
         useFont = New Font("Arial", 14, FontStyle.Bold)
 
@@ -56,6 +57,7 @@ Public Class cons_stock
         pt.Y = 15
         If myImage IsNot Nothing Then
             e.Graphics.DrawImage(myImage, pt)
+            myImage.Dispose()
         End If
         e.Graphics.DrawString("D-TPV - Listado de Stock", useFont, Brushes.Black, 130, 120)
         topMargin += useFont.GetHeight(e.Graphics)
@@ -148,12 +150,17 @@ Public Class cons_stock
         If f < Filas Then
             e.HasMorePages = True
             counter = counter + 1
+            pagina = counter
         Else
             e.HasMorePages = False
         End If
 
         ' Runs once per page, so a multi-page print logs one entry per page.
         form1.insertar_notificacion("Consultado stock " + que.Text, "0")
+
+        useFont.Dispose()
+        useFont2.Dispose()
+        useFont3.Dispose()
 
     End Sub
 
@@ -183,6 +190,7 @@ Public Class cons_stock
             ' Print returns after the last page, so this readies the next print. It runs even when
             ' printing failed.
             f = 0
+            pagina = 1
         End If
     End Sub
 
