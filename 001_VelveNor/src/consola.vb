@@ -11,6 +11,7 @@ Public Class consola
     Private Sub comando_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles comando.KeyPress
         ' Enter sends the command, the same as Button1.
         If e.KeyChar = Convert.ToChar(13) Then
+            e.Handled = True
             introducir_comando()
         End If
     End Sub
