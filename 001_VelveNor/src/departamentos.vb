@@ -41,8 +41,8 @@ Public Class departamentos
         cmd.Parameters.AddWithValue("@id", Str(DataID))
         cmd.CommandType = CommandType.Text
         Try
-            ' Any error from the query is caught by the outer Catch with no message, and the
-            ' right-hand fields keep whatever they showed before.
+            ' Any error from the query is caught by the outer Catch, which shows the message and
+            ' clears the right-hand fields.
             Dim myReader As IDataReader = cmd.ExecuteReader
             While myReader.Read
                 Try
@@ -62,8 +62,10 @@ Public Class departamentos
                 End Try
             End While
         Catch ex As Exception
-
-
+            MessageBox.Show(ex.Message)
+            coddepartamenton.Text = ""
+            descdepartamenton.Text = ""
+            guardep.Enabled = False
         End Try
 
         ' Closing the connection also ends the open reader.
