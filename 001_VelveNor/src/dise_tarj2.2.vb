@@ -23,6 +23,7 @@ Partial Public Class dise_tarj2
                 Me.Hide()
 
             Case Windows.Forms.DialogResult.Cancel
+                e.Cancel = True
 
         End Select
     End Sub
