@@ -181,10 +181,15 @@ Partial Public Class dise_tarj2
         Dim b As Integer
         ' The connection is closed first so that the Open below never runs on a connection that is
         ' already open.
-        If Not form1.dbCon Is Nothing Then
-            form1.dbCon.Close()
-        End If
-        form1.dbCon.Open()
+        Try
+            If Not form1.dbCon Is Nothing Then
+                form1.dbCon.Close()
+            End If
+            form1.dbCon.Open()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Return
+        End Try
         cmd = New MySqlCommand
         cmd.Connection = form1.dbCon
 
@@ -298,13 +303,15 @@ Partial Public Class dise_tarj2
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                     ' The first row that fails to load shows its error and ends the whole load.
+                    dtr.Close()
+                    form1.dbCon.Close()
                     Return
                 End Try
 
             End While
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
 
         End Try
         ' A value of "1" means a vertical card, so width and height are swapped from the 332 x 212
@@ -359,11 +366,13 @@ Partial Public Class dise_tarj2
 
     ''' <summary>
     ''' Label11 holds the chosen original path and nom2 holds a 332 x 212 copy saved next to it. If
-    ''' the dialog is cancelled, FileName is empty, Load throws and the message is shown.
+    ''' the dialog is cancelled, nothing changes.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif|Archivos de íconos|*.ico"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+            Return
+        End If
         Try
             PictureBox1.Load(OpenFileDialog1.FileName)
             PictureBox1.Width = 332
