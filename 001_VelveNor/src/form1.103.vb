@@ -77,6 +77,7 @@ Partial Public Class form1
                     id_usu_deID8 = ""
                     sRespuesta = KBIOMAXctl8.WriteDisplay(displayKBstr & displaystr)
                     num_menu_term_8 = "0,1,2,1"
+                    Exit Sub
                 Case Else
                     num_menu_term_8 = "0,1,2"
                     puerta8 = 8
@@ -343,7 +344,7 @@ Partial Public Class form1
                         displaystr = StringLen20(displaystr)
                         sRespuesta = KBIOMAXctl8.WriteDisplay(displayKBstr & displaystr)
                         num_menu_term_8 = "0,1"
-                    Case "A", "C", "F"
+                    Case "A", "C", "D", "E", "F"
 
                     Case Else
                         ' The door is the numeric value of the key pressed. For example, key 3
@@ -387,7 +388,7 @@ Partial Public Class form1
             Case "0,1,2,1"
                 Select Case Key
                     Case "B"
-                        displaystr = "Puerta N." & puerta & " Escoja:"
+                        displaystr = "Puerta N." & puerta8 & " Escoja:"
                         displayKBstr = StringLen20(displaystr)
                         displaystr = "1.Hue 2.Cod 3.Tarj"
                         displaystr = StringLen20(displaystr)
