@@ -424,8 +424,10 @@ Partial Public Class form1
             tpvs.DataGrid3.DataSource = mydataset.Tables(0).DefaultView
 
         Catch ex As Exception
-            MsgBox("Por favor primero inserte Locales y TPV´s")
-            insertar_notificacion("Por favor primero inserte Locales y TPV´s", "0")
+            tpvs.DataGrid3.DataSource = Nothing
+            MsgBox("Error" & ex.ToString)
+            insertar_notificacion("Error " & ex.ToString, "0")
+            gestion_de_error(ex.ToString)
         End Try
 
         dbCon.Close()
@@ -454,8 +456,10 @@ Partial Public Class form1
             mydbdataadpter.Fill(mydataset)
             salas.DataGrid3.DataSource = mydataset.Tables(0).DefaultView
         Catch ex As Exception
-            MsgBox("Por favor primero inserte Comedores y salas")
-            insertar_notificacion("Por favor primero inserte comedores y salas", "0")
+            salas.DataGrid3.DataSource = Nothing
+            MsgBox("Error" & ex.ToString)
+            insertar_notificacion("Error " & ex.ToString, "0")
+            gestion_de_error(ex.ToString)
         End Try
 
 
@@ -484,8 +488,10 @@ Partial Public Class form1
             mydbdataadpter.Fill(mydataset)
             tpv_salas.DataGrid3.DataSource = mydataset.Tables(0).DefaultView
         Catch ex As Exception
-            MsgBox("Por favor primero inserte Comedores y salas")
-            insertar_notificacion("Por favor primero inserte Comedores y salas", "0")
+            tpv_salas.DataGrid3.DataSource = Nothing
+            MsgBox("Error" & ex.ToString)
+            insertar_notificacion("Error " & ex.ToString, "0")
+            gestion_de_error(ex.ToString)
         End Try
 
 
