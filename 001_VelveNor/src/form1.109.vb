@@ -58,11 +58,10 @@ Partial Public Class form1
         anterior1 = hora_reserva2.AddMinutes(-30)
 
 
-        ' The server applies LIMIT 28 before the half-hour filter below, so rows dropped by that
-        ' filter still count toward the 28. The query has no ORDER BY, so it does not fix which
-        ' rows come back or their order. At most 28 rows arrive, so cuantos never passes 28 and
-        ' the Select Case has a branch for every value it can reach.
-        dbcmd.CommandText = "SELECT * FROM reservas_maquinas where (fecha = @fecha) limit 28;"
+        ' All rows for the date arrive in time order (hora is text, and the kiosk writes "9:05:00"
+        ' with no leading zero, so it is read as a time), and the half-hour filter below picks from
+        ' them. Rows that pass beyond the 28th reach no Case in the Select Case and are not shown.
+        dbcmd.CommandText = "SELECT * FROM reservas_maquinas where (fecha = @fecha) order by cast(hora as time);"
         ' The date is passed as the field's text through a parameter, so rows match only if the
         ' server can compare that text with the fecha column.
         dbcmd.Parameters.AddWithValue("@fecha", kios_vent_reservas_maquinas.fecha.Text)
@@ -75,6 +74,7 @@ Partial Public Class form1
             dataReader = dbcmd.ExecuteReader
         Catch ex As Exception
             insertar_notificacion("Error " & Err.Description, "0")
+            dbCon.Close()
             Exit Sub
         End Try
 
