@@ -13,7 +13,7 @@ Partial Public Class form1
     ''' <summary>
     ''' Adds up Numero_usuarios over bookings of the machine in Reservas_maquinas.cod on the chosen
     ''' date whose hour falls strictly inside hora plus or minus min_reserva minutes. If the query
-    ''' fails, it jumps to bye and returns 0, which looks the same as "no bookings".
+    ''' fails, the error is logged and passed on to the caller.
     ''' </summary>
     Public Function comprobar_disponibilidad_maquinas_manual() As Integer
         Dim myReader As IDataReader
@@ -61,7 +61,7 @@ Partial Public Class form1
             myReader = sql2.ExecuteReader
         Catch myerror As Exception
             insertar_notificacion("Error " + Err.Description, "0")
-            GoTo bye
+            Throw
         End Try
         Do While myReader.Read
             hora = ho_y_hora.Date.Add(CDate(myReader("hora")).TimeOfDay)
