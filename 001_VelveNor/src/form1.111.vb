@@ -208,12 +208,12 @@ Partial Public Class form1
         objetoRandom = RandomNumberGenerator.Create()
 
 
-        ' Each pick is an index from 0 to 9, so only slots 0 to 9 are ever used: "0" to "4" in the
-        ' even slots and random digits in the odd ones. The result is digits only.
+        ' Each pick is an index from 0 to 9, doubled, so only the even slots 0 to 18 are used:
+        ' "0" to "9" once each. The result is digits only.
         For i = 0 To numeroCaracteres
 
             enteroAleatorio = digito_aleatorio(objetoRandom)
-            cadenaResultado = cadenaResultado & matrizCaracteres(enteroAleatorio)
+            cadenaResultado = cadenaResultado & matrizCaracteres(enteroAleatorio * 2)
         Next
 
 
@@ -556,8 +556,8 @@ Partial Public Class form1
             End If
             dbCon7.Open()
 
-            Dim buscar_d As String = Now.AddDays(-7)
-            buscar_d = Format(buscar_d, "yyyy/MM/dd")
+            Dim fecha_corte As Date = Now.AddDays(-7)
+            Dim buscar_d As String = Format(fecha_corte, "yyyy/MM/dd")
 
             Dim r As Integer = 0
             dbcoman4 = New MySqlCommand()
