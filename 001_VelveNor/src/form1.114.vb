@@ -26,9 +26,8 @@ Partial Public Class form1
         If Not dbCon Is Nothing Then
             dbCon.Close()
         End If
-        dbCon.Open()
         Try
-
+            dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             insertar_notificacion("Error " & myerror.Message.ToString, "0")
@@ -36,6 +35,7 @@ Partial Public Class form1
             identificado = False
 
         End Try
+        If identificado = False Then Exit Sub
 
         With tpv
             Dim dbCom As New MySql.Data.MySqlClient.MySqlCommand()
@@ -54,6 +54,8 @@ Partial Public Class form1
             tpv.DNI_CLI.Text = ""
             tpv.ncli.Text = ""
             tpv.scli.Text = "0"
+            tpv.Ncliente.Text = ""
+            tpv.activoc.Text = ""
 
             Carta_Virtual.saldo.Text = "0"
             Carta_Virtual.codcli.Text = "0"
@@ -64,6 +66,8 @@ Partial Public Class form1
             Carta_Virtual.DNI_CLI.Text = ""
             Carta_Virtual.ncli.Text = ""
             Carta_Virtual.scli.Text = "0"
+            Carta_Virtual.Ncliente.Text = ""
+            Carta_Virtual.activoc.Text = ""
 
             Dim reader As IDataReader = dbCom.ExecuteReader
             ' A card may match on tarjeta or tarjeta2. If several rows match, the last row read
@@ -124,8 +128,16 @@ Partial Public Class form1
                 If modo_rellenar_dat_fact = True Then
                     crear_factura.ID_CLI.Text = reader.Item("id")
                     crear_factura.APE_CLI.Text = reader.Item("apellidos")
-                    crear_factura.DNI_CLI.Text = reader.Item("dni")
-                    crear_factura.DIRECC_CLI.Text = reader.Item("direccion")
+                    Try
+                        crear_factura.DNI_CLI.Text = reader.Item("dni")
+                    Catch ex As Exception
+
+                    End Try
+                    Try
+                        crear_factura.DIRECC_CLI.Text = reader.Item("direccion")
+                    Catch ex As Exception
+
+                    End Try
                     crear_factura.N_CLI.Text = reader.Item("nombre")
                     modo_rellenar_dat_fact = False
 
