@@ -28,6 +28,7 @@ Partial Public Class form1
         Catch ex As Exception
             insertar_notificacion("Error " & ex.ToString, "0")
             gestion_de_error(ex.ToString)
+            dbCon.Close()
             GoTo fin
         End Try
         Try
@@ -137,7 +138,7 @@ Partial Public Class form1
                         modo_rellenar_dat_fact = False
                         GoTo datoscargados
                     End If
-                    If .activoc.Text = "0" Then
+                    If .activoc.Text = "0" AndAlso tpv.activoc.Text <> "0" Then
                         MsgBox(" Cliente Inactivo")
                         insertar_notificacion("Cliente inactivo", "0")
 
@@ -345,7 +346,10 @@ tomarnumero:
                 ds = New DataSet
                 MyAdp.Fill(ds)
             Catch ex As Exception
-
+                insertar_notificacion("Error " & ex.ToString, "0")
+                gestion_de_error(ex.ToString)
+                dbCon.Close()
+                Exit Sub
             End Try
 
             .DataGrid5.DataSource = ds.Tables(0).DefaultView
