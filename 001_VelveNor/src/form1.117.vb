@@ -52,6 +52,8 @@ Partial Public Class form1
                     dbComand.CommandText = "SELECT * FROM cursos where   (pagado = @pagado)  and (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) "
                 ElseIf Not curso = "0" And Not usuario = "0" And pagado = "T" And renovar = "T" And domici = "T" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (id_usuario = @usuario) and  (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) "
+                ElseIf Not curso = "0" And Not usuario = "0" And pagado = "T" And Not renovar = "T" And domici = "T" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and  (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) "
                 ElseIf Not curso = "0" And Not usuario = "0" And Not pagado = "T" And renovar = "T" And domici = "T" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (pagado = @pagado) and (id_usuario = @usuario) and  (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) "
                 ElseIf Not curso = "0" And Not usuario = "0" And Not pagado = "T" And Not renovar = "T" And domici = "T" Then
@@ -90,6 +92,8 @@ Partial Public Class form1
                     dbComand.CommandText = "SELECT * FROM cursos where   (pagado = @pagado)  and (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) and (domiciliacion = '1') "
                 ElseIf Not curso = "0" And Not usuario = "0" And pagado = "T" And renovar = "T" And domici = "1" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (id_usuario = @usuario) and  (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) and (domiciliacion = '1') "
+                ElseIf Not curso = "0" And Not usuario = "0" And pagado = "T" And Not renovar = "T" And domici = "1" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and  (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) and (domiciliacion = '1') "
                 ElseIf Not curso = "0" And Not usuario = "0" And Not pagado = "T" And renovar = "T" And domici = "1" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (pagado = @pagado) and (id_usuario = @usuario) and  (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2))  and (domiciliacion = '1')"
                 ElseIf Not curso = "0" And Not usuario = "0" And Not pagado = "T" And Not renovar = "T" And domici = "1" Then
@@ -127,6 +131,8 @@ Partial Public Class form1
                     dbComand.CommandText = "SELECT * FROM cursos where   (pagado = @pagado)  and (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) and (domiciliacion = '0') "
                 ElseIf Not curso = "0" And Not usuario = "0" And pagado = "T" And renovar = "T" And domici = "0" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (id_usuario = @usuario) and  (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) and (domiciliacion = '0') "
+                ElseIf Not curso = "0" And Not usuario = "0" And pagado = "T" And Not renovar = "T" And domici = "0" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and  (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) and (domiciliacion = '0') "
                 ElseIf Not curso = "0" And Not usuario = "0" And Not pagado = "T" And renovar = "T" And domici = "0" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (pagado = @pagado) and (id_usuario = @usuario) and  (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2))  and (domiciliacion = '0')"
                 ElseIf Not curso = "0" And Not usuario = "0" And Not pagado = "T" And Not renovar = "T" And domici = "0" Then
@@ -161,8 +167,16 @@ Partial Public Class form1
                     dbComand.CommandText = "SELECT * FROM cursos where (FECHA_HASTA between @fecha1 and @fecha2)"
                 ElseIf Not curso = "0" And usuario = "0" And pagado = "T" And renovar = "T" And domici = "T" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2) "
+                ElseIf Not curso = "0" And usuario = "0" And pagado = "T" And Not renovar = "T" And domici = "T" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where  (renovar = @renovar) and (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2) "
+                ElseIf Not curso = "0" And usuario = "0" And Not pagado = "T" And Not renovar = "T" And domici = "T" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where  (renovar = @renovar) and (pagado = @pagado)  and (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2) "
+                ElseIf Not curso = "0" And usuario = "0" And Not pagado = "T" And renovar = "T" And domici = "T" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where   (pagado = @pagado)  and (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2) "
                 ElseIf Not curso = "0" And Not usuario = "0" And pagado = "T" And renovar = "T" And domici = "T" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (id_usuario = @usuario) and  (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2) "
+                ElseIf Not curso = "0" And Not usuario = "0" And pagado = "T" And Not renovar = "T" And domici = "T" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and  (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2) "
                 ElseIf Not curso = "0" And Not usuario = "0" And Not pagado = "T" And renovar = "T" And domici = "T" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (pagado = @pagado) and (id_usuario = @usuario) and  (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2) "
                 ElseIf Not curso = "0" And Not usuario = "0" And Not pagado = "T" And Not renovar = "T" And domici = "T" Then
@@ -190,8 +204,16 @@ Partial Public Class form1
                     dbComand.CommandText = "SELECT * FROM cursos where (FECHA_HASTA between @fecha1 and @fecha2) and (domiciliacion = '1')"
                 ElseIf Not curso = "0" And usuario = "0" And pagado = "T" And renovar = "T" And domici = "1" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '1')"
+                ElseIf Not curso = "0" And usuario = "0" And pagado = "T" And Not renovar = "T" And domici = "1" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where  (renovar = @renovar) and (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '1')"
+                ElseIf Not curso = "0" And usuario = "0" And Not pagado = "T" And Not renovar = "T" And domici = "1" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where  (renovar = @renovar) and (pagado = @pagado)  and (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '1')"
+                ElseIf Not curso = "0" And usuario = "0" And Not pagado = "T" And renovar = "T" And domici = "1" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where   (pagado = @pagado)  and (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '1')"
                 ElseIf Not curso = "0" And Not usuario = "0" And pagado = "T" And renovar = "T" And domici = "1" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (id_usuario = @usuario) and  (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '1')"
+                ElseIf Not curso = "0" And Not usuario = "0" And pagado = "T" And Not renovar = "T" And domici = "1" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and  (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '1')"
                 ElseIf Not curso = "0" And Not usuario = "0" And Not pagado = "T" And renovar = "T" And domici = "1" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (pagado = @pagado) and (id_usuario = @usuario) and  (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '1')"
                 ElseIf Not curso = "0" And Not usuario = "0" And Not pagado = "T" And Not renovar = "T" And domici = "1" Then
@@ -222,8 +244,16 @@ Partial Public Class form1
                     dbComand.CommandText = "SELECT * FROM cursos where (FECHA_HASTA between @fecha1 and @fecha2) and (domiciliacion = '0')"
                 ElseIf Not curso = "0" And usuario = "0" And pagado = "T" And renovar = "T" And domici = "0" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '0')"
+                ElseIf Not curso = "0" And usuario = "0" And pagado = "T" And Not renovar = "T" And domici = "0" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where  (renovar = @renovar) and (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '0')"
+                ElseIf Not curso = "0" And usuario = "0" And Not pagado = "T" And Not renovar = "T" And domici = "0" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where  (renovar = @renovar) and (pagado = @pagado)  and (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '0')"
+                ElseIf Not curso = "0" And usuario = "0" And Not pagado = "T" And renovar = "T" And domici = "0" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where   (pagado = @pagado)  and (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '0')"
                 ElseIf Not curso = "0" And Not usuario = "0" And pagado = "T" And renovar = "T" And domici = "0" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (id_usuario = @usuario) and  (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '0')"
+                ElseIf Not curso = "0" And Not usuario = "0" And pagado = "T" And Not renovar = "T" And domici = "0" Then
+                    dbComand.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and  (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '0')"
                 ElseIf Not curso = "0" And Not usuario = "0" And Not pagado = "T" And renovar = "T" And domici = "0" Then
                     dbComand.CommandText = "SELECT * FROM cursos where (pagado = @pagado) and (id_usuario = @usuario) and  (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '0')"
                 ElseIf Not curso = "0" And Not usuario = "0" And Not pagado = "T" And Not renovar = "T" And domici = "0" Then
