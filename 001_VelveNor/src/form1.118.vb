@@ -105,6 +105,9 @@ Partial Public Class form1
             ElseIf curso = "0" And usuario <> "0" And pagado = "T" And renovar = "T" And domici = "T" Then
 
                 commando2.CommandText = "SELECT * FROM cursos where (id_usuario = @usuario) and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) "
+            ElseIf curso <> "0" And usuario <> "0" And pagado = "T" And renovar <> "T" And domici = "T" Then
+
+                commando2.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and  (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) "
             ElseIf curso = "0" And usuario = "0" And pagado = "T" And renovar = "T" And domici = "1" Then
 
                 ' domici is never bound as a parameter. Its two filtering values, "1" and "0",
@@ -160,6 +163,9 @@ Partial Public Class form1
             ElseIf curso = "0" And usuario <> "0" And pagado = "T" And renovar = "T" And domici = "1" Then
 
                 commando2.CommandText = "SELECT * FROM cursos where (id_usuario = @usuario) and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2))  and (domiciliacion = '1')"
+            ElseIf curso <> "0" And usuario <> "0" And pagado = "T" And renovar <> "T" And domici = "1" Then
+
+                commando2.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and  (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2))  and (domiciliacion = '1')"
             ElseIf curso = "0" And usuario = "0" And pagado = "T" And renovar = "T" And domici = "0" Then
 
                 commando2.CommandText = "SELECT * FROM cursos where ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2)) and (domiciliacion = '0')"
@@ -200,6 +206,9 @@ Partial Public Class form1
             ElseIf curso = "0" And usuario = "0" And pagado = "T" And renovar <> "T" And domici = "0" Then
 
                 commando2.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2))  and (domiciliacion = '0')"
+            ElseIf curso = "0" And usuario <> "0" And pagado = "T" And renovar <> "T" And domici = "0" Then
+
+                commando2.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2))  and (domiciliacion = '0')"
             ElseIf curso = "0" And usuario <> "0" And pagado <> "T" And renovar = "T" And domici = "0" Then
 
                 commando2.CommandText = "SELECT * FROM cursos where (pagado = @pagado) and (id_usuario = @usuario) and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2))  and (domiciliacion = '0')"
@@ -209,6 +218,9 @@ Partial Public Class form1
             ElseIf curso = "0" And usuario <> "0" And pagado = "T" And renovar = "T" And domici = "0" Then
 
                 commando2.CommandText = "SELECT * FROM cursos where (id_usuario = @usuario) and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2))  and (domiciliacion = '0')"
+            ElseIf curso <> "0" And usuario <> "0" And pagado = "T" And renovar <> "T" And domici = "0" Then
+
+                commando2.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and  (id_Curso = @curso)and ((Fecha_desde between @fecha1 and @fecha2)  or (FECHA_HASTA between @fecha1 and @fecha2))  and (domiciliacion = '0')"
 
             End If
 
@@ -261,6 +273,9 @@ Partial Public Class form1
             ElseIf curso = "0" And usuario <> "0" And pagado = "T" And renovar = "T" And domici = "T" Then
 
                 commando2.CommandText = "SELECT * FROM cursos where (id_usuario = @usuario) and (FECHA_HASTA between @fecha1 and @fecha2) "
+            ElseIf curso <> "0" And usuario <> "0" And pagado = "T" And renovar <> "T" And domici = "T" Then
+
+                commando2.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and  (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2) "
             ElseIf curso = "0" And usuario = "0" And pagado = "T" And renovar = "T" And domici = "1" Then
 
                 commando2.CommandText = "SELECT * FROM cursos where (FECHA_HASTA between @fecha1 and @fecha2) and (domiciliacion = '1')"
@@ -302,6 +317,9 @@ Partial Public Class form1
             ElseIf curso = "0" And usuario <> "0" And pagado = "T" And renovar = "T" And domici = "1" Then
 
                 commando2.CommandText = "SELECT * FROM cursos where (id_usuario = @usuario) and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '1')"
+            ElseIf curso <> "0" And usuario <> "0" And pagado = "T" And renovar <> "T" And domici = "1" Then
+
+                commando2.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and  (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '1')"
 
             ElseIf curso = "0" And usuario = "0" And pagado = "T" And renovar = "T" And domici = "0" Then
 
@@ -343,6 +361,9 @@ Partial Public Class form1
             ElseIf curso = "0" And usuario <> "0" And pagado = "T" And renovar = "T" And domici = "0" Then
 
                 commando2.CommandText = "SELECT * FROM cursos where (id_usuario = @usuario) and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '0')"
+            ElseIf curso <> "0" And usuario <> "0" And pagado = "T" And renovar <> "T" And domici = "0" Then
+
+                commando2.CommandText = "SELECT * FROM cursos where (renovar = @renovar) and (id_usuario = @usuario) and  (id_Curso = @curso)and (FECHA_HASTA between @fecha1 and @fecha2)  and (domiciliacion = '0')"
 
             End If
 
