@@ -66,12 +66,13 @@ Partial Public Class form1
         If dbCon IsNot Nothing Then
             dbCon.Close()
         End If
-        ' If Open fails here, Conexion runs but Open is not retried, so the outcome depends on the
-        ' state Conexion leaves dbCon in.
+        ' If Open fails here, Conexion runs and Open is tried once more. If that also fails, the
+        ' exception reaches the caller.
         Try
             dbCon.Open()
         Catch ex As Exception
             Conexion()
+            dbCon.Open()
         End Try
 
 
