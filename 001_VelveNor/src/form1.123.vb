@@ -65,9 +65,12 @@ Partial Public Class form1
         comando.Parameters.AddWithValue("@ult_version", If(My.Settings.ult_version_Autorizada, ""))
         comando.Parameters.AddWithValue("@f_ult_cone", fecha_hoy)
         comando.CommandType = CommandType.Text
-        ' This insert is not wrapped in a Try, so on failure existo_en_IAD is never reached.
-        comando.ExecuteNonQuery()
-        dbCon_ext.Close()
+        ' On failure the exception still leaves this method, so existo_en_IAD is never reached.
+        Try
+            comando.ExecuteNonQuery()
+        Finally
+            dbCon_ext.Close()
+        End Try
         existo_en_IAD()
 
     End Sub
