@@ -57,7 +57,7 @@ Partial Public Class form1
             dbCon.Close()
         End If
         dbCon.Open()
-        ' Update errors are ignored, so callers cannot tell whether the invoice was closed. The
+        ' Update errors are reported through the notification and error handling routines. The
         ' connection is closed either way.
         Try
             Dim command As MySqlCommand
@@ -68,7 +68,8 @@ Partial Public Class form1
             command.CommandType = CommandType.Text
             command.ExecuteNonQuery()
         Catch ex As Exception
-
+            insertar_notificacion("Error " & ex.ToString, "0")
+            gestion_de_error(ex.ToString)
         End Try
 
         dbCon.Close()
