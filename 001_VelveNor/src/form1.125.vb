@@ -576,7 +576,6 @@ Partial Public Class form1
         dbCmd.ExecuteNonQuery()
         ' showgrid_cola_impre also refreshes the label count.
         Me.showgrid_cola_impre()
-        grupos.coddepartamento.Text = ultgrupo()
         dbCon.Close()
     End Sub
     ''' <summary>
