@@ -103,6 +103,7 @@ Partial Public Class form1
         cm.Connection = dbCon
         cm.Parameters.AddWithValue("@n_factura", ID)
         cm.ExecuteNonQuery()
+        dbCon.Close()
 
     End Sub
 
@@ -139,6 +140,7 @@ Partial Public Class form1
 
         Select Case condicion
             Case "No"
+                dbCon.Close()
                 Exit Sub
         End Select
 
@@ -150,6 +152,7 @@ Partial Public Class form1
         saludo = listclie.nom2.Text
         Select Case saludo
             Case "---"
+                dbCon.Close()
                 Exit Sub
             Case Else
                 imagenByte = imagen_Bytes(saludo)
@@ -200,6 +203,7 @@ Partial Public Class form1
 
         Select Case condicion
             Case "No"
+                dbCon.Close()
                 Exit Sub
         End Select
 
@@ -211,6 +215,7 @@ Partial Public Class form1
         saludo = moddatoclitpv.nom2.Text
         Select Case saludo
             Case "---"
+                dbCon.Close()
                 Exit Sub
             Case Else
                 imagenByte = imagen_Bytes(saludo)
