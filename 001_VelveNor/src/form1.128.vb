@@ -21,9 +21,9 @@ Partial Public Class form1
         Try
             Dim Imagen As String = Path
             Dim Img As New FileStream(Imagen, FileMode.Open, FileAccess.Read)
-            ' VB array bounds are inclusive, so this holds Img.Length + 1 bytes; a 1000-byte file
-            ' gives a 1001-byte array whose last byte stays zero.
-            Dim bytesImage(0 To Img.Length) As Byte
+            ' VB array bounds are inclusive, so the upper bound is Img.Length - 1 to hold exactly
+            ' Img.Length bytes.
+            Dim bytesImage(0 To Img.Length - 1) As Byte
             Img.Read(bytesImage, 0, Int(Img.Length))
             Img.Close()
             Return bytesImage
@@ -131,11 +131,13 @@ Partial Public Class form1
         cmd.CommandType = CommandType.Text
         cmd.Connection = dbCon
 
-        ' There is no Try here, so an exception propagates to the caller before the Close, message
-        ' and notification below.
-        cmd.ExecuteNonQuery()
-
-        dbCon.Close()
+        ' An exception propagates to the caller before the message and notification below; the
+        ' connection is closed either way.
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            dbCon.Close()
+        End Try
 
         MsgBox("Guardado diseño: " & dise_tarj.N_N_DISE.Text)
         insertar_notificacion("Guarda Diseñor - Diseño Guardado. " & dise_tarj.N_N_DISE.Text, "0")
@@ -170,6 +172,7 @@ Partial Public Class form1
         Catch ex As Exception
             ' On a query failure the error is logged and the list keeps only the index 0 entry.
             insertar_notificacion("Llenar Diseños -  " & Err.Description.ToString, "0")
+            dbCon.Close()
             Exit Sub
         End Try
 
@@ -196,9 +199,11 @@ Partial Public Class form1
         cmd.CommandType = CommandType.Text
         cmd.Connection = dbCon
 
-        cmd.ExecuteNonQuery()
-
-        dbCon.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            dbCon.Close()
+        End Try
 
         MsgBox("Cambios Guardados")
         insertar_notificacion("Guardar Diseño - Diseño Guardado. ", "0")
