@@ -54,9 +54,8 @@ Partial Public Class form1
                     ' The batch calls mysqldump.exe without a path, so it must run with the bin
                     ' folder as the current directory.
                     System.IO.Directory.SetCurrentDirectory(ruta)
-                    ' Shell waits at most 2000 ms for the batch. A longer dump keeps running after
-                    ' Shell returns.
-                    Shell("copia.bat", AppWinStyle.MinimizedFocus, True, 2000)
+                    ' Shell waits until the batch ends, so the dump is complete before the load starts.
+                    Shell("copia.bat", AppWinStyle.MinimizedFocus, True, -1)
                     Kill(ruta & "copia.bat")
                 Catch ex As Exception
                     gestion_de_error(ex.ToString)
@@ -146,7 +145,7 @@ Partial Public Class form1
                     creararchivobat(comand, ruta & "copia.bat")
 
                     System.IO.Directory.SetCurrentDirectory(ruta)
-                    Shell("copia.bat", AppWinStyle.MinimizedFocus, True, 2000)
+                    Shell("copia.bat", AppWinStyle.MinimizedFocus, True, -1)
                     Kill(ruta & "copia.bat")
                 Catch ex As Exception
                     gestion_de_error(ex.ToString)
@@ -167,11 +166,11 @@ Partial Public Class form1
                         Dim r As Boolean = creararchivobat(comand, Application.StartupPath & "restaurar.bat")
                         If r = True Then
                             System.IO.Directory.SetCurrentDirectory(Application.StartupPath)
-                            Shell("restaurar.bat", AppWinStyle.MinimizedFocus, True, 2000)
+                            Shell(Application.StartupPath & "restaurar.bat", AppWinStyle.MinimizedFocus, True, 2000)
                             Kill(Application.StartupPath & "restaurar.bat")
 
-                            ' A copy failure here reaches the catch below, which only logs it and
-                            ' shows no message.
+                            ' A copy failure here reaches the catch below, which logs it, shows a
+                            ' message and records a notification.
                             FileCopy(rut_serv2.Text & "BShubc.fdb", "c:\infoDtpv\BShubc.fdb")
                         Else
                             MsgBox("sucedio un error al respaldar")
@@ -181,6 +180,8 @@ Partial Public Class form1
                         End If
                     Catch ex As Exception
                         gestion_de_error(ex.ToString)
+                        MsgBox("Ha ocurrido un error al intentar restaurar la base de datos", MsgBoxStyle.Critical, "Error al Restaurar")
+                        insertar_notificacion("Copia Servidor - Error al intentar restaurar la base de datos. " + ex.ToString, "0")
 
                     End Try
 
