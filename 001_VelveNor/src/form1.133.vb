@@ -42,7 +42,7 @@ Partial Public Class form1
             '=======================================================================================================================================
             ' Creamos la tabla y le insertamos las columnas
             '=======================================================================================================================================
-            sql = "CREATE TABLE " & nombre_sql(BD) & "." & nombre_sql(tpv) & " (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+            sql = "CREATE TABLE " & nombre_sql(BD) & "." & nombre_sql(tpv) & " (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
 
             cm = New MySqlCommand
             cm.CommandText = sql
