@@ -674,8 +674,8 @@ Partial Public Class form1
                         Catch ex As Exception
                         End Try
                         Try
-                            T_T_14.Text = reader2("tipo")
-                            Puerto_T_14.Text = reader2("puerto")
+                            T_T_13.Text = reader2("tipo")
+                            Puerto_T_13.Text = reader2("puerto")
                         Catch ex As Exception
                         End Try
 
@@ -709,8 +709,8 @@ Partial Public Class form1
                         Catch ex As Exception
                         End Try
                         Try
-                            T_T_15.Text = reader2("tipo")
-                            Puerto_T_15.Text = reader2("puerto")
+                            T_T_14.Text = reader2("tipo")
+                            Puerto_T_14.Text = reader2("puerto")
                         Catch ex As Exception
                         End Try
 
@@ -743,6 +743,11 @@ Partial Public Class form1
                             id_w_t_web_link_array(x) = reader2("ID_T_web_lin")
                         Catch ex As Exception
                         End Try
+                        Try
+                            T_T_15.Text = reader2("tipo")
+                            Puerto_T_15.Text = reader2("puerto")
+                        Catch ex As Exception
+                        End Try
                         If ip15.Text <> "" Then
                             desc15.Text = reader2("descripcion")
                             ventcontrol.np15.Text = desc15.Text
@@ -771,7 +776,7 @@ Partial Public Class form1
             ' closed before the next pass runs ExecuteReader again.
             reader2.Close()
             reader2 = Nothing
-            dbCon.Close()
+            dbCon3.Close()
 
 
         Next x
