@@ -35,8 +35,8 @@ Partial Public Class form1
         ' the four typed-entry states. Those states are excluded so that digits typed for an ID,
         ' password or DNI reach their own branches instead of restarting identification.
         If tt10.Text = "1" And num_menu_term_10 <> "0,4" And num_menu_term_10 <> "0,1,2,1" And num_menu_term_10 <> "0,1,2,2" And num_menu_term_10 <> "DNI_1" Then
-            ' After D or C the state changes and execution falls through to the state Select below
-            ' with the same Key. In "DNI_1" a D is ignored there.
+            ' After D the state changes and execution falls through to the state Select below
+            ' with the same Key. In "DNI_1" a D is ignored there. After C the handler exits.
             Select Case Key
                 Case "D"
                     If My.Settings.permitir_dni = "1" Then
@@ -67,6 +67,7 @@ Partial Public Class form1
                     id_usu_deID10 = ""
                     MyByte = KBIOMAXctl10.WriteDisplay(s & l)
                     num_menu_term_10 = "0,1,2,1"
+                    Exit Sub
                 ' Any key other than C or D starts fingerprint identification for door 10 at once
                 ' and exits, so the state Select below never sees that key.
                 Case Else
@@ -91,6 +92,7 @@ Partial Public Class form1
                             Timer16.Enabled = True
                             num_menu_term_10 = "0"
                             cod_acc_term_10 = ""
+                            Exit Sub
                         End If
 
                         num_menu_term_10 = "0,1,2"
@@ -340,8 +342,9 @@ Partial Public Class form1
                     Case "C"
                     Case "F"
                     Case Else
-                        ' The door number is the single key pressed. A, C and F are ignored and B
-                        ' returns to the menu.
+                        ' The door number is the single key pressed. A, C, F and other non-digit
+                        ' keys are ignored and B returns to the menu.
+                        If Not IsNumeric(Key) Then Exit Sub
                         puerta10 = Int(Key)
                         s1 = "Puerta N." & Key & " Escoja:"
                         s = StringLen20(s1)
@@ -383,7 +386,7 @@ Partial Public Class form1
             Case "0,1,2,1"
                 Select Case Key
                     Case "B"
-                        s1 = "Puerta N." & puerta & " Escoja:"
+                        s1 = "Puerta N." & puerta10 & " Escoja:"
                         s = StringLen20(s1)
                         s1 = "1.Hue 2.Cod 3.Tarj"
                         l = StringLen20(s1)
