@@ -42,10 +42,11 @@ Partial Public Class form1
         If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
-            ' The code is reset to "0000" and the name to the placeholder, so the user has to
-            ' choose again. The az3 year field keeps whatever it showed before.
+            ' The code and year are reset to "0000" and the name to the placeholder, so the user
+            ' has to choose again.
             altausuario.cod_Calendario_az3.Text = "0000"
             altausuario.Calendario_az3.Text = "Seleccione Calendario"
+            altausuario.año_az3.Text = "0000"
         Else
             altausuario.Calendario_az3.Text = codigo
             altausuario.año_az3.Text = ano
@@ -79,6 +80,7 @@ Partial Public Class form1
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az4.Text = "0000"
             altausuario.Calendario_az4.Text = "Seleccione Calendario"
+            altausuario.año_az4.Text = "0000"
         Else
             altausuario.Calendario_az4.Text = codigo
             altausuario.año_az4.Text = ano
@@ -112,6 +114,7 @@ Partial Public Class form1
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az5.Text = "0000"
             altausuario.Calendario_az5.Text = "Seleccione Calendario"
+            altausuario.año_az5.Text = "0000"
         Else
             altausuario.Calendario_az5.Text = codigo
             altausuario.año_az5.Text = ano
@@ -145,6 +148,7 @@ Partial Public Class form1
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az6.Text = "0000"
             altausuario.Calendario_az6.Text = "Seleccione Calendario"
+            altausuario.año_az6.Text = "0000"
         Else
             altausuario.Calendario_az6.Text = codigo
             altausuario.año_az6.Text = ano
@@ -178,6 +182,7 @@ Partial Public Class form1
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az7.Text = "0000"
             altausuario.Calendario_az7.Text = "Seleccione Calendario"
+            altausuario.año_az7.Text = "0000"
         Else
             altausuario.Calendario_az7.Text = codigo
             altausuario.año_az7.Text = ano
@@ -211,6 +216,7 @@ Partial Public Class form1
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az8.Text = "0000"
             altausuario.Calendario_az8.Text = "Seleccione Calendario"
+            altausuario.año_az8.Text = "0000"
         Else
             altausuario.Calendario_az8.Text = codigo
             altausuario.año_az8.Text = ano
@@ -244,6 +250,7 @@ Partial Public Class form1
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az9.Text = "0000"
             altausuario.Calendario_az9.Text = "Seleccione Calendario"
+            altausuario.año_az9.Text = "0000"
         Else
             altausuario.Calendario_az9.Text = codigo
             altausuario.año_az9.Text = ano
@@ -277,6 +284,7 @@ Partial Public Class form1
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az10.Text = "0000"
             altausuario.Calendario_az10.Text = "Seleccione Calendario"
+            altausuario.año_az10.Text = "0000"
         Else
             altausuario.Calendario_az10.Text = codigo
             altausuario.año_az10.Text = ano
@@ -310,6 +318,7 @@ Partial Public Class form1
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az11.Text = "0000"
             altausuario.Calendario_az11.Text = "Seleccione Calendario"
+            altausuario.año_az11.Text = "0000"
         Else
             altausuario.Calendario_az11.Text = codigo
             altausuario.año_az11.Text = ano
@@ -343,6 +352,7 @@ Partial Public Class form1
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az12.Text = "0000"
             altausuario.Calendario_az12.Text = "Seleccione Calendario"
+            altausuario.año_az12.Text = "0000"
         Else
             altausuario.Calendario_az12.Text = codigo
             altausuario.año_az12.Text = ano
@@ -376,6 +386,7 @@ Partial Public Class form1
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az13.Text = "0000"
             altausuario.Calendario_az13.Text = "Seleccione Calendario"
+            altausuario.año_az13.Text = "0000"
         Else
             altausuario.Calendario_az13.Text = codigo
             altausuario.año_az13.Text = ano
@@ -409,6 +420,7 @@ Partial Public Class form1
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az14.Text = "0000"
             altausuario.Calendario_az14.Text = "Seleccione Calendario"
+            altausuario.año_az14.Text = "0000"
         Else
             altausuario.Calendario_az14.Text = codigo
             altausuario.año_az14.Text = ano
@@ -442,6 +454,7 @@ Partial Public Class form1
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az15.Text = "0000"
             altausuario.Calendario_az15.Text = "Seleccione Calendario"
+            altausuario.año_az15.Text = "0000"
         Else
             altausuario.Calendario_az15.Text = codigo
             altausuario.año_az15.Text = ano
@@ -506,7 +519,6 @@ Partial Public Class form1
             End Try
         End While
         dbCon.Close()
-        ' Unlike the by-code lookups, this branch also resets the year to "0000".
         If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
