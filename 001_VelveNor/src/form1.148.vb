@@ -223,10 +223,9 @@ Partial Public Class form1
                 .Calendario_az15.Items.Add(reader.Item("nombre_Calendario"))
             End While
             dbCon.Close()
-            ' Preselects the first calendar returned rather than the placeholder. This needs at
-            ' least one calendar for this year or next, because with only the placeholder present
-            ' index 1 is out of range and throws.
-            .calendario.SelectedIndex = 1
+            ' Preselects the first calendar returned rather than the placeholder. With no calendar
+            ' for this year or next, only the placeholder is present and it is selected instead.
+            .calendario.SelectedIndex = If(.calendario.Items.Count > 1, 1, 0)
             ' The az lists start on the placeholder, unlike the main list.
             .Calendario_az1.SelectedIndex = 0
             .Calendario_az2.SelectedIndex = 0
@@ -246,8 +245,8 @@ Partial Public Class form1
         End With
     End Sub
     ''' <summary>
-    ''' Same filling as llenar_listado_calendarios_alta, but for listusu. It also needs at least one
-    ''' matching calendar, for the same reason.
+    ''' Same filling as llenar_listado_calendarios_alta, but for listusu, with the same
+    ''' preselection.
     ''' </summary>
     Public Sub llenar_listado_calendarios_list()
         Dim reader As IDataReader
@@ -319,8 +318,8 @@ Partial Public Class form1
                 .Calendario_az15.Items.Add(reader.Item("nombre_Calendario"))
             End While
             dbCon.Close()
-            ' Index 1 is the first calendar from the query, so an empty result makes this throw.
-            .calendario.SelectedIndex = 1
+            ' Index 1 is the first calendar from the query; an empty result selects the placeholder.
+            .calendario.SelectedIndex = If(.calendario.Items.Count > 1, 1, 0)
             .Calendario_az1.SelectedIndex = 0
             .Calendario_az2.SelectedIndex = 0
             .Calendario_az3.SelectedIndex = 0
