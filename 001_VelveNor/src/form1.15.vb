@@ -59,6 +59,7 @@ Partial Public Class form1
                 dr_ = cmd_.ExecuteReader()
             Catch ex As Exception
                 insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon3.Close()
                 Exit For
             End Try
             While dr_.Read()
@@ -118,7 +119,7 @@ Partial Public Class form1
             End While
             dr_.Close()
             dr_ = Nothing
-            dbCon.Close()
+            dbCon3.Close()
         Next
     End Sub
 
@@ -224,9 +225,11 @@ Partial Public Class form1
             cmd2.Parameters.AddWithValue("?id", CStr(id))
             cmd2.CommandType = CommandType.Text
             cmd2.Connection = dbCon
-            cmd2.ExecuteNonQuery()
-
-            dbCon.Close()
+            Try
+                cmd2.ExecuteNonQuery()
+            Finally
+                dbCon.Close()
+            End Try
         End With
     End Sub
 
@@ -321,9 +324,18 @@ Partial Public Class form1
                 ' The backup string takes server, port and user from the *2 boxes, but reuses the
                 ' primary password box and database BD, not BD2.
                 constr = "server=" & server2.Text & ";port=" & port_bd2.Text & ";" & "uid=" & usu_bd2.Text & ";" & "password=" & password.Text & ";database=" & BD
-                ' Only these seven connections are rebuilt against the backup. dbCon_rf3,
-                ' dbCon_rf33, dbCon_rf32, dbCon5, the monitorizacion ones, dbCon8 and the Tag ones
-                ' keep the primary string.
+                ' Every connection is rebuilt against the backup.
+                dbCon_rf3 = New MySql.Data.MySqlClient.MySqlConnection(constr)
+                dbCon_rf33 = New MySql.Data.MySqlClient.MySqlConnection(constr)
+                dbCon_rf32 = New MySql.Data.MySqlClient.MySqlConnection(constr)
+                dbCon5 = New MySql.Data.MySqlClient.MySqlConnection(constr)
+                dbCon_monitorizacion = New MySql.Data.MySqlClient.MySqlConnection(constr)
+                dbCon_monitorizacion2 = New MySql.Data.MySqlClient.MySqlConnection(constr)
+                dbCon_monitorizacion3 = New MySql.Data.MySqlClient.MySqlConnection(constr)
+                dbCon_monitorizacion4 = New MySql.Data.MySqlClient.MySqlConnection(constr)
+                dbCon8 = New MySql.Data.MySqlClient.MySqlConnection(constr)
+                dbCon_Tag = New MySql.Data.MySqlClient.MySqlConnection(constr)
+                dbCon_Tag2 = New MySql.Data.MySqlClient.MySqlConnection(constr)
                 dbCon = New MySql.Data.MySqlClient.MySqlConnection(constr)
                 dbCon2 = New MySql.Data.MySqlClient.MySqlConnection(constr)
                 dbCon3 = New MySql.Data.MySqlClient.MySqlConnection(constr)
@@ -418,8 +430,9 @@ Partial Public Class form1
             dr.Close()
             dr = Nothing
         Catch ex As Exception
+            insertar_notificacion("Error en pasar_huella_de_mysql_a_db_nitgen: " & ex.ToString, "0")
         End Try
-        ' Query errors are discarded by the empty Catch above, and the connection is closed either
+        ' Query errors add a notification in the Catch above, and the connection is closed either
         ' way.
         dbCon2.Close()
     End Sub
