@@ -101,9 +101,10 @@ Partial Public Class form1
                             Timer17.Enabled = True
                             num_menu_term_11 = "0"
                             cod_acc_term_11 = ""
+                        Else
+                            num_menu_term_11 = ("0,1,2")
+                            UserIdentify_DNI11(cod_acc_term_11)
                         End If
-                        num_menu_term_11 = ("0,1,2")
-                        UserIdentify_DNI11(cod_acc_term_11)
 
                     Case "F"
                     Case "E"
@@ -356,7 +357,7 @@ Partial Public Class form1
                         num_menu_term_11 = ("0,1")
                     Case "A"
                     Case "C"
-                    Case "F"
+                    Case "D", "E", "F"
                     Case Else
                         ' The door number is the single key pressed, converted with Int. It
                         ' replaces the 11 set by quick entry.
@@ -405,7 +406,7 @@ Partial Public Class form1
 
                 Select Case Key
                     Case "B"
-                        recvBuf1 = "Puerta N." & puerta & " Escoja:"
+                        recvBuf1 = "Puerta N." & puerta11 & " Escoja:"
                         recvBuf = KimLib01.StringLen20(recvBuf1)
                         recvBuf1 = "1.Hue 2.Cod 3.Tarj"
                         recvBuf1 = KimLib01.StringLen20(recvBuf1)
