@@ -82,6 +82,7 @@ Partial Public Class form1
                     id_usu_deID12 = ""
                     estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
                     num_menu_term_12 = "0,1,2,1"
+                    Return
                 Case Else
                     ' Any other key starts fingerprint identification straight away, in the same
                     ' state as choosing door access by fingerprint. The Return keeps the key out
@@ -104,6 +105,7 @@ Partial Public Class form1
                             Timer18.Enabled = True
                             num_menu_term_12 = "0"
                             cod_acc_term_12 = ""
+                            Return
                         End If
                         num_menu_term_12 = "0,1,2"
                         UserIdentify_DNI12(cod_acc_term_12)
@@ -338,6 +340,8 @@ Partial Public Class form1
                     Case "A"
                     Case "C"
                     Case "F"
+                    Case "D"
+                    Case "E"
                     Case Else
                         ' The door number is a single key, so only doors 0 to 9 can be chosen. The
                         ' value kept in puerta12 is used by the identification that follows.
