@@ -107,6 +107,7 @@ Partial Public Class form1
                             Timer19.Enabled = True
                             num_menu_term_13 = "0"
                             cod_acc_term_13 = ""
+                            Exit Sub
                         End If
                         ' The state is set before UserIdentify_DNI13 runs, so any state the callee
                         ' sets is not overwritten here afterwards.
@@ -366,7 +367,7 @@ Partial Public Class form1
                         str2 = StringLen20(result5)
                         abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
                         num_menu_term_13 = "0,1"
-                    Case "A", "C", "F"
+                    Case "A", "C", "D", "E", "F"
 
                     Case Else
                         ' Only one key is read, so the door number is a single character. For
@@ -413,7 +414,7 @@ Partial Public Class form1
             Case "0,1,2,1"
                 Select Case Key
                     Case "B"
-                        Dim result5 As String = "Puerta N." & puerta & " Escoja:"
+                        Dim result5 As String = "Puerta N." & puerta13 & " Escoja:"
                         str1 = StringLen20(result5)
                         result5 = "1.Hue 2.Cod 3.Tarj"
                         str2 = StringLen20(result5)
