@@ -429,17 +429,21 @@ Partial Public Class form1
         If conv_hex_4.Text = "1" Then
             'verificamos si el septimo digito es 0
             Try
-                ' The ten-character check is made on everything after the first character, whether
-                ' or not that character is a reader prefix. A remainder of exactly ten characters
+                ' The ten-character check is made on everything after the reader prefix, or on the
+                ' whole frame when it has none. A remainder of exactly ten characters
                 ' is passed through untouched. Anything else is read as a decimal number and
                 ' rewritten in hex after a single "0". For example, "$12345678" has an 8-character
                 ' remainder and Hex(12345678) is "BC614E", so Track becomes "$0BC614E".
-                If Len(Mid(Track, 2)) = 10 Then
+                Dim pref_conv As String = ""
+                If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                    pref_conv = Mid(Track, 1, 1)
+                End If
+                If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                 Else
                     ' If the remainder is not numeric or is too large for Hex, the exception is
                     ' swallowed and Track keeps its received value. A malformed swipe therefore
                     ' still flows on to identification.
-                    Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                    Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
                 End If
             Catch ex As Exception
             End Try
