@@ -281,9 +281,8 @@ Partial Public Class form1
                         If ipp2.Text = "14" And l2 = "0" Then
                             puerta14 = "2"
                             i = True
-                        End If
 
-                        If ipp3.Text = "14" And l3 = "0" Then
+                        ElseIf ipp3.Text = "14" And l3 = "0" Then
 
                             puerta14 = "3"
                             i = True
@@ -678,13 +677,17 @@ Partial Public Class form1
             ' Track goes on as read.
             Try
 
-                ' A 10-character number after the first character is kept exactly as read.
-                If Len(Mid(Track, 2)) = 10 Then
+                ' A 10-character number after the reader prefix (the whole frame when it has none) is
+                ' kept exactly as read.
+                Dim pref_conv As String = ""
+                If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                    pref_conv = Mid(Track, 1, 1)
+                End If
+                If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                 Else
-                    ' Any other length is rewritten as the first character, then "0", then the
-                    ' number in hex. For example, "$1234567" becomes "$012D687", since 1234567 is
-                    ' 12D687 in hex. The first character is kept whatever it is.
-                    Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                    ' Any other length is rewritten as the prefix, then "0", then the number in
+                    ' hex. For example, "$1234567" becomes "$012D687", since 1234567 is 12D687 in hex.
+                    Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
 
                 End If
 
