@@ -78,6 +78,7 @@ Partial Public Class form1
                     id_usu_deID15 = ""
                     bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
                     num_menu_term_15 = "0,1,2,1"
+                    Exit Sub
 
                 ' Any other key starts fingerprint identification for door 15. The exit stops the
                 ' key from also being handled as menu input.
@@ -109,6 +110,7 @@ Partial Public Class form1
                         Timer21.Enabled = True
                         num_menu_term_15 = "0"
                         cod_acc_term_15 = ""
+                        Exit Sub
 
                     End If
                     ' The state changes before the lookup, so later keys go to the door-method
@@ -389,7 +391,7 @@ Partial Public Class form1
                     End Select
 
 
-            ' The door number is one keypress, so it is always one character. A, C and F are
+            ' The door number is one keypress, so it is always one character. A, C, D, E and F are
             ' ignored.
             Case Is = "0,1,1" ' BARRIDO PARA PASAR LA NUMERACION A TECLAS PULSADAS Y GUARDARA
                     Select Case Key
@@ -406,6 +408,10 @@ Partial Public Class form1
                         Case Is = "C"
 
                         Case Is = "F"
+
+                        Case Is = "D"
+
+                        Case Is = "E"
 
                         Case Else
                             ' Int turns the key text into the door number stored in puerta15.
@@ -461,7 +467,7 @@ Partial Public Class form1
             Case Is = "0,1,2,1"
                     Select Case Key
                         Case Is = "B"
-                            cadena_inicial = "Puerta N." & puerta & " Escoja:"
+                            cadena_inicial = "Puerta N." & puerta15 & " Escoja:"
                             longitud = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "1.Hue 2.Cod 3.Tarj"
                             cadena2 = KimLib01.StringLen20(cadena_inicial)
