@@ -197,8 +197,7 @@ Partial Public Class form1
                         If ipp2.Text = "15" And l2 = "0" Then
                             puerta15 = "2"
                             relay15 = True
-                        End If
-                        If ipp3.Text = "15" And l3 = "0" Then
+                        ElseIf ipp3.Text = "15" And l3 = "0" Then
                             puerta15 = "3"
                             relay15 = True
                         ElseIf ipp4.Text = "15" And l4 = "0" Then
@@ -437,15 +436,19 @@ Partial Public Class form1
 
 
         ' With conv_hex_4 set to "1", a payload that is not already 10 characters is read as a
-        ' decimal number and rewritten in hex after a "0", keeping the first character. For
+        ' decimal number and rewritten in hex after a "0", keeping the reader prefix. For
         ' example, "$12345" becomes "$03039". A payload that cannot be converted makes Hex throw,
         ' and the empty Catch leaves Track as received.
         If conv_hex_4.Text = "1" Then
             Try
-                If Len(Mid(Track, 2)) = 10 Then
+                Dim pref_conv As String = ""
+                If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                    pref_conv = Mid(Track, 1, 1)
+                End If
+                If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
 
                 Else
-                    Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                    Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
                 End If
             Catch ex As Exception
             End Try
