@@ -44,25 +44,25 @@ Partial Public Class form1
             Dim horario As String = dr3.Item("horario")
 
 
-            Dim diasemanan As String
+            Dim diasemanan As String = ""
             Dim dia_semana As String
-            Dim hora_entrada1 As String
-            Dim hora_salida1 As String
-            Dim hora_entrada2 As String
-            Dim hora_salida2 As String
-            Dim labo As String
+            Dim hora_entrada1 As String = Nothing
+            Dim hora_salida1 As String = Nothing
+            Dim hora_entrada2 As String = Nothing
+            Dim hora_salida2 As String = Nothing
+            Dim labo As String = Nothing
             ' The employee reader keeps dbCon_monitorizacion busy until the loop ends.
             ' Per-employee lookups therefore run on the separate connections 2 and 3.
             If dbCon_monitorizacion2 Is Nothing = False Then dbCon_monitorizacion2.Close()
             dbCon_monitorizacion2.Open()
 
 
-            Dim fecha As DateTime = Format(Now.Date, "dd/MM/yyyy")
+            Dim fecha As DateTime = Now.Date
             Dim diasemanan_n As String
-            ' With vbSystem, the result 1 to 7 counts from the first day of the week set for the
-            ' system. The weekly timetable below maps 1 to the "l" columns and 7 to the "d"
+            ' With FirstDayOfWeek.Monday, the result 1 to 7 counts from Monday. The weekly
+            ' timetable below maps 1 to the "l" columns and 7 to the "d"
             ' columns.
-            diasemanan_n = Weekday(fecha, vbSystem)
+            diasemanan_n = Weekday(fecha, FirstDayOfWeek.Monday)
 
             If My.Settings.Usar_calendario = True Then
 
@@ -218,6 +218,7 @@ Partial Public Class form1
                 ' The second character of the day code selects the time slot. Mid is 1-based, so
                 ' position 2 is that second character.
                 diasemanan = Mid(diasemanan, 2, 1)
+                If diasemanan = "" Then Continue While
                 ' Letters a to r stand for 10 to 27. Digits pass through unchanged. Any other
                 ' character makes Int below fail.
                 Select Case diasemanan
@@ -290,7 +291,7 @@ Partial Public Class form1
                 Dim dr_calendario As IDataReader
                 dr_calendario = sQuery_dias_semana_calendario.ExecuteReader()
                 ' If several rows match, the last one's hours are kept. If none match, the hours
-                ' keep their earlier values.
+                ' stay unset and the employee is skipped below.
                 While dr_calendario.Read()
                     hora_entrada1 = dr_calendario.Item("he1")
                     hora_salida1 = dr_calendario.Item("hs1")
@@ -390,6 +391,7 @@ Partial Public Class form1
 
             End If
 
+            If hora_salida1 Is Nothing Then Continue While
             Dim fecha_actual As String = Format(Now.Date, "yyyy/MM/dd")
             Dim hora_actual As Date
             ' The time of day goes through a string into a Date. The comparisons below then
