@@ -220,6 +220,7 @@ Partial Public Class form1
                 COPIA_SEGURIDAD.Show()
                 Label3.Text = "Revisado servidor."
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
 
         Else
