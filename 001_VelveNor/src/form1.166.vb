@@ -71,8 +71,9 @@ Partial Public Class form1
                 End Select
                 ' Each month of the range gets one of four day ranges. A range inside a single
                 ' month runs from inicio_dia to fin_dia. The first month of a longer range runs
-                ' from inicio_dia to 31, the last month from 1 to fin_dia, and every month between
-                ' from 1 to 31. Day numbers past the end of a shorter month are still looked up.
+                ' from inicio_dia to the month's last day, the last month from 1 to fin_dia, and
+                ' every month between from 1 to 31. In the months between, day numbers past the
+                ' end of a shorter month are still looked up.
                 If inicio_mes = fin_mes Then
                     For k = inicio_dia To fin_dia
                         dia_str = k
@@ -95,6 +96,7 @@ Partial Public Class form1
                         SqlCmd2.Parameters.AddWithValue("@calendario", If(calendario, ""))
                         SqlCmd2.CommandType = CommandType.Text
                         Dim Reader2 As IDataReader = SqlCmd2.ExecuteReader
+                        tramo_horario_id = ""
                         ' Each CALENDARIO row lays out one month as six week rows of seven cells.
                         ' The columns ending ___1 to ___6 hold the day number shown in each cell,
                         ' and the column of the same name with "n" added holds that cell's
@@ -302,8 +304,8 @@ Partial Public Class form1
                 ElseIf inicio_mes = k2 Then
                     ' This is the first month of a range that spans several months. It uses the
                     ' same cell lookup, code decoding and summing as the single-month block, over
-                    ' days inicio_dia to 31.
-                    For k = inicio_dia To 31
+                    ' days inicio_dia to the last day of the month.
+                    For k = inicio_dia To Date.DaysInMonth(fecha_desde.Year, k2)
                         dia_str = k
                         If Not dbCon2 Is Nothing Then
                             dbCon2.Close()
@@ -315,6 +317,7 @@ Partial Public Class form1
                         SqlCmd2b.Parameters.AddWithValue("@calendario", If(calendario, ""))
                         SqlCmd2b.CommandType = CommandType.Text
                         Dim Reader2 As IDataReader = SqlCmd2b.ExecuteReader
+                        tramo_horario_id = ""
                         While Reader2.Read
                             If Reader2("L___1") = dia_str Then
                                 tramo_horario_id = Reader2("Ln___1")
@@ -497,6 +500,7 @@ Partial Public Class form1
                         SqlCmd2c.Parameters.AddWithValue("@calendario", If(calendario, ""))
                         SqlCmd2c.CommandType = CommandType.Text
                         Dim Reader2 As IDataReader = SqlCmd2c.ExecuteReader
+                        tramo_horario_id = ""
                         While Reader2.Read
                             If Reader2("L___1") = dia_str Then
                                 tramo_horario_id = Reader2("Ln___1")
@@ -678,6 +682,7 @@ Partial Public Class form1
                         SqlCmd2d.Parameters.AddWithValue("@calendario", If(calendario, ""))
                         SqlCmd2d.CommandType = CommandType.Text
                         Dim Reader2 As IDataReader = SqlCmd2d.ExecuteReader
+                        tramo_horario_id = ""
                         While Reader2.Read
                             If Reader2("L___1") = dia_str Then
                                 tramo_horario_id = Reader2("Ln___1")
@@ -846,8 +851,10 @@ Partial Public Class form1
                     Next
                 End If
             Else
-                ' This path has no day loop. It runs once for each month in the range and adds the
-                ' hours of a single day each time.
+                ' This path loops over the days of the month that fall in the range and adds the
+                ' hours that the horarios row gives for each day's weekday.
+                For dia As Integer = If(k2 = inicio_mes, inicio_dia, 1) To If(k2 = fin_mes, fin_dia, Date.DaysInMonth(fecha_desde.Year, k2))
+                k = CInt(DateSerial(fecha_desde.Year, k2, dia).DayOfWeek)
                 If Not dbCon2 Is Nothing Then
                     dbCon2.Close()
                 End If
@@ -861,8 +868,7 @@ Partial Public Class form1
                 SqlCmd3c.CommandType = CommandType.Text
                 Dim Reader3 As IDataReader = SqlCmd3c.ExecuteReader
                 While Reader3.Read
-                    ' k is set only by the day loops of the calendar branch. When that branch
-                    ' never runs, k keeps its default of 0, so Case 0 is taken, and it reads the
+                    ' k is the day's weekday, 0 for Sunday to 6 for Saturday. Case 0 reads the
                     ' same columns as Case 7. Any k outside 0 to 7 matches no case and leaves he1
                     ' through laborable unchanged.
                     Select Case k
@@ -931,6 +937,7 @@ Partial Public Class form1
                     fecha_temp1 = fecha_temp1.AddMinutes(DT1.Minute)
                     fecha_temp1 = fecha_temp1.AddSeconds(DT1.Second)
                 End If
+                Next
             End If
         Next
         ' The Date total is converted to String here in the current culture's format. The total
