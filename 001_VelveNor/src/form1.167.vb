@@ -24,12 +24,12 @@ Partial Public Class form1
         diad = fecha_desde.Day
         diah = fecha_hasta.Day
         mesd = fecha_desde.Month
-        mesh = fecha_hasta.Month
-        ' Only the Day and Month of the two dates are read, and this loop walks month numbers from
-        ' mesd to mesh. When fecha_hasta has a smaller month number than fecha_desde, the loop
-        ' does not run and total keeps its start value.
+        mesh = (fecha_hasta.Year - fecha_desde.Year) * 12 + fecha_hasta.Month
+        ' Months are counted from January of fecha_desde's year, so mesh passes 12 when the range
+        ' crosses a year, and this loop walks them from mesd to mesh. When fecha_hasta falls in an
+        ' earlier month than fecha_desde, the loop does not run and total keeps its start value.
         For y = mesd To mesh
-            tips = CStr(y)
+            tips = CStr((y - 1) Mod 12 + 1)
             ' Dia_actual starts as today's day number, but each calendar loop overwrites it before
             ' the first comparison.
             Dim Dia_actual As String = CStr(Now.Day)
@@ -75,6 +75,7 @@ Partial Public Class form1
                     ' nothing is added.
                     For i = diad To diah
                         Dia_actual = CStr(i)
+                        tramo = ""
                         ' Closing first lets Open succeed on a connection that an earlier step
                         ' left open, since MySqlConnection.Open throws on a connection that is
                         ' already open. dbCon2 is shared by every query in this method and is
@@ -286,6 +287,7 @@ Partial Public Class form1
                     ' of the first month.
                     For i = diad To 31
                         Dia_actual = CStr(i)
+                        tramo = ""
                         If Not dbCon2 Is Nothing Then dbCon2.Close()
                         dbCon2.Open()
                         Dim cmd As New MySqlClient.MySqlCommand
@@ -461,6 +463,7 @@ Partial Public Class form1
                     ' Same day lookup and summing, from day 1 to diah of the last month.
                     For i = 1 To diah
                         Dia_actual = CStr(i)
+                        tramo = ""
                         If Not dbCon2 Is Nothing Then dbCon2.Close()
                         dbCon2.Open()
                         Dim cmd As New MySqlClient.MySqlCommand
@@ -637,6 +640,7 @@ Partial Public Class form1
                     ' the last.
                     For i = 1 To 31
                         Dia_actual = CStr(i)
+                        tramo = ""
                         If Not dbCon2 Is Nothing Then dbCon2.Close()
                         dbCon2.Open()
                         Dim cmd As New MySqlClient.MySqlCommand
@@ -810,9 +814,16 @@ Partial Public Class form1
                     Next i
                 End If
             Else
-                ' Weekly timetable path. It reads the horarios row whose id is
-                ' nhorariora_usu_term1 once per pass of the month loop and takes one day's
-                ' columns, chosen by i.
+                ' Weekly timetable path. For each day of the range in this month it reads the
+                ' horarios row whose id is nhorariora_usu_term1 and takes that day's columns,
+                ' chosen by i from the day of the week.
+                Dim mes_fecha As New Date(fecha_desde.Year + (y - 1) \ 12, (y - 1) Mod 12 + 1, 1)
+                Dim dia_ini As Integer = 1
+                Dim dia_fin As Integer = Date.DaysInMonth(mes_fecha.Year, mes_fecha.Month)
+                If y = mesd Then dia_ini = diad
+                If y = mesh Then dia_fin = Math.Min(diah, dia_fin)
+                For dia As Integer = dia_ini To dia_fin
+                i = mes_fecha.AddDays(dia - 1).DayOfWeek
                 If Not dbCon2 Is Nothing Then dbCon2.Close()
                 dbCon2.Open()
                 Dim cmd As New MySqlClient.MySqlCommand
@@ -891,6 +902,7 @@ Partial Public Class form1
                     total = total.AddMinutes(entr.Minute)
                     total = total.AddSeconds(entr.Second)
                 End If
+                Next dia
             End If
         Next y
         ' The value is stored even when nothing was added, in which case the start value from the
