@@ -34,21 +34,22 @@ Partial Public Class form1
         mn_fin = fecha_hasta.Day
         Dim an_fin As Integer = fecha_hasta.Month
 
-        ' Only the month numbers of the two dates are stepped through; their years take no part.
-        ' When the month of fecha_hasta is lower than the month of fecha_desde, the loop body
-        ' never runs and the stored total stays at the default Date value.
-        For i2 As Integer = mn_ini To an_fin
+        ' i2 counts the months from the month of fecha_desde, years included. When fecha_hasta
+        ' falls in an earlier month than fecha_desde, the loop body never runs and the stored
+        ' total stays at the default Date value.
+        Dim n_meses As Integer = (fecha_hasta.Year - fecha_desde.Year) * 12 + an_fin - mn_ini
+        For i2 As Integer = 0 To n_meses
             ' mes_numero is a String, so the Select Case below compares against the text "1" to
             ' "12", not against numbers.
-            mes_numero = i2
+            mes_numero = (mn_ini - 1 + i2) Mod 12 + 1
             dia_semana = Now.Day
 
             ' When this is True, each day is looked up through CALENDARIO and TRAMO_HORARIO. When
-            ' it is False, the weekly timetable in horarios is used instead, once per month pass.
+            ' it is False, the weekly timetable in horarios is used instead, once per day.
             If My.Settings.Usar_calendario = True Then
 
-                ' MES values must be spelled exactly like these names. i2 comes from Date.Month,
-                ' so it is always between 1 and 12 and one case always applies.
+                ' MES values must be spelled exactly like these names. mes_numero is taken modulo
+                ' 12, so it is always between 1 and 12 and one case always applies.
                 Select Case mes_numero
                     Case "1"
                         mes = "ENERO"
@@ -81,7 +82,7 @@ Partial Public Class form1
                 ' the start day to the end day. In a longer range, the first month runs from the
                 ' start day to 31, the last month from 1 to the end day, and any month in between
                 ' from 1 to 31. The upper bound is 31 whatever the month's length.
-                If mn_ini = an_fin Then
+                If n_meses = 0 Then
 
                     For dia = an_ini To mn_fin
                         dia_semana = dia
@@ -337,12 +338,13 @@ Partial Public Class form1
                         End If
                     Next
 
-                ElseIf i2 = mn_ini Then
+                ElseIf i2 = 0 Then
 
                     ' These are the same steps as the single-month branch, applied to the first
                     ' month of a longer range, from the start day up to 31.
                     For dia = an_ini To 31
                         dia_semana = dia
+                        codigo_dia_semana = ""
                         If dbCon2 IsNot Nothing Then dbCon2.Close()
                         dbCon2.Open()
                         Dim cmd2 = New MySql.Data.MySqlClient.MySqlCommand
@@ -540,7 +542,7 @@ Partial Public Class form1
                         End If
                     Next
 
-                ElseIf i2 = an_fin Then
+                ElseIf i2 = n_meses Then
 
                     ' These are the same steps, applied to the last month of the range, from day 1
                     ' up to the end day.
@@ -749,6 +751,7 @@ Partial Public Class form1
                     ' range, for days 1 to 31.
                     For dia = 1 To 31
                         dia_semana = dia
+                        codigo_dia_semana = ""
                         If dbCon2 IsNot Nothing Then dbCon2.Close()
                         dbCon2.Open()
                         Dim cmd2 = New MySql.Data.MySqlClient.MySqlCommand
@@ -950,9 +953,14 @@ Partial Public Class form1
             Else
                 'si no se ha usado calendario se usan los horarios HABITUALES
 
+                Dim mes_base As Date = New Date(fecha_desde.Year, fecha_desde.Month, 1).AddMonths(i2)
+                Dim primer_dia As Date = If(i2 = 0, fecha_desde.Date, mes_base)
+                Dim ultimo_dia As Date = If(i2 = n_meses, fecha_hasta.Date, mes_base.AddMonths(1).AddDays(-1))
+                For k As Integer = 0 To (ultimo_dia - primer_dia).Days
+                dia = CInt(primer_dia.AddDays(k).DayOfWeek)
                 If dbCon2 IsNot Nothing Then dbCon2.Close()
-                ' This runs once per pass of the month loop, not once per day, so each pass adds
-                ' at most one day's hours from horarios.
+                ' This runs once for each day of the month pass, and each day adds its own hours
+                ' from horarios.
                 dbCon2.Open()
                 Dim cmd3 = New MySql.Data.MySqlClient.MySqlCommand
 
@@ -1069,6 +1077,7 @@ Partial Public Class form1
 
 
                 End If
+                Next
             End If
 
         Next
