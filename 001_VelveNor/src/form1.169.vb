@@ -287,6 +287,9 @@ Partial Public Class form1
                         reset_biomax("8")
                     End If
                 End If
+            End If
+            If My.Settings.n_u_T9 = "1" Then
+            Else
                 If U_L_RFIDA_9.Text = "" Then
                     reset_biomax("9")
                 Else
@@ -361,7 +364,7 @@ Partial Public Class form1
             End If
 
 
-            If My.Settings.n_u_T1 = "15" Then
+            If My.Settings.n_u_T15 = "1" Then
             Else
                 If U_L_RFIDA_15.Text = "" Then
                     reset_biomax("15")
