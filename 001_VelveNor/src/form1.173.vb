@@ -77,8 +77,8 @@ Partial Public Class form1
         ' comparisons can throw.
         If (server2.Text <> "") And (server2.Text <> server.Text) And (conn.Text = "1") Then
 
-            ' Any exception ends the sequence silently. Label3 then keeps the text of the last
-            ' step reached, which is the only trace of where it stopped.
+            ' Any exception ends the sequence and is shown to the user. Label3 then keeps the text
+            ' of the last step reached, which shows where it stopped.
             Try
 
                 Label3.Text = "Revisando estado BD Local."
@@ -90,7 +90,7 @@ Partial Public Class form1
                 COPIA_SEGURIDAD.ShowDialog()
                 Label3.Text = "Revisado servidor."
             Catch ex As Exception
-
+                MessageBox.Show("Error al importar datos del servidor principal: " & ex.Message, "Importar datos", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
             Label3.Text = "Revisado No Servidor."
