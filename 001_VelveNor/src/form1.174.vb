@@ -154,9 +154,9 @@ Partial Public Class form1
     Private Sub n_r_t_1_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_1.MouseLeave
         ' Restores only when a hover saved text, then clears d_temp so a repeated leave leaves the
         ' label alone.
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc1.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -165,9 +165,9 @@ Partial Public Class form1
         desc2.Text = ip2.Text & " - " & Puerto_T_2.Text
     End Sub
     Private Sub n_r_t_2_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_2.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc2.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -176,9 +176,9 @@ Partial Public Class form1
         desc3.Text = ip3.Text & " - " & Puerto_T_3.Text
     End Sub
     Private Sub n_r_t_3_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_3.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc3.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -187,9 +187,9 @@ Partial Public Class form1
         desc4.Text = ip4.Text & " - " & Puerto_T_4.Text
     End Sub
     Private Sub n_r_t_4_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_4.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc4.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -198,9 +198,9 @@ Partial Public Class form1
         desc5.Text = ip5.Text & " - " & Puerto_T_5.Text
     End Sub
     Private Sub n_r_t_5_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_5.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc5.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -209,9 +209,9 @@ Partial Public Class form1
         desc6.Text = ip6.Text & " - " & Puerto_T_6.Text
     End Sub
     Private Sub n_r_t_6_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_6.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc6.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -220,9 +220,9 @@ Partial Public Class form1
         desc7.Text = ip7.Text & " - " & Puerto_T_7.Text
     End Sub
     Private Sub n_r_t_7_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_7.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc7.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -231,9 +231,9 @@ Partial Public Class form1
         desc8.Text = ip8.Text & " - " & Puerto_T_8.Text
     End Sub
     Private Sub n_r_t_8_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_8.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc8.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -242,9 +242,9 @@ Partial Public Class form1
         desc9.Text = ip9.Text & " - " & Puerto_T_9.Text
     End Sub
     Private Sub n_r_t_9_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_9.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc9.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -253,9 +253,9 @@ Partial Public Class form1
         desc10.Text = ip10.Text & " - " & Puerto_T_10.Text
     End Sub
     Private Sub n_r_t_10_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_10.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc10.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -264,9 +264,9 @@ Partial Public Class form1
         desc11.Text = ip11.Text & " - " & Puerto_T_11.Text
     End Sub
     Private Sub n_r_t_11_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_11.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc11.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -275,9 +275,9 @@ Partial Public Class form1
         desc12.Text = ip12.Text & " - " & Puerto_T_12.Text
     End Sub
     Private Sub n_r_t_12_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_12.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc12.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -286,9 +286,9 @@ Partial Public Class form1
         desc13.Text = ip13.Text & " - " & Puerto_T_13.Text
     End Sub
     Private Sub n_r_t_13_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_13.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc13.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -297,9 +297,9 @@ Partial Public Class form1
         desc14.Text = ip14.Text & " - " & Puerto_T_14.Text
     End Sub
     Private Sub n_r_t_14_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_14.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc14.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
@@ -308,9 +308,9 @@ Partial Public Class form1
         desc15.Text = ip15.Text & " - " & Puerto_T_15.Text
     End Sub
     Private Sub n_r_t_15_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_15.MouseLeave
-        If Not d_temp = "" Then
+        If Not d_temp Is Nothing Then
             desc15.Text = d_temp
-            d_temp = ""
+            d_temp = Nothing
         End If
     End Sub
 
