@@ -115,6 +115,10 @@ Partial Public Class form1
             Dim flagConsulta As String = ""
             Dim rele As Byte
 
+            If usuario = "" Then
+                nom_usu_term1 = ""
+            End If
+
             ' Only the "Syltek" type sends a request. With any other type visitLog stays empty and
             ' the card is denied below.
             Select Case My.Settings.tipo_sist_web_link
@@ -175,15 +179,17 @@ Partial Public Class form1
                         ' the request is made.
                         insertar_notificacion("Syltek - Consulta: " & requestedURL.ToString, "0")
                         Dim webRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(requestedURL), Net.HttpWebRequest)
-                        ' A body is read only when the response reports a positive Content-Length.
-                        ' A response without a length header (ContentLength -1) or with an empty
+                        ' A body is read unless the response reports a zero Content-Length; a
+                        ' response without a length header (ContentLength -1) is read too. An empty
                         ' body leaves visitLog empty, which denies access.
-                        If (webRequest.GetResponse().ContentLength > 0) Then
-                            Dim sr As New StreamReader(webRequest.GetResponse().GetResponseStream())
+                        Using respuesta As System.Net.WebResponse = webRequest.GetResponse()
+                            If (respuesta.ContentLength <> 0) Then
+                                Dim sr As New StreamReader(respuesta.GetResponseStream())
 
-                            visitLog = sr.ReadToEnd
-                            sr.Close()
-                        End If
+                                visitLog = sr.ReadToEnd
+                                sr.Close()
+                            End If
+                        End Using
                         ' The whole reply is logged before it is cut down to one character.
                         insertar_notificacion("Syltek - " & visitLog, "0")
                         ' Only the first character of the reply decides: "1" grants, anything else
@@ -199,8 +205,7 @@ Partial Public Class form1
             End Select
 
             ' A grant needs exactly "1" as the first character of the reply. It does not depend on
-            ' whether the card was found locally; when no row matched, the name fields keep the
-            ' values of the previous identification.
+            ' whether the card was found locally; when no row matched, the name shown is empty.
             If visitLog = "1" Then
                 ' puerta picks which relay-number and opening-time boxes are used (rp1/segaper for
                 ' door 1, rp2/segaper2 for door 2, and so on). For every door, ipp1.Text picks
@@ -891,10 +896,42 @@ Partial Public Class form1
                 ' or puerta.
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
-                ' A denial is always written to KBIOMAXctl1, whatever the door or ipp1. The prefix
-                ' is exactly 20 characters and the name is appended without passing through
-                ' StringLen20.
-                rele = KBIOMAXctl1.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term1, 35, 2)
+                ' A denial is written to the KBIOMAXctl picked by ipp1, or KBIOMAXctl1 for any other
+                ' value. The prefix is exactly 20 characters and the name is appended without
+                ' passing through StringLen20.
+                Dim texto_denegado As String = "   ACCESO DENEGADO  " & nom_usu_term1
+                Select Case ipp1.Text
+                    Case "2"
+                        rele = KBIOMAXctl2.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "3"
+                        rele = KBIOMAXctl3.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "4"
+                        rele = KBIOMAXctl4.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "5"
+                        rele = KBIOMAXctl5.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "6"
+                        rele = KBIOMAXctl6.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "7"
+                        rele = KBIOMAXctl7.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "8"
+                        rele = KBIOMAXctl8.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "9"
+                        rele = KBIOMAXctl9.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "10"
+                        rele = KBIOMAXctl10.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "11"
+                        rele = KBIOMAXctl11.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "12"
+                        rele = KBIOMAXctl12.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "13"
+                        rele = KBIOMAXctl13.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "14"
+                        rele = KBIOMAXctl14.WriteDisplay2(texto_denegado, 35, 2)
+                    Case "15"
+                        rele = KBIOMAXctl15.WriteDisplay2(texto_denegado, 35, 2)
+                    Case Else
+                        rele = KBIOMAXctl1.WriteDisplay2(texto_denegado, 35, 2)
+                End Select
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
 
