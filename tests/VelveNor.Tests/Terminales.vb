@@ -124,6 +124,16 @@ Public Class Terminales
         Assert.Contains("INACTIVO", s)
     End Sub
 
+    ' A member allowed two passes a week who came twice ten days ago opens the door today: only the
+    ' last seven days count (buscar_numero_pases_semana).
+    <Fact>
+    Public Sub V8_LimiteSemanalCuentaSoloLosPasesDeLaSemana()
+        Sql("UPDATE usuarios SET Numero_Accesos_maximos_semana = 2")
+        Sql("INSERT INTO accesos (codusuario, usuario, fecha, puerta) VALUES ('1', 'Juan Prueba', @p0, '1'), ('1', 'Juan Prueba', @p0, '1')", Now.Date.AddDays(-10))
+        Dim s As String = Tarjeta(1, "$1234567890")
+        Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+    End Sub
+
     <Fact>
     Public Sub SocioConFechaDeBajaPasadaNoAbre()
         Sql("UPDATE usuarios SET fecha_limite = @p0", Now.Date.AddDays(-1))
