@@ -242,22 +242,20 @@ Dim existe_cod As Integer
         Dim an_image, an_image_200, eje As Integer
         If tpv.impri_image.Text = "1" Then
             an_image = tpv.PictureBox3.Image.Width
-            eje = tpv.PictureBox3.Image.Height
+            eje = 100
             'tamaño imagen
             If tpv.impri_image_200.Text = "1" Then
-                ' Centres the logo across a 270-wide ticket using the image's own width. A
-                ' 100-wide image gives (270 - 100) / 2 = 85. The drawn size is fixed at 200x100 or
-                ' 100x100 whatever the source size.
-                an_image_200 = (270 - an_image) / 2
+                ' Centres the logo across a 270-wide ticket by its drawn width, fixed at 200x100
+                ' or 100x100 whatever the source size: (270 - 200) / 2 = 35, (270 - 100) / 2 = 85.
+                an_image_200 = (270 - 200) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_200, 10, 200, 100)
             Else
                 Dim an_image_100 As Integer
-                an_image_100 = (270 - an_image) / 2
+                an_image_100 = (270 - 100) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_100, 10, 100, 100)
             End If
 
-            ' Text starts 20 below the logo's source height. An 80-high image puts the first line
-            ' at 100.
+            ' Text starts 20 below the logo's drawn height of 100, at 120.
             leftMargin = eje + 20
 
         Else
@@ -414,14 +412,14 @@ Dim existe_cod As Integer
         If tpv.impri_image.Text = "1" Then
             Dim an_image, an_image_200, eje As Integer
             an_image = tpv.PictureBox3.Image.Width
-            eje = tpv.PictureBox3.Image.Height
+            eje = 100
             'tamaño imagen
             If tpv.impri_image_200.Text = "1" Then
-                an_image_200 = (270 - an_image) / 2
+                an_image_200 = (270 - 200) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_200, 10, 200, 100)
             Else
                 Dim an_image_100 As Integer
-                an_image_100 = (270 - an_image) / 2
+                an_image_100 = (270 - 100) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_100, 10, 100, 100)
             End If
 
@@ -579,14 +577,14 @@ Dim existe_cod As Integer
         If tpv.impri_image.Text = "1" Then
             Dim an_image, an_image_200, eje As Integer
             an_image = tpv.PictureBox3.Image.Width
-            eje = tpv.PictureBox3.Image.Height
+            eje = 100
             'tamaño imagen
             If tpv.impri_image_200.Text = "1" Then
-                an_image_200 = (270 - an_image) / 2
+                an_image_200 = (270 - 200) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_200, 10, 200, 100)
             Else
                 Dim an_image_100 As Integer
-                an_image_100 = (270 - an_image) / 2
+                an_image_100 = (270 - 100) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_100, 10, 100, 100)
             End If
 
