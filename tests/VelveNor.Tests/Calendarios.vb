@@ -50,6 +50,14 @@ Public Class Calendarios
         Assert.Equal("H1", Valor("SELECT LN___2 FROM calendario WHERE codigo_calendario = @p0 AND MES = 'ENERO'", Codigo("Base V12")))
     End Sub
 
+    ' Un calendario nuevo de 2016 descansa (H0) todos los domingos, el 15 de mayo tambien.
+    <Fact>
+    Public Sub V12_CalendarioNuevoDescansaLosDomingos()
+        Editor(Sub(c) NuevoCalendario(c, "Domingos V12"))
+        Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM calendario WHERE codigo_calendario = @p0 AND (" &
+            String.Join(" OR ", Enumerable.Range(1, 6).Select(Function(k) "(D___" & k & " <> ' ' AND DN___" & k & " <> 'H0')")) & ")", Codigo("Domingos V12"))))
+    End Sub
+
     <Fact>
     Public Sub V12_NombreRepetidoNoCreaOtroCalendario()
         Dim vistos As List(Of String) = Nothing
