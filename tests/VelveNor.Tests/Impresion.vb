@@ -194,19 +194,20 @@ Public Class Impresion
         Assert.Equal(hoja + 1, UltimoTrabajo())
     End Sub
 
-    <Fact>
-    Public Sub V18_ApuntarseACursoDesdeLaTpvLoCobraEnElTicket()
+    ' Member nombre (expiry today) enrolled from the till (Apuntase_a_curso, on a Spanish desk) in a
+    ' new 30-day course type costing 40; returns the member's id and the course type.
+    Private Shared Function ApuntarseDesdeLaTpv(ByVal nombre As String, ByVal curso As String) As String()
         F1()
-        Sql("INSERT INTO tipos_de_cursos (descripcion, precio, dias) VALUES ('Natacion', 40, 30)")
+        Sql("INSERT INTO tipos_de_cursos (descripcion, precio, dias) VALUES (@p0, 40, 30)", curso)
         Dim tipo As String = Valor("SELECT MAX(id) FROM tipos_de_cursos").ToString
-        Sql("INSERT INTO usuarios (nombre, apellidos, activo, fechaalta, fecha_limite, departamento, seccion, horario) VALUES ('Teo', 'Prueba', 1, CURDATE(), CURDATE(), '0', '0', '0')")
+        Sql("INSERT INTO usuarios (nombre, apellidos, activo, fechaalta, fecha_limite, departamento, seccion, horario) VALUES (@p0, 'Prueba', 1, CURDATE(), CURDATE(), '0', '0', '0')", nombre)
         Dim id As String = Valor("SELECT MAX(id) FROM usuarios").ToString
         Dim cultura As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
         Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
         Try
             Contestar(Of Apuntase_a_curso)(Sub() Pulsar(Formularios.tpv.Button20),
                       Sub(a)
-                          a.que.Text = "Teo"
+                          a.que.Text = nombre
                           a.Button4.PerformClick()
                           GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a.DataGrid1, {New DataGridViewCellEventArgs(0, 0)})
                           a.CURSO.SelectedIndex = a.CURSO.FindString(tipo & " ")
@@ -215,9 +216,29 @@ Public Class Impresion
         Finally
             Thread.CurrentThread.CurrentCulture = cultura
         End Try
+        Return {id, tipo}
+    End Function
+
+    <Fact>
+    Public Sub V18_ApuntarseACursoDesdeLaTpvLoCobraEnElTicket()
+        Dim apuntado As String() = ApuntarseDesdeLaTpv("Teo", "Natacion")
+        Dim id As String = apuntado(0), tipo As String = apuntado(1)
         Assert.Equal(40.0, CDbl(Valor("SELECT precio_curso FROM cursos WHERE id_usuario = @p0 AND id_Curso = @p1 AND Fecha_desde = CURDATE() AND FECHA_HASTA = CURDATE() + INTERVAL 30 DAY", id, tipo)))
         Assert.Contains(Formularios.tpv.DataGridView1.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "Curso_" & tipo)
         Assert.Equal(id, Formularios.tpv.codcli.Text)
+    End Sub
+
+    ' With the member's expiry kept up to date by the courses, the 30-day course moves it to its end.
+    <Fact>
+    Public Sub V18_CursoDesdeLaTpvAlargaLaBajaDelSocio()
+        Dim antes As String = VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja
+        VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja = "1"
+        Try
+            Dim id As String = ApuntarseDesdeLaTpv("Leo", "Aquagym")(0)
+            Assert.Equal(Today.AddDays(30), CDate(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", id)))
+        Finally
+            VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja = antes
+        End Try
     End Sub
     ' Listado de Cursos / Abonos, "Imprimir Domiciliaciones": one block per member with courses in the
     ' dates (the course, then the member's name and account, then the total) goes to the printer.
