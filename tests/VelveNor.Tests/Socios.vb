@@ -59,6 +59,22 @@ Public Class Socios
         Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM usuarios WHERE nombre = 'Ana' AND dni = '11111111A' AND tarjeta = '123456' AND departamento = '1' AND seccion = '1' AND horario = '0007' AND az1 = 1 AND hz1 = '0007' AND activo = 1 AND fecha_limite = '2030-12-31'")))
     End Sub
 
+    ' With no calendar for this year or the next (a new database, or the year just turned), Añadir
+    ' still opens the new member's window, on the placeholder calendar.
+    <Fact>
+    Public Sub V4_AltaSinCalendarioDelAñoAbreLaVentana()
+        Preparar()
+        Sql("UPDATE listado_calendarios SET ANO = CONCAT('-', ANO) WHERE ANO IN (@p0, @p1)", CStr(Now.Year), CStr(Now.Year + 1))
+        Try
+            Dim a = Formularios.altausuario
+            Dim calendario As String = Nothing
+            EnUsuarios(Sub() Formularios.Usuarios.Añadir.PerformClick(), Sub(dlg) If dlg Is a Then calendario = a.calendario.Text)
+            Assert.Equal("Seleccione Calendario", calendario)
+        Finally
+            Sql("UPDATE listado_calendarios SET ANO = SUBSTRING(ANO, 2) WHERE ANO LIKE '-%'")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub V4_AltaRechazaTarjetaRepetida()
         Alta("Bea", "22222222B", "555000")
