@@ -358,18 +358,18 @@ Public Class Reservas_maquinas
         Dim arialFont As Font = New Font("Arial", 26, FontStyle.Bold)
         Dim arialFont3 As Font = New Font("Arial", 6, FontStyle.Regular)
 
-        ' The logo is drawn only when impri_image is "1". The left offset centres the image's own
-        ' width in 270 units, so a width of 170 gives 50.
+        ' The logo is drawn only when impri_image is "1". The left offset centres its drawn
+        ' width, 100 or 200 whatever the source size, in 270 units: 85 or 35.
         If tpv.impri_image.Text = "1" Then
             Dim ancho As Integer = tpv.PictureBox3.Image.Width
-            Dim alto As Integer = tpv.PictureBox3.Image.Height
+            Dim alto As Integer = 100
 
             If tpv.impri_image_200.Text <> "1" Then
-                Dim marge As Integer = ((270 - ancho) / 2)
+                Dim marge As Integer = ((270 - 100) / 2)
 
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, marge, 10, 100, 100)
             Else
-                Dim marge As Integer = ((270 - ancho) / 2)
+                Dim marge As Integer = ((270 - 200) / 2)
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, marge, 10, 200, 100)
             End If
             yPos = alto + 20
