@@ -437,13 +437,12 @@ Partial Public Class altausuario
                 image_height = tpv.PictureBox3.Image.Height
 
                 If tpv.impri_image_200.Text <> "1" Then
-                    ' Centres the logo in a 270-unit band using its native width, so a 100-wide
-                    ' image gives a left margin of 85. The image is still drawn scaled to 100x100,
-                    ' or to 200x100 when impri_image_200 is "1".
-                    margen_izq_Imagen = CInt((270 - image_width) / 2)
+                    ' Centres the logo in a 270-unit band by its drawn width, whatever the source
+                    ' size: 100x100 gives a left margin of 85, 200x100 (impri_image_200 "1") 35.
+                    margen_izq_Imagen = CInt((270 - 100) / 2)
                     e.Graphics.DrawImage(tpv.PictureBox3.Image, margen_izq_Imagen, 10, 100, 100)
                 Else
-                    margen_izq_Imagen = CInt((270 - image_width) / 2)
+                    margen_izq_Imagen = CInt((270 - 200) / 2)
                     e.Graphics.DrawImage(tpv.PictureBox3.Image, margen_izq_Imagen, 10, 200, 100)
                 End If
                 yLinea = image_height + 20
