@@ -156,7 +156,7 @@ Partial Public Class form1
     ''' <summary>
     ''' Looks up a work calendar by code and fills Calendario_Laboral. If several rows share the
     ''' code, the last one read wins. No row, or a row with an empty name, counts as unknown, and
-    ''' the year box then keeps its previous value. A NULL name or year throws to the caller, since
+    ''' the code and year are reset to "0000". A NULL name or year throws to the caller, since
     ''' there is no handler here. The methods below follow the same pattern for other screens.
     ''' </summary>
     Public Sub busqu_calendario_calendario(ByVal id As String)
@@ -197,6 +197,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             Calendario_Laboral.cod_calendario.Text = "0000"
             Calendario_Laboral.calendario.Text = "Seleccione Calendario"
+            Calendario_Laboral.año_Calendario.Text = "0000"
 
             ' Clears the grid so the days of a previously shown calendar are not left beside the
             ' "0000" placeholder.
@@ -358,6 +359,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_calendario.Text = "0000"
             altausuario.calendario.Text = "Seleccione Calendario"
+            altausuario.año_Calendario.Text = "0000"
 
             Exit Sub
         Else
@@ -408,6 +410,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_calendario.Text = "0000"
             listusu.calendario.Text = "Seleccione Calendario"
+            listusu.año_Calendario.Text = "0000"
 
             Exit Sub
         Else
@@ -459,6 +462,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az1.Text = "0000"
             altausuario.Calendario_az1.Text = "Seleccione Calendario"
+            altausuario.año_az1.Text = "0000"
 
             Exit Sub
         Else
@@ -509,6 +513,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az1.Text = "0000"
             listusu.Calendario_az1.Text = "Seleccione Calendario"
+            listusu.año_az1.Text = "0000"
 
             Exit Sub
         Else
@@ -560,6 +565,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             tipos_de_cursos.cod_Calendario_az1.Text = "0000"
             tipos_de_cursos.Calendario_az1.Text = "Seleccione Calendario"
+            tipos_de_cursos.año_az1.Text = "0000"
 
             Exit Sub
         Else
@@ -612,6 +618,7 @@ Partial Public Class form1
             insertar_notificacion("alta tipo codigo acceso temporal Usuario - Codigo de Calendario Desconocido", "0")
             Alta_tipo_de_codigo_de_Acceso_temporal.cod_Calendario_az1.Text = "0000"
             Alta_tipo_de_codigo_de_Acceso_temporal.Calendario_az1.Text = "Seleccione Calendario"
+            Alta_tipo_de_codigo_de_Acceso_temporal.año_az1.Text = "0000"
 
             Exit Sub
         Else
@@ -662,6 +669,7 @@ Partial Public Class form1
             insertar_notificacion("alta tipo codigo acceso temporal Usuario - Codigo de Calendario Desconocido", "0")
             Modificar_tipo_de_codigo_de_Acceso_temporal.cod_Calendario_az1.Text = "0000"
             Modificar_tipo_de_codigo_de_Acceso_temporal.Calendario_az1.Text = "Seleccione Calendario"
+            Modificar_tipo_de_codigo_de_Acceso_temporal.año_az1.Text = "0000"
 
             Exit Sub
         Else
@@ -742,6 +750,7 @@ Partial Public Class form1
             insertar_notificacion("alta tipo codigo acceso temporal Usuario - Codigo de Calendario Desconocido", "0")
             Crear_codigos_de_acceso_temporal.cod_Calendario_az1.Text = "0000"
             Crear_codigos_de_acceso_temporal.Calendario_az1.Text = "Seleccione Calendario"
+            Crear_codigos_de_acceso_temporal.año_az1.Text = "0000"
             ' desc_evento was emptied before the query and nothing since has changed it, so on an
             ' unknown code this branch always hides GroupBox2.
             If Crear_codigos_de_acceso_temporal.desc_evento.Text = "" Or Crear_codigos_de_acceso_temporal.desc_evento.Text = "0" Then
@@ -818,6 +827,7 @@ Partial Public Class form1
             insertar_notificacion("alta tipo codigo acceso temporal Usuario Kiosko - Codigo de Calendario Desconocido", "0")
             Kiosko_Comprar_Codigo_Acceso_Temporal.cod_Calendario_az1.Text = "0000"
             Kiosko_Comprar_Codigo_Acceso_Temporal.Calendario_az1.Text = "Seleccione Calendario"
+            Kiosko_Comprar_Codigo_Acceso_Temporal.año_az1.Text = "0000"
 
             Exit Sub
         Else
