@@ -63,10 +63,10 @@ Partial Public Class form1
         If varia_calendario_busq_cal = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
-            ' Resets the code to the placeholder "0000" and the name to the prompt text. The year
-            ' field is not touched and keeps whatever it showed before.
+            ' Resets the code and year to the placeholder "0000" and the name to the prompt text.
             tipos_de_cursos.cod_calendario_az1_mod.Text = "0000"
             tipos_de_cursos.Calendario_az1_mod.Text = "Seleccione Calendario"
+            tipos_de_cursos.año_az1_mod.Text = "0000"
 
         Else
             ' The code field is not rewritten here; it keeps the text the caller already placed
@@ -118,6 +118,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az2.Text = "0000"
             listusu.Calendario_az2.Text = "Seleccione Calendario"
+            listusu.año_az2.Text = "0000"
 
         Else
             listusu.Calendario_az2.Text = varia_calendario_busq_cal
@@ -163,6 +164,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az3.Text = "0000"
             listusu.Calendario_az3.Text = "Seleccione Calendario"
+            listusu.año_az3.Text = "0000"
 
         Else
             listusu.Calendario_az3.Text = varia_calendario_busq_cal
@@ -208,6 +210,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az4.Text = "0000"
             listusu.Calendario_az4.Text = "Seleccione Calendario"
+            listusu.año_az4.Text = "0000"
 
         Else
             listusu.Calendario_az4.Text = varia_calendario_busq_cal
@@ -254,6 +257,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az5.Text = "0000"
             listusu.Calendario_az5.Text = "Seleccione Calendario"
+            listusu.año_az5.Text = "0000"
 
         Else
             listusu.Calendario_az5.Text = varia_calendario_busq_cal
@@ -300,6 +304,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az6.Text = "0000"
             listusu.Calendario_az6.Text = "Seleccione Calendario"
+            listusu.año_az6.Text = "0000"
 
         Else
             listusu.Calendario_az6.Text = varia_calendario_busq_cal
@@ -346,6 +351,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az7.Text = "0000"
             listusu.Calendario_az7.Text = "Seleccione Calendario"
+            listusu.año_az7.Text = "0000"
 
         Else
             listusu.Calendario_az7.Text = varia_calendario_busq_cal
@@ -392,6 +398,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az8.Text = "0000"
             listusu.Calendario_az8.Text = "Seleccione Calendario"
+            listusu.año_az8.Text = "0000"
 
         Else
             listusu.Calendario_az8.Text = varia_calendario_busq_cal
@@ -438,6 +445,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az9.Text = "0000"
             listusu.Calendario_az9.Text = "Seleccione Calendario"
+            listusu.año_az9.Text = "0000"
 
         Else
             listusu.Calendario_az9.Text = varia_calendario_busq_cal
@@ -484,6 +492,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az10.Text = "0000"
             listusu.Calendario_az10.Text = "Seleccione Calendario"
+            listusu.año_az10.Text = "0000"
 
         Else
             listusu.Calendario_az10.Text = varia_calendario_busq_cal
@@ -530,6 +539,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az11.Text = "0000"
             listusu.Calendario_az11.Text = "Seleccione Calendario"
+            listusu.año_az11.Text = "0000"
 
         Else
             listusu.Calendario_az11.Text = varia_calendario_busq_cal
@@ -576,6 +586,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az12.Text = "0000"
             listusu.Calendario_az12.Text = "Seleccione Calendario"
+            listusu.año_az12.Text = "0000"
 
         Else
             listusu.Calendario_az12.Text = varia_calendario_busq_cal
@@ -622,6 +633,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az13.Text = "0000"
             listusu.Calendario_az13.Text = "Seleccione Calendario"
+            listusu.año_az13.Text = "0000"
 
         Else
             listusu.Calendario_az13.Text = varia_calendario_busq_cal
@@ -671,6 +683,7 @@ Partial Public Class form1
             insertar_notificacion("Modificacion Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az14.Text = "0000"
             listusu.Calendario_az14.Text = "Seleccione Calendario"
+            listusu.año_az14.Text = "0000"
 
         Else
             listusu.Calendario_az14.Text = varia_calendario_busq_cal
@@ -717,6 +730,7 @@ Partial Public Class form1
             insertar_notificacion("Modificar Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az15.Text = "0000"
             listusu.Calendario_az15.Text = "Seleccione Calendario"
+            listusu.año_az15.Text = "0000"
 
         Else
             listusu.Calendario_az15.Text = varia_calendario_busq_cal
@@ -760,10 +774,9 @@ Partial Public Class form1
         If varia_calendario_busq_cal = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
-            ' As in the other methods, only the code and name are reset, and the year field of
-            ' altausuario keeps its previous text.
             altausuario.cod_Calendario_az2.Text = "0000"
             altausuario.Calendario_az2.Text = "Seleccione Calendario"
+            altausuario.año_az2.Text = "0000"
 
         Else
             altausuario.Calendario_az2.Text = varia_calendario_busq_cal
