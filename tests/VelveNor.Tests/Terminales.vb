@@ -116,6 +116,48 @@ Public Class Terminales
         Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM accesos")))
     End Sub
 
+    ' Web link (Syltek) on door 1: the service answers other cards with an empty body and the member's
+    ' card with "1"; after two empty answers the member's card still gets its answer and opens the door.
+    <Fact>
+    Public Sub EnlaceWebTrasDosRespuestasVaciasAbreAlSocio()
+        Dim oServicio As New Net.HttpListener
+        oServicio.Prefixes.Add("http://127.0.0.1:5598/")
+        oServicio.Start()
+        Dim oHilo As New Thread(Sub()
+                                    Try
+                                        Do
+                                            Dim c As Net.HttpListenerContext = oServicio.GetContext()
+                                            If c.Request.QueryString("cardCode") = "1234567890" Then
+                                                c.Response.ContentLength64 = 1
+                                                c.Response.OutputStream.Write({49}, 0, 1)
+                                            Else
+                                                c.Response.ContentLength64 = 0
+                                            End If
+                                            c.Response.Close()
+                                        Loop
+                                    Catch ex As Exception
+                                    End Try
+                                End Sub) With {.IsBackground = True}
+        oHilo.Start()
+        With VelveNor.My.MySettings.Default
+            .sist_web_link = "1" : .tipo_sist_web_link = "Syltek" : .ruta_web_link = "http://127.0.0.1:5598/"
+        End With
+        Try
+            For Each sOtra As String In {"$9999999991", "$9999999992"}
+                Tarjeta(1, sOtra)
+                SyncLock m_oT.Lineas
+                    m_oT.Lineas.Clear()
+                End SyncLock
+            Next
+            Assert.Contains("[T1] RELAY 0 pulse 3.0 s", Tarjeta(1, "$1234567890"))
+        Finally
+            With VelveNor.My.MySettings.Default
+                .sist_web_link = "" : .tipo_sist_web_link = "" : .ruta_web_link = ""
+            End With
+            oServicio.Stop()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SocioInactivoNoAbre()
         Sql("UPDATE usuarios SET activo = 0")
