@@ -21,10 +21,10 @@ Public Class Terminales
                                                    End Sub
             Proceso.BeginOutputReadLine()
             Thread.Sleep(1500)
-            ' As the start does: the configured terminals are opened, 1 and 9 on their own ports.
+            ' As the start does: the configured terminals are opened, 1, 4 and 9 on their own ports.
             Restablecer()
-            Sql("UPDATE confiterminales SET descripcion = CONCAT('Puerta ', id), ip = '127.0.0.1', tipo = '', puerto = '' WHERE id IN (1, 9)")
-            F1().KBIOMAXctl1.ClosePort() : F1().KBIOMAXctl9.ClosePort()
+            Sql("UPDATE confiterminales SET descripcion = CONCAT('Puerta ', id), ip = '127.0.0.1', tipo = '', puerto = '' WHERE id IN (1, 4, 9)")
+            F1().KBIOMAXctl1.ClosePort() : F1().KBIOMAXctl4.ClosePort() : F1().KBIOMAXctl9.ClosePort()
             F1().recuperar_confiterminales()
         End Sub
 
@@ -309,6 +309,25 @@ Public Class Terminales
         Dim s As String = Esperar(Function(x) x.Contains("RELAY") OrElse x.Contains("Incorrect"))
         Assert.Contains("Password Incorrecto", s)
         Assert.DoesNotContain("RELAY", s)
+    End Sub
+
+    ' Terminal 4 in direct mode with DNI allowed: D opens DNI entry and A with nothing typed goes back to
+    ' rest; it must not look up the empty DNI, which is every member's without one (usuarios.dni '').
+    <Fact>
+    Public Sub V8_DniVacioEnElTerminal4NoAbreLaPuerta()
+        Sql("UPDATE usuarios SET az4 = 1, hz4 = 1")
+        f.tt4.Text = "1" : f.ipp4.Text = "4" : f.rp4.Text = "1" : f.segaper4.Text = "3"
+        VelveNor.My.MySettings.Default.permitir_dni = "1"
+        Try
+            Presentar("key 4 DAD")
+            Dim s As String = Esperar(Function(x) x.Split({"|Introduzca su DNI"}, StringSplitOptions.None).Length > 2)
+            Assert.Equal(3, s.Split({"|Introduzca su DNI"}, StringSplitOptions.None).Length)
+            Assert.DoesNotContain("RELAY", s)
+            Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM accesos")))
+        Finally
+            VelveNor.My.MySettings.Default.permitir_dni = ""
+            f.tt4.Text = ""
+        End Try
     End Sub
 
     <Fact>
