@@ -520,16 +520,20 @@ Partial Public Class form1
 
             End If
 
-            ' Converts the code to hexadecimal unless the part after the first character is
-            ' already 10 characters long. For example, "$12345678" becomes "$" & "0" &
-            ' Hex(12345678) = "$0BC614E". If the conversion throws, the exception is swallowed and
+            ' Converts the code to hexadecimal unless the part after the reader prefix (the whole
+            ' track when it has none) is already 10 characters long. For example, "$12345678"
+            ' becomes "$" & "0" & Hex(12345678) = "$0BC614E". If the conversion throws, the exception is swallowed and
             ' Track stays unchanged. The reader prefix was already read above, so this step cannot
             ' change the door choice.
             If conv_hex_4.Text = "1" Then
                 Try
-                    If Len(Mid(Track, 2)) = 10 Then
+                    Dim pref_conv As String = ""
+                    If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                        pref_conv = Mid(Track, 1, 1)
+                    End If
+                    If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                     Else
-                        Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                        Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
                     End If
 
                 Catch ex As Exception
