@@ -569,18 +569,21 @@ Partial Public Class form1
         insertar_notificacion("Paramtro ( Contro lectores ) desactivado. Estado control, enabled =  " & control_lectores, "0")
         End If
         ' With conv_hex_4 = "1", a card number that is not already 10 characters is read as
-        ' decimal and turned into hex, with a "0" inserted after the first character. Example:
-        ' "$12345678" becomes "$0BC614E". The first character is kept as it is, even when it is
-        ' not a reader prefix.
+        ' decimal and turned into hex, with a "0" inserted after the reader prefix, if any.
+        ' Example: "$12345678" becomes "$0BC614E".
         If conv_hex_4.Text = "1" Then
             Try
 
                 ' A 10-character number is taken as already converted and left alone.
-                If Len(Mid(Track, 2)) = 10 Then
+                Dim pref_conv As String = ""
+                If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                    pref_conv = Mid(Track, 1, 1)
+                End If
+                If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                 Else
                     ' If the digits cannot be converted, the exception is swallowed and Track
                     ' stays as it was received.
-                    Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                    Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
                 End If
             Catch ex As Exception
 
