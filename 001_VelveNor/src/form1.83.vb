@@ -617,7 +617,7 @@ Partial Public Class form1
                     IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
                     num_menu_term_1 = "0,1,1"
 
-                Case "F"
+                Case "F", "E"
 
                     txttime = "3.1.- Puerta Numero?"
 
@@ -630,8 +630,8 @@ Partial Public Class form1
                     num_menu_term_1 = "0,1,1"
 
                 Case Else
-                    ' Only one key is read, so doors run 0 to 9. A key that cannot be read as a
-                    ' number makes Int throw.
+                    ' Only one key is read, so doors run 0 to 9. The letter keys are handled
+                    ' above, so only a digit reaches Int.
                     puerta = Int(Key)
                     txttime = "Puerta N." & Key & " Escoja:"
 
