@@ -104,7 +104,7 @@ Partial Public Class form1
                             Timer3.Enabled = True
                             num_menu_term_2 = "0"
                             cod_acc_term_2 = ""
-
+                            Exit Sub
                         End If
                         num_menu_term_2 = "0,1,2"
                         UserIdentify_DNI2(cod_acc_term_2)
@@ -427,6 +427,7 @@ Partial Public Class form1
                     Case "C"
                     Case "F"
                     Case "D"
+                    Case "E"
                     Case Else
                         ' Int(Key) turns the single key into the door number, so doors run from 0
                         ' to 9. The key itself is what the prompt shows.
