@@ -398,7 +398,7 @@ Partial Public Class form1
                         inci2cerl3 = StringLen20(LCD_Line1)
                         resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
                         num_menu_term_3 = "0,1"
-                    Case "A", "C", "F", "D"
+                    Case "A", "C", "F", "D", "E"
                     Case Else
                         ' The door number comes from this one key. It replaces the 3 that the
                         ' direct paths in the main-screen block set.
