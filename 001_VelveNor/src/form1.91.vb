@@ -89,6 +89,7 @@ Partial Public Class form1
                             Timer6.Enabled = True
                             num_menu_term_5 = "0"
                             cod_acc_term_5 = ""
+                            Exit Sub
                         End If
                         ' The state is assigned before the lookup call, so num_menu_term_5 already
                         ' holds "0,1,2" while UserIdentify_DNI5 runs.
@@ -320,7 +321,7 @@ Partial Public Class form1
                         Txt4pantL2 = StringLen20(Txt4pantL2)
                         retorno = KBIOMAXctl5.WriteDisplay(Txt4pantL1 & Txt4pantL2)
                         num_menu_term_5 = "0,1"
-                    Case "A", "C", "F"
+                    Case "A", "C", "F", "D", "E"
 
                     Case Else
                         ' The single pressed key becomes the door number and replaces the standard
