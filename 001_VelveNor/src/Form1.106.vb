@@ -315,16 +315,20 @@ Partial Public Class form1
         End If
 
         ' Optional conversion of a decimal card number to hex. It is skipped when the number is
-        ' already 10 characters after the first one.
+        ' already 10 characters after the reader prefix (the whole frame when it has none).
         If conv_hex_4.Text = "1" Then
             Try
-                If Len(Mid(Track, 2)) = 10 Then
+                Dim pref_conv As String = ""
+                If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                    pref_conv = Mid(Track, 1, 1)
+                End If
+                If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                 Else
-                    ' The first character is kept whether or not it is a reader prefix, and a "0"
-                    ' is put in front of the hex digits. Example: "$12345678" becomes "$0BC614E".
+                    ' The reader prefix is kept, and a "0" is put in front of the hex digits.
+                    ' Example: "$12345678" becomes "$0BC614E".
                     ' A non-numeric or empty remainder makes Hex throw, and the catch leaves Track
                     ' unchanged.
-                    Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                    Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
                 End If
             Catch ex As Exception
                 ' probablemente error al leer STR
@@ -422,7 +426,7 @@ Partial Public Class form1
         ' the four typed-entry states. Those states are excluded so that digits typed for an ID,
         ' password or DNI reach their own branches instead of restarting identification.
         If tt9.Text = "1" And num_menu_term_9 <> "0,4" And num_menu_term_9 <> "0,1,2,1" And num_menu_term_9 <> "0,1,2,2" And num_menu_term_9 <> "DNI_1" Then
-            ' After D or C the state changes and execution falls through to the state Select below
+            ' After D the state changes and execution falls through to the state Select below
             ' with the same Key. In "DNI_1" a D is ignored there.
             Select Case Key
                 Case "D"
@@ -453,6 +457,7 @@ Partial Public Class form1
                     id_usu_deID9 = ""
                     MyByte = KBIOMAXctl9.WriteDisplay(s & l)
                     num_menu_term_9 = "0,1,2,1"
+                    Exit Sub
                 ' Any key other than C or D starts fingerprint identification for door 9 at once
                 ' and exits, so the state Select below never sees that key.
                 Case Else
@@ -477,6 +482,7 @@ Partial Public Class form1
                             Timer15.Enabled = True
                             num_menu_term_9 = "0"
                             cod_acc_term_9 = ""
+                            Exit Sub
                         End If
 
                         num_menu_term_9 = "0,1,2"
@@ -725,8 +731,10 @@ Partial Public Class form1
                     Case "A"
                     Case "C"
                     Case "F"
+                    Case "D"
+                    Case "E"
                     Case Else
-                        ' The door number is the single key pressed. A, C and F are ignored and B
+                        ' The door number is the single key pressed. A, C, D, E and F are ignored and B
                         ' returns to the menu.
                         puerta9 = Int(Key)
                         s1 = "Puerta N." & Key & " Escoja:"
@@ -769,7 +777,7 @@ Partial Public Class form1
             Case "0,1,2,1"
                 Select Case Key
                     Case "B"
-                        s1 = "Puerta N." & puerta & " Escoja:"
+                        s1 = "Puerta N." & puerta9 & " Escoja:"
                         s = StringLen20(s1)
                         s1 = "1.Hue 2.Cod 3.Tarj"
                         l = StringLen20(s1)
