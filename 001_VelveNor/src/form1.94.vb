@@ -427,16 +427,19 @@ Partial Public Class form1
             ' Hex conversion runs after door selection, so it never affects which door was picked.
             If conv_hex_1.Text = "1" Then
                 Try
-                    ' A number that is exactly 10 characters after the first character is taken as
-                    ' already converted and left alone. Any other length is read as decimal and
-                    ' rewritten as the first character, then "0", then its hex digits. Example:
-                    ' "$1234567" becomes "$012D687". The first character is kept as is even when
-                    ' it is not a reader prefix.
-                    If Len(Mid(Track, 2)) = 10 Then
+                    ' A number that is exactly 10 characters after the reader prefix (the whole
+                    ' track when it has none) is taken as already converted and left alone. Any
+                    ' other length is read as decimal and rewritten as the prefix, then "0", then
+                    ' its hex digits. Example: "$1234567" becomes "$012D687".
+                    Dim pref_conv As String = ""
+                    If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                        pref_conv = Mid(Track, 1, 1)
+                    End If
+                    If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                     Else
                         ' A non-numeric or out-of-range number makes Hex throw. The empty Catch
                         ' then leaves Track exactly as read.
-                        Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                        Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
                     End If
                 Catch ex As Exception
 
