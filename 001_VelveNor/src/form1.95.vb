@@ -475,14 +475,18 @@ Partial Public Class form1
 
                     ' A 10-character body is treated as already in final form and is never
                     ' converted.
-                    If Len(Mid(Track, 2)) = 10 Then
+                    Dim pref_conv As String = ""
+                    If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                        pref_conv = Mid(Track, 1, 1)
+                    End If
+                    If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                     Else
 
-                        ' Keeps the first character as is and converts the rest from decimal to
+                        ' Keeps the reader prefix as is and converts the rest from decimal to
                         ' hex with a leading "0". For example "$12345678" becomes "$0BC614E".
-                        ' Anything after the first character that is empty or non-numeric makes
+                        ' Anything after the prefix that is empty or non-numeric makes
                         ' Hex throw; the exception is swallowed and Track is used unchanged.
-                        Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                        Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
 
                     End If
                 Catch p As System.Exception
