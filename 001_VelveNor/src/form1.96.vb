@@ -454,17 +454,20 @@ Partial Public Class form1
 
             Dim l_tag As Integer
             Dim tag_tr As String
-            ' When conv_hex_4 is "1", everything after the first character is read as a decimal
-            ' number and rewritten in hex with a "0" in front, unless it is already exactly 10
-            ' characters long. For example, "$12345678" has an 8-character body, Hex(12345678) is
-            ' "BC614E", and the result is "$0BC614E". The first character is always kept as it is,
-            ' even when it is not a reader prefix. If the conversion throws, Track stays as it was
-            ' received.
+            ' When conv_hex_4 is "1", everything after the reader prefix (the whole track when it
+            ' has none) is read as a decimal number and rewritten in hex with a "0" in front, unless
+            ' it is already exactly 10 characters long. For example, "$12345678" has an 8-character
+            ' body, Hex(12345678) is "BC614E", and the result is "$0BC614E". The prefix is kept as
+            ' it is. If the conversion throws, Track stays as it was received.
             If conv_hex_4.Text = "1" Then
                 Try
-                    If Len(Mid(Track, 2)) = 10 Then
+                    Dim pref_conv As String = ""
+                    If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                        pref_conv = Mid(Track, 1, 1)
+                    End If
+                    If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                     Else
-                        Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                        Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
 
                     End If
                 Catch ex As Exception
