@@ -419,19 +419,23 @@ Partial Public Class form1
             End If
             Dim identificador As String
             Dim largo As Integer
-            ' With conv_hex_4 = "1", a payload (everything after the first character) that is not
-            ' exactly 10 characters long is read as a decimal number. It is rewritten in
-            ' hexadecimal with a leading "0", and the first character is kept whatever it is.
+            ' With conv_hex_4 = "1", a payload (everything after the reader prefix, or the whole
+            ' frame when it has none) that is not exactly 10 characters long is read as a decimal
+            ' number. It is rewritten in hexadecimal with a leading "0", and the prefix is kept.
             ' Example: "$123456" becomes "$01E240". A payload that is not a number, or is too
             ' large to convert, makes Hex throw. The Catch then leaves Track as it was.
             If conv_hex_4.Text = "1" Then
 
                 Try
-                    If Len(Mid(Track, 2)) = 10 Then
+                    Dim pref_conv As String = ""
+                    If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                        pref_conv = Mid(Track, 1, 1)
+                    End If
+                    If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                         'si es igual 10 dejar como esta
                     Else
                         'si es menor convertir y agregar 0
-                        Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                        Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
 
                     End If
 
