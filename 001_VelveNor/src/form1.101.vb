@@ -446,18 +446,22 @@ Partial Public Class form1
             insertar_notificacion("Paramtro ( Contro lectores ) desactivado. Estado control, enabled =  " & control_lectores, "0")
         End If
 
-        ' With conv_hex_4 set to "1", a body of exactly 10 characters after the first character is
-        ' kept as it is. Any other body is read as a decimal number and rewritten in uppercase
-        ' hex, with a "0" inserted after the first character. For example, "$12345678" becomes
-        ' "$0BC614E". The first character is kept whether or not it is a reader prefix.
+        ' With conv_hex_4 set to "1", a body of exactly 10 characters after the reader prefix (the
+        ' whole track when it has none) is kept as it is. Any other body is read as a decimal
+        ' number and rewritten in uppercase hex, with a "0" inserted after the prefix. For
+        ' example, "$12345678" becomes "$0BC614E".
         If conv_hex_4.Text = "1" Then
             ' A body that is empty, not numeric or too large for Hex throws, and the empty Catch
             ' leaves Track exactly as received.
             Try
-                If (Len(Mid(Track, 2)) = 10) Then
+                Dim pref_conv As String = ""
+                If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                    pref_conv = Mid(Track, 1, 1)
+                End If
+                If (Len(Mid(Track, Len(pref_conv) + 1)) = 10) Then
 
                 Else
-                    Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                    Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
                 End If
             Catch ex As Exception
             End Try
