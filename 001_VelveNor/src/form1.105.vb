@@ -446,15 +446,18 @@ Partial Public Class form1
 
         If conv_hex_4.Text = "1" Then
             Try
-                ' A number that is already 10 characters after the first one is left as it is.
-                If Len(Mid(Track, 2)) = 10 Then
+                ' A number that is already 10 characters after the marker (the whole frame
+                ' when it has none) is left as it is.
+                Dim pref_conv As String = ""
+                If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                    pref_conv = Mid(Track, 1, 1)
+                End If
+                If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                 Else
-                    ' The first character is always kept as a prefix, and the rest is read as a
-                    ' decimal number and written in hex behind a "0". Example: "$123456" becomes
-                    ' "$01E240". A frame with no marker also loses its first digit to this rule:
-                    ' "12345" becomes "10929". If the rest is empty or not numeric, the conversion
-                    ' throws and Track stays unchanged.
-                    Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                    ' The marker is kept, and the rest is read as a decimal number and written in
+                    ' hex behind a "0". Example: "$123456" becomes "$01E240". If the rest is empty
+                    ' or not numeric, the conversion throws and Track stays unchanged.
+                    Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
                 End If
             Catch ex As Exception
 
