@@ -426,15 +426,19 @@ Partial Public Class form1
             insertar_notificacion("Paramtro ( Contro lectores ) desactivado. Estado control, enabled =  " & control_lectores, "0")
         End If
 
-        ' Only card numbers whose length after the first character is not 10 are converted. The
-        ' decimal digits become hex, and "0" is inserted after the first character, so "$12345678"
-        ' becomes "$0BC614E". The first character is kept even when it is not a reader marker. If
-        ' Hex cannot convert the text, the exception is swallowed and Track keeps its raw value.
+        ' Only card numbers whose length after the reader marker (the whole frame when it has
+        ' none) is not 10 are converted. The decimal digits become hex, and "0" is inserted after
+        ' the marker, so "$12345678" becomes "$0BC614E". If Hex cannot convert the text, the
+        ' exception is swallowed and Track keeps its raw value.
         If conv_hex_4.Text = "1" Then
             Try
-                If Len(Mid(Track, 2)) = 10 Then
+                Dim pref_conv As String = ""
+                If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                    pref_conv = Mid(Track, 1, 1)
+                End If
+                If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                 Else
-                    Track = Mid(Track, 1, 1) + "0" + Hex(Mid(Track, 2))
+                    Track = pref_conv + "0" + Hex(Mid(Track, Len(pref_conv) + 1))
                 End If
             Catch ex As Exception
             End Try
