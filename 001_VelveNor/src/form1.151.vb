@@ -444,13 +444,17 @@ Partial Public Class form1
             Try
                 ' A code of exactly 10 characters after the marker is treated as already in format
                 ' and left alone.
-                If Len(Mid(Track, 2)) = 10 Then
+                Dim pref_conv As String = ""
+                If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                    pref_conv = Mid(Track, 1, 1)
+                End If
+                If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                 Else
                     ' Reads the code as a number and writes it in hexadecimal with a leading "0".
                     ' Example: "$12345678" becomes "$0BC614E". Hex output is not padded, so the
                     ' result length varies with the value. If the code is not numeric, the
                     ' exception is swallowed and Track keeps its previous value.
-                    Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                    Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
                 End If
             Catch ex As Exception
 
