@@ -216,10 +216,7 @@ Partial Public Class form1
                             If ipp2.Text = "4" And l2 = "0" Then
                                 puerta4 = "2"
                                 permitido = True
-                            End If
-
-
-                            If ipp3.Text = "4" And l3 = "0" Then
+                            ElseIf ipp3.Text = "4" And l3 = "0" Then
                                 puerta4 = "3"
                                 permitido = True
                             ElseIf ipp4.Text = "4" And l4 = "0" Then
@@ -457,17 +454,21 @@ Partial Public Class form1
             End If
 
 
-            ' Hex conversion keeps the first character and converts everything after it as a
-            ' decimal number. A "0" is placed in front of the hex digits. Example: "$1234567"
-            ' becomes "$012D687", since 1234567 is 12D687 in hex. A remainder of exactly 10
-            ' characters is left as it is.
+            ' Hex conversion keeps the reader prefix and converts everything after it (the whole
+            ' Track when it has none) as a decimal number. A "0" is placed in front of the hex
+            ' digits. Example: "$1234567" becomes "$012D687", since 1234567 is 12D687 in hex. A
+            ' remainder of exactly 10 characters is left as it is.
             If conv_hex_4.Text = "1" Then
                 Try
-                    If Len(Mid(Track, 2)) = 10 Then
+                    Dim pref_conv As String = ""
+                    If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
+                        pref_conv = Mid(Track, 1, 1)
+                    End If
+                    If Len(Mid(Track, Len(pref_conv) + 1)) = 10 Then
                     Else
                         ' If the remainder cannot be converted, the exception is swallowed and
                         ' Track keeps its previous value.
-                        Track = Mid(Track, 1, 1) & "0" & Hex(Mid(Track, 2))
+                        Track = pref_conv & "0" & Hex(Mid(Track, Len(pref_conv) + 1))
                     End If
 
                 Catch ex As Exception
