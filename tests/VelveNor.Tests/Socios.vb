@@ -148,6 +148,29 @@ Public Class Socios
         Assert.Equal(plantilla & "||1", Valor("SELECT CONCAT(CAST(UserFIR AS CHAR), '|', filename, '|', seccion) FROM usuarios WHERE nombre = 'Olga'"))
     End Sub
 
+    ' The photo taken with "Webcam" (Captura_WebCam) is stored as its file holds it, byte for byte.
+    <Fact>
+    Public Sub V4_FotoDeLaWebcamSeGuardaTalCual()
+        Preparar()
+        Dim a = Formularios.altausuario
+        Dim foto As String = ""
+        EnUsuarios(Sub() Formularios.Usuarios.Añadir.PerformClick(),
+            Sub(dlg)
+                If TypeOf dlg Is Captura_WebCam Then CType(dlg, Captura_WebCam).Button1.PerformClick()
+                If dlg IsNot a Then Exit Sub
+                a.nombrealta.Text = "Fotina"
+                a.apellidosalta.Text = "Ruiz"
+                a.departamentoALTA.SelectedIndex = 1
+                a.seccionalta.SelectedIndex = 1
+                a.calendario.SelectedItem = "Invierno"
+                a.fecha_hasta.Text = "2030-12-31"
+                a.Button11.PerformClick()
+                foto = a.nom2.Text
+                a.Button2.PerformClick()
+            End Sub)
+        Assert.Equal(IO.File.ReadAllBytes(foto), CType(Valor("SELECT imagen FROM usuarios WHERE nombre = 'Fotina'"), Byte()))
+    End Sub
+
     <Fact>
     Public Sub V4_CancelarAltaSaleSinGuardar()
         Preparar()
