@@ -140,6 +140,32 @@ Public Class Tarjetas
         Assert.Equal({"60", "60"}, leidos)
     End Sub
 
+    ' Recargar 10 after a read, and the card presented is keyed for another installation (coded as a
+    ' blank card with its key): the login fails, the card is not written and no recharge is recorded.
+    <Fact>
+    Public Sub V24_RecargaNoAnotadaSiLaTarjetaNoSeGraba()
+        Sql("DELETE FROM Recargas_KRD13M")
+        Modulo(Sub(k)
+                   k.a_6.Text = "A1A2A3A4A5A6" : Pulsar(k.Button12) : Pasar(k, "krd 0A0B0C0D")
+                   Pulsar(k.Button8) : Pasar(k, "krd 11223344")
+                   k.s_r.Text = "10" : Pulsar(k.Button14) : Pasar(k, "krd 0A0B0C0D")
+               End Sub)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM Recargas_KRD13M WHERE tipo_movimiento = 'Recarga'")))
+    End Sub
+
+    ' The configuration block (Tarjeta Configuracion, Establecer) for settings whose first two bytes
+    ' add past 255: built, its last byte the low byte of the sum of the settings' bytes.
+    <Fact>
+    Public Sub V24_BloqueDeConfiguracionConSumaAlta()
+        Dim sBloque As String = ""
+        Modulo(Sub(k)
+                   k.c_6.Text = "0FF" : Pulsar(k.Button4) : sBloque = k.txtWriteBlock.Text
+               End Sub)
+        Dim iSuma As Integer = Enumerable.Range(5, 10).Sum(Function(i) Convert.ToInt32(sBloque.Substring(2 * i, 2), 16))
+        Assert.Equal(32, sBloque.Length)
+        Assert.Equal((iSuma Mod 256).ToString("X2"), sBloque.Substring(30))
+    End Sub
+
     ' A card swept past the module: reported, gone when the form selects it (Select answers 0); the
     ' form logs its "no card" message (GetMis(245)) and reads nothing.
     <Fact>
