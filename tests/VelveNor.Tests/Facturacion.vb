@@ -171,7 +171,7 @@ Public Class Facturacion
                                                                                             End Sub)
         Assert.Equal(20.0, CDbl(a.impcom.Text))
         Assert.Equal(-10.0, CDbl(a.descu.Text))
-        Assert.Equal("¡¡ Posible error en el redondeo de decimales !!", a.como.Text)
+        Assert.Equal("¡¡ Error en el redondeo de decimales !!", a.como.Text)
     End Sub
 
     ' A voucher with no valid-until date is neither printed nor saved.
