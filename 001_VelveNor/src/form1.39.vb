@@ -615,9 +615,9 @@ Partial Public Class form1
                         ' The second character of the day code is a digit or a letter from "a" to
                         ' "r", which the Select above turns into 10 to 27. Adding 1 gives the
                         ' TRAMO_HORARIO ID. Example: "3" gives ID 4, and "c" gives 12 and then ID
-                        ' 13. If no day cell matched, l is empty and Int raises an exception. Any
-                        ' other character, such as an uppercase letter, does the same.
-                        l = Int(l) + 1
+                        ' 13. If no day cell matched, l is empty, no row is found and the pass is
+                        ' refused. Any other character, such as an uppercase letter, makes Int throw.
+                        If l <> "" Then l = Int(l) + 1
                         'FIN CODIGO DEL MES NUMERO--------------------------------------------------------------------------------------------------
                         If Not dbCon Is Nothing Then
                             dbCon.Close()
@@ -716,10 +716,8 @@ Partial Public Class form1
                         b2enprocesoa3 = True
                         Exit Sub
                     Else
-                        ' accporhora2 is cleared before the band check, and nothing in this method
-                        ' sets it again. Unless it becomes True while the DoEvents loop below lets
-                        ' other handlers run, the pass ends refused at the check after the door
-                        ' Select.
+                        ' accporhora2 is cleared before the band check, and set after the door
+                        ' Select when the band matched and any password asked was right.
                         accporhora2 = False
                         'primer tramo empresas
                         If hora > hora1 And hora < hora2 Then
@@ -930,6 +928,7 @@ Partial Public Class form1
                     End Select
                     ' A granted pass only sets tipo2 to "Fichaje". This case writes no record of
                     ' its own.
+                    If num_menu_term_2 = "0,1,2,si" Then accporhora2 = True
                     If accporhora2 = False Then
                         b2enprocesoa = False
                         b2enprocesoa3 = True
@@ -1027,8 +1026,8 @@ Partial Public Class form1
                         dbCon.Close()
                         'FICHAJE POR TRAMOS HORARIOS PERSONALIZADOS----------------------------------------------------------------------------
                         'CODIGO DEL DIA PARA EL CALENDARIO DE LABORAVBLE Y FINES DE SEMANA
-                        fecha_calendario = Format(Now.Date, "dd/MM/yyyy")
-                        n_dia_calen = Weekday(fecha_calendario)
+                        fecha_calendario = Now.Date
+                        n_dia_calen = Weekday(fecha_calendario, FirstDayOfWeek.Monday)
                         'FIN CODIGO DEL DIA PARA EL CALENDARIO DE LABORAVBLE Y FINES DE SEMANA
                         If My.Settings.Usar_calendario = True Then
                             'CODIGO DEL MES EN TEXTO------------------------------------
@@ -1221,8 +1220,8 @@ Partial Public Class form1
 
                             ' This uses the same mapping as the access path: a digit, or "a" to
                             ' "r" for 10 to 27, plus 1. Example: "c" gives ID 13. A day with no
-                            ' matching cell leaves l empty, and Int throws.
-                            l = Int(l) + 1
+                            ' matching cell leaves l empty: no slot, and no lateness is stored.
+                            If l <> "" Then l = Int(l) + 1
                             'CODIGO DEL MES NUMERO-----------------------------
                             If Not dbCon Is Nothing Then
                                 dbCon.Close()
@@ -1319,9 +1318,11 @@ Partial Public Class form1
                             'fin inter
                         End If
                         ' retraso and anticipo are fields, not locals. A time that falls in no
-                        ' branch below, such as an Entrada after hs2, leaves the values of the
-                        ' previous pass to be written.
-                        Select Case Estado2
+                        ' branch below, such as an Entrada after hs2, or a day with no slot (the
+                        ' hours then stay unset), stores both as 00:00.
+                        retraso = "00:00"
+                        anticipo = "00:00"
+                        Select Case If(hora2 Is Nothing, "", Estado2)
                             Case "Entrada"
                                 ' An Entrada before hs1 is measured against he1; otherwise it is
                                 ' measured against he2 if it comes before hs2. sTiempo is always
