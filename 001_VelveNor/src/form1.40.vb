@@ -548,7 +548,7 @@ Partial Public Class form1
                     ' The second character of the calendar day code selects the time slot. "0"
                     ' to "9" stay as they are, and lowercase "a" to "r" become 10 to 27.
                     ' Uppercase letters and other characters are not mapped. An empty code,
-                    ' left when no day matched, makes Int raise InvalidCastException.
+                    ' left when no day matched, finds no slot, and the pass is refused.
                     If Lista1_16 = "a" Then
                         Lista1_16 = "10"
                     ElseIf Lista1_16 = "b" Then
@@ -590,7 +590,7 @@ Partial Public Class form1
                     ' The slot number plus one is the TRAMO_HORARIO ID. Example: a second
                     ' character "c" gives 12 and then ID 13; a second character "5" gives ID
                     ' 6.
-                    Lista1_16 = Int(Lista1_16) + 1
+                    If Lista1_16 <> "" Then Lista1_16 = Int(Lista1_16) + 1
 
                     ' Una vez sabido el CodTramo Horario se puede obtener las horas ordinarias
                     If Not dbCon Is Nothing Then
@@ -688,8 +688,8 @@ Partial Public Class form1
                     b2enprocesoa = False
                     b2enprocesoa3 = True
                 Else
-                    ' accporhora6 is cleared before any wait, so only a handler running during
-                    ' the DoEvents loop can set it back to True.
+                    ' accporhora6 is cleared before any wait, and set after it when a window
+                    ' matched and any password asked was right.
                     accporhora6 = False
 
                     ' Both windows are open intervals, so a pass exactly at an entry or exit
@@ -895,6 +895,7 @@ Partial Public Class form1
                     End Select
 
                     ' Only when accporhora6 is True after the wait is tipo6 set to "Fichaje".
+                    If num_menu_term_6 = "0,1,2,si" Then accporhora6 = True
                     If accporhora6 = False Then
                         b2enprocesoa = False
                         b2enprocesoa3 = True
@@ -1024,12 +1025,11 @@ Partial Public Class form1
 
                 ' Detectar el dia de la semana
                 Dim fechacal6 As Date
-                fechacal6 = CDate(Format(Now.Date, "dd/MM/yyyy"))
-                ' Weekday with FirstDayOfWeek.System numbers the days 1 to 7 starting from the
-                ' system's first day of the week. With Monday as the first day, Monday reads
-                ' the l columns and Sunday reads the d columns through Case 7. With Sunday as
-                ' the first day, Sunday reads the l columns. Case 0 never matches here.
-                Dim Elcalendario6 As String = Weekday(fechacal6, FirstDayOfWeek.System)
+                fechacal6 = Now.Date
+                ' Weekday with FirstDayOfWeek.Monday numbers the days 1 to 7 from Monday:
+                ' Monday reads the l columns and Sunday reads the d columns through Case 7.
+                ' Case 0 never matches here.
+                Dim Elcalendario6 As String = Weekday(fechacal6, FirstDayOfWeek.Monday)
 
                 Dim Hora_fich_Ini_dom6 As String
                 Dim hora_fich_Fin_dom6 As String
@@ -1236,8 +1236,9 @@ Partial Public Class form1
                         Lista1_6 = "27"
                     End If
 
-                    ' As in the door branch, the slot plus one is the TRAMO_HORARIO ID.
-                    Lista1_6 = Int(Lista1_6) + 1
+                    ' As in the door branch, the slot plus one is the TRAMO_HORARIO ID. With no
+                    ' cell for today there is no slot, and no lateness is stored.
+                    If Lista1_6 <> "" Then Lista1_6 = Int(Lista1_6) + 1
 
                     ' Una vez sabido el CodTramo Horario se puede obtener las horas ordinarias
                     If Not dbCon Is Nothing Then
@@ -1340,10 +1341,11 @@ Partial Public Class form1
                 Dim horaref6 As Date
                 Dim tiempo6 As Date
                 ' Every sTiempo call below passes the earlier time first and the later time
-                ' second. When no branch matches, retraso and anticipo are not assigned here.
-                ' They keep whatever values they already held, and those values are inserted
-                ' with the record.
-                Select Case Estado6
+                ' second. When no branch matches, or no slot was found for today (the hours
+                ' then stay unset), retraso and anticipo are both inserted as 00:00.
+                retraso = CDate("00:00")
+                anticipo = CDate("00:00")
+                Select Case If(hora_fich_Fin_dom6 Is Nothing, "", Estado6)
                     Case "Entrada"
                         ' An Entrada before the end of the first shift is measured against the
                         ' start of that shift. Otherwise it is measured against the start of
@@ -1378,7 +1380,7 @@ Partial Public Class form1
                             End If
                         Else
                             ' An Entrada at or after the end of the second shift falls through
-                            ' without setting retraso, anticipo or tiempo_fichaje_term6.
+                            ' with retraso and anticipo at 00:00 and tiempo_fichaje_term6 unset.
                             If hora_actual < hora_fich_Fin_ma_Inicio6 Then
                                 If hora_actual > Hora_fich_Ini_ma_inicio6 Then
                                     horaref6 = Hora_fich_Ini_ma_inicio6
@@ -1413,7 +1415,7 @@ Partial Public Class form1
                         ' A Salida before the start of the second shift is measured against
                         ' the end of the first shift. From the start of the second shift on,
                         ' it is measured against the end of the second shift. A Salida exactly
-                        ' at he2 matches neither branch and sets nothing.
+                        ' at he2 matches neither branch and stores 00:00.
                         If hora_actual < Hora_fich_Ini_ma_inicio6 Then
                             If hora_actual < hora_fich_Fin_dom6 Then
                                 horaref6 = hora_fich_Fin_dom6
