@@ -275,9 +275,9 @@ Partial Public Class form1
             SQLreader10 = Nothing
 
             'comprobar si tiene un calendario
-            Dim fecha_dia As Date = CDate(Format(Now.Date, "dd/MM/yyyy"))
+            Dim fecha_dia As Date = Now.Date
             Dim dia_hoy As String
-            dia_hoy = Weekday(fecha_dia, FirstDayOfWeek.System)
+            dia_hoy = Weekday(fecha_dia, FirstDayOfWeek.Monday)
 
             Dim hora_he1 As String
             Dim hora_hs1 As String
@@ -476,7 +476,7 @@ Partial Public Class form1
                     codi_calend = "27"
                 End If
 
-                codi_calend = Int(codi_calend) + 1
+                If codi_calend <> "" Then codi_calend = Int(codi_calend) + 1
 
                 If dbCon IsNot Nothing Then
                     dbCon.Close()
@@ -581,7 +581,9 @@ Partial Public Class form1
                 dbCon.Close()
             End If
 
-            Select Case Estado7
+            retraso = "00:00"
+            anticipo = "00:00"
+            Select Case If(hora_hs1 Is Nothing, "", Estado7)
                 Case "Entrada"
                     If hora_hora < hora_hs1 Then
 
@@ -1032,6 +1034,11 @@ Partial Public Class form1
                 dbCon.Close()
 
                 codi_calend = Mid(codi_calend, 2, 1)
+                If codi_calend = "" Then
+                    b7enprocesoa = False
+                    b7enprocesoa3 = True
+                    Exit Sub
+                End If
 
                 If codi_calend = "a" Then
                     codi_calend = "10"
@@ -1362,6 +1369,7 @@ Partial Public Class form1
                     End While
                 End If
             End If
+            If num_menu_term_7 = "0,1,2,si" Then accporhora7 = True
             If accporhora7 = False Then
                 b7enprocesoa = False
                 b7enprocesoa3 = True
