@@ -574,9 +574,9 @@ Partial Public Class form1
                     ' The second character of the day code selects the TRAMO_HORARIO row. A digit
                     ' stays as it is, and a..r stand for 10..27. The +1 below skips the empty
                     ' first row, so a code whose second character is "c" reads ID 13 and one with
-                    ' "5" reads ID 6. If no calendar cell matched today, reg_acc8 is empty. Any
-                    ' character other than a digit or a..r also reaches Int unconverted. In both
-                    ' cases Int throws.
+                    ' "5" reads ID 6. If no calendar cell matched today, reg_acc8 is empty, no row
+                    ' is read and access is refused. Any character other than a digit or a..r
+                    ' reaches Int unconverted, and Int throws.
                     reg_acc8 = Mid(reg_acc8, 2, 1)
                     Select Case reg_acc8
                         Case "a"
@@ -616,7 +616,7 @@ Partial Public Class form1
                         Case "r"
                             reg_acc8 = "27"
                     End Select
-                    reg_acc8 = Int(reg_acc8) + 1 ' porque el primer registro vacio 
+                    If reg_acc8 <> "" Then reg_acc8 = Int(reg_acc8) + 1 ' porque el primer registro vacio 
 
                     'Ahora buscamos los horarios en Tramo_horario
                     If Not dbCon Is Nothing Then
@@ -704,10 +704,8 @@ Partial Public Class form1
                     b8enprocesoa = False
                     b8enprocesoa3 = True
                 Else
-                    ' Nothing in this method sets accporhora8 to True. Passing the check at the
-                    ' end depends on code elsewhere, such as handlers that run while the wait loop
-                    ' below pumps messages. Without a password prompt it stays False and access is
-                    ' refused.
+                    ' accporhora8 is set at the end when a window matched and any password asked
+                    ' was right.
                     accporhora8 = False
 
                     ' Both bounds are strict, so a clock exactly at a window's start or end is
@@ -897,6 +895,7 @@ Partial Public Class form1
 
                     ' The refusal flags or tipo8 = "Fichaje" are how the caller learns the
                     ' outcome. This branch writes nothing to the database.
+                    If num_menu_term_8 = "0,1,2,si" Then accporhora8 = True
                     If Not accporhora8 Then
                         b8enprocesoa = False
                         b8enprocesoa3 = True
@@ -1013,9 +1012,9 @@ Partial Public Class form1
                 'Ahora comprobamos el calendario
                 ' Primero calculamos con que hora comparar de entrada y salida, si es festivo o no
                 ' Extraemos el día de la semana
-                fecha = Format(Now.Date, "dd/MM/yyyy")
+                fecha = Now.Date
                 Dim numerodiat As String
-                numerodiat = Weekday(fecha, (Microsoft.VisualBasic.FirstDayOfWeek.System))
+                numerodiat = Weekday(fecha, (Microsoft.VisualBasic.FirstDayOfWeek.Monday))
 
                 'Si USAR_CALENDARIO = 1, entonces obtenemos el día del mes.
                 'A partir de ahí buscamos la tabla Calendario para ver si es laborable o festivo.
@@ -1168,7 +1167,8 @@ Partial Public Class form1
                     rs_12 = Nothing
                     dbCon.Close()
                     ' Decoded the same way as for door access: digit or a..r gives 0..27, then +1
-                    ' gives the TRAMO_HORARIO ID. An empty or unmapped character makes Int throw.
+                    ' gives the TRAMO_HORARIO ID. An unmapped character makes Int throw; with no
+                    ' cell for today there is no slot, and no lateness is stored.
                     reg8 = Mid(reg8, 2, 1)
                     Select Case reg8
                         Case "a"
@@ -1208,7 +1208,7 @@ Partial Public Class form1
                         Case "r"
                             reg8 = "27"
                     End Select
-                    reg8 = Int(reg8) + 1 ' porque el primer registro vacio 
+                    If reg8 <> "" Then reg8 = Int(reg8) + 1 ' porque el primer registro vacio 
 
                     'Ahora buscamos los horarios en Tramo_horario
                     If Not dbCon Is Nothing Then
@@ -1251,9 +1251,7 @@ Partial Public Class form1
                     dataReader4 = cmd8.ExecuteReader
                     ' ***************************3****************************************
                     While dataReader4.Read
-                        ' Weekday with FirstDayOfWeek.System numbers days from the system's first
-                        ' day of the week. Case 1 is Monday only where the week starts on Monday;
-                        ' on a Sunday-first system Sunday is 1.
+                        ' Weekday with FirstDayOfWeek.Monday numbers Monday 1 to Sunday 7.
                         Select Case numerodiat
                             Case Is = 1                                 ' Lunes
                                 hora1_c8 = dataReader4("lhe1")
@@ -1306,7 +1304,10 @@ Partial Public Class form1
                 End If
                 '*******************************#############****************************
                 ' Ahora viene la comparación con las horas programadas para calcular retraso o anticipo.
-                Select Case Estado8
+                ' With no slot for today, or no branch matching, both are stored as 00:00.
+                retraso = CDate("00:00")
+                anticipo = CDate("00:00")
+                Select Case If(hora2S_c8 Is Nothing, "", Estado8)
                     Case "Entrada"
                         If hora < CDate(hora2S_c8) Then
                             If hora > CDate(hora1_c8) Then
@@ -1331,9 +1332,8 @@ Partial Public Class form1
                                 anticipo = dif
                             End If
                         Else
-                            ' An entry at or after hs2 matches neither branch. retraso, anticipo
-                            ' and tiempo_fichaje_term8 are not local, so the insert below stores
-                            ' whatever they held from the previous clock-in.
+                            ' An entry at or after hs2 matches neither branch: retraso and anticipo
+                            ' are stored as 00:00, and tiempo_fichaje_term8 keeps its text.
                             If hora < CDate(hora2_c8) Then
                                 If hora > CDate(hora1S_C8) Then
                                     horaprog = CDate(hora1S_C8)
@@ -1388,7 +1388,7 @@ Partial Public Class form1
                             End If
                         Else
                             ' A clock exactly at he2 fails this strict test. As with late entries,
-                            ' retraso and anticipo then keep the values of the previous clock-in.
+                            ' retraso and anticipo are then stored as 00:00.
                             If hora > CDate(hora1S_C8) Then
                                 If hora < CDate(hora2_c8) Then
                                     horaprog = CDate(hora2_c8)
