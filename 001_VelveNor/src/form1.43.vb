@@ -314,11 +314,10 @@ Partial Public Class form1
             dbCon.Close()
 
 
-            Dim diahoy10 As Date = Format(Now.Date, "dd/MM/yyyy")
-            ' With FirstDayOfWeek.System, day 1 is the first day of the week in the machine's
-            ' regional settings, so which column set Case 1 reads follows that setting. The card
-            ' branch below fixes Monday as day 1.
-            Dim wk10 As String = Weekday(diahoy10, FirstDayOfWeek.System)
+            Dim diahoy10 As Date = Now.Date
+            ' With FirstDayOfWeek.Monday, 1 is Monday and 7 is Sunday, as in the card branch
+            ' below.
+            Dim wk10 As String = Weekday(diahoy10, FirstDayOfWeek.Monday)
 
             If My.Settings.Usar_calendario = True Then
                 Dim mes05 As String = ""
@@ -470,8 +469,9 @@ Partial Public Class form1
                 ' Only the second character of the calendar cell is used. Digits stay as they are,
                 ' and "a" to "r" become 10 to 27. The result plus one is the TRAMO_HORARIO ID. For
                 ' example, a second character "c" gives 12 and looks up ID 13, and "4" looks up ID
-                ' 5, so the IDs reached run from 1 to 28. Any other character, an upper-case
-                ' letter or an empty cell cannot pass through Int below.
+                ' 5, so the IDs reached run from 1 to 28. Any other character or an upper-case
+                ' letter cannot pass through Int below; with no cell for today there is no slot,
+                ' and no lateness is stored.
                 tramo10 = Mid(tramo10, 2, 1)
                 If tramo10 = "a" Then
                     tramo10 = "10"
@@ -514,7 +514,7 @@ Partial Public Class form1
 
                 ' The number is stored back into a String and concatenated into the TRAMO_HORARIO
                 ' query as a quoted ID.
-                tramo10 = Int(tramo10) + 1
+                If tramo10 <> "" Then tramo10 = Int(tramo10) + 1
 
                 If Not dbCon Is Nothing Then
                     dbCon.Close()
@@ -619,10 +619,12 @@ Partial Public Class form1
             ' For an Entrada, the first window applies while the time is before hs1, and the
             ' second while it is before hs2. Lateness goes to retraso and earliness to anticipo.
             ' For a Salida the split point is he2, and leaving early goes to retraso while leaving
-            ' late goes to anticipo. Outside every case, retraso, anticipo and
-            ' tiempo_fichaje_term10 keep their values from the previous fichaje. A time exactly
-            ' equal to he1 or he2 falls into the "Pronto" branch.
-            Select Case Estado10
+            ' late goes to anticipo. Outside every case, or with no slot for today (the hours then
+            ' stay unset), retraso and anticipo are stored as 00:00. A time exactly equal to he1
+            ' or he2 falls into the "Pronto" branch.
+            retraso = CDate("00:00")
+            anticipo = CDate("00:00")
+            Select Case If(hora_s1_term10 Is Nothing, "", Estado10)
                 Case "Entrada"
                     If Date.Compare(fecha_hora, CDate(hora_s1_term10)) < 0 Then
                         If Date.Compare(fecha_hora, CDate(hora_e1_term10)) > 0 Then
@@ -1118,7 +1120,8 @@ Partial Public Class form1
                 dbCon.Close()
 
                 ' Same mapping as for tramo10: the second character "0" to "9" or "a" to "r" gives
-                ' 0 to 27, and the ID looked up is one more.
+                ' 0 to 27, and the ID looked up is one more. With no cell for today no row is read,
+                ' and the pass is refused as a non-working day.
                 tramo11 = Mid(tramo11, 2, 1)
                 If tramo11 = "a" Then
                     tramo11 = "10"
@@ -1159,7 +1162,7 @@ Partial Public Class form1
 
                 End If
 
-                tramo11 = Int(tramo11) + 1
+                If tramo11 <> "" Then tramo11 = Int(tramo11) + 1
 
                 If Not dbCon Is Nothing Then
                     dbCon.Close()
@@ -1269,8 +1272,8 @@ Partial Public Class form1
             End If
 
             ' Reset before the window and password checks so that a grant from an earlier card
-            ' read cannot carry over. This method itself never sets it to True. Access goes on
-            ' only if it has become True by the check at the end.
+            ' read cannot carry over. It is set at the end when a window matched and any password
+            ' asked was right.
             accporhora10 = False
 
             ' Reaching this point means a schedule row supplied mfi, so hef1 to hes2 were read
@@ -1537,6 +1540,7 @@ Partial Public Class form1
 
             ' Every refusal in this branch sets the same pair of flags, b10enprocesoa False and
             ' b10enprocesoa3 True, and leaves without writing tipo10.
+            If num_menu_term_10 = "0,1,2,si" Then accporhora10 = True
             If accporhora10 = False Then
 
                 b10enprocesoa = False
