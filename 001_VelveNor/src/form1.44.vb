@@ -373,11 +373,11 @@ Partial Public Class form1
                         Dim dia As String
                         Dim fecha As DateTime
 
-                        fecha = Format(DateAndTime.Now.Date, "dd/MM/yyyy")
+                        fecha = DateAndTime.Now.Date
 
-                        ' Weekday with FirstDayOfWeek.System counts from the first day in the
-                        ' system's regional settings, and Case 1 below reads the l columns.
-                        dia = Weekday(fecha, FirstDayOfWeek.System)
+                        ' Weekday with FirstDayOfWeek.Monday counts Monday as 1, and Case 1 below
+                        ' reads the l columns.
+                        dia = Weekday(fecha, FirstDayOfWeek.Monday)
 
                         Dim he1, hs1, he2, hs2, labora As String
 
@@ -542,9 +542,9 @@ Partial Public Class form1
                             ' The second character of the slot code picks the TRAMO_HORARIO row. A
                             ' digit stands for itself, a to r stand for 10 to 27, and 1 is then
                             ' added. For example "7" gives ID 8, "c" gives 12 and ID 13, and "r"
-                            ' gives 28. If no calendar cell matched, or the character is anything
-                            ' else (upper case included), Int gets a string it cannot convert and
-                            ' the call throws.
+                            ' gives 28. If no calendar cell matched there is no slot, and no
+                            ' lateness is stored. If the character is anything else (upper case
+                            ' included), Int gets a string it cannot convert and the call throws.
                             el_tramo_horario = Mid(el_tramo_horario, 2, 1)
                             Select Case el_tramo_horario
                                 Case "a"
@@ -584,7 +584,7 @@ Partial Public Class form1
                                 Case "r"
                                     el_tramo_horario = "27"
                             End Select
-                            el_tramo_horario = Int(el_tramo_horario) + 1
+                            If el_tramo_horario <> "" Then el_tramo_horario = Int(el_tramo_horario) + 1
 
                             If Not dbCon Is Nothing Then
                                 dbCon.Close()
@@ -684,10 +684,12 @@ Partial Public Class form1
                         ' schedule (late entry, early exit) and anticipo holds time beyond it
                         ' (early entry, late exit), and the other one is set to "00:00". retraso,
                         ' anticipo and tiempo_fichaje_term15 are not local. A path that assigns
-                        ' none of them is an entry at or after hs2, an exit exactly at he2, or an
-                        ' Estado15 other than these two. On such a path the fichajes row gets the
-                        ' values left by an earlier call.
-                        Select Case Estado15
+                        ' none of them is an entry at or after hs2, an exit exactly at he2, an
+                        ' Estado15 other than these two, or a day with no slot (the hours then
+                        ' stay unset). On such a path the fichajes row gets 00:00 in both.
+                        retraso = "00:00"
+                        anticipo = "00:00"
+                        Select Case If(hs1 Is Nothing, "", Estado15)
                             Case "Entrada"
                                 If hora_actual < CDate(hs1) Then
                                     If hora_actual > CDate(he1) Then
@@ -1041,9 +1043,7 @@ Partial Public Class form1
 
                     ' Assigning the DayOfWeek enum to a String stores its number, from Sunday "0"
                     ' to Saturday "6". Remapping "0" to "7" makes Monday read the l columns and
-                    ' Sunday the d columns. The clock path numbers days with Weekday and the
-                    ' system's first day instead, so both paths read the same columns on a given
-                    ' day only when the system week starts on Monday.
+                    ' Sunday the d columns, as the clock path's Weekday from Monday does.
                     dia = DateAndTime.Now.DayOfWeek
                     If dia = "0" Then
                         dia = "7"
@@ -1203,8 +1203,14 @@ Partial Public Class form1
                         DR13 = Nothing
                         dbCon.Close()
                         ' Same slot-code rule as in the clock path: the second character, a to r
-                        ' as 10 to 27, plus 1 (for example "c" gives ID 13).
+                        ' as 10 to 27, plus 1 (for example "c" gives ID 13). With no cell for
+                        ' today, access is refused.
                         el_tramo_horario = Mid(el_tramo_horario, 2, 1)
+                        If el_tramo_horario = "" Then
+                            b15enprocesoa = False
+                            b15enprocesoa3 = True
+                            Exit Sub
+                        End If
                         Select Case el_tramo_horario
                             Case "a"
                                 el_tramo_horario = "10"
@@ -1342,9 +1348,9 @@ Partial Public Class form1
                     End If
 
 
-                    ' This method only ever sets accporhora15 to False. The final check reaches
-                    ' tipo15 = "Fichaje" only if other code sets it to True before then. The
-                    ' password wait below is the one point in this method where form events run.
+                    ' accporhora15 is set before the final check when a slot matched and any
+                    ' password asked was right. The password wait below is the one point in this
+                    ' method where form events run.
                     accporhora15 = False
 
 
@@ -1594,6 +1600,7 @@ Partial Public Class form1
                             End If
                     End Select
 
+                    If num_menu_term_15 = "0,1,2,si" Then accporhora15 = True
                     If accporhora15 = False Then
 
                         b15enprocesoa = False
