@@ -311,12 +311,10 @@ Partial Public Class form1
                     Dim Dia_sem, nmes, ndia, Tramo_de_ho, nhoratrl1 As String
                     Dim nmes_cal As String
 
-                    Fecha_l = CDate(Format(Now.Date, "dd/MM/yyyy"))
-                    ' Weekday with FirstDayOfWeek.System numbers days from the machine's first day
-                    ' of the week. The Case 1..7 below maps 1 to the "l" columns, so the result
-                    ' depends on that system setting. The access branch uses Now.DayOfWeek
-                    ' instead, which does not.
-                    Dia_sem = Weekday(Fecha_l, FirstDayOfWeek.System)
+                    Fecha_l = Now.Date
+                    ' Weekday with FirstDayOfWeek.Monday numbers Monday 1 to Sunday 7, so the
+                    ' Case 1..7 below maps Monday to the "l" columns, as the access branch does.
+                    Dia_sem = Weekday(Fecha_l, FirstDayOfWeek.Monday)
 
                     If My.Settings.Usar_calendario = True Then
 
@@ -473,7 +471,7 @@ Partial Public Class form1
                         ' Only the second character of the day's code selects the time slot. The
                         ' letters a..r extend the digits past 9, so "c" means 12. The +1 then
                         ' turns the slot into the TRAMO_HORARIO ID: "c" gives ID 13 and "4" gives
-                        ' ID 5.
+                        ' ID 5. With no cell for today there is no slot, and no lateness is stored.
                         Tramo_de_ho = Mid(Tramo_de_ho, 2, 1)
 
                         If Tramo_de_ho = "a" Then
@@ -515,7 +513,7 @@ Partial Public Class form1
 
                         End If
 
-                        Tramo_de_ho = Int(Tramo_de_ho) + 1
+                        If Tramo_de_ho <> "" Then Tramo_de_ho = Int(Tramo_de_ho) + 1
 
                         If Not dbCon Is Nothing Then
                             dbCon.Close()
@@ -640,15 +638,17 @@ Partial Public Class form1
 
                     End If
 
-                    Select Case Estado13
+                    retraso = CDate("00:00")
+                    anticipo = CDate("00:00")
+                    Select Case If(hora2 Is Nothing, "", Estado13)
 
                         Case "Entrada"
 
                             ' For an entry, a pass before hora2 is measured against hora1, and a
                             ' pass before hora4 is measured against hora3. For example, with hora1
                             ' 08:00 and a clock-in at 08:12, the 08:00→08:12 difference goes to
-                            ' retraso and anticipo is zeroed. After hora4 neither value is
-                            ' touched, so both keep their previous contents.
+                            ' retraso and anticipo is zeroed. After hora4, or with no slot for
+                            ' today, both are stored as 00:00.
                             If hora_act < hora2 Then
                                 If hora_act > hora1 Then
                                     Tiempo_p7 = sTiempo(CDate(hora1), hora_act)
@@ -1144,7 +1144,8 @@ Partial Public Class form1
                         rdreaderex7 = Nothing
                         dbCon.Close()  ' cerramos la base
                         ' Every day of the month must be found in the calendar row. If none
-                        ' matches, Tramo_de_ho is still empty here and Int fails on it.
+                        ' matches, Tramo_de_ho is still empty here, no row is read and the pass
+                        ' is rejected.
                         Tramo_de_ho = Mid(Tramo_de_ho, 2, 1)
 
                         If Tramo_de_ho = "a" Then
@@ -1188,7 +1189,7 @@ Partial Public Class form1
 
                         ' Slot to ID with an offset of one, as in the clock-in branch. For
                         ' example, "a" → 10 → ID 11.
-                        Tramo_de_ho = Int(Tramo_de_ho) + 1
+                        If Tramo_de_ho <> "" Then Tramo_de_ho = Int(Tramo_de_ho) + 1
 
                         If Not dbCon Is Nothing Then
                             dbCon.Close()
@@ -1311,9 +1312,8 @@ Partial Public Class form1
                     Else
 
 
-                        ' Reset before any password wait. The result is read only at the final
-                        ' check, so whatever sets it during the DoEvents loop below decides
-                        ' access.
+                        ' Reset before any password wait, and set at the final check when a
+                        ' window matched and any password asked was right.
                         accporhora13 = False
 
                         ' Both bounds are strict, so a pass at exactly the start or end of a
@@ -1529,6 +1529,7 @@ Partial Public Class form1
 
                         ' Any pass that did not set accporhora13 ends on the rejection path.
                         ' Otherwise the terminal moves on to clock-in mode.
+                        If num_menu_term_13 = "0,1,2,si" Then accporhora13 = True
                         If accporhora13 = False Then
                             b13enprocesoa = False
                             b13enprocesoa3 = True
