@@ -573,8 +573,9 @@ Partial Public Class form1
                         End Select
 
                         ' The TRAMO_HORARIO id is that value plus one. "c" gives 12 and row 13,
-                        ' "4" gives row 5, and the ids reachable run from 1 to 28.
-                        Lab_cas_des = Int(Lab_cas_des) + 1
+                        ' "4" gives row 5, and the ids reachable run from 1 to 28. With no cell for
+                        ' today no row is read, and the pass is refused.
+                        If Lab_cas_des <> "" Then Lab_cas_des = Int(Lab_cas_des) + 1
 
 
                         If dbCon IsNot Nothing Then
@@ -678,9 +679,8 @@ Partial Public Class form1
 
                     Else
 
-                        ' Nothing in this method sets accporhora12 to True. The pass is recorded
-                        ' as a punch only if the flag is True once the door checks below have
-                        ' finished.
+                        ' accporhora12 is set once the door checks below have finished, when a
+                        ' window matched and any password asked was right.
                         accporhora12 = False
                         ' Both windows use strict comparisons, so a pass at exactly a start or end
                         ' instant is outside the window. Being inside either window is enough.
@@ -964,6 +964,7 @@ Partial Public Class form1
 
                         ' False refuses with the same flag pair as above. True marks tipo12 as
                         ' "Fichaje".
+                        If num_menu_term_12 = "0,1,2,si" Then accporhora12 = True
                         If accporhora12 = False Then
                             b12enprocesoa = False
                             b12enprocesoa3 = True
@@ -1093,8 +1094,8 @@ Partial Public Class form1
                         reader_df = Nothing
                         dbCon.Close()
 
-                        Dim fecfh As Date = Format((now.Date), "dd/MM/yyyy")
-                        Dim dia_semana As String = Weekday(fecfh)
+                        Dim fecfh As Date = now.Date
+                        Dim dia_semana As String = Weekday(fecfh, FirstDayOfWeek.Monday)
                         If My.Settings.Usar_calendario = True Then
 
                             mes = Now().Month
@@ -1249,7 +1250,7 @@ Partial Public Class form1
 
                             End Select
 
-                            Lab_cas_des = Int(Lab_cas_des) + 1
+                            If Lab_cas_des <> "" Then Lab_cas_des = Int(Lab_cas_des) + 1
 
 
                             If dbCon IsNot Nothing Then
@@ -1346,8 +1347,12 @@ Partial Public Class form1
                         ' Entry in the first segment: a punch before tramo1_final is compared with
                         ' tramo1_inicial. After the start it is late and the lateness goes to
                         ' retraso. Before the start it is early and the gap goes to anticipo. The
-                        ' other field is set to "00:00".
-                        If Estado12 = "Entrada" Then
+                        ' other field is set to "00:00". With no slot for today, or no case
+                        ' matching, both are stored as "00:00".
+                        retraso = "00:00"
+                        anticipo = "00:00"
+                        If tramo1_final Is Nothing Then
+                        ElseIf Estado12 = "Entrada" Then
 
                             If time2 < tramo1_final Then
                                 If time2 > tramo1_inicial Then
