@@ -506,8 +506,9 @@ Partial Public Class form1
                         dbCon.Close()
                         ' Only the second character of the calendar cell is used. The letters
                         ' "a" to "r" stand for 10 to 27, so one character covers 0 to 27;
-                        ' digits pass through unchanged. Any other character, or an empty
-                        ' value, reaches Int unchanged and does not convert to a number.
+                        ' digits pass through unchanged. Any other character reaches Int
+                        ' unchanged and does not convert to a number. An empty value (no cell
+                        ' for today) reads no row, and access is refused.
                         accTramo = Mid(accTramo, 2, 1)
                         If accTramo = "a" Then
                             accTramo = "10"
@@ -548,7 +549,7 @@ Partial Public Class form1
                         End If
                         ' The TRAMO_HORARIO id is the converted value plus one: "7" gives 8,
                         ' and "c" gives 12 and then 13.
-                        accTramo = Int(accTramo) + 1
+                        If accTramo <> "" Then accTramo = Int(accTramo) + 1
                         If dbCon IsNot Nothing Then dbCon.Close()
                         dbCon.Open()
                         cmdAccTramo = New MySqlCommand()
@@ -632,10 +633,8 @@ Partial Public Class form1
                         b11enprocesoa = False
                         b11enprocesoa3 = True
                     Else
-                        ' Cleared before the password step, and this method never sets it to
-                        ' True. Access is therefore granted only if it is changed while the
-                        ' wait loop below yields to other events. When no password is asked
-                        ' there is no wait, and the check further down refuses access.
+                        ' Cleared before the password step, and set after it when a window
+                        ' matched and any password asked was right.
                         accporhora11 = False
                         ' Both bounds are exclusive. With he1 08:00 and hs1 14:00, a read at
                         ' exactly 08:00 or 14:00 is outside the window. Either window is
@@ -787,6 +786,7 @@ Partial Public Class form1
                                     End While
                                 End If
                         End Select
+                        If num_menu_term_11 = "0,1,2,si" Then accporhora11 = True
                         If Not accporhora11 Then
                             b11enprocesoa = False
                             b11enprocesoa3 = True
@@ -891,11 +891,10 @@ Partial Public Class form1
                     drUsuario.Close()
                     drUsuario = Nothing
                     dbCon.Close()
-                    fechaHoy = CDate(Format(Now.Date, "dd/MM/yyyy"))
-                    ' FirstDayOfWeek.System makes the number depend on the machine's regional
-                    ' first day. With Monday first, Monday is 1 and reads the l columns, and
-                    ' Sunday is 7 and reads the d columns.
-                    diaSemana = Weekday(fechaHoy, FirstDayOfWeek.System)
+                    fechaHoy = Now.Date
+                    ' FirstDayOfWeek.Monday makes Monday 1, which reads the l columns, and
+                    ' Sunday 7, which reads the d columns.
+                    diaSemana = Weekday(fechaHoy, FirstDayOfWeek.Monday)
                     If My.Settings.Usar_calendario Then
                         numMes = Now.Month
                         dia = Now.Day
@@ -1027,7 +1026,8 @@ Partial Public Class form1
                         drCalendario = Nothing
                         dbCon.Close()
                         ' The same conversion as for accTramo: take the second character, map
-                        ' "a" to "r" to 10 to 27, then add one to get the TRAMO_HORARIO id.
+                        ' "a" to "r" to 10 to 27, then add one to get the TRAMO_HORARIO id. With
+                        ' no cell for today there is no slot, and no lateness is stored.
                         tramo = Mid(tramo, 2, 1)
                         If tramo = "a" Then
                             tramo = "10"
@@ -1066,7 +1066,7 @@ Partial Public Class form1
                         ElseIf tramo = "r" Then
                             tramo = "27"
                         End If
-                        tramo = Int(tramo) + 1
+                        If tramo <> "" Then tramo = Int(tramo) + 1
                         If dbCon IsNot Nothing Then dbCon.Close()
                         dbCon.Open()
                         cmdTramo = New MySqlCommand()
@@ -1145,12 +1145,14 @@ Partial Public Class form1
                         dbCon.Close()
                     End If
                     ' An entry is measured against he1 while the time is before hs1, otherwise
-                    ' against he2 while it is before hs2. At or after hs2 nothing is assigned,
-                    ' so the insert below stores whatever retraso and anticipo held from the
-                    ' previous clocking. Example: with he1 08:00 and hs1 14:00, a clock-in at
-                    ' 08:12 takes the late branch with sTiempo(08:00, 08:12). At 07:50 it
-                    ' takes the early branch with sTiempo(07:50, 08:00).
-                    Select Case Estado11
+                    ' against he2 while it is before hs2. At or after hs2, or with no slot for
+                    ' today (the hours then stay unset), both are stored as 00:00. Example: with
+                    ' he1 08:00 and hs1 14:00, a clock-in at 08:12 takes the late branch with
+                    ' sTiempo(08:00, 08:12). At 07:50 it takes the early branch with
+                    ' sTiempo(07:50, 08:00).
+                    retraso = CDate("00:00")
+                    anticipo = CDate("00:00")
+                    Select Case If(hs1 Is Nothing, "", Estado11)
                         Case "Entrada"
                             If hora < CDate(hs1) Then
                                 If hora > CDate(he1) Then
@@ -1207,8 +1209,7 @@ Partial Public Class form1
                         ' For exits the two stored fields swap meaning. Time left before the
                         ' end of a shift goes into retraso, and time stayed after it goes into
                         ' anticipo. A read exactly at he2 matches neither outer branch, so
-                        ' retraso, anticipo and tiempo_fichaje_term11 keep what they held
-                        ' before.
+                        ' retraso and anticipo are stored as 00:00.
                         Case "Salida"
                             ' Example for an exit with hs1 14:00 and he2 16:00. At 13:40 it is
                             ' early against hs1; at 14:25 it is late against hs1. At 19:30
