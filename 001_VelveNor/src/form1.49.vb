@@ -388,12 +388,12 @@ Partial Public Class form1
 
         '*****
 
-        Dim mifecha5 As DateTime = Format(Now.Date, "dd/MM/yyyy")
+        Dim mifecha5 As DateTime = Now.Date
 
 
-        ' Weekday counts from the system's first day of week. Case 1 below reads the l-prefixed
-        ' columns and case 7 the d-prefixed ones, so the mapping follows that machine setting.
-        DiasYmijuntar = Weekday(mifecha5, FirstDayOfWeek.System)
+        ' Weekday counts from Monday. Case 1 below reads the l-prefixed columns and case 7 the
+        ' d-prefixed ones.
+        DiasYmijuntar = Weekday(mifecha5, FirstDayOfWeek.Monday)
 
 
         If My.Settings.Usar_calendario = True Then
@@ -610,8 +610,9 @@ Partial Public Class form1
 
             ' The TRAMO_HORARIO ID is one above the decoded character: "7" gives 8, "c" (12) gives
             ' 13, "r" (27) gives 28. A character outside 0-9 and a-r reaches Int as text it cannot
-            ' convert, which raises a conversion error.
-            horario2987 = Int(horario2987) + 1
+            ' convert, which raises a conversion error. With no cell for today there is no slot,
+            ' and no lateness is stored.
+            If horario2987 <> "" Then horario2987 = Int(horario2987) + 1
 
 
             If dbCon IsNot Nothing Then
@@ -736,9 +737,11 @@ Partial Public Class form1
 
         ' For an entry, a punch before hs11 is measured against he11, and a punch from hs11 up to
         ' hs12 against he12. Example with spans 09:00-14:00 and 16:00-19:00: an entry at 09:12 is
-        ' late from 09:00, and one at 15:30 is early to 16:00. An entry at or after hs12 sets
-        ' neither retraso nor anticipo, and both keep their previous values.
-        Select Case Estado9
+        ' late from 09:00, and one at 15:30 is early to 16:00. An entry at or after hs12, or a day
+        ' with no slot (the spans then stay unset), stores both retraso and anticipo as 00:00.
+        retraso = "00:00"
+        anticipo = "00:00"
+        Select Case If(hs11 Is Nothing, "", Estado9)
 
             Case "Entrada"
 
@@ -1148,10 +1151,9 @@ After:
 
         Dim mifecha As DateTime = Now()
         Dim DiasYmijuntar12 As String
-        ' DayOfWeek counts Sunday as 0 through Saturday as 6, which is not the Weekday numbering
-        ' used for the punch above. The number is stored here as text and matched against Case 1
-        ' to 7 below.
-        DiasYmijuntar12 = mifecha.DayOfWeek
+        ' Weekday from Monday gives Monday 1 to Sunday 7, as for the punch above. The number is
+        ' stored here as text and matched against Case 1 to 7 below.
+        DiasYmijuntar12 = Weekday(mifecha, FirstDayOfWeek.Monday)
 
         ''' Selección horario
         If My.Settings.Usar_calendario = True Then
@@ -1361,7 +1363,7 @@ After:
                 horario2987 = "27"
             End If
 
-            horario2987 = Int(horario2987) + 1
+            If horario2987 <> "" Then horario2987 = Int(horario2987) + 1
 
 
             If dbCon IsNot Nothing Then
@@ -1408,8 +1410,6 @@ After:
 
 
             Do While lector4.Read()
-                ' With DayOfWeek numbering, no case matches Sunday (0) and case 7 is never
-                ' reached. On that day the span variables and laboral9 stay unset.
                 Select Case DiasYmijuntar12
                     Case 1
                         he11 = CStr(lector4("lhe1"))
@@ -1862,9 +1862,8 @@ After:
 
 
 
-            ' Nothing in this method sets accporhora9 back to True after it was cleared above. It
-            ' can change only while a PIN wait is processing messages, so without a PIN prompt the
-            ' request is refused here.
+            ' accporhora9 is set when a span matched and any PIN asked was right.
+            If num_menu_term_9 = "0,1,2,si" Then accporhora9 = True
             If accporhora9 = False Then
 
                 b9enprocesoa = False
