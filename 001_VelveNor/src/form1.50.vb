@@ -541,7 +541,7 @@ Partial Public Class form1
                     ' digit stands as it is, the letters a to r become 10 to 27, and one is added
                     ' to get the TRAMO_HORARIO ID. A second character "b" gives 11 + 1 = ID 12,
                     ' and "0" gives ID 1. Any other character, upper-case letters included, makes
-                    ' Int fail.
+                    ' Int fail. With no cell for today no row is read, and access is refused.
                     jor = Mid(jor, 2, 1)
 
                     If (jor = "a") Then
@@ -581,7 +581,7 @@ Partial Public Class form1
                     ElseIf (jor = "r") Then
                         jor = "27"
                     End If
-                    jor = Int(jor) + 1
+                    If jor <> "" Then jor = Int(jor) + 1
 
                     If Not dbCon Is Nothing Then
                         dbCon.Close()
@@ -698,9 +698,8 @@ Partial Public Class form1
                     b3enprocesoa3 = True
                     Exit Sub
                 End If
-                ' Nothing in this method sets accporhora3 to True. Only code that runs during the
-                ' password wait below can do it. When the door shows no password step, the access
-                ' is refused after the slot check.
+                ' accporhora3 is set after the password wait below when a slot matched and any
+                ' password asked was right.
                 accporhora3 = False
 
 
@@ -955,6 +954,7 @@ Partial Public Class form1
                 ' On success, b3enprocesoa3 stays False as lowered on entry to this branch, and
                 ' tipo3 becomes "Fichaje". Every refusal instead clears b3enprocesoa and raises
                 ' b3enprocesoa3 again.
+                If num_menu_term_3 = "0,1,2,si" Then accporhora3 = True
                 If (accporhora3 = False) Then
                     b3enprocesoa = False
                     b3enprocesoa3 = True
@@ -1079,18 +1079,10 @@ Partial Public Class form1
                 Dr.Close()
                 Dr = Nothing
                 dbCon.Close()
-#Disable Warning BC42016
-                ' Format yields a dd/MM/yyyy string, which is converted back to a Date through the
-                ' current culture. BC42016, the implicit-conversion warning, is silenced only for
-                ' this line.
-                Dim diafecha As Date = Format(Now.Date(), "dd/MM/yyyy")
-#Enable Warning BC42016
-                ' Weekday with FirstDayOfWeek.System counts 1 to 7 from the system's first day of
-                ' the week, so the Case numbers below name different days than in the door branch.
-                ' On a Monday-first system Sunday is 7 and reads the d-columns. On a Sunday-first
-                ' system Sunday is 1 and reads the l-columns. Case 0 is never reached on this
-                ' path.
-                Dim diadiv As String = Weekday(diafecha, FirstDayOfWeek.System)
+                Dim diafecha As Date = Now.Date()
+                ' Weekday with FirstDayOfWeek.Monday counts 1 to 7 from Monday, so Sunday is 7 and
+                ' reads the d-columns. Case 0 is never reached on this path.
+                Dim diadiv As String = Weekday(diafecha, FirstDayOfWeek.Monday)
                 ' Este es el dia de la semana pero no del mes hay que obtenerlo a travez de la semana
                 ' Vamos a ver si hay calendario activo
                 Dim se1 As String
@@ -1258,7 +1250,8 @@ Partial Public Class form1
                     Da = Nothing
                     dbCon.Close()
                     ' This uses the same slot-code mapping as the door branch: second character, a
-                    ' to r as 10 to 27, then plus one.
+                    ' to r as 10 to 27, then plus one. With no cell for today there is no slot, and
+                    ' no lateness is stored.
                     jor = Mid(jor, 2, 1)
 
                     If (jor = "a") Then
@@ -1298,7 +1291,7 @@ Partial Public Class form1
                     ElseIf (jor = "r") Then
                         jor = "27"
                     End If
-                    jor = Int(jor) + 1
+                    If jor <> "" Then jor = Int(jor) + 1
 
                     If Not dbCon Is Nothing Then
                         dbCon.Close()
@@ -1345,8 +1338,7 @@ Partial Public Class form1
                     drh = c1.ExecuteReader()
                     While drh.Read()
 
-                        ' This uses the Weekday numbering from above, so which day is 1 depends on
-                        ' the system's first day of the week.
+                        ' This uses the Weekday numbering from above, Monday 1.
                         Select Case (diadiv)
                             Case 1
                                 se1 = drh("lhe1")
@@ -1415,9 +1407,11 @@ Partial Public Class form1
 
                 ' For an Entrada before ss1, arriving after se1 fills retraso and arriving at or
                 ' before se1 fills anticipo. From ss1 up to ss2 the second slot is used the same
-                ' way. At or after ss2 neither branch runs, so retraso and anticipo keep whatever
-                ' the previous sign-in left in them.
-                Select Case (Estado3)
+                ' way. At or after ss2 neither branch runs, or with no slot for today (the hours then
+                ' stay unset), and retraso and anticipo are stored as 00:00.
+                retraso = CDate("00:00")
+                anticipo = CDate("00:00")
+                Select Case If(ss1 Is Nothing, "", Estado3)
                     ' Anotacion Entrada o salida
                     Case "Entrada"
                         If (h1 < ss1) Then
