@@ -328,11 +328,10 @@ Partial Public Class form1
                     drusu.Close()
                     drusu = Nothing
                     dbCon.Close()
-                    Dim fecha_actual As Date = Format(Now.Date, "dd/MM/yyyy")
-                    ' Weekday with FirstDayOfWeek.System numbers days 1 to 7 from the system's
-                    ' first day of the week. The cases below read the l, m, x, j, v, s, d columns
-                    ' for 1 to 7, so column l gets day 1 of the system week.
-                    Dim diafecha As String = Weekday(fecha_actual, FirstDayOfWeek.System)
+                    Dim fecha_actual As Date = Now.Date
+                    ' Weekday with FirstDayOfWeek.Monday numbers days 1 to 7 from Monday. The cases
+                    ' below read the l, m, x, j, v, s, d columns for 1 to 7.
+                    Dim diafecha As String = Weekday(fecha_actual, FirstDayOfWeek.Monday)
                     Dim dia_calendario As String
                     If My.Settings.Usar_calendario = True Then
                         Dim diames As String = Now.Month
@@ -505,7 +504,8 @@ Partial Public Class form1
                         ' it is, and letters a to r map to 10 to 27. The result plus 1 is the
                         ' TRAMO_HORARIO ID, so a second character "4" gives ID 5 and "c" gives 12,
                         ' then ID 13. If no calendar cell matched today, semana is Nothing, Mid
-                        ' returns "", and Int below throws. So does any other character.
+                        ' returns "", and there is no slot: no lateness is stored. Any other
+                        ' character makes Int below throw.
                         semana = Mid(semana, 2, 1)
                         If semana = "a" Then
                             semana = "10"
@@ -547,7 +547,7 @@ Partial Public Class form1
 
                         ' Int gives the numeric value. Adding 1 and assigning back to the String
                         ' stores text such as "13" for the ID lookup.
-                        semana = Int(semana) + 1
+                        If semana <> "" Then semana = Int(semana) + 1
 
                         If Not dbCon Is Nothing Then
                             dbCon.Close()
@@ -583,7 +583,7 @@ Partial Public Class form1
                         cmdh2.CommandType = CommandType.Text
                         diauser = cmdh2.ExecuteReader
                         ' Only the columns for today's weekday are read. With no horarios row, the
-                        ' fields stay unset and the time comparisons below work on Nothing.
+                        ' fields stay unset and no late/early case runs below.
                         While diauser.Read
                             Select Case diafecha 'diafecha es un 1 o 2 o 6
 
@@ -650,7 +650,9 @@ Partial Public Class form1
                         dbCon.Close()
 
                     End If
-                    Select Case Estado4
+                    retraso = "00:00"
+                    anticipo = "00:00"
+                    Select Case If(fhs1_re_x Is Nothing, "", Estado4)
 
                         Case "Entrada"
 
@@ -660,8 +662,7 @@ Partial Public Class form1
                             ' nothing in this method catches it. An entry before hs1 is measured
                             ' against he1, for example he1 08:00 and a clocking at 08:12 is late.
                             ' One before hs2 is measured against he2. After hs2 no branch runs, so
-                            ' retraso, anticipo and tiempo_fichaje_term4 keep the values from the
-                            ' previous call, and those are inserted.
+                            ' retraso and anticipo are inserted as 00:00.
                             If sHoraActual < fhs1_re_x Then
                                 If sHoraActual > fhe1_re_x Then
 
@@ -725,8 +726,7 @@ Partial Public Class form1
                             ' For exits the two fields swap roles. retraso holds how much earlier
                             ' than hs1 or hs2 the person left, and anticipo holds how much later.
                             ' Before he2 the exit is measured against hs1, and after he2 against
-                            ' hs2. An exit exactly at he2 matches neither branch and keeps the
-                            ' previous values.
+                            ' hs2. An exit exactly at he2 matches neither branch and stores 00:00.
                             If sHoraActual < fhe2_re_x Then
                                 If sHoraActual < fhs1_re_x Then
                                     Dim fecha_actual_llegada As DateTime = fhs1_re_x
@@ -779,7 +779,7 @@ Partial Public Class form1
 
                     End Select
                     ' The fichajes row is inserted even when no late/early branch ran. In that
-                    ' case retraso and anticipo carry the previous values.
+                    ' case retraso and anticipo are 00:00.
                     If Not dbCon Is Nothing Then
                         dbCon.Close()
                     End If
@@ -975,8 +975,7 @@ Partial Public Class form1
                     Dim Dia4, dia_calendario4 As String
 
                     ' DayOfWeek converted to a String gives its number, 0 for Sunday through 6 for
-                    ' Saturday. This differs from the Weekday numbering used on the clocking path,
-                    ' which is why Case "0" reads the d columns.
+                    ' Saturday, which is why Case "0" reads the d columns.
                     Dia4 = Now.DayOfWeek
                     If My.Settings.Usar_calendario = True Then
                         Dim diamesx As String = Now.Month
@@ -1138,7 +1137,8 @@ Partial Public Class form1
                         diacalendario4 = Nothing
                         dbCon.Close()
                         ' This is the same decoding as on the clocking path: the second character,
-                        ' a to r as 10 to 27, then plus 1 for the TRAMO_HORARIO ID.
+                        ' a to r as 10 to 27, then plus 1 for the TRAMO_HORARIO ID. With no cell
+                        ' for today no row is read, and access is denied below.
                         semana_en_x = Mid(semana_en_x, 2, 1)
                         If semana_en_x = "a" Then
                             semana_en_x = "10"
@@ -1177,7 +1177,7 @@ Partial Public Class form1
                         ElseIf semana_en_x = "r" Then
                             semana_en_x = "27"
                         End If
-                        semana_en_x = Int(semana_en_x) + 1
+                        If semana_en_x <> "" Then semana_en_x = Int(semana_en_x) + 1
 
                         If Not dbCon Is Nothing Then
                             dbCon.Close()
@@ -1451,9 +1451,9 @@ Partial Public Class form1
                             Else
                             End If
                     End Select
-                    ' accporhora4 was cleared above and is not set again in this method. Access
-                    ' goes on to tipo4 = "Fichaje" only if other code, such as handlers run during
-                    ' the password wait, has set it True.
+                    ' accporhora4 was cleared above and is set here when a slot matched and any
+                    ' password asked was right.
+                    If num_menu_term_4 = "0,1,2,si" Then accporhora4 = True
                     If accporhora4 = False Then
                         b4enprocesoa = False
                         b4enprocesoa3 = True
