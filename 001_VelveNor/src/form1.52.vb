@@ -334,11 +334,10 @@ Partial Public Class form1
                 dbCon.Close()
 
                 Dim fechraw As Date
-                fechraw = Format(Now.Date, "dd/MM/yyyy")
-                ' Weekday with FirstDayOfWeek.System returns 1 to 7. Which of the column sets
-                ' below a given date reads therefore depends on the machine's first-day-of-week
-                ' setting. Case 0 is never reached on this path.
-                Dim dia As String = Weekday(fechraw, FirstDayOfWeek.System)
+                fechraw = Now.Date
+                ' Weekday with FirstDayOfWeek.Monday returns 1 for Monday to 7 for Sunday. Case 0
+                ' is never reached on this path.
+                Dim dia As String = Weekday(fechraw, FirstDayOfWeek.Monday)
 
                 Dim he1 As String
                 Dim hs1 As String
@@ -497,7 +496,8 @@ Partial Public Class form1
                     ' ignored. A digit passes through unchanged and the letters a to r become 10
                     ' to 27. The result plus one is the TRAMO_HORARIO ID. For example, code "x5"
                     ' gives "5" and ID 6, code "xc" gives "12" and ID 13, and the full range is
-                    ' IDs 1 to 28.
+                    ' IDs 1 to 28. With no cell for today there is no slot, and no lateness is
+                    ' stored.
                     diasemana = Mid(diasemana, 2, 1)
                     Select Case diasemana
                         Case "a"
@@ -537,7 +537,7 @@ Partial Public Class form1
                         Case "r"
                             diasemana = "27"
                     End Select
-                    diasemana = Int(diasemana) + 1
+                    If diasemana <> "" Then diasemana = Int(diasemana) + 1
                     If Not (dbCon Is Nothing) Then
                         dbCon.Close()
                     End If
@@ -647,7 +647,9 @@ Partial Public Class form1
 
                 End If
 
-                Select Case Estado5
+                retraso = "00:00"
+                anticipo = "00:00"
+                Select Case If(hs1 Is Nothing, "", Estado5)
                     Case "Entrada"
                         ' Entry rule. Before hs1 the punch is measured against he1, and otherwise,
                         ' if it is before hs2, against he2. Example: with he1 08:00, hs1 14:00 and
@@ -1136,7 +1138,7 @@ Partial Public Class form1
                     dbCon.Close()
                     ' Same derivation as the clock-in path: the second character becomes 0 to 27,
                     ' and adding one gives TRAMO_HORARIO IDs 1 to 28. A second character "a" gives
-                    ' ID 11.
+                    ' ID 11. With no cell for today no row is read, and access is denied.
                     diasemana = Mid(diasemana, 2, 1)
                     Select Case diasemana
                         Case "a"
@@ -1176,7 +1178,7 @@ Partial Public Class form1
                         Case "r"
                             diasemana = "27"
                     End Select
-                    diasemana = Int(diasemana) + 1
+                    If diasemana <> "" Then diasemana = Int(diasemana) + 1
                     If Not (dbCon Is Nothing) Then
                         dbCon.Close()
                     End If
@@ -1608,9 +1610,9 @@ Partial Public Class form1
                     End Select
 
 
-                    ' accporhora5 is set False above, and nothing in this method sets it True. A
-                    ' True value here comes from code that runs during the DoEvents wait or from
-                    ' the calls made here. Only then is tipo5 set to "Fichaje".
+                    ' accporhora5 is set False above, and True here when a slot matched and any
+                    ' password asked was right. Only then is tipo5 set to "Fichaje".
+                    If num_menu_term_5 = "0,1,2,si" Then accporhora5 = True
                     If accporhora5 = False Then
                         b5enprocesoa = False
                         b5enprocesoa3 = True
