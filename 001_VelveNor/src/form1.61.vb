@@ -270,7 +270,7 @@ Partial Public Class form1
                 ' runs no other command on a connection with an open reader. That is why each
                 ' pair is inserted through dbCon3.
                 car.Connection = dbCon
-                car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
+                car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2) order by fecha, time(hora)"
                 car.Parameters.AddWithValue("@codusuario", If(usuariosempa, ""))
                 ' BETWEEN includes both end dates. The bounds are the raw text of the two
                 ' boxes, not parsed dates.
@@ -303,8 +303,8 @@ Partial Public Class form1
 
                     ' Rows are paired in the order the reader returns them. An "Entrada" row
                     ' only remembers its date and time, and any other ES value closes a pair
-                    ' with the latest entry. The query has no ORDER BY, so pairing follows
-                    ' whatever order the server returns.
+                    ' with the latest entry. The rows are read by date and time of day (hora is
+                    ' text such as "9:05:00", hence time(hora)).
                     If nombre = "Entrada" Then
 
                         hora = dar("hora")
@@ -675,7 +675,7 @@ Partial Public Class form1
                         ' Connector/NET runs no command on a connection whose reader is still
                         ' open.
                         car.Connection = dbCon3
-                        car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
+                        car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2) order by fecha, time(hora)"
                         car.Parameters.AddWithValue("@codusuario", If(usuariosempa, ""))
                         car.Parameters.AddWithValue("@fecha1", .fechalistadosemp1.Text)
                         car.Parameters.AddWithValue("@fecha2", .fechalistadosemp2.Text)
@@ -1044,7 +1044,7 @@ Partial Public Class form1
                         ' The fichajes reader uses dbCon3 and each pair is inserted through
                         ' dbCon4, while dbCon holds the usuarios reader.
                         car.Connection = dbCon3
-                        car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
+                        car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2) order by fecha, time(hora)"
                         car.Parameters.AddWithValue("@codusuario", If(usuariosempa, ""))
                         car.Parameters.AddWithValue("@fecha1", .fechalistadosemp1.Text)
                         car.Parameters.AddWithValue("@fecha2", .fechalistadosemp2.Text)
@@ -1394,7 +1394,7 @@ Partial Public Class form1
                         dbCon3.Open()
                         ' Readers sit on dbCon and dbCon3, and inserts go through dbCon4.
                         car.Connection = dbCon3
-                        car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
+                        car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2) order by fecha, time(hora)"
                         car.Parameters.AddWithValue("@codusuario", If(usuariosempa, ""))
                         car.Parameters.AddWithValue("@fecha1", .fechalistadosemp1.Text)
                         car.Parameters.AddWithValue("@fecha2", .fechalistadosemp2.Text)
