@@ -3652,6 +3652,7 @@ Partial Public Class form1
                 Exit Function
             End Try
 
+            nom_usu_term1 = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -3678,11 +3679,13 @@ Partial Public Class form1
                             insertar_notificacion("Syltek - Consulta: " & requestURL.ToString, "0")
                             Dim httpProductsList As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(requestURL), System.Net.HttpWebRequest)
 
-                            If httpProductsList.GetResponse().ContentLength > 0 Then
-                                Dim streamToReadFrom As New System.IO.StreamReader(httpProductsList.GetResponse().GetResponseStream())
-                                requestHTML = streamToReadFrom.ReadToEnd
-                                streamToReadFrom.Close()
-                            End If
+                            Using respuesta As System.Net.WebResponse = httpProductsList.GetResponse()
+                                If respuesta.ContentLength <> 0 Then
+                                    Dim streamToReadFrom As New System.IO.StreamReader(respuesta.GetResponseStream())
+                                    requestHTML = streamToReadFrom.ReadToEnd
+                                    streamToReadFrom.Close()
+                                End If
+                            End Using
 
                             insertar_notificacion("Syltek - " & requestHTML, "0")
 
@@ -3789,12 +3792,14 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         strResponseText = Mid(strResponseText, 1, 1)
                     Catch e As WebException
@@ -3804,13 +3809,13 @@ Partial Public Class form1
 
             If strResponseText = "1" Then
                 rRet3 = KBIOMAXctl3.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term3)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term3))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet3 = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
                 rRet3 = KBIOMAXctl3.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
-                rRet3 = KBIOMAXctl3.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term3, 35, 2)
+                rRet3 = KBIOMAXctl3.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term3), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             Exit Function
@@ -3884,12 +3889,14 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         strResponseText = Mid(strResponseText, 1, 1)
                     Catch e As WebException
@@ -3899,13 +3906,13 @@ Partial Public Class form1
 
             If strResponseText = "1" Then
                 rRet4 = KBIOMAXctl4.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term4)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term4))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet4 = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
                 rRet4 = KBIOMAXctl4.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
-                rRet4 = KBIOMAXctl4.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term4, 35, 2)
+                rRet4 = KBIOMAXctl4.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term4), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             Exit Function
@@ -3979,12 +3986,14 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         strResponseText = Mid(strResponseText, 1, 1)
                     Catch e As WebException
@@ -3994,13 +4003,13 @@ Partial Public Class form1
 
             If strResponseText = "1" Then
                 rRet5 = KBIOMAXctl5.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term5)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term5))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet5 = KBIOMAXctl5.ActivateDigitalOutput(3, 5)
                 rRet5 = KBIOMAXctl5.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
-                rRet5 = KBIOMAXctl5.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term5, 35, 2)
+                rRet5 = KBIOMAXctl5.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term5), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             Exit Function
@@ -4074,12 +4083,14 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         strResponseText = Mid(strResponseText, 1, 1)
                     Catch e As WebException
@@ -4089,13 +4100,13 @@ Partial Public Class form1
 
             If strResponseText = "1" Then
                 rRet9 = KBIOMAXctl9.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term9)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term9))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet9 = KBIOMAXctl9.ActivateDigitalOutput(3, 5)
                 rRet9 = KBIOMAXctl9.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
-                rRet9 = KBIOMAXctl9.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term9, 35, 2)
+                rRet9 = KBIOMAXctl9.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term9), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             Exit Function
@@ -4169,12 +4180,14 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         strResponseText = Mid(strResponseText, 1, 1)
                     Catch e As WebException
@@ -4184,13 +4197,13 @@ Partial Public Class form1
 
             If strResponseText = "1" Then
                 rRet12 = KBIOMAXctl12.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term12)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term12))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet12 = KBIOMAXctl12.ActivateDigitalOutput(3, 5)
                 rRet12 = KBIOMAXctl12.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
-                rRet12 = KBIOMAXctl12.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term12, 35, 2)
+                rRet12 = KBIOMAXctl12.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term12), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             Exit Function
@@ -4264,12 +4277,14 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         strResponseText = Mid(strResponseText, 1, 1)
                     Catch e As WebException
@@ -4279,13 +4294,13 @@ Partial Public Class form1
 
             If strResponseText = "1" Then
                 rRet13 = KBIOMAXctl13.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term13)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term13))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet13 = KBIOMAXctl13.ActivateDigitalOutput(3, 5)
                 rRet13 = KBIOMAXctl13.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
-                rRet13 = KBIOMAXctl13.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term13, 35, 2)
+                rRet13 = KBIOMAXctl13.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term13), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             Exit Function
@@ -4359,12 +4374,14 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         strResponseText = Mid(strResponseText, 1, 1)
                     Catch e As WebException
@@ -4374,13 +4391,13 @@ Partial Public Class form1
 
             If strResponseText = "1" Then
                 rRet14 = KBIOMAXctl14.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term14)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term14))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet14 = KBIOMAXctl14.ActivateDigitalOutput(3, 5)
                 rRet14 = KBIOMAXctl14.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
-                rRet14 = KBIOMAXctl14.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term14, 35, 2)
+                rRet14 = KBIOMAXctl14.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term14), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             Exit Function
@@ -4454,12 +4471,14 @@ Partial Public Class form1
                         Dim uriString As Uri = New Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & sUserFIR & "&idTerminal=" & id_tr_puerta)
                         insertar_notificacion("Syltek - Consulta: " & uriString.ToString, "0")
                         Dim myWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(uriString), System.Net.HttpWebRequest)
-                        If myWebRequest.GetResponse().ContentLength > 0 Then
+                        Dim myWebResponse As System.Net.WebResponse = myWebRequest.GetResponse()
+                        If myWebResponse.ContentLength <> 0 Then
                             Dim sr As System.IO.StreamReader = _
-                               New System.IO.StreamReader(myWebRequest.GetResponse().GetResponseStream)
+                               New System.IO.StreamReader(myWebResponse.GetResponseStream)
                             strResponseText = sr.ReadToEnd()
                             sr.Close()
                         End If
+                        myWebResponse.Close()
                         insertar_notificacion("Syltek - " & strResponseText, "0")
                         strResponseText = Mid(strResponseText, 1, 1)
                     Catch e As WebException
@@ -4469,13 +4488,13 @@ Partial Public Class form1
 
             If strResponseText = "1" Then
                 rRet15 = KBIOMAXctl15.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
-                Dim nom_st As String = KimLib01.StringLen20(nom_usu_term15)
+                Dim nom_st As String = KimLib01.StringLen20(If(sEnrollName = "", "", nom_usu_term15))
                 Dim pres_ac As String = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                 rRet15 = KBIOMAXctl15.ActivateDigitalOutput(3, 5)
                 rRet15 = KBIOMAXctl15.WriteDisplay(nom_st & pres_ac)
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
-                rRet15 = KBIOMAXctl15.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term15, 35, 2)
+                rRet15 = KBIOMAXctl15.WriteDisplay2("   ACCESO DENEGADO  " & If(sEnrollName = "", "", nom_usu_term15), 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
             Exit Function
@@ -4526,7 +4545,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term2 = dr("id")
             nom_usu_term2 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term2 = Str(dr("password")) ' o rfid
+            pass_usu_term2 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
@@ -4594,7 +4613,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term5 = dr("id")
             nom_usu_term5 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term5 = Str(dr("password")) ' o rfid
+            pass_usu_term5 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
@@ -4662,7 +4681,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term6 = dr("id")
             nom_usu_term6 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term6 = Str(dr("password")) ' o rfid
+            pass_usu_term6 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
@@ -4730,7 +4749,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term7 = dr("id")
             nom_usu_term7 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term7 = Str(dr("password")) ' o rfid
+            pass_usu_term7 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
@@ -4798,7 +4817,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term8 = dr("id")
             nom_usu_term8 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term8 = Str(dr("password")) ' o rfid
+            pass_usu_term8 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
@@ -4866,7 +4885,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term9 = dr("id")
             nom_usu_term9 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term9 = Str(dr("password")) ' o rfid
+            pass_usu_term9 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
@@ -4934,7 +4953,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term10 = dr("id")
             nom_usu_term10 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term10 = Str(dr("password")) ' o rfid
+            pass_usu_term10 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
@@ -5002,7 +5021,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term11 = dr("id")
             nom_usu_term11 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term11 = Str(dr("password")) ' o rfid
+            pass_usu_term11 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
@@ -5070,7 +5089,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term12 = dr("id")
             nom_usu_term12 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term12 = Str(dr("password")) ' o rfid
+            pass_usu_term12 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
@@ -5138,7 +5157,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term13 = dr("id")
             nom_usu_term13 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term13 = Str(dr("password")) ' o rfid
+            pass_usu_term13 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
@@ -5206,7 +5225,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term14 = dr("id")
             nom_usu_term14 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term14 = Str(dr("password")) ' o rfid
+            pass_usu_term14 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
@@ -5274,7 +5293,7 @@ Partial Public Class form1
         While dr.Read()
             id_usu_term15 = dr("id")
             nom_usu_term15 = dr("nombre") & " " & dr("apellidos")
-            pass_usu_term15 = Str(dr("password")) ' o rfid
+            pass_usu_term15 = dr("password").ToString() ' o rfid
         End While
         dr.Close()
         dr = Nothing
