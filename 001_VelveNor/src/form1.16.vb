@@ -66,6 +66,10 @@ Partial Public Class form1
 
             Dim client As New WebClient
 
+            If id_ = "" Then
+                nom_usu_term2 = ""
+            End If
+
             ' Only "Syltek" is handled. Any other value skips the request, leaves respon as
             ' Nothing and ends in the denial branch.
             Select Case My.Settings.tipo_sist_web_link
@@ -125,14 +129,16 @@ Partial Public Class form1
                         ' fails.
                         insertar_notificacion("Syltek - Consulta: " & url.ToString, "0")
                         Dim objWebRequest As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)
-                        ' The body is read only when the response declares a positive
-                        ' Content-Length. A reply without that header reports -1, is not read, and
-                        ' leaves respon as Nothing, which the check below treats as a denial.
-                        If objWebRequest.GetResponse.ContentLength > 0 Then
-                            Dim objStreamReader As New System.IO.StreamReader(objWebRequest.GetResponse.GetResponseStream)
-                            respon = objStreamReader.ReadToEnd
-                            objStreamReader.Close()
-                        End If
+                        ' The body is read unless the response declares a zero Content-Length; a
+                        ' reply without that header (-1) is read too. An empty body leaves respon
+                        ' empty, which the check below treats as a denial.
+                        Using respuesta As System.Net.WebResponse = objWebRequest.GetResponse()
+                            If respuesta.ContentLength <> 0 Then
+                                Dim objStreamReader As New System.IO.StreamReader(respuesta.GetResponseStream)
+                                respon = objStreamReader.ReadToEnd
+                                objStreamReader.Close()
+                            End If
+                        End Using
                         ' The raw reply is logged before it is cut to one character. When no body
                         ' was read, only the "Syltek - " prefix is logged.
                         insertar_notificacion("Syltek - " & respon, "0")
@@ -788,8 +794,8 @@ Partial Public Class form1
             Else
                 ' On denial no relay is activated, and the message goes to KBIOMAXctl2 whatever
                 ' terminal ipp1 names. The leading literal is 20 characters, so the name starts at
-                ' the 21st character of the text. The name comes from nom_usu_term2, which holds
-                ' the matched user's name only when the lookup above found a row.
+                ' the 21st character of the text. The name comes from nom_usu_term2, which is
+                ' empty when the lookup above found no row.
                 bResult = KBIOMAXctl2.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term2, 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
