@@ -115,8 +115,8 @@ Partial Public Class form1
             End Try
 
             ' If several rows match, the last row's name wins. If none match, the per-terminal
-            ' name keeps the value from the previous scan, while the ID field already holds
-            ' the new ID.
+            ' name is empty, while the ID field already holds the new ID.
+            nom_usu_kiosko = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -228,6 +228,7 @@ Partial Public Class form1
                 Exit Function
             End Try
 
+            nom_usu_term2 = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -261,14 +262,15 @@ Partial Public Class form1
                             insertar_notificacion("Syltek - Consulta: " & requestURL.ToString, "0")
                             Dim httpProductsList As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(requestURL), System.Net.HttpWebRequest)
 
-                            ' The body is read only when the response declares a length above
-                            ' zero. A response without a declared length reports -1 and is not
-                            ' read.
-                            If httpProductsList.GetResponse().ContentLength > 0 Then
-                                Dim streamToReadFrom As New System.IO.StreamReader(httpProductsList.GetResponse().GetResponseStream())
-                                requestHTML = streamToReadFrom.ReadToEnd
-                                streamToReadFrom.Close()
-                            End If
+                            ' The body is read unless the response declares a zero length. A
+                            ' response without a declared length reports -1 and is read too.
+                            Using respuesta As System.Net.WebResponse = httpProductsList.GetResponse()
+                                If respuesta.ContentLength <> 0 Then
+                                    Dim streamToReadFrom As New System.IO.StreamReader(respuesta.GetResponseStream())
+                                    requestHTML = streamToReadFrom.ReadToEnd
+                                    streamToReadFrom.Close()
+                                End If
+                            End Using
 
                             insertar_notificacion("Syltek - " & requestHTML, "0")
 
@@ -378,6 +380,7 @@ Partial Public Class form1
                 Exit Function
             End Try
 
+            nom_usu_term6 = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -403,12 +406,14 @@ Partial Public Class form1
                             insertar_notificacion("Syltek - Consulta: " & requestURL.ToString, "0")
                             Dim httpProductsList As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(requestURL), System.Net.HttpWebRequest)
 
-                            If httpProductsList.GetResponse().ContentLength > 0 Then
-                                Dim streamToReadFrom As New System.IO.StreamReader(httpProductsList.GetResponse().GetResponseStream())
-                                requestHTML = streamToReadFrom.ReadToEnd
-                                streamToReadFrom.Close()
+                            Using respuesta As System.Net.WebResponse = httpProductsList.GetResponse()
+                                If respuesta.ContentLength <> 0 Then
+                                    Dim streamToReadFrom As New System.IO.StreamReader(respuesta.GetResponseStream())
+                                    requestHTML = streamToReadFrom.ReadToEnd
+                                    streamToReadFrom.Close()
 
-                            End If
+                                End If
+                            End Using
 
                             insertar_notificacion("Syltek - " & requestHTML, "0")
 
@@ -504,6 +509,7 @@ Partial Public Class form1
                 Exit Function
             End Try
 
+            nom_usu_term7 = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -564,6 +570,7 @@ Partial Public Class form1
                 Exit Function
             End Try
 
+            nom_usu_term8 = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -622,6 +629,7 @@ Partial Public Class form1
                 Exit Function
             End Try
 
+            nom_usu_term9 = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -680,6 +688,7 @@ Partial Public Class form1
                 Exit Function
             End Try
 
+            nom_usu_term10 = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -738,6 +747,7 @@ Partial Public Class form1
                 Exit Function
             End Try
 
+            nom_usu_term13 = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -796,6 +806,7 @@ Partial Public Class form1
                 Exit Function
             End Try
 
+            nom_usu_term14 = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
