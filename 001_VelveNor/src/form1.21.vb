@@ -33,8 +33,7 @@ Partial Public Class form1
 
             Comm = New MySql.Data.MySqlClient.MySqlCommand
 
-            ' An earlier call can return while the connection is still open, after recording or
-            ' after a query error. Closing it here lets `Open` run again.
+            ' Closing it here lets `Open` run whatever state an earlier use left the connection in.
             If Not (dbCon4 Is Nothing) Then
                 dbCon4.Close()
             End If
@@ -51,6 +50,7 @@ Partial Public Class form1
             Catch ex As Exception
                 ' A failed query is only logged, and the function returns False.
                 insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon4.Close()
                 Exit Function
             End Try
 
@@ -370,6 +370,8 @@ Partial Public Class form1
                                     acc_1_ok = True
                                     insertar_notificacion("Anotar fichaje: " & xSearch, "0")
                                     anotar_fichaje(xSearch)
+                                    DBR.Close()
+                                    dbCon4.Close()
                                     Exit Function
 
                             End Select
@@ -401,6 +403,8 @@ Partial Public Class form1
                                 acc_1_ok = True
                                 insertar_notificacion("Anotar fichaje: " & xSearch, "0")
                                 anotar_fichaje(xSearch)
+                                DBR.Close()
+                                dbCon4.Close()
                                 Exit Function
 
                         End Select
@@ -458,6 +462,8 @@ Partial Public Class form1
                             insertar_notificacion("Anotar fichaje: " & xSearch, "0")
                             acc_1_ok = True
                             anotar_fichaje(xSearch)
+                            DBR.Close()
+                            dbCon4.Close()
                             Exit Function
                     End Select
 
