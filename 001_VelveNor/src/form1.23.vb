@@ -46,6 +46,7 @@ Partial Public Class form1
                 ' On a query failure the error is stored as a notification and the function
                 ' returns False.
                 Call insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon.Close()
                 Exit Function
             End Try
 
@@ -278,6 +279,8 @@ Partial Public Class form1
                                 Case Else
                                     acc_6_ok = True
                                     anotar_fichaje6(xSearch)
+                                    rd.Close()
+                                    dbCon.Close()
                                     Exit Function
 
                             End Select
@@ -291,6 +294,8 @@ Partial Public Class form1
                             Case Else
                                 acc_6_ok = True
                                 anotar_fichaje6(xSearch)
+                                rd.Close()
+                                dbCon.Close()
                                 Exit Function
 
                         End Select
