@@ -59,6 +59,7 @@ Partial Public Class form1
             Catch ex As Exception
                 ' A failed query is logged as a notification, and the function returns False.
                 Call insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon.Close()
                 Exit Function
             End Try
             ' mientras haga falta leer 
@@ -251,6 +252,8 @@ Partial Public Class form1
                                 Case Else
                                     acc_7_ok = True
                                     Call anotar_fichaje7(xSearch)
+                                    reader.Close()
+                                    dbCon.Close()
                                     Exit Function
                             End Select
                         End If
@@ -262,6 +265,8 @@ Partial Public Class form1
                             Case Else
                                 acc_7_ok = True
                                 Call anotar_fichaje7(xSearch)
+                                reader.Close()
+                                dbCon.Close()
                                 Exit Function
                         End Select
                     End If
