@@ -63,6 +63,7 @@ Partial Public Class form1
                 ' A failed query is logged as a notification and the function returns False
                 ' without reading.
                 insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon.Close()
 
                 GoTo saltalo
             End Try
@@ -384,6 +385,8 @@ Partial Public Class form1
                                         Case Else
                                             acc_8_ok = True
                                             anotar_fichaje8(xSearch)
+                                            reader.Close()
+                                            dbCon.Close()
                                             GoTo saltalo
 
                                     End Select
@@ -399,6 +402,8 @@ Partial Public Class form1
                                     Case Else
                                         acc_8_ok = True
                                         anotar_fichaje8(xSearch)
+                                        reader.Close()
+                                        dbCon.Close()
                                         GoTo saltalo
                                 End Select
                             End If
