@@ -54,6 +54,7 @@ Partial Public Class form1
                 ' A query failure is logged as a notification and the user is treated as not
                 ' found.
                 insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon.Close()
                 Return False
             End Try
 
@@ -272,6 +273,8 @@ Partial Public Class form1
                                         acc_11_ok = True              ' SUPONEMOS ESTA OK,
                                         ' xSearch = id usuario 
                                         anotar_fichaje11(xSearch)
+                                        ret.Close()
+                                        dbCon.Close()
                                         Return True
                                 End Select
                             End If
@@ -285,6 +288,8 @@ Partial Public Class form1
                                     acc_11_ok = True              ' SUPONEMOS ESTA OK,
                                     ' xSearch = id usuario 
                                     anotar_fichaje11(xSearch)
+                                    ret.Close()
+                                    dbCon.Close()
                                     Return True
                             End Select
 
@@ -292,8 +297,7 @@ Partial Public Class form1
 
                     Else
                         ' With anti-passback off, tipo11 is forced to "Fichaje", so even a
-                        ' check request records a passage here. This is also the only path
-                        ' that closes dbCon before returning.
+                        ' check request records a passage here.
                         tipo11 = "Fichaje"
 
                         acc_11_ok = True              ' SUPONEMOS ESTA OK,
