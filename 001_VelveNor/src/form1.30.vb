@@ -69,6 +69,7 @@ Partial Public Class form1
                 dataAdapter = dbCommand.ExecuteReader()
             Catch ex As Exception
                 insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon.Close()
                 Exit Function
             End Try
 
@@ -389,6 +390,10 @@ Partial Public Class form1
                         acc_15_ok = True
 
                         anotar_fichaje15(xSearch)
+
+                        dataAdapter.Close()
+
+                        dbCon.Close()
 
                         Exit Function
 
