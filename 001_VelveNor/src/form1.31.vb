@@ -56,6 +56,7 @@ Partial Public Class form1
             selectReader3 = command2.ExecuteReader()
         Catch ex1 As Exception
             Me.insertar_notificacion("Error " & ex1.ToString, "0")
+            Me.dbCon.Close()
             Exit Function
         End Try
         ' An id with no matching row skips every check and returns False.
@@ -328,14 +329,16 @@ Partial Public Class form1
                         Else
                             CodeSearch13 = True
                             ' "Comprobacion" only shows the confirmation panel and keeps reading
-                            ' rows. Any other type records the clock-in and exits at once,
-                            ' skipping the Close calls at the end.
+                            ' rows. Any other type records the clock-in, closes the reader and the
+                            ' connection, and exits at once.
                             Select Case Me.tipo13
                                 Case "Comprobacion"
                                     GroupBox1.Visible = True
                                 Case Else
                                     acc_13_ok = True
                                     Me.anotar_fichaje13(xSearch)
+                                    selectReader3.Close()
+                                    Me.dbCon.Close()
                                     Exit Function
                             End Select
                         End If
@@ -349,6 +352,8 @@ Partial Public Class form1
                         Case Else
                             acc_13_ok = True
                             Me.anotar_fichaje13(xSearch)
+                            selectReader3.Close()
+                            Me.dbCon.Close()
                             Exit Function
                     End Select
                 End If
