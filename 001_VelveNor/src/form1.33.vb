@@ -41,6 +41,7 @@ Partial Public Class form1
                 oDtr = oCmd.ExecuteReader()
             Catch Exce As Exception
                 insertar_notificacion("Error " & Exce.ToString, "0")
+                dbCon.Close()
                 Exit Function
             End Try
 
@@ -218,6 +219,8 @@ Partial Public Class form1
                                     Case Else
                                         acc_3_ok = True
                                         anotar_fichaje3(xSearch)
+                                        oDtr.Close()
+                                        dbCon.Close()
                                         Exit Function
                                 End Select
                             End If
@@ -229,6 +232,8 @@ Partial Public Class form1
                                 Case Else
                                     acc_3_ok = True
                                     anotar_fichaje3(xSearch)
+                                    oDtr.Close()
+                                    dbCon.Close()
                                     Exit Function
                             End Select
                         End If
