@@ -53,6 +53,7 @@ Partial Public Class form1
                 datas4 = opper.ExecuteReader()
             Catch ex As Exception
                 insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon.Close()
                 Exit Function
             End Try
 
@@ -257,7 +258,8 @@ Partial Public Class form1
                             Select Case tipo5
                                 ' In check-only mode nothing is recorded and the loop carries on.
                                 ' The method then returns True after the reader is closed, whereas
-                                ' the recording branches return straight after anote_fichaje5.
+                                ' the recording branches close it and return straight after
+                                ' anote_fichaje5.
                                 Case "Comprobacion"
 
                                     GroupBox1.Visible = True
@@ -267,6 +269,8 @@ Partial Public Class form1
                                     acc_5_ok = True
 
                                     anotar_fichaje5(xSearch)
+                                    datas4.Close()
+                                    dbCon.Close()
                                     Return TarjetaOK
 
 
@@ -286,6 +290,8 @@ Partial Public Class form1
                                 acc_5_ok = True
 
                                 anotar_fichaje5(xSearch)
+                                datas4.Close()
+                                dbCon.Close()
                                 Return TarjetaOK
 
                         End Select
