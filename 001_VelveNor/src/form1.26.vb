@@ -48,6 +48,7 @@ Partial Public Class form1
                 reader = cmd.ExecuteReader()
             Catch ex As Exception
                 insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon.Close()
                 Exit Function
             End Try
 
@@ -98,8 +99,8 @@ Partial Public Class form1
                 Try
                     ' A failed name read sets the result to False, but a later branch can still
                     ' set it to True. In that case id_usu_term9 keeps its previous value.
-                    textcompro2.Text = CStr(reader("nombre")) & " " & CStr(reader("apellidos"))
-                    nom_usu_term9 = CStr(reader("nombre")) & " " & CStr(reader("apellidos"))
+                    textcompro2.Text = Convert.ToString(reader("nombre")) & " " & Convert.ToString(reader("apellidos"))
+                    nom_usu_term9 = Convert.ToString(reader("nombre")) & " " & Convert.ToString(reader("apellidos"))
                     id_usu_term9 = xSearch
 
                 Catch ex As Exception
@@ -287,6 +288,8 @@ Partial Public Class form1
                                     Case Else
                                         acc_9_ok = True
                                         anotar_fichaje9(xSearch)
+                                        reader.Close()
+                                        dbCon.Close()
                                         Exit Function
                                 End Select
 
@@ -302,6 +305,8 @@ Partial Public Class form1
                                 Case Else
                                     acc_9_ok = True
                                     anotar_fichaje9(xSearch)
+                                    reader.Close()
+                                    dbCon.Close()
                                     Exit Function
                             End Select
                         End If
