@@ -49,6 +49,7 @@ Partial Public Class form1
                 lector = comando.ExecuteReader()
             Catch ex As Exception
                 insertar_notificacion("Error " & ex.ToString(), "0")
+                dbCon.Close()
                 Return resultado
             End Try
             ' With no row for this id the loop body never runs, so nothing is shown and False is
@@ -87,8 +88,8 @@ Partial Public Class form1
                 End Try
                 pass_usu_term12 = CStr(lector("password"))
                 Try
-                    textcompro2.Text = CStr(lector("nombre")) & " " & CStr(lector("apellidos"))
-                    nom_usu_term12 = CStr(lector("nombre")) & " " & CStr(lector("apellidos"))
+                    textcompro2.Text = Convert.ToString(lector("nombre")) & " " & Convert.ToString(lector("apellidos"))
+                    nom_usu_term12 = Convert.ToString(lector("nombre")) & " " & Convert.ToString(lector("apellidos"))
                     id_usu_term12 = xSearch
                 Catch ex As Exception
                     ' A failed name read sets False, but a later branch can still overwrite the
@@ -232,6 +233,8 @@ Partial Public Class form1
                                 Case Else
                                     acc_12_ok = True
                                     anotar_fichaje12(CInt(xSearch))
+                                    lector.Close()
+                                    dbCon.Close()
                                     Return resultado
                             End Select
                         End If
@@ -243,6 +246,8 @@ Partial Public Class form1
                             Case Else
                                 acc_12_ok = True
                                 anotar_fichaje12(CInt(xSearch))
+                                lector.Close()
+                                dbCon.Close()
                                 Return resultado
                         End Select
                     End If
