@@ -1882,26 +1882,30 @@ Partial Public Class form1
             ' earlier use left it in. Close on an already closed connection does nothing. The
             ' connection is held open only around this single insert.
             If Not (dbCon Is Nothing) Then dbCon.Close()
-            dbCon.Open()
-            Dim command14 As New MySqlCommand
-            With command14
-                ' The values are bound as parameters, so names containing quotes are stored as
-                ' typed and cannot change the statement.
-                .CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                ' Concatenating "" turns a Nothing value into an empty string, so the row gets
-                ' empty text rather than NULL.
-                .Parameters.AddWithValue("@codusuario", id_usu_term14 & "")
-                .Parameters.AddWithValue("@usuario", nom_usu_term14 & "")
-                .Parameters.AddWithValue("@fecha", fecha14)
-                ' TimeSpan.ToString gives hours, minutes, seconds and a seven-digit fraction, for
-                ' example "14:05:09.1234567". Date and time each read the clock separately.
-                .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-                .Parameters.AddWithValue("@puerta", puerta14 & "")
-                .Parameters.AddWithValue("@resultado", mensajebd & "")
-                .CommandType = CommandType.Text
-                .Connection = dbCon
-                .ExecuteNonQuery()
-            End With
+            Try
+                dbCon.Open()
+                Dim command14 As New MySqlCommand
+                With command14
+                    ' The values are bound as parameters, so names containing quotes are stored as
+                    ' typed and cannot change the statement.
+                    .CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    ' Concatenating "" turns a Nothing value into an empty string, so the row gets
+                    ' empty text rather than NULL.
+                    .Parameters.AddWithValue("@codusuario", id_usu_term14 & "")
+                    .Parameters.AddWithValue("@usuario", nom_usu_term14 & "")
+                    .Parameters.AddWithValue("@fecha", fecha14)
+                    ' TimeSpan.ToString gives hours, minutes, seconds and a seven-digit fraction, for
+                    ' example "14:05:09.1234567". Date and time each read the clock separately.
+                    .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    .Parameters.AddWithValue("@puerta", puerta14 & "")
+                    .Parameters.AddWithValue("@resultado", mensajebd & "")
+                    .CommandType = CommandType.Text
+                    .Connection = dbCon
+                    .ExecuteNonQuery()
+                End With
+            Catch ex As Exception
+                insertar_notificacion("Error " & ex.ToString, "0")
+            End Try
             dbCon.Close()
 
             ' The status bar and balloon carry the full message with the user name, unlike the
@@ -1926,20 +1930,24 @@ Partial Public Class form1
             Dim fecha14 As String = Format(hora.Date, "yyyy/MM/dd")
             Dim mensajebd As String = Mid(mensaje0, 1, 20)
             If Not (dbCon Is Nothing) Then dbCon.Close()
-            dbCon.Open()
-            Dim command14 As New MySqlCommand
-            With command14
-                .CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                .Parameters.AddWithValue("@codusuario", id_usu_term14 & "")
-                .Parameters.AddWithValue("@usuario", nom_usu_term14 & "")
-                .Parameters.AddWithValue("@fecha", fecha14)
-                .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-                .Parameters.AddWithValue("@puerta", puerta14 & "")
-                .Parameters.AddWithValue("@resultado", mensajebd & "")
-                .CommandType = CommandType.Text
-                .Connection = dbCon
-                .ExecuteNonQuery()
-            End With
+            Try
+                dbCon.Open()
+                Dim command14 As New MySqlCommand
+                With command14
+                    .CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    .Parameters.AddWithValue("@codusuario", id_usu_term14 & "")
+                    .Parameters.AddWithValue("@usuario", nom_usu_term14 & "")
+                    .Parameters.AddWithValue("@fecha", fecha14)
+                    .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    .Parameters.AddWithValue("@puerta", puerta14 & "")
+                    .Parameters.AddWithValue("@resultado", mensajebd & "")
+                    .CommandType = CommandType.Text
+                    .Connection = dbCon
+                    .ExecuteNonQuery()
+                End With
+            Catch ex As Exception
+                insertar_notificacion("Error " & ex.ToString, "0")
+            End Try
             dbCon.Close()
             ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta14 & " por " & nom_usu_term14 & " a las " & Now & ", resultado: " & mensaje0
             NotifyIcon1.BalloonTipTitle = "GarriNo - Acceso"
@@ -1968,6 +1976,7 @@ Partial Public Class form1
                     Bytes_imagen(imagen_u_t_14, "imagen", ult_Acceso.foto_e)
                 End If
             Catch ex As Exception
+                ult_Acceso.foto_e.Image = Nothing
             End Try
         Else
             ' Only the user field is replaced with the code. The rest of ult_Acceso is left as it
