@@ -2155,26 +2155,27 @@ Partial Public Class form1
                 dbCon.Close()
             End If
 
-            ' Nothing here catches a failure to open the connection or to insert. Such an
-            ' exception leaves the sub before the status bar, balloon, last-access window,
-            ' terminal display and the state reset at the end.
-            dbCon.Open()
-            cmd = New MySqlCommand()
+            Try
+                dbCon.Open()
+                cmd = New MySqlCommand()
 
-            cmd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-            ' If(x, "") replaces Nothing with an empty string, so no parameter is sent as null.
-            ' The values travel as parameters, so quotes in a user name need no escaping.
-            cmd.Parameters.AddWithValue("@codusuario", If(id_usu_term15, ""))
-            cmd.Parameters.AddWithValue("@usuario", If(nom_usu_term15, ""))
-            cmd.Parameters.AddWithValue("@fecha", fecha)
-            ' The time is read again from Now rather than from hora, as TimeSpan text with
-            ' fractional seconds, such as "14:05:09.1234567".
-            cmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-            cmd.Parameters.AddWithValue("@puerta", If(puerta15, ""))
-            cmd.Parameters.AddWithValue("@resultado", If(ultimo_Resultado15, ""))
-            cmd.CommandType = CommandType.Text
-            cmd.Connection = dbCon
-            cmd.ExecuteNonQuery()
+                cmd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                ' If(x, "") replaces Nothing with an empty string, so no parameter is sent as null.
+                ' The values travel as parameters, so quotes in a user name need no escaping.
+                cmd.Parameters.AddWithValue("@codusuario", If(id_usu_term15, ""))
+                cmd.Parameters.AddWithValue("@usuario", If(nom_usu_term15, ""))
+                cmd.Parameters.AddWithValue("@fecha", fecha)
+                ' The time is read again from Now rather than from hora, as TimeSpan text with
+                ' fractional seconds, such as "14:05:09.1234567".
+                cmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                cmd.Parameters.AddWithValue("@puerta", If(puerta15, ""))
+                cmd.Parameters.AddWithValue("@resultado", If(ultimo_Resultado15, ""))
+                cmd.CommandType = CommandType.Text
+                cmd.Connection = dbCon
+                cmd.ExecuteNonQuery()
+            Catch ex As Exception
+                insertar_notificacion("Error " & ex.ToString, "0")
+            End Try
             dbCon.Close()
             ' The status bar and balloon carry the full message with the name, unlike the
             ' 20-character Resultado column.
@@ -2210,19 +2211,23 @@ Partial Public Class form1
                 dbCon.Close()
             End If
 
-            dbCon.Open()
-            cmd = New MySqlCommand()
-            cmd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-            cmd.Parameters.AddWithValue("@codusuario", If(id_usu_term15, ""))
-            cmd.Parameters.AddWithValue("@usuario", If(nom_usu_term15, ""))
-            cmd.Parameters.AddWithValue("@fecha", fecha)
-            cmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-            cmd.Parameters.AddWithValue("@puerta", If(puerta15, ""))
-            cmd.Parameters.AddWithValue("@resultado", If(ultimo_Resultado, ""))
+            Try
+                dbCon.Open()
+                cmd = New MySqlCommand()
+                cmd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                cmd.Parameters.AddWithValue("@codusuario", If(id_usu_term15, ""))
+                cmd.Parameters.AddWithValue("@usuario", If(nom_usu_term15, ""))
+                cmd.Parameters.AddWithValue("@fecha", fecha)
+                cmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                cmd.Parameters.AddWithValue("@puerta", If(puerta15, ""))
+                cmd.Parameters.AddWithValue("@resultado", If(ultimo_Resultado, ""))
 
-            cmd.CommandType = CommandType.Text
-            cmd.Connection = dbCon
-            cmd.ExecuteNonQuery()
+                cmd.CommandType = CommandType.Text
+                cmd.Connection = dbCon
+                cmd.ExecuteNonQuery()
+            Catch ex As Exception
+                insertar_notificacion("Error " & ex.ToString, "0")
+            End Try
             dbCon.Close()
 
             ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta15 & " por " & nom_usu_term15 & " a las " & Now & ", resultado: " & mensaje
@@ -2250,14 +2255,14 @@ Partial Public Class form1
 
             ult_Acceso.t_e.Text = desc15.Text
             ult_Acceso.tipo_e.Text = tipo15
-            ' Photo errors here are swallowed, so foto_e keeps its earlier image when loading
-            ' fails.
+            ' A photo error here only blanks foto_e, so the earlier image is not kept.
             Try
                 If My.Settings.no_Foto <> "1" Then
 
                     Bytes_imagen(imagen_u_t_15, "imagen", ult_Acceso.foto_e)
                 End If
             Catch ex As Exception
+                ult_Acceso.foto_e.Image = Nothing
             End Try
         Else
             ult_Acceso.usu_e.Text = cod_acc_term_15
