@@ -2093,28 +2093,30 @@ Partial Public Class form1
                 dbCon.Close()
             End If
 
-            dbCon.Open() 'abre la comunicacion con la base de datos
-            Dim comando As New MySqlCommand
-            'Inserta ACCESOS
-            comando.CommandText _
-                 = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado)" _
-                 & " values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-            ' The binary If sends an empty string rather than a database null when the field is
-            ' Nothing. The same applies to the other fields below.
-            comando.Parameters.AddWithValue("@codusuario", If(id_usu_term12, ""))
-            comando.Parameters.AddWithValue("@usuario", If(nom_usu_term12, ""))
-            comando.Parameters.AddWithValue("@fecha", fecha)
-            ' The default text form of TimeSpan includes seven fractional digits, e.g.
-            ' 14:05:09.1234567. The hora column receives that string.
-            comando.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-            comando.Parameters.AddWithValue("@puerta", If(puerta12, ""))
-            comando.Parameters.AddWithValue("@resultado", If(texto, ""))
+            Try
+                dbCon.Open() 'abre la comunicacion con la base de datos
+                Dim comando As New MySqlCommand
+                'Inserta ACCESOS
+                comando.CommandText _
+                     = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado)" _
+                     & " values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                ' The binary If sends an empty string rather than a database null when the field is
+                ' Nothing. The same applies to the other fields below.
+                comando.Parameters.AddWithValue("@codusuario", If(id_usu_term12, ""))
+                comando.Parameters.AddWithValue("@usuario", If(nom_usu_term12, ""))
+                comando.Parameters.AddWithValue("@fecha", fecha)
+                ' The default text form of TimeSpan includes seven fractional digits, e.g.
+                ' 14:05:09.1234567. The hora column receives that string.
+                comando.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                comando.Parameters.AddWithValue("@puerta", If(puerta12, ""))
+                comando.Parameters.AddWithValue("@resultado", If(texto, ""))
 
-            comando.CommandType = CommandType.Text
-            comando.Connection = dbCon
-            ' An exception here leaves the method at once. The connection stays open until the
-            ' next call closes it, and the status bar, balloon and tail are not updated.
-            comando.ExecuteNonQuery()
+                comando.CommandType = CommandType.Text
+                comando.Connection = dbCon
+                comando.ExecuteNonQuery()
+            Catch ex As Exception
+                insertar_notificacion("Error " & ex.ToString, "0")
+            End Try
 
             ' The connection is closed after each insert, and the next call reopens it.
             dbCon.Close()
@@ -2155,22 +2157,26 @@ Partial Public Class form1
 
             ' Same close-then-open sequence as the granted branch, with the same requirement that
             ' dbCon already exists.
-            dbCon.Open() 'abre la comunicacion con la base de datos
-            Dim comando As New MySqlCommand
-            'Inserta ACCESOS
-            comando.CommandText _
-                 = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado)" _
-                 & " values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-            comando.Parameters.AddWithValue("@codusuario", If(id_usu_term12, ""))
-            comando.Parameters.AddWithValue("@usuario", If(nom_usu_term12, ""))
-            comando.Parameters.AddWithValue("@fecha", fecha)
-            comando.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-            comando.Parameters.AddWithValue("@puerta", If(puerta12, ""))
-            comando.Parameters.AddWithValue("@resultado", If(texto, ""))
+            Try
+                dbCon.Open() 'abre la comunicacion con la base de datos
+                Dim comando As New MySqlCommand
+                'Inserta ACCESOS
+                comando.CommandText _
+                     = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado)" _
+                     & " values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                comando.Parameters.AddWithValue("@codusuario", If(id_usu_term12, ""))
+                comando.Parameters.AddWithValue("@usuario", If(nom_usu_term12, ""))
+                comando.Parameters.AddWithValue("@fecha", fecha)
+                comando.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                comando.Parameters.AddWithValue("@puerta", If(puerta12, ""))
+                comando.Parameters.AddWithValue("@resultado", If(texto, ""))
 
-            comando.CommandType = CommandType.Text
-            comando.Connection = dbCon
-            comando.ExecuteNonQuery()
+                comando.CommandType = CommandType.Text
+                comando.Connection = dbCon
+                comando.ExecuteNonQuery()
+            Catch ex As Exception
+                insertar_notificacion("Error " & ex.ToString, "0")
+            End Try
 
             dbCon.Close()
             'FIN INSERTAR ACCESOS
@@ -2200,13 +2206,13 @@ Partial Public Class form1
             ' shows the value left from before this call, while tipo_mostrar gets "Acceso". A
             ' completed earlier call leaves "Fichaje".
             ult_Acceso.tipo_e.Text = tipo12
-            ' Photo errors are ignored here, so foto_e keeps whatever image it already had.
+            ' A photo error here only blanks foto_e, so the previous image is not kept.
             Try
                 If My.Settings.no_Foto <> "1" Then
                     Bytes_imagen(imagen_u_t_12, "imagen", ult_Acceso.foto_e)
                 End If
             Catch ex As Exception
-
+                ult_Acceso.foto_e.Image = Nothing
             End Try
         Else
 
