@@ -1251,22 +1251,26 @@ Partial Public Class form1
                 If Not dbCon Is Nothing Then
                     dbCon.Close()
                 End If
-                dbCon.Open()
-                Dim command As MySqlCommand = New MySqlCommand
-                command.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                ' If() maps Nothing to "", so no parameter is sent as null.
-                command.Parameters.AddWithValue("@codusuario", If(id_usu_term11, ""))
-                command.Parameters.AddWithValue("@usuario", If(nom_usu_term11, ""))
-                command.Parameters.AddWithValue("@fecha", Fecha_Log)
-                ' TimeSpan text such as "14:05:09.1234567". The fraction appears only when it is
-                ' nonzero.
-                command.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-                ' puerta11 here is the door after the "0" to "11" rewrite above.
-                command.Parameters.AddWithValue("@puerta", If(puerta11, ""))
-                command.Parameters.AddWithValue("@resultado", term_Log)
-                command.CommandType = CommandType.Text
-                command.Connection = dbCon
-                command.ExecuteNonQuery()
+                Try
+                    dbCon.Open()
+                    Dim command As MySqlCommand = New MySqlCommand
+                    command.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    ' If() maps Nothing to "", so no parameter is sent as null.
+                    command.Parameters.AddWithValue("@codusuario", If(id_usu_term11, ""))
+                    command.Parameters.AddWithValue("@usuario", If(nom_usu_term11, ""))
+                    command.Parameters.AddWithValue("@fecha", Fecha_Log)
+                    ' TimeSpan text such as "14:05:09.1234567". The fraction appears only when it is
+                    ' nonzero.
+                    command.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    ' puerta11 here is the door after the "0" to "11" rewrite above.
+                    command.Parameters.AddWithValue("@puerta", If(puerta11, ""))
+                    command.Parameters.AddWithValue("@resultado", term_Log)
+                    command.CommandType = CommandType.Text
+                    command.Connection = dbCon
+                    command.ExecuteNonQuery()
+                Catch ex As Exception
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                End Try
                 ' The connection is closed straight after the insert, so it is not left open
                 ' between accesses.
                 dbCon.Close()
@@ -1294,18 +1298,22 @@ Partial Public Class form1
                 If Not dbCon Is Nothing Then
                     dbCon.Close()
                 End If
-                dbCon.Open()
-                Dim command As MySqlCommand = New MySqlCommand
-                command.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                command.Parameters.AddWithValue("@codusuario", If(id_usu_term11, ""))
-                command.Parameters.AddWithValue("@usuario", If(nom_usu_term11, ""))
-                command.Parameters.AddWithValue("@fecha", Fecha_Log)
-                command.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-                command.Parameters.AddWithValue("@puerta", If(puerta11, ""))
-                command.Parameters.AddWithValue("@resultado", term_Log)
-                command.CommandType = CommandType.Text
-                command.Connection = dbCon
-                command.ExecuteNonQuery()
+                Try
+                    dbCon.Open()
+                    Dim command As MySqlCommand = New MySqlCommand
+                    command.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    command.Parameters.AddWithValue("@codusuario", If(id_usu_term11, ""))
+                    command.Parameters.AddWithValue("@usuario", If(nom_usu_term11, ""))
+                    command.Parameters.AddWithValue("@fecha", Fecha_Log)
+                    command.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    command.Parameters.AddWithValue("@puerta", If(puerta11, ""))
+                    command.Parameters.AddWithValue("@resultado", term_Log)
+                    command.CommandType = CommandType.Text
+                    command.Connection = dbCon
+                    command.ExecuteNonQuery()
+                Catch ex As Exception
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                End Try
                 dbCon.Close()
                 ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta11 & " por " & nom_usu_term11 & " a las " & Now & ", resultado: " & mensaje_term11
                 NotifyIcon1.BalloonTipTitle = "GarriNo - Acceso"
@@ -1332,10 +1340,10 @@ Partial Public Class form1
                 ult_Acceso.t_e.Text = desc11.Text
                 ult_Acceso.tipo_e.Text = tipo11
                 Try
-                    ' A failed photo load is ignored here, so the panel keeps the previous photo.
+                    ' A failed photo load only blanks the panel's photo.
                     If My.Settings.no_Foto <> "1" Then Bytes_imagen(imagen_u_t_11, "imagen", ult_Acceso.foto_e)
                 Catch ex As Exception
-
+                    ult_Acceso.foto_e.Image = Nothing
                 End Try
 
             Else
