@@ -1747,25 +1747,29 @@ Partial Public Class form1
 
                 ' Open on a connection that is already open throws, so the connection is closed
                 ' first. The access row is written synchronously on the UI thread before any
-                ' status text changes. A database failure here propagates out of this method, and
-                ' none of the display updates below it run.
+                ' status text changes. A database failure here only
+                ' becomes a notification.
                 If dbCon Is Nothing = False Then dbCon.Close()
-                dbCon.Open()
-                Dim comd As New MySqlCommand
-                comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                ' If(x, "") substitutes an empty string when the variable is Nothing, so each
-                ' parameter always carries a string value.
-                comd.Parameters.AddWithValue("@codusuario", If(id_usu_term3, ""))
-                comd.Parameters.AddWithValue("@usuario", If(nom_usu_term3, ""))
-                comd.Parameters.AddWithValue("@fecha", fecha)
-                ' TimeSpan.ToString gives hh:mm:ss followed by seven fractional-second digits, for
-                ' example "14:03:07.1234567". The hora column receives that full text.
-                comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-                comd.Parameters.AddWithValue("@puerta", If(puerta3, ""))
-                comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
-                comd.CommandType = CommandType.Text
-                comd.Connection = dbCon
-                comd.ExecuteNonQuery()
+                Try
+                    dbCon.Open()
+                    Dim comd As New MySqlCommand
+                    comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    ' If(x, "") substitutes an empty string when the variable is Nothing, so each
+                    ' parameter always carries a string value.
+                    comd.Parameters.AddWithValue("@codusuario", If(id_usu_term3, ""))
+                    comd.Parameters.AddWithValue("@usuario", If(nom_usu_term3, ""))
+                    comd.Parameters.AddWithValue("@fecha", fecha)
+                    ' TimeSpan.ToString gives hh:mm:ss followed by seven fractional-second digits, for
+                    ' example "14:03:07.1234567". The hora column receives that full text.
+                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@puerta", If(puerta3, ""))
+                    comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
+                    comd.CommandType = CommandType.Text
+                    comd.Connection = dbCon
+                    comd.ExecuteNonQuery()
+                Catch ex As Exception
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                End Try
                 dbCon.Close()
 
                 ' Now is concatenated in the current culture's general date and time format.
@@ -1786,18 +1790,22 @@ Partial Public Class form1
                 Dim montexto As String = Mid(TextCaption3, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
-                dbCon.Open()
-                Dim comd As New MySqlCommand
-                comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                comd.Parameters.AddWithValue("@codusuario", If(id_usu_term3, ""))
-                comd.Parameters.AddWithValue("@usuario", If(nom_usu_term3, ""))
-                comd.Parameters.AddWithValue("@fecha", fecha)
-                comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-                comd.Parameters.AddWithValue("@puerta", If(puerta3, ""))
-                comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
-                comd.CommandType = CommandType.Text
-                comd.Connection = dbCon
-                comd.ExecuteNonQuery()
+                Try
+                    dbCon.Open()
+                    Dim comd As New MySqlCommand
+                    comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    comd.Parameters.AddWithValue("@codusuario", If(id_usu_term3, ""))
+                    comd.Parameters.AddWithValue("@usuario", If(nom_usu_term3, ""))
+                    comd.Parameters.AddWithValue("@fecha", fecha)
+                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@puerta", If(puerta3, ""))
+                    comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
+                    comd.CommandType = CommandType.Text
+                    comd.Connection = dbCon
+                    comd.ExecuteNonQuery()
+                Catch ex As Exception
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                End Try
                 dbCon.Close()
 
                 ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta3 & " por " & nom_usu_term3 & " a las " & Now & ", resultado: " & TextCaption3
@@ -1827,6 +1835,7 @@ Partial Public Class form1
                     Bytes_imagen(imagen_u_t_3, "imagen", ult_Acceso.foto_e)
                 End If
             Catch
+                ult_Acceso.foto_e.Image = Nothing
             End Try
         Else
             ult_Acceso.usu_e.Text = cod_acc_term_3
