@@ -2321,29 +2321,32 @@ Partial Public Class form1
             ' Closing first means Open is always called on a closed connection.
             ' MySqlConnection.Open throws if the connection is already open.
             If Not dbCon Is Nothing Then dbCon.Close()
-            dbCon.Open()
-            Dim cmd_acceso As New MySqlCommand
-            With cmd_acceso
-                ' The values go in as parameters, so quotes in a user name cannot change the SQL
-                ' text.
-                .CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                .Parameters.AddWithValue("@codusuario", id_usu_term13)
-                .Parameters.AddWithValue("@usuario", nom_usu_term13)
-                ' In a .NET format string "/" is the current culture's date separator, not a fixed
-                ' slash. The stored date text therefore follows the Windows regional settings.
-                .Parameters.AddWithValue("@fecha", fecha_acceso)
-                ' TimeSpan text is hh:mm:ss, followed by seven fractional digits when they are not
-                ' zero, for example 14:05:09.1234567.
-                .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString())
-                .Parameters.AddWithValue("@puerta", puerta13)
-                .Parameters.AddWithValue("@resultado", resultado_acceso)
-            End With
-            cmd_acceso.CommandType = CommandType.Text
-            cmd_acceso.Connection = dbCon
-            ' The relay pulse has already been sent by this point. If the insert throws, the door
-            ' command stands, but the status bar, overlay, display write and per-event reset below
-            ' are all skipped.
-            cmd_acceso.ExecuteNonQuery()
+            Try
+                dbCon.Open()
+                Dim cmd_acceso As New MySqlCommand
+                With cmd_acceso
+                    ' The values go in as parameters, so quotes in a user name cannot change the SQL
+                    ' text.
+                    .CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    .Parameters.AddWithValue("@codusuario", id_usu_term13)
+                    .Parameters.AddWithValue("@usuario", nom_usu_term13)
+                    ' In a .NET format string "/" is the current culture's date separator, not a fixed
+                    ' slash. The stored date text therefore follows the Windows regional settings.
+                    .Parameters.AddWithValue("@fecha", fecha_acceso)
+                    ' TimeSpan text is hh:mm:ss, followed by seven fractional digits when they are not
+                    ' zero, for example 14:05:09.1234567.
+                    .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString())
+                    .Parameters.AddWithValue("@puerta", puerta13)
+                    .Parameters.AddWithValue("@resultado", resultado_acceso)
+                End With
+                cmd_acceso.CommandType = CommandType.Text
+                cmd_acceso.Connection = dbCon
+                ' The relay pulse has already been sent by this point. An insert failure only
+                ' becomes a notification.
+                cmd_acceso.ExecuteNonQuery()
+            Catch ex As Exception
+                insertar_notificacion("Error " & ex.ToString, "0")
+            End Try
             dbCon.Close()
             ' Each Now is read separately, so the time shown here can differ by a few milliseconds
             ' from the logged hora. Now is turned into text using the current culture's date and
@@ -2366,22 +2369,26 @@ Partial Public Class form1
             ' As above, closing first keeps Open from being called on a connection that is already
             ' open.
             If Not dbCon Is Nothing Then dbCon.Close()
-            dbCon.Open()
-            Dim cmd_denegado As New MySqlCommand
-            With cmd_denegado
-                .CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                .Parameters.AddWithValue("@codusuario", id_usu_term13)
-                .Parameters.AddWithValue("@usuario", nom_usu_term13)
-                ' The date text follows the culture's date separator here too, so rows from both
-                ' branches are written in the same format.
-                .Parameters.AddWithValue("@fecha", fecha_denegado)
-                .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString())
-                .Parameters.AddWithValue("@puerta", puerta13)
-                .Parameters.AddWithValue("@resultado", resultado_denegado)
-            End With
-            cmd_denegado.CommandType = CommandType.Text
-            cmd_denegado.Connection = dbCon
-            cmd_denegado.ExecuteNonQuery()
+            Try
+                dbCon.Open()
+                Dim cmd_denegado As New MySqlCommand
+                With cmd_denegado
+                    .CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    .Parameters.AddWithValue("@codusuario", id_usu_term13)
+                    .Parameters.AddWithValue("@usuario", nom_usu_term13)
+                    ' The date text follows the culture's date separator here too, so rows from both
+                    ' branches are written in the same format.
+                    .Parameters.AddWithValue("@fecha", fecha_denegado)
+                    .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString())
+                    .Parameters.AddWithValue("@puerta", puerta13)
+                    .Parameters.AddWithValue("@resultado", resultado_denegado)
+                End With
+                cmd_denegado.CommandType = CommandType.Text
+                cmd_denegado.Connection = dbCon
+                cmd_denegado.ExecuteNonQuery()
+            Catch ex As Exception
+                insertar_notificacion("Error " & ex.ToString, "0")
+            End Try
             dbCon.Close()
             ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta13 & " por " & nom_usu_term13 & " a las " & Now & ", resultado: " & mensaje_m
             NotifyIcon1.BalloonTipTitle = "GarriNo - Acceso"
@@ -2410,12 +2417,11 @@ Partial Public Class form1
             '------------------foto del empeado que ha hecho el ultimo evento
             Try
                 If My.Settings.no_Foto <> "1" Then
-                    ' A failure while loading the photo is ignored and leaves the previous picture
-                    ' in place.
+                    ' A failure while loading the photo only blanks the picture.
                     Bytes_imagen(imagen_u_t_13, "imagen", ult_Acceso.foto_e)
                 End If
             Catch ex As Exception
-
+                ult_Acceso.foto_e.Image = Nothing
             End Try
 
         Else
