@@ -1752,12 +1752,13 @@ Partial Public Class form1
                     ' One row is written for every door request, whether it was granted, locked or
                     ' sent to a wrong door.
                     oCmd.ExecuteNonQuery()
-                    dbCon.Close()
 
                 Catch ex As Exception
                     ' ex.ToString includes the exception type and stack trace. The flag here is
                     ' "0", while the terminal notification at the end uses "1".
                     insertar_notificacion("Error " & ex.ToString, "0")
+                Finally
+                    If Not dbCon Is Nothing Then dbCon.Close()
                 End Try
 
                 ' Now is joined as text, so the time shown uses the current culture's general date
@@ -1781,24 +1782,26 @@ Partial Public Class form1
                 Dim date2 As Date = Now
                 Dim fecha As String
                 fecha = Format(date2.Date, "yyyy/MM/dd")
-                ' Unlike the granted path, these steps are not inside a Try. A database failure
-                ' raises out of this method, so the status bar, panel, display and the resets at
-                ' the end do not run for that call.
+                ' As on the granted path, a database failure only becomes a notification.
                 If Not dbCon Is Nothing Then dbCon.Close()
-                dbCon.Open()
-                Dim estadoacc As String
-                estadoacc = Mid(valor, 1, 20)
-                Dim oCmd As MySqlCommand = New MySqlCommand()
-                oCmd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                oCmd.Parameters.AddWithValue("@codusuario", id_usu_term6 & "")
-                oCmd.Parameters.AddWithValue("@usuario", nom_usu_term6 & "")
-                oCmd.Parameters.AddWithValue("@fecha", fecha & "")
-                oCmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString())
-                oCmd.Parameters.AddWithValue("@puerta", puerta6 & "")
-                oCmd.Parameters.AddWithValue("@resultado", estadoacc & "")
-                oCmd.CommandType = CommandType.Text
-                oCmd.Connection = dbCon
-                oCmd.ExecuteNonQuery()
+                Try
+                    dbCon.Open()
+                    Dim estadoacc As String
+                    estadoacc = Mid(valor, 1, 20)
+                    Dim oCmd As MySqlCommand = New MySqlCommand()
+                    oCmd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    oCmd.Parameters.AddWithValue("@codusuario", id_usu_term6 & "")
+                    oCmd.Parameters.AddWithValue("@usuario", nom_usu_term6 & "")
+                    oCmd.Parameters.AddWithValue("@fecha", fecha & "")
+                    oCmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString())
+                    oCmd.Parameters.AddWithValue("@puerta", puerta6 & "")
+                    oCmd.Parameters.AddWithValue("@resultado", estadoacc & "")
+                    oCmd.CommandType = CommandType.Text
+                    oCmd.Connection = dbCon
+                    oCmd.ExecuteNonQuery()
+                Catch ex As Exception
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                End Try
                 dbCon.Close()
 
                 ' Same status bar and balloon format as a granted request, carrying the denial
@@ -1823,14 +1826,14 @@ Partial Public Class form1
             usu_e.Text = nom_usu_term6
             ult_Acceso.t_e.Text = desc6.Text
             ult_Acceso.tipo_e.Text = tipo6
-            ' Photo errors are ignored here. Unlike the ventcontrol panels, foto_e is not cleared
-            ' on failure.
+            ' As for the ventcontrol panels, a photo error only clears foto_e.
             Try
                 If My.Settings.no_Foto <> "1" Then
                     Bytes_imagen(imagen_u_t_6, "imagen", ult_Acceso.foto_e)
                 End If
 
             Catch ex As Exception
+                ult_Acceso.foto_e.Image = Nothing
             End Try
         Else
             ' Without a name, the access code is shown in its place on both the panel and the
