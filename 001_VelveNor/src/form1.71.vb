@@ -1732,7 +1732,7 @@ Partial Public Class form1
                 ' only the outcome, for example "Apertura Concedida, " with its trailing space.
                 Dim datos = Mid(StrResp, 1, 20)
 
-                ' Closing before opening lets Open succeed even if an earlier failed insert left
+                ' Closing before opening lets Open succeed even if an earlier use left
                 ' the connection open. Closing a connection that is already closed is harmless. If
                 ' dbCon3 is Nothing, the Open call throws and the Catch below turns that into a
                 ' notification.
@@ -1759,15 +1759,14 @@ Partial Public Class form1
                 dbCmd.CommandType = CommandType.Text
                 dbCmd.Connection = dbCon3
                 dbCmd.ExecuteNonQuery()
-                ' If the insert throws, this Close is skipped and the connection stays open until
-                ' the next call closes it before reopening.
-                dbCon3.Close()
             Catch ex As Exception
 
                 ' A database failure on this path becomes a notification with flag "0". The status
                 ' text, balloon, display write and reset below still run.
                 insertar_notificacion("Error " & ex.ToString, "0")
 
+            Finally
+                If Not dbCon3 Is Nothing Then dbCon3.Close()
             End Try
             ' The status label uses the full StrResp, including the user name, unlike the
             ' 20-character Resultado value.
@@ -1787,30 +1786,32 @@ Partial Public Class form1
             StrResp = "ACCESO DENEGADO,    " & nom_usu_term7
             fecha = Format(Now.Date, "yyyy/MM/dd")
 
-            ' This path has no Try, unlike the grant path. A Nothing dbCon3, a failed Open or a
-            ' failed insert propagates out of the method. None of the status, panel, display or
-            ' reset steps below then run for this event.
+            ' As on the grant path, a failed Open or insert only becomes a notification.
             If Not dbCon3 Is Nothing Then
                 dbCon3.Close()
 
             End If
-            dbCon3.Open()
-            ' "ACCESO DENEGADO," is padded with four spaces to 20 characters, so Resultado
-            ' receives only the outcome and never the name.
-            Dim datos = Mid(StrResp, 1, 20)
-            Dim dbCmd As New MySqlCommand
-            dbCmd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-            dbCmd.Parameters.AddWithValue("@codusuario", id_usu_term7)
-            dbCmd.Parameters.AddWithValue("@usuario", nom_usu_term7)
-            dbCmd.Parameters.AddWithValue("@fecha", fecha)
-            dbCmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-            ' No door fallback runs on this path, so puerta7 is logged as it arrived, "0"
-            ' included.
-            dbCmd.Parameters.AddWithValue("@puerta", puerta7)
-            dbCmd.Parameters.AddWithValue("@resultado", datos)
-            dbCmd.CommandType = CommandType.Text
-            dbCmd.Connection = dbCon3
-            dbCmd.ExecuteNonQuery()
+            Try
+                dbCon3.Open()
+                ' "ACCESO DENEGADO," is padded with four spaces to 20 characters, so Resultado
+                ' receives only the outcome and never the name.
+                Dim datos = Mid(StrResp, 1, 20)
+                Dim dbCmd As New MySqlCommand
+                dbCmd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                dbCmd.Parameters.AddWithValue("@codusuario", id_usu_term7)
+                dbCmd.Parameters.AddWithValue("@usuario", nom_usu_term7)
+                dbCmd.Parameters.AddWithValue("@fecha", fecha)
+                dbCmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                ' No door fallback runs on this path, so puerta7 is logged as it arrived, "0"
+                ' included.
+                dbCmd.Parameters.AddWithValue("@puerta", puerta7)
+                dbCmd.Parameters.AddWithValue("@resultado", datos)
+                dbCmd.CommandType = CommandType.Text
+                dbCmd.Connection = dbCon3
+                dbCmd.ExecuteNonQuery()
+            Catch ex As Exception
+                insertar_notificacion("Error " & ex.ToString, "0")
+            End Try
             dbCon3.Close()
             ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta7 & " por " & nom_usu_term7 & " a las " & Now & ", resultado: " & StrResp
             NotifyIcon1.BalloonTipTitle = "GarriNo - Acceso"
@@ -1838,10 +1839,11 @@ Partial Public Class form1
             ult_Acceso.tipo_e.Text = tipo7
             Try
                 If Not My.Settings.no_Foto = "1" Then
-                    ' Unlike the door images, foto_e is not cleared when loading fails.
+                    ' As for the door images, foto_e is cleared when loading fails.
                     Bytes_imagen(imagen_u_t_7, "imagen", ult_Acceso.foto_e)
                 End If
             Catch ex As Exception
+                ult_Acceso.foto_e.Image = Nothing
             End Try
         Else
 
