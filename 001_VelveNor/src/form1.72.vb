@@ -1680,8 +1680,8 @@ Partial Public Class form1
                     ' shorter text is kept whole.
                     ftp_hora = Mid(datos_a_term8, 1, 20)
 
-                    ' Closing first means Open below never runs on a connection left open by an
-                    ' earlier call whose insert threw before its Close.
+                    ' Closing first means Open below never runs on a connection that is already
+                    ' open.
                     If Not dbCon Is Nothing Then
                         dbCon.Close()
                     End If
@@ -1705,13 +1705,12 @@ Partial Public Class form1
                     sSQL.CommandType = CommandType.Text
                     sSQL.Connection = dbCon
                     sSQL.ExecuteNonQuery()
-                    ' When ExecuteNonQuery throws, this Close is skipped and the connection stays
-                    ' open until the next call closes it at the start of its own log step.
-                    dbCon.Close()
                 Catch ex As Exception
                     ' The "0" passed here contrasts with the "1" used for the routine notification
                     ' at the end of the method.
                     insertar_notificacion("Error " & ex.ToString, "0")
+                Finally
+                    If Not dbCon Is Nothing Then dbCon.Close()
                 End Try
                 ' Now() is concatenated using the current culture's general date and time format.
                 ' The text shows the full message, name included, unlike the 20-character value
@@ -1736,21 +1735,25 @@ Partial Public Class form1
                 If Not dbCon Is Nothing Then
                     dbCon.Close()
                 End If
-                dbCon.Open()
-                ' This is the same 20-character cut as on the granted path.
-                Dim ftp_hora As String = Mid(datos_a_term8, 1, 20)
-                Dim sSQL As MySqlCommand
-                sSQL = New MySqlCommand
-                sSQL.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                sSQL.Parameters.AddWithValue("@codusuario", If(id_usu_term8, ""))
-                sSQL.Parameters.AddWithValue("@usuario", If(nom_usu_term8, ""))
-                sSQL.Parameters.AddWithValue("@fecha", es)
-                sSQL.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-                sSQL.Parameters.AddWithValue("@puerta", If(puerta8, ""))
-                sSQL.Parameters.AddWithValue("@resultado", ftp_hora)
-                sSQL.CommandType = CommandType.Text
-                sSQL.Connection = dbCon
-                sSQL.ExecuteNonQuery()
+                Try
+                    dbCon.Open()
+                    ' This is the same 20-character cut as on the granted path.
+                    Dim ftp_hora As String = Mid(datos_a_term8, 1, 20)
+                    Dim sSQL As MySqlCommand
+                    sSQL = New MySqlCommand
+                    sSQL.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    sSQL.Parameters.AddWithValue("@codusuario", If(id_usu_term8, ""))
+                    sSQL.Parameters.AddWithValue("@usuario", If(nom_usu_term8, ""))
+                    sSQL.Parameters.AddWithValue("@fecha", es)
+                    sSQL.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    sSQL.Parameters.AddWithValue("@puerta", If(puerta8, ""))
+                    sSQL.Parameters.AddWithValue("@resultado", ftp_hora)
+                    sSQL.CommandType = CommandType.Text
+                    sSQL.Connection = dbCon
+                    sSQL.ExecuteNonQuery()
+                Catch ex As Exception
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                End Try
                 dbCon.Close()
                 ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta8 & " por " & nom_usu_term8 & " a las " & Now() & ", resultado: " + datos_a_term8
                 NotifyIcon1.BalloonTipTitle = "GarriNo - Acceso"
@@ -1775,11 +1778,11 @@ Partial Public Class form1
             ult_Acceso.tipo_e.Text = tipo8
             Try
                 If My.Settings.no_Foto <> "1" Then
-                    ' A failed photo load here is ignored, and foto_e keeps whatever it showed
-                    ' before.
+                    ' A failed photo load here only blanks foto_e.
                     Bytes_imagen(imagen_u_t_8, "imagen", ult_Acceso.foto_e)
                 End If
             Catch
+                ult_Acceso.foto_e.Image = Nothing
             End Try
         Else
             ' Without a name, only the access code is shown. fecha_E, t_e, tipo_e and foto_e keep
