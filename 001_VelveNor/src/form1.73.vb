@@ -1748,8 +1748,7 @@ Partial Public Class form1
                     ' Every result text here is padded to 20 characters, so this keeps the
                     ' outcome and drops the user name, which goes to the usuario column.
                     sNotificacion = Mid(datos_acceso, 1, 20)
-                    ' MySqlConnection.Open throws on a connection that is already open. An
-                    ' earlier call that failed between Open and Close can leave it open, so it
+                    ' MySqlConnection.Open throws on a connection that is already open, so it
                     ' is closed first; closing an already closed connection does nothing. If
                     ' dbCon is Nothing, Open throws and the Catch below logs it.
                     If Not dbCon Is Nothing Then
@@ -1775,16 +1774,14 @@ Partial Public Class form1
                         .CommandType = CommandType.Text
                         .Connection = dbCon
                     End With
-
-                    ' A failure here jumps to the Catch and skips the Close below, so dbCon
-                    ' stays open until the next call closes it first.
                     dbComm.ExecuteNonQuery()
 
-                    dbCon.Close() 'CERRAR CONEXION
                 Catch ex As Exception
                     ' A database error is logged and nothing is undone. The relay has already
                     ' fired, and the status bar and balloon below are still updated.
                     insertar_notificacion("Error " & ex.ToString, "0")
+                Finally
+                    If Not dbCon Is Nothing Then dbCon.Close()
                 End Try
                 ' Now is turned into text with the current culture's date and time format.
                 ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta10 & " por " & nom_usu_term10 & " a las " & Now & ", resultado: " & datos_acceso
@@ -1817,13 +1814,10 @@ Partial Public Class form1
 
 
                 sFecha = Format(Now.Date, "yyyy/MM/dd")
-                ' Here Open sits outside the Try. If it throws, the exception leaves
-                ' ShowWelcome10, and none of the window, display or reset code after the
-                ' Select runs.
+                ' Open sits inside the Try below, so a failure is only logged.
                 If Not dbCon Is Nothing Then
                     dbCon.Close()
                 End If
-                dbCon.Open()
                 Dim sNotificacion As String
 
                 sNotificacion = Mid(datos_acceso, 1, 20)
@@ -1832,6 +1826,7 @@ Partial Public Class form1
                 Dim dbComm As MySqlCommand = New MySqlCommand
 
                 Try
+                    dbCon.Open()
                     With dbComm
                         .CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
                         .Parameters.AddWithValue("@codusuario", If(id_usu_term10, ""))
@@ -1889,13 +1884,13 @@ Partial Public Class form1
             ult_Acceso.tipo_e.Text = tipo10
             Try
 
-                ' Any load failure is ignored and foto_e keeps its previous image. With
-                ' no_Foto set to "1" it is not touched either.
+                ' A load failure only blanks foto_e. With no_Foto set to "1" it is not
+                ' touched.
                 If My.Settings.no_Foto <> "1" Then
                     Bytes_imagen(imagen_u_t_10, "imagen", ult_Acceso.foto_e)
                 End If
             Catch
-
+                ult_Acceso.foto_e.Image = Nothing
             End Try
 
         Else
