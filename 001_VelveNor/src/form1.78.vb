@@ -1527,12 +1527,11 @@ Partial Public Class form1
             resultado15 = Mid(resultado5, 1, 20)
 
             ' The connection is shared with the rest of the form, so it is closed first to let
-            ' Open start from a closed state. Open sits outside the Try, so an exception there
-            ' leaves the sub before the status bar, terminal display and state reset are done.
+            ' Open start from a closed state.
             If Not dbCon Is Nothing Then dbCon.Close()
-            dbCon.Open()
             Dim command As MySqlCommand
             Try
+                dbCon.Open()
                 command = New MySqlCommand()
                 ' Values go in as parameters, so quotes or other symbols in a user name are stored
                 ' as text and not as SQL.
@@ -1575,14 +1574,13 @@ Partial Public Class form1
             ' the status is stored and the name goes to the usuario column.
             resultado15 = Mid(resultado5, 1, 20)
 
-            ' Same close-then-open order as the door branch. Open is not guarded here either, so
-            ' its exception leaves the sub before the tail runs.
+            ' Same close-then-open order as the door branch.
             If Not dbCon Is Nothing Then dbCon.Close()
-            dbCon.Open()
             Dim command As MySqlCommand
-            ' Created outside the Try; only the statement setup and the insert are guarded.
+            ' Created outside the Try; the open, the statement setup and the insert are guarded.
             command = New MySqlCommand()
             Try
+                dbCon.Open()
                 command.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
                 command.Parameters.AddWithValue("@codusuario", id_usu_term5)
                 command.Parameters.AddWithValue("@usuario", nom_usu_term5)
@@ -1619,11 +1617,12 @@ Partial Public Class form1
             ult_Acceso.tipo_e.Text = tipo5
             Try
                 If My.Settings.no_Foto <> "1" Then
-                    ' A photo that fails to load is ignored, and the fields already filled stay as
-                    ' set.
+                    ' A photo that fails to load only blanks foto_e; the fields already filled
+                    ' stay as set.
                     Bytes_imagen(imagen_u_t_5, "imagen", ult_Acceso.foto_e) 'imagen del usuario
                 End If
             Catch
+                ult_Acceso.foto_e.Image = Nothing
             End Try
         Else
             ' The access code stands in for the name when the terminal reports no user.
