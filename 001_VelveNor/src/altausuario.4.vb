@@ -590,7 +590,9 @@ Partial Public Class altausuario
         ' The filter allows only jpg, bmp and gif files, all with three-letter extensions, which
         ' the "mini" naming below relies on.
         OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+            Return
+        End If
 
         Try
             PictureBox2.Load(OpenFileDialog1.FileName)
