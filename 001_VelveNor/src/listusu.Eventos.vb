@@ -126,7 +126,9 @@ Partial Public Class listusu
     ' Seleccionar Fotografia / Webcam, como altausuario Button12 / Button11.
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+            Return
+        End If
         cargar_foto(OpenFileDialog1.FileName)
     End Sub
 
