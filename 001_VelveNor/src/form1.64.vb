@@ -47,7 +47,7 @@ Partial Public Class form1
         Dim sSQL As String
         ' Every data column added below is varchar(40), so dates, times and durations are stored
         ' as the text CStr produces in the current culture.
-        sSQL = "CREATE TABLE `" & tabla & "` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        sSQL = "CREATE TABLE `" & tabla & "` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         Dim myCommand As New MySqlCommand()
         myCommand.CommandText = sSQL
         myCommand.CommandType = CommandType.Text
