@@ -50,7 +50,7 @@ Partial Public Class form1
         dbCon.Open()
 
         'crear la tablaaccesos filtrada
-        sql = "CREATE TABLE `" & tablaaccesos & "` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        sql = "CREATE TABLE `" & tablaaccesos & "` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         ' The table is built fresh on each call, and the ALTER order below sets the column order.
         ' The grid reads it with SELECT *, so this order is the order of the grid columns: id,
         ' codusuario, usuario, Fecha, Hora, Puerta, Resultado.
@@ -470,7 +470,7 @@ Partial Public Class form1
         dbCon.Open()
 
         'crear la tablaaccesos filtrada
-        sql = "CREATE TABLE `" & tablaaccesos & "` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        sql = "CREATE TABLE `" & tablaaccesos & "` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         Dim comando444 As New MySqlCommand()
         comando444.CommandText = sql
         comando444.CommandType = CommandType.Text
