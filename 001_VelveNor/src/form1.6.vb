@@ -67,7 +67,7 @@ Partial Public Class form1
 
         ' The table starts with only id, and each column is then added in turn. The order of the
         ' ALTER statements sets the column order shown in the grid.
-        query = "CREATE TABLE `" & nombre_tabla & "` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        query = "CREATE TABLE `" & nombre_tabla & "` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         Dim commandDataBase As MySqlCommand
         commandDataBase = New MySqlCommand()
         commandDataBase.CommandText = query
