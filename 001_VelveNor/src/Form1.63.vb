@@ -402,7 +402,7 @@ Partial Public Class form1
         Dim stquery As String
         ' The auto-increment id keeps the rows in the order the incidents were read. Every other
         ' column is varchar(40), so dates, times and durations are stored as text.
-        stquery = "CREATE TABLE `" + tabla + "` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        stquery = "CREATE TABLE `" + tabla + "` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         cmd = New MySqlCommand
         cmd.CommandText = stquery
         cmd.CommandType = CommandType.Text
