@@ -81,7 +81,7 @@ Partial Public Class form1
         ' The table is created with only the key. Each column is then added by its own ALTER, and
         ' every one is varchar(40), so dates, times and durations are stored as text.
         sql = "CREATE TABLE `" + nomtemp + "` (" + _
- "  `ID` int(11) NULL AUTO_INCREMENT," + _
+ "  `ID` int(11) NOT NULL AUTO_INCREMENT," + _
  "  PRIMARY KEY (`id`)" + _
  ") ENGINE=InnoDB;"
         Dim comm As MySqlCommand = New MySqlCommand
