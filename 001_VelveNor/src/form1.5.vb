@@ -181,7 +181,7 @@ Partial Public Class form1
         ' The table starts with only the id key, and every data column below is added as varchar.
         ' Horas_Incidencia holds "HH:MM:SS" text whose hours can exceed 24.
         sentencia_sql_create = "CREATE TABLE `" & tablageneral & "` (" _
-            & "  `id` int(11) NULL AUTO_INCREMENT," _
+            & "  `id` int(11) NOT NULL AUTO_INCREMENT," _
             & "  PRIMARY KEY (`id`)" _
             & ") ENGINE=InnoDB;"
 
