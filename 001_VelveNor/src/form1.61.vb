@@ -96,7 +96,7 @@ Partial Public Class form1
         ' Every run drops and recreates the same table, so it only ever holds the last run's
         ' rows. ID follows insertion order, so each employee's pair rows come before that
         ' employee's totals row.
-        cadena = "CREATE TABLE `" & v_id & "` (  `ID` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        cadena = "CREATE TABLE `" & v_id & "` (  `ID` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         comd = New MySqlCommand
         comd.CommandText = cadena
         comd.CommandType = CommandType.Text
