@@ -132,7 +132,6 @@ Partial Public Class form1
         Dim comando As New MySqlCommand()
         comando.Connection = dbCon_EV
         Dim fecha_hoy As String = Format(Now.Date, "yyyy/MM/dd")
-        Dim fecha_hora As String = Now.ToString
 
         ' Only backslashes are replaced here, and apostrophes are stored as they are.
         evento = Replace(evento, "\", "*Barra*")
@@ -141,7 +140,7 @@ Partial Public Class form1
         comando.Parameters.AddWithValue("@id_usuario", If(id_usuario, ""))
         comando.Parameters.AddWithValue("@usuario", If(usuario, ""))
         comando.Parameters.AddWithValue("@evento", If(evento, ""))
-        comando.Parameters.AddWithValue("@fecha", fecha_hora)
+        comando.Parameters.AddWithValue("@fecha", fecha_hoy)
         comando.Parameters.AddWithValue("@lafecha", fecha_hoy)
         comando.CommandType = CommandType.Text
         Try
