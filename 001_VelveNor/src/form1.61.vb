@@ -292,13 +292,13 @@ Partial Public Class form1
                     Try
                         retraso = dar("retraso")
                     Catch ex As Exception
-
+                        retraso = Nothing
                     End Try
 
                     Try
                         anticipo = dar("anticipo")
                     Catch ex As Exception
-
+                        anticipo = Nothing
                     End Try
 
                     ' Rows are paired in the order the reader returns them. An "Entrada" row
@@ -365,13 +365,15 @@ Partial Public Class form1
                         dbCon3.Open()
 
                         'calcular horas calendario al dia en concreto
+                        Dim calenok As Boolean = True
                         Try
                             ' fichemp.horas_calen_usu is read right after this call. If the
-                            ' call throws, the error is dropped and the value left from the
-                            ' previous pair, or from an earlier run, is used instead.
+                            ' call throws, the scheduled and extra hours of this row are
+                            ' stored empty.
                             calcular_horas_dia_calendario_emparejado(CDate(fecha22), CDate(fechaa), dato1)
                         Catch ex As Exception
-
+                            calenok = False
+                            insertar_notificacion("Error " & ex.ToString, "0")
                         End Try
                         Dim horas_calen_usu1 As Date
                         ' This default means that when sTiempo or either CDate fails, the
@@ -438,8 +440,8 @@ Partial Public Class form1
                         com1.Parameters.AddWithValue("@fecha_salida", If(fechaa, ""))
                         com1.Parameters.AddWithValue("@hora_salida", CStr(control))
                         com1.Parameters.AddWithValue("@horas_trabajadas", If(horas_trabajadas, ""))
-                        com1.Parameters.AddWithValue("@horas_calendario", If(horas_calendario, ""))
-                        com1.Parameters.AddWithValue("@horas_extra", If(fecha_jk, ""))
+                        com1.Parameters.AddWithValue("@horas_calendario", If(calenok, horas_calendario, ""))
+                        com1.Parameters.AddWithValue("@horas_extra", If(calenok, fecha_jk, ""))
                         com1.Parameters.AddWithValue("@cargo", If(cargo, ""))
                         com1.Parameters.AddWithValue("@info_extra", If(infoextra, ""))
                         com1.CommandType = CommandType.Text
@@ -700,13 +702,13 @@ Partial Public Class form1
                             Try
                                 retraso = dar("retraso")
                             Catch ex As Exception
-
+                                retraso = Nothing
                             End Try
 
                             Try
                                 anticipo = dar("anticipo")
                             Catch ex As Exception
-
+                                anticipo = Nothing
                             End Try
 
                             If nombre = "Entrada" Then
@@ -739,12 +741,15 @@ Partial Public Class form1
                                     ggs = ggs.AddHours(-ffe.Hour)
                                     ggs = ggs.AddMinutes(-ffe.Minute)
                                     ggs = ggs.AddSeconds(-ffe.Second)
+                                    horas_trabajadas = ggs.ToString("H:mm:ss")
+                                    horas_tiempo = ggs.Hour
+                                    minutos_tiempo = ggs.Minute
+                                    segundos_tiempo = ggs.Second
                                     'calculamos el total de horas del dia
                                 End Try
 
-                                ' If sTiempo threw, the counters are still zero from just
-                                ' before the call, so this pair adds nothing to ahora but
-                                ' still gets a row.
+                                ' If sTiempo threw, the fallback above has set the counters
+                                ' to the pair's time across midnight.
                                 ahora = ahora.AddHours(horas_tiempo)
                                 ahora = ahora.AddMinutes(minutos_tiempo)
                                 ahora = ahora.AddSeconds(segundos_tiempo)
@@ -757,10 +762,12 @@ Partial Public Class form1
                                 entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
                                 entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
 
+                                Dim calenok As Boolean = True
                                 Try
                                     calcular_horas_dia_calendario_emparejado(CDate(fecha22), CDate(fechaa), dato1)
                                 Catch ex As Exception
-
+                                    calenok = False
+                                    insertar_notificacion("Error " & ex.ToString, "0")
                                 End Try
                                 Dim horas_calen_usu1 As Date
                                 horas_calen_usu1 = CDate("00:00:00")
@@ -823,8 +830,8 @@ Partial Public Class form1
                                 com1.Parameters.AddWithValue("@fecha_salida", If(fechaa, ""))
                                 com1.Parameters.AddWithValue("@hora_salida", CStr(control))
                                 com1.Parameters.AddWithValue("@horas_trabajadas", If(horas_trabajadas, ""))
-                                com1.Parameters.AddWithValue("@horas_calendario", If(horas_calendario, ""))
-                                com1.Parameters.AddWithValue("@horas_extra", If(fecha_jk, ""))
+                                com1.Parameters.AddWithValue("@horas_calendario", If(calenok, horas_calendario, ""))
+                                com1.Parameters.AddWithValue("@horas_extra", If(calenok, fecha_jk, ""))
                                 com1.Parameters.AddWithValue("@cargo", If(cargo, ""))
                                 com1.Parameters.AddWithValue("@info_extra", If(infoextra, ""))
                                 com1.CommandType = CommandType.Text
@@ -1067,13 +1074,13 @@ Partial Public Class form1
                             Try
                                 retraso = dar("retraso")
                             Catch ex As Exception
-
+                                retraso = Nothing
                             End Try
 
                             Try
                                 anticipo = dar("anticipo")
                             Catch ex As Exception
-
+                                anticipo = Nothing
                             End Try
 
                             If nombre = "Entrada" Then
@@ -1106,6 +1113,10 @@ Partial Public Class form1
                                     ggs = ggs.AddHours(-ffe.Hour)
                                     ggs = ggs.AddMinutes(-ffe.Minute)
                                     ggs = ggs.AddSeconds(-ffe.Second)
+                                    horas_trabajadas = ggs.ToString("H:mm:ss")
+                                    horas_tiempo = ggs.Hour
+                                    minutos_tiempo = ggs.Minute
+                                    segundos_tiempo = ggs.Second
                                     'calculamos el total de horas del dia
                                 End Try
 
@@ -1121,10 +1132,12 @@ Partial Public Class form1
                                 entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
                                 entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
 
+                                Dim calenok As Boolean = True
                                 Try
                                     calcular_horas_dia_calendario_emparejado(CDate(fecha22), CDate(fechaa), dato1)
                                 Catch ex As Exception
-
+                                    calenok = False
+                                    insertar_notificacion("Error " & ex.ToString, "0")
                                 End Try
                                 Dim horas_calen_usu1 As Date
                                 horas_calen_usu1 = CDate("00:00:00")
@@ -1184,8 +1197,8 @@ Partial Public Class form1
                                 com1.Parameters.AddWithValue("@fecha_salida", If(fechaa, ""))
                                 com1.Parameters.AddWithValue("@hora_salida", CStr(control))
                                 com1.Parameters.AddWithValue("@horas_trabajadas", If(horas_trabajadas, ""))
-                                com1.Parameters.AddWithValue("@horas_calendario", If(horas_calendario, ""))
-                                com1.Parameters.AddWithValue("@horas_extra", If(fecha_jk, ""))
+                                com1.Parameters.AddWithValue("@horas_calendario", If(calenok, horas_calendario, ""))
+                                com1.Parameters.AddWithValue("@horas_extra", If(calenok, fecha_jk, ""))
                                 com1.Parameters.AddWithValue("@cargo", If(cargo, ""))
                                 com1.Parameters.AddWithValue("@info_extra", If(infoextra, ""))
                                 com1.CommandType = CommandType.Text
@@ -1417,13 +1430,13 @@ Partial Public Class form1
                             Try
                                 retraso = dar("retraso")
                             Catch ex As Exception
-
+                                retraso = Nothing
                             End Try
 
                             Try
                                 anticipo = dar("anticipo")
                             Catch ex As Exception
-
+                                anticipo = Nothing
                             End Try
 
                             If nombre = "Entrada" Then
@@ -1461,6 +1474,10 @@ Partial Public Class form1
                                     ggs = ggs.AddHours(-ffe.Hour)
                                     ggs = ggs.AddMinutes(-ffe.Minute)
                                     ggs = ggs.AddSeconds(-ffe.Second)
+                                    horas_trabajadas = ggs.ToString("H:mm:ss")
+                                    horas_tiempo = ggs.Hour
+                                    minutos_tiempo = ggs.Minute
+                                    segundos_tiempo = ggs.Second
                                     'calculamos el total de horas del dia
                                 End Try
 
@@ -1476,10 +1493,12 @@ Partial Public Class form1
                                 entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
                                 entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
 
+                                Dim calenok As Boolean = True
                                 Try
                                     calcular_horas_dia_calendario_emparejado(CDate(fecha22), CDate(fechaa), dato1)
                                 Catch ex As Exception
-
+                                    calenok = False
+                                    insertar_notificacion("Error " & ex.ToString, "0")
                                 End Try
                                 Dim horas_calen_usu1 As Date
                                 horas_calen_usu1 = CDate("00:00:00")
@@ -1539,8 +1558,8 @@ Partial Public Class form1
                                 com1.Parameters.AddWithValue("@fecha_salida", If(fechaa, ""))
                                 com1.Parameters.AddWithValue("@hora_salida", CStr(control))
                                 com1.Parameters.AddWithValue("@horas_trabajadas", If(horas_trabajadas, ""))
-                                com1.Parameters.AddWithValue("@horas_calendario", If(horas_calendario, ""))
-                                com1.Parameters.AddWithValue("@horas_extra", If(fecha_jk, ""))
+                                com1.Parameters.AddWithValue("@horas_calendario", If(calenok, horas_calendario, ""))
+                                com1.Parameters.AddWithValue("@horas_extra", If(calenok, fecha_jk, ""))
                                 com1.Parameters.AddWithValue("@cargo", If(cargo, ""))
                                 com1.Parameters.AddWithValue("@info_extra", If(infoextra, ""))
                                 com1.CommandType = CommandType.Text
