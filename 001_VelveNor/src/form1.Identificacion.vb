@@ -1684,18 +1684,22 @@ Partial Public Class form1
                 Dim montexto As String = Mid(TextCaption1, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
-                dbCon.Open()
-                Dim comd As New MySqlCommand
-                comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                comd.Parameters.AddWithValue("@codusuario", If(id_usu_term1, ""))
-                comd.Parameters.AddWithValue("@usuario", If(nom_usu_term1, ""))
-                comd.Parameters.AddWithValue("@fecha", fecha)
-                comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-                comd.Parameters.AddWithValue("@puerta", If(puerta, ""))
-                comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
-                comd.CommandType = CommandType.Text
-                comd.Connection = dbCon
-                comd.ExecuteNonQuery()
+                Try
+                    dbCon.Open()
+                    Dim comd As New MySqlCommand
+                    comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    comd.Parameters.AddWithValue("@codusuario", If(id_usu_term1, ""))
+                    comd.Parameters.AddWithValue("@usuario", If(nom_usu_term1, ""))
+                    comd.Parameters.AddWithValue("@fecha", fecha)
+                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@puerta", If(puerta, ""))
+                    comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
+                    comd.CommandType = CommandType.Text
+                    comd.Connection = dbCon
+                    comd.ExecuteNonQuery()
+                Catch ex As Exception
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                End Try
                 dbCon.Close()
 
                 ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta & " por " & nom_usu_term1 & " a las " & Now & ", resultado: " & TextCaption1
@@ -1709,18 +1713,22 @@ Partial Public Class form1
                 Dim montexto As String = Mid(TextCaption1, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
-                dbCon.Open()
-                Dim comd As New MySqlCommand
-                comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                comd.Parameters.AddWithValue("@codusuario", If(id_usu_term1, ""))
-                comd.Parameters.AddWithValue("@usuario", If(nom_usu_term1, ""))
-                comd.Parameters.AddWithValue("@fecha", fecha)
-                comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-                comd.Parameters.AddWithValue("@puerta", If(puerta, ""))
-                comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
-                comd.CommandType = CommandType.Text
-                comd.Connection = dbCon
-                comd.ExecuteNonQuery()
+                Try
+                    dbCon.Open()
+                    Dim comd As New MySqlCommand
+                    comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    comd.Parameters.AddWithValue("@codusuario", If(id_usu_term1, ""))
+                    comd.Parameters.AddWithValue("@usuario", If(nom_usu_term1, ""))
+                    comd.Parameters.AddWithValue("@fecha", fecha)
+                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@puerta", If(puerta, ""))
+                    comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
+                    comd.CommandType = CommandType.Text
+                    comd.Connection = dbCon
+                    comd.ExecuteNonQuery()
+                Catch ex As Exception
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                End Try
                 dbCon.Close()
 
                 ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta & " por " & nom_usu_term1 & " a las " & Now & ", resultado: " & TextCaption1
@@ -1743,6 +1751,7 @@ Partial Public Class form1
                     Bytes_imagen(imagen_u_t_1, "imagen", ult_Acceso.foto_e)
                 End If
             Catch
+                ult_Acceso.foto_e.Image = Nothing
             End Try
         Else
             ult_Acceso.usu_e.Text = cod_acc_term_1
@@ -3475,18 +3484,22 @@ Partial Public Class form1
                 Dim montexto As String = Mid(TextCaption2, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
-                dbCon.Open()
-                Dim comd As New MySqlCommand
-                comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                comd.Parameters.AddWithValue("@codusuario", If(id_usu_term2, ""))
-                comd.Parameters.AddWithValue("@usuario", If(nom_usu_term2, ""))
-                comd.Parameters.AddWithValue("@fecha", fecha)
-                comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-                comd.Parameters.AddWithValue("@puerta", If(puerta2, ""))
-                comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
-                comd.CommandType = CommandType.Text
-                comd.Connection = dbCon
-                comd.ExecuteNonQuery()
+                Try
+                    dbCon.Open()
+                    Dim comd As New MySqlCommand
+                    comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    comd.Parameters.AddWithValue("@codusuario", If(id_usu_term2, ""))
+                    comd.Parameters.AddWithValue("@usuario", If(nom_usu_term2, ""))
+                    comd.Parameters.AddWithValue("@fecha", fecha)
+                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@puerta", If(puerta2, ""))
+                    comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
+                    comd.CommandType = CommandType.Text
+                    comd.Connection = dbCon
+                    comd.ExecuteNonQuery()
+                Catch ex As Exception
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                End Try
                 dbCon.Close()
 
                 ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta2 & " por " & nom_usu_term2 & " a las " & Now & ", resultado: " & TextCaption2
@@ -3500,18 +3513,22 @@ Partial Public Class form1
                 Dim montexto As String = Mid(TextCaption2, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
-                dbCon.Open()
-                Dim comd As New MySqlCommand
-                comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                comd.Parameters.AddWithValue("@codusuario", If(id_usu_term2, ""))
-                comd.Parameters.AddWithValue("@usuario", If(nom_usu_term2, ""))
-                comd.Parameters.AddWithValue("@fecha", fecha)
-                comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
-                comd.Parameters.AddWithValue("@puerta", If(puerta2, ""))
-                comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
-                comd.CommandType = CommandType.Text
-                comd.Connection = dbCon
-                comd.ExecuteNonQuery()
+                Try
+                    dbCon.Open()
+                    Dim comd As New MySqlCommand
+                    comd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    comd.Parameters.AddWithValue("@codusuario", If(id_usu_term2, ""))
+                    comd.Parameters.AddWithValue("@usuario", If(nom_usu_term2, ""))
+                    comd.Parameters.AddWithValue("@fecha", fecha)
+                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@puerta", If(puerta2, ""))
+                    comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
+                    comd.CommandType = CommandType.Text
+                    comd.Connection = dbCon
+                    comd.ExecuteNonQuery()
+                Catch ex As Exception
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                End Try
                 dbCon.Close()
 
                 ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta2 & " por " & nom_usu_term2 & " a las " & Now & ", resultado: " & TextCaption2
@@ -3534,6 +3551,7 @@ Partial Public Class form1
                     Bytes_imagen(imagen_u_t_2, "imagen", ult_Acceso.foto_e)
                 End If
             Catch
+                ult_Acceso.foto_e.Image = Nothing
             End Try
         Else
             ult_Acceso.usu_e.Text = cod_acc_term_2
