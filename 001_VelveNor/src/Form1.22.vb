@@ -88,9 +88,10 @@ Partial Public Class form1
 
         Catch ex As Exception
 
-            ' A failed query is only logged, and the function returns False without writing
-            ' anything to the terminal.
+            ' A failed query is logged, the connection is closed, and the function returns False
+            ' without writing anything to the terminal.
             insertar_notificacion("Error " + ex.ToString, "0")
+            dbCon.Close()
             Exit Function
 
         End Try
