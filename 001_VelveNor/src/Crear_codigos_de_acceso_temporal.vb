@@ -92,6 +92,7 @@ Dim existe_cod As Integer
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         Dim nombre_tipo As String
         Dim poss As Integer = 0
+        If ListBox1.SelectedItem Is Nothing Then Exit Sub
         ' The type name is the text before the first space, so "Curso 1" gives "Curso". Text with
         ' no space leaves nombre_tipo unset when it is passed on.
         For i As Integer = 1 To Len(ListBox1.SelectedItem.ToString)
@@ -208,17 +209,20 @@ Dim existe_cod As Integer
         Dim pd As New System.Drawing.Printing.PrintDocument
         AddHandler pd.PrintPage, AddressOf Me.prt_PrintPage
         pd.Print()
+        pd.Dispose()
     End Sub
 
     Sub imprimircB()
         Dim pd As New System.Drawing.Printing.PrintDocument
         AddHandler pd.PrintPage, AddressOf Me.prt_PrintPage_cb
         pd.Print()
+        pd.Dispose()
     End Sub
     Sub imprimircB_entrada()
         Dim pd As New System.Drawing.Printing.PrintDocument
         AddHandler pd.PrintPage, AddressOf Me.prt_PrintPage_cb_entrada
         pd.Print()
+        pd.Dispose()
     End Sub
     Private Sub prt_PrintPage_cb(ByVal sender As Object, _
        ByVal e As System.Drawing.Printing.PrintPageEventArgs)
@@ -238,22 +242,20 @@ Dim existe_cod As Integer
         Dim an_image, an_image_200, eje As Integer
         If tpv.impri_image.Text = "1" Then
             an_image = tpv.PictureBox3.Image.Width
-            eje = tpv.PictureBox3.Image.Height
+            eje = 100
             'tamaño imagen
             If tpv.impri_image_200.Text = "1" Then
-                ' Centres the logo across a 270-wide ticket using the image's own width. A
-                ' 100-wide image gives (270 - 100) / 2 = 85. The drawn size is fixed at 200x100 or
-                ' 100x100 whatever the source size.
-                an_image_200 = (270 - an_image) / 2
+                ' Centres the logo across a 270-wide ticket by its drawn width, fixed at 200x100
+                ' or 100x100 whatever the source size: (270 - 200) / 2 = 35, (270 - 100) / 2 = 85.
+                an_image_200 = (270 - 200) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_200, 10, 200, 100)
             Else
                 Dim an_image_100 As Integer
-                an_image_100 = (270 - an_image) / 2
+                an_image_100 = (270 - 100) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_100, 10, 100, 100)
             End If
 
-            ' Text starts 20 below the logo's source height. An 80-high image puts the first line
-            ' at 100.
+            ' Text starts 20 below the logo's drawn height of 100, at 120.
             leftMargin = eje + 20
 
         Else
@@ -380,12 +382,15 @@ Dim existe_cod As Integer
 
                 Next
             Next
+            al.Dispose() : am.Dispose()
             leftMargin += 65
             e.Graphics.DrawString(el_codigo, newFont_peq, Brushes.Black, 100, leftMargin)
 
         End If
         leftMargin += 10
 
+        newFont_texto.Dispose() : newFont_titulo.Dispose() : newFont_barras.Dispose()
+        newFont_titulo_cb.Dispose() : newFont_peq.Dispose()
         ' One page per code. Each code is printed as a separate document.
         e.HasMorePages = False
     End Sub
@@ -407,14 +412,14 @@ Dim existe_cod As Integer
         If tpv.impri_image.Text = "1" Then
             Dim an_image, an_image_200, eje As Integer
             an_image = tpv.PictureBox3.Image.Width
-            eje = tpv.PictureBox3.Image.Height
+            eje = 100
             'tamaño imagen
             If tpv.impri_image_200.Text = "1" Then
-                an_image_200 = (270 - an_image) / 2
+                an_image_200 = (270 - 200) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_200, 10, 200, 100)
             Else
                 Dim an_image_100 As Integer
-                an_image_100 = (270 - an_image) / 2
+                an_image_100 = (270 - 100) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_100, 10, 100, 100)
             End If
 
@@ -503,6 +508,7 @@ Dim existe_cod As Integer
 
                 Next
             Next
+            al.Dispose() : am.Dispose()
             leftMargin += 75
             e.Graphics.DrawString(el_codigo, newFont_peq, Brushes.Black, 100, leftMargin)
 
@@ -552,6 +558,8 @@ Dim existe_cod As Integer
         e.Graphics.DrawString(Now.ToString, newFont_peq, Brushes.Black, 10, leftMargin)
         leftMargin += 10
 
+        newFont_texto.Dispose() : newFont_titulo.Dispose() : newFont_barras.Dispose()
+        newFont_titulo_cb.Dispose() : newFont_titulo_e.Dispose() : newFont_peq.Dispose()
         e.HasMorePages = False
     End Sub
     Private Sub prt_PrintPage(ByVal sender As Object, _
@@ -569,14 +577,14 @@ Dim existe_cod As Integer
         If tpv.impri_image.Text = "1" Then
             Dim an_image, an_image_200, eje As Integer
             an_image = tpv.PictureBox3.Image.Width
-            eje = tpv.PictureBox3.Image.Height
+            eje = 100
             'tamaño imagen
             If tpv.impri_image_200.Text = "1" Then
-                an_image_200 = (270 - an_image) / 2
+                an_image_200 = (270 - 200) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_200, 10, 200, 100)
             Else
                 Dim an_image_100 As Integer
-                an_image_100 = (270 - an_image) / 2
+                an_image_100 = (270 - 100) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_100, 10, 100, 100)
             End If
 
@@ -704,6 +712,7 @@ Dim existe_cod As Integer
 
                 Next
             Next
+            al.Dispose() : am.Dispose()
             ' Leaves 40 below the bar top for the bars and then prints the code text in small
             ' type.
             leftMargin += 40
@@ -712,6 +721,8 @@ Dim existe_cod As Integer
         End If
         leftMargin += 10
 
+        newFont_texto.Dispose() : newFont_titulo.Dispose() : newFont_barras.Dispose()
+        newFont_titulo_cb.Dispose() : newFont_peq.Dispose()
         e.HasMorePages = False
     End Sub
     ''' <summary>

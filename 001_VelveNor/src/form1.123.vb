@@ -65,9 +65,12 @@ Partial Public Class form1
         comando.Parameters.AddWithValue("@ult_version", If(My.Settings.ult_version_Autorizada, ""))
         comando.Parameters.AddWithValue("@f_ult_cone", fecha_hoy)
         comando.CommandType = CommandType.Text
-        ' This insert is not wrapped in a Try, so on failure existo_en_IAD is never reached.
-        comando.ExecuteNonQuery()
-        dbCon_ext.Close()
+        ' On failure the exception still leaves this method, so existo_en_IAD is never reached.
+        Try
+            comando.ExecuteNonQuery()
+        Finally
+            dbCon_ext.Close()
+        End Try
         existo_en_IAD()
 
     End Sub
@@ -129,7 +132,6 @@ Partial Public Class form1
         Dim comando As New MySqlCommand()
         comando.Connection = dbCon_EV
         Dim fecha_hoy As String = Format(Now.Date, "yyyy/MM/dd")
-        Dim fecha_hora As String = Now.ToString
 
         ' Only backslashes are replaced here, and apostrophes are stored as they are.
         evento = Replace(evento, "\", "*Barra*")
@@ -138,7 +140,7 @@ Partial Public Class form1
         comando.Parameters.AddWithValue("@id_usuario", If(id_usuario, ""))
         comando.Parameters.AddWithValue("@usuario", If(usuario, ""))
         comando.Parameters.AddWithValue("@evento", If(evento, ""))
-        comando.Parameters.AddWithValue("@fecha", fecha_hora)
+        comando.Parameters.AddWithValue("@fecha", fecha_hoy)
         comando.Parameters.AddWithValue("@lafecha", fecha_hoy)
         comando.CommandType = CommandType.Text
         Try

@@ -96,7 +96,7 @@ Partial Public Class form1
         ' Every run drops and recreates the same table, so it only ever holds the last run's
         ' rows. ID follows insertion order, so each employee's pair rows come before that
         ' employee's totals row.
-        cadena = "CREATE TABLE `" & v_id & "` (  `ID` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        cadena = "CREATE TABLE `" & v_id & "` (  `ID` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         comd = New MySqlCommand
         comd.CommandText = cadena
         comd.CommandType = CommandType.Text
@@ -270,7 +270,7 @@ Partial Public Class form1
                 ' runs no other command on a connection with an open reader. That is why each
                 ' pair is inserted through dbCon3.
                 car.Connection = dbCon
-                car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
+                car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2) order by fecha, time(hora)"
                 car.Parameters.AddWithValue("@codusuario", If(usuariosempa, ""))
                 ' BETWEEN includes both end dates. The bounds are the raw text of the two
                 ' boxes, not parsed dates.
@@ -292,19 +292,19 @@ Partial Public Class form1
                     Try
                         retraso = dar("retraso")
                     Catch ex As Exception
-
+                        retraso = Nothing
                     End Try
 
                     Try
                         anticipo = dar("anticipo")
                     Catch ex As Exception
-
+                        anticipo = Nothing
                     End Try
 
                     ' Rows are paired in the order the reader returns them. An "Entrada" row
                     ' only remembers its date and time, and any other ES value closes a pair
-                    ' with the latest entry. The query has no ORDER BY, so pairing follows
-                    ' whatever order the server returns.
+                    ' with the latest entry. The rows are read by date and time of day (hora is
+                    ' text such as "9:05:00", hence time(hora)).
                     If nombre = "Entrada" Then
 
                         hora = dar("hora")
@@ -365,13 +365,15 @@ Partial Public Class form1
                         dbCon3.Open()
 
                         'calcular horas calendario al dia en concreto
+                        Dim calenok As Boolean = True
                         Try
                             ' fichemp.horas_calen_usu is read right after this call. If the
-                            ' call throws, the error is dropped and the value left from the
-                            ' previous pair, or from an earlier run, is used instead.
+                            ' call throws, the scheduled and extra hours of this row are
+                            ' stored empty.
                             calcular_horas_dia_calendario_emparejado(CDate(fecha22), CDate(fechaa), dato1)
                         Catch ex As Exception
-
+                            calenok = False
+                            insertar_notificacion("Error " & ex.ToString, "0")
                         End Try
                         Dim horas_calen_usu1 As Date
                         ' This default means that when sTiempo or either CDate fails, the
@@ -438,8 +440,8 @@ Partial Public Class form1
                         com1.Parameters.AddWithValue("@fecha_salida", If(fechaa, ""))
                         com1.Parameters.AddWithValue("@hora_salida", CStr(control))
                         com1.Parameters.AddWithValue("@horas_trabajadas", If(horas_trabajadas, ""))
-                        com1.Parameters.AddWithValue("@horas_calendario", If(horas_calendario, ""))
-                        com1.Parameters.AddWithValue("@horas_extra", If(fecha_jk, ""))
+                        com1.Parameters.AddWithValue("@horas_calendario", If(calenok, horas_calendario, ""))
+                        com1.Parameters.AddWithValue("@horas_extra", If(calenok, fecha_jk, ""))
                         com1.Parameters.AddWithValue("@cargo", If(cargo, ""))
                         com1.Parameters.AddWithValue("@info_extra", If(infoextra, ""))
                         com1.CommandType = CommandType.Text
@@ -675,7 +677,7 @@ Partial Public Class form1
                         ' Connector/NET runs no command on a connection whose reader is still
                         ' open.
                         car.Connection = dbCon3
-                        car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
+                        car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2) order by fecha, time(hora)"
                         car.Parameters.AddWithValue("@codusuario", If(usuariosempa, ""))
                         car.Parameters.AddWithValue("@fecha1", .fechalistadosemp1.Text)
                         car.Parameters.AddWithValue("@fecha2", .fechalistadosemp2.Text)
@@ -700,13 +702,13 @@ Partial Public Class form1
                             Try
                                 retraso = dar("retraso")
                             Catch ex As Exception
-
+                                retraso = Nothing
                             End Try
 
                             Try
                                 anticipo = dar("anticipo")
                             Catch ex As Exception
-
+                                anticipo = Nothing
                             End Try
 
                             If nombre = "Entrada" Then
@@ -739,12 +741,15 @@ Partial Public Class form1
                                     ggs = ggs.AddHours(-ffe.Hour)
                                     ggs = ggs.AddMinutes(-ffe.Minute)
                                     ggs = ggs.AddSeconds(-ffe.Second)
+                                    horas_trabajadas = ggs.ToString("H:mm:ss")
+                                    horas_tiempo = ggs.Hour
+                                    minutos_tiempo = ggs.Minute
+                                    segundos_tiempo = ggs.Second
                                     'calculamos el total de horas del dia
                                 End Try
 
-                                ' If sTiempo threw, the counters are still zero from just
-                                ' before the call, so this pair adds nothing to ahora but
-                                ' still gets a row.
+                                ' If sTiempo threw, the fallback above has set the counters
+                                ' to the pair's time across midnight.
                                 ahora = ahora.AddHours(horas_tiempo)
                                 ahora = ahora.AddMinutes(minutos_tiempo)
                                 ahora = ahora.AddSeconds(segundos_tiempo)
@@ -757,10 +762,12 @@ Partial Public Class form1
                                 entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
                                 entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
 
+                                Dim calenok As Boolean = True
                                 Try
                                     calcular_horas_dia_calendario_emparejado(CDate(fecha22), CDate(fechaa), dato1)
                                 Catch ex As Exception
-
+                                    calenok = False
+                                    insertar_notificacion("Error " & ex.ToString, "0")
                                 End Try
                                 Dim horas_calen_usu1 As Date
                                 horas_calen_usu1 = CDate("00:00:00")
@@ -823,8 +830,8 @@ Partial Public Class form1
                                 com1.Parameters.AddWithValue("@fecha_salida", If(fechaa, ""))
                                 com1.Parameters.AddWithValue("@hora_salida", CStr(control))
                                 com1.Parameters.AddWithValue("@horas_trabajadas", If(horas_trabajadas, ""))
-                                com1.Parameters.AddWithValue("@horas_calendario", If(horas_calendario, ""))
-                                com1.Parameters.AddWithValue("@horas_extra", If(fecha_jk, ""))
+                                com1.Parameters.AddWithValue("@horas_calendario", If(calenok, horas_calendario, ""))
+                                com1.Parameters.AddWithValue("@horas_extra", If(calenok, fecha_jk, ""))
                                 com1.Parameters.AddWithValue("@cargo", If(cargo, ""))
                                 com1.Parameters.AddWithValue("@info_extra", If(infoextra, ""))
                                 com1.CommandType = CommandType.Text
@@ -1044,7 +1051,7 @@ Partial Public Class form1
                         ' The fichajes reader uses dbCon3 and each pair is inserted through
                         ' dbCon4, while dbCon holds the usuarios reader.
                         car.Connection = dbCon3
-                        car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
+                        car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2) order by fecha, time(hora)"
                         car.Parameters.AddWithValue("@codusuario", If(usuariosempa, ""))
                         car.Parameters.AddWithValue("@fecha1", .fechalistadosemp1.Text)
                         car.Parameters.AddWithValue("@fecha2", .fechalistadosemp2.Text)
@@ -1067,13 +1074,13 @@ Partial Public Class form1
                             Try
                                 retraso = dar("retraso")
                             Catch ex As Exception
-
+                                retraso = Nothing
                             End Try
 
                             Try
                                 anticipo = dar("anticipo")
                             Catch ex As Exception
-
+                                anticipo = Nothing
                             End Try
 
                             If nombre = "Entrada" Then
@@ -1106,6 +1113,10 @@ Partial Public Class form1
                                     ggs = ggs.AddHours(-ffe.Hour)
                                     ggs = ggs.AddMinutes(-ffe.Minute)
                                     ggs = ggs.AddSeconds(-ffe.Second)
+                                    horas_trabajadas = ggs.ToString("H:mm:ss")
+                                    horas_tiempo = ggs.Hour
+                                    minutos_tiempo = ggs.Minute
+                                    segundos_tiempo = ggs.Second
                                     'calculamos el total de horas del dia
                                 End Try
 
@@ -1121,10 +1132,12 @@ Partial Public Class form1
                                 entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
                                 entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
 
+                                Dim calenok As Boolean = True
                                 Try
                                     calcular_horas_dia_calendario_emparejado(CDate(fecha22), CDate(fechaa), dato1)
                                 Catch ex As Exception
-
+                                    calenok = False
+                                    insertar_notificacion("Error " & ex.ToString, "0")
                                 End Try
                                 Dim horas_calen_usu1 As Date
                                 horas_calen_usu1 = CDate("00:00:00")
@@ -1184,8 +1197,8 @@ Partial Public Class form1
                                 com1.Parameters.AddWithValue("@fecha_salida", If(fechaa, ""))
                                 com1.Parameters.AddWithValue("@hora_salida", CStr(control))
                                 com1.Parameters.AddWithValue("@horas_trabajadas", If(horas_trabajadas, ""))
-                                com1.Parameters.AddWithValue("@horas_calendario", If(horas_calendario, ""))
-                                com1.Parameters.AddWithValue("@horas_extra", If(fecha_jk, ""))
+                                com1.Parameters.AddWithValue("@horas_calendario", If(calenok, horas_calendario, ""))
+                                com1.Parameters.AddWithValue("@horas_extra", If(calenok, fecha_jk, ""))
                                 com1.Parameters.AddWithValue("@cargo", If(cargo, ""))
                                 com1.Parameters.AddWithValue("@info_extra", If(infoextra, ""))
                                 com1.CommandType = CommandType.Text
@@ -1394,7 +1407,7 @@ Partial Public Class form1
                         dbCon3.Open()
                         ' Readers sit on dbCon and dbCon3, and inserts go through dbCon4.
                         car.Connection = dbCon3
-                        car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
+                        car.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2) order by fecha, time(hora)"
                         car.Parameters.AddWithValue("@codusuario", If(usuariosempa, ""))
                         car.Parameters.AddWithValue("@fecha1", .fechalistadosemp1.Text)
                         car.Parameters.AddWithValue("@fecha2", .fechalistadosemp2.Text)
@@ -1417,13 +1430,13 @@ Partial Public Class form1
                             Try
                                 retraso = dar("retraso")
                             Catch ex As Exception
-
+                                retraso = Nothing
                             End Try
 
                             Try
                                 anticipo = dar("anticipo")
                             Catch ex As Exception
-
+                                anticipo = Nothing
                             End Try
 
                             If nombre = "Entrada" Then
@@ -1461,6 +1474,10 @@ Partial Public Class form1
                                     ggs = ggs.AddHours(-ffe.Hour)
                                     ggs = ggs.AddMinutes(-ffe.Minute)
                                     ggs = ggs.AddSeconds(-ffe.Second)
+                                    horas_trabajadas = ggs.ToString("H:mm:ss")
+                                    horas_tiempo = ggs.Hour
+                                    minutos_tiempo = ggs.Minute
+                                    segundos_tiempo = ggs.Second
                                     'calculamos el total de horas del dia
                                 End Try
 
@@ -1476,10 +1493,12 @@ Partial Public Class form1
                                 entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
                                 entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
 
+                                Dim calenok As Boolean = True
                                 Try
                                     calcular_horas_dia_calendario_emparejado(CDate(fecha22), CDate(fechaa), dato1)
                                 Catch ex As Exception
-
+                                    calenok = False
+                                    insertar_notificacion("Error " & ex.ToString, "0")
                                 End Try
                                 Dim horas_calen_usu1 As Date
                                 horas_calen_usu1 = CDate("00:00:00")
@@ -1539,8 +1558,8 @@ Partial Public Class form1
                                 com1.Parameters.AddWithValue("@fecha_salida", If(fechaa, ""))
                                 com1.Parameters.AddWithValue("@hora_salida", CStr(control))
                                 com1.Parameters.AddWithValue("@horas_trabajadas", If(horas_trabajadas, ""))
-                                com1.Parameters.AddWithValue("@horas_calendario", If(horas_calendario, ""))
-                                com1.Parameters.AddWithValue("@horas_extra", If(fecha_jk, ""))
+                                com1.Parameters.AddWithValue("@horas_calendario", If(calenok, horas_calendario, ""))
+                                com1.Parameters.AddWithValue("@horas_extra", If(calenok, fecha_jk, ""))
                                 com1.Parameters.AddWithValue("@cargo", If(cargo, ""))
                                 com1.Parameters.AddWithValue("@info_extra", If(infoextra, ""))
                                 com1.CommandType = CommandType.Text

@@ -59,6 +59,22 @@ Public Class Socios
         Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM usuarios WHERE nombre = 'Ana' AND dni = '11111111A' AND tarjeta = '123456' AND departamento = '1' AND seccion = '1' AND horario = '0007' AND az1 = 1 AND hz1 = '0007' AND activo = 1 AND fecha_limite = '2030-12-31'")))
     End Sub
 
+    ' With no calendar for this year or the next (a new database, or the year just turned), Añadir
+    ' still opens the new member's window, on the placeholder calendar.
+    <Fact>
+    Public Sub V4_AltaSinCalendarioDelAñoAbreLaVentana()
+        Preparar()
+        Sql("UPDATE listado_calendarios SET ANO = CONCAT('-', ANO) WHERE ANO IN (@p0, @p1)", CStr(Now.Year), CStr(Now.Year + 1))
+        Try
+            Dim a = Formularios.altausuario
+            Dim calendario As String = Nothing
+            EnUsuarios(Sub() Formularios.Usuarios.Añadir.PerformClick(), Sub(dlg) If dlg Is a Then calendario = a.calendario.Text)
+            Assert.Equal("Seleccione Calendario", calendario)
+        Finally
+            Sql("UPDATE listado_calendarios SET ANO = SUBSTRING(ANO, 2) WHERE ANO LIKE '-%'")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub V4_AltaRechazaTarjetaRepetida()
         Alta("Bea", "22222222B", "555000")
@@ -130,6 +146,29 @@ Public Class Socios
         Assert.Equal({"Escoja Seccion", "1 - Musculacion"}, secciones)
         Assert.DoesNotContain(dentro, Function(v) v.Contains("Apuntar usuario a curso"))
         Assert.Equal(plantilla & "||1", Valor("SELECT CONCAT(CAST(UserFIR AS CHAR), '|', filename, '|', seccion) FROM usuarios WHERE nombre = 'Olga'"))
+    End Sub
+
+    ' The photo taken with "Webcam" (Captura_WebCam) is stored as its file holds it, byte for byte.
+    <Fact>
+    Public Sub V4_FotoDeLaWebcamSeGuardaTalCual()
+        Preparar()
+        Dim a = Formularios.altausuario
+        Dim foto As String = ""
+        EnUsuarios(Sub() Formularios.Usuarios.Añadir.PerformClick(),
+            Sub(dlg)
+                If TypeOf dlg Is Captura_WebCam Then CType(dlg, Captura_WebCam).Button1.PerformClick()
+                If dlg IsNot a Then Exit Sub
+                a.nombrealta.Text = "Fotina"
+                a.apellidosalta.Text = "Ruiz"
+                a.departamentoALTA.SelectedIndex = 1
+                a.seccionalta.SelectedIndex = 1
+                a.calendario.SelectedItem = "Invierno"
+                a.fecha_hasta.Text = "2030-12-31"
+                a.Button11.PerformClick()
+                foto = a.nom2.Text
+                a.Button2.PerformClick()
+            End Sub)
+        Assert.Equal(IO.File.ReadAllBytes(foto), CType(Valor("SELECT imagen FROM usuarios WHERE nombre = 'Fotina'"), Byte()))
     End Sub
 
     <Fact>

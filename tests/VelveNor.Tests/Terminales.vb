@@ -21,10 +21,10 @@ Public Class Terminales
                                                    End Sub
             Proceso.BeginOutputReadLine()
             Thread.Sleep(1500)
-            ' As the start does: the configured terminals are opened, 1 and 9 on their own ports.
+            ' As the start does: the configured terminals are opened, 1, 4 and 9 on their own ports.
             Restablecer()
-            Sql("UPDATE confiterminales SET descripcion = CONCAT('Puerta ', id), ip = '127.0.0.1', tipo = '', puerto = '' WHERE id IN (1, 9)")
-            F1().KBIOMAXctl1.ClosePort() : F1().KBIOMAXctl9.ClosePort()
+            Sql("UPDATE confiterminales SET descripcion = CONCAT('Puerta ', id), ip = '127.0.0.1', tipo = '', puerto = '' WHERE id IN (1, 4, 9)")
+            F1().KBIOMAXctl1.ClosePort() : F1().KBIOMAXctl4.ClosePort() : F1().KBIOMAXctl9.ClosePort()
             F1().recuperar_confiterminales()
         End Sub
 
@@ -116,12 +116,64 @@ Public Class Terminales
         Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM accesos")))
     End Sub
 
+    ' Web link (Syltek) on door 1: the service answers other cards with an empty body and the member's
+    ' card with "1"; after two empty answers the member's card still gets its answer and opens the door.
+    <Fact>
+    Public Sub EnlaceWebTrasDosRespuestasVaciasAbreAlSocio()
+        Dim oServicio As New Net.HttpListener
+        oServicio.Prefixes.Add("http://127.0.0.1:5598/")
+        oServicio.Start()
+        Dim oHilo As New Thread(Sub()
+                                    Try
+                                        Do
+                                            Dim c As Net.HttpListenerContext = oServicio.GetContext()
+                                            If c.Request.QueryString("cardCode") = "1234567890" Then
+                                                c.Response.ContentLength64 = 1
+                                                c.Response.OutputStream.Write({49}, 0, 1)
+                                            Else
+                                                c.Response.ContentLength64 = 0
+                                            End If
+                                            c.Response.Close()
+                                        Loop
+                                    Catch ex As Exception
+                                    End Try
+                                End Sub) With {.IsBackground = True}
+        oHilo.Start()
+        With VelveNor.My.MySettings.Default
+            .sist_web_link = "1" : .tipo_sist_web_link = "Syltek" : .ruta_web_link = "http://127.0.0.1:5598/"
+        End With
+        Try
+            For Each sOtra As String In {"$9999999991", "$9999999992"}
+                Tarjeta(1, sOtra)
+                SyncLock m_oT.Lineas
+                    m_oT.Lineas.Clear()
+                End SyncLock
+            Next
+            Assert.Contains("[T1] RELAY 0 pulse 3.0 s", Tarjeta(1, "$1234567890"))
+        Finally
+            With VelveNor.My.MySettings.Default
+                .sist_web_link = "" : .tipo_sist_web_link = "" : .ruta_web_link = ""
+            End With
+            oServicio.Stop()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SocioInactivoNoAbre()
         Sql("UPDATE usuarios SET activo = 0")
         Dim s As String = Tarjeta(1, "$1234567890")
         Assert.DoesNotContain("RELAY", s)
         Assert.Contains("INACTIVO", s)
+    End Sub
+
+    ' A member allowed two passes a week who came twice ten days ago opens the door today: only the
+    ' last seven days count (buscar_numero_pases_semana).
+    <Fact>
+    Public Sub V8_LimiteSemanalCuentaSoloLosPasesDeLaSemana()
+        Sql("UPDATE usuarios SET Numero_Accesos_maximos_semana = 2")
+        Sql("INSERT INTO accesos (codusuario, usuario, fecha, puerta) VALUES ('1', 'Juan Prueba', @p0, '1'), ('1', 'Juan Prueba', @p0, '1')", Now.Date.AddDays(-10))
+        Dim s As String = Tarjeta(1, "$1234567890")
+        Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
     End Sub
 
     <Fact>
@@ -257,6 +309,25 @@ Public Class Terminales
         Dim s As String = Esperar(Function(x) x.Contains("RELAY") OrElse x.Contains("Incorrect"))
         Assert.Contains("Password Incorrecto", s)
         Assert.DoesNotContain("RELAY", s)
+    End Sub
+
+    ' Terminal 4 in direct mode with DNI allowed: D opens DNI entry and A with nothing typed goes back to
+    ' rest; it must not look up the empty DNI, which is every member's without one (usuarios.dni '').
+    <Fact>
+    Public Sub V8_DniVacioEnElTerminal4NoAbreLaPuerta()
+        Sql("UPDATE usuarios SET az4 = 1, hz4 = 1")
+        f.tt4.Text = "1" : f.ipp4.Text = "4" : f.rp4.Text = "1" : f.segaper4.Text = "3"
+        VelveNor.My.MySettings.Default.permitir_dni = "1"
+        Try
+            Presentar("key 4 DAD")
+            Dim s As String = Esperar(Function(x) x.Split({"|Introduzca su DNI"}, StringSplitOptions.None).Length > 2)
+            Assert.Equal(3, s.Split({"|Introduzca su DNI"}, StringSplitOptions.None).Length)
+            Assert.DoesNotContain("RELAY", s)
+            Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM accesos")))
+        Finally
+            VelveNor.My.MySettings.Default.permitir_dni = ""
+            f.tt4.Text = ""
+        End Try
     End Sub
 
     <Fact>
