@@ -900,38 +900,9 @@ Partial Public Class form1
                 ' value. The prefix is exactly 20 characters and the name is appended without
                 ' passing through StringLen20.
                 Dim texto_denegado As String = "   ACCESO DENEGADO  " & nom_usu_term1
-                Select Case ipp1.Text
-                    Case "2"
-                        rele = KBIOMAXctl2.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "3"
-                        rele = KBIOMAXctl3.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "4"
-                        rele = KBIOMAXctl4.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "5"
-                        rele = KBIOMAXctl5.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "6"
-                        rele = KBIOMAXctl6.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "7"
-                        rele = KBIOMAXctl7.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "8"
-                        rele = KBIOMAXctl8.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "9"
-                        rele = KBIOMAXctl9.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "10"
-                        rele = KBIOMAXctl10.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "11"
-                        rele = KBIOMAXctl11.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "12"
-                        rele = KBIOMAXctl12.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "13"
-                        rele = KBIOMAXctl13.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "14"
-                        rele = KBIOMAXctl14.WriteDisplay2(texto_denegado, 35, 2)
-                    Case "15"
-                        rele = KBIOMAXctl15.WriteDisplay2(texto_denegado, 35, 2)
-                    Case Else
-                        rele = KBIOMAXctl1.WriteDisplay2(texto_denegado, 35, 2)
-                End Select
+                Dim terminales() As KNet.BioNet = {KBIOMAXctl1, KBIOMAXctl2, KBIOMAXctl3, KBIOMAXctl4, KBIOMAXctl5, KBIOMAXctl6, KBIOMAXctl7, KBIOMAXctl8, KBIOMAXctl9, KBIOMAXctl10, KBIOMAXctl11, KBIOMAXctl12, KBIOMAXctl13, KBIOMAXctl14, KBIOMAXctl15}
+                Dim iTerminal As Integer = Array.IndexOf({"1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15"}, ipp1.Text)
+                rele = terminales(Math.Max(iTerminal, 0)).WriteDisplay2(texto_denegado, 35, 2)
                 insertar_notificacion("Syltek - Acceso Denegado", "0")
             End If
 
