@@ -108,26 +108,58 @@ Partial Public Class form1
                     'no hay valor en el sql
 
                 End Try
-                ' The limits are fields. If a read fails, the field keeps the value from the
-                ' previous person.
+                ' The limits are fields. If a read fails, the field is cleared.
                 Try
                     max_acc_dia_1 = CInt(DBR.Item("Numero_Accesos_maximos_dia"))
 
                 Catch ex As Exception
+                    max_acc_dia_1 = Nothing
                 End Try
                 Try
                     max_acc_mes_1 = CInt(DBR.Item("Numero_Accesos_maximos_mes"))
 
                 Catch ex As Exception
+                    max_acc_mes_1 = Nothing
                 End Try
                 Try
                     max_acc_semana_1 = CInt(DBR.Item("Numero_Accesos_maximos_semana"))
 
                 Catch ex As Exception
+                    max_acc_semana_1 = Nothing
                 End Try
+                siaccz1 = Nothing
+                haccz1 = Nothing
+                siaccz2 = Nothing
+                haccz2 = Nothing
+                siaccz3 = Nothing
+                haccz3 = Nothing
+                siaccz4 = Nothing
+                haccz4 = Nothing
+                siaccz5 = Nothing
+                haccz5 = Nothing
+                siaccz6 = Nothing
+                haccz6 = Nothing
+                siaccz7 = Nothing
+                haccz7 = Nothing
+                siaccz8 = Nothing
+                haccz8 = Nothing
+                siaccz9 = Nothing
+                haccz9 = Nothing
+                siaccz10 = Nothing
+                haccz10 = Nothing
+                siaccz11 = Nothing
+                haccz11 = Nothing
+                siaccz12 = Nothing
+                haccz12 = Nothing
+                siaccz13 = Nothing
+                haccz13 = Nothing
+                siaccz14 = Nothing
+                haccz14 = Nothing
+                siaccz15 = Nothing
+                haccz15 = Nothing
                 Try
                     ' One `Try` covers all zones. The first unreadable column leaves that zone and
-                    ' every later one with earlier values.
+                    ' every later one cleared.
                     siaccz1 = CInt(DBR.Item("az1"))
                     haccz1 = DBR.Item("hz1")
                     siaccz2 = CInt(DBR.Item("az2"))
