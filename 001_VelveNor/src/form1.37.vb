@@ -152,8 +152,10 @@ Partial Public Class form1
             ' If the query fails, the lists keep only the placeholder item. The error is reported
             ' through insertar_notificacion and no schedules are loaded.
             insertar_notificacion("Error " & ex.ToString, "0")
+            dbCon.Close()
             Exit Sub
         End Try
+        Try
         While sdr.Read()
 
             ' Each schedule row becomes an item "id (alias)", for example id 3 with alias "Tarde"
@@ -194,8 +196,11 @@ Partial Public Class form1
             listusu.horario.Items.Add(CStr(sdr("id")) & " (" & CStr(sdr("alias")) & ")")
 
         End While
-        sdr = Nothing
-        dbCon.Close()
+        Finally
+            sdr.Close()
+            sdr = Nothing
+            dbCon.Close()
+        End Try
 
     End Sub
 
@@ -342,16 +347,15 @@ Partial Public Class form1
             insertar_notificacion("Error " & ex.ToString, "0")
             Exit Sub
         End Try
-        ' ultimoid ends as the id of the last row read. The query has no ORDER BY, so this is the
-        ' row the server happens to return last, not necessarily the highest id. Val turns a
-        ' non-numeric id into 0.
+        ' ultimoid ends as the highest id read, whatever order the server returns the rows in. Val
+        ' turns a non-numeric id into 0.
         While sdr.Read()
-            ultimoid = Val(sdr("id"))
+            If Val(sdr("id")) > ultimoid Then ultimoid = Val(sdr("id"))
         End While
         sdr.Close()
         sdr = Nothing
         dbCon.Close()
-        ' With an empty usuarios table, ultimoid stays 0 and the proposal is 1. A last id of 41
+        ' With an empty usuarios table, ultimoid stays 0 and the proposal is 1. A highest id of 41
         ' gives "42".
         altausuario.codalta.Text = ultimoid + 1
 
