@@ -1207,7 +1207,7 @@ Partial Public Class form1
 
             Case 13
                 ventcontrol.Timer13.Enabled = True
-                ventcontrol.usu11.Text = "Apertura Manual"
+                ventcontrol.usu13.Text = "Apertura Manual"
                 acc_man(13)
                 Select Case ipp13.Text
                     Case 1
