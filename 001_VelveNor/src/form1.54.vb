@@ -31,10 +31,11 @@ Partial Public Class form1
             bienvscreen.PictureBox2.Image = Nothing
             bienvscreen.cod.Text = readerg("id")
             bienvscreen.nombre.Text = readerg("nombre")
-            ' A NULL or missing surname is skipped, and the label keeps its previous text.
+            ' A NULL or missing surname is skipped, and the label is left empty.
             Try
                 bienvscreen.apellidos.Text = readerg("APELLIDOS")
             Catch
+                bienvscreen.apellidos.Text = ""
             End Try
 
             bienvscreen.telefono.Text = readerg("telefono")
@@ -72,21 +73,22 @@ Partial Public Class form1
             Try
                 ' A NULL filename ends the load here and leaves the photo box empty.
                 If readerg("filename") Is DBNull.Value Then
-                    Exit Sub
+                    Exit While
                 End If
             Catch
             End Try
 
             Try
-                ' Exit Sub runs only if this call raises no exception, so the first row whose
+                ' Exit While runs only if this call raises no exception, so the first row whose
                 ' photo loads is the one shown.
                 Bytes_imagen(imagen_u, filename_u, bienvscreen.PictureBox2)
-                Exit Sub
+                Exit While
             Catch
             End Try
 
         End While
         bienvscreen = Nothing
+        readerg.Close()
         dbCon.Close()
     End Sub
 
