@@ -301,6 +301,9 @@ Partial Public Class form1
             dbCon.Close()
             ' Only the second character of the slot code is used.
             horas_c = Mid(horas_c, 2, 1)
+            If horas_c = "" Then
+                Exit Sub
+            End If
             ' Letters a to r continue the digits 0 to 9 as 10 to 27, and digits pass through
             ' unchanged.
             If horas_c = "a" Then
