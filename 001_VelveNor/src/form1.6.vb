@@ -158,6 +158,7 @@ Partial Public Class form1
             sumahoras = CDate("00:00:00")
             hora2t = CDate("00:00:00")
             hora2t = CDate("00:00:00")
+            horaf1 = Date.MinValue
             n = n + 1
             ' usuarios.id is the key matched against fichajes.codusuario.
             coduser = readergroup1("id")
@@ -241,7 +242,9 @@ Partial Public Class form1
                         minutos_tiempo = 0
                         segundos_tiempo = 0
 
-                        fichajets = sTiempo(horaf1, horaf2)
+                        If horaf1 <> Date.MinValue Then
+                            fichajets = sTiempo(horaf1, horaf2)
+                        End If
 
 
                     Catch ex As Exception
@@ -263,6 +266,7 @@ Partial Public Class form1
                     ' time.
                     hora1t = CDate("00:00:00")
                     hora2t = CDate("00:00:00")
+                    horaf1 = Date.MinValue
 
                 End If
 
@@ -389,10 +393,10 @@ Partial Public Class form1
                 insertar_notificacion("Listado de Fichajes Totales - No tiene horas extra el usuario: " & coduser & " - : " & ex.ToString, "0")
             End Try
 
-            hextras = Replace(hextras, " ", "")
+            cadenahextras = Replace(cadenahextras, " ", "")
             If fichtotal.CheckBox1.Checked = True Then
-                If Mid(hextras, 1, 1) = "-" Then
-                    hextras = CDate("00:00:00")
+                If Mid(cadenahextras, 1, 1) = "-" Then
+                    cadenahextras = "00:00:00"
                 End If
             End If
 
