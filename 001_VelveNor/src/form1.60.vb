@@ -103,33 +103,35 @@ Partial Public Class form1
                 leer = comman.ExecuteReader()
             Catch ex As Exception
                 insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon.Close()
                 Exit Sub
             End Try
             Dim actv As Integer
+            Try
             ' Each row overwrites the same controls, so after the loop the form shows the last row
             ' returned from usuarios. An empty table leaves the previous values in place.
             While leer.Read()
                 .cod.Text = leer("id")
                 .nombre.Text = leer("nombre")
 
-                ' Assigning a NULL column to Text throws. The empty catch keeps the control's
-                ' previous text, so a NULL in APELLIDOS, email or tarjeta leaves whatever was
-                ' there before. A NULL in a column read without a Try throws out of the method.
+                ' Assigning a NULL column to Text throws. The catch clears the control, so a
+                ' NULL in APELLIDOS, email or tarjeta shows an empty field. A NULL in a column
+                ' read without a Try throws out of the method.
                 Try
                     .apellidos.Text = leer("APELLIDOS")
                 Catch ex As Exception
-
+                    .apellidos.Text = ""
                 End Try
                 .telefono.Text = leer("telefono")
                 Try
                     .email.Text = leer("email")
                 Catch ex As Exception
-
+                    .email.Text = ""
                 End Try
                 Try
                     .Ntarjeta.Text = leer("tarjeta")
                 Catch ex As Exception
-
+                    .Ntarjeta.Text = ""
                 End Try
 
                 .falta.Text = leer("fechaalta")
@@ -152,8 +154,11 @@ Partial Public Class form1
                     .Activo.Checked = False
                 End If
             End While
-            leer = Nothing
-            dbCon.Close()
+            Finally
+                leer.Close()
+                leer = Nothing
+                dbCon.Close()
+            End Try
         End With
     End Sub
 
