@@ -224,9 +224,9 @@ Partial Public Class form1
                     dbCon.Open()
                     car1.Connection = dbCon
                     ' If no usuarios row matches, horario, cargo and infoextra stay Nothing,
-                    ' and cargo and info_extra are written as "". Any error in this Try is
-                    ' dropped, including a NULL column that cannot go into a String. The
-                    ' listing then runs with whichever values were read before the error.
+                    ' and cargo and info_extra are written as "". Any error in this Try,
+                    ' including a NULL column that cannot go into a String, is sent to
+                    ' insertar_notificacion and the listing stops.
                     car1.CommandText = "SELECT horario,cargo,infoextra FROM usuarios where id = @id"
                     car1.Parameters.AddWithValue("@id", If(usuariosempa, ""))
                     car1.CommandType = CommandType.Text
@@ -250,7 +250,8 @@ Partial Public Class form1
                     dar1 = Nothing
                     dbCon2.Close()
                 Catch ex As Exception
-
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                    Exit Sub
                 End Try
                 'de aqui creas la nueva consulta temporal
                 ho = CInt("0")
@@ -599,7 +600,7 @@ Partial Public Class form1
                 ' The totals row writes empty strings into the pair columns. Its usuario
                 ' starts with a space followed by "Total horas trabajadas".
                 com3.CommandText = "INSERT INTO `" & v_id & "`(codusuario,usuario,fecha_entrada,hora_entrada,fecha_salida,hora_salida, horas_trabajadas,Total_Horas_trabajadas,horas_calendario,horas_extra) values(@codusuario,@usuario,'','','','', '',@total,@horas_calendario,@horas_extra)"
-                com3.Parameters.AddWithValue("@codusuario", If(fecha22h, ""))
+                com3.Parameters.AddWithValue("@codusuario", If(usuariosempa, ""))
                 ' fecha444 is the usuaRIO value of the last fichajes row read. With no rows in
                 ' the range it is Nothing, and the label ends after "trabajadas".
                 com3.Parameters.AddWithValue("@usuario", " Total horas trabajadas " & fecha444)
@@ -622,10 +623,10 @@ Partial Public Class form1
                     End If
                 Next
 
-                ' Any error in this Try other than a reader failing to open is dropped by the
-                ' empty Catch at its end. A NULL horario, cargo or infoextra cannot go into a
-                ' String, for example. The remaining employees are then skipped, and the grid
-                ' still shows what was already written.
+                ' Any error in this Try other than a reader failing to open reaches the
+                ' Catch at its end. A NULL horario, cargo or infoextra cannot go into a
+                ' String, for example. The error is sent to insertar_notificacion and the
+                ' listing stops without showing the grid.
                 Try
 
                     Dim car1 As New MySqlCommand()
@@ -989,7 +990,8 @@ Partial Public Class form1
 
                     dbCon.Close()
                 Catch ex As Exception
-
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                    Exit Sub
                 End Try
             ElseIf .departamento.SelectedIndex <> 0 And .seccion.SelectedIndex <> 0 Then
                 usuariosempa1 = Len(.usuariosempa.SelectedItem.ToString)
@@ -1002,9 +1004,9 @@ Partial Public Class form1
                     End If
                 Next
 
-                ' Errors inside this Try behave as in the department-only branch. A dropped
-                ' error skips the remaining employees, and the grid shows what was already
-                ' written.
+                ' Errors inside this Try, other than a reader failing to open, are dropped by
+                ' the empty Catch at its end. A dropped error skips the remaining employees,
+                ' and the grid shows what was already written.
                 Try
 
                     Dim car1 As New MySqlCommand()
@@ -1363,8 +1365,7 @@ Partial Public Class form1
                     End If
                 Next
 
-                ' Errors here are dropped by the empty Catch at the end, as in the other
-                ' multi-employee branches.
+                ' Errors here are dropped by the empty Catch at the end.
                 Try
 
                     Dim car1 As New MySqlCommand()
@@ -1398,6 +1399,7 @@ Partial Public Class form1
                         entrada_retraso = CDate("00:00:00")
                         entrada_anticipo = CDate("00:00:00")
                         Dim tiempo_total As Date = Nothing
+                        fecha22 = Nothing
                         'segunda consulta
                         Dim car As New MySqlCommand()
 
