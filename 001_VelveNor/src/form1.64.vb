@@ -224,8 +224,9 @@ Partial Public Class form1
         dbCon.Close()
 
         showgrid6_USU()
-        ' horas is a DateTime, so the text shows its date part as well as the time.
-        listusu.Label110.Text = "Total Horas en Incidencias: " & horas
+        ' horas counts up from DateTime.MinValue, so the elapsed span gives the whole hour count.
+        Dim totalinc As TimeSpan = horas - DateTime.MinValue
+        listusu.Label110.Text = "Total Horas en Incidencias: " & Math.Floor(totalinc.TotalHours) & ":" & totalinc.Minutes.ToString("00") & ":" & totalinc.Seconds.ToString("00")
         listusu.LABELPROCE.Visible = False
     End Sub
     Private Sub showgrid6()
@@ -260,7 +261,7 @@ Partial Public Class form1
     End Sub
     Private Sub showgrid6_USU()
 
-        Dim file As New listusu
+        Dim file As listusu = listusu
 
         Dim mysql As New MySqlCommand
         If Not dbCon Is Nothing Then
@@ -445,7 +446,7 @@ Partial Public Class form1
 
         Dim incitext As String
 
-        Monitorizazion_de_Empleados.ListBox3.Items.Clear()
+        Monitorizazion_de_Empleados.ListBox1.Items.Clear()
 
         With Monitorizazion_de_Empleados.ListBox1
 
@@ -610,10 +611,9 @@ Partial Public Class form1
             While (myReader.Read() = True)
                 hora_ini = CDate("00:00:00")
                 hora_ini = myReader("hora")
-                ' Both sides are ToShortTimeString results in the current culture, and they are
-                ' compared as text, not as times. Rows whose text sorts before the current time
-                ' are skipped.
-                If hora_ini.ToShortTimeString < Now.ToShortTimeString Then
+                ' Both sides are reduced to hour and minute and compared as times of day. Rows
+                ' whose time is before the current minute are skipped.
+                If New TimeSpan(hora_ini.Hour, hora_ini.Minute, 0) < New TimeSpan(Now.Hour, Now.Minute, 0) Then
 
                 Else
                     ' dbCon2 carries the lookup because the List_inc_temp reader keeps dbCon busy.
