@@ -25,6 +25,7 @@ Partial Public Class form1
         dbCon.Open()
 
         Dim salir_cmd As New MySqlCommand
+        Try
         ' User code 0 and the fixed user name mark the row as a manual opening.
         salir_cmd.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values('0','Apertura Manual',@fecha,@hora,@puerta,'Apertura Concedida')"
         salir_cmd.Parameters.AddWithValue("@fecha", fecha_sistema)
@@ -33,7 +34,10 @@ Partial Public Class form1
         salir_cmd.CommandType = CommandType.Text
         salir_cmd.Connection = dbCon
         salir_cmd.ExecuteNonQuery()
-        dbCon.Close()
+        Finally
+            dbCon.Close()
+            salir_cmd.Dispose()
+        End Try
         ToolStripStatusLabel1.Text = "Ultimo Acceso: Puerta Nº " & puerta & " por Apertura Manual a las " & Now & ", resultado: Apertura Concedida "
         NotifyIcon1.BalloonTipTitle = "GarriNo - Acceso"
         NotifyIcon1.BalloonTipText = "Puerta Nº " & puerta & " por Apertura Manual a las " & Now & ", resultado: Apertura Concedida"
