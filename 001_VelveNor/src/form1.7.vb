@@ -40,7 +40,7 @@ Partial Public Class form1
         End Try
         Try
             Dim rut As String = "c:\S_S_D\rut_bs_PRO_2.dp"
-            Dim fs As New System.IO.FileStream(rut, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim fs As New System.IO.FileStream(rut, FileMode.Create, FileAccess.Write)
             Dim s As New StreamWriter(fs)
             s.Write(Application.ExecutablePath.ToString)
             s.Close()
@@ -554,6 +554,7 @@ ir:
         Try
             r = comando.ExecuteReader()
         Catch
+            dbCon_ext.Close()
             Exit Sub
         End Try
         ' If more than one row matches, the values from the last row are the ones kept.
@@ -565,13 +566,14 @@ ir:
                 mejoras = r.Item("mejoras")
                 fecha = r.Item("fecha")
             Catch ex As Exception
-
+                r.Close()
+                dbCon_ext.Close()
                 Exit Sub
             End Try
 
         End While
         r.Close()
-        If CInt(versionDCP) < CInt(ver) Then
+        If Val(versionDCP) < Val(ver) Then
             P_Act.Visible = True
             Actualizacion.soft.Text = software
             Actualizacion.ver.Text = ver
