@@ -1670,6 +1670,7 @@ Partial Public Class form1
             ' relay. The full text including the name is sent, not the 20-character log value.
             ret = KBIOMAXctl5.WriteDisplay2(resultado5, 35, 2)
         End If
+        Dim tipo5_ant As String = tipo5
         tipo5 = "Fichaje"
         puerta5 = "0"
         ' A seg_fich5 of "1" keeps num_menu_term_5 and id_usu_term5 for the next event and does
@@ -1679,7 +1680,7 @@ Partial Public Class form1
             ' new menu value builds no text.
             num_menu_term_5 = "0"
             Timer6.Enabled = True
-            If tt5.Text = "2" And tipo5 = "Acceso" Then
+            If tt5.Text = "2" And tipo5_ant = "Acceso" Then
                 ''sin clave
             Else
                 ' Cleared only after the access row and any antipassback update have used the id.
