@@ -185,7 +185,7 @@ ErrorTecla:
             ret = KBIOMAXctl3.WriteDisplay2(texto, 35, 2)
             b3enproceso = True
         Else
-            If b3enproceso3 = False Then
+            If b3enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
@@ -227,7 +227,7 @@ ErrorTecla:
             ret = KBIOMAXctl4.WriteDisplay2(texto, 35, 2)
             b4enproceso = True
         Else
-            If b4enproceso3 = False Then
+            If b4enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
@@ -269,7 +269,7 @@ ErrorTecla:
             ret = KBIOMAXctl5.WriteDisplay2(texto, 35, 2)
             b5enproceso = True
         Else
-            If b5enproceso3 = False Then
+            If b5enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
@@ -313,7 +313,7 @@ ErrorTecla:
             ret = KBIOMAXctl6.WriteDisplay2(texto, 35, 2)
             b6enproceso = True
         Else
-            If b6enproceso3 = False Then
+            If b6enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
@@ -356,7 +356,7 @@ ErrorTecla:
             ret = KBIOMAXctl7.WriteDisplay2(texto, 35, 2)
             b7enproceso = True
         Else
-            If b7enproceso3 = False Then
+            If b7enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
@@ -399,7 +399,7 @@ ErrorTecla:
             ret = KBIOMAXctl8.WriteDisplay2(texto, 35, 2)
             b8enproceso = True
         Else
-            If b8enproceso3 = False Then
+            If b8enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
@@ -442,7 +442,7 @@ ErrorTecla:
             ret = KBIOMAXctl9.WriteDisplay2(texto, 35, 2)
             b9enproceso = True
         Else
-            If b9enproceso3 = False Then
+            If b9enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
@@ -485,7 +485,7 @@ ErrorTecla:
             ret = KBIOMAXctl10.WriteDisplay2(texto, 35, 2)
             b10enproceso = True
         Else
-            If b10enproceso3 = False Then
+            If b10enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
@@ -528,7 +528,7 @@ ErrorTecla:
             ret = KBIOMAXctl11.WriteDisplay2(texto, 35, 2)
             b11enproceso = True
         Else
-            If b11enproceso3 = False Then
+            If b11enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
@@ -571,7 +571,7 @@ ErrorTecla:
             ret = KBIOMAXctl12.WriteDisplay2(texto, 35, 2)
             b12enproceso = True
         Else
-            If b12enproceso3 = False Then
+            If b12enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
@@ -614,7 +614,7 @@ ErrorTecla:
             ret = KBIOMAXctl13.WriteDisplay2(texto, 35, 2)
             b13enproceso = True
         Else
-            If b13enproceso3 = False Then
+            If b13enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
@@ -657,7 +657,7 @@ ErrorTecla:
             ret = KBIOMAXctl14.WriteDisplay2(texto, 35, 2)
             b14enproceso = True
         Else
-            If b14enproceso3 = False Then
+            If b14enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
@@ -700,7 +700,7 @@ ErrorTecla:
             ret = KBIOMAXctl15.WriteDisplay2(texto, 35, 2)
             b15enproceso = True
         Else
-            If b15enproceso3 = False Then
+            If b15enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
                     inci = tecla
