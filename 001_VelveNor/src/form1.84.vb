@@ -603,7 +603,7 @@ rr:
     End Sub
 
     Private Sub KBIOMAXctl2_AnsInputUART(ByVal NumUART As Byte, ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl2.AnsInputUART
-        ' Green marks a read in progress. Because the catch below swallows every exception, the
+        ' Green marks a read in progress. Because the catch below handles every exception, the
         ' panel always returns to White.
         act_T2.BackColor = System.Drawing.Color.Green
         ' N_e_T2.Text is converted to Integer outside any Try. The label must already hold a whole
@@ -646,7 +646,8 @@ rr:
             End If
 
 
-        Catch
+        Catch ex As Exception
+            insertar_notificacion("Terminal 2 AnsInputUART: " & ex.ToString(), "0")
         End Try
         act_T2.BackColor = System.Drawing.Color.White
         ' The counter is written back only after processing, so it also counts reads whose
