@@ -156,7 +156,7 @@ Partial Public Class form1
             escribeescribe.Close()
 
         Catch ex As Exception
-
+            insertar_notificacion("Fallo al guardar la lectura de la tarjeta: " & ex.Message, "0")
         End Try
 
     End Sub
@@ -218,6 +218,7 @@ Partial Public Class form1
 
             End If
         Catch ex As Exception
+            insertar_notificacion("Se detuvo la lectura del Lector de Huellas Hamster II: " & ex.Message, "0")
         End Try
 
 
@@ -229,12 +230,11 @@ Partial Public Class form1
         Dim Index As Integer
 
         CancelCapture = False '//Flag for canceling or exiting capture
-        ' CancelCapture is checked only after a finger has been detected, since the inner loop
-        ' waits for a finger first.
+        ' CancelCapture is also checked while the inner loop waits for a finger.
         While CancelCapture = False
 
 
-            While objDevice.CheckFinger = 0
+            While CancelCapture = False AndAlso Not Me.IsDisposed AndAlso objDevice.CheckFinger = 0
 
                 ' DoEvents keeps the form responsive during the busy poll. It also lets other
                 ' event handlers run here.
@@ -243,7 +243,7 @@ Partial Public Class form1
 
             End While
 
-
+            If CancelCapture OrElse Me.IsDisposed Then Exit While
 
 
             ' While Timer29 is enabled, a finger on the reader is ignored. Enabling it after each
@@ -262,6 +262,8 @@ Partial Public Class form1
                 Timer29.Enabled = True
 
             End If
+
+            System.Windows.Forms.Application.DoEvents()
 
 
         End While
