@@ -158,7 +158,8 @@ Partial Public Class form1
             rd.Close()
             rd = Nothing
 
-        Catch
+        Catch ex As Exception
+            insertar_notificacion("Error gestion lectura TAG Zona:" & zona & " TAG:" & ntag & " tarjeta:" & Tarjeta & " IE:" & interior_exterior & " Error:" & ex.ToString, "0")
             Exit Sub
         End Try
         dbCon_Tag2.Close()
