@@ -142,7 +142,7 @@ Partial Public Class kios_vent_reservas_maquinas
                     tr27.Text = dbReader2("minutos_duracion_reserva")
                 Case "28"
                     tm28.Text = dbReader2("descripcion")
-                    tr27.Text = dbReader2("minutos_duracion_reserva")
+                    tr28.Text = dbReader2("minutos_duracion_reserva")
             End Select
         End While
         ' The reader is not closed on its own. Closing the connection ends it, so this line has to

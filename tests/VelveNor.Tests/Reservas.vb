@@ -135,6 +135,17 @@ Public Class ReservasYKiosko
         Assert.Equal(tipo, k.idtm1.Text)
     End Sub
 
+    ' Row 28 of the bookings screen shows its own machine type's booking length.
+    <Fact>
+    Public Sub V17_FilaVeintiochoMuestraLaDuracionDeSuTipo()
+        F1()
+        Sql("INSERT INTO tipos_de_maquinas (id, descripcion, minutos_duracion_reserva) VALUES (61, 'Remo V17', '45')")
+        Dim k As kios_vent_reservas_maquinas = Formularios.kios_vent_reservas_maquinas
+        k.idtm28.Text = "61"
+        Assert.Equal("Remo V17", k.tm28.Text)
+        Assert.Equal("45", k.tr28.Text)
+    End Sub
+
     ' Alta_maquina and Modificar_maquina store the machine's type as its id, as the bookings read it
     ' (a type with a higher id than its place in the list makes the two differ).
     <Fact>
