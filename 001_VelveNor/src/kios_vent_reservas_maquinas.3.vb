@@ -269,8 +269,13 @@ Partial Public Class kios_vent_reservas_maquinas
     End Sub
 
     ''' <summary>
-    ''' Row 26 is loaded on a mouse double click on idm26, not when its text changes.
+    ''' Row 26 is loaded when the text of idm26 changes, and again on a mouse double click on idm26.
     ''' </summary>
+    Private Sub idm26_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles idm26.TextChanged
+        If idm26.Text <> "-" Then
+            cargar_datos_maquina(idm26.Text, "26")
+        End If
+    End Sub
     Private Sub idm26_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles idm26.MouseDoubleClick
         If idm26.Text <> "-" Then
             cargar_datos_maquina(idm26.Text, "26")
@@ -278,8 +283,13 @@ Partial Public Class kios_vent_reservas_maquinas
     End Sub
 
     ''' <summary>
-    ''' Row 27 is loaded from the PreviewKeyDown event of idm27, not when its text changes.
+    ''' Row 27 is loaded when the text of idm27 changes, and again from the PreviewKeyDown event of idm27.
     ''' </summary>
+    Private Sub idm27_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles idm27.TextChanged
+        If idm27.Text <> "-" Then
+            cargar_datos_maquina(idm27.Text, "27")
+        End If
+    End Sub
     Private Sub idm27_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles idm27.PreviewKeyDown
         If idm27.Text <> "-" Then
             cargar_datos_maquina(idm27.Text, "27")
