@@ -172,7 +172,7 @@ Public Class kiosko_datos_de_usuario
         If Len(kiosko_reserva_maquina.minuto.Text) = 1 Then kiosko_reserva_maquina.minuto.Text = "0" & kiosko_reserva_maquina.minuto.Text
         ' Compared after padding, so at 12:00 Button13 keeps its previous state.
         If kiosko_reserva_maquina.minuto.Text <> "00" Then kiosko_reserva_maquina.Button13.Enabled = True
-        If kiosko_reserva_maquina.hora.Text <> "00" Then kiosko_reserva_maquina.Button15.Enabled = True
+        kiosko_reserva_maquina.Button15.Enabled = kiosko_reserva_maquina.hora.Text <> "0"
 
         kiosko_reserva_maquina.Show()
         Me.Hide()
