@@ -23,7 +23,7 @@ Public Class listcama
         End If
         Dim idcelda = DataGrid1.Rows(e.RowIndex).Cells.Item(0).Value
 
-        If idcelda.ToString = "" Then
+        If idcelda Is Nothing OrElse idcelda.ToString = "" Then
             Exit Sub
         End If
 
@@ -35,12 +35,13 @@ Public Class listcama
         If Not form1.dbCon Is Nothing Then
             form1.dbCon.Close()
         End If
-        form1.dbCon.Open()
 
         Try
+            form1.dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             prev = False
+            Exit Sub
         End Try
 
         Dim comm As New MySqlCommand
@@ -88,6 +89,7 @@ Public Class listcama
             End If
 
             If imagn Is Nothing Then
+                form1.dbCon.Close()
                 Exit Sub
             End If
             form1.Bytes_imagen(imagn, Label8.Text, PictureBox1)
@@ -172,6 +174,7 @@ Public Class listcama
             End If
 
             If imagn Is Nothing Then
+                form1.dbCon.Close()
                 Exit Sub
             End If
             form1.Bytes_imagen(imagn, Label8.Text, PictureBox1)
@@ -234,7 +237,10 @@ Public Class listcama
             telefono.Text = dr!telefono
             usuario.Text = dr!usuario
 
-            imagn = CType(dr("imagen"), Byte())
+            Try
+                imagn = CType(dr("imagen"), Byte())
+            Catch ex As Exception
+            End Try
             Label11.Text = dr!filename
             Dim act As String = dr!activo
             Dim enca As String = dr!encargado
@@ -253,7 +259,7 @@ Public Class listcama
             End If
 
 
-            form1.Bytes_imagen(imagn, Label8.Text, PictureBox1)
+            If imagn IsNot Nothing Then form1.Bytes_imagen(imagn, Label8.Text, PictureBox1)
         End While
 
         form1.dbCon.Close()
@@ -322,21 +328,21 @@ Public Class listcama
             End If
 
             Try
-                v_conf.CheckState = CInt(dr!configuracion)
-                v_Vend.CheckState = CInt(dr!vendedores)
-                v_u.CheckState = CInt(dr!usuarios)
-                v_ds.CheckState = CInt(dr!departamentos)
-                v_lf.CheckState = CInt(dr!fichajes)
-                v_li.CheckState = CInt(dr!incidencias)
-                v_la.CheckState = CInt(dr!accesos)
-                v_hc.CheckState = CInt(dr!horarios)
-                v_cat.CheckState = CInt(dr!codigos)
-                v_fa.CheckState = CInt(dr!familias)
-                v_os.CheckState = CInt(dr!ofertas)
-                v_rc.CheckState = CInt(dr!reservas)
-                v_va.CheckState = CInt(dr!ventas)
-                v_lt.CheckState = CInt(dr!locales)
-                v_ct.CheckState = CInt(dr!configuracion_tpv)
+                v_conf.CheckState = permiso(dr, "configuracion")
+                v_Vend.CheckState = permiso(dr, "vendedores")
+                v_u.CheckState = permiso(dr, "usuarios")
+                v_ds.CheckState = permiso(dr, "departamentos")
+                v_lf.CheckState = permiso(dr, "fichajes")
+                v_li.CheckState = permiso(dr, "incidencias")
+                v_la.CheckState = permiso(dr, "accesos")
+                v_hc.CheckState = permiso(dr, "horarios")
+                v_cat.CheckState = permiso(dr, "codigos")
+                v_fa.CheckState = permiso(dr, "familias")
+                v_os.CheckState = permiso(dr, "ofertas")
+                v_rc.CheckState = permiso(dr, "reservas")
+                v_va.CheckState = permiso(dr, "ventas")
+                v_lt.CheckState = permiso(dr, "locales")
+                v_ct.CheckState = permiso(dr, "configuracion_tpv")
             Catch ex As Exception
             End Try
 
@@ -349,6 +355,14 @@ Public Class listcama
         form1.dbCon.Close()
 
     End Sub
+
+    Private Function permiso(ByVal dr As IDataReader, ByVal campo As String) As CheckState
+        Try
+            Return CType(CInt(dr(campo)), CheckState)
+        Catch ex As Exception
+            Return CheckState.Unchecked
+        End Try
+    End Function
 
     Private Sub DataGrid1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid1.CellDoubleClick
 
@@ -401,7 +415,10 @@ Public Class listcama
             telefono.Text = dr!telefono
             usuario.Text = dr!usuario
 
-            imagn = CType(dr("imagen"), Byte())
+            Try
+                imagn = CType(dr("imagen"), Byte())
+            Catch ex As Exception
+            End Try
             Label11.Text = dr!filename
             Dim act As String = dr!activo
             Dim enca As String = dr!encargado
@@ -420,7 +437,7 @@ Public Class listcama
                 CheckBox2.Checked = False
             End If
 
-            form1.Bytes_imagen(imagn, Label8.Text, PictureBox1)
+            If imagn IsNot Nothing Then form1.Bytes_imagen(imagn, Label8.Text, PictureBox1)
         End While
 
         form1.dbCon.Close()
