@@ -55,7 +55,7 @@ Partial Public Class listusu
                 ' Each pass drops the first character, so the rightmost digits are kept; for
                 ' example "00012345" with a configured length of 5 becomes "12345". If Mid throws,
                 ' the loop stops and the number is saved as it stands.
-                While Len(Ntarjeta.Text) <> Int(My.Settings.modifi_long_tarj_cant)
+                While Len(Ntarjeta.Text) > Int(My.Settings.modifi_long_tarj_cant)
                     largo = Len(Ntarjeta.Text)
                     Try
                         Ntarjeta.Text = (Mid(Ntarjeta.Text, 2, (largo - 1)))
@@ -82,12 +82,14 @@ Partial Public Class listusu
         End If
 
         ' The fingerprint database is written only when a new fingerprint was captured. Any
-        ' exception is swallowed, so the saved message below still appears.
+        ' exception is shown and the saved message below does not appear.
         Try
             If NUEVA_HUELLA_FIR <> "" Then
-                form1.cmdSaveDB_Click()
+                If form1.cmdSaveDB_Click() <> 0 Then Throw New IO.IOException("Error al guardar la base de datos de huellas")
             End If
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         MsgBox("Datos Guardados")
@@ -168,7 +170,10 @@ Partial Public Class listusu
             NUEVA_HUELLA_FIR = ""
             Dim usuario_ID As Integer
             Dim fir_usuario As String
-            usuario_ID = Int(cod.Text)
+            If Not Integer.TryParse(cod.Text, usuario_ID) Then
+                MessageBox.Show("User ID must be have numeric type.", "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
             fir_usuario = NSDK_GetUserFIR()
             If fir_usuario <> "" Then
                 If NSDK_AddFIR(fir_usuario, usuario_ID) = 0 Then
