@@ -20,6 +20,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -69,6 +70,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
