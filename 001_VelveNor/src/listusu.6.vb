@@ -781,6 +781,8 @@ Partial Public Class listusu
 
             End Try
 
+            dr.Close()
+            form1.dbCon3.Close()
             Exit Sub
         End While
         form1.dbCon3.Close()
