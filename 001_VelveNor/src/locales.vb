@@ -1,8 +1,8 @@
 Imports MySql.Data.MySqlClient
 Public Class locales
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Only an exactly empty description is refused. A description of spaces alone passes.
-        If descdepartamento.Text = "" Then
+        ' An empty description, or one of spaces alone, is refused.
+        If descdepartamento.Text.Trim() = "" Then
             MsgBox("Introduzca Descripcion del Local, por favor")
             Exit Sub
         End If
@@ -33,15 +33,15 @@ Public Class locales
         If (form1.dbCon Is Nothing = False) Then
             form1.dbCon.Close()
         End If
-        form1.dbCon.Open()
 
         Try
-
-        Catch myerror As MySqlException
+            form1.dbCon.Open()
+        Catch myerror As Exception
 
             MsgBox(myerror.Message.ToString())
             successful = False
         End Try
+        If Not successful Then Exit Sub
 
         Dim selectcmd As New MySqlCommand
         selectcmd.Connection = form1.dbCon
@@ -51,7 +51,7 @@ Public Class locales
         selectcmd.Parameters.AddWithValue("@id", Str(id_))
         selectcmd.CommandType = CommandType.Text
         Try
-            Dim dbDataRead As IDataReader = selectcmd.ExecuteReader()
+            Using dbDataRead As IDataReader = selectcmd.ExecuteReader()
             ' If several rows share the ID, the last one read fills the fields. If none match, the
             ' fields keep their earlier values.
             While dbDataRead.Read()
@@ -66,12 +66,14 @@ Public Class locales
 
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    form1.dbCon.Close()
 
                     Exit Sub
                 End Try
             End While
+            End Using
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
         form1.dbCon.Close()
@@ -92,15 +94,15 @@ Public Class locales
         If (form1.dbCon Is Nothing = False) Then
             form1.dbCon.Close()
         End If
-        form1.dbCon.Open()
 
         Try
-
-        Catch myerror As MySqlException
+            form1.dbCon.Open()
+        Catch myerror As Exception
 
             MsgBox(myerror.Message.ToString())
             successful = False
         End Try
+        If Not successful Then Exit Sub
 
         Dim selectcmd As New MySqlCommand
         selectcmd.Connection = form1.dbCon
@@ -124,7 +126,7 @@ Public Class locales
                 End Try
             End While
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
         form1.dbCon.Close()
