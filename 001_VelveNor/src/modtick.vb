@@ -278,6 +278,7 @@ Public Class Modtick
             form1.dbCon.Close()
         End If
         form1.dbCon.Open()
+        Dim tran As MySqlTransaction = form1.dbCon.BeginTransaction()
 
         ' The ticket header is deleted before its lines. If this step fails, the lines are left in
         ' place.
@@ -287,11 +288,12 @@ Public Class Modtick
         comm1.Parameters.AddWithValue("@n_ticket", ticket)
         comm1.CommandType = CommandType.Text
         comm1.Connection = form1.dbCon
+        comm1.Transaction = tran
         Try
             comm1.ExecuteNonQuery()
-            form1.insertar_notificacion("Eliminado Ticket " & ticket, "0")
 
         Catch ex As Exception
+            tran.Rollback()
             form1.insertar_notificacion("Error Eliminado Ticket " & ticket & " - " & ex.ToString, "0")
             ' On failure the method returns after logging. The connection stays open, the list is
             ' not refreshed and the form stays open.
@@ -304,16 +306,22 @@ Public Class Modtick
         comm1.Parameters.AddWithValue("@n_ticket", ticket)
         comm1.CommandType = CommandType.Text
         comm1.Connection = form1.dbCon
+        comm1.Transaction = tran
         Try
             comm1.ExecuteNonQuery()
-            form1.insertar_notificacion("Eliminado Lineas Ticket " & ticket, "0")
+            tran.Commit()
 
         Catch ex As Exception
+            Try
+                tran.Rollback()
+            Catch
+            End Try
             form1.insertar_notificacion("Error Eliminado Lineas Ticket " & ticket & " - " & ex.ToString, "0")
-            ' At this point the header is already gone, so a failure here leaves lines without
-            ' their ticket.
+            ' A failure here rolls back the header deletion as well, so the ticket stays whole.
             Exit Sub
         End Try
+        form1.insertar_notificacion("Eliminado Ticket " & ticket, "0")
+        form1.insertar_notificacion("Eliminado Lineas Ticket " & ticket, "0")
 
         MsgBox("Eliminado")
 
