@@ -19,7 +19,11 @@ Partial Public Class opciones
         ' Each of the five boxes must hold a numeric character code. For example, Chr turns "27"
         ' into the ESC control character. An empty or non-numeric box makes the conversion throw
         ' before anything is drawn.
-        e.Graphics.DrawString((Chr(TextBox1.Text) & Chr(TextBox2.Text) & Chr(TextBox3.Text) & Chr(TextBox4.Text) & Chr(TextBox5.Text)), prnfont, Brushes.Black, ppagex, ppagey)
+        Try
+            e.Graphics.DrawString((Chr(TextBox1.Text) & Chr(TextBox2.Text) & Chr(TextBox3.Text) & Chr(TextBox4.Text) & Chr(TextBox5.Text)), prnfont, Brushes.Black, ppagex, ppagey)
+        Finally
+            prnf.Dispose()
+        End Try
         e.HasMorePages = False
     End Sub
 
@@ -30,7 +34,11 @@ Partial Public Class opciones
         Dim prt_D As New Printing.PrintDocument
         ' Identificamos el evento que se desencadenará para crear finalmente el ticket
         AddHandler prt_D.PrintPage, AddressOf prt_PrintPage_Abrir
-        prt_D.Print()
+        Try
+            prt_D.Print()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     ''' <summary>
@@ -88,7 +96,7 @@ Partial Public Class opciones
     ''' </summary>
     Private Function start_Up(ByVal bCrear As Boolean) As String
         Dim bAdd As Boolean = True
-        Dim regApp As Microsoft.Win32.RegistryKey ' Registro para añadir la aplicacion'
+        Dim regApp As Microsoft.Win32.RegistryKey = Nothing ' Registro para añadir la aplicacion'
         Dim ex As Exception   ' En caso de error'
         Dim suKey As String = Application.ProductName.ToString   ' El nombre de la clave a escribir'
         start_Up = ""
@@ -119,6 +127,8 @@ Partial Public Class opciones
             End With
         Catch ex
             start_Up = ex.Message.ToString
+        Finally
+            If regApp IsNot Nothing Then regApp.Close()
         End Try
     End Function
 
@@ -615,8 +625,8 @@ Partial Public Class opciones
 
     Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         ' No filter is set here, so the dialog keeps whatever filter the last advertising browse
-        ' set. The path is saved straight away, even when the dialog was cancelled.
-        OpenFileDialog1.ShowDialog()
+        ' set. The path is saved straight away once a file is chosen.
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         ruta_anexo.Text = OpenFileDialog1.FileName
         My.Settings.ruta_anexo = ruta_anexo.Text
         My.Settings.Save()
