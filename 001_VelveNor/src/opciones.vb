@@ -103,7 +103,9 @@ Partial Public Class opciones
     ''' HasMorePages is left False, so each Print call produces this single page.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        e.Graphics.DrawString("Prueba Impresion Cocina: ", New Font("Tahoma", 10, FontStyle.Bold), Brushes.Black, 10, 20)
+        Using fuente As New Font("Tahoma", 10, FontStyle.Bold)
+            e.Graphics.DrawString("Prueba Impresion Cocina: ", fuente, Brushes.Black, 10, 20)
+        End Using
 
     End Sub
 
