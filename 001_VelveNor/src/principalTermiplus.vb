@@ -25,7 +25,7 @@ Public Class principalTermiplus
    ''' </summary>
    Sub actualizar_cambios_ser()
       'FUNCION PARA ACTUALIZAR LAS MESAS EN CASO DE ESTAR DESCONECTADO
-      Dim noerror As Boolean
+      Dim noerror As Boolean = True
       Dim sql As String
       Dim cmd As MySqlCommand
       Dim reader As IDataReader
@@ -34,6 +34,8 @@ Public Class principalTermiplus
       Dim numero As String
       Dim num_ga As String
       Dim actualizada As Boolean = False
+      Dim copiados As New List(Of String)
+      Dim copiado As Boolean
 
       ' There is only something to merge when a backup server is set and it is a different host
       ' from the main one.
@@ -64,6 +66,9 @@ Public Class principalTermiplus
             MsgBox(myerror.Message.ToString)
             form1.gestion_de_error(myerror.Message.ToString)
             noerror = False
+            If form1.dbCon5 IsNot Nothing Then
+               form1.dbCon5.Close()
+            End If
             Exit Sub
          End Try
       End If
@@ -86,6 +91,10 @@ Public Class principalTermiplus
          form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message.ToString, "0")
          MsgBox(myerror.Message.ToString)
          form1.gestion_de_error(myerror.Message.ToString)
+         form1.dbCon4.Close()
+         form1.dbCon2.Close()
+         form1.dbCon5.Close()
+         Exit Sub
       End Try
 
       Dim numero_mio As String = form1.ultticket()
@@ -94,6 +103,7 @@ Public Class principalTermiplus
       While reader.Read
 
          num_ga = reader("n_Ticket")
+         copiado = True
          ' The date is sent as yyyy/MM/dd text, and MySQL accepts that form for a date.
          Dim codigo_barras As String = Format(reader("fecha"), "yyyy/MM/dd")
 
@@ -129,6 +139,8 @@ Public Class principalTermiplus
             MsgBox(myerror.Message.ToString)
             form1.gestion_de_error(myerror.Message.ToString)
             actualizada = False
+            noerror = False
+            copiado = False
          End Try
 
          cmd = New MySqlCommand
@@ -144,6 +156,7 @@ Public Class principalTermiplus
          End If
          form1.dbCon3.Open()
 
+         reader2 = Nothing
          Try
             reader2 = cmd.ExecuteReader
             actualizada = True
@@ -152,8 +165,10 @@ Public Class principalTermiplus
             MsgBox(myerror.Message.ToString)
             form1.gestion_de_error(myerror.Message.ToString)
             actualizada = False
+            noerror = False
+            copiado = False
          End Try
-         While reader2.Read
+         While reader2 IsNot Nothing AndAlso reader2.Read
             Dim codigo_barras_l As String = Format(reader2("fecha"), "yyyy/MM/dd")
 
             'insert linea de ticket con cunato servidor, y mysql local (terminal que este conectandose) 
@@ -186,16 +201,35 @@ Public Class principalTermiplus
                MsgBox(myerror.Message.ToString)
                form1.gestion_de_error(myerror.Message.ToString)
                actualizada = False
+               noerror = False
+               copiado = False
             End Try
          End While
-         reader2.Close()
+         If reader2 IsNot Nothing Then
+            reader2.Close()
+         End If
+         If copiado Then copiados.Add(num_ga)
          ' Val reads the leading number, so "41" becomes 42 for the next ticket copied.
          numero_mio = Val(numero_mio) + 1
       End While
       reader.Close()
-      ' actualizada is overwritten by every insert and read, so this tests only the last one. An
-      ' empty tickets_temp leaves it False, and the truncates are skipped.
-      If actualizada = False Then
+      ' actualizada is overwritten by every insert and read; noerror stays False once any fails. An
+      ' empty tickets_temp leaves it False, and the truncates are skipped. After a failure only the
+      ' tickets copied whole leave the backup, so they are not copied twice on the next merge.
+      If actualizada = False Or noerror = False Then
+         For Each n As String In copiados
+            cmd1 = New MySqlCommand("DELETE FROM l_tickets_temp WHERE N_ticket = @n; DELETE FROM tickets_temp WHERE n_Ticket = @n;", form1.dbCon4)
+            cmd1.Parameters.AddWithValue("@n", n)
+            Try
+               cmd1.ExecuteNonQuery()
+            Catch myerror As MySqlException
+               form1.gestion_de_error(myerror.Message.ToString)
+            End Try
+         Next
+         form1.dbCon4.Close()
+         form1.dbCon2.Close()
+         form1.dbCon5.Close()
+         form1.dbCon3.Close()
          Exit Sub
       Else
          sql = "truncate table l_tickets_temp"
