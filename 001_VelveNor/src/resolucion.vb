@@ -12,9 +12,9 @@ Module resolucion
         ' True selects 1024x600, False selects 1024x768, both in 32-bit colour.
         If My.Settings.resolucion = True Then
             ' A refresh rate of 0 keeps the adapter's default rate.
-            DirectDraw.SetDisplayMode(1024, 600, 32, 0, CONST_DDSDMFLAGS.DDSDM_STANDARDVGAMODE)
+            DirectDraw.SetDisplayMode(1024, 600, 32, 0, CONST_DDSDMFLAGS.DDSDM_DEFAULT)
         Else
-            DirectDraw.SetDisplayMode(1024, 768, 32, 0, CONST_DDSDMFLAGS.DDSDM_STANDARDVGAMODE)
+            DirectDraw.SetDisplayMode(1024, 768, 32, 0, CONST_DDSDMFLAGS.DDSDM_DEFAULT)
         End If
         Mostrar_dias_calendarios()
         Application.EnableVisualStyles()

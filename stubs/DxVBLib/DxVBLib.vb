@@ -3,6 +3,7 @@
 ' asked for is kept in the DirectDraw7 object.
 Namespace DxVBLib
     Public Enum CONST_DDSDMFLAGS
+        DDSDM_DEFAULT = 0
         DDSDM_STANDARDVGAMODE = 1
     End Enum
 
