@@ -18,6 +18,7 @@ Public Class Usuarios
         ' and sorts in date order.
         altausuario.faltaalta.Text = Format(Now.Date, "yyyy-MM-dd")
         form1.llenardepartamentos()
+        form1.llenarseccionesalta()
         ' cmdLoadDB_Click is skipped only when no_hue_alta is exactly "1". Any other value,
         ' including empty, runs it.
         If My.Settings.no_hue_alta <> "1" Then
@@ -181,7 +182,7 @@ Public Class Usuarios
             a_modificar = a_modificar.Trim
             ' Cells(1) is read from the same row as the id, so the name and id shown in the
             ' confirmation always match.
-            desc_a_modificar = CType(DataGrid4.Rows(e.RowIndex).Cells(1).Value, String)
+            desc_a_modificar = Convert.ToString(DataGrid4.Rows(e.RowIndex).Cells(1).Value)
             desc_a_modificar = desc_a_modificar.Trim
         Else
             ' A header click has RowIndex -1 and leaves the previous selection unchanged.
@@ -196,7 +197,7 @@ Public Class Usuarios
             Dim valor2 = DataGrid4.Rows(e.RowIndex).Cells(0).Value
             a_modificar = Str(valor2)
             a_modificar = a_modificar.Trim
-            desc_a_modificar = CType(DataGrid4.Rows(e.RowIndex).Cells(1).Value, String)
+            desc_a_modificar = Convert.ToString(DataGrid4.Rows(e.RowIndex).Cells(1).Value)
             desc_a_modificar = desc_a_modificar.Trim
         Else
             Exit Sub
