@@ -84,14 +84,14 @@ Partial Public Class ventcontrol
 
     ''' <summary>
     ''' Each tick while the counter is below the open time adds one to n and shows the open icon.
-    ''' The tick where n equals Val(segaper) logs the entry and restores the normal icon. With
+    ''' The tick where n reaches Val(segaper) logs the entry and restores the normal icon. With
     ''' segaper "5", the ticks at n = 0 to 4 show the door open, and the sixth tick logs it.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
         ' Val returns 0 for text that is not numeric, so in that case the first tick logs the
         ' entry straight away.
-        If n <> Val(form1.segaper.Text) Then
+        If n < Val(form1.segaper.Text) Then
             puerta1n.Visible = False
             puerta1a.Visible = True
             puerta1c.Visible = False
