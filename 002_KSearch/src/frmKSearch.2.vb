@@ -57,10 +57,11 @@ Partial Public Class frmKSearch
     Public Sub IniAdapters()
         Dim i As Integer
         Dim nets() As NetworkInterface
-        ' Holds indexes 0 to 10, eleven adapters in all.
-        Dim cards(10) As pInfoNet
+        ' Sized below to hold one entry per adapter.
+        Dim cards() As pInfoNet
 
         nets = NetworkInterface.GetAllNetworkInterfaces()
+        ReDim cards(nets.Length - 1)
 
         Dim properties As IPInterfaceProperties = Nothing
 
@@ -146,14 +147,14 @@ Partial Public Class frmKSearch
 
         CheckNetMask = 0
         iNum = 0
-        Do While ((bMask(iNum) = 255) And (iNum < 4))
+        Do While ((iNum < 4) AndAlso (bMask(iNum) = 255))
             iNum = iNum + 1
         Loop
         If ((bMask(iNum) <> 254) And (bMask(iNum) <> 252) And (bMask(iNum) <> 248) And (bMask(iNum) <> 240) And (bMask(iNum) <> 224) And (bMask(iNum) <> 192) And (bMask(iNum) <> 128) And (bMask(iNum) <> 0)) Then
             CheckNetMask = 1 'mascara con bits intercalados a 0
         Else
             iNum = iNum + 1
-            Do While ((bMask(iNum) = 0) And (iNum < 4))
+            Do While ((iNum < 4) AndAlso (bMask(iNum) = 0))
                 iNum = iNum + 1
             Loop
             If (iNum <> 4) Then
@@ -210,6 +211,7 @@ Partial Public Class frmKSearch
                 CheckMask = 1
                 'Mascara no valida con el informe del KMMS
             End If
+            If (Mid(sAux, iNum, 1) <> "0") Then iNum = iNum + 1
             Do While ((Mid(sAux, iNum, 1) = "0") And (iNum < 9))
                 iNum = iNum + 1
             Loop
@@ -273,8 +275,10 @@ Partial Public Class frmKSearch
             CheckCfgIP = 5
             Exit Function
         End If
+        Exit Function
 
 KError:
+        CheckCfgIP = 255
     End Function
     Private Function IPstr2byte(ByVal sAddr As String, ByVal bIp() As Byte, ByVal bCheckValIP As Boolean, ByVal bValNull As Boolean) As Byte
         'bValNull--> True Acepta IP's a 00.00.00.00
@@ -311,7 +315,7 @@ KError:
 
         If bCheckValIP = True Then
             If ((CDbl(sOut(0)) <> 0) Or (CDbl(sOut(1)) <> 0) Or (CDbl(sOut(2)) <> 0) Or (CDbl(sOut(3)) <> 0)) Then
-                If (((CDbl(sOut(0)) = 0) Or (CDbl(sOut(0)) = 127) Or ((CDbl(sOut(0)) > 224)))) Then
+                If (((CDbl(sOut(0)) = 0) Or (CDbl(sOut(0)) = 127) Or ((CDbl(sOut(0)) >= 224)))) Then
                     'Primer Octeto no válido para asignar direccion
                     IPstr2byte = 3
                     Exit Function
@@ -395,6 +399,7 @@ KError:
                 checkip = True
             Else
                 checkip = False
+                Exit Function
             End If
         Next
     End Function
