@@ -7,9 +7,9 @@ Partial Public Class frmKSearch
 
     Private Sub EnableButtons()
 
-        ' While a search countdown runs or the form is disabled, every command button is off.
+        ' While the form is disabled, every command button is off.
         ' Without an open port, only Cancel stays on.
-        If Not m_bEnable Or (m_iTOBuscar <> 0) Then
+        If Not m_bEnable Then
             cmdBuscar.Enabled = False
             cmdCancel.Enabled = False
             cmdLoadCFG.Enabled = False
@@ -164,6 +164,7 @@ Partial Public Class frmKSearch
                 SetStatus(GetMis(96), System.Drawing.ColorTranslator.FromOle(&H8000))
                 dialogprogress.Close()
                 m_cFlexGrid1.Enabled = True
+                EnableButtons()
                 Refresh()
             Else
                 EnableButtons()
@@ -238,6 +239,8 @@ Partial Public Class frmKSearch
             Else
                 SetStatus(GetMis(71) & " " & iResult & " " & GetMis(76), System.Drawing.ColorTranslator.FromOle(&HFF))
             End If
+        Else
+            SetEnableButton(True)
         End If
     End Sub
 
@@ -611,7 +614,7 @@ Salida:
                 cmdLoadCFG.Enabled = True
                 networkcards.Enabled = True
             End If
-        ElseIf clickedrow <> "" And (clickedrow <> "-1") Or applystatus = True Then
+        ElseIf clickedrow <> "" And (clickedrow <> "-1") Then
         Else
             MsgBox("Please select a device before choose Autoload values!", MsgBoxStyle.Critical, "Error")
             autoconfig.Enabled = True

@@ -47,6 +47,13 @@ Public Class KSearchJobs
     End Sub
 
     <Fact>
+    Public Sub K1_ARunningSearchCanBeCancelled()
+        f.cmdBuscar.PerformClick()
+        f.cmdCancel.PerformClick()
+        Assert.True(f.cmdBuscar.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub K2_ChangedPageAndDescriptionShowOnNextRead()
         Search()
         Read()
