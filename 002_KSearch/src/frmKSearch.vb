@@ -32,7 +32,7 @@ Partial Public Class frmKSearch
 
     '----------- VARIABLES TEMPORIZADOR ---------------
 
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
     '----------- VARIABLES ---------------
     Private Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, _
                                   ByVal lpOperation As String, _
