@@ -1460,9 +1460,9 @@ Partial Public Class form1
 
                         cmd_insert_fich2.CommandType = CommandType.Text
                         cmd_insert_fich2.Connection = dbCon
-                        ' If the insert throws, the DF flip below is skipped and the error is
-                        ' dropped, so the next pass keeps the same direction. The status label is
-                        ' still updated.
+                        ' If the insert or the DF flip throws, the error is logged, both
+                        ' connections are closed and the method returns without updating the
+                        ' status label.
                         Try
                             cmd_insert_fich2.ExecuteNonQuery()
                             If Not dbCon2 Is Nothing Then
@@ -1501,7 +1501,12 @@ Partial Public Class form1
                             dbCon2.Close()
 
                         Catch ex As Exception
-
+                            insertar_notificacion("Error " & ex.ToString, "0")
+                            If Not dbCon2 Is Nothing Then
+                                dbCon2.Close()
+                            End If
+                            dbCon.Close()
+                            Exit Sub
                         End Try
 
                         dbCon.Close()
