@@ -170,8 +170,8 @@ Partial Public Class form1
                 tiemp_inci_term6 = sacar_tiempo_inci_temp(inci_term6)
                 ' The automatic incident is stored as already finished, with its end the
                 ' configured number of minutes ahead. Example: at 10:15 with 30 minutes, the
-                ' end is 10:45 of the same day. CStr of this full Date yields the date as well
-                ' as the time, while hora_inicio gets the time only.
+                ' end is 10:45 of the same day. Only its time of day goes into hora_final, as
+                ' hora_inicio gets the time only.
                 Dim rtfecha6 As Date = Now.AddMinutes(tiemp_inci_term6)
 
                 Dim cmdincidencia As MySqlCommand = New MySqlCommand()
@@ -180,7 +180,7 @@ Partial Public Class form1
                 cmdincidencia.Parameters.AddWithValue("@usuario", If(nom_usu_term6, ""))
                 cmdincidencia.Parameters.AddWithValue("@fecha", fActual)
                 cmdincidencia.Parameters.AddWithValue("@hora_inicio", CStr(hora_actual))
-                cmdincidencia.Parameters.AddWithValue("@hora_final", CStr(rtfecha6))
+                cmdincidencia.Parameters.AddWithValue("@hora_final", CStr(CDate(rtfecha6.TimeOfDay.ToString)))
                 ' The "A" prefix separates automatic incident rows from those started and
                 ' finished by hand, which store the bare code.
                 cmdincidencia.Parameters.AddWithValue("@incidencia", "A" & inci_term6)
@@ -685,8 +685,8 @@ Partial Public Class form1
 
                 ' A laborable value of "0" skips the time windows entirely.
                 If labor16 = "0" Then
-                    b2enprocesoa = False
-                    b2enprocesoa3 = True
+                    b6enprocesoa = False
+                    b6enprocesoa3 = True
                 Else
                     ' accporhora6 is cleared before any wait, and set after it when a window
                     ' matched and any password asked was right.
@@ -897,8 +897,8 @@ Partial Public Class form1
                     ' Only when accporhora6 is True after the wait is tipo6 set to "Fichaje".
                     If num_menu_term_6 = "0,1,2,si" Then accporhora6 = True
                     If accporhora6 = False Then
-                        b2enprocesoa = False
-                        b2enprocesoa3 = True
+                        b6enprocesoa = False
+                        b6enprocesoa3 = True
                     Else
                         tipo6 = "Fichaje"
                     End If
@@ -915,7 +915,7 @@ Partial Public Class form1
                 '--------------------------------------------------
                 cmdconsularegistros6 = New MySqlCommand()
                 cmdconsularegistros6.Connection = dbCon
-                cmdconsularegistros6.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario"
+                cmdconsularegistros6.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario AND estado = 'Iniciada' ORDER BY id"
                 cmdconsularegistros6.Parameters.AddWithValue("@codusuario", x)
                 cmdconsularegistros6.CommandType = CommandType.Text
                 Try
@@ -924,7 +924,7 @@ Partial Public Class form1
                     insertar_notificacion("Error " & ex.ToString, "0")
                     Exit Sub
                 End Try
-                ' Defaulting to "Finalizada" lets a user with no incident rows go straight on
+                ' Defaulting to "Finalizada" lets a user with no open incident rows go straight on
                 ' to the clock-in. The id and code fields are not reset here, so they keep
                 ' earlier values when no row comes back.
                 estadoinc6 = "Finalizada"
@@ -1274,7 +1274,7 @@ Partial Public Class form1
                     COMANDO196 = New MySqlCommand()
                     COMANDO196.Connection = dbCon
                     COMANDO196.CommandText = "SELECT * FROM horarios where id = @id"
-                    COMANDO196.Parameters.AddWithValue("@id", codhorario6)
+                    COMANDO196.Parameters.AddWithValue("@id", nhorariora_usu_term6)
                     COMANDO196.CommandType = CommandType.Text
                     Dim LECTOR196 As IDataReader
                     LECTOR196 = COMANDO196.ExecuteReader()
