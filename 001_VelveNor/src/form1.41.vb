@@ -1174,7 +1174,7 @@ Partial Public Class form1
                 SQLreader20 = Nothing
             End If
 
-            If festivo = 0 Then
+            If Val(festivo) = 0 Then
                 b7enprocesoa = False
                 b7enprocesoa3 = True
                 Exit Sub
