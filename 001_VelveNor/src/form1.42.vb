@@ -86,7 +86,7 @@ Partial Public Class form1
                 'ESCOGE UNA INCIDENCIA COMPRUEBA SI ESTA EN FINALIZADA O INICIADA
                 cmd8 = New MySqlCommand
                 cmd8.Connection = dbCon
-                cmd8.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                cmd8.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
                 cmd8.CommandType = CommandType.Text
                 Try
                     rs8 = cmd8.ExecuteReader
@@ -101,8 +101,8 @@ Partial Public Class form1
                 inci_act_term8 = ""
                 estadoinc8 = ""
 
-                ' Only the last row the reader returns is kept. The query has no ORDER BY, so that
-                ' row is whichever the server sends last.
+                ' Only the last row the reader returns is kept. The query orders by id, so that
+                ' row is the most recent incident.
                 While rs8.Read
                     ' Reading a row stops at the first field that fails to convert, such as a
                     ' NULL. The catch keeps the fields of that row already assigned.
@@ -1246,7 +1246,7 @@ Partial Public Class form1
                     cmd8 = New MySqlCommand
                     cmd8.Connection = dbCon
                     cmd8.CommandText = "SELECT * FROM horarios where id = @id"
-                    cmd8.Parameters.AddWithValue("@id", If(idhorario_c8, ""))
+                    cmd8.Parameters.AddWithValue("@id", If(nhorariora_usu_term8, ""))
                     cmd8.CommandType = CommandType.Text
                     dataReader4 = cmd8.ExecuteReader
                     ' ***************************3****************************************
