@@ -78,7 +78,7 @@ Partial Public Class form1
                 Case "0,0,2"
                     Dim cmd_anotar_inci As New MySqlCommand
                     cmd_anotar_inci.Connection = dbCon
-                    cmd_anotar_inci.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                    cmd_anotar_inci.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
                     cmd_anotar_inci.CommandType = CommandType.Text
                     Try
                         r_inser_usu_temp = cmd_anotar_inci.ExecuteReader()
@@ -94,7 +94,7 @@ Partial Public Class form1
                     estadoinc2 = ""
 
                     ' Each row overwrites the previous one, so what remains is the last row the
-                    ' reader returns; the query has no ORDER BY. A row with a null or
+                    ' reader returns, the newest by id. A row with a null or
                     ' unconvertible field throws inside the Try and is skipped. This can leave the
                     ' three fields taken from different rows.
                     While r_inser_usu_temp.Read
@@ -184,8 +184,9 @@ Partial Public Class form1
                 Case "0,0b,2"
                     ' The incident is recorded as already finished: it starts now and ends now
                     ' plus the minutes from sacar_tiempo_inci_temp. Example: a read at 14:05 with
-                    ' 30 minutes gives an end of 14:35. hora_inicio holds only the time, while
-                    ' CStr(tireinci) also carries the date.
+                    ' 30 minutes gives an end of 14:35. hora_inicio and hora_final hold only the
+                    ' time, while the List_inc_temp row gets CStr(tireinci), which also carries
+                    ' the date.
                     tiemp_inci_term2 = sacar_tiempo_inci_temp(inci_term2)
                     tireinci = Now.AddMinutes(tiemp_inci_term2)
 
@@ -195,7 +196,7 @@ Partial Public Class form1
                     cmd_anotar_inci_sal.Parameters.AddWithValue("@usuario", If(nom_usu_term2, ""))
                     cmd_anotar_inci_sal.Parameters.AddWithValue("@fecha", fecha)
                     cmd_anotar_inci_sal.Parameters.AddWithValue("@hora_inicio", CStr(hora))
-                    cmd_anotar_inci_sal.Parameters.AddWithValue("@hora_final", CStr(tireinci))
+                    cmd_anotar_inci_sal.Parameters.AddWithValue("@hora_final", CStr(CDate(tireinci.TimeOfDay.ToString)))
                     ' The "A" prefix sets automatic incidents apart from those started and
                     ' finished by hand, which store inci_term2 unchanged.
                     cmd_anotar_inci_sal.Parameters.AddWithValue("@incidencia", "A" & inci_term2)
@@ -946,7 +947,7 @@ Partial Public Class form1
 
                     obt_dat_inci = New MySqlCommand
                     obt_dat_inci.Connection = dbCon
-                    obt_dat_inci.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                    obt_dat_inci.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                     obt_dat_inci.CommandType = CommandType.Text
 
                     Try
@@ -955,7 +956,7 @@ Partial Public Class form1
                         insertar_notificacion("Error " & ex.ToString, "0")
                         Exit Sub
                     End Try
-                    ' The default is "Finalizada", so a user without incident rows goes straight
+                    ' The default is "Finalizada", so a user without open incident rows goes straight
                     ' on to a check-in or check-out.
                     estadoinc2 = "Finalizada"
                     While DbRdrinci.Read
