@@ -41,7 +41,7 @@ Partial Public Class form1
 
             Dim cmdte As New MySqlCommand
             cmdte.Connection = dbCon
-            cmdte.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+            cmdte.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
             cmdte.CommandType = CommandType.Text
             Try
                 SQLreader = cmdte.ExecuteReader()
@@ -148,7 +148,7 @@ Partial Public Class form1
             cmd.Parameters.AddWithValue("@usuario", nom_usu_term7 & "")
             cmd.Parameters.AddWithValue("@fecha", fech)
             cmd.Parameters.AddWithValue("@hora_inicio", CStr(hora_hora))
-            cmd.Parameters.AddWithValue("@hora_final", CStr(hora_hora_inciden_despues))
+            cmd.Parameters.AddWithValue("@hora_final", CStr(CDate(hora_hora_inciden_despues.TimeOfDay.ToString)))
             cmd.Parameters.AddWithValue("@incidencia", "A" & inci_term7)
             cmd.CommandType = CommandType.Text
             cmd.Connection = dbCon
@@ -183,7 +183,7 @@ Partial Public Class form1
             Dim cmdcomp As MySqlCommand
             cmdcomp = New MySqlCommand
             cmdcomp.Connection = dbCon
-            cmdcomp.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+            cmdcomp.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
             cmdcomp.CommandType = CommandType.Text
             Try
                 SQLreader = cmdcomp.ExecuteReader()
