@@ -213,8 +213,8 @@ Partial Public Class form1
 
             ' Automatic incidents are stored already finished, with hora_final set to now plus the
             ' configured minutes. Example: 15 minutes at 10:00 gives 10:15, and at 23:50 gives
-            ' 00:05 of the next day. Unlike hora_inicio, CStr(fm) includes the date, because fm is
-            ' a full date and time.
+            ' 00:05 of the next day. Like hora_inicio, hora_final gets the time only, while the
+            ' List_inc_temp row gets CStr(fm), which includes the date.
             Case "0,0b,2"
                 tiemp_inci_term8 = sacar_tiempo_inci_temp(inci_term8)        'SACAR TIEMPO DE INSIDENCIA AUTOMATICAS TEMPORALES
                 Dim fm As Date
@@ -225,7 +225,7 @@ Partial Public Class form1
                 cmd8o.Parameters.AddWithValue("@usu", If(nom_usu_term8, ""))
                 cmd8o.Parameters.AddWithValue("@fecha", hoy)
                 cmd8o.Parameters.AddWithValue("@hora", CStr(hora))
-                cmd8o.Parameters.AddWithValue("@horafin", CStr(fm))
+                cmd8o.Parameters.AddWithValue("@horafin", CStr(CDate(fm.TimeOfDay.ToString)))
                 ' The "A" prefix marks the automatic incident in incidencias. List_inc_temp gets
                 ' the bare number, the user name rather than the code, and the end time.
                 cmd8o.Parameters.AddWithValue("@inci", "A" & inci_term8)
@@ -915,7 +915,7 @@ Partial Public Class form1
                 dbCon.Open()
                 cmd8 = New MySqlCommand
                 cmd8.Connection = dbCon
-                cmd8.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                cmd8.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                 cmd8.CommandType = CommandType.Text
                 Try
                     rs8 = cmd8.ExecuteReader
@@ -924,7 +924,7 @@ Partial Public Class form1
                     Exit Sub
                 End Try
 
-                ' Preset to "Finalizada" so a user without incident rows goes on to the clock-in.
+                ' Preset to "Finalizada" so a user without open incident rows goes on to the clock-in.
                 ' Unlike the "0,0,2" case, idi_ult_inci_term8 and inci_act_term8 are not cleared
                 ' here, so with no rows they keep earlier values. They are read here only when an
                 ' open incident was found.
