@@ -57,7 +57,7 @@ Partial Public Class form1
             '/////////////////// consultamos ultima inci 
             Dim cmd5 As New MySqlCommand
             cmd5.Connection = dbCon
-            cmd5.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+            cmd5.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
             cmd5.CommandType = CommandType.Text
             Dim myReader5 As IDataReader
 
@@ -162,8 +162,8 @@ Partial Public Class form1
             ShowWelcome10(nom_usu_term10)
         ElseIf num_menu_term_10 = "0,0b,2" Then
             tiemp_inci_term10 = sacar_tiempo_inci_temp(inci_term10)
-            ' Unlike hora_inicio, horaits carries the full date and time, so hora_final and
-            ' List_inc_temp.hora are stored with the date included.
+            ' horaits carries the full date and time. hora_final gets its time only, like
+            ' hora_inicio, while List_inc_temp.hora is stored with the date included.
             horaits = Now.AddMinutes(tiemp_inci_term10)
             Dim cmd6 As New MySqlCommand
             cmd6.CommandText = "INSERT INTO incidencias(codusuario,usuario, fecha,hora_inicio,hora_final,incidencia,estado) values(@codusuario,@usuario,@fecha,@hora_inicio,@hora_final,@incidencia,'Finalizada')"
@@ -171,7 +171,7 @@ Partial Public Class form1
             cmd6.Parameters.AddWithValue("@usuario", If(nom_usu_term10, ""))
             cmd6.Parameters.AddWithValue("@fecha", fecha)
             cmd6.Parameters.AddWithValue("@hora_inicio", CStr(fecha_hora))
-            cmd6.Parameters.AddWithValue("@hora_final", CStr(horaits))
+            cmd6.Parameters.AddWithValue("@hora_final", CStr(CDate(horaits.TimeOfDay.ToString)))
             ' The code is stored with "A" in front, for example "7" becomes "A7", while
             ' List_inc_temp below gets the bare code and the user's name rather than the id.
             cmd6.Parameters.AddWithValue("@incidencia", "A" + inci_term10)
@@ -209,7 +209,7 @@ Partial Public Class form1
             dbCon.Open()
             Dim cmd5 As New MySqlCommand
             cmd5.Connection = dbCon
-            cmd5.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+            cmd5.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
             cmd5.CommandType = CommandType.Text
             Dim myReader5 As IDataReader
 
@@ -219,7 +219,7 @@ Partial Public Class form1
                 insertar_notificacion("Error " + ex.ToString, "0")
                 Exit Sub
             End Try
-            ' A user with no incident rows is treated as having nothing open and goes straight on
+            ' A user with no open incident rows is treated as having nothing open and goes straight on
             ' to clock in or out. The "0,0,2" path starts from empty strings instead and inserts a
             ' new incident in that case.
             estadoinc10 = "Finalizada"
