@@ -42,7 +42,7 @@ Partial Public Class form1
             Dim misql As New MySqlCommand
             misql.Connection = dbCon
 
-            misql.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+            misql.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
             misql.CommandType = CommandType.Text
 
             Dim DR As IDataReader
@@ -62,8 +62,8 @@ Partial Public Class form1
             estadoinc15 = ""
 
 
-            ' The query sets no order. The id, code and state kept are those of the last row the
-            ' server returns for this user.
+            ' The query orders by id. The id, code and state kept are those of the newest row
+            ' for this user.
             Do While DR.Read()
 
 
@@ -177,8 +177,9 @@ Partial Public Class form1
 
                 ' The end time is now plus the minutes sacar_tiempo_inci_temp returns for the
                 ' code, and it keeps its date: 23:50 plus 30 minutes ends at 00:20 the next day.
-                ' Unlike hora_actual, this value carries a date, so hora_final here and hora in
-                ' List_inc_temp are written as a date and time in the current culture's format.
+                ' Unlike hora_actual, this value carries a date: hora_final here gets its time
+                ' only, and hora in List_inc_temp is written as a date and time in the current
+                ' culture's format.
                 fecha_actual2 = DateAndTime.Now.AddMinutes(tiemp_inci_term15)
 
                 Dim misql3 As New MySqlCommand
@@ -189,7 +190,7 @@ Partial Public Class form1
                 "values('" & x & "',@usuario,'" & _
                 fecha_actual & "','" & _
                 hora_actual & "','" & _
-                fecha_actual2 & "',@incidencia,'Finalizada')"
+                CDate(fecha_actual2.TimeOfDay.ToString) & "',@incidencia,'Finalizada')"
                 misql3.Parameters.AddWithValue("@usuario", If(nom_usu_term15, ""))
                 ' The incident is stored already 'Finalizada', with its code prefixed by "A", so
                 ' code 7 is stored as "A7". List_inc_temp below gets the bare code and the
@@ -236,7 +237,7 @@ Partial Public Class form1
                     Dim misql As New MySqlCommand
                     misql.Connection = dbCon
 
-                    misql.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                    misql.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                     misql.CommandType = CommandType.Text
 
                     Dim DR As IDataReader
@@ -247,7 +248,7 @@ Partial Public Class form1
                         Exit Sub
                     End Try
 
-                    ' Starting at "Finalizada" sends a user with no incidents, or whose last
+                    ' Starting at "Finalizada" sends a user with no open incidents, or whose last
                     ' estado failed to read, on to the clock-in.
                     estadoinc15 = "Finalizada"
 
