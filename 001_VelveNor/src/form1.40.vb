@@ -47,7 +47,7 @@ Partial Public Class form1
                 ' Inicio de Jornada Incidencia automatica
                 cmdconsularegistros = New MySqlCommand()
                 cmdconsularegistros.Connection = dbCon
-                cmdconsularegistros.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario"
+                cmdconsularegistros.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario ORDER BY id"
                 cmdconsularegistros.Parameters.AddWithValue("@codusuario", x)
                 cmdconsularegistros.CommandType = CommandType.Text
                 Try
@@ -63,8 +63,7 @@ Partial Public Class form1
                 inci_act_term6 = ""
                 estadoinc6 = ""
                 ' Each row overwrites the three fields, so afterwards they hold the last row
-                ' returned. The query has no ORDER BY, so that is whatever order the server
-                ' returns. When a field of a row fails to convert, the rest of that row is
+                ' returned. The query orders by id, so that is the newest incident. When a field of a row fails to convert, the rest of that row is
                 ' skipped and the earlier values stay.
                 While readerconsulta.Read
                     Try
