@@ -806,9 +806,9 @@ Partial Public Class form1
                 cmd4.ExecuteNonQuery()
                 dbCon.Close()
 
-                ToolStripStatusLabel1.Text = "Ultimo registro " & Estado & " " & textcompro2.Text & " a las " & Now().ToString
+                ToolStripStatusLabel1.Text = "Ultimo registro " & Estado5 & " " & textcompro2.Text & " a las " & Now().ToString
                 NotifyIcon1.BalloonTipTitle = "GarriNo - Fichaje"
-                NotifyIcon1.BalloonTipText = "Ultimo registro " & Estado & " " & textcompro2.Text & " a las " & Now().ToString
+                NotifyIcon1.BalloonTipText = "Ultimo registro " & Estado5 & " " & textcompro2.Text & " a las " & Now().ToString
 
                 If My.Settings.no_globos <> "1" Then
                     NotifyIcon1.ShowBalloonTip(1000)
