@@ -40,7 +40,7 @@ Partial Public Class form1
                     Dim rdreaderex_1 As IDataReader
                     Dim cmdexist_1 As New MySqlCommand
                     cmdexist_1.Connection = dbCon
-                    cmdexist_1.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                    cmdexist_1.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
                     cmdexist_1.CommandType = CommandType.Text
 
                     Try
@@ -54,8 +54,8 @@ Partial Public Class form1
                     inci_act_term13 = ""
                     estadoinc13 = ""
 
-                    ' The loop keeps the values of the last row read, with no ordering in the
-                    ' query. A field that fails to read skips the rest of that row, so the three
+                    ' The loop keeps the values of the last row read, the newest by id. A field
+                    ' that fails to read skips the rest of that row, so the three
                     ' values can come from different rows. With no rows, all three stay empty and
                     ' a new incidence is started.
                     While rdreaderex_1.Read
@@ -165,7 +165,7 @@ Partial Public Class form1
                     cmd2.Parameters.AddWithValue("@usuario", If(nom_usu_term13, ""))
                     cmd2.Parameters.AddWithValue("@fecha", fecha)
                     cmd2.Parameters.AddWithValue("@hora_inicio", CStr(hora_act))
-                    cmd2.Parameters.AddWithValue("@hora_final", CStr(inci_tf7))
+                    cmd2.Parameters.AddWithValue("@hora_final", CStr(CDate(inci_tf7.TimeOfDay.ToString)))
                     cmd2.Parameters.AddWithValue("@incidencia", "A" & inci_term13)
                     cmd2.CommandType = CommandType.Text
                     cmd2.Connection = dbCon
@@ -204,7 +204,7 @@ Partial Public Class form1
                     Dim rdreaderex_1 As IDataReader
                     Dim cmdexist_1 As New MySqlCommand
                     cmdexist_1.Connection = dbCon
-                    cmdexist_1.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                    cmdexist_1.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                     cmdexist_1.CommandType = CommandType.Text
                     Try
                         rdreaderex_1 = cmdexist_1.ExecuteReader
