@@ -66,7 +66,7 @@ Partial Public Class form1
 
                     Dim cmd_incid_abierta3 As New MySqlCommand
                     cmd_incid_abierta3.Connection = dbCon
-                    cmd_incid_abierta3.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                    cmd_incid_abierta3.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
                     cmd_incid_abierta3.CommandType = CommandType.Text
                     Dim r_incid_abierta3 As IDataReader
                     Try
@@ -78,7 +78,7 @@ Partial Public Class form1
 
                     ' Cleared first so that a user with no incident rows falls to the Else branch
                     ' and gets a new incident. After the loop the variables hold the id, number
-                    ' and state of the last row the reader returned.
+                    ' and state of the last row the reader returned, the newest by id.
                     idi_ult_inci_term12 = ""
                     inci_act_term12 = ""
                     estadoinc12 = ""
@@ -198,7 +198,7 @@ Partial Public Class form1
                     '3) insertar registro en fichaje
 
                     tiemp_inci_term12 = sacar_tiempo_inci_temp(inci_term12)
-                    ' The base is Now, not time2, so the end carries a full date and time.
+                    ' The base is Now, not time2; only its time of day is stored below.
                     Dim hora_ff_inci As DateTime = Now.AddMinutes(tiemp_inci_term12)
 
                     Dim inci_nueva_term5 As New MySqlCommand
@@ -207,11 +207,9 @@ Partial Public Class form1
                     inci_nueva_term5.Parameters.AddWithValue("@usuario", nom_usu_term12)
                     inci_nueva_term5.Parameters.AddWithValue("@fecha", fecha)
                     inci_nueva_term5.Parameters.AddWithValue("@hora_inicio", CStr(time2))
-                    ' hora_ff_inci comes from Now and keeps today's date, so unlike hora_inicio it
-                    ' is stored as a date and time in the current culture's format. A start of
-                    ' 10:00:00 with 15 minutes ends today at 10:15:00. A duration that crosses
-                    ' midnight moves the date to the next day.
-                    inci_nueva_term5.Parameters.AddWithValue("@hora_final", CStr(hora_ff_inci))
+                    ' Like hora_inicio, hora_final gets only the time of hora_ff_inci. A start of
+                    ' 10:00:00 with 15 minutes ends at 10:15:00.
+                    inci_nueva_term5.Parameters.AddWithValue("@hora_final", CStr(CDate(hora_ff_inci.TimeOfDay.ToString)))
                     ' Automatic incidents are stored under the incident number prefixed with "A",
                     ' e.g. 7 becomes "A7". They are inserted already "Finalizada", so a row made
                     ' here never counts as open in the checks above.
@@ -983,7 +981,7 @@ Partial Public Class form1
 
                     Dim cmd_busq_inci12 As New MySqlCommand
                     cmd_busq_inci12.Connection = dbCon
-                    cmd_busq_inci12.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                    cmd_busq_inci12.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                     cmd_busq_inci12.CommandType = CommandType.Text
                     Dim reader_inci12 As IDataReader
 
@@ -995,7 +993,7 @@ Partial Public Class form1
                     End Try
 
                     ' Defaults to "Finalizada" so a user with no incident rows goes straight to
-                    ' the punch. Only the state of the last row read decides.
+                    ' the punch. Only open rows are read, and the newest by id decides.
                     estadoinc12 = "Finalizada"
 
                     While reader_inci12.Read()
