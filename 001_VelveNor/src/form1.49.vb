@@ -50,7 +50,7 @@ Partial Public Class form1
             Case "0,0,2"
                 Dim mycon3 As New MySqlCommand
                 mycon3.Connection = dbCon
-                mycon3.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                mycon3.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
                 mycon3.CommandType = CommandType.Text
                 Dim lector43 As IDataReader
                 Try
@@ -184,9 +184,9 @@ Partial Public Class form1
                 tiemp_inci_term9 = sacar_tiempo_inci_temp(inci_term9)
 
 
-                ' Example: 15 minutes at 10:00 gives 10:15 today. horafin4 keeps its date, unlike
-                ' hora, so hora_final and List_inc_temp.hora are written with date and time while
-                ' hora_inicio holds only the time.
+                ' Example: 15 minutes at 10:00 gives 10:15 today. horafin4 keeps its date, so
+                ' List_inc_temp.hora is written with date and time, while hora_final gets only
+                ' its time, as hora_inicio.
                 Dim horafin4 As Date = Now.AddMinutes(tiemp_inci_term9)
 
                 Dim Sentencia43 As New MySqlCommand
@@ -195,7 +195,7 @@ Partial Public Class form1
                 Sentencia43.Parameters.AddWithValue("@usuario", If(nom_usu_term9, ""))
                 Sentencia43.Parameters.AddWithValue("@fecha", fecha)
                 Sentencia43.Parameters.AddWithValue("@hora_inicio", CStr(hora))
-                Sentencia43.Parameters.AddWithValue("@hora_final", CStr(horafin4))
+                Sentencia43.Parameters.AddWithValue("@hora_final", CStr(CDate(horafin4.TimeOfDay.ToString)))
                 Sentencia43.Parameters.AddWithValue("@incidencia", "A" & inci_term9)
                 Sentencia43.CommandType = CommandType.Text
                 Sentencia43.Connection = dbCon
@@ -248,7 +248,7 @@ Partial Public Class form1
         dbCon.Open()
         Dim mycon2 As New MySqlCommand
         mycon2.Connection = dbCon
-        mycon2.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+        mycon2.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
         mycon2.CommandType = CommandType.Text
         Dim lector3 As IDataReader
         Try
