@@ -37,7 +37,7 @@ Partial Public Class form1
                     ' Vamos a ver si es inicio o final
                     Dim bdcmd3 As New MySqlCommand
                     bdcmd3.Connection = dbCon
-                    bdcmd3.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario"
+                    bdcmd3.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario ORDER BY id"
                     bdcmd3.Parameters.AddWithValue("@codusuario", x)
                     bdcmd3.CommandType = CommandType.Text
                     Try
@@ -53,9 +53,8 @@ Partial Public Class form1
                     idi_ult_inci_term3 = ""
                     inci_act_term3 = ""
                     estadoinc3 = ""
-                    ' Only the last row read survives the loop. The query has no ORDER BY, so
-                    ' which incident counts as the user's latest rests on the order in which the
-                    ' server returns rows.
+                    ' Only the last row read survives the loop. The query orders by id, so that
+                    ' is the user's latest incident.
                     While Dr.Read()
                         ' A failed conversion, such as a NULL column, is swallowed mid-row. Fields
                         ' read before the failure take this row's values, and the rest keep the
@@ -162,8 +161,8 @@ Partial Public Class form1
                     tiemp_inci_term3 = sacar_tiempo_inci_temp(inci_term3)
                     ' The end time is now plus the minutes from sacar_tiempo_inci_temp, converted
                     ' with CDbl, so a non-numeric result throws. A value of 15 gives an end 15
-                    ' minutes ahead. hfin keeps today's date, so its CStr holds date and time,
-                    ' while hora_inicio holds only the time.
+                    ' minutes ahead. hfin keeps today's date; hora_final gets only its time, as
+                    ' hora_inicio.
                     Dim hfin As Date = Now.AddMinutes(CDbl(tiemp_inci_term3))
                     Dim CMD2 As New MySqlCommand
                     ' The row is stored as already "Finalizada" with an end time in the future, so
@@ -173,7 +172,7 @@ Partial Public Class form1
                     CMD2.Parameters.AddWithValue("@usuario", If(nom_usu_term3, ""))
                     CMD2.Parameters.AddWithValue("@fecha", f)
                     CMD2.Parameters.AddWithValue("@hora_inicio", CStr(h1))
-                    CMD2.Parameters.AddWithValue("@hora_final", CStr(hfin))
+                    CMD2.Parameters.AddWithValue("@hora_final", CStr(CDate(hfin.TimeOfDay.ToString)))
                     ' Automatic incident codes are stored with a leading "A", while manual ones
                     ' are stored as typed.
                     CMD2.Parameters.AddWithValue("@incidencia", "A" & inci_term3)
@@ -972,7 +971,7 @@ Partial Public Class form1
                 Dim Dri As IDataReader
                 Dim bdcmd5 As New MySqlCommand
                 bdcmd5.Connection = dbCon
-                bdcmd5.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario"
+                bdcmd5.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario AND estado = 'Iniciada' ORDER BY id"
                 bdcmd5.Parameters.AddWithValue("@codusuario", x)
                 bdcmd5.CommandType = CommandType.Text
                 Try
