@@ -39,7 +39,7 @@ Partial Public Class form1
                     cmd.Connection = dbCon
                     ' x is an Integer, so only its digits, and a minus sign if negative, reach the
                     ' SQL text.
-                    cmd.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                    cmd.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
                     cmd.CommandType = CommandType.Text
                     Dim rdr As MySqlDataReader
                     Try
@@ -54,8 +54,8 @@ Partial Public Class form1
                     inci_act_term4 = ""
                     estadoinc4 = ""
                     ' Each row overwrites the three fields, so the values kept are those of the
-                    ' last row returned. The query has no ORDER BY, so "last" follows the server's
-                    ' row order. CStr of a null column throws inside the Try, which leaves that
+                    ' last row returned, the newest by id. CStr of a null
+                    ' column throws inside the Try, which leaves that
                     ' row's earlier fields updated and the later ones from the previous row.
                     While rdr.Read()
                         Try
@@ -162,11 +162,10 @@ Partial Public Class form1
                     cmd4.Parameters.AddWithValue("@usuario", If(nom_usu_term4, ""))
                     cmd4.Parameters.AddWithValue("@fecha", sClaveDiaIncidencia)
                     cmd4.Parameters.AddWithValue("@hora_inicio", CStr(sHoraActual))
-                    ' finhora carries today's date, so CStr writes a date and a time here, unlike
-                    ' hora_inicio, which holds only a time. With tiemp_inci_term4 = 30 and a start
-                    ' at 10:15, hora_final is 10:45 on the same day. A start late enough moves it
-                    ' to the next day.
-                    cmd4.Parameters.AddWithValue("@hora_final", CStr(finhora))
+                    ' finhora carries today's date; hora_final gets only its time, like
+                    ' hora_inicio. With tiemp_inci_term4 = 30 and a start at 10:15, hora_final is
+                    ' 10:45.
+                    cmd4.Parameters.AddWithValue("@hora_final", CStr(CDate(finhora.TimeOfDay.ToString)))
                     cmd4.Parameters.AddWithValue("@incidencia", "A" & inci_term4)
                     cmd4.CommandType = CommandType.Text
                     cmd4.Connection = dbCon
@@ -220,7 +219,7 @@ Partial Public Class form1
 
                     Dim cmd As New MySqlCommand
                     cmd.Connection = dbCon
-                    cmd.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                    cmd.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                     cmd.CommandType = CommandType.Text
                     Dim rdr As MySqlDataReader
                     Try
