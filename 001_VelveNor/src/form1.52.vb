@@ -48,8 +48,9 @@ Partial Public Class form1
                 cmd5 = New MySqlCommand
                 cmd5.Connection = dbCon
                 ' All of the user's incidents are read, and the loop keeps the last row the reader
-                ' returns. With no rows, the three fields stay "" and a new incident is started.
-                cmd5.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                ' returns, the newest by id. With no rows, the three fields stay "" and a new
+                ' incident is started.
+                cmd5.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
                 cmd5.CommandType = CommandType.Text
                 Try
                     dbReader5 = cmd5.ExecuteReader
@@ -165,8 +166,8 @@ Partial Public Class form1
 
                 ' Automatic incident: it is stored already finished, with the end time set to now
                 ' plus the configured minutes. Example: a punch at 09:00 with 30 minutes gives an
-                ' end time of 09:30. Unlike hora, hor_f2 keeps its date, so its text carries both
-                ' date and time.
+                ' end time of 09:30. hor_f2 keeps its date: hora_final gets only its time, like
+                ' hora, while List_inc_temp gets both.
                 tiemp_inci_term5 = sacar_tiempo_inci_temp(inci_term5)
                 Dim hor_f As DateTime
                 hor_f = Now()
@@ -176,7 +177,7 @@ Partial Public Class form1
 
                 Dim cmd2 As MySqlCommand
                 cmd2 = New MySqlCommand
-                cmd2.CommandText = "INSERT INTO incidencias(codusuario,usuario, fecha,hora_inicio,hora_final,incidencia,estado) values('" & x & "',@usuario,'" & fecha & "','" & hora & "','" & hor_f2 & "',@incidencia,'Finalizada')"
+                cmd2.CommandText = "INSERT INTO incidencias(codusuario,usuario, fecha,hora_inicio,hora_final,incidencia,estado) values('" & x & "',@usuario,'" & fecha & "','" & hora & "','" & CDate(hor_f2.TimeOfDay.ToString) & "',@incidencia,'Finalizada')"
                 cmd2.Parameters.AddWithValue("@usuario", If(nom_usu_term5, ""))
                 ' The incidencias row stores the code with an "A" prefix (incident 7 becomes
                 ' "A7"). List_inc_temp gets the bare code.
@@ -217,7 +218,7 @@ Partial Public Class form1
 
                 cmd = New MySqlCommand
                 cmd.Connection = dbCon
-                cmd.CommandText = "SELECT * FROM incidencias where codusuario = " & x
+                cmd.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                 cmd.CommandType = CommandType.Text
 
                 Try
