@@ -329,6 +329,9 @@ do while Result3.Read
             Result2 = sql2.ExecuteReader
         Catch ex2 As Exception
             insertar_notificacion("Error " & ex2.ToString, "0")
+            Result3.Close()
+            dbCon3.Close()
+            dbCon.Close()
             Exit Sub
         End Try
         Do While Result2.Read
@@ -359,6 +362,9 @@ do while Result3.Read
                 Result2 = sql2.ExecuteReader
             Catch ex2 As Exception
                 insertar_notificacion("Error " & ex2.ToString, "0")
+                Result3.Close()
+                dbCon3.Close()
+                dbCon.Close()
                 Exit Sub
             End Try
             do while result2.read
