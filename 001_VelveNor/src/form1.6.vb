@@ -183,7 +183,7 @@ Partial Public Class form1
             Dim mySqlCommand As MySql.Data.MySqlClient.MySqlCommand
             mySqlCommand = New MySql.Data.MySqlClient.MySqlCommand
             mySqlCommand.Connection = dbCon
-            mySqlCommand.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
+            mySqlCommand.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2) order by fecha, time(hora)"
             mySqlCommand.Parameters.AddWithValue("@codusuario", coduser)
             ' BETWEEN includes both ends. The text of the two date boxes is sent unchanged as the
             ' range limits.

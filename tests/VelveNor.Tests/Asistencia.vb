@@ -61,6 +61,22 @@ Public Class Asistencia
         Assert.Equal("08:45:00", Valor("SELECT Horas_Trabajadas FROM temporal_total WHERE codusuario = '901'"))
     End Sub
 
+    ' The totals pair each exit with the entry before it in time, whatever order the rows were
+    ' stored in (here the exit first, as a manual entry may be), with hora as the terminals store it.
+    <Fact>
+    Public Sub V10_FichajesTotalesEmparejanPorLaHora()
+        Empleado()
+        Fichaje("2024-03-05", "17:30:00", "Salida")
+        Fichaje("2024-03-05", "9:00:00", "Entrada")
+        Responder(Sub() F1().ListadoDeFichajesTotalesToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Formularios.fichtotal.fechalistadosemp1.Text = "2024-03-01"
+                      Formularios.fichtotal.fechalistadosemp2.Text = "2024-03-31"
+                      Formularios.fichtotal.Button1.PerformClick()
+                  End Sub)
+        Assert.Equal("08:30:00", Valor("SELECT Horas_Trabajadas FROM temporal_total WHERE codusuario = '901'"))
+    End Sub
+
     <Fact>
     Public Sub V10_FichajesEmparejados()
         Dim usu As String = Empleado()
