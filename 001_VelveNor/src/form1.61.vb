@@ -323,9 +323,9 @@ Partial Public Class form1
                         entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
                     Else
 
-                        ' In this branch an exit is paired with the latest entry even if that
-                        ' entry already closed a pair. Two exits after one entry give two
-                        ' report rows with the same entry.
+                        ' An exit with no pending entry (before the first entry, or after its entry
+                        ' has closed a pair) is skipped, as in the all-active-staff branch.
+                        If fecha22 = "" Then Continue While
                         control = dar("hora")
                         fechaa = dar("fecha")
                         fecha = CDate(dar("fecha") & " " & dar("hora"))
@@ -449,6 +449,7 @@ Partial Public Class form1
                         com1.Connection = dbCon3
                         com1.ExecuteNonQuery()
                         dbCon3.Close()
+                        fecha22 = ""
                     End If
                 End While
                 ' Setting dar to Nothing does not close the reader. Closing dbCon just below
@@ -666,6 +667,7 @@ Partial Public Class form1
                         ' it, one employee's worked total would be carried into the next
                         ' employee's extra-hours figure.
                         Dim tiempo_total As Date = Nothing
+                        fecha22 = Nothing
                         'segunda consulta
                         Dim car As New MySqlCommand()
 
@@ -725,6 +727,7 @@ Partial Public Class form1
                                 entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
                                 entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
                             Else
+                                If fecha22 = "" Then Continue While
                                 control = dar("hora")
                                 fechaa = dar("fecha")
                                 fecha = CDate(dar("fecha") & " " & dar("hora"))
@@ -839,6 +842,7 @@ Partial Public Class form1
                                 com1.Connection = dbCon4
                                 com1.ExecuteNonQuery()
                                 dbCon4.Close()
+                                fecha22 = ""
                             End If
                         End While
                         dar = Nothing
@@ -1043,6 +1047,7 @@ Partial Public Class form1
                         entrada_retraso = CDate("00:00:00")
                         entrada_anticipo = CDate("00:00:00")
                         Dim tiempo_total As Date = Nothing
+                        fecha22 = Nothing
                         'segunda consulta
                         Dim car As New MySqlCommand()
 
@@ -1098,6 +1103,7 @@ Partial Public Class form1
                                 entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
                                 entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
                             Else
+                                If fecha22 = "" Then Continue While
                                 control = dar("hora")
                                 fechaa = dar("fecha")
                                 fecha = CDate(dar("fecha") & " " & dar("hora"))
@@ -1207,6 +1213,7 @@ Partial Public Class form1
                                 com1.Connection = dbCon4
                                 com1.ExecuteNonQuery()
                                 dbCon4.Close()
+                                fecha22 = ""
                             End If
                         End While
                         ' Closing dbCon3 ends the fichajes reader before the next employee
@@ -1454,8 +1461,8 @@ Partial Public Class form1
                                 entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
                                 entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
                             Else
-                                ' This is the only branch that skips an exit with no pending
-                                ' entry. fecha22 starts as Nothing, and in Visual Basic
+                                ' An exit with no pending entry is skipped, as in the other branches.
+                                ' fecha22 is Nothing at each employee's start, and in Visual Basic
                                 ' Nothing = "" is True, so an exit that comes before the first
                                 ' entry is skipped too.
                                 If fecha22 = "" Then Continue While
