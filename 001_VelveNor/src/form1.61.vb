@@ -1008,9 +1008,8 @@ Partial Public Class form1
                     End If
                 Next
 
-                ' Errors inside this Try, other than a reader failing to open, are dropped by
-                ' the empty Catch at its end. A dropped error skips the remaining employees,
-                ' and the grid shows what was already written.
+                ' Errors inside this Try behave as in the department-only branch: the error is
+                ' sent to insertar_notificacion and the listing stops without showing the grid.
                 Try
 
                     Dim car1 As New MySqlCommand()
@@ -1358,7 +1357,8 @@ Partial Public Class form1
 
                     dbCon.Close()
                 Catch ex As Exception
-
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                    Exit Sub
                 End Try
             Else
 
@@ -1372,7 +1372,7 @@ Partial Public Class form1
                     End If
                 Next
 
-                ' Errors here are dropped by the empty Catch at the end.
+                ' Errors here behave as in the department-only branch.
                 Try
 
                     Dim car1 As New MySqlCommand()
@@ -1724,12 +1724,13 @@ Partial Public Class form1
 
                     dbCon.Close()
                 Catch ex As Exception
-
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                    Exit Sub
                 End Try
 
             End If
 #End Region
-            ' This runs after any branch that finishes or whose outer Try dropped an error.
+            ' This runs after any branch that finishes.
             ' The status label is cleared only here.
             showgrid5()
             ToolStripStatusLabel3.Text = ""
