@@ -1920,7 +1920,7 @@ Partial Public Class form1
         'guarda y mueve lo datos dentro de la patella
         reubicacion_De_Datos()
 
-        usu_mostrar = nom_usu_term2
+        usu_mostrar = nom_usu_term10
 
 
         If puerta10 <> "0" And puerta10 <> 0 Then
