@@ -1895,8 +1895,8 @@ Partial Public Class form1
                     .Parameters.AddWithValue("@usuario", nom_usu_term14 & "")
                     .Parameters.AddWithValue("@fecha", fecha14)
                     ' TimeSpan.ToString gives hours, minutes, seconds and a seven-digit fraction, for
-                    ' example "14:05:09.1234567". Date and time each read the clock separately.
-                    .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    ' example "14:05:09.1234567". Date and time both come from the same clock read.
+                    .Parameters.AddWithValue("@hora", hora.TimeOfDay.ToString)
                     .Parameters.AddWithValue("@puerta", puerta14 & "")
                     .Parameters.AddWithValue("@resultado", mensajebd & "")
                     .CommandType = CommandType.Text
@@ -1938,7 +1938,7 @@ Partial Public Class form1
                     .Parameters.AddWithValue("@codusuario", id_usu_term14 & "")
                     .Parameters.AddWithValue("@usuario", nom_usu_term14 & "")
                     .Parameters.AddWithValue("@fecha", fecha14)
-                    .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    .Parameters.AddWithValue("@hora", hora.TimeOfDay.ToString)
                     .Parameters.AddWithValue("@puerta", puerta14 & "")
                     .Parameters.AddWithValue("@resultado", mensajebd & "")
                     .CommandType = CommandType.Text
