@@ -2165,9 +2165,9 @@ Partial Public Class form1
                 cmd.Parameters.AddWithValue("@codusuario", If(id_usu_term15, ""))
                 cmd.Parameters.AddWithValue("@usuario", If(nom_usu_term15, ""))
                 cmd.Parameters.AddWithValue("@fecha", fecha)
-                ' The time is read again from Now rather than from hora, as TimeSpan text with
+                ' The time is taken from hora, the same reading as the date, as TimeSpan text with
                 ' fractional seconds, such as "14:05:09.1234567".
-                cmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                cmd.Parameters.AddWithValue("@hora", hora.TimeOfDay.ToString)
                 cmd.Parameters.AddWithValue("@puerta", If(puerta15, ""))
                 cmd.Parameters.AddWithValue("@resultado", If(ultimo_Resultado15, ""))
                 cmd.CommandType = CommandType.Text
@@ -2218,7 +2218,7 @@ Partial Public Class form1
                 cmd.Parameters.AddWithValue("@codusuario", If(id_usu_term15, ""))
                 cmd.Parameters.AddWithValue("@usuario", If(nom_usu_term15, ""))
                 cmd.Parameters.AddWithValue("@fecha", fecha)
-                cmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                cmd.Parameters.AddWithValue("@hora", hora.TimeOfDay.ToString)
                 cmd.Parameters.AddWithValue("@puerta", If(puerta15, ""))
                 cmd.Parameters.AddWithValue("@resultado", If(ultimo_Resultado, ""))
 
