@@ -2074,8 +2074,7 @@ Partial Public Class form1
             Dim texto As String
 
 
-            ' The date column comes from dia, while hora reads Now again below. Near midnight the
-            ' two columns can come from different days.
+            ' The date and hora columns both come from dia, one reading of the clock.
             dia = Now()
             ' In .NET date formats "/" is the culture's date separator, not a literal slash. On a
             ' culture that uses "-", the stored date contains dashes.
@@ -2107,7 +2106,7 @@ Partial Public Class form1
                 comando.Parameters.AddWithValue("@fecha", fecha)
                 ' The default text form of TimeSpan includes seven fractional digits, e.g.
                 ' 14:05:09.1234567. The hora column receives that string.
-                comando.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                comando.Parameters.AddWithValue("@hora", dia.TimeOfDay.ToString)
                 comando.Parameters.AddWithValue("@puerta", If(puerta12, ""))
                 comando.Parameters.AddWithValue("@resultado", If(texto, ""))
 
@@ -2167,7 +2166,7 @@ Partial Public Class form1
                 comando.Parameters.AddWithValue("@codusuario", If(id_usu_term12, ""))
                 comando.Parameters.AddWithValue("@usuario", If(nom_usu_term12, ""))
                 comando.Parameters.AddWithValue("@fecha", fecha)
-                comando.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                comando.Parameters.AddWithValue("@hora", dia.TimeOfDay.ToString)
                 comando.Parameters.AddWithValue("@puerta", If(puerta12, ""))
                 comando.Parameters.AddWithValue("@resultado", If(texto, ""))
 
