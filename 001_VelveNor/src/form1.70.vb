@@ -1742,9 +1742,9 @@ Partial Public Class form1
                     oCmd.Parameters.AddWithValue("@usuario", nom_usu_term6 & "")
                     oCmd.Parameters.AddWithValue("@fecha", fecha & "")
                     ' TimeSpan.ToString gives hh:mm:ss, followed by seven fractional digits
-                    ' whenever the fraction is not zero, for example 09:05:07.1234567. This reads
-                    ' Now again, separately from date2.
-                    oCmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString())
+                    ' whenever the fraction is not zero, for example 09:05:07.1234567. It comes
+                    ' from date2, the same reading as the date.
+                    oCmd.Parameters.AddWithValue("@hora", date2.TimeOfDay.ToString())
                     oCmd.Parameters.AddWithValue("@puerta", puerta6 & "")
                     oCmd.Parameters.AddWithValue("@resultado", estadoacc & "")
                     oCmd.CommandType = CommandType.Text
@@ -1793,7 +1793,7 @@ Partial Public Class form1
                     oCmd.Parameters.AddWithValue("@codusuario", id_usu_term6 & "")
                     oCmd.Parameters.AddWithValue("@usuario", nom_usu_term6 & "")
                     oCmd.Parameters.AddWithValue("@fecha", fecha & "")
-                    oCmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString())
+                    oCmd.Parameters.AddWithValue("@hora", date2.TimeOfDay.ToString())
                     oCmd.Parameters.AddWithValue("@puerta", puerta6 & "")
                     oCmd.Parameters.AddWithValue("@resultado", estadoacc & "")
                     oCmd.CommandType = CommandType.Text
