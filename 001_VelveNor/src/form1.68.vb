@@ -1239,7 +1239,8 @@ Partial Public Class form1
 
                 ' In this pattern "/" becomes the current culture's date separator, so the stored
                 ' text follows the machine's regional settings.
-                Dim Fecha_Log As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim Fecha_Log As String = Format(ahora.Date, "yyyy/MM/dd")
                 ' Mid is 1-based, so this keeps characters 1 to 20. Every result prefix is exactly
                 ' 20 characters, so only the outcome is kept. "Apertura Concedida, " plus a name
                 ' keeps "Apertura Concedida, ".
@@ -1261,7 +1262,7 @@ Partial Public Class form1
                     command.Parameters.AddWithValue("@fecha", Fecha_Log)
                     ' TimeSpan text such as "14:05:09.1234567". The fraction appears only when it is
                     ' nonzero.
-                    command.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    command.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     ' puerta11 here is the door after the "0" to "11" rewrite above.
                     command.Parameters.AddWithValue("@puerta", If(puerta11, ""))
                     command.Parameters.AddWithValue("@resultado", term_Log)
@@ -1289,7 +1290,8 @@ Partial Public Class form1
                 ' DENEGADO," plus four spaces is 20 characters, so the log keeps only this prefix.
                 mensaje_term11 = "ACCESO DENEGADO,    " + nom_usu_term11
 
-                Dim Fecha_Log As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim Fecha_Log As String = Format(ahora.Date, "yyyy/MM/dd")
                 ' Keeps the first 20 characters, the padded "ACCESO DENEGADO" prefix.
                 Dim term_Log As String = Mid(mensaje_term11, 1, 20)
 
@@ -1305,7 +1307,7 @@ Partial Public Class form1
                     command.Parameters.AddWithValue("@codusuario", If(id_usu_term11, ""))
                     command.Parameters.AddWithValue("@usuario", If(nom_usu_term11, ""))
                     command.Parameters.AddWithValue("@fecha", Fecha_Log)
-                    command.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    command.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     command.Parameters.AddWithValue("@puerta", If(puerta11, ""))
                     command.Parameters.AddWithValue("@resultado", term_Log)
                     command.CommandType = CommandType.Text
