@@ -1723,7 +1723,8 @@ Partial Public Class form1
             ' In .NET custom formats "/" is the culture's date separator. The stored text
             ' therefore follows the machine's regional settings rather than always containing
             ' slashes.
-            fecha = Format(Now.Date, "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            fecha = Format(ahora.Date, "yyyy/MM/dd")
 
             Try
                 ' Keeps the first 20 characters of StrResp for the Resultado column. Every prefix
@@ -1750,7 +1751,7 @@ Partial Public Class form1
                 dbCmd.Parameters.AddWithValue("@fecha", fecha)
                 ' TimeSpan.ToString gives "hh:mm:ss" plus seven fractional digits when the
                 ' fraction is not zero, for example "08:30:15.1234567".
-                dbCmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                dbCmd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 ' This holds the door after the "0" fallback, so a request for door "0" is logged
                 ' here as "7".
                 dbCmd.Parameters.AddWithValue("@puerta", puerta7)
@@ -1784,7 +1785,8 @@ Partial Public Class form1
         ElseIf num_menu_term_7 = "0,1,2,no" Then
             '>>ACCESO DENEGADO MUESTRA MENSAJE
             StrResp = "ACCESO DENEGADO,    " & nom_usu_term7
-            fecha = Format(Now.Date, "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            fecha = Format(ahora.Date, "yyyy/MM/dd")
 
             ' As on the grant path, a failed Open or insert only becomes a notification.
             If Not dbCon3 Is Nothing Then
@@ -1801,7 +1803,7 @@ Partial Public Class form1
                 dbCmd.Parameters.AddWithValue("@codusuario", id_usu_term7)
                 dbCmd.Parameters.AddWithValue("@usuario", nom_usu_term7)
                 dbCmd.Parameters.AddWithValue("@fecha", fecha)
-                dbCmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                dbCmd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 ' No door fallback runs on this path, so puerta7 is logged as it arrived, "0"
                 ' included.
                 dbCmd.Parameters.AddWithValue("@puerta", puerta7)
