@@ -1670,7 +1670,8 @@ Partial Public Class form1
                 ' In this format string, "/" is the current culture's date separator rather than a
                 ' literal slash. The stored fecha therefore follows the machine's regional
                 ' settings, for example yyyy-MM-dd on a culture that uses "-".
-                Dim es As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim es As String = Format(ahora.Date, "yyyy/MM/dd")
                 ' Only the database write is guarded. If it fails, the error goes to the
                 ' notification list and the status bar and balloon are still updated.
                 Try
@@ -1699,7 +1700,7 @@ Partial Public Class form1
                     ' TimeSpan.ToString gives hh:mm:ss followed by seven fractional digits, for
                     ' example 14:05:09.1234567. The fraction is omitted only when it is exactly
                     ' zero.
-                    sSQL.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    sSQL.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     sSQL.Parameters.AddWithValue("@puerta", If(puerta8, ""))
                     sSQL.Parameters.AddWithValue("@resultado", ftp_hora)
                     sSQL.CommandType = CommandType.Text
@@ -1731,7 +1732,8 @@ Partial Public Class form1
                 ' "ACCESO DENEGADO," plus four spaces is 20 characters, so the logged result
                 ' carries no name.
                 datos_a_term8 = "ACCESO DENEGADO,    " + nom_usu_term8
-                Dim es As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim es As String = Format(ahora.Date, "yyyy/MM/dd")
                 If Not dbCon Is Nothing Then
                     dbCon.Close()
                 End If
@@ -1745,7 +1747,7 @@ Partial Public Class form1
                     sSQL.Parameters.AddWithValue("@codusuario", If(id_usu_term8, ""))
                     sSQL.Parameters.AddWithValue("@usuario", If(nom_usu_term8, ""))
                     sSQL.Parameters.AddWithValue("@fecha", es)
-                    sSQL.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    sSQL.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     sSQL.Parameters.AddWithValue("@puerta", If(puerta8, ""))
                     sSQL.Parameters.AddWithValue("@resultado", ftp_hora)
                     sSQL.CommandType = CommandType.Text
