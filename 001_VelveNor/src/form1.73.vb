@@ -1739,7 +1739,8 @@ Partial Public Class form1
 
                 ' Format on a Date uses the current culture, so each "/" becomes the system's
                 ' date separator. This holds only the date; the time goes in hora.
-                sFecha = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                sFecha = Format(ahora.Date, "yyyy/MM/dd")
 
 
                 Try
@@ -1768,7 +1769,7 @@ Partial Public Class form1
                         .Parameters.AddWithValue("@fecha", sFecha)
                         ' TimeSpan.ToString gives hh:mm:ss plus seven fractional digits when
                         ' they are not zero, for example "13:05:09.1234567".
-                        .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                        .Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                         .Parameters.AddWithValue("@puerta", If(puerta10, ""))
                         .Parameters.AddWithValue("@resultado", sNotificacion)
                         .CommandType = CommandType.Text
@@ -1813,7 +1814,8 @@ Partial Public Class form1
                 Dim sFecha As String
 
 
-                sFecha = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                sFecha = Format(ahora.Date, "yyyy/MM/dd")
                 ' Open sits inside the Try below, so a failure is only logged.
                 If Not dbCon Is Nothing Then
                     dbCon.Close()
@@ -1832,7 +1834,7 @@ Partial Public Class form1
                         .Parameters.AddWithValue("@codusuario", If(id_usu_term10, ""))
                         .Parameters.AddWithValue("@usuario", If(nom_usu_term10, ""))
                         .Parameters.AddWithValue("@fecha", sFecha)
-                        .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                        .Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                         .Parameters.AddWithValue("@puerta", If(puerta10, ""))
                         .Parameters.AddWithValue("@resultado", sNotificacion)
                         .CommandType = CommandType.Text
