@@ -1737,7 +1737,8 @@ Partial Public Class form1
 
                 ' In .NET custom formats, "/" is replaced by the current culture's date separator.
                 ' The stored fecha therefore follows the machine's regional settings.
-                Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
                 ' Every status prefix is padded to exactly 20 characters, so keeping the first 20
                 ' stores only the status in Resultado and drops the name. For example, "Apertura
                 ' Concedida, " + name keeps "Apertura Concedida, ", and "Puerta Bloqueada,   " +
@@ -1761,7 +1762,7 @@ Partial Public Class form1
                     comd.Parameters.AddWithValue("@fecha", fecha)
                     ' TimeSpan.ToString gives hh:mm:ss followed by seven fractional-second digits, for
                     ' example "14:03:07.1234567". The hora column receives that full text.
-                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     comd.Parameters.AddWithValue("@puerta", If(puerta3, ""))
                     comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
                     comd.CommandType = CommandType.Text
@@ -1786,7 +1787,8 @@ Partial Public Class form1
                 ' plus spaces reaches Resultado.
                 TextCaption3 = "ACCESO DENEGADO,    " & nom_usu_term3
 
-                Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
                 Dim montexto As String = Mid(TextCaption3, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
@@ -1797,7 +1799,7 @@ Partial Public Class form1
                     comd.Parameters.AddWithValue("@codusuario", If(id_usu_term3, ""))
                     comd.Parameters.AddWithValue("@usuario", If(nom_usu_term3, ""))
                     comd.Parameters.AddWithValue("@fecha", fecha)
-                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     comd.Parameters.AddWithValue("@puerta", If(puerta3, ""))
                     comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
                     comd.CommandType = CommandType.Text
