@@ -1518,7 +1518,8 @@ Partial Public Class form1
             Dim fecha As String
             ' Format$ treats "/" as the current culture's date separator, so under a culture that
             ' uses "-" the stored date comes out with dashes.
-            fecha = Format$(Now.Date, "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            fecha = Format$(ahora.Date, "yyyy/MM/dd")
             Dim resultado15 As String
 
             ' Keeps only the first 20 characters. Every status text above is padded to exactly 20
@@ -1541,7 +1542,7 @@ Partial Public Class form1
                 command.Parameters.AddWithValue("@fecha", fecha)
                 ' TimeSpan text such as 14:05:09.1234567. The seven-digit fraction is present
                 ' whenever the time is not on a whole second.
-                command.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                command.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 ' Door number stored as text, for example "5".
                 command.Parameters.AddWithValue("@puerta", CStr(puerta5))
                 command.Parameters.AddWithValue("@resultado", resultado15)
@@ -1567,7 +1568,8 @@ Partial Public Class form1
             ' antipassback state alone.
             resultado5 = "ACCESO DENEGADO,    " + nom_usu_term5
             Dim fecha As String
-            fecha = Format$(Now.Date, "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            fecha = Format$(ahora.Date, "yyyy/MM/dd")
             Dim resultado15 As String
 
             ' Keeps the first 20 characters. "ACCESO DENEGADO,    " is 6+1+9+4 = 20 long, so only
@@ -1585,7 +1587,7 @@ Partial Public Class form1
                 command.Parameters.AddWithValue("@codusuario", id_usu_term5)
                 command.Parameters.AddWithValue("@usuario", nom_usu_term5)
                 command.Parameters.AddWithValue("@fecha", fecha)
-                command.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                command.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 command.Parameters.AddWithValue("@puerta", CStr(puerta5))
                 command.Parameters.AddWithValue("@resultado", resultado15)
                 command.CommandType = CommandType.Text
