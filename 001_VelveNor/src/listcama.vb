@@ -120,13 +120,13 @@ Public Class listcama
         If Not form1.dbCon Is Nothing Then
             form1.dbCon.Close()
         End If
-        form1.dbCon.Open()
 
         Try
-
+            form1.dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             prev = False
+            Exit Sub
         End Try
 
         Dim comm As New MySqlCommand
@@ -206,12 +206,13 @@ Public Class listcama
         If Not form1.dbCon Is Nothing Then
             form1.dbCon.Close()
         End If
-        form1.dbCon.Open()
 
         Try
+            form1.dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             prev = False
+            Exit Sub
         End Try
 
         Dim comm As New MySqlCommand
@@ -275,12 +276,13 @@ Public Class listcama
         If Not form1.dbCon Is Nothing Then
             form1.dbCon.Close()
         End If
-        form1.dbCon.Open()
 
         Try
+            form1.dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             prev = False
+            Exit Sub
         End Try
 
         Dim comm As New MySqlCommand
@@ -385,12 +387,13 @@ Public Class listcama
         If Not form1.dbCon Is Nothing Then
             form1.dbCon.Close()
         End If
-        form1.dbCon.Open()
 
         Try
+            form1.dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             prev = False
+            Exit Sub
         End Try
 
         Dim comm As New MySqlCommand
