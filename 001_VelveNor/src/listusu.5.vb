@@ -104,6 +104,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -137,6 +138,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -170,6 +172,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -203,6 +206,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -235,6 +239,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -268,6 +273,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -316,6 +322,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -349,6 +356,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -382,6 +390,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -415,6 +424,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -448,6 +458,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -481,6 +492,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -514,6 +526,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
