@@ -262,7 +262,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
