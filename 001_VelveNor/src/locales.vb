@@ -121,6 +121,7 @@ Public Class locales
 
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    form1.dbCon.Close()
 
                     Exit Sub
                 End Try
@@ -134,7 +135,7 @@ Public Class locales
 
     Private Sub guardep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles guardep.Click
         ' Uses the same empty check as adding, applied to the edited description.
-        If descdepartamenton.Text = "" Then
+        If descdepartamenton.Text.Trim() = "" Then
             MsgBox("Introduzca Descripcion del Local, por favor")
             Exit Sub
         End If
@@ -161,15 +162,15 @@ Public Class locales
         If (form1.dbCon Is Nothing = False) Then
             form1.dbCon.Close()
         End If
-        form1.dbCon.Open()
 
         Try
-
-        Catch myerror As MySqlException
+            form1.dbCon.Open()
+        Catch myerror As Exception
 
             MsgBox(myerror.Message.ToString())
             successful = False
         End Try
+        If Not successful Then Exit Sub
 
         Dim selectcmd As New MySqlCommand
         selectcmd.Connection = form1.dbCon
@@ -188,12 +189,13 @@ Public Class locales
 
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    form1.dbCon.Close()
 
                     Exit Sub
                 End Try
             End While
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
         form1.dbCon.Close()
