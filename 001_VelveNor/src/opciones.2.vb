@@ -579,16 +579,16 @@ Partial Public Class opciones
 
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
         OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif|Archivos de íconos|*.ico"
-        ' On Cancel, FileName keeps its last value. That may be the path picked by the other
+        ' On Cancel the box keeps its path; FileName may hold the path picked by the other
         ' browse button, since both share OpenFileDialog1.
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         ' Browsing only fills the box; Button20 stores the path.
         rut_publi_pant.Text = OpenFileDialog1.FileName
     End Sub
 
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
         OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif|Archivos de íconos|*.ico"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         ' Browsing only fills the box; Button21 stores the path.
         rut_publi_pie.Text = OpenFileDialog1.FileName
     End Sub
