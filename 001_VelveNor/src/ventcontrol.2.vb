@@ -288,7 +288,7 @@ Partial Public Class ventcontrol
     ''' Same cycle as Timer1, but for door 2, using n2, segaper2, ListBox2 and the puerta2 icons.
     ''' </summary>
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        If n2 <> Val(form1.segaper2.Text) Then
+        If n2 < Val(form1.segaper2.Text) Then
             puerta2n.Visible = False
             puerta2a.Visible = True
             puerta2c.Visible = False
@@ -331,7 +331,7 @@ Partial Public Class ventcontrol
     End Sub
 
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
-        If n3 <> Val(form1.segaper3.Text) Then
+        If n3 < Val(form1.segaper3.Text) Then
             puerta3n.Visible = False
             puerta3a.Visible = True
             puerta3c.Visible = False
@@ -376,7 +376,7 @@ Partial Public Class ventcontrol
 
     Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
 
-        If n4 <> Val(form1.segaper4.Text) Then
+        If n4 < Val(form1.segaper4.Text) Then
             puerta4n.Visible = False
             puerta4a.Visible = True
             puerta4c.Visible = False
