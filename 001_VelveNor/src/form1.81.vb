@@ -1013,7 +1013,8 @@ ErrorTecla:
 
             End If
 
-        Catch
+        Catch ex As Exception
+            insertar_notificacion("Terminal 1 AnsInputUART: " & ex.ToString(), "0")
         End Try
 
         act_T1.BackColor = Color.White
