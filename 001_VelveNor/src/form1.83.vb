@@ -474,7 +474,7 @@ Partial Public Class form1
             '3.1.0b.- pincha con 
         ElseIf num_menu_term_1 = "0,0b,1" Then
 
-            ' Only B is handled. Every other key, letters included, is taken as the
+            ' B goes back and the other letter keys are ignored; a digit is taken as the
             ' single-character timed incident number.
             Select Case Key
                 Case "B"
@@ -488,6 +488,8 @@ Partial Public Class form1
 
                     IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
                     num_menu_term_1 = "0,0b"
+
+                Case "A", "C", "D", "E", "F"
 
                 Case Else
                     txttime = "Incidencia T. N. " & Key
