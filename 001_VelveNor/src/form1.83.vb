@@ -762,7 +762,7 @@ Partial Public Class form1
 
                         LengthOfString = StringLen20(txttime)
 
-                        AddressOfString = StringLen20(pass_usu_depass)
+                        AddressOfString = StringLen20("")
                         IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
                         num_menu_term_1 = "0"
                         Timer2.Enabled = True
@@ -994,7 +994,7 @@ Partial Public Class form1
 
                         LengthOfString = StringLen20(txttime)
 
-                        AddressOfString = StringLen20(pass_usu_depass)
+                        AddressOfString = StringLen20("")
                         IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
                         num_menu_term_1 = "0"
                         Timer2.Enabled = True

@@ -311,6 +311,15 @@ Public Class Terminales
         Assert.DoesNotContain("RELAY", s)
     End Sub
 
+    <Fact>
+    Public Sub PasswordEquivocadoNoSeMuestraEnElDisplay()
+        f.num_menu_term_1 = "0"
+        Presentar("key 1 C1A2468A")
+        Dim s As String = Esperar(Function(x) x.Contains("Incorrect"))
+        Assert.Contains("Password Incorrecto", s)
+        Assert.DoesNotContain("2468", s)
+    End Sub
+
     ' Terminal 4 in direct mode with DNI allowed: D opens DNI entry and A with nothing typed goes back to
     ' rest; it must not look up the empty DNI, which is every member's without one (usuarios.dni '').
     <Fact>
