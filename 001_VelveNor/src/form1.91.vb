@@ -258,6 +258,8 @@ Partial Public Class form1
                         Txt4pantL2 = StringLen20(Txt4pantL2)
                         retorno = KBIOMAXctl5.WriteDisplay(Txt4pantL1 & Txt4pantL2)
                         num_menu_term_5 = "0,0b"
+                    Case "A", "C", "D", "E", "F"
+
                     Case Else
                         Txt4pantL1 = "Incidencia T. N. " & Key
                         Txt4pantL1 = StringLen20(Txt4pantL1)
