@@ -342,8 +342,8 @@ Partial Public Class form1
 
                         resultado = KBIOMAXctl2.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_2 = "0,0b"
-                    ' Here every key except "B" is taken as the timed incident number, including
-                    ' A, C, D and F.
+                    ' The other letter keys are ignored; a digit is the timed incident number.
+                    Case "A", "C", "D", "E", "F"
                     Case Else
                         Dim UnaCadena As String = "Incidencia T. N. " & Key
 
