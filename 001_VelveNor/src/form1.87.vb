@@ -313,8 +313,8 @@ Partial Public Class form1
                         inci2cerl3 = StringLen20(LCD_Line1)
                         resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
                         num_menu_term_3 = "0,0b"
-                    ' Every key except B is taken as the incident number here, A, C, D and F
-                    ' included, unlike the untimed prompt at "0,0,1".
+                    ' The other letter keys are ignored; a digit is the timed incident number.
+                    Case "A", "C", "D", "E", "F"
                     Case Else
                         LCD_Line1 = "Incidencia T. N. " & Key
                         inciercaml3 = StringLen20(LCD_Line1)
