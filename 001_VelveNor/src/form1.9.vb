@@ -185,7 +185,7 @@ Partial Public Class form1
             escribeescribe.Close()
 
         Catch ex As Exception
-
+            insertar_notificacion("Fallo al guardar la lectura de la tarjeta: " & ex.Message, "0")
         End Try
 
     End Sub
