@@ -50,7 +50,7 @@ Partial Public Class form1
         If tipo14 = "Comprobando" Then Return
 
         If num_menu_term_14 = "0,0,2" Then
-            Dim consu2 = "SELECT * FROM incidencias where codusuario = @codusuario"
+            Dim consu2 = "SELECT * FROM incidencias where codusuario = @codusuario ORDER BY id"
 
 
             Dim MySqlCommand3 As New MySqlCommand
@@ -179,7 +179,7 @@ Partial Public Class form1
         ElseIf num_menu_term_14 = "0,0b,2" Then
             ' Timed incidences are recorded already finished. hora_final is now plus the
             ' minutes returned by sacar_tiempo_inci_temp, so 15 minutes at 10:00 gives 10:15.
-            ' Unlike hora_inicio, this value also carries today's date. The code is stored
+            ' Only its time goes into hora_final, as into hora_inicio. The code is stored
             ' with an "A" prefix, and a List_inc_temp row keeps the same end time.
             tiemp_inci_term14 = sacar_tiempo_inci_temp(inci_term14)
 
@@ -190,7 +190,7 @@ Partial Public Class form1
             MySqlCommand4.Parameters.AddWithValue("@usuario", nom_usu_term14)
             MySqlCommand4.Parameters.AddWithValue("@fecha", fechaactual)
             MySqlCommand4.Parameters.AddWithValue("@hora_inicio", CStr(horaactual))
-            MySqlCommand4.Parameters.AddWithValue("@hora_final", CStr(horafu))
+            MySqlCommand4.Parameters.AddWithValue("@hora_final", CStr(CDate(horafu.TimeOfDay.ToString)))
             MySqlCommand4.Parameters.AddWithValue("@incidencia", "A" & inci_term14)
             MySqlCommand4.CommandType = CommandType.Text
             MySqlCommand4.Connection = dbCon
@@ -939,7 +939,7 @@ Partial Public Class form1
                 dbCon.Close()
             End If
             dbCon.Open()
-            Dim consu2 = "SELECT * FROM incidencias where codusuario = @codusuario"
+            Dim consu2 = "SELECT * FROM incidencias where codusuario = @codusuario AND estado = 'Iniciada' ORDER BY id"
             Dim MySqlCommand3 As New MySqlCommand
             MySqlCommand3.Connection = dbCon
             MySqlCommand3.CommandText = consu2

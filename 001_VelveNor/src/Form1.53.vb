@@ -94,7 +94,7 @@ Partial Public Class form1
                         dbCon.Open()
                         Dim comando3 As MySqlCommand = New MySqlCommand
                         comando3.Connection = dbCon
-                        comando3.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario"
+                        comando3.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario ORDER BY id"
                         comando3.Parameters.AddWithValue("@codusuario", x)
                         comando3.CommandType = CommandType.Text
                         Dim dr3 As IDataReader
@@ -233,9 +233,9 @@ Partial Public Class form1
                         comando.Parameters.AddWithValue("@usuario", If(nom_usu_term1, ""))
                         comando.Parameters.AddWithValue("@fecha", fe)
                         comando.Parameters.AddWithValue("@hora_inicio", CStr(hoy))
-                        ' Unlike hora_inicio, this value comes from Now.AddMinutes, so it carries
-                        ' the date as well as the time.
-                        comando.Parameters.AddWithValue("@hora_final", CStr(hou_inci_Final_term1))
+                        ' This value comes from Now.AddMinutes: only its time goes in, as into
+                        ' hora_inicio.
+                        comando.Parameters.AddWithValue("@hora_final", CStr(CDate(hou_inci_Final_term1.TimeOfDay.ToString)))
                         ' The "A" prefix keeps automatic incidences apart from manual ones with
                         ' the same code in the incidencia column.
                         comando.Parameters.AddWithValue("@incidencia", "A" & inci_term1)
@@ -416,7 +416,7 @@ Partial Public Class form1
             dbCon4.Open()
             Dim comando3d As MySqlCommand = New MySqlCommand
             comando3d.Connection = dbCon4
-            comando3d.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario"
+            comando3d.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario AND estado = 'Iniciada' ORDER BY id"
             comando3d.Parameters.AddWithValue("@codusuario", x)
             comando3d.CommandType = CommandType.Text
             Dim dr3d As IDataReader

@@ -75,7 +75,7 @@ Partial Public Class form1
                 Case "0,0,2"
                     cmdIncidencias = New MySqlCommand()
                     cmdIncidencias.Connection = dbCon
-                    cmdIncidencias.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario"
+                    cmdIncidencias.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario ORDER BY id"
                     cmdIncidencias.Parameters.AddWithValue("@codusuario", idUsuario)
                     cmdIncidencias.CommandType = CommandType.Text
                     Try
@@ -188,9 +188,8 @@ Partial Public Class form1
                     cmdIncAuto.Parameters.AddWithValue("@usuario", If(nom_usu_term11, ""))
                     cmdIncAuto.Parameters.AddWithValue("@fecha", fecha)
                     cmdIncAuto.Parameters.AddWithValue("@hora_inicio", CStr(hora))
-                    ' horaFinal comes from Now, so unlike hora its text includes the date as
-                    ' well as the time.
-                    cmdIncAuto.Parameters.AddWithValue("@hora_final", CStr(horaFinal))
+                    ' horaFinal comes from Now: only its time goes in, as hora does.
+                    cmdIncAuto.Parameters.AddWithValue("@hora_final", CStr(CDate(horaFinal.TimeOfDay.ToString)))
                     cmdIncAuto.Parameters.AddWithValue("@incidencia", "A" & inci_term11)
                     cmdIncAuto.CommandType = CommandType.Text
                     cmdIncAuto.Connection = dbCon
@@ -802,7 +801,7 @@ Partial Public Class form1
                     dbCon.Open()
                     cmdIncidencias2 = New MySqlCommand()
                     cmdIncidencias2.Connection = dbCon
-                    cmdIncidencias2.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario"
+                    cmdIncidencias2.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario AND estado = 'Iniciada' ORDER BY id"
                     cmdIncidencias2.Parameters.AddWithValue("@codusuario", idUsuario)
                     cmdIncidencias2.CommandType = CommandType.Text
                     Try
