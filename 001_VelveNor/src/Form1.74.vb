@@ -1675,7 +1675,8 @@ Partial Public Class form1
             Dim cadfecha As String
             ' The date goes to the database as formatted text, year first, not as a date value.
             ' The time is taken from a separate Now read below.
-            cadfecha = Format$(Now.Date, "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            cadfecha = Format$(ahora.Date, "yyyy/MM/dd")
 
             Try
                 ' Cargando la consulta sql a accesos
@@ -1706,7 +1707,7 @@ Partial Public Class form1
                 insertSQL.Parameters.AddWithValue("@fecha", cadfecha)
                 ' TimeOfDay.ToString gives hh:mm:ss followed by up to seven fractional digits, not
                 ' a time rounded to the second.
-                insertSQL.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                insertSQL.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 ' For doors this is the value after the "0" to "9" mapping. For Case Else it is
                 ' the unchecked text that was received.
                 insertSQL.Parameters.AddWithValue("@puerta", puerta9)
@@ -1750,7 +1751,8 @@ Partial Public Class form1
             Dim fecha_denegado As String
             ' Same text date format as the granted branch, so both kinds of rows sort and compare
             ' alike.
-            fecha_denegado = Format$(Now.Date, "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            fecha_denegado = Format$(ahora.Date, "yyyy/MM/dd")
             ' Starts from a closed connection for the same reason as in the granted branch.
             If dbCon IsNot Nothing Then
                 dbCon.Close()
@@ -1769,7 +1771,7 @@ Partial Public Class form1
                 insertSQL.Parameters.AddWithValue("@codusuario", id_usu_term9)
                 insertSQL.Parameters.AddWithValue("@usuario", nom_usu_term9)
                 insertSQL.Parameters.AddWithValue("@fecha", fecha_denegado)
-                insertSQL.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                insertSQL.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 insertSQL.Parameters.AddWithValue("@puerta", puerta9)
                 insertSQL.Parameters.AddWithValue("@resultado", ab)
                 insertSQL.CommandType = CommandType.Text

@@ -1662,7 +1662,8 @@ revisar_puerta:
             ' The date is stored as text, not as a date value. In a .NET custom format "/" is the
             ' current culture's date separator, so the stored text follows the machine's regional
             ' settings.
-            fecha2 = Format(Now.Date(), "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            fecha2 = Format(ahora.Date, "yyyy/MM/dd")
             ' Every status prefix above is padded to exactly 20 characters, so this keeps only the
             ' prefix and drops the name. "Apertura Concedida, " followed by a name is stored as
             ' "Apertura Concedida, ". Changing the length of a prefix changes what lands in the
@@ -1686,7 +1687,7 @@ revisar_puerta:
                 comando.Parameters.AddWithValue("@fecha", fecha2)
                 ' TimeSpan's default text includes fractional seconds, as in 14:05:09.1234567. It
                 ' comes from a separate Now call from the date above.
-                comando.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                comando.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 ' In this branch puerta4 is never "0" by this point, because the label above has
                 ' already turned it into "4".
                 comando.Parameters.AddWithValue("@puerta", CStr(puerta4))
@@ -1716,7 +1717,8 @@ revisar_puerta:
 
             ' In this branch interna holds the date text; it holds the door's es value only in the
             ' grant branch.
-            interna = Format(Now.Date(), "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            interna = Format(ahora.Date, "yyyy/MM/dd")
 
             If dbCon IsNot Nothing Then
                 dbCon.Close()
@@ -1733,7 +1735,7 @@ revisar_puerta:
                 comando.Parameters.AddWithValue("@codusuario", If(id_usu_term4, ""))
                 comando.Parameters.AddWithValue("@usuario", If(nom_usu_term4, ""))
                 comando.Parameters.AddWithValue("@fecha", interna)
-                comando.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                comando.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 comando.Parameters.AddWithValue("@puerta", CStr(puerta4))
                 comando.Parameters.AddWithValue("@resultado", If(internat, ""))
                 comando.CommandType = CommandType.Text

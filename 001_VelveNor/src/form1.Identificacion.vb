@@ -1680,7 +1680,8 @@ Partial Public Class form1
                     End Select
                 Loop
 
-                Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
                 Dim montexto As String = Mid(TextCaption1, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
@@ -1691,7 +1692,7 @@ Partial Public Class form1
                     comd.Parameters.AddWithValue("@codusuario", If(id_usu_term1, ""))
                     comd.Parameters.AddWithValue("@usuario", If(nom_usu_term1, ""))
                     comd.Parameters.AddWithValue("@fecha", fecha)
-                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     comd.Parameters.AddWithValue("@puerta", If(puerta, ""))
                     comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
                     comd.CommandType = CommandType.Text
@@ -1709,7 +1710,8 @@ Partial Public Class form1
             Case "0,1,2,no"
                 TextCaption1 = "ACCESO DENEGADO,    " & nom_usu_term1
 
-                Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
                 Dim montexto As String = Mid(TextCaption1, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
@@ -1720,7 +1722,7 @@ Partial Public Class form1
                     comd.Parameters.AddWithValue("@codusuario", If(id_usu_term1, ""))
                     comd.Parameters.AddWithValue("@usuario", If(nom_usu_term1, ""))
                     comd.Parameters.AddWithValue("@fecha", fecha)
-                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     comd.Parameters.AddWithValue("@puerta", If(puerta, ""))
                     comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
                     comd.CommandType = CommandType.Text
@@ -3480,7 +3482,8 @@ Partial Public Class form1
                     End Select
                 Loop
 
-                Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
                 Dim montexto As String = Mid(TextCaption2, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
@@ -3491,7 +3494,7 @@ Partial Public Class form1
                     comd.Parameters.AddWithValue("@codusuario", If(id_usu_term2, ""))
                     comd.Parameters.AddWithValue("@usuario", If(nom_usu_term2, ""))
                     comd.Parameters.AddWithValue("@fecha", fecha)
-                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     comd.Parameters.AddWithValue("@puerta", If(puerta2, ""))
                     comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
                     comd.CommandType = CommandType.Text
@@ -3509,7 +3512,8 @@ Partial Public Class form1
             Case "0,1,2,no"
                 TextCaption2 = "ACCESO DENEGADO,    " & nom_usu_term2
 
-                Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
                 Dim montexto As String = Mid(TextCaption2, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
@@ -3520,7 +3524,7 @@ Partial Public Class form1
                     comd.Parameters.AddWithValue("@codusuario", If(id_usu_term2, ""))
                     comd.Parameters.AddWithValue("@usuario", If(nom_usu_term2, ""))
                     comd.Parameters.AddWithValue("@fecha", fecha)
-                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     comd.Parameters.AddWithValue("@puerta", If(puerta2, ""))
                     comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
                     comd.CommandType = CommandType.Text

@@ -2311,7 +2311,8 @@ Partial Public Class form1
             End If
 
             '----------------registrar el acceso en la base de datos-----------------
-            Dim fecha_acceso As String = Format(Now.Date, "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            Dim fecha_acceso As String = Format(ahora.Date, "yyyy/MM/dd")
             ' All four result texts begin with a prefix of exactly 20 characters, padded with
             ' spaces: "Apertura Concedida, ", "Puerta Bloqueada,   ", "Puerta Erronea,     " and
             ' "ACCESO DENEGADO,    ". Taking the first 20 characters therefore stores the result
@@ -2335,7 +2336,7 @@ Partial Public Class form1
                     .Parameters.AddWithValue("@fecha", fecha_acceso)
                     ' TimeSpan text is hh:mm:ss, followed by seven fractional digits when they are not
                     ' zero, for example 14:05:09.1234567.
-                    .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString())
+                    .Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString())
                     .Parameters.AddWithValue("@puerta", puerta13)
                     .Parameters.AddWithValue("@resultado", resultado_acceso)
                 End With
@@ -2362,7 +2363,8 @@ Partial Public Class form1
             ' Denied events skip the door loop, so a puerta13 of "0" is logged and shown as "0",
             ' not as "13".
             mensaje_m = "ACCESO DENEGADO,    " & nom_usu_term13
-            Dim fecha_denegado As String = Format(Now.Date, "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            Dim fecha_denegado As String = Format(ahora.Date, "yyyy/MM/dd")
             ' This is the same 20-character cut as for door events; "ACCESO DENEGADO,    " is
             ' exactly 20 characters, so the name is left out.
             Dim resultado_denegado As String = Mid(mensaje_m, 1, 20)
@@ -2379,7 +2381,7 @@ Partial Public Class form1
                     ' The date text follows the culture's date separator here too, so rows from both
                     ' branches are written in the same format.
                     .Parameters.AddWithValue("@fecha", fecha_denegado)
-                    .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString())
+                    .Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString())
                     .Parameters.AddWithValue("@puerta", puerta13)
                     .Parameters.AddWithValue("@resultado", resultado_denegado)
                 End With
