@@ -219,7 +219,7 @@ Partial Public Class form1
         Dim usuarioemp As String
         ' Each row that is not "Entrada" is paired with the latest Entrada values seen before it,
         ' so the rows are read by date and time of day (hora is text such as "9:05:00", hence
-        ' time(hora)). Two exits in a row both reuse the same entry.
+        ' time(hora)). An exit with no entry before it since the last pair is skipped.
         While dr2.Read()
 
             usuarioemp = dr2("usuaRIO")
@@ -248,7 +248,7 @@ Partial Public Class form1
                 totanticipo = totanticipo.AddHours(totanti.Hour)
                 totanticipo = totanticipo.AddMinutes(totanti.Minute)
                 totanticipo = totanticipo.AddSeconds(totanti.Second)
-            Else
+            ElseIf horar <> Date.MinValue Then
                 horasalida = dr2("hora")
                 fechasalida = dr2("fecha")
                 horarparking = dr2("fecha") & " " & dr2("hora")
@@ -379,7 +379,7 @@ Partial Public Class form1
 
                 'cerramos la conexion 
                 dbCon3.Close()
-
+                horar = Date.MinValue
             End If
 
 
