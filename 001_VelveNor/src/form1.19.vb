@@ -115,8 +115,9 @@ Partial Public Class form1
             End Try
 
             ' If several rows match, the last row's name wins. If none match, the per-terminal
-            ' name is empty, while the ID field already holds the new ID.
+            ' name and the name box are empty, while the ID field already holds the new ID.
             nom_usu_kiosko = ""
+            textcompro2.Text = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -131,8 +132,8 @@ Partial Public Class form1
             nom_usu_kiosko = "Desconocido"
         End If
 
-        ' This test reads id_usu_term1, not the kiosk ID set above.
-        If id_usu_term1 <> "----" Then
+        ' This test reads the kiosk ID set above.
+        If id_usu_kiosko <> "----" Then
             UserIdentify_kiosko = resultado
         Else
             UserIdentify_kiosko = "----"
@@ -169,7 +170,7 @@ Partial Public Class form1
             m_NBioAPI.OpenDevice(255)
             ret = m_NBioAPI.Capture(m_FIR2)
             valor1 = ret.ToString
-            ' A failed capture is not stopped here. The search below still runs with m_FIR2.
+            ' A failed capture leaves ret non-zero, and the search below is then skipped.
             If CInt(valor1) <> 0 Then
                 m_NBioAPI.CloseDevice(255)
 
@@ -183,14 +184,15 @@ Partial Public Class form1
             ' must stay assigned to object1 for the whole call.
             Dim delegado As NBioAPI.IndexSearch.INDEXSEARCH_CALLBACK = New NBioAPI.IndexSearch.INDEXSEARCH_CALLBACK(AddressOf myCallback)
             object1.CallBackFunction = delegado
-            ret = m_IndexSearch.IdentifyData(m_FIR2, 5, m_Data, object1)
+            If ret = 0 Then ret = m_IndexSearch.IdentifyData(m_FIR2, 5, m_Data, object1)
             valor1 = ret.ToString
 
 
             If CInt(valor1) <> 0 Then
-
+                UserID = ""
+            Else
+                UserID = m_Data.ID.ToString
             End If
-            UserID = m_Data.ID.ToString
         Else
             UserID = NSDK.NDSK_IdentifyUser2(sUserFIR, 5)
 
@@ -229,6 +231,7 @@ Partial Public Class form1
             End Try
 
             nom_usu_term2 = ""
+            textcompro2.Text = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -381,6 +384,7 @@ Partial Public Class form1
             End Try
 
             nom_usu_term6 = ""
+            textcompro2.Text = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -510,6 +514,7 @@ Partial Public Class form1
             End Try
 
             nom_usu_term7 = ""
+            textcompro2.Text = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -571,6 +576,7 @@ Partial Public Class form1
             End Try
 
             nom_usu_term8 = ""
+            textcompro2.Text = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -630,6 +636,7 @@ Partial Public Class form1
             End Try
 
             nom_usu_term9 = ""
+            textcompro2.Text = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -689,6 +696,7 @@ Partial Public Class form1
             End Try
 
             nom_usu_term10 = ""
+            textcompro2.Text = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -748,6 +756,7 @@ Partial Public Class form1
             End Try
 
             nom_usu_term13 = ""
+            textcompro2.Text = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
@@ -807,6 +816,7 @@ Partial Public Class form1
             End Try
 
             nom_usu_term14 = ""
+            textcompro2.Text = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
