@@ -77,11 +77,10 @@ Partial Public Class form1
                     imagen_u_t_7 = Nothing
                 End Try
                 Try
-                    ' On a null or non-numeric value the field keeps whatever it held from an
-                    ' earlier lookup.
+                    ' On a null or non-numeric value the field is set to 0, which means no limit.
                     max_acc_dia_7 = CInt(reader.Item("Numero_Accesos_maximos_dia"))
                 Catch ex0 As Exception
-
+                    max_acc_dia_7 = 0
                 End Try
                 Try
                     Dim x2fuerafecha As Integer = CInt(reader.Item("pases_fuera_fecha"))
@@ -95,7 +94,7 @@ Partial Public Class form1
                 Try
                     max_acc_mes_7 = CInt(reader.Item("Numero_Accesos_maximos_mes"))
                 Catch ex0 As Exception
-
+                    max_acc_mes_7 = 0
                 End Try
                 pass_usu_term7 = reader.Item("password")
                 Try
