@@ -85,14 +85,14 @@ Partial Public Class form1
                 Try
                     max_acc_dia_6 = CInt(rd("Numero_Accesos_maximos_dia"))
                 Catch ex As Exception
-
+                    max_acc_dia_6 = 0
 
                 End Try
 
                 Try
                     max_acc_mes_6 = CInt(rd("Numero_Accesos_maximos_mes"))
                 Catch ex As Exception
-
+                    max_acc_mes_6 = 0
                 End Try
 
                 Try
