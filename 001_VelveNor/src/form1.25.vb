@@ -96,12 +96,12 @@ Partial Public Class form1
 
                 pass_usu_term8 = reader("password")
 
-                ' If this column can't be read, the value from an earlier lookup is kept.
+                ' If this column can't be read, the field is set to 0, which means no limit.
                 Try
                     max_acc_dia_8 = reader("Numero_Accesos_maximos_dia")
 
                 Catch ex As Exception
-
+                    max_acc_dia_8 = 0
                 End Try
 
 
@@ -122,7 +122,7 @@ Partial Public Class form1
                     max_acc_mes_8 = reader("Numero_Accesos_maximos_mes")
 
                 Catch ex As Exception
-
+                    max_acc_mes_8 = 0
                 End Try
 
                 Try
