@@ -64,11 +64,11 @@ Partial Public Class form1
                 End Try
 
                 Try
-                    ' Failed reads here and below leave the value from the previous lookup,
-                    ' because these fields are not reset per call.
+                    ' A failed limit read here and below sets the limit to 0, which means no
+                    ' limit.
                     max_acc_dia_9 = CInt(reader("Numero_Accesos_maximos_dia"))
                 Catch exc As Exception
-
+                    max_acc_dia_9 = 0
                 End Try
 
                 Try
@@ -84,7 +84,7 @@ Partial Public Class form1
                 Try
                     max_acc_mes_9 = CInt(reader("Numero_Accesos_maximos_mes"))
                 Catch exd As Exception
-
+                    max_acc_mes_9 = 0
                 End Try
 
                 Try
