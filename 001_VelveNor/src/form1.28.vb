@@ -74,10 +74,11 @@ Partial Public Class form1
                     imagen_u_t_11 = Nothing
                 End Try
                 Try
-                    ' On a missing or null value, the daily and monthly limits keep what they
-                    ' held from the previous lookup.
+                    ' On a missing or null value, the daily and monthly limits are set to 0,
+                    ' which means no limit.
                     max_acc_dia_11 = ret("Numero_Accesos_maximos_dia")
                 Catch ex As Exception
+                    max_acc_dia_11 = 0
                 End Try
                 Try
                     ' Grace days extend the limit: with limit day D and pases_fuera 3, the
@@ -90,6 +91,7 @@ Partial Public Class form1
                 Try
                     max_acc_mes_11 = ret("Numero_Accesos_maximos_mes")
                 Catch ex As Exception
+                    max_acc_mes_11 = 0
                 End Try
 
 
