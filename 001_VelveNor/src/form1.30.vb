@@ -85,11 +85,11 @@ Partial Public Class form1
                 End Try
 
                 Try
-                    ' If this read fails, the value left over from the previously checked member
-                    ' is kept. The same applies to the monthly maximum.
+                    ' If this read fails, the limit is set to 0, which means no limit. The same
+                    ' applies to the monthly maximum.
                     max_acc_dia_15 = CInt(dataAdapter.Item("Numero_Accesos_maximos_dia"))
                 Catch ex As Exception
-
+                    max_acc_dia_15 = 0
                 End Try
 
                 Try
@@ -105,7 +105,7 @@ Partial Public Class form1
                 Try
                     max_acc_mes_15 = CInt(dataAdapter.Item("Numero_Accesos_maximos_mes"))
                 Catch ex As Exception
-
+                    max_acc_mes_15 = 0
                 End Try
 
                 Try
