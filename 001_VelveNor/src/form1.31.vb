@@ -71,10 +71,10 @@ Partial Public Class form1
             End Try
 
             Try
-                ' On a null or unreadable value the field keeps whatever the previous user set.
+                ' On a null or unreadable value the field is set to 0, which means no limit.
                 Me.max_acc_dia_13 = selectReader3("Numero_Accesos_maximos_dia")
             Catch ex6 As Exception
-
+                Me.max_acc_dia_13 = 0
             End Try
 
             Try
@@ -89,7 +89,7 @@ Partial Public Class form1
             Try
                 Me.max_acc_mes_13 = selectReader3("Numero_Accesos_maximos_mes")
             Catch ex8 As Exception
-
+                Me.max_acc_mes_13 = 0
             End Try
 
             Try
