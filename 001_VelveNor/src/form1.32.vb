@@ -63,11 +63,12 @@ Partial Public Class form1
                     ' adds days.
                     fecha_limite12 = Nothing
                 End Try
-                ' If the column cannot be converted, the value from the previous lookup stays in
-                ' the field.
+                ' If the column cannot be converted, the field is set to 0, which means no
+                ' limit.
                 Try
                     max_acc_dia_12 = CInt(lector("Numero_Accesos_maximos_dia"))
                 Catch ex As Exception
+                    max_acc_dia_12 = 0
                 End Try
                 Try
                     diasExtra = CInt(lector("pases_fuera_fecha"))
@@ -80,6 +81,7 @@ Partial Public Class form1
                 Try
                     max_acc_mes_12 = CInt(lector("Numero_Accesos_maximos_mes"))
                 Catch ex As Exception
+                    max_acc_mes_12 = 0
                 End Try
                 Try
                     imagen_u_t_12 = CType(lector("imagen"), Byte())
