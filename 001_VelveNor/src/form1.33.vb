@@ -62,11 +62,13 @@ Partial Public Class form1
                 Try
                     max_acc_dia_3 = oDtr.Item("Numero_Accesos_maximos_dia")
                 Catch ex As Exception
+                    max_acc_dia_3 = 0
                 End Try
 
                 Try
                     max_acc_mes_3 = oDtr.Item("Numero_Accesos_maximos_mes")
                 Catch ex As Exception
+                    max_acc_mes_3 = 0
                 End Try
 
                 Try
