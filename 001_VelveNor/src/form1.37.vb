@@ -235,6 +235,7 @@ Partial Public Class form1
                 sdr = dbCmd.ExecuteReader()
             Catch ex As Exception
                 insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon.Close()
                 Exit Sub
             End Try
             While sdr.Read()
@@ -275,6 +276,7 @@ Partial Public Class form1
                 sdr = dbCmd.ExecuteReader()
             Catch ex As Exception
                 insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon.Close()
                 Exit Sub
             End Try
             While sdr.Read()
@@ -311,6 +313,7 @@ Partial Public Class form1
                 sdr = dbCmd.ExecuteReader()
             Catch ex As Exception
                 insertar_notificacion("Error " & ex.ToString, "0")
+                dbCon.Close()
                 Exit Sub
             End Try
             While sdr.Read()
@@ -345,6 +348,7 @@ Partial Public Class form1
             sdr = dbCmd.ExecuteReader()
         Catch ex As Exception
             insertar_notificacion("Error " & ex.ToString, "0")
+            dbCon.Close()
             Exit Sub
         End Try
         ' ultimoid ends as the highest id read, whatever order the server returns the rows in. Val
