@@ -242,8 +242,8 @@ Partial Public Class form1
                         Tx2 = StringLen20("3.- Acceso")
                         ret2 = KBIOMAXctl4.WriteDisplay(Tx1 + Tx2)
                         num_menu_term_4 = "0,0b"
-                    ' Any key other than B, including A, C, D and F, is stored here as the one-key
-                    ' incidence number.
+                    ' The other letter keys are ignored; a digit is the timed incident number.
+                    Case "A", "C", "D", "E", "F"
                     Case Else
                         Tx1 = StringLen20("Incidencia T. N. " & Key)
                         Tx2 = StringLen20("Ponga su huella o Tarjeta")
