@@ -312,8 +312,8 @@ Partial Public Class form1
                         Dim Err14 As Byte = KBIOMAXctl6.WriteDisplay((texto11 & texto12))
                         num_menu_term_6 = "0,0b"
 
-                    ' Here every key except B is taken as the timed incidence number, A, C, D and
-                    ' F included.
+                    ' The other letter keys are ignored; a digit is the timed incident number.
+                    Case "A", "C", "D", "E", "F"
                     Case Else
                         texto11 = KimLib01.StringLen20("Incidencia T. N. " + Key)
 
