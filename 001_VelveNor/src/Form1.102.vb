@@ -298,8 +298,8 @@ Partial Public Class form1
                         num_menu_term_7 = "0,0b"
                         Exit Sub
 
-                    ' Unlike "0,0,1", this state filters nothing but B, so A, C or F is also taken
-                    ' as the number.
+                    ' The other letter keys are ignored; a digit is the timed incident number.
+                    Case Is = "A", "C", "D", "E", "F"
                     Case Else
                         lineaArriba = StringLen20("Incidencia T. N. " & Key)
                         lineaNormal = StringLen20("Ponga huella o Tarjeta")
