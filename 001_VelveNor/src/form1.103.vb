@@ -277,7 +277,8 @@ Partial Public Class form1
                         sRespuesta = KBIOMAXctl8.WriteDisplay(displayKBstr & displaystr)
                         num_menu_term_8 = "0,0b"
 
-                    ' In this prompt every key except B is taken as the timed-incident number.
+                    ' The other letter keys are ignored; a digit is the timed incident number.
+                    Case "A", "C", "D", "E", "F"
                     Case Else
                         displaystr = "Incidencia T. N. " & Key
                         displayKBstr = StringLen20(displaystr)
