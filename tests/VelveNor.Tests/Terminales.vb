@@ -339,6 +339,20 @@ Public Class Terminales
         End Try
     End Sub
 
+    ' Terminal 9, menu 2 (timed incident): a letter key on the number screen is no incident number.
+    <Fact>
+    Public Sub V8_LetraEnLaIncidenciaTemporizadaDelTerminal9NoEsElNumero()
+        f.tt9.Text = "0"
+        Try
+            Presentar("key 9 BDDAC5B")
+            Dim s As String = Esperar(Function(x) x.Contains("Incidencia T. N."))
+            Assert.Contains("Incidencia T. N. 5", s)
+            Assert.DoesNotContain("Incidencia T. N. C", s)
+        Finally
+            f.tt9.Text = "1"
+        End Try
+    End Sub
+
     <Fact>
     Public Sub V8_HuellaEnElTerminalAbreLaPuerta()
         Dim sPlantilla As String = String.Concat(Enumerable.Repeat("FEDCBA9876543210", 51)).Substring(0, 808)
