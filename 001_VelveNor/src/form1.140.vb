@@ -269,10 +269,10 @@ Partial Public Class form1
                         l = StringLen20(s1)
                         MyByte = KBIOMAXctl10.WriteDisplay(s & l)
                         num_menu_term_10 = "0,0b"
+                    Case "A", "C", "D", "E", "F"
                     Case Else
 
-                        ' As for plain incidents, the code is the single key pressed, but here
-                        ' every key except B is taken.
+                        ' As for plain incidents, the code is the single key pressed.
                         s1 = "Incidencia T. N. " & Key
                         s = StringLen20(s1)
                         s1 = "Ponga huella o Tarjeta"
