@@ -281,6 +281,7 @@ Partial Public Class form1
                         recvBuf1 = KimLib01.StringLen20(recvBuf1)
                         i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
                         num_menu_term_11 = ("0,0b")
+                    Case "A", "C", "D", "E", "F"
                     Case Else
                         recvBuf1 = "Incidencia T. N. " & Key
                         recvBuf = KimLib01.StringLen20(recvBuf1)
