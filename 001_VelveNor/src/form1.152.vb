@@ -269,7 +269,8 @@ Partial Public Class form1
                         CadenaAux = StringLen20(Cadena12)
                         estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
                         num_menu_term_12 = "0,0b"
-                    ' Here every key except B becomes the incident number, A, C and F included.
+                    ' The other letter keys are ignored; a digit is the timed incident number.
+                    Case "A", "C", "D", "E", "F"
                     Case Else
                         Cadena12 = "Incidencia T. N. " & Key
                         CodeEscritura12 = StringLen20(Cadena12)
