@@ -299,6 +299,7 @@ Partial Public Class form1
                         str2 = StringLen20(result5)
                         abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
                         num_menu_term_13 = "0,0b"
+                    Case "A", "C", "D", "E", "F"
                     Case Else
                         Dim result5 As String = "Incidencia T. N. " & Key
                         str1 = StringLen20(result5)
