@@ -356,6 +356,7 @@ Partial Public Class form1
 
                         num_menu_term_14 = "0,0b"
 
+                    Case "A", "C", "D", "E", "F"
                     Case Else
                         tecla = "Incidencia T. N. " + Key
                         r = StringLen20(tecla)
