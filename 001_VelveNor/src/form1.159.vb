@@ -322,6 +322,7 @@ Partial Public Class form1
                             bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
                             num_menu_term_15 = "0,0b"
 
+                        Case Is = "A", "C", "D", "E", "F"
                         Case Else
                             cadena_inicial = "Incidencia T. N. " & Key
                             longitud = KimLib01.StringLen20(cadena_inicial)
