@@ -120,10 +120,9 @@ Partial Public Class altausuario
             If Not Ntarjeta.Text = "" Then
                 ' Strips one leading character per pass until the card number has the configured
                 ' length. For example, with a length setting of 8, "0012345678" loses two leading
-                ' characters and becomes "12345678". The Catch ends the loop once Mid can no
-                ' longer take the requested length, so a card shorter than the target cannot keep
-                ' the loop running.
-                Do While Len(Ntarjeta.Text) <> Int(My.Settings.modifi_long_tarj_cant)
+                ' characters and becomes "12345678". A card number already at or under the
+                ' configured length is left as it is.
+                Do While Len(Ntarjeta.Text) > Int(My.Settings.modifi_long_tarj_cant)
                     Dim trimos As Integer = Len(Ntarjeta.Text)
                     Try
                         Ntarjeta.Text = Mid(Ntarjeta.Text, 2, trimos - 1)
