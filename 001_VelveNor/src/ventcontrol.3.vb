@@ -17,7 +17,7 @@ Partial Public Class ventcontrol
         ' Counts ticks while the door shows open. With segaper5 at 5, ticks one to five show the
         ' open image and raise n5 to 5, and the sixth tick ends the opening. Val gives 0 for empty
         ' or non-numeric text, so then the first tick ends it at once.
-        If n5 <> Val(form1.segaper5.Text) Then
+        If n5 < Val(form1.segaper5.Text) Then
 
             puerta5n.Visible = False
             puerta5a.Visible = True
@@ -74,7 +74,7 @@ Partial Public Class ventcontrol
     Private Sub Timer6_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer6.Tick
         Dim tempshms As String
         Dim tempssec As String
-        If n6 <> Val(form1.segaper6.Text) Then
+        If n6 < Val(form1.segaper6.Text) Then
             puerta6n.Visible = False
             puerta6a.Visible = True
             puerta6c.Visible = False
@@ -122,7 +122,7 @@ Partial Public Class ventcontrol
     Private Sub Timer7_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer7.Tick
         Dim tempshms As String
         Dim tempssec As String
-        If n7 <> Val(form1.segaper7.Text) Then
+        If n7 < Val(form1.segaper7.Text) Then
 
             Puerta7n.Visible = False
             Puerta7a.Visible = True
@@ -175,7 +175,7 @@ Partial Public Class ventcontrol
     Private Sub Timer8_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer8.Tick
         Dim tempshms As String
         Dim tempssec As String
-        If n8 <> Val(form1.segaper8.Text) Then
+        If n8 < Val(form1.segaper8.Text) Then
 
             Puerta8n.Visible = False
             Puerta8a.Visible = True
@@ -224,7 +224,7 @@ Partial Public Class ventcontrol
     Private Sub Timer9_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer9.Tick
         Dim tempshms As String
         Dim tempssec As String
-        If n9 <> Val(form1.segaper9.Text) Then
+        If n9 < Val(form1.segaper9.Text) Then
 
             Puerta9n.Visible = False
             Puerta9a.Visible = True
@@ -398,7 +398,7 @@ Partial Public Class ventcontrol
     Private Sub Timer10_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer10.Tick
         Dim tempshms As String
         Dim tempssec As String
-        If n10 <> Val(form1.segaper10.Text) Then
+        If n10 < Val(form1.segaper10.Text) Then
 
             Puerta10n.Visible = False
             Puerta10a.Visible = True
@@ -447,7 +447,7 @@ Partial Public Class ventcontrol
     Private Sub Timer11_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer11.Tick
         Dim tempshms As String
         Dim tempssec As String
-        If n11 <> Val(form1.segaper11.Text) Then
+        If n11 < Val(form1.segaper11.Text) Then
             Puerta11n.Visible = False
             Puerta11a.Visible = True
             Puerta11c.Visible = False
@@ -495,7 +495,7 @@ Partial Public Class ventcontrol
     Private Sub Timer12_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer12.Tick
         Dim tempshms As String
         Dim tempssec As String
-        If n12 <> Val(form1.segaper12.Text) Then
+        If n12 < Val(form1.segaper12.Text) Then
             Puerta12n.Visible = False
             Puerta12a.Visible = True
             Puerta12c.Visible = False
@@ -542,7 +542,7 @@ Partial Public Class ventcontrol
     Private Sub Timer13_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer13.Tick
         Dim tempshms As String
         Dim tempssec As String
-        If n13 <> Val(form1.segaper13.Text) Then
+        If n13 < Val(form1.segaper13.Text) Then
 
             Puerta13n.Visible = False
             Puerta13a.Visible = True
