@@ -3,9 +3,9 @@ Partial Public Class ventcontrol
 
     'Rutinas
     Private Sub Timer14_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer14.Tick
-        ' The open image stays shown until the tick count equals the number in segaper14. Val
+        ' The open image stays shown until the tick count reaches the number in segaper14. Val
         ' gives 0 for empty or non-numeric text, so then the first tick ends the opening.
-        If n14 <> Val(form1.segaper14.Text) Then
+        If n14 < Val(form1.segaper14.Text) Then
             Puerta14n.Visible = False
             Puerta14a.Visible = True
             Puerta14c.Visible = False
@@ -51,7 +51,7 @@ Partial Public Class ventcontrol
     ''' Same cycle as Timer14_Tick, for door 15.
     ''' </summary>
     Private Sub Timer15_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer15.Tick
-        If n15 <> Val(form1.segaper15.Text) Then
+        If n15 < Val(form1.segaper15.Text) Then
             Puerta15n.Visible = False
             Puerta15a.Visible = True
             Puerta15c.Visible = False
