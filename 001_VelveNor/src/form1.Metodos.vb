@@ -81,20 +81,22 @@ Partial Public Class form1
     End Sub
 
     ' Guarda la base de huellas donde la carga cmdLoadDB_Click (o en local al reconstruirla).
-    Public Sub cmdSaveDB_Click()
+    ' Devuelve el resultado de NSDK_SaveDB: 0 = guardada.
+    Public Function cmdSaveDB_Click() As Integer
         Dim archivoHuella As String
         If My.Settings.reconstruir_huellas = "1" Or My.Settings.ruta_comp_servidor_principal = "" Then
             archivoHuella = "c:\infoBSPR2\bshubc.fdb"
         Else
             archivoHuella = My.Settings.ruta_comp_servidor_principal & "bshubc.fdb"
         End If
-        If NSDK.NSDK_SaveDB(archivoHuella) = 0 Then
+        cmdSaveDB_Click = NSDK.NSDK_SaveDB(archivoHuella)
+        If cmdSaveDB_Click = 0 Then
             insertar_notificacion("Guardada la base de datos de huellas, " & archivoHuella, "0")
         Else
             insertar_notificacion("Error al guardar la base de datos de huellas, " & archivoHuella, "0")
         End If
         ActInfoDB()
-    End Sub
+    End Function
 
     '###############################################
     'VARIOS
