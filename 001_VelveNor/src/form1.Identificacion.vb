@@ -3634,13 +3634,14 @@ Partial Public Class form1
             m_IndexSearch.GetDataCount(count)
             Dim delegado As NBioAPI.IndexSearch.INDEXSEARCH_CALLBACK = New NBioAPI.IndexSearch.INDEXSEARCH_CALLBACK(AddressOf myCallback)
             object1.CallBackFunction = delegado
-            ret = m_IndexSearch.IdentifyData(m_FIR2, 5, m_Data, object1)
+            If ret = 0 Then ret = m_IndexSearch.IdentifyData(m_FIR2, 5, m_Data, object1)
             valor1 = ret.ToString
 
             If CInt(valor1) <> 0 Then
-
+                UserID = ""
+            Else
+                UserID = m_Data.ID.ToString
             End If
-            UserID = m_Data.ID.ToString
         Else
             UserID = NSDK.NDSK_IdentifyUser2(sUserFIR, 5)
 
@@ -3675,6 +3676,7 @@ Partial Public Class form1
             End Try
 
             nom_usu_term1 = ""
+            textcompro2.Text = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 
