@@ -95,9 +95,10 @@ Partial Public Class form1
                 insertar_notificacion("Error " & ex.ToString, "0")
                 Exit Function
             End Try
-            ' If several rows match, the last row's name wins. If none match, nom_usu_term15 is
-            ' empty while the new id is shown.
+            ' If several rows match, the last row's name wins. If none match, nom_usu_term15 and
+            ' the name box are empty while the new id is shown.
             nom_usu_term15 = ""
+            textcompro2.Text = ""
             While dataReader.Read()
                 textcompro2.Text = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
                 nom_usu_term15 = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
@@ -178,9 +179,10 @@ Partial Public Class form1
                 insertar_notificacion("Error " & ex.ToString, "0")
                 Exit Function
             End Try
-            ' If several rows match, the last name wins. If none match, nom_usu_term12 is
-            ' empty.
+            ' If several rows match, the last name wins. If none match, nom_usu_term12 and
+            ' the name box are empty.
             nom_usu_term12 = ""
+            textcompro2.Text = ""
             While dataReader.Read()
                 textcompro2.Text = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
                 nom_usu_term12 = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
@@ -258,9 +260,10 @@ Partial Public Class form1
                 insertar_notificacion("Error " & ex.ToString, "0")
                 Exit Function
             End Try
-            ' If several rows match, the last name wins. If none match, nom_usu_term11 is
-            ' empty.
+            ' If several rows match, the last name wins. If none match, nom_usu_term11 and
+            ' the name box are empty.
             nom_usu_term11 = ""
+            textcompro2.Text = ""
             While dataReader.Read()
                 textcompro2.Text = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
                 nom_usu_term11 = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
@@ -338,6 +341,7 @@ Partial Public Class form1
                 Exit Function
             End Try
             nom_usu_term3 = ""
+            textcompro2.Text = ""
             While dataReader.Read()
                 textcompro2.Text = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
                 nom_usu_term3 = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
@@ -488,6 +492,7 @@ Partial Public Class form1
 
             End Try
             nom_usu_term4 = ""
+            textcompro2.Text = ""
             While dataReader.Read()
                 textcompro2.Text = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
                 nom_usu_term4 = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
@@ -634,6 +639,7 @@ Partial Public Class form1
 
             End Try
             nom_usu_term5 = ""
+            textcompro2.Text = ""
             While dataReader.Read()
                 textcompro2.Text = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
                 nom_usu_term5 = dataReader.Item("nombre") & " " & dataReader.Item("apellidos")
