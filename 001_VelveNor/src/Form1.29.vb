@@ -64,10 +64,10 @@ Partial Public Class form1
                     fecha_limite14 = Nothing
                 End Try
                 Try
-                    ' On failure the previous user's value stays, because these are form-level
-                    ' fields.
+                    ' On failure the limit is set to 0, which means no limit.
                     max_acc_dia_14 = CInt(reader("Numero_Accesos_maximos_dia"))
                 Catch ex As Exception
+                    max_acc_dia_14 = 0
                 End Try
                 Try
 
@@ -80,6 +80,7 @@ Partial Public Class form1
                 Try
                     max_acc_mes_14 = CInt(reader("Numero_Accesos_maximos_mes"))
                 Catch ex As Exception
+                    max_acc_mes_14 = 0
                 End Try
                 Try
                     imagen_u_t_14 = CType(reader("imagen"), Byte())
