@@ -92,11 +92,12 @@ Partial Public Class form1
                 Try
                     max_acc_dia_5 = datas4("Numero_Accesos_maximos_dia")
                 Catch ex As Exception
-
+                    max_acc_dia_5 = 0
                 End Try
                 Try
                     max_acc_mes_5 = datas4("Numero_Accesos_maximos_mes")
                 Catch ex As Exception
+                    max_acc_mes_5 = 0
                 End Try
 
 
