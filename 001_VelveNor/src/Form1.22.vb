@@ -135,12 +135,12 @@ Partial Public Class form1
             Try
                 max_acc_dia_2 = CType(dr.Item("Numero_Accesos_maximos_dia"), Integer)
             Catch ex As Exception
-
+                max_acc_dia_2 = 0
             End Try
             Try
                 max_acc_mes_2 = CType(dr.Item("Numero_Accesos_maximos_mes"), Integer)
             Catch ex As Exception
-
+                max_acc_mes_2 = 0
             End Try
 
             ' datos personales
