@@ -83,14 +83,14 @@ Partial Public Class form1
                 max_acc_dia_10 = xReader("Numero_Accesos_maximos_dia")
 
             Catch ex As Exception
-
+                max_acc_dia_10 = 0
             End Try
 
             Try
                 max_acc_mes_10 = xReader("Numero_Accesos_maximos_mes")
 
             Catch ex As Exception
-
+                max_acc_mes_10 = 0
             End Try
 
 
