@@ -80,11 +80,11 @@ Partial Public Class form1
                 imagen_u_t_4 = Nothing
             End Try
 
-            ' If the column can't be read, the value left by the previous lookup stays, because
-            ' these are form-level fields.
+            ' If the column can't be read, the limit is set to 0, which means no limit.
             Try
                 max_acc_dia_4 = CInt(lector.Item("Numero_Accesos_maximos_dia"))
             Catch ex As Exception
+                max_acc_dia_4 = 0
             End Try
 
             ' Grace days extend the end date. For example, an end date on day 10 with
@@ -101,6 +101,7 @@ Partial Public Class form1
             Try
                 max_acc_mes_4 = CInt(lector.Item("Numero_Accesos_maximos_mes"))
             Catch ex As Exception
+                max_acc_mes_4 = 0
             End Try
 
             pass_usu_term4 = CStr(lector.Item("password"))
