@@ -563,7 +563,7 @@ Partial Public Class form1
                 ' GUARDAR HUELLA FIR
                 Try
                     If Not kiosko_datos_de_usuario.NUEVA_HUELLA_FIR = "" Then
-                        cmdSaveDB_Click()
+                        If cmdSaveDB_Click() <> 0 Then Throw New IO.IOException("Error al guardar la base de datos de huellas")
                     End If
                 Catch ex As Exception
                     MsgBox("Error Guardando huella")
