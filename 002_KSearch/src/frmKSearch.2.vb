@@ -82,7 +82,7 @@ Partial Public Class frmKSearch
     End Sub
 
     ''' <summary>
-    ''' laninterfaces must be sized by the caller for every address of the host, IPv6 included. The
+    ''' laninterfaces is grown to hold every address of the host, IPv6 included. The
     ''' function always returns True.
     ''' </summary>
     Public Function GetIPAddress() As Boolean
@@ -98,6 +98,7 @@ Partial Public Class frmKSearch
              System.Net.Dns.GetHostEntry(strHostName)
 
         ipArray = myIPs.AddressList
+        If ipArray.Length > laninterfaces.Length Then ReDim Preserve laninterfaces(ipArray.GetUpperBound(0))
         nIndex = 0
 
         For y = 0 To ipArray.GetUpperBound(0)
