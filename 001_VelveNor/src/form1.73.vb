@@ -1881,9 +1881,8 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now
             usu_e.Text = nom_usu_term10
             ult_Acceso.t_e.Text = desc10.Text
-            ' tipo10 is read before the door check below sets it to "Acceso", so this shows
-            ' the value left by the previous call, "Fichaje" after a normal reset.
-            ult_Acceso.tipo_e.Text = tipo10
+            ' With a door set the type shown is "Acceso", as tipo_mostrar gets below.
+            ult_Acceso.tipo_e.Text = If(puerta10 <> "0" And puerta10 <> 0, "Acceso", tipo10)
             Try
 
                 ' A load failure only blanks foto_e. With no_Foto set to "1" it is not
