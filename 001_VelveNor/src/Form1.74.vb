@@ -1811,9 +1811,9 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now
             usu_e.Text = nom_usu_term9
             ' The terminal description and the event type go to the last-access panel along with
-            ' the name. tipo9 still holds the caller's value at this point.
+            ' the name; with a door set the type is "Acceso", as tipo_mostrar gets below.
             ult_Acceso.t_e.Text = desc9.Text
-            ult_Acceso.tipo_e.Text = tipo9
+            ult_Acceso.tipo_e.Text = If(puerta9 <> "0" And puerta9 <> 0, "Acceso", tipo9)
             Try
                 If My.Settings.no_Foto <> "1" Then
                     ' A photo error only blanks the last-access photo, so the previous user's

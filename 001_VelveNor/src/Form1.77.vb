@@ -1761,7 +1761,7 @@ revisar_puerta:
             ult_Acceso.fecha_E.Text = Now()
             usu_e.Text = nom_usu_term4
             ult_Acceso.t_e.Text = desc4.Text
-            ult_Acceso.tipo_e.Text = tipo4
+            ult_Acceso.tipo_e.Text = If(puerta4 <> "0" And puerta4 <> 0, "Acceso", tipo4)
 
             Try
                 If My.Settings.no_Foto <> "1" Then

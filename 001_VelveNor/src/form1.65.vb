@@ -1968,9 +1968,8 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now
             usu_e.Text = nom_usu_term14
             ult_Acceso.t_e.Text = desc14.Text
-            ' tipo14 is read here before it may be set to "Acceso" below. This field therefore
-            ' shows the type as it stood on entry, while tipo_mostrar gets the updated value.
-            ult_Acceso.tipo_e.Text = tipo14
+            ' With a door set the type shown is "Acceso", as tipo_mostrar gets below.
+            ult_Acceso.tipo_e.Text = If(puerta14 <> "0" And puerta14 <> 0, "Acceso", tipo14)
             Try
                 If My.Settings.no_Foto <> "1" Then
                     Bytes_imagen(imagen_u_t_14, "imagen", ult_Acceso.foto_e)

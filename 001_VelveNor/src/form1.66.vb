@@ -2254,7 +2254,7 @@ Partial Public Class form1
             usu_e.Text = nom_usu_term15
 
             ult_Acceso.t_e.Text = desc15.Text
-            ult_Acceso.tipo_e.Text = tipo15
+            ult_Acceso.tipo_e.Text = If(puerta15 <> "0" And puerta15 <> 0, "Acceso", tipo15)
             ' A photo error here only blanks foto_e, so the earlier image is not kept.
             Try
                 If My.Settings.no_Foto <> "1" Then

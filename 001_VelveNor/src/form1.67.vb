@@ -2201,10 +2201,8 @@ Partial Public Class form1
             usu_e.Text = nom_usu_term12
 
             ult_Acceso.t_e.Text = desc12.Text
-            ' tipo12 is read here before it is set to "Acceso" further down. This label therefore
-            ' shows the value left from before this call, while tipo_mostrar gets "Acceso". A
-            ' completed earlier call leaves "Fichaje".
-            ult_Acceso.tipo_e.Text = tipo12
+            ' With a door set the type shown is "Acceso", as tipo_mostrar gets below.
+            ult_Acceso.tipo_e.Text = If(puerta12 <> "0" And puerta12 <> 0, "Acceso", tipo12)
             ' A photo error here only blanks foto_e, so the previous image is not kept.
             Try
                 If My.Settings.no_Foto <> "1" Then

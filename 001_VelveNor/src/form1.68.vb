@@ -1340,7 +1340,7 @@ Partial Public Class form1
                 ult_Acceso.fecha_E.Text = Now
                 usu_e.Text = nom_usu_term11
                 ult_Acceso.t_e.Text = desc11.Text
-                ult_Acceso.tipo_e.Text = tipo11
+                ult_Acceso.tipo_e.Text = If(puerta11 <> "0" And puerta11 <> 0, "Acceso", tipo11)
                 Try
                     ' A failed photo load only blanks the panel's photo.
                     If My.Settings.no_Foto <> "1" Then Bytes_imagen(imagen_u_t_11, "imagen", ult_Acceso.foto_e)

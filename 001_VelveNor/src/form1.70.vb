@@ -1825,7 +1825,7 @@ Partial Public Class form1
 
             usu_e.Text = nom_usu_term6
             ult_Acceso.t_e.Text = desc6.Text
-            ult_Acceso.tipo_e.Text = tipo6
+            ult_Acceso.tipo_e.Text = If(puerta6 <> "0" And puerta6 <> 0, "Acceso", tipo6)
             ' As for the ventcontrol panels, a photo error only clears foto_e.
             Try
                 If My.Settings.no_Foto <> "1" Then

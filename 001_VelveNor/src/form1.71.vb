@@ -1834,11 +1834,9 @@ Partial Public Class form1
             ult_Acceso.usu_e.Text = nom_usu_term7
             ult_Acceso.fecha_E.Text = Now
             usu_e.Text = nom_usu_term7
-            ' tipo7 is read here before the door check below sets it to "Acceso". The panel
-            ' therefore shows the value tipo7 held on entry, and the end of this method resets it
-            ' to "Fichaje" for the next event.
+            ' With a door set the type shown is "Acceso", as tipo_mostrar gets below.
             ult_Acceso.t_e.Text = desc7.Text
-            ult_Acceso.tipo_e.Text = tipo7
+            ult_Acceso.tipo_e.Text = If(puerta7 <> "0" And puerta7 <> 0, "Acceso", tipo7)
             Try
                 If Not My.Settings.no_Foto = "1" Then
                     ' As for the door images, foto_e is cleared when loading fails.

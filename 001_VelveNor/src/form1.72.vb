@@ -1777,7 +1777,7 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now()
             usu_e.Text = nom_usu_term8
             ult_Acceso.t_e.Text = desc8.Text
-            ult_Acceso.tipo_e.Text = tipo8
+            ult_Acceso.tipo_e.Text = If(puerta8 <> "0" And puerta8 <> 0, "Acceso", tipo8)
             Try
                 If My.Settings.no_Foto <> "1" Then
                     ' A failed photo load here only blanks foto_e.

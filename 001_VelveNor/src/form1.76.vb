@@ -1827,10 +1827,8 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now
             usu_e.Text = nom_usu_term3
             ult_Acceso.t_e.Text = desc3.Text
-            ' tipo3 still holds its value from entry here; it is set to "Acceso" only further
-            ' down. So the last-access window shows the previous type, normally "Fichaje" from the
-            ' reset at the end of the previous call.
-            ult_Acceso.tipo_e.Text = tipo3
+            ' With a door set the type shown is "Acceso", as tipo_mostrar gets below.
+            ult_Acceso.tipo_e.Text = If(puerta3 <> "0" And puerta3 <> 0, "Acceso", tipo3)
             Try
                 If My.Settings.no_Foto = "1" Then
                 Else

@@ -1614,9 +1614,8 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now 'fecha
             usu_e.Text = nom_usu_term5 'nombre del usuario
             ult_Acceso.t_e.Text = desc5.Text
-            ' Read before tipo5 is set to "Acceso" further down, so this field shows the type held
-            ' when the sub was entered.
-            ult_Acceso.tipo_e.Text = tipo5
+            ' With a door set the type shown is "Acceso", as tipo_mostrar gets below.
+            ult_Acceso.tipo_e.Text = If(puerta5 <> "0" And puerta5 <> 0, "Acceso", tipo5)
             Try
                 If My.Settings.no_Foto <> "1" Then
                     ' A photo that fails to load only blanks foto_e; the fields already filled

@@ -1746,7 +1746,7 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now
             usu_e.Text = nom_usu_term1
             ult_Acceso.t_e.Text = desc1.Text
-            ult_Acceso.tipo_e.Text = tipo
+            ult_Acceso.tipo_e.Text = If(puerta <> "0" And puerta <> 0, "Acceso", tipo)
             Try
                 If My.Settings.no_Foto = "1" Then
                 Else
@@ -3548,7 +3548,7 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now
             usu_e.Text = nom_usu_term2
             ult_Acceso.t_e.Text = desc2.Text
-            ult_Acceso.tipo_e.Text = tipo2
+            ult_Acceso.tipo_e.Text = If(puerta2 <> "0" And puerta2 <> 0, "Acceso", tipo2)
             Try
                 If My.Settings.no_Foto = "1" Then
                 Else

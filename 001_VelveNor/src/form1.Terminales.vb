@@ -2412,9 +2412,8 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now
             usu_e.Text = nom_usu_term13
             ult_Acceso.t_e.Text = desc13.Text
-            ' tipo13 is read here before the door check below sets it to "Acceso", so this field
-            ' shows the type the event arrived with.
-            ult_Acceso.tipo_e.Text = tipo13
+            ' With a door set the type shown is "Acceso", as tipo_mostrar gets below.
+            ult_Acceso.tipo_e.Text = If(puerta13 <> "0" And puerta13 <> 0, "Acceso", tipo13)
 
             '------------------foto del empeado que ha hecho el ultimo evento
             Try
