@@ -158,6 +158,7 @@ Partial Public Class form1
             sumahoras = CDate("00:00:00")
             hora2t = CDate("00:00:00")
             hora2t = CDate("00:00:00")
+            horaf1 = Date.MinValue
             n = n + 1
             ' usuarios.id is the key matched against fichajes.codusuario.
             coduser = readergroup1("id")
@@ -182,7 +183,7 @@ Partial Public Class form1
             Dim mySqlCommand As MySql.Data.MySqlClient.MySqlCommand
             mySqlCommand = New MySql.Data.MySqlClient.MySqlCommand
             mySqlCommand.Connection = dbCon
-            mySqlCommand.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
+            mySqlCommand.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2) order by fecha, time(hora)"
             mySqlCommand.Parameters.AddWithValue("@codusuario", coduser)
             ' BETWEEN includes both ends. The text of the two date boxes is sent unchanged as the
             ' range limits.
@@ -241,7 +242,9 @@ Partial Public Class form1
                         minutos_tiempo = 0
                         segundos_tiempo = 0
 
-                        fichajets = sTiempo(horaf1, horaf2)
+                        If horaf1 <> Date.MinValue Then
+                            fichajets = sTiempo(horaf1, horaf2)
+                        End If
 
 
                     Catch ex As Exception
@@ -263,6 +266,7 @@ Partial Public Class form1
                     ' time.
                     hora1t = CDate("00:00:00")
                     hora2t = CDate("00:00:00")
+                    horaf1 = Date.MinValue
 
                 End If
 
@@ -389,10 +393,10 @@ Partial Public Class form1
                 insertar_notificacion("Listado de Fichajes Totales - No tiene horas extra el usuario: " & coduser & " - : " & ex.ToString, "0")
             End Try
 
-            hextras = Replace(hextras, " ", "")
+            cadenahextras = Replace(cadenahextras, " ", "")
             If fichtotal.CheckBox1.Checked = True Then
-                If Mid(hextras, 1, 1) = "-" Then
-                    hextras = CDate("00:00:00")
+                If Mid(cadenahextras, 1, 1) = "-" Then
+                    cadenahextras = "00:00:00"
                 End If
             End If
 

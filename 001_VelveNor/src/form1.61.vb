@@ -224,9 +224,9 @@ Partial Public Class form1
                     dbCon.Open()
                     car1.Connection = dbCon
                     ' If no usuarios row matches, horario, cargo and infoextra stay Nothing,
-                    ' and cargo and info_extra are written as "". Any error in this Try is
-                    ' dropped, including a NULL column that cannot go into a String. The
-                    ' listing then runs with whichever values were read before the error.
+                    ' and cargo and info_extra are written as "". Any error in this Try,
+                    ' including a NULL column that cannot go into a String, is sent to
+                    ' insertar_notificacion and the listing stops.
                     car1.CommandText = "SELECT horario,cargo,infoextra FROM usuarios where id = @id"
                     car1.Parameters.AddWithValue("@id", If(usuariosempa, ""))
                     car1.CommandType = CommandType.Text
@@ -250,7 +250,8 @@ Partial Public Class form1
                     dar1 = Nothing
                     dbCon2.Close()
                 Catch ex As Exception
-
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                    Exit Sub
                 End Try
                 'de aqui creas la nueva consulta temporal
                 ho = CInt("0")
@@ -322,9 +323,9 @@ Partial Public Class form1
                         entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
                     Else
 
-                        ' In this branch an exit is paired with the latest entry even if that
-                        ' entry already closed a pair. Two exits after one entry give two
-                        ' report rows with the same entry.
+                        ' An exit with no pending entry (before the first entry, or after its entry
+                        ' has closed a pair) is skipped, as in the all-active-staff branch.
+                        If fecha22 = "" Then Continue While
                         control = dar("hora")
                         fechaa = dar("fecha")
                         fecha = CDate(dar("fecha") & " " & dar("hora"))
@@ -448,6 +449,7 @@ Partial Public Class form1
                         com1.Connection = dbCon3
                         com1.ExecuteNonQuery()
                         dbCon3.Close()
+                        fecha22 = ""
                     End If
                 End While
                 ' Setting dar to Nothing does not close the reader. Closing dbCon just below
@@ -599,7 +601,7 @@ Partial Public Class form1
                 ' The totals row writes empty strings into the pair columns. Its usuario
                 ' starts with a space followed by "Total horas trabajadas".
                 com3.CommandText = "INSERT INTO `" & v_id & "`(codusuario,usuario,fecha_entrada,hora_entrada,fecha_salida,hora_salida, horas_trabajadas,Total_Horas_trabajadas,horas_calendario,horas_extra) values(@codusuario,@usuario,'','','','', '',@total,@horas_calendario,@horas_extra)"
-                com3.Parameters.AddWithValue("@codusuario", If(fecha22h, ""))
+                com3.Parameters.AddWithValue("@codusuario", If(usuariosempa, ""))
                 ' fecha444 is the usuaRIO value of the last fichajes row read. With no rows in
                 ' the range it is Nothing, and the label ends after "trabajadas".
                 com3.Parameters.AddWithValue("@usuario", " Total horas trabajadas " & fecha444)
@@ -622,10 +624,10 @@ Partial Public Class form1
                     End If
                 Next
 
-                ' Any error in this Try other than a reader failing to open is dropped by the
-                ' empty Catch at its end. A NULL horario, cargo or infoextra cannot go into a
-                ' String, for example. The remaining employees are then skipped, and the grid
-                ' still shows what was already written.
+                ' Any error in this Try other than a reader failing to open reaches the
+                ' Catch at its end. A NULL horario, cargo or infoextra cannot go into a
+                ' String, for example. The error is sent to insertar_notificacion and the
+                ' listing stops without showing the grid.
                 Try
 
                     Dim car1 As New MySqlCommand()
@@ -665,6 +667,7 @@ Partial Public Class form1
                         ' it, one employee's worked total would be carried into the next
                         ' employee's extra-hours figure.
                         Dim tiempo_total As Date = Nothing
+                        fecha22 = Nothing
                         'segunda consulta
                         Dim car As New MySqlCommand()
 
@@ -724,6 +727,7 @@ Partial Public Class form1
                                 entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
                                 entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
                             Else
+                                If fecha22 = "" Then Continue While
                                 control = dar("hora")
                                 fechaa = dar("fecha")
                                 fecha = CDate(dar("fecha") & " " & dar("hora"))
@@ -838,6 +842,7 @@ Partial Public Class form1
                                 com1.Connection = dbCon4
                                 com1.ExecuteNonQuery()
                                 dbCon4.Close()
+                                fecha22 = ""
                             End If
                         End While
                         dar = Nothing
@@ -989,7 +994,8 @@ Partial Public Class form1
 
                     dbCon.Close()
                 Catch ex As Exception
-
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                    Exit Sub
                 End Try
             ElseIf .departamento.SelectedIndex <> 0 And .seccion.SelectedIndex <> 0 Then
                 usuariosempa1 = Len(.usuariosempa.SelectedItem.ToString)
@@ -1002,9 +1008,8 @@ Partial Public Class form1
                     End If
                 Next
 
-                ' Errors inside this Try behave as in the department-only branch. A dropped
-                ' error skips the remaining employees, and the grid shows what was already
-                ' written.
+                ' Errors inside this Try behave as in the department-only branch: the error is
+                ' sent to insertar_notificacion and the listing stops without showing the grid.
                 Try
 
                     Dim car1 As New MySqlCommand()
@@ -1041,6 +1046,7 @@ Partial Public Class form1
                         entrada_retraso = CDate("00:00:00")
                         entrada_anticipo = CDate("00:00:00")
                         Dim tiempo_total As Date = Nothing
+                        fecha22 = Nothing
                         'segunda consulta
                         Dim car As New MySqlCommand()
 
@@ -1096,6 +1102,7 @@ Partial Public Class form1
                                 entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
                                 entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
                             Else
+                                If fecha22 = "" Then Continue While
                                 control = dar("hora")
                                 fechaa = dar("fecha")
                                 fecha = CDate(dar("fecha") & " " & dar("hora"))
@@ -1205,6 +1212,7 @@ Partial Public Class form1
                                 com1.Connection = dbCon4
                                 com1.ExecuteNonQuery()
                                 dbCon4.Close()
+                                fecha22 = ""
                             End If
                         End While
                         ' Closing dbCon3 ends the fichajes reader before the next employee
@@ -1349,7 +1357,8 @@ Partial Public Class form1
 
                     dbCon.Close()
                 Catch ex As Exception
-
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                    Exit Sub
                 End Try
             Else
 
@@ -1363,8 +1372,7 @@ Partial Public Class form1
                     End If
                 Next
 
-                ' Errors here are dropped by the empty Catch at the end, as in the other
-                ' multi-employee branches.
+                ' Errors here behave as in the department-only branch.
                 Try
 
                     Dim car1 As New MySqlCommand()
@@ -1398,6 +1406,7 @@ Partial Public Class form1
                         entrada_retraso = CDate("00:00:00")
                         entrada_anticipo = CDate("00:00:00")
                         Dim tiempo_total As Date = Nothing
+                        fecha22 = Nothing
                         'segunda consulta
                         Dim car As New MySqlCommand()
 
@@ -1452,8 +1461,8 @@ Partial Public Class form1
                                 entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
                                 entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
                             Else
-                                ' This is the only branch that skips an exit with no pending
-                                ' entry. fecha22 starts as Nothing, and in Visual Basic
+                                ' An exit with no pending entry is skipped, as in the other branches.
+                                ' fecha22 is Nothing at each employee's start, and in Visual Basic
                                 ' Nothing = "" is True, so an exit that comes before the first
                                 ' entry is skipped too.
                                 If fecha22 = "" Then Continue While
@@ -1715,12 +1724,13 @@ Partial Public Class form1
 
                     dbCon.Close()
                 Catch ex As Exception
-
+                    insertar_notificacion("Error " & ex.ToString, "0")
+                    Exit Sub
                 End Try
 
             End If
 #End Region
-            ' This runs after any branch that finishes or whose outer Try dropped an error.
+            ' This runs after any branch that finishes.
             ' The status label is cleared only here.
             showgrid5()
             ToolStripStatusLabel3.Text = ""

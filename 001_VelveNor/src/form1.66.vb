@@ -2165,9 +2165,9 @@ Partial Public Class form1
                 cmd.Parameters.AddWithValue("@codusuario", If(id_usu_term15, ""))
                 cmd.Parameters.AddWithValue("@usuario", If(nom_usu_term15, ""))
                 cmd.Parameters.AddWithValue("@fecha", fecha)
-                ' The time is read again from Now rather than from hora, as TimeSpan text with
+                ' The time is taken from hora, the same reading as the date, as TimeSpan text with
                 ' fractional seconds, such as "14:05:09.1234567".
-                cmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                cmd.Parameters.AddWithValue("@hora", hora.TimeOfDay.ToString)
                 cmd.Parameters.AddWithValue("@puerta", If(puerta15, ""))
                 cmd.Parameters.AddWithValue("@resultado", If(ultimo_Resultado15, ""))
                 cmd.CommandType = CommandType.Text
@@ -2218,7 +2218,7 @@ Partial Public Class form1
                 cmd.Parameters.AddWithValue("@codusuario", If(id_usu_term15, ""))
                 cmd.Parameters.AddWithValue("@usuario", If(nom_usu_term15, ""))
                 cmd.Parameters.AddWithValue("@fecha", fecha)
-                cmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                cmd.Parameters.AddWithValue("@hora", hora.TimeOfDay.ToString)
                 cmd.Parameters.AddWithValue("@puerta", If(puerta15, ""))
                 cmd.Parameters.AddWithValue("@resultado", If(ultimo_Resultado, ""))
 
@@ -2254,7 +2254,7 @@ Partial Public Class form1
             usu_e.Text = nom_usu_term15
 
             ult_Acceso.t_e.Text = desc15.Text
-            ult_Acceso.tipo_e.Text = tipo15
+            ult_Acceso.tipo_e.Text = If(puerta15 <> "0" And puerta15 <> 0, "Acceso", tipo15)
             ' A photo error here only blanks foto_e, so the earlier image is not kept.
             Try
                 If My.Settings.no_Foto <> "1" Then

@@ -1723,7 +1723,8 @@ Partial Public Class form1
             ' In .NET custom formats "/" is the culture's date separator. The stored text
             ' therefore follows the machine's regional settings rather than always containing
             ' slashes.
-            fecha = Format(Now.Date, "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            fecha = Format(ahora.Date, "yyyy/MM/dd")
 
             Try
                 ' Keeps the first 20 characters of StrResp for the Resultado column. Every prefix
@@ -1750,7 +1751,7 @@ Partial Public Class form1
                 dbCmd.Parameters.AddWithValue("@fecha", fecha)
                 ' TimeSpan.ToString gives "hh:mm:ss" plus seven fractional digits when the
                 ' fraction is not zero, for example "08:30:15.1234567".
-                dbCmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                dbCmd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 ' This holds the door after the "0" fallback, so a request for door "0" is logged
                 ' here as "7".
                 dbCmd.Parameters.AddWithValue("@puerta", puerta7)
@@ -1784,7 +1785,8 @@ Partial Public Class form1
         ElseIf num_menu_term_7 = "0,1,2,no" Then
             '>>ACCESO DENEGADO MUESTRA MENSAJE
             StrResp = "ACCESO DENEGADO,    " & nom_usu_term7
-            fecha = Format(Now.Date, "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            fecha = Format(ahora.Date, "yyyy/MM/dd")
 
             ' As on the grant path, a failed Open or insert only becomes a notification.
             If Not dbCon3 Is Nothing Then
@@ -1801,7 +1803,7 @@ Partial Public Class form1
                 dbCmd.Parameters.AddWithValue("@codusuario", id_usu_term7)
                 dbCmd.Parameters.AddWithValue("@usuario", nom_usu_term7)
                 dbCmd.Parameters.AddWithValue("@fecha", fecha)
-                dbCmd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                dbCmd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 ' No door fallback runs on this path, so puerta7 is logged as it arrived, "0"
                 ' included.
                 dbCmd.Parameters.AddWithValue("@puerta", puerta7)
@@ -1832,11 +1834,9 @@ Partial Public Class form1
             ult_Acceso.usu_e.Text = nom_usu_term7
             ult_Acceso.fecha_E.Text = Now
             usu_e.Text = nom_usu_term7
-            ' tipo7 is read here before the door check below sets it to "Acceso". The panel
-            ' therefore shows the value tipo7 held on entry, and the end of this method resets it
-            ' to "Fichaje" for the next event.
+            ' With a door set the type shown is "Acceso", as tipo_mostrar gets below.
             ult_Acceso.t_e.Text = desc7.Text
-            ult_Acceso.tipo_e.Text = tipo7
+            ult_Acceso.tipo_e.Text = If(puerta7 <> "0" And puerta7 <> 0, "Acceso", tipo7)
             Try
                 If Not My.Settings.no_Foto = "1" Then
                     ' As for the door images, foto_e is cleared when loading fails.

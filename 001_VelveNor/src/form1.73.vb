@@ -1739,7 +1739,8 @@ Partial Public Class form1
 
                 ' Format on a Date uses the current culture, so each "/" becomes the system's
                 ' date separator. This holds only the date; the time goes in hora.
-                sFecha = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                sFecha = Format(ahora.Date, "yyyy/MM/dd")
 
 
                 Try
@@ -1768,7 +1769,7 @@ Partial Public Class form1
                         .Parameters.AddWithValue("@fecha", sFecha)
                         ' TimeSpan.ToString gives hh:mm:ss plus seven fractional digits when
                         ' they are not zero, for example "13:05:09.1234567".
-                        .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                        .Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                         .Parameters.AddWithValue("@puerta", If(puerta10, ""))
                         .Parameters.AddWithValue("@resultado", sNotificacion)
                         .CommandType = CommandType.Text
@@ -1813,7 +1814,8 @@ Partial Public Class form1
                 Dim sFecha As String
 
 
-                sFecha = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                sFecha = Format(ahora.Date, "yyyy/MM/dd")
                 ' Open sits inside the Try below, so a failure is only logged.
                 If Not dbCon Is Nothing Then
                     dbCon.Close()
@@ -1832,7 +1834,7 @@ Partial Public Class form1
                         .Parameters.AddWithValue("@codusuario", If(id_usu_term10, ""))
                         .Parameters.AddWithValue("@usuario", If(nom_usu_term10, ""))
                         .Parameters.AddWithValue("@fecha", sFecha)
-                        .Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                        .Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                         .Parameters.AddWithValue("@puerta", If(puerta10, ""))
                         .Parameters.AddWithValue("@resultado", sNotificacion)
                         .CommandType = CommandType.Text
@@ -1879,9 +1881,8 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now
             usu_e.Text = nom_usu_term10
             ult_Acceso.t_e.Text = desc10.Text
-            ' tipo10 is read before the door check below sets it to "Acceso", so this shows
-            ' the value left by the previous call, "Fichaje" after a normal reset.
-            ult_Acceso.tipo_e.Text = tipo10
+            ' With a door set the type shown is "Acceso", as tipo_mostrar gets below.
+            ult_Acceso.tipo_e.Text = If(puerta10 <> "0" And puerta10 <> 0, "Acceso", tipo10)
             Try
 
                 ' A load failure only blanks foto_e. With no_Foto set to "1" it is not
@@ -1920,7 +1921,7 @@ Partial Public Class form1
         'guarda y mueve lo datos dentro de la patella
         reubicacion_De_Datos()
 
-        usu_mostrar = nom_usu_term2
+        usu_mostrar = nom_usu_term10
 
 
         If puerta10 <> "0" And puerta10 <> 0 Then

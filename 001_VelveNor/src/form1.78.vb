@@ -1518,7 +1518,8 @@ Partial Public Class form1
             Dim fecha As String
             ' Format$ treats "/" as the current culture's date separator, so under a culture that
             ' uses "-" the stored date comes out with dashes.
-            fecha = Format$(Now.Date, "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            fecha = Format$(ahora.Date, "yyyy/MM/dd")
             Dim resultado15 As String
 
             ' Keeps only the first 20 characters. Every status text above is padded to exactly 20
@@ -1541,7 +1542,7 @@ Partial Public Class form1
                 command.Parameters.AddWithValue("@fecha", fecha)
                 ' TimeSpan text such as 14:05:09.1234567. The seven-digit fraction is present
                 ' whenever the time is not on a whole second.
-                command.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                command.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 ' Door number stored as text, for example "5".
                 command.Parameters.AddWithValue("@puerta", CStr(puerta5))
                 command.Parameters.AddWithValue("@resultado", resultado15)
@@ -1567,7 +1568,8 @@ Partial Public Class form1
             ' antipassback state alone.
             resultado5 = "ACCESO DENEGADO,    " + nom_usu_term5
             Dim fecha As String
-            fecha = Format$(Now.Date, "yyyy/MM/dd")
+            Dim ahora As Date = Now
+            fecha = Format$(ahora.Date, "yyyy/MM/dd")
             Dim resultado15 As String
 
             ' Keeps the first 20 characters. "ACCESO DENEGADO,    " is 6+1+9+4 = 20 long, so only
@@ -1585,7 +1587,7 @@ Partial Public Class form1
                 command.Parameters.AddWithValue("@codusuario", id_usu_term5)
                 command.Parameters.AddWithValue("@usuario", nom_usu_term5)
                 command.Parameters.AddWithValue("@fecha", fecha)
-                command.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                command.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 command.Parameters.AddWithValue("@puerta", CStr(puerta5))
                 command.Parameters.AddWithValue("@resultado", resultado15)
                 command.CommandType = CommandType.Text
@@ -1612,9 +1614,8 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now 'fecha
             usu_e.Text = nom_usu_term5 'nombre del usuario
             ult_Acceso.t_e.Text = desc5.Text
-            ' Read before tipo5 is set to "Acceso" further down, so this field shows the type held
-            ' when the sub was entered.
-            ult_Acceso.tipo_e.Text = tipo5
+            ' With a door set the type shown is "Acceso", as tipo_mostrar gets below.
+            ult_Acceso.tipo_e.Text = If(puerta5 <> "0" And puerta5 <> 0, "Acceso", tipo5)
             Try
                 If My.Settings.no_Foto <> "1" Then
                     ' A photo that fails to load only blanks foto_e; the fields already filled
@@ -1670,6 +1671,7 @@ Partial Public Class form1
             ' relay. The full text including the name is sent, not the 20-character log value.
             ret = KBIOMAXctl5.WriteDisplay2(resultado5, 35, 2)
         End If
+        Dim tipo5_ant As String = tipo5
         tipo5 = "Fichaje"
         puerta5 = "0"
         ' A seg_fich5 of "1" keeps num_menu_term_5 and id_usu_term5 for the next event and does
@@ -1679,7 +1681,7 @@ Partial Public Class form1
             ' new menu value builds no text.
             num_menu_term_5 = "0"
             Timer6.Enabled = True
-            If tt5.Text = "2" And tipo5 = "Acceso" Then
+            If tt5.Text = "2" And tipo5_ant = "Acceso" Then
                 ''sin clave
             Else
                 ' Cleared only after the access row and any antipassback update have used the id.

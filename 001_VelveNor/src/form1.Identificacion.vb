@@ -1680,7 +1680,8 @@ Partial Public Class form1
                     End Select
                 Loop
 
-                Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
                 Dim montexto As String = Mid(TextCaption1, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
@@ -1691,7 +1692,7 @@ Partial Public Class form1
                     comd.Parameters.AddWithValue("@codusuario", If(id_usu_term1, ""))
                     comd.Parameters.AddWithValue("@usuario", If(nom_usu_term1, ""))
                     comd.Parameters.AddWithValue("@fecha", fecha)
-                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     comd.Parameters.AddWithValue("@puerta", If(puerta, ""))
                     comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
                     comd.CommandType = CommandType.Text
@@ -1709,7 +1710,8 @@ Partial Public Class form1
             Case "0,1,2,no"
                 TextCaption1 = "ACCESO DENEGADO,    " & nom_usu_term1
 
-                Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
                 Dim montexto As String = Mid(TextCaption1, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
@@ -1720,7 +1722,7 @@ Partial Public Class form1
                     comd.Parameters.AddWithValue("@codusuario", If(id_usu_term1, ""))
                     comd.Parameters.AddWithValue("@usuario", If(nom_usu_term1, ""))
                     comd.Parameters.AddWithValue("@fecha", fecha)
-                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     comd.Parameters.AddWithValue("@puerta", If(puerta, ""))
                     comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
                     comd.CommandType = CommandType.Text
@@ -1744,7 +1746,7 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now
             usu_e.Text = nom_usu_term1
             ult_Acceso.t_e.Text = desc1.Text
-            ult_Acceso.tipo_e.Text = tipo
+            ult_Acceso.tipo_e.Text = If(puerta <> "0" And puerta <> 0, "Acceso", tipo)
             Try
                 If My.Settings.no_Foto = "1" Then
                 Else
@@ -3480,7 +3482,8 @@ Partial Public Class form1
                     End Select
                 Loop
 
-                Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
                 Dim montexto As String = Mid(TextCaption2, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
@@ -3491,7 +3494,7 @@ Partial Public Class form1
                     comd.Parameters.AddWithValue("@codusuario", If(id_usu_term2, ""))
                     comd.Parameters.AddWithValue("@usuario", If(nom_usu_term2, ""))
                     comd.Parameters.AddWithValue("@fecha", fecha)
-                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     comd.Parameters.AddWithValue("@puerta", If(puerta2, ""))
                     comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
                     comd.CommandType = CommandType.Text
@@ -3509,7 +3512,8 @@ Partial Public Class form1
             Case "0,1,2,no"
                 TextCaption2 = "ACCESO DENEGADO,    " & nom_usu_term2
 
-                Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+                Dim ahora As Date = Now
+                Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
                 Dim montexto As String = Mid(TextCaption2, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
@@ -3520,7 +3524,7 @@ Partial Public Class form1
                     comd.Parameters.AddWithValue("@codusuario", If(id_usu_term2, ""))
                     comd.Parameters.AddWithValue("@usuario", If(nom_usu_term2, ""))
                     comd.Parameters.AddWithValue("@fecha", fecha)
-                    comd.Parameters.AddWithValue("@hora", Now.TimeOfDay.ToString)
+                    comd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     comd.Parameters.AddWithValue("@puerta", If(puerta2, ""))
                     comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
                     comd.CommandType = CommandType.Text
@@ -3544,7 +3548,7 @@ Partial Public Class form1
             ult_Acceso.fecha_E.Text = Now
             usu_e.Text = nom_usu_term2
             ult_Acceso.t_e.Text = desc2.Text
-            ult_Acceso.tipo_e.Text = tipo2
+            ult_Acceso.tipo_e.Text = If(puerta2 <> "0" And puerta2 <> 0, "Acceso", tipo2)
             Try
                 If My.Settings.no_Foto = "1" Then
                 Else
@@ -3630,13 +3634,14 @@ Partial Public Class form1
             m_IndexSearch.GetDataCount(count)
             Dim delegado As NBioAPI.IndexSearch.INDEXSEARCH_CALLBACK = New NBioAPI.IndexSearch.INDEXSEARCH_CALLBACK(AddressOf myCallback)
             object1.CallBackFunction = delegado
-            ret = m_IndexSearch.IdentifyData(m_FIR2, 5, m_Data, object1)
+            If ret = 0 Then ret = m_IndexSearch.IdentifyData(m_FIR2, 5, m_Data, object1)
             valor1 = ret.ToString
 
             If CInt(valor1) <> 0 Then
-
+                UserID = ""
+            Else
+                UserID = m_Data.ID.ToString
             End If
-            UserID = m_Data.ID.ToString
         Else
             UserID = NSDK.NDSK_IdentifyUser2(sUserFIR, 5)
 
@@ -3671,6 +3676,7 @@ Partial Public Class form1
             End Try
 
             nom_usu_term1 = ""
+            textcompro2.Text = ""
             Do While dbReader.Read
                 textcompro2.Text = CStr(dbReader("nombre")) & " " & CStr(dbReader("apellidos"))
 

@@ -20,6 +20,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -69,6 +70,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -102,6 +104,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -135,6 +138,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -168,6 +172,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -201,6 +206,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -233,6 +239,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -266,6 +273,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -314,6 +322,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -347,6 +356,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -380,6 +390,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -413,6 +424,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -446,6 +458,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -479,6 +492,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -512,6 +526,7 @@ Partial Public Class listusu
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

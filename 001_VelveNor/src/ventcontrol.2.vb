@@ -84,14 +84,14 @@ Partial Public Class ventcontrol
 
     ''' <summary>
     ''' Each tick while the counter is below the open time adds one to n and shows the open icon.
-    ''' The tick where n equals Val(segaper) logs the entry and restores the normal icon. With
+    ''' The tick where n reaches Val(segaper) logs the entry and restores the normal icon. With
     ''' segaper "5", the ticks at n = 0 to 4 show the door open, and the sixth tick logs it.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
         ' Val returns 0 for text that is not numeric, so in that case the first tick logs the
         ' entry straight away.
-        If n <> Val(form1.segaper.Text) Then
+        If n < Val(form1.segaper.Text) Then
             puerta1n.Visible = False
             puerta1a.Visible = True
             puerta1c.Visible = False
@@ -288,7 +288,7 @@ Partial Public Class ventcontrol
     ''' Same cycle as Timer1, but for door 2, using n2, segaper2, ListBox2 and the puerta2 icons.
     ''' </summary>
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        If n2 <> Val(form1.segaper2.Text) Then
+        If n2 < Val(form1.segaper2.Text) Then
             puerta2n.Visible = False
             puerta2a.Visible = True
             puerta2c.Visible = False
@@ -331,7 +331,7 @@ Partial Public Class ventcontrol
     End Sub
 
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
-        If n3 <> Val(form1.segaper3.Text) Then
+        If n3 < Val(form1.segaper3.Text) Then
             puerta3n.Visible = False
             puerta3a.Visible = True
             puerta3c.Visible = False
@@ -376,7 +376,7 @@ Partial Public Class ventcontrol
 
     Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
 
-        If n4 <> Val(form1.segaper4.Text) Then
+        If n4 < Val(form1.segaper4.Text) Then
             puerta4n.Visible = False
             puerta4a.Visible = True
             puerta4c.Visible = False

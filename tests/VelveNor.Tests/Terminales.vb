@@ -311,6 +311,15 @@ Public Class Terminales
         Assert.DoesNotContain("RELAY", s)
     End Sub
 
+    <Fact>
+    Public Sub PasswordEquivocadoNoSeMuestraEnElDisplay()
+        f.num_menu_term_1 = "0"
+        Presentar("key 1 C1A2468A")
+        Dim s As String = Esperar(Function(x) x.Contains("Incorrect"))
+        Assert.Contains("Password Incorrecto", s)
+        Assert.DoesNotContain("2468", s)
+    End Sub
+
     ' Terminal 4 in direct mode with DNI allowed: D opens DNI entry and A with nothing typed goes back to
     ' rest; it must not look up the empty DNI, which is every member's without one (usuarios.dni '').
     <Fact>
@@ -327,6 +336,20 @@ Public Class Terminales
         Finally
             VelveNor.My.MySettings.Default.permitir_dni = ""
             f.tt4.Text = ""
+        End Try
+    End Sub
+
+    ' Terminal 9, menu 2 (timed incident): a letter key on the number screen is no incident number.
+    <Fact>
+    Public Sub V8_LetraEnLaIncidenciaTemporizadaDelTerminal9NoEsElNumero()
+        f.tt9.Text = "0"
+        Try
+            Presentar("key 9 BDDAC5B")
+            Dim s As String = Esperar(Function(x) x.Contains("Incidencia T. N."))
+            Assert.Contains("Incidencia T. N. 5", s)
+            Assert.DoesNotContain("Incidencia T. N. C", s)
+        Finally
+            f.tt9.Text = "1"
         End Try
     End Sub
 
