@@ -16,7 +16,6 @@ Partial Public Class form1
         '----------------------------------------------------
         Dim tipo As String
         Dim DF As String
-        Dim codhorario6 As String
         Dim b6 As Byte
         Dim Linea1 As String
         Dim Linea2 As String

@@ -33,7 +33,6 @@ Partial Public Class form1
         Dim hora1S_C8 As String       'Segunda hora de entrada
         Dim hora2S_c8 As String       'Primera hora de salida
         Dim lab_c8 As String          ' para controlar si es festivo o no
-        Dim idhorario_c8 As String    ' id del horario para leerlo en la tabla horarios
         Dim dataReader4 As IDataReader
         Dim b As Byte
         Dim mens As String

@@ -226,11 +226,6 @@ Public Class principalTermiplus
                form1.gestion_de_error(myerror.Message.ToString)
             End Try
          Next
-         form1.dbCon4.Close()
-         form1.dbCon2.Close()
-         form1.dbCon5.Close()
-         form1.dbCon3.Close()
-         Exit Sub
       Else
          sql = "truncate table l_tickets_temp"
          cmd1 = New MySqlCommand
