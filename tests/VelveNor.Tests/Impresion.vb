@@ -98,7 +98,7 @@ Public Class Impresion
         Assert.Contains("Vera", Impreso(antes))
     End Sub
 
-    ' A fresh install's card (issue 32): Nombre and Apellidos ticked in the card design, its positions
+    ' A fresh install's card: Nombre and Apellidos ticked in the card design, its positions
     ' saved and the printer chosen there, nothing else: the member's card prints both, in the shipped fonts.
     <Fact>
     Public Sub V4_TarjetaConNombreYApellidosMarcadosLosImprime()
