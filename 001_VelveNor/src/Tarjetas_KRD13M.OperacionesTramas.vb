@@ -26,8 +26,8 @@ Partial Public Class Tarjetas_KRD13M
     Private m_iNumUART As Byte
     Private m_iTipPas As Byte
 
-    'Const PAS_TRANSP As Int32 = &H80   ' repeat of Tarjetas_KRD13M.8.vb
-    'Const PAS_KPLUS2 As Int32 = &H20   ' repeat of Tarjetas_KRD13M.8.vb
+    'Const PAS_TRANSP As Int32 = &H80   ' repeat of Tarjetas_KRD13M.UtilidadesIdiomas.vb
+    'Const PAS_KPLUS2 As Int32 = &H20   ' repeat of Tarjetas_KRD13M.UtilidadesIdiomas.vb
 
     Private Function WriteSector() As Byte
         Dim TBuffer(48) As Byte

@@ -110,8 +110,8 @@ Partial Public Class Tarjetas_KRD13M
         End While
     End Sub
 
-    'Public Delegate Sub AddInfoLine_CallBack(ByRef strLine As String)   ' repeat of Tarjetas_KRD13M.7.vb/.8.vb
-    'Public Delegate Sub SetTextEvent_COMCallBack(ByVal sTextEvent As String)   ' repeat of Tarjetas_KRD13M.7.vb/.8.vb
-    'Public Delegate Sub SetTextEvent_KSPCallBack(ByVal uiAppId As Byte, ByVal uiNodeId As Byte, ByVal sTextEvent As String)   ' repeat of Tarjetas_KRD13M.7.vb/.8.vb
+    'Public Delegate Sub AddInfoLine_CallBack(ByRef strLine As String)   ' repeat of Tarjetas_KRD13M.EventosLector.vb/.UtilidadesIdiomas.vb
+    'Public Delegate Sub SetTextEvent_COMCallBack(ByVal sTextEvent As String)   ' repeat of Tarjetas_KRD13M.EventosLector.vb/.UtilidadesIdiomas.vb
+    'Public Delegate Sub SetTextEvent_KSPCallBack(ByVal uiAppId As Byte, ByVal uiNodeId As Byte, ByVal sTextEvent As String)   ' repeat of Tarjetas_KRD13M.EventosLector.vb/.UtilidadesIdiomas.vb
 
 End Class
