@@ -41,12 +41,12 @@ Partial Public Class Calendario_Laboral
         Timer1.Enabled = False
     End Sub
 
-    Private Sub pais_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles calendario.KeyPress
+    Private Sub calendario_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles calendario.KeyPress
 
     End Sub
 
 
-    Private Sub pais_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calendario.SelectedIndexChanged
+    Private Sub calendario_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calendario.SelectedIndexChanged
         Try
             ' "Seleccione Calendario" is the placeholder entry. Any other text is treated as a
             ' calendar name and looked up.
@@ -103,7 +103,7 @@ Partial Public Class Calendario_Laboral
         Me.Hide()
     End Sub
 
-    Private Sub Panel5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_0.Click
+    Private Sub op_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_0.Click
         Dim colorR As Color
 
         ' Each swatch op_N pairs with label desc_op_N. Clicking a swatch makes its colour and
@@ -112,21 +112,21 @@ Partial Public Class Calendario_Laboral
         descripcion_q_Se_inserta.Text = desc_op_0.Text
     End Sub
 
-    Private Sub Panel5_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_0.LostFocus
+    Private Sub op_0_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_0.LostFocus
     End Sub
 
-    Private Sub Panel5_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles op_0.Paint
+    Private Sub op_0_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles op_0.Paint
 
     End Sub
 
-    Private Sub Panel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_1.Click
+    Private Sub op_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_1.Click
         Dim colorR As Color
 
         color_a_insertar.BackColor = op_1.BackColor
         descripcion_q_Se_inserta.Text = desc_op_1.Text
     End Sub
 
-    Private Sub Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles op_1.Paint
+    Private Sub op_1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles op_1.Paint
 
     End Sub
 

@@ -44,12 +44,12 @@ Partial Public Class Calendario_Laboral_2
         Timer1.Enabled = False
     End Sub
 
-    Private Sub pais_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub calendario_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
 
     End Sub
 
 
-    Private Sub pais_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub calendario_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
 
         Try
@@ -118,32 +118,32 @@ Partial Public Class Calendario_Laboral_2
     End Sub
 
     ''' <summary>
-    ''' Panel5 selects option 0. Each option click copies that option's colour and description into
+    ''' op_0_Click selects option 0. Each option click copies that option's colour and description into
     ''' the preview that will be inserted.
     ''' </summary>
-    Private Sub Panel5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub op_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         color_a_insertar.BackColor = op_0.BackColor
         descripcion_q_Se_inserta.Text = desc_op_0.Text
 
     End Sub
 
-    Private Sub Panel5_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub op_0_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
 
-    Private Sub Panel5_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub op_0_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
 
     End Sub
 
-    Private Sub Panel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub op_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         color_a_insertar.BackColor = op_1.BackColor
         descripcion_q_Se_inserta.Text = desc_op_1.Text
 
     End Sub
 
-    Private Sub Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub op_1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
 
     End Sub
 
