@@ -80,9 +80,7 @@ Partial Public Class Calendario_Laboral
         ' For example, "0007" loads that calendar, while a partly typed "007" resets the name box
         ' and clears the grid.
         If Len(cod_calendario.Text) = 4 And cod_calendario.Text <> "0000" Then
-            Dim temp As String
-            temp = cod_calendario.Text
-            form1.busqu_calendario_calendario(temp)
+            form1.busqu_calendario_calendario(cod_calendario.Text)
             Button14.Enabled = True
         Else
             calendario.Text = "Seleccione Calendario"

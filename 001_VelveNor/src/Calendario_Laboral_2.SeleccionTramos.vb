@@ -91,9 +91,7 @@ Partial Public Class Calendario_Laboral_2
         ' entry clears the grid and disables Button14, so Button14 is enabled only while a
         ' calendar is loaded.
         If (Len(cod_calendario.Text) = 4 And cod_calendario.Text <> "0000") = True Then
-            Dim cal As String
-            cal = cod_calendario.Text
-            form1.busqu_calendario_calendario(cal)
+            form1.busqu_calendario_calendario(cod_calendario.Text)
             Button14.Enabled = True
 
         Else
