@@ -102,8 +102,6 @@ Partial Public Class Calendario_Laboral
     End Sub
 
     Private Sub op_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_0.Click
-        Dim colorR As Color
-
         ' Each swatch op_N pairs with label desc_op_N. Clicking a swatch makes its colour and
         ' description the day type to insert.
         color_a_insertar.BackColor = op_0.BackColor
@@ -118,8 +116,6 @@ Partial Public Class Calendario_Laboral
     End Sub
 
     Private Sub op_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_1.Click
-        Dim colorR As Color
-
         color_a_insertar.BackColor = op_1.BackColor
         descripcion_q_Se_inserta.Text = desc_op_1.Text
     End Sub
@@ -129,8 +125,6 @@ Partial Public Class Calendario_Laboral
     End Sub
 
     Private Sub op_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_2.Click
-        Dim colorR As Color
-
         color_a_insertar.BackColor = op_2.BackColor
         descripcion_q_Se_inserta.Text = desc_op_2.Text
     End Sub
@@ -140,8 +134,6 @@ Partial Public Class Calendario_Laboral
     End Sub
 
     Private Sub op_3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_3.Click
-        Dim colorR As Color
-
         color_a_insertar.BackColor = op_3.BackColor
         descripcion_q_Se_inserta.Text = desc_op_3.Text
     End Sub
@@ -151,8 +143,6 @@ Partial Public Class Calendario_Laboral
     End Sub
 
     Private Sub op_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_4.Click
-        Dim colorR As Color
-
         color_a_insertar.BackColor = op_4.BackColor
         descripcion_q_Se_inserta.Text = desc_op_4.Text
     End Sub
@@ -162,8 +152,6 @@ Partial Public Class Calendario_Laboral
     End Sub
 
     Private Sub op_5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_5.Click
-        Dim colorR As Color
-
         color_a_insertar.BackColor = op_5.BackColor
         descripcion_q_Se_inserta.Text = desc_op_5.Text
     End Sub
@@ -174,8 +162,6 @@ Partial Public Class Calendario_Laboral
 
 
     Private Sub op_6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_6.Click
-        Dim colorR As Color
-
         color_a_insertar.BackColor = op_6.BackColor
         descripcion_q_Se_inserta.Text = desc_op_6.Text
     End Sub
@@ -185,8 +171,6 @@ Partial Public Class Calendario_Laboral
     End Sub
 
     Private Sub op_7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_7.Click
-        Dim colorR As Color
-
         color_a_insertar.BackColor = op_7.BackColor
         descripcion_q_Se_inserta.Text = desc_op_7.Text
     End Sub
@@ -196,8 +180,6 @@ Partial Public Class Calendario_Laboral
     End Sub
 
     Private Sub op_8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_8.Click
-        Dim colorR As Color
-
         color_a_insertar.BackColor = op_8.BackColor
         descripcion_q_Se_inserta.Text = desc_op_8.Text
     End Sub
@@ -207,8 +189,6 @@ Partial Public Class Calendario_Laboral
     End Sub
 
     Private Sub op_9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles op_9.Click
-        Dim colorR As Color
-
         color_a_insertar.BackColor = op_9.BackColor
         descripcion_q_Se_inserta.Text = desc_op_9.Text
     End Sub
