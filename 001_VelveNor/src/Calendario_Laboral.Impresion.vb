@@ -34,7 +34,7 @@ Partial Public Class Calendario_Laboral
         Dim nTopMargin, nLeftMargin As Short
         Dim Count As Short
         Dim nRow As Short
-        Dim strDate As Date
+        Dim total_horas As Date
         Header = Me.cod_calendario.Text + " " + Me.calendario.Text
         nTopMargin = e.MarginBounds.Top
         nLeftMargin = e.MarginBounds.Left
@@ -66,7 +66,7 @@ Partial Public Class Calendario_Laboral
         '# Loop till all Rows in Gridview is printed
         '======================================================
         Dim valor_devolver As String
-        Dim day_Str As String
+        Dim horas_Str As String
         Dim minute_Str As String
         Dim seconds_Str As String
         While nRowPos < (datagrid1.Rows.Count)
@@ -239,58 +239,58 @@ Partial Public Class Calendario_Laboral
                 Case 0
                     ' CDate parses "dd/mm/yyyy" with the current culture, so a day-first date
                     ' setting is assumed.
-                    strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/01/" + Me.año_Calendario.Text), CDate("31/01/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                    total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/01/" + Me.año_Calendario.Text), CDate("31/01/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
                 Case 1
                     Try
                         ' "29/02" fails to parse in a non-leap year, and the Catch retries with
                         ' the 28th.
-                        strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/02/" + Me.año_Calendario.Text), CDate("29/02/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                        total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/02/" + Me.año_Calendario.Text), CDate("29/02/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
                     Catch
-                        strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/02/" + Me.año_Calendario.Text), CDate("28/02/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                        total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/02/" + Me.año_Calendario.Text), CDate("28/02/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
                     End Try
                 Case 2
-                    strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/03/" + Me.año_Calendario.Text), CDate("31/03/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                    total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/03/" + Me.año_Calendario.Text), CDate("31/03/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
                 Case 3
-                    strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/04/" + Me.año_Calendario.Text), CDate("30/04/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                    total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/04/" + Me.año_Calendario.Text), CDate("30/04/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
                 Case 4
-                    strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/05/" + Me.año_Calendario.Text), CDate("31/05/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                    total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/05/" + Me.año_Calendario.Text), CDate("31/05/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
                 Case 5
-                    strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/06/" + Me.año_Calendario.Text), CDate("30/06/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                    total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/06/" + Me.año_Calendario.Text), CDate("30/06/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
                 Case 6
-                    strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/07/" + Me.año_Calendario.Text), CDate("31/07/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                    total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/07/" + Me.año_Calendario.Text), CDate("31/07/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
                 Case 7
-                    strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/08/" + Me.año_Calendario.Text), CDate("31/08/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                    total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/08/" + Me.año_Calendario.Text), CDate("31/08/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
                 Case 8
-                    strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/09/" + Me.año_Calendario.Text), CDate("30/09/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                    total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/09/" + Me.año_Calendario.Text), CDate("30/09/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
                 Case 9
-                    strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/10/" + Me.año_Calendario.Text), CDate("31/10/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                    total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/10/" + Me.año_Calendario.Text), CDate("31/10/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
                 Case 10
-                    strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/11/" + Me.año_Calendario.Text), CDate("30/11/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                    total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/11/" + Me.año_Calendario.Text), CDate("30/11/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
                 Case 11
-                    strDate = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/12/" + Me.año_Calendario.Text), CDate("31/12/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
+                    total_horas = My.Forms.form1.retorna_calcular_horas_calendario(CDate("01/12/" + Me.año_Calendario.Text), CDate("31/12/" + Me.año_Calendario.Text), Me.cod_calendario.Text)
             End Select
             valor_devolver = "0"
-            day_Str = "0"
+            horas_Str = "0"
             minute_Str = "0"
             seconds_Str = "0"
             ' The total comes back as a Date whose day 1 means zero whole days. Day 8 at 16:30:00
             ' gives 24 * 7 + 16 = 184, printed "184:30:00".
-            day_Str = 24 * (CDate(strDate).Day - 1)
-            day_Str = Int(day_Str) + CDate(strDate).Hour
+            horas_Str = 24 * (CDate(total_horas).Day - 1)
+            horas_Str = Int(horas_Str) + CDate(total_horas).Hour
             ' Hours are padded to at least two digits and minutes and seconds to exactly two, so 5
             ' h 3 min prints "05:03:00".
-            If Len(day_Str) = 1 Then
-                day_Str = "0" + day_Str
+            If Len(horas_Str) = 1 Then
+                horas_Str = "0" + horas_Str
             End If
-            minute_Str = CDate(strDate).Minute
+            minute_Str = CDate(total_horas).Minute
             If Len(minute_Str) = 1 Then
                 minute_Str = "0" + minute_Str
             End If
-            seconds_Str = CDate(strDate).Second
+            seconds_Str = CDate(total_horas).Second
             If Len(seconds_Str) = 1 Then
                 seconds_Str = "0" + seconds_Str
             End If
-            valor_devolver = day_Str + ":" + minute_Str + ":" + seconds_Str
+            valor_devolver = horas_Str + ":" + minute_Str + ":" + seconds_Str
             Using oBrush As New SolidBrush(Me.desc_op_1.ForeColor)
                 e.Graphics.DrawString(valor_devolver, Me.desc_op_1.Font, oBrush, _
                     New RectangleF(nColPos(Count - 1) + 20, nTopMargin + 5, 250, 20), oStringFormat)

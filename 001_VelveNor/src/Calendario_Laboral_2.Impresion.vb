@@ -26,9 +26,9 @@ Partial Public Class Calendario_Laboral_2
         Dim Row As DataGridViewRow
         Dim Bmp As Bitmap
         Dim bmCombo As Bitmap
-        Dim ultima_entrada As Date
+        Dim total_horas As Date
 
-        Dim r, ss, mm, mmoneyr As String
+        Dim texto_horas, horas_Str, minutos_Str, segundos_Str As String
 
         Header = Me.cod_calendario.Text + " " + Me.calendario.Text
 
@@ -241,90 +241,90 @@ Partial Public Class Calendario_Laboral_2
                     Case 0
                         ' CDate parses with the current culture, so these dd/MM/yyyy strings rely
                         ' on day-first date settings.
-                        ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/01/" + año_Calendario.Text), CDate("31/01/" + año_Calendario.Text), cod_calendario.Text)
+                        total_horas = form1.retorna_calcular_horas_calendario(CDate("01/01/" + año_Calendario.Text), CDate("31/01/" + año_Calendario.Text), cod_calendario.Text)
 
                     Case 1
                         ' In a non-leap year 29/02 fails to convert and the Catch retries with the
                         ' 28th. Any other exception from the call also takes the 28th path.
                         Try
-                            ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/02/" + año_Calendario.Text), CDate("29/02/" + año_Calendario.Text), cod_calendario.Text)
+                            total_horas = form1.retorna_calcular_horas_calendario(CDate("01/02/" + año_Calendario.Text), CDate("29/02/" + año_Calendario.Text), cod_calendario.Text)
                         Catch
-                            ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/02/" + año_Calendario.Text), CDate("28/02/" + año_Calendario.Text), cod_calendario.Text)
+                            total_horas = form1.retorna_calcular_horas_calendario(CDate("01/02/" + año_Calendario.Text), CDate("28/02/" + año_Calendario.Text), cod_calendario.Text)
                         End Try
 
 
                     Case 2
-                        ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/03/" + año_Calendario.Text), CDate("31/03/" + año_Calendario.Text), cod_calendario.Text)
+                        total_horas = form1.retorna_calcular_horas_calendario(CDate("01/03/" + año_Calendario.Text), CDate("31/03/" + año_Calendario.Text), cod_calendario.Text)
 
 
                     Case 3
-                        ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/04/" + año_Calendario.Text), CDate("30/04/" + año_Calendario.Text), cod_calendario.Text)
+                        total_horas = form1.retorna_calcular_horas_calendario(CDate("01/04/" + año_Calendario.Text), CDate("30/04/" + año_Calendario.Text), cod_calendario.Text)
 
 
                     Case 4
-                        ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/05/" + año_Calendario.Text), CDate("31/05/" + año_Calendario.Text), cod_calendario.Text)
+                        total_horas = form1.retorna_calcular_horas_calendario(CDate("01/05/" + año_Calendario.Text), CDate("31/05/" + año_Calendario.Text), cod_calendario.Text)
 
 
                     Case 5
-                        ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/06/" + año_Calendario.Text), CDate("30/06/" + año_Calendario.Text), cod_calendario.Text)
+                        total_horas = form1.retorna_calcular_horas_calendario(CDate("01/06/" + año_Calendario.Text), CDate("30/06/" + año_Calendario.Text), cod_calendario.Text)
 
                     Case 6
-                        ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/07/" + año_Calendario.Text), CDate("31/07/" + año_Calendario.Text), cod_calendario.Text)
+                        total_horas = form1.retorna_calcular_horas_calendario(CDate("01/07/" + año_Calendario.Text), CDate("31/07/" + año_Calendario.Text), cod_calendario.Text)
 
                     Case 7
-                        ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/08/" + año_Calendario.Text), CDate("31/08/" + año_Calendario.Text), cod_calendario.Text)
+                        total_horas = form1.retorna_calcular_horas_calendario(CDate("01/08/" + año_Calendario.Text), CDate("31/08/" + año_Calendario.Text), cod_calendario.Text)
 
 
                     Case 8
-                        ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/09/" + año_Calendario.Text), CDate("30/09/" + año_Calendario.Text), cod_calendario.Text)
+                        total_horas = form1.retorna_calcular_horas_calendario(CDate("01/09/" + año_Calendario.Text), CDate("30/09/" + año_Calendario.Text), cod_calendario.Text)
 
 
                     Case 9
-                        ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/10/" + año_Calendario.Text), CDate("31/10/" + año_Calendario.Text), cod_calendario.Text)
+                        total_horas = form1.retorna_calcular_horas_calendario(CDate("01/10/" + año_Calendario.Text), CDate("31/10/" + año_Calendario.Text), cod_calendario.Text)
 
 
                     Case 10
-                        ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/11/" + año_Calendario.Text), CDate("30/11/" + año_Calendario.Text), cod_calendario.Text)
+                        total_horas = form1.retorna_calcular_horas_calendario(CDate("01/11/" + año_Calendario.Text), CDate("30/11/" + año_Calendario.Text), cod_calendario.Text)
 
 
                     Case 11
-                        ultima_entrada = form1.retorna_calcular_horas_calendario(CDate("01/12/" + año_Calendario.Text), CDate("31/12/" + año_Calendario.Text), cod_calendario.Text)
+                        total_horas = form1.retorna_calcular_horas_calendario(CDate("01/12/" + año_Calendario.Text), CDate("31/12/" + año_Calendario.Text), cod_calendario.Text)
 
                 End Select
 
 
-                r = "0"
-                ss = "0"
-                mm = "0"
-                mmoneyr = "0"
+                texto_horas = "0"
+                horas_Str = "0"
+                minutos_Str = "0"
+                segundos_Str = "0"
 
                 ' The returned Date carries a duration: each day past the 1st adds 24 hours. The
                 ' 3rd at 05:30:00 prints as 53:30:00.
-                ss = 24 * (ultima_entrada.Day - 1)
-                ss = Int(ss) + ultima_entrada.Hour
+                horas_Str = 24 * (total_horas.Day - 1)
+                horas_Str = Int(horas_Str) + total_horas.Hour
 
                 ' Pads to two digits only. Totals of 100 hours or more print with three.
-                If Len(ss) = 1 Then
-                    ss = "0" + ss
+                If Len(horas_Str) = 1 Then
+                    horas_Str = "0" + horas_Str
                 End If
 
 
-                mm = ultima_entrada.Minute
-                If Len(mm) = 1 Then
-                    mm = "0" + mm
+                minutos_Str = total_horas.Minute
+                If Len(minutos_Str) = 1 Then
+                    minutos_Str = "0" + minutos_Str
                 End If
 
-                mmoneyr = ultima_entrada.Second
-                If Len(mmoneyr) = 1 Then
-                    mmoneyr = "0" + mmoneyr
+                segundos_Str = total_horas.Second
+                If Len(segundos_Str) = 1 Then
+                    segundos_Str = "0" + segundos_Str
                 End If
 
-                r = ss + ":" + mm + ":" + mmoneyr
+                texto_horas = horas_Str + ":" + minutos_Str + ":" + segundos_Str
 
 
                 ' Printed beside the last cell, under the "Nº Horas" heading.
                 Using oBrush As New SolidBrush(desc_op_1.ForeColor)
-                    e.Graphics.DrawString(r, desc_op_1.Font, oBrush, New RectangleF(oColumnLefts(i - 1) + 20, nTopMargin + 5, 250, 20), oStringFormat)
+                    e.Graphics.DrawString(texto_horas, desc_op_1.Font, oBrush, New RectangleF(oColumnLefts(i - 1) + 20, nTopMargin + 5, 250, 20), oStringFormat)
                 End Using
 
 
