@@ -275,18 +275,18 @@ Partial Public Class Calendario_Laboral
             seconds_Str = "0"
             ' The total comes back as a Date whose day 1 means zero whole days. Day 8 at 16:30:00
             ' gives 24 * 7 + 16 = 184, printed "184:30:00".
-            horas_Str = 24 * (CDate(total_horas).Day - 1)
-            horas_Str = Int(horas_Str) + CDate(total_horas).Hour
+            horas_Str = 24 * (total_horas.Day - 1)
+            horas_Str = Int(horas_Str) + total_horas.Hour
             ' Hours are padded to at least two digits and minutes and seconds to exactly two, so 5
             ' h 3 min prints "05:03:00".
             If Len(horas_Str) = 1 Then
                 horas_Str = "0" + horas_Str
             End If
-            minute_Str = CDate(total_horas).Minute
+            minute_Str = total_horas.Minute
             If Len(minute_Str) = 1 Then
                 minute_Str = "0" + minute_Str
             End If
-            seconds_Str = CDate(total_horas).Second
+            seconds_Str = total_horas.Second
             If Len(seconds_Str) = 1 Then
                 seconds_Str = "0" + seconds_Str
             End If
