@@ -44,13 +44,13 @@ Partial Class Tarjetas_KRD13M
     ''' ending in 0 gives "0". An empty num raises an error.
     ''' </summary>
     Function digi_contr(ByVal num As String) As String
-        Dim a As String
-        Dim d As Integer
-        a = Len(num)
-        d = CInt(Mid(num, a, 1))
-        If d = 0 Then
+        Dim longitud As String
+        Dim ultimo_digito As Integer
+        longitud = Len(num)
+        ultimo_digito = CInt(Mid(num, longitud, 1))
+        If ultimo_digito = 0 Then
             Return "0"
-        Else : Return CStr(10 - d)
+        Else : Return CStr(10 - ultimo_digito)
         End If
     End Function
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -72,20 +72,20 @@ Partial Class Tarjetas_KRD13M
         MsgBox(Hex(cadena))
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim a_uni_temp, a_borr_lista, a_tipo_lista, a_tipo_nodo, a_nodo, a_tieempo_entr_scan, a_long_trama, a_cant_decre_saldo, a_ninguno, a_chk As Byte
+        Dim a_uni_temp, a_borr_lista, a_tipo_lista, a_tipo_nodo, a_nodo, a_tiempo_entr_scan, a_long_trama, a_cant_decre_saldo, a_ninguno, a_chk As Byte
         Dim cadena As String
         Dim long_hex As Integer
 
         ' The check digit input is the sum of the eight decimal digits of a_1, a_2 and a_3. A
         ' missing or non-digit character there raises an error.
-        Dim [long] As Integer = Int(Mid(a_1.Text, 1, 1)) + Int(Mid(a_1.Text, 2, 1)) + Int(Mid(a_2.Text, 1, 1)) + Int(Mid(a_2.Text, 2, 1)) + Int(Mid(a_2.Text, 3, 1)) + Int(Mid(a_2.Text, 4, 1)) + Int(Mid(a_3.Text, 1, 1)) + Int(Mid(a_3.Text, 2, 1))
-        a_4.Text = digi_contr(CStr([long]))
+        Dim suma_digitos As Integer = Int(Mid(a_1.Text, 1, 1)) + Int(Mid(a_1.Text, 2, 1)) + Int(Mid(a_2.Text, 1, 1)) + Int(Mid(a_2.Text, 2, 1)) + Int(Mid(a_2.Text, 3, 1)) + Int(Mid(a_2.Text, 4, 1)) + Int(Mid(a_3.Text, 1, 1)) + Int(Mid(a_3.Text, 2, 1))
+        a_4.Text = digi_contr(CStr(suma_digitos))
         a_uni_temp = Convert.ToByte(Mid(a_5.Text, 1, 2), 16) 'dos primeros numeros
         a_borr_lista = Convert.ToByte(Mid(a_5.Text, 3, 2), 16) 'dos siguientes numeros
         a_tipo_lista = Convert.ToByte(Mid(a_6.Text, 1, 2), 16)
         a_tipo_nodo = Convert.ToByte(Mid(a_6.Text, 3, 2), 16)
         a_nodo = Convert.ToByte(Mid(a_6.Text, 5, 2), 16)
-        a_tieempo_entr_scan = Convert.ToByte(Mid(a_6.Text, 7, 2), 16)
+        a_tiempo_entr_scan = Convert.ToByte(Mid(a_6.Text, 7, 2), 16)
         a_long_trama = Convert.ToByte(Mid(a_6.Text, 9, 2), 16)
         a_cant_decre_saldo = Convert.ToByte(Mid(a_6.Text, 11, 2), 16)
         a_ninguno = Convert.ToByte(a_7.Text, 16) 'ninguno de los datos
@@ -94,7 +94,7 @@ Partial Class Tarjetas_KRD13M
         cadena = CStr(CInt(a_uni_temp) + a_borr_lista)
         ' CDbl carries the running sum in Double from here on, so it can pass 255.
         cadena = CStr(CDbl(cadena) + a_tipo_lista + a_tipo_nodo + a_nodo)
-        cadena = CStr(CDbl(cadena) + a_tieempo_entr_scan + a_long_trama)
+        cadena = CStr(CDbl(cadena) + a_tiempo_entr_scan + a_long_trama)
         cadena = CStr(CDbl(cadena) + a_cant_decre_saldo + a_ninguno + a_chk)
         long_hex = Len((Hex(cadena)))
         ' A sum below 16 has a one-digit hex form. Starting at position 1 takes that digit, and
@@ -128,9 +128,9 @@ Partial Class Tarjetas_KRD13M
         Dim cadena As String
         Dim long_hex As Integer
 
-        Dim [long] As Integer = Int(Mid(c_1.Text, 1, 1)) + Int(Mid(c_1.Text, 2, 1)) + Int(Mid(c_2.Text, 1, 1)) + Int(Mid(c_2.Text, 2, 1)) + Int(Mid(c_2.Text, 3, 1)) + Int(Mid(c_2.Text, 4, 1)) + Int(Mid(c_3.Text, 1, 1)) + Int(Mid(c_3.Text, 2, 1))
+        Dim suma_digitos As Integer = Int(Mid(c_1.Text, 1, 1)) + Int(Mid(c_1.Text, 2, 1)) + Int(Mid(c_2.Text, 1, 1)) + Int(Mid(c_2.Text, 2, 1)) + Int(Mid(c_2.Text, 3, 1)) + Int(Mid(c_2.Text, 4, 1)) + Int(Mid(c_3.Text, 1, 1)) + Int(Mid(c_3.Text, 2, 1))
 
-        c_4.Text = digi_contr(CStr([long]))
+        c_4.Text = digi_contr(CStr(suma_digitos))
 
         ' c_5, c_7 and c_9 each supply one hex digit, and the first digit of the following field
         ' completes the byte. The following fields carry three digits, and their last two form the
@@ -173,9 +173,9 @@ Partial Class Tarjetas_KRD13M
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim [long] As Integer = Int(Mid(u_1.Text, 1, 1)) + Int(Mid(u_1.Text, 2, 1)) + Int(Mid(U_2.Text, 1, 1)) + Int(Mid(U_2.Text, 2, 1)) + Int(Mid(U_2.Text, 3, 1)) + Int(Mid(U_2.Text, 4, 1)) + Int(Mid(u_3.Text, 1, 1)) + Int(Mid(u_3.Text, 2, 1)) + Int(Mid(u_3.Text, 3, 1))
+        Dim suma_digitos As Integer = Int(Mid(u_1.Text, 1, 1)) + Int(Mid(u_1.Text, 2, 1)) + Int(Mid(U_2.Text, 1, 1)) + Int(Mid(U_2.Text, 2, 1)) + Int(Mid(U_2.Text, 3, 1)) + Int(Mid(U_2.Text, 4, 1)) + Int(Mid(u_3.Text, 1, 1)) + Int(Mid(u_3.Text, 2, 1)) + Int(Mid(u_3.Text, 3, 1))
 
-        u_4.Text = digi_contr(CStr([long]))
+        u_4.Text = digi_contr(CStr(suma_digitos))
 
         txtWriteBlock.Text = u_1.Text & U_2.Text & u_3.Text & u_4.Text & u_5.Text
         cSelKeyNum01.SelectedIndex = 0
@@ -185,9 +185,9 @@ Partial Class Tarjetas_KRD13M
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' This uses r_2 in place of U_2 and only two digits of u_3. The check digit goes into u_4,
         ' the same box the user block uses.
-        Dim [long] As Integer = Int(Mid(u_1.Text, 1, 1)) + Int(Mid(u_1.Text, 2, 1)) + Int(Mid(r_2.Text, 1, 1)) + Int(Mid(r_2.Text, 2, 1)) + Int(Mid(r_2.Text, 3, 1)) + Int(Mid(r_2.Text, 4, 1)) + Int(Mid(u_3.Text, 1, 1)) + Int(Mid(u_3.Text, 2, 1))
+        Dim suma_digitos As Integer = Int(Mid(u_1.Text, 1, 1)) + Int(Mid(u_1.Text, 2, 1)) + Int(Mid(r_2.Text, 1, 1)) + Int(Mid(r_2.Text, 2, 1)) + Int(Mid(r_2.Text, 3, 1)) + Int(Mid(r_2.Text, 4, 1)) + Int(Mid(u_3.Text, 1, 1)) + Int(Mid(u_3.Text, 2, 1))
 
-        u_4.Text = digi_contr(CStr([long]))
+        u_4.Text = digi_contr(CStr(suma_digitos))
 
         txtWriteBlock.Text = u_1.Text & r_2.Text & u_3.Text & u_4.Text & u_5.Text
         cSelKeyNum01.SelectedIndex = 0
