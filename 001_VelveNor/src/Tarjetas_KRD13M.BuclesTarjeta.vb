@@ -533,7 +533,7 @@ SelectCardStop:
         For ind = 1 To 6
             arrSend(1 + ind) = CByte(Val("&H" & Mid(eValKey.Text, 2 * ind - 1, 2)))
         Next
-        EnviaTrama(PAS_KPLUS2, 7, arrSend)
+        EnviaTrama(&H20, 7, arrSend)
 
         Do
             Application.DoEvents()
@@ -688,7 +688,7 @@ ReadSectorStop:
         Dim arrSend(17) As Byte
         Dim ind As Int16
 
-        If Not ChkValHex(txtWriteBlock.Text, PAS_KPLUS2) Then
+        If Not ChkValHex(txtWriteBlock.Text, &H20) Then
             AddInfoLine(GetMis(247))
             GoTo WriteBlockInvalid
         End If

@@ -41,8 +41,8 @@ Partial Class Tarjetas_KRD13M
 		Me.clabel_32.Location = New System.Drawing.Point(220, 18)
 		Me.clabel_32.Name = "clabel_32"
 		Me.clabel_32.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.clabel_32.Size = New System.Drawing.Size(PAS_LECTOR, 17)
-		Me.clabel_32.TabIndex = PAS_KPLUS2
+		Me.clabel_32.Size = New System.Drawing.Size(64, 17)
+		Me.clabel_32.TabIndex = 32
 		Me.clabel_32.Text = "Key type"
 		Me.clabel_32.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
 		'
@@ -175,7 +175,7 @@ Partial Class Tarjetas_KRD13M
 		Me.clabel_38.Location = New System.Drawing.Point(117, 21)
 		Me.clabel_38.Name = "clabel_38"
 		Me.clabel_38.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.clabel_38.Size = New System.Drawing.Size(PAS_LECTOR, PAS_KPLUS2)
+		Me.clabel_38.Size = New System.Drawing.Size(64, 32)
 		Me.clabel_38.TabIndex = 69
 		Me.clabel_38.Text = ">>>"
 		Me.clabel_38.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -827,7 +827,7 @@ Partial Class Tarjetas_KRD13M
 		Me.cLabel_12.BackColor = System.Drawing.SystemColors.Control
 		Me.cLabel_12.Cursor = System.Windows.Forms.Cursors.Default
 		Me.cLabel_12.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.cLabel_12.Location = New System.Drawing.Point(8, PAS_LECTOR)
+		Me.cLabel_12.Location = New System.Drawing.Point(8, 64)
 		Me.cLabel_12.Name = "cLabel_12"
 		Me.cLabel_12.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.cLabel_12.Size = New System.Drawing.Size(169, 17)
@@ -868,7 +868,7 @@ Partial Class Tarjetas_KRD13M
 		'
 		Me.cmdOpenCOM.BackColor = System.Drawing.Color.Gainsboro
 		Me.cmdOpenCOM.Cursor = System.Windows.Forms.Cursors.Default
-		Me.cmdOpenCOM.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(PAS_LECTOR, PAS_LECTOR, PAS_LECTOR)
+		Me.cmdOpenCOM.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(64, 64, 64)
 		Me.cmdOpenCOM.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
 		Me.cmdOpenCOM.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
 		Me.cmdOpenCOM.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -899,7 +899,7 @@ Partial Class Tarjetas_KRD13M
 		Me.cSelCOM.Location = New System.Drawing.Point(86, 24)
 		Me.cSelCOM.Name = "cSelCOM"
 		Me.cSelCOM.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.cSelCOM.Size = New System.Drawing.Size(PAS_LECTOR, 21)
+		Me.cSelCOM.Size = New System.Drawing.Size(64, 21)
 		Me.cSelCOM.TabIndex = 1
 		'
 		'cSelBaudRate
@@ -937,7 +937,7 @@ Partial Class Tarjetas_KRD13M
 		'
 		Me.cmdCloseCOM.BackColor = System.Drawing.Color.Gainsboro
 		Me.cmdCloseCOM.Cursor = System.Windows.Forms.Cursors.Default
-		Me.cmdCloseCOM.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(PAS_LECTOR, PAS_LECTOR, PAS_LECTOR)
+		Me.cmdCloseCOM.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(64, 64, 64)
 		Me.cmdCloseCOM.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
 		Me.cmdCloseCOM.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
 		Me.cmdCloseCOM.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -973,7 +973,7 @@ Partial Class Tarjetas_KRD13M
 		'
 		Me.Button11.BackColor = System.Drawing.Color.Gainsboro
 		Me.Button11.Cursor = System.Windows.Forms.Cursors.Default
-		Me.Button11.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(PAS_LECTOR, PAS_LECTOR, PAS_LECTOR)
+		Me.Button11.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(64, 64, 64)
 		Me.Button11.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
 		Me.Button11.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
 		Me.Button11.FlatStyle = System.Windows.Forms.FlatStyle.Flat

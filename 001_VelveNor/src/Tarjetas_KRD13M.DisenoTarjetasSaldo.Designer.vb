@@ -42,7 +42,7 @@ Partial Class Tarjetas_KRD13M
         Me.cLabel_13.Location = New System.Drawing.Point(33, 23)
         Me.cLabel_13.Name = "cLabel_13"
         Me.cLabel_13.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.cLabel_13.Size = New System.Drawing.Size(PAS_LECTOR, 17)
+        Me.cLabel_13.Size = New System.Drawing.Size(64, 17)
         Me.cLabel_13.TabIndex = 56
         Me.cLabel_13.Text = "Posición"
         Me.cLabel_13.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -87,7 +87,7 @@ Partial Class Tarjetas_KRD13M
         '
         Me.cmdStop.BackColor = System.Drawing.Color.Gainsboro
         Me.cmdStop.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cmdStop.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer))
+        Me.cmdStop.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.cmdStop.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
         Me.cmdStop.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.cmdStop.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -107,7 +107,7 @@ Partial Class Tarjetas_KRD13M
         Me.txtWriteBlock.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.txtWriteBlock.ForeColor = System.Drawing.SystemColors.WindowText
         Me.txtWriteBlock.Location = New System.Drawing.Point(584, 539)
-        Me.txtWriteBlock.MaxLength = PAS_KPLUS2
+        Me.txtWriteBlock.MaxLength = 32
         Me.txtWriteBlock.Name = "txtWriteBlock"
         Me.txtWriteBlock.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.txtWriteBlock.Size = New System.Drawing.Size(209, 20)
@@ -132,7 +132,7 @@ Partial Class Tarjetas_KRD13M
         '
         Me.cmdStart.BackColor = System.Drawing.Color.Gainsboro
         Me.cmdStart.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cmdStart.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer))
+        Me.cmdStart.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.cmdStart.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
         Me.cmdStart.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.cmdStart.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -296,7 +296,7 @@ Partial Class Tarjetas_KRD13M
         'Button5
         '
         Me.Button5.BackColor = System.Drawing.Color.Gainsboro
-        Me.Button5.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer))
+        Me.Button5.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Button5.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
         Me.Button5.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button5.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -353,7 +353,7 @@ Partial Class Tarjetas_KRD13M
         'Label39
         '
         Me.Label39.AutoSize = True
-        Me.Label39.Location = New System.Drawing.Point(16, PAS_KPLUS2)
+        Me.Label39.Location = New System.Drawing.Point(16, 32)
         Me.Label39.Name = "Label39"
         Me.Label39.Size = New System.Drawing.Size(83, 13)
         Me.Label39.TabIndex = 270
@@ -409,7 +409,7 @@ Partial Class Tarjetas_KRD13M
         'Label37
         '
         Me.Label37.AutoSize = True
-        Me.Label37.Location = New System.Drawing.Point(210, PAS_KPLUS2)
+        Me.Label37.Location = New System.Drawing.Point(210, 32)
         Me.Label37.Name = "Label37"
         Me.Label37.Size = New System.Drawing.Size(131, 13)
         Me.Label37.TabIndex = 275
@@ -527,10 +527,10 @@ Partial Class Tarjetas_KRD13M
         Me.s_r.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.s_r.ForeColor = System.Drawing.SystemColors.WindowText
         Me.s_r.Location = New System.Drawing.Point(78, 34)
-        Me.s_r.MaxLength = PAS_KPLUS2
+        Me.s_r.MaxLength = 32
         Me.s_r.Name = "s_r"
         Me.s_r.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.s_r.Size = New System.Drawing.Size(PAS_LECTOR, 20)
+        Me.s_r.Size = New System.Drawing.Size(64, 20)
         Me.s_r.TabIndex = 300
         Me.s_r.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
@@ -561,7 +561,7 @@ Partial Class Tarjetas_KRD13M
         Me.consul_saldo.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.consul_saldo.ForeColor = System.Drawing.SystemColors.WindowText
         Me.consul_saldo.Location = New System.Drawing.Point(53, 48)
-        Me.consul_saldo.MaxLength = PAS_KPLUS2
+        Me.consul_saldo.MaxLength = 32
         Me.consul_saldo.Name = "consul_saldo"
         Me.consul_saldo.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.consul_saldo.Size = New System.Drawing.Size(100, 20)
@@ -777,7 +777,7 @@ Partial Class Tarjetas_KRD13M
         Me.TextBox1.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.TextBox1.ForeColor = System.Drawing.SystemColors.WindowText
         Me.TextBox1.Location = New System.Drawing.Point(314, 327)
-        Me.TextBox1.MaxLength = PAS_KPLUS2
+        Me.TextBox1.MaxLength = 32
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.TextBox1.Size = New System.Drawing.Size(209, 20)
@@ -793,7 +793,7 @@ Partial Class Tarjetas_KRD13M
         Me.s2.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.s2.ForeColor = System.Drawing.SystemColors.WindowText
         Me.s2.Location = New System.Drawing.Point(334, 297)
-        Me.s2.MaxLength = PAS_KPLUS2
+        Me.s2.MaxLength = 32
         Me.s2.Name = "s2"
         Me.s2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.s2.Size = New System.Drawing.Size(209, 20)
@@ -809,7 +809,7 @@ Partial Class Tarjetas_KRD13M
         Me.s1.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.s1.ForeColor = System.Drawing.SystemColors.WindowText
         Me.s1.Location = New System.Drawing.Point(331, 270)
-        Me.s1.MaxLength = PAS_KPLUS2
+        Me.s1.MaxLength = 32
         Me.s1.Name = "s1"
         Me.s1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.s1.Size = New System.Drawing.Size(209, 20)
@@ -834,7 +834,7 @@ Partial Class Tarjetas_KRD13M
         Me.n_saldo.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.n_saldo.ForeColor = System.Drawing.SystemColors.WindowText
         Me.n_saldo.Location = New System.Drawing.Point(878, 387)
-        Me.n_saldo.MaxLength = PAS_KPLUS2
+        Me.n_saldo.MaxLength = 32
         Me.n_saldo.Name = "n_saldo"
         Me.n_saldo.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.n_saldo.Size = New System.Drawing.Size(209, 20)
@@ -856,7 +856,7 @@ Partial Class Tarjetas_KRD13M
         '
         Me.Salir.BackColor = System.Drawing.Color.Gainsboro
         Me.Salir.Cursor = System.Windows.Forms.Cursors.Default
-        Me.Salir.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer))
+        Me.Salir.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Salir.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
         Me.Salir.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Salir.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -923,7 +923,7 @@ Partial Class Tarjetas_KRD13M
         Me.cSelKeyNum01.Location = New System.Drawing.Point(143, 38)
         Me.cSelKeyNum01.Name = "cSelKeyNum01"
         Me.cSelKeyNum01.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.cSelKeyNum01.Size = New System.Drawing.Size(PAS_LECTOR, 21)
+        Me.cSelKeyNum01.Size = New System.Drawing.Size(64, 21)
         Me.cSelKeyNum01.TabIndex = 37
         '
         'cSelKeyType01
@@ -936,7 +936,7 @@ Partial Class Tarjetas_KRD13M
         Me.cSelKeyType01.Location = New System.Drawing.Point(220, 38)
         Me.cSelKeyType01.Name = "cSelKeyType01"
         Me.cSelKeyType01.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.cSelKeyType01.Size = New System.Drawing.Size(PAS_LECTOR, 21)
+        Me.cSelKeyType01.Size = New System.Drawing.Size(64, 21)
         Me.cSelKeyType01.TabIndex = 36
         '
         'cSelSector01
@@ -1005,8 +1005,8 @@ Partial Class Tarjetas_KRD13M
         Me.cLabel_17.Location = New System.Drawing.Point(220, 18)
         Me.cLabel_17.Name = "cLabel_17"
         Me.cLabel_17.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.cLabel_17.Size = New System.Drawing.Size(PAS_LECTOR, 17)
-        Me.cLabel_17.TabIndex = PAS_KPLUS2
+        Me.cLabel_17.Size = New System.Drawing.Size(64, 17)
+        Me.cLabel_17.TabIndex = 32
         Me.cLabel_17.Text = "Key type"
         Me.cLabel_17.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -1089,7 +1089,7 @@ Partial Class Tarjetas_KRD13M
         Me.txtKSPAppId.BackColor = System.Drawing.SystemColors.Window
         Me.txtKSPAppId.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.txtKSPAppId.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.txtKSPAppId.Location = New System.Drawing.Point(PAS_LECTOR, 65)
+        Me.txtKSPAppId.Location = New System.Drawing.Point(64, 65)
         Me.txtKSPAppId.MaxLength = 0
         Me.txtKSPAppId.Name = "txtKSPAppId"
         Me.txtKSPAppId.RightToLeft = System.Windows.Forms.RightToLeft.No

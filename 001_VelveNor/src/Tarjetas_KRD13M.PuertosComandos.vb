@@ -311,7 +311,7 @@ Partial Public Class Tarjetas_KRD13M
         ' probing.
         ExeClose()
 
-        For iPort = 1 To PAS_LECTOR
+        For iPort = 1 To 64
             ' For example "9600,n,8,1"; the connect string then becomes "3,9600,n,8,1" for COM3.
             sSettings = cSelBaudRate.Text & ",n,8,1"
             iReturnValue = GEN_OpenCom(iPort, sSettings)
@@ -340,7 +340,7 @@ Partial Public Class Tarjetas_KRD13M
 
         ExeClose()
 
-        For iPort = 1 To PAS_LECTOR
+        For iPort = 1 To 64
             sSettings = cSelBaudRate.Text & ",n,8,1"
             iReturnValue = GEN_OpenCom(iPort, sSettings)
 

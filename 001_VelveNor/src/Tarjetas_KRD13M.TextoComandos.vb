@@ -111,9 +111,9 @@ Partial Public Class Tarjetas_KRD13M
             ' The blocks start 32 characters apart. Mid returns an empty piece rather than failing
             ' when the payload is short, so a truncated frame shows blank blocks.
             textcmd = "WriteSector(" + vbCrLf + _
-                      "          Block0 - 0x" + Mid(data, 1, PAS_KPLUS2) + vbCrLf + _
-                      "          Block1 - 0x" + Mid(data, 33, PAS_KPLUS2) + vbCrLf + _
-                      "          Block2 - 0x" + Mid(data, 65, PAS_KPLUS2) + ")"
+                      "          Block0 - 0x" + Mid(data, 1, 32) + vbCrLf + _
+                      "          Block1 - 0x" + Mid(data, 33, 32) + vbCrLf + _
+                      "          Block2 - 0x" + Mid(data, 65, 32) + ")"
         ElseIf cmd = "03" Then
             textcmd = "ReadCFG"
         ElseIf cmd = "04" Then
@@ -237,9 +237,9 @@ Partial Public Class Tarjetas_KRD13M
             ' block. Any other length is shown on one line.
             If Len(data) = 96 Then
                 textcmd = "AnsReadSector: " + _
-                    vbCrLf + "          Block0 - 0x" + Mid(data, 1, PAS_KPLUS2) + _
-                    vbCrLf + "          Block1 - 0x" + Mid(data, 33, PAS_KPLUS2) + _
-                    vbCrLf + "          Block2 - 0x" + Mid(data, 65, PAS_KPLUS2)
+                    vbCrLf + "          Block0 - 0x" + Mid(data, 1, 32) + _
+                    vbCrLf + "          Block1 - 0x" + Mid(data, 33, 32) + _
+                    vbCrLf + "          Block2 - 0x" + Mid(data, 65, 32)
             Else
                 textcmd = "AnsReadSector: 0x" + data
             End If

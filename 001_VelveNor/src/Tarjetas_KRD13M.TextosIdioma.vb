@@ -49,9 +49,7 @@ Partial Public Class Tarjetas_KRD13M
         Me.clabel_24.Text = [GetMis](29)
         Me.clabel_25.Text = [GetMis](30)
         Me.clabel_26.Text = [GetMis](31)
-        ' This label reads its index from PAS_KPLUS2 rather than a literal. Changing that constant
-        ' changes which text the label shows, even though the labels around it use 31 and 33.
-        Me.cLabel_27.Text = [GetMis](PAS_KPLUS2)
+        Me.cLabel_27.Text = [GetMis](32)
         Me.clabel_28.Text = [GetMis](33)
         Me.clabel_29.Text = [GetMis](34)
         Me.clabel_30.Text = [GetMis](35)
