@@ -209,7 +209,6 @@ Partial Public Class Tarjetas_KRD13M
                     ' Otherwise the reply is only described.
                     saldo = data
                 Catch ex As Exception
-                    Dim err1 = ex
                 End Try
             End If
 
