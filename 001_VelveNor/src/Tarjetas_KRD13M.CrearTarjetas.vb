@@ -36,8 +36,7 @@ Partial Class Tarjetas_KRD13M
         EnableButtons()
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim a As Integer = 11
-        MsgBox(digi_contr(a))
+        MsgBox(digi_contr(11))
     End Sub
     ''' <summary>
     ''' Returns the digit that brings the last digit of num up to ten: "27" gives "3", and a number
