@@ -1,5 +1,0 @@
-Partial Class tipo_term
-    Inherits System.Windows.Forms.Form
-
-
-End Class

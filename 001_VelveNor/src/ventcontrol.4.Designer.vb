@@ -1,4 +1,0 @@
-Partial Class ventcontrol
-    Inherits System.Windows.Forms.Form
-
-End Class
