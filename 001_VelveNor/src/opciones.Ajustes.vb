@@ -10,7 +10,6 @@ Partial Public Class opciones
         Dim ppagey As Single
         Dim margen As Single
         Dim prnf As New System.Drawing.Font("Arial", 10, FontStyle.Regular)
-        Dim prnfont As Font = prnf
         ' Drawing starts at the top-left of the margin area. margen is 0 here, so adding it leaves
         ' the position unchanged.
         ppagey = e.MarginBounds.Top
@@ -20,7 +19,7 @@ Partial Public Class opciones
         ' into the ESC control character. An empty or non-numeric box makes the conversion throw
         ' before anything is drawn.
         Try
-            e.Graphics.DrawString((Chr(TextBox1.Text) & Chr(TextBox2.Text) & Chr(TextBox3.Text) & Chr(TextBox4.Text) & Chr(TextBox5.Text)), prnfont, Brushes.Black, ppagex, ppagey)
+            e.Graphics.DrawString((Chr(TextBox1.Text) & Chr(TextBox2.Text) & Chr(TextBox3.Text) & Chr(TextBox4.Text) & Chr(TextBox5.Text)), prnf, Brushes.Black, ppagex, ppagey)
         Finally
             prnf.Dispose()
         End Try
