@@ -321,9 +321,7 @@ Partial Public Class altausuario
         Dim lon2 As Integer
         lon2 = Len(hex_4)
         ' The first character is always dropped, so "A03039" becomes "03039".
-        Dim cadena_38 As String = Mid(hex_4, 2, lon2 - 1)
-
-        Ntarjeta.Text = cadena_38
+        Ntarjeta.Text = Mid(hex_4, 2, lon2 - 1)
     End Sub
 
     Public Sub convertir_A_hex2()
@@ -346,9 +344,7 @@ Partial Public Class altausuario
         End If
         Dim lon2 As Integer
         lon2 = Len(hex_4)
-        Dim cadena_38 As String = Mid(hex_4, 2, lon2 - 1)
-
-        ntarjeta2.Text = cadena_38
+        ntarjeta2.Text = Mid(hex_4, 2, lon2 - 1)
     End Sub
 
     Private Sub Button8_Click(sender As System.Object, e As System.EventArgs) Handles Button8.Click
