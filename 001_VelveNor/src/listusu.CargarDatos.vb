@@ -99,21 +99,21 @@ Partial Public Class listusu
         seccion.SelectedIndex = 0
         Dim activo_usu As Integer = 0
         Dim admin As String = 0
-        Dim lx1 As String = 0
-        Dim lx2 As String = 0
-        Dim lx3 As String = 0
-        Dim lx4 As String = 0
-        Dim lx5 As String = 0
-        Dim lx6 As String = 0
-        Dim lx7 As String = 0
-        Dim lx8 As String = 0
-        Dim lx9 As String = 0
-        Dim lX10 As String = 0
-        Dim lX11 As String = 0
-        Dim lX12 As String = 0
-        Dim lX13 As String = 0
-        Dim lX14 As String = 0
-        Dim lX15 As String = 0
+        Dim acceso_puerta1 As String = 0
+        Dim acceso_puerta2 As String = 0
+        Dim acceso_puerta3 As String = 0
+        Dim acceso_puerta4 As String = 0
+        Dim acceso_puerta5 As String = 0
+        Dim acceso_puerta6 As String = 0
+        Dim acceso_puerta7 As String = 0
+        Dim acceso_puerta8 As String = 0
+        Dim acceso_puerta9 As String = 0
+        Dim acceso_puerta10 As String = 0
+        Dim acceso_puerta11 As String = 0
+        Dim acceso_puerta12 As String = 0
+        Dim acceso_puerta13 As String = 0
+        Dim acceso_puerta14 As String = 0
+        Dim acceso_puerta15 As String = 0
 
         If My.Settings.Usar_calendario Then
             cod_calendario.Text = "0000"
@@ -628,21 +628,21 @@ Partial Public Class listusu
                 hz14.SelectedIndex = Val(dr("hz14"))
                 hz15.SelectedIndex = Val(dr("hz15"))
             End If
-            lx1 = dr("az1")
-            lx2 = dr("az2")
-            lx3 = dr("az3")
-            lx4 = dr("az4")
-            lx5 = dr("az5")
-            lx6 = dr("az6")
-            lx7 = dr("az7")
-            lx8 = dr("az8")
-            lx9 = dr("az9")
-            lX10 = dr("az10")
-            lX11 = dr("az11")
-            lX12 = dr("az12")
-            lX13 = dr("az13")
-            lX14 = dr("az14")
-            lX15 = dr("az15")
+            acceso_puerta1 = dr("az1")
+            acceso_puerta2 = dr("az2")
+            acceso_puerta3 = dr("az3")
+            acceso_puerta4 = dr("az4")
+            acceso_puerta5 = dr("az5")
+            acceso_puerta6 = dr("az6")
+            acceso_puerta7 = dr("az7")
+            acceso_puerta8 = dr("az8")
+            acceso_puerta9 = dr("az9")
+            acceso_puerta10 = dr("az10")
+            acceso_puerta11 = dr("az11")
+            acceso_puerta12 = dr("az12")
+            acceso_puerta13 = dr("az13")
+            acceso_puerta14 = dr("az14")
+            acceso_puerta15 = dr("az15")
 
             Try
                 Ntarjeta.Text = dr("tarjeta")
@@ -720,21 +720,21 @@ Partial Public Class listusu
             Catch ex As Exception
 
             End Try
-            If lx1 = "1" Then az1.Checked = True Else az1.Checked = False
-            If lx2 = "1" Then az2.Checked = True Else az2.Checked = False
-            If lx3 = "1" Then az3.Checked = True Else az3.Checked = False
-            If lx4 = "1" Then az4.Checked = True Else az4.Checked = False
-            If lx5 = "1" Then az5.Checked = True Else az5.Checked = False
-            If lx6 = "1" Then az6.Checked = True Else az6.Checked = False
-            If lx7 = "1" Then az7.Checked = True Else az7.Checked = False
-            If lx8 = "1" Then az8.Checked = True Else az8.Checked = False
-            If lx9 = "1" Then az9.Checked = True Else az9.Checked = False
-            If lX10 = "1" Then az10.Checked = True Else az10.Checked = False
-            If lX11 = "1" Then az11.Checked = True Else az11.Checked = False
-            If lX12 = "1" Then az12.Checked = True Else az12.Checked = False
-            If lX13 = "1" Then az13.Checked = True Else az13.Checked = False
-            If lX14 = "1" Then az14.Checked = True Else az14.Checked = False
-            If lX15 = "1" Then az15.Checked = True Else az15.Checked = False
+            If acceso_puerta1 = "1" Then az1.Checked = True Else az1.Checked = False
+            If acceso_puerta2 = "1" Then az2.Checked = True Else az2.Checked = False
+            If acceso_puerta3 = "1" Then az3.Checked = True Else az3.Checked = False
+            If acceso_puerta4 = "1" Then az4.Checked = True Else az4.Checked = False
+            If acceso_puerta5 = "1" Then az5.Checked = True Else az5.Checked = False
+            If acceso_puerta6 = "1" Then az6.Checked = True Else az6.Checked = False
+            If acceso_puerta7 = "1" Then az7.Checked = True Else az7.Checked = False
+            If acceso_puerta8 = "1" Then az8.Checked = True Else az8.Checked = False
+            If acceso_puerta9 = "1" Then az9.Checked = True Else az9.Checked = False
+            If acceso_puerta10 = "1" Then az10.Checked = True Else az10.Checked = False
+            If acceso_puerta11 = "1" Then az11.Checked = True Else az11.Checked = False
+            If acceso_puerta12 = "1" Then az12.Checked = True Else az12.Checked = False
+            If acceso_puerta13 = "1" Then az13.Checked = True Else az13.Checked = False
+            If acceso_puerta14 = "1" Then az14.Checked = True Else az14.Checked = False
+            If acceso_puerta15 = "1" Then az15.Checked = True Else az15.Checked = False
 
             If activo_usu = 1 Then Activo.Checked = True Else Activo.Checked = False
             If admin = "1" Then administrador.Checked = True Else administrador.Checked = False
