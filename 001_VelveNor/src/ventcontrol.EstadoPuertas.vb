@@ -147,9 +147,6 @@ Partial Public Class ventcontrol
     ''' recordad_Acceso15 do the same for their own numbered lists.
     ''' </summary>
     Sub recordad_Acceso(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox1
             .Items.Add(persona + vbTab + hora)
             ' Selecting the last item keeps the newest entry visible in the list.
@@ -157,126 +154,84 @@ Partial Public Class ventcontrol
         End With
     End Sub
     Sub recordad_Acceso2(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox2
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso3(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox3
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso4(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox4
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso5(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With Listbox5
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso6(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox6
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso7(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox7
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso8(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox8
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso9(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox9
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso10(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox10
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso11(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox11
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso12(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox12
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso13(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox13
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso14(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox14
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
         End With
     End Sub
     Sub recordad_Acceso15(ByVal persona As String, ByVal hora As String)
-        Dim ancho As String = "0,80"
-        Dim tit As String = "Usuario,Hora"
-
         With ListBox15
             .Items.Add(persona + vbTab + hora)
             .SelectedIndex = .Items.Count - 1
