@@ -33,8 +33,6 @@ Partial Public Class altausuario
         Catch ex As Exception
             ' Errors from the lookup are swallowed and nothing is reported, so a failed search
             ' leaves the form usable.
-            Dim m As Exception
-            m = ex
         End Try
     End Sub
 
@@ -71,8 +69,6 @@ Partial Public Class altausuario
             End If
 
         Catch ex As Exception
-            Dim m As Exception
-            m = ex
         End Try
     End Sub
 
@@ -97,8 +93,6 @@ Partial Public Class altausuario
             End If
 
         Catch ex As Exception
-            Dim m As Exception
-            m = ex
         End Try
     End Sub
     Private Sub cod_Calendario_az11_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod_Calendario_az11.TextChanged
@@ -121,8 +115,6 @@ Partial Public Class altausuario
             End If
 
         Catch ex As Exception
-            Dim m As Exception
-            m = ex
         End Try
     End Sub
     Private Sub cod_Calendario_az12_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod_Calendario_az12.TextChanged
@@ -146,8 +138,6 @@ Partial Public Class altausuario
             End If
 
         Catch ex As Exception
-            Dim m As Exception
-            m = ex
         End Try
     End Sub
 
@@ -172,8 +162,6 @@ Partial Public Class altausuario
             End If
 
         Catch ex As Exception
-            Dim m As Exception
-            m = ex
         End Try
     End Sub
 
@@ -197,8 +185,6 @@ Partial Public Class altausuario
             End If
 
         Catch ex As Exception
-            Dim m As Exception
-            m = ex
         End Try
     End Sub
 
@@ -222,8 +208,6 @@ Partial Public Class altausuario
             End If
 
         Catch ex As Exception
-            Dim m As Exception
-            m = ex
         End Try
     End Sub
 
