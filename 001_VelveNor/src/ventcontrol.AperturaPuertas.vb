@@ -165,7 +165,7 @@ Partial Public Class ventcontrol
         End If
     End Sub
 
-    Private Sub Label54_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles np8.Click
+    Private Sub np8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles np8.Click
 
     End Sub
 

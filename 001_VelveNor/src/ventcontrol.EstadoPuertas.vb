@@ -395,7 +395,7 @@ Partial Public Class ventcontrol
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap2.Click
+    Private Sub ap2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap2.Click
         ' A disabled door ("2") is never opened by hand. The other open buttons follow the same
         ' check for their own door.
         If form1.estinip2.Text <> "2" Then
@@ -415,7 +415,7 @@ Partial Public Class ventcontrol
         Else
         End If
     End Sub
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap3.Click
+    Private Sub ap3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap3.Click
         If form1.estinip3.Text <> "2" Then
             form1.apertura_puerta_manual(3)
         End If
@@ -435,7 +435,7 @@ Partial Public Class ventcontrol
         Else
         End If
     End Sub
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap4.Click
+    Private Sub ap4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap4.Click
         If form1.estinip4.Text <> "2" Then
             form1.apertura_puerta_manual(4)
         End If
@@ -506,7 +506,7 @@ Partial Public Class ventcontrol
     ''' <summary>
     ''' Same lock toggle as blq1, applied to door 11's state in form1.
     ''' </summary>
-    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles blq11.Click
+    Private Sub blq11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles blq11.Click
         If blq11.Text = "Bloquear Puerta" Then
             blq11.Text = "Desbloquear Puerta"
             form1.estinip11.Text = "1"
@@ -519,7 +519,7 @@ Partial Public Class ventcontrol
         End If
     End Sub
 
-    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles blq14.Click
+    Private Sub blq14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles blq14.Click
         If blq14.Text = "Bloquear Puerta" Then
             blq14.Text = "Desbloquear Puerta"
             form1.estinip14.Text = "1"
@@ -531,13 +531,13 @@ Partial Public Class ventcontrol
         Else
         End If
     End Sub
-    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap14.Click
+    Private Sub ap14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap14.Click
         If form1.estinip14.Text <> "2" Then
             form1.apertura_puerta_manual(14)
         End If
     End Sub
 
-    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles blq13.Click
+    Private Sub blq13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles blq13.Click
         If blq13.Text = "Bloquear Puerta" Then
             blq13.Text = "Desbloquear Puerta"
             form1.estinip13.Text = "1"
@@ -550,14 +550,14 @@ Partial Public Class ventcontrol
         End If
     End Sub
 
-    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap13.Click
+    Private Sub ap13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap13.Click
         If form1.estinip13.Text <> "2" Then
             form1.apertura_puerta_manual(13)
         End If
 
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles blq5.Click
+    Private Sub blq5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles blq5.Click
         If blq5.Text = "Bloquear Puerta" Then
             blq5.Text = "Desbloquear Puerta"
             form1.estinip5.Text = "1"
@@ -570,7 +570,7 @@ Partial Public Class ventcontrol
         End If
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap5.Click
+    Private Sub ap5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap5.Click
         If form1.estinip5.Text <> "2" Then
             form1.apertura_puerta_manual(5)
         End If
