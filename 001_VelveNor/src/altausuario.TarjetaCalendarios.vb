@@ -385,10 +385,9 @@ Partial Public Class altausuario
 
     End Sub
 
-    Private Sub ComboBox5_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Calendario_az5.SelectedIndexChanged
+    Private Sub Calendario_az5_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Calendario_az5.SelectedIndexChanged
         Try
-            ' Handles Calendario_az5 despite the handler's name. Same name-to-code rule as the
-            ' main calendario handler.
+            ' Same name-to-code rule as the main calendario handler.
             If Calendario_az5.Text <> "Seleccione Calendario" Then
                 form1.busqu_calendarios_calendario_nombre_alta_usuario_Az5(Calendario_az5.Text)
             Else

@@ -8,7 +8,7 @@ Partial Public Class listusu
     ''' <summary>
     ''' Name side of slot 5, placed apart from the other slot 5 handler; same rules as slot 1.
     ''' </summary>
-    Private Sub ComboBox5_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Calendario_az5.SelectedIndexChanged
+    Private Sub Calendario_az5_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Calendario_az5.SelectedIndexChanged
         Try
 
             If Calendario_az5.Text <> "Seleccione Calendario" Then
