@@ -99,10 +99,10 @@ Partial Public Class listusu
     End Sub
 
     ''' <summary>
-    ''' Bound to LABELPROCE, not Button1. It releases the card reader, clears the grids and zeroes
+    ''' It releases the card reader, clears the grids and zeroes
     ''' the report totals. The form is hidden rather than closed, so the same instance is reused.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LABELPROCE.Click
+    Private Sub LABELPROCE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LABELPROCE.Click
         Tarjetas_KRD13M.list_usu = False
         Tarjetas_KRD13M.ExeClose()
         DataGrid4.DataSource = Nothing
