@@ -641,7 +641,7 @@ Partial Public Class parametros
 
     End Sub
 
-    Private Sub imp_t_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportOption1.CheckedChanged
+    Private Sub ImportOption1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportOption1.CheckedChanged
 
     End Sub
 
