@@ -28,7 +28,7 @@ Partial Public Class dise_tarj2
         End Select
     End Sub
 
-    Private Sub dise_tarj_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub dise_tarj2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Recorremos los controles asociados al formulario para asignarles los eventos
         AsignarEventos(Me)
     End Sub
