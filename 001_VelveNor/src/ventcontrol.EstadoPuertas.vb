@@ -6,7 +6,7 @@ Partial Public Class ventcontrol
     ''' change the states while this form is in the background. Values are "0" for unlocked, "1" for
     ''' locked and "2" for disabled, matching what the lock buttons write.
     ''' </summary>
-    Private Sub control2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub ventcontrol_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Try
 
             ' Any value other than "0", "1" or "2" matches no branch, so the labels keep whatever
@@ -72,13 +72,13 @@ Partial Public Class ventcontrol
         If CheckBox1.Checked = False Then Codusu.Text = ""
     End Sub
 
-    Private Sub control_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub ventcontrol_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Every close request is cancelled, so this form lives as long as the application. Leaving
         ' it goes through Button4, which fades it out and brings form1 back.
         e.Cancel = True
     End Sub
 
-    Private Sub control_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ventcontrol_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 
