@@ -48,7 +48,7 @@ Partial Public Class frmKSearch
         Call SetEnableButton(True)
     End Sub
 
-    Private Sub frmKManager_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmKSearch_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         m_oToolTip = Nothing
         ' The port is closed before the reference is dropped.
         m_oSLK.ClosePort()
