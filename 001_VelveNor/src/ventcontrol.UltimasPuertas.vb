@@ -15,15 +15,15 @@ Partial Public Class ventcontrol
             ' The timer is stopped first so this branch runs once per opening.
             Timer14.Enabled = False
             n14 = 0
-            Dim x, y As String
-            x = CStr(Now.Minute)
-            y = CStr(Now.Second)
+            Dim minutos, segundos As String
+            minutos = CStr(Now.Minute)
+            segundos = CStr(Now.Second)
             ' Minutes and seconds are padded to two digits but the hour is not, e.g. 9:05:07.
-            If Len(x) = 1 Then x = "0" & x
-            If Len(y) = 1 Then y = "0" & y
+            If Len(minutos) = 1 Then minutos = "0" & minutos
+            If Len(segundos) = 1 Then segundos = "0" & segundos
             ' This must run before usu14 is reset below, because the logged user is read from that
             ' label.
-            recordad_Acceso14(usu14.Text, Now.Hour & ":" & x & ":" & y)
+            recordad_Acceso14(usu14.Text, Now.Hour & ":" & minutos & ":" & segundos)
             ' The resting state is restored from estinip14: "0" shows the n image, "1" the c
             ' image, "2" the s image.
             Select Case form1.estinip14.Text
@@ -60,12 +60,12 @@ Partial Public Class ventcontrol
         Else
             Timer15.Enabled = False
             n15 = 0
-            Dim x, y As String
-            x = CStr(Now.Minute)
-            y = CStr(Now.Second)
-            If Len(x) = 1 Then x = "0" & x
-            If Len(y) = 1 Then y = "0" & y
-            recordad_Acceso15(usu15.Text, Now.Hour & ":" & x & ":" & y)
+            Dim minutos, segundos As String
+            minutos = CStr(Now.Minute)
+            segundos = CStr(Now.Second)
+            If Len(minutos) = 1 Then minutos = "0" & minutos
+            If Len(segundos) = 1 Then segundos = "0" & segundos
+            recordad_Acceso15(usu15.Text, Now.Hour & ":" & minutos & ":" & segundos)
             Select Case form1.estinip15.Text
                 Case "0"
                     Puerta15n.Visible = True
