@@ -12,8 +12,8 @@ Partial Public Class ventcontrol
     ''' and resets the display. Exactly one of the four door images is left visible.
     ''' </summary>
     Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
-        Dim tempshms As String
-        Dim tempssec As String
+        Dim minutos As String
+        Dim segundos As String
         ' Counts ticks while the door shows open. With segaper5 at 5, ticks one to five show the
         ' open image and raise n5 to 5, and the sixth tick ends the opening. Val gives 0 for empty
         ' or non-numeric text, so then the first tick ends it at once.
@@ -30,17 +30,17 @@ Partial Public Class ventcontrol
             n5 = 0
             ' Minute and second become strings without leading zeros, so they are padded. The hour
             ' is not padded, giving "9:05:03" at 9:05:03 and "14:30:59" at 14:30:59.
-            tempshms = Now.Minute
-            tempssec = Now.Second
-            If Len(tempshms) = 1 Then
-                tempshms = "0" & tempshms
+            minutos = Now.Minute
+            segundos = Now.Second
+            If Len(minutos) = 1 Then
+                minutos = "0" & minutos
             End If
-            If Len(tempssec) = 1 Then
-                tempssec = "0" & tempssec
+            If Len(segundos) = 1 Then
+                segundos = "0" & segundos
             End If
             ' Logging must come before usu5 is reset below. Otherwise the record would carry
             ' "Inactiva" instead of the user who opened the door.
-            recordad_Acceso5(usu5.Text, Now.Hour & ":" & tempshms & ":" & tempssec)
+            recordad_Acceso5(usu5.Text, Now.Hour & ":" & minutos & ":" & segundos)
             ' Restores the image for the door's standing state: "0" normal, "1" locked, "2"
             ' blocked. Any other value matches no case and leaves the open image visible.
             Select Case form1.estinip5.Text          ''ESTADOS PUERTA ABIERTA TIEMPO
@@ -72,8 +72,8 @@ Partial Public Class ventcontrol
     ''' Same open-time cycle as Timer5_Tick, for door 6 with counter n6 and limit segaper6.
     ''' </summary>
     Private Sub Timer6_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer6.Tick
-        Dim tempshms As String
-        Dim tempssec As String
+        Dim minutos As String
+        Dim segundos As String
         If n6 < Val(form1.segaper6.Text) Then
             puerta6n.Visible = False
             puerta6a.Visible = True
@@ -83,16 +83,16 @@ Partial Public Class ventcontrol
         Else
             Timer6.Enabled = False
             n6 = 0
-            tempshms = Now.Minute
-            tempssec = Now.Second
-            If Len(tempshms) = 1 Then
-                tempshms = "0" & tempshms
+            minutos = Now.Minute
+            segundos = Now.Second
+            If Len(minutos) = 1 Then
+                minutos = "0" & minutos
             End If
-            If Len(tempssec) = 1 Then
-                tempssec = "0" & tempssec
+            If Len(segundos) = 1 Then
+                segundos = "0" & segundos
             End If
             ' The user in usu6 is logged before it is reset to "Inactiva" below.
-            recordad_Acceso6(usu6.Text, Now.Hour & ":" & tempshms & ":" & tempssec)
+            recordad_Acceso6(usu6.Text, Now.Hour & ":" & minutos & ":" & segundos)
             Select Case form1.estinip6.Text          ''ESTADOS PUERTA ABIERTA TIEMPO
                 Case "0"
                     puerta6n.Visible = True
@@ -120,8 +120,8 @@ Partial Public Class ventcontrol
     ''' Same open-time cycle as Timer5_Tick, for door 7 with counter n7 and limit segaper7.
     ''' </summary>
     Private Sub Timer7_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer7.Tick
-        Dim tempshms As String
-        Dim tempssec As String
+        Dim minutos As String
+        Dim segundos As String
         If n7 < Val(form1.segaper7.Text) Then
 
             Puerta7n.Visible = False
@@ -132,16 +132,16 @@ Partial Public Class ventcontrol
         Else
             Timer7.Enabled = False
             n7 = 0
-            tempshms = Now.Minute
-            tempssec = Now.Second
-            If Len(tempshms) = 1 Then
-                tempshms = "0" & tempshms
+            minutos = Now.Minute
+            segundos = Now.Second
+            If Len(minutos) = 1 Then
+                minutos = "0" & minutos
             End If
-            If Len(tempssec) = 1 Then
-                tempssec = "0" & tempssec
+            If Len(segundos) = 1 Then
+                segundos = "0" & segundos
             End If
             ' The user in usu7 is logged before it is reset to "Inactiva" below.
-            recordad_Acceso7(usu7.Text, Now.Hour & ":" & tempshms & ":" & tempssec)
+            recordad_Acceso7(usu7.Text, Now.Hour & ":" & minutos & ":" & segundos)
             Select Case form1.estinip7.Text          ''ESTADOS PUERTA ABIERTA TIEMPO
                 Case "0"
                     Puerta7n.Visible = True
@@ -173,8 +173,8 @@ Partial Public Class ventcontrol
     ''' Same open-time cycle as Timer5_Tick, for door 8 with counter n8 and limit segaper8.
     ''' </summary>
     Private Sub Timer8_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer8.Tick
-        Dim tempshms As String
-        Dim tempssec As String
+        Dim minutos As String
+        Dim segundos As String
         If n8 < Val(form1.segaper8.Text) Then
 
             Puerta8n.Visible = False
@@ -185,16 +185,16 @@ Partial Public Class ventcontrol
         Else
             Timer8.Enabled = False
             n8 = 0
-            tempshms = Now.Minute
-            tempssec = Now.Second
-            If Len(tempshms) = 1 Then
-                tempshms = "0" & tempshms
+            minutos = Now.Minute
+            segundos = Now.Second
+            If Len(minutos) = 1 Then
+                minutos = "0" & minutos
             End If
-            If Len(tempssec) = 1 Then
-                tempssec = "0" & tempssec
+            If Len(segundos) = 1 Then
+                segundos = "0" & segundos
             End If
             ' The user in usu8 is logged before it is reset to "Inactiva" below.
-            recordad_Acceso8(usu8.Text, Now.Hour & ":" & tempshms & ":" & tempssec)
+            recordad_Acceso8(usu8.Text, Now.Hour & ":" & minutos & ":" & segundos)
             Select Case form1.estinip8.Text          ''ESTADOS PUERTA ABIERTA TIEMPO
                 Case "0"
                     Puerta8n.Visible = True
@@ -222,8 +222,8 @@ Partial Public Class ventcontrol
     ''' Same open-time cycle as Timer5_Tick, for door 9 with counter n9 and limit segaper9.
     ''' </summary>
     Private Sub Timer9_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer9.Tick
-        Dim tempshms As String
-        Dim tempssec As String
+        Dim minutos As String
+        Dim segundos As String
         If n9 < Val(form1.segaper9.Text) Then
 
             Puerta9n.Visible = False
@@ -234,16 +234,16 @@ Partial Public Class ventcontrol
         Else
             Timer9.Enabled = False
             n9 = 0
-            tempshms = Now.Minute
-            tempssec = Now.Second
-            If Len(tempshms) = 1 Then
-                tempshms = "0" & tempshms
+            minutos = Now.Minute
+            segundos = Now.Second
+            If Len(minutos) = 1 Then
+                minutos = "0" & minutos
             End If
-            If Len(tempssec) = 1 Then
-                tempssec = "0" & tempssec
+            If Len(segundos) = 1 Then
+                segundos = "0" & segundos
             End If
             ' The user in usu9 is logged before it is reset to "Inactiva" below.
-            recordad_Acceso9(usu9.Text, Now.Hour & ":" & tempshms & ":" & tempssec)
+            recordad_Acceso9(usu9.Text, Now.Hour & ":" & minutos & ":" & segundos)
             Select Case form1.estinip9.Text          ''ESTADOS PUERTA ABIERTA TIEMPO
                 Case "0"
                     Puerta9n.Visible = True
@@ -396,8 +396,8 @@ Partial Public Class ventcontrol
     ''' Same open-time cycle as Timer5_Tick, for door 10 with counter n10 and limit segaper10.
     ''' </summary>
     Private Sub Timer10_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer10.Tick
-        Dim tempshms As String
-        Dim tempssec As String
+        Dim minutos As String
+        Dim segundos As String
         If n10 < Val(form1.segaper10.Text) Then
 
             Puerta10n.Visible = False
@@ -408,16 +408,16 @@ Partial Public Class ventcontrol
         Else
             Timer10.Enabled = False
             n10 = 0
-            tempshms = Now.Minute
-            tempssec = Now.Second
-            If Len(tempshms) = 1 Then
-                tempshms = "0" & tempshms
+            minutos = Now.Minute
+            segundos = Now.Second
+            If Len(minutos) = 1 Then
+                minutos = "0" & minutos
             End If
-            If Len(tempssec) = 1 Then
-                tempssec = "0" & tempssec
+            If Len(segundos) = 1 Then
+                segundos = "0" & segundos
             End If
             ' The user in usu10 is logged before it is reset to "Inactiva" below.
-            recordad_Acceso10(usu10.Text, Now.Hour & ":" & tempshms & ":" & tempssec)
+            recordad_Acceso10(usu10.Text, Now.Hour & ":" & minutos & ":" & segundos)
             Select Case form1.estinip10.Text          ''ESTADOS PUERTA ABIERTA TIEMPO
                 Case "0"
                     Puerta10n.Visible = True
@@ -445,8 +445,8 @@ Partial Public Class ventcontrol
     ''' Same open-time cycle as Timer5_Tick, for door 11 with counter n11 and limit segaper11.
     ''' </summary>
     Private Sub Timer11_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer11.Tick
-        Dim tempshms As String
-        Dim tempssec As String
+        Dim minutos As String
+        Dim segundos As String
         If n11 < Val(form1.segaper11.Text) Then
             Puerta11n.Visible = False
             Puerta11a.Visible = True
@@ -456,16 +456,16 @@ Partial Public Class ventcontrol
         Else
             Timer11.Enabled = False
             n11 = 0
-            tempshms = Now.Minute
-            tempssec = Now.Second
-            If Len(tempshms) = 1 Then
-                tempshms = "0" & tempshms
+            minutos = Now.Minute
+            segundos = Now.Second
+            If Len(minutos) = 1 Then
+                minutos = "0" & minutos
             End If
-            If Len(tempssec) = 1 Then
-                tempssec = "0" & tempssec
+            If Len(segundos) = 1 Then
+                segundos = "0" & segundos
             End If
             ' The user in usu11 is logged before it is reset to "Inactiva" below.
-            recordad_Acceso11(usu11.Text, Now.Hour & ":" & tempshms & ":" & tempssec)
+            recordad_Acceso11(usu11.Text, Now.Hour & ":" & minutos & ":" & segundos)
             Select Case form1.estinip11.Text          ''ESTADOS PUERTA ABIERTA TIEMPO
                 Case "0"
                     Puerta11n.Visible = True
@@ -493,8 +493,8 @@ Partial Public Class ventcontrol
     ''' Same open-time cycle as Timer5_Tick, for door 12 with counter n12 and limit segaper12.
     ''' </summary>
     Private Sub Timer12_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer12.Tick
-        Dim tempshms As String
-        Dim tempssec As String
+        Dim minutos As String
+        Dim segundos As String
         If n12 < Val(form1.segaper12.Text) Then
             Puerta12n.Visible = False
             Puerta12a.Visible = True
@@ -504,16 +504,16 @@ Partial Public Class ventcontrol
         Else
             Timer12.Enabled = False
             n12 = 0
-            tempshms = Now.Minute
-            tempssec = Now.Second
-            If Len(tempshms) = 1 Then
-                tempshms = "0" & tempshms
+            minutos = Now.Minute
+            segundos = Now.Second
+            If Len(minutos) = 1 Then
+                minutos = "0" & minutos
             End If
-            If Len(tempssec) = 1 Then
-                tempssec = "0" & tempssec
+            If Len(segundos) = 1 Then
+                segundos = "0" & segundos
             End If
             ' The user in usu12 is logged before it is reset to "Inactiva" below.
-            recordad_Acceso12(usu12.Text, Now.Hour & ":" & tempshms & ":" & tempssec)
+            recordad_Acceso12(usu12.Text, Now.Hour & ":" & minutos & ":" & segundos)
             Select Case form1.estinip12.Text          ''ESTADOS PUERTA ABIERTA TIEMPO
                 Case "0"
                     Puerta12n.Visible = True
@@ -540,8 +540,8 @@ Partial Public Class ventcontrol
     ''' Same open-time cycle as Timer5_Tick, for door 13 with counter n13 and limit segaper13.
     ''' </summary>
     Private Sub Timer13_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer13.Tick
-        Dim tempshms As String
-        Dim tempssec As String
+        Dim minutos As String
+        Dim segundos As String
         If n13 < Val(form1.segaper13.Text) Then
 
             Puerta13n.Visible = False
@@ -552,16 +552,16 @@ Partial Public Class ventcontrol
         Else
             Timer13.Enabled = False
             n13 = 0
-            tempshms = Now.Minute
-            tempssec = Now.Second
-            If Len(tempshms) = 1 Then
-                tempshms = "0" & tempshms
+            minutos = Now.Minute
+            segundos = Now.Second
+            If Len(minutos) = 1 Then
+                minutos = "0" & minutos
             End If
-            If Len(tempssec) = 1 Then
-                tempssec = "0" & tempssec
+            If Len(segundos) = 1 Then
+                segundos = "0" & segundos
             End If
             ' The user in usu13 is logged before it is reset to "Inactiva" below.
-            recordad_Acceso13(usu13.Text, Now.Hour & ":" & tempshms & ":" & tempssec)
+            recordad_Acceso13(usu13.Text, Now.Hour & ":" & minutos & ":" & segundos)
             Select Case form1.estinip13.Text          ''ESTADOS PUERTA ABIERTA TIEMPO
                 Case "0"
                     Puerta13n.Visible = True
