@@ -102,19 +102,19 @@ Partial Public Class ventcontrol
             ' again.
             Timer1.Enabled = False
             n = 0
-            Dim minutoss As String
-            Dim segundoss As String
-            minutoss = Now.Minute
-            segundoss = Now.Second
+            Dim minutos As String
+            Dim segundos As String
+            minutos = Now.Minute
+            segundos = Now.Second
 
             ' Minutes and seconds are padded to two digits, but the hour is not. 9 h 5 min 7 s is
             ' logged as "9:05:07".
-            If Len(minutoss) = 1 Then minutoss = "0" + minutoss
-            If Len(segundoss) = 1 Then segundoss = "0" + segundoss
+            If Len(minutos) = 1 Then minutos = "0" + minutos
+            If Len(segundos) = 1 Then segundos = "0" + segundos
 
             ' The log entry reads usu1.Text before it is reset to "Inactiva" below, so these steps
             ' must stay in this order.
-            recordad_Acceso(usu1.Text, Now.Hour & ":" & minutoss & ":" & segundoss)
+            recordad_Acceso(usu1.Text, Now.Hour & ":" & minutos & ":" & segundos)
 
             Dim estinip1 As String = form1.estinip1.Text
 
@@ -252,14 +252,14 @@ Partial Public Class ventcontrol
         Else
             Timer2.Enabled = False
             n2 = 0
-            Dim minutoss As String
-            Dim segundoss As String
-            minutoss = Now.Minute
-            segundoss = Now.Second
+            Dim minutos As String
+            Dim segundos As String
+            minutos = Now.Minute
+            segundos = Now.Second
 
-            If Len(minutoss) = 1 Then minutoss = "0" + minutoss
-            If Len(segundoss) = 1 Then segundoss = "0" + segundoss
-            recordad_Acceso2(usu2.Text, Now.Hour & ":" & minutoss & ":" & segundoss)
+            If Len(minutos) = 1 Then minutos = "0" + minutos
+            If Len(segundos) = 1 Then segundos = "0" + segundos
+            recordad_Acceso2(usu2.Text, Now.Hour & ":" & minutos & ":" & segundos)
 
             Dim estinip2 As String = form1.estinip2.Text
 
@@ -296,14 +296,14 @@ Partial Public Class ventcontrol
             Timer3.Enabled = False
             n3 = 0
 
-            Dim minutoss As String
-            Dim segundoss As String
-            minutoss = Now.Minute
-            segundoss = Now.Second
+            Dim minutos As String
+            Dim segundos As String
+            minutos = Now.Minute
+            segundos = Now.Second
 
-            If Len(minutoss) = 1 Then minutoss = "0" + minutoss
-            If Len(segundoss) = 1 Then segundoss = "0" + segundoss
-            recordad_Acceso3(usu3.Text, Now.Hour & ":" & minutoss & ":" & segundoss)
+            If Len(minutos) = 1 Then minutos = "0" + minutos
+            If Len(segundos) = 1 Then segundos = "0" + segundos
+            recordad_Acceso3(usu3.Text, Now.Hour & ":" & minutos & ":" & segundos)
 
             Dim estinip3 As String = form1.estinip3.Text
 
@@ -340,14 +340,14 @@ Partial Public Class ventcontrol
         Else
             Timer4.Enabled = False
             n4 = 0
-            Dim minutoss As String
-            Dim segundoss As String
-            minutoss = Now.Minute
-            segundoss = Now.Second
+            Dim minutos As String
+            Dim segundos As String
+            minutos = Now.Minute
+            segundos = Now.Second
 
-            If Len(minutoss) = 1 Then minutoss = "0" + minutoss
-            If Len(segundoss) = 1 Then segundoss = "0" + segundoss
-            recordad_Acceso4(usu4.Text, Now.Hour & ":" & minutoss & ":" & segundoss)
+            If Len(minutos) = 1 Then minutos = "0" + minutos
+            If Len(segundos) = 1 Then segundos = "0" + segundos
+            recordad_Acceso4(usu4.Text, Now.Hour & ":" & minutos & ":" & segundos)
 
             Dim estinip4 As String = form1.estinip4.Text
 
