@@ -177,8 +177,8 @@ Partial Public Class dise_tarj2
         Dim bytImage As Byte()
         Dim cmd As MySqlCommand
         Dim dtr As IDataReader
-        Dim a As Integer
-        Dim b As Integer
+        Dim longitud As Integer
+        Dim inicio_extension As Integer
         ' The connection is closed first so that the Open below never runs on a connection that is
         ' already open.
         Try
@@ -276,17 +276,17 @@ Partial Public Class dise_tarj2
                             bytImage = dtr("imagen")
                             form1.Bytes_imagen(bytImage, Label11.Text, PictureBox1)
                             ' This takes the last four characters of Label11.Text as the
-                            ' extension. For example, "C:\a\b.jpg" has length 10, so b is 7 and
+                            ' extension. For example, "C:\a\b.jpg" has length 10, so inicio_extension is 7 and
                             ' Mid returns ".jpg". Only three-letter extensions come out whole.
-                            a = Len(Label11.Text)
-                            b = a - 3
-                            Dim c As String
-                            c = Mid(Label11.Text, b, 4)
+                            longitud = Len(Label11.Text)
+                            inicio_extension = longitud - 3
+                            Dim extension As String
+                            extension = Mid(Label11.Text, inicio_extension, 4)
                             ' The background is always written to C:\infoBSPR2\fondo plus the
                             ' extension. The folder must exist, or Save throws and the catch
                             ' clears the picture.
-                            PictureBox1.Image.Save("C:\infoBSPR2\fondo" & c)
-                            My.Settings.nombre_fondo = "C:\infoBSPR2\fondo" & c
+                            PictureBox1.Image.Save("C:\infoBSPR2\fondo" & extension)
+                            My.Settings.nombre_fondo = "C:\infoBSPR2\fondo" & extension
                             My.Settings.Save()
                         Catch ex As Exception
                             ' When decoding or saving fails, no background is shown and
