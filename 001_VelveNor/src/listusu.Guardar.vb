@@ -198,10 +198,10 @@ Partial Public Class listusu
     End Sub
 
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
-        Dim a As Short
-        a = Asc(e.KeyChar)
-        a = SoloNumeros(a)
-        If a = 0 Then
+        Dim numero As Short
+        numero = Asc(e.KeyChar)
+        numero = SoloNumeros(numero)
+        If numero = 0 Then
             e.Handled = True
         End If
     End Sub
@@ -236,10 +236,10 @@ Partial Public Class listusu
     End Sub
 
     Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
-        Dim a As Short
-        a = Asc(e.KeyChar)
-        a = SoloNumeros(a)
-        If a = 0 Then
+        Dim numero As Short
+        numero = Asc(e.KeyChar)
+        numero = SoloNumeros(numero)
+        If numero = 0 Then
             e.Handled = True
         End If
     End Sub
