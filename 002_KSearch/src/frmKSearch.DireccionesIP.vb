@@ -346,8 +346,6 @@ KError:
 	''' C0A8010A reads as 192.168.1.10.
 	''' </summary>
 	Private Function Str2Cfg(ByVal sCad As String, ByVal pCFG As tCfgEquip, ByVal iPagina As Integer) As Integer
-        Dim x As String
-        x = Mid(sCad, 1, 4)
         ' terminalconfiguration must already hold at least 14 entries.
         If Mid(sCad, 1, 4) = "5211" Then
             If iPagina <> 1 Then GoTo KError
