@@ -155,7 +155,7 @@ Partial Public Class form1
             cmd.ExecuteNonQuery()
             cmd = New MySqlCommand
             cmd.CommandText = "INSERT INTO List_inc_temp(N_inci,N_emple,hora) values(@n_inci,@n_emple,@hora)"
-            cmd.Parameters.AddWithValue("@n_inci", CStr(inci_term7) & "")
+            cmd.Parameters.AddWithValue("@n_inci", inci_term7 & "")
             cmd.Parameters.AddWithValue("@n_emple", nom_usu_term7 & "")
             cmd.Parameters.AddWithValue("@hora", CStr(hora_hora_inciden_despues))
             cmd.CommandType = CommandType.Text
