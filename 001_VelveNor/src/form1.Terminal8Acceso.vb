@@ -68,7 +68,7 @@ Partial Public Class form1
                 GoTo saltalo
             End Try
 
-            Dim n As Integer
+            Dim dias_gracia As Integer
             ' With no matching row nothing is shown on the reader and the result stays False.
             Do While reader.Read()
 
@@ -110,10 +110,10 @@ Partial Public Class form1
                 Try
 
                     ' Grace days extend the end date, so this read must come after fecha_limite8.
-                    ' Example: end date the 10th with n = 3 admits through the 13th and refuses
+                    ' Example: end date the 10th with dias_gracia = 3 admits through the 13th and refuses
                     ' from the 14th. If the column can't be read, the date is not extended.
-                    n = reader("pases_fuera_fecha")
-                    fecha_limite8 = fecha_limite8.AddDays(n)
+                    dias_gracia = reader("pases_fuera_fecha")
+                    fecha_limite8 = fecha_limite8.AddDays(dias_gracia)
                 Catch ex As Exception
 
                 End Try
@@ -207,19 +207,19 @@ Partial Public Class form1
                 ' StringLen20 pieces to the reader display, report on the status bar and set
                 ' b2enprocesoa8.
                 If activo = 0 Then
-                    Dim altu As String
-                    Dim baju As String
+                    Dim linea As String
+                    Dim texto_display As String
 
-                    altu = "     USUARIO     "
-                    baju = StringLen20(altu)
+                    linea = "     USUARIO     "
+                    texto_display = StringLen20(linea)
 
-                    altu = "     INACTIVO    "
-                    baju += StringLen20(altu)
+                    linea = "     INACTIVO    "
+                    texto_display += StringLen20(linea)
 
-                    Dim e02 As Byte
+                    Dim resultado As Byte
 
-                    e02 = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
-                    e02 = KBIOMAXctl8.WriteDisplay(baju)
+                    resultado = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
+                    resultado = KBIOMAXctl8.WriteDisplay(texto_display)
 
 
                     ToolStripStatusLabel1.Text = "Usuario inactivo intentando fichar: " & nom_usu_term8 & " a las " & Now.TimeOfDay.ToString
@@ -233,19 +233,19 @@ Partial Public Class form1
                     ' today is still admitted.
                     If fecha_limite8 < Now.Date Then
 
-                        Dim altu As String
-                        Dim baju As String
+                        Dim linea As String
+                        Dim texto_display As String
 
-                        altu = "   FECHA DE BAJA   "
-                        baju = StringLen20(altu)
+                        linea = "   FECHA DE BAJA   "
+                        texto_display = StringLen20(linea)
 
-                        altu = "    SOBREPASADA    "
-                        baju += StringLen20(altu)
+                        linea = "    SOBREPASADA    "
+                        texto_display += StringLen20(linea)
 
-                        Dim e02 As Byte
+                        Dim resultado As Byte
 
-                        e02 = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
-                        e02 = KBIOMAXctl8.WriteDisplay(baju)
+                        resultado = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
+                        resultado = KBIOMAXctl8.WriteDisplay(texto_display)
 
                         ToolStripStatusLabel1.Text = "Usuario DE BAJA intentando fichar: " & nom_usu_term8 & " a las " & Now.TimeOfDay.ToString
                         CodeSearch8 = False
@@ -254,117 +254,117 @@ Partial Public Class form1
                         'activamos el comprobar antipassback
                         If My.Settings.act_antipassback = "1" Then
 
-                            Dim fdfedf As String
-                            fdfedf = ""
+                            Dim sentido_puerta As String
+                            sentido_puerta = ""
 
                             ' Door "0" skips the sequence and capacity checks. A door outside 1 to
-                            ' 15 leaves fdfedf empty, so none of the tests below match and access
+                            ' 15 leaves sentido_puerta empty, so none of the tests below match and access
                             ' is granted.
                             If Not puerta8 = "0" And Not puerta8 = 0 Then
                                 Select Case puerta8
                                     Case "1"
-                                        fdfedf = es1.Text
+                                        sentido_puerta = es1.Text
 
                                     Case "2"
-                                        fdfedf = es2.Text
+                                        sentido_puerta = es2.Text
 
                                     Case "3"
-                                        fdfedf = es3.Text
+                                        sentido_puerta = es3.Text
 
                                     Case "4"
-                                        fdfedf = es4.Text
+                                        sentido_puerta = es4.Text
 
                                     Case "5"
-                                        fdfedf = es5.Text
+                                        sentido_puerta = es5.Text
 
                                     Case "6"
-                                        fdfedf = es6.Text
+                                        sentido_puerta = es6.Text
 
                                     Case "7"
-                                        fdfedf = es7.Text
+                                        sentido_puerta = es7.Text
 
                                     Case "8"
-                                        fdfedf = es8.Text
+                                        sentido_puerta = es8.Text
 
                                     Case "9"
-                                        fdfedf = es9.Text
+                                        sentido_puerta = es9.Text
 
                                     Case "10"
-                                        fdfedf = es10.Text
+                                        sentido_puerta = es10.Text
 
                                     Case "11"
-                                        fdfedf = es11.Text
+                                        sentido_puerta = es11.Text
 
                                     Case "12"
-                                        fdfedf = es12.Text
+                                        sentido_puerta = es12.Text
 
                                     Case "13"
-                                        fdfedf = es13.Text
+                                        sentido_puerta = es13.Text
 
                                     Case "14"
-                                        fdfedf = es14.Text
+                                        sentido_puerta = es14.Text
 
                                     Case "15"
-                                        fdfedf = es15.Text
+                                        sentido_puerta = es15.Text
 
                                 End Select
 
                                 ' The door's es box against the user's apbdf value decides the
                                 ' sequence: "E" with "D" is refused as already inside, and "S"
                                 ' with "F" as already outside.
-                                If fdfedf = "E" And APBDF_8 = "D" Then
-                                    Dim altu As String
-                                    Dim baju As String
+                                If sentido_puerta = "E" And APBDF_8 = "D" Then
+                                    Dim linea As String
+                                    Dim texto_display As String
 
-                                    altu = "USTED YA ESTA DENTRO"
-                                    baju = StringLen20(altu)
+                                    linea = "USTED YA ESTA DENTRO"
+                                    texto_display = StringLen20(linea)
 
-                                    altu = "  DEBE SALIR ANTES  "
-                                    baju += StringLen20(altu)
+                                    linea = "  DEBE SALIR ANTES  "
+                                    texto_display += StringLen20(linea)
 
-                                    Dim e02 As Byte
+                                    Dim resultado As Byte
 
-                                    e02 = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
-                                    e02 = KBIOMAXctl8.WriteDisplay(baju)
+                                    resultado = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
+                                    resultado = KBIOMAXctl8.WriteDisplay(texto_display)
 
                                     ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term8 & " a las " & Now.TimeOfDay.ToString
                                     CodeSearch8 = False
                                     b2enprocesoa8 = True
-                                ElseIf fdfedf = "S" And APBDF_8 = "F" Then
+                                ElseIf sentido_puerta = "S" And APBDF_8 = "F" Then
 
-                                    Dim altu As String
-                                    Dim baju As String
+                                    Dim linea As String
+                                    Dim texto_display As String
 
-                                    altu = " USTED YA ESTA FUERA"
-                                    baju = StringLen20(altu)
+                                    linea = " USTED YA ESTA FUERA"
+                                    texto_display = StringLen20(linea)
 
-                                    altu = "  DEBE ENTRAR ANTES "
-                                    baju += StringLen20(altu)
+                                    linea = "  DEBE ENTRAR ANTES "
+                                    texto_display += StringLen20(linea)
 
 
-                                    Dim e02 As Byte
+                                    Dim resultado As Byte
 
-                                    e02 = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
-                                    e02 = KBIOMAXctl8.WriteDisplay(baju)
+                                    resultado = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
+                                    resultado = KBIOMAXctl8.WriteDisplay(texto_display)
 
                                     ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term8 & " a las " & Now.TimeOfDay.ToString
                                     CodeSearch8 = False
                                     b2enprocesoa8 = True
-                                ElseIf Not My.Settings.aforo_max = 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And fdfedf = "E" Then
+                                ElseIf Not My.Settings.aforo_max = 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And sentido_puerta = "E" Then
 
-                                    Dim altu As String
-                                    Dim baju As String
+                                    Dim linea As String
+                                    Dim texto_display As String
 
-                                    altu = "  ACCESO DENEGADO   "
-                                    baju = StringLen20(altu)
+                                    linea = "  ACCESO DENEGADO   "
+                                    texto_display = StringLen20(linea)
 
-                                    altu = "AFORO MAX. ALCANZADO"
-                                    baju += StringLen20(altu)
+                                    linea = "AFORO MAX. ALCANZADO"
+                                    texto_display += StringLen20(linea)
 
-                                    Dim e02 As Byte
+                                    Dim resultado As Byte
 
-                                    e02 = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
-                                    e02 = KBIOMAXctl8.WriteDisplay(baju)
+                                    resultado = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
+                                    resultado = KBIOMAXctl8.WriteDisplay(texto_display)
                                     ToolStripStatusLabel1.Text = "Aforo maximo alcanzado, acceso denegado: " & nom_usu_term8 & " a las " & Now.TimeOfDay.ToString
                                     ' Unlike the other refusals, a full site is also logged as a
                                     ' notification.
