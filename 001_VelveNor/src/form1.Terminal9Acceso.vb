@@ -30,7 +30,7 @@ Partial Public Class form1
             nom_usu_term9 = "Usuario No Identificado"
         Else
 
-            Dim resta1 As Integer
+            Dim dias_gracia As Integer
 
             ' Opening an already open connection throws, so it is closed first.
             If Not dbCon Is Nothing Then
@@ -72,11 +72,11 @@ Partial Public Class form1
                 End Try
 
                 Try
-                    resta1 = CInt(reader("pases_fuera_fecha"))
+                    dias_gracia = CInt(reader("pases_fuera_fecha"))
                     ' Grace days extend the end date. For example, an end date of the 10th with 3
                     ' grace days becomes the 13th, so the user is refused from the 14th. If the
                     ' read fails, the date is left unchanged.
-                    fecha_limite9 = fecha_limite9.AddDays(resta1)
+                    fecha_limite9 = fecha_limite9.AddDays(dias_gracia)
                 Catch exb As Exception
 
                 End Try
@@ -155,11 +155,11 @@ Partial Public Class form1
                 If activo9 = 0 Then
 
                     Dim st1, st2 As String
-                    Dim lrc1 As Byte
+                    Dim resultado As Byte
                     st1 = StringLen20("     USUARIO     ")
                     st2 = StringLen20("     INACTIVO    ")
-                    lrc1 = KBIOMAXctl9.ActivateDigitalOutput(03, 5)
-                    lrc1 = KBIOMAXctl9.WriteDisplay(st1 + st2)
+                    resultado = KBIOMAXctl9.ActivateDigitalOutput(03, 5)
+                    resultado = KBIOMAXctl9.WriteDisplay(st1 + st2)
                     ToolStripStatusLabel1.Text = "Usuario inactivo intentando fichar: " & nom_usu_term9 & " a las " & Now.TimeOfDay.ToString
                     CodeSearch9 = False
                     b2enprocesoa9 = True
@@ -167,11 +167,11 @@ Partial Public Class form1
                 ElseIf fecha_limite9 < Now.Date Then
 
                     Dim st1, st2 As String
-                    Dim lrc1 As Byte
+                    Dim resultado As Byte
                     st1 = StringLen20("   FECHA DE BAJA   ")
                     st2 = StringLen20("    SOBREPASADA    ")
-                    lrc1 = KBIOMAXctl9.ActivateDigitalOutput(03, 5)
-                    lrc1 = KBIOMAXctl9.WriteDisplay(st1 + st2)
+                    resultado = KBIOMAXctl9.ActivateDigitalOutput(03, 5)
+                    resultado = KBIOMAXctl9.WriteDisplay(st1 + st2)
                     ToolStripStatusLabel1.Text = "Usuario DE BAJA intentando fichar: " & nom_usu_term9 & " a las " & Now.TimeOfDay.ToString
                     CodeSearch9 = False
                     b2enprocesoa9 = True
@@ -181,94 +181,94 @@ Partial Public Class form1
 
                     'cuando la aplicacion exige antipassback
                     If My.Settings.act_antipassback = "1" Then
-                        Dim algo1 As String = ""
+                        Dim sentido_puerta As String = ""
 
                         ' Door "0" skips the passback and occupancy checks.
                         If ((puerta9 <> "0") And (puerta9 <> 0)) Then
                             ' Doors 1 to 15 read their direction from es1 to es15. Any other value
-                            ' leaves algo1 empty, so neither the passback nor the occupancy
+                            ' leaves sentido_puerta empty, so neither the passback nor the occupancy
                             ' refusal can match and access is granted.
                             Select Case puerta9
 
                                 Case "1"
-                                    algo1 = es1.Text
+                                    sentido_puerta = es1.Text
 
                                 Case "2"
-                                    algo1 = es2.Text
+                                    sentido_puerta = es2.Text
 
                                 Case "3"
-                                    algo1 = es3.Text
+                                    sentido_puerta = es3.Text
 
                                 Case "4"
-                                    algo1 = es4.Text
+                                    sentido_puerta = es4.Text
 
                                 Case "5"
-                                    algo1 = es5.Text
+                                    sentido_puerta = es5.Text
 
                                 Case "6"
-                                    algo1 = es6.Text
+                                    sentido_puerta = es6.Text
 
                                 Case "7"
-                                    algo1 = es7.Text
+                                    sentido_puerta = es7.Text
 
                                 Case "8"
-                                    algo1 = es8.Text
+                                    sentido_puerta = es8.Text
 
                                 Case "9"
-                                    algo1 = es9.Text
+                                    sentido_puerta = es9.Text
 
                                 Case "10"
-                                    algo1 = es10.Text
+                                    sentido_puerta = es10.Text
 
                                 Case "11"
-                                    algo1 = es11.Text
+                                    sentido_puerta = es11.Text
 
                                 Case "12"
-                                    algo1 = es12.Text
+                                    sentido_puerta = es12.Text
 
                                 Case "13"
-                                    algo1 = es13.Text
+                                    sentido_puerta = es13.Text
 
                                 Case "14"
-                                    algo1 = es14.Text
+                                    sentido_puerta = es14.Text
 
                                 Case "15"
-                                    algo1 = es15.Text
+                                    sentido_puerta = es15.Text
                             End Select
 
                             ' On an entry door, a user marked "D" (already inside) is refused. On
                             ' an exit door, a user marked "F" (already outside) is refused.
-                            If algo1 = "E" And APBDF_9 = "D" Then
+                            If sentido_puerta = "E" And APBDF_9 = "D" Then
 
                                 Dim st1, st2 As String
-                                Dim lrc1 As Byte
+                                Dim resultado As Byte
                                 st1 = StringLen20("USTED YA ESTA DENTRO")
                                 st2 = StringLen20("  DEBE SALIR ANTES  ")
-                                lrc1 = KBIOMAXctl9.ActivateDigitalOutput(03, 5)
-                                lrc1 = KBIOMAXctl9.WriteDisplay(st1 + st2)
+                                resultado = KBIOMAXctl9.ActivateDigitalOutput(03, 5)
+                                resultado = KBIOMAXctl9.WriteDisplay(st1 + st2)
                                 ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term9 & " a las " & Now.TimeOfDay.ToString
                                 CodeSearch9 = False
                                 b2enprocesoa9 = True
 
-                            ElseIf algo1 = "S" And APBDF_9 = "F" Then
+                            ElseIf sentido_puerta = "S" And APBDF_9 = "F" Then
 
                                 Dim st1, st2 As String
-                                Dim lrc1 As Byte
+                                Dim resultado As Byte
                                 st1 = StringLen20(" USTED YA ESTA FUERA")
                                 st2 = StringLen20("  DEBE ENTRAR ANTES ")
-                                lrc1 = KBIOMAXctl9.ActivateDigitalOutput(03, 5)
-                                lrc1 = KBIOMAXctl9.WriteDisplay(st1 + st2)
+                                resultado = KBIOMAXctl9.ActivateDigitalOutput(03, 5)
+                                resultado = KBIOMAXctl9.WriteDisplay(st1 + st2)
                                 ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term9 & " a las " & Now.TimeOfDay.ToString
                                 CodeSearch9 = False
                                 b2enprocesoa9 = True
 
-                            ElseIf (My.Settings.aforo_max <> 0) And (Int(CObj(ult_Acceso.af_act.Text)) >= My.Settings.aforo_max) And (algo1 = "E") Then
+                            ElseIf (My.Settings.aforo_max <> 0) And (Int(CObj(ult_Acceso.af_act.Text)) >= My.Settings.aforo_max) And (sentido_puerta = "E") Then
                                 Dim st1, st2 As String
-                                Dim lrc1 As Byte
+                                Dim resultado As Byte
                                 st1 = StringLen20("  ACCESO DENEGADO   ")
                                 st2 = StringLen20("AFORO MAX. ALCANZADO")
-                                lrc1 = KBIOMAXctl9.ActivateDigitalOutput(03, 5)
-                                lrc1 = KBIOMAXctl9.WriteDisplay(st1 + st2)
+                                resultado = KBIOMAXctl9.ActivateDigitalOutput(03, 5)
+                                resultado = KBIOMAXctl9.WriteDisplay(st1 + st2)
                                 ToolStripStatusLabel1.Text = "Aforo maximo alcanzado, acceso denegado: " & nom_usu_term9 & " a las " & Now.TimeOfDay.ToString
                                 Me.insertar_notificacion("Aforo maximo alcanzado, acceso denegado: " & nom_usu_term9 & " a las " & Now.TimeOfDay.ToString, "0")
                                 CodeSearch9 = False
