@@ -177,46 +177,46 @@ Partial Public Class form1
 
                         'Activar el control de antipassback
                     ElseIf My.Settings.act_antipassback = "1" Then
-                        Dim es1_fich As String = ""
+                        Dim sentido_puerta As String = ""
 
                         ' Door "0" skips the anti-passback and occupancy checks entirely.
                         If puerta11 <> "0" And puerta11 <> 0 Then
-                            ' A door outside 1 to 15 leaves es1_fich empty, so no
+                            ' A door outside 1 to 15 leaves sentido_puerta empty, so no
                             ' anti-passback or occupancy rule matches and the user falls
                             ' through to the allow path.
                             Select Case puerta11
                                 Case "1"
-                                    es1_fich = es1.Text
+                                    sentido_puerta = es1.Text
                                 Case "2"
-                                    es1_fich = es2.Text
+                                    sentido_puerta = es2.Text
                                 Case "3"
-                                    es1_fich = es3.Text
+                                    sentido_puerta = es3.Text
                                 Case "4"
-                                    es1_fich = es4.Text
+                                    sentido_puerta = es4.Text
                                 Case "5"
-                                    es1_fich = es5.Text
+                                    sentido_puerta = es5.Text
                                 Case "6"
-                                    es1_fich = es6.Text
+                                    sentido_puerta = es6.Text
                                 Case "7"
-                                    es1_fich = es7.Text
+                                    sentido_puerta = es7.Text
                                 Case "8"
-                                    es1_fich = es8.Text
+                                    sentido_puerta = es8.Text
                                 Case "9"
-                                    es1_fich = es9.Text
+                                    sentido_puerta = es9.Text
                                 Case "10"
-                                    es1_fich = es10.Text
+                                    sentido_puerta = es10.Text
                                 Case "11"
-                                    es1_fich = es11.Text
+                                    sentido_puerta = es11.Text
                                 Case "12"
-                                    es1_fich = es12.Text
+                                    sentido_puerta = es12.Text
                                 Case "13"
-                                    es1_fich = es13.Text
+                                    sentido_puerta = es13.Text
                                 Case "14"
-                                    es1_fich = es14.Text
+                                    sentido_puerta = es14.Text
                                 Case "15"
-                                    es1_fich = es15.Text
+                                    sentido_puerta = es15.Text
                             End Select
-                            If es1_fich = "E" And APBDF_11 = "D" Then
+                            If sentido_puerta = "E" And APBDF_11 = "D" Then
 
                                 Dim L1 As String
                                 Dim L2 As String
@@ -232,7 +232,7 @@ Partial Public Class form1
                                 CodeSearch11 = False
                                 b2enprocesoa11 = True      ' ahora está ocupado
 
-                            ElseIf es1_fich = "S" And APBDF_11 = "F" Then
+                            ElseIf sentido_puerta = "S" And APBDF_11 = "F" Then
 
                                 Dim L1 As String
                                 Dim L2 As String
@@ -247,7 +247,7 @@ Partial Public Class form1
 
                                 CodeSearch11 = False
                                 b2enprocesoa11 = True      ' ahora está ocupado
-                            ElseIf Not My.Settings.aforo_max = 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And es1_fich = "E" Then
+                            ElseIf Not My.Settings.aforo_max = 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And sentido_puerta = "E" Then
                                 Dim L1 As String
                                 Dim L2 As String
                                 Dim retAccion As Byte

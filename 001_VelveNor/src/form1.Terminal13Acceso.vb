@@ -25,7 +25,7 @@ Partial Public Class form1
     ''' </summary>
     Private Function CodeSearch13(ByVal xSearch As String, ByVal nombre As String) As Boolean
         Dim pases_fuera_fecha13 As Integer
-        Dim activireader As Integer
+        Dim usuario_activo As Integer
         ' This tests the field id_usu_term13, not xSearch, so the caller must set the field before
         ' the call.
         If id_usu_term13 = "----" Then
@@ -145,20 +145,20 @@ Partial Public Class form1
             Me.siaccz15 = selectReader3("az15")
             Me.haccz15 = selectReader3("hz15")
 
-            activireader = selectReader3("activo")
+            usuario_activo = selectReader3("activo")
             APBDF_13 = selectReader3("apbdf")
 
 
             ' Order of checks: inactive first, then expiry, then antipassback and occupancy. Each
             ' refusal pulses relay 3 for 5 seconds, writes two 20-character lines to the display
             ' and sets b2enprocesoa13.
-            If activireader = 0 Then
+            If usuario_activo = 0 Then
 
                 Dim comando_mensaje_inactivo2 As String
                 Dim comando_mensaje_inactivo21 As String
                 Dim linea1 As String
                 Dim linea2 As String
-                Dim StringLen As Byte
+                Dim resultado As Byte
 
                 '/*  LINEA  1  */
                 comando_mensaje_inactivo2 = "     USUARIO     "                          ' 2.- Cadena de caracteres a mostrar en el display.
@@ -167,8 +167,8 @@ Partial Public Class form1
                 comando_mensaje_inactivo21 = "     INACTIVO    "                          ' 2.- Cadena de caracteres a mostrar en el display.
                 linea2 = StringLen20(comando_mensaje_inactivo21)                       '     Normaliza la cadena de caracteres a 20 caracteres.
 
-                StringLen = Me.KBIOMAXctl13.ActivateDigitalOutput(3, 5)            '     Ejemplo, se activa el relé 3 durante 5 segundos.
-                StringLen = Me.KBIOMAXctl13.WriteDisplay(linea1 & linea2)  '     Muestra el mensaje en el display.
+                resultado = Me.KBIOMAXctl13.ActivateDigitalOutput(3, 5)            '     Ejemplo, se activa el relé 3 durante 5 segundos.
+                resultado = Me.KBIOMAXctl13.WriteDisplay(linea1 & linea2)  '     Muestra el mensaje en el display.
 
                 Me.ToolStripStatusLabel1.Text = "Usuario inactivo intentando fichar: " & nom_usu_term13 & " a las " & Now.TimeOfDay.ToString
                 CodeSearch13 = False
@@ -179,7 +179,7 @@ Partial Public Class form1
                 Dim var_20str_25 As String
                 Dim var_20str_21 As String
                 Dim var_20str_22 As String
-                Dim StringLen As Byte
+                Dim resultado As Byte
 
                 '/*  LINEA  1  */
                 var_20str_25 = "   FECHA DE BAJA   "
@@ -188,8 +188,8 @@ Partial Public Class form1
                 var_20str_25 = "    SOBREPASADA    "
                 var_20str_22 = StringLen20(var_20str_25)
 
-                StringLen = Me.KBIOMAXctl13.ActivateDigitalOutput(3, 5)                         ' 5.- Ejemplo, se activa el relé 3 durante 5 segundos.
-                StringLen = Me.KBIOMAXctl13.WriteDisplay(var_20str_21 & var_20str_22) ' 6.- Muestra el mensaje en el display.
+                resultado = Me.KBIOMAXctl13.ActivateDigitalOutput(3, 5)                         ' 5.- Ejemplo, se activa el relé 3 durante 5 segundos.
+                resultado = Me.KBIOMAXctl13.WriteDisplay(var_20str_21 & var_20str_22) ' 6.- Muestra el mensaje en el display.
 
                 Me.ToolStripStatusLabel1.Text = "Usuario DE BAJA intentando fichar: " & nom_usu_term13 & " a las " & Now.TimeOfDay.ToString
                 CodeSearch13 = False
@@ -202,69 +202,69 @@ Partial Public Class form1
             If My.Settings.act_antipassback = "1" Then
 
 
-                Dim ci4 As String = ""
+                Dim sentido_puerta As String = ""
 
-                ' Door "0" skips the direction checks. A door outside 1 to 15 leaves ci4 empty,
-                ' which also skips the occupancy check, because that check needs ci4 = "E".
+                ' Door "0" skips the direction checks. A door outside 1 to 15 leaves sentido_puerta empty,
+                ' which also skips the occupancy check, because that check needs sentido_puerta = "E".
                 If puerta13 <> "0" And puerta13 <> 0 Then
 
                     ' Each esN box holds the direction of door N: "E" for entry, "S" for exit.
                     Select Case puerta13
 
                         Case "1"
-                            ci4 = Me.es1.Text
+                            sentido_puerta = Me.es1.Text
 
                         Case "2"
-                            ci4 = Me.es2.Text
+                            sentido_puerta = Me.es2.Text
 
                         Case "3"
-                            ci4 = Me.es3.Text
+                            sentido_puerta = Me.es3.Text
                         Case "4"
-                            ci4 = Me.es4.Text
+                            sentido_puerta = Me.es4.Text
 
                         Case "5"
-                            ci4 = Me.es5.Text
+                            sentido_puerta = Me.es5.Text
 
                         Case "6"
-                            ci4 = Me.es6.Text
+                            sentido_puerta = Me.es6.Text
 
                         Case "7"
-                            ci4 = Me.es7.Text
+                            sentido_puerta = Me.es7.Text
 
                         Case "8"
-                            ci4 = Me.es8.Text
+                            sentido_puerta = Me.es8.Text
 
                         Case "9"
-                            ci4 = Me.es9.Text
+                            sentido_puerta = Me.es9.Text
 
                         Case "10"
-                            ci4 = Me.es10.Text
+                            sentido_puerta = Me.es10.Text
 
                         Case "11"
-                            ci4 = Me.es11.Text
+                            sentido_puerta = Me.es11.Text
 
                         Case "12"
-                            ci4 = Me.es12.Text
+                            sentido_puerta = Me.es12.Text
 
                         Case "13"
-                            ci4 = Me.es13.Text
+                            sentido_puerta = Me.es13.Text
 
                         Case "14"
-                            ci4 = Me.es14.Text
+                            sentido_puerta = Me.es14.Text
 
                         Case "15"
-                            ci4 = Me.es15.Text
+                            sentido_puerta = Me.es15.Text
                     End Select
 
 
                     ' APBDF_13 "D" on an entry door refuses with "already inside". "F" on an exit
                     ' door refuses with "already outside".
-                    If ci4 = "E" And APBDF_13 = "D" Then
+                    If sentido_puerta = "E" And APBDF_13 = "D" Then
                         Dim comando_mensaje_inactivo2 As String
                         Dim comando_mensaje_inactivo21 As String
                         Dim linea1 As String
                         Dim linea2 As String
-                        Dim StringLen As Byte
+                        Dim resultado As Byte
 
                         '/*  LINEA  1  */
                         comando_mensaje_inactivo2 = "USTED YA ESTA DENTRO"                          ' 2.- Cadena de caracteres a mostrar en el display.
@@ -273,18 +273,18 @@ Partial Public Class form1
                         comando_mensaje_inactivo21 = "  DEBE SALIR ANTES  "                          ' 2.- Cadena de caracteres a mostrar en el display.
                         linea2 = StringLen20(comando_mensaje_inactivo21)                       '     Normaliza la cadena de caracteres a 20 caracteres.
 
-                        StringLen = Me.KBIOMAXctl13.ActivateDigitalOutput(3, 5)            '     Ejemplo, se activa el relé 3 durante 5 segundos.
-                        StringLen = Me.KBIOMAXctl13.WriteDisplay(linea1 & linea2)  '     Muestra el mensaje en el display.
+                        resultado = Me.KBIOMAXctl13.ActivateDigitalOutput(3, 5)            '     Ejemplo, se activa el relé 3 durante 5 segundos.
+                        resultado = Me.KBIOMAXctl13.WriteDisplay(linea1 & linea2)  '     Muestra el mensaje en el display.
 
                         Me.ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term13 & " a las " & Now.TimeOfDay.ToString
                         CodeSearch13 = False
                         b2enprocesoa13 = True
-                    ElseIf ci4 = "S" And APBDF_13 = "F" Then
+                    ElseIf sentido_puerta = "S" And APBDF_13 = "F" Then
                         Dim comando_mensaje_inactivo2 As String
                         Dim comando_mensaje_inactivo21 As String
                         Dim linea1 As String
                         Dim linea2 As String
-                        Dim StringLen As Byte
+                        Dim resultado As Byte
 
                         '/*  LINEA  1  */
                         comando_mensaje_inactivo2 = " USTED YA ESTA FUERA"                          ' 2.- Cadena de caracteres a mostrar en el display.
@@ -293,8 +293,8 @@ Partial Public Class form1
                         comando_mensaje_inactivo21 = "  DEBE ENTRAR ANTES "                          ' 2.- Cadena de caracteres a mostrar en el display.
                         linea2 = StringLen20(comando_mensaje_inactivo21)                       '     Normaliza la cadena de caracteres a 20 caracteres.
 
-                        StringLen = Me.KBIOMAXctl13.ActivateDigitalOutput(3, 5)            '     Ejemplo, se activa el relé 3 durante 5 segundos.
-                        StringLen = Me.KBIOMAXctl13.WriteDisplay(linea1 & linea2)  '     Muestra el mensaje en el display.
+                        resultado = Me.KBIOMAXctl13.ActivateDigitalOutput(3, 5)            '     Ejemplo, se activa el relé 3 durante 5 segundos.
+                        resultado = Me.KBIOMAXctl13.WriteDisplay(linea1 & linea2)  '     Muestra el mensaje en el display.
 
                         Me.ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term13 & " a las " & Now.TimeOfDay.ToString
 
@@ -304,12 +304,12 @@ Partial Public Class form1
                         ' A limit of 0 turns occupancy control off. With And, every operand is
                         ' evaluated, so af_act must hold a number even when the limit is 0. With
                         ' aforo_max = 50, a count of "50" is refused and "49" is let in.
-                        If My.Settings.aforo_max <> 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And ci4 = "E" Then
+                        If My.Settings.aforo_max <> 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And sentido_puerta = "E" Then
                             Dim comando_mensaje_inactivo2 As String
                             Dim comando_mensaje_inactivo21 As String
                             Dim linea1 As String
                             Dim linea2 As String
-                            Dim StringLen As Byte
+                            Dim resultado As Byte
 
                             '/*  LINEA  1  */
                             comando_mensaje_inactivo2 = "  ACCESO DENEGADO   "                          ' 2.- Cadena de caracteres a mostrar en el display.
@@ -318,8 +318,8 @@ Partial Public Class form1
                             comando_mensaje_inactivo21 = "AFORO MAX. ALCANZADO"                          ' 2.- Cadena de caracteres a mostrar en el display.
                             linea2 = StringLen20(comando_mensaje_inactivo21)                       '     Normaliza la cadena de caracteres a 20 caracteres.
 
-                            StringLen = Me.KBIOMAXctl13.ActivateDigitalOutput(3, 5)            '     Ejemplo, se activa el relé 3 durante 5 segundos.
-                            StringLen = Me.KBIOMAXctl13.WriteDisplay(linea1 & linea2)  '     Muestra el mensaje en el display.
+                            resultado = Me.KBIOMAXctl13.ActivateDigitalOutput(3, 5)            '     Ejemplo, se activa el relé 3 durante 5 segundos.
+                            resultado = Me.KBIOMAXctl13.WriteDisplay(linea1 & linea2)  '     Muestra el mensaje en el display.
 
                             Me.ToolStripStatusLabel1.Text = "Aforo maximo alcanzado, acceso denegado: " & nom_usu_term13 & " a las " & Now.TimeOfDay.ToString
                             Me.insertar_notificacion("Aforo maximo alcanzado, acceso denegado: " & nom_usu_term13 & " a las " & Now.TimeOfDay.ToString, "0")

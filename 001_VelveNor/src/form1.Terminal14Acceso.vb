@@ -25,7 +25,7 @@ Partial Public Class form1
     ''' on a failed query or when no row matches.
     ''' </summary>
     Private Function CodeSearch14(ByVal xSearch As String, ByVal nombre As String) As Boolean
-        Dim ncop As Integer
+        Dim dias_gracia As Integer
         ' This tests the id_usu_term14 field, not xSearch, so it must be set before the call.
         If id_usu_term14 = "----" Then
             nom_usu_term14 = "Usuario No Identificado"
@@ -73,8 +73,8 @@ Partial Public Class form1
 
                     ' Grace passes extend the limit, so this must run after fecha_limite is read.
                     ' A limit on day 10 with 3 passes allows access through day 13.
-                    ncop = CInt(reader("pases_fuera_fecha"))
-                    fecha_limite14 = fecha_limite14.AddDays(ncop)
+                    dias_gracia = CInt(reader("pases_fuera_fecha"))
+                    fecha_limite14 = fecha_limite14.AddDays(dias_gracia)
                 Catch ex As Exception
                 End Try
                 Try
@@ -164,47 +164,47 @@ Partial Public Class form1
                     b2enprocesoa14 = True
 
                 ElseIf My.Settings.act_antipassback = "1" Then
-                    Dim msg As String = ""
+                    Dim sentido_puerta As String = ""
                     ' A door of "0", or any value equal to zero, skips the direction and occupancy
                     ' checks. And evaluates both sides, so a non-numeric door throws in CDbl.
                     If (puerta14 <> "0" And CDbl(puerta14) <> 0) Then
-                        ' Only doors 1 to 15 have a direction box. Any other door leaves msg
+                        ' Only doors 1 to 15 have a direction box. Any other door leaves sentido_puerta
                         ' empty, so none of the refusals below can match and access is granted.
                         Select Case puerta14
                             Case "1"
-                                msg = es1.Text
+                                sentido_puerta = es1.Text
                             Case "2"
-                                msg = es2.Text
+                                sentido_puerta = es2.Text
                             Case "3"
-                                msg = es3.Text
+                                sentido_puerta = es3.Text
                             Case "4"
-                                msg = es4.Text
+                                sentido_puerta = es4.Text
                             Case "5"
-                                msg = es5.Text
+                                sentido_puerta = es5.Text
                             Case "6"
-                                msg = es6.Text
+                                sentido_puerta = es6.Text
                             Case "7"
-                                msg = es7.Text
+                                sentido_puerta = es7.Text
                             Case "8"
-                                msg = es8.Text
+                                sentido_puerta = es8.Text
                             Case "9"
-                                msg = es9.Text
+                                sentido_puerta = es9.Text
                             Case "10"
-                                msg = es10.Text
+                                sentido_puerta = es10.Text
                             Case "11"
-                                msg = es11.Text
+                                sentido_puerta = es11.Text
                             Case "12"
-                                msg = es12.Text
+                                sentido_puerta = es12.Text
                             Case "13"
-                                msg = es13.Text
+                                sentido_puerta = es13.Text
                             Case "14"
-                                msg = es14.Text
+                                sentido_puerta = es14.Text
                             Case "15"
-                                msg = es15.Text
+                                sentido_puerta = es15.Text
                         End Select
                         ' An entry ("E") is refused while the user is marked "D", and an exit
                         ' ("S") while marked "F".
-                        If msg = "E" And APBDF_14 = "D" Then
+                        If sentido_puerta = "E" And APBDF_14 = "D" Then
                             Dim DISCARD As Byte
                             Dim resp1 As String = KimLib01.StringLen20("USTED YA ESTA DENTRO")
                             Dim resp2 As String = KimLib01.StringLen20("  DEBE SALIR ANTES  ")
@@ -214,7 +214,7 @@ Partial Public Class form1
                             ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term14 & " a las " & Now.TimeOfDay.ToString
                             CodeSearch14 = False
                             b2enprocesoa14 = True
-                        ElseIf msg = "S" And APBDF_14 = "F" Then
+                        ElseIf sentido_puerta = "S" And APBDF_14 = "F" Then
                             Dim DISCARD As Byte
                             Dim resp1 As String = KimLib01.StringLen20(" USTED YA ESTA FUERA")
                             Dim resp2 As String = KimLib01.StringLen20("  DEBE ENTRAR ANTES ")
@@ -224,7 +224,7 @@ Partial Public Class form1
                             ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term14 & " a las " & Now.TimeOfDay.ToString
                             CodeSearch14 = False
                             b2enprocesoa14 = True
-                        ElseIf My.Settings.aforo_max <> 0 And (Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max) And msg = "E" Then
+                        ElseIf My.Settings.aforo_max <> 0 And (Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max) And sentido_puerta = "E" Then
                             Dim DISCARD As Byte
                             Dim resp1 As String = KimLib01.StringLen20("  ACCESO DENEGADO   ")
                             Dim resp2 As String = KimLib01.StringLen20("AFORO MAX. ALCANZADO")

@@ -36,9 +36,9 @@ Partial Public Class form1
     ''' </summary>
     Private Function CodeSearch15(ByVal xSearch As String, ByVal nombre As String) As Boolean    'BUSCO EL CODIGO, RECUPERO USUARIO INFO Y ABRO LA PUERTA SI PROCEDE
 
-        Dim identificacion As Integer
-        Dim dataAdapter As IDataReader
-        Dim meses As Integer
+        Dim usuario_activo As Integer
+        Dim lector As IDataReader
+        Dim dias_gracia As Integer
         Dim dbCommand As MySqlCommand
 
         ' This tests the id already stored in the field, not xSearch. A "----" id is refused
@@ -66,20 +66,20 @@ Partial Public Class form1
             Try
                 ' If the query fails, the error is logged and the function leaves with its default
                 ' False. No member fields are changed.
-                dataAdapter = dbCommand.ExecuteReader()
+                lector = dbCommand.ExecuteReader()
             Catch ex As Exception
                 insertar_notificacion("Error " & ex.ToString, "0")
                 dbCon.Close()
                 Exit Function
             End Try
 
-            While dataAdapter.Read()
+            While lector.Read()
 
                 Try
                     ' A NULL or unreadable fecha_limite becomes Nothing, which is
                     ' DateTime.MinValue. That is always before today, so such a member is refused
                     ' as expired.
-                    fecha_limite15 = CDate(dataAdapter.Item("fecha_limite"))
+                    fecha_limite15 = CDate(lector.Item("fecha_limite"))
                 Catch ex As Exception
                     fecha_limite15 = Nothing
                 End Try
@@ -87,40 +87,40 @@ Partial Public Class form1
                 Try
                     ' If this read fails, the limit is set to 0, which means no limit. The same
                     ' applies to the monthly maximum.
-                    max_acc_dia_15 = CInt(dataAdapter.Item("Numero_Accesos_maximos_dia"))
+                    max_acc_dia_15 = CInt(lector.Item("Numero_Accesos_maximos_dia"))
                 Catch ex As Exception
                     max_acc_dia_15 = 0
                 End Try
 
                 Try
-                    meses = CInt(dataAdapter.Item("pases_fuera_fecha"))
+                    dias_gracia = CInt(lector.Item("pases_fuera_fecha"))
                     ' The extension is added as days, not months. A limit of day D with
                     ' pases_fuera_fecha = 10 stays valid through D+10. If this fails, the
                     ' unextended limit is kept.
-                    fecha_limite15 = fecha_limite15.AddDays(meses) 'SUMA LOS DIAS AÑADIDOS A MANO EN EL ALTA AL CAMPO FECHA_LIMITE, PARA AMPLIAR EL PLAZO DE FINALIZACION DEL CONTRATO
+                    fecha_limite15 = fecha_limite15.AddDays(dias_gracia) 'SUMA LOS DIAS AÑADIDOS A MANO EN EL ALTA AL CAMPO FECHA_LIMITE, PARA AMPLIAR EL PLAZO DE FINALIZACION DEL CONTRATO
                 Catch ex As Exception
 
                 End Try
 
                 Try
-                    max_acc_mes_15 = CInt(dataAdapter.Item("Numero_Accesos_maximos_mes"))
+                    max_acc_mes_15 = CInt(lector.Item("Numero_Accesos_maximos_mes"))
                 Catch ex As Exception
                     max_acc_mes_15 = 0
                 End Try
 
                 Try
-                    imagen_u_t_15 = CType(dataAdapter.Item("imagen"), Byte())
+                    imagen_u_t_15 = CType(lector.Item("imagen"), Byte())
                 Catch ex As Exception
                     imagen_u_t_15 = Nothing
                 End Try
 
                 ' password, HORARIO, az1..az15, hz1..hz15, activo and apbdf are read without Try.
                 ' A NULL in any of them raises an exception out of this function.
-                pass_usu_term15 = dataAdapter.Item("password")
+                pass_usu_term15 = lector.Item("password")
 
                 Try
-                    textcompro2.Text = dataAdapter.Item("nombre") & " " & dataAdapter.Item("apellidos")
-                    nom_usu_term15 = dataAdapter.Item("nombre") & " " & dataAdapter.Item("apellidos")
+                    textcompro2.Text = lector.Item("nombre") & " " & lector.Item("apellidos")
+                    nom_usu_term15 = lector.Item("nombre") & " " & lector.Item("apellidos")
                     id_usu_term15 = xSearch
                 Catch ex As Exception
                     ' A name read failure marks the result False, but the loop goes on to the
@@ -128,45 +128,45 @@ Partial Public Class form1
                     CodeSearch15 = False
                 End Try
 
-                nhorariora = dataAdapter.Item("HORARIO")
+                nhorariora = lector.Item("HORARIO")
 
-                siaccz1 = CInt(dataAdapter.Item("az1"))
-                haccz1 = dataAdapter.Item("hz1")
-                siaccz2 = CInt(dataAdapter.Item("az2"))
-                haccz2 = dataAdapter.Item("hz2")
-                siaccz3 = CInt(dataAdapter.Item("az3"))
-                haccz3 = dataAdapter.Item("hz3")
-                siaccz4 = CInt(dataAdapter.Item("az4"))
-                haccz4 = dataAdapter.Item("hz4")
-                siaccz5 = CInt(dataAdapter.Item("az5"))
-                haccz5 = dataAdapter.Item("hz5")
-                siaccz6 = CInt(dataAdapter.Item("az6"))
-                haccz6 = dataAdapter.Item("hz6")
-                siaccz7 = CInt(dataAdapter.Item("az7"))
-                haccz7 = dataAdapter.Item("hz7")
-                siaccz8 = CInt(dataAdapter.Item("az8"))
-                haccz8 = dataAdapter.Item("hz8")
-                siaccz9 = CInt(dataAdapter.Item("az9"))
-                haccz9 = dataAdapter.Item("hz9")
-                siaccz10 = CInt(dataAdapter.Item("az10"))
-                haccz10 = dataAdapter.Item("hz10")
-                siaccz11 = CInt(dataAdapter.Item("az11"))
-                haccz11 = dataAdapter.Item("hz11")
-                siaccz12 = CInt(dataAdapter.Item("az12"))
-                haccz12 = dataAdapter.Item("hz12")
-                siaccz13 = CInt(dataAdapter.Item("az13"))
-                haccz13 = dataAdapter.Item("hz13")
-                siaccz14 = CInt(dataAdapter.Item("az14"))
-                haccz14 = dataAdapter.Item("hz14")
-                siaccz15 = CInt(dataAdapter.Item("az15"))
-                haccz15 = dataAdapter.Item("hz15")
+                siaccz1 = CInt(lector.Item("az1"))
+                haccz1 = lector.Item("hz1")
+                siaccz2 = CInt(lector.Item("az2"))
+                haccz2 = lector.Item("hz2")
+                siaccz3 = CInt(lector.Item("az3"))
+                haccz3 = lector.Item("hz3")
+                siaccz4 = CInt(lector.Item("az4"))
+                haccz4 = lector.Item("hz4")
+                siaccz5 = CInt(lector.Item("az5"))
+                haccz5 = lector.Item("hz5")
+                siaccz6 = CInt(lector.Item("az6"))
+                haccz6 = lector.Item("hz6")
+                siaccz7 = CInt(lector.Item("az7"))
+                haccz7 = lector.Item("hz7")
+                siaccz8 = CInt(lector.Item("az8"))
+                haccz8 = lector.Item("hz8")
+                siaccz9 = CInt(lector.Item("az9"))
+                haccz9 = lector.Item("hz9")
+                siaccz10 = CInt(lector.Item("az10"))
+                haccz10 = lector.Item("hz10")
+                siaccz11 = CInt(lector.Item("az11"))
+                haccz11 = lector.Item("hz11")
+                siaccz12 = CInt(lector.Item("az12"))
+                haccz12 = lector.Item("hz12")
+                siaccz13 = CInt(lector.Item("az13"))
+                haccz13 = lector.Item("hz13")
+                siaccz14 = CInt(lector.Item("az14"))
+                haccz14 = lector.Item("hz14")
+                siaccz15 = CInt(lector.Item("az15"))
+                haccz15 = lector.Item("hz15")
 
                 ' An activo value of 0 refuses the member even when the date limit is still valid.
-                identificacion = CInt(dataAdapter.Item("activo"))    'SI EL USUARIO ESTA MARCADO COMO INACTIVO NO PASARA, TENGA EL PERIODO QUE TENGA
+                usuario_activo = CInt(lector.Item("activo"))    'SI EL USUARIO ESTA MARCADO COMO INACTIVO NO PASARA, TENGA EL PERIODO QUE TENGA
 
-                APBDF_15 = dataAdapter.Item("apbdf")
+                APBDF_15 = lector.Item("apbdf")
 
-                If identificacion = 0 Then
+                If usuario_activo = 0 Then
 
                     Dim cadena1 As String = KimLib01.StringLen20("     USUARIO     ")
                     Dim cadena2 As String = KimLib01.StringLen20("     INACTIVO    ")
@@ -391,7 +391,7 @@ Partial Public Class form1
 
                         anotar_fichaje15(xSearch)
 
-                        dataAdapter.Close()
+                        lector.Close()
 
                         dbCon.Close()
 
@@ -403,8 +403,8 @@ Partial Public Class form1
 
             ' Reached when no row matched, in which case the result is the default False, or after
             ' a refusal.
-            dataAdapter.Close()
-            dataAdapter = Nothing
+            lector.Close()
+            lector = Nothing
             dbCon.Close()
 
         End If
