@@ -122,11 +122,11 @@ Partial Public Class form1
                 If act = 0 Then
                     Dim lin1 As String
                     Dim lin2 As String
-                    Dim abre4 As Byte
+                    Dim resultado As Byte
                     lin1 = StringLen20("     USUARIO     ")
                     lin2 = StringLen20("     INACTIVO    ")
-                    abre4 = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
-                    abre4 = KBIOMAXctl3.WriteDisplay(lin1 & lin2)
+                    resultado = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
+                    resultado = KBIOMAXctl3.WriteDisplay(lin1 & lin2)
                     Me.ToolStripStatusLabel1.Text = "Usuario inactivo intentando fichar: " & nom_usu_term3 & " a las " & Now.TimeOfDay.ToString
                     CodeSearch3 = False
                     b3enprocesoa3 = True
@@ -135,80 +135,80 @@ Partial Public Class form1
                     If fecha_limite3 < Now.Date Then
                         Dim lin1 As String
                         Dim lin2 As String
-                        Dim abre5 As Byte
+                        Dim resultado As Byte
                         lin1 = StringLen20("   FECHA DE BAJA   ")
                         lin2 = StringLen20("    SOBREPASADA    ")
-                        abre5 = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
-                        abre5 = KBIOMAXctl3.WriteDisplay(lin1 & lin2)
+                        resultado = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
+                        resultado = KBIOMAXctl3.WriteDisplay(lin1 & lin2)
                         Me.ToolStripStatusLabel1.Text = "Usuario DE BAJA intentando fichar: " & nom_usu_term3 & " a las " & Now.TimeOfDay.ToString
                         CodeSearch3 = False
                         b2enprocesoa3 = True
                     ElseIf My.Settings.act_antipassback = "1" Then
-                        Dim ei As String = ""
+                        Dim sentido_puerta As String = ""
                         If puerta3 <> "0" And puerta3 <> 0 Then
                             Select Case puerta3
                                 Case "1"
-                                    ei = es1.Text
+                                    sentido_puerta = es1.Text
                                 Case "2"
-                                    ei = es2.Text
+                                    sentido_puerta = es2.Text
                                 Case "3"
-                                    ei = es3.Text
+                                    sentido_puerta = es3.Text
                                 Case "4"
-                                    ei = es4.Text
+                                    sentido_puerta = es4.Text
                                 Case "5"
-                                    ei = es5.Text
+                                    sentido_puerta = es5.Text
                                 Case "6"
-                                    ei = es6.Text
+                                    sentido_puerta = es6.Text
                                 Case "7"
-                                    ei = es7.Text
+                                    sentido_puerta = es7.Text
                                 Case "8"
-                                    ei = es8.Text
+                                    sentido_puerta = es8.Text
                                 Case "9"
-                                    ei = es9.Text
+                                    sentido_puerta = es9.Text
                                 Case "10"
-                                    ei = es10.Text
+                                    sentido_puerta = es10.Text
                                 Case "11"
-                                    ei = es11.Text
+                                    sentido_puerta = es11.Text
                                 Case "12"
-                                    ei = es12.Text
+                                    sentido_puerta = es12.Text
                                 Case "13"
-                                    ei = es13.Text
+                                    sentido_puerta = es13.Text
                                 Case "14"
-                                    ei = es14.Text
+                                    sentido_puerta = es14.Text
                                 Case "15"
-                                    ei = es15.Text
+                                    sentido_puerta = es15.Text
                             End Select
 
-                            If ei = "E" And APBDF_3 = "D" Then
+                            If sentido_puerta = "E" And APBDF_3 = "D" Then
                                 Dim lin1 As String
                                 Dim lin2 As String
-                                Dim abre7 As Byte
+                                Dim resultado As Byte
                                 lin1 = StringLen20("USTED YA ESTA DENTRO")
                                 lin2 = StringLen20("  DEBE SALIR ANTES  ")
-                                abre7 = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
-                                abre7 = KBIOMAXctl3.WriteDisplay(lin1 & lin2)
+                                resultado = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
+                                resultado = KBIOMAXctl3.WriteDisplay(lin1 & lin2)
                                 Me.ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term3 & " a las " & Now.TimeOfDay.ToString
                                 CodeSearch3 = False
                                 b2enprocesoa3 = True
-                            ElseIf ei = "S" And APBDF_3 = "F" Then
+                            ElseIf sentido_puerta = "S" And APBDF_3 = "F" Then
                                 Dim lin1 As String
                                 Dim lin2 As String
-                                Dim abre8 As Byte
+                                Dim resultado As Byte
                                 lin1 = StringLen20(" USTED YA ESTA FUERA")
                                 lin2 = StringLen20("  DEBE ENTRAR ANTES ")
-                                abre8 = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
-                                abre8 = KBIOMAXctl3.WriteDisplay(lin1 & lin2)
+                                resultado = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
+                                resultado = KBIOMAXctl3.WriteDisplay(lin1 & lin2)
                                 Me.ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term3 & " a las " & Now.TimeOfDay.ToString
                                 CodeSearch3 = False
                                 b2enprocesoa3 = True
-                            ElseIf My.Settings.aforo_max <> 0 And Int(My.Forms.ult_Acceso.af_act.Text) >= My.Settings.aforo_max And ei = "E" Then
+                            ElseIf My.Settings.aforo_max <> 0 And Int(My.Forms.ult_Acceso.af_act.Text) >= My.Settings.aforo_max And sentido_puerta = "E" Then
                                 Dim lin1 As String
                                 Dim lin2 As String
-                                Dim abre172 As Byte
+                                Dim resultado As Byte
                                 lin1 = StringLen20("  ACCESO DENEGADO   ")
                                 lin2 = StringLen20("AFORO MAX. ALCANZADO")
-                                abre172 = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
-                                abre172 = KBIOMAXctl3.WriteDisplay(lin1 & lin2)
+                                resultado = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
+                                resultado = KBIOMAXctl3.WriteDisplay(lin1 & lin2)
                                 Me.ToolStripStatusLabel1.Text = "Aforo maximo alcanzado, acceso denegado: " & nom_usu_term3 & " a las " & Now.TimeOfDay.ToString
                                 insertar_notificacion("Aforo maximo alcanzado, acceso denegado: " & nom_usu_term3 & " a las " & Now.TimeOfDay.ToString, "0")
                                 CodeSearch3 = False

@@ -25,9 +25,9 @@ Partial Public Class form1
     ''' accepted; a refusal, a failed query or an id with no row returns False.
     ''' </summary>
     Private Function CodeSearch4(ByVal xSearch As String, ByVal nombre As String) As Boolean
-        Dim Row As Integer
+        Dim usuario_activo As Integer
         Dim lector As IDataReader
-        Dim retardo As Integer
+        Dim dias_gracia As Integer
         Dim dbcmd As MySqlCommand
 
 
@@ -91,9 +91,9 @@ Partial Public Class form1
             ' pases_fuera_fecha 3 allows access through day 13. If the column can't be read, the
             ' end date stays as it is.
             Try
-                retardo = CInt(lector.Item("pases_fuera_fecha"))
+                dias_gracia = CInt(lector.Item("pases_fuera_fecha"))
 
-                fecha_limite4 = fecha_limite4.AddDays(retardo)
+                fecha_limite4 = fecha_limite4.AddDays(dias_gracia)
             Catch ex As Exception
                 'no hace falta hacer nada
             End Try
@@ -162,17 +162,17 @@ Partial Public Class form1
             haccz14 = CStr(lector.Item("hz14"))
             siaccz15 = CInt(lector.Item("az15"))
             haccz15 = CStr(lector.Item("hz15"))
-            Row = CInt(lector.Item("activo"))
+            usuario_activo = CInt(lector.Item("activo"))
 
             APBDF_4 = CStr(lector.Item("apbdf"))
 
             ' Only activo = 0 counts as inactive. Any other value passes this check.
-            If Row = 0 Then
-                Dim ad2 As String = StringLen20("     USUARIO     ")
-                Dim ad1 As String = StringLen20("     INACTIVO    ")
-                Dim st3 As Byte
-                st3 = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
-                st3 = KBIOMAXctl4.WriteDisplay(ad2 + ad1)
+            If usuario_activo = 0 Then
+                Dim linea1 As String = StringLen20("     USUARIO     ")
+                Dim linea2 As String = StringLen20("     INACTIVO    ")
+                Dim resultado As Byte
+                resultado = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
+                resultado = KBIOMAXctl4.WriteDisplay(linea1 + linea2)
 
                 ToolStripStatusLabel1.Text = "Usuario inactivo intentando fichar: " + nom_usu_term4 + " a las " + Now.TimeOfDay.ToString
                 CodeSearch4 = False
@@ -181,11 +181,11 @@ Partial Public Class form1
                 ' The comparison is strict against today's date, so the end day itself still
                 ' allows access.
                 If fecha_limite4 < Now.Date Then
-                    Dim ad2 As String = StringLen20("   FECHA DE BAJA   ")
-                    Dim ad1 As String = StringLen20("    SOBREPASADA    ")
-                    Dim st3 As Byte
-                    st3 = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
-                    st3 = KBIOMAXctl4.WriteDisplay(ad2 + ad1)
+                    Dim linea1 As String = StringLen20("   FECHA DE BAJA   ")
+                    Dim linea2 As String = StringLen20("    SOBREPASADA    ")
+                    Dim resultado As Byte
+                    resultado = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
+                    resultado = KBIOMAXctl4.WriteDisplay(linea1 + linea2)
 
                     ToolStripStatusLabel1.Text = "Usuario DE BAJA intentando fichar: " + nom_usu_term4 + " a las " + Now.TimeOfDay.ToString
                     CodeSearch4 = False
@@ -196,84 +196,84 @@ Partial Public Class form1
                     ' With anti-passback off, the passage is always recorded directly, whatever
                     ' tipo4 was.
                     If My.Settings.act_antipassback = "1" Then
-                        Dim point_txt As String
-                        point_txt = ""
+                        Dim sentido_puerta As String
+                        sentido_puerta = ""
 
                         ' Door 0 skips both the anti-passback and the capacity checks and goes
                         ' straight to acceptance.
                         If puerta4 <> "0" And puerta4 <> 0 Then
 
                             ' The es1–es15 text of the door decides its direction. A door outside
-                            ' 1–15 leaves point_txt empty, so none of the checks below match and
+                            ' 1–15 leaves sentido_puerta empty, so none of the checks below match and
                             ' access is accepted.
                             Select Case puerta4
                                 Case "1"
-                                    point_txt = es1.Text
+                                    sentido_puerta = es1.Text
                                 Case "2"
-                                    point_txt = es2.Text
+                                    sentido_puerta = es2.Text
                                 Case "3"
-                                    point_txt = es3.Text
+                                    sentido_puerta = es3.Text
                                 Case "4"
-                                    point_txt = es4.Text
+                                    sentido_puerta = es4.Text
                                 Case "5"
-                                    point_txt = es5.Text
+                                    sentido_puerta = es5.Text
                                 Case "6"
-                                    point_txt = es6.Text
+                                    sentido_puerta = es6.Text
                                 Case "7"
-                                    point_txt = es7.Text
+                                    sentido_puerta = es7.Text
                                 Case "8"
-                                    point_txt = es8.Text
+                                    sentido_puerta = es8.Text
                                 Case "9"
-                                    point_txt = es9.Text
+                                    sentido_puerta = es9.Text
                                 Case "10"
-                                    point_txt = es10.Text
+                                    sentido_puerta = es10.Text
                                 Case "11"
-                                    point_txt = es11.Text
+                                    sentido_puerta = es11.Text
                                 Case "12"
-                                    point_txt = es12.Text
+                                    sentido_puerta = es12.Text
                                 Case "13"
-                                    point_txt = es13.Text
+                                    sentido_puerta = es13.Text
                                 Case "14"
-                                    point_txt = es14.Text
+                                    sentido_puerta = es14.Text
                                 Case "15"
-                                    point_txt = es15.Text
+                                    sentido_puerta = es15.Text
                             End Select
 
                             ' An "E" door refuses when apbdf is "D" (shown as already inside). An
                             ' "S" door refuses when apbdf is "F" (shown as already outside).
-                            If point_txt = "E" And APBDF_4 = "D" Then
-                                Dim ad2 As String = StringLen20("USTED YA ESTA DENTRO")
-                                Dim ad1 As String = StringLen20("  DEBE SALIR ANTES  ")
-                                Dim st3 As Byte
-                                st3 = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
-                                st3 = KBIOMAXctl4.WriteDisplay(ad2 + ad1)
+                            If sentido_puerta = "E" And APBDF_4 = "D" Then
+                                Dim linea1 As String = StringLen20("USTED YA ESTA DENTRO")
+                                Dim linea2 As String = StringLen20("  DEBE SALIR ANTES  ")
+                                Dim resultado As Byte
+                                resultado = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
+                                resultado = KBIOMAXctl4.WriteDisplay(linea1 + linea2)
 
                                 ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " + nom_usu_term4 + " a las " + Now.TimeOfDay.ToString
 
                                 CodeSearch4 = False
                                 b2enprocesoa4 = True
 
-                            ElseIf point_txt = "S" And APBDF_4 = "F" Then
+                            ElseIf sentido_puerta = "S" And APBDF_4 = "F" Then
 
 
-                                Dim ad2 As String = StringLen20(" USTED YA ESTA FUERA")
-                                Dim ad1 As String = StringLen20("  DEBE ENTRAR ANTES ")
-                                Dim st3 As Byte
-                                st3 = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
-                                st3 = KBIOMAXctl4.WriteDisplay(ad2 + ad1)
+                                Dim linea1 As String = StringLen20(" USTED YA ESTA FUERA")
+                                Dim linea2 As String = StringLen20("  DEBE ENTRAR ANTES ")
+                                Dim resultado As Byte
+                                resultado = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
+                                resultado = KBIOMAXctl4.WriteDisplay(linea1 + linea2)
 
                                 ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " + nom_usu_term4 + " a las " + Now.TimeOfDay.ToString
                                 CodeSearch4 = False
                                 b2enprocesoa4 = True
 
-                            ElseIf (My.Settings.aforo_max <> 0) And (Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max) And point_txt = "E" Then
+                            ElseIf (My.Settings.aforo_max <> 0) And (Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max) And sentido_puerta = "E" Then
 
-                                Dim ad2 As String = StringLen20("  ACCESO DENEGADO   ")
-                                Dim ad1 As String = StringLen20("AFORO MAX. ALCANZADO")
+                                Dim linea1 As String = StringLen20("  ACCESO DENEGADO   ")
+                                Dim linea2 As String = StringLen20("AFORO MAX. ALCANZADO")
 
-                                Dim st3 As Byte
-                                st3 = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
-                                st3 = KBIOMAXctl4.WriteDisplay(ad2 + ad1)
+                                Dim resultado As Byte
+                                resultado = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
+                                resultado = KBIOMAXctl4.WriteDisplay(linea1 + linea2)
 
                                 ToolStripStatusLabel1.Text = "Aforo maximo alcanzado, acceso denegado: " + nom_usu_term4 + " a las " + Now.TimeOfDay.ToString
 
