@@ -106,7 +106,7 @@ Partial Public Class form1
             segundos_tiempo = CInt(Replace((segundos_tiempo), "-", ""))
         End If
         If Len(Str(segundos_tiempo)) <= 2 Then
-            segundos_aux = CStr("0" & segundos_tiempo)
+            segundos_aux = "0" & segundos_tiempo
         Else
             segundos_aux = CStr(segundos_tiempo)
         End If
