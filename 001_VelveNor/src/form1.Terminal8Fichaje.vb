@@ -62,7 +62,7 @@ Partial Public Class form1
 
         ' hoy is year first with two-digit month and day. In a .NET format string the slash
         ' becomes the current culture's date separator.
-        hoy = CStr(Format(Now.Date, "yyyy/MM/dd"))
+        hoy = Format(Now.Date, "yyyy/MM/dd")
         ' hora keeps only the time of day on the default date. It therefore compares directly with
         ' CDate of schedule strings such as "08:00", which land on that same date. CStr(hora)
         ' gives just the time text for the inserts.
