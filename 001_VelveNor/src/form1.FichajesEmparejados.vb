@@ -314,13 +314,13 @@ Partial Public Class form1
                         ' culture. fecha0 is the start of the pair that sTiempo measures to
                         ' the exit.
                         fecha0 = CDate(dar("fecha") & " " & dar("hora"))
-                        entrada_retraso = entrada_retraso.AddHours(CInt(retraso.Hour))
-                        entrada_retraso = entrada_retraso.AddMinutes(CInt(retraso.Minute))
-                        entrada_retraso = entrada_retraso.AddSeconds(CInt(retraso.Second))
+                        entrada_retraso = entrada_retraso.AddHours(retraso.Hour)
+                        entrada_retraso = entrada_retraso.AddMinutes(retraso.Minute)
+                        entrada_retraso = entrada_retraso.AddSeconds(retraso.Second)
 
-                        entrada_anticipo = entrada_anticipo.AddHours(CInt(anticipo.Hour))
-                        entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
-                        entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
+                        entrada_anticipo = entrada_anticipo.AddHours(anticipo.Hour)
+                        entrada_anticipo = entrada_anticipo.AddMinutes(anticipo.Minute)
+                        entrada_anticipo = entrada_anticipo.AddSeconds(anticipo.Second)
                     Else
 
                         ' An exit with no pending entry (before the first entry, or after its entry
@@ -350,13 +350,13 @@ Partial Public Class form1
                         ahora = ahora.AddMinutes(minutos_tiempo)
                         ahora = ahora.AddSeconds(segundos_tiempo)
 
-                        entrada_retraso = entrada_retraso.AddHours(CInt(retraso.Hour))
-                        entrada_retraso = entrada_retraso.AddMinutes(CInt(retraso.Minute))
-                        entrada_retraso = entrada_retraso.AddSeconds(CInt(retraso.Second))
+                        entrada_retraso = entrada_retraso.AddHours(retraso.Hour)
+                        entrada_retraso = entrada_retraso.AddMinutes(retraso.Minute)
+                        entrada_retraso = entrada_retraso.AddSeconds(retraso.Second)
 
-                        entrada_anticipo = entrada_anticipo.AddHours(CInt(anticipo.Hour))
-                        entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
-                        entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
+                        entrada_anticipo = entrada_anticipo.AddHours(anticipo.Hour)
+                        entrada_anticipo = entrada_anticipo.AddMinutes(anticipo.Minute)
+                        entrada_anticipo = entrada_anticipo.AddSeconds(anticipo.Second)
 
                         If Not dbCon3 Is Nothing Then
                             dbCon3.Close()
@@ -381,7 +381,7 @@ Partial Public Class form1
                         ' pair's extra time is written as "00:00:00".
                         horas_calen_usu1 = CDate("00:00:00")
                         Try
-                            horas_calen_usu1 = sTiempo(CDate(fichemp.horas_calen_usu), CDate(horas_trabajadas))
+                            horas_calen_usu1 = sTiempo(fichemp.horas_calen_usu, CDate(horas_trabajadas))
                         Catch ex As Exception
 
                         End Try
@@ -396,7 +396,7 @@ Partial Public Class form1
                         ' The difference between the day's scheduled hours and the worked
                         ' hours is formatted as a running hour count. For 1 h 30 min the Date
                         ' is day 1 01:30:00, so 24 * 0 + 1 gives "01:30:00".
-                        dia_calend = CInt(24 * (horas_calen_usu1.Day - 1))
+                        dia_calend = 24 * (horas_calen_usu1.Day - 1)
                         dia_calend = Int(dia_calend) + horas_calen_usu1.Hour
                         ' Only one-digit values are padded, so 5 becomes "05" and 125 stays
                         ' "125".
@@ -415,7 +415,7 @@ Partial Public Class form1
                         segundo_calend = "0"
                         ' The day's scheduled hours are formatted the same way for
                         ' Horas_Calendario. Only Day and Hour feed the hour part.
-                        dia_calend = CInt(24 * (fichemp.horas_calen_usu.Day - 1))
+                        dia_calend = 24 * (fichemp.horas_calen_usu.Day - 1)
                         dia_calend = Int(dia_calend) + fichemp.horas_calen_usu.Hour
                         If Len(dia_calend) = 1 Then dia_calend = "0" & dia_calend
                         minuto_calend = fichemp.horas_calen_usu.Minute
@@ -468,7 +468,7 @@ Partial Public Class form1
                 ' each whole day past the first adds 24 hours. For 30 h 15 min, ahora is 2
                 ' January 06:15:00, which gives 24 * 1 + 6 = "30:15:00". Only Day is read, so
                 ' the hour part holds for totals under 31 days.
-                dia1 = CInt(24 * (ahora.Day - 1))
+                dia1 = 24 * (ahora.Day - 1)
                 dia1 = Int(dia1) + ahora.Hour
                 If Len(dia1) = 1 Then dia1 = "0" & dia1
                 minuto1 = ahora.Minute
@@ -498,7 +498,7 @@ Partial Public Class form1
                 minuto22 = "0"
                 segundo22 = "0"
                 If entrada_retraso.Day <> 1 Then
-                    dia2 = CInt(24 * (entrada_retraso.Day))
+                    dia2 = 24 * (entrada_retraso.Day)
                 End If
                 dia2 = Int(dia2) + entrada_retraso.Hour
                 If Len(dia2) = 1 Then dia2 = "0" & dia2
@@ -515,7 +515,7 @@ Partial Public Class form1
 
                 hora_salida = "0"
                 If entrada_anticipo.Day <> 1 Then
-                    dia22 = CInt(24 * (entrada_anticipo.Day))
+                    dia22 = 24 * (entrada_anticipo.Day)
                 End If
                 dia22 = Int(dia22) + entrada_anticipo.Hour
                 If Len(dia22) = 1 Then dia22 = "0" & dia22
@@ -574,7 +574,7 @@ Partial Public Class form1
                     Case 11
                         meses2 = meses2 + 31 + 28 + 31 + 30 + 31 + 30 + 31 + 31 + 30 + 31 + 30
                 End Select
-                dia1 = CInt(24 * (meses2 - 1))
+                dia1 = 24 * (meses2 - 1)
                 dia1 = Int(dia1) + fichtotal.horas_calen_usu.Hour
 
                 If Len(dia1) = 1 Then dia1 = "0" & dia1
@@ -719,13 +719,13 @@ Partial Public Class form1
                                 hora = dar("hora")
                                 fecha22 = dar("fecha")
                                 fecha0 = CDate(dar("fecha") & " " & dar("hora"))
-                                entrada_retraso = entrada_retraso.AddHours(CInt(retraso.Hour))
-                                entrada_retraso = entrada_retraso.AddMinutes(CInt(retraso.Minute))
-                                entrada_retraso = entrada_retraso.AddSeconds(CInt(retraso.Second))
+                                entrada_retraso = entrada_retraso.AddHours(retraso.Hour)
+                                entrada_retraso = entrada_retraso.AddMinutes(retraso.Minute)
+                                entrada_retraso = entrada_retraso.AddSeconds(retraso.Second)
 
-                                entrada_anticipo = entrada_anticipo.AddHours(CInt(anticipo.Hour))
-                                entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
-                                entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
+                                entrada_anticipo = entrada_anticipo.AddHours(anticipo.Hour)
+                                entrada_anticipo = entrada_anticipo.AddMinutes(anticipo.Minute)
+                                entrada_anticipo = entrada_anticipo.AddSeconds(anticipo.Second)
                             Else
                                 If fecha22 = "" Then Continue While
                                 control = dar("hora")
@@ -758,13 +758,13 @@ Partial Public Class form1
                                 ahora = ahora.AddMinutes(minutos_tiempo)
                                 ahora = ahora.AddSeconds(segundos_tiempo)
 
-                                entrada_retraso = entrada_retraso.AddHours(CInt(retraso.Hour))
-                                entrada_retraso = entrada_retraso.AddMinutes(CInt(retraso.Minute))
-                                entrada_retraso = entrada_retraso.AddSeconds(CInt(retraso.Second))
+                                entrada_retraso = entrada_retraso.AddHours(retraso.Hour)
+                                entrada_retraso = entrada_retraso.AddMinutes(retraso.Minute)
+                                entrada_retraso = entrada_retraso.AddSeconds(retraso.Second)
 
-                                entrada_anticipo = entrada_anticipo.AddHours(CInt(anticipo.Hour))
-                                entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
-                                entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
+                                entrada_anticipo = entrada_anticipo.AddHours(anticipo.Hour)
+                                entrada_anticipo = entrada_anticipo.AddMinutes(anticipo.Minute)
+                                entrada_anticipo = entrada_anticipo.AddSeconds(anticipo.Second)
 
                                 Dim calenok As Boolean = True
                                 Try
@@ -776,7 +776,7 @@ Partial Public Class form1
                                 Dim horas_calen_usu1 As Date
                                 horas_calen_usu1 = CDate("00:00:00")
                                 Try
-                                    horas_calen_usu1 = sTiempo(CDate(fichemp.horas_calen_usu), CDate(horas_trabajadas))
+                                    horas_calen_usu1 = sTiempo(fichemp.horas_calen_usu, CDate(horas_trabajadas))
                                 Catch e As Exception
 
                                 End Try
@@ -789,7 +789,7 @@ Partial Public Class form1
                                 dia_calend = "0"
                                 minuto_calend = "0"
                                 segundo_calend = "0"
-                                dia_calend = CInt(24 * (horas_calen_usu1.Day - 1))
+                                dia_calend = 24 * (horas_calen_usu1.Day - 1)
                                 dia_calend = Int(dia_calend) + horas_calen_usu1.Hour
                                 If Len(dia_calend) = 1 Then dia_calend = "0" & dia_calend
                                 minuto_calend = horas_calen_usu1.Minute
@@ -808,7 +808,7 @@ Partial Public Class form1
                                 dia_calend = "0"
                                 minuto_calend = "0"
                                 segundo_calend = "0"
-                                dia_calend = CInt(24 * (fichemp.horas_calen_usu.Day - 1))
+                                dia_calend = 24 * (fichemp.horas_calen_usu.Day - 1)
                                 dia_calend = Int(dia_calend) + fichemp.horas_calen_usu.Hour
                                 If Len(dia_calend) = 1 Then dia_calend = "0" & dia_calend
                                 minuto_calend = fichemp.horas_calen_usu.Minute
@@ -857,7 +857,7 @@ Partial Public Class form1
                         dia1 = "0"
                         minuto1 = "0"
                         segundo1 = "0"
-                        dia1 = CInt(24 * (ahora.Day - 1))
+                        dia1 = 24 * (ahora.Day - 1)
                         dia1 = Int(dia1) + ahora.Hour
                         If Len(dia1) = 1 Then dia1 = "0" & dia1
                         minuto1 = ahora.Minute
@@ -886,7 +886,7 @@ Partial Public Class form1
                         segundo22 = "0"
 
                         If entrada_retraso.Day <> 1 Then
-                            dia2 = CInt(24 * (entrada_retraso.Day))
+                            dia2 = 24 * (entrada_retraso.Day)
                         End If
                         dia2 = Int(dia2) + entrada_retraso.Hour
                         If Len(dia2) = 1 Then dia2 = "0" & dia2
@@ -902,7 +902,7 @@ Partial Public Class form1
                         hora_entrada = dia2 & ":" & minuto2 & ":" & segundo2
 
                         If entrada_anticipo.Day <> 1 Then
-                            dia22 = CInt(24 * (entrada_anticipo.Day))
+                            dia22 = 24 * (entrada_anticipo.Day)
                         End If
                         dia22 = Int(dia22) + entrada_anticipo.Hour
                         If Len(dia22) = 1 Then dia22 = "0" & dia22
@@ -952,7 +952,7 @@ Partial Public Class form1
                             Case 11
                                 meses2 = meses2 + 31 + 28 + 31 + 30 + 31 + 30 + 31 + 31 + 30 + 31 + 30
                         End Select
-                        dia1 = CInt(24 * (meses2 - 1))
+                        dia1 = 24 * (meses2 - 1)
                         dia1 = Int(dia1) + fichtotal.horas_calen_usu.Hour
 
                         If Len(dia1) = 1 Then dia1 = "0" & dia1
@@ -1094,13 +1094,13 @@ Partial Public Class form1
                                 hora = dar("hora")
                                 fecha22 = dar("fecha")
                                 fecha0 = CDate(dar("fecha") & " " & dar("hora"))
-                                entrada_retraso = entrada_retraso.AddHours(CInt(retraso.Hour))
-                                entrada_retraso = entrada_retraso.AddMinutes(CInt(retraso.Minute))
-                                entrada_retraso = entrada_retraso.AddSeconds(CInt(retraso.Second))
+                                entrada_retraso = entrada_retraso.AddHours(retraso.Hour)
+                                entrada_retraso = entrada_retraso.AddMinutes(retraso.Minute)
+                                entrada_retraso = entrada_retraso.AddSeconds(retraso.Second)
 
-                                entrada_anticipo = entrada_anticipo.AddHours(CInt(anticipo.Hour))
-                                entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
-                                entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
+                                entrada_anticipo = entrada_anticipo.AddHours(anticipo.Hour)
+                                entrada_anticipo = entrada_anticipo.AddMinutes(anticipo.Minute)
+                                entrada_anticipo = entrada_anticipo.AddSeconds(anticipo.Second)
                             Else
                                 If fecha22 = "" Then Continue While
                                 control = dar("hora")
@@ -1131,13 +1131,13 @@ Partial Public Class form1
                                 ahora = ahora.AddMinutes(minutos_tiempo)
                                 ahora = ahora.AddSeconds(segundos_tiempo)
 
-                                entrada_retraso = entrada_retraso.AddHours(CInt(retraso.Hour))
-                                entrada_retraso = entrada_retraso.AddMinutes(CInt(retraso.Minute))
-                                entrada_retraso = entrada_retraso.AddSeconds(CInt(retraso.Second))
+                                entrada_retraso = entrada_retraso.AddHours(retraso.Hour)
+                                entrada_retraso = entrada_retraso.AddMinutes(retraso.Minute)
+                                entrada_retraso = entrada_retraso.AddSeconds(retraso.Second)
 
-                                entrada_anticipo = entrada_anticipo.AddHours(CInt(anticipo.Hour))
-                                entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
-                                entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
+                                entrada_anticipo = entrada_anticipo.AddHours(anticipo.Hour)
+                                entrada_anticipo = entrada_anticipo.AddMinutes(anticipo.Minute)
+                                entrada_anticipo = entrada_anticipo.AddSeconds(anticipo.Second)
 
                                 Dim calenok As Boolean = True
                                 Try
@@ -1149,7 +1149,7 @@ Partial Public Class form1
                                 Dim horas_calen_usu1 As Date
                                 horas_calen_usu1 = CDate("00:00:00")
                                 Try
-                                    horas_calen_usu1 = sTiempo(CDate(fichemp.horas_calen_usu), CDate(horas_trabajadas))
+                                    horas_calen_usu1 = sTiempo(fichemp.horas_calen_usu, CDate(horas_trabajadas))
                                 Catch e As Exception
 
                                 End Try
@@ -1162,7 +1162,7 @@ Partial Public Class form1
                                 dia_calend = "0"
                                 minuto_calend = "0"
                                 segundo_calend = "0"
-                                dia_calend = CInt(24 * (horas_calen_usu1.Day - 1))
+                                dia_calend = 24 * (horas_calen_usu1.Day - 1)
                                 dia_calend = Int(dia_calend) + horas_calen_usu1.Hour
                                 If Len(dia_calend) = 1 Then dia_calend = "0" & dia_calend
                                 minuto_calend = horas_calen_usu1.Minute
@@ -1178,7 +1178,7 @@ Partial Public Class form1
                                 dia_calend = "0"
                                 minuto_calend = "0"
                                 segundo_calend = "0"
-                                dia_calend = CInt(24 * (fichemp.horas_calen_usu.Day - 1))
+                                dia_calend = 24 * (fichemp.horas_calen_usu.Day - 1)
                                 dia_calend = Int(dia_calend) + fichemp.horas_calen_usu.Hour
                                 If Len(dia_calend) = 1 Then dia_calend = "0" & dia_calend
                                 minuto_calend = fichemp.horas_calen_usu.Minute
@@ -1227,7 +1227,7 @@ Partial Public Class form1
                         dia1 = "0"
                         minuto1 = "0"
                         segundo1 = "0"
-                        dia1 = CInt(24 * (ahora.Day - 1))
+                        dia1 = 24 * (ahora.Day - 1)
                         dia1 = Int(dia1) + ahora.Hour
                         If Len(dia1) = 1 Then dia1 = "0" & dia1
                         minuto1 = ahora.Minute
@@ -1254,7 +1254,7 @@ Partial Public Class form1
                         segundo22 = "0"
 
                         If entrada_retraso.Day <> 1 Then
-                            dia2 = CInt(24 * (entrada_retraso.Day))
+                            dia2 = 24 * (entrada_retraso.Day)
                         End If
                         dia2 = Int(dia2) + entrada_retraso.Hour
                         If Len(dia2) = 1 Then dia2 = "0" & dia2
@@ -1270,7 +1270,7 @@ Partial Public Class form1
                         hora_entrada = dia2 & ":" & minuto2 & ":" & segundo2
 
                         If entrada_anticipo.Day <> 1 Then
-                            dia22 = CInt(24 * (entrada_anticipo.Day))
+                            dia22 = 24 * (entrada_anticipo.Day)
                         End If
                         dia22 = Int(dia22) + entrada_anticipo.Hour
                         If Len(dia22) = 1 Then dia22 = "0" & dia22
@@ -1317,7 +1317,7 @@ Partial Public Class form1
                             Case 11
                                 meses2 = meses2 + 31 + 28 + 31 + 30 + 31 + 30 + 31 + 31 + 30 + 31 + 30
                         End Select
-                        dia1 = CInt(24 * (meses2 - 1))
+                        dia1 = 24 * (meses2 - 1)
                         dia1 = Int(dia1) + fichtotal.horas_calen_usu.Hour
 
                         If Len(dia1) = 1 Then dia1 = "0" & dia1
@@ -1453,13 +1453,13 @@ Partial Public Class form1
                                 hora = dar("hora")
                                 fecha22 = dar("fecha")
                                 fecha0 = CDate(dar("fecha") & " " & dar("hora"))
-                                entrada_retraso = entrada_retraso.AddHours(CInt(retraso.Hour))
-                                entrada_retraso = entrada_retraso.AddMinutes(CInt(retraso.Minute))
-                                entrada_retraso = entrada_retraso.AddSeconds(CInt(retraso.Second))
+                                entrada_retraso = entrada_retraso.AddHours(retraso.Hour)
+                                entrada_retraso = entrada_retraso.AddMinutes(retraso.Minute)
+                                entrada_retraso = entrada_retraso.AddSeconds(retraso.Second)
 
-                                entrada_anticipo = entrada_anticipo.AddHours(CInt(anticipo.Hour))
-                                entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
-                                entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
+                                entrada_anticipo = entrada_anticipo.AddHours(anticipo.Hour)
+                                entrada_anticipo = entrada_anticipo.AddMinutes(anticipo.Minute)
+                                entrada_anticipo = entrada_anticipo.AddSeconds(anticipo.Second)
                             Else
                                 ' An exit with no pending entry is skipped, as in the other branches.
                                 ' fecha22 is Nothing at each employee's start, and in Visual Basic
@@ -1494,13 +1494,13 @@ Partial Public Class form1
                                 ahora = ahora.AddMinutes(minutos_tiempo)
                                 ahora = ahora.AddSeconds(segundos_tiempo)
 
-                                entrada_retraso = entrada_retraso.AddHours(CInt(retraso.Hour))
-                                entrada_retraso = entrada_retraso.AddMinutes(CInt(retraso.Minute))
-                                entrada_retraso = entrada_retraso.AddSeconds(CInt(retraso.Second))
+                                entrada_retraso = entrada_retraso.AddHours(retraso.Hour)
+                                entrada_retraso = entrada_retraso.AddMinutes(retraso.Minute)
+                                entrada_retraso = entrada_retraso.AddSeconds(retraso.Second)
 
-                                entrada_anticipo = entrada_anticipo.AddHours(CInt(anticipo.Hour))
-                                entrada_anticipo = entrada_anticipo.AddMinutes(CInt(anticipo.Minute))
-                                entrada_anticipo = entrada_anticipo.AddSeconds(CInt(anticipo.Second))
+                                entrada_anticipo = entrada_anticipo.AddHours(anticipo.Hour)
+                                entrada_anticipo = entrada_anticipo.AddMinutes(anticipo.Minute)
+                                entrada_anticipo = entrada_anticipo.AddSeconds(anticipo.Second)
 
                                 Dim calenok As Boolean = True
                                 Try
@@ -1512,7 +1512,7 @@ Partial Public Class form1
                                 Dim horas_calen_usu1 As Date
                                 horas_calen_usu1 = CDate("00:00:00")
                                 Try
-                                    horas_calen_usu1 = sTiempo(CDate(fichemp.horas_calen_usu), CDate(horas_trabajadas))
+                                    horas_calen_usu1 = sTiempo(fichemp.horas_calen_usu, CDate(horas_trabajadas))
                                 Catch e As Exception
 
                                 End Try
@@ -1525,7 +1525,7 @@ Partial Public Class form1
                                 dia_calend = "0"
                                 minuto_calend = "0"
                                 segundo_calend = "0"
-                                dia_calend = CInt(24 * (horas_calen_usu1.Day - 1))
+                                dia_calend = 24 * (horas_calen_usu1.Day - 1)
                                 dia_calend = Int(dia_calend) + horas_calen_usu1.Hour
                                 If Len(dia_calend) = 1 Then dia_calend = "0" & dia_calend
                                 minuto_calend = horas_calen_usu1.Minute
@@ -1541,7 +1541,7 @@ Partial Public Class form1
                                 dia_calend = "0"
                                 minuto_calend = "0"
                                 segundo_calend = "0"
-                                dia_calend = CInt(24 * (fichemp.horas_calen_usu.Day - 1))
+                                dia_calend = 24 * (fichemp.horas_calen_usu.Day - 1)
                                 dia_calend = Int(dia_calend) + fichemp.horas_calen_usu.Hour
                                 If Len(dia_calend) = 1 Then dia_calend = "0" & dia_calend
                                 minuto_calend = fichemp.horas_calen_usu.Minute
@@ -1592,7 +1592,7 @@ Partial Public Class form1
                         dia1 = "0"
                         minuto1 = "0"
                         segundo1 = "0"
-                        dia1 = CInt(24 * (ahora.Day - 1))
+                        dia1 = 24 * (ahora.Day - 1)
                         dia1 = Int(dia1) + ahora.Hour
                         If Len(dia1) = 1 Then dia1 = "0" & dia1
                         minuto1 = ahora.Minute
@@ -1619,7 +1619,7 @@ Partial Public Class form1
                         segundo22 = "0"
 
                         If entrada_retraso.Day <> 1 Then
-                            dia2 = CInt(24 * (entrada_retraso.Day))
+                            dia2 = 24 * (entrada_retraso.Day)
                         End If
                         dia2 = Int(dia2) + entrada_retraso.Hour
                         If Len(dia2) = 1 Then dia2 = "0" & dia2
@@ -1635,7 +1635,7 @@ Partial Public Class form1
                         hora_entrada = dia2 & ":" & minuto2 & ":" & segundo2
 
                         If entrada_anticipo.Day <> 1 Then
-                            dia22 = CInt(24 * (entrada_anticipo.Day))
+                            dia22 = 24 * (entrada_anticipo.Day)
                         End If
                         dia22 = Int(dia22) + entrada_anticipo.Hour
                         If Len(dia22) = 1 Then dia22 = "0" & dia22
@@ -1682,7 +1682,7 @@ Partial Public Class form1
                             Case 11
                                 meses2 = meses2 + 31 + 28 + 31 + 30 + 31 + 30 + 31 + 31 + 30 + 31 + 30
                         End Select
-                        dia1 = CInt(24 * (meses2 - 1))
+                        dia1 = 24 * (meses2 - 1)
                         dia1 = Int(dia1) + fichtotal.horas_calen_usu.Hour
 
                         If Len(dia1) = 1 Then dia1 = "0" & dia1
