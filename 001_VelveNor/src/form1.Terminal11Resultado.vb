@@ -111,44 +111,44 @@ Partial Public Class form1
                         ' Antipassback is applied only when the act_antipassback setting is "1",
                         ' and only after a granted door.
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak As String
+                            Dim estadoPuerta1 As String
                             ' puerta11 equals puert here because of the loop above, so this always
                             ' picks es1 in the door 1 branch.
                             Select Case puerta11
                                 Case "1"
-                                    eak = es1.Text
+                                    estadoPuerta1 = es1.Text
                                 Case "2"
-                                    eak = es2.Text
+                                    estadoPuerta1 = es2.Text
                                 Case "3"
-                                    eak = es3.Text
+                                    estadoPuerta1 = es3.Text
                                 Case "4"
-                                    eak = es4.Text
+                                    estadoPuerta1 = es4.Text
                                 Case "5"
-                                    eak = es5.Text
+                                    estadoPuerta1 = es5.Text
                                 Case "6"
-                                    eak = es6.Text
+                                    estadoPuerta1 = es6.Text
                                 Case "7"
-                                    eak = es7.Text
+                                    estadoPuerta1 = es7.Text
                                 Case "8"
-                                    eak = es8.Text
+                                    estadoPuerta1 = es8.Text
                                 Case "9"
-                                    eak = es9.Text
+                                    estadoPuerta1 = es9.Text
                                 Case "10"
-                                    eak = es10.Text
+                                    estadoPuerta1 = es10.Text
                                 Case "11"
-                                    eak = es11.Text
+                                    estadoPuerta1 = es11.Text
                                 Case "12"
-                                    eak = es12.Text
+                                    estadoPuerta1 = es12.Text
                                 Case "13"
-                                    eak = es13.Text
+                                    estadoPuerta1 = es13.Text
                                 Case "14"
-                                    eak = es14.Text
+                                    estadoPuerta1 = es14.Text
                                 Case "15"
-                                    eak = es15.Text
+                                    estadoPuerta1 = es15.Text
                             End Select
                             ' esN holds "S" or "E" for the door. Any other text leaves the user's
                             ' antipassback state unchanged.
-                            Select Case eak
+                            Select Case estadoPuerta1
                                 Case "S"
                                     ' A door marked "S" sets the user to "F".
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
@@ -196,41 +196,41 @@ Partial Public Class form1
                         If ipp2.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp2.Text) - 1), CByte(Val(segaper2.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak2 As String
+                            Dim estadoPuerta2 As String
                             ' puerta11 is "2" in this branch, so es2 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak2 = es1.Text
+                                    estadoPuerta2 = es1.Text
                                 Case "2"
-                                    eak2 = es2.Text
+                                    estadoPuerta2 = es2.Text
                                 Case "3"
-                                    eak2 = es3.Text
+                                    estadoPuerta2 = es3.Text
                                 Case "4"
-                                    eak2 = es4.Text
+                                    estadoPuerta2 = es4.Text
                                 Case "5"
-                                    eak2 = es5.Text
+                                    estadoPuerta2 = es5.Text
                                 Case "6"
-                                    eak2 = es6.Text
+                                    estadoPuerta2 = es6.Text
                                 Case "7"
-                                    eak2 = es7.Text
+                                    estadoPuerta2 = es7.Text
                                 Case "8"
-                                    eak2 = es8.Text
+                                    estadoPuerta2 = es8.Text
                                 Case "9"
-                                    eak2 = es9.Text
+                                    estadoPuerta2 = es9.Text
                                 Case "10"
-                                    eak2 = es10.Text
+                                    estadoPuerta2 = es10.Text
                                 Case "11"
-                                    eak2 = es11.Text
+                                    estadoPuerta2 = es11.Text
                                 Case "12"
-                                    eak2 = es12.Text
+                                    estadoPuerta2 = es12.Text
                                 Case "13"
-                                    eak2 = es13.Text
+                                    estadoPuerta2 = es13.Text
                                 Case "14"
-                                    eak2 = es14.Text
+                                    estadoPuerta2 = es14.Text
                                 Case "15"
-                                    eak2 = es15.Text
+                                    estadoPuerta2 = es15.Text
                             End Select
-                            Select Case eak2
+                            Select Case estadoPuerta2
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -273,41 +273,41 @@ Partial Public Class form1
                         If ipp3.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp3.Text) - 1), CByte(Val(segaper3.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak3 As String
+                            Dim estadoPuerta3 As String
                             ' puerta11 is "3" in this branch, so es3 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak3 = es1.Text
+                                    estadoPuerta3 = es1.Text
                                 Case "2"
-                                    eak3 = es2.Text
+                                    estadoPuerta3 = es2.Text
                                 Case "3"
-                                    eak3 = es3.Text
+                                    estadoPuerta3 = es3.Text
                                 Case "4"
-                                    eak3 = es4.Text
+                                    estadoPuerta3 = es4.Text
                                 Case "5"
-                                    eak3 = es5.Text
+                                    estadoPuerta3 = es5.Text
                                 Case "6"
-                                    eak3 = es6.Text
+                                    estadoPuerta3 = es6.Text
                                 Case "7"
-                                    eak3 = es7.Text
+                                    estadoPuerta3 = es7.Text
                                 Case "8"
-                                    eak3 = es8.Text
+                                    estadoPuerta3 = es8.Text
                                 Case "9"
-                                    eak3 = es9.Text
+                                    estadoPuerta3 = es9.Text
                                 Case "10"
-                                    eak3 = es10.Text
+                                    estadoPuerta3 = es10.Text
                                 Case "11"
-                                    eak3 = es11.Text
+                                    estadoPuerta3 = es11.Text
                                 Case "12"
-                                    eak3 = es12.Text
+                                    estadoPuerta3 = es12.Text
                                 Case "13"
-                                    eak3 = es13.Text
+                                    estadoPuerta3 = es13.Text
                                 Case "14"
-                                    eak3 = es14.Text
+                                    estadoPuerta3 = es14.Text
                                 Case "15"
-                                    eak3 = es15.Text
+                                    estadoPuerta3 = es15.Text
                             End Select
-                            Select Case eak3
+                            Select Case estadoPuerta3
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -350,41 +350,41 @@ Partial Public Class form1
                         If ipp4.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp4.Text) - 1), CByte(Val(segaper4.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak4 As String
+                            Dim estadoPuerta4 As String
                             ' puerta11 is "4" in this branch, so es4 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak4 = es1.Text
+                                    estadoPuerta4 = es1.Text
                                 Case "2"
-                                    eak4 = es2.Text
+                                    estadoPuerta4 = es2.Text
                                 Case "3"
-                                    eak4 = es3.Text
+                                    estadoPuerta4 = es3.Text
                                 Case "4"
-                                    eak4 = es4.Text
+                                    estadoPuerta4 = es4.Text
                                 Case "5"
-                                    eak4 = es5.Text
+                                    estadoPuerta4 = es5.Text
                                 Case "6"
-                                    eak4 = es6.Text
+                                    estadoPuerta4 = es6.Text
                                 Case "7"
-                                    eak4 = es7.Text
+                                    estadoPuerta4 = es7.Text
                                 Case "8"
-                                    eak4 = es8.Text
+                                    estadoPuerta4 = es8.Text
                                 Case "9"
-                                    eak4 = es9.Text
+                                    estadoPuerta4 = es9.Text
                                 Case "10"
-                                    eak4 = es10.Text
+                                    estadoPuerta4 = es10.Text
                                 Case "11"
-                                    eak4 = es11.Text
+                                    estadoPuerta4 = es11.Text
                                 Case "12"
-                                    eak4 = es12.Text
+                                    estadoPuerta4 = es12.Text
                                 Case "13"
-                                    eak4 = es13.Text
+                                    estadoPuerta4 = es13.Text
                                 Case "14"
-                                    eak4 = es14.Text
+                                    estadoPuerta4 = es14.Text
                                 Case "15"
-                                    eak4 = es15.Text
+                                    estadoPuerta4 = es15.Text
                             End Select
-                            Select Case eak4
+                            Select Case estadoPuerta4
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -426,41 +426,41 @@ Partial Public Class form1
                         If ipp5.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp5.Text) - 1), CByte(Val(segaper5.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak5 As String
+                            Dim estadoPuerta5 As String
                             ' puerta11 is "5" in this branch, so es5 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak5 = es1.Text
+                                    estadoPuerta5 = es1.Text
                                 Case "2"
-                                    eak5 = es2.Text
+                                    estadoPuerta5 = es2.Text
                                 Case "3"
-                                    eak5 = es3.Text
+                                    estadoPuerta5 = es3.Text
                                 Case "4"
-                                    eak5 = es4.Text
+                                    estadoPuerta5 = es4.Text
                                 Case "5"
-                                    eak5 = es5.Text
+                                    estadoPuerta5 = es5.Text
                                 Case "6"
-                                    eak5 = es6.Text
+                                    estadoPuerta5 = es6.Text
                                 Case "7"
-                                    eak5 = es7.Text
+                                    estadoPuerta5 = es7.Text
                                 Case "8"
-                                    eak5 = es8.Text
+                                    estadoPuerta5 = es8.Text
                                 Case "9"
-                                    eak5 = es9.Text
+                                    estadoPuerta5 = es9.Text
                                 Case "10"
-                                    eak5 = es10.Text
+                                    estadoPuerta5 = es10.Text
                                 Case "11"
-                                    eak5 = es11.Text
+                                    estadoPuerta5 = es11.Text
                                 Case "12"
-                                    eak5 = es12.Text
+                                    estadoPuerta5 = es12.Text
                                 Case "13"
-                                    eak5 = es13.Text
+                                    estadoPuerta5 = es13.Text
                                 Case "14"
-                                    eak5 = es14.Text
+                                    estadoPuerta5 = es14.Text
                                 Case "15"
-                                    eak5 = es15.Text
+                                    estadoPuerta5 = es15.Text
                             End Select
-                            Select Case eak5
+                            Select Case estadoPuerta5
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -502,41 +502,41 @@ Partial Public Class form1
                         If ipp6.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp6.Text) - 1), CByte(Val(segaper6.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak6 As String
+                            Dim estadoPuerta6 As String
                             ' puerta11 is "6" in this branch, so es6 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak6 = es1.Text
+                                    estadoPuerta6 = es1.Text
                                 Case "2"
-                                    eak6 = es2.Text
+                                    estadoPuerta6 = es2.Text
                                 Case "3"
-                                    eak6 = es3.Text
+                                    estadoPuerta6 = es3.Text
                                 Case "4"
-                                    eak6 = es4.Text
+                                    estadoPuerta6 = es4.Text
                                 Case "5"
-                                    eak6 = es5.Text
+                                    estadoPuerta6 = es5.Text
                                 Case "6"
-                                    eak6 = es6.Text
+                                    estadoPuerta6 = es6.Text
                                 Case "7"
-                                    eak6 = es7.Text
+                                    estadoPuerta6 = es7.Text
                                 Case "8"
-                                    eak6 = es8.Text
+                                    estadoPuerta6 = es8.Text
                                 Case "9"
-                                    eak6 = es9.Text
+                                    estadoPuerta6 = es9.Text
                                 Case "10"
-                                    eak6 = es10.Text
+                                    estadoPuerta6 = es10.Text
                                 Case "11"
-                                    eak6 = es11.Text
+                                    estadoPuerta6 = es11.Text
                                 Case "12"
-                                    eak6 = es12.Text
+                                    estadoPuerta6 = es12.Text
                                 Case "13"
-                                    eak6 = es13.Text
+                                    estadoPuerta6 = es13.Text
                                 Case "14"
-                                    eak6 = es14.Text
+                                    estadoPuerta6 = es14.Text
                                 Case "15"
-                                    eak6 = es15.Text
+                                    estadoPuerta6 = es15.Text
                             End Select
-                            Select Case eak6
+                            Select Case estadoPuerta6
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -578,41 +578,41 @@ Partial Public Class form1
                         If ipp7.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp7.Text) - 1), CByte(Val(segaper7.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak7 As String
+                            Dim estadoPuerta7 As String
                             ' puerta11 is "7" in this branch, so es7 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak7 = es1.Text
+                                    estadoPuerta7 = es1.Text
                                 Case "2"
-                                    eak7 = es2.Text
+                                    estadoPuerta7 = es2.Text
                                 Case "3"
-                                    eak7 = es3.Text
+                                    estadoPuerta7 = es3.Text
                                 Case "4"
-                                    eak7 = es4.Text
+                                    estadoPuerta7 = es4.Text
                                 Case "5"
-                                    eak7 = es5.Text
+                                    estadoPuerta7 = es5.Text
                                 Case "6"
-                                    eak7 = es6.Text
+                                    estadoPuerta7 = es6.Text
                                 Case "7"
-                                    eak7 = es7.Text
+                                    estadoPuerta7 = es7.Text
                                 Case "8"
-                                    eak7 = es8.Text
+                                    estadoPuerta7 = es8.Text
                                 Case "9"
-                                    eak7 = es9.Text
+                                    estadoPuerta7 = es9.Text
                                 Case "10"
-                                    eak7 = es10.Text
+                                    estadoPuerta7 = es10.Text
                                 Case "11"
-                                    eak7 = es11.Text
+                                    estadoPuerta7 = es11.Text
                                 Case "12"
-                                    eak7 = es12.Text
+                                    estadoPuerta7 = es12.Text
                                 Case "13"
-                                    eak7 = es13.Text
+                                    estadoPuerta7 = es13.Text
                                 Case "14"
-                                    eak7 = es14.Text
+                                    estadoPuerta7 = es14.Text
                                 Case "15"
-                                    eak7 = es15.Text
+                                    estadoPuerta7 = es15.Text
                             End Select
-                            Select Case eak7
+                            Select Case estadoPuerta7
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -654,41 +654,41 @@ Partial Public Class form1
                         If ipp8.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp8.Text) - 1), CByte(Val(segaper8.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak8 As String
+                            Dim estadoPuerta8 As String
                             ' puerta11 is "8" in this branch, so es8 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak8 = es1.Text
+                                    estadoPuerta8 = es1.Text
                                 Case "2"
-                                    eak8 = es2.Text
+                                    estadoPuerta8 = es2.Text
                                 Case "3"
-                                    eak8 = es3.Text
+                                    estadoPuerta8 = es3.Text
                                 Case "4"
-                                    eak8 = es4.Text
+                                    estadoPuerta8 = es4.Text
                                 Case "5"
-                                    eak8 = es5.Text
+                                    estadoPuerta8 = es5.Text
                                 Case "6"
-                                    eak8 = es6.Text
+                                    estadoPuerta8 = es6.Text
                                 Case "7"
-                                    eak8 = es7.Text
+                                    estadoPuerta8 = es7.Text
                                 Case "8"
-                                    eak8 = es8.Text
+                                    estadoPuerta8 = es8.Text
                                 Case "9"
-                                    eak8 = es9.Text
+                                    estadoPuerta8 = es9.Text
                                 Case "10"
-                                    eak8 = es10.Text
+                                    estadoPuerta8 = es10.Text
                                 Case "11"
-                                    eak8 = es11.Text
+                                    estadoPuerta8 = es11.Text
                                 Case "12"
-                                    eak8 = es12.Text
+                                    estadoPuerta8 = es12.Text
                                 Case "13"
-                                    eak8 = es13.Text
+                                    estadoPuerta8 = es13.Text
                                 Case "14"
-                                    eak8 = es14.Text
+                                    estadoPuerta8 = es14.Text
                                 Case "15"
-                                    eak8 = es15.Text
+                                    estadoPuerta8 = es15.Text
                             End Select
-                            Select Case eak8
+                            Select Case estadoPuerta8
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -730,41 +730,41 @@ Partial Public Class form1
                         If ipp9.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp9.Text) - 1), CByte(Val(segaper9.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak9 As String
+                            Dim estadoPuerta9 As String
                             ' puerta11 is "9" in this branch, so es9 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak9 = es1.Text
+                                    estadoPuerta9 = es1.Text
                                 Case "2"
-                                    eak9 = es2.Text
+                                    estadoPuerta9 = es2.Text
                                 Case "3"
-                                    eak9 = es3.Text
+                                    estadoPuerta9 = es3.Text
                                 Case "4"
-                                    eak9 = es4.Text
+                                    estadoPuerta9 = es4.Text
                                 Case "5"
-                                    eak9 = es5.Text
+                                    estadoPuerta9 = es5.Text
                                 Case "6"
-                                    eak9 = es6.Text
+                                    estadoPuerta9 = es6.Text
                                 Case "7"
-                                    eak9 = es7.Text
+                                    estadoPuerta9 = es7.Text
                                 Case "8"
-                                    eak9 = es8.Text
+                                    estadoPuerta9 = es8.Text
                                 Case "9"
-                                    eak9 = es9.Text
+                                    estadoPuerta9 = es9.Text
                                 Case "10"
-                                    eak9 = es10.Text
+                                    estadoPuerta9 = es10.Text
                                 Case "11"
-                                    eak9 = es11.Text
+                                    estadoPuerta9 = es11.Text
                                 Case "12"
-                                    eak9 = es12.Text
+                                    estadoPuerta9 = es12.Text
                                 Case "13"
-                                    eak9 = es13.Text
+                                    estadoPuerta9 = es13.Text
                                 Case "14"
-                                    eak9 = es14.Text
+                                    estadoPuerta9 = es14.Text
                                 Case "15"
-                                    eak9 = es15.Text
+                                    estadoPuerta9 = es15.Text
                             End Select
-                            Select Case eak9
+                            Select Case estadoPuerta9
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -806,41 +806,41 @@ Partial Public Class form1
                         If ipp10.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp10.Text) - 1), CByte(Val(segaper10.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak10 As String
+                            Dim estadoPuerta10 As String
                             ' puerta11 is "10" in this branch, so es10 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak10 = es1.Text
+                                    estadoPuerta10 = es1.Text
                                 Case "2"
-                                    eak10 = es2.Text
+                                    estadoPuerta10 = es2.Text
                                 Case "3"
-                                    eak10 = es3.Text
+                                    estadoPuerta10 = es3.Text
                                 Case "4"
-                                    eak10 = es4.Text
+                                    estadoPuerta10 = es4.Text
                                 Case "5"
-                                    eak10 = es5.Text
+                                    estadoPuerta10 = es5.Text
                                 Case "6"
-                                    eak10 = es6.Text
+                                    estadoPuerta10 = es6.Text
                                 Case "7"
-                                    eak10 = es7.Text
+                                    estadoPuerta10 = es7.Text
                                 Case "8"
-                                    eak10 = es8.Text
+                                    estadoPuerta10 = es8.Text
                                 Case "9"
-                                    eak10 = es9.Text
+                                    estadoPuerta10 = es9.Text
                                 Case "10"
-                                    eak10 = es10.Text
+                                    estadoPuerta10 = es10.Text
                                 Case "11"
-                                    eak10 = es11.Text
+                                    estadoPuerta10 = es11.Text
                                 Case "12"
-                                    eak10 = es12.Text
+                                    estadoPuerta10 = es12.Text
                                 Case "13"
-                                    eak10 = es13.Text
+                                    estadoPuerta10 = es13.Text
                                 Case "14"
-                                    eak10 = es14.Text
+                                    estadoPuerta10 = es14.Text
                                 Case "15"
-                                    eak10 = es15.Text
+                                    estadoPuerta10 = es15.Text
                             End Select
-                            Select Case eak10
+                            Select Case estadoPuerta10
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -881,41 +881,41 @@ Partial Public Class form1
                         If ipp11.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp11.Text) - 1), CByte(Val(segaper11.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak11 As String
+                            Dim estadoPuerta11 As String
                             ' puerta11 is "11" in this branch, so es11 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak11 = es1.Text
+                                    estadoPuerta11 = es1.Text
                                 Case "2"
-                                    eak11 = es2.Text
+                                    estadoPuerta11 = es2.Text
                                 Case "3"
-                                    eak11 = es3.Text
+                                    estadoPuerta11 = es3.Text
                                 Case "4"
-                                    eak11 = es4.Text
+                                    estadoPuerta11 = es4.Text
                                 Case "5"
-                                    eak11 = es5.Text
+                                    estadoPuerta11 = es5.Text
                                 Case "6"
-                                    eak11 = es6.Text
+                                    estadoPuerta11 = es6.Text
                                 Case "7"
-                                    eak11 = es7.Text
+                                    estadoPuerta11 = es7.Text
                                 Case "8"
-                                    eak11 = es8.Text
+                                    estadoPuerta11 = es8.Text
                                 Case "9"
-                                    eak11 = es9.Text
+                                    estadoPuerta11 = es9.Text
                                 Case "10"
-                                    eak11 = es10.Text
+                                    estadoPuerta11 = es10.Text
                                 Case "11"
-                                    eak11 = es11.Text
+                                    estadoPuerta11 = es11.Text
                                 Case "12"
-                                    eak11 = es12.Text
+                                    estadoPuerta11 = es12.Text
                                 Case "13"
-                                    eak11 = es13.Text
+                                    estadoPuerta11 = es13.Text
                                 Case "14"
-                                    eak11 = es14.Text
+                                    estadoPuerta11 = es14.Text
                                 Case "15"
-                                    eak11 = es15.Text
+                                    estadoPuerta11 = es15.Text
                             End Select
-                            Select Case eak11
+                            Select Case estadoPuerta11
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -957,41 +957,41 @@ Partial Public Class form1
                         If ipp12.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp12.Text) - 1), CByte(Val(segaper12.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak12 As String
+                            Dim estadoPuerta12 As String
                             ' puerta11 is "12" in this branch, so es12 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak12 = es1.Text
+                                    estadoPuerta12 = es1.Text
                                 Case "2"
-                                    eak12 = es2.Text
+                                    estadoPuerta12 = es2.Text
                                 Case "3"
-                                    eak12 = es3.Text
+                                    estadoPuerta12 = es3.Text
                                 Case "4"
-                                    eak12 = es4.Text
+                                    estadoPuerta12 = es4.Text
                                 Case "5"
-                                    eak12 = es5.Text
+                                    estadoPuerta12 = es5.Text
                                 Case "6"
-                                    eak12 = es6.Text
+                                    estadoPuerta12 = es6.Text
                                 Case "7"
-                                    eak12 = es7.Text
+                                    estadoPuerta12 = es7.Text
                                 Case "8"
-                                    eak12 = es8.Text
+                                    estadoPuerta12 = es8.Text
                                 Case "9"
-                                    eak12 = es9.Text
+                                    estadoPuerta12 = es9.Text
                                 Case "10"
-                                    eak12 = es10.Text
+                                    estadoPuerta12 = es10.Text
                                 Case "11"
-                                    eak12 = es11.Text
+                                    estadoPuerta12 = es11.Text
                                 Case "12"
-                                    eak12 = es12.Text
+                                    estadoPuerta12 = es12.Text
                                 Case "13"
-                                    eak12 = es13.Text
+                                    estadoPuerta12 = es13.Text
                                 Case "14"
-                                    eak12 = es14.Text
+                                    estadoPuerta12 = es14.Text
                                 Case "15"
-                                    eak12 = es15.Text
+                                    estadoPuerta12 = es15.Text
                             End Select
-                            Select Case eak12
+                            Select Case estadoPuerta12
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -1034,41 +1034,41 @@ Partial Public Class form1
                         If ipp13.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp13.Text) - 1), CByte(Val(segaper13.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak13 As String
+                            Dim estadoPuerta13 As String
                             ' puerta11 is "13" in this branch, so es13 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak13 = es1.Text
+                                    estadoPuerta13 = es1.Text
                                 Case "2"
-                                    eak13 = es2.Text
+                                    estadoPuerta13 = es2.Text
                                 Case "3"
-                                    eak13 = es3.Text
+                                    estadoPuerta13 = es3.Text
                                 Case "4"
-                                    eak13 = es4.Text
+                                    estadoPuerta13 = es4.Text
                                 Case "5"
-                                    eak13 = es5.Text
+                                    estadoPuerta13 = es5.Text
                                 Case "6"
-                                    eak13 = es6.Text
+                                    estadoPuerta13 = es6.Text
                                 Case "7"
-                                    eak13 = es7.Text
+                                    estadoPuerta13 = es7.Text
                                 Case "8"
-                                    eak13 = es8.Text
+                                    estadoPuerta13 = es8.Text
                                 Case "9"
-                                    eak13 = es9.Text
+                                    estadoPuerta13 = es9.Text
                                 Case "10"
-                                    eak13 = es10.Text
+                                    estadoPuerta13 = es10.Text
                                 Case "11"
-                                    eak13 = es11.Text
+                                    estadoPuerta13 = es11.Text
                                 Case "12"
-                                    eak13 = es12.Text
+                                    estadoPuerta13 = es12.Text
                                 Case "13"
-                                    eak13 = es13.Text
+                                    estadoPuerta13 = es13.Text
                                 Case "14"
-                                    eak13 = es14.Text
+                                    estadoPuerta13 = es14.Text
                                 Case "15"
-                                    eak13 = es15.Text
+                                    estadoPuerta13 = es15.Text
                             End Select
-                            Select Case eak13
+                            Select Case estadoPuerta13
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -1110,41 +1110,41 @@ Partial Public Class form1
                         If ipp14.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp14.Text) - 1), CByte(Val(segaper14.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak14 As String
+                            Dim estadoPuerta14 As String
                             ' puerta11 is "14" in this branch, so es14 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak14 = es1.Text
+                                    estadoPuerta14 = es1.Text
                                 Case "2"
-                                    eak14 = es2.Text
+                                    estadoPuerta14 = es2.Text
                                 Case "3"
-                                    eak14 = es3.Text
+                                    estadoPuerta14 = es3.Text
                                 Case "4"
-                                    eak14 = es4.Text
+                                    estadoPuerta14 = es4.Text
                                 Case "5"
-                                    eak14 = es5.Text
+                                    estadoPuerta14 = es5.Text
                                 Case "6"
-                                    eak14 = es6.Text
+                                    estadoPuerta14 = es6.Text
                                 Case "7"
-                                    eak14 = es7.Text
+                                    estadoPuerta14 = es7.Text
                                 Case "8"
-                                    eak14 = es8.Text
+                                    estadoPuerta14 = es8.Text
                                 Case "9"
-                                    eak14 = es9.Text
+                                    estadoPuerta14 = es9.Text
                                 Case "10"
-                                    eak14 = es10.Text
+                                    estadoPuerta14 = es10.Text
                                 Case "11"
-                                    eak14 = es11.Text
+                                    estadoPuerta14 = es11.Text
                                 Case "12"
-                                    eak14 = es12.Text
+                                    estadoPuerta14 = es12.Text
                                 Case "13"
-                                    eak14 = es13.Text
+                                    estadoPuerta14 = es13.Text
                                 Case "14"
-                                    eak14 = es14.Text
+                                    estadoPuerta14 = es14.Text
                                 Case "15"
-                                    eak14 = es15.Text
+                                    estadoPuerta14 = es15.Text
                             End Select
-                            Select Case eak14
+                            Select Case estadoPuerta14
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"
@@ -1186,41 +1186,41 @@ Partial Public Class form1
                         If ipp15.Text = "15" Then salida = KBIOMAXctl15.ActivateRelay(CByte(Val(rp15.Text) - 1), CByte(Val(segaper15.Text) * 10))
 
                         If My.Settings.act_antipassback = "1" Then
-                            Dim eak15 As String
+                            Dim estadoPuerta15 As String
                             ' puerta11 is "15" in this branch, so es15 decides.
                             Select Case puerta11
                                 Case "1"
-                                    eak15 = es1.Text
+                                    estadoPuerta15 = es1.Text
                                 Case "2"
-                                    eak15 = es2.Text
+                                    estadoPuerta15 = es2.Text
                                 Case "3"
-                                    eak15 = es3.Text
+                                    estadoPuerta15 = es3.Text
                                 Case "4"
-                                    eak15 = es4.Text
+                                    estadoPuerta15 = es4.Text
                                 Case "5"
-                                    eak15 = es5.Text
+                                    estadoPuerta15 = es5.Text
                                 Case "6"
-                                    eak15 = es6.Text
+                                    estadoPuerta15 = es6.Text
                                 Case "7"
-                                    eak15 = es7.Text
+                                    estadoPuerta15 = es7.Text
                                 Case "8"
-                                    eak15 = es8.Text
+                                    estadoPuerta15 = es8.Text
                                 Case "9"
-                                    eak15 = es9.Text
+                                    estadoPuerta15 = es9.Text
                                 Case "10"
-                                    eak15 = es10.Text
+                                    estadoPuerta15 = es10.Text
                                 Case "11"
-                                    eak15 = es11.Text
+                                    estadoPuerta15 = es11.Text
                                 Case "12"
-                                    eak15 = es12.Text
+                                    estadoPuerta15 = es12.Text
                                 Case "13"
-                                    eak15 = es13.Text
+                                    estadoPuerta15 = es13.Text
                                 Case "14"
-                                    eak15 = es14.Text
+                                    estadoPuerta15 = es14.Text
                                 Case "15"
-                                    eak15 = es15.Text
+                                    estadoPuerta15 = es15.Text
                             End Select
-                            Select Case eak15
+                            Select Case estadoPuerta15
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term11, "F")
                                 Case "E"

@@ -12,47 +12,47 @@ Partial Public Class form1
     Private Sub ShowWelcome12(ByVal sUserName As String)
 
         Dim resultado_antipass As Byte
-        ' resultado starts as Nothing. If ttt matches none of the states, it stays Nothing through
+        ' resultado starts as Nothing. If estado_menu matches none of the states, it stays Nothing through
         ' the whole tail.
         Dim resultado As String
-        ' ttt is a snapshot of the menu state. The tail may reset num_menu_term_12, but every
+        ' estado_menu is a snapshot of the menu state. The tail may reset num_menu_term_12, but every
         ' comparison here uses the value at entry.
-        Dim ttt As String = num_menu_term_12
+        Dim estado_menu As String = num_menu_term_12
 
 
         ' This menu state returns before anything else. Nothing is logged and nothing is written
         ' to the display. The tail that resets puerta12, tipo12 and num_menu_term_12 and posts the
         ' notification does not run.
-        If ttt = "0,0,2,1" Then
+        If estado_menu = "0,0,2,1" Then
 
             Return
 
-        ElseIf ttt = "0,0,2,1,1" Then
+        ElseIf estado_menu = "0,0,2,1,1" Then
 
             ' The states from here to "0,2,2,2,si" only build the result text. No row is inserted
             ' into accesos and no relay is driven, but the shared tail still runs.
             resultado = estinciden_term12 & " Inci N" & inci_term12 & ": " & nom_usu_term12
 
-        ElseIf ttt = "0,0b,2,1,1" Then
+        ElseIf estado_menu = "0,0b,2,1,1" Then
 
             ' This state differs from the one above only in the label before the incident number.
             ' It is not logged to accesos either.
             resultado = estinciden_term12 & " N" & inci_term12 & ": " & nom_usu_term12
 
-        ElseIf ttt = "0,2,1" Then
+        ElseIf estado_menu = "0,2,1" Then
 
             ' Clock-in result made of the time, the state and the name. It is shown but not
             ' inserted into accesos here.
             resultado = tiempo_fichaje_term12 & " " & Estado12 & ": " & nom_usu_term12
 
-        ElseIf ttt = "0,2,2,2,si" Then
+        ElseIf estado_menu = "0,2,2,2,si" Then
 
             resultado = tiempo_fichaje_term12 & " " & Estado12 & ": " & nom_usu_term12
             ' Setting seg_fich12 to "0" makes the later test against "1" pass. At the end of this
             ' call Timer18 is therefore enabled and the terminal menu returns to "0".
             seg_fich12 = "0"
 
-        ElseIf ttt = "0,1,2,si" Then
+        ElseIf estado_menu = "0,1,2,si" Then
 
             ' This loop exists only so that the door "0" case can fall back to door 12 and
             ' dispatch again. It is not a retry loop.
@@ -172,47 +172,47 @@ Partial Public Class form1
                             ' state.
                             If My.Settings.act_antipassback = "1" Then
 
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 ' Inside this case puerta12 is already "1", so this lookup always
                                 ' resolves to es1. The same table is repeated in every door case,
                                 ' and it always picks the entry that matches the outer case.
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
                                 ' "S" sets the user's antipassback state to "F", and "E" sets it
                                 ' to "D". Any other text leaves the state unchanged.
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         ' The update is keyed by id_usu_term12, so that field must
@@ -318,42 +318,42 @@ Partial Public Class form1
 
                             If My.Settings.act_antipassback = "1" Then
 
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -447,42 +447,42 @@ Partial Public Class form1
                             End If
 
                             If My.Settings.act_antipassback = "1" Then
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -579,42 +579,42 @@ Partial Public Class form1
                             End If
 
                             If My.Settings.act_antipassback = "1" Then
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -708,42 +708,42 @@ Partial Public Class form1
                             End If
 
                             If My.Settings.act_antipassback = "1" Then
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -837,42 +837,42 @@ Partial Public Class form1
                             End If
 
                             If My.Settings.act_antipassback = "1" Then
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -965,42 +965,42 @@ Partial Public Class form1
                             End If
 
                             If My.Settings.act_antipassback = "1" Then
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -1094,42 +1094,42 @@ Partial Public Class form1
                             End If
 
                             If My.Settings.act_antipassback = "1" Then
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -1223,42 +1223,42 @@ Partial Public Class form1
 
                             If My.Settings.act_antipassback = "1" Then
 
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -1353,42 +1353,42 @@ Partial Public Class form1
 
                             If My.Settings.act_antipassback = "1" Then
 
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -1481,42 +1481,42 @@ Partial Public Class form1
 
                             If My.Settings.act_antipassback = "1" Then
 
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -1613,42 +1613,42 @@ Partial Public Class form1
 
                             If My.Settings.act_antipassback = "1" Then
 
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -1744,42 +1744,42 @@ Partial Public Class form1
                             If My.Settings.act_antipassback = "1" Then
 
 
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -1874,42 +1874,42 @@ Partial Public Class form1
                             If My.Settings.act_antipassback = "1" Then
 
 
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -2005,42 +2005,42 @@ Partial Public Class form1
                             If My.Settings.act_antipassback = "1" Then
 
 
-                                Dim swwess As String
+                                Dim estadoPuerta As String
 
                                 Select Case puerta12
                                     Case Is = "1"
-                                        swwess = es1.Text
+                                        estadoPuerta = es1.Text
                                     Case Is = "2"
-                                        swwess = es2.Text
+                                        estadoPuerta = es2.Text
                                     Case Is = "3"
-                                        swwess = es3.Text
+                                        estadoPuerta = es3.Text
                                     Case Is = "4"
-                                        swwess = es4.Text
+                                        estadoPuerta = es4.Text
                                     Case Is = "5"
-                                        swwess = es5.Text
+                                        estadoPuerta = es5.Text
                                     Case Is = "6"
-                                        swwess = es6.Text
+                                        estadoPuerta = es6.Text
                                     Case Is = "7"
-                                        swwess = es7.Text
+                                        estadoPuerta = es7.Text
                                     Case Is = "8"
-                                        swwess = es8.Text
+                                        estadoPuerta = es8.Text
                                     Case Is = "9"
-                                        swwess = es9.Text
+                                        estadoPuerta = es9.Text
                                     Case Is = "10"
-                                        swwess = es10.Text
+                                        estadoPuerta = es10.Text
                                     Case Is = "11"
-                                        swwess = es11.Text
+                                        estadoPuerta = es11.Text
                                     Case Is = "12"
-                                        swwess = es12.Text
+                                        estadoPuerta = es12.Text
                                     Case Is = "13"
-                                        swwess = es13.Text
+                                        estadoPuerta = es13.Text
                                     Case Is = "14"
-                                        swwess = es14.Text
+                                        estadoPuerta = es14.Text
                                     Case Is = "15"
-                                        swwess = es15.Text
+                                        estadoPuerta = es15.Text
                                 End Select
 
-                                Select Case swwess
+                                Select Case estadoPuerta
 
                                     Case Is = "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term12, "F")
@@ -2133,7 +2133,7 @@ Partial Public Class form1
                 NotifyIcon1.ShowBalloonTip(10)
             End If
 
-        ElseIf ttt = "0,1,2,no" Then
+        ElseIf estado_menu = "0,1,2,no" Then
 
             ' Denied access: no relay is driven and antipassback state is not touched on this
             ' path.
