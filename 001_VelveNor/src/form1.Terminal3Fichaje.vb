@@ -376,17 +376,17 @@ Partial Public Class form1
                 If (My.Settings.Usar_calendario = True) Then
                     ' Entra al modo calendario
 
-                    Dim croma As String
+                    Dim mes_num As String
                     Dim diam As String
-                    ' croma holds the month number as text, so the Case strings "1" to "12" match
+                    ' mes_num holds the month number as text, so the Case strings "1" to "12" match
                     ' it. Month is always 1 to 12, so Case Else is never taken.
-                    croma = Now.Month
+                    mes_num = Now.Month
                     diam = Now.Day
 
                     ' determinar el mes del fichaje
                     Dim mesf As String
 
-                    Select Case croma
+                    Select Case mes_num
                         Case "1"
                             mesf = "ENERO"
                         Case "2"
@@ -1092,15 +1092,15 @@ Partial Public Class form1
                 If (My.Settings.Usar_calendario = True) Then
                     ' Entra al modo calendario
 
-                    Dim croma As String
+                    Dim mes_num As String
                     Dim diam As String
-                    croma = Now.Month
+                    mes_num = Now.Month
                     diam = Now.Day
 
                     ' determinar el mes del fichaje
                     Dim mesf As String
 
-                    Select Case croma
+                    Select Case mes_num
                         Case "1"
                             mesf = "ENERO"
                         Case "2"
