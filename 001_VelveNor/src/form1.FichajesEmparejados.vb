@@ -738,17 +738,17 @@ Partial Public Class form1
                                     segundos_tiempo = 0
                                     horas_trabajadas = sTiempo(fecha0, fecha)
                                 Catch e As Exception
-                                    Dim ffe, ggs As Date
-                                    ggs = CDate("00:00:00")
-                                    ffe = CDate(sTiempo(control, hora))
-                                    ggs = ggs.AddHours(24)
-                                    ggs = ggs.AddHours(-ffe.Hour)
-                                    ggs = ggs.AddMinutes(-ffe.Minute)
-                                    ggs = ggs.AddSeconds(-ffe.Second)
-                                    horas_trabajadas = ggs.ToString("H:mm:ss")
-                                    horas_tiempo = ggs.Hour
-                                    minutos_tiempo = ggs.Minute
-                                    segundos_tiempo = ggs.Second
+                                    Dim tiempo_inverso, tiempo_trabajado As Date
+                                    tiempo_trabajado = CDate("00:00:00")
+                                    tiempo_inverso = CDate(sTiempo(control, hora))
+                                    tiempo_trabajado = tiempo_trabajado.AddHours(24)
+                                    tiempo_trabajado = tiempo_trabajado.AddHours(-tiempo_inverso.Hour)
+                                    tiempo_trabajado = tiempo_trabajado.AddMinutes(-tiempo_inverso.Minute)
+                                    tiempo_trabajado = tiempo_trabajado.AddSeconds(-tiempo_inverso.Second)
+                                    horas_trabajadas = tiempo_trabajado.ToString("H:mm:ss")
+                                    horas_tiempo = tiempo_trabajado.Hour
+                                    minutos_tiempo = tiempo_trabajado.Minute
+                                    segundos_tiempo = tiempo_trabajado.Second
                                     'calculamos el total de horas del dia
                                 End Try
 
@@ -1113,17 +1113,17 @@ Partial Public Class form1
                                     segundos_tiempo = 0
                                     horas_trabajadas = sTiempo(fecha0, fecha)
                                 Catch e As Exception
-                                    Dim ffe, ggs As Date
-                                    ggs = CDate("00:00:00")
-                                    ffe = CDate(sTiempo(control, hora))
-                                    ggs = ggs.AddHours(24)
-                                    ggs = ggs.AddHours(-ffe.Hour)
-                                    ggs = ggs.AddMinutes(-ffe.Minute)
-                                    ggs = ggs.AddSeconds(-ffe.Second)
-                                    horas_trabajadas = ggs.ToString("H:mm:ss")
-                                    horas_tiempo = ggs.Hour
-                                    minutos_tiempo = ggs.Minute
-                                    segundos_tiempo = ggs.Second
+                                    Dim tiempo_inverso, tiempo_trabajado As Date
+                                    tiempo_trabajado = CDate("00:00:00")
+                                    tiempo_inverso = CDate(sTiempo(control, hora))
+                                    tiempo_trabajado = tiempo_trabajado.AddHours(24)
+                                    tiempo_trabajado = tiempo_trabajado.AddHours(-tiempo_inverso.Hour)
+                                    tiempo_trabajado = tiempo_trabajado.AddMinutes(-tiempo_inverso.Minute)
+                                    tiempo_trabajado = tiempo_trabajado.AddSeconds(-tiempo_inverso.Second)
+                                    horas_trabajadas = tiempo_trabajado.ToString("H:mm:ss")
+                                    horas_tiempo = tiempo_trabajado.Hour
+                                    minutos_tiempo = tiempo_trabajado.Minute
+                                    segundos_tiempo = tiempo_trabajado.Second
                                     'calculamos el total de horas del dia
                                 End Try
 
@@ -1476,17 +1476,17 @@ Partial Public Class form1
                                     segundos_tiempo = 0
                                     horas_trabajadas = sTiempo(fecha0, fecha)
                                 Catch e As Exception
-                                    Dim ffe, ggs As Date
-                                    ggs = CDate("00:00:00")
-                                    ffe = CDate(sTiempo(control, hora))
-                                    ggs = ggs.AddHours(24)
-                                    ggs = ggs.AddHours(-ffe.Hour)
-                                    ggs = ggs.AddMinutes(-ffe.Minute)
-                                    ggs = ggs.AddSeconds(-ffe.Second)
-                                    horas_trabajadas = ggs.ToString("H:mm:ss")
-                                    horas_tiempo = ggs.Hour
-                                    minutos_tiempo = ggs.Minute
-                                    segundos_tiempo = ggs.Second
+                                    Dim tiempo_inverso, tiempo_trabajado As Date
+                                    tiempo_trabajado = CDate("00:00:00")
+                                    tiempo_inverso = CDate(sTiempo(control, hora))
+                                    tiempo_trabajado = tiempo_trabajado.AddHours(24)
+                                    tiempo_trabajado = tiempo_trabajado.AddHours(-tiempo_inverso.Hour)
+                                    tiempo_trabajado = tiempo_trabajado.AddMinutes(-tiempo_inverso.Minute)
+                                    tiempo_trabajado = tiempo_trabajado.AddSeconds(-tiempo_inverso.Second)
+                                    horas_trabajadas = tiempo_trabajado.ToString("H:mm:ss")
+                                    horas_tiempo = tiempo_trabajado.Hour
+                                    minutos_tiempo = tiempo_trabajado.Minute
+                                    segundos_tiempo = tiempo_trabajado.Second
                                     'calculamos el total de horas del dia
                                 End Try
 
