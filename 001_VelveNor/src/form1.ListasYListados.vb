@@ -191,9 +191,9 @@ Partial Public Class form1
     ''' This shows the clock-ins for the chosen user and date range in listfich.DataGrid4.
     ''' </summary>
     Public Sub showgrid4()
-        Dim user As String
+        Dim caracter As String
         Dim i, tama, longi, a, tamano, filas As Integer
-        Dim fan As String
+        Dim id_usuario As String
         With listfich
 
             If Not dbCon Is Nothing Then
@@ -206,14 +206,14 @@ Partial Public Class form1
 
 
             ' The item text has the form "id - nombre apellidos", so the id is the text before the
-            ' first space. For example, "17 - Ana Ruiz" gives fan = "17".
+            ' first space. For example, "17 - Ana Ruiz" gives id_usuario = "17".
             longi = Len(.usuarioslistados.SelectedItem.ToString)
 
             For i = 1 To longi
-                user = Mid(.usuarioslistados.SelectedItem.ToString, i, 1)
-                If user = " " Then
+                caracter = Mid(.usuarioslistados.SelectedItem.ToString, i, 1)
+                If caracter = " " Then
                     a = i - 1
-                    fan = Mid(.usuarioslistados.SelectedItem.ToString, 1, a)
+                    id_usuario = Mid(.usuarioslistados.SelectedItem.ToString, 1, a)
                     Exit For
                 End If
             Next
@@ -221,7 +221,7 @@ Partial Public Class form1
                 dbcmd.CommandText = "SELECT * FROM fichajes where fecha between @fecha1 And @fecha2"
             Else
                 dbcmd.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
-                dbcmd.Parameters.AddWithValue("@codusuario", fan)
+                dbcmd.Parameters.AddWithValue("@codusuario", id_usuario)
             End If
             ' The dates go in as the text typed in the form, and BETWEEN includes both end dates.
             dbcmd.Parameters.AddWithValue("@fecha1", .fechalistados1.Text)
@@ -263,7 +263,7 @@ Partial Public Class form1
                 dbcmd1.CommandText = "SELECT * FROM fichajes where fecha between @fecha1 And @fecha2"
             Else
                 dbcmd1.CommandText = "SELECT usuario,fecha,hora,ES FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
-                dbcmd1.Parameters.AddWithValue("@codusuario", fan)
+                dbcmd1.Parameters.AddWithValue("@codusuario", id_usuario)
             End If
             dbcmd1.Parameters.AddWithValue("@fecha1", .fechalistados1.Text)
             dbcmd1.Parameters.AddWithValue("@fecha2", .fechalistados2.Text)
@@ -287,10 +287,10 @@ Partial Public Class form1
     ''' Listado_Eventos_especiales.DataGrid4.
     ''' </summary>
     Public Sub showgrid_list_Eventos_Esp()
-        Dim user As String
+        Dim caracter As String
 
         Dim i, longi As Integer
-        Dim fan As String
+        Dim id_usuario As String
         With Listado_Eventos_especiales
 
 
@@ -307,11 +307,11 @@ Partial Public Class form1
             longi = Len(.usuarioslistados.SelectedItem.ToString)
 
             For i = 1 To longi
-                user = Mid(.usuarioslistados.SelectedItem.ToString, i, 1)
-                If user = " " Then
+                caracter = Mid(.usuarioslistados.SelectedItem.ToString, i, 1)
+                If caracter = " " Then
                     Dim a As Integer
                     a = i - 1
-                    fan = Mid(.usuarioslistados.SelectedItem.ToString, 1, a)
+                    id_usuario = Mid(.usuarioslistados.SelectedItem.ToString, 1, a)
                     Exit For
                 End If
             Next
@@ -321,7 +321,7 @@ Partial Public Class form1
                 dbcmd.CommandText = "SELECT * FROM eventos_Especiales where lafecha between @fecha1 And @fecha2"
             Else
                 dbcmd.CommandText = "SELECT * from eventos_Especiales where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
-                dbcmd.Parameters.AddWithValue("@codusuario", fan)
+                dbcmd.Parameters.AddWithValue("@codusuario", id_usuario)
             End If
             dbcmd.Parameters.AddWithValue("@fecha1", .fechalistados1.Text)
             dbcmd.Parameters.AddWithValue("@fecha2", .fechalistados2.Text)
@@ -342,7 +342,7 @@ Partial Public Class form1
                 dbcmd1.CommandText = "SELECT * from eventos_Especiales where fecha between @fecha1 And @fecha2"
             Else
                 dbcmd1.CommandText = "SELECT *  from eventos_Especiales where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
-                dbcmd1.Parameters.AddWithValue("@codusuario", fan)
+                dbcmd1.Parameters.AddWithValue("@codusuario", id_usuario)
             End If
             dbcmd1.Parameters.AddWithValue("@fecha1", .fechalistados1.Text)
             dbcmd1.Parameters.AddWithValue("@fecha2", .fechalistados2.Text)
