@@ -119,8 +119,7 @@ Partial Public Class form1
             For co3 = 1 To a3
                 Dim ccar3 As String = Mid(.usuarioslistados.SelectedItem.ToString, co3, 1)
                 If ccar3 = " " Then
-                    Dim ca3 As Integer = co3 - 1
-                    P_coduser = Mid(.usuarioslistados.SelectedItem.ToString, 1, ca3)
+                    P_coduser = Mid(.usuarioslistados.SelectedItem.ToString, 1, co3 - 1)
                     Exit For
                 End If
             Next
@@ -132,8 +131,7 @@ Partial Public Class form1
             For c = 1 To a
                 Dim cc As String = Mid(listacc.dep.SelectedItem.ToString, c, 1)
                 If cc = " " Then
-                    Dim ca1 As Integer = c - 1
-                    U_cdepart = Mid(listacc.dep.SelectedItem.ToString, 1, ca1)
+                    U_cdepart = Mid(listacc.dep.SelectedItem.ToString, 1, c - 1)
                     Exit For
                 End If
             Next
@@ -144,8 +142,7 @@ Partial Public Class form1
             For d = 1 To b
                 Dim cd As String = Mid(listacc.sec.SelectedItem.ToString, d, 1)
                 If cd = " " Then
-                    Dim ca2 As Integer = d - 1
-                    U_csecc = Mid(listacc.sec.SelectedItem.ToString, 1, ca2)
+                    U_csecc = Mid(listacc.sec.SelectedItem.ToString, 1, d - 1)
                     Exit For
                 End If
             Next
