@@ -474,12 +474,12 @@ Partial Public Class form1
         ' The user code is the text before the first space in the combo entry, so "1234 Name"
         ' gives "1234". With no space, codigo stays Nothing and the query runs with an empty code.
         ' With a leading space, the code is empty.
-        c = Len(Listadoinci1.usuariosempa.Text.ToString())
+        c = Len(Listadoinci1.usuariosempa.Text)
         For i = 1 To c
-            tex = Mid(Listadoinci1.usuariosempa.Text.ToString(), i, 1)
+            tex = Mid(Listadoinci1.usuariosempa.Text, i, 1)
             If tex = " " Then
                 t = i - 1
-                codigo = Mid(Listadoinci1.usuariosempa.Text.ToString(), 1, t)
+                codigo = Mid(Listadoinci1.usuariosempa.Text, 1, t)
                 Exit For
             End If
         Next
