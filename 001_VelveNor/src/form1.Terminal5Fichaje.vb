@@ -82,17 +82,17 @@ Partial Public Class form1
                 ' straight away.
                 If estadoinc5 = "Iniciada" Then
                     If inci_act_term5 <> inci_term5 Then
-                        Dim coun111 As String
-                        Dim coun112 As String
+                        Dim linea1 As String
+                        Dim linea2 As String
                         Dim byData1 As Byte
                         Dim cons As String
 
                         cons = "Incidencia N. " & inci_act_term5
-                        coun111 = StringLen20(cons)
+                        linea1 = StringLen20(cons)
                         cons = "Iniciada, Finalizar?"
 
-                        coun112 = StringLen20(cons)
-                        byData1 = KBIOMAXctl5.WriteDisplay((coun111 + coun112))
+                        linea2 = StringLen20(cons)
+                        byData1 = KBIOMAXctl5.WriteDisplay((linea1 + linea2))
 
                         num_menu_term_5 = "0,0,2,1"
                     Else
@@ -248,16 +248,16 @@ Partial Public Class form1
                 ' punch close that incident.
                 If estadoinc5 = "Iniciada" Then
 
-                    Dim COUN411 As String
-                    Dim COUN412 As String
+                    Dim linea1 As String
+                    Dim linea2 As String
                     Dim BYDATA4 As Byte
                     Dim cons As String
 
                     cons = "Incidencia N. " & inci_act_term5
-                    COUN411 = StringLen20(cons)
+                    linea1 = StringLen20(cons)
                     cons = "Iniciada, Finalizar?"
-                    COUN412 = StringLen20(cons)
-                    BYDATA4 = KBIOMAXctl5.WriteDisplay((COUN411 + COUN412))
+                    linea2 = StringLen20(cons)
+                    BYDATA4 = KBIOMAXctl5.WriteDisplay((linea1 + linea2))
                     num_menu_term_5 = "0,0,2,1"
                     ' seg_fich5 is set only when an open incident stops the clock punch.
                     seg_fich5 = "1"
