@@ -1026,14 +1026,14 @@ Partial Public Class form1
                 bdcmd3.CommandText = "SELECT * FROM usuarios where id = @id"
                 bdcmd3.Parameters.AddWithValue("@id", x)
                 bdcmd3.CommandType = CommandType.Text
-                Dim Estado031 As String
+                Dim es_fichaje As String
                 Try
                     Dr = bdcmd3.ExecuteReader()
                 Catch ex As Exception
                     insertar_notificacion("Error " & ex.ToString, "0")
                     Exit Sub
                 End Try
-                Dim ahor As String
+                Dim valor_df As String
                 ' The usuarios reader keeps dbCon busy, so the df toggle runs its UPDATE on
                 ' dbCon2. MySQL Connector/NET allows only one open reader per connection.
                 While Dr.Read()
@@ -1044,14 +1044,14 @@ Partial Public Class form1
                         dbCon2.Close()
                     End If
                     dbCon2.Open()
-                    ' ahor is read once, so after the first If writes the new value, the second If
+                    ' valor_df is read once, so after the first If writes the new value, the second If
                     ' still sees the old one and only one branch runs. "d" becomes "f" and records
                     ' a Salida; "f" becomes "d" and records an Entrada. Any other df value leaves
-                    ' Estado031 unset, which is stored as an empty ES, and keeps Estado3 from the
+                    ' es_fichaje unset, which is stored as an empty ES, and keeps Estado3 from the
                     ' previous sign-in.
-                    ahor = Dr("df")
-                    If ahor = "d" Then
-                        Estado031 = "Salida"
+                    valor_df = Dr("df")
+                    If valor_df = "d" Then
+                        es_fichaje = "Salida"
                         Dim bdcmd334 As New MySqlCommand
                         bdcmd334.CommandText = "update usuarios set DF= 'f' Where ID = @id"
                         bdcmd334.Parameters.AddWithValue("@id", CStr(x))
@@ -1061,8 +1061,8 @@ Partial Public Class form1
                         Estado3 = "Salida"
                     End If
 
-                    If (ahor = "f") Then
-                        Estado031 = "Entrada"
+                    If (valor_df = "f") Then
+                        es_fichaje = "Entrada"
                         Dim bdcmd334 As New MySqlCommand
                         bdcmd334.CommandText = "update usuarios set DF= 'd' Where ID = @id"
                         bdcmd334.Parameters.AddWithValue("@id", CStr(x))
@@ -1540,7 +1540,7 @@ Partial Public Class form1
                 dbCon.Open()
                 Dim bdcmd2 As New MySqlCommand
                 ' Every regular sign-in is stored with tipo 'A'. retraso and anticipo go in as
-                ' text through CStr, and ES holds Estado031, which is empty when df was neither
+                ' text through CStr, and ES holds es_fichaje, which is empty when df was neither
                 ' "d" nor "f".
                 bdcmd2.CommandText = "INSERT INTO fichajes(codusuario,usuario, fecha,hora,retraso,anticipo,ES,tipo) values(@codusuario,@usuario,@fecha,@hora,@retraso,@anticipo,@es,'A')"
                 bdcmd2.Parameters.AddWithValue("@codusuario", CStr(x))
@@ -1549,7 +1549,7 @@ Partial Public Class form1
                 bdcmd2.Parameters.AddWithValue("@hora", CStr(h1))
                 bdcmd2.Parameters.AddWithValue("@retraso", CStr(retraso))
                 bdcmd2.Parameters.AddWithValue("@anticipo", CStr(anticipo))
-                bdcmd2.Parameters.AddWithValue("@es", If(Estado031, ""))
+                bdcmd2.Parameters.AddWithValue("@es", If(es_fichaje, ""))
                 bdcmd2.CommandType = CommandType.Text
                 bdcmd2.Connection = dbCon
                 bdcmd2.ExecuteNonQuery()
