@@ -143,7 +143,7 @@ Partial Public Class form1
     ''' one read wins. It returns Nothing when no row matches or the query fails.
     ''' </summary>
     Private Function sacar_tiempo_inci_temp(id As String) As String
-        Dim codigof1 As String
+        Dim tiempo As String
 
         If Not dbCon Is Nothing Then        ''check if database connection established
             dbCon.Close()             ''close connection before opening new connection
@@ -162,16 +162,16 @@ Partial Public Class form1
             insertar_notificacion("Error " & ex.ToString, "0")
             Exit Function
         End Try
-        ' codigof1 is only assigned inside this loop, so an empty result leaves it as Nothing.
+        ' tiempo is only assigned inside this loop, so an empty result leaves it as Nothing.
         While sdr.Read()        ''Read the sql statement
 
-            codigof1 = CType(sdr.Item("tiempo"), String)
+            tiempo = CType(sdr.Item("tiempo"), String)
 
         End While
         sdr.Close()
         sdr = Nothing
         dbCon.Close()
-        Return codigof1
+        Return tiempo
     End Function
 
     ''' <summary>
