@@ -16,7 +16,7 @@ Partial Public Class form1
     ''' window, writes the terminal display, resets the per-terminal state and sends a notification.
     ''' </summary>
     Private Sub ShowWelcome15(ByVal sUserName As String)
-        Dim A As Byte
+        Dim retorno As Byte
 
         Dim mensaje As String
         Dim fecha As String
@@ -115,63 +115,63 @@ Partial Public Class form1
                         ' The checks are separate Ifs, but the texts differ, so at most one
                         ' matches.
                         If ipp1.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         If ipp1.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
 
                         ' Antipassback runs only after a granted opening and only when
@@ -261,63 +261,63 @@ Partial Public Class form1
                         ' the controller named by ipp2. For example, rp2 "1" and segaper2 "5" give
                         ' ActivateRelay(0, 50).
                         If ipp2.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If ipp2.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -398,63 +398,63 @@ Partial Public Class form1
                         ' the controller named by ipp3. For example, rp3 "4" and segaper3 "2" give
                         ' ActivateRelay(3, 20).
                         If ipp3.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If ipp3.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -533,63 +533,63 @@ Partial Public Class form1
                         ' the controller named by ipp4. An ipp4 outside "1" to "15" fires no
                         ' relay.
                         If ipp4.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If ipp4.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -667,63 +667,63 @@ Partial Public Class form1
                         ' The relay index is Val(rp5) - 1 and the time is Val(segaper5) * 10, on
                         ' the controller named by ipp5.
                         If ipp5.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If ipp5.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -801,63 +801,63 @@ Partial Public Class form1
                         ' The relay index is Val(rp6) - 1 and the time is Val(segaper6) * 10, on
                         ' the controller named by ipp6.
                         If ipp6.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If ipp6.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -935,63 +935,63 @@ Partial Public Class form1
                         ' The relay index is Val(rp7) - 1 and the time is Val(segaper7) * 10, on
                         ' the controller named by ipp7.
                         If ipp7.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If ipp7.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -1069,63 +1069,63 @@ Partial Public Class form1
                         ' The relay index is Val(rp8) - 1 and the time is Val(segaper8) * 10, on
                         ' the controller named by ipp8.
                         If ipp8.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If ipp8.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -1203,63 +1203,63 @@ Partial Public Class form1
                         ' The relay index is Val(rp9) - 1 and the time is Val(segaper9) * 10, on
                         ' the controller named by ipp9.
                         If ipp9.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If ipp9.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -1337,63 +1337,63 @@ Partial Public Class form1
                         ' The relay index is Val(rp10) - 1 and the time is Val(segaper10) * 10, on
                         ' the controller named by ipp10.
                         If ipp10.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If ipp10.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -1472,63 +1472,63 @@ Partial Public Class form1
                         ' The relay index is Val(rp11) - 1 and the time is Val(segaper11) * 10, on
                         ' the controller named by ipp11.
                         If ipp11.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If ipp11.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -1607,63 +1607,63 @@ Partial Public Class form1
                         ' The relay index is Val(rp12) - 1 and the time is Val(segaper12) * 10, on
                         ' the controller named by ipp12.
                         If ipp12.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If ipp12.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -1742,63 +1742,63 @@ Partial Public Class form1
                         ' The relay index is Val(rp13) - 1 and the time is Val(segaper13) * 10, on
                         ' the controller named by ipp13.
                         If ipp13.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If ipp13.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -1877,63 +1877,63 @@ Partial Public Class form1
                         ' The relay index is Val(rp14) - 1 and the time is Val(segaper14) * 10, on
                         ' the controller named by ipp14.
                         If ipp14.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If ipp14.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -2014,63 +2014,63 @@ Partial Public Class form1
                         ' The relay index is Val(rp15) - 1 and the time is Val(segaper15) * 10.
                         ' ipp15 can name a controller other than terminal 15 for this door.
                         If ipp15.Text = "1" Then
-                            A = Kbiomaxctl1.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl1.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "2" Then
-                            A = Kbiomaxctl2.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl2.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "3" Then
-                            A = Kbiomaxctl3.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl3.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "4" Then
-                            A = Kbiomaxctl4.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl4.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "5" Then
-                            A = Kbiomaxctl5.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl5.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "6" Then
-                            A = Kbiomaxctl6.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl6.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "7" Then
-                            A = Kbiomaxctl7.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl7.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "8" Then
-                            A = Kbiomaxctl8.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl8.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "9" Then
-                            A = Kbiomaxctl9.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl9.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "10" Then
-                            A = Kbiomaxctl10.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl10.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "11" Then
-                            A = Kbiomaxctl11.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl11.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "12" Then
-                            A = Kbiomaxctl12.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl12.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "13" Then
-                            A = Kbiomaxctl13.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl13.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "14" Then
-                            A = Kbiomaxctl14.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl14.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If ipp15.Text = "15" Then
-                            A = Kbiomaxctl15.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            retorno = Kbiomaxctl15.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
 
                         If My.Settings.act_antipassback = "1" Then
@@ -2317,7 +2317,7 @@ Partial Public Class form1
             ' the relay. A message left as Nothing skips the write, because VB treats Nothing as
             ' equal to "". A granted access writes the 20-character prefix followed by the name
             ' from character 21 on.
-            A = Kbiomaxctl15.WriteDisplay2(mensaje, 35, 2)
+            retorno = Kbiomaxctl15.WriteDisplay2(mensaje, 35, 2)
         End If
 
         ' When seg_fich15 is "1", this block is skipped. num_menu_term_15 then keeps its value, so
