@@ -11,7 +11,7 @@ Partial Public Class form1
     Inherits System.Windows.Forms.Form
 
 
-    ' Replies of terminals 8, 9, 10, 12, 13 and 14, as those of 11 and 15 (form1.142.vb, form1.158.vb).
+    ' Replies of terminals 8, 9, 10, 12, 13 and 14, as those of 11 and 15 (form1.CalendarioPorCodigo.vb, form1.Terminal15Lecturas.vb).
     Private Sub KBIOMAXctl8_AnsInputFP(ByVal Ins As String, ByVal Data As String) Handles KBIOMAXctl8.AnsInputFP
         TrataFP8(Ins, Data)
     End Sub
