@@ -26,14 +26,14 @@ Partial Public Class form1
 
             ' The value assigned here is overwritten on the next line. Only the side effect of
             ' UserIdentify on id_usu_term1 decides welcome or unknown.
-            Dim qq As String = UserIdentify(sUserFIRb)
+            Dim id_usuario As String = UserIdentify(sUserFIRb)
 
-            qq = id_usu_term1
+            id_usuario = id_usu_term1
             ' When sist_web_link is "1", no message goes to the terminal display, whether or not a
             ' user was found.
             If (My.Settings.sist_web_link <> "1") Then
-                If (qq <> "----") Then
-                    ShowWelcome(qq)
+                If (id_usuario <> "----") Then
+                    ShowWelcome(id_usuario)
                 Else
                     ShowNoUser()
                 End If
@@ -68,12 +68,12 @@ Partial Public Class form1
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb2) = 0) Then
 
             insertar_notificacion("UserIdentify2 Iniciando - NDSK_BioMaxFP2NSearchFP = 0 : " + sUserFIRb2, "0")
-            Dim qq As String = UserIdentify2(sUserFIRb2)
-            qq = id_usu_term2
+            Dim id_usuario As String = UserIdentify2(sUserFIRb2)
+            id_usuario = id_usu_term2
 
 
-            If (qq) <> "----" Then
-                ShowWelcome2(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome2(id_usuario)
             Else
                 ShowNoUser2()
             End If
@@ -89,11 +89,11 @@ Partial Public Class form1
         sUserFIRb6 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb6) = 0) Then
 
-            Dim qq As String = UserIdentify6(sUserFIRb6)
-            qq = id_usu_term6
+            Dim id_usuario As String = UserIdentify6(sUserFIRb6)
+            id_usuario = id_usu_term6
 
-            If (qq) <> "----" Then
-                ShowWelcome6(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome6(id_usuario)
             Else
                 ShowNoUser6()
             End If
@@ -104,11 +104,11 @@ Partial Public Class form1
         sUserFIRb7 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb7) = 0) Then
 
-            Dim qq As String = UserIdentify7(sUserFIRb7)
-            qq = id_usu_term7
+            Dim id_usuario As String = UserIdentify7(sUserFIRb7)
+            id_usuario = id_usu_term7
 
-            If (qq) <> "----" Then
-                ShowWelcome7(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome7(id_usuario)
             Else
                 ShowNoUser7()
             End If
@@ -119,11 +119,11 @@ Partial Public Class form1
         sUserFIRb8 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb8) = 0) Then
 
-            Dim qq As String = UserIdentify8(sUserFIRb8)
-            qq = id_usu_term8
+            Dim id_usuario As String = UserIdentify8(sUserFIRb8)
+            id_usuario = id_usu_term8
 
-            If (qq) <> "----" Then
-                ShowWelcome8(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome8(id_usuario)
             Else
                 ShowNoUser8()
             End If
@@ -134,11 +134,11 @@ Partial Public Class form1
         sUserFIRb9 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb9) = 0) Then
 
-            Dim qq As String = UserIdentify9(sUserFIRb9)
-            qq = id_usu_term9
+            Dim id_usuario As String = UserIdentify9(sUserFIRb9)
+            id_usuario = id_usu_term9
 
-            If (qq) <> "----" Then
-                ShowWelcome9(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome9(id_usuario)
             Else
                 ShowNoUser9()
             End If
@@ -150,11 +150,11 @@ Partial Public Class form1
         sUserFIRb10 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb10) = 0) Then
 
-            Dim qq As String = UserIdentify10(sUserFIRb10)
-            qq = id_usu_term10
+            Dim id_usuario As String = UserIdentify10(sUserFIRb10)
+            id_usuario = id_usu_term10
 
-            If (qq) <> "----" Then
-                ShowWelcome10(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome10(id_usuario)
             Else
                 ShowNoUser10()
             End If
@@ -165,11 +165,11 @@ Partial Public Class form1
         sUserFIRb12 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb12) = 0) Then
 
-            Dim qq As String = UserIdentify12(sUserFIRb12)
-            qq = id_usu_term12
+            Dim id_usuario As String = UserIdentify12(sUserFIRb12)
+            id_usuario = id_usu_term12
 
-            If (qq) <> "----" Then
-                ShowWelcome12(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome12(id_usuario)
             Else
                 ShowNoUser12()
             End If
@@ -180,11 +180,11 @@ Partial Public Class form1
         sUserFIRb13 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb13) = 0) Then
 
-            Dim qq As String = UserIdentify13(sUserFIRb13)
-            qq = id_usu_term13
+            Dim id_usuario As String = UserIdentify13(sUserFIRb13)
+            id_usuario = id_usu_term13
 
-            If (qq) <> "----" Then
-                ShowWelcome13(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome13(id_usuario)
             Else
                 ShowNoUser13()
             End If
@@ -195,11 +195,11 @@ Partial Public Class form1
         sUserFIRb14 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb14) = 0) Then
 
-            Dim qq As String = UserIdentify14(sUserFIRb14)
-            qq = id_usu_term14
+            Dim id_usuario As String = UserIdentify14(sUserFIRb14)
+            id_usuario = id_usu_term14
 
-            If (qq) <> "----" Then
-                ShowWelcome14(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome14(id_usuario)
             Else
                 ShowNoUser14()
             End If
@@ -210,11 +210,11 @@ Partial Public Class form1
         sUserFIRb15 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb15) = 0) Then
 
-            Dim qq As String = UserIdentify15(sUserFIRb15)
-            qq = id_usu_term15
+            Dim id_usuario As String = UserIdentify15(sUserFIRb15)
+            id_usuario = id_usu_term15
 
-            If (qq) <> "----" Then
-                ShowWelcome15(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome15(id_usuario)
             Else
                 ShowNoUser15()
             End If
@@ -226,11 +226,11 @@ Partial Public Class form1
         sUserFIRb11 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb11) = 0) Then
 
-            Dim qq As String = UserIdentify11(sUserFIRb11)
-            qq = id_usu_term11
+            Dim id_usuario As String = UserIdentify11(sUserFIRb11)
+            id_usuario = id_usu_term11
 
-            If (qq) <> "----" Then
-                ShowWelcome11(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome11(id_usuario)
             Else
                 ShowNoUser11()
             End If
@@ -241,11 +241,11 @@ Partial Public Class form1
         sUserFIRb3 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb3) = 0) Then
 
-            Dim qq As String = UserIdentify3(sUserFIRb3)
-            qq = id_usu_term3
+            Dim id_usuario As String = UserIdentify3(sUserFIRb3)
+            id_usuario = id_usu_term3
 
-            If (qq) <> "----" Then
-                ShowWelcome3(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome3(id_usuario)
             Else
                 ShowNoUser3()
             End If
@@ -255,11 +255,11 @@ Partial Public Class form1
         sUserFIRb4 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb4) = 0) Then
 
-            Dim qq As String = UserIdentify4(sUserFIRb4)
-            qq = id_usu_term4
+            Dim id_usuario As String = UserIdentify4(sUserFIRb4)
+            id_usuario = id_usu_term4
 
-            If (qq) <> "----" Then
-                ShowWelcome4(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome4(id_usuario)
             Else
                 ShowNoUser4()
             End If
@@ -270,11 +270,11 @@ Partial Public Class form1
         sUserFIRb5 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb5) = 0) Then
 
-            Dim qq As String = UserIdentify5(sUserFIRb5)
-            qq = id_usu_term5
+            Dim id_usuario As String = UserIdentify5(sUserFIRb5)
+            id_usuario = id_usu_term5
 
-            If (qq) <> "----" Then
-                ShowWelcome5(qq)
+            If (id_usuario) <> "----" Then
+                ShowWelcome5(id_usuario)
             Else
                 ShowNoUser5()
             End If
@@ -288,11 +288,11 @@ Partial Public Class form1
     ''' </summary>
     Private Sub ShowNoUser(Optional ByVal tarj As String = "")
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         ' The two numeric arguments are passed as they are. All ShowNoUserN methods use the same
         ' values, so the message looks the same on every terminal.
-        reww3 = KBIOMAXctl1.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl1.WriteDisplay2(mensaje, &H23, 7)
 
         ' Each terminal restarts its own timer, and the numbering is not uniform. Terminals 1 to 5
         ' use Timer2 to Timer6, and terminals 6 to 15 use Timer12 to Timer21. Keep this mapping
@@ -316,10 +316,10 @@ Partial Public Class form1
     ''' </summary>
     Private Sub ShowNoUser4()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl4.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl4.WriteDisplay2(mensaje, &H23, 7)
         Timer5.Enabled = True
         b4enproceso2 = False
         b4enproceso = False
@@ -337,10 +337,10 @@ Partial Public Class form1
     ''' </summary>
     Private Sub ShowNoUser5()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl5.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl5.WriteDisplay2(mensaje, &H23, 7)
         Timer6.Enabled = True
         b5enproceso2 = False
         b5enproceso = False
@@ -356,10 +356,10 @@ Partial Public Class form1
 
     Private Sub ShowNoUser3()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl3.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl3.WriteDisplay2(mensaje, &H23, 7)
         Timer4.Enabled = True
         b3enproceso2 = False
         b3enproceso = False
@@ -374,10 +374,10 @@ Partial Public Class form1
     End Sub
     Private Sub ShowNoUser2()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl2.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl2.WriteDisplay2(mensaje, &H23, 7)
         Timer3.Enabled = True
         b2enproceso2 = False
         b2enproceso = False
@@ -396,10 +396,10 @@ Partial Public Class form1
     ''' </summary>
     Private Sub ShowNoUser6()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl6.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl6.WriteDisplay2(mensaje, &H23, 7)
         Timer12.Enabled = True
         b6enproceso2 = False
         b6enproceso = False
@@ -414,10 +414,10 @@ Partial Public Class form1
     End Sub
     Private Sub ShowNoUser7()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl7.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl7.WriteDisplay2(mensaje, &H23, 7)
         Timer13.Enabled = True
         b7enproceso2 = False
         b7enproceso = False
@@ -432,10 +432,10 @@ Partial Public Class form1
     End Sub
     Private Sub ShowNoUser8()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl8.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl8.WriteDisplay2(mensaje, &H23, 7)
         Timer14.Enabled = True
         b8enproceso2 = False
         b8enproceso = False
@@ -450,10 +450,10 @@ Partial Public Class form1
     End Sub
     Private Sub ShowNoUser9()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl9.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl9.WriteDisplay2(mensaje, &H23, 7)
         Timer15.Enabled = True
         b9enproceso2 = False
         b9enproceso = False
@@ -468,10 +468,10 @@ Partial Public Class form1
     End Sub
     Private Sub ShowNoUser11()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl11.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl11.WriteDisplay2(mensaje, &H23, 7)
         Timer17.Enabled = True
         b11enproceso2 = False
         b11enproceso = False
@@ -486,10 +486,10 @@ Partial Public Class form1
     End Sub
     Private Sub ShowNoUser12()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl12.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl12.WriteDisplay2(mensaje, &H23, 7)
         Timer18.Enabled = True
         b12enproceso2 = False
         b12enproceso = False
@@ -504,10 +504,10 @@ Partial Public Class form1
     End Sub
     Private Sub ShowNoUser13()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl13.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl13.WriteDisplay2(mensaje, &H23, 7)
         Timer19.Enabled = True
         b13enproceso2 = False
         b13enproceso = False
@@ -522,10 +522,10 @@ Partial Public Class form1
     End Sub
     Private Sub ShowNoUser14()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl14.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl14.WriteDisplay2(mensaje, &H23, 7)
         Timer20.Enabled = True
         b14enproceso2 = False
         b14enproceso = False
@@ -540,10 +540,10 @@ Partial Public Class form1
     End Sub
     Private Sub ShowNoUser15()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl15.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl15.WriteDisplay2(mensaje, &H23, 7)
         Timer21.Enabled = True
         b15enproceso2 = False
         b15enproceso = False
@@ -558,10 +558,10 @@ Partial Public Class form1
     End Sub
     Private Sub ShowNoUser10()
         tTOutFinMis = 10
-        Dim reww3 As Byte
-        Dim salwx2 As String = "USUARIO DESCONOCIDO"
+        Dim ret As Byte
+        Dim mensaje As String = "USUARIO DESCONOCIDO"
         tTOutFinMis = 10
-        reww3 = KBIOMAXctl10.WriteDisplay2(salwx2, &H23, 7)
+        ret = KBIOMAXctl10.WriteDisplay2(mensaje, &H23, 7)
         Timer16.Enabled = True
         b10enproceso2 = False
         b10enproceso = False
