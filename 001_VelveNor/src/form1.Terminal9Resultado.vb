@@ -149,47 +149,47 @@ Partial Public Class form1
                         ' and only when act_antipassback is exactly "1". They run whether or not
                         ' any relay call above matched.
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             ' puerta9 already equals this case's door, so this inner Select always
                             ' resolves to es1 here. In every door case it resolves to the es
                             ' control with the same number as the case.
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
                             ' "S" moves the user to "F" and "E" moves the user to "D". Any other
-                            ' es text, including "", leaves the stored state unchanged. r10 cannot
+                            ' es text, including "", leaves the stored state unchanged. entrada_salida cannot
                             ' stay unset here, because puerta9 is always "1" to "15" inside a door
                             ' case.
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -261,40 +261,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -366,40 +366,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -471,40 +471,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -576,40 +576,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -683,40 +683,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -788,40 +788,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -892,40 +892,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -997,40 +997,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -1102,40 +1102,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -1206,40 +1206,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -1310,40 +1310,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -1414,40 +1414,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -1518,40 +1518,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -1623,40 +1623,40 @@ Partial Public Class form1
                             r = KBIOMAXctl15.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
-                            Dim r10 As String
+                            Dim entrada_salida As String
                             Select Case puerta9
                                 Case "1"
-                                    r10 = es1.Text
+                                    entrada_salida = es1.Text
                                 Case "2"
-                                    r10 = es2.Text
+                                    entrada_salida = es2.Text
                                 Case "3"
-                                    r10 = es3.Text
+                                    entrada_salida = es3.Text
                                 Case "4"
-                                    r10 = es4.Text
+                                    entrada_salida = es4.Text
                                 Case "5"
-                                    r10 = es5.Text
+                                    entrada_salida = es5.Text
                                 Case "6"
-                                    r10 = es6.Text
+                                    entrada_salida = es6.Text
                                 Case "7"
-                                    r10 = es7.Text
+                                    entrada_salida = es7.Text
                                 Case "8"
-                                    r10 = es8.Text
+                                    entrada_salida = es8.Text
                                 Case "9"
-                                    r10 = es9.Text
+                                    entrada_salida = es9.Text
                                 Case "10"
-                                    r10 = es10.Text
+                                    entrada_salida = es10.Text
                                 Case "11"
-                                    r10 = es11.Text
+                                    entrada_salida = es11.Text
                                 Case "12"
-                                    r10 = es12.Text
+                                    entrada_salida = es12.Text
                                 Case "13"
-                                    r10 = es13.Text
+                                    entrada_salida = es13.Text
                                 Case "14"
-                                    r10 = es14.Text
+                                    entrada_salida = es14.Text
                                 Case "15"
-                                    r10 = es15.Text
+                                    entrada_salida = es15.Text
                             End Select
-                            Select Case r10
+                            Select Case entrada_salida
                                 Case "S" 'Si esta en habilitado, le pongo en fuera
                                     Call CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term9, "F")
                                 Case "E"
@@ -1680,11 +1680,11 @@ Partial Public Class form1
 
             Try
                 ' Cargando la consulta sql a accesos
-                Dim abcd As String
+                Dim resultado_acceso As String
                 ' Keeps only the 20-character outcome prefix. For example, "Puerta Bloqueada,   "
                 ' followed by the name is stored as "Puerta Bloqueada,   ", trailing spaces
                 ' included.
-                abcd = Mid(txt, 1, 20)
+                resultado_acceso = Mid(txt, 1, 20)
 
                 ' Closing first means the Open below never finds the connection already open. That
                 ' matters when an earlier insert threw before reaching its own Close.
@@ -1711,7 +1711,7 @@ Partial Public Class form1
                 ' For doors this is the value after the "0" to "9" mapping. For Case Else it is
                 ' the unchecked text that was received.
                 insertSQL.Parameters.AddWithValue("@puerta", puerta9)
-                insertSQL.Parameters.AddWithValue("@resultado", abcd)
+                insertSQL.Parameters.AddWithValue("@resultado", resultado_acceso)
 
                 insertSQL.CommandType = CommandType.Text
                 insertSQL.Connection = dbCon
@@ -1761,10 +1761,10 @@ Partial Public Class form1
                 ' Open sits inside the Try, so a connection failure is only reported through
                 ' insertar_notificacion and the updates below still run.
                 dbCon.Open()
-                Dim ab As String
+                Dim resultado_acceso As String
                 ' Keeps the 20-character prefix, so the stored value is "ACCESO DENEGADO,    " for
                 ' every user.
-                ab = Mid(txt, 1, 20)
+                resultado_acceso = Mid(txt, 1, 20)
                 Dim insertSQL As New MySqlCommand()
 
                 insertSQL.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
@@ -1773,7 +1773,7 @@ Partial Public Class form1
                 insertSQL.Parameters.AddWithValue("@fecha", fecha_denegado)
                 insertSQL.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 insertSQL.Parameters.AddWithValue("@puerta", puerta9)
-                insertSQL.Parameters.AddWithValue("@resultado", ab)
+                insertSQL.Parameters.AddWithValue("@resultado", resultado_acceso)
                 insertSQL.CommandType = CommandType.Text
                 insertSQL.Connection = dbCon
                 insertSQL.ExecuteNonQuery()
