@@ -24,7 +24,7 @@ Partial Public Class form1
 
 
         Dim TextCaption3 As String
-        Dim eS3, eS4, eS5, eS6, eS7, eS8, eS9, eS10, eS11, eS13, eS14, eS15, eS16, eS17, eS18 As String
+        Dim es_puerta2, es_puerta1, es_puerta3, es_puerta4, es_puerta5, es_puerta6, es_puerta7, es_puerta8, es_puerta9, es_puerta10, es_puerta11, es_puerta12, es_puerta13, es_puerta14, es_puerta15 As String
         ' The state string selects the outcome. Only "0,1,2,si" (door access) and "0,1,2,no"
         ' (denied) touch the database. Any state not listed leaves TextCaption3 as Nothing and
         ' skips logging.
@@ -143,46 +143,46 @@ Partial Public Class form1
 
                                     ' At this point puerta3 always equals this branch's door
                                     ' number, so this lookup reads es1 here, es2 in the door 2
-                                    ' branch, and so on. If puerta3 matches no case, eS4 stays
+                                    ' branch, and so on. If puerta3 matches no case, es_puerta1 stays
                                     ' Nothing and no state change follows.
                                     Select Case puerta3
                                         Case "1"
-                                            eS4 = es1.Text
+                                            es_puerta1 = es1.Text
                                         Case "2"
-                                            eS4 = es2.Text
+                                            es_puerta1 = es2.Text
                                         Case "3"
-                                            eS4 = Me.es3.Text
+                                            es_puerta1 = Me.es3.Text
                                         Case "4"
-                                            eS4 = Me.es4.Text
+                                            es_puerta1 = Me.es4.Text
                                         Case "5"
-                                            eS4 = Me.es5.Text
+                                            es_puerta1 = Me.es5.Text
                                         Case "6"
-                                            eS4 = Me.es6.Text
+                                            es_puerta1 = Me.es6.Text
                                         Case "7"
-                                            eS4 = Me.es7.Text
+                                            es_puerta1 = Me.es7.Text
                                         Case "8"
-                                            eS4 = Me.es8.Text
+                                            es_puerta1 = Me.es8.Text
                                         Case "9"
-                                            eS4 = Me.es9.Text
+                                            es_puerta1 = Me.es9.Text
                                         Case "10"
-                                            eS4 = Me.es10.Text
+                                            es_puerta1 = Me.es10.Text
                                         Case "11"
-                                            eS4 = Me.es11.Text
+                                            es_puerta1 = Me.es11.Text
                                         Case "12"
-                                            eS4 = es12.Text
+                                            es_puerta1 = es12.Text
                                         Case "13"
-                                            eS4 = Me.es13.Text
+                                            es_puerta1 = Me.es13.Text
                                         Case "14"
-                                            eS4 = Me.es14.Text
+                                            es_puerta1 = Me.es14.Text
                                         Case "15"
-                                            eS4 = Me.es15.Text
+                                            es_puerta1 = Me.es15.Text
                                         Case Else
 
                                     End Select
                                     ' An "S" setting on the door records state "F" for the user,
                                     ' and an "E" setting records "D". Any other value, including
                                     ' empty, leaves the user's antipassback state unchanged.
-                                    Select Case eS4
+                                    Select Case es_puerta1
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -262,39 +262,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS3 = es1.Text
+                                            es_puerta2 = es1.Text
                                         Case "2"
-                                            eS3 = es2.Text
+                                            es_puerta2 = es2.Text
                                         Case "3"
-                                            eS3 = Me.es3.Text
+                                            es_puerta2 = Me.es3.Text
                                         Case "4"
-                                            eS3 = Me.es4.Text
+                                            es_puerta2 = Me.es4.Text
                                         Case "5"
-                                            eS3 = Me.es5.Text
+                                            es_puerta2 = Me.es5.Text
                                         Case "6"
-                                            eS3 = Me.es6.Text
+                                            es_puerta2 = Me.es6.Text
                                         Case "7"
-                                            eS3 = Me.es7.Text
+                                            es_puerta2 = Me.es7.Text
                                         Case "8"
-                                            eS3 = Me.es8.Text
+                                            es_puerta2 = Me.es8.Text
                                         Case "9"
-                                            eS3 = Me.es9.Text
+                                            es_puerta2 = Me.es9.Text
                                         Case "10"
-                                            eS3 = Me.es10.Text
+                                            es_puerta2 = Me.es10.Text
                                         Case "11"
-                                            eS3 = Me.es11.Text
+                                            es_puerta2 = Me.es11.Text
                                         Case "12"
-                                            eS3 = es12.Text
+                                            es_puerta2 = es12.Text
                                         Case "13"
-                                            eS3 = Me.es13.Text
+                                            es_puerta2 = Me.es13.Text
                                         Case "14"
-                                            eS3 = Me.es14.Text
+                                            es_puerta2 = Me.es14.Text
                                         Case "15"
-                                            eS3 = Me.es15.Text
+                                            es_puerta2 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS3
+                                    Select Case es_puerta2
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -372,39 +372,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS5 = es1.Text
+                                            es_puerta3 = es1.Text
                                         Case "2"
-                                            eS5 = es2.Text
+                                            es_puerta3 = es2.Text
                                         Case "3"
-                                            eS5 = Me.es3.Text
+                                            es_puerta3 = Me.es3.Text
                                         Case "4"
-                                            eS5 = Me.es4.Text
+                                            es_puerta3 = Me.es4.Text
                                         Case "5"
-                                            eS5 = Me.es5.Text
+                                            es_puerta3 = Me.es5.Text
                                         Case "6"
-                                            eS5 = Me.es6.Text
+                                            es_puerta3 = Me.es6.Text
                                         Case "7"
-                                            eS5 = Me.es7.Text
+                                            es_puerta3 = Me.es7.Text
                                         Case "8"
-                                            eS5 = Me.es8.Text
+                                            es_puerta3 = Me.es8.Text
                                         Case "9"
-                                            eS5 = Me.es9.Text
+                                            es_puerta3 = Me.es9.Text
                                         Case "10"
-                                            eS5 = Me.es10.Text
+                                            es_puerta3 = Me.es10.Text
                                         Case "11"
-                                            eS5 = Me.es11.Text
+                                            es_puerta3 = Me.es11.Text
                                         Case "12"
-                                            eS5 = es12.Text
+                                            es_puerta3 = es12.Text
                                         Case "13"
-                                            eS5 = Me.es13.Text
+                                            es_puerta3 = Me.es13.Text
                                         Case "14"
-                                            eS5 = Me.es14.Text
+                                            es_puerta3 = Me.es14.Text
                                         Case "15"
-                                            eS5 = Me.es15.Text
+                                            es_puerta3 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS5
+                                    Select Case es_puerta3
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -480,39 +480,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS6 = es1.Text
+                                            es_puerta4 = es1.Text
                                         Case "2"
-                                            eS6 = es2.Text
+                                            es_puerta4 = es2.Text
                                         Case "3"
-                                            eS6 = Me.es3.Text
+                                            es_puerta4 = Me.es3.Text
                                         Case "4"
-                                            eS6 = Me.es4.Text
+                                            es_puerta4 = Me.es4.Text
                                         Case "5"
-                                            eS6 = Me.es5.Text
+                                            es_puerta4 = Me.es5.Text
                                         Case "6"
-                                            eS6 = Me.es6.Text
+                                            es_puerta4 = Me.es6.Text
                                         Case "7"
-                                            eS6 = Me.es7.Text
+                                            es_puerta4 = Me.es7.Text
                                         Case "8"
-                                            eS6 = Me.es8.Text
+                                            es_puerta4 = Me.es8.Text
                                         Case "9"
-                                            eS6 = Me.es9.Text
+                                            es_puerta4 = Me.es9.Text
                                         Case "10"
-                                            eS6 = Me.es10.Text
+                                            es_puerta4 = Me.es10.Text
                                         Case "11"
-                                            eS6 = Me.es11.Text
+                                            es_puerta4 = Me.es11.Text
                                         Case "12"
-                                            eS6 = es12.Text
+                                            es_puerta4 = es12.Text
                                         Case "13"
-                                            eS6 = Me.es13.Text
+                                            es_puerta4 = Me.es13.Text
                                         Case "14"
-                                            eS6 = Me.es14.Text
+                                            es_puerta4 = Me.es14.Text
                                         Case "15"
-                                            eS6 = Me.es15.Text
+                                            es_puerta4 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS6
+                                    Select Case es_puerta4
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -589,39 +589,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS7 = es1.Text
+                                            es_puerta5 = es1.Text
                                         Case "2"
-                                            eS7 = es2.Text
+                                            es_puerta5 = es2.Text
                                         Case "3"
-                                            eS7 = Me.es3.Text
+                                            es_puerta5 = Me.es3.Text
                                         Case "4"
-                                            eS7 = Me.es4.Text
+                                            es_puerta5 = Me.es4.Text
                                         Case "5"
-                                            eS7 = Me.es5.Text
+                                            es_puerta5 = Me.es5.Text
                                         Case "6"
-                                            eS7 = Me.es6.Text
+                                            es_puerta5 = Me.es6.Text
                                         Case "7"
-                                            eS7 = Me.es7.Text
+                                            es_puerta5 = Me.es7.Text
                                         Case "8"
-                                            eS7 = Me.es8.Text
+                                            es_puerta5 = Me.es8.Text
                                         Case "9"
-                                            eS7 = Me.es9.Text
+                                            es_puerta5 = Me.es9.Text
                                         Case "10"
-                                            eS7 = Me.es10.Text
+                                            es_puerta5 = Me.es10.Text
                                         Case "11"
-                                            eS7 = Me.es11.Text
+                                            es_puerta5 = Me.es11.Text
                                         Case "12"
-                                            eS7 = es12.Text
+                                            es_puerta5 = es12.Text
                                         Case "13"
-                                            eS7 = Me.es13.Text
+                                            es_puerta5 = Me.es13.Text
                                         Case "14"
-                                            eS7 = Me.es14.Text
+                                            es_puerta5 = Me.es14.Text
                                         Case "15"
-                                            eS7 = Me.es15.Text
+                                            es_puerta5 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS7
+                                    Select Case es_puerta5
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -698,39 +698,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS8 = es1.Text
+                                            es_puerta6 = es1.Text
                                         Case "2"
-                                            eS8 = es2.Text
+                                            es_puerta6 = es2.Text
                                         Case "3"
-                                            eS8 = Me.es3.Text
+                                            es_puerta6 = Me.es3.Text
                                         Case "4"
-                                            eS8 = Me.es4.Text
+                                            es_puerta6 = Me.es4.Text
                                         Case "5"
-                                            eS8 = Me.es5.Text
+                                            es_puerta6 = Me.es5.Text
                                         Case "6"
-                                            eS8 = Me.es6.Text
+                                            es_puerta6 = Me.es6.Text
                                         Case "7"
-                                            eS8 = Me.es7.Text
+                                            es_puerta6 = Me.es7.Text
                                         Case "8"
-                                            eS8 = Me.es8.Text
+                                            es_puerta6 = Me.es8.Text
                                         Case "9"
-                                            eS8 = Me.es9.Text
+                                            es_puerta6 = Me.es9.Text
                                         Case "10"
-                                            eS8 = Me.es10.Text
+                                            es_puerta6 = Me.es10.Text
                                         Case "11"
-                                            eS8 = Me.es11.Text
+                                            es_puerta6 = Me.es11.Text
                                         Case "12"
-                                            eS8 = es12.Text
+                                            es_puerta6 = es12.Text
                                         Case "13"
-                                            eS8 = Me.es13.Text
+                                            es_puerta6 = Me.es13.Text
                                         Case "14"
-                                            eS8 = Me.es14.Text
+                                            es_puerta6 = Me.es14.Text
                                         Case "15"
-                                            eS8 = Me.es15.Text
+                                            es_puerta6 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS8
+                                    Select Case es_puerta6
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -807,39 +807,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS9 = es1.Text
+                                            es_puerta7 = es1.Text
                                         Case "2"
-                                            eS9 = es2.Text
+                                            es_puerta7 = es2.Text
                                         Case "3"
-                                            eS9 = Me.es3.Text
+                                            es_puerta7 = Me.es3.Text
                                         Case "4"
-                                            eS9 = Me.es4.Text
+                                            es_puerta7 = Me.es4.Text
                                         Case "5"
-                                            eS9 = Me.es5.Text
+                                            es_puerta7 = Me.es5.Text
                                         Case "6"
-                                            eS9 = Me.es6.Text
+                                            es_puerta7 = Me.es6.Text
                                         Case "7"
-                                            eS9 = Me.es7.Text
+                                            es_puerta7 = Me.es7.Text
                                         Case "8"
-                                            eS9 = Me.es8.Text
+                                            es_puerta7 = Me.es8.Text
                                         Case "9"
-                                            eS9 = Me.es9.Text
+                                            es_puerta7 = Me.es9.Text
                                         Case "10"
-                                            eS9 = Me.es10.Text
+                                            es_puerta7 = Me.es10.Text
                                         Case "11"
-                                            eS9 = Me.es11.Text
+                                            es_puerta7 = Me.es11.Text
                                         Case "12"
-                                            eS9 = es12.Text
+                                            es_puerta7 = es12.Text
                                         Case "13"
-                                            eS9 = Me.es13.Text
+                                            es_puerta7 = Me.es13.Text
                                         Case "14"
-                                            eS9 = Me.es14.Text
+                                            es_puerta7 = Me.es14.Text
                                         Case "15"
-                                            eS9 = Me.es15.Text
+                                            es_puerta7 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS9
+                                    Select Case es_puerta7
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -916,39 +916,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS10 = es1.Text
+                                            es_puerta8 = es1.Text
                                         Case "2"
-                                            eS10 = es2.Text
+                                            es_puerta8 = es2.Text
                                         Case "3"
-                                            eS10 = Me.es3.Text
+                                            es_puerta8 = Me.es3.Text
                                         Case "4"
-                                            eS10 = Me.es4.Text
+                                            es_puerta8 = Me.es4.Text
                                         Case "5"
-                                            eS10 = Me.es5.Text
+                                            es_puerta8 = Me.es5.Text
                                         Case "6"
-                                            eS10 = Me.es6.Text
+                                            es_puerta8 = Me.es6.Text
                                         Case "7"
-                                            eS10 = Me.es7.Text
+                                            es_puerta8 = Me.es7.Text
                                         Case "8"
-                                            eS10 = Me.es8.Text
+                                            es_puerta8 = Me.es8.Text
                                         Case "9"
-                                            eS10 = Me.es9.Text
+                                            es_puerta8 = Me.es9.Text
                                         Case "10"
-                                            eS10 = Me.es10.Text
+                                            es_puerta8 = Me.es10.Text
                                         Case "11"
-                                            eS10 = Me.es11.Text
+                                            es_puerta8 = Me.es11.Text
                                         Case "12"
-                                            eS10 = es12.Text
+                                            es_puerta8 = es12.Text
                                         Case "13"
-                                            eS10 = Me.es13.Text
+                                            es_puerta8 = Me.es13.Text
                                         Case "14"
-                                            eS10 = Me.es14.Text
+                                            es_puerta8 = Me.es14.Text
                                         Case "15"
-                                            eS10 = Me.es15.Text
+                                            es_puerta8 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS10
+                                    Select Case es_puerta8
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1025,39 +1025,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS11 = es1.Text
+                                            es_puerta9 = es1.Text
                                         Case "2"
-                                            eS11 = es2.Text
+                                            es_puerta9 = es2.Text
                                         Case "3"
-                                            eS11 = Me.es3.Text
+                                            es_puerta9 = Me.es3.Text
                                         Case "4"
-                                            eS11 = Me.es4.Text
+                                            es_puerta9 = Me.es4.Text
                                         Case "5"
-                                            eS11 = Me.es5.Text
+                                            es_puerta9 = Me.es5.Text
                                         Case "6"
-                                            eS11 = Me.es6.Text
+                                            es_puerta9 = Me.es6.Text
                                         Case "7"
-                                            eS11 = Me.es7.Text
+                                            es_puerta9 = Me.es7.Text
                                         Case "8"
-                                            eS11 = Me.es8.Text
+                                            es_puerta9 = Me.es8.Text
                                         Case "9"
-                                            eS11 = Me.es9.Text
+                                            es_puerta9 = Me.es9.Text
                                         Case "10"
-                                            eS11 = Me.es10.Text
+                                            es_puerta9 = Me.es10.Text
                                         Case "11"
-                                            eS11 = Me.es11.Text
+                                            es_puerta9 = Me.es11.Text
                                         Case "12"
-                                            eS11 = es12.Text
+                                            es_puerta9 = es12.Text
                                         Case "13"
-                                            eS11 = Me.es13.Text
+                                            es_puerta9 = Me.es13.Text
                                         Case "14"
-                                            eS11 = Me.es14.Text
+                                            es_puerta9 = Me.es14.Text
                                         Case "15"
-                                            eS11 = Me.es15.Text
+                                            es_puerta9 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS11
+                                    Select Case es_puerta9
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1134,39 +1134,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS13 = es1.Text
+                                            es_puerta10 = es1.Text
                                         Case "2"
-                                            eS13 = es2.Text
+                                            es_puerta10 = es2.Text
                                         Case "3"
-                                            eS13 = Me.es3.Text
+                                            es_puerta10 = Me.es3.Text
                                         Case "4"
-                                            eS13 = Me.es4.Text
+                                            es_puerta10 = Me.es4.Text
                                         Case "5"
-                                            eS13 = Me.es5.Text
+                                            es_puerta10 = Me.es5.Text
                                         Case "6"
-                                            eS13 = Me.es6.Text
+                                            es_puerta10 = Me.es6.Text
                                         Case "7"
-                                            eS13 = Me.es7.Text
+                                            es_puerta10 = Me.es7.Text
                                         Case "8"
-                                            eS13 = Me.es8.Text
+                                            es_puerta10 = Me.es8.Text
                                         Case "9"
-                                            eS13 = Me.es9.Text
+                                            es_puerta10 = Me.es9.Text
                                         Case "10"
-                                            eS13 = Me.es10.Text
+                                            es_puerta10 = Me.es10.Text
                                         Case "11"
-                                            eS13 = Me.es11.Text
+                                            es_puerta10 = Me.es11.Text
                                         Case "12"
-                                            eS13 = es12.Text
+                                            es_puerta10 = es12.Text
                                         Case "13"
-                                            eS13 = Me.es13.Text
+                                            es_puerta10 = Me.es13.Text
                                         Case "14"
-                                            eS13 = Me.es14.Text
+                                            es_puerta10 = Me.es14.Text
                                         Case "15"
-                                            eS13 = Me.es15.Text
+                                            es_puerta10 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS13
+                                    Select Case es_puerta10
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1243,39 +1243,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS14 = es1.Text
+                                            es_puerta11 = es1.Text
                                         Case "2"
-                                            eS14 = es2.Text
+                                            es_puerta11 = es2.Text
                                         Case "3"
-                                            eS14 = Me.es3.Text
+                                            es_puerta11 = Me.es3.Text
                                         Case "4"
-                                            eS14 = Me.es4.Text
+                                            es_puerta11 = Me.es4.Text
                                         Case "5"
-                                            eS14 = Me.es5.Text
+                                            es_puerta11 = Me.es5.Text
                                         Case "6"
-                                            eS14 = Me.es6.Text
+                                            es_puerta11 = Me.es6.Text
                                         Case "7"
-                                            eS14 = Me.es7.Text
+                                            es_puerta11 = Me.es7.Text
                                         Case "8"
-                                            eS14 = Me.es8.Text
+                                            es_puerta11 = Me.es8.Text
                                         Case "9"
-                                            eS14 = Me.es9.Text
+                                            es_puerta11 = Me.es9.Text
                                         Case "10"
-                                            eS14 = Me.es10.Text
+                                            es_puerta11 = Me.es10.Text
                                         Case "11"
-                                            eS14 = Me.es11.Text
+                                            es_puerta11 = Me.es11.Text
                                         Case "12"
-                                            eS14 = es12.Text
+                                            es_puerta11 = es12.Text
                                         Case "13"
-                                            eS14 = Me.es13.Text
+                                            es_puerta11 = Me.es13.Text
                                         Case "14"
-                                            eS14 = Me.es14.Text
+                                            es_puerta11 = Me.es14.Text
                                         Case "15"
-                                            eS14 = Me.es15.Text
+                                            es_puerta11 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS14
+                                    Select Case es_puerta11
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1352,39 +1352,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS15 = es1.Text
+                                            es_puerta12 = es1.Text
                                         Case "2"
-                                            eS15 = es2.Text
+                                            es_puerta12 = es2.Text
                                         Case "3"
-                                            eS15 = Me.es3.Text
+                                            es_puerta12 = Me.es3.Text
                                         Case "4"
-                                            eS15 = Me.es4.Text
+                                            es_puerta12 = Me.es4.Text
                                         Case "5"
-                                            eS15 = Me.es5.Text
+                                            es_puerta12 = Me.es5.Text
                                         Case "6"
-                                            eS15 = Me.es6.Text
+                                            es_puerta12 = Me.es6.Text
                                         Case "7"
-                                            eS15 = Me.es7.Text
+                                            es_puerta12 = Me.es7.Text
                                         Case "8"
-                                            eS15 = Me.es8.Text
+                                            es_puerta12 = Me.es8.Text
                                         Case "9"
-                                            eS15 = Me.es9.Text
+                                            es_puerta12 = Me.es9.Text
                                         Case "10"
-                                            eS15 = Me.es10.Text
+                                            es_puerta12 = Me.es10.Text
                                         Case "11"
-                                            eS15 = Me.es11.Text
+                                            es_puerta12 = Me.es11.Text
                                         Case "12"
-                                            eS15 = es12.Text
+                                            es_puerta12 = es12.Text
                                         Case "13"
-                                            eS15 = Me.es13.Text
+                                            es_puerta12 = Me.es13.Text
                                         Case "14"
-                                            eS15 = Me.es14.Text
+                                            es_puerta12 = Me.es14.Text
                                         Case "15"
-                                            eS15 = Me.es15.Text
+                                            es_puerta12 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS15
+                                    Select Case es_puerta12
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1461,39 +1461,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS16 = es1.Text
+                                            es_puerta13 = es1.Text
                                         Case "2"
-                                            eS16 = es2.Text
+                                            es_puerta13 = es2.Text
                                         Case "3"
-                                            eS16 = Me.es3.Text
+                                            es_puerta13 = Me.es3.Text
                                         Case "4"
-                                            eS16 = Me.es4.Text
+                                            es_puerta13 = Me.es4.Text
                                         Case "5"
-                                            eS16 = Me.es5.Text
+                                            es_puerta13 = Me.es5.Text
                                         Case "6"
-                                            eS16 = Me.es6.Text
+                                            es_puerta13 = Me.es6.Text
                                         Case "7"
-                                            eS16 = Me.es7.Text
+                                            es_puerta13 = Me.es7.Text
                                         Case "8"
-                                            eS16 = Me.es8.Text
+                                            es_puerta13 = Me.es8.Text
                                         Case "9"
-                                            eS16 = Me.es9.Text
+                                            es_puerta13 = Me.es9.Text
                                         Case "10"
-                                            eS16 = Me.es10.Text
+                                            es_puerta13 = Me.es10.Text
                                         Case "11"
-                                            eS16 = Me.es11.Text
+                                            es_puerta13 = Me.es11.Text
                                         Case "12"
-                                            eS16 = es12.Text
+                                            es_puerta13 = es12.Text
                                         Case "13"
-                                            eS16 = Me.es13.Text
+                                            es_puerta13 = Me.es13.Text
                                         Case "14"
-                                            eS16 = Me.es14.Text
+                                            es_puerta13 = Me.es14.Text
                                         Case "15"
-                                            eS16 = Me.es15.Text
+                                            es_puerta13 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS16
+                                    Select Case es_puerta13
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1570,39 +1570,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS17 = es1.Text
+                                            es_puerta14 = es1.Text
                                         Case "2"
-                                            eS17 = es2.Text
+                                            es_puerta14 = es2.Text
                                         Case "3"
-                                            eS17 = Me.es3.Text
+                                            es_puerta14 = Me.es3.Text
                                         Case "4"
-                                            eS17 = Me.es4.Text
+                                            es_puerta14 = Me.es4.Text
                                         Case "5"
-                                            eS17 = Me.es5.Text
+                                            es_puerta14 = Me.es5.Text
                                         Case "6"
-                                            eS17 = Me.es6.Text
+                                            es_puerta14 = Me.es6.Text
                                         Case "7"
-                                            eS17 = Me.es7.Text
+                                            es_puerta14 = Me.es7.Text
                                         Case "8"
-                                            eS17 = Me.es8.Text
+                                            es_puerta14 = Me.es8.Text
                                         Case "9"
-                                            eS17 = Me.es9.Text
+                                            es_puerta14 = Me.es9.Text
                                         Case "10"
-                                            eS17 = Me.es10.Text
+                                            es_puerta14 = Me.es10.Text
                                         Case "11"
-                                            eS17 = Me.es11.Text
+                                            es_puerta14 = Me.es11.Text
                                         Case "12"
-                                            eS17 = es12.Text
+                                            es_puerta14 = es12.Text
                                         Case "13"
-                                            eS17 = Me.es13.Text
+                                            es_puerta14 = Me.es13.Text
                                         Case "14"
-                                            eS17 = Me.es14.Text
+                                            es_puerta14 = Me.es14.Text
                                         Case "15"
-                                            eS17 = Me.es15.Text
+                                            es_puerta14 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS17
+                                    Select Case es_puerta14
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1681,39 +1681,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            eS18 = es1.Text
+                                            es_puerta15 = es1.Text
                                         Case "2"
-                                            eS18 = es2.Text
+                                            es_puerta15 = es2.Text
                                         Case "3"
-                                            eS18 = Me.es3.Text
+                                            es_puerta15 = Me.es3.Text
                                         Case "4"
-                                            eS18 = Me.es4.Text
+                                            es_puerta15 = Me.es4.Text
                                         Case "5"
-                                            eS18 = Me.es5.Text
+                                            es_puerta15 = Me.es5.Text
                                         Case "6"
-                                            eS18 = Me.es6.Text
+                                            es_puerta15 = Me.es6.Text
                                         Case "7"
-                                            eS18 = Me.es7.Text
+                                            es_puerta15 = Me.es7.Text
                                         Case "8"
-                                            eS18 = Me.es8.Text
+                                            es_puerta15 = Me.es8.Text
                                         Case "9"
-                                            eS18 = Me.es9.Text
+                                            es_puerta15 = Me.es9.Text
                                         Case "10"
-                                            eS18 = Me.es10.Text
+                                            es_puerta15 = Me.es10.Text
                                         Case "11"
-                                            eS18 = Me.es11.Text
+                                            es_puerta15 = Me.es11.Text
                                         Case "12"
-                                            eS18 = es12.Text
+                                            es_puerta15 = es12.Text
                                         Case "13"
-                                            eS18 = Me.es13.Text
+                                            es_puerta15 = Me.es13.Text
                                         Case "14"
-                                            eS18 = Me.es14.Text
+                                            es_puerta15 = Me.es14.Text
                                         Case "15"
-                                            eS18 = Me.es15.Text
+                                            es_puerta15 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case eS18
+                                    Select Case es_puerta15
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
