@@ -39,7 +39,7 @@ Partial Public Class form1
         ' There is one status variable per door block, and each is read only inside its own
         ' block, so a value from one door never reaches another. They start as Nothing. Any
         ' value other than "S" or "E" leaves the passback state alone.
-        Dim sEstado18, sEstado28, sEstado38, sEstado48, sEstado58, sEstado68, sEstado78, sEstado88, sEstado98, sEstado108, sEstado118, sEstado128, sEstado138, sEstado148, sEstado158 As String
+        Dim es_puerta1, es_puerta2, es_puerta3, es_puerta4, es_puerta5, es_puerta6, es_puerta7, es_puerta8, es_puerta9, es_puerta10, es_puerta11, es_puerta12, es_puerta13, es_puerta14, es_puerta15 As String
 
 
         ' Matching is on the whole string, so a path with an extra or missing step falls to
@@ -182,40 +182,40 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado18 = es1.Text
+                                    es_puerta1 = es1.Text
                                 Case "2"
-                                    sEstado18 = es2.Text
+                                    es_puerta1 = es2.Text
                                 Case "3"
-                                    sEstado18 = es3.Text
+                                    es_puerta1 = es3.Text
                                 Case "4"
-                                    sEstado18 = es4.Text
+                                    es_puerta1 = es4.Text
                                 Case "5"
-                                    sEstado18 = es5.Text
+                                    es_puerta1 = es5.Text
                                 Case "6"
-                                    sEstado18 = es6.Text
+                                    es_puerta1 = es6.Text
                                 Case "7"
-                                    sEstado18 = es7.Text
+                                    es_puerta1 = es7.Text
                                 Case "8"
-                                    sEstado18 = es8.Text
+                                    es_puerta1 = es8.Text
                                 Case "9"
-                                    sEstado18 = es9.Text
+                                    es_puerta1 = es9.Text
                                 Case "10"
-                                    sEstado18 = es10.Text
+                                    es_puerta1 = es10.Text
                                 Case "11"
-                                    sEstado18 = es11.Text
+                                    es_puerta1 = es11.Text
                                 Case "12"
-                                    sEstado18 = es12.Text
+                                    es_puerta1 = es12.Text
                                 Case "13"
-                                    sEstado18 = es13.Text
+                                    es_puerta1 = es13.Text
                                 Case "14"
-                                    sEstado18 = es14.Text
+                                    es_puerta1 = es14.Text
                                 Case "15"
-                                    sEstado18 = es15.Text
+                                    es_puerta1 = es15.Text
                             End Select
 
                             ' "S" in the door's es box records "F" for the user and "E"
                             ' records "D". Any other value, empty included, makes no call.
-                            Select Case sEstado18
+                            Select Case es_puerta1
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -296,38 +296,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado28 = es1.Text
+                                    es_puerta2 = es1.Text
                                 Case "2"
-                                    sEstado28 = es2.Text
+                                    es_puerta2 = es2.Text
                                 Case "3"
-                                    sEstado28 = es3.Text
+                                    es_puerta2 = es3.Text
                                 Case "4"
-                                    sEstado28 = es4.Text
+                                    es_puerta2 = es4.Text
                                 Case "5"
-                                    sEstado28 = es5.Text
+                                    es_puerta2 = es5.Text
                                 Case "6"
-                                    sEstado28 = es6.Text
+                                    es_puerta2 = es6.Text
                                 Case "7"
-                                    sEstado28 = es7.Text
+                                    es_puerta2 = es7.Text
                                 Case "8"
-                                    sEstado28 = es8.Text
+                                    es_puerta2 = es8.Text
                                 Case "9"
-                                    sEstado28 = es9.Text
+                                    es_puerta2 = es9.Text
                                 Case "10"
-                                    sEstado28 = es10.Text
+                                    es_puerta2 = es10.Text
                                 Case "11"
-                                    sEstado28 = es11.Text
+                                    es_puerta2 = es11.Text
                                 Case "12"
-                                    sEstado28 = es12.Text
+                                    es_puerta2 = es12.Text
                                 Case "13"
-                                    sEstado28 = es13.Text
+                                    es_puerta2 = es13.Text
                                 Case "14"
-                                    sEstado28 = es14.Text
+                                    es_puerta2 = es14.Text
                                 Case "15"
-                                    sEstado28 = es15.Text
+                                    es_puerta2 = es15.Text
                             End Select
 
-                            Select Case sEstado28
+                            Select Case es_puerta2
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -404,38 +404,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado38 = es1.Text
+                                    es_puerta3 = es1.Text
                                 Case "2"
-                                    sEstado38 = es2.Text
+                                    es_puerta3 = es2.Text
                                 Case "3"
-                                    sEstado38 = es3.Text
+                                    es_puerta3 = es3.Text
                                 Case "4"
-                                    sEstado38 = es4.Text
+                                    es_puerta3 = es4.Text
                                 Case "5"
-                                    sEstado38 = es5.Text
+                                    es_puerta3 = es5.Text
                                 Case "6"
-                                    sEstado38 = es6.Text
+                                    es_puerta3 = es6.Text
                                 Case "7"
-                                    sEstado38 = es7.Text
+                                    es_puerta3 = es7.Text
                                 Case "8"
-                                    sEstado38 = es8.Text
+                                    es_puerta3 = es8.Text
                                 Case "9"
-                                    sEstado38 = es9.Text
+                                    es_puerta3 = es9.Text
                                 Case "10"
-                                    sEstado38 = es10.Text
+                                    es_puerta3 = es10.Text
                                 Case "11"
-                                    sEstado38 = es11.Text
+                                    es_puerta3 = es11.Text
                                 Case "12"
-                                    sEstado38 = es12.Text
+                                    es_puerta3 = es12.Text
                                 Case "13"
-                                    sEstado38 = es13.Text
+                                    es_puerta3 = es13.Text
                                 Case "14"
-                                    sEstado38 = es14.Text
+                                    es_puerta3 = es14.Text
                                 Case "15"
-                                    sEstado38 = es15.Text
+                                    es_puerta3 = es15.Text
                             End Select
 
-                            Select Case sEstado38
+                            Select Case es_puerta3
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -510,38 +510,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado48 = es1.Text
+                                    es_puerta4 = es1.Text
                                 Case "2"
-                                    sEstado48 = es2.Text
+                                    es_puerta4 = es2.Text
                                 Case "3"
-                                    sEstado48 = es3.Text
+                                    es_puerta4 = es3.Text
                                 Case "4"
-                                    sEstado48 = es4.Text
+                                    es_puerta4 = es4.Text
                                 Case "5"
-                                    sEstado48 = es5.Text
+                                    es_puerta4 = es5.Text
                                 Case "6"
-                                    sEstado48 = es6.Text
+                                    es_puerta4 = es6.Text
                                 Case "7"
-                                    sEstado48 = es7.Text
+                                    es_puerta4 = es7.Text
                                 Case "8"
-                                    sEstado48 = es8.Text
+                                    es_puerta4 = es8.Text
                                 Case "9"
-                                    sEstado48 = es9.Text
+                                    es_puerta4 = es9.Text
                                 Case "10"
-                                    sEstado48 = es10.Text
+                                    es_puerta4 = es10.Text
                                 Case "11"
-                                    sEstado48 = es11.Text
+                                    es_puerta4 = es11.Text
                                 Case "12"
-                                    sEstado48 = es12.Text
+                                    es_puerta4 = es12.Text
                                 Case "13"
-                                    sEstado48 = es13.Text
+                                    es_puerta4 = es13.Text
                                 Case "14"
-                                    sEstado48 = es14.Text
+                                    es_puerta4 = es14.Text
                                 Case "15"
-                                    sEstado48 = es15.Text
+                                    es_puerta4 = es15.Text
                             End Select
 
-                            Select Case sEstado48
+                            Select Case es_puerta4
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -617,38 +617,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado58 = es1.Text
+                                    es_puerta5 = es1.Text
                                 Case "2"
-                                    sEstado58 = es2.Text
+                                    es_puerta5 = es2.Text
                                 Case "3"
-                                    sEstado58 = es3.Text
+                                    es_puerta5 = es3.Text
                                 Case "4"
-                                    sEstado58 = es4.Text
+                                    es_puerta5 = es4.Text
                                 Case "5"
-                                    sEstado58 = es5.Text
+                                    es_puerta5 = es5.Text
                                 Case "6"
-                                    sEstado58 = es6.Text
+                                    es_puerta5 = es6.Text
                                 Case "7"
-                                    sEstado58 = es7.Text
+                                    es_puerta5 = es7.Text
                                 Case "8"
-                                    sEstado58 = es8.Text
+                                    es_puerta5 = es8.Text
                                 Case "9"
-                                    sEstado58 = es9.Text
+                                    es_puerta5 = es9.Text
                                 Case "10"
-                                    sEstado58 = es10.Text
+                                    es_puerta5 = es10.Text
                                 Case "11"
-                                    sEstado58 = es11.Text
+                                    es_puerta5 = es11.Text
                                 Case "12"
-                                    sEstado58 = es12.Text
+                                    es_puerta5 = es12.Text
                                 Case "13"
-                                    sEstado58 = es13.Text
+                                    es_puerta5 = es13.Text
                                 Case "14"
-                                    sEstado58 = es14.Text
+                                    es_puerta5 = es14.Text
                                 Case "15"
-                                    sEstado58 = es15.Text
+                                    es_puerta5 = es15.Text
                             End Select
 
-                            Select Case sEstado58
+                            Select Case es_puerta5
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -724,38 +724,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado68 = es1.Text
+                                    es_puerta6 = es1.Text
                                 Case "2"
-                                    sEstado68 = es2.Text
+                                    es_puerta6 = es2.Text
                                 Case "3"
-                                    sEstado68 = es3.Text
+                                    es_puerta6 = es3.Text
                                 Case "4"
-                                    sEstado68 = es4.Text
+                                    es_puerta6 = es4.Text
                                 Case "5"
-                                    sEstado68 = es5.Text
+                                    es_puerta6 = es5.Text
                                 Case "6"
-                                    sEstado68 = es6.Text
+                                    es_puerta6 = es6.Text
                                 Case "7"
-                                    sEstado68 = es7.Text
+                                    es_puerta6 = es7.Text
                                 Case "8"
-                                    sEstado68 = es8.Text
+                                    es_puerta6 = es8.Text
                                 Case "9"
-                                    sEstado68 = es9.Text
+                                    es_puerta6 = es9.Text
                                 Case "10"
-                                    sEstado68 = es10.Text
+                                    es_puerta6 = es10.Text
                                 Case "11"
-                                    sEstado68 = es11.Text
+                                    es_puerta6 = es11.Text
                                 Case "12"
-                                    sEstado68 = es12.Text
+                                    es_puerta6 = es12.Text
                                 Case "13"
-                                    sEstado68 = es13.Text
+                                    es_puerta6 = es13.Text
                                 Case "14"
-                                    sEstado68 = es14.Text
+                                    es_puerta6 = es14.Text
                                 Case "15"
-                                    sEstado68 = es15.Text
+                                    es_puerta6 = es15.Text
                             End Select
 
-                            Select Case sEstado68
+                            Select Case es_puerta6
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -831,38 +831,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado78 = es1.Text
+                                    es_puerta7 = es1.Text
                                 Case "2"
-                                    sEstado78 = es2.Text
+                                    es_puerta7 = es2.Text
                                 Case "3"
-                                    sEstado78 = es3.Text
+                                    es_puerta7 = es3.Text
                                 Case "4"
-                                    sEstado78 = es4.Text
+                                    es_puerta7 = es4.Text
                                 Case "5"
-                                    sEstado78 = es5.Text
+                                    es_puerta7 = es5.Text
                                 Case "6"
-                                    sEstado78 = es6.Text
+                                    es_puerta7 = es6.Text
                                 Case "7"
-                                    sEstado78 = es7.Text
+                                    es_puerta7 = es7.Text
                                 Case "8"
-                                    sEstado78 = es8.Text
+                                    es_puerta7 = es8.Text
                                 Case "9"
-                                    sEstado78 = es9.Text
+                                    es_puerta7 = es9.Text
                                 Case "10"
-                                    sEstado78 = es10.Text
+                                    es_puerta7 = es10.Text
                                 Case "11"
-                                    sEstado78 = es11.Text
+                                    es_puerta7 = es11.Text
                                 Case "12"
-                                    sEstado78 = es12.Text
+                                    es_puerta7 = es12.Text
                                 Case "13"
-                                    sEstado78 = es13.Text
+                                    es_puerta7 = es13.Text
                                 Case "14"
-                                    sEstado78 = es14.Text
+                                    es_puerta7 = es14.Text
                                 Case "15"
-                                    sEstado78 = es15.Text
+                                    es_puerta7 = es15.Text
                             End Select
 
-                            Select Case sEstado78
+                            Select Case es_puerta7
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -937,38 +937,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado88 = es1.Text
+                                    es_puerta8 = es1.Text
                                 Case "2"
-                                    sEstado88 = es2.Text
+                                    es_puerta8 = es2.Text
                                 Case "3"
-                                    sEstado88 = es3.Text
+                                    es_puerta8 = es3.Text
                                 Case "4"
-                                    sEstado88 = es4.Text
+                                    es_puerta8 = es4.Text
                                 Case "5"
-                                    sEstado88 = es5.Text
+                                    es_puerta8 = es5.Text
                                 Case "6"
-                                    sEstado88 = es6.Text
+                                    es_puerta8 = es6.Text
                                 Case "7"
-                                    sEstado88 = es7.Text
+                                    es_puerta8 = es7.Text
                                 Case "8"
-                                    sEstado88 = es8.Text
+                                    es_puerta8 = es8.Text
                                 Case "9"
-                                    sEstado88 = es9.Text
+                                    es_puerta8 = es9.Text
                                 Case "10"
-                                    sEstado88 = es10.Text
+                                    es_puerta8 = es10.Text
                                 Case "11"
-                                    sEstado88 = es11.Text
+                                    es_puerta8 = es11.Text
                                 Case "12"
-                                    sEstado88 = es12.Text
+                                    es_puerta8 = es12.Text
                                 Case "13"
-                                    sEstado88 = es13.Text
+                                    es_puerta8 = es13.Text
                                 Case "14"
-                                    sEstado88 = es14.Text
+                                    es_puerta8 = es14.Text
                                 Case "15"
-                                    sEstado88 = es15.Text
+                                    es_puerta8 = es15.Text
                             End Select
 
-                            Select Case sEstado88
+                            Select Case es_puerta8
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1043,38 +1043,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado98 = es1.Text
+                                    es_puerta9 = es1.Text
                                 Case "2"
-                                    sEstado98 = es2.Text
+                                    es_puerta9 = es2.Text
                                 Case "3"
-                                    sEstado98 = es3.Text
+                                    es_puerta9 = es3.Text
                                 Case "4"
-                                    sEstado98 = es4.Text
+                                    es_puerta9 = es4.Text
                                 Case "5"
-                                    sEstado98 = es5.Text
+                                    es_puerta9 = es5.Text
                                 Case "6"
-                                    sEstado98 = es6.Text
+                                    es_puerta9 = es6.Text
                                 Case "7"
-                                    sEstado98 = es7.Text
+                                    es_puerta9 = es7.Text
                                 Case "8"
-                                    sEstado98 = es8.Text
+                                    es_puerta9 = es8.Text
                                 Case "9"
-                                    sEstado98 = es9.Text
+                                    es_puerta9 = es9.Text
                                 Case "10"
-                                    sEstado98 = es10.Text
+                                    es_puerta9 = es10.Text
                                 Case "11"
-                                    sEstado98 = es11.Text
+                                    es_puerta9 = es11.Text
                                 Case "12"
-                                    sEstado98 = es12.Text
+                                    es_puerta9 = es12.Text
                                 Case "13"
-                                    sEstado98 = es13.Text
+                                    es_puerta9 = es13.Text
                                 Case "14"
-                                    sEstado98 = es14.Text
+                                    es_puerta9 = es14.Text
                                 Case "15"
-                                    sEstado98 = es15.Text
+                                    es_puerta9 = es15.Text
                             End Select
 
-                            Select Case sEstado98
+                            Select Case es_puerta9
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1150,38 +1150,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado108 = es1.Text
+                                    es_puerta10 = es1.Text
                                 Case "2"
-                                    sEstado108 = es2.Text
+                                    es_puerta10 = es2.Text
                                 Case "3"
-                                    sEstado108 = es3.Text
+                                    es_puerta10 = es3.Text
                                 Case "4"
-                                    sEstado108 = es4.Text
+                                    es_puerta10 = es4.Text
                                 Case "5"
-                                    sEstado108 = es5.Text
+                                    es_puerta10 = es5.Text
                                 Case "6"
-                                    sEstado108 = es6.Text
+                                    es_puerta10 = es6.Text
                                 Case "7"
-                                    sEstado108 = es7.Text
+                                    es_puerta10 = es7.Text
                                 Case "8"
-                                    sEstado108 = es8.Text
+                                    es_puerta10 = es8.Text
                                 Case "9"
-                                    sEstado108 = es9.Text
+                                    es_puerta10 = es9.Text
                                 Case "10"
-                                    sEstado108 = es10.Text
+                                    es_puerta10 = es10.Text
                                 Case "11"
-                                    sEstado108 = es11.Text
+                                    es_puerta10 = es11.Text
                                 Case "12"
-                                    sEstado108 = es12.Text
+                                    es_puerta10 = es12.Text
                                 Case "13"
-                                    sEstado108 = es13.Text
+                                    es_puerta10 = es13.Text
                                 Case "14"
-                                    sEstado108 = es14.Text
+                                    es_puerta10 = es14.Text
                                 Case "15"
-                                    sEstado108 = es15.Text
+                                    es_puerta10 = es15.Text
                             End Select
 
-                            Select Case sEstado108
+                            Select Case es_puerta10
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1257,38 +1257,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado118 = es1.Text
+                                    es_puerta11 = es1.Text
                                 Case "2"
-                                    sEstado118 = es2.Text
+                                    es_puerta11 = es2.Text
                                 Case "3"
-                                    sEstado118 = es3.Text
+                                    es_puerta11 = es3.Text
                                 Case "4"
-                                    sEstado118 = es4.Text
+                                    es_puerta11 = es4.Text
                                 Case "5"
-                                    sEstado118 = es5.Text
+                                    es_puerta11 = es5.Text
                                 Case "6"
-                                    sEstado118 = es6.Text
+                                    es_puerta11 = es6.Text
                                 Case "7"
-                                    sEstado118 = es7.Text
+                                    es_puerta11 = es7.Text
                                 Case "8"
-                                    sEstado118 = es8.Text
+                                    es_puerta11 = es8.Text
                                 Case "9"
-                                    sEstado118 = es9.Text
+                                    es_puerta11 = es9.Text
                                 Case "10"
-                                    sEstado118 = es10.Text
+                                    es_puerta11 = es10.Text
                                 Case "11"
-                                    sEstado118 = es11.Text
+                                    es_puerta11 = es11.Text
                                 Case "12"
-                                    sEstado118 = es12.Text
+                                    es_puerta11 = es12.Text
                                 Case "13"
-                                    sEstado118 = es13.Text
+                                    es_puerta11 = es13.Text
                                 Case "14"
-                                    sEstado118 = es14.Text
+                                    es_puerta11 = es14.Text
                                 Case "15"
-                                    sEstado118 = es15.Text
+                                    es_puerta11 = es15.Text
                             End Select
 
-                            Select Case sEstado118
+                            Select Case es_puerta11
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1363,38 +1363,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado128 = es1.Text
+                                    es_puerta12 = es1.Text
                                 Case "2"
-                                    sEstado128 = es2.Text
+                                    es_puerta12 = es2.Text
                                 Case "3"
-                                    sEstado128 = es3.Text
+                                    es_puerta12 = es3.Text
                                 Case "4"
-                                    sEstado128 = es4.Text
+                                    es_puerta12 = es4.Text
                                 Case "5"
-                                    sEstado128 = es5.Text
+                                    es_puerta12 = es5.Text
                                 Case "6"
-                                    sEstado128 = es6.Text
+                                    es_puerta12 = es6.Text
                                 Case "7"
-                                    sEstado128 = es7.Text
+                                    es_puerta12 = es7.Text
                                 Case "8"
-                                    sEstado128 = es8.Text
+                                    es_puerta12 = es8.Text
                                 Case "9"
-                                    sEstado128 = es9.Text
+                                    es_puerta12 = es9.Text
                                 Case "10"
-                                    sEstado128 = es10.Text
+                                    es_puerta12 = es10.Text
                                 Case "11"
-                                    sEstado128 = es11.Text
+                                    es_puerta12 = es11.Text
                                 Case "12"
-                                    sEstado128 = es12.Text
+                                    es_puerta12 = es12.Text
                                 Case "13"
-                                    sEstado128 = es13.Text
+                                    es_puerta12 = es13.Text
                                 Case "14"
-                                    sEstado128 = es14.Text
+                                    es_puerta12 = es14.Text
                                 Case "15"
-                                    sEstado128 = es15.Text
+                                    es_puerta12 = es15.Text
                             End Select
 
-                            Select Case sEstado128
+                            Select Case es_puerta12
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1470,38 +1470,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado138 = es1.Text
+                                    es_puerta13 = es1.Text
                                 Case "2"
-                                    sEstado138 = es2.Text
+                                    es_puerta13 = es2.Text
                                 Case "3"
-                                    sEstado138 = es3.Text
+                                    es_puerta13 = es3.Text
                                 Case "4"
-                                    sEstado138 = es4.Text
+                                    es_puerta13 = es4.Text
                                 Case "5"
-                                    sEstado138 = es5.Text
+                                    es_puerta13 = es5.Text
                                 Case "6"
-                                    sEstado138 = es6.Text
+                                    es_puerta13 = es6.Text
                                 Case "7"
-                                    sEstado138 = es7.Text
+                                    es_puerta13 = es7.Text
                                 Case "8"
-                                    sEstado138 = es8.Text
+                                    es_puerta13 = es8.Text
                                 Case "9"
-                                    sEstado138 = es9.Text
+                                    es_puerta13 = es9.Text
                                 Case "10"
-                                    sEstado138 = es10.Text
+                                    es_puerta13 = es10.Text
                                 Case "11"
-                                    sEstado138 = es11.Text
+                                    es_puerta13 = es11.Text
                                 Case "12"
-                                    sEstado138 = es12.Text
+                                    es_puerta13 = es12.Text
                                 Case "13"
-                                    sEstado138 = es13.Text
+                                    es_puerta13 = es13.Text
                                 Case "14"
-                                    sEstado138 = es14.Text
+                                    es_puerta13 = es14.Text
                                 Case "15"
-                                    sEstado138 = es15.Text
+                                    es_puerta13 = es15.Text
                             End Select
 
-                            Select Case sEstado138
+                            Select Case es_puerta13
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1576,38 +1576,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado148 = es1.Text
+                                    es_puerta14 = es1.Text
                                 Case "2"
-                                    sEstado148 = es2.Text
+                                    es_puerta14 = es2.Text
                                 Case "3"
-                                    sEstado148 = es3.Text
+                                    es_puerta14 = es3.Text
                                 Case "4"
-                                    sEstado148 = es4.Text
+                                    es_puerta14 = es4.Text
                                 Case "5"
-                                    sEstado148 = es5.Text
+                                    es_puerta14 = es5.Text
                                 Case "6"
-                                    sEstado148 = es6.Text
+                                    es_puerta14 = es6.Text
                                 Case "7"
-                                    sEstado148 = es7.Text
+                                    es_puerta14 = es7.Text
                                 Case "8"
-                                    sEstado148 = es8.Text
+                                    es_puerta14 = es8.Text
                                 Case "9"
-                                    sEstado148 = es9.Text
+                                    es_puerta14 = es9.Text
                                 Case "10"
-                                    sEstado148 = es10.Text
+                                    es_puerta14 = es10.Text
                                 Case "11"
-                                    sEstado148 = es11.Text
+                                    es_puerta14 = es11.Text
                                 Case "12"
-                                    sEstado148 = es12.Text
+                                    es_puerta14 = es12.Text
                                 Case "13"
-                                    sEstado148 = es13.Text
+                                    es_puerta14 = es13.Text
                                 Case "14"
-                                    sEstado148 = es14.Text
+                                    es_puerta14 = es14.Text
                                 Case "15"
-                                    sEstado148 = es15.Text
+                                    es_puerta14 = es15.Text
                             End Select
 
-                            Select Case sEstado148
+                            Select Case es_puerta14
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1683,38 +1683,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    sEstado158 = es1.Text
+                                    es_puerta15 = es1.Text
                                 Case "2"
-                                    sEstado158 = es2.Text
+                                    es_puerta15 = es2.Text
                                 Case "3"
-                                    sEstado158 = es3.Text
+                                    es_puerta15 = es3.Text
                                 Case "4"
-                                    sEstado158 = es4.Text
+                                    es_puerta15 = es4.Text
                                 Case "5"
-                                    sEstado158 = es5.Text
+                                    es_puerta15 = es5.Text
                                 Case "6"
-                                    sEstado158 = es6.Text
+                                    es_puerta15 = es6.Text
                                 Case "7"
-                                    sEstado158 = es7.Text
+                                    es_puerta15 = es7.Text
                                 Case "8"
-                                    sEstado158 = es8.Text
+                                    es_puerta15 = es8.Text
                                 Case "9"
-                                    sEstado158 = es9.Text
+                                    es_puerta15 = es9.Text
                                 Case "10"
-                                    sEstado158 = es10.Text
+                                    es_puerta15 = es10.Text
                                 Case "11"
-                                    sEstado158 = es11.Text
+                                    es_puerta15 = es11.Text
                                 Case "12"
-                                    sEstado158 = es12.Text
+                                    es_puerta15 = es12.Text
                                 Case "13"
-                                    sEstado158 = es13.Text
+                                    es_puerta15 = es13.Text
                                 Case "14"
-                                    sEstado158 = es14.Text
+                                    es_puerta15 = es14.Text
                                 Case "15"
-                                    sEstado158 = es15.Text
+                                    es_puerta15 = es15.Text
                             End Select
 
-                            Select Case sEstado158
+                            Select Case es_puerta15
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
