@@ -12,16 +12,16 @@ Partial Public Class form1
     ''' </summary>
     Private Sub ShowWelcome4(ByVal sUserName As String)
         ' Receives the Byte returned by each controller call; each call overwrites it.
-        Dim Ejemplo1 As Byte
+        Dim ret As Byte
         Dim resultado As String
         Dim interna As String
-        Dim internat As String
+        Dim resultado_denegado As String
         Dim comando As MySqlCommand
         ' Copied once at entry, so the reset of num_menu_term_4 near the end does not change which
         ' branch ran.
         Dim opcion As String = num_menu_term_4
         Dim fecha2 As String
-        Dim carac_prepa As String
+        Dim resultado_acceso As String
         ' Leaves before any logging, display or reset, so puerta4, tipo4, seg_fich4 and the menu
         ' state stay exactly as they were.
         If opcion = "0,0,2,1" Then
@@ -82,49 +82,49 @@ revisar_puerta:
                         ' empty or non-numeric text as 0, so an empty rp1 passes -1. Each If is
                         ' separate, but only one can match because ipp1 holds a single value.
                         If ipp1.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         If ipp1.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                         End If
                         ' Anti-passback runs only after the relay call and only when
                         ' act_antipassback is "1". If the state update throws, the door has
@@ -195,49 +195,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp2.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If ipp2.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "2", so this picks es2.
@@ -300,49 +300,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp3.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If ipp3.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "3", so this picks es3.
@@ -406,52 +406,52 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp4.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "4" Then
                             ' Only this call uses Int instead of Val. Text that is not numeric
                             ' throws here instead of reading as 0, and only the whole part of a
                             ' fractional value is kept.
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Int(rp4.Text) - 1, Int(segaper4.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Int(rp4.Text) - 1, Int(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If ipp4.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "4", so this picks es4.
@@ -514,49 +514,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp5.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If ipp5.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "5", so this picks es5.
@@ -619,49 +619,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp6.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If ipp6.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "6", so this picks es6.
@@ -724,49 +724,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp7.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If ipp7.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp7.Text) - 1, Val(segaper7.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "7", so this picks es7.
@@ -829,49 +829,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp8.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If ipp8.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp8.Text) - 1, Val(segaper8.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "8", so this picks es8.
@@ -934,49 +934,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp9.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If ipp9.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp9.Text) - 1, Val(segaper9.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "9", so this picks es9.
@@ -1039,49 +1039,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp10.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If ipp10.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp10.Text) - 1, Val(segaper10.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "10", so this picks es10.
@@ -1144,49 +1144,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp11.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If ipp11.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp11.Text) - 1, Val(segaper11.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "11", so this picks es11.
@@ -1249,49 +1249,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp12.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If ipp12.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp12.Text) - 1, Val(segaper12.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "12", so this picks es12.
@@ -1354,49 +1354,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp13.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If ipp13.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp13.Text) - 1, Val(segaper13.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "13", so this picks es13.
@@ -1459,49 +1459,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp14.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If ipp14.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp14.Text) - 1, Val(segaper14.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "14", so this picks es14.
@@ -1564,49 +1564,49 @@ revisar_puerta:
                         End Try
                         resultado = "Apertura Concedida, " & nom_usu_term4
                         If ipp15.Text = "1" Then
-                            Ejemplo1 = KBIOMAXctl1.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl1.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "2" Then
-                            Ejemplo1 = KBIOMAXctl2.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl2.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "3" Then
-                            Ejemplo1 = KBIOMAXctl3.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl3.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "4" Then
-                            Ejemplo1 = KBIOMAXctl4.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl4.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "5" Then
-                            Ejemplo1 = KBIOMAXctl5.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl5.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "6" Then
-                            Ejemplo1 = KBIOMAXctl6.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl6.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "7" Then
-                            Ejemplo1 = KBIOMAXctl7.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl7.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "8" Then
-                            Ejemplo1 = KBIOMAXctl8.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl8.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "9" Then
-                            Ejemplo1 = KBIOMAXctl9.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl9.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "10" Then
-                            Ejemplo1 = KBIOMAXctl10.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl10.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "11" Then
-                            Ejemplo1 = KBIOMAXctl11.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl11.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "12" Then
-                            Ejemplo1 = KBIOMAXctl12.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl12.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "13" Then
-                            Ejemplo1 = KBIOMAXctl13.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl13.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "14" Then
-                            Ejemplo1 = KBIOMAXctl14.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl14.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If ipp15.Text = "15" Then
-                            Ejemplo1 = KBIOMAXctl15.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
+                            ret = KBIOMAXctl15.ActivateRelay(Val(rp15.Text) - 1, Val(segaper15.Text) * 10)
                         End If
                         If My.Settings.act_antipassback = "1" Then
                             ' Inside this case puerta4 is always "15", so this picks es15.
@@ -1668,7 +1668,7 @@ revisar_puerta:
             ' prefix and drops the name. "Apertura Concedida, " followed by a name is stored as
             ' "Apertura Concedida, ". Changing the length of a prefix changes what lands in the
             ' Resultado column.
-            carac_prepa = Mid(resultado, 1, 20)
+            resultado_acceso = Mid(resultado, 1, 20)
 
             ' MySqlConnection.Open throws on a connection that is already open, so any connection
             ' left open by earlier work is closed first. The insert runs on its own, outside any
@@ -1691,7 +1691,7 @@ revisar_puerta:
                 ' In this branch puerta4 is never "0" by this point, because the label above has
                 ' already turned it into "4".
                 comando.Parameters.AddWithValue("@puerta", CStr(puerta4))
-                comando.Parameters.AddWithValue("@resultado", If(carac_prepa, ""))
+                comando.Parameters.AddWithValue("@resultado", If(resultado_acceso, ""))
                 comando.CommandType = CommandType.Text
                 comando.Connection = dbCon
                 comando.ExecuteNonQuery()
@@ -1728,7 +1728,7 @@ revisar_puerta:
 
                 ' "ACCESO DENEGADO," plus four spaces is exactly 20 characters, so the log stores the
                 ' prefix without the name.
-                internat = Mid(resultado, 1, 20)
+                resultado_denegado = Mid(resultado, 1, 20)
 
                 comando = New MySqlCommand
                 comando.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
@@ -1737,7 +1737,7 @@ revisar_puerta:
                 comando.Parameters.AddWithValue("@fecha", interna)
                 comando.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 comando.Parameters.AddWithValue("@puerta", CStr(puerta4))
-                comando.Parameters.AddWithValue("@resultado", If(internat, ""))
+                comando.Parameters.AddWithValue("@resultado", If(resultado_denegado, ""))
                 comando.CommandType = CommandType.Text
                 comando.Connection = dbCon
                 comando.ExecuteNonQuery()
@@ -1820,7 +1820,7 @@ revisar_puerta:
             ' This always goes to controller 4, the terminal that made the read, whichever
             ' controller fired the relay. It shows the full resultado, name included, not the
             ' 20-character log prefix.
-            Ejemplo1 = KBIOMAXctl4.WriteDisplay2(resultado, 35, 2)
+            ret = KBIOMAXctl4.WriteDisplay2(resultado, 35, 2)
         End If
         ' When seg_fich4 is "1", the menu state, id_usu_term4 and Timer5 are left as they are, so
         ' the terminal's menu stays where it is for the next read. Only the clock-in state that
