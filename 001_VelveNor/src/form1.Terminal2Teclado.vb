@@ -590,17 +590,17 @@ Partial Public Class form1
                         Dim UnaCadena As String = "Introduzca Password:"
                         Linea1 = StringLen20(UnaCadena)
 
-                        Dim asd As String
+                        Dim asteriscos As String
                         ' Only asterisks are shown, one per typed character, so four keys show
-                        ' "****". asd starts as Nothing, which VB string concatenation treats as
+                        ' "****". asteriscos starts as Nothing, which VB string concatenation treats as
                         ' empty.
-                        Dim pa = Len(pass_usu_depass2)
-                        For i As Integer = 1 To pa
-                            asd = asd + "*"
+                        Dim largo_pass = Len(pass_usu_depass2)
+                        For i As Integer = 1 To largo_pass
+                            asteriscos = asteriscos + "*"
                         Next
 
 
-                        Linea2 = asd
+                        Linea2 = asteriscos
                         resultado = KBIOMAXctl2.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0,2"
@@ -794,14 +794,14 @@ Partial Public Class form1
                         Dim UnaCadena As String = "Introduzca Password:"
                         Linea1 = StringLen20(UnaCadena)
 
-                        Dim asd As String
-                        Dim pa = Len(pass_usu_depass2)
-                        For i As Integer = 1 To pa
-                            asd = asd + "*"
+                        Dim asteriscos As String
+                        Dim largo_pass = Len(pass_usu_depass2)
+                        For i As Integer = 1 To largo_pass
+                            asteriscos = asteriscos + "*"
                         Next
 
 
-                        Linea2 = asd
+                        Linea2 = asteriscos
                         resultado = KBIOMAXctl2.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0,3"
@@ -872,14 +872,14 @@ Partial Public Class form1
                         Dim UnaCadena As String = "Introduzca Password:"
                         Linea1 = StringLen20(UnaCadena)
 
-                        Dim asd As String
-                        Dim pa = Len(pass_usu_depass2)
-                        For i As Integer = 1 To pa
-                            asd = asd + "*"
+                        Dim asteriscos As String
+                        Dim largo_pass = Len(pass_usu_depass2)
+                        For i As Integer = 1 To largo_pass
+                            asteriscos = asteriscos + "*"
                         Next
 
 
-                        Linea2 = asd
+                        Linea2 = asteriscos
                         resultado = KBIOMAXctl2.WriteDisplay(Linea1 & Linea2)
                 End Select
         End Select
