@@ -24,8 +24,8 @@ Partial Public Class form1
         'pero la variable contadora tiene que estar en cero para que vuelva a salir el mensaje
 
         Dim resultado As Byte
-        Dim inciercaml3 As String
-        Dim inci2cerl3 As String
+        Dim Linea1 As String
+        Dim Linea2 As String
         Dim LCD_Line1 As String
 
         'SI SE ENCUENTRA EN MENU PPAL Y DETECTA LA PULSACION DE TECLAS
@@ -45,22 +45,22 @@ Partial Public Class form1
                         'se comprueba si se permite el acceso sin huella, sino... no pasa NADA.
                         'paso el dni
                         LCD_Line1 = "Introduzca su DNI"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = ""
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = ""
                         ' The direct DNI, ID and fingerprint paths from the main screen all fix
                         ' puerta3 at 3. Only the door prompt at "0,1,1" sets another value.
                         puerta3 = 3
                         'esto sirve para que no aparezcan datos de anteriores intentos
                         DNI_usu_deID3 = ""
                         cod_acc_term_3 = ""
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "DNI_1"
                     Else
                         LCD_Line1 = "    SISTEMA DNI     "
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "    NO PERMITIDO    "
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         Timer4.Enabled = True
                         num_menu_term_3 = "0"
                         cod_acc_term_3 = ""
@@ -72,11 +72,11 @@ Partial Public Class form1
                 Case "C"
                     'paso por codigo del usuario
                     LCD_Line1 = "Introduzca su ID:"
-                    inciercaml3 = StringLen20(LCD_Line1)
-                    inci2cerl3 = ""
+                    Linea1 = StringLen20(LCD_Line1)
+                    Linea2 = ""
                     puerta3 = 3
                     id_usu_deID3 = ""
-                    resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                    resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                     num_menu_term_3 = "0,1,2,1"
                 Case Else
                     'paso por huella
@@ -130,9 +130,9 @@ Partial Public Class form1
                     Case Else
                         cod_acc_term_3 = cod_acc_term_3 & Key
                         LCD_Line1 = "Introduzca su DNI"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = cod_acc_term_3
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = cod_acc_term_3
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                 End Select
 
                 'Menu principal
@@ -156,18 +156,18 @@ Partial Public Class form1
                     ' C jumps straight to the door prompt, skipping the menu listing.
                     Case "C"
                         LCD_Line1 = "3.1.- Puerta Numero?"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = ""
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,1,1"
                     ' Any other key opens the listing with the first entry selected.
                     Case Else
                         LCD_Line1 = ">1.- Incidencia"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "2.- Incidencia Temporizada"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,0"
                 End Select
 
@@ -178,17 +178,17 @@ Partial Public Class form1
                     'valores de UP & DOWN
                     Case "C"
                         LCD_Line1 = ">1.- Incidencia"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "2.- Incidencia Temporizada"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,0"
                     Case "D"
                         LCD_Line1 = ">2.- Incidencia Temporizada"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "3.- Acceso"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,0b"
 
                     Case "B"
@@ -196,10 +196,10 @@ Partial Public Class form1
                         num_menu_term_3 = "0"
                     Case "A"
                         LCD_Line1 = "1.1.- N. Incidencia?"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = ""
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,0,1"
 
                 End Select
@@ -210,22 +210,22 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         LCD_Line1 = ">1.- Incidencia"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "2.- Incidencia Temporizada"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,0"
                     ' A, C and F are ignored. Any other key, D and E included, is stored whole as
                     ' the incident number, so the number is the single key pressed.
                     Case "A", "C", "F"
                     Case Else
                         LCD_Line1 = "Incidencia N. " & Key
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "Ponga huella o Tarjeta"
-                        inci2cerl3 = StringLen20(LCD_Line1)
+                        Linea2 = StringLen20(LCD_Line1)
                         inci_term3 = Key
 
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_3 = "0,0,2"
 
@@ -276,17 +276,17 @@ Partial Public Class form1
                     'valores de UP & DOWN
                     Case "C"
                         LCD_Line1 = ">1.- Incidencia"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "2.- Incidencia Temporizada"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,0"
                     Case "D"
                         LCD_Line1 = ">3.- Acceso"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "4.- Fichaje"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,1"
 
                     Case "B"
@@ -294,10 +294,10 @@ Partial Public Class form1
                         num_menu_term_3 = "0"
                     Case "A"
                         LCD_Line1 = "2.1.- N. Incidencia T?"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = ""
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,0b,1"
 
                 End Select
@@ -308,21 +308,21 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         LCD_Line1 = ">2.- Incidencia Temporizada"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "3.- Acceso"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,0b"
                     ' The other letter keys are ignored; a digit is the timed incident number.
                     Case "A", "C", "D", "E", "F"
                     Case Else
                         LCD_Line1 = "Incidencia T. N. " & Key
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "Ponga huella o Tarjeta"
-                        inci2cerl3 = StringLen20(LCD_Line1)
+                        Linea2 = StringLen20(LCD_Line1)
                         inci_term3 = Key
 
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_3 = "0,0b,2"
 
@@ -360,17 +360,17 @@ Partial Public Class form1
                 Select Case Key
                     Case "C"
                         LCD_Line1 = ">2.- Incidencia Temporizada"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "3.- Acceso"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,0b"
                     Case "D"
                         LCD_Line1 = ">4.- Fichaje"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "5.- Salir"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,2"
 
                     Case "B"
@@ -378,10 +378,10 @@ Partial Public Class form1
                         num_menu_term_3 = "0"
                     Case "A"
                         LCD_Line1 = "3.1.- Puerta Numero?"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = ""
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,1,1"
 
                 End Select
@@ -393,10 +393,10 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         LCD_Line1 = ">3.- Acceso"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "4.- Fichaje"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,1"
                     Case "A", "C", "F", "D", "E"
                     Case Else
@@ -405,10 +405,10 @@ Partial Public Class form1
                         puerta3 = Int(Key)
                         'que ponga la huella para activar la puerta o presentar el codigo de la tarjeta
                         LCD_Line1 = "puerta N." & Key & " Escoja:"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "1.Hue 2.Cod 3.Tarj"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_3 = "0,1,2"
 
@@ -421,10 +421,10 @@ Partial Public Class form1
                     Case "B"
                         'volvemos para atras
                         LCD_Line1 = "3.1.- Numero de Puerta?"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = ""
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,1,1"
                     Case "1"
                         'por huella
@@ -434,15 +434,15 @@ Partial Public Class form1
                     Case "3"
                         'por tarjeta
                         LCD_Line1 = "Pase su Tarjeta:"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = ""
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
 
                     Case "2"
                         LCD_Line1 = "Introduzca su ID:"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = ""
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,1,2,1"
                     Case "A"
                         Call cmdUserIdentifyBioMax2_Click3(3)
@@ -456,10 +456,10 @@ Partial Public Class form1
                         ' The door number shown comes from puerta3, which is 3 when ID entry was
                         ' opened from the main screen with C.
                         LCD_Line1 = "Puerta N." & puerta3 & " Escoja:"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "1.Hue 2.Cod 3.Tarj"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,1,2"
 
                     Case "A"
@@ -475,9 +475,9 @@ Partial Public Class form1
                             ' as part of the password.
                             pass_usu_depass3 = ""
                             LCD_Line1 = "Introduzca Password:"
-                            inciercaml3 = StringLen20(LCD_Line1)
-                            inci2cerl3 = pass_usu_depass3
-                            resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                            Linea1 = StringLen20(LCD_Line1)
+                            Linea2 = pass_usu_depass3
+                            resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
 
                         Else
                         End If
@@ -488,9 +488,9 @@ Partial Public Class form1
 
                         id_usu_deID3 = ""
                         LCD_Line1 = "Introduzca su ID:"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = id_usu_deID3
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = id_usu_deID3
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         'valores de UP & DOWN
                     Case "D"
                     ' Swallows the "C" that opened ID entry. The main-screen block above falls
@@ -502,9 +502,9 @@ Partial Public Class form1
                         id_usu_deID3 = id_usu_deID3 & Key
 
                         LCD_Line1 = "Introduzca su ID:"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = id_usu_deID3
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = id_usu_deID3
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
 
                 End Select
 
@@ -515,9 +515,9 @@ Partial Public Class form1
                     Case "B"
                         id_usu_deID3 = ""
                         LCD_Line1 = "Introduzca su ID:"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = id_usu_deID3
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = id_usu_deID3
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,1,2,1"
 
                     Case "A"
@@ -531,10 +531,10 @@ Partial Public Class form1
 
                         Else
                             LCD_Line1 = "Password Incorrecto"
-                            inciercaml3 = StringLen20(LCD_Line1)
+                            Linea1 = StringLen20(LCD_Line1)
                             LCD_Line1 = ""
-                            inci2cerl3 = StringLen20(LCD_Line1)
-                            resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                            Linea2 = StringLen20(LCD_Line1)
+                            resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                             num_menu_term_3 = "0"
                             Timer4.Enabled = True
                             Exit Sub
@@ -544,9 +544,9 @@ Partial Public Class form1
 
                         pass_usu_depass3 = ""
                         LCD_Line1 = "Introduzca Password:"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = pass_usu_depass3
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = pass_usu_depass3
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         'valores de UP & DOWN
                     Case "D"
                     Case "C"
@@ -555,7 +555,7 @@ Partial Public Class form1
                         pass_usu_depass3 = pass_usu_depass3 & Key
 
                         LCD_Line1 = "Introduzca Password:"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
 
                         ' Shows one asterisk per typed character, so "1234" is shown as "****".
                         ' nuevotemp2 starts as Nothing, which VB string concatenation treats as an
@@ -567,9 +567,9 @@ Partial Public Class form1
                         For j = 1 To h Step 1
                             nuevotemp2 = nuevotemp2 & "*"
                         Next
-                        inci2cerl3 = nuevotemp2
+                        Linea2 = nuevotemp2
 
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
 
                 End Select
 
@@ -580,27 +580,27 @@ Partial Public Class form1
                 Select Case Key
                     Case "C"
                         LCD_Line1 = ">3.- Acceso"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "4.- Fichaje"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,1"
                     Case "D"
                         LCD_Line1 = "4.- Fichaje"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = ">5.- Salir"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,3"
                     Case "B"
                         Timer4.Enabled = True
                         num_menu_term_3 = "0"
                     Case "A"
                         LCD_Line1 = ">4.1.- Por Huella"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "4.2.- Por Password"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,2,1"
 
                 End Select
@@ -611,18 +611,18 @@ Partial Public Class form1
                 Select Case Key
                     Case "D"
                         LCD_Line1 = "4.1.- Por Huella"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = ">4.2.- Por Password"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,2,2"
 
                     Case "B"
                         LCD_Line1 = ">4.- Fichaje"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "5.- Salir"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,2"
 
                     Case "A"
@@ -637,23 +637,23 @@ Partial Public Class form1
                 Select Case Key
                     Case "C"
                         LCD_Line1 = ">4.1.- Por Huella"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "4.2.- Por Password"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,2,1"
                     Case "B"
                         LCD_Line1 = ">4.- Fichaje"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "5.- Salir"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,2"
                     Case "A"
                         LCD_Line1 = "Introduzca su ID:"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = ""
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,2,2,1"
 
                 End Select
@@ -664,10 +664,10 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         LCD_Line1 = "4.1.- Por Huella"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = ">4.2.- Por Password"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,2,2"
 
                     Case "A"
@@ -681,9 +681,9 @@ Partial Public Class form1
 
                             pass_usu_depass3 = ""
                             LCD_Line1 = "Introduzca Password:"
-                            inciercaml3 = StringLen20(LCD_Line1)
-                            inci2cerl3 = pass_usu_depass3
-                            resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                            Linea1 = StringLen20(LCD_Line1)
+                            Linea2 = pass_usu_depass3
+                            resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
 
                         Else
                         End If
@@ -693,9 +693,9 @@ Partial Public Class form1
 
                         id_usu_deID3 = ""
                         LCD_Line1 = "Introduzca su ID:"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = id_usu_deID3
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = id_usu_deID3
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         'valores de UP & DOWN
                     Case "D"
                     Case "C"
@@ -704,9 +704,9 @@ Partial Public Class form1
                         id_usu_deID3 = id_usu_deID3 & Key
 
                         LCD_Line1 = "Introduzca su ID:"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = id_usu_deID3
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = id_usu_deID3
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
 
                 End Select
 
@@ -719,9 +719,9 @@ Partial Public Class form1
 
                         id_usu_deID3 = ""
                         LCD_Line1 = "Introduzca su ID:"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = id_usu_deID3
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = id_usu_deID3
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,2,2,1"
 
                     Case "A"
@@ -736,10 +736,10 @@ Partial Public Class form1
 
                         Else
                             LCD_Line1 = "Password Incorrecto"
-                            inciercaml3 = StringLen20(LCD_Line1)
+                            Linea1 = StringLen20(LCD_Line1)
                             LCD_Line1 = ""
-                            inci2cerl3 = StringLen20(LCD_Line1)
-                            resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                            Linea2 = StringLen20(LCD_Line1)
+                            resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                             num_menu_term_3 = "0"
                             Timer4.Enabled = True
                             Exit Sub
@@ -749,9 +749,9 @@ Partial Public Class form1
 
                         pass_usu_depass3 = ""
                         LCD_Line1 = "Introduzca Password:"
-                        inciercaml3 = StringLen20(LCD_Line1)
-                        inci2cerl3 = pass_usu_depass3
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea1 = StringLen20(LCD_Line1)
+                        Linea2 = pass_usu_depass3
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         'valores de UP & DOWN
                     Case "D"
                     Case "C"
@@ -760,7 +760,7 @@ Partial Public Class form1
                         pass_usu_depass3 = pass_usu_depass3 & Key
 
                         LCD_Line1 = "Introduzca Password:"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
 
                         ' Same masking as in state "0,1,2,2": the display gets one asterisk per
                         ' typed character, never the digits.
@@ -770,9 +770,9 @@ Partial Public Class form1
                         For i3 = 1 To longitud3 Step 1
                             nuevotemp3 = nuevotemp3 & "*"
                         Next
-                        inci2cerl3 = nuevotemp3
+                        Linea2 = nuevotemp3
 
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
 
                 End Select
 
@@ -781,10 +781,10 @@ Partial Public Class form1
                 Select Case Key
                     Case "C"
                         LCD_Line1 = ">4.- Fichaje"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
                         LCD_Line1 = "5.- Salir"
-                        inci2cerl3 = StringLen20(LCD_Line1)
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        Linea2 = StringLen20(LCD_Line1)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,2"
                     Case "B"
                         Timer4.Enabled = True
@@ -813,10 +813,10 @@ Partial Public Class form1
 
                         Else
                             LCD_Line1 = "Password Incorrecto"
-                            inciercaml3 = StringLen20(LCD_Line1)
+                            Linea1 = StringLen20(LCD_Line1)
                             LCD_Line1 = ""
-                            inci2cerl3 = StringLen20(LCD_Line1)
-                            resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                            Linea2 = StringLen20(LCD_Line1)
+                            resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                             num_menu_term_3 = "0,1,2,no"
                             pass_usu_depass3 = ""
                             ' tTOutFinMis is set only on this mismatch path.
@@ -834,7 +834,7 @@ Partial Public Class form1
                         pass_usu_depass3 = pass_usu_depass3 & Key
 
                         LCD_Line1 = "Introduzca Password:"
-                        inciercaml3 = StringLen20(LCD_Line1)
+                        Linea1 = StringLen20(LCD_Line1)
 
                         ' Same masking as the other password prompts: one asterisk per typed
                         ' character.
@@ -845,9 +845,9 @@ Partial Public Class form1
                         For i = 1 To longitud Step 1
                             nuevotemp = nuevotemp & "*"
                         Next
-                        inci2cerl3 = nuevotemp
+                        Linea2 = nuevotemp
 
-                        resultado = KBIOMAXctl3.WriteDisplay(inciercaml3 + inci2cerl3)
+                        resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
 
                 End Select
 
