@@ -446,16 +446,16 @@ Partial Public Class form1
                         Txt4pantL1 = "Introduzca Password:"
                         Txt4pantL1 = StringLen20(Txt4pantL1)
                         ' Masking shows one "*" per character typed, e.g. "1234" shows "****".
-                        ' pass2_5 starts as Nothing, which VB concatenation treats as empty, so
+                        ' asteriscos starts as Nothing, which VB concatenation treats as empty, so
                         ' the count is exact.
                         Dim len_pass25 As Integer
                         Dim z25 As Integer
-                        Dim pass2_5 As String
+                        Dim asteriscos As String
                         len_pass25 = Len(pass_usu_depass5)
                         For z25 = 1 To len_pass25
-                            pass2_5 = pass2_5 & "*"
+                            asteriscos = asteriscos & "*"
                         Next z25
-                        Txt4pantL2 = pass2_5
+                        Txt4pantL2 = asteriscos
                         retorno = KBIOMAXctl5.WriteDisplay(Txt4pantL1 & Txt4pantL2)
                 End Select
             Case "0,2"
@@ -601,12 +601,12 @@ Partial Public Class form1
                         Txt4pantL1 = StringLen20(Txt4pantL1)
                         Dim len_pass25 As Integer
                         Dim z25 As Integer
-                        Dim pass2_5 As String
+                        Dim asteriscos As String
                         len_pass25 = Len(pass_usu_depass5)
                         For z25 = 1 To len_pass25
-                            pass2_5 = pass2_5 & "*"
+                            asteriscos = asteriscos & "*"
                         Next z25
-                        Txt4pantL2 = pass2_5
+                        Txt4pantL2 = asteriscos
                         retorno = KBIOMAXctl5.WriteDisplay(Txt4pantL1 & Txt4pantL2)
                 End Select
             Case "0,3"
@@ -665,12 +665,12 @@ Partial Public Class form1
                         Txt4pantL1 = StringLen20(Txt4pantL1)
                         Dim len_pass5 As Integer
                         Dim z5 As Integer
-                        Dim pass8_5 As String
+                        Dim asteriscos As String
                         len_pass5 = Len(pass_usu_depass5)
                         For z5 = 1 To len_pass5
-                            pass8_5 = pass8_5 & "*"
+                            asteriscos = asteriscos & "*"
                         Next z5
-                        Txt4pantL2 = pass8_5
+                        Txt4pantL2 = asteriscos
                         retorno = KBIOMAXctl5.WriteDisplay(Txt4pantL1 & Txt4pantL2)
                 End Select
         End Select
