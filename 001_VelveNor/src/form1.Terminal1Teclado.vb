@@ -29,9 +29,9 @@ Partial Public Class form1
         timeout_t1 = 0
 
         Dim IntRes As Byte
-        Dim txttime As String
-        Dim LengthOfString As String
-        Dim AddressOfString As String
+        Dim texto As String
+        Dim Linea1 As String
+        Dim Linea2 As String
 
         '8888888888888888888888888888888888888888888888888888888888888888888888888
         '8888888888888888888888888888888888888888888888888888888888888888888888888
@@ -52,14 +52,14 @@ Partial Public Class form1
                 '---------------------------------------------------------------------------------------
                 Case "C" ' Fichar/Acceder --- por Código (fichar solo)
 
-                    txttime = "Introduzca su ID:"
+                    texto = "Introduzca su ID:"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    AddressOfString = ""
+                    Linea2 = ""
                     puerta = "1"
                     id_usu_deID = ""
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
 
                     ' There is no Exit Sub after C, E or an allowed D. The same key is then
                     ' handled again by the branch of the state set here. So C must stay a redraw
@@ -69,14 +69,14 @@ Partial Public Class form1
 
                 Case "E" ' Fichar/Acceder --- por Código (fichar solo)
 
-                    txttime = "Introduzca su CODIGO"
+                    texto = "Introduzca su CODIGO"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    AddressOfString = ""
+                    Linea2 = ""
                     puerta = "1"
                     id_usu_deID = ""
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
 
                     num_menu_term_1 = "Codigo_1"
 
@@ -96,27 +96,27 @@ Partial Public Class form1
                     ' other value shows the refusal.
                     If My.Settings.permitir_dni = "1" Then
 
-                        txttime = "Introduzca su DNI"
+                        texto = "Introduzca su DNI"
 
-                        LengthOfString = StringLen20(txttime)
+                        Linea1 = StringLen20(texto)
 
-                        AddressOfString = ""
+                        Linea2 = ""
                         puerta = "1"
                         DNI_usu_deID = ""
                         cod_acc_term_1 = ""
-                        IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                        IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
 
                         num_menu_term_1 = "DNI_1"
                     Else
-                        txttime = "    SISTEMA DNI     "
+                        texto = "    SISTEMA DNI     "
 
-                        LengthOfString = StringLen20(txttime)
+                        Linea1 = StringLen20(texto)
 
-                        txttime = "    NO PERMITIDO    "
+                        texto = "    NO PERMITIDO    "
 
-                        AddressOfString = StringLen20(txttime)
+                        Linea2 = StringLen20(texto)
 
-                        IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                        IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                         Timer2.Enabled = True
                         num_menu_term_1 = "0"
                         cod_acc_term_1 = ""
@@ -166,14 +166,14 @@ Partial Public Class form1
                 Case Else
                     'si es <codigo> Añadir
                     cod_acc_term_1 = cod_acc_term_1 + Key  'Concatenacion de valores, creamos Código
-                    txttime = "Introduzca su CODIGO"
+                    texto = "Introduzca su CODIGO"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
                     ' The code typed so far is shown in clear after the prompt; keys 4 then 2 show
                     ' "42".
-                    AddressOfString = cod_acc_term_1
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    Linea2 = cod_acc_term_1
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
             End Select
 
 
@@ -215,12 +215,12 @@ Partial Public Class form1
                 Case Else
                     'si es <dni> Añadir
                     cod_acc_term_1 = cod_acc_term_1 + Key  'Concatenacion de valores, creamos Código
-                    txttime = "Introduzca su DNI"
+                    texto = "Introduzca su DNI"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    AddressOfString = cod_acc_term_1
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    Linea2 = cod_acc_term_1
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
             End Select
 
 
@@ -245,33 +245,33 @@ Partial Public Class form1
                     cmdUserIdentifyBioMax2_Click(1, "1")
                 Case "C"
 
-                    txttime = "3.1.- Puerta Numero?"
-                    LengthOfString = StringLen20(txttime)
-                    txttime = ""
-                    AddressOfString = StringLen20(txttime)
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    texto = "3.1.- Puerta Numero?"
+                    Linea1 = StringLen20(texto)
+                    texto = ""
+                    Linea2 = StringLen20(texto)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,1"
                 Case "E"
-                    txttime = "Introduzca su CODIGO"
+                    texto = "Introduzca su CODIGO"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    AddressOfString = ""
+                    Linea2 = ""
                     puerta = 1
                     id_usu_deID = ""
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "Codigo_1"
                 Case Else
                     ' Any key not listed opens the scrolling menu with item 1 selected.
-                    txttime = ">1.- Incidencia"
+                    texto = ">1.- Incidencia"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "2.- Incidencia Temporizada"
+                    texto = "2.- Incidencia Temporizada"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0"
             End Select
 
@@ -283,39 +283,39 @@ Partial Public Class form1
             ' redraws it, and item 5 has no D. Keys not listed do nothing in these states.
             Select Case Key
                 Case "C"
-                    txttime = ">1.- Incidencia"
+                    texto = ">1.- Incidencia"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "2.- Incidencia Temporizada"
+                    texto = "2.- Incidencia Temporizada"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0"
                 Case "D"
-                    txttime = ">2.- Incidencia Temporizada"
+                    texto = ">2.- Incidencia Temporizada"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "3.- Acceso"
+                    texto = "3.- Acceso"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0b"
                 Case "B"
                     Timer2.Enabled = True   'Inicializar Timer2 (timeout)
                     num_menu_term_1 = "0"
                 Case "A"
-                    txttime = "1.1.- N. Incidencia?"
+                    texto = "1.1.- N. Incidencia?"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = ""
-                    AddressOfString = StringLen20(txttime)
+                    texto = ""
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0,1"
             End Select
 
@@ -326,72 +326,72 @@ Partial Public Class form1
             Select Case Key
                 Case "B"
 
-                    txttime = ">1.- Incidencia"
+                    texto = ">1.- Incidencia"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "2.- Incidencia Temporizada"
+                    texto = "2.- Incidencia Temporizada"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0"
 
                 Case "A"
 
-                    txttime = "1.1.- N. Incidencia?"
+                    texto = "1.1.- N. Incidencia?"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = ""
-                    AddressOfString = StringLen20(txttime)
+                    texto = ""
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0,1"
                 Case "D"
 
-                    txttime = "1.1.- N. Incidencia?"
+                    texto = "1.1.- N. Incidencia?"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = ""
-                    AddressOfString = StringLen20(txttime)
+                    texto = ""
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0,1"
                 Case "C"
 
-                    txttime = "1.1.- N. Incidencia?"
+                    texto = "1.1.- N. Incidencia?"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = ""
-                    AddressOfString = StringLen20(txttime)
+                    texto = ""
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0,1"
                 Case "F"
 
-                    txttime = "1.1.- N. Incidencia?"
+                    texto = "1.1.- N. Incidencia?"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = ""
-                    AddressOfString = StringLen20(txttime)
+                    texto = ""
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0,1"
 
                 Case Else
-                    txttime = "Incidencia N. " & Key
-                    LengthOfString = StringLen20(txttime)
-                    txttime = "Ponga huella o Tarjeta"
+                    texto = "Incidencia N. " & Key
+                    Linea1 = StringLen20(texto)
+                    texto = "Ponga huella o Tarjeta"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
                     ' Only one key is read, so the incident number is a single character; key 7
                     ' gives inci_term1 = "7".
                     inci_term1 = Key
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0,2"
             End Select
 
@@ -436,38 +436,38 @@ Partial Public Class form1
             Select Case Key
                 Case "C"
 
-                    txttime = ">1.- Incidencia"
+                    texto = ">1.- Incidencia"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "2.- Incidencia Temporizada"
+                    texto = "2.- Incidencia Temporizada"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0"
                 Case "D"
 
-                    txttime = ">3.- Acceso"
+                    texto = ">3.- Acceso"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "4.- Fichaje"
+                    texto = "4.- Fichaje"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1"
                 Case "B"
                     Timer2.Enabled = True   'Inicializar Timer2 (timeout)
                     num_menu_term_1 = "0"
                 Case "A"
-                    txttime = "2.1.- N. Incidencia T?"
-                    LengthOfString = StringLen20(txttime)
-                    txttime = ""
+                    texto = "2.1.- N. Incidencia T?"
+                    Linea1 = StringLen20(texto)
+                    texto = ""
 
-                    AddressOfString = StringLen20(txttime)
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    Linea2 = StringLen20(texto)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0b,1"
             End Select
 
@@ -478,27 +478,27 @@ Partial Public Class form1
             ' single-character timed incident number.
             Select Case Key
                 Case "B"
-                    txttime = ">2.- Incidencia Temporizada"
+                    texto = ">2.- Incidencia Temporizada"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "3.- Acceso"
+                    texto = "3.- Acceso"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0b"
 
                 Case "A", "C", "D", "E", "F"
 
                 Case Else
-                    txttime = "Incidencia T. N. " & Key
-                    LengthOfString = StringLen20(txttime)
-                    txttime = "Ponga huella o Tarjeta"
+                    texto = "Incidencia T. N. " & Key
+                    Linea1 = StringLen20(texto)
+                    texto = "Ponga huella o Tarjeta"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
                     inci_term1 = Key
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0b,2"
             End Select
 
@@ -533,40 +533,40 @@ Partial Public Class form1
             Select Case Key
                 Case "C"
 
-                    txttime = ">2.- Incidencia Temporizada"
+                    texto = ">2.- Incidencia Temporizada"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "3.- Acceso"
+                    texto = "3.- Acceso"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,0b"
                 Case "D"
 
-                    txttime = ">4.- Fichaje"
+                    texto = ">4.- Fichaje"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "5.- Salir"
+                    texto = "5.- Salir"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,2"
                 Case "B"
                     Timer2.Enabled = True   'Inicializar Timer2 (timeout)
                     num_menu_term_1 = "0"
                 Case "A"
-                    txttime = "3.1.- Puerta Numero?"
+                    texto = "3.1.- Puerta Numero?"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = ""
-                    AddressOfString = StringLen20(txttime)
+                    texto = ""
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,1"
             End Select
 
@@ -575,75 +575,75 @@ Partial Public Class form1
 
             Select Case Key
                 Case "B"
-                    txttime = ">3.- Acceso"
+                    texto = ">3.- Acceso"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "4.- Fichaje"
+                    texto = "4.- Fichaje"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1"
                 Case "A"
 
-                    txttime = "3.1.- Puerta Numero?"
+                    texto = "3.1.- Puerta Numero?"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = ""
-                    AddressOfString = StringLen20(txttime)
+                    texto = ""
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,1"
                 Case "D"
 
-                    txttime = "3.1.- Puerta Numero?"
+                    texto = "3.1.- Puerta Numero?"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = ""
-                    AddressOfString = StringLen20(txttime)
+                    texto = ""
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,1"
                 Case "C"
 
-                    txttime = "3.1.- Puerta Numero?"
+                    texto = "3.1.- Puerta Numero?"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = ""
-                    AddressOfString = StringLen20(txttime)
+                    texto = ""
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,1"
 
                 Case "F", "E"
 
-                    txttime = "3.1.- Puerta Numero?"
+                    texto = "3.1.- Puerta Numero?"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = ""
-                    AddressOfString = StringLen20(txttime)
+                    texto = ""
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,1"
 
                 Case Else
                     ' Only one key is read, so doors run 0 to 9. The letter keys are handled
                     ' above, so only a digit reaches Int.
                     puerta = Int(Key)
-                    txttime = "Puerta N." & Key & " Escoja:"
+                    texto = "Puerta N." & Key & " Escoja:"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "1.Hue 2.Cod 3.Tarj"
+                    texto = "1.Hue 2.Cod 3.Tarj"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
 
                     num_menu_term_1 = "0,1,2"
             End Select
@@ -655,24 +655,24 @@ Partial Public Class form1
             ' and keys not listed are ignored.
             Select Case Key
                 Case "B"
-                    txttime = "3.1.- Numero de Puerta?"
-                    LengthOfString = StringLen20(txttime)
-                    txttime = ""
-                    AddressOfString = StringLen20(txttime)
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    texto = "3.1.- Numero de Puerta?"
+                    Linea1 = StringLen20(texto)
+                    texto = ""
+                    Linea2 = StringLen20(texto)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,1"
                 Case "1" ' Huella
                     cmdUserIdentifyBioMax2_Click(1, "1")
                 Case "3" ' Tarjeta
-                    txttime = "Pase su tarjeta:"
-                    LengthOfString = StringLen20(txttime)
-                    AddressOfString = ""
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    texto = "Pase su tarjeta:"
+                    Linea1 = StringLen20(texto)
+                    Linea2 = ""
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                 Case "2" 'Codigo
-                    txttime = "Introduzca su ID:"
-                    LengthOfString = StringLen20(txttime)
-                    AddressOfString = ""
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    texto = "Introduzca su ID:"
+                    Linea1 = StringLen20(texto)
+                    Linea2 = ""
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,2,1"
                 Case "A"
                     cmdUserIdentifyBioMax2_Click(1, "1")
@@ -684,15 +684,15 @@ Partial Public Class form1
             Select Case Key
                 Case "B"
 
-                    txttime = "Puerta N." & puerta & " Escoja:"
+                    texto = "Puerta N." & puerta & " Escoja:"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "1.Hue 2.Cod 3.Tarj"
+                    texto = "1.Hue 2.Cod 3.Tarj"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,2"
                 Case "A"
 
@@ -702,12 +702,12 @@ Partial Public Class form1
                     If num_menu_term_1 <> "0" Then
                         num_menu_term_1 = "0,1,2,2"
                         pass_usu_depass = ""
-                        txttime = "Introduzca Password:"
+                        texto = "Introduzca Password:"
 
-                        LengthOfString = StringLen20(txttime)
+                        Linea1 = StringLen20(texto)
 
-                        AddressOfString = pass_usu_depass
-                        IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                        Linea2 = pass_usu_depass
+                        IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     End If
 
 
@@ -715,29 +715,29 @@ Partial Public Class form1
 
                     ' F clears the whole ID, not one character.
                     id_usu_deID = ""   'Borramos el ID introducido
-                    txttime = "Introduzca su ID:"
-                    LengthOfString = StringLen20(txttime)
-                    AddressOfString = id_usu_deID
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    texto = "Introduzca su ID:"
+                    Linea1 = StringLen20(texto)
+                    Linea2 = id_usu_deID
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
 
                 Case "D"
 
-                    AddressOfString = ""
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    Linea2 = ""
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,2,1"
                 Case "C"
 
-                    AddressOfString = ""
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    Linea2 = ""
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,2,1"
                 Case Else
 
                     ' Every key not listed is appended; 1, 2, 3 give "123".
                     id_usu_deID = id_usu_deID + Key  'Concatenacion de valores, creamos ID del usuario.
-                    txttime = "Introduzca su ID:"
-                    LengthOfString = StringLen20(txttime)
-                    AddressOfString = id_usu_deID
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    texto = "Introduzca su ID:"
+                    Linea1 = StringLen20(texto)
+                    Linea2 = id_usu_deID
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
             End Select
 
         ElseIf num_menu_term_1 = "0,1,2,2" Then   'Codigo Passsword  con botón 1 en terminal 1
@@ -745,10 +745,10 @@ Partial Public Class form1
                 ' Going back keeps the typed ID on screen; the password is cleared only when A
                 ' re-enters this state.
                 Case "B" 'Retroceso
-                    txttime = "Introduzca su ID:"
-                    LengthOfString = StringLen20(txttime)
-                    AddressOfString = id_usu_deID
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    texto = "Introduzca su ID:"
+                    Linea1 = StringLen20(texto)
+                    Linea2 = id_usu_deID
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,2,1"
                 Case "A" 'Confirmar
                     If pass_usu_depass = pass_usu_term1 Then
@@ -758,12 +758,12 @@ Partial Public Class form1
 
                         ShowWelcome(nom_usu_term1)
                     Else
-                        txttime = "Password Incorrecto"
+                        texto = "Password Incorrecto"
 
-                        LengthOfString = StringLen20(txttime)
+                        Linea1 = StringLen20(texto)
 
-                        AddressOfString = StringLen20("")
-                        IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                        Linea2 = StringLen20("")
+                        IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_1 = "0"
                         Timer2.Enabled = True
                         Exit Sub
@@ -773,10 +773,10 @@ Partial Public Class form1
                 Case "F" ' Borrar
 
                     pass_usu_depass = ""   'Borramos el password ya que se arrepintió
-                    txttime = "Introduzca Password:"
-                    LengthOfString = StringLen20(txttime)
-                    AddressOfString = pass_usu_depass
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    texto = "Introduzca Password:"
+                    Linea1 = StringLen20(texto)
+                    Linea2 = pass_usu_depass
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
 
                 Case "D"
 
@@ -785,21 +785,21 @@ Partial Public Class form1
                 Case Else
                     pass_usu_depass = pass_usu_depass + Key  'Password del usuario.
                     Dim largo As Integer
-                    Dim pas As String
+                    Dim asteriscos As String
                     Dim jj As Integer
-                    txttime = "Introduzca Password:"
+                    texto = "Introduzca Password:"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    ' One asterisk per typed key, so four keys show "****". pas starts as Nothing
+                    ' One asterisk per typed key, so four keys show "****". asteriscos starts as Nothing
                     ' on each call, which & treats as an empty string.
                     largo = Len(pass_usu_depass)
                     For jj = 1 To largo Step 1
-                        pas = pas & "*"
+                        asteriscos = asteriscos & "*"
                     Next
-                    AddressOfString = pas
+                    Linea2 = asteriscos
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
             End Select
 
             '5.- Fichar por Password
@@ -809,39 +809,39 @@ Partial Public Class form1
             Select Case Key
                 Case "C"
 
-                    txttime = ">3.- Acceso"
+                    texto = ">3.- Acceso"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "4.- Fichaje"
+                    texto = "4.- Fichaje"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1"
                 Case "D"
 
-                    txttime = "4.- Fichaje"
+                    texto = "4.- Fichaje"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = ">5.- Salir"
+                    texto = ">5.- Salir"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,3"
                 Case "B"
                     Timer2.Enabled = True   'Inicializar Timer2 (timeout)
                     num_menu_term_1 = "0"
                 Case "A"
 
-                    txttime = ">4.1.- Por Huella"
-                    LengthOfString = StringLen20(txttime)
-                    txttime = "4.2.- Por Password"
+                    texto = ">4.1.- Por Huella"
+                    Linea1 = StringLen20(texto)
+                    texto = "4.2.- Por Password"
 
-                    AddressOfString = StringLen20(txttime)
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    Linea2 = StringLen20(texto)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,2,1"
             End Select
 
@@ -851,27 +851,27 @@ Partial Public Class form1
             ' There is no C here because 4.1 is the top item of this submenu.
             Select Case Key
                 Case "D"
-                    txttime = "4.1.- Por Huella"
+                    texto = "4.1.- Por Huella"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = ">4.2.- Por Password"
+                    texto = ">4.2.- Por Password"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,2,2"
                 Case "B"
 
-                    txttime = ">4.- Fichaje"
+                    texto = ">4.- Fichaje"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "5.- Salir"
+                    texto = "5.- Salir"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,2"
                 Case "A"
 
@@ -885,33 +885,33 @@ Partial Public Class form1
             Select Case Key
                 Case "C" 'Todavía hay alguien más arriba del menú
 
-                    txttime = ">4.1.- Por Huella"
+                    texto = ">4.1.- Por Huella"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "4.2.- Por Password"
+                    texto = "4.2.- Por Password"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,2,1"
                 Case "B"
-                    txttime = ">4.- Fichaje"
+                    texto = ">4.- Fichaje"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "5.- Salir"
+                    texto = "5.- Salir"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,2"
                 Case "A" 'Pide el ID
 
-                    txttime = "Introduzca su ID:"
-                    LengthOfString = StringLen20(txttime)
-                    AddressOfString = ""
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    texto = "Introduzca su ID:"
+                    Linea1 = StringLen20(texto)
+                    Linea2 = ""
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,2,2,1"
             End Select
 
@@ -919,12 +919,12 @@ Partial Public Class form1
             'Id
             Select Case Key
                 Case "B"
-                    txttime = "4.1.- Por Huella"
-                    LengthOfString = StringLen20(txttime)
-                    txttime = ">4.2.- Por Password"
+                    texto = "4.1.- Por Huella"
+                    Linea1 = StringLen20(texto)
+                    texto = ">4.2.- Por Password"
 
-                    AddressOfString = StringLen20(txttime)
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    Linea2 = StringLen20(texto)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,2,2"
 
                 Case "A"
@@ -936,22 +936,22 @@ Partial Public Class form1
                         num_menu_term_1 = "0,2,2,2"
                         pass_usu_depass = ""
 
-                        txttime = "Introduzca Password:"
+                        texto = "Introduzca Password:"
 
-                        LengthOfString = StringLen20(txttime)
+                        Linea1 = StringLen20(texto)
 
-                        AddressOfString = pass_usu_depass
-                        IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                        Linea2 = pass_usu_depass
+                        IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     End If
                 Case "F"
 
                     ' F clears the whole ID; C and D below are swallowed and every other key is
                     ' appended.
                     id_usu_deID = ""   'Borramos el ID introducido
-                    txttime = "Introduzca su ID:"
-                    LengthOfString = StringLen20(txttime)
-                    AddressOfString = id_usu_deID
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    texto = "Introduzca su ID:"
+                    Linea1 = StringLen20(texto)
+                    Linea2 = id_usu_deID
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
 
                 Case "C"
 
@@ -960,12 +960,12 @@ Partial Public Class form1
                 Case Else
                     id_usu_deID = id_usu_deID + Key  'Concatenacion de valores, creamos ID del usuario.
 
-                    txttime = "Introduzca su ID:"
+                    texto = "Introduzca su ID:"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    AddressOfString = id_usu_deID
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    Linea2 = id_usu_deID
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
             End Select
 
 
@@ -976,10 +976,10 @@ Partial Public Class form1
                     ' Unlike the access path, going back from the password also clears the typed
                     ' ID.
                     id_usu_deID = ""   'Borramos el ID introducido
-                    txttime = "Introduzca su ID:"
-                    LengthOfString = StringLen20(txttime)
-                    AddressOfString = id_usu_deID
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    texto = "Introduzca su ID:"
+                    Linea1 = StringLen20(texto)
+                    Linea2 = id_usu_deID
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,2,2,1"
 
                 Case "A"
@@ -990,12 +990,12 @@ Partial Public Class form1
                         ShowWelcome(nom_usu_term1) 'Mostrar saludo
                     Else
 
-                        txttime = "Password Incorrecto"
+                        texto = "Password Incorrecto"
 
-                        LengthOfString = StringLen20(txttime)
+                        Linea1 = StringLen20(texto)
 
-                        AddressOfString = StringLen20("")
-                        IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                        Linea2 = StringLen20("")
+                        IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_1 = "0"
                         Timer2.Enabled = True
                         Exit Sub ' Mostrar el error
@@ -1004,10 +1004,10 @@ Partial Public Class form1
                 Case "F" ' Borrar
 
                     pass_usu_depass = ""   'Borramos el password ya que se arrepintió
-                    txttime = "Introduzca Password:"
-                    LengthOfString = StringLen20(txttime)
-                    AddressOfString = pass_usu_depass
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    texto = "Introduzca Password:"
+                    Linea1 = StringLen20(texto)
+                    Linea2 = pass_usu_depass
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
 
                 Case "D"
 
@@ -1016,18 +1016,18 @@ Partial Public Class form1
                 Case Else
                     pass_usu_depass = pass_usu_depass + Key  'Password del usuario.
                     Dim largo As Integer
-                    Dim pas As String
+                    Dim asteriscos As String
                     Dim jj As Integer
-                    txttime = "Introduzca Password:"
-                    LengthOfString = StringLen20(txttime)
+                    texto = "Introduzca Password:"
+                    Linea1 = StringLen20(texto)
                     ' One asterisk per typed key, as on the access path.
                     largo = Len(pass_usu_depass)
                     For jj = 1 To largo Step 1
-                        pas = pas & "*"
+                        asteriscos = asteriscos & "*"
                     Next
-                    AddressOfString = pas
+                    Linea2 = asteriscos
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
             End Select
 
             '6.2.- Salir
@@ -1036,15 +1036,15 @@ Partial Public Class form1
             ' Salir is the last item, so there is no D. A and B both return to the main state.
             Select Case Key
                 Case "C" 'Se vuelve a arriba
-                    txttime = ">4.- Fichaje"
+                    texto = ">4.- Fichaje"
 
-                    LengthOfString = StringLen20(txttime)
+                    Linea1 = StringLen20(texto)
 
-                    txttime = "5.- Salir"
+                    texto = "5.- Salir"
 
-                    AddressOfString = StringLen20(txttime)
+                    Linea2 = StringLen20(texto)
 
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,2"
                 Case "B"
                     Timer2.Enabled = True   'Inicializar Timer2 (timeout)
@@ -1075,11 +1075,11 @@ Partial Public Class form1
 
                     Else
 
-                        txttime = "Password Incorrecto"
-                        LengthOfString = StringLen20(txttime)
-                        txttime = ""
-                        AddressOfString = StringLen20(txttime)
-                        IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                        texto = "Password Incorrecto"
+                        Linea1 = StringLen20(texto)
+                        texto = ""
+                        Linea2 = StringLen20(texto)
+                        IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_1 = "0,1,2,no"
                         pass_usu_depass = ""
                         tTOutFinMis = 10 'Temporizador para volver al menú inicial una vez que el usuario falla la contraseña como administrador
@@ -1103,17 +1103,17 @@ Partial Public Class form1
                 Case Else
                     pass_usu_depass = pass_usu_depass + Key  'Concatenacion de valores, creamos Password
                     Dim largo As Integer
-                    Dim pas As String
+                    Dim asteriscos As String
                     Dim jj As Integer
-                    txttime = "Introduzca Password:"
-                    LengthOfString = StringLen20(txttime)
-                    ' One asterisk per typed key; pas starts as Nothing on each call.
+                    texto = "Introduzca Password:"
+                    Linea1 = StringLen20(texto)
+                    ' One asterisk per typed key; asteriscos starts as Nothing on each call.
                     largo = Len(pass_usu_depass)
                     For jj = 1 To largo Step 1
-                        pas = pas & "*"
+                        asteriscos = asteriscos & "*"
                     Next
-                    AddressOfString = pas
-                    IntRes = KBIOMAXctl1.WriteDisplay(LengthOfString & AddressOfString)
+                    Linea2 = asteriscos
+                    IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
 
             End Select
         End If
