@@ -82,23 +82,23 @@ Partial Public Class form1
 
 
         If nom_usu_term1 = "" Then
-            Dim str2 As String = "No existe esa ID"
-            Dim str22 As String = StringLen20(str2)
-            str2 = "de Usuario"
-            Dim str23 As String = StringLen20(str2)
+            Dim texto As String = "No existe esa ID"
+            Dim Linea1 As String = StringLen20(texto)
+            texto = "de Usuario"
+            Dim Linea2 As String = StringLen20(texto)
 
 
-            err_control = KBIOMAXctl1.WriteDisplay(str22 & str23)
+            err_control = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
             num_menu_term_1 = "0"
             Timer2.Enabled = True
         Else
             If pass_usu_term1 = "Null" Or pass_usu_term1 = "" Then
-                Dim str2 As String = "El Usuario NO tiene"
-                Dim str22 As String = StringLen20(str2)
-                str2 = "acceso por Password"
-                Dim str23 As String = StringLen20(str2)
+                Dim texto As String = "El Usuario NO tiene"
+                Dim Linea1 As String = StringLen20(texto)
+                texto = "acceso por Password"
+                Dim Linea2 As String = StringLen20(texto)
 
-                err_control = KBIOMAXctl1.WriteDisplay(str22 & str23)
+                err_control = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                 num_menu_term_1 = "0"
                 Timer2.Enabled = True
 
@@ -424,24 +424,24 @@ Partial Public Class form1
 
 
         If nom_usu_term3 = "" Then
-            Dim str2 As String = "No existe esa ID"
-            Dim str22 As String = StringLen20(str2)
-            str2 = "de Usuario"
+            Dim texto As String = "No existe esa ID"
+            Dim Linea1 As String = StringLen20(texto)
+            texto = "de Usuario"
 
-            Dim str23 As String = StringLen20(str2)
+            Dim Linea2 As String = StringLen20(texto)
 
-            err_control = KBIOMAXctl3.WriteDisplay(str22 & str23)
+            err_control = KBIOMAXctl3.WriteDisplay(Linea1 & Linea2)
             num_menu_term_3 = "0"
             Timer4.Enabled = True
         Else
             If pass_usu_term3 = "Null" Or pass_usu_term3 = "" Then
-                Dim str2 As String = "El Usuario NO tiene"
-                Dim str22 As String = StringLen20(str2)
-                str2 = "acceso por Password"
-                Dim str23 As String = StringLen20(str2)
+                Dim texto As String = "El Usuario NO tiene"
+                Dim Linea1 As String = StringLen20(texto)
+                texto = "acceso por Password"
+                Dim Linea2 As String = StringLen20(texto)
 
 
-                err_control = KBIOMAXctl3.WriteDisplay(str22 & str23)
+                err_control = KBIOMAXctl3.WriteDisplay(Linea1 & Linea2)
                 num_menu_term_3 = "0"
                 Timer4.Enabled = True
 
@@ -498,23 +498,23 @@ Partial Public Class form1
 
 
         If nom_usu_term4 = "" Then
-            Dim str2 As String = "No existe esa ID"
-            Dim str22 As String = StringLen20(str2)
-            str2 = "de Usuario"
+            Dim texto As String = "No existe esa ID"
+            Dim Linea1 As String = StringLen20(texto)
+            texto = "de Usuario"
 
-            Dim str23 As String = StringLen20(str2)
+            Dim Linea2 As String = StringLen20(texto)
 
-            err_control = KBIOMAXctl4.WriteDisplay(str22 & str23)
+            err_control = KBIOMAXctl4.WriteDisplay(Linea1 & Linea2)
             num_menu_term_4 = "0"
             Timer5.Enabled = True
         Else
             If pass_usu_term4 = "Null" Or pass_usu_term4 = "" Then
-                Dim str2 As String = "El Usuario NO tiene"
-                Dim str22 As String = StringLen20(str2)
-                str2 = "acceso por Password"
-                Dim str23 As String = StringLen20(str2)
+                Dim texto As String = "El Usuario NO tiene"
+                Dim Linea1 As String = StringLen20(texto)
+                texto = "acceso por Password"
+                Dim Linea2 As String = StringLen20(texto)
 
-                err_control = KBIOMAXctl4.WriteDisplay(str22 & str23)
+                err_control = KBIOMAXctl4.WriteDisplay(Linea1 & Linea2)
                 num_menu_term_4 = "0"
                 Timer5.Enabled = True
 
