@@ -294,8 +294,8 @@ Partial Public Class form1
 
 
     ''' <summary>
-    ''' Only terminal 1 takes a UART argument, which is passed on to cmdGetMinutiae_Click. The other
-    ''' variants call their own cmdGetMinutiae_Clickn without one.
+    ''' Only terminal 1 takes a UART argument, which is passed on to pedir_huella_term1. The other
+    ''' variants call their own pedir_huella_termN without one.
     ''' </summary>
     Private Sub cmdUserIdentifyBioMax2_Click(ByVal disp As Integer, Optional ByVal UART As String = "1")
         Me.textcompro.Text = ""
@@ -310,7 +310,7 @@ Partial Public Class form1
         ' bEspAnsDisOBar is set again after DisableOptBar returns. This keeps it True when the
         ' capture starts, even if it changed during the call.
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click(UART)
+        pedir_huella_term1(UART)
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click2(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -320,7 +320,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl2.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click2()
+        pedir_huella_term2()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click6(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -330,7 +330,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl6.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click6()
+        pedir_huella_term6()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click7(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -340,7 +340,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl7.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click7()
+        pedir_huella_term7()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click8(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -350,7 +350,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl8.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click8()
+        pedir_huella_term8()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click9(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -360,7 +360,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl9.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click9()
+        pedir_huella_term9()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click10(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -370,7 +370,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl10.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click10()
+        pedir_huella_term10()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click11(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -380,7 +380,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl11.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click11()
+        pedir_huella_term11()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click12(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -390,7 +390,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl12.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click12()
+        pedir_huella_term12()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click13(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -400,7 +400,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl13.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click13()
+        pedir_huella_term13()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click14(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -410,7 +410,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl14.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click14()
+        pedir_huella_term14()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click15(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -420,7 +420,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl15.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click15()
+        pedir_huella_term15()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click3(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -430,7 +430,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl3.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click3()
+        pedir_huella_term3()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click4(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -440,7 +440,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl4.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click4()
+        pedir_huella_term4()
     End Sub
     Private Sub cmdUserIdentifyBioMax2_Click5(ByVal disp As Integer)
         Me.textcompro.Text = ""
@@ -450,7 +450,7 @@ Partial Public Class form1
         tTOutFinMis = 60
         Dim ret As Byte = KBIOMAXctl5.DisableOptBar()
         bEspAnsDisOBar = True
-        cmdGetMinutiae_Click5()
+        pedir_huella_term5()
     End Sub
 
     ''' <summary>

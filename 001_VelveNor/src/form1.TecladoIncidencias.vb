@@ -736,7 +736,7 @@ ErrorTecla:
     ''' Sends "FIM16" to terminal 1 on the UART the caller picks, "1" by default. This is the only
     ''' variant that takes a UART number.
     ''' </summary>
-    Private Sub cmdGetMinutiae_Click(Optional ByVal N_UART As String = "1")
+    Private Sub pedir_huella_term1(Optional ByVal N_UART As String = "1")
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -750,10 +750,10 @@ ErrorTecla:
         ret = KBIOMAXctl1.OutputUART(N_UART, InputDat, OutputDat)
     End Sub
     ''' <summary>
-    ''' Same request for terminal 2, always on UART 1. The other ClickN variants differ only in
+    ''' Same request for terminal 2, always on UART 1. The other pedir_huella_termN variants differ only in
     ''' which control they use, and 3 to 5 come after 15 in the file.
     ''' </summary>
-    Private Sub cmdGetMinutiae_Click2()
+    Private Sub pedir_huella_term2()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -767,7 +767,7 @@ ErrorTecla:
         ret = KBIOMAXctl2.OutputUART(1, InputDat, OutputDat)
     End Sub
 
-    Private Sub cmdGetMinutiae_Click6()
+    Private Sub pedir_huella_term6()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -780,7 +780,7 @@ ErrorTecla:
 
         ret = KBIOMAXctl6.OutputUART(1, InputDat, OutputDat)
     End Sub
-    Private Sub cmdGetMinutiae_Click7()
+    Private Sub pedir_huella_term7()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -793,7 +793,7 @@ ErrorTecla:
 
         ret = KBIOMAXctl7.OutputUART(1, InputDat, OutputDat)
     End Sub
-    Private Sub cmdGetMinutiae_Click8()
+    Private Sub pedir_huella_term8()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -806,7 +806,7 @@ ErrorTecla:
 
         ret = KBIOMAXctl8.OutputUART(1, InputDat, OutputDat)
     End Sub
-    Private Sub cmdGetMinutiae_Click9()
+    Private Sub pedir_huella_term9()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -819,7 +819,7 @@ ErrorTecla:
 
         ret = KBIOMAXctl9.OutputUART(1, InputDat, OutputDat)
     End Sub
-    Private Sub cmdGetMinutiae_Click10()
+    Private Sub pedir_huella_term10()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -832,7 +832,7 @@ ErrorTecla:
 
         ret = KBIOMAXctl10.OutputUART(1, InputDat, OutputDat)
     End Sub
-    Private Sub cmdGetMinutiae_Click11()
+    Private Sub pedir_huella_term11()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -845,7 +845,7 @@ ErrorTecla:
 
         ret = KBIOMAXctl11.OutputUART(1, InputDat, OutputDat)
     End Sub
-    Private Sub cmdGetMinutiae_Click12()
+    Private Sub pedir_huella_term12()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -858,7 +858,7 @@ ErrorTecla:
 
         ret = KBIOMAXctl12.OutputUART(1, InputDat, OutputDat)
     End Sub
-    Private Sub cmdGetMinutiae_Click13()
+    Private Sub pedir_huella_term13()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -871,7 +871,7 @@ ErrorTecla:
 
         ret = KBIOMAXctl13.OutputUART(1, InputDat, OutputDat)
     End Sub
-    Private Sub cmdGetMinutiae_Click14()
+    Private Sub pedir_huella_term14()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -884,7 +884,7 @@ ErrorTecla:
 
         ret = KBIOMAXctl14.OutputUART(1, InputDat, OutputDat)
     End Sub
-    Private Sub cmdGetMinutiae_Click15()
+    Private Sub pedir_huella_term15()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -897,7 +897,7 @@ ErrorTecla:
 
         ret = KBIOMAXctl15.OutputUART(1, InputDat, OutputDat)
     End Sub
-    Private Sub cmdGetMinutiae_Click3()
+    Private Sub pedir_huella_term3()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -910,7 +910,7 @@ ErrorTecla:
 
         ret = KBIOMAXctl3.OutputUART(1, InputDat, OutputDat)
     End Sub
-    Private Sub cmdGetMinutiae_Click4()
+    Private Sub pedir_huella_term4()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
@@ -923,7 +923,7 @@ ErrorTecla:
 
         ret = KBIOMAXctl4.OutputUART(1, InputDat, OutputDat)
     End Sub
-    Private Sub cmdGetMinutiae_Click5()
+    Private Sub pedir_huella_term5()
         Dim ret As Byte
         Dim InputDat As String
         Dim OutputDat As String
