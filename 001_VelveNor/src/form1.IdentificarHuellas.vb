@@ -18,7 +18,7 @@ Partial Public Class form1
     ''' search returns non-zero, nothing is shown, reset or logged, and the terminal keeps its
     ''' current state.
     ''' </summary>
-    Private Sub UserIdentifyBioMax2(ByVal sUserFP As String)
+    Private Sub identificar_huella_term1(ByVal sUserFP As String)
         sUserFIRb = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb) = 0) Then
 
@@ -60,10 +60,10 @@ Partial Public Class form1
 
     End Sub
     ''' <summary>
-    ''' Same flow as UserIdentifyBioMax2, for terminal 2. There is no sist_web_link check, so the
+    ''' Same flow as identificar_huella_term1, for terminal 2. There is no sist_web_link check, so the
     ''' display is always written after a successful search.
     ''' </summary>
-    Private Sub UserIdentifyBioMax22(ByVal sUserFP As String)
+    Private Sub identificar_huella_term2(ByVal sUserFP As String)
         sUserFIRb2 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb2) = 0) Then
 
@@ -81,11 +81,11 @@ Partial Public Class form1
 
     End Sub
     ''' <summary>
-    ''' The UserIdentifyBioMax2N methods (terminals 3 to 15) share the terminal 2 flow. Each uses
+    ''' The identificar_huella_termN methods (terminals 3 to 15) share the terminal 2 flow. Each uses
     ''' its own sUserFIRbN, UserIdentifyN, id_usu_termN and ShowWelcomeN/ShowNoUserN, so terminals
     ''' never share result buffers.
     ''' </summary>
-    Private Sub UserIdentifyBioMax26(ByVal sUserFP As String)
+    Private Sub identificar_huella_term6(ByVal sUserFP As String)
         sUserFIRb6 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb6) = 0) Then
 
@@ -100,7 +100,7 @@ Partial Public Class form1
         End If
 
     End Sub
-    Private Sub UserIdentifyBioMax27(ByVal sUserFP As String)
+    Private Sub identificar_huella_term7(ByVal sUserFP As String)
         sUserFIRb7 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb7) = 0) Then
 
@@ -115,7 +115,7 @@ Partial Public Class form1
         End If
 
     End Sub
-    Private Sub UserIdentifyBioMax28(ByVal sUserFP As String)
+    Private Sub identificar_huella_term8(ByVal sUserFP As String)
         sUserFIRb8 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb8) = 0) Then
 
@@ -130,7 +130,7 @@ Partial Public Class form1
         End If
 
     End Sub
-    Private Sub UserIdentifyBioMax29(ByVal sUserFP As String)
+    Private Sub identificar_huella_term9(ByVal sUserFP As String)
         sUserFIRb9 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb9) = 0) Then
 
@@ -146,7 +146,7 @@ Partial Public Class form1
 
     End Sub
 
-    Private Sub UserIdentifyBioMax210(ByVal sUserFP As String)
+    Private Sub identificar_huella_term10(ByVal sUserFP As String)
         sUserFIRb10 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb10) = 0) Then
 
@@ -161,7 +161,7 @@ Partial Public Class form1
         End If
 
     End Sub
-    Private Sub UserIdentifyBioMax212(ByVal sUserFP As String)
+    Private Sub identificar_huella_term12(ByVal sUserFP As String)
         sUserFIRb12 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb12) = 0) Then
 
@@ -176,7 +176,7 @@ Partial Public Class form1
         End If
 
     End Sub
-    Private Sub UserIdentifyBioMax213(ByVal sUserFP As String)
+    Private Sub identificar_huella_term13(ByVal sUserFP As String)
         sUserFIRb13 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb13) = 0) Then
 
@@ -191,7 +191,7 @@ Partial Public Class form1
         End If
 
     End Sub
-    Private Sub UserIdentifyBioMax214(ByVal sUserFP As String)
+    Private Sub identificar_huella_term14(ByVal sUserFP As String)
         sUserFIRb14 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb14) = 0) Then
 
@@ -206,7 +206,7 @@ Partial Public Class form1
         End If
 
     End Sub
-    Private Sub UserIdentifyBioMax215(ByVal sUserFP As String)
+    Private Sub identificar_huella_term15(ByVal sUserFP As String)
         sUserFIRb15 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb15) = 0) Then
 
@@ -222,7 +222,7 @@ Partial Public Class form1
 
     End Sub
 
-    Private Sub UserIdentifyBioMax211(ByVal sUserFP As String)
+    Private Sub identificar_huella_term11(ByVal sUserFP As String)
         sUserFIRb11 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb11) = 0) Then
 
@@ -237,7 +237,7 @@ Partial Public Class form1
         End If
 
     End Sub
-    Private Sub UserIdentifyBioMax23(ByVal sUserFP As String)
+    Private Sub identificar_huella_term3(ByVal sUserFP As String)
         sUserFIRb3 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb3) = 0) Then
 
@@ -251,7 +251,7 @@ Partial Public Class form1
             End If
         End If
     End Sub
-    Private Sub UserIdentifyBioMax24(ByVal sUserFP As String)
+    Private Sub identificar_huella_term4(ByVal sUserFP As String)
         sUserFIRb4 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb4) = 0) Then
 
@@ -266,7 +266,7 @@ Partial Public Class form1
         End If
 
     End Sub
-    Private Sub UserIdentifyBioMax25(ByVal sUserFP As String)
+    Private Sub identificar_huella_term5(ByVal sUserFP As String)
         sUserFIRb5 = ""
         If (NSDK.NDSK_BioMaxFP2NSearchFP(sUserFP, sUserFIRb5) = 0) Then
 
@@ -283,7 +283,7 @@ Partial Public Class form1
     End Sub
     ''' <summary>
     ''' Writes the unknown-user message on terminal 1 and returns the terminal to its idle state.
-    ''' The flag resets and "----" must match what UserIdentifyBioMax2 tests, or the next read is
+    ''' The flag resets and "----" must match what identificar_huella_term1 tests, or the next read is
     ''' treated as a known user. tarj is optional and only appended to the log text.
     ''' </summary>
     Private Sub ShowNoUser(Optional ByVal tarj As String = "")
@@ -585,7 +585,7 @@ Partial Public Class form1
             insertar_notificacion("Trata FP (incio UserIdentifyBioMax2): Ins:" + Ins + " - Data: " + Data, "0")
             ' A successful FIM16 reply goes straight to identification. For example, an
             ' 825-character Data gives the full 808 characters (18 + 808 - 1 = 825).
-            UserIdentifyBioMax2(Mid(Data, 18, 808))
+            identificar_huella_term1(Mid(Data, 18, 808))
 
             insertar_notificacion("Trata FP (realizado UserIdentifyBioMax2)", "0")
         Else
@@ -624,7 +624,7 @@ Partial Public Class form1
         If (Ins = "FIM16" And Mid(Data, 1, 8) = "00000000") Then
             insertar_notificacion("Trata FP2 (incio UserIdentifyBioMax2): Ins:" + Ins + " - Data: " + Data, "0")
 
-            UserIdentifyBioMax22(Mid(Data, 18, 808))
+            identificar_huella_term2(Mid(Data, 18, 808))
             insertar_notificacion("Trata FP (realizado UserIdentifyBioMax2)", "0")
 
         Else
@@ -649,11 +649,11 @@ Partial Public Class form1
     End Sub
     ''' <summary>
     ''' Terminal 3 counterpart. Slots are sHuellaBio13 and sHuellaBio23, and identification goes
-    ''' through UserIdentifyBioMax23. The trace log calls of terminals 1 and 2 are not made here.
+    ''' through identificar_huella_term3. The trace log calls of terminals 1 and 2 are not made here.
     ''' </summary>
     Private Sub TrataFP3(ByVal Ins As String, ByVal Data As String)
         If (Ins = "FIM16" And Mid(Data, 1, 8) = "00000000") Then
-            UserIdentifyBioMax23(Mid(Data, 18, 808))
+            identificar_huella_term3(Mid(Data, 18, 808))
         Else
             If sHuellaBio13 <> "" And sHuellaBio23 <> "" Then
                 sHuellaBio13 = Mid(Data, 18, 808)
@@ -679,7 +679,7 @@ Partial Public Class form1
     ''' </summary>
     Private Sub TrataFP4(ByVal Ins As String, ByVal Data As String)
         If (Ins = "FIM16" And Mid(Data, 1, 8) = "00000000") Then
-            UserIdentifyBioMax24(Mid(Data, 18, 808))
+            identificar_huella_term4(Mid(Data, 18, 808))
         Else
             If sHuellaBio14 <> "" And sHuellaBio24 <> "" Then
                 sHuellaBio14 = Mid(Data, 18, 808)
@@ -703,11 +703,11 @@ Partial Public Class form1
 
     ''' <summary>
     ''' Terminal 6 counterpart. Slots are sHuellaBio16 and sHuellaBio26, and identification goes
-    ''' through UserIdentifyBioMax26.
+    ''' through identificar_huella_term6.
     ''' </summary>
     Private Sub TrataFP6(ByVal Ins As String, ByVal Data As String)
         If (Ins = "FIM16" And Mid(Data, 1, 8) = "00000000") Then
-            UserIdentifyBioMax26(Mid(Data, 18, 808))
+            identificar_huella_term6(Mid(Data, 18, 808))
         Else
             If sHuellaBio16 <> "" And sHuellaBio26 <> "" Then
                 sHuellaBio16 = Mid(Data, 18, 808)

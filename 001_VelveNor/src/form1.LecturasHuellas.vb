@@ -81,7 +81,7 @@ Partial Public Class form1
 
     ''' <summary>
     ''' Each TrataFPn handles replies from terminal n. The methods differ only in their two template
-    ''' slots and their UserIdentifyBioMax2n call, so a change to one usually belongs in all of
+    ''' slots and their identificar_huella_termN call, so a change to one usually belongs in all of
     ''' them.
     ''' </summary>
     Private Sub TrataFP7(ByVal Ins As String, ByVal Data As String)
@@ -89,7 +89,7 @@ Partial Public Class form1
             ' Mid is 1-based: characters 1-8 are the status, 10-17 the match result and 18-825 the
             ' 808-character template. Character 9 is never read. A shorter Data gives a shorter or
             ' empty string, not an error.
-            UserIdentifyBioMax27(Mid(Data, 18, 808))
+            identificar_huella_term7(Mid(Data, 18, 808))
 
         ElseIf sHuellaBio17 <> "" And sHuellaBio27 <> "" Then
             sHuellaBio17 = Mid(Data, 18, 808)
@@ -113,7 +113,7 @@ Partial Public Class form1
     End Sub
     Private Sub TrataFP8(ByVal Ins As String, ByVal Data As String)
         If Ins = "FIM16" And Mid(Data, 1, 8) = "00000000" Then
-            UserIdentifyBioMax28(Mid(Data, 18, 808))
+            identificar_huella_term8(Mid(Data, 18, 808))
 
         ElseIf sHuellaBio18 <> "" And sHuellaBio28 <> "" Then
             sHuellaBio18 = Mid(Data, 18, 808)
@@ -133,7 +133,7 @@ Partial Public Class form1
     End Sub
     Private Sub TrataFP9(ByVal Ins As String, ByVal Data As String)
         If Ins = "FIM16" And Mid(Data, 1, 8) = "00000000" Then
-            UserIdentifyBioMax29(Mid(Data, 18, 808))
+            identificar_huella_term9(Mid(Data, 18, 808))
 
         ElseIf sHuellaBio19 <> "" And sHuellaBio29 <> "" Then
             sHuellaBio19 = Mid(Data, 18, 808)
@@ -153,7 +153,7 @@ Partial Public Class form1
     End Sub
     Private Sub TrataFP10(ByVal Ins As String, ByVal Data As String)
         If Ins = "FIM16" And Mid(Data, 1, 8) = "00000000" Then
-            UserIdentifyBioMax210(Mid(Data, 18, 808))
+            identificar_huella_term10(Mid(Data, 18, 808))
 
         ElseIf sHuellaBio110 <> "" And sHuellaBio210 <> "" Then
             sHuellaBio110 = Mid(Data, 18, 808)
@@ -173,7 +173,7 @@ Partial Public Class form1
     End Sub
     Private Sub TrataFP15(ByVal Ins As String, ByVal Data As String)
         If Ins = "FIM16" And Mid(Data, 1, 8) = "00000000" Then
-            UserIdentifyBioMax215(Mid(Data, 18, 808))
+            identificar_huella_term15(Mid(Data, 18, 808))
 
         ElseIf sHuellaBio115 <> "" And sHuellaBio215 <> "" Then
             sHuellaBio115 = Mid(Data, 18, 808)
@@ -193,7 +193,7 @@ Partial Public Class form1
     End Sub
     Private Sub TrataFP14(ByVal Ins As String, ByVal Data As String)
         If Ins = "FIM16" And Mid(Data, 1, 8) = "00000000" Then
-            UserIdentifyBioMax214(Mid(Data, 18, 808))
+            identificar_huella_term14(Mid(Data, 18, 808))
 
         ElseIf sHuellaBio114 <> "" And sHuellaBio214 <> "" Then
             sHuellaBio114 = Mid(Data, 18, 808)
@@ -213,7 +213,7 @@ Partial Public Class form1
     End Sub
     Private Sub TrataFP13(ByVal Ins As String, ByVal Data As String)
         If Ins = "FIM16" And Mid(Data, 1, 8) = "00000000" Then
-            UserIdentifyBioMax213(Mid(Data, 18, 808))
+            identificar_huella_term13(Mid(Data, 18, 808))
 
         ElseIf sHuellaBio113 <> "" And sHuellaBio213 <> "" Then
             sHuellaBio113 = Mid(Data, 18, 808)
@@ -233,7 +233,7 @@ Partial Public Class form1
     End Sub
     Private Sub TrataFP12(ByVal Ins As String, ByVal Data As String)
         If Ins = "FIM16" And Mid(Data, 1, 8) = "00000000" Then
-            UserIdentifyBioMax212(Mid(Data, 18, 808))
+            identificar_huella_term12(Mid(Data, 18, 808))
 
         ElseIf sHuellaBio112 <> "" And sHuellaBio212 <> "" Then
             sHuellaBio112 = Mid(Data, 18, 808)
@@ -253,7 +253,7 @@ Partial Public Class form1
     End Sub
     Private Sub TrataFP11(ByVal Ins As String, ByVal Data As String)
         If Ins = "FIM16" And Mid(Data, 1, 8) = "00000000" Then
-            UserIdentifyBioMax211(Mid(Data, 18, 808))
+            identificar_huella_term11(Mid(Data, 18, 808))
 
         ElseIf sHuellaBio111 <> "" And sHuellaBio211 <> "" Then
             sHuellaBio111 = Mid(Data, 18, 808)
@@ -273,7 +273,7 @@ Partial Public Class form1
     End Sub
     Private Sub TrataFP5(ByVal Ins As String, ByVal Data As String)
         If Ins = "FIM16" And Mid(Data, 1, 8) = "00000000" Then
-            UserIdentifyBioMax25(Mid(Data, 18, 808))
+            identificar_huella_term5(Mid(Data, 18, 808))
         ElseIf sHuellaBio15 <> "" And sHuellaBio25 <> "" Then
             sHuellaBio15 = Mid(Data, 18, 808)
             sHuellaBio25 = ""
