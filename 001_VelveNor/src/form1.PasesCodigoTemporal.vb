@@ -19,7 +19,6 @@ Partial Public Class form1
         Dim comando As MySqlCommand
         Dim Fecha_primer_uso As String
         Dim pases_consumidos As Integer
-        Dim fecha_de_hoy As DateTime
         Dim fecha_de_hoy_sola As String
         If Not dbCon5 Is Nothing Then
             dbCon5.Close()
@@ -48,8 +47,7 @@ Partial Public Class form1
             dbCon5.Close()
         End If
         dbCon5.Open()
-        fecha_de_hoy = Now
-        fecha_de_hoy_sola = Format(fecha_de_hoy.Date, "yyyy/MM/dd")
+        fecha_de_hoy_sola = Format(Now.Date, "yyyy/MM/dd")
         ' A first-use date of "0" marks a code never used; only then is today stored, so later
         ' passes keep the first date.
         If Fecha_primer_uso <> "0" Then
