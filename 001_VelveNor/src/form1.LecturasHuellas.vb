@@ -459,7 +459,6 @@ Partial Public Class form1
     ''' </summary>
     Sub showgridmanual_incidencias()
         Dim usuariosel As String = ""
-        Dim tiempo As Integer = 1
 
 
         Dim abd As New MySqlDataAdapter
