@@ -252,41 +252,41 @@ Partial Public Class form1
                             End If
 
                             If My.Settings.act_antipassback = "1" Then
-                                Dim er_ex As String
+                                Dim es_ex As String
 
                                 Select Case puerta8
                                     Case "1"
-                                        er_ex = es1.Text
+                                        es_ex = es1.Text
                                     Case "2"
-                                        er_ex = es2.Text
+                                        es_ex = es2.Text
                                     Case "3"
-                                        er_ex = es3.Text
+                                        es_ex = es3.Text
                                     Case "4"
-                                        er_ex = es4.Text
+                                        es_ex = es4.Text
                                     Case "5"
-                                        er_ex = es5.Text
+                                        es_ex = es5.Text
                                     Case "6"
-                                        er_ex = es6.Text
+                                        es_ex = es6.Text
                                     Case "7"
-                                        er_ex = es7.Text
+                                        es_ex = es7.Text
                                     Case "8"
-                                        er_ex = es8.Text
+                                        es_ex = es8.Text
                                     Case "9"
-                                        er_ex = es9.Text
+                                        es_ex = es9.Text
                                     Case "10"
-                                        er_ex = es10.Text
+                                        es_ex = es10.Text
                                     Case "11"
-                                        er_ex = es11.Text
+                                        es_ex = es11.Text
                                     Case "12"
-                                        er_ex = es12.Text
+                                        es_ex = es12.Text
                                     Case "13"
-                                        er_ex = es13.Text
+                                        es_ex = es13.Text
                                     Case "14"
-                                        er_ex = es14.Text
+                                        es_ex = es14.Text
                                     Case "15"
-                                        er_ex = es15.Text
+                                        es_ex = es15.Text
                                 End Select
-                                Select Case er_ex
+                                Select Case es_ex
                                     Case "S"
                                         CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term8, "F")
                                     Case "E"
@@ -1671,15 +1671,15 @@ Partial Public Class form1
                 ' literal slash. The stored fecha therefore follows the machine's regional
                 ' settings, for example yyyy-MM-dd on a culture that uses "-".
                 Dim ahora As Date = Now
-                Dim es As String = Format(ahora.Date, "yyyy/MM/dd")
+                Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
                 ' Only the database write is guarded. If it fails, the error goes to the
                 ' notification list and the status bar and balloon are still updated.
                 Try
-                    Dim ftp_hora As String
+                    Dim resultado_acceso As String
                     ' This keeps only the 20-character status prefix. For example, "Apertura
                     ' Concedida, " followed by any name is stored as "Apertura Concedida, ". A
                     ' shorter text is kept whole.
-                    ftp_hora = Mid(datos_a_term8, 1, 20)
+                    resultado_acceso = Mid(datos_a_term8, 1, 20)
 
                     ' Closing first means Open below never runs on a connection that is already
                     ' open.
@@ -1687,25 +1687,25 @@ Partial Public Class form1
                         dbCon.Close()
                     End If
                     dbCon.Open()
-                    Dim sSQL As MySqlCommand
-                    sSQL = New MySqlCommand
+                    Dim comando As MySqlCommand
+                    comando = New MySqlCommand
                     ' The values go in as parameters, so quotes or other special characters in the
                     ' user name are stored as text and not parsed as SQL.
-                    sSQL.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    comando.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
                     ' A Nothing id, name or door is sent as an empty string rather than as a null
                     ' value.
-                    sSQL.Parameters.AddWithValue("@codusuario", If(id_usu_term8, ""))
-                    sSQL.Parameters.AddWithValue("@usuario", If(nom_usu_term8, ""))
-                    sSQL.Parameters.AddWithValue("@fecha", es)
+                    comando.Parameters.AddWithValue("@codusuario", If(id_usu_term8, ""))
+                    comando.Parameters.AddWithValue("@usuario", If(nom_usu_term8, ""))
+                    comando.Parameters.AddWithValue("@fecha", fecha)
                     ' TimeSpan.ToString gives hh:mm:ss followed by seven fractional digits, for
                     ' example 14:05:09.1234567. The fraction is omitted only when it is exactly
                     ' zero.
-                    sSQL.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
-                    sSQL.Parameters.AddWithValue("@puerta", If(puerta8, ""))
-                    sSQL.Parameters.AddWithValue("@resultado", ftp_hora)
-                    sSQL.CommandType = CommandType.Text
-                    sSQL.Connection = dbCon
-                    sSQL.ExecuteNonQuery()
+                    comando.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
+                    comando.Parameters.AddWithValue("@puerta", If(puerta8, ""))
+                    comando.Parameters.AddWithValue("@resultado", resultado_acceso)
+                    comando.CommandType = CommandType.Text
+                    comando.Connection = dbCon
+                    comando.ExecuteNonQuery()
                 Catch ex As Exception
                     ' The "0" passed here contrasts with the "1" used for the routine notification
                     ' at the end of the method.
@@ -1733,26 +1733,26 @@ Partial Public Class form1
                 ' carries no name.
                 datos_a_term8 = "ACCESO DENEGADO,    " + nom_usu_term8
                 Dim ahora As Date = Now
-                Dim es As String = Format(ahora.Date, "yyyy/MM/dd")
+                Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
                 If Not dbCon Is Nothing Then
                     dbCon.Close()
                 End If
                 Try
                     dbCon.Open()
                     ' This is the same 20-character cut as on the granted path.
-                    Dim ftp_hora As String = Mid(datos_a_term8, 1, 20)
-                    Dim sSQL As MySqlCommand
-                    sSQL = New MySqlCommand
-                    sSQL.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
-                    sSQL.Parameters.AddWithValue("@codusuario", If(id_usu_term8, ""))
-                    sSQL.Parameters.AddWithValue("@usuario", If(nom_usu_term8, ""))
-                    sSQL.Parameters.AddWithValue("@fecha", es)
-                    sSQL.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
-                    sSQL.Parameters.AddWithValue("@puerta", If(puerta8, ""))
-                    sSQL.Parameters.AddWithValue("@resultado", ftp_hora)
-                    sSQL.CommandType = CommandType.Text
-                    sSQL.Connection = dbCon
-                    sSQL.ExecuteNonQuery()
+                    Dim resultado_acceso As String = Mid(datos_a_term8, 1, 20)
+                    Dim comando As MySqlCommand
+                    comando = New MySqlCommand
+                    comando.CommandText = "INSERT INTO accesos(codusuario,usuario, fecha,hora,Puerta,Resultado) values(@codusuario,@usuario,@fecha,@hora,@puerta,@resultado)"
+                    comando.Parameters.AddWithValue("@codusuario", If(id_usu_term8, ""))
+                    comando.Parameters.AddWithValue("@usuario", If(nom_usu_term8, ""))
+                    comando.Parameters.AddWithValue("@fecha", fecha)
+                    comando.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
+                    comando.Parameters.AddWithValue("@puerta", If(puerta8, ""))
+                    comando.Parameters.AddWithValue("@resultado", resultado_acceso)
+                    comando.CommandType = CommandType.Text
+                    comando.Connection = dbCon
+                    comando.ExecuteNonQuery()
                 Catch ex As Exception
                     insertar_notificacion("Error " & ex.ToString, "0")
                 End Try
