@@ -1520,12 +1520,12 @@ Partial Public Class form1
             ' uses "-" the stored date comes out with dashes.
             Dim ahora As Date = Now
             fecha = Format$(ahora.Date, "yyyy/MM/dd")
-            Dim resultado15 As String
+            Dim resultado_acceso As String
 
             ' Keeps only the first 20 characters. Every status text above is padded to exactly 20
             ' before the name: "Apertura Concedida, " is 8+1+10+1 = 20 long. So the Resultado
             ' column holds only the status, and the name is stored separately in usuario.
-            resultado15 = Mid(resultado5, 1, 20)
+            resultado_acceso = Mid(resultado5, 1, 20)
 
             ' The connection is shared with the rest of the form, so it is closed first to let
             ' Open start from a closed state.
@@ -1545,7 +1545,7 @@ Partial Public Class form1
                 command.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 ' Door number stored as text, for example "5".
                 command.Parameters.AddWithValue("@puerta", CStr(puerta5))
-                command.Parameters.AddWithValue("@resultado", resultado15)
+                command.Parameters.AddWithValue("@resultado", resultado_acceso)
                 command.CommandType = CommandType.Text
                 command.Connection = dbCon
                 command.ExecuteNonQuery()
@@ -1570,11 +1570,11 @@ Partial Public Class form1
             Dim fecha As String
             Dim ahora As Date = Now
             fecha = Format$(ahora.Date, "yyyy/MM/dd")
-            Dim resultado15 As String
+            Dim resultado_acceso As String
 
             ' Keeps the first 20 characters. "ACCESO DENEGADO,    " is 6+1+9+4 = 20 long, so only
             ' the status is stored and the name goes to the usuario column.
-            resultado15 = Mid(resultado5, 1, 20)
+            resultado_acceso = Mid(resultado5, 1, 20)
 
             ' Same close-then-open order as the door branch.
             If Not dbCon Is Nothing Then dbCon.Close()
@@ -1589,7 +1589,7 @@ Partial Public Class form1
                 command.Parameters.AddWithValue("@fecha", fecha)
                 command.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                 command.Parameters.AddWithValue("@puerta", CStr(puerta5))
-                command.Parameters.AddWithValue("@resultado", resultado15)
+                command.Parameters.AddWithValue("@resultado", resultado_acceso)
                 command.CommandType = CommandType.Text
                 command.Connection = dbCon
                 command.ExecuteNonQuery()
