@@ -1744,7 +1744,7 @@ Partial Public Class form1
                 ' Concedida, " + name keeps "Apertura Concedida, ", and "Puerta Bloqueada,   " +
                 ' name keeps "Puerta Bloqueada,   ". Changing a prefix's length changes what gets
                 ' logged.
-                Dim montexto As String = Mid(TextCaption3, 1, 20)
+                Dim resultado_acceso As String = Mid(TextCaption3, 1, 20)
 
                 ' Open on a connection that is already open throws, so the connection is closed
                 ' first. The access row is written synchronously on the UI thread before any
@@ -1764,7 +1764,7 @@ Partial Public Class form1
                     ' example "14:03:07.1234567". The hora column receives that full text.
                     comd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     comd.Parameters.AddWithValue("@puerta", If(puerta3, ""))
-                    comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
+                    comd.Parameters.AddWithValue("@resultado", If(resultado_acceso, ""))
                     comd.CommandType = CommandType.Text
                     comd.Connection = dbCon
                     comd.ExecuteNonQuery()
@@ -1789,7 +1789,7 @@ Partial Public Class form1
 
                 Dim ahora As Date = Now
                 Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
-                Dim montexto As String = Mid(TextCaption3, 1, 20)
+                Dim resultado_acceso As String = Mid(TextCaption3, 1, 20)
 
                 If dbCon Is Nothing = False Then dbCon.Close()
                 Try
@@ -1801,7 +1801,7 @@ Partial Public Class form1
                     comd.Parameters.AddWithValue("@fecha", fecha)
                     comd.Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString)
                     comd.Parameters.AddWithValue("@puerta", If(puerta3, ""))
-                    comd.Parameters.AddWithValue("@resultado", If(montexto, ""))
+                    comd.Parameters.AddWithValue("@resultado", If(resultado_acceso, ""))
                     comd.CommandType = CommandType.Text
                     comd.Connection = dbCon
                     comd.ExecuteNonQuery()
