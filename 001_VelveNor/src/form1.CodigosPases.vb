@@ -608,17 +608,17 @@ Partial Public Class form1
             End If
             dbCon.Open()
 
-            p = Len(alta_Oferta.ComboBox1.Text.ToString)
+            p = Len(alta_Oferta.ComboBox1.Text)
 
             Dim temp_importe_suma As String
 
             ' The article id is the text before the first space, so "12 Towel" gives "12". If
             ' there is no space, articulo is never assigned.
             For i = 1 To p
-                temp_importe_suma = Mid(alta_Oferta.ComboBox1.Text.ToString, i, 1)
+                temp_importe_suma = Mid(alta_Oferta.ComboBox1.Text, i, 1)
                 If temp_importe_suma = " " Then
                     sust = i - 1
-                    articulo = Mid(alta_Oferta.ComboBox1.Text.ToString, 1, sust)
+                    articulo = Mid(alta_Oferta.ComboBox1.Text, 1, sust)
                     Exit For ' se interrumpe el bucle para que siga ejecutando el
                     ' codigo de visual basic
                 End If

@@ -298,13 +298,13 @@ Partial Public Class form1
         Dim cont As Integer
         ' The family code is the text before the first space in the combo. For example, "12
         ' Bebidas" gives "12".
-        longcadena = Len(etiquetas.ComboBox2.Text.ToString)
+        longcadena = Len(etiquetas.ComboBox2.Text)
         For cont = 1 To longcadena
-            cadena = Mid(etiquetas.ComboBox2.Text.ToString, cont, 1)    'obtenemos caracter a caracter.
+            cadena = Mid(etiquetas.ComboBox2.Text, cont, 1)    'obtenemos caracter a caracter.
             If cadena = " " Then        'si es espacio (valor en el que cortar) generaremos nueva cadena.
                 Dim long_cad_nueva As Integer
                 long_cad_nueva = cont - 1   'la longitud de la nueva cadena será la del contador menos uno (quitamos el espacio)
-                cadena2 = Mid(etiquetas.ComboBox2.Text.ToString, 1, long_cad_nueva)  'creamos la nueva cadena
+                cadena2 = Mid(etiquetas.ComboBox2.Text, 1, long_cad_nueva)  'creamos la nueva cadena
                 Exit For
             End If
         Next

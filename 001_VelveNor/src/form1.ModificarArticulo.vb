@@ -48,12 +48,12 @@ Partial Public Class form1
             ' The family code is the text before the first space. For example, "12 Bebidas" gives
             ' "12". Text with no space leaves fam1 as Nothing, so familia is saved as "". Text
             ' that starts with a space gives an empty code.
-            Dim longitud1 As Integer = Len(.fam1.Text.ToString)
+            Dim longitud1 As Integer = Len(.fam1.Text)
             For k3 = 1 To longitud1
-                tiene = Mid$(.fam1.Text.ToString, k3, 1)
+                tiene = Mid$(.fam1.Text, k3, 1)
                 If tiene = " " Then
                     Dim K2 As Integer = k3 - 1
-                    fam1 = Mid$(.fam1.Text.ToString, 1, K2)
+                    fam1 = Mid$(.fam1.Text, 1, K2)
                     Exit For
                 End If
             Next
@@ -62,17 +62,17 @@ Partial Public Class form1
             ' If reading fam2 throws, longitud2 stays 0 and the loop is skipped. familia2 is then
             ' saved as "".
             Try
-                longitud2 = Len(.fam2.Text.ToString)
+                longitud2 = Len(.fam2.Text)
             Catch ex As Exception
 
             End Try
             ' Same rule as fam1: the text before the first space, or Nothing when there is no
             ' space.
             For k3 = 1 To longitud2
-                tiene = Mid$(.fam2.Text.ToString, k3, 1)
+                tiene = Mid$(.fam2.Text, k3, 1)
                 If tiene = " " Then
                     Dim K2 As Integer = k3 - 1
-                    fam2 = Mid$(.fam2.Text.ToString, 1, K2)
+                    fam2 = Mid$(.fam2.Text, 1, K2)
                     Exit For
                 End If
             Next
@@ -81,82 +81,82 @@ Partial Public Class form1
             ' fam3 to fam10 repeat the same first-space cut. Each stays Nothing when its box has
             ' no space.
             Dim fam3 As String
-            Dim longitud3 As Integer = Len(.fam3.Text.ToString)
+            Dim longitud3 As Integer = Len(.fam3.Text)
             For k3 = 1 To longitud3
-                tiene = Mid$(.fam3.Text.ToString, k3, 1)
+                tiene = Mid$(.fam3.Text, k3, 1)
                 If tiene = " " Then
                     Dim K2 As Integer = k3 - 1
-                    fam3 = Mid$(.fam3.Text.ToString, 1, K2)
+                    fam3 = Mid$(.fam3.Text, 1, K2)
                     Exit For
                 End If
             Next
             Dim fam4 As String
-            Dim longitud4 As Integer = Len(.fam4.Text.ToString)
+            Dim longitud4 As Integer = Len(.fam4.Text)
             For k3 = 1 To longitud4
-                tiene = Mid$(.fam4.Text.ToString, k3, 1)
+                tiene = Mid$(.fam4.Text, k3, 1)
                 If tiene = " " Then
                     Dim K2 As Integer = k3 - 1
-                    fam4 = Mid$(.fam4.Text.ToString, 1, K2)
+                    fam4 = Mid$(.fam4.Text, 1, K2)
                     Exit For
                 End If
             Next
             Dim fam5 As String
-            Dim longitud5 As Integer = Len(.fam5.Text.ToString)
+            Dim longitud5 As Integer = Len(.fam5.Text)
             For k3 = 1 To longitud5
-                tiene = Mid$(.fam5.Text.ToString, k3, 1)
+                tiene = Mid$(.fam5.Text, k3, 1)
                 If tiene = " " Then
                     Dim K2 As Integer = k3 - 1
-                    fam5 = Mid$(.fam5.Text.ToString, 1, K2)
+                    fam5 = Mid$(.fam5.Text, 1, K2)
                     Exit For
                 End If
             Next
             Dim fam6 As String
-            Dim longitud6 As Integer = Len(.fam6.Text.ToString)
+            Dim longitud6 As Integer = Len(.fam6.Text)
             For k3 = 1 To longitud6
-                tiene = Mid$(.fam6.Text.ToString, k3, 1)
+                tiene = Mid$(.fam6.Text, k3, 1)
                 If tiene = " " Then
                     Dim K2 As Integer = k3 - 1
-                    fam6 = Mid$(.fam6.Text.ToString, 1, K2)
+                    fam6 = Mid$(.fam6.Text, 1, K2)
                     Exit For
                 End If
             Next
             Dim fam7 As String
-            Dim longitud7 As Integer = Len(.fam7.Text.ToString)
+            Dim longitud7 As Integer = Len(.fam7.Text)
             For k3 = 1 To longitud7
-                tiene = Mid$(.fam7.Text.ToString, k3, 1)
+                tiene = Mid$(.fam7.Text, k3, 1)
                 If tiene = " " Then
                     Dim K2 As Integer = k3 - 1
-                    fam7 = Mid$(.fam7.Text.ToString, 1, K2)
+                    fam7 = Mid$(.fam7.Text, 1, K2)
                     Exit For
                 End If
             Next
             Dim fam8 As String
-            Dim longitud8 As Integer = Len(.fam8.Text.ToString)
+            Dim longitud8 As Integer = Len(.fam8.Text)
             For k3 = 1 To longitud8
-                tiene = Mid$(.fam8.Text.ToString, k3, 1)
+                tiene = Mid$(.fam8.Text, k3, 1)
                 If tiene = " " Then
                     Dim K2 As Integer = k3 - 1
-                    fam8 = Mid$(.fam8.Text.ToString, 1, K2)
+                    fam8 = Mid$(.fam8.Text, 1, K2)
                     Exit For
                 End If
             Next
             Dim fam9 As String
-            Dim longitud9 As Integer = Len(.fam9.Text.ToString)
+            Dim longitud9 As Integer = Len(.fam9.Text)
             For k3 = 1 To longitud9
-                tiene = Mid$(.fam9.Text.ToString, k3, 1)
+                tiene = Mid$(.fam9.Text, k3, 1)
                 If tiene = " " Then
                     Dim K2 As Integer = k3 - 1
-                    fam9 = Mid$(.fam9.Text.ToString, 1, K2)
+                    fam9 = Mid$(.fam9.Text, 1, K2)
                     Exit For
                 End If
             Next
             Dim fam10 As String
-            Dim longitud10 As Integer = Len(.fam10.Text.ToString)
+            Dim longitud10 As Integer = Len(.fam10.Text)
             For k3 = 1 To longitud10
-                tiene = Mid$(.fam10.Text.ToString, k3, 1)
+                tiene = Mid$(.fam10.Text, k3, 1)
                 If tiene = " " Then
                     Dim K2 As Integer = k3 - 1
-                    fam10 = Mid$(.fam10.Text.ToString, 1, K2)
+                    fam10 = Mid$(.fam10.Text, 1, K2)
                     Exit For
                 End If
             Next

@@ -135,12 +135,12 @@ bye:
             Dim sql As MySql.Data.MySqlClient.MySqlCommand
             ' The family code is the text before the first space, e.g. "12 Bebidas" gives "12".
             ' With no space, a stays Nothing and the query searches for an empty family.
-            longcampo3 = Len(alta_Oferta.ComboBox2.Text.ToString)
+            longcampo3 = Len(alta_Oferta.ComboBox2.Text)
             For i = 1 To longcampo3
-                marca = Mid(alta_Oferta.ComboBox2.Text.ToString, i, 1)
+                marca = Mid(alta_Oferta.ComboBox2.Text, i, 1)
                 If marca = " " Then
                     espacio = i - 1
-                    a = Mid(alta_Oferta.ComboBox2.Text.ToString, 1, espacio)
+                    a = Mid(alta_Oferta.ComboBox2.Text, 1, espacio)
                     Exit For
                 End If
             Next
@@ -192,12 +192,12 @@ bye:
         dbCon.Open()
         Dim sql As MySql.Data.MySqlClient.MySqlCommand
         ' The course id is the text before the first space of the selected entry.
-        longcampo3 = Len(Apuntase_a_curso.CURSO.Text.ToString)
+        longcampo3 = Len(Apuntase_a_curso.CURSO.Text)
         For i = 1 To longcampo3
-            marca = Mid(Apuntase_a_curso.CURSO.Text.ToString, i, 1)
+            marca = Mid(Apuntase_a_curso.CURSO.Text, i, 1)
             If marca = " " Then
                 espacio = i - 1
-                p = Mid(Apuntase_a_curso.CURSO.Text.ToString, 1, espacio)
+                p = Mid(Apuntase_a_curso.CURSO.Text, 1, espacio)
                 Exit For
             End If
         Next
@@ -296,12 +296,12 @@ bye:
         End If
         dbCon.Open()
         Dim sql As MySql.Data.MySqlClient.MySqlCommand
-        longcampo3 = Len(Apuntar_usuario_acurso.CURSO.Text.ToString)
+        longcampo3 = Len(Apuntar_usuario_acurso.CURSO.Text)
         For i = 1 To longcampo3
-            marca = Mid(Apuntar_usuario_acurso.CURSO.Text.ToString, i, 1)
+            marca = Mid(Apuntar_usuario_acurso.CURSO.Text, i, 1)
             If marca = " " Then
                 espacio = i - 1
-                p = Mid(Apuntar_usuario_acurso.CURSO.Text.ToString, 1, espacio)
+                p = Mid(Apuntar_usuario_acurso.CURSO.Text, 1, espacio)
                 Exit For
             End If
         Next
