@@ -610,13 +610,13 @@ Partial Public Class form1
 
             p = Len(alta_Oferta.ComboBox1.Text)
 
-            Dim temp_importe_suma As String
+            Dim letra As String
 
             ' The article id is the text before the first space, so "12 Towel" gives "12". If
             ' there is no space, articulo is never assigned.
             For i = 1 To p
-                temp_importe_suma = Mid(alta_Oferta.ComboBox1.Text, i, 1)
-                If temp_importe_suma = " " Then
+                letra = Mid(alta_Oferta.ComboBox1.Text, i, 1)
+                If letra = " " Then
                     sust = i - 1
                     articulo = Mid(alta_Oferta.ComboBox1.Text, 1, sust)
                     Exit For ' se interrumpe el bucle para que siga ejecutando el

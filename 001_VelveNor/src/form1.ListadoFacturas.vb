@@ -209,7 +209,7 @@ Partial Public Class form1
 
     Public Sub sacar_totales_re(ByVal sesion As String)
 
-        Dim MivarWK As Boolean = True
+        Dim conexion_ok As Boolean = True
         Dim Obtenercodigo1 As String
         Dim ObtenerRecibo As String
         Dim notfact As Integer = 0
@@ -242,11 +242,11 @@ Partial Public Class form1
 
             gestion_de_error(myerror.Message.ToString)
 
-            MivarWK = False
+            conexion_ok = False
 
 
         End Try
-        If Not MivarWK Then Exit Sub
+        If Not conexion_ok Then Exit Sub
 
         Dim MysqlCmd As New MySqlCommand
 
@@ -272,7 +272,7 @@ Partial Public Class form1
             ' After the loop this holds the fecha of the last ticket read for the session.
             fecha_de_arqueo_reimprimido = Myreader("fecha")
 
-            MivarWK = True
+            conexion_ok = True
 
 
 
@@ -293,7 +293,7 @@ Partial Public Class form1
 
                 gestion_de_error(myerror.Message.ToString)
 
-                MivarWK = False
+                conexion_ok = False
 
 
             End Try

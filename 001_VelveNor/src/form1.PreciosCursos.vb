@@ -46,13 +46,13 @@ Partial Public Class form1
         dbCon.Open()
         sql2 = New MySql.Data.MySqlClient.MySqlCommand
         sql2.Connection = dbCon
-        Dim ho_y_hora As Date
+        Dim hora_pedida As Date
         ' On today's date, so min_reserva minutes before 00:10 fall on the day before.
-        ho_y_hora = Today.Add(CDate(Reservas_maquinas.hora.Text & ":00").TimeOfDay)
+        hora_pedida = Today.Add(CDate(Reservas_maquinas.hora.Text & ":00").TimeOfDay)
         ' Window example: hora "10:30" and min_reserva "15" give 10:15 and 10:45. Int drops any
         ' fraction of a minute.
-        minMayor = ho_y_hora.AddMinutes(Int(Reservas_maquinas.min_reserva.Text))
-        minmenor = ho_y_hora.AddMinutes(-Int(Reservas_maquinas.min_reserva.Text))
+        minMayor = hora_pedida.AddMinutes(Int(Reservas_maquinas.min_reserva.Text))
+        minmenor = hora_pedida.AddMinutes(-Int(Reservas_maquinas.min_reserva.Text))
         sql2.CommandText = "SELECT * FROM reservas_maquinas where (maquina = @maquina) and (fecha = @fecha);"
         sql2.Parameters.AddWithValue("@maquina", Reservas_maquinas.cod.Text)
         sql2.Parameters.AddWithValue("@fecha", Reservas_maquinas.fecha_n_reserva.Text)
@@ -64,7 +64,7 @@ Partial Public Class form1
             Throw
         End Try
         Do While myReader.Read
-            hora = ho_y_hora.Date.Add(CDate(myReader("hora")).TimeOfDay)
+            hora = hora_pedida.Date.Add(CDate(myReader("hora")).TimeOfDay)
             ' Both bounds are exclusive, so a booking exactly at the window edge is not counted.
             If hora > minmenor And hora < minMayor Then
 

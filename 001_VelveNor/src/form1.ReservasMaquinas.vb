@@ -16,13 +16,13 @@ Partial Public Class form1
         End Try
 
         For i = 1 To tfc
-            Dim anu12 As String
-            anu12 = Mid$(reservas.ComboBox3.SelectedItem.ToString, i, 1)
-            If anu12 = " " Then
-                Dim isu12 As Integer
-                isu12 = i - 1
+            Dim letra As String
+            letra = Mid$(reservas.ComboBox3.SelectedItem.ToString, i, 1)
+            If letra = " " Then
+                Dim indicefinal As Integer
+                indicefinal = i - 1
                 Dim t2 As String
-                t2 = Mid$(reservas.ComboBox3.SelectedItem.ToString, 1, isu12)
+                t2 = Mid$(reservas.ComboBox3.SelectedItem.ToString, 1, indicefinal)
                 Exit For
             End If
         Next

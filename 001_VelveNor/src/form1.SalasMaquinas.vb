@@ -227,8 +227,8 @@ Partial Public Class form1
     ''' exact date and hour entered.
     ''' </summary>
     Public Sub comprobarsalas()
-        Dim truco As Integer = 0
-        Dim lo_que_interesa As String
+        Dim sala_ocupada As Integer = 0
+        Dim numero_sala As String
 
         Dim letra As String
         Dim longitudcompleta As Integer
@@ -246,7 +246,7 @@ Partial Public Class form1
             letra = Mid(reservas.ComboBox3.SelectedItem.ToString, t, 1)
             If letra = " " Then
                 Dim indicefinal As Integer = t - 1
-                lo_que_interesa = Mid(reservas.ComboBox3.SelectedItem.ToString, 1, indicefinal)
+                numero_sala = Mid(reservas.ComboBox3.SelectedItem.ToString, 1, indicefinal)
 
                 Exit For
             End If
@@ -262,7 +262,7 @@ Partial Public Class form1
         dbCmd.Connection = dbCon
         dbCmd.CommandText = "SELECT * FROM reservas where (comedor = @comedor) and (sala = @sala) and (fecha = @fecha) and ( hora = @hora);"
         dbCmd.Parameters.AddWithValue("@comedor", CStr(reservas.ComboBox2.SelectedIndex))
-        dbCmd.Parameters.AddWithValue("@sala", If(lo_que_interesa, ""))
+        dbCmd.Parameters.AddWithValue("@sala", If(numero_sala, ""))
         dbCmd.Parameters.AddWithValue("@fecha", reservas.fechalistados1.Text)
         dbCmd.Parameters.AddWithValue("@hora", reservas.hora.Text)
         dbCmd.CommandType = CommandType.Text
@@ -278,13 +278,13 @@ Partial Public Class form1
 
             ' Any matching row marks the room occupied. fecha and hora must equal the stored
             ' values exactly.
-            truco = 1
+            sala_ocupada = 1
 
         End While
 
         dataReader = Nothing
         dbCon.Close()
-        If truco = 1 Then
+        If sala_ocupada = 1 Then
             reservas.Label14.Text = "Ocupada"
             MsgBox("sala Ocupada a esa hora")
             insertar_notificacion("Sala ocupada a esa hora", "0")
@@ -315,14 +315,14 @@ Partial Public Class form1
         Catch ex As Exception
 
         End Try
-        Dim lo_que_interesa As String
+        Dim numero_sala As String
 
         Dim letra As String
         For t As Integer = 1 To longitudcompleta
             letra = Mid(reservas.ComboBox3.SelectedItem.ToString, t, 1)
             If letra = " " Then
                 Dim indicefinal As Integer = t - 1
-                lo_que_interesa = Mid(reservas.ComboBox3.SelectedItem.ToString, 1, indicefinal)
+                numero_sala = Mid(reservas.ComboBox3.SelectedItem.ToString, 1, indicefinal)
 
                 Exit For
             End If
@@ -338,17 +338,17 @@ Partial Public Class form1
         dbCon.Open()
         Dim dbCmd As New MySqlCommand
         dbCmd.Connection = dbCon
-        Dim comprlaBasedeDatos As Integer = 0
-        Dim rectain1 As New DateTime
+        Dim usuarios_reservados As Integer = 0
+        Dim hora_pedida As New DateTime
         ' The requested time is built from the hour and minute fields, with seconds fixed at 00, on
         ' today's date, so min_reserva minutes before 00:10 can fall on the day before.
-        rectain1 = Today.Add(CDate(kiosko_reserva_maquina.hora.Text + ":" + kiosko_reserva_maquina.minuto.Text + ":" + "00").TimeOfDay)
+        hora_pedida = Today.Add(CDate(kiosko_reserva_maquina.hora.Text + ":" + kiosko_reserva_maquina.minuto.Text + ":" + "00").TimeOfDay)
 
 
         ' The bounds are kept as strings and converted back to dates in the comparison below.
-        hora_suma = rectain1.AddMinutes(Int(kiosko_reserva_maquina.min_reserva.Text))
+        hora_suma = hora_pedida.AddMinutes(Int(kiosko_reserva_maquina.min_reserva.Text))
 
-        hora_resta = rectain1.AddMinutes(-Int(kiosko_reserva_maquina.min_reserva.Text))
+        hora_resta = hora_pedida.AddMinutes(-Int(kiosko_reserva_maquina.min_reserva.Text))
 
 
         dbCmd.CommandText = "SELECT * FROM reservas_maquinas where (maquina = @maquina) and (fecha = @fecha);"
@@ -365,19 +365,19 @@ Partial Public Class form1
             Throw
         End Try
         While mydatareader.Read()
-            Dim nsec As DateTime = rectain1.Date.Add(CDate(mydatareader("hora")).TimeOfDay)
+            Dim hora_reservada As DateTime = hora_pedida.Date.Add(CDate(mydatareader("hora")).TimeOfDay)
 
             ' Both bounds are exclusive. For 10:30 with min_reserva 15, bookings from 10:16 to
             ' 10:44 count, but one at exactly 10:15 or 10:45 does not.
-            If nsec > hora_resta And nsec < hora_suma Then
-                comprlaBasedeDatos = comprlaBasedeDatos + Int(mydatareader("Numero_usuarios"))
+            If hora_reservada > hora_resta And hora_reservada < hora_suma Then
+                usuarios_reservados = usuarios_reservados + Int(mydatareader("Numero_usuarios"))
             End If
 
 
         End While
         mydatareader = Nothing
         dbCon.Close()
-        Return comprlaBasedeDatos
+        Return usuarios_reservados
 
 
     End Function
