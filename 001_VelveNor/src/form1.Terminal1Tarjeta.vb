@@ -33,12 +33,12 @@ Partial Public Class form1
             Escribir_Archivo_tag_normal("1_" & Track)
             act_T1.BackColor = Color.White
         Else
-            Dim puerta_cerrar As Boolean = False
+            Dim puerta_encontrada As Boolean = False
             If control_lectores = True Then
                 insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
                 ' The first character of the track is the reader prefix. Only "$", "&", "*" and
                 ' "#" are recognised. Any other character leaves puerta unchanged and
-                ' puerta_cerrar False.
+                ' puerta_encontrada False.
                 Dim ca As String = Mid(Track, 1, 1)
                 insertar_notificacion("Terminal 1 Recibio trama OnTrack Lector : " & ca, "0")
                 ' Each prefix maps to a reader code: "$"=1, "&"=2, "*"=3, "#"=4. The first pass
@@ -50,377 +50,377 @@ Partial Public Class form1
                     Case "$"
                         If ipp1.Text = "1" And l1 = "1" Then
                             puerta = "1"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "1" And l2 = "1" Then
                             puerta = "2"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "1" And l3 = "1" Then
                             puerta = "3"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "1" And l4 = "1" Then
                             puerta = "4"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "1" And l5 = "1" Then
                             puerta = "5"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "1" And l6 = "1" Then
                             puerta = "6"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "1" And l7 = "1" Then
                             puerta = "7"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "1" And l8 = "1" Then
                             puerta = "8"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "1" And l9 = "1" Then
                             puerta = "9"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "1" And l10 = "1" Then
                             puerta = "10"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "1" And l11 = "1" Then
                             puerta = "11"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "1" And l12 = "1" Then
                             puerta = "12"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "1" And l13 = "1" Then
                             puerta = "13"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "1" And l14 = "1" Then
                             puerta = "14"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "1" And l15 = "1" Then
                             puerta = "15"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "1" And l1 = "0" Then
                             puerta = "1"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "1" And l2 = "0" Then
                             puerta = "2"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "1" And l3 = "0" Then
                             puerta = "3"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "1" And l4 = "0" Then
                             puerta = "4"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "1" And l5 = "0" Then
                             puerta = "5"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "1" And l6 = "0" Then
                             puerta = "6"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "1" And l7 = "0" Then
                             puerta = "7"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "1" And l8 = "0" Then
                             puerta = "8"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "1" And l9 = "0" Then
                             puerta = "9"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "1" And l10 = "0" Then
                             puerta = "10"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "1" And l11 = "0" Then
                             puerta = "11"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "1" And l12 = "0" Then
                             puerta = "12"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "1" And l13 = "0" Then
                             puerta = "13"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "1" And l14 = "0" Then
                             puerta = "14"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "1" And l15 = "0" Then
                             puerta = "15"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         End If
                     ' Same two-pass selection as above, for reader code 2.
                     Case "&"
                         If ipp1.Text = "1" And l1 = "2" Then
                             puerta = "1"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "1" And l2 = "2" Then
                             puerta = "2"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "1" And l3 = "2" Then
                             puerta = "3"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "1" And l4 = "2" Then
                             puerta = "4"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "1" And l5 = "2" Then
                             puerta = "5"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "1" And l6 = "2" Then
                             puerta = "6"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "1" And l7 = "2" Then
                             puerta = "7"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "1" And l8 = "2" Then
                             puerta = "8"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "1" And l9 = "2" Then
                             puerta = "9"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "1" And l10 = "2" Then
                             puerta = "10"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "1" And l11 = "2" Then
                             puerta = "11"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "1" And l12 = "2" Then
                             puerta = "12"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "1" And l13 = "2" Then
                             puerta = "13"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "1" And l14 = "2" Then
                             puerta = "14"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "1" And l15 = "2" Then
                             puerta = "15"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "1" And l1 = "0" Then
                             puerta = "1"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "1" And l2 = "0" Then
                             puerta = "2"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "1" And l3 = "0" Then
                             puerta = "3"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "1" And l4 = "0" Then
                             puerta = "4"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "1" And l5 = "0" Then
                             puerta = "5"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "1" And l6 = "0" Then
                             puerta = "6"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "1" And l7 = "0" Then
                             puerta = "7"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "1" And l8 = "0" Then
                             puerta = "8"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "1" And l9 = "0" Then
                             puerta = "9"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "1" And l10 = "0" Then
                             puerta = "10"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "1" And l11 = "0" Then
                             puerta = "11"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "1" And l12 = "0" Then
                             puerta = "12"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "1" And l13 = "0" Then
                             puerta = "13"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "1" And l14 = "0" Then
                             puerta = "14"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "1" And l15 = "0" Then
                             puerta = "15"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         End If
                     ' Same two-pass selection as above, for reader code 3.
                     Case "*"
                         If ipp1.Text = "1" And l1 = "3" Then
                             puerta = "1"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "1" And l2 = "3" Then
                             puerta = "2"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "1" And l3 = "3" Then
                             puerta = "3"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "1" And l4 = "3" Then
                             puerta = "4"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "1" And l5 = "3" Then
                             puerta = "5"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "1" And l6 = "3" Then
                             puerta = "6"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "1" And l7 = "3" Then
                             puerta = "7"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "1" And l8 = "3" Then
                             puerta = "8"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "1" And l9 = "3" Then
                             puerta = "9"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "1" And l10 = "3" Then
                             puerta = "10"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "1" And l11 = "3" Then
                             puerta = "11"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "1" And l12 = "3" Then
                             puerta = "12"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "1" And l13 = "3" Then
                             puerta = "13"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "1" And l14 = "3" Then
                             puerta = "14"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "1" And l15 = "3" Then
                             puerta = "15"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "1" And l1 = "0" Then
                             puerta = "1"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "1" And l2 = "0" Then
                             puerta = "2"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "1" And l3 = "0" Then
                             puerta = "3"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "1" And l4 = "0" Then
                             puerta = "4"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "1" And l5 = "0" Then
                             puerta = "5"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "1" And l6 = "0" Then
                             puerta = "6"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "1" And l7 = "0" Then
                             puerta = "7"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "1" And l8 = "0" Then
                             puerta = "8"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "1" And l9 = "0" Then
                             puerta = "9"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "1" And l10 = "0" Then
                             puerta = "10"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "1" And l11 = "0" Then
                             puerta = "11"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "1" And l12 = "0" Then
                             puerta = "12"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "1" And l13 = "0" Then
                             puerta = "13"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "1" And l14 = "0" Then
                             puerta = "14"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "1" And l15 = "0" Then
                             puerta = "15"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         End If
                     ' Same two-pass selection as above, for reader code 4.
                     Case "#"
                         If ipp1.Text = "1" And l1 = "4" Then
                             puerta = "1"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "1" And l2 = "4" Then
                             puerta = "2"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "1" And l3 = "4" Then
                             puerta = "3"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "1" And l4 = "4" Then
                             puerta = "4"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "1" And l5 = "4" Then
                             puerta = "5"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "1" And l6 = "4" Then
                             puerta = "6"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "1" And l7 = "4" Then
                             puerta = "7"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "1" And l8 = "4" Then
                             puerta = "8"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "1" And l9 = "4" Then
                             puerta = "9"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "1" And l10 = "4" Then
                             puerta = "10"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "1" And l11 = "4" Then
                             puerta = "11"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "1" And l12 = "4" Then
                             puerta = "12"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "1" And l13 = "4" Then
                             puerta = "13"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "1" And l14 = "4" Then
                             puerta = "14"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "1" And l15 = "4" Then
                             puerta = "15"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "1" And l1 = "0" Then
                             puerta = "1"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "1" And l2 = "0" Then
                             puerta = "2"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "1" And l3 = "0" Then
                             puerta = "3"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "1" And l4 = "0" Then
                             puerta = "4"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "1" And l5 = "0" Then
                             puerta = "5"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "1" And l6 = "0" Then
                             puerta = "6"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "1" And l7 = "0" Then
                             puerta = "7"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "1" And l8 = "0" Then
                             puerta = "8"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "1" And l9 = "0" Then
                             puerta = "9"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "1" And l10 = "0" Then
                             puerta = "10"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "1" And l11 = "0" Then
                             puerta = "11"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "1" And l12 = "0" Then
                             puerta = "12"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "1" And l13 = "0" Then
                             puerta = "13"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "1" And l14 = "0" Then
                             puerta = "14"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "1" And l15 = "0" Then
                             puerta = "15"
-                            puerta_cerrar = True
+                            puerta_encontrada = True
                         End If
                 End Select
             Else
-                ' With reader control off, no door is chosen here, so puerta_cerrar stays False.
+                ' With reader control off, no door is chosen here, so puerta_encontrada stays False.
                 insertar_notificacion("Parametro ( Contro lectores ) desactivado " & control_lectores, "0")
             End If
 
@@ -483,7 +483,7 @@ Partial Public Class form1
                 Dim t As String = fulltrack
                 num_menu_term_1 = "0,1,2"
                 ' When the prefix did not choose a door, door 1 is used.
-                If puerta_cerrar = False Then
+                If puerta_encontrada = False Then
                     puerta = "1"
                 End If
                 Call UserIdentifytarjeta(t)
@@ -497,7 +497,7 @@ Partial Public Class form1
                 ' success left from an earlier read does not trigger the second check.
                 acc_1_ok = False
                 ' When the prefix did not choose a door, door 1 is used.
-                If puerta_cerrar = False Then
+                If puerta_encontrada = False Then
                     puerta = "1"
                 End If
                 Call UserIdentifytarjeta(t)

@@ -35,7 +35,7 @@ Partial Public Class form1
 
             ' Stays False unless a door match below sets it. The default door "2" applied later
             ' depends on that.
-            Dim bol_ip_Procesada As Boolean
+            Dim puerta_encontrada As Boolean
             If control_lectores = True Then
                 insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
 
@@ -59,57 +59,57 @@ Partial Public Class form1
                 ' role match and only then falls back to a door with l = "0" (free access). That
                 ' way a dedicated door always beats a free-access door, and among equals the
                 ' lowest-numbered door wins. Any other prefix, including a plain tag, leaves
-                ' puerta2 untouched and bol_ip_Procesada False.
+                ' puerta2 untouched and puerta_encontrada False.
                 Select Case puerta_actual
                     Case "$" ' Entrada o salida
 
                         If ipp1.Text = "2" And l1 = "1" Then
                             puerta2 = "1"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "2" And l2 = "1" Then
                             puerta2 = "2"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "2" And l3 = "1" Then  'DO7
                             puerta2 = "3"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "2" And l4 = "1" Then
                             puerta2 = "4"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "2" And l5 = "1" Then
                             puerta2 = "5"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "2" And l6 = "1" Then
                             puerta2 = "6"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "2" And l7 = "1" Then
                             puerta2 = "7"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp8.Text = "2" And l8 = "1" Then
                             puerta2 = "8"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp9.Text = "2" And l9 = "1" Then
                             puerta2 = "9"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "2" And l10 = "1" Then
                             puerta2 = "10"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "2" And l11 = "1" Then
                             puerta2 = "11"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "2" And l12 = "1" Then
                             puerta2 = "12"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "2" And l13 = "1" Then
                             puerta2 = "13"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "2" And l14 = "1" Then
                             puerta2 = "14"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "2" And l15 = "1" Then
                             puerta2 = "15"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
 
 
 
@@ -119,147 +119,147 @@ Partial Public Class form1
                             ' Free-access fallback for "$". It is reached only when no door on
                             ' this terminal has l = "1".
                             puerta2 = "1"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "2" And l2 = "0" Then
                             puerta2 = "2"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "2" And l3 = "0" Then  'DO7
                             puerta2 = "3"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "2" And l4 = "0" Then
                             puerta2 = "4"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "2" And l5 = "0" Then
                             puerta2 = "5"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "2" And l6 = "0" Then
                             puerta2 = "6"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "2" And l7 = "0" Then
                             puerta2 = "7"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "2" And l8 = "0" Then
                             puerta2 = "8"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "2" And l9 = "0" Then
                             puerta2 = "9"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "2" And l10 = "0" Then
                             puerta2 = "10"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "2" And l11 = "0" Then
                             puerta2 = "11"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "2" And l12 = "0" Then
                             puerta2 = "12"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "2" And l13 = "0" Then
                             puerta2 = "13"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "2" And l14 = "0" Then
                             puerta2 = "14"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "2" And l15 = "0" Then
                             puerta2 = "15"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
 
                         End If
                     Case "&" ' Entrada o salida
 
                         If ipp1.Text = "2" And l1 = "2" Then
                             puerta2 = "1"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "2" And l2 = "2" Then
                             puerta2 = "2"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "2" And l3 = "2" Then  'DO7
                             puerta2 = "3"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "2" And l4 = "2" Then
                             puerta2 = "4"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "2" And l5 = "2" Then
                             puerta2 = "5"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "2" And l6 = "2" Then
                             puerta2 = "6"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "2" And l7 = "2" Then
                             puerta2 = "7"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "2" And l8 = "2" Then
                             puerta2 = "8"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "2" And l9 = "2" Then
                             puerta2 = "9"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "2" And l10 = "2" Then
                             puerta2 = "10"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "2" And l11 = "2" Then
                             puerta2 = "11"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "2" And l12 = "2" Then
                             puerta2 = "12"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "2" And l13 = "2" Then
                             puerta2 = "13"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "2" And l14 = "2" Then
                             puerta2 = "14"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "2" And l15 = "2" Then
                             puerta2 = "15"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
 
 
                         ElseIf ipp1.Text = "2" And l1 = "0" Then
                             ' Free-access fallback for "&". It is reached only when no door on
                             ' this terminal has l = "2".
                             puerta2 = "1"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "2" And l2 = "0" Then
                             puerta2 = "2"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "2" And l3 = "0" Then  'DO7
                             puerta2 = "3"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "2" And l4 = "0" Then
                             puerta2 = "4"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "2" And l5 = "0" Then
                             puerta2 = "5"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "2" And l6 = "0" Then
                             puerta2 = "6"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "2" And l7 = "0" Then
                             puerta2 = "7"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "2" And l8 = "0" Then
                             puerta2 = "8"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "2" And l9 = "0" Then
                             puerta2 = "9"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "2" And l10 = "0" Then
                             puerta2 = "10"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "2" And l11 = "0" Then
                             puerta2 = "11"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "2" And l12 = "0" Then
                             puerta2 = "12"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "2" And l13 = "0" Then
                             puerta2 = "13"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "2" And l14 = "0" Then
                             puerta2 = "14"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "2" And l15 = "0" Then
                             puerta2 = "15"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
 
                         End If
 
@@ -267,49 +267,49 @@ Partial Public Class form1
 
                         If ipp1.Text = "2" And l1 = "3" Then
                             puerta2 = "1"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "2" And l2 = "3" Then
                             puerta2 = "2"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "2" And l3 = "3" Then  'DO7
                             puerta2 = "3"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "2" And l4 = "3" Then
                             puerta2 = "4"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "2" And l5 = "3" Then
                             puerta2 = "5"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "2" And l6 = "3" Then
                             puerta2 = "6"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "2" And l7 = "3" Then
                             puerta2 = "7"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "2" And l8 = "3" Then
                             puerta2 = "8"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "2" And l9 = "3" Then
                             puerta2 = "9"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "2" And l10 = "3" Then
                             puerta2 = "10"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "2" And l11 = "3" Then
                             puerta2 = "11"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "2" And l12 = "3" Then
                             puerta2 = "12"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "2" And l13 = "3" Then
                             puerta2 = "13"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "2" And l14 = "3" Then
                             puerta2 = "14"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "2" And l15 = "3" Then
                             puerta2 = "15"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
 
 
                             'acceso libre
@@ -317,49 +317,49 @@ Partial Public Class form1
                             ' Free-access fallback for "*". It is reached only when no door on
                             ' this terminal has l = "3".
                             puerta2 = "1"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "2" And l2 = "0" Then
                             puerta2 = "2"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "2" And l3 = "0" Then  'DO7
                             puerta2 = "3"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "2" And l4 = "0" Then
                             puerta2 = "4"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "2" And l5 = "0" Then
                             puerta2 = "5"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "2" And l6 = "0" Then
                             puerta2 = "6"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "2" And l7 = "0" Then
                             puerta2 = "7"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "2" And l8 = "0" Then
                             puerta2 = "8"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "2" And l9 = "0" Then
                             puerta2 = "9"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "2" And l10 = "0" Then
                             puerta2 = "10"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "2" And l11 = "0" Then
                             puerta2 = "11"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "2" And l12 = "0" Then
                             puerta2 = "12"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "2" And l13 = "0" Then
                             puerta2 = "13"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "2" And l14 = "0" Then
                             puerta2 = "14"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "2" And l15 = "0" Then
                             puerta2 = "15"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
 
 
                         End If
@@ -368,49 +368,49 @@ Partial Public Class form1
 
                         If ipp1.Text = "2" And l1 = "4" Then
                             puerta2 = "1"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "2" And l2 = "4" Then
                             puerta2 = "2"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "2" And l3 = "4" Then  'DO7
                             puerta2 = "3"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "2" And l4 = "4" Then
                             puerta2 = "4"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "2" And l5 = "4" Then
                             puerta2 = "5"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "2" And l6 = "4" Then
                             puerta2 = "6"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "2" And l7 = "4" Then
                             puerta2 = "7"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "2" And l8 = "4" Then
                             puerta2 = "8"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "2" And l9 = "4" Then
                             puerta2 = "9"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "2" And l10 = "4" Then
                             puerta2 = "10"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "2" And l11 = "4" Then
                             puerta2 = "11"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "2" And l12 = "4" Then
                             puerta2 = "12"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "2" And l13 = "4" Then
                             puerta2 = "13"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "2" And l14 = "4" Then
                             puerta2 = "14"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "2" And l15 = "4" Then
                             puerta2 = "15"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
 
 
                             'acceso libre
@@ -418,54 +418,54 @@ Partial Public Class form1
                             ' Free-access fallback for "#". It is reached only when no door on
                             ' this terminal has l = "4".
                             puerta2 = "1"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "2" And l2 = "0" Then
                             puerta2 = "2"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "2" And l3 = "0" Then  'DO7
                             puerta2 = "3"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "2" And l4 = "0" Then
                             puerta2 = "4"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "2" And l5 = "0" Then
                             puerta2 = "5"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "2" And l6 = "0" Then
                             puerta2 = "6"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "2" And l7 = "0" Then
                             puerta2 = "7"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "2" And l8 = "0" Then
                             puerta2 = "8"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "2" And l9 = "0" Then
                             puerta2 = "9"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "2" And l10 = "0" Then
                             puerta2 = "10"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "2" And l11 = "0" Then
                             puerta2 = "11"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "2" And l12 = "0" Then
                             puerta2 = "12"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "2" And l13 = "0" Then
                             puerta2 = "13"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "2" And l14 = "0" Then
                             puerta2 = "14"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "2" And l15 = "0" Then
                             puerta2 = "15"
-                            bol_ip_Procesada = True
+                            puerta_encontrada = True
                         End If
                 End Select
                 'fin
             Else
-                ' With reader control off bol_ip_Procesada stays False, so modes "1" and "2" fall
+                ' With reader control off puerta_encontrada stays False, so modes "1" and "2" fall
                 ' back to door "2".
                 insertar_notificacion("Paramtro ( Contro lectores ) desactivado. Estado control, enabled =  " & control_lectores, "0")
             End If
@@ -536,7 +536,7 @@ Partial Public Class form1
                 num_menu_term_2 = "0,1,2"
                 ' Door "2" is used only when no configured door matched the prefix. A match found
                 ' above is never overwritten.
-                If bol_ip_Procesada = False Then
+                If puerta_encontrada = False Then
                     puerta2 = "2"
                 End If
                 UserIdentifytarjeta2(nueva_trama2)
@@ -547,7 +547,7 @@ Partial Public Class form1
                 ' Cleared before the first identification so a True left over from an earlier read
                 ' cannot trigger the second pass. This handler never sets it True itself.
                 acc_2_ok = False
-                If bol_ip_Procesada = False Then
+                If puerta_encontrada = False Then
                     puerta2 = "2"
                 End If
                 UserIdentifytarjeta2(nueva_trama2)

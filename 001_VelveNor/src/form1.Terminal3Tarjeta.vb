@@ -29,7 +29,7 @@ Partial Public Class form1
         N_e_T3.Text = Int(N_e_T3.Text) + 1
         Refresh()
         timeout_t3 = 0
-        Dim puerta_ok As Boolean
+        Dim puerta_encontrada As Boolean
         ' The track is logged exactly as received, before any hex conversion or prefix stripping
         ' changes it.
         insertar_notificacion("Terminal 3 Recibio trama OnTrack: " & Track, "1")
@@ -60,99 +60,99 @@ Partial Public Class form1
                 ' "3" and "#" is "4". Door slots 1 to 15 are searched in order for one whose ipp
                 ' text is "3" and whose l value matches. The lowest-numbered slot wins. If none
                 ' matches, the first slot on "3" with l = "0" is used. If that also fails, puerta3
-                ' keeps its previous value and puerta_ok stays False.
+                ' keeps its previous value and puerta_encontrada stays False.
                 Select Case lector
                     Case "$"
                         If ipp1.Text = "3" And l1 = "1" Then
                             puerta3 = "1"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "3" And l2 = "1" Then
                             puerta3 = "2"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "3" And l3 = "1" Then
                             puerta3 = "3"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "3" And l4 = "1" Then
                             puerta3 = "4"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "3" And l5 = "1" Then
                             puerta3 = "5"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "3" And l6 = "1" Then
                             puerta3 = "6"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "3" And l7 = "1" Then
                             puerta3 = "7"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "3" And l8 = "1" Then
                             puerta3 = "8"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "3" And l9 = "1" Then
                             puerta3 = "9"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "3" And l10 = "1" Then
                             puerta3 = "10"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "3" And l11 = "1" Then
                             puerta3 = "11"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "3" And l12 = "1" Then
                             puerta3 = "12"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "3" And l13 = "1" Then
                             puerta3 = "13"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "3" And l14 = "1" Then
                             puerta3 = "14"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "3" And l15 = "1" Then
                             puerta3 = "15"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "3" And l1 = "0" Then
                             puerta3 = "1"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "3" And l2 = "0" Then
                             puerta3 = "2"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "3" And l3 = "0" Then
                             puerta3 = "3"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "3" And l4 = "0" Then
                             puerta3 = "4"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "3" And l5 = "0" Then
                             puerta3 = "5"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "3" And l6 = "0" Then
                             puerta3 = "6"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "3" And l7 = "0" Then
                             puerta3 = "7"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "3" And l8 = "0" Then
                             puerta3 = "8"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "3" And l9 = "0" Then
                             puerta3 = "9"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "3" And l10 = "0" Then
                             puerta3 = "10"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "3" And l11 = "0" Then
                             puerta3 = "11"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "3" And l12 = "0" Then
                             puerta3 = "12"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "3" And l13 = "0" Then
                             puerta3 = "13"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "3" And l14 = "0" Then
                             puerta3 = "14"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "3" And l15 = "0" Then
                             puerta3 = "15"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         Else
 
                         End If
@@ -162,94 +162,94 @@ Partial Public Class form1
 
                         If ipp1.Text = "3" And l1 = "2" Then
                             puerta3 = "1"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "3" And l2 = "2" Then
                             puerta3 = "2"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "3" And l3 = "2" Then
                             puerta3 = "3"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "3" And l4 = "2" Then
                             puerta3 = "4"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "3" And l5 = "2" Then
                             puerta3 = "5"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "3" And l6 = "2" Then
                             puerta3 = "6"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "3" And l7 = "2" Then
                             puerta3 = "7"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "3" And l8 = "2" Then
                             puerta3 = "8"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "3" And l9 = "2" Then
                             puerta3 = "9"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "3" And l10 = "2" Then
                             puerta3 = "10"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "3" And l11 = "2" Then
                             puerta3 = "11"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "3" And l12 = "2" Then
                             puerta3 = "12"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "3" And l13 = "2" Then
                             puerta3 = "13"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "3" And l14 = "2" Then
                             puerta3 = "14"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "3" And l15 = "2" Then
                             puerta3 = "15"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "3" And l1 = "0" Then
                             puerta3 = "1"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "3" And l2 = "0" Then
                             puerta3 = "2"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "3" And l3 = "0" Then
                             puerta3 = "3"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "3" And l4 = "0" Then
                             puerta3 = "4"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "3" And l5 = "0" Then
                             puerta3 = "5"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "3" And l6 = "0" Then
                             puerta3 = "6"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "3" And l7 = "0" Then
                             puerta3 = "7"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "3" And l8 = "0" Then
                             puerta3 = "8"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "3" And l9 = "0" Then
                             puerta3 = "9"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "3" And l10 = "0" Then
                             puerta3 = "10"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "3" And l11 = "0" Then
                             puerta3 = "11"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "3" And l12 = "0" Then
                             puerta3 = "12"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "3" And l13 = "0" Then
                             puerta3 = "13"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "3" And l14 = "0" Then
                             puerta3 = "14"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "3" And l15 = "0" Then
                             puerta3 = "15"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         Else
 
                         End If
@@ -259,94 +259,94 @@ Partial Public Class form1
                     Case "*"
                         If ipp1.Text = "3" And l1 = "3" Then
                             puerta3 = "1"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "3" And l2 = "3" Then
                             puerta3 = "2"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "3" And l3 = "3" Then
                             puerta3 = "3"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "3" And l4 = "3" Then
                             puerta3 = "4"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "3" And l5 = "3" Then
                             puerta3 = "5"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "3" And l6 = "3" Then
                             puerta3 = "6"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "3" And l7 = "3" Then
                             puerta3 = "7"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "3" And l8 = "3" Then
                             puerta3 = "8"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "3" And l9 = "3" Then
                             puerta3 = "9"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "3" And l10 = "3" Then
                             puerta3 = "10"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "3" And l11 = "3" Then
                             puerta3 = "11"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "3" And l12 = "3" Then
                             puerta3 = "12"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "3" And l13 = "3" Then
                             puerta3 = "13"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "3" And l14 = "3" Then
                             puerta3 = "14"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "3" And l15 = "3" Then
                             puerta3 = "15"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "3" And l1 = "0" Then
                             puerta3 = "1"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "3" And l2 = "0" Then
                             puerta3 = "2"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "3" And l3 = "0" Then
                             puerta3 = "3"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "3" And l4 = "0" Then
                             puerta3 = "4"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "3" And l5 = "0" Then
                             puerta3 = "5"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "3" And l6 = "0" Then
                             puerta3 = "6"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "3" And l7 = "0" Then
                             puerta3 = "7"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "3" And l8 = "0" Then
                             puerta3 = "8"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "3" And l9 = "0" Then
                             puerta3 = "9"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "3" And l10 = "0" Then
                             puerta3 = "10"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "3" And l11 = "0" Then
                             puerta3 = "11"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "3" And l12 = "0" Then
                             puerta3 = "12"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "3" And l13 = "0" Then
                             puerta3 = "13"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "3" And l14 = "0" Then
                             puerta3 = "14"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "3" And l15 = "0" Then
                             puerta3 = "15"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         Else
 
                         End If
@@ -355,94 +355,94 @@ Partial Public Class form1
                     Case "#"
                         If ipp1.Text = "3" And l1 = "4" Then
                             puerta3 = "1"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "3" And l2 = "4" Then
                             puerta3 = "2"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "3" And l3 = "4" Then
                             puerta3 = "3"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "3" And l4 = "4" Then
                             puerta3 = "4"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "3" And l5 = "4" Then
                             puerta3 = "5"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "3" And l6 = "4" Then
                             puerta3 = "6"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "3" And l7 = "4" Then
                             puerta3 = "7"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "3" And l8 = "4" Then
                             puerta3 = "8"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "3" And l9 = "4" Then
                             puerta3 = "9"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "3" And l10 = "4" Then
                             puerta3 = "10"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "3" And l11 = "4" Then
                             puerta3 = "11"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "3" And l12 = "4" Then
                             puerta3 = "12"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "3" And l13 = "4" Then
                             puerta3 = "13"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "3" And l14 = "4" Then
                             puerta3 = "14"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "3" And l15 = "4" Then
                             puerta3 = "15"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "3" And l1 = "0" Then
                             puerta3 = "1"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "3" And l2 = "0" Then
                             puerta3 = "2"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "3" And l3 = "0" Then
                             puerta3 = "3"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "3" And l4 = "0" Then
                             puerta3 = "4"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "3" And l5 = "0" Then
                             puerta3 = "5"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "3" And l6 = "0" Then
                             puerta3 = "6"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "3" And l7 = "0" Then
                             puerta3 = "7"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "3" And l8 = "0" Then
                             puerta3 = "8"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "3" And l9 = "0" Then
                             puerta3 = "9"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "3" And l10 = "0" Then
                             puerta3 = "10"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "3" And l11 = "0" Then
                             puerta3 = "11"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "3" And l12 = "0" Then
                             puerta3 = "12"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "3" And l13 = "0" Then
                             puerta3 = "13"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "3" And l14 = "0" Then
                             puerta3 = "14"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "3" And l15 = "0" Then
                             puerta3 = "15"
-                            puerta_ok = True
+                            puerta_encontrada = True
                         Else
 
                         End If
@@ -510,10 +510,10 @@ Partial Public Class form1
             If tt3.Text = "1" Then
                 num_menu_term_3 = "0,1,2"
 
-                ' puerta_ok can only become True in the reader lookup above. When the lookup is
+                ' puerta_encontrada can only become True in the reader lookup above. When the lookup is
                 ' switched off, or finds nothing, it is still False from its declaration and the
                 ' door falls back to "3".
-                If puerta_ok = False Then
+                If puerta_encontrada = False Then
                     puerta3 = "3"
                 End If
 
@@ -525,7 +525,7 @@ Partial Public Class form1
                 ' returns.
                 num_menu_term_3 = "0,1,2"
                 acc_3_ok = False
-                If puerta_ok = False Then
+                If puerta_encontrada = False Then
 
                     puerta3 = "3"
                 End If

@@ -29,10 +29,10 @@ Partial Public Class form1
         ' handler runs on the UI thread.
         Me.Refresh()
 
-        ' permitido stays False unless a door matched below. That covers reader control being off,
+        ' puerta_encontrada stays False unless a door matched below. That covers reader control being off,
         ' an unknown prefix and no matching door. In modes 1 and 2 of tt4 a False value makes
         ' puerta4 default to "4". In any other mode puerta4 is not reset here.
-        Dim permitido As Boolean
+        Dim puerta_encontrada As Boolean
         ' In file mode the read is written as "4_" plus the raw Track, prefix included. No
         ' logging, door lookup, hex conversion, trimming or identification happens.
         If My.Settings.Modo_Archivo_RFID_normal = "1" Then
@@ -67,96 +67,96 @@ Partial Public Class form1
                     Case "$"
                         If ipp1.Text = "4" And l1 = "1" Then
                             puerta4 = "1"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "4" And l2 = "1" Then
                             puerta4 = "2"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "4" And l3 = "1" Then
                             puerta4 = "3"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "4" And l4 = "1" Then
                             puerta4 = "4"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "4" And l5 = "1" Then
                             puerta4 = "5"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "4" And l6 = "1" Then
                             puerta4 = "6"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "4" And l7 = "1" Then
                             puerta4 = "7"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "4" And l8 = "1" Then
                             puerta4 = "8"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "4" And l9 = "1" Then
                             puerta4 = "9"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "4" And l10 = "1" Then
                             puerta4 = "10"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "4" And l11 = "1" Then
                             puerta4 = "11"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "4" And l12 = "1" Then
                             puerta4 = "12"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "4" And l13 = "1" Then
                             puerta4 = "13"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "4" And l14 = "1" Then
                             puerta4 = "14"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "4" And l15 = "1" Then
                             puerta4 = "15"
-                            permitido = True
+                            puerta_encontrada = True
 
 
                         ElseIf ipp1.Text = "4" And l1 = "0" Then
                             puerta4 = "1"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "4" And l2 = "0" Then
                             puerta4 = "2"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "4" And l3 = "0" Then
                             puerta4 = "3"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "4" And l4 = "0" Then
                             puerta4 = "4"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "4" And l5 = "0" Then
                             puerta4 = "5"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "4" And l6 = "0" Then
                             puerta4 = "6"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "4" And l7 = "0" Then
                             puerta4 = "7"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "4" And l8 = "0" Then
                             puerta4 = "8"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "4" And l9 = "0" Then
                             puerta4 = "9"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "4" And l10 = "0" Then
                             puerta4 = "10"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "4" And l11 = "0" Then
                             puerta4 = "11"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "4" And l12 = "0" Then
                             puerta4 = "12"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "4" And l13 = "0" Then
                             puerta4 = "13"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "4" And l14 = "0" Then
                             puerta4 = "14"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "4" And l15 = "0" Then
                             puerta4 = "15"
-                            permitido = True
+                            puerta_encontrada = True
                         End If
 
                     ' Same order as "$": an exact reader match on doors 1 to 15 first, then doors
@@ -164,292 +164,292 @@ Partial Public Class form1
                     Case "&"
                         If ipp1.Text = "4" And l1 = "2" Then
                             puerta4 = "1"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "4" And l2 = "2" Then
                             puerta4 = "2"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "4" And l3 = "2" Then
                             puerta4 = "3"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "4" And l4 = "2" Then
                             puerta4 = "4"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "4" And l5 = "2" Then
                             puerta4 = "5"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "4" And l6 = "2" Then
                             puerta4 = "6"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "4" And l7 = "2" Then
                             puerta4 = "7"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "4" And l8 = "2" Then
                             puerta4 = "8"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "4" And l9 = "2" Then
                             puerta4 = "9"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "4" And l10 = "2" Then
                             puerta4 = "10"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "4" And l11 = "2" Then
                             puerta4 = "11"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "4" And l12 = "2" Then
                             puerta4 = "12"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "4" And l13 = "2" Then
                             puerta4 = "13"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "4" And l14 = "2" Then
                             puerta4 = "14"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "4" And l15 = "2" Then
                             puerta4 = "15"
-                            permitido = True
+                            puerta_encontrada = True
 
 
                         ElseIf ipp1.Text = "4" And l1 = "0" Then
                             puerta4 = "1"
-                            permitido = True
+                            puerta_encontrada = True
                         Else
                             If ipp2.Text = "4" And l2 = "0" Then
                                 puerta4 = "2"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp3.Text = "4" And l3 = "0" Then
                                 puerta4 = "3"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp4.Text = "4" And l4 = "0" Then
                                 puerta4 = "4"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp5.Text = "4" And l5 = "0" Then
                                 puerta4 = "5"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp6.Text = "4" And l6 = "0" Then
                                 puerta4 = "6"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp7.Text = "4" And l7 = "0" Then
                                 puerta4 = "7"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp8.Text = "4" And l8 = "0" Then
                                 puerta4 = "8"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp9.Text = "4" And l9 = "0" Then
                                 puerta4 = "9"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp10.Text = "4" And l10 = "0" Then
                                 puerta4 = "10"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp11.Text = "4" And l11 = "0" Then
                                 puerta4 = "11"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp12.Text = "4" And l12 = "0" Then
                                 puerta4 = "12"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp13.Text = "4" And l13 = "0" Then
                                 puerta4 = "13"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp14.Text = "4" And l14 = "0" Then
                                 puerta4 = "14"
-                                permitido = True
+                                puerta_encontrada = True
                             ElseIf ipp15.Text = "4" And l15 = "0" Then
                                 puerta4 = "15"
-                                permitido = True
+                                puerta_encontrada = True
                             End If
                         End If
                     ' Same order as "$", matching l = "3" before l = "0".
                     Case "*"
                         If ipp1.Text = "4" And l1 = "3" Then
                             puerta4 = "1"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "4" And l2 = "3" Then
                             puerta4 = "2"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "4" And l3 = "3" Then
                             puerta4 = "3"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "4" And l4 = "3" Then
                             puerta4 = "4"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "4" And l5 = "3" Then
                             puerta4 = "5"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "4" And l6 = "3" Then
                             puerta4 = "6"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "4" And l7 = "3" Then
                             puerta4 = "7"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "4" And l8 = "3" Then
                             puerta4 = "8"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "4" And l9 = "3" Then
                             puerta4 = "9"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "4" And l10 = "3" Then
                             puerta4 = "10"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "4" And l11 = "3" Then
                             puerta4 = "11"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "4" And l12 = "3" Then
                             puerta4 = "12"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "4" And l13 = "3" Then
                             puerta4 = "13"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "4" And l14 = "3" Then
                             puerta4 = "14"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "4" And l15 = "3" Then
                             puerta4 = "15"
-                            permitido = True
+                            puerta_encontrada = True
 
                         ElseIf ipp1.Text = "4" And l1 = "0" Then
                             puerta4 = "1"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "4" And l2 = "0" Then
                             puerta4 = "2"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "4" And l3 = "0" Then
                             puerta4 = "3"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "4" And l4 = "0" Then
                             puerta4 = "4"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "4" And l5 = "0" Then
                             puerta4 = "5"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "4" And l6 = "0" Then
                             puerta4 = "6"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "4" And l7 = "0" Then
                             puerta4 = "7"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "4" And l8 = "0" Then
                             puerta4 = "8"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "4" And l9 = "0" Then
                             puerta4 = "9"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "4" And l10 = "0" Then
                             puerta4 = "10"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "4" And l11 = "0" Then
                             puerta4 = "11"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "4" And l12 = "0" Then
                             puerta4 = "12"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "4" And l13 = "0" Then
                             puerta4 = "13"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "4" And l14 = "0" Then
                             puerta4 = "14"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "4" And l15 = "0" Then
                             puerta4 = "15"
-                            permitido = True
+                            puerta_encontrada = True
                         End If
 
                     ' Same order as "$", matching l = "4" before l = "0".
                     Case "#"
                         If ipp1.Text = "4" And l1 = "4" Then
                             puerta4 = "1"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "4" And l2 = "4" Then
                             puerta4 = "2"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "4" And l3 = "4" Then
                             puerta4 = "3"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "4" And l4 = "4" Then
                             puerta4 = "4"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "4" And l5 = "4" Then
                             puerta4 = "5"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "4" And l6 = "4" Then
                             puerta4 = "6"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "4" And l7 = "4" Then
                             puerta4 = "7"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "4" And l8 = "4" Then
                             puerta4 = "8"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "4" And l9 = "4" Then
                             puerta4 = "9"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "4" And l10 = "4" Then
                             puerta4 = "10"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "4" And l11 = "4" Then
                             puerta4 = "11"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "4" And l12 = "4" Then
                             puerta4 = "12"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "4" And l13 = "4" Then
                             puerta4 = "13"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "4" And l14 = "4" Then
                             puerta4 = "14"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "4" And l15 = "4" Then
                             puerta4 = "15"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "4" And l1 = "0" Then
                             puerta4 = "1"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "4" And l2 = "0" Then
                             puerta4 = "2"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "4" And l3 = "0" Then
                             puerta4 = "3"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "4" And l4 = "0" Then
                             puerta4 = "4"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "4" And l5 = "0" Then
                             puerta4 = "5"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "4" And l6 = "0" Then
                             puerta4 = "6"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "4" And l7 = "0" Then
                             puerta4 = "7"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "4" And l8 = "0" Then
                             puerta4 = "8"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "4" And l9 = "0" Then
                             puerta4 = "9"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "4" And l10 = "0" Then
                             puerta4 = "10"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "4" And l11 = "0" Then
                             puerta4 = "11"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "4" And l12 = "0" Then
                             puerta4 = "12"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "4" And l13 = "0" Then
                             puerta4 = "13"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "4" And l14 = "0" Then
                             puerta4 = "14"
-                            permitido = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "4" And l15 = "0" Then
                             puerta4 = "15"
-                            permitido = True
+                            puerta_encontrada = True
                         End If
 
                 End Select
 
             Else
-                ' With reader control off, no door is resolved and permitido stays False.
+                ' With reader control off, no door is resolved and puerta_encontrada stays False.
                 insertar_notificacion("Paramtro ( Contro lectores ) desactivado. Estado control, enabled =  " & control_lectores, "0")
             End If
 
@@ -510,7 +510,7 @@ Partial Public Class form1
             ' white only after identification finishes.
             If tt4.Text = "1" Then
                 num_menu_term_4 = "0,1,2"
-                If permitido = False Then
+                If puerta_encontrada = False Then
                     puerta4 = "4"
                 End If
 
@@ -524,7 +524,7 @@ Partial Public Class form1
                 ' acc_4_ok is cleared before the call so that only this read's identification can
                 ' trigger the second pass.
                 acc_4_ok = False
-                If permitido = False Then
+                If puerta_encontrada = False Then
                     puerta4 = "4"
                 End If
                 UserIdentifytarjeta4(T4_str_rfid)

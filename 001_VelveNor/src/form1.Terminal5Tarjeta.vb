@@ -26,7 +26,7 @@ Partial Public Class form1
             ' True only when a door was found for this frame. It stays False when reader control
             ' is off, when the prefix is not one of the four, or when no door fits. In those cases
             ' puerta5 is not written here and still holds the previous read's door.
-            Dim band_lector_act As Boolean
+            Dim puerta_encontrada As Boolean
             ' Reset on every frame in access mode; file mode leaves it as it is.
             timeout_t5 = 0
             insertar_notificacion("Terminal 5 Recibio trama OnTrack: " & Track, "1")
@@ -48,370 +48,370 @@ Partial Public Class form1
                     Case "$"
                         If ipp1.Text = "5" And l1 = "1" Then
                             puerta5 = "1"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "5" And l2 = "1" Then
                             puerta5 = "2"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "5" And l3 = "1" Then
                             puerta5 = "3"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "5" And l4 = "1" Then
                             puerta5 = "4"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "5" And l5 = "1" Then
                             puerta5 = "5"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "5" And l6 = "1" Then
                             puerta5 = "6"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "5" And l7 = "1" Then
                             puerta5 = "7"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "5" And l8 = "1" Then
                             puerta5 = "8"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "5" And l9 = "1" Then
                             puerta5 = "9"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "5" And l10 = "1" Then
                             puerta5 = "10"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "5" And l11 = "1" Then
                             puerta5 = "11"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "5" And l12 = "1" Then
                             puerta5 = "12"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "5" And l13 = "1" Then
                             puerta5 = "13"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "5" And l14 = "1" Then
                             puerta5 = "14"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "5" And l15 = "1" Then
                             puerta5 = "15"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "5" And l1 = "0" Then
                             puerta5 = "1"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "5" And l2 = "0" Then
                             puerta5 = "2"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "5" And l3 = "0" Then
                             puerta5 = "3"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "5" And l4 = "0" Then
                             puerta5 = "4"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "5" And l5 = "0" Then
                             puerta5 = "5"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "5" And l6 = "0" Then
                             puerta5 = "6"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "5" And l7 = "0" Then
                             puerta5 = "7"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "5" And l8 = "0" Then
                             puerta5 = "8"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "5" And l9 = "0" Then
                             puerta5 = "9"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "5" And l10 = "0" Then
                             puerta5 = "10"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "5" And l11 = "0" Then
                             puerta5 = "11"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "5" And l12 = "0" Then
                             puerta5 = "12"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "5" And l13 = "0" Then
                             puerta5 = "13"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "5" And l14 = "0" Then
                             puerta5 = "14"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "5" And l15 = "0" Then
                             puerta5 = "15"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         End If
                     Case "&"
                         If ipp1.Text = "5" And l1 = "2" Then
                             puerta5 = "1"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "5" And l2 = "2" Then
                             puerta5 = "2"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "5" And l3 = "2" Then
                             puerta5 = "3"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "5" And l4 = "2" Then
                             puerta5 = "4"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "5" And l5 = "2" Then
                             puerta5 = "5"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "5" And l6 = "2" Then
                             puerta5 = "6"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "5" And l7 = "2" Then
                             puerta5 = "7"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "5" And l8 = "2" Then
                             puerta5 = "8"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "5" And l9 = "2" Then
                             puerta5 = "9"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "5" And l10 = "2" Then
                             puerta5 = "10"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "5" And l11 = "2" Then
                             puerta5 = "11"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "5" And l12 = "2" Then
                             puerta5 = "12"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "5" And l13 = "2" Then
                             puerta5 = "13"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "5" And l14 = "2" Then
                             puerta5 = "14"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "5" And l15 = "2" Then
                             puerta5 = "15"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "5" And l1 = "0" Then
                             puerta5 = "1"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "5" And l2 = "0" Then
                             puerta5 = "2"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "5" And l3 = "0" Then
                             puerta5 = "3"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "5" And l4 = "0" Then
                             puerta5 = "4"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "5" And l5 = "0" Then
                             puerta5 = "5"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "5" And l6 = "0" Then
                             puerta5 = "6"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "5" And l7 = "0" Then
                             puerta5 = "7"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "5" And l8 = "0" Then
                             puerta5 = "8"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "5" And l9 = "0" Then
                             puerta5 = "9"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "5" And l10 = "0" Then
                             puerta5 = "10"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "5" And l11 = "0" Then
                             puerta5 = "11"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "5" And l12 = "0" Then
                             puerta5 = "12"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "5" And l13 = "0" Then
                             puerta5 = "13"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "5" And l14 = "0" Then
                             puerta5 = "14"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "5" And l15 = "0" Then
                             puerta5 = "15"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         End If
                     Case "*"
                         If ipp1.Text = "5" And l1 = "3" Then
                             puerta5 = "1"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "5" And l2 = "3" Then
                             puerta5 = "2"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "5" And l3 = "3" Then
                             puerta5 = "3"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "5" And l4 = "3" Then
                             puerta5 = "4"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "5" And l5 = "3" Then
                             puerta5 = "5"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "5" And l6 = "3" Then
                             puerta5 = "6"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "5" And l7 = "3" Then
                             puerta5 = "7"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "5" And l8 = "3" Then
                             puerta5 = "8"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "5" And l9 = "3" Then
                             puerta5 = "9"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "5" And l10 = "3" Then
                             puerta5 = "10"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "5" And l11 = "3" Then
                             puerta5 = "11"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "5" And l12 = "3" Then
                             puerta5 = "12"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "5" And l13 = "3" Then
                             puerta5 = "13"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "5" And l14 = "3" Then
                             puerta5 = "14"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "5" And l15 = "3" Then
                             puerta5 = "15"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "5" And l1 = "0" Then
                             puerta5 = "1"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "5" And l2 = "0" Then
                             puerta5 = "2"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "5" And l3 = "0" Then
                             puerta5 = "3"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "5" And l4 = "0" Then
                             puerta5 = "4"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "5" And l5 = "0" Then
                             puerta5 = "5"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "5" And l6 = "0" Then
                             puerta5 = "6"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "5" And l7 = "0" Then
                             puerta5 = "7"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "5" And l8 = "0" Then
                             puerta5 = "8"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "5" And l9 = "0" Then
                             puerta5 = "9"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "5" And l10 = "0" Then
                             puerta5 = "10"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "5" And l11 = "0" Then
                             puerta5 = "11"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "5" And l12 = "0" Then
                             puerta5 = "12"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "5" And l13 = "0" Then
                             puerta5 = "13"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "5" And l14 = "0" Then
                             puerta5 = "14"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "5" And l15 = "0" Then
                             puerta5 = "15"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         End If
                     Case "#"
                         If ipp1.Text = "5" And l1 = "4" Then
                             puerta5 = "1"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "5" And l2 = "4" Then
                             puerta5 = "2"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "5" And l3 = "4" Then
                             puerta5 = "3"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "5" And l4 = "4" Then
                             puerta5 = "4"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "5" And l5 = "4" Then
                             puerta5 = "5"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "5" And l6 = "4" Then
                             puerta5 = "6"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "5" And l7 = "4" Then
                             puerta5 = "7"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "5" And l8 = "4" Then
                             puerta5 = "8"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "5" And l9 = "4" Then
                             puerta5 = "9"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "5" And l10 = "4" Then
                             puerta5 = "10"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "5" And l11 = "4" Then
                             puerta5 = "11"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "5" And l12 = "4" Then
                             puerta5 = "12"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "5" And l13 = "4" Then
                             puerta5 = "13"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "5" And l14 = "4" Then
                             puerta5 = "14"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "5" And l15 = "4" Then
                             puerta5 = "15"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp1.Text = "5" And l1 = "0" Then
                             puerta5 = "1"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp2.Text = "5" And l2 = "0" Then
                             puerta5 = "2"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "5" And l3 = "0" Then
                             puerta5 = "3"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "5" And l4 = "0" Then
                             puerta5 = "4"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "5" And l5 = "0" Then
                             puerta5 = "5"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "5" And l6 = "0" Then
                             puerta5 = "6"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "5" And l7 = "0" Then
                             puerta5 = "7"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "5" And l8 = "0" Then
                             puerta5 = "8"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "5" And l9 = "0" Then
                             puerta5 = "9"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "5" And l10 = "0" Then
                             puerta5 = "10"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "5" And l11 = "0" Then
                             puerta5 = "11"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "5" And l12 = "0" Then
                             puerta5 = "12"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "5" And l13 = "0" Then
                             puerta5 = "13"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "5" And l14 = "0" Then
                             puerta5 = "14"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "5" And l15 = "0" Then
                             puerta5 = "15"
-                            band_lector_act = True
+                            puerta_encontrada = True
                         End If
                 End Select
             Else
@@ -478,7 +478,7 @@ Partial Public Class form1
             ' door was found, door 5 is used.
             If tt5.Text = "1" Then
                 num_menu_term_5 = "0,1,2"
-                If band_lector_act = False Then
+                If puerta_encontrada = False Then
 
                     puerta5 = "5"
                 End If
@@ -493,7 +493,7 @@ Partial Public Class form1
                 ' sets it to True for this card. A True left over from an earlier read cannot
                 ' trigger it.
                 acc_5_ok = False
-                If band_lector_act = False Then
+                If puerta_encontrada = False Then
                     puerta5 = "5"
                 End If
                 UserIdentifytarjeta5(identificador)

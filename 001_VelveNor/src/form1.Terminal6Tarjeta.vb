@@ -36,7 +36,7 @@ Partial Public Class form1
         End If
         ' Stays False unless a door is matched below. The mode branches further down use it to
         ' decide whether to fall back to door 6.
-        Dim _puerta_control As Boolean
+        Dim puerta_encontrada As Boolean
         timeout_t6 = 0
         ' Logged before any door selection or conversion, so every read that gets past file mode
         ' is recorded with its raw track.
@@ -56,101 +56,101 @@ Partial Public Class form1
             ' lowest such door wins. Only if none matches does the search fall back to the lowest
             ' door whose ippi is "6" and li is "0". So an exact reader match on door 9 beats a "0"
             ' entry on door 2. Any other prefix, or no match at all, leaves puerta6 untouched and
-            ' _puerta_control False.
+            ' puerta_encontrada False.
             Select Case lector
 
                 Case "$"
                     If ipp1.Text = "6" And l1 = "1" Then
                         puerta6 = "1"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "6" And l2 = "1" Then
                         puerta6 = "2"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "6" And l3 = "1" Then
                         puerta6 = "3"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "6" And l4 = "1" Then
                         puerta6 = "4"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "6" And l5 = "1" Then
                         puerta6 = "5"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "6" And l6 = "1" Then
                         puerta6 = "6"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "6" And l7 = "1" Then
                         puerta6 = "7"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "6" And l8 = "1" Then
                         puerta6 = "8"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "6" And l9 = "1" Then
                         puerta6 = "9"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "6" And l10 = "1" Then
                         puerta6 = "10"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "6" And l11 = "1" Then
                         puerta6 = "11"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "6" And l12 = "1" Then
                         puerta6 = "12"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "6" And l13 = "1" Then
                         puerta6 = "13"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "6" And l14 = "1" Then
                         puerta6 = "14"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "6" And l15 = "1" Then
                         puerta6 = "15"
-                        _puerta_control = True
+                        puerta_encontrada = True
 
                     ElseIf ipp1.Text = "6" And l1 = "0" Then
                         puerta6 = "1"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "6" And l2 = "0" Then
                         puerta6 = "2"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "6" And l3 = "0" Then
                         puerta6 = "3"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "6" And l4 = "0" Then
                         puerta6 = "4"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "6" And l5 = "0" Then
                         puerta6 = "5"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "6" And l6 = "0" Then
                         puerta6 = "6"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "6" And l7 = "0" Then
                         puerta6 = "7"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "6" And l8 = "0" Then
                         puerta6 = "8"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "6" And l9 = "0" Then
                         puerta6 = "9"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "6" And l10 = "0" Then
                         puerta6 = "10"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "6" And l11 = "0" Then
                         puerta6 = "11"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "6" And l12 = "0" Then
                         puerta6 = "12"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "6" And l13 = "0" Then
                         puerta6 = "13"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "6" And l14 = "0" Then
                         puerta6 = "14"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "6" And l15 = "0" Then
                         puerta6 = "15"
-                        _puerta_control = True
+                        puerta_encontrada = True
 
                     Else
 
@@ -159,95 +159,95 @@ Partial Public Class form1
                 Case "&"
                     If ipp1.Text = "6" And l1 = "2" Then
                         puerta6 = "1"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "6" And l2 = "2" Then
                         puerta6 = "2"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "6" And l3 = "2" Then
                         puerta6 = "3"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "6" And l4 = "2" Then
                         puerta6 = "4"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "6" And l5 = "2" Then
                         puerta6 = "5"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "6" And l6 = "2" Then
                         puerta6 = "6"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "6" And l7 = "2" Then
                         puerta6 = "7"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "6" And l8 = "2" Then
                         puerta6 = "8"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "6" And l9 = "2" Then
                         puerta6 = "9"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "6" And l10 = "2" Then
                         puerta6 = "10"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "6" And l11 = "2" Then
                         puerta6 = "11"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "6" And l12 = "2" Then
                         puerta6 = "12"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "6" And l13 = "2" Then
                         puerta6 = "13"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "6" And l14 = "2" Then
                         puerta6 = "14"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "6" And l15 = "2" Then
                         puerta6 = "15"
-                        _puerta_control = True
+                        puerta_encontrada = True
 
                     ElseIf ipp1.Text = "6" And l1 = "0" Then
                         puerta6 = "1"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "6" And l2 = "0" Then
                         puerta6 = "2"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "6" And l3 = "0" Then
                         puerta6 = "3"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "6" And l4 = "0" Then
                         puerta6 = "4"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "6" And l5 = "0" Then
                         puerta6 = "5"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "6" And l6 = "0" Then
                         puerta6 = "6"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "6" And l7 = "0" Then
                         puerta6 = "7"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "6" And l8 = "0" Then
                         puerta6 = "8"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "6" And l9 = "0" Then
                         puerta6 = "9"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "6" And l10 = "0" Then
                         puerta6 = "10"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "6" And l11 = "0" Then
                         puerta6 = "11"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "6" And l12 = "0" Then
                         puerta6 = "12"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "6" And l13 = "0" Then
                         puerta6 = "13"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "6" And l14 = "0" Then
                         puerta6 = "14"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "6" And l15 = "0" Then
                         puerta6 = "15"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     Else
 
                     End If
@@ -255,94 +255,94 @@ Partial Public Class form1
                 Case "*"
                     If ipp1.Text = "6" And l1 = "3" Then
                         puerta6 = "1"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "6" And l2 = "3" Then
                         puerta6 = "2"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "6" And l3 = "3" Then
                         puerta6 = "3"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "6" And l4 = "3" Then
                         puerta6 = "4"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "6" And l5 = "3" Then
                         puerta6 = "5"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "6" And l6 = "3" Then
                         puerta6 = "6"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "6" And l7 = "3" Then
                         puerta6 = "7"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "6" And l8 = "3" Then
                         puerta6 = "8"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "6" And l9 = "3" Then
                         puerta6 = "9"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "6" And l10 = "3" Then
                         puerta6 = "10"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "6" And l11 = "3" Then
                         puerta6 = "11"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "6" And l12 = "3" Then
                         puerta6 = "12"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "6" And l13 = "3" Then
                         puerta6 = "13"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "6" And l14 = "3" Then
                         puerta6 = "14"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "6" And l15 = "3" Then
                         puerta6 = "15"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp1.Text = "6" And l1 = "0" Then
                         puerta6 = "1"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "6" And l2 = "0" Then
                         puerta6 = "2"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "6" And l3 = "0" Then
                         puerta6 = "3"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "6" And l4 = "0" Then
                         puerta6 = "4"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "6" And l5 = "0" Then
                         puerta6 = "5"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "6" And l6 = "0" Then
                         puerta6 = "6"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "6" And l7 = "0" Then
                         puerta6 = "7"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "6" And l8 = "0" Then
                         puerta6 = "8"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "6" And l9 = "0" Then
                         puerta6 = "9"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "6" And l10 = "0" Then
                         puerta6 = "10"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "6" And l11 = "0" Then
                         puerta6 = "11"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "6" And l12 = "0" Then
                         puerta6 = "12"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "6" And l13 = "0" Then
                         puerta6 = "13"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "6" And l14 = "0" Then
                         puerta6 = "14"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "6" And l15 = "0" Then
                         puerta6 = "15"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     Else
 
                     End If
@@ -350,94 +350,94 @@ Partial Public Class form1
                 Case "#"
                     If ipp1.Text = "6" And l1 = "4" Then
                         puerta6 = "1"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "6" And l2 = "4" Then
                         puerta6 = "2"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "6" And l3 = "4" Then
                         puerta6 = "3"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "6" And l4 = "4" Then
                         puerta6 = "4"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "6" And l5 = "4" Then
                         puerta6 = "5"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "6" And l6 = "4" Then
                         puerta6 = "6"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "6" And l7 = "4" Then
                         puerta6 = "7"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "6" And l8 = "4" Then
                         puerta6 = "8"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "6" And l9 = "4" Then
                         puerta6 = "9"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "6" And l10 = "4" Then
                         puerta6 = "10"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "6" And l11 = "4" Then
                         puerta6 = "11"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "6" And l12 = "4" Then
                         puerta6 = "12"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "6" And l13 = "4" Then
                         puerta6 = "13"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "6" And l14 = "4" Then
                         puerta6 = "14"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "6" And l15 = "4" Then
                         puerta6 = "15"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp1.Text = "6" And l1 = "0" Then
                         puerta6 = "1"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "6" And l2 = "0" Then
                         puerta6 = "2"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "6" And l3 = "0" Then
                         puerta6 = "3"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "6" And l4 = "0" Then
                         puerta6 = "4"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "6" And l5 = "0" Then
                         puerta6 = "5"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "6" And l6 = "0" Then
                         puerta6 = "6"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "6" And l7 = "0" Then
                         puerta6 = "7"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "6" And l8 = "0" Then
                         puerta6 = "8"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "6" And l9 = "0" Then
                         puerta6 = "9"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "6" And l10 = "0" Then
                         puerta6 = "10"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "6" And l11 = "0" Then
                         puerta6 = "11"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "6" And l12 = "0" Then
                         puerta6 = "12"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "6" And l13 = "0" Then
                         puerta6 = "13"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "6" And l14 = "0" Then
                         puerta6 = "14"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "6" And l15 = "0" Then
                         puerta6 = "15"
-                        _puerta_control = True
+                        puerta_encontrada = True
                     Else
 
                     End If
@@ -510,7 +510,7 @@ Partial Public Class form1
 
             num_menu_term_6 = "0,1,2"
 
-            If _puerta_control <> True Then
+            If puerta_encontrada <> True Then
                 ' No matching reader mapping, or reader control off, means door 6.
                 puerta6 = "6"
             End If
@@ -525,7 +525,7 @@ Partial Public Class form1
             ' Cleared before the first call so a True left from an earlier read cannot trigger the
             ' second identification.
             acc_6_ok = False
-            If _puerta_control <> True Then
+            If puerta_encontrada <> True Then
                 puerta6 = "6"
             End If
             Me.UserIdentifytarjeta6(Tarjeta2)

@@ -33,7 +33,7 @@ Partial Public Class form1
             Dim lector As String
             insertar_notificacion("Terminal 7 Recibio trama OnTrack: " & Track, "1")
             ' Starts False. It becomes True only when a slot mapping below assigns puerta7.
-            Dim puer_7 As Boolean
+            Dim puerta_encontrada As Boolean
 
             ' When reader control is off, no slot is searched, so the door always comes from the
             ' fallback further down.
@@ -42,7 +42,7 @@ Partial Public Class form1
                 insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
 
                 ' The first character of the track is the reader prefix. "$", "&", "*" and "#" map
-                ' to reader values "1" to "4". Any other character matches no Case, so puer_7
+                ' to reader values "1" to "4". Any other character matches no Case, so puerta_encontrada
                 ' stays False.
                 lector = Mid(Track, 1, 1)
                 insertar_notificacion("Terminal 7 Recibio trama OnTrack Lector : " & lector, "0")
@@ -58,111 +58,111 @@ Partial Public Class form1
                         'puerta 7 
                         If ipp1.Text = "7" And l1 = "1" Then
                             puerta7 = "1"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp2.Text = "7" And l2 = "1" Then
                             puerta7 = "2"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp3.Text = "7" And l3 = "1" Then
                             puerta7 = "3"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp4.Text = "7" And l4 = "1" Then
                             puerta7 = "4"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp5.Text = "7" And l5 = "1" Then
                             puerta7 = "5"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "7" And l6 = "1" Then
                             puerta7 = "6"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "7" And l7 = "1" Then
                             puerta7 = "7"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "7" And l8 = "1" Then
                             puerta7 = "8"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "7" And l9 = "1" Then
                             puerta7 = "9"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "7" And l10 = "1" Then
                             puerta7 = "10"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "7" And l11 = "1" Then
                             puerta7 = "11"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "7" And l12 = "1" Then
                             puerta7 = "12"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "7" And l13 = "1" Then
                             puerta7 = "13"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp14.Text = "7" And l14 = "1" Then
                             puerta7 = "14"
-                            puer_7 = True
+                            puerta_encontrada = True
 
 
                         ElseIf ipp15.Text = "7" And l15 = "1" Then
                             puerta7 = "15"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                             '---------------------SEGUDO ENTRA
 
                         ElseIf ipp1.Text = "7" And l1 = "0" Then
                             puerta7 = "1"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp2.Text = "7" And l2 = "0" Then
                             puerta7 = "2"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp3.Text = "7" And l3 = "0" Then
                             puerta7 = "3"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp4.Text = "7" And l4 = "0" Then
                             puerta7 = "4"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp5.Text = "7" And l5 = "0" Then
                             puerta7 = "5"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "7" And l6 = "0" Then
                             puerta7 = "6"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "7" And l7 = "0" Then
                             puerta7 = "7"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "7" And l8 = "0" Then
                             puerta7 = "8"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "7" And l9 = "0" Then
                             puerta7 = "9"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "7" And l10 = "0" Then
                             puerta7 = "10"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "7" And l11 = "0" Then
                             puerta7 = "11"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "7" And l12 = "0" Then
                             puerta7 = "12"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "7" And l13 = "0" Then
                             puerta7 = "13"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp14.Text = "7" And l14 = "0" Then
                             puerta7 = "14"
-                            puer_7 = True
+                            puerta_encontrada = True
 
 
                         ElseIf ipp15.Text = "7" And l15 = "0" Then
                             puerta7 = "15"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         End If
 
@@ -174,110 +174,110 @@ Partial Public Class form1
                         'puerta 7 
                         If ipp1.Text = "7" And l1 = "2" Then
                             puerta7 = "1"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp2.Text = "7" And l2 = "2" Then
                             puerta7 = "2"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp3.Text = "7" And l3 = "2" Then
                             puerta7 = "3"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp4.Text = "7" And l4 = "2" Then
                             puerta7 = "4"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp5.Text = "7" And l5 = "2" Then
                             puerta7 = "5"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "7" And l6 = "2" Then
                             puerta7 = "6"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "7" And l7 = "2" Then
                             puerta7 = "7"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "7" And l8 = "2" Then
                             puerta7 = "8"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "7" And l9 = "2" Then
                             puerta7 = "9"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "7" And l10 = "2" Then
                             puerta7 = "10"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "7" And l11 = "2" Then
                             puerta7 = "11"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "7" And l12 = "2" Then
                             puerta7 = "12"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "7" And l13 = "2" Then
                             puerta7 = "13"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp14.Text = "7" And l14 = "2" Then
                             puerta7 = "14"
-                            puer_7 = True
+                            puerta_encontrada = True
 
 
                         ElseIf ipp15.Text = "7" And l15 = "2" Then
                             puerta7 = "15"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                             '---------------------SEGUDO ENTRA
 
                         ElseIf ipp1.Text = "7" And l1 = "0" Then
                             puerta7 = "1"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp2.Text = "7" And l2 = "0" Then
                             puerta7 = "2"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp3.Text = "7" And l3 = "0" Then
                             puerta7 = "3"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp4.Text = "7" And l4 = "0" Then
                             puerta7 = "4"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp5.Text = "7" And l5 = "0" Then
                             puerta7 = "5"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "7" And l6 = "0" Then
                             puerta7 = "6"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "7" And l7 = "0" Then
                             puerta7 = "7"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "7" And l8 = "0" Then
                             puerta7 = "8"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "7" And l9 = "0" Then
                             puerta7 = "9"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "7" And l10 = "0" Then
                             puerta7 = "10"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "7" And l11 = "0" Then
                             puerta7 = "11"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "7" And l12 = "0" Then
                             puerta7 = "12"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "7" And l13 = "0" Then
                             puerta7 = "13"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "7" And l14 = "0" Then
                             puerta7 = "14"
-                            puer_7 = True
+                            puerta_encontrada = True
 
 
                         ElseIf ipp15.Text = "7" And l15 = "0" Then
                             puerta7 = "15"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         End If
 
@@ -288,111 +288,111 @@ Partial Public Class form1
                         'puerta 7 
                         If ipp1.Text = "7" And l1 = "3" Then
                             puerta7 = "1"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp2.Text = "7" And l2 = "3" Then
                             puerta7 = "2"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp3.Text = "7" And l3 = "3" Then
                             puerta7 = "3"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp4.Text = "7" And l4 = "3" Then
                             puerta7 = "4"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp5.Text = "7" And l5 = "3" Then
                             puerta7 = "5"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "7" And l6 = "3" Then
                             puerta7 = "6"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "7" And l7 = "3" Then
                             puerta7 = "7"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "7" And l8 = "3" Then
                             puerta7 = "8"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "7" And l9 = "3" Then
                             puerta7 = "9"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "7" And l10 = "3" Then
                             puerta7 = "10"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "7" And l11 = "3" Then
                             puerta7 = "11"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "7" And l12 = "3" Then
                             puerta7 = "12"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "7" And l13 = "3" Then
                             puerta7 = "13"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp14.Text = "7" And l14 = "3" Then
                             puerta7 = "14"
-                            puer_7 = True
+                            puerta_encontrada = True
 
 
                         ElseIf ipp15.Text = "7" And l15 = "3" Then
                             puerta7 = "15"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                             '---------------------SEGUDO ENTRA
 
                         ElseIf ipp1.Text = "7" And l1 = "0" Then
                             puerta7 = "1"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp2.Text = "7" And l2 = "0" Then
                             puerta7 = "2"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp3.Text = "7" And l3 = "0" Then
                             puerta7 = "3"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp4.Text = "7" And l4 = "0" Then
                             puerta7 = "4"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp5.Text = "7" And l5 = "0" Then
                             puerta7 = "5"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "7" And l6 = "0" Then
                             puerta7 = "6"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "7" And l7 = "0" Then
                             puerta7 = "7"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "7" And l8 = "0" Then
                             puerta7 = "8"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "7" And l9 = "0" Then
                             puerta7 = "9"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "7" And l10 = "0" Then
                             puerta7 = "10"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "7" And l11 = "0" Then
                             puerta7 = "11"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "7" And l12 = "0" Then
                             puerta7 = "12"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "7" And l13 = "0" Then
                             puerta7 = "13"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp14.Text = "7" And l14 = "0" Then
                             puerta7 = "14"
-                            puer_7 = True
+                            puerta_encontrada = True
 
 
                         ElseIf ipp15.Text = "7" And l15 = "0" Then
                             puerta7 = "15"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         End If
 
@@ -404,111 +404,111 @@ Partial Public Class form1
                         'puerta 7 
                         If ipp1.Text = "7" And l1 = "4" Then
                             puerta7 = "1"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp2.Text = "7" And l2 = "4" Then
                             puerta7 = "2"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp3.Text = "7" And l3 = "4" Then
                             puerta7 = "3"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp4.Text = "7" And l4 = "4" Then
                             puerta7 = "4"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp5.Text = "7" And l5 = "4" Then
                             puerta7 = "5"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "7" And l6 = "4" Then
                             puerta7 = "6"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "7" And l7 = "4" Then
                             puerta7 = "7"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "7" And l8 = "4" Then
                             puerta7 = "8"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "7" And l9 = "4" Then
                             puerta7 = "9"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "7" And l10 = "4" Then
                             puerta7 = "10"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "7" And l11 = "4" Then
                             puerta7 = "11"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "7" And l12 = "4" Then
                             puerta7 = "12"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "7" And l13 = "4" Then
                             puerta7 = "13"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp14.Text = "7" And l14 = "4" Then
                             puerta7 = "14"
-                            puer_7 = True
+                            puerta_encontrada = True
 
 
                         ElseIf ipp15.Text = "7" And l15 = "4" Then
                             puerta7 = "15"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                             '---------------------SEGUDO ENTRA
 
                         ElseIf ipp1.Text = "7" And l1 = "0" Then
                             puerta7 = "1"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp2.Text = "7" And l2 = "0" Then
                             puerta7 = "2"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp3.Text = "7" And l3 = "0" Then
                             puerta7 = "3"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp4.Text = "7" And l4 = "0" Then
                             puerta7 = "4"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp5.Text = "7" And l5 = "0" Then
                             puerta7 = "5"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "7" And l6 = "0" Then
                             puerta7 = "6"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "7" And l7 = "0" Then
                             puerta7 = "7"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "7" And l8 = "0" Then
                             puerta7 = "8"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "7" And l9 = "0" Then
                             puerta7 = "9"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "7" And l10 = "0" Then
                             puerta7 = "10"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "7" And l11 = "0" Then
                             puerta7 = "11"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "7" And l12 = "0" Then
                             puerta7 = "12"
-                            puer_7 = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "7" And l13 = "0" Then
                             puerta7 = "13"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         ElseIf ipp14.Text = "7" And l14 = "0" Then
                             puerta7 = "14"
-                            puer_7 = True
+                            puerta_encontrada = True
 
 
                         ElseIf ipp15.Text = "7" And l15 = "0" Then
                             puerta7 = "15"
-                            puer_7 = True
+                            puerta_encontrada = True
 
                         End If
 
@@ -583,7 +583,7 @@ Partial Public Class form1
                 num_menu_term_7 = "0,1,2"
                 ' Falls back to door "7" when mapping was off or no slot matched. Without this,
                 ' puerta7 would keep the door from an earlier read.
-                If puer_7 = False Then
+                If puerta_encontrada = False Then
                     puerta7 = "7"
                 End If
                 UserIdentifytarjeta7(codigo)
@@ -596,7 +596,7 @@ Partial Public Class form1
                 ' Cleared before the first call so that a True left over from an earlier read
                 ' cannot trigger the second identification.
                 acc_7_ok = False
-                If puer_7 = False Then
+                If puerta_encontrada = False Then
                     puerta7 = "7"
                 End If
                 UserIdentifytarjeta7(codigo)

@@ -22,7 +22,7 @@ Partial Public Class form1
         insertar_notificacion("Terminal 8 Recibio trama OnTrack: " & Track, "1")
         ' A local Boolean starts as False on every call. It stays False unless a door slot below
         ' matches.
-        Dim valido As Boolean
+        Dim puerta_encontrada As Boolean
         Dim puer As String
         Dim track_valido As String
         Dim longitud As Integer
@@ -44,7 +44,7 @@ Partial Public Class form1
             ' Marker to reader code: "$" is 1, "&" is 2, "*" is 3, "#" is 4. Slots 1 to 15 are
             ' scanned in order. A slot whose ipp is "8" and whose l value equals the reader code
             ' wins first. Only if none of the 15 does, the first slot with ipp "8" and l "0" is
-            ' used. Any other first character leaves puerta8 and valido unchanged.
+            ' used. Any other first character leaves puerta8 and puerta_encontrada unchanged.
             Select Case puer
                 Case "$"
                     ' Because this is one ElseIf chain, an exact reader match in any slot beats an
@@ -52,96 +52,96 @@ Partial Public Class form1
                     ' catch-all slot take reads meant for a specific reader.
                     If ipp1.Text = "8" And l1 = "1" Then
                         puerta8 = "1"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "8" And l2 = "1" Then
                         puerta8 = "2"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "8" And l3 = "1" Then
                         puerta8 = "3"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "8" And l4 = "1" Then
                         puerta8 = "4"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "8" And l5 = "1" Then
                         puerta8 = "5"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "8" And l6 = "1" Then
                         puerta8 = "6"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "8" And l7 = "1" Then
                         puerta8 = "7"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "8" And l8 = "1" Then
                         puerta8 = "8"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "8" And l9 = "1" Then
                         puerta8 = "9"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "8" And l10 = "1" Then
                         puerta8 = "10"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "8" And l11 = "1" Then
                         puerta8 = "11"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "8" And l12 = "1" Then
                         puerta8 = "12"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "8" And l13 = "1" Then
                         puerta8 = "13"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "8" And l14 = "1" Then
                         puerta8 = "14"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "8" And l15 = "1" Then
                         puerta8 = "15"
-                        valido = True
+                        puerta_encontrada = True
 
 
                     ElseIf ipp1.Text = "8" And l1 = "0" Then
                         puerta8 = "1"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "8" And l2 = "0" Then
                         puerta8 = "2"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "8" And l3 = "0" Then
                         puerta8 = "3"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "8" And l4 = "0" Then
                         puerta8 = "4"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "8" And l5 = "0" Then
                         puerta8 = "5"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "8" And l6 = "0" Then
                         puerta8 = "6"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "8" And l7 = "0" Then
                         puerta8 = "7"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "8" And l8 = "0" Then
                         puerta8 = "8"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "8" And l9 = "0" Then
                         puerta8 = "9"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "8" And l10 = "0" Then
                         puerta8 = "10"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "8" And l11 = "0" Then
                         puerta8 = "11"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "8" And l12 = "0" Then
                         puerta8 = "12"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "8" And l13 = "0" Then
                         puerta8 = "13"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "8" And l14 = "0" Then
                         puerta8 = "14"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "8" And l15 = "0" Then
                         puerta8 = "15"
-                        valido = True
+                        puerta_encontrada = True
                     End If
 
                 ' Same two-pass scan, for reader code "2".
@@ -149,95 +149,95 @@ Partial Public Class form1
 
                     If ipp1.Text = "8" And l1 = "2" Then
                         puerta8 = "1"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "8" And l2 = "2" Then
                         puerta8 = "2"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "8" And l3 = "2" Then
                         puerta8 = "3"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "8" And l4 = "2" Then
                         puerta8 = "4"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "8" And l5 = "2" Then
                         puerta8 = "5"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "8" And l6 = "2" Then
                         puerta8 = "6"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "8" And l7 = "2" Then
                         puerta8 = "7"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "8" And l8 = "2" Then
                         puerta8 = "8"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "8" And l9 = "2" Then
                         puerta8 = "9"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "8" And l10 = "2" Then
                         puerta8 = "10"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "8" And l11 = "2" Then
                         puerta8 = "11"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "8" And l12 = "2" Then
                         puerta8 = "12"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "8" And l13 = "2" Then
                         puerta8 = "13"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "8" And l14 = "2" Then
                         puerta8 = "14"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "8" And l15 = "2" Then
                         puerta8 = "15"
-                        valido = True
+                        puerta_encontrada = True
 
                     ElseIf ipp1.Text = "8" And l1 = "0" Then
                         puerta8 = "1"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "8" And l2 = "0" Then
                         puerta8 = "2"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "8" And l3 = "0" Then
                         puerta8 = "3"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "8" And l4 = "0" Then
                         puerta8 = "4"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "8" And l5 = "0" Then
                         puerta8 = "5"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "8" And l6 = "0" Then
                         puerta8 = "6"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "8" And l7 = "0" Then
                         puerta8 = "7"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "8" And l8 = "0" Then
                         puerta8 = "8"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "8" And l9 = "0" Then
                         puerta8 = "9"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "8" And l10 = "0" Then
                         puerta8 = "10"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "8" And l11 = "0" Then
                         puerta8 = "11"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "8" And l12 = "0" Then
                         puerta8 = "12"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "8" And l13 = "0" Then
                         puerta8 = "13"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "8" And l14 = "0" Then
                         puerta8 = "14"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "8" And l15 = "0" Then
                         puerta8 = "15"
-                        valido = True
+                        puerta_encontrada = True
                     End If
 
 
@@ -246,95 +246,95 @@ Partial Public Class form1
 
                     If ipp1.Text = "8" And l1 = "3" Then
                         puerta8 = "1"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "8" And l2 = "3" Then
                         puerta8 = "2"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "8" And l3 = "3" Then
                         puerta8 = "3"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "8" And l4 = "3" Then
                         puerta8 = "4"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "8" And l5 = "3" Then
                         puerta8 = "5"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "8" And l6 = "3" Then
                         puerta8 = "6"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "8" And l7 = "3" Then
                         puerta8 = "7"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "8" And l8 = "3" Then
                         puerta8 = "8"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "8" And l9 = "3" Then
                         puerta8 = "9"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "8" And l10 = "3" Then
                         puerta8 = "10"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "8" And l11 = "3" Then
                         puerta8 = "11"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "8" And l12 = "3" Then
                         puerta8 = "12"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "8" And l13 = "3" Then
                         puerta8 = "13"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "8" And l14 = "3" Then
                         puerta8 = "14"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "8" And l15 = "3" Then
                         puerta8 = "15"
-                        valido = True
+                        puerta_encontrada = True
 
                     ElseIf ipp1.Text = "8" And l1 = "0" Then
                         puerta8 = "1"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "8" And l2 = "0" Then
                         puerta8 = "2"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "8" And l3 = "0" Then
                         puerta8 = "3"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "8" And l4 = "0" Then
                         puerta8 = "4"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "8" And l5 = "0" Then
                         puerta8 = "5"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "8" And l6 = "0" Then
                         puerta8 = "6"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "8" And l7 = "0" Then
                         puerta8 = "7"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "8" And l8 = "0" Then
                         puerta8 = "8"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "8" And l9 = "0" Then
                         puerta8 = "9"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "8" And l10 = "0" Then
                         puerta8 = "10"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "8" And l11 = "0" Then
                         puerta8 = "11"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "8" And l12 = "0" Then
                         puerta8 = "12"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "8" And l13 = "0" Then
                         puerta8 = "13"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "8" And l14 = "0" Then
                         puerta8 = "14"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "8" And l15 = "0" Then
                         puerta8 = "15"
-                        valido = True
+                        puerta_encontrada = True
                     End If
 
                 ' Same two-pass scan, for reader code "4".
@@ -342,102 +342,102 @@ Partial Public Class form1
 
                     If ipp1.Text = "8" And l1 = "4" Then
                         puerta8 = "1"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "8" And l2 = "4" Then
                         puerta8 = "2"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "8" And l3 = "4" Then
                         puerta8 = "3"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "8" And l4 = "4" Then
                         puerta8 = "4"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "8" And l5 = "4" Then
                         puerta8 = "5"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "8" And l6 = "4" Then
                         puerta8 = "6"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "8" And l7 = "4" Then
                         puerta8 = "7"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "8" And l8 = "4" Then
                         puerta8 = "8"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "8" And l9 = "4" Then
                         puerta8 = "9"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "8" And l10 = "4" Then
                         puerta8 = "10"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "8" And l11 = "4" Then
                         puerta8 = "11"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "8" And l12 = "4" Then
                         puerta8 = "12"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "8" And l13 = "4" Then
                         puerta8 = "13"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "8" And l14 = "4" Then
                         puerta8 = "14"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "8" And l15 = "4" Then
                         puerta8 = "15"
-                        valido = True
+                        puerta_encontrada = True
 
 
                     ElseIf ipp1.Text = "8" And l1 = "0" Then
                         puerta8 = "1"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "8" And l2 = "0" Then
                         puerta8 = "2"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "8" And l3 = "0" Then
                         puerta8 = "3"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "8" And l4 = "0" Then
                         puerta8 = "4"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "8" And l5 = "0" Then
                         puerta8 = "5"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "8" And l6 = "0" Then
                         puerta8 = "6"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "8" And l7 = "0" Then
                         puerta8 = "7"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "8" And l8 = "0" Then
                         puerta8 = "8"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "8" And l9 = "0" Then
                         puerta8 = "9"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "8" And l10 = "0" Then
                         puerta8 = "10"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "8" And l11 = "0" Then
                         puerta8 = "11"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "8" And l12 = "0" Then
                         puerta8 = "12"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "8" And l13 = "0" Then
                         puerta8 = "13"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "8" And l14 = "0" Then
                         puerta8 = "14"
-                        valido = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "8" And l15 = "0" Then
                         puerta8 = "15"
-                        valido = True
+                        puerta_encontrada = True
                     End If
 
             End Select
 
         Else
-            ' With reader control off, puerta8 is not touched here and valido stays False. Modes
+            ' With reader control off, puerta8 is not touched here and puerta_encontrada stays False. Modes
             ' "1" and "2" then fall back to door "8".
             insertar_notificacion("Paramtro ( Contro lectores ) desactivado. Estado control, enabled =  " & control_lectores, "0")
         End If
@@ -497,7 +497,7 @@ Partial Public Class form1
         ' current menu.
         If tt8.Text = "1" Then
             num_menu_term_8 = "0,1,2"
-            If valido = False Then
+            If puerta_encontrada = False Then
                 ' If no reader mapping matched, the read is charged to door "8".
                 puerta8 = "8"
             End If
@@ -507,7 +507,7 @@ Partial Public Class form1
             ' Cleared before the first check, so the second check runs only if acc_8_ok becomes
             ' True during this read. A True left over from an earlier read does not count.
             acc_8_ok = False
-            If valido = False Then
+            If puerta_encontrada = False Then
                 puerta8 = "8"
             End If
             UserIdentifytarjeta8(track_valido)

@@ -24,15 +24,15 @@ Partial Public Class form1
     Private Sub KBIOMAXctl9_OnTrack(ByVal Track As String) Handles KBIOMAXctl9.OnTrack
         timeout_t4 = 0
         insertar_notificacion("Terminal 9 Recibio trama OnTrack: " & Track, "1")
-        Dim tramavalida As Boolean
+        Dim puerta_encontrada As Boolean
         Dim lector9 As String
 
-        ' With reader control off, no door is resolved here. tramavalida stays False, so modes 1
+        ' With reader control off, no door is resolved here. puerta_encontrada stays False, so modes 1
         ' and 2 fall back to door 9, and any other mode keeps whatever puerta9 held before.
         If control_lectores = True Then
             insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
             ' The first character of the frame identifies the physical reader: $ is reader 1, & is
-            ' 2, * is 3 and # is 4. Any other character matches no case and leaves tramavalida
+            ' 2, * is 3 and # is 4. Any other character matches no case and leaves puerta_encontrada
             ' False.
             lector9 = Mid(Track, 1, 1)
             insertar_notificacion("Terminal 9 Recibio trama OnTrack Lector : " & lector9, "0")
@@ -44,269 +44,269 @@ Partial Public Class form1
                     ' reader's number. The second pass accepts a slot with l = "0", which takes
                     ' any reader, so an exact reader match always beats a "0" slot.
                     If ipp1.Text = "9" And l1 = "1" Then 'Lector 1
-                        puerta9 = "1" : tramavalida = True
+                        puerta9 = "1" : puerta_encontrada = True
                     ElseIf ipp2.Text = "9" And l2 = "1" Then
-                        puerta9 = "2" : tramavalida = True
+                        puerta9 = "2" : puerta_encontrada = True
                     ElseIf ipp3.Text = "9" And l3 = "1" Then
-                        puerta9 = "3" : tramavalida = True
+                        puerta9 = "3" : puerta_encontrada = True
                     ElseIf ipp4.Text = "9" And l4 = "1" Then
-                        puerta9 = "4" : tramavalida = True
+                        puerta9 = "4" : puerta_encontrada = True
                     ElseIf ipp5.Text = "9" And l5 = "1" Then
-                        puerta9 = "5" : tramavalida = True
+                        puerta9 = "5" : puerta_encontrada = True
                     ElseIf ipp6.Text = "9" And l6 = "1" Then
-                        puerta9 = "6" : tramavalida = True
+                        puerta9 = "6" : puerta_encontrada = True
                     ElseIf ipp7.Text = "9" And l7 = "1" Then
-                        puerta9 = "7" : tramavalida = True
+                        puerta9 = "7" : puerta_encontrada = True
                     ElseIf ipp8.Text = "9" And l8 = "1" Then
-                        puerta9 = "8" : tramavalida = True
+                        puerta9 = "8" : puerta_encontrada = True
 
                     ElseIf ipp9.Text = "9" And l9 = "1" Then 'Lector 2
-                        puerta9 = "9" : tramavalida = True
+                        puerta9 = "9" : puerta_encontrada = True
                     ElseIf ipp10.Text = "9" And l10 = "1" Then
-                        puerta9 = "10" : tramavalida = True
+                        puerta9 = "10" : puerta_encontrada = True
                     ElseIf ipp11.Text = "9" And l11 = "1" Then
-                        puerta9 = "11" : tramavalida = True
+                        puerta9 = "11" : puerta_encontrada = True
                     ElseIf ipp12.Text = "9" And l12 = "1" Then
-                        puerta9 = "12" : tramavalida = True
+                        puerta9 = "12" : puerta_encontrada = True
                     ElseIf ipp13.Text = "9" And l13 = "1" Then
-                        puerta9 = "13" : tramavalida = True
+                        puerta9 = "13" : puerta_encontrada = True
                     ElseIf ipp14.Text = "9" And l14 = "1" Then
-                        puerta9 = "14" : tramavalida = True
+                        puerta9 = "14" : puerta_encontrada = True
                     ElseIf ipp15.Text = "9" And l15 = "1" Then
-                        puerta9 = "15" : tramavalida = True
+                        puerta9 = "15" : puerta_encontrada = True
 
                     ElseIf ipp1.Text = "9" And l1 = "0" Then 'Lector 1
-                        puerta9 = "1" : tramavalida = True
+                        puerta9 = "1" : puerta_encontrada = True
                     ElseIf ipp2.Text = "9" And l2 = "0" Then
-                        puerta9 = "2" : tramavalida = True
+                        puerta9 = "2" : puerta_encontrada = True
                     ElseIf ipp3.Text = "9" And l3 = "0" Then
-                        puerta9 = "3" : tramavalida = True
+                        puerta9 = "3" : puerta_encontrada = True
                     ElseIf ipp4.Text = "9" And l4 = "0" Then
-                        puerta9 = "4" : tramavalida = True
+                        puerta9 = "4" : puerta_encontrada = True
                     ElseIf ipp5.Text = "9" And l5 = "0" Then
-                        puerta9 = "5" : tramavalida = True
+                        puerta9 = "5" : puerta_encontrada = True
                     ElseIf ipp6.Text = "9" And l6 = "0" Then
-                        puerta9 = "6" : tramavalida = True
+                        puerta9 = "6" : puerta_encontrada = True
                     ElseIf ipp7.Text = "9" And l7 = "0" Then
-                        puerta9 = "7" : tramavalida = True
+                        puerta9 = "7" : puerta_encontrada = True
                     ElseIf ipp8.Text = "9" And l8 = "0" Then
-                        puerta9 = "8" : tramavalida = True
+                        puerta9 = "8" : puerta_encontrada = True
 
                     ElseIf ipp9.Text = "9" And l9 = "0" Then 'Lector 2
-                        puerta9 = "9" : tramavalida = True
+                        puerta9 = "9" : puerta_encontrada = True
                     ElseIf ipp10.Text = "9" And l10 = "0" Then
-                        puerta9 = "10" : tramavalida = True
+                        puerta9 = "10" : puerta_encontrada = True
                     ElseIf ipp11.Text = "9" And l11 = "0" Then
-                        puerta9 = "11" : tramavalida = True
+                        puerta9 = "11" : puerta_encontrada = True
                     ElseIf ipp12.Text = "9" And l12 = "0" Then
-                        puerta9 = "12" : tramavalida = True
+                        puerta9 = "12" : puerta_encontrada = True
                     ElseIf ipp13.Text = "9" And l13 = "0" Then
-                        puerta9 = "13" : tramavalida = True
+                        puerta9 = "13" : puerta_encontrada = True
                     ElseIf ipp14.Text = "9" And l14 = "0" Then
-                        puerta9 = "14" : tramavalida = True
+                        puerta9 = "14" : puerta_encontrada = True
                     ElseIf ipp15.Text = "9" And l15 = "0" Then
-                        puerta9 = "15" : tramavalida = True
+                        puerta9 = "15" : puerta_encontrada = True
                     End If
 
                 ' Same two-pass search as above, for reader 2 (l = "2").
                 Case "&"
                     If ipp1.Text = "9" And l1 = "2" Then 'Lector 1
-                        puerta9 = "1" : tramavalida = True
+                        puerta9 = "1" : puerta_encontrada = True
                     ElseIf ipp2.Text = "9" And l2 = "2" Then
-                        puerta9 = "2" : tramavalida = True
+                        puerta9 = "2" : puerta_encontrada = True
                     ElseIf ipp3.Text = "9" And l3 = "2" Then
-                        puerta9 = "3" : tramavalida = True
+                        puerta9 = "3" : puerta_encontrada = True
                     ElseIf ipp4.Text = "9" And l4 = "2" Then
-                        puerta9 = "4" : tramavalida = True
+                        puerta9 = "4" : puerta_encontrada = True
                     ElseIf ipp5.Text = "9" And l5 = "2" Then
-                        puerta9 = "5" : tramavalida = True
+                        puerta9 = "5" : puerta_encontrada = True
                     ElseIf ipp6.Text = "9" And l6 = "2" Then
-                        puerta9 = "6" : tramavalida = True
+                        puerta9 = "6" : puerta_encontrada = True
                     ElseIf ipp7.Text = "9" And l7 = "2" Then
-                        puerta9 = "7" : tramavalida = True
+                        puerta9 = "7" : puerta_encontrada = True
                     ElseIf ipp8.Text = "9" And l8 = "2" Then
-                        puerta9 = "8" : tramavalida = True
+                        puerta9 = "8" : puerta_encontrada = True
 
                     ElseIf ipp9.Text = "9" And l9 = "2" Then 'Lector 2
-                        puerta9 = "9" : tramavalida = True
+                        puerta9 = "9" : puerta_encontrada = True
                     ElseIf ipp10.Text = "9" And l10 = "2" Then
-                        puerta9 = "10" : tramavalida = True
+                        puerta9 = "10" : puerta_encontrada = True
                     ElseIf ipp11.Text = "9" And l11 = "2" Then
-                        puerta9 = "11" : tramavalida = True
+                        puerta9 = "11" : puerta_encontrada = True
                     ElseIf ipp12.Text = "9" And l12 = "2" Then
-                        puerta9 = "12" : tramavalida = True
+                        puerta9 = "12" : puerta_encontrada = True
                     ElseIf ipp13.Text = "9" And l13 = "2" Then
-                        puerta9 = "13" : tramavalida = True
+                        puerta9 = "13" : puerta_encontrada = True
                     ElseIf ipp14.Text = "9" And l14 = "2" Then
-                        puerta9 = "14" : tramavalida = True
+                        puerta9 = "14" : puerta_encontrada = True
                     ElseIf ipp15.Text = "9" And l15 = "2" Then
-                        puerta9 = "15" : tramavalida = True
+                        puerta9 = "15" : puerta_encontrada = True
 
                     ElseIf ipp1.Text = "9" And l1 = "0" Then 'Lector 1
-                        puerta9 = "1" : tramavalida = True
+                        puerta9 = "1" : puerta_encontrada = True
                     ElseIf ipp2.Text = "9" And l2 = "0" Then
-                        puerta9 = "2" : tramavalida = True
+                        puerta9 = "2" : puerta_encontrada = True
                     ElseIf ipp3.Text = "9" And l3 = "0" Then
-                        puerta9 = "3" : tramavalida = True
+                        puerta9 = "3" : puerta_encontrada = True
                     ElseIf ipp4.Text = "9" And l4 = "0" Then
-                        puerta9 = "4" : tramavalida = True
+                        puerta9 = "4" : puerta_encontrada = True
                     ElseIf ipp5.Text = "9" And l5 = "0" Then
-                        puerta9 = "5" : tramavalida = True
+                        puerta9 = "5" : puerta_encontrada = True
                     ElseIf ipp6.Text = "9" And l6 = "0" Then
-                        puerta9 = "6" : tramavalida = True
+                        puerta9 = "6" : puerta_encontrada = True
                     ElseIf ipp7.Text = "9" And l7 = "0" Then
-                        puerta9 = "7" : tramavalida = True
+                        puerta9 = "7" : puerta_encontrada = True
                     ElseIf ipp8.Text = "9" And l8 = "0" Then
-                        puerta9 = "8" : tramavalida = True
+                        puerta9 = "8" : puerta_encontrada = True
 
                     ElseIf ipp9.Text = "9" And l9 = "0" Then 'Lector 2
-                        puerta9 = "9" : tramavalida = True
+                        puerta9 = "9" : puerta_encontrada = True
                     ElseIf ipp10.Text = "9" And l10 = "0" Then
-                        puerta9 = "10" : tramavalida = True
+                        puerta9 = "10" : puerta_encontrada = True
                     ElseIf ipp11.Text = "9" And l11 = "0" Then
-                        puerta9 = "11" : tramavalida = True
+                        puerta9 = "11" : puerta_encontrada = True
                     ElseIf ipp12.Text = "9" And l12 = "0" Then
-                        puerta9 = "12" : tramavalida = True
+                        puerta9 = "12" : puerta_encontrada = True
                     ElseIf ipp13.Text = "9" And l13 = "0" Then
-                        puerta9 = "13" : tramavalida = True
+                        puerta9 = "13" : puerta_encontrada = True
                     ElseIf ipp14.Text = "9" And l14 = "0" Then
-                        puerta9 = "14" : tramavalida = True
+                        puerta9 = "14" : puerta_encontrada = True
                     ElseIf ipp15.Text = "9" And l15 = "0" Then
-                        puerta9 = "15" : tramavalida = True
+                        puerta9 = "15" : puerta_encontrada = True
                     End If
                 ' Same two-pass search, for reader 3 (l = "3").
                 Case "*"
 
                     If ipp1.Text = "9" And l1 = "3" Then 'Lector 1
-                        puerta9 = "1" : tramavalida = True
+                        puerta9 = "1" : puerta_encontrada = True
                     ElseIf ipp2.Text = "9" And l2 = "3" Then
-                        puerta9 = "2" : tramavalida = True
+                        puerta9 = "2" : puerta_encontrada = True
                     ElseIf ipp3.Text = "9" And l3 = "3" Then
-                        puerta9 = "3" : tramavalida = True
+                        puerta9 = "3" : puerta_encontrada = True
                     ElseIf ipp4.Text = "9" And l4 = "3" Then
-                        puerta9 = "4" : tramavalida = True
+                        puerta9 = "4" : puerta_encontrada = True
                     ElseIf ipp5.Text = "9" And l5 = "3" Then
-                        puerta9 = "5" : tramavalida = True
+                        puerta9 = "5" : puerta_encontrada = True
                     ElseIf ipp6.Text = "9" And l6 = "3" Then
-                        puerta9 = "6" : tramavalida = True
+                        puerta9 = "6" : puerta_encontrada = True
                     ElseIf ipp7.Text = "9" And l7 = "3" Then
-                        puerta9 = "7" : tramavalida = True
+                        puerta9 = "7" : puerta_encontrada = True
                     ElseIf ipp8.Text = "9" And l8 = "3" Then
-                        puerta9 = "8" : tramavalida = True
+                        puerta9 = "8" : puerta_encontrada = True
 
                     ElseIf ipp9.Text = "9" And l9 = "3" Then 'Lector 2
-                        puerta9 = "9" : tramavalida = True
+                        puerta9 = "9" : puerta_encontrada = True
                     ElseIf ipp10.Text = "9" And l10 = "3" Then
-                        puerta9 = "10" : tramavalida = True
+                        puerta9 = "10" : puerta_encontrada = True
                     ElseIf ipp11.Text = "9" And l11 = "3" Then
-                        puerta9 = "11" : tramavalida = True
+                        puerta9 = "11" : puerta_encontrada = True
                     ElseIf ipp12.Text = "9" And l12 = "3" Then
-                        puerta9 = "12" : tramavalida = True
+                        puerta9 = "12" : puerta_encontrada = True
                     ElseIf ipp13.Text = "9" And l13 = "3" Then
-                        puerta9 = "13" : tramavalida = True
+                        puerta9 = "13" : puerta_encontrada = True
                     ElseIf ipp14.Text = "9" And l14 = "3" Then
-                        puerta9 = "14" : tramavalida = True
+                        puerta9 = "14" : puerta_encontrada = True
                     ElseIf ipp15.Text = "9" And l15 = "3" Then
-                        puerta9 = "15" : tramavalida = True
+                        puerta9 = "15" : puerta_encontrada = True
 
                     ElseIf ipp1.Text = "9" And l1 = "0" Then 'Lector 1
-                        puerta9 = "1" : tramavalida = True
+                        puerta9 = "1" : puerta_encontrada = True
                     ElseIf ipp2.Text = "9" And l2 = "0" Then
-                        puerta9 = "2" : tramavalida = True
+                        puerta9 = "2" : puerta_encontrada = True
                     ElseIf ipp3.Text = "9" And l3 = "0" Then
-                        puerta9 = "3" : tramavalida = True
+                        puerta9 = "3" : puerta_encontrada = True
                     ElseIf ipp4.Text = "9" And l4 = "0" Then
-                        puerta9 = "4" : tramavalida = True
+                        puerta9 = "4" : puerta_encontrada = True
                     ElseIf ipp5.Text = "9" And l5 = "0" Then
-                        puerta9 = "5" : tramavalida = True
+                        puerta9 = "5" : puerta_encontrada = True
                     ElseIf ipp6.Text = "9" And l6 = "0" Then
-                        puerta9 = "6" : tramavalida = True
+                        puerta9 = "6" : puerta_encontrada = True
                     ElseIf ipp7.Text = "9" And l7 = "0" Then
-                        puerta9 = "7" : tramavalida = True
+                        puerta9 = "7" : puerta_encontrada = True
                     ElseIf ipp8.Text = "9" And l8 = "0" Then
-                        puerta9 = "8" : tramavalida = True
+                        puerta9 = "8" : puerta_encontrada = True
 
                     ElseIf ipp9.Text = "9" And l9 = "0" Then 'Lector 2
-                        puerta9 = "9" : tramavalida = True
+                        puerta9 = "9" : puerta_encontrada = True
                     ElseIf ipp10.Text = "9" And l10 = "0" Then
-                        puerta9 = "10" : tramavalida = True
+                        puerta9 = "10" : puerta_encontrada = True
                     ElseIf ipp11.Text = "9" And l11 = "0" Then
-                        puerta9 = "11" : tramavalida = True
+                        puerta9 = "11" : puerta_encontrada = True
                     ElseIf ipp12.Text = "9" And l12 = "0" Then
-                        puerta9 = "12" : tramavalida = True
+                        puerta9 = "12" : puerta_encontrada = True
                     ElseIf ipp13.Text = "9" And l13 = "0" Then
-                        puerta9 = "13" : tramavalida = True
+                        puerta9 = "13" : puerta_encontrada = True
                     ElseIf ipp14.Text = "9" And l14 = "0" Then
-                        puerta9 = "14" : tramavalida = True
+                        puerta9 = "14" : puerta_encontrada = True
                     ElseIf ipp15.Text = "9" And l15 = "0" Then
-                        puerta9 = "15" : tramavalida = True
+                        puerta9 = "15" : puerta_encontrada = True
                     End If
                 ' Same two-pass search, for reader 4 (l = "4").
                 Case "#"
 
                     If ipp1.Text = "9" And l1 = "4" Then 'Lector 1
-                        puerta9 = "1" : tramavalida = True
+                        puerta9 = "1" : puerta_encontrada = True
                     ElseIf ipp2.Text = "9" And l2 = "4" Then
-                        puerta9 = "2" : tramavalida = True
+                        puerta9 = "2" : puerta_encontrada = True
                     ElseIf ipp3.Text = "9" And l3 = "4" Then
-                        puerta9 = "3" : tramavalida = True
+                        puerta9 = "3" : puerta_encontrada = True
                     ElseIf ipp4.Text = "9" And l4 = "4" Then
-                        puerta9 = "4" : tramavalida = True
+                        puerta9 = "4" : puerta_encontrada = True
                     ElseIf ipp5.Text = "9" And l5 = "4" Then
-                        puerta9 = "5" : tramavalida = True
+                        puerta9 = "5" : puerta_encontrada = True
                     ElseIf ipp6.Text = "9" And l6 = "4" Then
-                        puerta9 = "6" : tramavalida = True
+                        puerta9 = "6" : puerta_encontrada = True
                     ElseIf ipp7.Text = "9" And l7 = "4" Then
-                        puerta9 = "7" : tramavalida = True
+                        puerta9 = "7" : puerta_encontrada = True
                     ElseIf ipp8.Text = "9" And l8 = "4" Then
-                        puerta9 = "8" : tramavalida = True
+                        puerta9 = "8" : puerta_encontrada = True
 
                     ElseIf ipp9.Text = "9" And l9 = "4" Then 'Lector 2
-                        puerta9 = "9" : tramavalida = True
+                        puerta9 = "9" : puerta_encontrada = True
                     ElseIf ipp10.Text = "9" And l10 = "4" Then
-                        puerta9 = "10" : tramavalida = True
+                        puerta9 = "10" : puerta_encontrada = True
                     ElseIf ipp11.Text = "9" And l11 = "4" Then
-                        puerta9 = "11" : tramavalida = True
+                        puerta9 = "11" : puerta_encontrada = True
                     ElseIf ipp12.Text = "9" And l12 = "4" Then
-                        puerta9 = "12" : tramavalida = True
+                        puerta9 = "12" : puerta_encontrada = True
                     ElseIf ipp13.Text = "9" And l13 = "4" Then
-                        puerta9 = "13" : tramavalida = True
+                        puerta9 = "13" : puerta_encontrada = True
                     ElseIf ipp14.Text = "9" And l14 = "4" Then
-                        puerta9 = "14" : tramavalida = True
+                        puerta9 = "14" : puerta_encontrada = True
                     ElseIf ipp15.Text = "9" And l15 = "4" Then
-                        puerta9 = "15" : tramavalida = True
+                        puerta9 = "15" : puerta_encontrada = True
 
                     ElseIf ipp1.Text = "9" And l1 = "0" Then 'Lector 1
-                        puerta9 = "1" : tramavalida = True
+                        puerta9 = "1" : puerta_encontrada = True
                     ElseIf ipp2.Text = "9" And l2 = "0" Then
-                        puerta9 = "2" : tramavalida = True
+                        puerta9 = "2" : puerta_encontrada = True
                     ElseIf ipp3.Text = "9" And l3 = "0" Then
-                        puerta9 = "3" : tramavalida = True
+                        puerta9 = "3" : puerta_encontrada = True
                     ElseIf ipp4.Text = "9" And l4 = "0" Then
-                        puerta9 = "4" : tramavalida = True
+                        puerta9 = "4" : puerta_encontrada = True
                     ElseIf ipp5.Text = "9" And l5 = "0" Then
-                        puerta9 = "5" : tramavalida = True
+                        puerta9 = "5" : puerta_encontrada = True
                     ElseIf ipp6.Text = "9" And l6 = "0" Then
-                        puerta9 = "6" : tramavalida = True
+                        puerta9 = "6" : puerta_encontrada = True
                     ElseIf ipp7.Text = "9" And l7 = "0" Then
-                        puerta9 = "7" : tramavalida = True
+                        puerta9 = "7" : puerta_encontrada = True
                     ElseIf ipp8.Text = "9" And l8 = "0" Then
-                        puerta9 = "8" : tramavalida = True
+                        puerta9 = "8" : puerta_encontrada = True
 
                     ElseIf ipp9.Text = "9" And l9 = "0" Then 'Lector 2
-                        puerta9 = "9" : tramavalida = True
+                        puerta9 = "9" : puerta_encontrada = True
                     ElseIf ipp10.Text = "9" And l10 = "0" Then
-                        puerta9 = "10" : tramavalida = True
+                        puerta9 = "10" : puerta_encontrada = True
                     ElseIf ipp11.Text = "9" And l11 = "0" Then
-                        puerta9 = "11" : tramavalida = True
+                        puerta9 = "11" : puerta_encontrada = True
                     ElseIf ipp12.Text = "9" And l12 = "0" Then
-                        puerta9 = "12" : tramavalida = True
+                        puerta9 = "12" : puerta_encontrada = True
                     ElseIf ipp13.Text = "9" And l13 = "0" Then
-                        puerta9 = "13" : tramavalida = True
+                        puerta9 = "13" : puerta_encontrada = True
                     ElseIf ipp14.Text = "9" And l14 = "0" Then
-                        puerta9 = "14" : tramavalida = True
+                        puerta9 = "14" : puerta_encontrada = True
                     ElseIf ipp15.Text = "9" And l15 = "0" Then
-                        puerta9 = "15" : tramavalida = True
+                        puerta9 = "15" : puerta_encontrada = True
                     End If
             End Select
 
@@ -366,7 +366,7 @@ Partial Public Class form1
         ' defaults to door 9.
         If tt9.Text = "1" Then
             num_menu_term_9 = "0,1,2"
-            If tramavalida = False Then
+            If puerta_encontrada = False Then
                 puerta9 = "9"
             End If
             UserIdentifytarjeta9(trima_valida)
@@ -375,7 +375,7 @@ Partial Public Class form1
             ' acc_9_ok must be cleared before the first call. Otherwise a True left over from an
             ' earlier read would trigger the second step without this card passing the first.
             acc_9_ok = False
-            If tramavalida = False Then
+            If puerta_encontrada = False Then
                 puerta9 = "9"
             End If
 
