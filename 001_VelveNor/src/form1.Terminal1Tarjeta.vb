@@ -39,14 +39,14 @@ Partial Public Class form1
                 ' The first character of the track is the reader prefix. Only "$", "&", "*" and
                 ' "#" are recognised. Any other character leaves puerta unchanged and
                 ' puerta_encontrada False.
-                Dim ca As String = Mid(Track, 1, 1)
-                insertar_notificacion("Terminal 1 Recibio trama OnTrack Lector : " & ca, "0")
+                Dim prefijo As String = Mid(Track, 1, 1)
+                insertar_notificacion("Terminal 1 Recibio trama OnTrack Lector : " & prefijo, "0")
                 ' Each prefix maps to a reader code: "$"=1, "&"=2, "*"=3, "#"=4. The first pass
                 ' takes the lowest-numbered door whose ippN is "1" and whose lN equals that code.
                 ' Only if no door matches does a second pass take the lowest-numbered enabled door
                 ' with lN "0". So an exact match on door 9 beats a "0" door 1. Keep both passes in
                 ' this order when adding doors or readers.
-                Select Case ca
+                Select Case prefijo
                     Case "$"
                         If ipp1.Text = "1" And l1 = "1" Then
                             puerta = "1"
@@ -446,22 +446,22 @@ Partial Public Class form1
                 End Try
             End If
 
-            Dim Length As Integer = Len(Track)
-            Dim fulltrack As String
+            Dim largo As Integer = Len(Track)
+            Dim numero_tarjeta As String
             ' Only the four reader prefixes are stripped. A track without one is used whole as the
             ' card number.
             If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
 
-                ' Length - 1 characters from position 2 is everything after the prefix.
-                fulltrack = Mid(Track, 2, Length - 1)
+                ' largo - 1 characters from position 2 is everything after the prefix.
+                numero_tarjeta = Mid(Track, 2, largo - 1)
 
             Else
-                fulltrack = Track
+                numero_tarjeta = Track
             End If
 
-            ' Length is recomputed because the trims below slice the prefix-free value, not the
+            ' largo is recomputed because the trims below slice the prefix-free value, not the
             ' original track.
-            Length = Len(fulltrack)
+            largo = Len(numero_tarjeta)
             ' Only 11-character numbers are trimmed, to 10. With mod_Es empty the first character
             ' is dropped; with "1" the last one is. Example: "01234567890" becomes "1234567890" or
             ' "0123456789". Any other mod_Es value, or any other length, leaves the number
@@ -469,18 +469,18 @@ Partial Public Class form1
             If My.Settings.mod_Es = "" Then
 
 
-                If Len(fulltrack) = 11 Then
-                    fulltrack = Mid(fulltrack, 2, Length - 1)
+                If Len(numero_tarjeta) = 11 Then
+                    numero_tarjeta = Mid(numero_tarjeta, 2, largo - 1)
                 End If
             ElseIf My.Settings.mod_Es = "1" Then
-                If Len(fulltrack) = 11 Then
-                    fulltrack = Mid(fulltrack, 1, Length - 1)
+                If Len(numero_tarjeta) = 11 Then
+                    numero_tarjeta = Mid(numero_tarjeta, 1, largo - 1)
                 End If
             End If
 
             ' tt1 "1" runs a single card check with menu "0,1,2".
             If tt1.Text = "1" Then
-                Dim t As String = fulltrack
+                Dim t As String = numero_tarjeta
                 num_menu_term_1 = "0,1,2"
                 ' When the prefix did not choose a door, door 1 is used.
                 If puerta_encontrada = False Then
@@ -491,7 +491,7 @@ Partial Public Class form1
                 act_T1.BackColor = Color.White
             ElseIf tt1.Text = "2" Then
                 ' tt1 "2" checks the card, and only if that succeeds checks it a second time.
-                Dim t As String = fulltrack
+                Dim t As String = numero_tarjeta
                 num_menu_term_1 = "0,1,2"
                 ' acc_1_ok is read right after the first check. It must be cleared here so that a
                 ' success left from an earlier read does not trigger the second check.
@@ -515,7 +515,7 @@ Partial Public Class form1
             Else
 
                 ' Any other tt1 value runs a single check. This branch does not assign puerta.
-                Dim t As String = fulltrack
+                Dim t As String = numero_tarjeta
                 ' A bare "0" is expanded to "0,2,1". Any other menu value already set is kept for
                 ' this check.
                 If num_menu_term_1 = "0" Then

@@ -40,14 +40,14 @@ Partial Public Class form1
                 insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
 
                 'inicio
-                Dim puerta_actual As String
+                Dim prefijo As String
                 ' An empty Track gives an empty prefix, which matches no case below.
-                puerta_actual = Mid(Track, 1, 1)
-                insertar_notificacion("Terminal 2 Recibio trama OnTrack Lector : " & puerta_actual, "0")
+                prefijo = Mid(Track, 1, 1)
+                insertar_notificacion("Terminal 2 Recibio trama OnTrack Lector : " & prefijo, "0")
                 ' Neither branch does anything. The Select Case below alone decides whether the
                 ' prefix is a door frame.
-                If puerta_actual = "$" Or puerta_actual = "&" _
-                Or puerta_actual = "*" Or puerta_actual = "#" Then
+                If prefijo = "$" Or prefijo = "&" _
+                Or prefijo = "*" Or prefijo = "#" Then
                     'EXCELENTE ES UNA TRAMA DE PUERTA....
                 Else
                     ' es tag
@@ -60,7 +60,7 @@ Partial Public Class form1
                 ' way a dedicated door always beats a free-access door, and among equals the
                 ' lowest-numbered door wins. Any other prefix, including a plain tag, leaves
                 ' puerta2 untouched and puerta_encontrada False.
-                Select Case puerta_actual
+                Select Case prefijo
                     Case "$" ' Entrada o salida
 
                         If ipp1.Text = "2" And l1 = "1" Then
@@ -496,20 +496,20 @@ Partial Public Class form1
             End If
 
             Dim largo As Integer
-            Dim nueva_trama2 As String
+            Dim numero_tarjeta As String
             largo = Len(Track)
 
             If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
                 ' A track that is only a prefix character leaves an empty card number (length 0).
-                nueva_trama2 = Mid(Track, 2, largo - 1)
+                numero_tarjeta = Mid(Track, 2, largo - 1)
             Else
                 ' Without a recognised prefix the whole track is taken as the card number.
-                nueva_trama2 = Track
+                numero_tarjeta = Track
             End If
 
             ' Recomputed because the prefix may have been stripped. The trims below slice with
             ' this length, not the original one.
-            largo = Len(nueva_trama2)
+            largo = Len(numero_tarjeta)
 
             ' Only a number of exactly 11 characters is trimmed, and other lengths pass through.
             ' With mod_Es empty the first character is dropped, so "01234567890" becomes
@@ -517,14 +517,14 @@ Partial Public Class form1
             ' Any other setting value leaves the number as is.
             If My.Settings.mod_Es = "" Then
 
-                If Len(nueva_trama2) = 11 Then
-                    nueva_trama2 = Mid(nueva_trama2, 2, largo - 1)
+                If Len(numero_tarjeta) = 11 Then
+                    numero_tarjeta = Mid(numero_tarjeta, 2, largo - 1)
                 End If
 
             ElseIf My.Settings.mod_Es = "1" Then
 
-                If Len(nueva_trama2) = 11 Then
-                    nueva_trama2 = Mid(nueva_trama2, 1, largo - 1)
+                If Len(numero_tarjeta) = 11 Then
+                    numero_tarjeta = Mid(numero_tarjeta, 1, largo - 1)
                 End If
 
             End If
@@ -539,7 +539,7 @@ Partial Public Class form1
                 If puerta_encontrada = False Then
                     puerta2 = "2"
                 End If
-                UserIdentifytarjeta2(nueva_trama2)
+                UserIdentifytarjeta2(numero_tarjeta)
                 act_T2.BackColor = White
             ElseIf tt2.Text = "2" Then 'control accesos in/out
 
@@ -550,7 +550,7 @@ Partial Public Class form1
                 If puerta_encontrada = False Then
                     puerta2 = "2"
                 End If
-                UserIdentifytarjeta2(nueva_trama2)
+                UserIdentifytarjeta2(numero_tarjeta)
                 ' The same card is identified a second time only when the first pass left acc_2_ok
                 ' True.
                 If acc_2_ok = True Then
@@ -560,7 +560,7 @@ Partial Public Class form1
                     If num_menu_term_2 = "0" Then
                         num_menu_term_2 = "0,2,1"
                     End If
-                    UserIdentifytarjeta2(nueva_trama2)
+                    UserIdentifytarjeta2(numero_tarjeta)
                 End If
                 act_T2.BackColor = White
 
@@ -573,7 +573,7 @@ Partial Public Class form1
                 If num_menu_term_2 = "0" Then
                     num_menu_term_2 = "0,2,1"
                 End If
-                UserIdentifytarjeta2(nueva_trama2)
+                UserIdentifytarjeta2(numero_tarjeta)
                 act_T2.BackColor = White
             End If
 

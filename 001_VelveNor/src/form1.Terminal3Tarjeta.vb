@@ -44,13 +44,13 @@ Partial Public Class form1
                 ' control_lectores is logged here and again on the disabled path, so the log
                 ' records which path handled each read.
                 insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
-                Dim lector As String
+                Dim prefijo As String
 
                 ' The first character of the track is taken as the reader prefix. An empty track
                 ' gives "", which matches no case, so the door is not resolved.
-                lector = Mid(Track, 1, 1)
-                insertar_notificacion("Terminal 3 Recibio trama OnTrack Lector : " & lector, "0")
-                If lector = "$" Or lector = "&" Or lector = "*" Or lector = "#" Then
+                prefijo = Mid(Track, 1, 1)
+                insertar_notificacion("Terminal 3 Recibio trama OnTrack Lector : " & prefijo, "0")
+                If prefijo = "$" Or prefijo = "&" Or prefijo = "*" Or prefijo = "#" Then
                 Else
 
                 End If
@@ -61,7 +61,7 @@ Partial Public Class form1
                 ' text is "3" and whose l value matches. The lowest-numbered slot wins. If none
                 ' matches, the first slot on "3" with l = "0" is used. If that also fails, puerta3
                 ' keeps its previous value and puerta_encontrada stays False.
-                Select Case lector
+                Select Case prefijo
                     Case "$"
                         If ipp1.Text = "3" And l1 = "1" Then
                             puerta3 = "1"
@@ -452,8 +452,8 @@ Partial Public Class form1
                 insertar_notificacion("Paramtro ( Contro lectores ) desactivado. Estado control, enabled =  " & control_lectores, "0")
             End If
 
-            Dim l_tag As Integer
-            Dim tag_tr As String
+            Dim largo As Integer
+            Dim numero_tarjeta As String
             ' When conv_hex_4 is "1", everything after the reader prefix (the whole track when it
             ' has none) is read as a decimal number and rewritten in hex with a "0" in front, unless
             ' it is already exactly 10 characters long. For example, "$12345678" has an 8-character
@@ -476,31 +476,31 @@ Partial Public Class form1
             Else
             End If
 
-            l_tag = Len(Track)
+            largo = Len(Track)
             ' The reader prefix is stripped only when it is one of the four known characters. Any
             ' other first character stays part of the tag. A track made of just a prefix leaves an
             ' empty tag.
             If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
-                tag_tr = Mid(Track, 2, l_tag - 1)
+                numero_tarjeta = Mid(Track, 2, largo - 1)
             Else
-                tag_tr = Track
+                numero_tarjeta = Track
 
             End If
 
 
-            ' The length is taken again because tag_tr may be one character shorter than Track.
-            l_tag = Len(tag_tr)
+            ' The length is taken again because numero_tarjeta may be one character shorter than Track.
+            largo = Len(numero_tarjeta)
             ' An 11-character tag is cut down to 10. With mod_Es empty, the first character is
             ' dropped: "01234567890" becomes "1234567890". With mod_Es "1", the last character is
             ' dropped: "01234567890" becomes "0123456789". Any other mod_Es value, and any other
             ' length, leaves the tag unchanged.
             If My.Settings.mod_Es = "" Then
-                If Len(tag_tr) = 11 Then
-                    tag_tr = Mid(tag_tr, 2, l_tag - 1)
+                If Len(numero_tarjeta) = 11 Then
+                    numero_tarjeta = Mid(numero_tarjeta, 2, largo - 1)
                 End If
             ElseIf My.Settings.mod_Es = "1" Then
-                If Len(tag_tr) = 11 Then
-                    tag_tr = Mid(tag_tr, 1, l_tag - 1)
+                If Len(numero_tarjeta) = 11 Then
+                    numero_tarjeta = Mid(numero_tarjeta, 1, largo - 1)
                 End If
 
             End If
@@ -517,7 +517,7 @@ Partial Public Class form1
                     puerta3 = "3"
                 End If
 
-                UserIdentifytarjeta3(tag_tr)
+                UserIdentifytarjeta3(numero_tarjeta)
                 act_T3.BackColor = Color.White
             ElseIf tt3.Text = "2" Then
                 ' In mode "2", acc_3_ok is cleared just before the first identify call. A second
@@ -530,14 +530,14 @@ Partial Public Class form1
                     puerta3 = "3"
                 End If
 
-                UserIdentifytarjeta3(tag_tr)
+                UserIdentifytarjeta3(numero_tarjeta)
                 If acc_3_ok = True Then
                     ' num_menu_term_3 is set to "0,1,2" above, so it reaches "0" here only if the
                     ' first identify call changed it. In that case the second call gets "0,2,1".
                     If num_menu_term_3 = "0" Then
                         num_menu_term_3 = "0,2,1"
                     End If
-                    UserIdentifytarjeta3(tag_tr)
+                    UserIdentifytarjeta3(numero_tarjeta)
                 End If
                 act_T3.BackColor = Color.White
 
@@ -550,7 +550,7 @@ Partial Public Class form1
 
                 End If
 
-                UserIdentifytarjeta3(tag_tr)
+                UserIdentifytarjeta3(numero_tarjeta)
                 act_T3.BackColor = Color.White
             End If
 

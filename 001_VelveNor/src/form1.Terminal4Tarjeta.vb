@@ -48,11 +48,11 @@ Partial Public Class form1
                 insertar_notificacion("Parametro ( Control LEctores ) activado " & control_lectores, "0")
                 ' The first character is taken as the reader type whether or not it is a prefix.
                 ' For an empty Track it is "".
-                Dim tipo_lector = Mid(Track, 1, 1)
+                Dim prefijo = Mid(Track, 1, 1)
 
-                insertar_notificacion("Terminal 4 Recibio trama OnTrack Lector : " & tipo_lector, "0")
+                insertar_notificacion("Terminal 4 Recibio trama OnTrack Lector : " & prefijo, "0")
 
-                If tipo_lector = "$" Or tipo_lector = "&" Or tipo_lector = "*" Or tipo_lector = "#" Then
+                If prefijo = "$" Or prefijo = "&" Or prefijo = "*" Or prefijo = "#" Then
                 Else
 
                 End If
@@ -62,7 +62,7 @@ Partial Public Class form1
                 ' equals the reader value wins. Only if none matches does a door with l = "0"
                 ' qualify, again lowest number first. Reordering the branches changes which door
                 ' is chosen when several are configured for terminal 4.
-                Select Case tipo_lector
+                Select Case prefijo
 
                     Case "$"
                         If ipp1.Text = "4" And l1 = "1" Then
@@ -478,31 +478,31 @@ Partial Public Class form1
             End If
 
 
-            Dim T4_largo_Str As Integer = Len(Track)
-            Dim T4_str_rfid As String
+            Dim largo As Integer = Len(Track)
+            Dim numero_tarjeta As String
 
             ' Only these four characters count as a prefix and are stripped. A Track without one
             ' is used whole, so an empty Track never reaches the Mid with a negative length.
             If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
-                T4_str_rfid = Mid(Track, 2, T4_largo_Str - 1)
+                numero_tarjeta = Mid(Track, 2, largo - 1)
             Else
-                T4_str_rfid = Track
+                numero_tarjeta = Track
             End If
             ' The length is recomputed after stripping because the trimming below tests and slices
             ' the prefix-free number.
-            T4_largo_Str = Len(T4_str_rfid)
+            largo = Len(numero_tarjeta)
 
             ' Only a number of exactly 11 characters is trimmed. An empty mod_Es drops the first
             ' character: "01234567890" gives "1234567890". A mod_Es of "1" drops the last
             ' character: "01234567890" gives "0123456789". Any other value leaves the number
             ' untouched.
             If My.Settings.mod_Es = "" Then
-                If Len(T4_str_rfid) = 11 Then
-                    T4_str_rfid = Mid(T4_str_rfid, 2, T4_largo_Str - 1)
+                If Len(numero_tarjeta) = 11 Then
+                    numero_tarjeta = Mid(numero_tarjeta, 2, largo - 1)
                 End If
             ElseIf My.Settings.mod_Es = "1" Then
-                If Len(T4_str_rfid) = 11 Then
-                    T4_str_rfid = Mid(T4_str_rfid, 1, T4_largo_Str - 1)
+                If Len(numero_tarjeta) = 11 Then
+                    numero_tarjeta = Mid(numero_tarjeta, 1, largo - 1)
                 End If
             End If
 
@@ -514,7 +514,7 @@ Partial Public Class form1
                     puerta4 = "4"
                 End If
 
-                UserIdentifytarjeta4(T4_str_rfid)
+                UserIdentifytarjeta4(numero_tarjeta)
 
                 act_T4.BackColor = Color.White
 
@@ -527,7 +527,7 @@ Partial Public Class form1
                 If puerta_encontrada = False Then
                     puerta4 = "4"
                 End If
-                UserIdentifytarjeta4(T4_str_rfid)
+                UserIdentifytarjeta4(numero_tarjeta)
                 If acc_4_ok Then
                     ' num_menu_term_4 was set to "0,1,2" just before the first call. It can equal
                     ' "0" here only if that call changed it. In that case the second pass uses
@@ -536,7 +536,7 @@ Partial Public Class form1
                         num_menu_term_4 = "0,2,1"
                     End If
                     ' The second pass identifies the same normalised number again.
-                    UserIdentifytarjeta4(T4_str_rfid)
+                    UserIdentifytarjeta4(numero_tarjeta)
                 End If
 
                 act_T4.BackColor = Color.White
@@ -547,7 +547,7 @@ Partial Public Class form1
                 If num_menu_term_4 = "0" Then
                     num_menu_term_4 = "0,2,1"
                 End If
-                UserIdentifytarjeta4(T4_str_rfid)
+                UserIdentifytarjeta4(numero_tarjeta)
                 act_T4.BackColor = Color.White
             End If
 

@@ -33,9 +33,9 @@ Partial Public Class form1
 
             If control_lectores = True Then
                 insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
-                Dim caracter_lector = Mid(Track, 1, 1)
-                insertar_notificacion("Terminal 5 Recibio trama OnTrack Lector : " & caracter_lector, "0")
-                If caracter_lector = "$" Or caracter_lector = "&" Or caracter_lector = "*" Or caracter_lector = "#" Then
+                Dim prefijo = Mid(Track, 1, 1)
+                insertar_notificacion("Terminal 5 Recibio trama OnTrack Lector : " & prefijo, "0")
+                If prefijo = "$" Or prefijo = "&" Or prefijo = "*" Or prefijo = "#" Then
                 Else
                 End If
                 ' The prefix picks a reader code: $ is 1, & is 2, * is 3, # is 4. Each case scans
@@ -44,7 +44,7 @@ Partial Public Class form1
                 ' 5 with lN = "0". An exact match on a high door therefore beats a "0" door with a
                 ' lower number. Example: with l2 = "0" and l7 = "3", both on terminal 5, a "*"
                 ' frame gives puerta5 = "7".
-                Select Case caracter_lector
+                Select Case prefijo
                     Case "$"
                         If ipp1.Text = "5" And l1 = "1" Then
                             puerta5 = "1"
@@ -417,7 +417,7 @@ Partial Public Class form1
             Else
                 insertar_notificacion("Paramtro ( Contro lectores ) desactivado. Estado control, enabled =  " & control_lectores, "0")
             End If
-            Dim identificador As String
+            Dim numero_tarjeta As String
             Dim largo As Integer
             ' With conv_hex_4 = "1", a payload (everything after the reader prefix, or the whole
             ' frame when it has none) that is not exactly 10 characters long is read as a decimal
@@ -452,25 +452,25 @@ Partial Public Class form1
             largo = Len(Track)
 
             ' Only these four prefixes are stripped; any other first character stays part of the
-            ' card number. An empty frame falls to the Else and yields an empty identificador.
+            ' card number. An empty frame falls to the Else and yields an empty numero_tarjeta.
             If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
-                identificador = Mid(Track, 2, largo - 1)
+                numero_tarjeta = Mid(Track, 2, largo - 1)
             Else
-                identificador = Track
+                numero_tarjeta = Track
 
             End If
-            largo = Len(identificador)
+            largo = Len(numero_tarjeta)
 
             ' An 11-character number is cut to 10. With mod_Es empty the first character goes;
             ' with "1" the last one goes. Example: "12345678901" becomes "2345678901" or
             ' "1234567890". Other lengths, and other mod_Es values, leave it unchanged.
             If My.Settings.mod_Es = "" Then
-                If Len(identificador) = 11 Then
-                    identificador = Mid(identificador, 2, largo - 1)
+                If Len(numero_tarjeta) = 11 Then
+                    numero_tarjeta = Mid(numero_tarjeta, 2, largo - 1)
                 End If
             ElseIf My.Settings.mod_Es = "1" Then
-                If Len(identificador) = 11 Then
-                    identificador = Mid(identificador, 1, largo - 1)
+                If Len(numero_tarjeta) = 11 Then
+                    numero_tarjeta = Mid(numero_tarjeta, 1, largo - 1)
                 End If
             End If
 
@@ -483,7 +483,7 @@ Partial Public Class form1
                     puerta5 = "5"
                 End If
 
-                UserIdentifytarjeta5(identificador)
+                UserIdentifytarjeta5(numero_tarjeta)
                 ' Back to white once the check returns; it turned green when the frame arrived.
                 act_T5.BackColor = Color.White
 
@@ -496,14 +496,14 @@ Partial Public Class form1
                 If puerta_encontrada = False Then
                     puerta5 = "5"
                 End If
-                UserIdentifytarjeta5(identificador)
+                UserIdentifytarjeta5(numero_tarjeta)
                 If acc_5_ok = True Then
                     ' If the first call left the menu at "0", the second call runs with "0,2,1"
                     ' instead.
                     If num_menu_term_5 = "0" Then
                         num_menu_term_5 = "0,2,1"
                     End If
-                    UserIdentifytarjeta5(identificador)
+                    UserIdentifytarjeta5(numero_tarjeta)
 
                 End If
 
@@ -516,7 +516,7 @@ Partial Public Class form1
                     num_menu_term_5 = "0,2,1"
                 End If
 
-                UserIdentifytarjeta5(identificador)
+                UserIdentifytarjeta5(numero_tarjeta)
                 act_T5.BackColor = Color.White
             End If
         Else

@@ -47,9 +47,9 @@ Partial Public Class form1
         If control_lectores = True Then
             insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
 
-            Dim lector As String = Mid(Track, 1, 1)
+            Dim prefijo As String = Mid(Track, 1, 1)
 
-            insertar_notificacion("Terminal 6 Recibio trama OnTrack Lector : " & lector, "0")
+            insertar_notificacion("Terminal 6 Recibio trama OnTrack Lector : " & prefijo, "0")
 
             ' Each prefix maps to one reader code: "$" to "1", "&" to "2", "*" to "3", "#" to "4".
             ' A door i from 1 to 15 is chosen when ippi holds "6" and li holds that code, and the
@@ -57,7 +57,7 @@ Partial Public Class form1
             ' door whose ippi is "6" and li is "0". So an exact reader match on door 9 beats a "0"
             ' entry on door 2. Any other prefix, or no match at all, leaves puerta6 untouched and
             ' puerta_encontrada False.
-            Select Case lector
+            Select Case prefijo
 
                 Case "$"
                     If ipp1.Text = "6" And l1 = "1" Then
@@ -468,33 +468,33 @@ Partial Public Class form1
         Else
 
         End If
-        Dim lng As Integer = Len(Track)
-        Dim Tarjeta2 As String
+        Dim largo As Integer = Len(Track)
+        Dim numero_tarjeta As String
 
         ' The prefix is stripped only for the four reader characters, so a track starting with
         ' anything else is used whole and not shortened. With an empty Track the comparison fails
-        ' and Tarjeta2 is empty.
+        ' and numero_tarjeta is empty.
         If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
-            Tarjeta2 = Mid(Track, 2, lng - 1)
+            numero_tarjeta = Mid(Track, 2, largo - 1)
         Else
-            Tarjeta2 = Track
+            numero_tarjeta = Track
         End If
 
-        ' lng must be recomputed here because the prefix may have been removed above.
-        lng = Len(Tarjeta2)
+        ' largo must be recomputed here because the prefix may have been removed above.
+        largo = Len(numero_tarjeta)
         ' Trimming applies only to a number of exactly 11 characters. With mod_Es empty the first
         ' character is dropped, and with "1" the last one is. For "01234567890" that gives
         ' "1234567890" or "0123456789". Any other mod_Es value, or any other length, leaves the
         ' number as it is.
         If My.Settings.mod_Es = "" Then
-            If Len(Tarjeta2) = 11 Then
-                Tarjeta2 = Mid(Tarjeta2, 2, lng - 1)
+            If Len(numero_tarjeta) = 11 Then
+                numero_tarjeta = Mid(numero_tarjeta, 2, largo - 1)
             Else
 
             End If
         ElseIf My.Settings.mod_Es = "1" Then
-            If Len(Tarjeta2) = 11 Then
-                Tarjeta2 = Mid(Tarjeta2, 1, lng - 1)
+            If Len(numero_tarjeta) = 11 Then
+                numero_tarjeta = Mid(numero_tarjeta, 1, largo - 1)
             Else
 
             End If
@@ -514,7 +514,7 @@ Partial Public Class form1
                 ' No matching reader mapping, or reader control off, means door 6.
                 puerta6 = "6"
             End If
-            UserIdentifytarjeta6(Tarjeta2)
+            UserIdentifytarjeta6(numero_tarjeta)
 
             ' The indicator set green at the start goes back to white once identification returns.
             act_T6.BackColor = Color.White
@@ -528,14 +528,14 @@ Partial Public Class form1
             If puerta_encontrada <> True Then
                 puerta6 = "6"
             End If
-            Me.UserIdentifytarjeta6(Tarjeta2)
+            Me.UserIdentifytarjeta6(numero_tarjeta)
             If acc_6_ok = True Then
                 ' num_menu_term_6 was set to "0,1,2" just above, so this swap to "0,2,1" happens
                 ' only when the first identification changed it to "0".
                 If num_menu_term_6 = "0" Then
                     num_menu_term_6 = "0,2,1"
                 End If
-                Me.UserIdentifytarjeta6(Tarjeta2)
+                Me.UserIdentifytarjeta6(numero_tarjeta)
             End If
 
             act_T6.BackColor = Color.White
@@ -545,7 +545,7 @@ Partial Public Class form1
             If num_menu_term_6 = "0" Then
                 num_menu_term_6 = "0,2,1"
             End If
-            Me.UserIdentifytarjeta6(Tarjeta2)
+            Me.UserIdentifytarjeta6(numero_tarjeta)
 
             act_T6.BackColor = Color.White
 

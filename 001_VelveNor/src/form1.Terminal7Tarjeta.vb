@@ -30,7 +30,7 @@ Partial Public Class form1
         Else
             ' Reset on every read that goes through identification. It is not reset in file mode.
             timeout_t7 = 0
-            Dim lector As String
+            Dim prefijo As String
             insertar_notificacion("Terminal 7 Recibio trama OnTrack: " & Track, "1")
             ' Starts False. It becomes True only when a slot mapping below assigns puerta7.
             Dim puerta_encontrada As Boolean
@@ -44,10 +44,10 @@ Partial Public Class form1
                 ' The first character of the track is the reader prefix. "$", "&", "*" and "#" map
                 ' to reader values "1" to "4". Any other character matches no Case, so puerta_encontrada
                 ' stays False.
-                lector = Mid(Track, 1, 1)
-                insertar_notificacion("Terminal 7 Recibio trama OnTrack Lector : " & lector, "0")
+                prefijo = Mid(Track, 1, 1)
+                insertar_notificacion("Terminal 7 Recibio trama OnTrack Lector : " & prefijo, "0")
 
-                Select Case lector
+                Select Case prefijo
 
                     ' Slots 1 to 15 are searched in two passes for the first one whose ipp text is
                     ' "7". The first pass needs that slot's reader value to equal this prefix's
@@ -541,36 +541,36 @@ Partial Public Class form1
             End If
 
 
-            Dim tamano As Integer = Len(Track)
+            Dim largo As Integer = Len(Track)
 
-            Dim codigo As String
+            Dim numero_tarjeta As String
 
             ' Strips the reader prefix only when it is one of the four known characters. Otherwise
             ' the whole track is used as the code. An empty track takes the Else branch, so the
             ' length-minus-one Mid is never reached with zero length.
             If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
 
-                codigo = Mid(Track, 2, tamano - 1)
+                numero_tarjeta = Mid(Track, 2, largo - 1)
             Else
 
-                codigo = Track
+                numero_tarjeta = Track
             End If
 
             ' Recomputed because removing the prefix shortened the code by one character.
-            tamano = Len(codigo)
+            largo = Len(numero_tarjeta)
 
             ' Codes exactly 11 characters long are cut to 10. When mod_Es is empty the first
             ' character is dropped, so "01234567890" becomes "1234567890". When it is "1" the last
             ' character is dropped, giving "0123456789". Any other mod_Es value, or any other
             ' length, leaves the code unchanged.
             If My.Settings.mod_Es = "" Then
-                If Len(codigo) = 11 Then
-                    codigo = Mid(codigo, 2, tamano - 1)
+                If Len(numero_tarjeta) = 11 Then
+                    numero_tarjeta = Mid(numero_tarjeta, 2, largo - 1)
                 End If
 
             ElseIf My.Settings.mod_Es = "1" Then
-                If Len(codigo) = 11 Then
-                    codigo = Mid(codigo, 1, tamano - 1)
+                If Len(numero_tarjeta) = 11 Then
+                    numero_tarjeta = Mid(numero_tarjeta, 1, largo - 1)
                 End If
 
             End If
@@ -586,7 +586,7 @@ Partial Public Class form1
                 If puerta_encontrada = False Then
                     puerta7 = "7"
                 End If
-                UserIdentifytarjeta7(codigo)
+                UserIdentifytarjeta7(numero_tarjeta)
                 ' Returns the activity indicator to white only after identification has finished.
                 act_T7.BackColor = Color.White
 
@@ -599,7 +599,7 @@ Partial Public Class form1
                 If puerta_encontrada = False Then
                     puerta7 = "7"
                 End If
-                UserIdentifytarjeta7(codigo)
+                UserIdentifytarjeta7(numero_tarjeta)
 
                 If acc_7_ok = True Then
                     ' num_menu_term_7 was set to "0,1,2" just above. It can only be "0" here if
@@ -610,7 +610,7 @@ Partial Public Class form1
                     End If
 
                     ' The second identification uses the same normalised code as the first one.
-                    UserIdentifytarjeta7(codigo)
+                    UserIdentifytarjeta7(numero_tarjeta)
 
                 End If
 
@@ -623,7 +623,7 @@ Partial Public Class form1
                     num_menu_term_7 = "0,2,1"
                 End If
 
-                UserIdentifytarjeta7(codigo)
+                UserIdentifytarjeta7(numero_tarjeta)
                 act_T7.BackColor = Color.White
             End If
 

@@ -23,9 +23,9 @@ Partial Public Class form1
         ' A local Boolean starts as False on every call. It stays False unless a door slot below
         ' matches.
         Dim puerta_encontrada As Boolean
-        Dim puer As String
-        Dim track_valido As String
-        Dim longitud As Integer
+        Dim prefijo As String
+        Dim numero_tarjeta As String
+        Dim largo As Integer
 
         'Ingresamos las lectoras entrantes si esta activo el parametro de control por lectora.
 
@@ -33,9 +33,9 @@ Partial Public Class form1
             insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
             ' The first character marks which reader on the terminal sent the frame. An empty
             ' Track gives "", which matches no case, so no door is chosen.
-            puer = Mid(Track, 1, 1)
-            insertar_notificacion("Terminal 8 Recibio trama OnTrack Lector : " & puer, "0")
-            If puer = "$" Or puer = "&" Or puer = "*" Or puer = "#" Then
+            prefijo = Mid(Track, 1, 1)
+            insertar_notificacion("Terminal 8 Recibio trama OnTrack Lector : " & prefijo, "0")
+            If prefijo = "$" Or prefijo = "&" Or prefijo = "*" Or prefijo = "#" Then
 
             Else
 
@@ -45,7 +45,7 @@ Partial Public Class form1
             ' scanned in order. A slot whose ipp is "8" and whose l value equals the reader code
             ' wins first. Only if none of the 15 does, the first slot with ipp "8" and l "0" is
             ' used. Any other first character leaves puerta8 and puerta_encontrada unchanged.
-            Select Case puer
+            Select Case prefijo
                 Case "$"
                     ' Because this is one ElseIf chain, an exact reader match in any slot beats an
                     ' l = "0" slot with a lower number. Putting the "0" checks earlier would let a
@@ -467,27 +467,27 @@ Partial Public Class form1
         End If
         ' Measured after any hex rewrite, because the prefix strip below depends on the final
         ' length.
-        longitud = Len(Track)
+        largo = Len(Track)
 
         If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
             ' Drops the reader marker. A frame without one of the four markers is passed on whole.
-            track_valido = Mid(Track, 2, longitud - 1)
+            numero_tarjeta = Mid(Track, 2, largo - 1)
         Else
-            track_valido = Track
+            numero_tarjeta = Track
         End If
         ' Recomputed so that the trims below work on the stripped number, not on the frame.
-        longitud = Len(track_valido)
+        largo = Len(numero_tarjeta)
 
         ' An 11-character number is cut to 10. With mod_Es empty, the first character is dropped.
         ' With mod_Es "1", the last one is dropped. Example: "01234567890" becomes "1234567890" or
         ' "0123456789". Any other mod_Es value, or any other length, leaves the number as it is.
         If My.Settings.mod_Es = "" Then
-            If Len(track_valido) = 11 Then
-                track_valido = Mid(track_valido, 2, longitud - 1)
+            If Len(numero_tarjeta) = 11 Then
+                numero_tarjeta = Mid(numero_tarjeta, 2, largo - 1)
             End If
         ElseIf My.Settings.mod_Es = "1" Then
-            If Len(track_valido) = 11 Then
-                track_valido = Mid(track_valido, 1, longitud - 1)
+            If Len(numero_tarjeta) = 11 Then
+                numero_tarjeta = Mid(numero_tarjeta, 1, largo - 1)
             End If
         End If
 
@@ -501,7 +501,7 @@ Partial Public Class form1
                 ' If no reader mapping matched, the read is charged to door "8".
                 puerta8 = "8"
             End If
-            UserIdentifytarjeta8(track_valido)
+            UserIdentifytarjeta8(numero_tarjeta)
         ElseIf tt8.Text = "2" Then
             num_menu_term_8 = "0,1,2"
             ' Cleared before the first check, so the second check runs only if acc_8_ok becomes
@@ -510,7 +510,7 @@ Partial Public Class form1
             If puerta_encontrada = False Then
                 puerta8 = "8"
             End If
-            UserIdentifytarjeta8(track_valido)
+            UserIdentifytarjeta8(numero_tarjeta)
             If acc_8_ok = True Then
                 ' The menu is rewritten only when it reads exactly "0". Any other value is kept
                 ' for the second check.
@@ -518,7 +518,7 @@ Partial Public Class form1
                     num_menu_term_8 = "0,2,1"
                 Else
                 End If
-                UserIdentifytarjeta8(track_valido)
+                UserIdentifytarjeta8(numero_tarjeta)
             End If
         Else
             ' Unlike modes "1" and "2", this path neither resets the menu to "0,1,2" nor defaults
@@ -528,7 +528,7 @@ Partial Public Class form1
             Else
 
             End If
-            UserIdentifytarjeta8(track_valido)
+            UserIdentifytarjeta8(numero_tarjeta)
         End If
 
     End Sub

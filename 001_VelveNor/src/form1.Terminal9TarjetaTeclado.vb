@@ -25,7 +25,7 @@ Partial Public Class form1
         timeout_t4 = 0
         insertar_notificacion("Terminal 9 Recibio trama OnTrack: " & Track, "1")
         Dim puerta_encontrada As Boolean
-        Dim lector9 As String
+        Dim prefijo As String
 
         ' With reader control off, no door is resolved here. puerta_encontrada stays False, so modes 1
         ' and 2 fall back to door 9, and any other mode keeps whatever puerta9 held before.
@@ -34,10 +34,10 @@ Partial Public Class form1
             ' The first character of the frame identifies the physical reader: $ is reader 1, & is
             ' 2, * is 3 and # is 4. Any other character matches no case and leaves puerta_encontrada
             ' False.
-            lector9 = Mid(Track, 1, 1)
-            insertar_notificacion("Terminal 9 Recibio trama OnTrack Lector : " & lector9, "0")
+            prefijo = Mid(Track, 1, 1)
+            insertar_notificacion("Terminal 9 Recibio trama OnTrack Lector : " & prefijo, "0")
 
-            Select Case lector9
+            Select Case prefijo
                 Case "$"
                     ' Slots are tried 1 to 15 and the first match wins. Only slots whose ipp text
                     ' is "9" belong to this terminal. The first pass wants l equal to this
@@ -337,28 +337,28 @@ Partial Public Class form1
             ' no transformar nada
         End If
 
-        Dim longi_9 As Integer = Len(Track)
-        Dim trima_valida As String
+        Dim largo As Integer = Len(Track)
+        Dim numero_tarjeta As String
         ' Only these four prefix characters are removed. Frames from readers that send no prefix
         ' are passed on whole.
         If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
-            trima_valida = Mid(Track, 2, longi_9 - 1)
+            numero_tarjeta = Mid(Track, 2, largo - 1)
         Else                                                                                'respuesta a lector que no devuelve caracter
-            trima_valida = Track
+            numero_tarjeta = Track
         End If
 
-        longi_9 = Len(trima_valida)
+        largo = Len(numero_tarjeta)
         ' An 11-character number loses one extra digit, and mod_Es decides which. When empty, the
         ' first digit goes ("12345678901" becomes "2345678901"). When "1", the last digit goes
         ' ("12345678901" becomes "1234567890"). Any other mod_Es value, or any other length,
         ' leaves the number as it is.
         If My.Settings.mod_Es = "" Then
-            If Len(trima_valida) = 11 Then
-                trima_valida = Mid(trima_valida, 2, longi_9 - 1)
+            If Len(numero_tarjeta) = 11 Then
+                numero_tarjeta = Mid(numero_tarjeta, 2, largo - 1)
             End If
         ElseIf My.Settings.mod_Es = "1" Then
-            If Len(trima_valida) = 11 Then
-                trima_valida = Mid(trima_valida, 1, longi_9 - 1)
+            If Len(numero_tarjeta) = 11 Then
+                numero_tarjeta = Mid(numero_tarjeta, 1, largo - 1)
             End If
         End If
 
@@ -369,7 +369,7 @@ Partial Public Class form1
             If puerta_encontrada = False Then
                 puerta9 = "9"
             End If
-            UserIdentifytarjeta9(trima_valida)
+            UserIdentifytarjeta9(numero_tarjeta)
         ElseIf tt9.Text = "2" Then
             num_menu_term_9 = "0,1,2"
             ' acc_9_ok must be cleared before the first call. Otherwise a True left over from an
@@ -379,7 +379,7 @@ Partial Public Class form1
                 puerta9 = "9"
             End If
 
-            UserIdentifytarjeta9(trima_valida)
+            UserIdentifytarjeta9(numero_tarjeta)
             ' The second step runs only when acc_9_ok is True after the first call. The same card
             ' number is identified again.
             If acc_9_ok = True Then
@@ -388,7 +388,7 @@ Partial Public Class form1
                 If num_menu_term_9 = "0" Then
                     num_menu_term_9 = "0,2,1"
                 End If
-                UserIdentifytarjeta9(trima_valida)
+                UserIdentifytarjeta9(numero_tarjeta)
             End If
         Else
             ' In any other mode, puerta9 is not defaulted, so an unresolved reader reuses the
@@ -397,7 +397,7 @@ Partial Public Class form1
             If num_menu_term_9 = "0" Then
                 num_menu_term_9 = "0,2,1"
             End If
-            UserIdentifytarjeta9(trima_valida)
+            UserIdentifytarjeta9(numero_tarjeta)
         End If
 
     End Sub
