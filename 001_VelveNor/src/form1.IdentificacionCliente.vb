@@ -29,9 +29,9 @@ Partial Public Class form1
         Try
             dbCon.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
-            insertar_notificacion("Error " & myerror.Message.ToString, "0")
-            gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            insertar_notificacion("Error " & myerror.Message, "0")
+            gestion_de_error(myerror.Message)
             identificado = False
 
         End Try

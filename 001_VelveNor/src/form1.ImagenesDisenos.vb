@@ -233,9 +233,9 @@ Partial Public Class form1
             End If
 
         Catch myerror As Exception
-            MsgBox("No se creo la base de datos." & vbNewLine & myerror.Message.ToString())
-            insertar_notificacion("Conexion local - Error no se creo la base de datos. " & myerror.Message.ToString(), "0")
-            gestion_de_error(myerror.Message.ToString)
+            MsgBox("No se creo la base de datos." & vbNewLine & myerror.Message)
+            insertar_notificacion("Conexion local - Error no se creo la base de datos. " & myerror.Message, "0")
+            gestion_de_error(myerror.Message)
             anular_botones_sin_conexion()
             ' ShowDialog blocks until the setup dialog closes, and conn is only set to "3" after
             ' that.

@@ -235,12 +235,12 @@ Partial Public Class form1
         Try
             dbCon2.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
 
-            insertar_notificacion("Sacar totales re " + myerror.Message.ToString, "0")
+            insertar_notificacion("Sacar totales re " + myerror.Message, "0")
 
 
-            gestion_de_error(myerror.Message.ToString)
+            gestion_de_error(myerror.Message)
 
             conexion_ok = False
 
@@ -287,11 +287,11 @@ Partial Public Class form1
             Try
 
             Catch myerror As MySqlException
-                MsgBox(myerror.Message.ToString)
+                MsgBox(myerror.Message)
 
-                insertar_notificacion("Sacar totales re " + myerror.Message.ToString, "0")
+                insertar_notificacion("Sacar totales re " + myerror.Message, "0")
 
-                gestion_de_error(myerror.Message.ToString)
+                gestion_de_error(myerror.Message)
 
                 conexion_ok = False
 
@@ -375,11 +375,11 @@ Partial Public Class form1
         Try
 
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
 
-            insertar_notificacion("Sacar totales re " + myerror.Message.ToString, "0")
+            insertar_notificacion("Sacar totales re " + myerror.Message, "0")
 
-            gestion_de_error(myerror.Message.ToString)
+            gestion_de_error(myerror.Message)
 
             MivarWK2 = False
 
