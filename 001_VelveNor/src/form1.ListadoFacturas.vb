@@ -363,7 +363,7 @@ Partial Public Class form1
 
         dbCon2.Close()
 
-        Dim MivarWK2 As Boolean = True
+        Dim conexion_facturas_ok As Boolean = True
 
         'CONEXION AL SERVIDOR MYSQL'
         If dbCon2 IsNot Nothing Then
@@ -381,7 +381,7 @@ Partial Public Class form1
 
             gestion_de_error(myerror.Message)
 
-            MivarWK2 = False
+            conexion_facturas_ok = False
 
 
         End Try

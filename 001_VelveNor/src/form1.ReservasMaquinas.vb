@@ -6,16 +6,16 @@ Partial Public Class form1
     ''' its fecha field. Each booking goes into one numbered set of controls, up to 28 sets.
     ''' </summary>
     Public Sub comprobar_reservas_maquinas_ventana()
-        Dim tfc As Integer
+        Dim longitudcompleta As Integer
         Try
             ' With nothing selected, SelectedItem is Nothing and ToString throws. The empty Catch
-            ' then leaves tfc at 0, so the loop below runs no iterations.
-            tfc = Len(reservas.ComboBox3.SelectedItem.ToString)
+            ' then leaves longitudcompleta at 0, so the loop below runs no iterations.
+            longitudcompleta = Len(reservas.ComboBox3.SelectedItem.ToString)
         Catch ex As Exception
 
         End Try
 
-        For i = 1 To tfc
+        For i = 1 To longitudcompleta
             Dim letra As String
             letra = Mid$(reservas.ComboBox3.SelectedItem.ToString, i, 1)
             If letra = " " Then
