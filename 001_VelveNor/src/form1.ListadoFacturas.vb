@@ -453,9 +453,7 @@ Partial Public Class form1
 
         Dim Fecha As String
 
-        Dim Fecha_larga As Date = Now
-
-        Fecha = Format(Fecha_larga.Date, "yyyy/MM/dd")
+        Fecha = Format(Now.Date, "yyyy/MM/dd")
 
         'buscar su nombre e insertarlo'
 
