@@ -592,29 +592,29 @@ Partial Public Class form1
 
         End If
 
-        Dim t1 As Integer
-        t1 = Len(Track)
-        Dim t2 As String
+        Dim longitud_trama As Integer
+        longitud_trama = Len(Track)
+        Dim numero_tarjeta As String
         ' Only the four reader prefixes are removed. A frame with no prefix is used whole as the
         ' card number.
         If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
-            t2 = Mid(Track, 2, t1 - 1)
+            numero_tarjeta = Mid(Track, 2, longitud_trama - 1)
         Else
-            t2 = Track
+            numero_tarjeta = Track
         End If
 
-        t1 = Len(t2)
+        longitud_trama = Len(numero_tarjeta)
         ' Only an 11-character number is cut to 10. With mod_Es empty the first character is
         ' dropped, so "01234567890" becomes "1234567890". With mod_Es = "1" the last one is
         ' dropped, giving "0123456789". Any other length, or any other mod_Es value, passes
         ' through unchanged.
         If My.Settings.mod_Es = "" Then
-            If Len(t2) = 11 Then
-                t2 = Mid(t2, 2, t1 - 1)
+            If Len(numero_tarjeta) = 11 Then
+                numero_tarjeta = Mid(numero_tarjeta, 2, longitud_trama - 1)
             End If
         ElseIf My.Settings.mod_Es = "1" Then
-            If Len(t2) = 11 Then
-                t2 = Mid(t2, 1, t1 - 1)
+            If Len(numero_tarjeta) = 11 Then
+                numero_tarjeta = Mid(numero_tarjeta, 1, longitud_trama - 1)
             End If
         End If
 
@@ -629,7 +629,7 @@ Partial Public Class form1
                 ' door when no reader mapping applied.
                 puerta12 = "12"
             End If
-            Call UserIdentifytarjeta12(t2)
+            Call UserIdentifytarjeta12(numero_tarjeta)
 
         ElseIf tt12.Text = "2" Then
 
@@ -640,7 +640,7 @@ Partial Public Class form1
             If entro_lector = False Then
                 puerta12 = "12"
             End If
-            Call UserIdentifytarjeta12(t2) ' temporal 
+            Call UserIdentifytarjeta12(numero_tarjeta) ' temporal 
 
             ' The second call runs only when the first one set acc_12_ok. It switches to menu
             ' "0,2,1" only if the first call left num_menu_term_12 as "0". Otherwise it reuses
@@ -650,7 +650,7 @@ Partial Public Class form1
                     num_menu_term_12 = "0,2,1"
                 End If
 
-                Call UserIdentifytarjeta12(t2)
+                Call UserIdentifytarjeta12(numero_tarjeta)
             End If
 
         Else
@@ -659,7 +659,7 @@ Partial Public Class form1
             If num_menu_term_12 = "0" Then
                 num_menu_term_12 = "0,2,1"
             End If
-            Call UserIdentifytarjeta12(t2)
+            Call UserIdentifytarjeta12(numero_tarjeta)
         End If
 
     End Sub
