@@ -19,10 +19,10 @@ Partial Public Class form1
         Timer16.Enabled = False
         w10 = 0
         'Inupt handler for Prochip KBIOMAXctl control
-        Dim MyByte As Byte
-        ' Each prompt goes out as one string, s for the heading and l for the typed entry or the
+        Dim resultado As Byte
+        ' Each prompt goes out as one string, Linea1 for the heading and Linea2 for the typed entry or the
         ' second menu item.
-        Dim s, l As String
+        Dim Linea1, Linea2 As String
 
         Dim s1, s2 As String
         Dim i_aa As Integer
@@ -41,19 +41,19 @@ Partial Public Class form1
                 Case "D"
                     If My.Settings.permitir_dni = "1" Then
                         s1 = "Introduzca su DNI"
-                        s = StringLen20(s1)
-                        l = ""
+                        Linea1 = StringLen20(s1)
+                        Linea2 = ""
                         puerta10 = 10
                         DNI_usu_deID10 = ""
                         cod_acc_term_10 = ""
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "DNI_1"
                     Else
                         s1 = "    SISTEMA DNI     "
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "    NO PERMITIDO    "
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         Timer16.Enabled = True
                         num_menu_term_10 = "0"
                         cod_acc_term_10 = ""
@@ -61,11 +61,11 @@ Partial Public Class form1
                     End If
                 Case "C"
                     s1 = "Introduzca su ID:"
-                    s = StringLen20(s1)
-                    l = ""
+                    Linea1 = StringLen20(s1)
+                    Linea2 = ""
                     puerta10 = 10
                     id_usu_deID10 = ""
-                    MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                    resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_10 = "0,1,2,1"
                     Exit Sub
                 ' Any key other than C or D starts fingerprint identification for door 10 at once
@@ -110,10 +110,10 @@ Partial Public Class form1
 
 
                         s1 = "Introduzca su DNI"
-                        s = StringLen20(s1)
-                        l = cod_acc_term_10
+                        Linea1 = StringLen20(s1)
+                        Linea2 = cod_acc_term_10
 
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
 
                 End Select
 
@@ -135,56 +135,56 @@ Partial Public Class form1
                     ' C from idle skips the menu and asks for the door number.
                     Case "C"
                         s1 = "3.1.- Puerta Numero?"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = ""
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,1,1"
                     ' Any other key opens the main menu with item 1 highlighted. States "0,0",
                     ' "0,0b", "0,1", "0,2" and "0,3" highlight items 1 to 5 in turn.
                     Case Else
                         s1 = ">1.- Incidencia"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "2.- Incidencia Temporizada"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,0"
                 End Select
             Case "0,0"
                 Select Case Key
                     Case "C"
                         s1 = ">1.- Incidencia"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "2.- Incidencia Temporizada"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,0"
                     Case "D"
                         s1 = ">2.- Incidencia Temporizada"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "3.- Acceso"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,0b"
                     Case "B"
                         Timer16.Enabled = True
                         num_menu_term_10 = "0"
                     Case "A"
                         s1 = "1.1.- N. Incidencia?"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = ""
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,0,1"
                 End Select
             Case "0,0,1"
                 Select Case Key
                     Case "B"
                         s1 = ">1.- Incidencia"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "2.- Incidencia Temporizada"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,0"
                     Case "A"
                     Case "C"
@@ -194,15 +194,15 @@ Partial Public Class form1
                         ' The incident number is the single key pressed, so only one-character
                         ' codes can be entered. A, C and F are ignored here.
                         s1 = "Incidencia N. " & Key
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "Ponga huella o Tarjeta"
-                        l = StringLen20(s1)
+                        Linea2 = StringLen20(s1)
 
                         ' inci_term10 keeps the code while the user identifies by fingerprint or
                         ' card.
                         inci_term10 = Key
 
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,0,2"
 
                 End Select
@@ -237,50 +237,50 @@ Partial Public Class form1
                 Select Case Key
                     Case "C"
                         s1 = ">1.- Incidencia"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "2.- Incidencia Temporizada"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,0"
                     Case "D"
                         s1 = ">3.- Acceso"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "4.- Fichaje"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,1"
                     Case "B"
                         Timer16.Enabled = True
                         num_menu_term_10 = "0"
                     Case "A"
                         s1 = "2.1.- N. Incidencia T?"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = ""
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,0b,1"
                 End Select
             Case "0,0b,1"
                 Select Case Key
                     Case "B"
                         s1 = ">2.- Incidencia Temporizada"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "3.- Acceso"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,0b"
                     Case "A", "C", "D", "E", "F"
                     Case Else
 
                         ' As for plain incidents, the code is the single key pressed.
                         s1 = "Incidencia T. N. " & Key
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "Ponga huella o Tarjeta"
-                        l = StringLen20(s1)
+                        Linea2 = StringLen20(s1)
 
                         inci_term10 = Key
 
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,0b,2"
                 End Select
             Case "0,0b,2"
@@ -306,37 +306,37 @@ Partial Public Class form1
 
                     Case "C"
                         s1 = ">2.- Incidencia Temporizada"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "3.- Acceso"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,0b"
                     Case "D"
                         s1 = ">4.- Fichaje"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "5.- Salir"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,2"
                     Case "B"
                         Timer16.Enabled = True
                         num_menu_term_10 = "0"
                     Case "A"
                         s1 = "3.1.- Puerta Numero?"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = ""
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,1,1"
                 End Select
             Case "0,1,1"
                 Select Case Key
                     Case "B"
                         s1 = ">3.- Acceso"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "4.- Fichaje"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,1"
                     Case "A"
                     Case "C"
@@ -347,20 +347,20 @@ Partial Public Class form1
                         If Not IsNumeric(Key) Then Exit Sub
                         puerta10 = Int(Key)
                         s1 = "Puerta N." & Key & " Escoja:"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "1.Hue 2.Cod 3.Tarj"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,1,2"
                 End Select
             Case "0,1,2"
                 Select Case Key
                     Case "B"
                         s1 = "3.1.- Numero de Puerta?"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = ""
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,1,1"
                     ' Both 1 and A start fingerprint identification for the chosen door.
                     Case "1"
@@ -369,14 +369,14 @@ Partial Public Class form1
                     ' key still selects among the three methods.
                     Case "3"
                         s1 = "Pase su tarjeta:"
-                        s = StringLen20(s1)
-                        l = ""
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea1 = StringLen20(s1)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                     Case "2"
                         s1 = "Introduzca su ID:"
-                        s = StringLen20(s1)
-                        l = ""
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea1 = StringLen20(s1)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
 
 
                         num_menu_term_10 = "0,1,2,1"
@@ -387,10 +387,10 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         s1 = "Puerta N." & puerta10 & " Escoja:"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "1.Hue 2.Cod 3.Tarj"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
 
 
                         num_menu_term_10 = "0,1,2"
@@ -408,35 +408,35 @@ Partial Public Class form1
                             pass_usu_depass10 = ""
 
                             s1 = "Introduzca Password:"
-                            s = StringLen20(s1)
-                            l = pass_usu_depass10
-                            MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                            Linea1 = StringLen20(s1)
+                            Linea2 = pass_usu_depass10
+                            resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         Else
                         End If
 
                     Case "F"
                         id_usu_deID10 = ""
                         s1 = "Introduzca su ID:"
-                        s = StringLen20(s1)
-                        l = id_usu_deID10
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea1 = StringLen20(s1)
+                        Linea2 = id_usu_deID10
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                     Case Else
                         ' The ID is built one key at a time. F clears it without leaving the
                         ' state.
                         id_usu_deID10 = id_usu_deID10 & Key
                         s1 = "Introduzca su ID:"
-                        s = StringLen20(s1)
-                        l = id_usu_deID10
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea1 = StringLen20(s1)
+                        Linea2 = id_usu_deID10
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0,1,2,2"
                 Select Case Key
                     Case "B"
                         id_usu_deID10 = ""
                         s1 = "Introduzca su ID:"
-                        s = StringLen20(s1)
-                        l = id_usu_deID10
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea1 = StringLen20(s1)
+                        Linea2 = id_usu_deID10
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,1,2,1"
                     Case "A"
                         ' This is a plain string comparison of the typed keys with
@@ -449,10 +449,10 @@ Partial Public Class form1
 
                         Else
                             s1 = "Password Incorrecto"
-                            s = StringLen20(s1)
+                            Linea1 = StringLen20(s1)
                             s1 = ""
-                            l = StringLen20(s1)
-                            MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                            Linea2 = StringLen20(s1)
+                            resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_10 = "0"
                             Timer16.Enabled = True
                         End If
@@ -460,14 +460,14 @@ Partial Public Class form1
                     Case "F"
                         pass_usu_depass10 = ""
                         s1 = "Introduzca Password:"
-                        s = StringLen20(s1)
-                        l = pass_usu_depass10
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea1 = StringLen20(s1)
+                        Linea2 = pass_usu_depass10
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                     Case Else
 
                         pass_usu_depass10 = pass_usu_depass10 & Key
                         s1 = "Introduzca Password:"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         ' s2 is a local that starts empty on each key press, so the mask holds one
                         ' asterisk per stored character. After typing 4, 7, 1 the display shows
                         ' "***" and never the digits.
@@ -475,37 +475,37 @@ Partial Public Class form1
                         For aa = 1 To i_aa Step 1
                             s2 = s2 & "*"
                         Next aa
-                        l = s2
+                        Linea2 = s2
 
 
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
 
                 End Select
             Case "0,2"
                 Select Case Key
                     Case "C"
                         s1 = ">3.- Acceso"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "4.- Fichaje"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,1"
                     Case "D"
                         s1 = "4.- Fichaje"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = ">5.- Salir"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,3"
                     Case "B"
                         Timer16.Enabled = True
                         num_menu_term_10 = "0"
                     Case "A"
                         s1 = ">4.1.- Por Huella"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "4.2.- Por Password"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,2,1"
                 End Select
             Case "0,2,1"
@@ -513,17 +513,17 @@ Partial Public Class form1
 
                     Case "D"
                         s1 = "4.1.- Por Huella"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = ">4.2.- Por Password"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,2,2"
                     Case "B"
                         s1 = ">4.- Fichaje"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "5.- Salir"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,2"
                     Case "A"
                         cmdUserIdentifyBioMax2_Click10(10)
@@ -535,23 +535,23 @@ Partial Public Class form1
 
                     Case "C"
                         s1 = ">4.1.- Por Huella"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "4.2.- Por Password"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,2,1"
                     Case "B"
                         s1 = ">4.- Fichaje"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "5.- Salir"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,2"
                     Case "A"
                         s1 = "Introduzca su ID:"
-                        s = StringLen20(s1)
-                        l = ""
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea1 = StringLen20(s1)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,2,2,1"
 
 
@@ -560,10 +560,10 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         s1 = "4.1.- Por Huella"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = ">4.2.- Por Password"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,2,2"
                     Case "A"
 
@@ -577,9 +577,9 @@ Partial Public Class form1
                             pass_usu_depass10 = ""
 
                             s1 = "Introduzca Password:"
-                            s = StringLen20(s1)
-                            l = pass_usu_depass10
-                            MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                            Linea1 = StringLen20(s1)
+                            Linea2 = pass_usu_depass10
+                            resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         Else
                         End If
 
@@ -587,15 +587,15 @@ Partial Public Class form1
                     Case "F"
                         id_usu_deID10 = ""
                         s1 = "Introduzca su ID:"
-                        s = StringLen20(s1)
-                        l = id_usu_deID10
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea1 = StringLen20(s1)
+                        Linea2 = id_usu_deID10
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                     Case Else
                         id_usu_deID10 = id_usu_deID10 & Key
                         s1 = "Introduzca su ID:"
-                        s = StringLen20(s1)
-                        l = id_usu_deID10
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea1 = StringLen20(s1)
+                        Linea2 = id_usu_deID10
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
 
                 End Select
             Case "0,2,2,2"
@@ -603,9 +603,9 @@ Partial Public Class form1
                     Case "B"
                         id_usu_deID10 = ""
                         s1 = "Introduzca su ID:"
-                        s = StringLen20(s1)
-                        l = id_usu_deID10
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea1 = StringLen20(s1)
+                        Linea2 = id_usu_deID10
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,2,2,1"
                     Case "A"
                         ' Same comparison as in "0,1,2,2", but reached from the clock-in menu, so
@@ -617,10 +617,10 @@ Partial Public Class form1
 
                         Else
                             s1 = "Password Incorrecto"
-                            s = StringLen20(s1)
+                            Linea1 = StringLen20(s1)
                             s1 = ""
-                            l = StringLen20(s1)
-                            MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                            Linea2 = StringLen20(s1)
+                            resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_10 = "0"
                             Timer16.Enabled = True
                         End If
@@ -628,30 +628,30 @@ Partial Public Class form1
                     Case "F"
                         pass_usu_depass10 = ""
                         s1 = "Introduzca Password:"
-                        s = StringLen20(s1)
-                        l = pass_usu_depass10
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea1 = StringLen20(s1)
+                        Linea2 = pass_usu_depass10
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                     Case Else
                         pass_usu_depass10 = pass_usu_depass10 & Key
                         s1 = "Introduzca Password:"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         ' This is the same masking as in the other password states, built in
                         ' mala_huella, which is also a fresh local on each call.
                         contador = Len(pass_usu_depass10)
                         For aa = 1 To contador Step 1
                             mala_huella = mala_huella & "*"
                         Next aa
-                        l = mala_huella
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = mala_huella
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0,3"
                 Select Case Key
                     Case "C"
                         s1 = ">4.- Fichaje"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         s1 = "5.- Salir"
-                        l = StringLen20(s1)
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        Linea2 = StringLen20(s1)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,2"
                     Case "B"
                         Timer16.Enabled = True
@@ -676,10 +676,10 @@ Partial Public Class form1
                         Else
                             s1 = "Password Incorrecto"
 
-                            s = StringLen20(s1)
+                            Linea1 = StringLen20(s1)
                             s1 = ""
-                            l = StringLen20(s1)
-                            MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                            Linea2 = StringLen20(s1)
+                            resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_10 = "0,1,2,no"
                             pass_usu_depass10 = ""
                             ' tTOutFinMis is set only on a failed password in this state, together
@@ -696,15 +696,15 @@ Partial Public Class form1
 
                         pass_usu_depass10 = pass_usu_depass10 & Key
                         s1 = "Introduzca Password:"
-                        s = StringLen20(s1)
+                        Linea1 = StringLen20(s1)
                         i_aa = Len(pass_usu_depass10)
                         For aa = 1 To i_aa Step 1
                             s2 = s2 & "*"
                         Next aa
-                        l = s2
+                        Linea2 = s2
 
 
-                        MyByte = KBIOMAXctl10.WriteDisplay(s & l)
+                        resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                 End Select
             ' Any other state, including the "si" and "no" results, ignores the key here.
             Case Else

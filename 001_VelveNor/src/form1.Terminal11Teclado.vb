@@ -18,9 +18,9 @@ Partial Public Class form1
     ''' </summary>
     Private Sub KBIOMAXctl11_OnKey(ByVal Key As String) Handles KBIOMAXctl11.OnKey
 
-        Dim recvBuf As String = Nothing
-        Dim recvBuf1 As String
-        Dim i As Byte
+        Dim Linea1 As String = Nothing
+        Dim texto As String
+        Dim resultado As Byte
 
         ' Every key zeroes timeout_t11 and w11 and stops Timer17 before any branch runs. Only the
         ' branches that close a dialog turn Timer17 back on. Within this handler, it is running
@@ -38,15 +38,15 @@ Partial Public Class form1
                     'MODO DNI
                     If My.Settings.permitir_dni = "1" Then
                         'MODO DNI PERMITIDO
-                        recvBuf1 = "Introduzca su DNI"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = ""
+                        texto = "Introduzca su DNI"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = ""
                         ' Quick entry fixes the door at 11. Only the door prompt at "0,1,1" sets
                         ' puerta11 from a key.
                         puerta11 = 11
                         DNI_usu_deID11 = ""
                         cod_acc_term_11 = ""
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         ' The "D" key has no Exit Sub on this path, so it also reaches the menu
                         ' Select below with the state now "DNI_1". There the empty Case "D"
                         ' swallows it. If "D" were dropped from the ignored keys in that state, it
@@ -54,11 +54,11 @@ Partial Public Class form1
                         num_menu_term_11 = ("DNI_1")
                     Else
                         'MODO DNI NO PEMITIDO
-                        recvBuf1 = "    SISTEMA DNI     "
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "    NO PERMITIDO    "
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "    SISTEMA DNI     "
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "    NO PERMITIDO    "
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         ' The refusal stays on screen with Timer17 running and the state back at
                         ' "0". Exit Sub stops the "D" from reaching the menu Select.
                         Timer17.Enabled = True
@@ -68,12 +68,12 @@ Partial Public Class form1
                     End If
                 Case "C"
                     'PERMITE IDENTIFICARSE POR ID
-                    recvBuf1 = "Introduzca su ID:"
-                    recvBuf = KimLib01.StringLen20(recvBuf1)
-                    recvBuf1 = ""
+                    texto = "Introduzca su ID:"
+                    Linea1 = KimLib01.StringLen20(texto)
+                    texto = ""
                     puerta11 = 11
                     id_usu_deID11 = ""
-                    i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                    resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                     num_menu_term_11 = "0,1,2,1"
                     Exit Sub
                 ' Any other key, A and B included, starts identification at once with state
@@ -114,8 +114,8 @@ Partial Public Class form1
                         ' A and B are commands and C to F are ignored. Every other key is appended
                         ' to the DNI, and the whole buffer is echoed after the prompt.
                         cod_acc_term_11 = cod_acc_term_11 + Key
-                        recvBuf1 = "Introduzca su DNI"
-                        i = KBIOMAXctl11.WriteDisplay(KimLib01.StringLen20(recvBuf1) + cod_acc_term_11)
+                        texto = "Introduzca su DNI"
+                        resultado = KBIOMAXctl11.WriteDisplay(KimLib01.StringLen20(texto) + cod_acc_term_11)
                 End Select
             Case "0"
                 'MENU PRINCIPAL-INICIAL
@@ -132,20 +132,20 @@ Partial Public Class form1
                         cmdUserIdentifyBioMax2_Click11(11)
                     ' C skips the list and opens the door prompt of the access choice directly.
                     Case "C"
-                        recvBuf1 = "3.1.- Puerta Numero?"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = ""
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "3.1.- Puerta Numero?"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = ""
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,1,1")
 
                     ' Any other key opens the list with the cursor on item 1.
                     Case Else
-                        recvBuf1 = ">1.- Incidencia"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "2.- Incidencia Temporizada"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">1.- Incidencia"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "2.- Incidencia Temporizada"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,0")
                 End Select
 
@@ -155,28 +155,28 @@ Partial Public Class form1
                     ' C on item 1 keeps the cursor on item 1. The list does not wrap at either
                     ' end.
                     Case "C"
-                        recvBuf1 = ">1.- Incidencia"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "2.- Incidencia Temporizada"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">1.- Incidencia"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "2.- Incidencia Temporizada"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,0")
                     Case "D"
-                        recvBuf1 = ">2.- Incidencia Temporizada"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "3.- Acceso"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">2.- Incidencia Temporizada"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "3.- Acceso"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,0b")
                     Case "B"
                         Timer17.Enabled = True
                         num_menu_term_11 = "0"
                     Case "A"
-                        recvBuf1 = "1.1.- N. Incidencia?"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = ""
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "1.1.- N. Incidencia?"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = ""
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,0,1")
 
                 End Select
@@ -185,11 +185,11 @@ Partial Public Class form1
                 'MENU Numero de Incidencia
                 Select Case Key
                     Case "B"
-                        recvBuf1 = ">1.- Incidencia"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "2.- Incidencia Temporizada"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">1.- Incidencia"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "2.- Incidencia Temporizada"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,0")
                     Case "A"
                     Case "C"
@@ -199,12 +199,12 @@ Partial Public Class form1
                         ' The incident number is the single key pressed, kept in inci_term11. The
                         ' state moves on at once, so later keys cannot extend it. A, C and F are
                         ' ignored here, so they never become the number.
-                        recvBuf1 = "Incidencia N. " & Key
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "Ponga huella o Tarjeta"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
+                        texto = "Incidencia N. " & Key
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "Ponga huella o Tarjeta"
+                        texto = KimLib01.StringLen20(texto)
                         inci_term11 = Key
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,0,2")
                 End Select
 
@@ -246,28 +246,28 @@ Partial Public Class form1
                 'MENU 0,0b SECUNCIACION DE INCIDENCI TEMPORIZADA
                 Select Case Key
                     Case "C"
-                        recvBuf1 = ">1.- Incidencia"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "2.- Incidencia Temporizada"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">1.- Incidencia"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "2.- Incidencia Temporizada"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,0")
                     Case "D"
-                        recvBuf1 = ">3.- Acceso"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "4.- Fichaje"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">3.- Acceso"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "4.- Fichaje"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,1")
                     Case "B"
                         Timer17.Enabled = True
                         num_menu_term_11 = "0"
                     Case "A"
-                        recvBuf1 = "2.1.- N. Incidencia T?"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = ""
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "2.1.- N. Incidencia T?"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = ""
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,0b,1")
                 End Select
 
@@ -275,20 +275,20 @@ Partial Public Class form1
                 'MENU NUMERO DE INCIDENCIA t
                 Select Case Key
                     Case "B"
-                        recvBuf1 = ">2.- Incidencia Temporizada"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "3.- Acceso"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">2.- Incidencia Temporizada"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "3.- Acceso"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,0b")
                     Case "A", "C", "D", "E", "F"
                     Case Else
-                        recvBuf1 = "Incidencia T. N. " & Key
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "Ponga huella o Tarjeta"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
+                        texto = "Incidencia T. N. " & Key
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "Ponga huella o Tarjeta"
+                        texto = KimLib01.StringLen20(texto)
                         inci_term11 = Key
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,0b,2")
                 End Select
 
@@ -321,28 +321,28 @@ Partial Public Class form1
             Case "0,1"
                 Select Case Key
                     Case "C"
-                        recvBuf1 = ">2.- Incidencia Temporizada"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "3.- Acceso"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">2.- Incidencia Temporizada"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "3.- Acceso"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,0b")
                     Case "D"
-                        recvBuf1 = ">4.- Fichaje"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "5.- Salir"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">4.- Fichaje"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "5.- Salir"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,2")
                     Case "B"
                         Timer17.Enabled = True
                         num_menu_term_11 = "0"
                     Case "A"
-                        recvBuf1 = "3.1.- Puerta Numero?"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = ""
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "3.1.- Puerta Numero?"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = ""
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,1,1")
                 End Select
 
@@ -350,11 +350,11 @@ Partial Public Class form1
                 'MENU NUMERO DE PUERTA fic
                 Select Case Key
                     Case "B"
-                        recvBuf1 = ">3.- Acceso"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "4.- Fichaje"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">3.- Acceso"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "4.- Fichaje"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,1")
                     Case "A"
                     Case "C"
@@ -363,11 +363,11 @@ Partial Public Class form1
                         ' The door number is the single key pressed, converted with Int. It
                         ' replaces the 11 set by quick entry.
                         puerta11 = Int(Key)
-                        recvBuf1 = "Puerta N." & Key & " Escoja:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "1.Hue 2.Cod 3.Tarj"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Puerta N." & Key & " Escoja:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "1.Hue 2.Cod 3.Tarj"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,1,2")
                 End Select
 
@@ -375,26 +375,26 @@ Partial Public Class form1
                 'MENU DE identificacion por 1. Huella 2.Password 3.Tarjeta 
                 Select Case Key
                     Case "B"
-                        recvBuf1 = "3.1.- Numero de Puerta?"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = ""
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "3.1.- Numero de Puerta?"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = ""
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,1,1")
                     Case "1"
                         cmdUserIdentifyBioMax2_Click11(11)
                     ' The card prompt leaves the state at "0,1,2", so the next key is still read
                     ' as a choice from this menu.
                     Case "3"
-                        recvBuf1 = "Pase su tarjeta:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = ""
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Pase su tarjeta:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = ""
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                     Case "2"
-                        recvBuf1 = "Introduzca su ID:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = ""
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Introduzca su ID:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = ""
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,1,2,1")
 
                     Case "A"
@@ -407,11 +407,11 @@ Partial Public Class form1
 
                 Select Case Key
                     Case "B"
-                        recvBuf1 = "Puerta N." & puerta11 & " Escoja:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "1.Hue 2.Cod 3.Tarj"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Puerta N." & puerta11 & " Escoja:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "1.Hue 2.Cod 3.Tarj"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,1,2")
 
                     Case "A"
@@ -426,28 +426,28 @@ Partial Public Class form1
                             ' with B from the password state clears only the ID, and the next
                             ' confirm starts an empty password again.
                             pass_usu_depass11 = ""
-                            recvBuf1 = "Introduzca Password:"
-                            recvBuf = KimLib01.StringLen20(recvBuf1)
-                            recvBuf1 = pass_usu_depass11
-                            i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                            texto = "Introduzca Password:"
+                            Linea1 = KimLib01.StringLen20(texto)
+                            texto = pass_usu_depass11
+                            resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
 
                         Else
                         End If
                     ' F clears the whole ID, not just the last character.
                     Case "F"
                         id_usu_deID11 = ""
-                        recvBuf1 = "Introduzca su ID:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = id_usu_deID11
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Introduzca su ID:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = id_usu_deID11
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                     ' Every key other than A, B and F is appended, and the whole ID is echoed on
                     ' the second line.
                     Case Else
                         id_usu_deID11 = id_usu_deID11 + Key
-                        recvBuf1 = "Introduzca su ID:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = id_usu_deID11
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Introduzca su ID:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = id_usu_deID11
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
 
                 End Select
 
@@ -458,10 +458,10 @@ Partial Public Class form1
                     ' the next confirm of the ID.
                     Case "B"
                         id_usu_deID11 = ""
-                        recvBuf1 = "Introduzca su ID:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = id_usu_deID11
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Introduzca su ID:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = id_usu_deID11
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,1,2,1")
 
                     Case "A"
@@ -478,25 +478,25 @@ Partial Public Class form1
                         Else
                             ' A wrong password ends the dialog. The user starts again from the
                             ' main menu rather than retyping the password.
-                            recvBuf1 = "Password Incorrecto"
-                            recvBuf = KimLib01.StringLen20(recvBuf1)
-                            recvBuf1 = ""
-                            recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                            i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                            texto = "Password Incorrecto"
+                            Linea1 = KimLib01.StringLen20(texto)
+                            texto = ""
+                            texto = KimLib01.StringLen20(texto)
+                            resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                             num_menu_term_11 = ("0")
                             Timer17.Enabled = True
                         End If
 
                     Case "F"
                         pass_usu_depass11 = ""
-                        recvBuf1 = "Introduzca Password:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = pass_usu_depass11
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Introduzca Password:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = pass_usu_depass11
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                     Case Else
                         pass_usu_depass11 = pass_usu_depass11 + Key
-                        recvBuf1 = "Introduzca Password:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
+                        texto = "Introduzca Password:"
+                        Linea1 = KimLib01.StringLen20(texto)
                         ' One asterisk per typed character, so the display never shows the
                         ' password itself. After "4", "7", "1" the second line reads "***".
                         ' asteriscos starts as Nothing, which the & operator treats as an empty
@@ -505,35 +505,35 @@ Partial Public Class form1
                         For j11 As Integer = 1 To Len(pass_usu_depass11)
                             asteriscos = asteriscos & "*"
                         Next j11
-                        recvBuf1 = asteriscos
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = asteriscos
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                 End Select
 
             Case "0,2"
                 Select Case Key
                     Case "C"
-                        recvBuf1 = ">3.- Acceso"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "4.- Fichaje"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">3.- Acceso"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "4.- Fichaje"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,1")
                     Case "D"
-                        recvBuf1 = "4.- Fichaje"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = ">5.- Salir"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "4.- Fichaje"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = ">5.- Salir"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,3")
                     Case "B"
                         Timer17.Enabled = True
                         num_menu_term_11 = "0"
                     Case "A"
-                        recvBuf1 = ">4.1.- Por Huella"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "4.2.- Por Password"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">4.1.- Por Huella"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "4.2.- Por Password"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,2,1")
 
                 End Select
@@ -541,18 +541,18 @@ Partial Public Class form1
             Case "0,2,1"
                 Select Case Key
                     Case "D"
-                        recvBuf1 = "4.1.- Por Huella"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = ">4.2.- Por Password"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "4.1.- Por Huella"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = ">4.2.- Por Password"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,2,2")
                     Case "B"
-                        recvBuf1 = ">4.- Fichaje"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "5.- Salir"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">4.- Fichaje"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "5.- Salir"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,2")
                     Case "A"
                         cmdUserIdentifyBioMax2_Click11(11)
@@ -562,24 +562,24 @@ Partial Public Class form1
                 'RELLENAR ID GENERADO POR TECLADO
                 Select Case Key
                     Case "C"
-                        recvBuf1 = ">4.1.- Por Huella"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "4.2.- Por Password"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">4.1.- Por Huella"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "4.2.- Por Password"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,2,1")
                     Case "B"
-                        recvBuf1 = ">4.- Fichaje"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "5.- Salir"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">4.- Fichaje"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "5.- Salir"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,2")
                     Case "A"
-                        recvBuf1 = "Introduzca su ID:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = ""
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Introduzca su ID:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = ""
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,2,2,1")
                 End Select
 
@@ -587,11 +587,11 @@ Partial Public Class form1
                 'RELLENAR ID GENERADO POR TECLADO
                 Select Case Key
                     Case "B"
-                        recvBuf1 = "4.1.- Por Huella"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = ">4.2.- Por Password"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "4.1.- Por Huella"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = ">4.2.- Por Password"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,2,2")
 
                     Case "A"
@@ -601,25 +601,25 @@ Partial Public Class form1
                         If num_menu_term_11 <> "0" Then
                             num_menu_term_11 = ("0,2,2,2")
                             pass_usu_depass11 = ""
-                            recvBuf1 = "Introduzca Password:"
-                            recvBuf = KimLib01.StringLen20(recvBuf1)
-                            recvBuf1 = pass_usu_depass11
-                            i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                            texto = "Introduzca Password:"
+                            Linea1 = KimLib01.StringLen20(texto)
+                            texto = pass_usu_depass11
+                            resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
 
                         Else
                         End If
                     Case "F"
                         id_usu_deID11 = ""
-                        recvBuf1 = "Introduzca su ID:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = id_usu_deID11
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Introduzca su ID:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = id_usu_deID11
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                     Case Else
                         id_usu_deID11 = id_usu_deID11 + Key
-                        recvBuf1 = "Introduzca su ID:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = id_usu_deID11
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Introduzca su ID:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = id_usu_deID11
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
 
                 End Select
 
@@ -628,10 +628,10 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         id_usu_deID11 = ""
-                        recvBuf1 = "Introduzca su ID:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = id_usu_deID11
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Introduzca su ID:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = id_usu_deID11
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,2,2,1")
                     Case "A"
 
@@ -641,31 +641,31 @@ Partial Public Class form1
                             ShowWelcome11(nom_usu_term11)
 
                         Else
-                            recvBuf1 = "Password Incorrecto"
-                            recvBuf = KimLib01.StringLen20(recvBuf1)
-                            recvBuf1 = ""
-                            recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                            i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                            texto = "Password Incorrecto"
+                            Linea1 = KimLib01.StringLen20(texto)
+                            texto = ""
+                            texto = KimLib01.StringLen20(texto)
+                            resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                             num_menu_term_11 = ("0")
                             Timer17.Enabled = True
                         End If
 
                     Case "F"
                         pass_usu_depass11 = ""
-                        recvBuf1 = "Introduzca Password:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = pass_usu_depass11
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = "Introduzca Password:"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = pass_usu_depass11
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                     Case Else
                         pass_usu_depass11 = pass_usu_depass11 + Key
-                        recvBuf1 = "Introduzca Password:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
+                        texto = "Introduzca Password:"
+                        Linea1 = KimLib01.StringLen20(texto)
                         Dim asteriscos As String
                         For j11 As Integer = 1 To Len(pass_usu_depass11)
                             asteriscos = asteriscos & "*"
                         Next j11
-                        recvBuf1 = asteriscos
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = asteriscos
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                 End Select
 
             Case "0,3"
@@ -673,11 +673,11 @@ Partial Public Class form1
                     ' Item 5 is the last entry and there is no D case here, so the cursor cannot
                     ' move past it.
                     Case "C"
-                        recvBuf1 = ">4.- Fichaje"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
-                        recvBuf1 = "5.- Salir"
-                        recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = ">4.- Fichaje"
+                        Linea1 = KimLib01.StringLen20(texto)
+                        texto = "5.- Salir"
+                        texto = KimLib01.StringLen20(texto)
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,2")
 
                     Case "B"
@@ -709,11 +709,11 @@ Partial Public Class form1
                             num_menu_term_11 = "0,1,2,si"
                             pass_usu_depass11 = ""
                         Else
-                            recvBuf1 = "Password Incorrecto"
-                            recvBuf = KimLib01.StringLen20(recvBuf1)
-                            recvBuf1 = ""
-                            recvBuf1 = KimLib01.StringLen20(recvBuf1)
-                            i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                            texto = "Password Incorrecto"
+                            Linea1 = KimLib01.StringLen20(texto)
+                            texto = ""
+                            texto = KimLib01.StringLen20(texto)
+                            resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                             num_menu_term_11 = ("0,1,2,no")
                             pass_usu_depass11 = ""
                             tTOutFinMis = 11
@@ -727,14 +727,14 @@ Partial Public Class form1
 
                     Case Else
                         pass_usu_depass11 = pass_usu_depass11 + Key
-                        recvBuf1 = "Introduzca Password:"
-                        recvBuf = KimLib01.StringLen20(recvBuf1)
+                        texto = "Introduzca Password:"
+                        Linea1 = KimLib01.StringLen20(texto)
                         Dim asteriscos As String
                         For j11 As Integer = 1 To Len(pass_usu_depass11)
                             asteriscos = asteriscos & "*"
                         Next j11
-                        recvBuf1 = asteriscos
-                        i = KBIOMAXctl11.WriteDisplay(recvBuf + recvBuf1)
+                        texto = asteriscos
+                        resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
 
                 End Select
             Case Else

@@ -25,10 +25,10 @@ Partial Public Class form1
     ''' while one is being typed.
     ''' </summary>
     Private Sub KBIOMAXctl12_OnKey(ByVal Key As String) Handles KBIOMAXctl12.OnKey
-        Dim estado12 As Byte
+        Dim resultado As Byte
         Dim Cadena12 As String
-        Dim CodeEscritura12 As String
-        Dim CadenaAux As String
+        Dim Linea1 As String
+        Dim Linea2 As String
         Dim lencad As Integer
         Dim i12 As Integer
         Dim lencad2 As Integer
@@ -49,12 +49,12 @@ Partial Public Class form1
                 Case "D"
                     If My.Settings.permitir_dni = "1" Then
                         Cadena12 = "Introduzca su DNI"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = ""
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = ""
                         puerta12 = 12
                         DNI_usu_deID12 = ""
                         cod_acc_term_12 = ""
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         ' There is no Return here. The same key then runs through the state switch
                         ' below as "DNI_1", where "D" is ignored, so it is not added to the DNI.
                         num_menu_term_12 = "DNI_1"
@@ -63,10 +63,10 @@ Partial Public Class form1
                         ' idle at once. The Return keeps the state switch below from acting on
                         ' this key.
                         Cadena12 = "    SISTEMA DNI     "
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "    NO PERMITIDO    "
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         Timer18.Enabled = True
                         num_menu_term_12 = "0"
                         cod_acc_term_12 = ""
@@ -74,13 +74,13 @@ Partial Public Class form1
                     End If
                 Case "C"
                     Cadena12 = "Introduzca su ID:"
-                    CodeEscritura12 = StringLen20(Cadena12)
-                    CadenaAux = ""
+                    Linea1 = StringLen20(Cadena12)
+                    Linea2 = ""
                     ' Shortcut paths never ask for a door. puerta12 is fixed to 12, the same value
                     ' handed to cmdUserIdentifyBioMax2_Click12.
                     puerta12 = 12
                     id_usu_deID12 = ""
-                    estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                    resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_12 = "0,1,2,1"
                     Return
                 Case Else
@@ -118,9 +118,9 @@ Partial Public Class form1
                         ' to F are ignored, and A and B act as commands.
                         cod_acc_term_12 = cod_acc_term_12 & Key
                         Cadena12 = "Introduzca su DNI"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = cod_acc_term_12
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = cod_acc_term_12
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0"
                 ' Entering the idle state clears the ID and password buffers before the key is
@@ -139,18 +139,18 @@ Partial Public Class form1
                     ' C from idle skips the menu and asks for the door number directly.
                     Case "C"
                         Cadena12 = "3.1.- Puerta Numero?"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = ""
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,1,1"
                     ' Any key other than A, B or C opens the menu at its first item.
                     Case Else
                         Cadena12 = ">1.- Incidencia"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "2.- Incidencia Temporizada"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,0"
                 End Select
             Case "0,0"
@@ -159,27 +159,27 @@ Partial Public Class form1
                     ' "1.- Incidencia" is the first item, so moving up just redraws it.
                     Case "C"
                         Cadena12 = ">1.- Incidencia"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "2.- Incidencia Temporizada"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,0"
                     Case "D"
                         Cadena12 = ">2.- Incidencia Temporizada"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "3.- Acceso"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,0b"
                     Case "B"
                         Timer18.Enabled = True
                         num_menu_term_12 = "0"
                     Case "A"
                         Cadena12 = "1.1.- N. Incidencia?"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = ""
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,0,1"
                 End Select
             Case "0,0,1"
@@ -187,23 +187,23 @@ Partial Public Class form1
                     'inc
                     Case "B"
                         Cadena12 = ">1.- Incidencia"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "2.- Incidencia Temporizada"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,0"
                     Case "A"
                     Case "C"
                     Case "F"
                     Case Else
                         Cadena12 = "Incidencia N. " & Key
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "Ponga huella o Tarjeta"
-                        CadenaAux = StringLen20(Cadena12)
+                        Linea2 = StringLen20(Cadena12)
                         ' The incident number is a single key. It is kept in inci_term12 while the
                         ' user identifies in the next step.
                         inci_term12 = Key
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,0,2"
                 End Select
             Case "0,0,2"
@@ -236,27 +236,27 @@ Partial Public Class form1
                 Select Key
                     Case "C"
                         Cadena12 = ">1.- Incidencia"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "2.- Incidencia Temporizada"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,0"
                     Case "D"
                         Cadena12 = ">3.- Acceso"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "4.- Fichaje"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,1"
                     Case "B"
                         Timer18.Enabled = True
                         num_menu_term_12 = "0"
                     Case "A"
                         Cadena12 = "2.1.- N. Incidencia T?"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = ""
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,0b,1"
                 End Select
             Case "0,0b,1"
@@ -264,20 +264,20 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         Cadena12 = ">2.- Incidencia Temporizada"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "3.- Acceso"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,0b"
                     ' The other letter keys are ignored; a digit is the timed incident number.
                     Case "A", "C", "D", "E", "F"
                     Case Else
                         Cadena12 = "Incidencia T. N. " & Key
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "Ponga huella o Tarjeta"
-                        CadenaAux = StringLen20(Cadena12)
+                        Linea2 = StringLen20(Cadena12)
                         inci_term12 = Key
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,0b,2"
                 End Select
             Case "0,0b,2"
@@ -305,27 +305,27 @@ Partial Public Class form1
                     'acces
                     Case "C"
                         Cadena12 = ">2.- Incidencia Temporizada"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "3.- Acceso"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,0b"
                     Case "D"
                         Cadena12 = ">4.- Fichaje"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "5.- Salir"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,2"
                     Case "B"
                         Timer18.Enabled = True
                         num_menu_term_12 = "0"
                     Case "A"
                         Cadena12 = "3.1.- Puerta Numero?"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = ""
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,1,1"
                 End Select
             Case "0,1,1"
@@ -333,10 +333,10 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         Cadena12 = ">3.- Acceso"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "4.- Fichaje"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,1"
                     Case "A"
                     Case "C"
@@ -348,10 +348,10 @@ Partial Public Class form1
                         ' value kept in puerta12 is used by the identification that follows.
                         puerta12 = VB.Int(Key)
                         Cadena12 = "Puerta N." & Key & " Escoja:"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "1.Hue 2.Cod 3.Tarj"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,1,2"
                 End Select
             Case "0,1,2"
@@ -359,10 +359,10 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         Cadena12 = "3.1.- Numero de Puerta?"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = ""
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,1,1"
                     Case "1"
                         cmdUserIdentifyBioMax2_Click12(12)
@@ -370,14 +370,14 @@ Partial Public Class form1
                     ' as a method choice.
                     Case "3"
                         Cadena12 = "Pase su tarjeta:"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = ""
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                     Case "2"
                         Cadena12 = "Introduzca su ID:"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = ""
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,1,2,1"
                     Case "A"
                         cmdUserIdentifyBioMax2_Click12(12)
@@ -388,10 +388,10 @@ Partial Public Class form1
                         ' The redraw uses the stored puerta12, because the current key is B and
                         ' not the door number.
                         Cadena12 = "Puerta N." & puerta12 & " Escoja:"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "1.Hue 2.Cod 3.Tarj"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,1,2"
                     Case "A"
                         obtener_Datos_usuario_por_password12(id_usu_deID12)
@@ -404,25 +404,25 @@ Partial Public Class form1
                             ' Clearing it here makes each new password prompt start empty.
                             pass_usu_depass12 = ""
                             Cadena12 = "Introduzca Password:"
-                            CodeEscritura12 = StringLen20(Cadena12)
-                            CadenaAux = pass_usu_depass12
-                            estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                            Linea1 = StringLen20(Cadena12)
+                            Linea2 = pass_usu_depass12
+                            resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         Else
                         End If
                     Case "F"
                         id_usu_deID12 = ""
                         Cadena12 = "Introduzca su ID:"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = id_usu_deID12
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = id_usu_deID12
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                     ' Keys other than A, B and F, letters C to E included, are appended to the ID
                     ' with no length limit.
                     Case Else
                         id_usu_deID12 = id_usu_deID12 & Key
                         Cadena12 = "Introduzca su ID:"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = id_usu_deID12
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = id_usu_deID12
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0,1,2,2"
                 Select Case Key
@@ -431,9 +431,9 @@ Partial Public Class form1
                         ' when A asks for it again.
                         id_usu_deID12 = ""
                         Cadena12 = "Introduzca su ID:"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = id_usu_deID12
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = id_usu_deID12
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,1,2,1"
                     Case "A"
                         ' The typed text must equal pass_usu_term12 exactly. A mismatch shows the
@@ -447,60 +447,60 @@ Partial Public Class form1
                             ShowWelcome12(nom_usu_term12)
                         Else
                             Cadena12 = "Password Incorrecto"
-                            CodeEscritura12 = StringLen20(Cadena12)
+                            Linea1 = StringLen20(Cadena12)
                             Cadena12 = ""
-                            CadenaAux = StringLen20(Cadena12)
-                            estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                            Linea2 = StringLen20(Cadena12)
+                            resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_12 = "0"
                             Timer18.Enabled = True
                         End If
                     Case "F"
                         pass_usu_depass12 = ""
                         Cadena12 = "Introduzca Password:"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = pass_usu_depass12
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = pass_usu_depass12
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                     Case Else
                         pass_usu_depass12 = pass_usu_depass12 & Key
                         Cadena12 = "Introduzca Password:"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         lencad = Len(pass_usu_depass12)
-                        CadenaAux = ""
+                        Linea2 = ""
                         ' One asterisk is drawn per typed character, so the length shows but the
                         ' digits do not. For example, "1234" is drawn as "****".
                         For i12 = 1 To lencad
-                            CadenaAux = CadenaAux & "*"
+                            Linea2 = Linea2 & "*"
                         Next
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0,2"
                 Select Case Key
                     'fichaje
                     Case "C"
                         Cadena12 = ">3.- Acceso"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "4.- Fichaje"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,1"
                     Case "D"
                         ' "5.- Salir" is the last item. The marker moves to the second line
                         ' instead of scrolling the list.
                         Cadena12 = "4.- Fichaje"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = ">5.- Salir"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,3"
                     Case "B"
                         Timer18.Enabled = True
                         num_menu_term_12 = "0"
                     Case "A"
                         Cadena12 = ">4.1.- Por Huella"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "4.2.- Por Password"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,2,1"
                 End Select
             Case "0,2,1"
@@ -508,17 +508,17 @@ Partial Public Class form1
                 Select Case Key
                     Case "D"
                         Cadena12 = "4.1.- Por Huella"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = ">4.2.- Por Password"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,2,2"
                     Case "B"
                         Cadena12 = ">4.- Fichaje"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "5.- Salir"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,2"
                     Case "A"
                         cmdUserIdentifyBioMax2_Click12(12)
@@ -528,33 +528,33 @@ Partial Public Class form1
                 Select Case Key
                     Case "C"
                         Cadena12 = ">4.1.- Por Huella"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "4.2.- Por Password"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,2,1"
                     Case "B"
                         Cadena12 = ">4.- Fichaje"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "5.- Salir"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,2"
                     Case "A"
                         Cadena12 = "Introduzca su ID:"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = ""
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,2,2,1"
                 End Select
             Case "0,2,2,1"
                 Select Case Key
                     Case "B"
                         Cadena12 = "4.1.- Por Huella"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = ">4.2.- Por Password"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,2,2"
                     Case "A"
                         ' This is the same lookup check as in door access. On success, the
@@ -564,32 +564,32 @@ Partial Public Class form1
                             num_menu_term_12 = "0,2,2,2"
                             pass_usu_depass12 = ""
                             Cadena12 = "Introduzca Password:"
-                            CodeEscritura12 = StringLen20(Cadena12)
-                            CadenaAux = pass_usu_depass12
-                            estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                            Linea1 = StringLen20(Cadena12)
+                            Linea2 = pass_usu_depass12
+                            resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         Else
                         End If
                     Case "F"
                         id_usu_deID12 = ""
                         Cadena12 = "Introduzca su ID:"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = id_usu_deID12
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = id_usu_deID12
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                     Case Else
                         id_usu_deID12 = id_usu_deID12 & Key
                         Cadena12 = "Introduzca su ID:"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = id_usu_deID12
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = id_usu_deID12
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0,2,2,2"
                 Select Case Key
                     Case "B"
                         id_usu_deID12 = ""
                         Cadena12 = "Introduzca su ID:"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = id_usu_deID12
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = id_usu_deID12
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,2,2,1"
                     Case "A"
                         ' This is the same password check as in door access, but success is stored
@@ -600,39 +600,39 @@ Partial Public Class form1
                             ShowWelcome12(nom_usu_term12)
                         Else
                             Cadena12 = "Password Incorrecto"
-                            CodeEscritura12 = StringLen20(Cadena12)
+                            Linea1 = StringLen20(Cadena12)
                             Cadena12 = ""
-                            CadenaAux = StringLen20(Cadena12)
-                            estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                            Linea2 = StringLen20(Cadena12)
+                            resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_12 = "0"
                             Timer18.Enabled = True
                         End If
                     Case "F"
                         pass_usu_depass12 = ""
                         Cadena12 = "Introduzca Password:"
-                        CodeEscritura12 = StringLen20(Cadena12)
-                        CadenaAux = pass_usu_depass12
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea1 = StringLen20(Cadena12)
+                        Linea2 = pass_usu_depass12
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                     Case Else
                         pass_usu_depass12 = pass_usu_depass12 & Key
                         Cadena12 = "Introduzca Password:"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         lencad2 = Len(pass_usu_depass12)
-                        CadenaAux = ""
+                        Linea2 = ""
                         For i2 = 1 To lencad2
-                            CadenaAux = CadenaAux & "*"
+                            Linea2 = Linea2 & "*"
                         Next
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0,3"
                 Select Case Key
                     'salir
                     Case "C"
                         Cadena12 = ">4.- Fichaje"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         Cadena12 = "5.- Salir"
-                        CadenaAux = StringLen20(Cadena12)
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        Linea2 = StringLen20(Cadena12)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,2"
                     Case "B"
                         Timer18.Enabled = True
@@ -657,10 +657,10 @@ Partial Public Class form1
                             pass_usu_depass12 = ""
                         Else
                             Cadena12 = "Password Incorrecto"
-                            CodeEscritura12 = StringLen20(Cadena12)
+                            Linea1 = StringLen20(Cadena12)
                             Cadena12 = ""
-                            CadenaAux = StringLen20(Cadena12)
-                            estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                            Linea2 = StringLen20(Cadena12)
+                            resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_12 = "0,1,2,no"
                             pass_usu_depass12 = ""
                             tTOutFinMis = 12
@@ -675,15 +675,15 @@ Partial Public Class form1
                     Case Else
                         pass_usu_depass12 = pass_usu_depass12 & Key
                         Cadena12 = "Introduzca Password:"
-                        CodeEscritura12 = StringLen20(Cadena12)
+                        Linea1 = StringLen20(Cadena12)
                         ' Same masking as the other password steps: one asterisk per character
                         ' typed so far.
                         lencad3 = Len(pass_usu_depass12)
-                        CadenaAux = ""
+                        Linea2 = ""
                         For i3 = 1 To lencad3
-                            CadenaAux = CadenaAux & "*"
+                            Linea2 = Linea2 & "*"
                         Next
-                        estado12 = KBIOMAXctl12.WriteDisplay(CodeEscritura12 & CadenaAux)
+                        resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case Else
         End Select

@@ -19,10 +19,10 @@ Partial Public Class form1
     ''' </summary>
     Private Sub KBIOMAXctl13_OnKey(ByVal Key As String) Handles KBIOMAXctl13.OnKey
         Dim time_out As Integer
-        Dim abort_f As Byte
+        Dim resultado As Byte
         Dim result As String
-        Dim str1 As String
-        Dim str2 As String
+        Dim Linea1 As String
+        Dim Linea2 As String
         Dim me1 As Integer
         Dim me2 As Integer
         Dim me3 As String
@@ -49,21 +49,21 @@ Partial Public Class form1
                 Case "D" 'tarjeta DNI"
                     If My.Settings.permitir_dni = "1" Then
                         Dim result5 As String = "Introduzca su DNI"
-                        str1 = StringLen20(result5)
-                        str2 = ""
+                        Linea1 = StringLen20(result5)
+                        Linea2 = ""
                         ' Direct entries fix the door at 13. In the menu path the door is typed
                         ' instead.
                         puerta13 = 13
                         DNI_usu_deID13 = ""
                         cod_acc_term_13 = ""
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "DNI_1"
                     Else
                         Dim result5 As String = "    SISTEMA DNI     "
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "    NO PERMITIDO    "
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         ' Exit Sub keeps the "NO PERMITIDO" text on screen. Without it, state "0"
                         ' with key "D" would reach the Case Else below and draw the main menu over
                         ' it.
@@ -75,11 +75,11 @@ Partial Public Class form1
 
                 Case "C"
                     result = "Introduzca su ID:"
-                    str1 = StringLen20(result)
-                    str2 = ""
+                    Linea1 = StringLen20(result)
+                    Linea2 = ""
                     puerta13 = 13
                     id_usu_deID13 = ""
-                    abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                    resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                     ' This is the same ID-entry state the door menu uses, so the A, B and F keys
                     ' behave the same either way.
                     num_menu_term_13 = "0,1,2,1"
@@ -122,9 +122,9 @@ Partial Public Class form1
                         ' far. For example, keys 1, 2, 3 show "123".
                         cod_acc_term_13 = cod_acc_term_13 & Key
                         Dim result5 As String = "Introduzca su DNI"
-                        str1 = StringLen20(result5)
-                        str2 = cod_acc_term_13
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea1 = StringLen20(result5)
+                        Linea2 = cod_acc_term_13
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                 End Select
 
             ' Any key pressed while idle clears the ID and password buffers, so a new entry always
@@ -146,10 +146,10 @@ Partial Public Class form1
 
                     Case "C"
                         Dim result5 As String = "3.1.- Puerta Numero?"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = ""
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,1,1"
 
                     ' Any other key opens the main menu on item 1. In the menu, D moves down, C
@@ -158,10 +158,10 @@ Partial Public Class form1
                     Case Else
 
                         Dim result5 As String = ">1.- Incidencia"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "2.- Incidencia Temporizada"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,0"
                 End Select
 
@@ -171,18 +171,18 @@ Partial Public Class form1
                     ' Item 1 is the top of the list, so C only redraws the same screen.
                     Case "C"
                         Dim result5 As String = ">1.- Incidencia"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "2.- Incidencia Temporizada"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,0"
 
                     Case "D"
                         Dim result5 As String = ">2.- Incidencia Temporizada"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "3.- Acceso"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,0b"
 
                     Case "B"
@@ -191,10 +191,10 @@ Partial Public Class form1
 
                     Case "A"
                         Dim result5 As String = "1.1.- N. Incidencia?"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = ""
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,0,1"
                 End Select
 
@@ -203,10 +203,10 @@ Partial Public Class form1
 
                     Case "B"
                         Dim result5 As String = ">1.- Incidencia"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "2.- Incidencia Temporizada"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,0"
 
                     ' A, C and F are not taken as an incident number.
@@ -214,13 +214,13 @@ Partial Public Class form1
 
                     Case Else
                         Dim result5 As String = "Incidencia N. " & Key
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "Ponga huella o Tarjeta"
-                        str2 = StringLen20(result5)
+                        Linea2 = StringLen20(result5)
                         ' Only one key is stored, so an incident number is a single character. For
                         ' example, key 3 shows "Incidencia N. 3".
                         inci_term13 = Key
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,0,2"
                 End Select
             Case "0,0,2"
@@ -261,18 +261,18 @@ Partial Public Class form1
 
                     Case "C"
                         Dim result5 As String = ">1.- Incidencia"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "2.- Incidencia Temporizada"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,0"
 
                     Case "D"
                         Dim result5 As String = ">3.- Acceso"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "4.- Fichaje"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,1"
 
                     Case "B"
@@ -281,10 +281,10 @@ Partial Public Class form1
 
                     Case "A"
                         Dim result5 As String = "2.1.- N. Incidencia T?"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = ""
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,0b,1"
                 End Select
             ' Unlike "0,0,1", no keys are filtered here, so A, C and F are also stored as a timed
@@ -294,19 +294,19 @@ Partial Public Class form1
 
                     Case "B"
                         Dim result5 As String = ">2.- Incidencia Temporizada"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "3.- Acceso"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,0b"
                     Case "A", "C", "D", "E", "F"
                     Case Else
                         Dim result5 As String = "Incidencia T. N. " & Key
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "Ponga huella o Tarjeta"
-                        str2 = StringLen20(result5)
+                        Linea2 = StringLen20(result5)
                         inci_term13 = Key
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,0b,2"
                 End Select
             Case "0,0b,2"
@@ -334,27 +334,27 @@ Partial Public Class form1
                 Select Case Key
                     Case "C"
                         Dim result5 As String = ">2.- Incidencia Temporizada"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "3.- Acceso"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,0b"
                     Case "D"
                         Dim result5 As String = ">4.- Fichaje"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "5.- Salir"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,2"
                     Case "B"
                         Timer19.Enabled = True
                         num_menu_term_13 = "0"
                     Case "A"
                         Dim result5 As String = "3.1.- Puerta Numero?"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = ""
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,1,1"
 
 
@@ -363,10 +363,10 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         Dim result5 As String = ">3.- Acceso"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "4.- Fichaje"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,1"
                     Case "A", "C", "D", "E", "F"
 
@@ -375,10 +375,10 @@ Partial Public Class form1
                         ' example, key 2 gives puerta13 = 2 and "Puerta N.2 Escoja:".
                         puerta13 = Int(Key)
                         Dim result5 As String = "Puerta N." & Key & " Escoja:"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "1.Hue 2.Cod 3.Tarj"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,1,2"
 
                 End Select
@@ -389,10 +389,10 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         Dim result5 As String = "3.1.- Numero de Puerta?"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = ""
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,1,1"
 
 
@@ -400,14 +400,14 @@ Partial Public Class form1
                         cmdUserIdentifyBioMax2_Click13(13)
                     Case "3"
                         Dim result5 As String = "Pase su tarjeta:"
-                        str1 = StringLen20(result5)
-                        str2 = ""
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea1 = StringLen20(result5)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                     Case "2"
                         Dim result5 As String = "Introduzca su ID:"
-                        str1 = StringLen20(result5)
-                        str2 = ""
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea1 = StringLen20(result5)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,1,2,1"
                     Case "A"
                         cmdUserIdentifyBioMax2_Click13(13)
@@ -416,10 +416,10 @@ Partial Public Class form1
                 Select Case Key
                     Case "B"
                         Dim result5 As String = "Puerta N." & puerta13 & " Escoja:"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "1.Hue 2.Cod 3.Tarj"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,1,2"
                     Case "A"
                         ' If the lookup leaves the state at "0", no password prompt is shown and
@@ -431,9 +431,9 @@ Partial Public Class form1
                             ' earlier attempt do not count.
                             pass_usu_depass13 = ""
                             Dim result5 As String = "Introduzca Password:"
-                            str1 = StringLen20(result5)
-                            str2 = pass_usu_depass13
-                            abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                            Linea1 = StringLen20(result5)
+                            Linea2 = pass_usu_depass13
+                            resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         Else
 
                         End If
@@ -441,24 +441,24 @@ Partial Public Class form1
                     Case "F"
                         id_usu_deID13 = ""
                         Dim result5 As String = "Introduzca su ID:"
-                        str1 = StringLen20(result5)
-                        str2 = id_usu_deID13
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea1 = StringLen20(result5)
+                        Linea2 = id_usu_deID13
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                     Case Else
                         id_usu_deID13 = id_usu_deID13 & Key
                         Dim result5 As String = "Introduzca su ID:"
-                        str1 = StringLen20(result5)
-                        str2 = id_usu_deID13
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea1 = StringLen20(result5)
+                        Linea2 = id_usu_deID13
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0,1,2,2"
                 Select Case Key
                     Case "B"
                         id_usu_deID13 = ""
                         Dim result5 As String = "Introduzca su ID:"
-                        str1 = StringLen20(result5)
-                        str2 = id_usu_deID13
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea1 = StringLen20(result5)
+                        Linea2 = id_usu_deID13
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,1,2,1"
                     Case "A"
                         ' The typed text must equal pass_usu_term13 exactly. On success the ",si"
@@ -471,23 +471,23 @@ Partial Public Class form1
                             ' A wrong password ends the session: the state goes to idle and
                             ' Timer19 is turned back on.
                             Dim result5 As String = "Password Incorrecto"
-                            str1 = StringLen20(result5)
+                            Linea1 = StringLen20(result5)
                             result5 = ""
-                            str2 = StringLen20(result5)
-                            abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                            Linea2 = StringLen20(result5)
+                            resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_13 = "0"
                             Timer19.Enabled = True
                         End If
                     Case "F"
                         pass_usu_depass13 = ""
                         Dim result5 As String = "Introduzca Password:"
-                        str1 = StringLen20(result5)
-                        str2 = pass_usu_depass13
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea1 = StringLen20(result5)
+                        Linea2 = pass_usu_depass13
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                     Case Else
                         pass_usu_depass13 = pass_usu_depass13 & Key
                         Dim result5 As String = "Introduzca Password:"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         ' me3 is local and starts as Nothing, which concatenates as an empty
                         ' string. The mask therefore has one "*" per typed character: "1234" shows
                         ' "****".
@@ -495,34 +495,34 @@ Partial Public Class form1
                         For me2 = 1 To me1
                             me3 = me3 & "*"
                         Next
-                        str2 = me3
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = me3
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0,2"
                 Select Case Key
                     Case "C"
                         Dim result5 As String = ">3.- Acceso"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "4.- Fichaje"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,1"
                     Case "D"
                         Dim result5 As String = "4.- Fichaje"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = ">5.- Salir"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,3"
                     Case "B"
                         Timer19.Enabled = True
                         num_menu_term_13 = "0"
                     Case "A"
                         Dim result5 As String = ">4.1.- Por Huella"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "4.2.- Por Password"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,2,1"
 
                 End Select
@@ -530,17 +530,17 @@ Partial Public Class form1
                 Select Case Key
                     Case "D"
                         Dim result5 As String = "4.1.- Por Huella"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = ">4.2.- Por Password"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,2,2"
                     Case "B"
                         Dim result5 As String = ">4.- Fichaje"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "5.- Salir"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,2"
                     ' A on "4.1.- Por Huella" starts fingerprint identification with the state
                     ' left at "0,2,1".
@@ -552,33 +552,33 @@ Partial Public Class form1
                 Select Case Key
                     Case "C"
                         Dim result5 As String = ">4.1.- Por Huella"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "4.2.- Por Password"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,2,1"
                     Case "B"
                         Dim result5 As String = ">4.- Fichaje"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "5.- Salir"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,2"
                     Case "A"
                         Dim result5 As String = "Introduzca su ID:"
-                        str1 = StringLen20(result5)
-                        str2 = ""
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea1 = StringLen20(result5)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,2,2,1"
                 End Select
             Case "0,2,2,1"
                 Select Case Key
                     Case "B"
                         Dim result5 As String = "4.1.- Por Huella"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = ">4.2.- Por Password"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,2,2"
                     Case "A"
                         obtener_Datos_usuario_por_password13(id_usu_deID13)
@@ -588,34 +588,34 @@ Partial Public Class form1
                             num_menu_term_13 = "0,2,2,2"
                             pass_usu_depass13 = ""
                             Dim result5 As String = "Introduzca Password:"
-                            str1 = StringLen20(result5)
-                            str2 = pass_usu_depass13
-                            abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                            Linea1 = StringLen20(result5)
+                            Linea2 = pass_usu_depass13
+                            resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         Else
 
                         End If
                     Case "F"
                         id_usu_deID13 = ""
                         Dim result5 As String = "Introduzca su ID:"
-                        str1 = StringLen20(result5)
-                        str2 = id_usu_deID13
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea1 = StringLen20(result5)
+                        Linea2 = id_usu_deID13
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                     Case Else
 
                         id_usu_deID13 = id_usu_deID13 & Key
                         Dim result5 As String = "Introduzca su ID:"
-                        str1 = StringLen20(result5)
-                        str2 = id_usu_deID13
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea1 = StringLen20(result5)
+                        Linea2 = id_usu_deID13
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0,2,2,2"
                 Select Case Key
                     Case "B"
                         id_usu_deID13 = ""
                         Dim result5 As String = "Introduzca su ID:"
-                        str1 = StringLen20(result5)
-                        str2 = id_usu_deID13
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea1 = StringLen20(result5)
+                        Linea2 = id_usu_deID13
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,2,2,1"
                     Case "A"
                         If pass_usu_depass13 = pass_usu_term13 Then
@@ -626,38 +626,38 @@ Partial Public Class form1
                             ShowWelcome13(nom_usu_term13)
                         Else
                             Dim result5 As String = "Password Incorrecto"
-                            str1 = StringLen20(result5)
+                            Linea1 = StringLen20(result5)
                             result5 = ""
-                            str2 = StringLen20(result5)
-                            abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                            Linea2 = StringLen20(result5)
+                            resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_13 = "0"
                             Timer19.Enabled = True
                         End If
                     Case "F"
                         pass_usu_depass13 = ""
                         Dim result5 As String = "Introduzca Password:"
-                        str1 = StringLen20(result5)
-                        str2 = pass_usu_depass13
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea1 = StringLen20(result5)
+                        Linea2 = pass_usu_depass13
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                     Case Else
                         pass_usu_depass13 = pass_usu_depass13 & Key
                         Dim result5 As String = "Introduzca Password:"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         me1 = Len(pass_usu_depass13)
                         For me2 = 1 To me1
                             me3 = me3 & "*"
                         Next
-                        str2 = me3
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = me3
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                 End Select
             Case "0,3"
                 Select Case Key
                     Case "C"
                         Dim result5 As String = ">4.- Fichaje"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         result5 = "5.- Salir"
-                        str2 = StringLen20(result5)
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = StringLen20(result5)
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,2"
                     Case "B"
                         Timer19.Enabled = True
@@ -683,10 +683,10 @@ Partial Public Class form1
                             pass_usu_depass13 = ""
                         Else
                             Dim result5 As String = "Password Incorrecto"
-                            str1 = StringLen20(result5)
+                            Linea1 = StringLen20(result5)
                             result5 = ""
-                            str2 = StringLen20(result5)
-                            abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                            Linea2 = StringLen20(result5)
+                            resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                             ' On failure the state becomes "0,1,2,no" rather than "0", and
                             ' tTOutFinMis is set to 13 before Timer19 is turned on.
                             num_menu_term_13 = "0,1,2,no"
@@ -703,15 +703,15 @@ Partial Public Class form1
                     Case Else
                         pass_usu_depass13 = pass_usu_depass13 & Key
                         Dim result5 As String = "Introduzca Password:"
-                        str1 = StringLen20(result5)
+                        Linea1 = StringLen20(result5)
                         me1 = Len(pass_usu_depass13)
                         For me2 = 1 To me1
                             ' me4 builds the mask the same way as me3: one "*" per character
                             ' typed.
                             me4 = me4 & "*"
                         Next
-                        str2 = me4
-                        abort_f = KBIOMAXctl13.WriteDisplay(str1 & str2)
+                        Linea2 = me4
+                        resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                 End Select
             ' States not listed ignore the key. Timer19 stays disabled from the top of the
             ' handler.

@@ -30,9 +30,9 @@ Partial Public Class form1
         Timer20.Enabled = False
         w14 = 0
 
-        Dim a As Byte
-        Dim r As String
-        Dim z As String
+        Dim resultado As Byte
+        Dim Linea1 As String
+        Dim Linea2 As String
         Dim l, b, c, L_pass, L_pass_ As Integer
         Dim tecla, tecla1, tecla2, ter, ter2, tecla3, tecla4, tecla5, tecla6, tecla7, cursor, puls, op, co, op1, ID, Fic, repe, esp1, esp2, esp3, tec8, did As String
 
@@ -51,21 +51,21 @@ Partial Public Class form1
                     If My.Settings.permitir_dni = "1" Then
 
                         tecla = "Introduzca su DNI"
-                        r = StringLen20(tecla)
-                        z = ""
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = ""
 
                         puerta14 = "14"
                         DNI_usu_deID14 = ""
                         cod_acc_term_14 = ""
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "DNI_1"
                     Else
                         tecla = "    SISTEMA DNI     "
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "    NO PERMITIDO    "
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         Timer20.Enabled = True
                         num_menu_term_14 = "0"
@@ -77,11 +77,11 @@ Partial Public Class form1
                 Case "C"
 
                     tecla = "Introduzca su ID:"
-                    r = StringLen20(tecla)
-                    z = ""
+                    Linea1 = StringLen20(tecla)
+                    Linea2 = ""
                     puerta14 = "14"
                     id_usu_deID14 = ""
-                    a = KBIOMAXctl14.WriteDisplay(r + z)
+                    resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                     num_menu_term_14 = "0,1,2,1"
                     Exit Sub
@@ -145,9 +145,9 @@ Partial Public Class form1
                         ' display line echoes it in clear.
                         cod_acc_term_14 = cod_acc_term_14 + Key
                         tecla = "Introduzca su DNI"
-                        r = StringLen20(tecla)
-                        z = cod_acc_term_14
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = cod_acc_term_14
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
                 End Select
 
             Case "0"
@@ -172,19 +172,19 @@ Partial Public Class form1
 
                     Case "C"
                         tecla = "3.1.- Puerta Numero?"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = ""
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_14 = "0,1,1"
                     ' Any key other than A, B or C opens the main menu with item 1 selected.
                     Case Else
 
                         tecla = ">1.- Incidencia"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "2.- Incidencia Temporizada"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
 
                         num_menu_term_14 = "0,0"
@@ -196,19 +196,19 @@ Partial Public Class form1
 
                     Case "C"
                         tecla = ">1.- Incidencia"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "2.- Incidencia Temporizada"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
 
                         num_menu_term_14 = "0,0"
                     Case "D"
                         tecla = ">2.- Incidencia Temporizada"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "3.- Acceso"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,0b"
 
@@ -220,10 +220,10 @@ Partial Public Class form1
                     Case "A"
 
                         tecla = "1.1.- N. Incidencia?"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = ""
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,0,1"
 
@@ -234,10 +234,10 @@ Partial Public Class form1
 
                     Case "B"     ' BORRAR
                         tecla = ">1.- Incidencia"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "2.- Incidencia Temporizada"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,0"
 
@@ -255,11 +255,11 @@ Partial Public Class form1
                     ' second digit is never collected.
                     Case Else
                         tecla = "Incidencia N. " + Key
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "Ponga huella o Tarjeta"
-                        z = StringLen20(tecla)
+                        Linea2 = StringLen20(tecla)
                         inci_term14 = Key
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,0,2"
                 End Select
@@ -309,19 +309,19 @@ Partial Public Class form1
 
                     Case "C"
                         tecla = ">1.- Incidencia"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "2.- Incidencia Temporizada"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
 
                         num_menu_term_14 = "0,0"
                     Case "D"
                         tecla = ">3.- Acceso"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "4.- Fichaje"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
 
                         num_menu_term_14 = "0,1"
@@ -334,10 +334,10 @@ Partial Public Class form1
                     Case "A"
 
                         tecla = "2.1.- N. Incidencia T?"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = ""
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,0b,1"
 
@@ -349,21 +349,21 @@ Partial Public Class form1
 
                     Case "B"
                         tecla = ">2.- Incidencia Temporizada"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "3.- Acceso"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,0b"
 
                     Case "A", "C", "D", "E", "F"
                     Case Else
                         tecla = "Incidencia T. N. " + Key
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "Ponga huella o Tarjeta"
-                        z = StringLen20(tecla)
+                        Linea2 = StringLen20(tecla)
                         inci_term14 = Key
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,0b,2"
                 End Select
@@ -400,19 +400,19 @@ Partial Public Class form1
                 Select Case Key
                     Case "C"
                         tecla = ">2.- Incidencia Temporizada"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "3.- Acceso"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,0b"
 
                     Case "D"
                         tecla = ">4.- Fichaje"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "5.- Salir"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,2"
 
@@ -423,10 +423,10 @@ Partial Public Class form1
 
                     Case "A"
                         tecla = "3.1.- Puerta Numero?"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = ""
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_14 = "0,1,1"
 
 
@@ -438,10 +438,10 @@ Partial Public Class form1
 
                     Case "B"
                         tecla = ">3.- Acceso"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "4.- Fichaje"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,1"
 
@@ -459,10 +459,10 @@ Partial Public Class form1
                     Case Else
                         puerta14 = Int(Key)
                         tecla = "Puerta N." + Key + " Escoja:"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "1.Hue 2.Cod 3.Tarj"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,1,2"
                 End Select
@@ -474,10 +474,10 @@ Partial Public Class form1
 
                     Case "B"
                         tecla = "3.1.- Numero de Puerta?"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = ""
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,1,1"
 
@@ -488,16 +488,16 @@ Partial Public Class form1
                     ' as another method choice.
                     Case "3"
                         tecla = "Pase su tarjeta:"
-                        r = StringLen20(tecla)
-                        z = ""
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                     Case "2"
 
                         tecla = "Introduzca su ID:"
-                        r = StringLen20(tecla)
-                        z = ""
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_14 = "0,1,2,1"
 
                     Case "A"
@@ -510,10 +510,10 @@ Partial Public Class form1
 
                     Case "B"
                         tecla = "Puerta N." & puerta14 & " Escoja:"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "1.Hue 2.Cod 3.Tarj"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,1,2"
                     Case "A"
@@ -528,9 +528,9 @@ Partial Public Class form1
                             pass_usu_depass14 = ""
 
                             tecla = "Introduzca Password:"
-                            r = StringLen20(tecla)
-                            z = pass_usu_depass14
-                            a = KBIOMAXctl14.WriteDisplay(r + z)
+                            Linea1 = StringLen20(tecla)
+                            Linea2 = pass_usu_depass14
+                            resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
 
                         Else
@@ -541,17 +541,17 @@ Partial Public Class form1
                     Case "F"
                         id_usu_deID14 = ""
                         tecla = "Introduzca su ID:"
-                        r = StringLen20(tecla)
-                        z = id_usu_deID14
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = id_usu_deID14
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                     Case Else
                         ' Every other key is appended to the ID, letters included.
                         id_usu_deID14 = id_usu_deID14 + Key
                         tecla = "Introduzca su ID:"
-                        r = StringLen20(tecla)
-                        z = id_usu_deID14
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = id_usu_deID14
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
                 End Select
 
                 ' ++++++++++++++++++++++++++++++++++++++++++++++ LOGIN ++++++++++++++++++++++++++++++++++++++++++++++++++
@@ -569,9 +569,9 @@ Partial Public Class form1
 
                         id_usu_deID14 = ""
                         tecla = "Introduzca su ID:"
-                        r = StringLen20(tecla)
-                        z = id_usu_deID14
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = id_usu_deID14
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,1,2,1"
 
@@ -591,10 +591,10 @@ Partial Public Class form1
                             ShowWelcome14(nom_usu_term14)
                         Else
                             tecla = "Password Incorrecto"
-                            r = StringLen20(tecla)
+                            Linea1 = StringLen20(tecla)
                             tecla = ""
-                            z = StringLen20(tecla)
-                            a = KBIOMAXctl14.WriteDisplay(r + z)
+                            Linea2 = StringLen20(tecla)
+                            resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                             ' A wrong password returns to idle. The user has to enter the ID again
                             ' to retry.
@@ -608,47 +608,47 @@ Partial Public Class form1
                         pass_usu_depass14 = ""
 
                         tecla = "Introduzca Password:"
-                        r = StringLen20(tecla)
-                        z = pass_usu_depass14
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = pass_usu_depass14
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                     Case Else
                         ' Unlike the ID, the password is never echoed. The second line shows one
                         ' asterisk per key typed.
                         pass_usu_depass14 = pass_usu_depass14 + Key
                         tecla = "Introduzca Password:"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
 
-                        ' z is a fresh local on each call, so the mask is rebuilt from the full
+                        ' Linea2 is a fresh local on each call, so the mask is rebuilt from the full
                         ' length every time. For example, "1234" gives "****".
                         L_pass_ = Len(pass_usu_depass14)
 
                         For L_pass = 1 To L_pass_
-                            z = z + "*"
+                            Linea2 = Linea2 + "*"
 
                         Next
 
-                        z = z
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = Linea2
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
                 End Select
             Case "0,2"
                 Select Case Key
 
                     Case "C"
                         tecla = ">3.- Acceso"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "4.- Fichaje"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,1"
 
                     Case "D"
                         tecla = "4.- Fichaje"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = ">5.- Salir"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,3"
                     Case "B"    ' BORRAR
@@ -660,10 +660,10 @@ Partial Public Class form1
                     Case "A"
 
                         tecla = ">4.1.- Por Huella"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "4.2.- Por Password"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,2,1"
 
@@ -677,18 +677,18 @@ Partial Public Class form1
                 Select Case Key
                     Case "D"
                         tecla = "4.1.- Por Huella"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = ">4.2.- Por Password"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,2,2"
                     Case "B"
                         tecla = ">4.- Fichaje"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "5.- Salir"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,2"
                     Case "A"
@@ -701,26 +701,26 @@ Partial Public Class form1
 
                     Case "C"
                         tecla = ">4.1.- Por Huella"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "4.2.- Por Password"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,2,1"
                     Case "B"
                         tecla = ">4.- Fichaje"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "5.- Salir"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,2"
 
                     Case "A"
                         tecla = "Introduzca su ID:"
-                        r = StringLen20(tecla)
-                        z = ""
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = ""
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,2,2,1"
 
@@ -733,10 +733,10 @@ Partial Public Class form1
 
                     Case "B"
                         tecla = "4.1.- Por Huella"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = ">4.2.- Por Password"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,2,2"
                     Case "A"
@@ -750,9 +750,9 @@ Partial Public Class form1
                             num_menu_term_14 = "0,2,2,2"
                             pass_usu_depass14 = ""
                             tecla = "Introduzca Password:"
-                            r = StringLen20(tecla)
-                            z = pass_usu_depass14
-                            a = KBIOMAXctl14.WriteDisplay(r + z)
+                            Linea1 = StringLen20(tecla)
+                            Linea2 = pass_usu_depass14
+                            resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
 
                         Else
@@ -762,16 +762,16 @@ Partial Public Class form1
                     Case "F"
                         id_usu_deID14 = ""
                         tecla = "Introduzca su ID:"
-                        r = StringLen20(tecla)
-                        z = id_usu_deID14
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = id_usu_deID14
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                     Case Else
                         id_usu_deID14 = id_usu_deID14 + Key
                         tecla = "Introduzca su ID:"
-                        r = StringLen20(tecla)
-                        z = id_usu_deID14
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = id_usu_deID14
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
                 End Select
 
             Case "0,2,2,2" ' LOGIN
@@ -782,9 +782,9 @@ Partial Public Class form1
 
                         id_usu_deID14 = ""
                         tecla = "Introduzca su ID:"
-                        r = StringLen20(tecla)
-                        z = id_usu_deID14
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = id_usu_deID14
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,2,2,1"
 
@@ -802,10 +802,10 @@ Partial Public Class form1
                             ShowWelcome14(nom_usu_term14)
                         Else
                             tecla = "Password Incorrecto"
-                            r = StringLen20(tecla)
+                            Linea1 = StringLen20(tecla)
                             tecla = ""
-                            z = StringLen20(tecla)
-                            a = KBIOMAXctl14.WriteDisplay(r + z)
+                            Linea2 = StringLen20(tecla)
+                            resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                             num_menu_term_14 = "0"
 
@@ -817,24 +817,24 @@ Partial Public Class form1
                         pass_usu_depass14 = ""
 
                         tecla = "Introduzca Password:"
-                        r = StringLen20(tecla)
-                        z = pass_usu_depass14
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea1 = StringLen20(tecla)
+                        Linea2 = pass_usu_depass14
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                     Case Else
                         pass_usu_depass14 = pass_usu_depass14 + Key
                         tecla = "Introduzca Password:"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
 
                         L_pass_ = Len(pass_usu_depass14)
 
                         For L_pass = 1 To L_pass_
-                            z = z + "*"
+                            Linea2 = Linea2 + "*"
 
                         Next
 
-                        z = z
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = Linea2
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
                 End Select
             Case "0,3"
 
@@ -842,10 +842,10 @@ Partial Public Class form1
 
                     Case "C"
                         tecla = ">4.- Fichaje"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
                         tecla = "5.- Salir"
-                        z = StringLen20(tecla)
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = StringLen20(tecla)
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         num_menu_term_14 = "0,2"
 
@@ -879,10 +879,10 @@ Partial Public Class form1
                             pass_usu_depass14 = ""
                         Else
                             tecla = "Password Incorrecto"
-                            r = StringLen20(tecla)
+                            Linea1 = StringLen20(tecla)
                             tecla = ""
-                            z = StringLen20(tecla)
-                            a = KBIOMAXctl14.WriteDisplay(r + z)
+                            Linea2 = StringLen20(tecla)
+                            resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
                             num_menu_term_14 = "0,1,2,no"
 
 
@@ -902,17 +902,17 @@ Partial Public Class form1
                     Case Else
                         pass_usu_depass14 = pass_usu_depass14 + Key
                         tecla = "Introduzca Password:"
-                        r = StringLen20(tecla)
+                        Linea1 = StringLen20(tecla)
 
                         L_pass_ = Len(pass_usu_depass14)
 
                         For L_pass = 1 To L_pass_
-                            z = z + "*"
+                            Linea2 = Linea2 + "*"
 
                         Next
 
-                        z = z
-                        a = KBIOMAXctl14.WriteDisplay(r + z)
+                        Linea2 = Linea2
+                        resultado = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
                 End Select
 
             ' Unknown states, including the "si" and "no" result states, ignore keys.

@@ -19,10 +19,10 @@ Partial Public Class form1
     ''' </summary>
     Private Sub KBIOMAXctl15_OnKey(ByVal Key As String) Handles KBIOMAXctl15.OnKey
 
-        Dim bitResult As Byte
+        Dim resultado As Byte
         Dim cadena_inicial As String
-        Dim longitud As String
-        Dim cadena2 As String
+        Dim Linea1 As String
+        Dim Linea2 As String
 
         ' Every key press restarts the idle state: the counters are zeroed and Timer21 is stopped.
         ' Each branch that returns to the home state "0" turns Timer21 on again.
@@ -44,24 +44,24 @@ Partial Public Class form1
                     ' the refusal is shown and the handler returns to "0" at once.
                     If My.Settings.permitir_dni = "1" Then
                         cadena_inicial = "Introduzca su DNI"
-                        longitud = KimLib01.StringLen20(cadena_inicial)
-                        cadena2 = ""
+                        Linea1 = KimLib01.StringLen20(cadena_inicial)
+                        Linea2 = ""
 
                         ' Shortcut paths work on door 15, the same number passed to
                         ' cmdUserIdentifyBioMax2_Click15.
                         puerta15 = 15
                         DNI_usu_deID15 = ""
                         cod_acc_term_15 = ""
-                        bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                        resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
 
                         num_menu_term_15 = "DNI_1"
 
                     Else
                         cadena_inicial = "    SISTEMA DNI     "
-                        longitud = KimLib01.StringLen20(cadena_inicial)
+                        Linea1 = KimLib01.StringLen20(cadena_inicial)
                         cadena_inicial = "    NO PERMITIDO    "
-                        cadena2 = KimLib01.StringLen20(cadena_inicial)
-                        bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                        Linea2 = KimLib01.StringLen20(cadena_inicial)
+                        resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                         Timer21.Enabled = True
                         num_menu_term_15 = "0"
                         cod_acc_term_15 = ""
@@ -72,11 +72,11 @@ Partial Public Class form1
                 ' Opens ID entry directly, skipping the door-number and method screens.
                 Case Is = "C"
                     cadena_inicial = "Introduzca su ID:"
-                    longitud = KimLib01.StringLen20(cadena_inicial)
-                    cadena2 = ""
+                    Linea1 = KimLib01.StringLen20(cadena_inicial)
+                    Linea2 = ""
                     puerta15 = 15
                     id_usu_deID15 = ""
-                    bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                    resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_15 = "0,1,2,1"
                     Exit Sub
 
@@ -131,10 +131,10 @@ Partial Public Class form1
                     cod_acc_term_15 = cod_acc_term_15 & Key
 
                     cadena_inicial = "Introduzca su DNI"
-                    longitud = KimLib01.StringLen20(cadena_inicial)
-                    cadena2 = cod_acc_term_15
+                    Linea1 = KimLib01.StringLen20(cadena_inicial)
+                    Linea2 = cod_acc_term_15
 
-                    bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                    resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
             End Select
 
             ' Home state. Clearing the ID and password buffers on every key here means no partial
@@ -155,19 +155,19 @@ Partial Public Class form1
                         ' C jumps straight to the door-number prompt of 3.- Acceso.
                         Case Is = "C"
                             cadena_inicial = "3.1.- Puerta Numero?"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = ""
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,1,1"
 
                         ' Any other key opens the menu at item 1.
                         Case Else
                             cadena_inicial = ">1.- Incidencia"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "2.- Incidencia Temporizada"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,0"
 
                     End Select
@@ -178,27 +178,27 @@ Partial Public Class form1
                         ' around.
                         Case Is = "C"
                             cadena_inicial = ">1.- Incidencia"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "2.- Incidencia Temporizada"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,0"
                         Case Is = "D"
                             cadena_inicial = ">2.- Incidencia Temporizada"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "3.- Acceso"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,0b"
                         Case Is = "B"
                             Timer21.Enabled = True
                             num_menu_term_15 = "0"
                         Case Is = "A"
                             cadena_inicial = "1.1.- N. Incidencia?"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = ""
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,0,1"
                     End Select
 
@@ -209,10 +209,10 @@ Partial Public Class form1
                         Case Is = "B"
 
                             cadena_inicial = ">1.- Incidencia"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "2.- Incidencia Temporizada"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,0"
 
                         Case Is = "A"
@@ -223,13 +223,13 @@ Partial Public Class form1
 
                         Case Else
                             cadena_inicial = "Incidencia N. " & Key
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "Ponga huella o Tarjeta"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
                             ' inci_term15 holds the key text as typed. It keeps that value while
                             ' the state waits for A below.
                             inci_term15 = Key
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,0,2"
 
 
@@ -286,27 +286,27 @@ Partial Public Class form1
 
                         Case Is = "C"
                             cadena_inicial = ">1.- Incidencia"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "2.- Incidencia Temporizada"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,0"
                         Case Is = "D"
                             cadena_inicial = ">3.- Acceso"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "4.- Fichaje"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,1"
                         Case Is = "B"
                             Timer21.Enabled = True
                             num_menu_term_15 = "0"
                         Case Is = "A"
                             cadena_inicial = "2.1.- N. Incidencia T?"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = ""
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,0b,1"
                     End Select
 
@@ -316,20 +316,20 @@ Partial Public Class form1
                     Select Case Key
                         Case Is = "B"
                             cadena_inicial = ">2.- Incidencia Temporizada"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "3.- Acceso"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,0b"
 
                         Case Is = "A", "C", "D", "E", "F"
                         Case Else
                             cadena_inicial = "Incidencia T. N. " & Key
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "Ponga huella o Tarjeta"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
                             inci_term15 = Key
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,0b,2"
                     End Select
 
@@ -364,17 +364,17 @@ Partial Public Class form1
                     Select Case Key
                         Case Is = "C"
                             cadena_inicial = ">2.- Incidencia Temporizada"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "3.- Acceso"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,0b"
                         Case Is = "D"
                             cadena_inicial = ">4.- Fichaje"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "5.- Salir"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,2"
 
                         Case Is = "B"
@@ -383,10 +383,10 @@ Partial Public Class form1
 
                         Case Is = "A"
                             cadena_inicial = "3.1.- Puerta Numero?"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = ""
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,1,1"
 
                     End Select
@@ -398,10 +398,10 @@ Partial Public Class form1
                     Select Case Key
                         Case Is = "B"
                             cadena_inicial = ">3.- Acceso"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "4.- Fichaje"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,1"
 
                         Case Is = "A"
@@ -418,10 +418,10 @@ Partial Public Class form1
                             ' Int turns the key text into the door number stored in puerta15.
                             puerta15 = Int(Key)
                             cadena_inicial = "Puerta N." & Key & " Escoja:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "1.Hue 2.Cod 3.Tarj"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,1,2"
                     End Select
 
@@ -432,10 +432,10 @@ Partial Public Class form1
                         Case Is = "B"
 
                             cadena_inicial = "3.1.- Numero de Puerta?"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = ""
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,1,1"
 
                         Case Is = "1"
@@ -446,15 +446,15 @@ Partial Public Class form1
                         ' later 1, 2, 3, A or B is still handled here.
                         Case Is = "3"
                             cadena_inicial = "Pase su tarjeta:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
-                            cadena2 = ""
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = ""
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
 
                         Case Is = "2"
                             cadena_inicial = "Introduzca su ID:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
-                            cadena2 = ""
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = ""
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,1,2,1"
 
                         Case Is = "A"
@@ -469,10 +469,10 @@ Partial Public Class form1
                     Select Case Key
                         Case Is = "B"
                             cadena_inicial = "Puerta N." & puerta15 & " Escoja:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "1.Hue 2.Cod 3.Tarj"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,1,2"
                         Case Is = "A"
                             obtener_Datos_usuario_por_password15(id_usu_deID15)
@@ -488,9 +488,9 @@ Partial Public Class form1
                                 pass_usu_depass15 = ""
 
                                 cadena_inicial = "Introduzca Password:"
-                                longitud = KimLib01.StringLen20(cadena_inicial)
-                                cadena2 = pass_usu_depass15
-                                bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                                Linea1 = KimLib01.StringLen20(cadena_inicial)
+                                Linea2 = pass_usu_depass15
+                                resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
 
 
                             Else
@@ -502,17 +502,17 @@ Partial Public Class form1
                         Case Is = "F"
                             id_usu_deID15 = ""
                             cadena_inicial = "Introduzca su ID:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
-                            cadena2 = id_usu_deID15
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = id_usu_deID15
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
 
 
                         Case Else
                             id_usu_deID15 = id_usu_deID15 & Key
                             cadena_inicial = "Introduzca su ID:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
-                            cadena2 = id_usu_deID15
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = id_usu_deID15
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                     End Select
 
             ' Password entry. A compares the typed text with pass_usu_term15. A match leads to the
@@ -524,9 +524,9 @@ Partial Public Class form1
 
                             id_usu_deID15 = ""
                             cadena_inicial = "Introduzca su ID:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
-                            cadena2 = id_usu_deID15
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = id_usu_deID15
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,1,2,1"
 
                         Case Is = "A"
@@ -540,10 +540,10 @@ Partial Public Class form1
                             Else
                                 ' A wrong password resets the menu instead of allowing a retry.
                                 cadena_inicial = "Password Incorrecto"
-                                longitud = KimLib01.StringLen20(cadena_inicial)
+                                Linea1 = KimLib01.StringLen20(cadena_inicial)
                                 cadena_inicial = ""
-                                cadena2 = KimLib01.StringLen20(cadena_inicial)
-                                bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                                Linea2 = KimLib01.StringLen20(cadena_inicial)
+                                resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                                 num_menu_term_15 = "0"
                                 Timer21.Enabled = True
 
@@ -552,9 +552,9 @@ Partial Public Class form1
                         Case Is = "F"
                             pass_usu_depass15 = ""
                             cadena_inicial = "Introduzca Password:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
-                            cadena2 = pass_usu_depass15
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = pass_usu_depass15
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
 
 
                         ' The display shows one '*' per typed character, so the password itself is
@@ -563,7 +563,7 @@ Partial Public Class form1
                             pass_usu_depass15 = pass_usu_depass15 & Key
 
                             cadena_inicial = "Introduzca Password:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
 
                             ' cadena3 starts as Nothing, and concatenating Nothing with "*" gives
                             ' "*", so the first pass needs no initial value.
@@ -573,9 +573,9 @@ Partial Public Class form1
                             For i = 1 To longitud1
                                 cadena3 = cadena3 & "*"
                             Next
-                            cadena2 = cadena3
+                            Linea2 = cadena3
 
-                        bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                        resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                     End Select
 
             ' From item 4, A opens the Fichaje submenu with 4.1 Por Huella selected.
@@ -583,17 +583,17 @@ Partial Public Class form1
                     Select Case Key
                         Case Is = "C"
                             cadena_inicial = ">3.- Acceso"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "4.- Fichaje"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,1"
                         Case Is = "D"
                             cadena_inicial = "4.- Fichaje"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = ">5.- Salir"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,3"
 
                         Case Is = "B"
@@ -601,10 +601,10 @@ Partial Public Class form1
                             num_menu_term_15 = "0"
                         Case Is = "A"
                             cadena_inicial = ">4.1.- Por Huella"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "4.2.- Por Password"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,2,1"
                     End Select
 
@@ -614,17 +614,17 @@ Partial Public Class form1
                     Select Case Key
                         Case Is = "D"
                             cadena_inicial = "4.1.- Por Huella"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = ">4.2.- Por Password"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,2,2"
                         Case Is = "B"
                             cadena_inicial = ">4.- Fichaje"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "5.- Salir"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,2"
                         Case Is = "A"
                             cmdUserIdentifyBioMax2_Click15(15)
@@ -636,23 +636,23 @@ Partial Public Class form1
                     Select Case Key
                         Case Is = "C"
                             cadena_inicial = ">4.1.- Por Huella"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "4.2.- Por Password"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,2,1"
                         Case Is = "B"
                             cadena_inicial = ">4.- Fichaje"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "5.- Salir"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,2"
                         Case Is = "A"
                             cadena_inicial = "Introduzca su ID:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
-                            cadena2 = ""
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = ""
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,2,2,1"
                     End Select
 
@@ -661,10 +661,10 @@ Partial Public Class form1
                     Select Case Key
                         Case Is = "B"
                             cadena_inicial = "4.1.- Por Huella"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = ">4.2.- Por Password"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,2,2"
                         Case Is = "A"
                             obtener_Datos_usuario_por_password15(id_usu_deID15)
@@ -677,9 +677,9 @@ Partial Public Class form1
                                 pass_usu_depass15 = ""
 
                                 cadena_inicial = "Introduzca Password:"
-                                longitud = KimLib01.StringLen20(cadena_inicial)
-                                cadena2 = pass_usu_depass15
-                                bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                                Linea1 = KimLib01.StringLen20(cadena_inicial)
+                                Linea2 = pass_usu_depass15
+                                resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
 
                             Else
 
@@ -687,16 +687,16 @@ Partial Public Class form1
                         Case Is = "F"
                             id_usu_deID15 = ""
                             cadena_inicial = "Introduzca su ID:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
-                            cadena2 = id_usu_deID15
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = id_usu_deID15
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
 
                         Case Else
                             id_usu_deID15 = id_usu_deID15 & Key
                             cadena_inicial = "Introduzca su ID:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
-                            cadena2 = id_usu_deID15
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = id_usu_deID15
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
 
                     End Select
 
@@ -707,9 +707,9 @@ Partial Public Class form1
                         Case Is = "B"
                             id_usu_deID15 = ""
                             cadena_inicial = "Introduzca su ID:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
-                            cadena2 = id_usu_deID15
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = id_usu_deID15
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,2,2,1"
                         Case Is = "A"
 
@@ -721,10 +721,10 @@ Partial Public Class form1
 
                             Else
                                 cadena_inicial = "Password Incorrecto"
-                                longitud = KimLib01.StringLen20(cadena_inicial)
+                                Linea1 = KimLib01.StringLen20(cadena_inicial)
                                 cadena_inicial = ""
-                                cadena2 = KimLib01.StringLen20(cadena_inicial)
-                                bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                                Linea2 = KimLib01.StringLen20(cadena_inicial)
+                                resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                                 num_menu_term_15 = "0"
                                 Timer21.Enabled = True
 
@@ -733,9 +733,9 @@ Partial Public Class form1
                         Case Is = "F"
                             pass_usu_depass15 = ""
                             cadena_inicial = "Introduzca Password:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
-                            cadena2 = pass_usu_depass15
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
+                            Linea2 = pass_usu_depass15
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
 
 
                         ' The entry is masked the same way as on the door path: one '*' per typed
@@ -744,7 +744,7 @@ Partial Public Class form1
                             pass_usu_depass15 = pass_usu_depass15 & Key
 
                             cadena_inicial = "Introduzca Password:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
 
                             Dim longitud1 = Len(pass_usu_depass15)
                             Dim cadena3 As String
@@ -752,8 +752,8 @@ Partial Public Class form1
                             For i = 1 To longitud1
                                 cadena3 = cadena3 & "*"
                             Next
-                            cadena2 = cadena3
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = cadena3
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                     End Select
 
             ' On Salir, A and B both go home.
@@ -761,10 +761,10 @@ Partial Public Class form1
                     Select Case Key ' salir de la configuracion
                         Case Is = "C"
                             cadena_inicial = ">4.- Fichaje"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
                             cadena_inicial = "5.- Salir"
-                            cadena2 = KimLib01.StringLen20(cadena_inicial)
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = KimLib01.StringLen20(cadena_inicial)
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,2"
 
                         Case Is = "B"
@@ -798,10 +798,10 @@ Partial Public Class form1
 
                             Else
                                 cadena_inicial = "Password Incorrecto"
-                                longitud = KimLib01.StringLen20(cadena_inicial)
+                                Linea1 = KimLib01.StringLen20(cadena_inicial)
                                 cadena_inicial = ""
-                                cadena2 = KimLib01.StringLen20(cadena_inicial)
-                                bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                                Linea2 = KimLib01.StringLen20(cadena_inicial)
+                                resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                                 num_menu_term_15 = "0,1,2,no" ' ACTIVARA TIMER DE RESTABLECIMIENTO DESDE TERMINAL
                                 pass_usu_depass15 = ""
                                 ' tTOutFinMis is set, together with Timer21, only on the failure
@@ -820,7 +820,7 @@ Partial Public Class form1
                             pass_usu_depass15 = pass_usu_depass15 & Key
 
                             cadena_inicial = "Introduzca Password:"
-                            longitud = KimLib01.StringLen20(cadena_inicial)
+                            Linea1 = KimLib01.StringLen20(cadena_inicial)
 
                             Dim longitud1 = Len(pass_usu_depass15)
                             Dim cadena3 As String
@@ -828,8 +828,8 @@ Partial Public Class form1
                             For i = 1 To longitud1
                                 cadena3 = cadena3 & "*"
                             Next
-                            cadena2 = cadena3
-                            bitResult = KBIOMAXctl15.WriteDisplay(longitud & cadena2)
+                            Linea2 = cadena3
+                            resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                     End Select
 
             ' States with no case here, such as the "si" and "no" results, ignore the key. Only
