@@ -11,7 +11,7 @@ Imports System.Data.Common
 Partial Public Class form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Timer2e_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer22.Tick
+    Private Sub Timer22_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer22.Tick
 
         ' While timer revision is on, the indicator is green for the duration of this handler and
         ' red once it finishes. Refresh repaints it right away, because the handler blocks the UI
