@@ -22,17 +22,17 @@ Partial Public Class form1
         End If
 
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        Dim consulta As String
+        Dim codigo As String
         ' Open throws if the connection is already open. This first closes whatever another lookup
         ' left open on the shared dbCon.
         If Not (dbCon Is Nothing) Then
             dbCon.Close()
         End If
         dbCon.Open()
-        consulta = ""
-        ' This is set only when a row is read. It is used only after consulta is non-empty, which
+        codigo = ""
+        ' This is set only when a row is read. It is used only after codigo is non-empty, which
         ' means a row was read.
-        Dim númeroDeCalendarios As String
+        Dim ano As String
 
         cmd.Connection = dbCon
         cmd.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
@@ -45,12 +45,12 @@ Partial Public Class form1
 
         ' If several rows share the name, each one overwrites the last, so the final row read
         ' wins. Without an ORDER BY, which row that is depends on the database. If no row matches,
-        ' consulta stays "".
+        ' codigo stays "".
         Do While data_.Read()
             ' The value is converted to a string implicitly. A numeric code such as 7 arrives here
             ' as "7", without padding.
-            consulta = data_("codigo_calendario")
-            númeroDeCalendarios = data_("aNo")
+            codigo = data_("codigo_calendario")
+            ano = data_("aNo")
         Loop
 
         ' Both values are already copied into locals, so the connection can be released before the
@@ -59,7 +59,7 @@ Partial Public Class form1
 
         ' This branch is reached when no row matched the name, or when the matching row's code
         ' converts to an empty string.
-        If consulta = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido", MsgBoxStyle.OkOnly)
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             ' The fields are reset to placeholders so a calendar chosen earlier for this zone is
@@ -74,12 +74,12 @@ Partial Public Class form1
         ' Left-pads the code with zeros to four characters, for example "7" becomes "0007" and
         ' "123" becomes "0123". A code of four or more characters is left as it is and is never
         ' truncated.
-        While Len(consulta) < 4
-            consulta = "0" & consulta
+        While Len(codigo) < 4
+            codigo = "0" & codigo
         End While
-        altausuario.cod_Calendario_az3.Text = consulta
+        altausuario.cod_Calendario_az3.Text = codigo
         ' The year is copied exactly as read and is not padded or checked.
-        altausuario.año_az3.Text = númeroDeCalendarios
+        altausuario.año_az3.Text = ano
 
     End Sub
     ''' <summary>
@@ -94,13 +94,13 @@ Partial Public Class form1
         End If
 
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        Dim consulta As String
+        Dim codigo As String
         If Not (dbCon Is Nothing) Then
             dbCon.Close()
         End If
         dbCon.Open()
-        consulta = ""
-        Dim númeroDeCalendarios As String
+        codigo = ""
+        Dim ano As String
 
         cmd.Connection = dbCon
         cmd.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
@@ -110,13 +110,13 @@ Partial Public Class form1
         Dim data_ As IDataReader = cmd.ExecuteReader()
 
         Do While data_.Read()
-            consulta = data_("codigo_calendario")
-            númeroDeCalendarios = data_("aNo")
+            codigo = data_("codigo_calendario")
+            ano = data_("aNo")
         Loop
 
         dbCon.Close()
 
-        If consulta = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido", MsgBoxStyle.OkOnly)
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az4.Text = "0000"
@@ -126,11 +126,11 @@ Partial Public Class form1
             Exit Sub
         End If
 
-        While Len(consulta) < 4
-            consulta = "0" & consulta
+        While Len(codigo) < 4
+            codigo = "0" & codigo
         End While
-        altausuario.cod_Calendario_az4.Text = consulta
-        altausuario.año_az4.Text = númeroDeCalendarios
+        altausuario.cod_Calendario_az4.Text = codigo
+        altausuario.año_az4.Text = ano
 
     End Sub
     ''' <summary>
@@ -143,13 +143,13 @@ Partial Public Class form1
         End If
 
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        Dim consulta As String
+        Dim codigo As String
         If Not (dbCon Is Nothing) Then
             dbCon.Close()
         End If
         dbCon.Open()
-        consulta = ""
-        Dim númeroDeCalendarios As String
+        codigo = ""
+        Dim ano As String
 
         cmd.Connection = dbCon
         cmd.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
@@ -159,13 +159,13 @@ Partial Public Class form1
         Dim data_ As IDataReader = cmd.ExecuteReader()
 
         Do While data_.Read()
-            consulta = data_("codigo_calendario")
-            númeroDeCalendarios = data_("aNo")
+            codigo = data_("codigo_calendario")
+            ano = data_("aNo")
         Loop
 
         dbCon.Close()
 
-        If consulta = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido", MsgBoxStyle.OkOnly)
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az5.Text = "0000"
@@ -175,11 +175,11 @@ Partial Public Class form1
             Exit Sub
         End If
 
-        While Len(consulta) < 4
-            consulta = "0" & consulta
+        While Len(codigo) < 4
+            codigo = "0" & codigo
         End While
-        altausuario.cod_Calendario_az5.Text = consulta
-        altausuario.año_az5.Text = númeroDeCalendarios
+        altausuario.cod_Calendario_az5.Text = codigo
+        altausuario.año_az5.Text = ano
 
     End Sub
     ''' <summary>
@@ -192,13 +192,13 @@ Partial Public Class form1
         End If
 
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        Dim consulta As String
+        Dim codigo As String
         If Not (dbCon Is Nothing) Then
             dbCon.Close()
         End If
         dbCon.Open()
-        consulta = ""
-        Dim númeroDeCalendarios As String
+        codigo = ""
+        Dim ano As String
 
         cmd.Connection = dbCon
         cmd.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
@@ -208,13 +208,13 @@ Partial Public Class form1
         Dim data_ As IDataReader = cmd.ExecuteReader()
 
         Do While data_.Read()
-            consulta = data_("codigo_calendario")
-            númeroDeCalendarios = data_("aNo")
+            codigo = data_("codigo_calendario")
+            ano = data_("aNo")
         Loop
 
         dbCon.Close()
 
-        If consulta = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido", MsgBoxStyle.OkOnly)
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az6.Text = "0000"
@@ -224,11 +224,11 @@ Partial Public Class form1
             Exit Sub
         End If
 
-        While Len(consulta) < 4
-            consulta = "0" & consulta
+        While Len(codigo) < 4
+            codigo = "0" & codigo
         End While
-        altausuario.cod_Calendario_az6.Text = consulta
-        altausuario.año_az6.Text = númeroDeCalendarios
+        altausuario.cod_Calendario_az6.Text = codigo
+        altausuario.año_az6.Text = ano
 
     End Sub
     ''' <summary>
@@ -241,13 +241,13 @@ Partial Public Class form1
         End If
 
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        Dim consulta As String
+        Dim codigo As String
         If Not (dbCon Is Nothing) Then
             dbCon.Close()
         End If
         dbCon.Open()
-        consulta = ""
-        Dim númeroDeCalendarios As String
+        codigo = ""
+        Dim ano As String
 
         cmd.Connection = dbCon
         cmd.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
@@ -257,13 +257,13 @@ Partial Public Class form1
         Dim data_ As IDataReader = cmd.ExecuteReader()
 
         Do While data_.Read()
-            consulta = data_("codigo_calendario")
-            númeroDeCalendarios = data_("aNo")
+            codigo = data_("codigo_calendario")
+            ano = data_("aNo")
         Loop
 
         dbCon.Close()
 
-        If consulta = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido", MsgBoxStyle.OkOnly)
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az7.Text = "0000"
@@ -273,11 +273,11 @@ Partial Public Class form1
             Exit Sub
         End If
 
-        While Len(consulta) < 4
-            consulta = "0" & consulta
+        While Len(codigo) < 4
+            codigo = "0" & codigo
         End While
-        altausuario.cod_Calendario_az7.Text = consulta
-        altausuario.año_az7.Text = númeroDeCalendarios
+        altausuario.cod_Calendario_az7.Text = codigo
+        altausuario.año_az7.Text = ano
 
     End Sub
     ''' <summary>
@@ -290,13 +290,13 @@ Partial Public Class form1
         End If
 
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        Dim consulta As String
+        Dim codigo As String
         If Not (dbCon Is Nothing) Then
             dbCon.Close()
         End If
         dbCon.Open()
-        consulta = ""
-        Dim númeroDeCalendarios As String
+        codigo = ""
+        Dim ano As String
 
         cmd.Connection = dbCon
         cmd.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
@@ -306,13 +306,13 @@ Partial Public Class form1
         Dim data_ As IDataReader = cmd.ExecuteReader()
 
         Do While data_.Read()
-            consulta = data_("codigo_calendario")
-            númeroDeCalendarios = data_("aNo")
+            codigo = data_("codigo_calendario")
+            ano = data_("aNo")
         Loop
 
         dbCon.Close()
 
-        If consulta = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido", MsgBoxStyle.OkOnly)
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az8.Text = "0000"
@@ -322,11 +322,11 @@ Partial Public Class form1
             Exit Sub
         End If
 
-        While Len(consulta) < 4
-            consulta = "0" & consulta
+        While Len(codigo) < 4
+            codigo = "0" & codigo
         End While
-        altausuario.cod_Calendario_az8.Text = consulta
-        altausuario.año_az8.Text = númeroDeCalendarios
+        altausuario.cod_Calendario_az8.Text = codigo
+        altausuario.año_az8.Text = ano
 
     End Sub
     ''' <summary>
@@ -339,13 +339,13 @@ Partial Public Class form1
         End If
 
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        Dim consulta As String
+        Dim codigo As String
         If Not (dbCon Is Nothing) Then
             dbCon.Close()
         End If
         dbCon.Open()
-        consulta = ""
-        Dim númeroDeCalendarios As String
+        codigo = ""
+        Dim ano As String
 
         cmd.Connection = dbCon
         cmd.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
@@ -355,13 +355,13 @@ Partial Public Class form1
         Dim data_ As IDataReader = cmd.ExecuteReader()
 
         Do While data_.Read()
-            consulta = data_("codigo_calendario")
-            númeroDeCalendarios = data_("aNo")
+            codigo = data_("codigo_calendario")
+            ano = data_("aNo")
         Loop
 
         dbCon.Close()
 
-        If consulta = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido", MsgBoxStyle.OkOnly)
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az9.Text = "0000"
@@ -371,11 +371,11 @@ Partial Public Class form1
             Exit Sub
         End If
 
-        While Len(consulta) < 4
-            consulta = "0" & consulta
+        While Len(codigo) < 4
+            codigo = "0" & codigo
         End While
-        altausuario.cod_Calendario_az9.Text = consulta
-        altausuario.año_az9.Text = númeroDeCalendarios
+        altausuario.cod_Calendario_az9.Text = codigo
+        altausuario.año_az9.Text = ano
 
     End Sub
     ''' <summary>
@@ -388,13 +388,13 @@ Partial Public Class form1
         End If
 
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        Dim consulta As String
+        Dim codigo As String
         If Not (dbCon Is Nothing) Then
             dbCon.Close()
         End If
         dbCon.Open()
-        consulta = ""
-        Dim númeroDeCalendarios As String
+        codigo = ""
+        Dim ano As String
 
         cmd.Connection = dbCon
         cmd.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
@@ -404,13 +404,13 @@ Partial Public Class form1
         Dim data_ As IDataReader = cmd.ExecuteReader()
 
         Do While data_.Read()
-            consulta = data_("codigo_calendario")
-            númeroDeCalendarios = data_("aNo")
+            codigo = data_("codigo_calendario")
+            ano = data_("aNo")
         Loop
 
         dbCon.Close()
 
-        If consulta = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido", MsgBoxStyle.OkOnly)
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az10.Text = "0000"
@@ -420,11 +420,11 @@ Partial Public Class form1
             Exit Sub
         End If
 
-        While Len(consulta) < 4
-            consulta = "0" & consulta
+        While Len(codigo) < 4
+            codigo = "0" & codigo
         End While
-        altausuario.cod_Calendario_az10.Text = consulta
-        altausuario.año_az10.Text = númeroDeCalendarios
+        altausuario.cod_Calendario_az10.Text = codigo
+        altausuario.año_az10.Text = ano
 
     End Sub
     ''' <summary>
@@ -437,13 +437,13 @@ Partial Public Class form1
         End If
 
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        Dim consulta As String
+        Dim codigo As String
         If Not (dbCon Is Nothing) Then
             dbCon.Close()
         End If
         dbCon.Open()
-        consulta = ""
-        Dim númeroDeCalendarios As String
+        codigo = ""
+        Dim ano As String
 
         cmd.Connection = dbCon
         cmd.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
@@ -453,13 +453,13 @@ Partial Public Class form1
         Dim data_ As IDataReader = cmd.ExecuteReader()
 
         Do While data_.Read()
-            consulta = data_("codigo_calendario")
-            númeroDeCalendarios = data_("aNo")
+            codigo = data_("codigo_calendario")
+            ano = data_("aNo")
         Loop
 
         dbCon.Close()
 
-        If consulta = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido", MsgBoxStyle.OkOnly)
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az11.Text = "0000"
@@ -469,11 +469,11 @@ Partial Public Class form1
             Exit Sub
         End If
 
-        While Len(consulta) < 4
-            consulta = "0" & consulta
+        While Len(codigo) < 4
+            codigo = "0" & codigo
         End While
-        altausuario.cod_Calendario_az11.Text = consulta
-        altausuario.año_az11.Text = númeroDeCalendarios
+        altausuario.cod_Calendario_az11.Text = codigo
+        altausuario.año_az11.Text = ano
 
     End Sub
     ''' <summary>
@@ -486,13 +486,13 @@ Partial Public Class form1
         End If
 
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        Dim consulta As String
+        Dim codigo As String
         If Not (dbCon Is Nothing) Then
             dbCon.Close()
         End If
         dbCon.Open()
-        consulta = ""
-        Dim númeroDeCalendarios As String
+        codigo = ""
+        Dim ano As String
 
         cmd.Connection = dbCon
         cmd.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
@@ -502,13 +502,13 @@ Partial Public Class form1
         Dim data_ As IDataReader = cmd.ExecuteReader()
 
         Do While data_.Read()
-            consulta = data_("codigo_calendario")
-            númeroDeCalendarios = data_("aNo")
+            codigo = data_("codigo_calendario")
+            ano = data_("aNo")
         Loop
 
         dbCon.Close()
 
-        If consulta = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido", MsgBoxStyle.OkOnly)
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az12.Text = "0000"
@@ -518,11 +518,11 @@ Partial Public Class form1
             Exit Sub
         End If
 
-        While Len(consulta) < 4
-            consulta = "0" & consulta
+        While Len(codigo) < 4
+            codigo = "0" & codigo
         End While
-        altausuario.cod_Calendario_az12.Text = consulta
-        altausuario.año_az12.Text = númeroDeCalendarios
+        altausuario.cod_Calendario_az12.Text = codigo
+        altausuario.año_az12.Text = ano
 
     End Sub
     ''' <summary>
@@ -535,13 +535,13 @@ Partial Public Class form1
         End If
 
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        Dim consulta As String
+        Dim codigo As String
         If Not (dbCon Is Nothing) Then
             dbCon.Close()
         End If
         dbCon.Open()
-        consulta = ""
-        Dim númeroDeCalendarios As String
+        codigo = ""
+        Dim ano As String
 
         cmd.Connection = dbCon
         cmd.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
@@ -551,13 +551,13 @@ Partial Public Class form1
         Dim data_ As IDataReader = cmd.ExecuteReader()
 
         Do While data_.Read()
-            consulta = data_("codigo_calendario")
-            númeroDeCalendarios = data_("aNo")
+            codigo = data_("codigo_calendario")
+            ano = data_("aNo")
         Loop
 
         dbCon.Close()
 
-        If consulta = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido", MsgBoxStyle.OkOnly)
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az13.Text = "0000"
@@ -567,11 +567,11 @@ Partial Public Class form1
             Exit Sub
         End If
 
-        While Len(consulta) < 4
-            consulta = "0" & consulta
+        While Len(codigo) < 4
+            codigo = "0" & codigo
         End While
-        altausuario.cod_Calendario_az13.Text = consulta
-        altausuario.año_az13.Text = númeroDeCalendarios
+        altausuario.cod_Calendario_az13.Text = codigo
+        altausuario.año_az13.Text = ano
 
     End Sub
     ''' <summary>
@@ -584,13 +584,13 @@ Partial Public Class form1
         End If
 
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
-        Dim consulta As String
+        Dim codigo As String
         If Not (dbCon Is Nothing) Then
             dbCon.Close()
         End If
         dbCon.Open()
-        consulta = ""
-        Dim númeroDeCalendarios As String
+        codigo = ""
+        Dim ano As String
 
         cmd.Connection = dbCon
         cmd.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
@@ -600,13 +600,13 @@ Partial Public Class form1
         Dim data_ As IDataReader = cmd.ExecuteReader()
 
         Do While data_.Read()
-            consulta = data_("codigo_calendario")
-            númeroDeCalendarios = data_("aNo")
+            codigo = data_("codigo_calendario")
+            ano = data_("aNo")
         Loop
 
         dbCon.Close()
 
-        If consulta = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido", MsgBoxStyle.OkOnly)
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az14.Text = "0000"
@@ -616,11 +616,11 @@ Partial Public Class form1
             Exit Sub
         End If
 
-        While Len(consulta) < 4
-            consulta = "0" & consulta
+        While Len(codigo) < 4
+            codigo = "0" & codigo
         End While
-        altausuario.cod_Calendario_az14.Text = consulta
-        altausuario.año_az14.Text = númeroDeCalendarios
+        altausuario.cod_Calendario_az14.Text = codigo
+        altausuario.año_az14.Text = ano
 
     End Sub
 

@@ -19,11 +19,11 @@ Partial Public Class form1
         ' call. dbCon must already exist, because Open is called even when it is Nothing.
         If Not dbCon Is Nothing Then dbCon.Close()
         Dim lector As IDataReader
-        Dim report As String
-        Dim Grupo As String
+        Dim codigo As String
+        Dim ano As String
 
         dbCon.Open()
-        report = ""
+        codigo = ""
         comando.Connection = dbCon
         comando.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
         ' The name is sent as a parameter and is never spliced into the SQL text.
@@ -33,15 +33,15 @@ Partial Public Class form1
         ' Every matching row is read. If several calendars share this name, the code and year both
         ' come from the last row returned.
         While lector.Read()
-            report = lector.Item("codigo_calendario")
-            Grupo = lector.Item("aNo")
+            codigo = lector.Item("codigo_calendario")
+            ano = lector.Item("aNo")
         End While
         ' The connection is closed before any message box or screen update, so it stays closed
         ' while the warning is on screen.
         dbCon.Close()
-        ' report stays empty only when no row matched the name or the stored code is itself empty.
+        ' codigo stays empty only when no row matched the name or the stored code is itself empty.
         ' Either case is treated as an unknown calendar.
-        If report = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Migracion - Codigo de Calendario Desconocido", "0")
             ' The year field is reset to "0000" too, matching the code field.
@@ -53,12 +53,12 @@ Partial Public Class form1
         Else
             ' Left-pads the code with zeros to four characters, so "7" becomes "0007" and "123"
             ' becomes "0123". A code of four or more characters is kept as is.
-            While Len(report) < 4
-                report = "0" + report
+            While Len(codigo) < 4
+                codigo = "0" + codigo
             End While
-            migracion_Calendario.cod_Calendario2.Text = report
+            migracion_Calendario.cod_Calendario2.Text = codigo
             ' The year is shown exactly as stored, and only the code is padded.
-            migracion_calendario.año_calendario2.Text = Grupo
+            migracion_calendario.año_calendario2.Text = ano
         End If
 
     End Sub
@@ -72,22 +72,22 @@ Partial Public Class form1
         If nombre = "" Or nombre = vbNullString Then Exit Sub
         If Not dbCon Is Nothing Then dbCon.Close()
         Dim lector As IDataReader
-        Dim report As String
-        Dim Grupo As String
+        Dim codigo As String
+        Dim ano As String
 
         dbCon.Open()
-        report = ""
+        codigo = ""
         comando.Connection = dbCon
         comando.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
         comando.Parameters.AddWithValue("@nombre", nombre)
         comando.CommandType = CommandType.Text
         lector = comando.ExecuteReader()
         While lector.Read()
-            report = lector.Item("codigo_calendario")
-            Grupo = lector.Item("aNo")
+            codigo = lector.Item("codigo_calendario")
+            ano = lector.Item("aNo")
         End While
         dbCon.Close()
-        If report = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_calendario.Text = "0000"
@@ -96,11 +96,11 @@ Partial Public Class form1
 
             Exit Sub
         Else
-            While Len(report) < 4
-                report = "0" + report
+            While Len(codigo) < 4
+                codigo = "0" + codigo
             End While
-            altausuario.cod_calendario.Text = report
-            altausuario.año_Calendario.Text = Grupo
+            altausuario.cod_calendario.Text = codigo
+            altausuario.año_Calendario.Text = ano
         End If
 
     End Sub
@@ -114,22 +114,22 @@ Partial Public Class form1
         If nombre = "" Or nombre = vbNullString Then Exit Sub
         If Not dbCon Is Nothing Then dbCon.Close()
         Dim lector As IDataReader
-        Dim report As String
-        Dim Grupo As String
+        Dim codigo As String
+        Dim ano As String
 
         dbCon.Open()
-        report = ""
+        codigo = ""
         comando.Connection = dbCon
         comando.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
         comando.Parameters.AddWithValue("@nombre", nombre)
         comando.CommandType = CommandType.Text
         lector = comando.ExecuteReader()
         While lector.Read()
-            report = lector.Item("codigo_calendario")
-            Grupo = lector.Item("aNo")
+            codigo = lector.Item("codigo_calendario")
+            ano = lector.Item("aNo")
         End While
         dbCon.Close()
-        If report = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_calendario.Text = "0000"
@@ -138,11 +138,11 @@ Partial Public Class form1
 
             Exit Sub
         Else
-            While Len(report) < 4
-                report = "0" + report
+            While Len(codigo) < 4
+                codigo = "0" + codigo
             End While
-            listusu.cod_calendario.Text = report
-            listusu.año_calendario.Text = Grupo
+            listusu.cod_calendario.Text = codigo
+            listusu.año_calendario.Text = ano
         End If
 
     End Sub
@@ -156,22 +156,22 @@ Partial Public Class form1
         If nombre = "" Or nombre = vbNullString Then Exit Sub
         If Not dbCon Is Nothing Then dbCon.Close()
         Dim lector As IDataReader
-        Dim report As String
-        Dim Grupo As String
+        Dim codigo As String
+        Dim ano As String
 
         dbCon.Open()
-        report = ""
+        codigo = ""
         comando.Connection = dbCon
         comando.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
         comando.Parameters.AddWithValue("@nombre", nombre)
         comando.CommandType = CommandType.Text
         lector = comando.ExecuteReader()
         While lector.Read()
-            report = lector.Item("codigo_calendario")
-            Grupo = lector.Item("aNo")
+            codigo = lector.Item("codigo_calendario")
+            ano = lector.Item("aNo")
         End While
         dbCon.Close()
-        If report = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             altausuario.cod_Calendario_az1.Text = "0000"
@@ -180,11 +180,11 @@ Partial Public Class form1
 
             Exit Sub
         Else
-            While Len(report) < 4
-                report = "0" + report
+            While Len(codigo) < 4
+                codigo = "0" + codigo
             End While
-            altausuario.cod_Calendario_az1.Text = report
-            altausuario.año_az1.Text = Grupo
+            altausuario.cod_Calendario_az1.Text = codigo
+            altausuario.año_az1.Text = ano
         End If
 
     End Sub
@@ -197,22 +197,22 @@ Partial Public Class form1
         If nombre = "" Or nombre = vbNullString Then Exit Sub
         If Not dbCon Is Nothing Then dbCon.Close()
         Dim lector As IDataReader
-        Dim report As String
-        Dim Grupo As String
+        Dim codigo As String
+        Dim ano As String
 
         dbCon.Open()
-        report = ""
+        codigo = ""
         comando.Connection = dbCon
         comando.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
         comando.Parameters.AddWithValue("@nombre", nombre)
         comando.CommandType = CommandType.Text
         lector = comando.ExecuteReader()
         While lector.Read()
-            report = lector.Item("codigo_calendario")
-            Grupo = lector.Item("aNo")
+            codigo = lector.Item("codigo_calendario")
+            ano = lector.Item("aNo")
         End While
         dbCon.Close()
-        If report = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az1.Text = "0000"
@@ -221,11 +221,11 @@ Partial Public Class form1
 
             Exit Sub
         Else
-            While Len(report) < 4
-                report = "0" + report
+            While Len(codigo) < 4
+                codigo = "0" + codigo
             End While
-            listusu.cod_Calendario_az1.Text = report
-            listusu.año_az1.Text = Grupo
+            listusu.cod_Calendario_az1.Text = codigo
+            listusu.año_az1.Text = ano
         End If
 
     End Sub
@@ -238,22 +238,22 @@ Partial Public Class form1
         If nombre = "" Or nombre = vbNullString Then Exit Sub
         If Not dbCon Is Nothing Then dbCon.Close()
         Dim lector As IDataReader
-        Dim report As String
-        Dim Grupo As String
+        Dim codigo As String
+        Dim ano As String
 
         dbCon.Open()
-        report = ""
+        codigo = ""
         comando.Connection = dbCon
         comando.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
         comando.Parameters.AddWithValue("@nombre", nombre)
         comando.CommandType = CommandType.Text
         lector = comando.ExecuteReader()
         While lector.Read()
-            report = lector.Item("codigo_calendario")
-            Grupo = lector.Item("aNo")
+            codigo = lector.Item("codigo_calendario")
+            ano = lector.Item("aNo")
         End While
         dbCon.Close()
-        If report = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             tipos_de_cursos.cod_Calendario_az1.Text = "0000"
@@ -262,11 +262,11 @@ Partial Public Class form1
 
             Exit Sub
         Else
-            While Len(report) < 4
-                report = "0" + report
+            While Len(codigo) < 4
+                codigo = "0" + codigo
             End While
-            tipos_de_cursos.cod_Calendario_az1.Text = report
-            tipos_de_cursos.año_az1.Text = Grupo
+            tipos_de_cursos.cod_Calendario_az1.Text = codigo
+            tipos_de_cursos.año_az1.Text = ano
         End If
 
     End Sub
@@ -280,22 +280,22 @@ Partial Public Class form1
         If nombre = "" Or nombre = vbNullString Then Exit Sub
         If Not dbCon Is Nothing Then dbCon.Close()
         Dim lector As IDataReader
-        Dim report As String
-        Dim Grupo As String
+        Dim codigo As String
+        Dim ano As String
 
         dbCon.Open()
-        report = ""
+        codigo = ""
         comando.Connection = dbCon
         comando.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
         comando.Parameters.AddWithValue("@nombre", nombre)
         comando.CommandType = CommandType.Text
         lector = comando.ExecuteReader()
         While lector.Read()
-            report = lector.Item("codigo_calendario")
-            Grupo = lector.Item("aNo")
+            codigo = lector.Item("codigo_calendario")
+            ano = lector.Item("aNo")
         End While
         dbCon.Close()
-        If report = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             tipos_de_cursos.cod_Calendario_az1.Text = "0000"
@@ -304,11 +304,11 @@ Partial Public Class form1
 
             Exit Sub
         Else
-            While Len(report) < 4
-                report = "0" + report
+            While Len(codigo) < 4
+                codigo = "0" + codigo
             End While
-            tipos_de_cursos.cod_calendario_az1_mod.Text = report
-            tipos_de_cursos.año_az1_mod.Text = Grupo
+            tipos_de_cursos.cod_calendario_az1_mod.Text = codigo
+            tipos_de_cursos.año_az1_mod.Text = ano
         End If
 
     End Sub
@@ -322,22 +322,22 @@ Partial Public Class form1
         If nombre = "" Or nombre = vbNullString Then Exit Sub
         If Not dbCon Is Nothing Then dbCon.Close()
         Dim lector As IDataReader
-        Dim report As String
-        Dim Grupo As String
+        Dim codigo As String
+        Dim ano As String
 
         dbCon.Open()
-        report = ""
+        codigo = ""
         comando.Connection = dbCon
         comando.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
         comando.Parameters.AddWithValue("@nombre", nombre)
         comando.CommandType = CommandType.Text
         lector = comando.ExecuteReader()
         While lector.Read()
-            report = lector.Item("codigo_calendario")
-            Grupo = lector.Item("aNo")
+            codigo = lector.Item("codigo_calendario")
+            ano = lector.Item("aNo")
         End While
         dbCon.Close()
-        If report = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             Alta_tipo_de_codigo_de_Acceso_temporal.cod_Calendario_az1.Text = "0000"
@@ -346,11 +346,11 @@ Partial Public Class form1
 
             Exit Sub
         Else
-            While Len(report) < 4
-                report = "0" + report
+            While Len(codigo) < 4
+                codigo = "0" + codigo
             End While
-            Alta_tipo_de_codigo_de_Acceso_temporal.cod_Calendario_az1.Text = report
-            Alta_tipo_de_codigo_de_Acceso_temporal.año_az1.Text = Grupo
+            Alta_tipo_de_codigo_de_Acceso_temporal.cod_Calendario_az1.Text = codigo
+            Alta_tipo_de_codigo_de_Acceso_temporal.año_az1.Text = ano
         End If
 
     End Sub
@@ -363,22 +363,22 @@ Partial Public Class form1
         If nombre = "" Or nombre = vbNullString Then Exit Sub
         If Not dbCon Is Nothing Then dbCon.Close()
         Dim lector As IDataReader
-        Dim report As String
-        Dim Grupo As String
+        Dim codigo As String
+        Dim ano As String
 
         dbCon.Open()
-        report = ""
+        codigo = ""
         comando.Connection = dbCon
         comando.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
         comando.Parameters.AddWithValue("@nombre", nombre)
         comando.CommandType = CommandType.Text
         lector = comando.ExecuteReader()
         While lector.Read()
-            report = lector.Item("codigo_calendario")
-            Grupo = lector.Item("aNo")
+            codigo = lector.Item("codigo_calendario")
+            ano = lector.Item("aNo")
         End While
         dbCon.Close()
-        If report = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             Modificar_tipo_de_codigo_de_Acceso_temporal.cod_Calendario_az1.Text = "0000"
@@ -387,11 +387,11 @@ Partial Public Class form1
 
             Exit Sub
         Else
-            While Len(report) < 4
-                report = "0" + report
+            While Len(codigo) < 4
+                codigo = "0" + codigo
             End While
-            Modificar_tipo_de_codigo_de_Acceso_temporal.cod_Calendario_az1.Text = report
-            Modificar_tipo_de_codigo_de_Acceso_temporal.año_az1.Text = Grupo
+            Modificar_tipo_de_codigo_de_Acceso_temporal.cod_Calendario_az1.Text = codigo
+            Modificar_tipo_de_codigo_de_Acceso_temporal.año_az1.Text = ano
         End If
 
     End Sub
@@ -405,22 +405,22 @@ Partial Public Class form1
         If nombre = "" Or nombre = vbNullString Then Exit Sub
         If Not dbCon Is Nothing Then dbCon.Close()
         Dim lector As IDataReader
-        Dim report As String
-        Dim Grupo As String
+        Dim codigo As String
+        Dim ano As String
 
         dbCon.Open()
-        report = ""
+        codigo = ""
         comando.Connection = dbCon
         comando.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
         comando.Parameters.AddWithValue("@nombre", nombre)
         comando.CommandType = CommandType.Text
         lector = comando.ExecuteReader()
         While lector.Read()
-            report = lector.Item("codigo_calendario")
-            Grupo = lector.Item("aNo")
+            codigo = lector.Item("codigo_calendario")
+            ano = lector.Item("aNo")
         End While
         dbCon.Close()
-        If report = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az2.Text = "0000"
@@ -429,11 +429,11 @@ Partial Public Class form1
 
             Exit Sub
         Else
-            While Len(report) < 4
-                report = "0" + report
+            While Len(codigo) < 4
+                codigo = "0" + codigo
             End While
-            listusu.cod_Calendario_az2.Text = report
-            listusu.año_az2.Text = Grupo
+            listusu.cod_Calendario_az2.Text = codigo
+            listusu.año_az2.Text = ano
         End If
 
     End Sub
@@ -446,22 +446,22 @@ Partial Public Class form1
         If nombre = "" Or nombre = vbNullString Then Exit Sub
         If Not dbCon Is Nothing Then dbCon.Close()
         Dim lector As IDataReader
-        Dim report As String
-        Dim Grupo As String
+        Dim codigo As String
+        Dim ano As String
 
         dbCon.Open()
-        report = ""
+        codigo = ""
         comando.Connection = dbCon
         comando.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
         comando.Parameters.AddWithValue("@nombre", nombre)
         comando.CommandType = CommandType.Text
         lector = comando.ExecuteReader()
         While lector.Read()
-            report = lector.Item("codigo_calendario")
-            Grupo = lector.Item("aNo")
+            codigo = lector.Item("codigo_calendario")
+            ano = lector.Item("aNo")
         End While
         dbCon.Close()
-        If report = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az3.Text = "0000"
@@ -470,11 +470,11 @@ Partial Public Class form1
 
             Exit Sub
         Else
-            While Len(report) < 4
-                report = "0" + report
+            While Len(codigo) < 4
+                codigo = "0" + codigo
             End While
-            listusu.cod_Calendario_az3.Text = report
-            listusu.año_az3.Text = Grupo
+            listusu.cod_Calendario_az3.Text = codigo
+            listusu.año_az3.Text = ano
         End If
 
     End Sub
@@ -487,22 +487,22 @@ Partial Public Class form1
         If nombre = "" Or nombre = vbNullString Then Exit Sub
         If Not dbCon Is Nothing Then dbCon.Close()
         Dim lector As IDataReader
-        Dim report As String
-        Dim Grupo As String
+        Dim codigo As String
+        Dim ano As String
 
         dbCon.Open()
-        report = ""
+        codigo = ""
         comando.Connection = dbCon
         comando.CommandText = "SELECT * FROM `listado_calendarios` WHERE `nombre_Calendario`=@nombre;"
         comando.Parameters.AddWithValue("@nombre", nombre)
         comando.CommandType = CommandType.Text
         lector = comando.ExecuteReader()
         While lector.Read()
-            report = lector.Item("codigo_calendario")
-            Grupo = lector.Item("aNo")
+            codigo = lector.Item("codigo_calendario")
+            ano = lector.Item("aNo")
         End While
         dbCon.Close()
-        If report = "" Then
+        If codigo = "" Then
             MsgBox("Codigo de Calendario desconocido")
             insertar_notificacion("Alta Usuario - Codigo de Calendario Desconocido", "0")
             listusu.cod_Calendario_az4.Text = "0000"
@@ -511,11 +511,11 @@ Partial Public Class form1
 
             Exit Sub
         Else
-            While Len(report) < 4
-                report = "0" + report
+            While Len(codigo) < 4
+                codigo = "0" + codigo
             End While
-            listusu.cod_Calendario_az4.Text = report
-            listusu.año_az4.Text = Grupo
+            listusu.cod_Calendario_az4.Text = codigo
+            listusu.año_az4.Text = ano
         End If
 
     End Sub
