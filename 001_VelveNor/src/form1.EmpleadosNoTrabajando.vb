@@ -377,15 +377,15 @@ Partial Public Class form1
             End If
             ' No schedule row for this user today: nothing to check.
             If hs1 Is Nothing Then Continue While
-            Dim ssfecha As String
-            Dim sffecha As Date
+            Dim fecha_actual As String
+            Dim hora_actual As Date
             Dim t1 As Date = Now
-            ssfecha = Format(t1.Date, "yyyy/MM/dd")
+            fecha_actual = Format(t1.Date, "yyyy/MM/dd")
             Dim tiempo As TimeSpan = Now.TimeOfDay
 
             ' Only the time of day is kept, so the comparisons below with the schedule strings are
             ' by time alone.
-            sffecha = tiempo.ToString
+            hora_actual = tiempo.ToString
             ' When the day flag read into salir is "0", no lateness check runs for this user
             ' today.
             If salir = "0" Then
@@ -393,24 +393,24 @@ Partial Public Class form1
             Else
 
                 ' The first shift is checked only between he1 and hs1.
-                If sffecha < hs1 Then
-                    If sffecha > he1 Then
+                If hora_actual < hs1 Then
+                    If hora_actual > he1 Then
                         Dim hora As Date = he1
-                        Dim tttt As Integer
+                        Dim demora As Integer
                         ' The result is treated as minutes late since he1, for example he1 08:00
                         ' and now 08:17 gives 17.
-                        tttt = Val(sTiempo_minutos(hora, sffecha))
+                        demora = Val(sTiempo_minutos(hora, hora_actual))
                         ' TextBox16 sets the minimum, and only delays strictly greater are
                         ' recorded. The alarms in TextBox15 and TextBox14 fire only on a run where
                         ' the delay equals the threshold exactly. A run that falls on a different
                         ' minute passes that alarm by.
-                        If Int(Configuracion.TextBox16.Text) < tttt Then
-                            insertar_monitorizacion_ent(sid_, snombre, hora, tttt)
-                            If Int(Configuracion.TextBox15.Text) = tttt Then
-                                accion_alarma_1_ent(sid_, snombre, hora, tttt)
+                        If Int(Configuracion.TextBox16.Text) < demora Then
+                            insertar_monitorizacion_ent(sid_, snombre, hora, demora)
+                            If Int(Configuracion.TextBox15.Text) = demora Then
+                                accion_alarma_1_ent(sid_, snombre, hora, demora)
                             End If
-                            If Int(Configuracion.TextBox14.Text) = tttt Then
-                                accion_alarma_2(sid_, snombre, hora, tttt)
+                            If Int(Configuracion.TextBox14.Text) = demora Then
+                                accion_alarma_2(sid_, snombre, hora, demora)
                             End If
                             ' Once a first-shift delay is recorded, the second-shift check for
                             ' this user is skipped.
@@ -424,19 +424,19 @@ Partial Public Class form1
 
                 ' The second shift is checked only after he2 and before hs2, and only when he2 is
                 ' not "00:00", so a "00:00" he2 means no second-shift check.
-                If sffecha > hs1 And sffecha < hs2 And sffecha > he2 And he2 <> "00:00" Then
-                    If sffecha > he2 Then
+                If hora_actual > hs1 And hora_actual < hs2 And hora_actual > he2 And he2 <> "00:00" Then
+                    If hora_actual > he2 Then
                         Dim hora As Date = he2
-                        Dim tttt As Integer
+                        Dim demora As Integer
                         ' The same minute rules as the first shift apply, measured from he2.
-                        tttt = sTiempo_minutos(hora, sffecha)
-                        If Int(Configuracion.TextBox16.Text) < tttt Then
-                            insertar_monitorizacion_ent(sid_, snombre, hora, tttt)
-                            If Int(Configuracion.TextBox15.Text) = tttt Then
-                                accion_alarma_1_ent(sid_, snombre, hora, tttt)
+                        demora = sTiempo_minutos(hora, hora_actual)
+                        If Int(Configuracion.TextBox16.Text) < demora Then
+                            insertar_monitorizacion_ent(sid_, snombre, hora, demora)
+                            If Int(Configuracion.TextBox15.Text) = demora Then
+                                accion_alarma_1_ent(sid_, snombre, hora, demora)
                             End If
-                            If Int(Configuracion.TextBox14.Text) = tttt Then
-                                accion_alarma_2(sid_, snombre, hora, tttt)
+                            If Int(Configuracion.TextBox14.Text) = demora Then
+                                accion_alarma_2(sid_, snombre, hora, demora)
                             End If
 
                         Else
