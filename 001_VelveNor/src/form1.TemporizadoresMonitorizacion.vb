@@ -198,8 +198,6 @@ Partial Public Class form1
         Try
             command.ExecuteNonQuery()
         Catch ex As Exception
-            Dim a As Exception
-            a = ex
         End Try
         dbCon_monitorizacion.Close()
     End Sub
@@ -218,8 +216,6 @@ Partial Public Class form1
         Try
             command.ExecuteNonQuery()
         Catch ex As Exception
-            Dim a As Exception
-            a = ex
         End Try
         dbCon_monitorizacion.Close()
     End Sub
