@@ -98,18 +98,18 @@ Partial Public Class form1
                     ' still reset, so when the flag returns to "0" it waits a full period before
                     ' the next write.
                     If num_menu_term_1 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T1-" & desc1.Text
-                        long_max_255 = StringLen20(strParam_255)
+                        nombre_terminal = "T1-" & desc1.Text
+                        Linea1 = StringLen20(nombre_terminal)
                         ' Every part has a fixed width, so this string is 20 characters long:
                         ' 3-letter day, space, dd/mm/yyyy, space, hh:mm. That holds while the year
                         ' has four digits.
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
 
                         ' This runs before the write and only in the terminal 1 block. It runs
                         ' even if the write below then fails.
@@ -119,7 +119,7 @@ Partial Public Class form1
                         ' this tick. The counter is reset anyway, so a failed terminal is retried
                         ' only after a full period.
                         Try
-                            acc_dll = KBIOMAXctl1.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll = KBIOMAXctl1.WriteDisplay(Linea1 + Linea2)
                         Catch k_Errordll_mex1_1 As Exception
                         End Try
                         w = 0
@@ -137,18 +137,18 @@ Partial Public Class form1
             If desconex_t2 = False Then
                 If w2 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_2 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T2-" & desc2.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T2-" & desc2.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
                         Try
 
-                            acc_dll2 = KBIOMAXctl2.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll2 = KBIOMAXctl2.WriteDisplay(Linea1 + Linea2)
 
                         Catch k_Errordll_mex2_1 As Exception
                         End Try
@@ -170,19 +170,19 @@ Partial Public Class form1
             If desconex_t3 = False Then
                 If w3 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_3 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T3-" & desc3.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T3-" & desc3.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
 
                         Try
 
-                            acc_dll3 = KBIOMAXctl3.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll3 = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
 
                         Catch k_Errordll_mex3_1 As Exception
 
@@ -204,19 +204,19 @@ Partial Public Class form1
             If desconex_t4 = False Then
                 If w4 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_4 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T4-" & desc4.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T4-" & desc4.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
 
                         Try
 
-                            acc_dll4 = KBIOMAXctl4.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll4 = KBIOMAXctl4.WriteDisplay(Linea1 + Linea2)
 
                         Catch k_Errordll_mex4_1 As Exception
                         End Try
@@ -236,18 +236,18 @@ Partial Public Class form1
             If desconex_t5 = False Then
                 If w5 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_5 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T5-" & desc5.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T5-" & desc5.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
                         Try
 
-                            acc_dll5 = KBIOMAXctl5.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll5 = KBIOMAXctl5.WriteDisplay(Linea1 + Linea2)
 
                         Catch k_Errordll_mex5_1 As Exception
                         End Try
@@ -268,18 +268,18 @@ Partial Public Class form1
             If desconex_t6 = False Then
                 If w6 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_6 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T6-" & desc6.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T6-" & desc6.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
                         Try
 
-                            acc_dll6 = KBIOMAXctl6.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll6 = KBIOMAXctl6.WriteDisplay(Linea1 + Linea2)
 
                         Catch k_Errordll_mex6_1 As Exception
                         End Try
@@ -298,18 +298,18 @@ Partial Public Class form1
             If desconex_t7 = False Then
                 If w7 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_7 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T7-" & desc7.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T7-" & desc7.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
                         Try
 
-                            acc_dll7 = KBIOMAXctl7.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll7 = KBIOMAXctl7.WriteDisplay(Linea1 + Linea2)
 
                         Catch k_Errordll_mex7_1 As Exception
                         End Try
@@ -330,19 +330,19 @@ Partial Public Class form1
             If desconex_t8 = False Then
                 If w8 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_8 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T8-" & desc8.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T8-" & desc8.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
 
                         Try
 
-                            acc_dll8 = KBIOMAXctl8.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll8 = KBIOMAXctl8.WriteDisplay(Linea1 + Linea2)
 
                         Catch k_Errordll_mex8_1 As Exception
                         End Try
@@ -361,17 +361,17 @@ Partial Public Class form1
             If desconex_t9 = False Then
                 If w9 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_9 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T9-" & desc9.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T9-" & desc9.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
                         Try
-                            acc_dll9 = KBIOMAXctl9.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll9 = KBIOMAXctl9.WriteDisplay(Linea1 + Linea2)
 
                         Catch k_Errordll_mex9_1 As Exception
                         End Try
@@ -391,18 +391,18 @@ Partial Public Class form1
             If desconex_t10 = False Then
                 If w10 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_10 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T10-" & desc10.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T10-" & desc10.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
                         Try
 
-                            acc_dll10 = KBIOMAXctl10.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll10 = KBIOMAXctl10.WriteDisplay(Linea1 + Linea2)
 
                         Catch ex386 As Exception
 
@@ -423,17 +423,17 @@ Partial Public Class form1
             If desconex_t11 = False Then
                 If w11 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_11 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T11-" & desc11.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T11-" & desc11.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
                         Try
-                            acc_dll11 = KBIOMAXctl11.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll11 = KBIOMAXctl11.WriteDisplay(Linea1 + Linea2)
 
                         Catch ex387 As Exception
                         End Try
@@ -453,17 +453,17 @@ Partial Public Class form1
             If desconex_t12 = False Then
                 If w12 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_12 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T12-" & desc12.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T12-" & desc12.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
                         Try
-                            acc_dll12 = KBIOMAXctl12.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll12 = KBIOMAXctl12.WriteDisplay(Linea1 + Linea2)
 
                         Catch ex388 As Exception
                         End Try
@@ -483,17 +483,17 @@ Partial Public Class form1
             If desconex_t13 = False Then
                 If w13 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_13 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T13-" & desc13.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T13-" & desc13.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
                         Try
-                            acc_dll13 = KBIOMAXctl13.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll13 = KBIOMAXctl13.WriteDisplay(Linea1 + Linea2)
 
                         Catch ex389 As Exception
                         End Try
@@ -514,17 +514,17 @@ Partial Public Class form1
             If desconex_t14 = False Then
                 If w14 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_14 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T14-" & desc14.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T14-" & desc14.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
                         Try
-                            acc_dll14 = KBIOMAXctl14.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll14 = KBIOMAXctl14.WriteDisplay(Linea1 + Linea2)
 
                         Catch ex390 As Exception
                         End Try
@@ -544,17 +544,17 @@ Partial Public Class form1
             If desconex_t15 = False Then
                 If w15 > Int(My.Settings.tiempo_display_t1) Then
                     If num_menu_term_15 = "0" Then
-                        Dim strParam_255 As String
-                        Dim long_max_255 As String
-                        Dim long_texto_2_255 As String
-                        Dim strParam01_255 As String
+                        Dim nombre_terminal As String
+                        Dim Linea1 As String
+                        Dim Linea2 As String
+                        Dim fecha_hora As String
 
-                        strParam_255 = "T15-" & desc15.Text
-                        long_max_255 = StringLen20(strParam_255)
-                        strParam01_255 = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
-                        long_texto_2_255 = StringLen20(strParam01_255)
+                        nombre_terminal = "T15-" & desc15.Text
+                        Linea1 = StringLen20(nombre_terminal)
+                        fecha_hora = nombredia & " " & dia & "/" & mes & "/" & año & " " & hora & ":" & minuto
+                        Linea2 = StringLen20(fecha_hora)
                         Try
-                            acc_dll15 = KBIOMAXctl15.WriteDisplay(long_max_255 + long_texto_2_255)
+                            acc_dll15 = KBIOMAXctl15.WriteDisplay(Linea1 + Linea2)
 
                         Catch ex391 As Exception
                         End Try
