@@ -132,8 +132,7 @@ Partial Public Class form1
             reconexionterminales()
         End If
 
-        Dim ts As TimeSpan = Now.TimeOfDay
-        Dim reloj_ahora As Date = CDate(ts.ToString)
+        Dim reloj_ahora As Date = CDate(Now.TimeOfDay.ToString)
 
         If My.Settings.AUTO_RESET = "1" Then
             If My.Settings.n_u_T1 = "1" Then

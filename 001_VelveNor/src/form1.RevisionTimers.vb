@@ -627,8 +627,7 @@ Partial Public Class form1
         Try
             ' The message is framed with STX (0x02) before it and ETX (0x03) after it. A send
             ' failure is shown to the user and not passed on to the caller.
-            Dim mensaje2 As String = Chr(2) & mensaje & Chr(3)
-            socketCliente.EnviarDatos(mensaje2)
+            socketCliente.EnviarDatos(Chr(2) & mensaje & Chr(3))
         Catch ex As Exception
             MsgBox("Error al enviar mensaje al servidor." & vbCrLf & vbCrLf & ex.Message)
         End Try
