@@ -14,7 +14,7 @@ Partial Public Class form1
     ''' Holds the label text replaced during a hover. It is shared by all fifteen terminal labels,
     ''' relying on only one being hovered at a time.
     ''' </summary>
-    Private d_temp As String
+    Private desc_guardada As String
 
     Private num_menu_term_2 As String
 
@@ -148,169 +148,169 @@ Partial Public Class form1
 
     End Sub
     Private Sub n_r_t_1_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_1.MouseHover
-        d_temp = desc1.Text
+        desc_guardada = desc1.Text
         desc1.Text = ip1.Text & " - " & Puerto_T_1.Text
     End Sub
     Private Sub n_r_t_1_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_1.MouseLeave
-        ' Restores only when a hover saved text, then clears d_temp so a repeated leave leaves the
+        ' Restores only when a hover saved text, then clears desc_guardada so a repeated leave leaves the
         ' label alone.
-        If Not d_temp Is Nothing Then
-            desc1.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc1.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_2_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_2.MouseHover
-        d_temp = desc2.Text
+        desc_guardada = desc2.Text
         desc2.Text = ip2.Text & " - " & Puerto_T_2.Text
     End Sub
     Private Sub n_r_t_2_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_2.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc2.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc2.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_3_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_3.MouseHover
-        d_temp = desc3.Text
+        desc_guardada = desc3.Text
         desc3.Text = ip3.Text & " - " & Puerto_T_3.Text
     End Sub
     Private Sub n_r_t_3_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_3.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc3.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc3.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_4_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_4.MouseHover
-        d_temp = desc4.Text
+        desc_guardada = desc4.Text
         desc4.Text = ip4.Text & " - " & Puerto_T_4.Text
     End Sub
     Private Sub n_r_t_4_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_4.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc4.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc4.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_5_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_5.MouseHover
-        d_temp = desc5.Text
+        desc_guardada = desc5.Text
         desc5.Text = ip5.Text & " - " & Puerto_T_5.Text
     End Sub
     Private Sub n_r_t_5_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_5.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc5.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc5.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_6_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_6.MouseHover
-        d_temp = desc6.Text
+        desc_guardada = desc6.Text
         desc6.Text = ip6.Text & " - " & Puerto_T_6.Text
     End Sub
     Private Sub n_r_t_6_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_6.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc6.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc6.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_7_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_7.MouseHover
-        d_temp = desc7.Text
+        desc_guardada = desc7.Text
         desc7.Text = ip7.Text & " - " & Puerto_T_7.Text
     End Sub
     Private Sub n_r_t_7_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_7.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc7.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc7.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_8_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_8.MouseHover
-        d_temp = desc8.Text
+        desc_guardada = desc8.Text
         desc8.Text = ip8.Text & " - " & Puerto_T_8.Text
     End Sub
     Private Sub n_r_t_8_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_8.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc8.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc8.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_9_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_9.MouseHover
-        d_temp = desc9.Text
+        desc_guardada = desc9.Text
         desc9.Text = ip9.Text & " - " & Puerto_T_9.Text
     End Sub
     Private Sub n_r_t_9_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_9.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc9.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc9.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_10_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_10.MouseHover
-        d_temp = desc10.Text
+        desc_guardada = desc10.Text
         desc10.Text = ip10.Text & " - " & Puerto_T_10.Text
     End Sub
     Private Sub n_r_t_10_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_10.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc10.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc10.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_11_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_11.MouseHover
-        d_temp = desc11.Text
+        desc_guardada = desc11.Text
         desc11.Text = ip11.Text & " - " & Puerto_T_11.Text
     End Sub
     Private Sub n_r_t_11_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_11.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc11.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc11.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_12_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_12.MouseHover
-        d_temp = desc12.Text
+        desc_guardada = desc12.Text
         desc12.Text = ip12.Text & " - " & Puerto_T_12.Text
     End Sub
     Private Sub n_r_t_12_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_12.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc12.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc12.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_13_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_13.MouseHover
-        d_temp = desc13.Text
+        desc_guardada = desc13.Text
         desc13.Text = ip13.Text & " - " & Puerto_T_13.Text
     End Sub
     Private Sub n_r_t_13_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_13.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc13.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc13.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_14_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_14.MouseHover
-        d_temp = desc14.Text
+        desc_guardada = desc14.Text
         desc14.Text = ip14.Text & " - " & Puerto_T_14.Text
     End Sub
     Private Sub n_r_t_14_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_14.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc14.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc14.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
     Private Sub n_r_t_15_MouseHover(sender As Object, e As EventArgs) Handles n_r_t_15.MouseHover
-        d_temp = desc15.Text
+        desc_guardada = desc15.Text
         desc15.Text = ip15.Text & " - " & Puerto_T_15.Text
     End Sub
     Private Sub n_r_t_15_MouseLeave(sender As Object, e As EventArgs) Handles n_r_t_15.MouseLeave
-        If Not d_temp Is Nothing Then
-            desc15.Text = d_temp
-            d_temp = Nothing
+        If Not desc_guardada Is Nothing Then
+            desc15.Text = desc_guardada
+            desc_guardada = Nothing
         End If
     End Sub
 
