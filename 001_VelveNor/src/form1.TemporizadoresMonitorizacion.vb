@@ -19,7 +19,7 @@ Partial Public Class form1
     Dim w As Integer
     Dim w2 As Integer
     Dim w7 As Integer
-    Dim tt As Integer
+    Dim ticks_dat As Integer
 
     Private Sub Timer13_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer13.Tick
         Dim pre As String
@@ -59,17 +59,17 @@ Partial Public Class form1
             tu_9.BackColor = Color.DarkGreen
             Me.Refresh()
         End If
-        ' tt is tested before it is incremented, so the window hides on the 21st tick: ticks 1 to
-        ' 20 raise tt from 0 to 20.
-        If tt = 20 Then
+        ' ticks_dat is tested before it is incremented, so the window hides on the 21st tick: ticks 1 to
+        ' 20 raise ticks_dat from 0 to 20.
+        If ticks_dat = 20 Then
             dat.Hide()
             Timer9.Enabled = False
             If My.Settings.es_kiosko = True Then
                 Kiosko_inicio.Show()
             End If
-            tt = 0
+            ticks_dat = 0
         Else
-            tt = tt + 1
+            ticks_dat = ticks_dat + 1
         End If
         If Timer_revision_timers.Enabled = True Then
             tu_9.BackColor = Color.Red
