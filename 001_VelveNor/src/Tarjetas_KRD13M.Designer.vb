@@ -515,7 +515,7 @@ Partial Class Tarjetas_KRD13M
         '
         Me.Label33.Location = New System.Drawing.Point(14, 337)
         Me.Label33.Name = "Label33"
-        Me.Label33.Size = New System.Drawing.Size(131, PAS_KPLUS2)
+        Me.Label33.Size = New System.Drawing.Size(131, 32)
         Me.Label33.TabIndex = 310
         Me.Label33.Text = "Cantidad a decrementar en aplicaciones de saldo."
         '
@@ -750,7 +750,7 @@ Partial Class Tarjetas_KRD13M
         'Button4
         '
         Me.Button4.BackColor = System.Drawing.Color.Gainsboro
-        Me.Button4.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer))
+        Me.Button4.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Button4.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
         Me.Button4.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button4.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -877,7 +877,7 @@ Partial Class Tarjetas_KRD13M
         'Button6
         '
         Me.Button6.BackColor = System.Drawing.Color.Gainsboro
-        Me.Button6.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer))
+        Me.Button6.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Button6.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
         Me.Button6.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button6.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -926,7 +926,7 @@ Partial Class Tarjetas_KRD13M
         'Button12
         '
         Me.Button12.BackColor = System.Drawing.Color.Gainsboro
-        Me.Button12.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer))
+        Me.Button12.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Button12.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
         Me.Button12.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button12.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -1027,7 +1027,7 @@ Partial Class Tarjetas_KRD13M
         'Button3
         '
         Me.Button3.BackColor = System.Drawing.Color.Gainsboro
-        Me.Button3.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer))
+        Me.Button3.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Button3.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
         Me.Button3.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DarkGray
         Me.Button3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -1202,14 +1202,14 @@ Partial Class Tarjetas_KRD13M
         Me.cSelPosKey.Location = New System.Drawing.Point(33, 43)
         Me.cSelPosKey.Name = "cSelPosKey"
         Me.cSelPosKey.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.cSelPosKey.Size = New System.Drawing.Size(PAS_LECTOR, 21)
+        Me.cSelPosKey.Size = New System.Drawing.Size(64, 21)
         Me.cSelPosKey.TabIndex = 57
         '
         'cWriteKey
         '
         Me.cWriteKey.BackColor = System.Drawing.Color.Gainsboro
         Me.cWriteKey.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cWriteKey.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer), CType(CType(PAS_LECTOR, Byte), Integer))
+        Me.cWriteKey.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         InitializeComponentPart2()
         InitializeComponentPart3()
         InitializeComponentPart4()
