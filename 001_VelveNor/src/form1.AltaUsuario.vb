@@ -10,7 +10,7 @@ Imports Interop.NBioBSPCOMLib
 Partial Public Class form1
     Inherits System.Windows.Forms.Form
 
-    Public ms As Object
+    Public imagen_red As Object
     Public imagenByte As Byte()
 
     Public Sub llenarusuarios_limitado_emp(ByVal dep As String, ByVal sec As String)
@@ -408,7 +408,7 @@ Partial Public Class form1
             End Try
             dbCon.Close()
             'guardar imagen
-            Me.ms = .imagenred.Image 'variable global
+            Me.imagen_red = .imagenred.Image 'variable global
             Dim file As String = .nom2.Text
             If file = "---" Then
                 Exit Sub

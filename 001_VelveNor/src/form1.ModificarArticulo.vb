@@ -382,8 +382,8 @@ Partial Public Class form1
             If condicion = "No" Then
                 Exit Sub
             Else
-                ' ms is untyped and holds the current image from imagenred.
-                ms = .imagenred.Image
+                ' imagen_red is untyped and holds the current image from imagenred.
+                imagen_red = .imagenred.Image
 
                 Dim cadena4 = .nom2.Text
                 ' "---" in nom2 skips the image update. This exit also leaves the connection open.

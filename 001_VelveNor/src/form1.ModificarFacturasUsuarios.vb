@@ -144,7 +144,7 @@ Partial Public Class form1
                 Exit Sub
         End Select
 
-        ms = listclie.imagenred.Image
+        imagen_red = listclie.imagenred.Image
 
         Dim action As String
 
@@ -207,7 +207,7 @@ Partial Public Class form1
                 Exit Sub
         End Select
 
-        ms = moddatoclitpv.imagenred.Image
+        imagen_red = moddatoclitpv.imagenred.Image
 
         Dim action As String
 
