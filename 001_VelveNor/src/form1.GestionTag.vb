@@ -30,7 +30,7 @@ Partial Public Class form1
 
 #End Region
 
-    Public Sub anor_(ByVal numero As String)
+    Public Sub leer_tarjeta_terminal1(ByVal numero As String)
         KBIOMAXctl1_OnTrack(numero)
 
     End Sub

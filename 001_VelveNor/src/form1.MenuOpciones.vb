@@ -60,7 +60,7 @@ Partial Public Class form1
     End Sub
 
     Private Sub ParametrosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ParametrosToolStripMenuItem.Click
-        parama_c()
+        mostrar_parametros()
     End Sub
 
     Private Sub BaseDeDatosToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BaseDeDatosToolStripMenuItem1.Click

@@ -594,7 +594,7 @@ rr:
     ''' Both loads run before ShowDialog. That call blocks until the dialog closes, so the dialog
     ''' opens with the terminal list and parameters already loaded.
     ''' </summary>
-    Public Sub parama_c()
+    Public Sub mostrar_parametros()
 
         llenarterminales()
         carparam()

@@ -636,7 +636,7 @@ Partial Public Class parametros
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' TextBox5.Text is passed exactly as typed, with no conversion or check in this form.
-        form1.anor_(TextBox5.Text)
+        form1.leer_tarjeta_terminal1(TextBox5.Text)
 
 
     End Sub
