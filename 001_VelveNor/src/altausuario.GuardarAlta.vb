@@ -399,7 +399,7 @@ Partial Public Class altausuario
 
     End Sub
 
-    Friend Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dd.Click
+    Friend Sub dd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dd.Click
         ' An empty printer setting and "Ninguna" both count as no printer chosen.
         If My.Settings.impresora = "" Or My.Settings.impresora = "Ninguna" Then
             MsgBox("Por favor, primero seleccione impresora")

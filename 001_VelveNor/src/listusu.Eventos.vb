@@ -201,7 +201,7 @@ Partial Public Class listusu
 
     Private Sub boton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles boton.Click
         Using a As altausuario = ficha_de_alta()
-            a.Button7_Click(sender, e)
+            a.dd_Click(sender, e)
         End Using
     End Sub
 

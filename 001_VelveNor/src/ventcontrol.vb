@@ -5,7 +5,7 @@ Partial Public Class ventcontrol
     ''' The Handles clause, not the method name, ties this handler to ap1. Renaming the method is
     ''' harmless, but dropping the clause leaves the button dead.
     ''' </summary>
-    Public Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap1.Click
+    Public Sub ap1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ap1.Click
 
         ' The manual open runs only when the text of form1.estinip1 is anything other than exactly
         ' "2". This is an ordinary string comparison, so "02" or " 2" would not block it. When the
