@@ -297,7 +297,7 @@ Partial Public Class form1
     ''' Only terminal 1 takes a UART argument, which is passed on to pedir_huella_term1. The other
     ''' variants call their own pedir_huella_termN without one.
     ''' </summary>
-    Private Sub cmdUserIdentifyBioMax2_Click(ByVal disp As Integer, Optional ByVal UART As String = "1")
+    Private Sub iniciar_identificacion_term1(ByVal disp As Integer, Optional ByVal UART As String = "1")
         Me.textcompro.Text = ""
         ' This terminal's last id and name are cleared before DisableOptBar and the capture start.
         id_usu_term1 = ""
@@ -312,7 +312,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term1(UART)
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click2(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term2(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term2 = ""
         nom_usu_term2 = ""
@@ -322,7 +322,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term2()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click6(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term6(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term6 = ""
         nom_usu_term6 = ""
@@ -332,7 +332,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term6()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click7(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term7(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term7 = ""
         nom_usu_term7 = ""
@@ -342,7 +342,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term7()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click8(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term8(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term8 = ""
         nom_usu_term8 = ""
@@ -352,7 +352,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term8()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click9(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term9(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term9 = ""
         nom_usu_term9 = ""
@@ -362,7 +362,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term9()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click10(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term10(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term10 = ""
         nom_usu_term10 = ""
@@ -372,7 +372,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term10()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click11(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term11(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term11 = ""
         nom_usu_term11 = ""
@@ -382,7 +382,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term11()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click12(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term12(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term12 = ""
         nom_usu_term12 = ""
@@ -392,7 +392,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term12()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click13(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term13(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term13 = ""
         nom_usu_term13 = ""
@@ -402,7 +402,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term13()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click14(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term14(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term14 = ""
         nom_usu_term14 = ""
@@ -412,7 +412,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term14()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click15(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term15(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term15 = ""
         nom_usu_term15 = ""
@@ -422,7 +422,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term15()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click3(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term3(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term3 = ""
         nom_usu_term3 = ""
@@ -432,7 +432,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term3()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click4(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term4(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term4 = ""
         nom_usu_term4 = ""
@@ -442,7 +442,7 @@ Partial Public Class form1
         bEspAnsDisOBar = True
         pedir_huella_term4()
     End Sub
-    Private Sub cmdUserIdentifyBioMax2_Click5(ByVal disp As Integer)
+    Private Sub iniciar_identificacion_term5(ByVal disp As Integer)
         Me.textcompro.Text = ""
         id_usu_term5 = ""
         nom_usu_term5 = ""

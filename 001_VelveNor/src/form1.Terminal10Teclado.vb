@@ -73,7 +73,7 @@ Partial Public Class form1
                 Case Else
                     num_menu_term_10 = "0,1,2"
                     puerta10 = 10
-                    cmdUserIdentifyBioMax2_Click10(10)
+                    iniciar_identificacion_term10(10)
                     Exit Sub
             End Select
         End If
@@ -131,7 +131,7 @@ Partial Public Class form1
                         ' A from idle goes straight to clock-in by fingerprint, the same state
                         ' reached by choosing 4.1 from the menu.
                         num_menu_term_10 = "0,2,1"
-                        cmdUserIdentifyBioMax2_Click10(10)
+                        iniciar_identificacion_term10(10)
                     ' C from idle skips the menu and asks for the door number.
                     Case "C"
                         s1 = "3.1.- Puerta Numero?"
@@ -209,7 +209,7 @@ Partial Public Class form1
             Case "0,0,2"
                 Select Case Key
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click10(10)
+                        iniciar_identificacion_term10(10)
                     Case "B"
                         Timer16.Enabled = True
                         num_menu_term_10 = "0"
@@ -286,7 +286,7 @@ Partial Public Class form1
             Case "0,0b,2"
                 Select Case Key
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click10(10)
+                        iniciar_identificacion_term10(10)
                     Case "B"
                         Timer16.Enabled = True
                         num_menu_term_10 = "0"
@@ -364,7 +364,7 @@ Partial Public Class form1
                         num_menu_term_10 = "0,1,1"
                     ' Both 1 and A start fingerprint identification for the chosen door.
                     Case "1"
-                        cmdUserIdentifyBioMax2_Click10(10)
+                        iniciar_identificacion_term10(10)
                     ' The card option only changes the prompt. The state stays "0,1,2", so a later
                     ' key still selects among the three methods.
                     Case "3"
@@ -381,7 +381,7 @@ Partial Public Class form1
 
                         num_menu_term_10 = "0,1,2,1"
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click10(10)
+                        iniciar_identificacion_term10(10)
                 End Select
             Case "0,1,2,1"
                 Select Case Key
@@ -526,7 +526,7 @@ Partial Public Class form1
                         resultado = KBIOMAXctl10.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_10 = "0,2"
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click10(10)
+                        iniciar_identificacion_term10(10)
                 End Select
             Case "0,2,2"
                 Select Case Key

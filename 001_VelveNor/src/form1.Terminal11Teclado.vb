@@ -82,7 +82,7 @@ Partial Public Class form1
                 Case Else
                     num_menu_term_11 = ("0,1,2")
                     puerta11 = 11
-                    cmdUserIdentifyBioMax2_Click11(11)
+                    iniciar_identificacion_term11(11)
                     Exit Sub
             End Select
         End If
@@ -129,7 +129,7 @@ Partial Public Class form1
                     ' state as the "4.1.- Por Huella" choice.
                     Case "A"
                         num_menu_term_11 = ("0,2,1")
-                        cmdUserIdentifyBioMax2_Click11(11)
+                        iniciar_identificacion_term11(11)
                     ' C skips the list and opens the door prompt of the access choice directly.
                     Case "C"
                         texto = "3.1.- Puerta Numero?"
@@ -213,7 +213,7 @@ Partial Public Class form1
                 Select Case Key
                     Case "A"
                         'Me identifica por huella,password, codigo o tarjeta
-                        cmdUserIdentifyBioMax2_Click11(11)
+                        iniciar_identificacion_term11(11)
                     Case "B"
                         Timer17.Enabled = True
                         num_menu_term_11 = "0"
@@ -297,7 +297,7 @@ Partial Public Class form1
                 Select Case Key
                     Case "A"
                         'Me identifica por huella,password, codigo o tarjeta
-                        cmdUserIdentifyBioMax2_Click11(11)
+                        iniciar_identificacion_term11(11)
                     Case "B"
                         Timer17.Enabled = True
                         num_menu_term_11 = "0"
@@ -382,7 +382,7 @@ Partial Public Class form1
                         resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,1,1")
                     Case "1"
-                        cmdUserIdentifyBioMax2_Click11(11)
+                        iniciar_identificacion_term11(11)
                     ' The card prompt leaves the state at "0,1,2", so the next key is still read
                     ' as a choice from this menu.
                     Case "3"
@@ -398,7 +398,7 @@ Partial Public Class form1
                         num_menu_term_11 = ("0,1,2,1")
 
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click11(11)
+                        iniciar_identificacion_term11(11)
 
                 End Select
 
@@ -555,7 +555,7 @@ Partial Public Class form1
                         resultado = KBIOMAXctl11.WriteDisplay(Linea1 + texto)
                         num_menu_term_11 = ("0,2")
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click11(11)
+                        iniciar_identificacion_term11(11)
                 End Select
 
             Case "0,2,2"

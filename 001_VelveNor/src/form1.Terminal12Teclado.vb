@@ -77,7 +77,7 @@ Partial Public Class form1
                     Linea1 = StringLen20(Cadena12)
                     Linea2 = ""
                     ' Shortcut paths never ask for a door. puerta12 is fixed to 12, the same value
-                    ' handed to cmdUserIdentifyBioMax2_Click12.
+                    ' handed to iniciar_identificacion_term12.
                     puerta12 = 12
                     id_usu_deID12 = ""
                     resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
@@ -89,7 +89,7 @@ Partial Public Class form1
                     ' of the state switch.
                     num_menu_term_12 = "0,1,2"
                     puerta12 = 12
-                    cmdUserIdentifyBioMax2_Click12(12)
+                    iniciar_identificacion_term12(12)
                     Return
             End Select
         End If
@@ -135,7 +135,7 @@ Partial Public Class form1
                     ' as choosing "4.1 Por Huella".
                     Case "A"
                         num_menu_term_12 = "0,2,1"
-                        cmdUserIdentifyBioMax2_Click12(12)
+                        iniciar_identificacion_term12(12)
                     ' C from idle skips the menu and asks for the door number directly.
                     Case "C"
                         Cadena12 = "3.1.- Puerta Numero?"
@@ -209,7 +209,7 @@ Partial Public Class form1
             Case "0,0,2"
                 Select Case Key
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click12(12)
+                        iniciar_identificacion_term12(12)
                     Case "B"
                         Timer18.Enabled = True
                         num_menu_term_12 = "0"
@@ -284,7 +284,7 @@ Partial Public Class form1
                 'paso inc t huella tarjeta
                 Select Case Key
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click12(12)
+                        iniciar_identificacion_term12(12)
                     Case "B"
                         Timer18.Enabled = True
                         num_menu_term_12 = "0"
@@ -365,7 +365,7 @@ Partial Public Class form1
                         resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,1,1"
                     Case "1"
-                        cmdUserIdentifyBioMax2_Click12(12)
+                        iniciar_identificacion_term12(12)
                     ' The card prompt leaves the state at "0,1,2", so the next key is still read
                     ' as a method choice.
                     Case "3"
@@ -380,7 +380,7 @@ Partial Public Class form1
                         resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,1,2,1"
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click12(12)
+                        iniciar_identificacion_term12(12)
                 End Select
             Case "0,1,2,1"
                 Select Case Key
@@ -521,7 +521,7 @@ Partial Public Class form1
                         resultado = KBIOMAXctl12.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_12 = "0,2"
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click12(12)
+                        iniciar_identificacion_term12(12)
                 End Select
             Case "0,2,2"
                 'fich pass

@@ -89,7 +89,7 @@ Partial Public Class form1
                 Case Else
                     num_menu_term_13 = "0,1,2"
                     puerta13 = 13
-                    cmdUserIdentifyBioMax2_Click13(13)
+                    iniciar_identificacion_term13(13)
                     Exit Sub
             End Select
         End If
@@ -142,7 +142,7 @@ Partial Public Class form1
                     ' the "4.1.- Por Huella" entry.
                     Case "A"
                         num_menu_term_13 = "0,2,1"
-                        cmdUserIdentifyBioMax2_Click13(13)
+                        iniciar_identificacion_term13(13)
 
                     Case "C"
                         Dim result5 As String = "3.1.- Puerta Numero?"
@@ -227,7 +227,7 @@ Partial Public Class form1
                 Select Case Key
 
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click13(13)
+                        iniciar_identificacion_term13(13)
                     Case "B"
                         Timer19.Enabled = True
                         num_menu_term_13 = "0"
@@ -313,7 +313,7 @@ Partial Public Class form1
                 Select Case Key
 
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click13(13)
+                        iniciar_identificacion_term13(13)
 
                     Case "B"
                         Timer19.Enabled = True
@@ -397,7 +397,7 @@ Partial Public Class form1
 
 
                     Case "1"
-                        cmdUserIdentifyBioMax2_Click13(13)
+                        iniciar_identificacion_term13(13)
                     Case "3"
                         Dim result5 As String = "Pase su tarjeta:"
                         Linea1 = StringLen20(result5)
@@ -410,7 +410,7 @@ Partial Public Class form1
                         resultado = KBIOMAXctl13.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_13 = "0,1,2,1"
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click13(13)
+                        iniciar_identificacion_term13(13)
                 End Select
             Case "0,1,2,1"
                 Select Case Key
@@ -545,7 +545,7 @@ Partial Public Class form1
                     ' A on "4.1.- Por Huella" starts fingerprint identification with the state
                     ' left at "0,2,1".
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click13(13)
+                        iniciar_identificacion_term13(13)
 
                 End Select
             Case "0,2,2"

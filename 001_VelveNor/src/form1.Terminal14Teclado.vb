@@ -92,7 +92,7 @@ Partial Public Class form1
                     ' Here the door is assigned as a number. The other branches store the string
                     ' "14".
                     puerta14 = 14
-                    cmdUserIdentifyBioMax2_Click14(14)
+                    iniciar_identificacion_term14(14)
                     Exit Sub
             End Select
 
@@ -168,7 +168,7 @@ Partial Public Class form1
                     Case "A"
                         num_menu_term_14 = "0,2,1"
 
-                        cmdUserIdentifyBioMax2_Click14(14)
+                        iniciar_identificacion_term14(14)
 
                     Case "C"
                         tecla = "3.1.- Puerta Numero?"
@@ -268,7 +268,7 @@ Partial Public Class form1
 
 
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click14(14)
+                        iniciar_identificacion_term14(14)
                     Case "B"
                         Timer20.Enabled = True
                         num_menu_term_14 = "0"
@@ -372,7 +372,7 @@ Partial Public Class form1
 
 
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click14(14)
+                        iniciar_identificacion_term14(14)
                     Case "B"
                         Timer20.Enabled = True
                         num_menu_term_14 = "0"
@@ -482,7 +482,7 @@ Partial Public Class form1
                         num_menu_term_14 = "0,1,1"
 
                     Case "1"
-                        cmdUserIdentifyBioMax2_Click14(14)
+                        iniciar_identificacion_term14(14)
 
                     ' Only shows the card prompt. The state stays "0,1,2", so the next key is read
                     ' as another method choice.
@@ -501,7 +501,7 @@ Partial Public Class form1
                         num_menu_term_14 = "0,1,2,1"
 
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click14(14)
+                        iniciar_identificacion_term14(14)
 
                 End Select
             Case "0,1,2,1"
@@ -692,7 +692,7 @@ Partial Public Class form1
 
                         num_menu_term_14 = "0,2"
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click14(14)
+                        iniciar_identificacion_term14(14)
                 End Select
 
             Case "0,2,2"

@@ -48,7 +48,7 @@ Partial Public Class form1
                         Linea2 = ""
 
                         ' Shortcut paths work on door 15, the same number passed to
-                        ' cmdUserIdentifyBioMax2_Click15.
+                        ' iniciar_identificacion_term15.
                         puerta15 = 15
                         DNI_usu_deID15 = ""
                         cod_acc_term_15 = ""
@@ -86,7 +86,7 @@ Partial Public Class form1
                     num_menu_term_15 = "0,1,2"
                     puerta15 = 15
 
-                    cmdUserIdentifyBioMax2_Click15(15)
+                    iniciar_identificacion_term15(15)
                     Exit Sub
 
             End Select
@@ -150,7 +150,7 @@ Partial Public Class form1
                         ' fingerprint identification starts.
                         Case Is = "A"
                             num_menu_term_15 = "0,2,1"
-                            cmdUserIdentifyBioMax2_Click15(15)
+                            iniciar_identificacion_term15(15)
 
                         ' C jumps straight to the door-number prompt of 3.- Acceso.
                         Case Is = "C"
@@ -241,7 +241,7 @@ Partial Public Class form1
                     Select Case Key
                         Case Is = "A"
 
-                            cmdUserIdentifyBioMax2_Click15(15)
+                            iniciar_identificacion_term15(15)
 
                         Case Is = "B"
                             Timer21.Enabled = True
@@ -337,7 +337,7 @@ Partial Public Class form1
                     Select Case Key
                         Case Is = "A"
 
-                            cmdUserIdentifyBioMax2_Click15(15)
+                            iniciar_identificacion_term15(15)
 
                         Case Is = "B"
                             Timer21.Enabled = True
@@ -439,7 +439,7 @@ Partial Public Class form1
                             num_menu_term_15 = "0,1,1"
 
                         Case Is = "1"
-                            cmdUserIdentifyBioMax2_Click15(15)
+                            iniciar_identificacion_term15(15)
 
 
                         ' Choosing card only changes the prompt. The state stays "0,1,2", so a
@@ -459,7 +459,7 @@ Partial Public Class form1
 
                         Case Is = "A"
 
-                            cmdUserIdentifyBioMax2_Click15(15)
+                            iniciar_identificacion_term15(15)
 
                     End Select
 
@@ -627,7 +627,7 @@ Partial Public Class form1
                             resultado = KBIOMAXctl15.WriteDisplay(Linea1 & Linea2)
                             num_menu_term_15 = "0,2"
                         Case Is = "A"
-                            cmdUserIdentifyBioMax2_Click15(15)
+                            iniciar_identificacion_term15(15)
 
                     End Select
 

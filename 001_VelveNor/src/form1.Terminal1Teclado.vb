@@ -87,7 +87,7 @@ Partial Public Class form1
 
                     ' B is the only shortcut key that passes "0" as the second argument; every
                     ' other unmatched key passes "1".
-                    cmdUserIdentifyBioMax2_Click(1, "0")
+                    iniciar_identificacion_term1(1, "0")
                     Exit Sub
 
                 Case "D"
@@ -129,9 +129,9 @@ Partial Public Class form1
                     num_menu_term_1 = "0,1,2"
                     puerta = "1"
 
-                    ' State and door are set before the call, so cmdUserIdentifyBioMax2_Click
+                    ' State and door are set before the call, so iniciar_identificacion_term1
                     ' already sees them.
-                    cmdUserIdentifyBioMax2_Click(1, "1")
+                    iniciar_identificacion_term1(1, "1")
                     Exit Sub
             End Select
         End If
@@ -242,7 +242,7 @@ Partial Public Class form1
                     ' from the Fichaje menu.
                     num_menu_term_1 = "0,2,1"
 
-                    cmdUserIdentifyBioMax2_Click(1, "1")
+                    iniciar_identificacion_term1(1, "1")
                 Case "C"
 
                     texto = "3.1.- Puerta Numero?"
@@ -401,7 +401,7 @@ Partial Public Class form1
             ' Only A starts identification here; every key except A and B is ignored.
             Select Case Key
                 Case "A"
-                    cmdUserIdentifyBioMax2_Click(1, "1")
+                    iniciar_identificacion_term1(1, "1")
                 Case "B"
                     Timer2.Enabled = True   'Inicializar Timer2 (timeout)
                     num_menu_term_1 = "0"
@@ -508,7 +508,7 @@ Partial Public Class form1
 
             Select Case Key
                 Case "A"
-                    cmdUserIdentifyBioMax2_Click(1, "1")
+                    iniciar_identificacion_term1(1, "1")
                 Case "B"
                     Timer2.Enabled = True   'Inicializar Timer2 (timeout)
                     num_menu_term_1 = "0"
@@ -662,7 +662,7 @@ Partial Public Class form1
                     IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,1"
                 Case "1" ' Huella
-                    cmdUserIdentifyBioMax2_Click(1, "1")
+                    iniciar_identificacion_term1(1, "1")
                 Case "3" ' Tarjeta
                     texto = "Pase su tarjeta:"
                     Linea1 = StringLen20(texto)
@@ -675,7 +675,7 @@ Partial Public Class form1
                     IntRes = KBIOMAXctl1.WriteDisplay(Linea1 & Linea2)
                     num_menu_term_1 = "0,1,2,1"
                 Case "A"
-                    cmdUserIdentifyBioMax2_Click(1, "1")
+                    iniciar_identificacion_term1(1, "1")
 
             End Select
 
@@ -876,7 +876,7 @@ Partial Public Class form1
                 Case "A"
 
                     ' The state stays "0,2,1" while identification runs.
-                    cmdUserIdentifyBioMax2_Click(1, "1")
+                    iniciar_identificacion_term1(1, "1")
             End Select
 
             '5.2.- Por Password

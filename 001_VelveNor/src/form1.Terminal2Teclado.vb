@@ -78,7 +78,7 @@ Partial Public Class form1
                     puerta2 = 2
                     ' Every other shortcut key sets "0,1,2" and starts identification. Exit Sub
                     ' stops the menu Select from processing the same key again.
-                    cmdUserIdentifyBioMax2_Click2(2)
+                    iniciar_identificacion_term2(2)
                     Exit Sub
 
             End Select
@@ -148,7 +148,7 @@ Partial Public Class form1
 
                         ' "A" at the top level starts fingerprint clock-in at once, with the state
                         ' already set to "0,2,1" as if it had been chosen from the menu.
-                        cmdUserIdentifyBioMax2_Click2(2)
+                        iniciar_identificacion_term2(2)
 
 
                     ' "C" jumps straight to the door number prompt of item 3.
@@ -260,7 +260,7 @@ Partial Public Class form1
                     Case "A"
                         ' "A" starts identification while the state stays "0,0,2". The chosen
                         ' number remains in inci_term2.
-                        cmdUserIdentifyBioMax2_Click2(2)
+                        iniciar_identificacion_term2(2)
                     Case "B"
                         Timer3.Enabled = True
                         num_menu_term_2 = "0"
@@ -361,7 +361,7 @@ Partial Public Class form1
 
                 Select Case Key
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click2(2)
+                        iniciar_identificacion_term2(2)
                     Case "B"
                         Timer3.Enabled = True
                         num_menu_term_2 = "0"
@@ -456,7 +456,7 @@ Partial Public Class form1
                         resultado = KBIOMAXctl2.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_2 = "0,1,1"
                     Case "1"
-                        cmdUserIdentifyBioMax2_Click2(2)
+                        iniciar_identificacion_term2(2)
                     ' Card access only changes the prompt. The state stays "0,1,2", so the next
                     ' key is still read as a choice of method.
                     Case "3"
@@ -473,7 +473,7 @@ Partial Public Class form1
                         num_menu_term_2 = "0,1,2,1"
 
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click2(2)
+                        iniciar_identificacion_term2(2)
 
                 End Select
             Case "0,1,2,1"
@@ -662,7 +662,7 @@ Partial Public Class form1
                         resultado = KBIOMAXctl2.WriteDisplay(Linea1 & Linea2)
                         num_menu_term_2 = "0,2"
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click2(2)
+                        iniciar_identificacion_term2(2)
 
                 End Select
             Case "0,2,2"

@@ -82,7 +82,7 @@ Partial Public Class form1
                     'paso por huella
                     num_menu_term_3 = "0,1,2"
                     puerta3 = 3
-                    Call cmdUserIdentifyBioMax2_Click3(3)
+                    Call iniciar_identificacion_term3(3)
                     ' Without this exit the same key would be handled again in state "0,1,2".
                     ' There "1" and "A" start a second identification and "B" shows the
                     ' door-number prompt.
@@ -152,7 +152,7 @@ Partial Public Class form1
                         ' A from the main menu skips the listing and starts fingerprint clock-in
                         ' at once, leaving the state at "0,2,1".
                         num_menu_term_3 = "0,2,1"
-                        Call cmdUserIdentifyBioMax2_Click3(3)
+                        Call iniciar_identificacion_term3(3)
                     ' C jumps straight to the door prompt, skipping the menu listing.
                     Case "C"
                         LCD_Line1 = "3.1.- Puerta Numero?"
@@ -236,7 +236,7 @@ Partial Public Class form1
 
                 Select Case Key
                     Case "A"
-                        Call cmdUserIdentifyBioMax2_Click3(3)
+                        Call iniciar_identificacion_term3(3)
                     Case "B"
                         Timer4.Enabled = True
                         num_menu_term_3 = "0"
@@ -332,7 +332,7 @@ Partial Public Class form1
 
                 Select Case Key
                     Case "A"
-                        Call cmdUserIdentifyBioMax2_Click3(3)
+                        Call iniciar_identificacion_term3(3)
                     Case "B"
                         Timer4.Enabled = True
                         num_menu_term_3 = "0"
@@ -428,7 +428,7 @@ Partial Public Class form1
                         num_menu_term_3 = "0,1,1"
                     Case "1"
                         'por huella
-                        Call cmdUserIdentifyBioMax2_Click3(3)
+                        Call iniciar_identificacion_term3(3)
                     ' The state stays "0,1,2" after the card prompt; nothing in this handler reads
                     ' a card.
                     Case "3"
@@ -445,7 +445,7 @@ Partial Public Class form1
                         resultado = KBIOMAXctl3.WriteDisplay(Linea1 + Linea2)
                         num_menu_term_3 = "0,1,2,1"
                     Case "A"
-                        Call cmdUserIdentifyBioMax2_Click3(3)
+                        Call iniciar_identificacion_term3(3)
                 End Select
 
             Case "0,1,2,1" ' espera el codigo del usuario..
@@ -627,7 +627,7 @@ Partial Public Class form1
 
                     Case "A"
                         'lanzo comprobacion de huella..
-                        Call cmdUserIdentifyBioMax2_Click3(3)
+                        Call iniciar_identificacion_term3(3)
 
                 End Select
 

@@ -67,7 +67,7 @@ Partial Public Class form1
                     puerta4 = 4
                     ' Exit Sub stops the same key from falling into the "0,1,2" handler below.
                     ' There, "1" or "A" would call identification a second time.
-                    Call cmdUserIdentifyBioMax2_Click4(4)
+                    Call iniciar_identificacion_term4(4)
                     Exit Sub
             End Select
         End If
@@ -122,7 +122,7 @@ Partial Public Class form1
                         ' The state is set to the "4.1.- Por Huella" item before identification
                         ' starts, so A at idle runs as a fingerprint clock-in.
                         num_menu_term_4 = "0,2,1"
-                        cmdUserIdentifyBioMax2_Click4(4)
+                        iniciar_identificacion_term4(4)
 
                     ' C at idle jumps straight to door selection (item 3.1) without scrolling
                     ' through the menu.
@@ -185,7 +185,7 @@ Partial Public Class form1
             Case "0,0,2"
                 Select Case Key
                     Case "A" ''Entrar'''
-                        Call cmdUserIdentifyBioMax2_Click4(4)
+                        Call iniciar_identificacion_term4(4)
                     Case "B" ''barrar'''
                         Timer5.Enabled = True
                         num_menu_term_4 = "0"
@@ -254,7 +254,7 @@ Partial Public Class form1
             Case "0,0b,2"
                 Select Case Key
                     Case "A" ''Entrar'''
-                        Call cmdUserIdentifyBioMax2_Click4(4)
+                        Call iniciar_identificacion_term4(4)
                     Case "B" ''Barrar'''
                         Timer5.Enabled = True
                         num_menu_term_4 = "0"
@@ -315,7 +315,7 @@ Partial Public Class form1
                         ret2 = KBIOMAXctl4.WriteDisplay(Tx1 + Tx2)
                         num_menu_term_4 = "0,1,1"
                     Case "1"
-                        Call cmdUserIdentifyBioMax2_Click4(4)
+                        Call iniciar_identificacion_term4(4)
                     ' The state stays "0,1,2" after the card prompt, so the next keys pressed are
                     ' still read as the 1/2/3 choice.
                     Case "3"
@@ -329,7 +329,7 @@ Partial Public Class form1
                         num_menu_term_4 = "0,1,2,1"
                     ' A does the same as "1": fingerprint identification for the chosen door.
                     Case "A"
-                        Call cmdUserIdentifyBioMax2_Click4(4)
+                        Call iniciar_identificacion_term4(4)
                 End Select
             Case "0,1,2,1"
                 Select Case Key
@@ -453,7 +453,7 @@ Partial Public Class form1
                         ret2 = KBIOMAXctl4.WriteDisplay(Tx1 + Tx2)
                         num_menu_term_4 = "0,2"
                     Case "A"
-                        Call cmdUserIdentifyBioMax2_Click4(4)
+                        Call iniciar_identificacion_term4(4)
                 End Select
             Case "0,2,2"
                 Select Case Key

@@ -72,7 +72,7 @@ Partial Public Class form1
                     ' puerta5 is forced back to 5 before the call, so a door chosen earlier in
                     ' menu 3 is not reused.
                     puerta5 = 5
-                    cmdUserIdentifyBioMax2_Click5(5)
+                    iniciar_identificacion_term5(5)
                     Exit Sub
             End Select
         End If
@@ -118,7 +118,7 @@ Partial Public Class form1
                         ' The state is set before the identification call, so num_menu_term_5
                         ' already holds the incident screen while the call runs.
                         num_menu_term_5 = "0,2,1" '0,2,1 ES LA PANTALLA DE INCIDENCIAS
-                        cmdUserIdentifyBioMax2_Click5(5)
+                        iniciar_identificacion_term5(5)
                     ' "C" from idle jumps straight to the door question of menu 3, skipping the
                     ' option list.
                     Case "C" 'se ha pulsado el gorro
@@ -193,7 +193,7 @@ Partial Public Class form1
             Case "0,0,2"
                 Select Case Key
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click5(5)
+                        iniciar_identificacion_term5(5)
                     Case "B"
                         Timer6.Enabled = True
                         num_menu_term_5 = "0"
@@ -272,7 +272,7 @@ Partial Public Class form1
             Case "0,0b,2"
                 Select Case Key
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click5(5)
+                        iniciar_identificacion_term5(5)
                     Case "B"
                         Timer6.Enabled = True
                         num_menu_term_5 = "0"
@@ -346,7 +346,7 @@ Partial Public Class form1
                         retorno = KBIOMAXctl5.WriteDisplay(Txt4pantL1 & Txt4pantL2)
                         num_menu_term_5 = "0,1,1"
                     Case "1"
-                        cmdUserIdentifyBioMax2_Click5(5)
+                        iniciar_identificacion_term5(5)
                     ' The card prompt leaves the state at "0,1,2", so a later "1" or "A" still
                     ' starts identification from this screen.
                     Case "3"
@@ -361,7 +361,7 @@ Partial Public Class form1
                         retorno = KBIOMAXctl5.WriteDisplay(Txt4pantL1 & Txt4pantL2)
                         num_menu_term_5 = "0,1,2,1"
                     Case "A" ' verificado OK, ya podemos pedir el password o OK
-                        cmdUserIdentifyBioMax2_Click5(5)
+                        iniciar_identificacion_term5(5)
                 End Select
             Case "0,1,2,1"
                 Select Case Key
@@ -504,7 +504,7 @@ Partial Public Class form1
                     Case "A"
                         ' For a fingerprint punch, identification starts directly and the state is
                         ' left at "0,2,1".
-                        cmdUserIdentifyBioMax2_Click5(5)
+                        iniciar_identificacion_term5(5)
                 End Select
             Case "0,2,2"
                 Select Case Key

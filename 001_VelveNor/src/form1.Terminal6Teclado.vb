@@ -69,7 +69,7 @@ Partial Public Class form1
 
                     num_menu_term_6 = "0,1,2"
                     puerta6 = 6
-                    cmdUserIdentifyBioMax2_Click6(6)
+                    iniciar_identificacion_term6(6)
 
                     Exit Sub
 
@@ -157,7 +157,7 @@ Partial Public Class form1
                     ' called.
                     Case "A"
                         num_menu_term_6 = "0,2,1"
-                        cmdUserIdentifyBioMax2_Click6(6)
+                        iniciar_identificacion_term6(6)
 
                     ' C skips the menu and goes straight to door choice.
                     Case "C"
@@ -242,7 +242,7 @@ Partial Public Class form1
                 Select Case Key
 
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click6(6)
+                        iniciar_identificacion_term6(6)
                     Case "B"
                         Me.Timer12.Enabled = True
                         num_menu_term_6 = "0"
@@ -328,7 +328,7 @@ Partial Public Class form1
                 Select Case Key
 
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click6(6)
+                        iniciar_identificacion_term6(6)
                     Case "B"
                         Me.Timer12.Enabled = True
                         num_menu_term_6 = "0"
@@ -418,7 +418,7 @@ Partial Public Class form1
                     Case "1"
 
 
-                        cmdUserIdentifyBioMax2_Click6(6)
+                        iniciar_identificacion_term6(6)
 
                     Case "3"
                         texto11 = KimLib01.StringLen20("Pase su tarjeta:")
@@ -433,7 +433,7 @@ Partial Public Class form1
 
 
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click6(6)
+                        iniciar_identificacion_term6(6)
 
                 End Select
 
@@ -574,7 +574,7 @@ Partial Public Class form1
 
 
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click6(6)
+                        iniciar_identificacion_term6(6)
                 End Select
 
 

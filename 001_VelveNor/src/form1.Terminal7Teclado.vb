@@ -72,7 +72,7 @@ Partial Public Class form1
                 Case Else
                     num_menu_term_7 = "0,1,2"
                     puerta7 = 7
-                    cmdUserIdentifyBioMax2_Click7(7)
+                    iniciar_identificacion_term7(7)
                     Exit Sub
 
             End Select
@@ -140,7 +140,7 @@ Partial Public Class form1
 
                     Case Is = "A"
                         num_menu_term_7 = "0,2,1"
-                        cmdUserIdentifyBioMax2_Click7(7)
+                        iniciar_identificacion_term7(7)
                         Exit Sub
 
                     Case Is = "C"
@@ -223,7 +223,7 @@ Partial Public Class form1
                     ' A starts fingerprint identification and leaves the state at "0,0,2", so the
                     ' outcome of identification decides where the menu goes next.
                     Case Is = "A"
-                        cmdUserIdentifyBioMax2_Click7(7)
+                        iniciar_identificacion_term7(7)
 
                     Case Is = "B"
                         Timer13.Enabled = True
@@ -313,7 +313,7 @@ Partial Public Class form1
                 Select Case Key
 
                     Case Is = "A"
-                        cmdUserIdentifyBioMax2_Click7(7)
+                        iniciar_identificacion_term7(7)
 
                     Case Is = "B"
                         Timer13.Enabled = True
@@ -403,7 +403,7 @@ Partial Public Class form1
                     ' The menu choices are: 1 fingerprint, 2 ID then password, 3 card.
                     Case Is = "1"
                         'identificado con huella
-                        cmdUserIdentifyBioMax2_Click7(7)
+                        iniciar_identificacion_term7(7)
                         Exit Sub
 
                     ' Choosing a card only changes the prompt. The state stays "0,1,2", so A or 1
@@ -424,7 +424,7 @@ Partial Public Class form1
                         Exit Sub
 
                     Case Is = "A"
-                        cmdUserIdentifyBioMax2_Click7(7)
+                        iniciar_identificacion_term7(7)
                         Exit Sub
 
 
@@ -562,7 +562,7 @@ Partial Public Class form1
                         num_menu_term_7 = "0,2"
 
                     Case Is = "A"
-                        cmdUserIdentifyBioMax2_Click7(7)
+                        iniciar_identificacion_term7(7)
 
                 End Select
             Case "0,2,2"

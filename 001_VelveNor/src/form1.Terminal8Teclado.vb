@@ -84,7 +84,7 @@ Partial Public Class form1
                     ' Exit Sub is needed here. Without it, the Select below would also handle this
                     ' key in state "0,1,2", and "1" or "A" would start identification a second
                     ' time.
-                    cmdUserIdentifyBioMax2_Click8(8)
+                    iniciar_identificacion_term8(8)
                     Exit Sub
             End Select
 
@@ -138,7 +138,7 @@ Partial Public Class form1
                         ' A in idle goes straight to fingerprint identification, setting the state
                         ' first.
                         num_menu_term_8 = "0,2,1"
-                        cmdUserIdentifyBioMax2_Click8(8)
+                        iniciar_identificacion_term8(8)
                     Case "C"
                         displaystr = "3.1.- Puerta Numero?"
                         displayKBstr = StringLen20(displaystr)
@@ -212,7 +212,7 @@ Partial Public Class form1
             Case "0,0,2"
                 Select Case Key
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click8(8)
+                        iniciar_identificacion_term8(8)
 
                     Case "B"
                         Timer14.Enabled = True
@@ -292,7 +292,7 @@ Partial Public Class form1
             Case "0,0b,2"
                 Select Case Key
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click8(8)
+                        iniciar_identificacion_term8(8)
 
                     Case "B"
                         Timer14.Enabled = True
@@ -370,7 +370,7 @@ Partial Public Class form1
                     ' Option 1 is fingerprint, 2 is ID plus password and 3 is card. A also starts
                     ' fingerprint identification.
                     Case "1"
-                        cmdUserIdentifyBioMax2_Click8(8)
+                        iniciar_identificacion_term8(8)
                     ' Only the prompt changes here. The state stays "0,1,2".
                     Case "3"
                         displaystr = "Pase su tarjeta:"
@@ -384,7 +384,7 @@ Partial Public Class form1
                         sRespuesta = KBIOMAXctl8.WriteDisplay(displayKBstr & displaystr)
                         num_menu_term_8 = "0,1,2,1"
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click8(8)
+                        iniciar_identificacion_term8(8)
                 End Select
             Case "0,1,2,1"
                 Select Case Key
@@ -520,7 +520,7 @@ Partial Public Class form1
                         sRespuesta = KBIOMAXctl8.WriteDisplay(displayKBstr & displaystr)
                         num_menu_term_8 = "0,2"
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click8(8)
+                        iniciar_identificacion_term8(8)
 
                 End Select
             Case "0,2,2"

@@ -463,7 +463,7 @@ Partial Public Class form1
                 Case Else
                     num_menu_term_9 = "0,1,2"
                     puerta9 = 9
-                    cmdUserIdentifyBioMax2_Click9(9)
+                    iniciar_identificacion_term9(9)
                     Exit Sub
             End Select
         End If
@@ -521,7 +521,7 @@ Partial Public Class form1
                         ' A from idle goes straight to clock-in by fingerprint, the same state
                         ' reached by choosing 4.1 from the menu.
                         num_menu_term_9 = "0,2,1"
-                        cmdUserIdentifyBioMax2_Click9(9)
+                        iniciar_identificacion_term9(9)
                     ' C from idle skips the menu and asks for the door number.
                     Case "C"
                         s1 = "3.1.- Puerta Numero?"
@@ -599,7 +599,7 @@ Partial Public Class form1
             Case "0,0,2"
                 Select Case Key
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click9(9)
+                        iniciar_identificacion_term9(9)
                     Case "B"
                         Timer15.Enabled = True
                         num_menu_term_9 = "0"
@@ -676,7 +676,7 @@ Partial Public Class form1
             Case "0,0b,2"
                 Select Case Key
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click9(9)
+                        iniciar_identificacion_term9(9)
                     Case "B"
                         Timer15.Enabled = True
                         num_menu_term_9 = "0"
@@ -755,7 +755,7 @@ Partial Public Class form1
                         num_menu_term_9 = "0,1,1"
                     ' Both 1 and A start fingerprint identification for the chosen door.
                     Case "1"
-                        cmdUserIdentifyBioMax2_Click9(9)
+                        iniciar_identificacion_term9(9)
                     ' The card option only changes the prompt. The state stays "0,1,2", so a later
                     ' key still selects among the three methods.
                     Case "3"
@@ -772,7 +772,7 @@ Partial Public Class form1
 
                         num_menu_term_9 = "0,1,2,1"
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click9(9)
+                        iniciar_identificacion_term9(9)
                 End Select
             Case "0,1,2,1"
                 Select Case Key
@@ -917,7 +917,7 @@ Partial Public Class form1
                         MyByte = KBIOMAXctl9.WriteDisplay(s & l)
                         num_menu_term_9 = "0,2"
                     Case "A"
-                        cmdUserIdentifyBioMax2_Click9(9)
+                        iniciar_identificacion_term9(9)
                 End Select
             Case "0,2,2"
                 Select Case Key
