@@ -89,11 +89,11 @@ Partial Public Class form1
 
             ' Terminals flagged as disconnected neither write nor advance their counter.
             If desconex_t1 = False Then
-                ' w counts ticks since this terminal's last write and is reset on every branch
-                ' below. With tiempo_display_t1 = 5, w climbs from 0 to 6 over six ticks and the
+                ' w1 counts ticks since this terminal's last write and is reset on every branch
+                ' below. With tiempo_display_t1 = 5, w1 climbs from 0 to 6 over six ticks and the
                 ' seventh tick writes, so one write happens every setting + 2 ticks. Every
                 ' terminal uses the T1 setting, which must be numeric text for Int to convert it.
-                If w > Int(My.Settings.tiempo_display_t1) Then
+                If w1 > Int(My.Settings.tiempo_display_t1) Then
                     ' A terminal whose menu flag is not "0" gets no clock text. Its counter is
                     ' still reset, so when the flag returns to "0" it waits a full period before
                     ' the next write.
@@ -122,13 +122,13 @@ Partial Public Class form1
                             acc_dll = KBIOMAXctl1.WriteDisplay(Linea1 + Linea2)
                         Catch k_Errordll_mex1_1 As Exception
                         End Try
-                        w = 0
+                        w1 = 0
                     Else
-                        w = 0
+                        w1 = 0
                     End If
-                    w = 0
+                    w1 = 0
                 Else
-                    w = w + 1
+                    w1 = w1 + 1
                 End If
             Else
             End If

@@ -16,7 +16,7 @@ Partial Public Class form1
 
     Friend WithEvents Panel4 As System.Windows.Forms.Panel
 
-    Dim w As Integer
+    Dim w1 As Integer
     Dim w2 As Integer
     Dim w7 As Integer
     Dim ticks_dat As Integer
@@ -31,7 +31,7 @@ Partial Public Class form1
             Me.Refresh()
         End If
         w7 = w7 + 1
-        ' Each terminal keeps its own counter (w, w2, w7), so one display's delay never shifts
+        ' Each terminal keeps its own counter (w1, w2, w7), so one display's delay never shifts
         ' another's. The standing text returns on the tick where the count equals
         ' tiempo_display_t1.
         If w7 = My.Settings.tiempo_display_t1 Then
@@ -111,8 +111,8 @@ Partial Public Class form1
             tu_2.BackColor = Color.DarkGreen
             Me.Refresh()
         End If
-        w = w + 1
-        If w = My.Settings.tiempo_display_t1 Then
+        w1 = w1 + 1
+        If w1 = My.Settings.tiempo_display_t1 Then
             pre = StringLen20(desc1.Text)
             desc2 = StringLen20("BS PRO2-1 " + distrib)
             Try
@@ -120,7 +120,7 @@ Partial Public Class form1
             Catch ex As Exception
 
             End Try
-            w = 0
+            w1 = 0
             If Timer_revision_timers.Enabled = True Then
                 tu_2.BackColor = Color.Red
                 Me.Refresh()

@@ -24,7 +24,7 @@ Partial Public Class form1
         ' Every keypress stops Timer2. Only the branches that fall back to state "0" or show an
         ' error start it again.
         Timer2.Enabled = False
-        w = 0
+        w1 = 0
 
         timeout_t1 = 0
 
