@@ -12,12 +12,12 @@ Partial Class form1
     Friend WithEvents Panel12 As System.Windows.Forms.Panel
     Friend WithEvents Label80 As System.Windows.Forms.Label
     Friend WithEvents Button23 As System.Windows.Forms.Button
-    'Private WithEvents socketCliente As ClaseClienteSocket   ' repeat of form1.164.vb
-    'Private WithEvents socketCliente_2 As ClaseClienteSocket   ' repeat of form1.164.vb
-    'Private WithEvents socketCliente_3 As ClaseClienteSocket   ' repeat of form1.164.vb
-    'Private WithEvents socketCliente_4 As ClaseClienteSocket   ' repeat of form1.164.vb
-    'Private WithEvents socketCliente_5 As ClaseClienteSocket   ' repeat of form1.164.vb
-    'Private WithEvents socketCliente_6 As ClaseClienteSocket   ' repeat of form1.164.vb
+    'Private WithEvents socketCliente As ClaseClienteSocket   ' repeat of form1.AlarmasMonitorizacion.vb
+    'Private WithEvents socketCliente_2 As ClaseClienteSocket   ' repeat of form1.AlarmasMonitorizacion.vb
+    'Private WithEvents socketCliente_3 As ClaseClienteSocket   ' repeat of form1.AlarmasMonitorizacion.vb
+    'Private WithEvents socketCliente_4 As ClaseClienteSocket   ' repeat of form1.AlarmasMonitorizacion.vb
+    'Private WithEvents socketCliente_5 As ClaseClienteSocket   ' repeat of form1.AlarmasMonitorizacion.vb
+    'Private WithEvents socketCliente_6 As ClaseClienteSocket   ' repeat of form1.AlarmasMonitorizacion.vb
     Friend WithEvents KBIOMAXctl1 As KNet.BioNet
     Friend WithEvents KBIOMAXctl2 As New KNet.BioNet
     Friend WithEvents KBIOMAXctl3 As New KNet.BioNet
