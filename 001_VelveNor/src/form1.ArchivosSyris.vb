@@ -26,14 +26,13 @@ Partial Public Class form1
                 insertar_notificacion("Error Eliminando archivo configuración: " & ex.ToString, "0")
             End Try
         End If
-        Dim linea1 As String = valor
         ' Write errors here are logged and not rethrown. In the display writers below they reach
         ' the caller.
         Try
             Dim archivoW As FileStream
             archivoW = File.Open(archivoConfig, FileMode.OpenOrCreate, FileAccess.Write)
             Dim escritura As New StreamWriter(archivoW)
-            escritura.Write(linea1)
+            escritura.Write(valor)
             escritura.Close()
         Catch ex As Exception
             insertar_notificacion("Error Escribiendo archivo configuración: " & ex.ToString, "0")
@@ -60,11 +59,10 @@ Partial Public Class form1
 
             End Try
         End If
-        Dim linea1 As String = valor
         Dim archivoW As FileStream
         archivoW = File.Open(archivoConfig, FileMode.OpenOrCreate, FileAccess.Write)
         Dim escritura As New StreamWriter(archivoW)
-        escritura.Write(linea1)
+        escritura.Write(valor)
         escritura.Close()
     End Sub
     ''' <summary>
@@ -309,11 +307,10 @@ Partial Public Class form1
             Catch ex As Exception
             End Try
         End If
-        Dim linea1 As String = valor
         Dim archivoW As FileStream
         archivoW = File.Open(archivoConfig, FileMode.OpenOrCreate, FileAccess.Write)
         Dim escritura As New StreamWriter(archivoW)
-        escritura.Write(linea1)
+        escritura.Write(valor)
         escritura.Close()
     End Sub
     ''' <summary>
@@ -438,11 +435,10 @@ Partial Public Class form1
                 insertar_notificacion("Error Eliminando archivo configuración: " & ex.ToString, "0")
             End Try
         End If
-        Dim linea1 As String = valor
         Dim archivoW As FileStream
         archivoW = File.Open(archivoConfig, FileMode.OpenOrCreate, FileAccess.Write)
         Dim escritura As New StreamWriter(archivoW)
-        escritura.Write(linea1)
+        escritura.Write(valor)
         escritura.Close()
     End Sub
     Public Sub Escribir_mensaje_Display_dipluB(ByVal valor As String)
@@ -454,11 +450,10 @@ Partial Public Class form1
                 insertar_notificacion("Error Eliminando archivo configuración: " & ex.ToString, "0")
             End Try
         End If
-        Dim linea1 As String = valor
         Dim archivoW As FileStream
         archivoW = File.Open(archivoConfig, FileMode.OpenOrCreate, FileAccess.Write)
         Dim escritura As New StreamWriter(archivoW)
-        escritura.Write(linea1)
+        escritura.Write(valor)
         escritura.Close()
     End Sub
 
@@ -472,11 +467,10 @@ Partial Public Class form1
                 insertar_notificacion("Error Eliminando archivo configuración: " & ex.ToString, "0")
             End Try
         End If
-        Dim linea1 As String = valor
         Dim archivoW As FileStream
         archivoW = File.Open(archivoConfig, FileMode.OpenOrCreate, FileAccess.Write)
         Dim escritura As New StreamWriter(archivoW)
-        escritura.Write(linea1)
+        escritura.Write(valor)
         escritura.Close()
     End Sub
     Public Sub Escribir_mensaje_Display_A2(ByVal valor As String)
@@ -488,11 +482,10 @@ Partial Public Class form1
                 insertar_notificacion("Error Eliminando archivo configuración: " & ex.ToString, "0")
             End Try
         End If
-        Dim linea1 As String = valor
         Dim archivoW As FileStream
         archivoW = File.Open(archivoConfig, FileMode.OpenOrCreate, FileAccess.Write)
         Dim escritura As New StreamWriter(archivoW)
-        escritura.Write(linea1)
+        escritura.Write(valor)
         escritura.Close()
     End Sub
     Public Sub Escribir_mensaje_Display_B2(ByVal valor As String)
@@ -504,11 +497,10 @@ Partial Public Class form1
                 insertar_notificacion("Error Eliminando archivo configuración: " & ex.ToString, "0")
             End Try
         End If
-        Dim linea1 As String = valor
         Dim archivoW As FileStream
         archivoW = File.Open(archivoConfig, FileMode.OpenOrCreate, FileAccess.Write)
         Dim escritura As New StreamWriter(archivoW)
-        escritura.Write(linea1)
+        escritura.Write(valor)
         escritura.Close()
     End Sub
     Public Sub Escribir_mensaje_Display_B_duplo(ByVal valor As String)
@@ -520,11 +512,10 @@ Partial Public Class form1
                 insertar_notificacion("Error Eliminando archivo configuración: " & ex.ToString, "0")
             End Try
         End If
-        Dim linea1 As String = valor
         Dim archivoW As FileStream
         archivoW = File.Open(archivoConfig, FileMode.OpenOrCreate, FileAccess.Write)
         Dim escritura As New StreamWriter(archivoW)
-        escritura.Write(linea1)
+        escritura.Write(valor)
         escritura.Close()
     End Sub
     ''' <summary>
