@@ -145,14 +145,13 @@ Partial Public Class form1
 
 
         Dim path As String = "C:\infoBSPR2\tags\" & fics & ".dp"
-        Dim texto As String = datos
 
 
         Try
 
             Dim flujoescribe As FileStream = File.Open(path, FileMode.OpenOrCreate, FileAccess.Write)
             Dim escribeescribe As New StreamWriter(flujoescribe)
-            escribeescribe.Write(texto)
+            escribeescribe.Write(datos)
             escribeescribe.Close()
 
         Catch ex As Exception
@@ -174,14 +173,13 @@ Partial Public Class form1
 
         ' Same naming as Escribir_Archivo_tag, but written under tarjetas instead of tags.
         Dim path As String = "C:\infoBSPR2\tarjetas\" & fics & ".dp"
-        Dim texto As String = datos
 
 
         Try
 
             Dim flujoescribe As FileStream = File.Open(path, FileMode.OpenOrCreate, FileAccess.Write)
             Dim escribeescribe As New StreamWriter(flujoescribe)
-            escribeescribe.Write(texto)
+            escribeescribe.Write(datos)
             escribeescribe.Close()
 
         Catch ex As Exception
