@@ -225,8 +225,7 @@ Partial Public Class form1
                             ' 20 characters, is appended. Both parts go to the terminal in one
                             ' WriteDisplay call, name first and greeting second.
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             ' The relay is switched first, then digital output 3, then the display
                             ' text, so the door is opened before the terminal shows the greeting.
                             rele = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
@@ -240,8 +239,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl2.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl2.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl2.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -251,8 +249,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl3.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl3.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -262,8 +259,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl4.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl4.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -273,8 +269,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl5.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl5.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl5.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -284,8 +279,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl6.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl6.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -295,8 +289,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl7.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl7.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -306,8 +299,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl8.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl8.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -317,8 +309,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl9.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl9.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl9.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -328,8 +319,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl10.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl10.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl10.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -339,8 +329,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl11.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl11.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl11.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -350,8 +339,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl12.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl12.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl12.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -361,8 +349,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl13.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl13.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl13.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -372,8 +359,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl14.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl14.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl14.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -383,8 +369,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl15.ActivateRelay(Val(rp1.Text) - 1, Val(segaper.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl15.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl15.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -396,8 +381,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl1.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl1.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -407,8 +391,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl2.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl2.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl2.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -418,8 +401,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl3.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl3.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -429,8 +411,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl4.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl4.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -440,8 +421,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl5.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl5.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl5.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -451,8 +431,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl6.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl6.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -462,8 +441,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl7.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl7.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -563,8 +541,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl1.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl1.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -574,8 +551,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl2.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl2.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl2.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -585,8 +561,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl3.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl3.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -596,8 +571,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl4.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl4.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -607,8 +581,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl5.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl5.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl5.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -618,8 +591,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl6.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl6.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -629,8 +601,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl7.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl7.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -730,8 +701,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl1.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl1.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -741,8 +711,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl2.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl2.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl2.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -752,8 +721,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl3.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl3.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -763,8 +731,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl4.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl4.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -774,8 +741,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl5.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl5.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl5.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -785,8 +751,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl6.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl6.WriteDisplay(nom_usu_term1_temp & display_texto)
 
@@ -796,8 +761,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl7.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
-                            Dim mensaje As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto As String = StringLen20(mensaje)
+                            Dim display_texto As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl7.WriteDisplay(nom_usu_term1_temp & display_texto)
 
