@@ -30,7 +30,7 @@ Partial Public Class form1
                     ' Any door can be assigned to any of the fifteen terminal controls. Two doors
                     ' may share one terminal and differ only by relay number.
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         ' Any exception from the relay call is caught and discarded. The timer,
                         ' the label and the acc_man record set above remain as they are whether or
                         ' not the relay fires, and no error reaches the operator.
@@ -41,91 +41,91 @@ Partial Public Class form1
                             ' gives 25. Text with no leading digits reads as 0, which gives a
                             ' relay of -1 or a duration of 0. Door 1 reads segaper, while every
                             ' other door reads its own numbered segaperN box.
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp1.Text) - 1), (Val(segaper.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -140,95 +140,95 @@ Partial Public Class form1
                 ' Try, and a number outside 1 to 15 fires nothing, as for door 1.
                 Select Case ipp2.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
                             ' Relay and duration are derived as for door 1: "3" in rp2 gives relay
                             ' 2, and "4" in segaper2 gives 40.
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp2.Text) - 1), (Val(segaper2.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -239,93 +239,93 @@ Partial Public Class form1
                 ventcontrol.usu3.Text = "Apertura Manual"
                 Select Case ipp3.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp3.Text) - 1), (Val(segaper3.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -336,93 +336,93 @@ Partial Public Class form1
                 ventcontrol.usu4.Text = "Apertura Manual"
                 Select Case ipp4.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp4.Text) - 1), (Val(segaper4.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -435,93 +435,93 @@ Partial Public Class form1
                 acc_man(5)
                 Select Case ipp5.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp5.Text) - 1), (Val(segaper5.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -532,93 +532,93 @@ Partial Public Class form1
                 acc_man(6)
                 Select Case ipp6.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp6.Text) - 1), (Val(segaper6.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -629,93 +629,93 @@ Partial Public Class form1
                 acc_man(7)
                 Select Case ipp7.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp7.Text) - 1), (Val(segaper7.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -726,93 +726,93 @@ Partial Public Class form1
                 acc_man(8)
                 Select Case ipp8.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp8.Text) - 1), (Val(segaper8.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -823,93 +823,93 @@ Partial Public Class form1
                 acc_man(9)
                 Select Case ipp9.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp9.Text) - 1), (Val(segaper9.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -920,93 +920,93 @@ Partial Public Class form1
                 acc_man(10)
                 Select Case ipp10.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp10.Text) - 1), (Val(segaper10.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -1017,93 +1017,93 @@ Partial Public Class form1
                 acc_man(11)
                 Select Case ipp11.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp11.Text) - 1), (Val(segaper11.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -1114,93 +1114,93 @@ Partial Public Class form1
                 acc_man(12)
                 Select Case ipp12.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp12.Text) - 1), (Val(segaper12.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -1211,93 +1211,93 @@ Partial Public Class form1
                 acc_man(13)
                 Select Case ipp13.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp13.Text) - 1), (Val(segaper13.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -1308,93 +1308,93 @@ Partial Public Class form1
                 acc_man(14)
                 Select Case ipp14.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp14.Text) - 1), (Val(segaper14.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
@@ -1407,93 +1407,93 @@ Partial Public Class form1
                 acc_man(15)
                 Select Case ipp15.Text
                     Case 1
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl1.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl1.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 2
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl2.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl2.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 3
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl3.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl3.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 4
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl4.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl4.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 5
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl5.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl5.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 6
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl6.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl6.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 7
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl7.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl7.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 8
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl8.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl8.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 9
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl9.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl9.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 10
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl10.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl10.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 11
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl11.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl11.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 12
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl12.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl12.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 13
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl13.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl13.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 14
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl14.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl14.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                     Case 15
-                        Dim ejem As Byte
+                        Dim nRet As Byte
                         Try
-                            ejem = KBIOMAXctl15.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
+                            nRet = KBIOMAXctl15.ActivateRelay((Val(rp15.Text) - 1), (Val(segaper15.Text) * 10))
                         Catch ex As Exception
                         End Try
                 End Select
