@@ -320,142 +320,142 @@ Partial Public Class form1
         ' other value does nothing and leaves sTipHard unchanged.
         Select Case zt
             Case 1
-                Dim ZZZ1 As Byte
+                Dim nRet As Byte
                 ' Only the exact text "1" in kbio2 selects the KBio2 setup. Empty or any other
                 ' text selects the Biomax2 setup.
                 If kbio2.Text <> "1" Then
-                    ZZZ1 = KBIOMAXctl1.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl1.SetUpBiomax2(0)
                     ' sTipHard is one field shared by all fifteen readers, so it holds the type of
                     ' the reader set up last.
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ1 = KBIOMAXctl1.SetUpKBio2(0)
+                    nRet = KBIOMAXctl1.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 2
-                Dim ZZZ2 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ2 = KBIOMAXctl2.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl2.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ2 = KBIOMAXctl2.SetUpKBio2(0)
+                    nRet = KBIOMAXctl2.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 3
-                Dim ZZZ3 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ3 = KBIOMAXctl3.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl3.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ3 = KBIOMAXctl3.SetUpKBio2(0)
+                    nRet = KBIOMAXctl3.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 4
-                Dim ZZZ4 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ4 = KBIOMAXctl4.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl4.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ4 = KBIOMAXctl4.SetUpKBio2(0)
+                    nRet = KBIOMAXctl4.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 5
-                Dim ZZZ5 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ5 = KBIOMAXctl5.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl5.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ5 = KBIOMAXctl5.SetUpKBio2(0)
+                    nRet = KBIOMAXctl5.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 6
-                Dim ZZZ6 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ6 = KBIOMAXctl6.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl6.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ6 = KBIOMAXctl6.SetUpKBio2(0)
+                    nRet = KBIOMAXctl6.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 7
-                Dim ZZZ7 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ7 = KBIOMAXctl7.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl7.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ7 = KBIOMAXctl7.SetUpKBio2(0)
+                    nRet = KBIOMAXctl7.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 8
-                Dim ZZZ8 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ8 = KBIOMAXctl8.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl8.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ8 = KBIOMAXctl8.SetUpKBio2(0)
+                    nRet = KBIOMAXctl8.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 9
-                Dim ZZZ9 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ9 = KBIOMAXctl9.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl9.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ9 = KBIOMAXctl9.SetUpKBio2(0)
+                    nRet = KBIOMAXctl9.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 10
-                Dim ZZZ10 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ10 = KBIOMAXctl10.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl10.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ10 = KBIOMAXctl10.SetUpKBio2(0)
+                    nRet = KBIOMAXctl10.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 11
-                Dim ZZZ11 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ11 = KBIOMAXctl11.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl11.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ11 = KBIOMAXctl11.SetUpKBio2(0)
+                    nRet = KBIOMAXctl11.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 12
-                Dim ZZZ12 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ12 = KBIOMAXctl12.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl12.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ12 = KBIOMAXctl12.SetUpKBio2(0)
+                    nRet = KBIOMAXctl12.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 13
-                Dim ZZZ13 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ13 = KBIOMAXctl13.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl13.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ13 = KBIOMAXctl13.SetUpKBio2(0)
+                    nRet = KBIOMAXctl13.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 14
-                Dim ZZZ14 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ14 = KBIOMAXctl14.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl14.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ14 = KBIOMAXctl14.SetUpKBio2(0)
+                    nRet = KBIOMAXctl14.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
             Case 15
-                Dim ZZZ15 As Byte
+                Dim nRet As Byte
                 If kbio2.Text <> "1" Then
-                    ZZZ15 = KBIOMAXctl15.SetUpBiomax2(0)
+                    nRet = KBIOMAXctl15.SetUpBiomax2(0)
                     sTipHard = "BIOMAX2"
                 Else
-                    ZZZ15 = KBIOMAXctl15.SetUpKBio2(0)
+                    nRet = KBIOMAXctl15.SetUpKBio2(0)
                     sTipHard = "KBIO2-ON"
                 End If
         End Select
@@ -468,65 +468,65 @@ Partial Public Class form1
         Select Case zt
 
             Case 1
-                Dim ZZZ1 As Byte
-                ZZZ1 = KBIOMAXctl1.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl1.ActivateDigitalOutput(3, 2)
                 ' The status text is written after the call returns, whatever byte it returned.
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 2
-                Dim ZZZ2 As Byte
-                ZZZ2 = KBIOMAXctl2.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl2.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 3
-                Dim ZZZ3 As Byte
-                ZZZ3 = KBIOMAXctl3.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl3.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 4
-                Dim ZZZ4 As Byte
-                ZZZ4 = KBIOMAXctl4.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl4.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 5
-                Dim ZZZ5 As Byte
-                ZZZ5 = KBIOMAXctl5.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl5.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 6
-                Dim ZZZ6 As Byte
-                ZZZ6 = KBIOMAXctl6.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl6.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 7
-                Dim ZZZ7 As Byte
-                ZZZ7 = KBIOMAXctl7.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl7.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 8
-                Dim ZZZ8 As Byte
-                ZZZ8 = KBIOMAXctl8.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl8.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 9
-                Dim ZZZ9 As Byte
-                ZZZ9 = KBIOMAXctl9.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl9.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 10
-                Dim ZZZ10 As Byte
-                ZZZ10 = KBIOMAXctl10.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl10.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 11
-                Dim ZZZ11 As Byte
-                ZZZ11 = KBIOMAXctl11.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl11.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 12
-                Dim ZZZ12 As Byte
-                ZZZ12 = KBIOMAXctl12.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl12.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 13
-                Dim ZZZ13 As Byte
-                ZZZ13 = KBIOMAXctl13.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl13.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 14
-                Dim ZZZ14 As Byte
-                ZZZ14 = KBIOMAXctl14.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl14.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
             Case 15
-                Dim ZZZ15 As Byte
-                ZZZ15 = KBIOMAXctl15.ActivateDigitalOutput(3, 2)
+                Dim nRet As Byte
+                nRet = KBIOMAXctl15.ActivateDigitalOutput(3, 2)
                 ToolStripStatusLabel1.Text = "Pitido Biomax2 EMITIDO"
         End Select
     End Sub
