@@ -110,7 +110,7 @@ Partial Public Class form1
         If Not My.Settings.sist_web_link = "1" Then
 
         Else
-            Dim wclie4nt As New System.Net.WebClient
+            Dim clienteWeb As New System.Net.WebClient
             Dim visitLog As String = ""
             Dim flagConsulta As String = ""
             Dim rele As Byte
