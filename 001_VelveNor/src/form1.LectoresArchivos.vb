@@ -111,9 +111,9 @@ Partial Public Class form1
         Try
 
             Dim flujoescribe As FileStream = File.Open(archivo, FileMode.OpenOrCreate, FileAccess.Write)
-            Dim escribeescribe As New StreamWriter(flujoescribe)
-            escribeescribe.Write(mensaje)
-            escribeescribe.Close()
+            Dim escritor As New StreamWriter(flujoescribe)
+            escritor.Write(mensaje)
+            escritor.Close()
 
         Catch ex As Exception
         End Try
@@ -150,9 +150,9 @@ Partial Public Class form1
         Try
 
             Dim flujoescribe As FileStream = File.Open(path, FileMode.OpenOrCreate, FileAccess.Write)
-            Dim escribeescribe As New StreamWriter(flujoescribe)
-            escribeescribe.Write(datos)
-            escribeescribe.Close()
+            Dim escritor As New StreamWriter(flujoescribe)
+            escritor.Write(datos)
+            escritor.Close()
 
         Catch ex As Exception
             insertar_notificacion("Fallo al guardar la lectura de la tarjeta: " & ex.Message, "0")
@@ -178,9 +178,9 @@ Partial Public Class form1
         Try
 
             Dim flujoescribe As FileStream = File.Open(path, FileMode.OpenOrCreate, FileAccess.Write)
-            Dim escribeescribe As New StreamWriter(flujoescribe)
-            escribeescribe.Write(datos)
-            escribeescribe.Close()
+            Dim escritor As New StreamWriter(flujoescribe)
+            escritor.Write(datos)
+            escritor.Close()
 
         Catch ex As Exception
             insertar_notificacion("Fallo al guardar la lectura de la tarjeta: " & ex.Message, "0")
