@@ -451,8 +451,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl8.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl8.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -462,8 +461,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl9.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl9.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl9.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -473,8 +471,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl10.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl10.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl10.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -484,8 +481,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl11.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl11.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl11.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -495,8 +491,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl12.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl12.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl12.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -506,8 +501,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl13.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl13.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl13.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -517,8 +511,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl14.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl14.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl14.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -528,8 +521,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl15.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl15.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl15.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -611,8 +603,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl8.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl8.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -622,8 +613,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl9.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl9.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl9.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -633,8 +623,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl10.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl10.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl10.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -644,8 +633,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl11.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl11.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl11.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -655,8 +643,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl12.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl12.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl12.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -666,8 +653,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl13.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl13.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl13.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -677,8 +663,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl14.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl14.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl14.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -688,8 +673,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl15.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl15.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl15.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -771,8 +755,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl8.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl8.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl8.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -782,8 +765,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl9.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl9.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl9.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -793,8 +775,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl10.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl10.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl10.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -804,8 +785,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl11.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl11.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl11.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -815,8 +795,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl12.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl12.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl12.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -826,8 +805,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl13.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl13.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl13.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -837,8 +815,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl14.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl14.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl14.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
@@ -848,8 +825,7 @@ Partial Public Class form1
 
                             rele = KBIOMAXctl15.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
-                            Dim mensaje2 As String = "  ACCESO PERMITIDO  "
-                            Dim display_texto2 As String = StringLen20(mensaje2)
+                            Dim display_texto2 As String = StringLen20("  ACCESO PERMITIDO  ")
                             rele = KBIOMAXctl15.ActivateDigitalOutput(3, 5)
                             rele = KBIOMAXctl15.WriteDisplay(nom_usu_term1_temp2 & display_texto2)
 
