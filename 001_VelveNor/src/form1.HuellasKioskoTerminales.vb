@@ -263,11 +263,11 @@ Partial Public Class form1
                             ' full match.
                             Dim requestURL As New System.Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & UserID & "&idTerminal=" & id_w_t)
                             insertar_notificacion("Syltek - Consulta: " & requestURL.ToString, "0")
-                            Dim httpProductsList As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(requestURL), System.Net.HttpWebRequest)
+                            Dim peticion As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(requestURL), System.Net.HttpWebRequest)
 
                             ' The body is read unless the response declares a zero length. A
                             ' response without a declared length reports -1 and is read too.
-                            Using respuesta As System.Net.WebResponse = httpProductsList.GetResponse()
+                            Using respuesta As System.Net.WebResponse = peticion.GetResponse()
                                 If respuesta.ContentLength <> 0 Then
                                     Dim streamToReadFrom As New System.IO.StreamReader(respuesta.GetResponseStream())
                                     requestHTML = streamToReadFrom.ReadToEnd
@@ -408,9 +408,9 @@ Partial Public Class form1
                         Try
                             Dim requestURL As New System.Uri(My.Settings.ruta_web_link & "validateterminal?cardCode=" & UserID & "&idTerminal=" & id_w_t)
                             insertar_notificacion("Syltek - Consulta: " & requestURL.ToString, "0")
-                            Dim httpProductsList As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(requestURL), System.Net.HttpWebRequest)
+                            Dim peticion As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(requestURL), System.Net.HttpWebRequest)
 
-                            Using respuesta As System.Net.WebResponse = httpProductsList.GetResponse()
+                            Using respuesta As System.Net.WebResponse = peticion.GetResponse()
                                 If respuesta.ContentLength <> 0 Then
                                     Dim streamToReadFrom As New System.IO.StreamReader(respuesta.GetResponseStream())
                                     requestHTML = streamToReadFrom.ReadToEnd
