@@ -242,11 +242,11 @@ Partial Public Class form1
 
             If My.Settings.sist_web_link <> "1" Then
             Else
-                ' The outcome of this block depends only on requestHTML. Only WebException is
+                ' The outcome of this block depends only on recibido. Only WebException is
                 ' caught below, and any other exception leaves the function.
                 Dim webClient As New System.Net.WebClient()
                 Dim id_w_t As String
-                Dim requestHTML As String
+                Dim recibido As String
                 Select Case My.Settings.tipo_sist_web_link
                     Case "Syltek"
                         ' Each terminal's entry in this array overrides its booking-service
@@ -270,17 +270,17 @@ Partial Public Class form1
                             Using respuesta As System.Net.WebResponse = peticion.GetResponse()
                                 If respuesta.ContentLength <> 0 Then
                                     Dim streamToReadFrom As New System.IO.StreamReader(respuesta.GetResponseStream())
-                                    requestHTML = streamToReadFrom.ReadToEnd
+                                    recibido = streamToReadFrom.ReadToEnd
                                     streamToReadFrom.Close()
                                 End If
                             End Using
 
-                            insertar_notificacion("Syltek - " & requestHTML, "0")
+                            insertar_notificacion("Syltek - " & recibido, "0")
 
                             ' Only the first character of the reply decides entry. A reply
                             ' "1..." opens the door, and anything else, including an empty
                             ' reply, shows the denial.
-                            requestHTML = Microsoft.VisualBasic.Mid(requestHTML, 1, 1)
+                            recibido = Microsoft.VisualBasic.Mid(recibido, 1, 1)
 
                         Catch ex As System.Net.WebException
                             insertar_notificacion("Syltek - Error: " & ex.ToString, "0")
@@ -291,7 +291,7 @@ Partial Public Class form1
                 Dim tot As Byte
                 ' When no request was made because tipo_sist_web_link is not "Syltek", this
                 ' comparison fails and entry is denied.
-                If requestHTML = "1" Then
+                If recibido = "1" Then
 
                     ' The relay box holds a 1-based number, so "1" becomes index 0. The open
                     ' time is multiplied by ten, so "3" is sent as 30. Val of an empty or
@@ -397,7 +397,7 @@ Partial Public Class form1
             Else
                 Dim webClient As New System.Net.WebClient()
                 Dim id_w_t As String
-                Dim requestHTML As String
+                Dim recibido As String
                 Select Case My.Settings.tipo_sist_web_link
                     Case "Syltek"
                         If Not id_w_t_web_link_array(6) = "" Then
@@ -413,15 +413,15 @@ Partial Public Class form1
                             Using respuesta As System.Net.WebResponse = peticion.GetResponse()
                                 If respuesta.ContentLength <> 0 Then
                                     Dim streamToReadFrom As New System.IO.StreamReader(respuesta.GetResponseStream())
-                                    requestHTML = streamToReadFrom.ReadToEnd
+                                    recibido = streamToReadFrom.ReadToEnd
                                     streamToReadFrom.Close()
 
                                 End If
                             End Using
 
-                            insertar_notificacion("Syltek - " & requestHTML, "0")
+                            insertar_notificacion("Syltek - " & recibido, "0")
 
-                            requestHTML = Microsoft.VisualBasic.Mid(requestHTML, 1, 1)
+                            recibido = Microsoft.VisualBasic.Mid(recibido, 1, 1)
 
                         Catch ex As System.Net.WebException
                             insertar_notificacion("Syltek - Error: " & ex.ToString, "0")
@@ -430,7 +430,7 @@ Partial Public Class form1
                 End Select
 
                 Dim tot As Byte
-                If requestHTML = "1" Then
+                If recibido = "1" Then
 
                     ' The relay number is 1-based in the box, so "1" becomes 0. The time is
                     ' multiplied by ten, so "3" becomes 30.
