@@ -299,14 +299,12 @@ Partial Public Class form1
                     tot = KBIOMAXctl2.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
 
                     Dim stringcliente As String
-                    Dim stringuno As String
                     Dim stringdos As String
                     stringcliente = KimLib01.StringLen20(nom_usu_term2)
                     ' This literal is exactly 20 characters, and the denial text in the other
                     ' branch is also 20. The display text therefore puts the name and the
                     ' result in separate 20-character blocks.
-                    stringuno = "  ACCESO PERMITIDO  "
-                    stringdos = KimLib01.StringLen20(stringuno)
+                    stringdos = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
 
 
                     ' Output 03 and the value 5 are fixed for every allowed entry, and
@@ -437,11 +435,9 @@ Partial Public Class form1
                     tot = KBIOMAXctl6.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
 
                     Dim stringcliente As String
-                    Dim stringuno As String
                     Dim stringdos As String
                     stringcliente = KimLib01.StringLen20(nom_usu_term6)
-                    stringuno = "  ACCESO PERMITIDO  "
-                    stringdos = KimLib01.StringLen20(stringuno)
+                    stringdos = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
 
 
                     tot = KBIOMAXctl6.ActivateDigitalOutput(03, 5)
