@@ -299,18 +299,18 @@ Partial Public Class form1
                     tot = KBIOMAXctl2.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
 
                     Dim stringcliente As String
-                    Dim stringdos As String
+                    Dim stringacceso As String
                     stringcliente = KimLib01.StringLen20(nom_usu_term2)
                     ' This literal is exactly 20 characters, and the denial text in the other
                     ' branch is also 20. The display text therefore puts the name and the
                     ' result in separate 20-character blocks.
-                    stringdos = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
+                    stringacceso = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
 
 
                     ' Output 03 and the value 5 are fixed for every allowed entry, and
                     ' terminal 6 sends the same pair.
                     tot = KBIOMAXctl2.ActivateDigitalOutput(03, 5)
-                    tot = KBIOMAXctl2.WriteDisplay(stringcliente + stringdos)
+                    tot = KBIOMAXctl2.WriteDisplay(stringcliente + stringacceso)
                     insertar_notificacion("Syltek - Acceso Permitido", "0")
                 Else
 
@@ -435,13 +435,13 @@ Partial Public Class form1
                     tot = KBIOMAXctl6.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
 
                     Dim stringcliente As String
-                    Dim stringdos As String
+                    Dim stringacceso As String
                     stringcliente = KimLib01.StringLen20(nom_usu_term6)
-                    stringdos = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
+                    stringacceso = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
 
 
                     tot = KBIOMAXctl6.ActivateDigitalOutput(03, 5)
-                    tot = KBIOMAXctl6.WriteDisplay(stringcliente + stringdos)
+                    tot = KBIOMAXctl6.WriteDisplay(stringcliente + stringacceso)
                     insertar_notificacion("Syltek - Acceso Permitido", "0")
                 Else
 
