@@ -356,13 +356,12 @@ Partial Public Class form1
 
             Else
                 Dim recibodatos As New System.Net.WebClient
-                Dim q, n As String
+                Dim q As String
                 Dim recibido As String
-                n = My.Settings.tipo_sist_web_link
 
                 ' Only the "Syltek" type sends a request. Any other type leaves recibido unset and
                 ' ends in the denied branch.
-                If n = "Syltek" Then
+                If My.Settings.tipo_sist_web_link = "Syltek" Then
                     ' Terminal 3 falls back to idTerminal "1", not "3".
                     If id_w_t_web_link_array(3) <> "" Then
                         q = id_w_t_web_link_array(3)
@@ -506,11 +505,10 @@ Partial Public Class form1
 
             Else
                 Dim recibodatos As New System.Net.WebClient
-                Dim q, n As String
+                Dim q As String
                 Dim recibido As String
-                n = My.Settings.tipo_sist_web_link
 
-                If n = "Syltek" Then
+                If My.Settings.tipo_sist_web_link = "Syltek" Then
                     If id_w_t_web_link_array(4) <> "" Then
                         q = id_w_t_web_link_array(4)
                     Else
@@ -653,11 +651,10 @@ Partial Public Class form1
 
             Else
                 Dim recibodatos As New System.Net.WebClient
-                Dim q, n As String
+                Dim q As String
                 Dim recibido As String
-                n = My.Settings.tipo_sist_web_link
 
-                If n = "Syltek" Then
+                If My.Settings.tipo_sist_web_link = "Syltek" Then
                     If id_w_t_web_link_array(5) <> "" Then
                         q = id_w_t_web_link_array(5)
                     Else
