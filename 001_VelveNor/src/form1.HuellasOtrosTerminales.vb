@@ -356,7 +356,7 @@ Partial Public Class form1
 
             Else
                 Dim recibodatos As New System.Net.WebClient
-                Dim q As String
+                Dim id_w_t As String
                 Dim recibido As String
 
                 ' Only the "Syltek" type sends a request. Any other type leaves recibido unset and
@@ -364,13 +364,13 @@ Partial Public Class form1
                 If My.Settings.tipo_sist_web_link = "Syltek" Then
                     ' Terminal 3 falls back to idTerminal "1", not "3".
                     If id_w_t_web_link_array(3) <> "" Then
-                        q = id_w_t_web_link_array(3)
+                        id_w_t = id_w_t_web_link_array(3)
                     Else
-                        q = "1"
+                        id_w_t = "1"
                     End If
                     Try
                         ' cardCode is the truncated four-character id, not the full reader value.
-                        Dim datos As New System.Uri(My.Settings.ruta_web_link + "validateterminal?cardCode=" + code + "&idTerminal=" + q)
+                        Dim datos As New System.Uri(My.Settings.ruta_web_link + "validateterminal?cardCode=" + code + "&idTerminal=" + id_w_t)
 
 
                         insertar_notificacion("Syltek - Consulta: " & datos.ToString, "0")
@@ -505,19 +505,19 @@ Partial Public Class form1
 
             Else
                 Dim recibodatos As New System.Net.WebClient
-                Dim q As String
+                Dim id_w_t As String
                 Dim recibido As String
 
                 If My.Settings.tipo_sist_web_link = "Syltek" Then
                     If id_w_t_web_link_array(4) <> "" Then
-                        q = id_w_t_web_link_array(4)
+                        id_w_t = id_w_t_web_link_array(4)
                     Else
                         ' Terminal 4 falls back to idTerminal "4".
-                        q = "4"
+                        id_w_t = "4"
                     End If
                     Try
                         ' cardCode is the truncated four-character id.
-                        Dim datos As New System.Uri(My.Settings.ruta_web_link + "validateterminal?cardCode=" + code + "&idTerminal=" + q)
+                        Dim datos As New System.Uri(My.Settings.ruta_web_link + "validateterminal?cardCode=" + code + "&idTerminal=" + id_w_t)
 
 
                         insertar_notificacion("Syltek - Consulta: " & datos.ToString, "0")
@@ -651,19 +651,19 @@ Partial Public Class form1
 
             Else
                 Dim recibodatos As New System.Net.WebClient
-                Dim q As String
+                Dim id_w_t As String
                 Dim recibido As String
 
                 If My.Settings.tipo_sist_web_link = "Syltek" Then
                     If id_w_t_web_link_array(5) <> "" Then
-                        q = id_w_t_web_link_array(5)
+                        id_w_t = id_w_t_web_link_array(5)
                     Else
                         ' Terminal 5 falls back to idTerminal "5".
-                        q = "5"
+                        id_w_t = "5"
                     End If
                     Try
                         ' cardCode is the truncated four-character id.
-                        Dim datos As New System.Uri(My.Settings.ruta_web_link + "validateterminal?cardCode=" + code + "&idTerminal=" + q)
+                        Dim datos As New System.Uri(My.Settings.ruta_web_link + "validateterminal?cardCode=" + code + "&idTerminal=" + id_w_t)
 
 
                         insertar_notificacion("Syltek - Consulta: " & datos.ToString, "0")
