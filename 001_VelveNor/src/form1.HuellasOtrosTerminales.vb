@@ -403,11 +403,10 @@ Partial Public Class form1
                     ' multiplied by ten, so 3 becomes 30. Val of a blank or non-numeric box is 0,
                     ' which gives relay -1.
                     resultado3 = KBIOMAXctl3.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
-                    Dim str1_C1, str2_C1, mensaje3 As String
+                    Dim str1_C1, str2_C1 As String
                     str1_C1 = KimLib01.StringLen20(nom_usu_term3)
                     ' Exactly 20 characters.
-                    mensaje3 = "  ACCESO PERMITIDO  "
-                    str2_C1 = KimLib01.StringLen20(mensaje3)
+                    str2_C1 = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                     resultado3 = KBIOMAXctl3.ActivateDigitalOutput(3, 5)
                     resultado3 = KBIOMAXctl3.WriteDisplay(str1_C1 + str2_C1)
 
@@ -549,10 +548,9 @@ Partial Public Class form1
                     ' rp4 is 1-based and passed 0-based. segaper4 is multiplied by ten, so 3
                     ' becomes 30.
                     resultado4 = KBIOMAXctl4.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
-                    Dim str1_C1, str2_C1, mensaje As String
+                    Dim str1_C1, str2_C1 As String
                     str1_C1 = KimLib01.StringLen20(nom_usu_term4)
-                    mensaje = "  ACCESO PERMITIDO  "
-                    str2_C1 = KimLib01.StringLen20(mensaje)
+                    str2_C1 = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                     resultado4 = KBIOMAXctl4.ActivateDigitalOutput(3, 5)
                     resultado4 = KBIOMAXctl4.WriteDisplay(str1_C1 + str2_C1)
 
@@ -694,10 +692,9 @@ Partial Public Class form1
                     ' rp5 is 1-based and passed 0-based. segaper5 is multiplied by ten, so 3
                     ' becomes 30.
                     resultado5 = KBIOMAXctl5.ActivateRelay(Val(rp5.Text) - 1, Val(segaper5.Text) * 10)
-                    Dim str1_C1, str2_C1, mensaje As String
+                    Dim str1_C1, str2_C1 As String
                     str1_C1 = KimLib01.StringLen20(nom_usu_term5)
-                    mensaje = "  ACCESO PERMITIDO  "
-                    str2_C1 = KimLib01.StringLen20(mensaje)
+                    str2_C1 = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
                     resultado5 = KBIOMAXctl5.ActivateDigitalOutput(3, 5)
                     resultado5 = KBIOMAXctl5.WriteDisplay(str1_C1 + str2_C1)
 
