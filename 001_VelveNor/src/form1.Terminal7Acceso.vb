@@ -165,49 +165,49 @@ Partial Public Class form1
                     CodeSearch7 = False
                     b2enprocesoa7 = True
                 ElseIf My.Settings.act_antipassback = "1" Then
-                    Dim V1 As String = ""
+                    Dim puerta_actual_fichaje As String = ""
 
                     ' Door "0" means there is no direction to check. Anti-passback and capacity
                     ' are then skipped and access is granted.
                     If puerta7 <> "0" And puerta7 <> 0 Then
-                        ' Only door numbers 1 to 15 set V1. Any other value leaves V1 empty, and
+                        ' Only door numbers 1 to 15 set puerta_actual_fichaje. Any other value leaves puerta_actual_fichaje empty, and
                         ' no refusal below can match, so access is granted.
                         Select Case puerta7
                             Case "1"
-                                V1 = es1.Text
+                                puerta_actual_fichaje = es1.Text
                             Case "2"
-                                V1 = es2.Text
+                                puerta_actual_fichaje = es2.Text
                             Case "3"
-                                V1 = es3.Text
+                                puerta_actual_fichaje = es3.Text
                             Case "4"
-                                V1 = es4.Text
+                                puerta_actual_fichaje = es4.Text
                             Case "5"
-                                V1 = es5.Text
+                                puerta_actual_fichaje = es5.Text
                             Case "6"
-                                V1 = es6.Text
+                                puerta_actual_fichaje = es6.Text
                             Case "7"
-                                V1 = es7.Text
+                                puerta_actual_fichaje = es7.Text
                             Case "8"
-                                V1 = es8.Text
+                                puerta_actual_fichaje = es8.Text
                             Case "9"
-                                V1 = es9.Text
+                                puerta_actual_fichaje = es9.Text
                             Case "10"
-                                V1 = es10.Text
+                                puerta_actual_fichaje = es10.Text
                             Case "11"
-                                V1 = es11.Text
+                                puerta_actual_fichaje = es11.Text
                             Case "12"
-                                V1 = es12.Text
+                                puerta_actual_fichaje = es12.Text
                             Case "13"
-                                V1 = es13.Text
+                                puerta_actual_fichaje = es13.Text
                             Case "14"
-                                V1 = es14.Text
+                                puerta_actual_fichaje = es14.Text
                             Case "15"
-                                V1 = es15.Text
+                                puerta_actual_fichaje = es15.Text
                         End Select
 
-                        ' V1 is the door's direction and APBDF_7 is the user's stored state. "E"
+                        ' puerta_actual_fichaje is the door's direction and APBDF_7 is the user's stored state. "E"
                         ' with "D" is refused as a repeat entry.
-                        If V1 = "E" And APBDF_7 = "D" Then
+                        If puerta_actual_fichaje = "E" And APBDF_7 = "D" Then
                             ' CODIGO PARA ACCESO DENEGADO SI YA ESTA DENTRO Y REALIZO LO MISMO
                             Dim aviRETORNO As Byte
                             Dim xTOT As String = StringLen20("USTED YA ESTA DENTRO")
@@ -218,7 +218,7 @@ Partial Public Class form1
                             ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term7 & " a las " & Now.TimeOfDay.ToString
                             CodeSearch7 = False
                             b2enprocesoa7 = True
-                        ElseIf V1 = "S" And APBDF_7 = "F" Then
+                        ElseIf puerta_actual_fichaje = "S" And APBDF_7 = "F" Then
                             ' CODIGO PARA ACCESO DENEGADO SI YA ESTA FUERA Y REALIZO LO MISMO
                             Dim aviRETORNO As Byte
                             Dim xTOT As String = StringLen20(" USTED YA ESTA FUERA")
@@ -229,7 +229,7 @@ Partial Public Class form1
                             ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term7 & " a las " & Now.TimeOfDay.ToString
                             CodeSearch7 = False
                             b2enprocesoa7 = True
-                        ElseIf Not My.Settings.aforo_max = 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And V1 = "E" Then
+                        ElseIf Not My.Settings.aforo_max = 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And puerta_actual_fichaje = "E" Then
                             ' CODIGO PARA ACCESO DENEGADO SI AFORO LLENO
                             Dim aviRETORNO As Byte
                             Dim xTOT As String = StringLen20("  ACCESO DENEGADO   ")
