@@ -161,13 +161,13 @@ Partial Public Class form1
 
                 If esta_activo = 0 Then        'USUARIO INACTIVO (DE BAJA)
                     Dim lchain1, lchain2 As String
-                    Dim ldx2 As Byte
+                    Dim nRet As Byte
                     lchain1 = Kimlib01.StringLen20("     USUARIO     ")
                     lchain2 = Kimlib01.StringLen20("     INACTIVO    ")
                     ' Every rejection makes the same ActivateDigitalOutput(3, 5) call and then
                     ' writes both text lines to the display as one string.
-                    ldx2 = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
-                    ldx2 = KBIOMAXctl6.WriteDisplay(lchain1 & lchain2)
+                    nRet = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
+                    nRet = KBIOMAXctl6.WriteDisplay(lchain1 & lchain2)
                     ToolStripStatusLabel1.Text = "Usuario inactivo intentando fichar: " & nom_usu_term6 & " a las " & Now.TimeOfDay.ToString
                     ' A rejection does not leave the loop; the reader and connection are closed
                     ' after it.
@@ -178,11 +178,11 @@ Partial Public Class form1
                 ElseIf fecha_limite6 < Now.Date Then
                     ' An end date equal to today still passes.
                     Dim lchain1, lchain2 As String
-                    Dim ldx2 As Byte
+                    Dim nRet As Byte
                     lchain1 = Kimlib01.StringLen20("   FECHA DE BAJA   ")
                     lchain2 = Kimlib01.StringLen20("    SOBREPASADA    ")
-                    ldx2 = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
-                    ldx2 = KBIOMAXctl6.WriteDisplay(lchain1 & lchain2)
+                    nRet = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
+                    nRet = KBIOMAXctl6.WriteDisplay(lchain1 & lchain2)
                     ToolStripStatusLabel1.Text = "Usuario DE BAJA intentando fichar: " & nom_usu_term6 & " a las " & Now.TimeOfDay.ToString
                     CodeSearch6 = False
                     b2enprocesoa6 = True
@@ -234,22 +234,22 @@ Partial Public Class form1
                         ' "D" or leaving while it is "F" is refused.
                         If puerta_actual_fichaje = "E" And APBDF_6 = "D" Then
                             Dim lchain1, lchain2 As String
-                            Dim ldx2 As Byte
+                            Dim nRet As Byte
                             lchain1 = Kimlib01.StringLen20("USTED YA ESTA DENTRO")
                             lchain2 = Kimlib01.StringLen20("  DEBE SALIR ANTES  ")
-                            ldx2 = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
-                            ldx2 = KBIOMAXctl6.WriteDisplay(lchain1 & lchain2)
+                            nRet = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
+                            nRet = KBIOMAXctl6.WriteDisplay(lchain1 & lchain2)
                             ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term6 & " a las " & Now.TimeOfDay.ToString
                             CodeSearch6 = False
                             b2enprocesoa6 = True
 
                         ElseIf puerta_actual_fichaje = "S" And APBDF_6 = "F" Then
                             Dim lchain1, lchain2 As String
-                            Dim ldx2 As Byte
+                            Dim nRet As Byte
                             lchain1 = Kimlib01.StringLen20(" USTED YA ESTA FUERA")
                             lchain2 = Kimlib01.StringLen20("  DEBE ENTRAR ANTES ")
-                            ldx2 = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
-                            ldx2 = KBIOMAXctl6.WriteDisplay(lchain1 & lchain2)
+                            nRet = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
+                            nRet = KBIOMAXctl6.WriteDisplay(lchain1 & lchain2)
                             ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term6 & " a las " & Now.TimeOfDay.ToString
                             CodeSearch6 = False
                             b2enprocesoa6 = True
@@ -257,11 +257,11 @@ Partial Public Class form1
                             '4f- control de aforo maximo
                         ElseIf Not My.Settings.aforo_max = 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And puerta_actual_fichaje = "E" Then
                             Dim lchain1, lchain2 As String
-                            Dim ldx2 As Byte
+                            Dim nRet As Byte
                             lchain1 = Kimlib01.StringLen20("  ACCESO DENEGADO   ")
                             lchain2 = Kimlib01.StringLen20("AFORO MAX. ALCANZADO")
-                            ldx2 = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
-                            ldx2 = KBIOMAXctl6.WriteDisplay(lchain1 & lchain2)
+                            nRet = KBIOMAXctl6.ActivateDigitalOutput(3, 5)
+                            nRet = KBIOMAXctl6.WriteDisplay(lchain1 & lchain2)
                             ToolStripStatusLabel1.Text = "Aforo maximo alcanzado, acceso denegado: " & nom_usu_term6 & " a las " & Now.TimeOfDay.ToString
                             ' Only the occupancy rejection is also stored as a notification.
                             insertar_notificacion("Aforo maximo alcanzado, acceso denegado: " & nom_usu_term6 & " a las " & Now.TimeOfDay.ToString, "0")

@@ -144,22 +144,22 @@ Partial Public Class form1
                 ' Only the first match is shown. Every refusal makes the same output call and
                 ' leaves b2enprocesoa7 True.
                 If activo1 = 0 Then
-                    Dim aviRETORNO As Byte
+                    Dim nRet As Byte
                     ' Each display line goes through StringLen20, and both lines are written in
                     ' one WriteDisplay call.
                     Dim xTOT As String = StringLen20("     USUARIO     ")
                     Dim xTOT2 As String = StringLen20("     INACTIVO    ")
-                    aviRETORNO = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
-                    aviRETORNO = KBIOMAXctl7.WriteDisplay(xTOT & xTOT2)
+                    nRet = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
+                    nRet = KBIOMAXctl7.WriteDisplay(xTOT & xTOT2)
                     ToolStripStatusLabel1.Text = "Usuario inactivo intentando fichar: " & nom_usu_term7 & " a las " & Now.TimeOfDay.ToString
                     CodeSearch7 = False
                     b2enprocesoa7 = True
                 ElseIf CDate(fecha_limite7) < Now.Date Then
-                    Dim aviRETORNO As Byte
+                    Dim nRet As Byte
                     Dim xTOT As String = StringLen20("   FECHA DE BAJA   ")
                     Dim xTOT2 As String = StringLen20("    SOBREPASADA    ")
-                    aviRETORNO = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
-                    aviRETORNO = KBIOMAXctl7.WriteDisplay(xTOT & xTOT2)
+                    nRet = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
+                    nRet = KBIOMAXctl7.WriteDisplay(xTOT & xTOT2)
 
                     ToolStripStatusLabel1.Text = "Usuario DE BAJA intentando fichar: " & nom_usu_term7 & " a las " & Now.TimeOfDay.ToString
                     CodeSearch7 = False
@@ -209,33 +209,33 @@ Partial Public Class form1
                         ' with "D" is refused as a repeat entry.
                         If puerta_actual_fichaje = "E" And APBDF_7 = "D" Then
                             ' CODIGO PARA ACCESO DENEGADO SI YA ESTA DENTRO Y REALIZO LO MISMO
-                            Dim aviRETORNO As Byte
+                            Dim nRet As Byte
                             Dim xTOT As String = StringLen20("USTED YA ESTA DENTRO")
                             Dim xTOT2 As String = StringLen20("  DEBE SALIR ANTES  ")
-                            aviRETORNO = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
-                            aviRETORNO = KBIOMAXctl7.WriteDisplay(xTOT & xTOT2)
+                            nRet = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
+                            nRet = KBIOMAXctl7.WriteDisplay(xTOT & xTOT2)
 
                             ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term7 & " a las " & Now.TimeOfDay.ToString
                             CodeSearch7 = False
                             b2enprocesoa7 = True
                         ElseIf puerta_actual_fichaje = "S" And APBDF_7 = "F" Then
                             ' CODIGO PARA ACCESO DENEGADO SI YA ESTA FUERA Y REALIZO LO MISMO
-                            Dim aviRETORNO As Byte
+                            Dim nRet As Byte
                             Dim xTOT As String = StringLen20(" USTED YA ESTA FUERA")
                             Dim xTOT2 As String = StringLen20("  DEBE ENTRAR ANTES ")
-                            aviRETORNO = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
-                            aviRETORNO = KBIOMAXctl7.WriteDisplay(xTOT & xTOT2)
+                            nRet = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
+                            nRet = KBIOMAXctl7.WriteDisplay(xTOT & xTOT2)
 
                             ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term7 & " a las " & Now.TimeOfDay.ToString
                             CodeSearch7 = False
                             b2enprocesoa7 = True
                         ElseIf Not My.Settings.aforo_max = 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And puerta_actual_fichaje = "E" Then
                             ' CODIGO PARA ACCESO DENEGADO SI AFORO LLENO
-                            Dim aviRETORNO As Byte
+                            Dim nRet As Byte
                             Dim xTOT As String = StringLen20("  ACCESO DENEGADO   ")
                             Dim xTOT2 As String = StringLen20("AFORO MAX. ALCANZADO")
-                            aviRETORNO = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
-                            aviRETORNO = KBIOMAXctl7.WriteDisplay(xTOT & xTOT2)
+                            nRet = KBIOMAXctl7.ActivateDigitalOutput(3, 5)
+                            nRet = KBIOMAXctl7.WriteDisplay(xTOT & xTOT2)
 
                             ToolStripStatusLabel1.Text = "Aforo maximo alcanzado, acceso denegado: " & nom_usu_term7 & " a las " & Now.TimeOfDay.ToString
                             insertar_notificacion("Aforo maximo alcanzado, acceso denegado: " & nom_usu_term7 & " a las " & Now.TimeOfDay.ToString, "0")
