@@ -34,7 +34,7 @@ Partial Public Class form1
             dbCon.Open()
             Dim Cmd As MySql.Data.MySqlClient.MySqlCommand
             Dim rd As IDataReader
-            Dim ldx As Integer
+            Dim dias_fuera_fecha As Integer
             Cmd = New MySql.Data.MySqlClient.MySqlCommand
             Cmd.Connection = dbCon
             Cmd.CommandText = "SELECT * FROM usuarios where id = @id"
@@ -73,8 +73,8 @@ Partial Public Class form1
                     ' pases_fuera_fecha 3 gives the 13th. The check only rejects dates earlier
                     ' than today, so the user is accepted through the 13th and rejected from the
                     ' 14th. A null value skips the addition.
-                    ldx = CInt(rd("pases_fuera_fecha"))
-                    fecha_limite6 = fecha_limite6.AddDays(ldx)
+                    dias_fuera_fecha = CInt(rd("pases_fuera_fecha"))
+                    fecha_limite6 = fecha_limite6.AddDays(dias_fuera_fecha)
                 Catch ex As Exception
 
                 End Try

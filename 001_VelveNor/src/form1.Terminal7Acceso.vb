@@ -83,11 +83,11 @@ Partial Public Class form1
                     max_acc_dia_7 = 0
                 End Try
                 Try
-                    Dim x2fuerafecha As Integer = CInt(reader.Item("pases_fuera_fecha"))
+                    Dim dias_fuera_fecha As Integer = CInt(reader.Item("pases_fuera_fecha"))
                     ' This must run after the leave date is read. Grace days extend it: a limit of
                     ' day D with 3 grace days still admits the user on D+3. A null value leaves
                     ' the date unchanged.
-                    fecha_limite7 = fecha_limite7.AddDays(x2fuerafecha)
+                    fecha_limite7 = fecha_limite7.AddDays(dias_fuera_fecha)
                 Catch ex0 As Exception
 
                 End Try
