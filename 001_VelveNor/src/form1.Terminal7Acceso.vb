@@ -154,7 +154,7 @@ Partial Public Class form1
                     ToolStripStatusLabel1.Text = "Usuario inactivo intentando fichar: " & nom_usu_term7 & " a las " & Now.TimeOfDay.ToString
                     CodeSearch7 = False
                     b2enprocesoa7 = True
-                ElseIf CDate(fecha_limite7) < Now.Date Then
+                ElseIf fecha_limite7 < Now.Date Then
                     Dim nRet As Byte
                     Dim xTOT As String = StringLen20("   FECHA DE BAJA   ")
                     Dim xTOT2 As String = StringLen20("    SOBREPASADA    ")
