@@ -138,12 +138,12 @@ Partial Public Class form1
                 siaccz15 = reader.Item("az15")
                 haccz15 = reader.Item("hz15")
                 ' A value of 0 marks the user inactive. Any other value counts as active.
-                Dim activo1 As Integer = reader.Item("activo")
+                Dim esta_activo As Integer = reader.Item("activo")
                 APBDF_7 = reader.Item("apbdf")
                 ' Refusal order is inactive, then leave date, then anti-passback, then capacity.
                 ' Only the first match is shown. Every refusal makes the same output call and
                 ' leaves b2enprocesoa7 True.
-                If activo1 = 0 Then
+                If esta_activo = 0 Then
                     Dim nRet As Byte
                     ' Each display line goes through StringLen20, and both lines are written in
                     ' one WriteDisplay call.
