@@ -16,9 +16,9 @@ Partial Public Class form1
     Private Function CodeSearch(ByVal xSearch As String, ByVal nombre As String) As Boolean
         Dim Comm As MySql.Data.MySqlClient.MySqlCommand
         Dim DBR As IDataReader
-        Dim temp_tar1 As Byte
-        Dim temp_bb As Integer
-        Dim valor As Integer
+        Dim nRet As Byte
+        Dim esta_activo As Integer
+        Dim dias_fuera_fecha As Integer
         Dim seguido As Boolean
         Dim Buffer_String19 As String
         Dim Buffer_String21 As String
@@ -102,8 +102,8 @@ Partial Public Class form1
                 Try
                     ' Grace days extend the limit date. For example, a limit on the 10th plus 3
                     ' allows access through the 13th. With no value, the limit stays as read.
-                    valor = DBR.Item("pases_fuera_fecha")
-                    fecha_limite1 = fecha_limite1.AddDays(valor)
+                    dias_fuera_fecha = DBR.Item("pases_fuera_fecha")
+                    fecha_limite1 = fecha_limite1.AddDays(dias_fuera_fecha)
                 Catch ex As Exception
                     'no hay valor en el sql
 
@@ -194,8 +194,8 @@ Partial Public Class form1
                 End Try
 
                 Try
-                    ' `temp_bb` starts at 0, so an unreadable `activo` counts as inactive below.
-                    temp_bb = DBR.Item("activo")
+                    ' `esta_activo` starts at 0, so an unreadable `activo` counts as inactive below.
+                    esta_activo = DBR.Item("activo")
                 Catch ex As Exception
                 End Try
                 Try
@@ -238,11 +238,11 @@ Partial Public Class form1
 
                 ' Inactive is checked before everything else, so an inactive person never reaches
                 ' the expiry or direction checks.
-                If temp_bb = 0 Then
+                If esta_activo = 0 Then
                     Buffer_String19 = KimLib01.StringLen20("     USUARIO     ")
                     Buffer_String21 = KimLib01.StringLen20("     INACTIVO    ")
-                    temp_tar1 = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
-                    temp_tar1 = KBIOMAXctl1.WriteDisplay(Buffer_String19 + Buffer_String21)
+                    nRet = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
+                    nRet = KBIOMAXctl1.WriteDisplay(Buffer_String19 + Buffer_String21)
                     ToolStripStatusLabel1.Text = "Usuario inactivo intentando fichar: " & nom_usu_term1 & " a las " & Now.TimeOfDay.ToString
 
                     CodeSearch = False
@@ -251,8 +251,8 @@ Partial Public Class form1
                 ElseIf (My.Settings.controlar_Seguidos = "1" And xSearch = ult_id1 And seguido) Then
                     Buffer_String19 = KimLib01.StringLen20("  El Fichaje ya fue ")
                     Buffer_String21 = KimLib01.StringLen20(" Registrado, Gracias")
-                    temp_tar1 = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
-                    temp_tar1 = KBIOMAXctl1.WriteDisplay(Buffer_String19 + Buffer_String21)
+                    nRet = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
+                    nRet = KBIOMAXctl1.WriteDisplay(Buffer_String19 + Buffer_String21)
                     ToolStripStatusLabel1.Text = "Usuario intentando fichar SEGUIDO: " & nom_usu_term1 & " a las " & Now.TimeOfDay.ToString
 
                     CodeSearch = False
@@ -267,8 +267,8 @@ Partial Public Class form1
                 If fecha_limite1 < Now.Date Then
                     Buffer_String19 = KimLib01.StringLen20("   FECHA DE BAJA   ")
                     Buffer_String21 = KimLib01.StringLen20("    SOBREPASADA    ")
-                    temp_tar1 = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
-                    temp_tar1 = KBIOMAXctl1.WriteDisplay(Buffer_String19 + Buffer_String21)
+                    nRet = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
+                    nRet = KBIOMAXctl1.WriteDisplay(Buffer_String19 + Buffer_String21)
                     ToolStripStatusLabel1.Text = "Usuario DE BAJA intentando fichar: " & nom_usu_term1 & " a las " & Now.TimeOfDay.ToString
 
                     CodeSearch = False
@@ -278,7 +278,7 @@ Partial Public Class form1
                 If My.Settings.act_antipassback = "1" Then
 
 
-                    Dim Buffer_String_temp_puerta As String = ""
+                    Dim puerta_actual_fichaje As String = ""
                     ' Compared both as text and as a number. Door 0 skips the direction and
                     ' occupancy checks and goes to the branch below.
                     If Not (puerta = "0" Or puerta = 0) Then
@@ -288,75 +288,75 @@ Partial Public Class form1
                         Select Case puerta
                             Case "1"
 
-                                Buffer_String_temp_puerta = es1.Text
+                                puerta_actual_fichaje = es1.Text
 
                             Case "2"
 
-                                Buffer_String_temp_puerta = es2.Text
+                                puerta_actual_fichaje = es2.Text
 
                             Case "3"
 
-                                Buffer_String_temp_puerta = es3.Text
+                                puerta_actual_fichaje = es3.Text
 
                             Case "4"
 
-                                Buffer_String_temp_puerta = es4.Text
+                                puerta_actual_fichaje = es4.Text
 
                             Case "5"
 
-                                Buffer_String_temp_puerta = es5.Text
+                                puerta_actual_fichaje = es5.Text
 
                             Case "6"
 
-                                Buffer_String_temp_puerta = es6.Text
+                                puerta_actual_fichaje = es6.Text
 
                             Case "7"
 
-                                Buffer_String_temp_puerta = es7.Text
+                                puerta_actual_fichaje = es7.Text
 
                             Case "8"
 
-                                Buffer_String_temp_puerta = es8.Text
+                                puerta_actual_fichaje = es8.Text
 
                             Case "9"
 
-                                Buffer_String_temp_puerta = es9.Text
+                                puerta_actual_fichaje = es9.Text
 
                             Case "10"
 
-                                Buffer_String_temp_puerta = es10.Text
+                                puerta_actual_fichaje = es10.Text
 
                             Case "11"
 
-                                Buffer_String_temp_puerta = es11.Text
+                                puerta_actual_fichaje = es11.Text
 
                             Case "12"
 
-                                Buffer_String_temp_puerta = es12.Text
+                                puerta_actual_fichaje = es12.Text
 
                             Case "13"
 
-                                Buffer_String_temp_puerta = es13.Text
+                                puerta_actual_fichaje = es13.Text
 
                             Case "14"
 
-                                Buffer_String_temp_puerta = es14.Text
+                                puerta_actual_fichaje = es14.Text
 
                             Case "15"
 
-                                Buffer_String_temp_puerta = es15.Text
+                                puerta_actual_fichaje = es15.Text
 
 
                         End Select
 
                         ' An entry ("E") is refused for a person marked "D", and an exit ("S") for
                         ' one marked "F".
-                        If Buffer_String_temp_puerta = "E" And APBDF_1 = "D" Then
+                        If puerta_actual_fichaje = "E" And APBDF_1 = "D" Then
 
                             Buffer_String19 = KimLib01.StringLen20("USTED YA ESTA DENTRO")
                             Buffer_String21 = KimLib01.StringLen20("  DEBE SALIR ANTES  ")
-                            temp_tar1 = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
-                            temp_tar1 = KBIOMAXctl1.WriteDisplay(Buffer_String19 + Buffer_String21)
+                            nRet = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
+                            nRet = KBIOMAXctl1.WriteDisplay(Buffer_String19 + Buffer_String21)
                             ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term1 & " a las " & Now.TimeOfDay.ToString
                             insertar_notificacion("Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term1 & " a las " & Now.TimeOfDay.ToString, "0")
 
@@ -364,22 +364,22 @@ Partial Public Class form1
                             b2enprocesoa = True
                             Continue While
 
-                        ElseIf Buffer_String_temp_puerta = "S" And APBDF_1 = "F" Then
+                        ElseIf puerta_actual_fichaje = "S" And APBDF_1 = "F" Then
                             Buffer_String19 = KimLib01.StringLen20(" USTED YA ESTA FUERA")
                             Buffer_String21 = KimLib01.StringLen20("  DEBE ENTRAR ANTES ")
-                            temp_tar1 = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
-                            temp_tar1 = KBIOMAXctl1.WriteDisplay(Buffer_String19 + Buffer_String21)
+                            nRet = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
+                            nRet = KBIOMAXctl1.WriteDisplay(Buffer_String19 + Buffer_String21)
                             ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term1 & " a las " & Now.TimeOfDay.ToString
                             insertar_notificacion("Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term1 & " a las " & Now.TimeOfDay.ToString, "0")
 
                             CodeSearch = False
                             b2enprocesoa = True
                             Continue While
-                        ElseIf My.Settings.aforo_max <> 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And Buffer_String_temp_puerta = "E" Then
+                        ElseIf My.Settings.aforo_max <> 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And puerta_actual_fichaje = "E" Then
                             Buffer_String19 = KimLib01.StringLen20("  ACCESO DENEGADO   ")
                             Buffer_String21 = KimLib01.StringLen20("AFORO MAX. ALCANZADO")
-                            temp_tar1 = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
-                            temp_tar1 = KBIOMAXctl1.WriteDisplay(Buffer_String19 + Buffer_String21)
+                            nRet = KBIOMAXctl1.ActivateDigitalOutput(3, 5)
+                            nRet = KBIOMAXctl1.WriteDisplay(Buffer_String19 + Buffer_String21)
                             ToolStripStatusLabel1.Text = "Aforo maximo alcanzado, acceso denegado: " & nom_usu_term1 & " a las " & Now.TimeOfDay.ToString
                             insertar_notificacion("Aforo maximo alcanzado, acceso denegado: " & nom_usu_term1 & " a las " & Now.TimeOfDay.ToString, "0")
 
