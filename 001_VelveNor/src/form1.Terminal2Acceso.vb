@@ -97,8 +97,8 @@ Partial Public Class form1
         End Try
 
 
-        Dim z As Integer
-        Dim enable As Integer
+        Dim dias_fuera_fecha As Integer
+        Dim esta_activo As Integer
 
         ' The lookup is by id, so this loop normally runs once. With no matching row nothing is
         ' shown on the terminal and the result stays False.
@@ -114,11 +114,11 @@ Partial Public Class form1
             End Try
 
             Try
-                z = CType(dr.Item("pases_fuera_fecha"), Integer)
+                dias_fuera_fecha = CType(dr.Item("pases_fuera_fecha"), Integer)
                 ' Grace days push the limit forward. For example, a limit of the 10th with 3 grace
                 ' days still admits on the 13th and refuses from the 14th, because the check is
                 ' strictly earlier than today.
-                fecha_limite2 = fecha_limite2.AddDays(z)
+                fecha_limite2 = fecha_limite2.AddDays(dias_fuera_fecha)
             Catch ex As Exception
 
             End Try
@@ -205,7 +205,7 @@ Partial Public Class form1
             siaccz15 = CType(dr.Item("az15"), Integer)
             haccz15 = CType(dr.Item("hz15"), String)
 
-            enable = CType(dr.Item("activo"), Integer)
+            esta_activo = CType(dr.Item("activo"), Integer)
 
             APBDF_2 = CType(dr.Item("apbdf"), String)
             ' If dif_minutos throws, the default "0,0" stays in place, and the clocking then
@@ -227,7 +227,7 @@ Partial Public Class form1
             End If
 
             ' siguiente paso, comprobar para horario, fecha de baja y zonas
-            If (enable = 0) Then
+            If (esta_activo = 0) Then
                 ' si el usuario esta de baja
 
                 Dim salida1 As String
