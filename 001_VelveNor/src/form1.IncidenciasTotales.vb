@@ -87,9 +87,9 @@ Partial Public Class form1
         Try
             Dim ps6 As Diagnostics.Process
 
-            Dim myProcesses7() As Diagnostics.Process = _
+            Dim myProcesses6() As Diagnostics.Process = _
                 Diagnostics.Process.GetProcessesByName("GarriNo PRO 2")
-            For Each ps6 In myProcesses7
+            For Each ps6 In myProcesses6
                 ps6.Kill()
             Next
         Catch ex As Exception
