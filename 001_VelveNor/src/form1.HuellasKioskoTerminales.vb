@@ -288,7 +288,7 @@ Partial Public Class form1
 
                 End Select
 
-                Dim tot As Byte
+                Dim nRet As Byte
                 ' When no request was made because tipo_sist_web_link is not "Syltek", this
                 ' comparison fails and entry is denied.
                 If recibido = "1" Then
@@ -296,7 +296,7 @@ Partial Public Class form1
                     ' The relay box holds a 1-based number, so "1" becomes index 0. The open
                     ' time is multiplied by ten, so "3" is sent as 30. Val of an empty or
                     ' non-numeric box gives 0, which sends index -1 and time 0.
-                    tot = KBIOMAXctl2.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
+                    nRet = KBIOMAXctl2.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
 
                     Dim stringcliente As String
                     Dim stringacceso As String
@@ -309,12 +309,12 @@ Partial Public Class form1
 
                     ' Output 03 and the value 5 are fixed for every allowed entry, and
                     ' terminal 6 sends the same pair.
-                    tot = KBIOMAXctl2.ActivateDigitalOutput(03, 5)
-                    tot = KBIOMAXctl2.WriteDisplay(stringcliente + stringacceso)
+                    nRet = KBIOMAXctl2.ActivateDigitalOutput(03, 5)
+                    nRet = KBIOMAXctl2.WriteDisplay(stringcliente + stringacceso)
                     insertar_notificacion("Syltek - Acceso Permitido", "0")
                 Else
 
-                    tot = KBIOMAXctl2.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term2, 35, 2)
+                    nRet = KBIOMAXctl2.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term2, 35, 2)
                     insertar_notificacion("Syltek - Acceso Denegado", "0")
                 End If
 
@@ -427,12 +427,12 @@ Partial Public Class form1
 
                 End Select
 
-                Dim tot As Byte
+                Dim nRet As Byte
                 If recibido = "1" Then
 
                     ' The relay number is 1-based in the box, so "1" becomes 0. The time is
                     ' multiplied by ten, so "3" becomes 30.
-                    tot = KBIOMAXctl6.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
+                    nRet = KBIOMAXctl6.ActivateRelay(Val(rp6.Text) - 1, Val(segaper6.Text) * 10)
 
                     Dim stringcliente As String
                     Dim stringacceso As String
@@ -440,12 +440,12 @@ Partial Public Class form1
                     stringacceso = KimLib01.StringLen20("  ACCESO PERMITIDO  ")
 
 
-                    tot = KBIOMAXctl6.ActivateDigitalOutput(03, 5)
-                    tot = KBIOMAXctl6.WriteDisplay(stringcliente + stringacceso)
+                    nRet = KBIOMAXctl6.ActivateDigitalOutput(03, 5)
+                    nRet = KBIOMAXctl6.WriteDisplay(stringcliente + stringacceso)
                     insertar_notificacion("Syltek - Acceso Permitido", "0")
                 Else
 
-                    tot = KBIOMAXctl6.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term6, 35, 2)
+                    nRet = KBIOMAXctl6.WriteDisplay2("   ACCESO DENEGADO  " & nom_usu_term6, 35, 2)
                     insertar_notificacion("Syltek - Acceso Denegado", "0")
                 End If
 
