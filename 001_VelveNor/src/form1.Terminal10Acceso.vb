@@ -29,7 +29,7 @@ Partial Public Class form1
         'y si no es asi, le rechazo el acceso, siendo tambien  comprueba a que zona tiene acceso
         ' comprobando si tiene permitido comprobar o fichar
         Dim xReader As IDataReader
-        Dim usuario_activo As Integer
+        Dim esta_activo As Integer
         Dim mycommand As MySqlCommand
         Dim pases10 As Integer
         ' An unidentified user stops here, before the database is touched, so the result stays
@@ -166,11 +166,11 @@ Partial Public Class form1
 
             ' Checks run in a fixed order: inactive user, then expired deadline, then the
             ' antipassback and capacity rules. The first failing check decides the message shown.
-            usuario_activo = xReader("activo")
+            esta_activo = xReader("activo")
             ' The stored state is compared below as "D" for a user already inside and "F" for one
             ' already outside.
             APBDF_10 = xReader("apbdf")
-            If usuario_activo = 0 Then
+            If esta_activo = 0 Then
                 Dim ba, bb As Byte
                 Dim sa1, sb1, sc1 As String
 
@@ -202,17 +202,17 @@ Partial Public Class form1
             Else
                 Dim ba, bb As Byte
 
-                Dim sa1, sb1, sentido_puerta As String
+                Dim sa1, sb1, puerta_actual_fichaje As String
 
                 'vamos a buscar la puerta en la que nos encontramos y vemos si podemos acceder reloj aparato que nos da la puerta
                 'controlamos si el antipassback esta activado primero, si no hay un usuario al otro lado del sensor digital
                 If My.Settings.act_antipassback = "1" Then
-                    sentido_puerta = ""
+                    puerta_actual_fichaje = ""
                     ' Door "0" means there is no door information, so the direction and capacity
                     ' checks are skipped and access is granted.
                     If Not (puerta10 = "0") And Not (puerta10 = 0) Then 'comprobamos que hay algo en la puerta
                         ' Doors 1 to 15 map to the direction text in es1..es15. Any other value
-                        ' leaves sentido_puerta empty, so none of the rules below match and access is
+                        ' leaves puerta_actual_fichaje empty, so none of the rules below match and access is
                         ' granted.
                         Select Case puerta10
 
@@ -220,42 +220,42 @@ Partial Public Class form1
                             'si no hay un usuario al otro lado del panel digital, nos saltamos estos pasos y vamos directamente al codigo de detras.
                             ' 1___ PRIMERA PUERTA 
                             Case Is = "1"
-                                sentido_puerta = es1.Text 'dejamos en sentido_puerta el valor de la puerta ESTE, SUR, OESTE... en el que se ha entrado o salido, para poder comprar 
+                                puerta_actual_fichaje = es1.Text 'dejamos en puerta_actual_fichaje el valor de la puerta ESTE, SUR, OESTE... en el que se ha entrado o salido, para poder comprar 
                                 'con el siguiente paso si ya estaba entrado y quería entrar, o si no lo estaba y quería salir.
                             Case Is = "2"
-                                sentido_puerta = es2.Text
+                                puerta_actual_fichaje = es2.Text
                             Case Is = "3"
-                                sentido_puerta = es3.Text
+                                puerta_actual_fichaje = es3.Text
                             Case Is = "4"
-                                sentido_puerta = es4.Text
+                                puerta_actual_fichaje = es4.Text
                             Case Is = "5"
-                                sentido_puerta = es5.Text
+                                puerta_actual_fichaje = es5.Text
                             Case Is = "6"
-                                sentido_puerta = es6.Text
+                                puerta_actual_fichaje = es6.Text
                             Case Is = "7"
-                                sentido_puerta = es7.Text
+                                puerta_actual_fichaje = es7.Text
                             Case Is = "8"
-                                sentido_puerta = es8.Text
+                                puerta_actual_fichaje = es8.Text
                             Case Is = "9"
-                                sentido_puerta = es9.Text
+                                puerta_actual_fichaje = es9.Text
                             Case Is = "10"
-                                sentido_puerta = es10.Text
+                                puerta_actual_fichaje = es10.Text
                             Case Is = "11"
-                                sentido_puerta = es11.Text
+                                puerta_actual_fichaje = es11.Text
                             Case Is = "12"
-                                sentido_puerta = es12.Text
+                                puerta_actual_fichaje = es12.Text
                             Case Is = "13"
-                                sentido_puerta = es13.Text
+                                puerta_actual_fichaje = es13.Text
                             Case Is = "14"
-                                sentido_puerta = es14.Text
+                                puerta_actual_fichaje = es14.Text
                             Case Is = "15"
-                                sentido_puerta = es15.Text
+                                puerta_actual_fichaje = es15.Text
 
                         End Select
 
                         ' "E" is an entry door. An entry is refused when the stored state says the
                         ' user is already inside.
-                        If sentido_puerta = "E" And APBDF_10 = "D" Then 'si usuario fuera y tengo dentro sin poder mirar mas arriba accedo por la tabla de bbdd de
+                        If puerta_actual_fichaje = "E" And APBDF_10 = "D" Then 'si usuario fuera y tengo dentro sin poder mirar mas arriba accedo por la tabla de bbdd de
                             sa1 = StringLen20("USTED YA ESTA DENTRO")
                             sb1 = StringLen20("  DEBE SALIR ANTES  ")
                             bb = KBIOMAXctl10.ActivateDigitalOutput(3, 5) 'relé no activado(F0 no se usa porque es el 7 que es autotest)
@@ -263,7 +263,7 @@ Partial Public Class form1
                             ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term10 & " a las " & Now.TimeOfDay.ToString
                             CodeSearch10 = False
                             b2enprocesoa10 = True
-                        ElseIf sentido_puerta = "S" And APBDF_10 = "F" Then
+                        ElseIf puerta_actual_fichaje = "S" And APBDF_10 = "F" Then
                             sa1 = StringLen20(" USTED YA ESTA FUERA")
                             sb1 = StringLen20("  DEBE ENTRAR ANTES ")
                             bb = KBIOMAXctl10.ActivateDigitalOutput(3, 5) 'relé no activado(F0 no se usa porque es el 7 que es autotest)
@@ -271,7 +271,7 @@ Partial Public Class form1
                             ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term10 & " a las " & Now.TimeOfDay.ToString
                             CodeSearch10 = False
                             b2enprocesoa10 = True
-                        ElseIf Not (My.Settings.aforo_max = 0) And (Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max) And sentido_puerta = "E" Then
+                        ElseIf Not (My.Settings.aforo_max = 0) And (Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max) And puerta_actual_fichaje = "E" Then
                             sa1 = StringLen20("  ACCESO DENEGADO   ")
                             sb1 = StringLen20("AFORO MAX. ALCANZADO")
                             bb = KBIOMAXctl10.ActivateDigitalOutput(3, 5) 'relé no activado(F0 no se usa porque es el 7 que es autotest)

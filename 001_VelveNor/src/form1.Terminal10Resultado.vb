@@ -39,7 +39,7 @@ Partial Public Class form1
         ' There is one status variable per door block, and each is read only inside its own
         ' block, so a value from one door never reaches another. They start as Nothing. Any
         ' value other than "S" or "E" leaves the passback state alone.
-        Dim es_puerta1, es_puerta2, es_puerta3, es_puerta4, es_puerta5, es_puerta6, es_puerta7, es_puerta8, es_puerta9, es_puerta10, es_puerta11, es_puerta12, es_puerta13, es_puerta14, es_puerta15 As String
+        Dim estadoPuerta1, estadoPuerta2, estadoPuerta3, estadoPuerta4, estadoPuerta5, estadoPuerta6, estadoPuerta7, estadoPuerta8, estadoPuerta9, estadoPuerta10, estadoPuerta11, estadoPuerta12, estadoPuerta13, estadoPuerta14, estadoPuerta15 As String
 
 
         ' Matching is on the whole string, so a path with an extra or missing step falls to
@@ -182,40 +182,40 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta1 = es1.Text
+                                    estadoPuerta1 = es1.Text
                                 Case "2"
-                                    es_puerta1 = es2.Text
+                                    estadoPuerta1 = es2.Text
                                 Case "3"
-                                    es_puerta1 = es3.Text
+                                    estadoPuerta1 = es3.Text
                                 Case "4"
-                                    es_puerta1 = es4.Text
+                                    estadoPuerta1 = es4.Text
                                 Case "5"
-                                    es_puerta1 = es5.Text
+                                    estadoPuerta1 = es5.Text
                                 Case "6"
-                                    es_puerta1 = es6.Text
+                                    estadoPuerta1 = es6.Text
                                 Case "7"
-                                    es_puerta1 = es7.Text
+                                    estadoPuerta1 = es7.Text
                                 Case "8"
-                                    es_puerta1 = es8.Text
+                                    estadoPuerta1 = es8.Text
                                 Case "9"
-                                    es_puerta1 = es9.Text
+                                    estadoPuerta1 = es9.Text
                                 Case "10"
-                                    es_puerta1 = es10.Text
+                                    estadoPuerta1 = es10.Text
                                 Case "11"
-                                    es_puerta1 = es11.Text
+                                    estadoPuerta1 = es11.Text
                                 Case "12"
-                                    es_puerta1 = es12.Text
+                                    estadoPuerta1 = es12.Text
                                 Case "13"
-                                    es_puerta1 = es13.Text
+                                    estadoPuerta1 = es13.Text
                                 Case "14"
-                                    es_puerta1 = es14.Text
+                                    estadoPuerta1 = es14.Text
                                 Case "15"
-                                    es_puerta1 = es15.Text
+                                    estadoPuerta1 = es15.Text
                             End Select
 
                             ' "S" in the door's es box records "F" for the user and "E"
                             ' records "D". Any other value, empty included, makes no call.
-                            Select Case es_puerta1
+                            Select Case estadoPuerta1
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -296,38 +296,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta2 = es1.Text
+                                    estadoPuerta2 = es1.Text
                                 Case "2"
-                                    es_puerta2 = es2.Text
+                                    estadoPuerta2 = es2.Text
                                 Case "3"
-                                    es_puerta2 = es3.Text
+                                    estadoPuerta2 = es3.Text
                                 Case "4"
-                                    es_puerta2 = es4.Text
+                                    estadoPuerta2 = es4.Text
                                 Case "5"
-                                    es_puerta2 = es5.Text
+                                    estadoPuerta2 = es5.Text
                                 Case "6"
-                                    es_puerta2 = es6.Text
+                                    estadoPuerta2 = es6.Text
                                 Case "7"
-                                    es_puerta2 = es7.Text
+                                    estadoPuerta2 = es7.Text
                                 Case "8"
-                                    es_puerta2 = es8.Text
+                                    estadoPuerta2 = es8.Text
                                 Case "9"
-                                    es_puerta2 = es9.Text
+                                    estadoPuerta2 = es9.Text
                                 Case "10"
-                                    es_puerta2 = es10.Text
+                                    estadoPuerta2 = es10.Text
                                 Case "11"
-                                    es_puerta2 = es11.Text
+                                    estadoPuerta2 = es11.Text
                                 Case "12"
-                                    es_puerta2 = es12.Text
+                                    estadoPuerta2 = es12.Text
                                 Case "13"
-                                    es_puerta2 = es13.Text
+                                    estadoPuerta2 = es13.Text
                                 Case "14"
-                                    es_puerta2 = es14.Text
+                                    estadoPuerta2 = es14.Text
                                 Case "15"
-                                    es_puerta2 = es15.Text
+                                    estadoPuerta2 = es15.Text
                             End Select
 
-                            Select Case es_puerta2
+                            Select Case estadoPuerta2
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -404,38 +404,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta3 = es1.Text
+                                    estadoPuerta3 = es1.Text
                                 Case "2"
-                                    es_puerta3 = es2.Text
+                                    estadoPuerta3 = es2.Text
                                 Case "3"
-                                    es_puerta3 = es3.Text
+                                    estadoPuerta3 = es3.Text
                                 Case "4"
-                                    es_puerta3 = es4.Text
+                                    estadoPuerta3 = es4.Text
                                 Case "5"
-                                    es_puerta3 = es5.Text
+                                    estadoPuerta3 = es5.Text
                                 Case "6"
-                                    es_puerta3 = es6.Text
+                                    estadoPuerta3 = es6.Text
                                 Case "7"
-                                    es_puerta3 = es7.Text
+                                    estadoPuerta3 = es7.Text
                                 Case "8"
-                                    es_puerta3 = es8.Text
+                                    estadoPuerta3 = es8.Text
                                 Case "9"
-                                    es_puerta3 = es9.Text
+                                    estadoPuerta3 = es9.Text
                                 Case "10"
-                                    es_puerta3 = es10.Text
+                                    estadoPuerta3 = es10.Text
                                 Case "11"
-                                    es_puerta3 = es11.Text
+                                    estadoPuerta3 = es11.Text
                                 Case "12"
-                                    es_puerta3 = es12.Text
+                                    estadoPuerta3 = es12.Text
                                 Case "13"
-                                    es_puerta3 = es13.Text
+                                    estadoPuerta3 = es13.Text
                                 Case "14"
-                                    es_puerta3 = es14.Text
+                                    estadoPuerta3 = es14.Text
                                 Case "15"
-                                    es_puerta3 = es15.Text
+                                    estadoPuerta3 = es15.Text
                             End Select
 
-                            Select Case es_puerta3
+                            Select Case estadoPuerta3
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -510,38 +510,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta4 = es1.Text
+                                    estadoPuerta4 = es1.Text
                                 Case "2"
-                                    es_puerta4 = es2.Text
+                                    estadoPuerta4 = es2.Text
                                 Case "3"
-                                    es_puerta4 = es3.Text
+                                    estadoPuerta4 = es3.Text
                                 Case "4"
-                                    es_puerta4 = es4.Text
+                                    estadoPuerta4 = es4.Text
                                 Case "5"
-                                    es_puerta4 = es5.Text
+                                    estadoPuerta4 = es5.Text
                                 Case "6"
-                                    es_puerta4 = es6.Text
+                                    estadoPuerta4 = es6.Text
                                 Case "7"
-                                    es_puerta4 = es7.Text
+                                    estadoPuerta4 = es7.Text
                                 Case "8"
-                                    es_puerta4 = es8.Text
+                                    estadoPuerta4 = es8.Text
                                 Case "9"
-                                    es_puerta4 = es9.Text
+                                    estadoPuerta4 = es9.Text
                                 Case "10"
-                                    es_puerta4 = es10.Text
+                                    estadoPuerta4 = es10.Text
                                 Case "11"
-                                    es_puerta4 = es11.Text
+                                    estadoPuerta4 = es11.Text
                                 Case "12"
-                                    es_puerta4 = es12.Text
+                                    estadoPuerta4 = es12.Text
                                 Case "13"
-                                    es_puerta4 = es13.Text
+                                    estadoPuerta4 = es13.Text
                                 Case "14"
-                                    es_puerta4 = es14.Text
+                                    estadoPuerta4 = es14.Text
                                 Case "15"
-                                    es_puerta4 = es15.Text
+                                    estadoPuerta4 = es15.Text
                             End Select
 
-                            Select Case es_puerta4
+                            Select Case estadoPuerta4
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -617,38 +617,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta5 = es1.Text
+                                    estadoPuerta5 = es1.Text
                                 Case "2"
-                                    es_puerta5 = es2.Text
+                                    estadoPuerta5 = es2.Text
                                 Case "3"
-                                    es_puerta5 = es3.Text
+                                    estadoPuerta5 = es3.Text
                                 Case "4"
-                                    es_puerta5 = es4.Text
+                                    estadoPuerta5 = es4.Text
                                 Case "5"
-                                    es_puerta5 = es5.Text
+                                    estadoPuerta5 = es5.Text
                                 Case "6"
-                                    es_puerta5 = es6.Text
+                                    estadoPuerta5 = es6.Text
                                 Case "7"
-                                    es_puerta5 = es7.Text
+                                    estadoPuerta5 = es7.Text
                                 Case "8"
-                                    es_puerta5 = es8.Text
+                                    estadoPuerta5 = es8.Text
                                 Case "9"
-                                    es_puerta5 = es9.Text
+                                    estadoPuerta5 = es9.Text
                                 Case "10"
-                                    es_puerta5 = es10.Text
+                                    estadoPuerta5 = es10.Text
                                 Case "11"
-                                    es_puerta5 = es11.Text
+                                    estadoPuerta5 = es11.Text
                                 Case "12"
-                                    es_puerta5 = es12.Text
+                                    estadoPuerta5 = es12.Text
                                 Case "13"
-                                    es_puerta5 = es13.Text
+                                    estadoPuerta5 = es13.Text
                                 Case "14"
-                                    es_puerta5 = es14.Text
+                                    estadoPuerta5 = es14.Text
                                 Case "15"
-                                    es_puerta5 = es15.Text
+                                    estadoPuerta5 = es15.Text
                             End Select
 
-                            Select Case es_puerta5
+                            Select Case estadoPuerta5
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -724,38 +724,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta6 = es1.Text
+                                    estadoPuerta6 = es1.Text
                                 Case "2"
-                                    es_puerta6 = es2.Text
+                                    estadoPuerta6 = es2.Text
                                 Case "3"
-                                    es_puerta6 = es3.Text
+                                    estadoPuerta6 = es3.Text
                                 Case "4"
-                                    es_puerta6 = es4.Text
+                                    estadoPuerta6 = es4.Text
                                 Case "5"
-                                    es_puerta6 = es5.Text
+                                    estadoPuerta6 = es5.Text
                                 Case "6"
-                                    es_puerta6 = es6.Text
+                                    estadoPuerta6 = es6.Text
                                 Case "7"
-                                    es_puerta6 = es7.Text
+                                    estadoPuerta6 = es7.Text
                                 Case "8"
-                                    es_puerta6 = es8.Text
+                                    estadoPuerta6 = es8.Text
                                 Case "9"
-                                    es_puerta6 = es9.Text
+                                    estadoPuerta6 = es9.Text
                                 Case "10"
-                                    es_puerta6 = es10.Text
+                                    estadoPuerta6 = es10.Text
                                 Case "11"
-                                    es_puerta6 = es11.Text
+                                    estadoPuerta6 = es11.Text
                                 Case "12"
-                                    es_puerta6 = es12.Text
+                                    estadoPuerta6 = es12.Text
                                 Case "13"
-                                    es_puerta6 = es13.Text
+                                    estadoPuerta6 = es13.Text
                                 Case "14"
-                                    es_puerta6 = es14.Text
+                                    estadoPuerta6 = es14.Text
                                 Case "15"
-                                    es_puerta6 = es15.Text
+                                    estadoPuerta6 = es15.Text
                             End Select
 
-                            Select Case es_puerta6
+                            Select Case estadoPuerta6
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -831,38 +831,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta7 = es1.Text
+                                    estadoPuerta7 = es1.Text
                                 Case "2"
-                                    es_puerta7 = es2.Text
+                                    estadoPuerta7 = es2.Text
                                 Case "3"
-                                    es_puerta7 = es3.Text
+                                    estadoPuerta7 = es3.Text
                                 Case "4"
-                                    es_puerta7 = es4.Text
+                                    estadoPuerta7 = es4.Text
                                 Case "5"
-                                    es_puerta7 = es5.Text
+                                    estadoPuerta7 = es5.Text
                                 Case "6"
-                                    es_puerta7 = es6.Text
+                                    estadoPuerta7 = es6.Text
                                 Case "7"
-                                    es_puerta7 = es7.Text
+                                    estadoPuerta7 = es7.Text
                                 Case "8"
-                                    es_puerta7 = es8.Text
+                                    estadoPuerta7 = es8.Text
                                 Case "9"
-                                    es_puerta7 = es9.Text
+                                    estadoPuerta7 = es9.Text
                                 Case "10"
-                                    es_puerta7 = es10.Text
+                                    estadoPuerta7 = es10.Text
                                 Case "11"
-                                    es_puerta7 = es11.Text
+                                    estadoPuerta7 = es11.Text
                                 Case "12"
-                                    es_puerta7 = es12.Text
+                                    estadoPuerta7 = es12.Text
                                 Case "13"
-                                    es_puerta7 = es13.Text
+                                    estadoPuerta7 = es13.Text
                                 Case "14"
-                                    es_puerta7 = es14.Text
+                                    estadoPuerta7 = es14.Text
                                 Case "15"
-                                    es_puerta7 = es15.Text
+                                    estadoPuerta7 = es15.Text
                             End Select
 
-                            Select Case es_puerta7
+                            Select Case estadoPuerta7
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -937,38 +937,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta8 = es1.Text
+                                    estadoPuerta8 = es1.Text
                                 Case "2"
-                                    es_puerta8 = es2.Text
+                                    estadoPuerta8 = es2.Text
                                 Case "3"
-                                    es_puerta8 = es3.Text
+                                    estadoPuerta8 = es3.Text
                                 Case "4"
-                                    es_puerta8 = es4.Text
+                                    estadoPuerta8 = es4.Text
                                 Case "5"
-                                    es_puerta8 = es5.Text
+                                    estadoPuerta8 = es5.Text
                                 Case "6"
-                                    es_puerta8 = es6.Text
+                                    estadoPuerta8 = es6.Text
                                 Case "7"
-                                    es_puerta8 = es7.Text
+                                    estadoPuerta8 = es7.Text
                                 Case "8"
-                                    es_puerta8 = es8.Text
+                                    estadoPuerta8 = es8.Text
                                 Case "9"
-                                    es_puerta8 = es9.Text
+                                    estadoPuerta8 = es9.Text
                                 Case "10"
-                                    es_puerta8 = es10.Text
+                                    estadoPuerta8 = es10.Text
                                 Case "11"
-                                    es_puerta8 = es11.Text
+                                    estadoPuerta8 = es11.Text
                                 Case "12"
-                                    es_puerta8 = es12.Text
+                                    estadoPuerta8 = es12.Text
                                 Case "13"
-                                    es_puerta8 = es13.Text
+                                    estadoPuerta8 = es13.Text
                                 Case "14"
-                                    es_puerta8 = es14.Text
+                                    estadoPuerta8 = es14.Text
                                 Case "15"
-                                    es_puerta8 = es15.Text
+                                    estadoPuerta8 = es15.Text
                             End Select
 
-                            Select Case es_puerta8
+                            Select Case estadoPuerta8
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1043,38 +1043,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta9 = es1.Text
+                                    estadoPuerta9 = es1.Text
                                 Case "2"
-                                    es_puerta9 = es2.Text
+                                    estadoPuerta9 = es2.Text
                                 Case "3"
-                                    es_puerta9 = es3.Text
+                                    estadoPuerta9 = es3.Text
                                 Case "4"
-                                    es_puerta9 = es4.Text
+                                    estadoPuerta9 = es4.Text
                                 Case "5"
-                                    es_puerta9 = es5.Text
+                                    estadoPuerta9 = es5.Text
                                 Case "6"
-                                    es_puerta9 = es6.Text
+                                    estadoPuerta9 = es6.Text
                                 Case "7"
-                                    es_puerta9 = es7.Text
+                                    estadoPuerta9 = es7.Text
                                 Case "8"
-                                    es_puerta9 = es8.Text
+                                    estadoPuerta9 = es8.Text
                                 Case "9"
-                                    es_puerta9 = es9.Text
+                                    estadoPuerta9 = es9.Text
                                 Case "10"
-                                    es_puerta9 = es10.Text
+                                    estadoPuerta9 = es10.Text
                                 Case "11"
-                                    es_puerta9 = es11.Text
+                                    estadoPuerta9 = es11.Text
                                 Case "12"
-                                    es_puerta9 = es12.Text
+                                    estadoPuerta9 = es12.Text
                                 Case "13"
-                                    es_puerta9 = es13.Text
+                                    estadoPuerta9 = es13.Text
                                 Case "14"
-                                    es_puerta9 = es14.Text
+                                    estadoPuerta9 = es14.Text
                                 Case "15"
-                                    es_puerta9 = es15.Text
+                                    estadoPuerta9 = es15.Text
                             End Select
 
-                            Select Case es_puerta9
+                            Select Case estadoPuerta9
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1150,38 +1150,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta10 = es1.Text
+                                    estadoPuerta10 = es1.Text
                                 Case "2"
-                                    es_puerta10 = es2.Text
+                                    estadoPuerta10 = es2.Text
                                 Case "3"
-                                    es_puerta10 = es3.Text
+                                    estadoPuerta10 = es3.Text
                                 Case "4"
-                                    es_puerta10 = es4.Text
+                                    estadoPuerta10 = es4.Text
                                 Case "5"
-                                    es_puerta10 = es5.Text
+                                    estadoPuerta10 = es5.Text
                                 Case "6"
-                                    es_puerta10 = es6.Text
+                                    estadoPuerta10 = es6.Text
                                 Case "7"
-                                    es_puerta10 = es7.Text
+                                    estadoPuerta10 = es7.Text
                                 Case "8"
-                                    es_puerta10 = es8.Text
+                                    estadoPuerta10 = es8.Text
                                 Case "9"
-                                    es_puerta10 = es9.Text
+                                    estadoPuerta10 = es9.Text
                                 Case "10"
-                                    es_puerta10 = es10.Text
+                                    estadoPuerta10 = es10.Text
                                 Case "11"
-                                    es_puerta10 = es11.Text
+                                    estadoPuerta10 = es11.Text
                                 Case "12"
-                                    es_puerta10 = es12.Text
+                                    estadoPuerta10 = es12.Text
                                 Case "13"
-                                    es_puerta10 = es13.Text
+                                    estadoPuerta10 = es13.Text
                                 Case "14"
-                                    es_puerta10 = es14.Text
+                                    estadoPuerta10 = es14.Text
                                 Case "15"
-                                    es_puerta10 = es15.Text
+                                    estadoPuerta10 = es15.Text
                             End Select
 
-                            Select Case es_puerta10
+                            Select Case estadoPuerta10
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1257,38 +1257,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta11 = es1.Text
+                                    estadoPuerta11 = es1.Text
                                 Case "2"
-                                    es_puerta11 = es2.Text
+                                    estadoPuerta11 = es2.Text
                                 Case "3"
-                                    es_puerta11 = es3.Text
+                                    estadoPuerta11 = es3.Text
                                 Case "4"
-                                    es_puerta11 = es4.Text
+                                    estadoPuerta11 = es4.Text
                                 Case "5"
-                                    es_puerta11 = es5.Text
+                                    estadoPuerta11 = es5.Text
                                 Case "6"
-                                    es_puerta11 = es6.Text
+                                    estadoPuerta11 = es6.Text
                                 Case "7"
-                                    es_puerta11 = es7.Text
+                                    estadoPuerta11 = es7.Text
                                 Case "8"
-                                    es_puerta11 = es8.Text
+                                    estadoPuerta11 = es8.Text
                                 Case "9"
-                                    es_puerta11 = es9.Text
+                                    estadoPuerta11 = es9.Text
                                 Case "10"
-                                    es_puerta11 = es10.Text
+                                    estadoPuerta11 = es10.Text
                                 Case "11"
-                                    es_puerta11 = es11.Text
+                                    estadoPuerta11 = es11.Text
                                 Case "12"
-                                    es_puerta11 = es12.Text
+                                    estadoPuerta11 = es12.Text
                                 Case "13"
-                                    es_puerta11 = es13.Text
+                                    estadoPuerta11 = es13.Text
                                 Case "14"
-                                    es_puerta11 = es14.Text
+                                    estadoPuerta11 = es14.Text
                                 Case "15"
-                                    es_puerta11 = es15.Text
+                                    estadoPuerta11 = es15.Text
                             End Select
 
-                            Select Case es_puerta11
+                            Select Case estadoPuerta11
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1363,38 +1363,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta12 = es1.Text
+                                    estadoPuerta12 = es1.Text
                                 Case "2"
-                                    es_puerta12 = es2.Text
+                                    estadoPuerta12 = es2.Text
                                 Case "3"
-                                    es_puerta12 = es3.Text
+                                    estadoPuerta12 = es3.Text
                                 Case "4"
-                                    es_puerta12 = es4.Text
+                                    estadoPuerta12 = es4.Text
                                 Case "5"
-                                    es_puerta12 = es5.Text
+                                    estadoPuerta12 = es5.Text
                                 Case "6"
-                                    es_puerta12 = es6.Text
+                                    estadoPuerta12 = es6.Text
                                 Case "7"
-                                    es_puerta12 = es7.Text
+                                    estadoPuerta12 = es7.Text
                                 Case "8"
-                                    es_puerta12 = es8.Text
+                                    estadoPuerta12 = es8.Text
                                 Case "9"
-                                    es_puerta12 = es9.Text
+                                    estadoPuerta12 = es9.Text
                                 Case "10"
-                                    es_puerta12 = es10.Text
+                                    estadoPuerta12 = es10.Text
                                 Case "11"
-                                    es_puerta12 = es11.Text
+                                    estadoPuerta12 = es11.Text
                                 Case "12"
-                                    es_puerta12 = es12.Text
+                                    estadoPuerta12 = es12.Text
                                 Case "13"
-                                    es_puerta12 = es13.Text
+                                    estadoPuerta12 = es13.Text
                                 Case "14"
-                                    es_puerta12 = es14.Text
+                                    estadoPuerta12 = es14.Text
                                 Case "15"
-                                    es_puerta12 = es15.Text
+                                    estadoPuerta12 = es15.Text
                             End Select
 
-                            Select Case es_puerta12
+                            Select Case estadoPuerta12
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1470,38 +1470,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta13 = es1.Text
+                                    estadoPuerta13 = es1.Text
                                 Case "2"
-                                    es_puerta13 = es2.Text
+                                    estadoPuerta13 = es2.Text
                                 Case "3"
-                                    es_puerta13 = es3.Text
+                                    estadoPuerta13 = es3.Text
                                 Case "4"
-                                    es_puerta13 = es4.Text
+                                    estadoPuerta13 = es4.Text
                                 Case "5"
-                                    es_puerta13 = es5.Text
+                                    estadoPuerta13 = es5.Text
                                 Case "6"
-                                    es_puerta13 = es6.Text
+                                    estadoPuerta13 = es6.Text
                                 Case "7"
-                                    es_puerta13 = es7.Text
+                                    estadoPuerta13 = es7.Text
                                 Case "8"
-                                    es_puerta13 = es8.Text
+                                    estadoPuerta13 = es8.Text
                                 Case "9"
-                                    es_puerta13 = es9.Text
+                                    estadoPuerta13 = es9.Text
                                 Case "10"
-                                    es_puerta13 = es10.Text
+                                    estadoPuerta13 = es10.Text
                                 Case "11"
-                                    es_puerta13 = es11.Text
+                                    estadoPuerta13 = es11.Text
                                 Case "12"
-                                    es_puerta13 = es12.Text
+                                    estadoPuerta13 = es12.Text
                                 Case "13"
-                                    es_puerta13 = es13.Text
+                                    estadoPuerta13 = es13.Text
                                 Case "14"
-                                    es_puerta13 = es14.Text
+                                    estadoPuerta13 = es14.Text
                                 Case "15"
-                                    es_puerta13 = es15.Text
+                                    estadoPuerta13 = es15.Text
                             End Select
 
-                            Select Case es_puerta13
+                            Select Case estadoPuerta13
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1576,38 +1576,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta14 = es1.Text
+                                    estadoPuerta14 = es1.Text
                                 Case "2"
-                                    es_puerta14 = es2.Text
+                                    estadoPuerta14 = es2.Text
                                 Case "3"
-                                    es_puerta14 = es3.Text
+                                    estadoPuerta14 = es3.Text
                                 Case "4"
-                                    es_puerta14 = es4.Text
+                                    estadoPuerta14 = es4.Text
                                 Case "5"
-                                    es_puerta14 = es5.Text
+                                    estadoPuerta14 = es5.Text
                                 Case "6"
-                                    es_puerta14 = es6.Text
+                                    estadoPuerta14 = es6.Text
                                 Case "7"
-                                    es_puerta14 = es7.Text
+                                    estadoPuerta14 = es7.Text
                                 Case "8"
-                                    es_puerta14 = es8.Text
+                                    estadoPuerta14 = es8.Text
                                 Case "9"
-                                    es_puerta14 = es9.Text
+                                    estadoPuerta14 = es9.Text
                                 Case "10"
-                                    es_puerta14 = es10.Text
+                                    estadoPuerta14 = es10.Text
                                 Case "11"
-                                    es_puerta14 = es11.Text
+                                    estadoPuerta14 = es11.Text
                                 Case "12"
-                                    es_puerta14 = es12.Text
+                                    estadoPuerta14 = es12.Text
                                 Case "13"
-                                    es_puerta14 = es13.Text
+                                    estadoPuerta14 = es13.Text
                                 Case "14"
-                                    es_puerta14 = es14.Text
+                                    estadoPuerta14 = es14.Text
                                 Case "15"
-                                    es_puerta14 = es15.Text
+                                    estadoPuerta14 = es15.Text
                             End Select
 
-                            Select Case es_puerta14
+                            Select Case estadoPuerta14
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"
@@ -1683,38 +1683,38 @@ Partial Public Class form1
                         If My.Settings.act_antipassback = "1" Then
                             Select Case puerta10
                                 Case "1"
-                                    es_puerta15 = es1.Text
+                                    estadoPuerta15 = es1.Text
                                 Case "2"
-                                    es_puerta15 = es2.Text
+                                    estadoPuerta15 = es2.Text
                                 Case "3"
-                                    es_puerta15 = es3.Text
+                                    estadoPuerta15 = es3.Text
                                 Case "4"
-                                    es_puerta15 = es4.Text
+                                    estadoPuerta15 = es4.Text
                                 Case "5"
-                                    es_puerta15 = es5.Text
+                                    estadoPuerta15 = es5.Text
                                 Case "6"
-                                    es_puerta15 = es6.Text
+                                    estadoPuerta15 = es6.Text
                                 Case "7"
-                                    es_puerta15 = es7.Text
+                                    estadoPuerta15 = es7.Text
                                 Case "8"
-                                    es_puerta15 = es8.Text
+                                    estadoPuerta15 = es8.Text
                                 Case "9"
-                                    es_puerta15 = es9.Text
+                                    estadoPuerta15 = es9.Text
                                 Case "10"
-                                    es_puerta15 = es10.Text
+                                    estadoPuerta15 = es10.Text
                                 Case "11"
-                                    es_puerta15 = es11.Text
+                                    estadoPuerta15 = es11.Text
                                 Case "12"
-                                    es_puerta15 = es12.Text
+                                    estadoPuerta15 = es12.Text
                                 Case "13"
-                                    es_puerta15 = es13.Text
+                                    estadoPuerta15 = es13.Text
                                 Case "14"
-                                    es_puerta15 = es14.Text
+                                    estadoPuerta15 = es14.Text
                                 Case "15"
-                                    es_puerta15 = es15.Text
+                                    estadoPuerta15 = es15.Text
                             End Select
 
-                            Select Case es_puerta15
+                            Select Case estadoPuerta15
                                 Case "S"
                                     CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term10, "F")
                                 Case "E"

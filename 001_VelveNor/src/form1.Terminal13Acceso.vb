@@ -25,7 +25,7 @@ Partial Public Class form1
     ''' </summary>
     Private Function CodeSearch13(ByVal xSearch As String, ByVal nombre As String) As Boolean
         Dim pases_fuera_fecha13 As Integer
-        Dim usuario_activo As Integer
+        Dim esta_activo As Integer
         ' This tests the field id_usu_term13, not xSearch, so the caller must set the field before
         ' the call.
         If id_usu_term13 = "----" Then
@@ -145,14 +145,14 @@ Partial Public Class form1
             Me.siaccz15 = selectReader3("az15")
             Me.haccz15 = selectReader3("hz15")
 
-            usuario_activo = selectReader3("activo")
+            esta_activo = selectReader3("activo")
             APBDF_13 = selectReader3("apbdf")
 
 
             ' Order of checks: inactive first, then expiry, then antipassback and occupancy. Each
             ' refusal pulses relay 3 for 5 seconds, writes two 20-character lines to the display
             ' and sets b2enprocesoa13.
-            If usuario_activo = 0 Then
+            If esta_activo = 0 Then
 
                 Dim comando_mensaje_inactivo2 As String
                 Dim comando_mensaje_inactivo21 As String
@@ -202,64 +202,64 @@ Partial Public Class form1
             If My.Settings.act_antipassback = "1" Then
 
 
-                Dim sentido_puerta As String = ""
+                Dim puerta_actual_fichaje As String = ""
 
-                ' Door "0" skips the direction checks. A door outside 1 to 15 leaves sentido_puerta empty,
-                ' which also skips the occupancy check, because that check needs sentido_puerta = "E".
+                ' Door "0" skips the direction checks. A door outside 1 to 15 leaves puerta_actual_fichaje empty,
+                ' which also skips the occupancy check, because that check needs puerta_actual_fichaje = "E".
                 If puerta13 <> "0" And puerta13 <> 0 Then
 
                     ' Each esN box holds the direction of door N: "E" for entry, "S" for exit.
                     Select Case puerta13
 
                         Case "1"
-                            sentido_puerta = Me.es1.Text
+                            puerta_actual_fichaje = Me.es1.Text
 
                         Case "2"
-                            sentido_puerta = Me.es2.Text
+                            puerta_actual_fichaje = Me.es2.Text
 
                         Case "3"
-                            sentido_puerta = Me.es3.Text
+                            puerta_actual_fichaje = Me.es3.Text
                         Case "4"
-                            sentido_puerta = Me.es4.Text
+                            puerta_actual_fichaje = Me.es4.Text
 
                         Case "5"
-                            sentido_puerta = Me.es5.Text
+                            puerta_actual_fichaje = Me.es5.Text
 
                         Case "6"
-                            sentido_puerta = Me.es6.Text
+                            puerta_actual_fichaje = Me.es6.Text
 
                         Case "7"
-                            sentido_puerta = Me.es7.Text
+                            puerta_actual_fichaje = Me.es7.Text
 
                         Case "8"
-                            sentido_puerta = Me.es8.Text
+                            puerta_actual_fichaje = Me.es8.Text
 
                         Case "9"
-                            sentido_puerta = Me.es9.Text
+                            puerta_actual_fichaje = Me.es9.Text
 
                         Case "10"
-                            sentido_puerta = Me.es10.Text
+                            puerta_actual_fichaje = Me.es10.Text
 
                         Case "11"
-                            sentido_puerta = Me.es11.Text
+                            puerta_actual_fichaje = Me.es11.Text
 
                         Case "12"
-                            sentido_puerta = Me.es12.Text
+                            puerta_actual_fichaje = Me.es12.Text
 
                         Case "13"
-                            sentido_puerta = Me.es13.Text
+                            puerta_actual_fichaje = Me.es13.Text
 
                         Case "14"
-                            sentido_puerta = Me.es14.Text
+                            puerta_actual_fichaje = Me.es14.Text
 
                         Case "15"
-                            sentido_puerta = Me.es15.Text
+                            puerta_actual_fichaje = Me.es15.Text
                     End Select
 
 
                     ' APBDF_13 "D" on an entry door refuses with "already inside". "F" on an exit
                     ' door refuses with "already outside".
-                    If sentido_puerta = "E" And APBDF_13 = "D" Then
+                    If puerta_actual_fichaje = "E" And APBDF_13 = "D" Then
                         Dim comando_mensaje_inactivo2 As String
                         Dim comando_mensaje_inactivo21 As String
                         Dim linea1 As String
@@ -279,7 +279,7 @@ Partial Public Class form1
                         Me.ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term13 & " a las " & Now.TimeOfDay.ToString
                         CodeSearch13 = False
                         b2enprocesoa13 = True
-                    ElseIf sentido_puerta = "S" And APBDF_13 = "F" Then
+                    ElseIf puerta_actual_fichaje = "S" And APBDF_13 = "F" Then
                         Dim comando_mensaje_inactivo2 As String
                         Dim comando_mensaje_inactivo21 As String
                         Dim linea1 As String
@@ -304,7 +304,7 @@ Partial Public Class form1
                         ' A limit of 0 turns occupancy control off. With And, every operand is
                         ' evaluated, so af_act must hold a number even when the limit is 0. With
                         ' aforo_max = 50, a count of "50" is refused and "49" is let in.
-                        If My.Settings.aforo_max <> 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And sentido_puerta = "E" Then
+                        If My.Settings.aforo_max <> 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And puerta_actual_fichaje = "E" Then
                             Dim comando_mensaje_inactivo2 As String
                             Dim comando_mensaje_inactivo21 As String
                             Dim linea1 As String

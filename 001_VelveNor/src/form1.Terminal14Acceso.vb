@@ -25,7 +25,7 @@ Partial Public Class form1
     ''' on a failed query or when no row matches.
     ''' </summary>
     Private Function CodeSearch14(ByVal xSearch As String, ByVal nombre As String) As Boolean
-        Dim dias_gracia As Integer
+        Dim dias_fuera_fecha As Integer
         ' This tests the id_usu_term14 field, not xSearch, so it must be set before the call.
         If id_usu_term14 = "----" Then
             nom_usu_term14 = "Usuario No Identificado"
@@ -73,8 +73,8 @@ Partial Public Class form1
 
                     ' Grace passes extend the limit, so this must run after fecha_limite is read.
                     ' A limit on day 10 with 3 passes allows access through day 13.
-                    dias_gracia = CInt(reader("pases_fuera_fecha"))
-                    fecha_limite14 = fecha_limite14.AddDays(dias_gracia)
+                    dias_fuera_fecha = CInt(reader("pases_fuera_fecha"))
+                    fecha_limite14 = fecha_limite14.AddDays(dias_fuera_fecha)
                 Catch ex As Exception
                 End Try
                 Try
@@ -164,47 +164,47 @@ Partial Public Class form1
                     b2enprocesoa14 = True
 
                 ElseIf My.Settings.act_antipassback = "1" Then
-                    Dim sentido_puerta As String = ""
+                    Dim puerta_actual_fichaje As String = ""
                     ' A door of "0", or any value equal to zero, skips the direction and occupancy
                     ' checks. And evaluates both sides, so a non-numeric door throws in CDbl.
                     If (puerta14 <> "0" And CDbl(puerta14) <> 0) Then
-                        ' Only doors 1 to 15 have a direction box. Any other door leaves sentido_puerta
+                        ' Only doors 1 to 15 have a direction box. Any other door leaves puerta_actual_fichaje
                         ' empty, so none of the refusals below can match and access is granted.
                         Select Case puerta14
                             Case "1"
-                                sentido_puerta = es1.Text
+                                puerta_actual_fichaje = es1.Text
                             Case "2"
-                                sentido_puerta = es2.Text
+                                puerta_actual_fichaje = es2.Text
                             Case "3"
-                                sentido_puerta = es3.Text
+                                puerta_actual_fichaje = es3.Text
                             Case "4"
-                                sentido_puerta = es4.Text
+                                puerta_actual_fichaje = es4.Text
                             Case "5"
-                                sentido_puerta = es5.Text
+                                puerta_actual_fichaje = es5.Text
                             Case "6"
-                                sentido_puerta = es6.Text
+                                puerta_actual_fichaje = es6.Text
                             Case "7"
-                                sentido_puerta = es7.Text
+                                puerta_actual_fichaje = es7.Text
                             Case "8"
-                                sentido_puerta = es8.Text
+                                puerta_actual_fichaje = es8.Text
                             Case "9"
-                                sentido_puerta = es9.Text
+                                puerta_actual_fichaje = es9.Text
                             Case "10"
-                                sentido_puerta = es10.Text
+                                puerta_actual_fichaje = es10.Text
                             Case "11"
-                                sentido_puerta = es11.Text
+                                puerta_actual_fichaje = es11.Text
                             Case "12"
-                                sentido_puerta = es12.Text
+                                puerta_actual_fichaje = es12.Text
                             Case "13"
-                                sentido_puerta = es13.Text
+                                puerta_actual_fichaje = es13.Text
                             Case "14"
-                                sentido_puerta = es14.Text
+                                puerta_actual_fichaje = es14.Text
                             Case "15"
-                                sentido_puerta = es15.Text
+                                puerta_actual_fichaje = es15.Text
                         End Select
                         ' An entry ("E") is refused while the user is marked "D", and an exit
                         ' ("S") while marked "F".
-                        If sentido_puerta = "E" And APBDF_14 = "D" Then
+                        If puerta_actual_fichaje = "E" And APBDF_14 = "D" Then
                             Dim DISCARD As Byte
                             Dim resp1 As String = KimLib01.StringLen20("USTED YA ESTA DENTRO")
                             Dim resp2 As String = KimLib01.StringLen20("  DEBE SALIR ANTES  ")
@@ -214,7 +214,7 @@ Partial Public Class form1
                             ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term14 & " a las " & Now.TimeOfDay.ToString
                             CodeSearch14 = False
                             b2enprocesoa14 = True
-                        ElseIf sentido_puerta = "S" And APBDF_14 = "F" Then
+                        ElseIf puerta_actual_fichaje = "S" And APBDF_14 = "F" Then
                             Dim DISCARD As Byte
                             Dim resp1 As String = KimLib01.StringLen20(" USTED YA ESTA FUERA")
                             Dim resp2 As String = KimLib01.StringLen20("  DEBE ENTRAR ANTES ")
@@ -224,7 +224,7 @@ Partial Public Class form1
                             ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term14 & " a las " & Now.TimeOfDay.ToString
                             CodeSearch14 = False
                             b2enprocesoa14 = True
-                        ElseIf My.Settings.aforo_max <> 0 And (Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max) And sentido_puerta = "E" Then
+                        ElseIf My.Settings.aforo_max <> 0 And (Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max) And puerta_actual_fichaje = "E" Then
                             Dim DISCARD As Byte
                             Dim resp1 As String = KimLib01.StringLen20("  ACCESO DENEGADO   ")
                             Dim resp2 As String = KimLib01.StringLen20("AFORO MAX. ALCANZADO")

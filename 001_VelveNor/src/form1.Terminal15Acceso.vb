@@ -36,9 +36,9 @@ Partial Public Class form1
     ''' </summary>
     Private Function CodeSearch15(ByVal xSearch As String, ByVal nombre As String) As Boolean    'BUSCO EL CODIGO, RECUPERO USUARIO INFO Y ABRO LA PUERTA SI PROCEDE
 
-        Dim usuario_activo As Integer
+        Dim esta_activo As Integer
         Dim lector As IDataReader
-        Dim dias_gracia As Integer
+        Dim dias_fuera_fecha As Integer
         Dim dbCommand As MySqlCommand
 
         ' This tests the id already stored in the field, not xSearch. A "----" id is refused
@@ -93,11 +93,11 @@ Partial Public Class form1
                 End Try
 
                 Try
-                    dias_gracia = CInt(lector.Item("pases_fuera_fecha"))
+                    dias_fuera_fecha = CInt(lector.Item("pases_fuera_fecha"))
                     ' The extension is added as days, not months. A limit of day D with
                     ' pases_fuera_fecha = 10 stays valid through D+10. If this fails, the
                     ' unextended limit is kept.
-                    fecha_limite15 = fecha_limite15.AddDays(dias_gracia) 'SUMA LOS DIAS AÑADIDOS A MANO EN EL ALTA AL CAMPO FECHA_LIMITE, PARA AMPLIAR EL PLAZO DE FINALIZACION DEL CONTRATO
+                    fecha_limite15 = fecha_limite15.AddDays(dias_fuera_fecha) 'SUMA LOS DIAS AÑADIDOS A MANO EN EL ALTA AL CAMPO FECHA_LIMITE, PARA AMPLIAR EL PLAZO DE FINALIZACION DEL CONTRATO
                 Catch ex As Exception
 
                 End Try
@@ -162,11 +162,11 @@ Partial Public Class form1
                 haccz15 = lector.Item("hz15")
 
                 ' An activo value of 0 refuses the member even when the date limit is still valid.
-                usuario_activo = CInt(lector.Item("activo"))    'SI EL USUARIO ESTA MARCADO COMO INACTIVO NO PASARA, TENGA EL PERIODO QUE TENGA
+                esta_activo = CInt(lector.Item("activo"))    'SI EL USUARIO ESTA MARCADO COMO INACTIVO NO PASARA, TENGA EL PERIODO QUE TENGA
 
                 APBDF_15 = lector.Item("apbdf")
 
-                If usuario_activo = 0 Then
+                If esta_activo = 0 Then
 
                     Dim cadena1 As String = KimLib01.StringLen20("     USUARIO     ")
                     Dim cadena2 As String = KimLib01.StringLen20("     INACTIVO    ")

@@ -144,42 +144,42 @@ Partial Public Class form1
                         CodeSearch3 = False
                         b2enprocesoa3 = True
                     ElseIf My.Settings.act_antipassback = "1" Then
-                        Dim sentido_puerta As String = ""
+                        Dim puerta_actual_fichaje As String = ""
                         If puerta3 <> "0" And puerta3 <> 0 Then
                             Select Case puerta3
                                 Case "1"
-                                    sentido_puerta = es1.Text
+                                    puerta_actual_fichaje = es1.Text
                                 Case "2"
-                                    sentido_puerta = es2.Text
+                                    puerta_actual_fichaje = es2.Text
                                 Case "3"
-                                    sentido_puerta = es3.Text
+                                    puerta_actual_fichaje = es3.Text
                                 Case "4"
-                                    sentido_puerta = es4.Text
+                                    puerta_actual_fichaje = es4.Text
                                 Case "5"
-                                    sentido_puerta = es5.Text
+                                    puerta_actual_fichaje = es5.Text
                                 Case "6"
-                                    sentido_puerta = es6.Text
+                                    puerta_actual_fichaje = es6.Text
                                 Case "7"
-                                    sentido_puerta = es7.Text
+                                    puerta_actual_fichaje = es7.Text
                                 Case "8"
-                                    sentido_puerta = es8.Text
+                                    puerta_actual_fichaje = es8.Text
                                 Case "9"
-                                    sentido_puerta = es9.Text
+                                    puerta_actual_fichaje = es9.Text
                                 Case "10"
-                                    sentido_puerta = es10.Text
+                                    puerta_actual_fichaje = es10.Text
                                 Case "11"
-                                    sentido_puerta = es11.Text
+                                    puerta_actual_fichaje = es11.Text
                                 Case "12"
-                                    sentido_puerta = es12.Text
+                                    puerta_actual_fichaje = es12.Text
                                 Case "13"
-                                    sentido_puerta = es13.Text
+                                    puerta_actual_fichaje = es13.Text
                                 Case "14"
-                                    sentido_puerta = es14.Text
+                                    puerta_actual_fichaje = es14.Text
                                 Case "15"
-                                    sentido_puerta = es15.Text
+                                    puerta_actual_fichaje = es15.Text
                             End Select
 
-                            If sentido_puerta = "E" And APBDF_3 = "D" Then
+                            If puerta_actual_fichaje = "E" And APBDF_3 = "D" Then
                                 Dim lin1 As String
                                 Dim lin2 As String
                                 Dim resultado As Byte
@@ -190,7 +190,7 @@ Partial Public Class form1
                                 Me.ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term3 & " a las " & Now.TimeOfDay.ToString
                                 CodeSearch3 = False
                                 b2enprocesoa3 = True
-                            ElseIf sentido_puerta = "S" And APBDF_3 = "F" Then
+                            ElseIf puerta_actual_fichaje = "S" And APBDF_3 = "F" Then
                                 Dim lin1 As String
                                 Dim lin2 As String
                                 Dim resultado As Byte
@@ -201,7 +201,7 @@ Partial Public Class form1
                                 Me.ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term3 & " a las " & Now.TimeOfDay.ToString
                                 CodeSearch3 = False
                                 b2enprocesoa3 = True
-                            ElseIf My.Settings.aforo_max <> 0 And Int(My.Forms.ult_Acceso.af_act.Text) >= My.Settings.aforo_max And sentido_puerta = "E" Then
+                            ElseIf My.Settings.aforo_max <> 0 And Int(My.Forms.ult_Acceso.af_act.Text) >= My.Settings.aforo_max And puerta_actual_fichaje = "E" Then
                                 Dim lin1 As String
                                 Dim lin2 As String
                                 Dim resultado As Byte

@@ -24,7 +24,7 @@ Partial Public Class form1
 
 
         Dim TextCaption3 As String
-        Dim es_puerta2, es_puerta1, es_puerta3, es_puerta4, es_puerta5, es_puerta6, es_puerta7, es_puerta8, es_puerta9, es_puerta10, es_puerta11, es_puerta12, es_puerta13, es_puerta14, es_puerta15 As String
+        Dim estadoPuerta2, estadoPuerta1, estadoPuerta3, estadoPuerta4, estadoPuerta5, estadoPuerta6, estadoPuerta7, estadoPuerta8, estadoPuerta9, estadoPuerta10, estadoPuerta11, estadoPuerta12, estadoPuerta13, estadoPuerta14, estadoPuerta15 As String
         ' The state string selects the outcome. Only "0,1,2,si" (door access) and "0,1,2,no"
         ' (denied) touch the database. Any state not listed leaves TextCaption3 as Nothing and
         ' skips logging.
@@ -143,46 +143,46 @@ Partial Public Class form1
 
                                     ' At this point puerta3 always equals this branch's door
                                     ' number, so this lookup reads es1 here, es2 in the door 2
-                                    ' branch, and so on. If puerta3 matches no case, es_puerta1 stays
+                                    ' branch, and so on. If puerta3 matches no case, estadoPuerta1 stays
                                     ' Nothing and no state change follows.
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta1 = es1.Text
+                                            estadoPuerta1 = es1.Text
                                         Case "2"
-                                            es_puerta1 = es2.Text
+                                            estadoPuerta1 = es2.Text
                                         Case "3"
-                                            es_puerta1 = Me.es3.Text
+                                            estadoPuerta1 = Me.es3.Text
                                         Case "4"
-                                            es_puerta1 = Me.es4.Text
+                                            estadoPuerta1 = Me.es4.Text
                                         Case "5"
-                                            es_puerta1 = Me.es5.Text
+                                            estadoPuerta1 = Me.es5.Text
                                         Case "6"
-                                            es_puerta1 = Me.es6.Text
+                                            estadoPuerta1 = Me.es6.Text
                                         Case "7"
-                                            es_puerta1 = Me.es7.Text
+                                            estadoPuerta1 = Me.es7.Text
                                         Case "8"
-                                            es_puerta1 = Me.es8.Text
+                                            estadoPuerta1 = Me.es8.Text
                                         Case "9"
-                                            es_puerta1 = Me.es9.Text
+                                            estadoPuerta1 = Me.es9.Text
                                         Case "10"
-                                            es_puerta1 = Me.es10.Text
+                                            estadoPuerta1 = Me.es10.Text
                                         Case "11"
-                                            es_puerta1 = Me.es11.Text
+                                            estadoPuerta1 = Me.es11.Text
                                         Case "12"
-                                            es_puerta1 = es12.Text
+                                            estadoPuerta1 = es12.Text
                                         Case "13"
-                                            es_puerta1 = Me.es13.Text
+                                            estadoPuerta1 = Me.es13.Text
                                         Case "14"
-                                            es_puerta1 = Me.es14.Text
+                                            estadoPuerta1 = Me.es14.Text
                                         Case "15"
-                                            es_puerta1 = Me.es15.Text
+                                            estadoPuerta1 = Me.es15.Text
                                         Case Else
 
                                     End Select
                                     ' An "S" setting on the door records state "F" for the user,
                                     ' and an "E" setting records "D". Any other value, including
                                     ' empty, leaves the user's antipassback state unchanged.
-                                    Select Case es_puerta1
+                                    Select Case estadoPuerta1
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -262,39 +262,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta2 = es1.Text
+                                            estadoPuerta2 = es1.Text
                                         Case "2"
-                                            es_puerta2 = es2.Text
+                                            estadoPuerta2 = es2.Text
                                         Case "3"
-                                            es_puerta2 = Me.es3.Text
+                                            estadoPuerta2 = Me.es3.Text
                                         Case "4"
-                                            es_puerta2 = Me.es4.Text
+                                            estadoPuerta2 = Me.es4.Text
                                         Case "5"
-                                            es_puerta2 = Me.es5.Text
+                                            estadoPuerta2 = Me.es5.Text
                                         Case "6"
-                                            es_puerta2 = Me.es6.Text
+                                            estadoPuerta2 = Me.es6.Text
                                         Case "7"
-                                            es_puerta2 = Me.es7.Text
+                                            estadoPuerta2 = Me.es7.Text
                                         Case "8"
-                                            es_puerta2 = Me.es8.Text
+                                            estadoPuerta2 = Me.es8.Text
                                         Case "9"
-                                            es_puerta2 = Me.es9.Text
+                                            estadoPuerta2 = Me.es9.Text
                                         Case "10"
-                                            es_puerta2 = Me.es10.Text
+                                            estadoPuerta2 = Me.es10.Text
                                         Case "11"
-                                            es_puerta2 = Me.es11.Text
+                                            estadoPuerta2 = Me.es11.Text
                                         Case "12"
-                                            es_puerta2 = es12.Text
+                                            estadoPuerta2 = es12.Text
                                         Case "13"
-                                            es_puerta2 = Me.es13.Text
+                                            estadoPuerta2 = Me.es13.Text
                                         Case "14"
-                                            es_puerta2 = Me.es14.Text
+                                            estadoPuerta2 = Me.es14.Text
                                         Case "15"
-                                            es_puerta2 = Me.es15.Text
+                                            estadoPuerta2 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta2
+                                    Select Case estadoPuerta2
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -372,39 +372,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta3 = es1.Text
+                                            estadoPuerta3 = es1.Text
                                         Case "2"
-                                            es_puerta3 = es2.Text
+                                            estadoPuerta3 = es2.Text
                                         Case "3"
-                                            es_puerta3 = Me.es3.Text
+                                            estadoPuerta3 = Me.es3.Text
                                         Case "4"
-                                            es_puerta3 = Me.es4.Text
+                                            estadoPuerta3 = Me.es4.Text
                                         Case "5"
-                                            es_puerta3 = Me.es5.Text
+                                            estadoPuerta3 = Me.es5.Text
                                         Case "6"
-                                            es_puerta3 = Me.es6.Text
+                                            estadoPuerta3 = Me.es6.Text
                                         Case "7"
-                                            es_puerta3 = Me.es7.Text
+                                            estadoPuerta3 = Me.es7.Text
                                         Case "8"
-                                            es_puerta3 = Me.es8.Text
+                                            estadoPuerta3 = Me.es8.Text
                                         Case "9"
-                                            es_puerta3 = Me.es9.Text
+                                            estadoPuerta3 = Me.es9.Text
                                         Case "10"
-                                            es_puerta3 = Me.es10.Text
+                                            estadoPuerta3 = Me.es10.Text
                                         Case "11"
-                                            es_puerta3 = Me.es11.Text
+                                            estadoPuerta3 = Me.es11.Text
                                         Case "12"
-                                            es_puerta3 = es12.Text
+                                            estadoPuerta3 = es12.Text
                                         Case "13"
-                                            es_puerta3 = Me.es13.Text
+                                            estadoPuerta3 = Me.es13.Text
                                         Case "14"
-                                            es_puerta3 = Me.es14.Text
+                                            estadoPuerta3 = Me.es14.Text
                                         Case "15"
-                                            es_puerta3 = Me.es15.Text
+                                            estadoPuerta3 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta3
+                                    Select Case estadoPuerta3
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -480,39 +480,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta4 = es1.Text
+                                            estadoPuerta4 = es1.Text
                                         Case "2"
-                                            es_puerta4 = es2.Text
+                                            estadoPuerta4 = es2.Text
                                         Case "3"
-                                            es_puerta4 = Me.es3.Text
+                                            estadoPuerta4 = Me.es3.Text
                                         Case "4"
-                                            es_puerta4 = Me.es4.Text
+                                            estadoPuerta4 = Me.es4.Text
                                         Case "5"
-                                            es_puerta4 = Me.es5.Text
+                                            estadoPuerta4 = Me.es5.Text
                                         Case "6"
-                                            es_puerta4 = Me.es6.Text
+                                            estadoPuerta4 = Me.es6.Text
                                         Case "7"
-                                            es_puerta4 = Me.es7.Text
+                                            estadoPuerta4 = Me.es7.Text
                                         Case "8"
-                                            es_puerta4 = Me.es8.Text
+                                            estadoPuerta4 = Me.es8.Text
                                         Case "9"
-                                            es_puerta4 = Me.es9.Text
+                                            estadoPuerta4 = Me.es9.Text
                                         Case "10"
-                                            es_puerta4 = Me.es10.Text
+                                            estadoPuerta4 = Me.es10.Text
                                         Case "11"
-                                            es_puerta4 = Me.es11.Text
+                                            estadoPuerta4 = Me.es11.Text
                                         Case "12"
-                                            es_puerta4 = es12.Text
+                                            estadoPuerta4 = es12.Text
                                         Case "13"
-                                            es_puerta4 = Me.es13.Text
+                                            estadoPuerta4 = Me.es13.Text
                                         Case "14"
-                                            es_puerta4 = Me.es14.Text
+                                            estadoPuerta4 = Me.es14.Text
                                         Case "15"
-                                            es_puerta4 = Me.es15.Text
+                                            estadoPuerta4 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta4
+                                    Select Case estadoPuerta4
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -589,39 +589,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta5 = es1.Text
+                                            estadoPuerta5 = es1.Text
                                         Case "2"
-                                            es_puerta5 = es2.Text
+                                            estadoPuerta5 = es2.Text
                                         Case "3"
-                                            es_puerta5 = Me.es3.Text
+                                            estadoPuerta5 = Me.es3.Text
                                         Case "4"
-                                            es_puerta5 = Me.es4.Text
+                                            estadoPuerta5 = Me.es4.Text
                                         Case "5"
-                                            es_puerta5 = Me.es5.Text
+                                            estadoPuerta5 = Me.es5.Text
                                         Case "6"
-                                            es_puerta5 = Me.es6.Text
+                                            estadoPuerta5 = Me.es6.Text
                                         Case "7"
-                                            es_puerta5 = Me.es7.Text
+                                            estadoPuerta5 = Me.es7.Text
                                         Case "8"
-                                            es_puerta5 = Me.es8.Text
+                                            estadoPuerta5 = Me.es8.Text
                                         Case "9"
-                                            es_puerta5 = Me.es9.Text
+                                            estadoPuerta5 = Me.es9.Text
                                         Case "10"
-                                            es_puerta5 = Me.es10.Text
+                                            estadoPuerta5 = Me.es10.Text
                                         Case "11"
-                                            es_puerta5 = Me.es11.Text
+                                            estadoPuerta5 = Me.es11.Text
                                         Case "12"
-                                            es_puerta5 = es12.Text
+                                            estadoPuerta5 = es12.Text
                                         Case "13"
-                                            es_puerta5 = Me.es13.Text
+                                            estadoPuerta5 = Me.es13.Text
                                         Case "14"
-                                            es_puerta5 = Me.es14.Text
+                                            estadoPuerta5 = Me.es14.Text
                                         Case "15"
-                                            es_puerta5 = Me.es15.Text
+                                            estadoPuerta5 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta5
+                                    Select Case estadoPuerta5
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -698,39 +698,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta6 = es1.Text
+                                            estadoPuerta6 = es1.Text
                                         Case "2"
-                                            es_puerta6 = es2.Text
+                                            estadoPuerta6 = es2.Text
                                         Case "3"
-                                            es_puerta6 = Me.es3.Text
+                                            estadoPuerta6 = Me.es3.Text
                                         Case "4"
-                                            es_puerta6 = Me.es4.Text
+                                            estadoPuerta6 = Me.es4.Text
                                         Case "5"
-                                            es_puerta6 = Me.es5.Text
+                                            estadoPuerta6 = Me.es5.Text
                                         Case "6"
-                                            es_puerta6 = Me.es6.Text
+                                            estadoPuerta6 = Me.es6.Text
                                         Case "7"
-                                            es_puerta6 = Me.es7.Text
+                                            estadoPuerta6 = Me.es7.Text
                                         Case "8"
-                                            es_puerta6 = Me.es8.Text
+                                            estadoPuerta6 = Me.es8.Text
                                         Case "9"
-                                            es_puerta6 = Me.es9.Text
+                                            estadoPuerta6 = Me.es9.Text
                                         Case "10"
-                                            es_puerta6 = Me.es10.Text
+                                            estadoPuerta6 = Me.es10.Text
                                         Case "11"
-                                            es_puerta6 = Me.es11.Text
+                                            estadoPuerta6 = Me.es11.Text
                                         Case "12"
-                                            es_puerta6 = es12.Text
+                                            estadoPuerta6 = es12.Text
                                         Case "13"
-                                            es_puerta6 = Me.es13.Text
+                                            estadoPuerta6 = Me.es13.Text
                                         Case "14"
-                                            es_puerta6 = Me.es14.Text
+                                            estadoPuerta6 = Me.es14.Text
                                         Case "15"
-                                            es_puerta6 = Me.es15.Text
+                                            estadoPuerta6 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta6
+                                    Select Case estadoPuerta6
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -807,39 +807,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta7 = es1.Text
+                                            estadoPuerta7 = es1.Text
                                         Case "2"
-                                            es_puerta7 = es2.Text
+                                            estadoPuerta7 = es2.Text
                                         Case "3"
-                                            es_puerta7 = Me.es3.Text
+                                            estadoPuerta7 = Me.es3.Text
                                         Case "4"
-                                            es_puerta7 = Me.es4.Text
+                                            estadoPuerta7 = Me.es4.Text
                                         Case "5"
-                                            es_puerta7 = Me.es5.Text
+                                            estadoPuerta7 = Me.es5.Text
                                         Case "6"
-                                            es_puerta7 = Me.es6.Text
+                                            estadoPuerta7 = Me.es6.Text
                                         Case "7"
-                                            es_puerta7 = Me.es7.Text
+                                            estadoPuerta7 = Me.es7.Text
                                         Case "8"
-                                            es_puerta7 = Me.es8.Text
+                                            estadoPuerta7 = Me.es8.Text
                                         Case "9"
-                                            es_puerta7 = Me.es9.Text
+                                            estadoPuerta7 = Me.es9.Text
                                         Case "10"
-                                            es_puerta7 = Me.es10.Text
+                                            estadoPuerta7 = Me.es10.Text
                                         Case "11"
-                                            es_puerta7 = Me.es11.Text
+                                            estadoPuerta7 = Me.es11.Text
                                         Case "12"
-                                            es_puerta7 = es12.Text
+                                            estadoPuerta7 = es12.Text
                                         Case "13"
-                                            es_puerta7 = Me.es13.Text
+                                            estadoPuerta7 = Me.es13.Text
                                         Case "14"
-                                            es_puerta7 = Me.es14.Text
+                                            estadoPuerta7 = Me.es14.Text
                                         Case "15"
-                                            es_puerta7 = Me.es15.Text
+                                            estadoPuerta7 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta7
+                                    Select Case estadoPuerta7
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -916,39 +916,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta8 = es1.Text
+                                            estadoPuerta8 = es1.Text
                                         Case "2"
-                                            es_puerta8 = es2.Text
+                                            estadoPuerta8 = es2.Text
                                         Case "3"
-                                            es_puerta8 = Me.es3.Text
+                                            estadoPuerta8 = Me.es3.Text
                                         Case "4"
-                                            es_puerta8 = Me.es4.Text
+                                            estadoPuerta8 = Me.es4.Text
                                         Case "5"
-                                            es_puerta8 = Me.es5.Text
+                                            estadoPuerta8 = Me.es5.Text
                                         Case "6"
-                                            es_puerta8 = Me.es6.Text
+                                            estadoPuerta8 = Me.es6.Text
                                         Case "7"
-                                            es_puerta8 = Me.es7.Text
+                                            estadoPuerta8 = Me.es7.Text
                                         Case "8"
-                                            es_puerta8 = Me.es8.Text
+                                            estadoPuerta8 = Me.es8.Text
                                         Case "9"
-                                            es_puerta8 = Me.es9.Text
+                                            estadoPuerta8 = Me.es9.Text
                                         Case "10"
-                                            es_puerta8 = Me.es10.Text
+                                            estadoPuerta8 = Me.es10.Text
                                         Case "11"
-                                            es_puerta8 = Me.es11.Text
+                                            estadoPuerta8 = Me.es11.Text
                                         Case "12"
-                                            es_puerta8 = es12.Text
+                                            estadoPuerta8 = es12.Text
                                         Case "13"
-                                            es_puerta8 = Me.es13.Text
+                                            estadoPuerta8 = Me.es13.Text
                                         Case "14"
-                                            es_puerta8 = Me.es14.Text
+                                            estadoPuerta8 = Me.es14.Text
                                         Case "15"
-                                            es_puerta8 = Me.es15.Text
+                                            estadoPuerta8 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta8
+                                    Select Case estadoPuerta8
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1025,39 +1025,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta9 = es1.Text
+                                            estadoPuerta9 = es1.Text
                                         Case "2"
-                                            es_puerta9 = es2.Text
+                                            estadoPuerta9 = es2.Text
                                         Case "3"
-                                            es_puerta9 = Me.es3.Text
+                                            estadoPuerta9 = Me.es3.Text
                                         Case "4"
-                                            es_puerta9 = Me.es4.Text
+                                            estadoPuerta9 = Me.es4.Text
                                         Case "5"
-                                            es_puerta9 = Me.es5.Text
+                                            estadoPuerta9 = Me.es5.Text
                                         Case "6"
-                                            es_puerta9 = Me.es6.Text
+                                            estadoPuerta9 = Me.es6.Text
                                         Case "7"
-                                            es_puerta9 = Me.es7.Text
+                                            estadoPuerta9 = Me.es7.Text
                                         Case "8"
-                                            es_puerta9 = Me.es8.Text
+                                            estadoPuerta9 = Me.es8.Text
                                         Case "9"
-                                            es_puerta9 = Me.es9.Text
+                                            estadoPuerta9 = Me.es9.Text
                                         Case "10"
-                                            es_puerta9 = Me.es10.Text
+                                            estadoPuerta9 = Me.es10.Text
                                         Case "11"
-                                            es_puerta9 = Me.es11.Text
+                                            estadoPuerta9 = Me.es11.Text
                                         Case "12"
-                                            es_puerta9 = es12.Text
+                                            estadoPuerta9 = es12.Text
                                         Case "13"
-                                            es_puerta9 = Me.es13.Text
+                                            estadoPuerta9 = Me.es13.Text
                                         Case "14"
-                                            es_puerta9 = Me.es14.Text
+                                            estadoPuerta9 = Me.es14.Text
                                         Case "15"
-                                            es_puerta9 = Me.es15.Text
+                                            estadoPuerta9 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta9
+                                    Select Case estadoPuerta9
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1134,39 +1134,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta10 = es1.Text
+                                            estadoPuerta10 = es1.Text
                                         Case "2"
-                                            es_puerta10 = es2.Text
+                                            estadoPuerta10 = es2.Text
                                         Case "3"
-                                            es_puerta10 = Me.es3.Text
+                                            estadoPuerta10 = Me.es3.Text
                                         Case "4"
-                                            es_puerta10 = Me.es4.Text
+                                            estadoPuerta10 = Me.es4.Text
                                         Case "5"
-                                            es_puerta10 = Me.es5.Text
+                                            estadoPuerta10 = Me.es5.Text
                                         Case "6"
-                                            es_puerta10 = Me.es6.Text
+                                            estadoPuerta10 = Me.es6.Text
                                         Case "7"
-                                            es_puerta10 = Me.es7.Text
+                                            estadoPuerta10 = Me.es7.Text
                                         Case "8"
-                                            es_puerta10 = Me.es8.Text
+                                            estadoPuerta10 = Me.es8.Text
                                         Case "9"
-                                            es_puerta10 = Me.es9.Text
+                                            estadoPuerta10 = Me.es9.Text
                                         Case "10"
-                                            es_puerta10 = Me.es10.Text
+                                            estadoPuerta10 = Me.es10.Text
                                         Case "11"
-                                            es_puerta10 = Me.es11.Text
+                                            estadoPuerta10 = Me.es11.Text
                                         Case "12"
-                                            es_puerta10 = es12.Text
+                                            estadoPuerta10 = es12.Text
                                         Case "13"
-                                            es_puerta10 = Me.es13.Text
+                                            estadoPuerta10 = Me.es13.Text
                                         Case "14"
-                                            es_puerta10 = Me.es14.Text
+                                            estadoPuerta10 = Me.es14.Text
                                         Case "15"
-                                            es_puerta10 = Me.es15.Text
+                                            estadoPuerta10 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta10
+                                    Select Case estadoPuerta10
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1243,39 +1243,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta11 = es1.Text
+                                            estadoPuerta11 = es1.Text
                                         Case "2"
-                                            es_puerta11 = es2.Text
+                                            estadoPuerta11 = es2.Text
                                         Case "3"
-                                            es_puerta11 = Me.es3.Text
+                                            estadoPuerta11 = Me.es3.Text
                                         Case "4"
-                                            es_puerta11 = Me.es4.Text
+                                            estadoPuerta11 = Me.es4.Text
                                         Case "5"
-                                            es_puerta11 = Me.es5.Text
+                                            estadoPuerta11 = Me.es5.Text
                                         Case "6"
-                                            es_puerta11 = Me.es6.Text
+                                            estadoPuerta11 = Me.es6.Text
                                         Case "7"
-                                            es_puerta11 = Me.es7.Text
+                                            estadoPuerta11 = Me.es7.Text
                                         Case "8"
-                                            es_puerta11 = Me.es8.Text
+                                            estadoPuerta11 = Me.es8.Text
                                         Case "9"
-                                            es_puerta11 = Me.es9.Text
+                                            estadoPuerta11 = Me.es9.Text
                                         Case "10"
-                                            es_puerta11 = Me.es10.Text
+                                            estadoPuerta11 = Me.es10.Text
                                         Case "11"
-                                            es_puerta11 = Me.es11.Text
+                                            estadoPuerta11 = Me.es11.Text
                                         Case "12"
-                                            es_puerta11 = es12.Text
+                                            estadoPuerta11 = es12.Text
                                         Case "13"
-                                            es_puerta11 = Me.es13.Text
+                                            estadoPuerta11 = Me.es13.Text
                                         Case "14"
-                                            es_puerta11 = Me.es14.Text
+                                            estadoPuerta11 = Me.es14.Text
                                         Case "15"
-                                            es_puerta11 = Me.es15.Text
+                                            estadoPuerta11 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta11
+                                    Select Case estadoPuerta11
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1352,39 +1352,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta12 = es1.Text
+                                            estadoPuerta12 = es1.Text
                                         Case "2"
-                                            es_puerta12 = es2.Text
+                                            estadoPuerta12 = es2.Text
                                         Case "3"
-                                            es_puerta12 = Me.es3.Text
+                                            estadoPuerta12 = Me.es3.Text
                                         Case "4"
-                                            es_puerta12 = Me.es4.Text
+                                            estadoPuerta12 = Me.es4.Text
                                         Case "5"
-                                            es_puerta12 = Me.es5.Text
+                                            estadoPuerta12 = Me.es5.Text
                                         Case "6"
-                                            es_puerta12 = Me.es6.Text
+                                            estadoPuerta12 = Me.es6.Text
                                         Case "7"
-                                            es_puerta12 = Me.es7.Text
+                                            estadoPuerta12 = Me.es7.Text
                                         Case "8"
-                                            es_puerta12 = Me.es8.Text
+                                            estadoPuerta12 = Me.es8.Text
                                         Case "9"
-                                            es_puerta12 = Me.es9.Text
+                                            estadoPuerta12 = Me.es9.Text
                                         Case "10"
-                                            es_puerta12 = Me.es10.Text
+                                            estadoPuerta12 = Me.es10.Text
                                         Case "11"
-                                            es_puerta12 = Me.es11.Text
+                                            estadoPuerta12 = Me.es11.Text
                                         Case "12"
-                                            es_puerta12 = es12.Text
+                                            estadoPuerta12 = es12.Text
                                         Case "13"
-                                            es_puerta12 = Me.es13.Text
+                                            estadoPuerta12 = Me.es13.Text
                                         Case "14"
-                                            es_puerta12 = Me.es14.Text
+                                            estadoPuerta12 = Me.es14.Text
                                         Case "15"
-                                            es_puerta12 = Me.es15.Text
+                                            estadoPuerta12 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta12
+                                    Select Case estadoPuerta12
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1461,39 +1461,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta13 = es1.Text
+                                            estadoPuerta13 = es1.Text
                                         Case "2"
-                                            es_puerta13 = es2.Text
+                                            estadoPuerta13 = es2.Text
                                         Case "3"
-                                            es_puerta13 = Me.es3.Text
+                                            estadoPuerta13 = Me.es3.Text
                                         Case "4"
-                                            es_puerta13 = Me.es4.Text
+                                            estadoPuerta13 = Me.es4.Text
                                         Case "5"
-                                            es_puerta13 = Me.es5.Text
+                                            estadoPuerta13 = Me.es5.Text
                                         Case "6"
-                                            es_puerta13 = Me.es6.Text
+                                            estadoPuerta13 = Me.es6.Text
                                         Case "7"
-                                            es_puerta13 = Me.es7.Text
+                                            estadoPuerta13 = Me.es7.Text
                                         Case "8"
-                                            es_puerta13 = Me.es8.Text
+                                            estadoPuerta13 = Me.es8.Text
                                         Case "9"
-                                            es_puerta13 = Me.es9.Text
+                                            estadoPuerta13 = Me.es9.Text
                                         Case "10"
-                                            es_puerta13 = Me.es10.Text
+                                            estadoPuerta13 = Me.es10.Text
                                         Case "11"
-                                            es_puerta13 = Me.es11.Text
+                                            estadoPuerta13 = Me.es11.Text
                                         Case "12"
-                                            es_puerta13 = es12.Text
+                                            estadoPuerta13 = es12.Text
                                         Case "13"
-                                            es_puerta13 = Me.es13.Text
+                                            estadoPuerta13 = Me.es13.Text
                                         Case "14"
-                                            es_puerta13 = Me.es14.Text
+                                            estadoPuerta13 = Me.es14.Text
                                         Case "15"
-                                            es_puerta13 = Me.es15.Text
+                                            estadoPuerta13 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta13
+                                    Select Case estadoPuerta13
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1570,39 +1570,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta14 = es1.Text
+                                            estadoPuerta14 = es1.Text
                                         Case "2"
-                                            es_puerta14 = es2.Text
+                                            estadoPuerta14 = es2.Text
                                         Case "3"
-                                            es_puerta14 = Me.es3.Text
+                                            estadoPuerta14 = Me.es3.Text
                                         Case "4"
-                                            es_puerta14 = Me.es4.Text
+                                            estadoPuerta14 = Me.es4.Text
                                         Case "5"
-                                            es_puerta14 = Me.es5.Text
+                                            estadoPuerta14 = Me.es5.Text
                                         Case "6"
-                                            es_puerta14 = Me.es6.Text
+                                            estadoPuerta14 = Me.es6.Text
                                         Case "7"
-                                            es_puerta14 = Me.es7.Text
+                                            estadoPuerta14 = Me.es7.Text
                                         Case "8"
-                                            es_puerta14 = Me.es8.Text
+                                            estadoPuerta14 = Me.es8.Text
                                         Case "9"
-                                            es_puerta14 = Me.es9.Text
+                                            estadoPuerta14 = Me.es9.Text
                                         Case "10"
-                                            es_puerta14 = Me.es10.Text
+                                            estadoPuerta14 = Me.es10.Text
                                         Case "11"
-                                            es_puerta14 = Me.es11.Text
+                                            estadoPuerta14 = Me.es11.Text
                                         Case "12"
-                                            es_puerta14 = es12.Text
+                                            estadoPuerta14 = es12.Text
                                         Case "13"
-                                            es_puerta14 = Me.es13.Text
+                                            estadoPuerta14 = Me.es13.Text
                                         Case "14"
-                                            es_puerta14 = Me.es14.Text
+                                            estadoPuerta14 = Me.es14.Text
                                         Case "15"
-                                            es_puerta14 = Me.es15.Text
+                                            estadoPuerta14 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta14
+                                    Select Case estadoPuerta14
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")
@@ -1681,39 +1681,39 @@ Partial Public Class form1
 
                                     Select Case puerta3
                                         Case "1"
-                                            es_puerta15 = es1.Text
+                                            estadoPuerta15 = es1.Text
                                         Case "2"
-                                            es_puerta15 = es2.Text
+                                            estadoPuerta15 = es2.Text
                                         Case "3"
-                                            es_puerta15 = Me.es3.Text
+                                            estadoPuerta15 = Me.es3.Text
                                         Case "4"
-                                            es_puerta15 = Me.es4.Text
+                                            estadoPuerta15 = Me.es4.Text
                                         Case "5"
-                                            es_puerta15 = Me.es5.Text
+                                            estadoPuerta15 = Me.es5.Text
                                         Case "6"
-                                            es_puerta15 = Me.es6.Text
+                                            estadoPuerta15 = Me.es6.Text
                                         Case "7"
-                                            es_puerta15 = Me.es7.Text
+                                            estadoPuerta15 = Me.es7.Text
                                         Case "8"
-                                            es_puerta15 = Me.es8.Text
+                                            estadoPuerta15 = Me.es8.Text
                                         Case "9"
-                                            es_puerta15 = Me.es9.Text
+                                            estadoPuerta15 = Me.es9.Text
                                         Case "10"
-                                            es_puerta15 = Me.es10.Text
+                                            estadoPuerta15 = Me.es10.Text
                                         Case "11"
-                                            es_puerta15 = Me.es11.Text
+                                            estadoPuerta15 = Me.es11.Text
                                         Case "12"
-                                            es_puerta15 = es12.Text
+                                            estadoPuerta15 = es12.Text
                                         Case "13"
-                                            es_puerta15 = Me.es13.Text
+                                            estadoPuerta15 = Me.es13.Text
                                         Case "14"
-                                            es_puerta15 = Me.es14.Text
+                                            estadoPuerta15 = Me.es14.Text
                                         Case "15"
-                                            es_puerta15 = Me.es15.Text
+                                            estadoPuerta15 = Me.es15.Text
                                         Case Else
 
                                     End Select
-                                    Select Case es_puerta15
+                                    Select Case estadoPuerta15
 
                                         Case "S"
                                             CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term3, "F")

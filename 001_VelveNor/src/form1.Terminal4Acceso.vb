@@ -25,9 +25,9 @@ Partial Public Class form1
     ''' accepted; a refusal, a failed query or an id with no row returns False.
     ''' </summary>
     Private Function CodeSearch4(ByVal xSearch As String, ByVal nombre As String) As Boolean
-        Dim usuario_activo As Integer
+        Dim esta_activo As Integer
         Dim lector As IDataReader
-        Dim dias_gracia As Integer
+        Dim dias_fuera_fecha As Integer
         Dim dbcmd As MySqlCommand
 
 
@@ -91,9 +91,9 @@ Partial Public Class form1
             ' pases_fuera_fecha 3 allows access through day 13. If the column can't be read, the
             ' end date stays as it is.
             Try
-                dias_gracia = CInt(lector.Item("pases_fuera_fecha"))
+                dias_fuera_fecha = CInt(lector.Item("pases_fuera_fecha"))
 
-                fecha_limite4 = fecha_limite4.AddDays(dias_gracia)
+                fecha_limite4 = fecha_limite4.AddDays(dias_fuera_fecha)
             Catch ex As Exception
                 'no hace falta hacer nada
             End Try
@@ -162,12 +162,12 @@ Partial Public Class form1
             haccz14 = CStr(lector.Item("hz14"))
             siaccz15 = CInt(lector.Item("az15"))
             haccz15 = CStr(lector.Item("hz15"))
-            usuario_activo = CInt(lector.Item("activo"))
+            esta_activo = CInt(lector.Item("activo"))
 
             APBDF_4 = CStr(lector.Item("apbdf"))
 
             ' Only activo = 0 counts as inactive. Any other value passes this check.
-            If usuario_activo = 0 Then
+            If esta_activo = 0 Then
                 Dim linea1 As String = StringLen20("     USUARIO     ")
                 Dim linea2 As String = StringLen20("     INACTIVO    ")
                 Dim resultado As Byte
@@ -196,52 +196,52 @@ Partial Public Class form1
                     ' With anti-passback off, the passage is always recorded directly, whatever
                     ' tipo4 was.
                     If My.Settings.act_antipassback = "1" Then
-                        Dim sentido_puerta As String
-                        sentido_puerta = ""
+                        Dim puerta_actual_fichaje As String
+                        puerta_actual_fichaje = ""
 
                         ' Door 0 skips both the anti-passback and the capacity checks and goes
                         ' straight to acceptance.
                         If puerta4 <> "0" And puerta4 <> 0 Then
 
                             ' The es1–es15 text of the door decides its direction. A door outside
-                            ' 1–15 leaves sentido_puerta empty, so none of the checks below match and
+                            ' 1–15 leaves puerta_actual_fichaje empty, so none of the checks below match and
                             ' access is accepted.
                             Select Case puerta4
                                 Case "1"
-                                    sentido_puerta = es1.Text
+                                    puerta_actual_fichaje = es1.Text
                                 Case "2"
-                                    sentido_puerta = es2.Text
+                                    puerta_actual_fichaje = es2.Text
                                 Case "3"
-                                    sentido_puerta = es3.Text
+                                    puerta_actual_fichaje = es3.Text
                                 Case "4"
-                                    sentido_puerta = es4.Text
+                                    puerta_actual_fichaje = es4.Text
                                 Case "5"
-                                    sentido_puerta = es5.Text
+                                    puerta_actual_fichaje = es5.Text
                                 Case "6"
-                                    sentido_puerta = es6.Text
+                                    puerta_actual_fichaje = es6.Text
                                 Case "7"
-                                    sentido_puerta = es7.Text
+                                    puerta_actual_fichaje = es7.Text
                                 Case "8"
-                                    sentido_puerta = es8.Text
+                                    puerta_actual_fichaje = es8.Text
                                 Case "9"
-                                    sentido_puerta = es9.Text
+                                    puerta_actual_fichaje = es9.Text
                                 Case "10"
-                                    sentido_puerta = es10.Text
+                                    puerta_actual_fichaje = es10.Text
                                 Case "11"
-                                    sentido_puerta = es11.Text
+                                    puerta_actual_fichaje = es11.Text
                                 Case "12"
-                                    sentido_puerta = es12.Text
+                                    puerta_actual_fichaje = es12.Text
                                 Case "13"
-                                    sentido_puerta = es13.Text
+                                    puerta_actual_fichaje = es13.Text
                                 Case "14"
-                                    sentido_puerta = es14.Text
+                                    puerta_actual_fichaje = es14.Text
                                 Case "15"
-                                    sentido_puerta = es15.Text
+                                    puerta_actual_fichaje = es15.Text
                             End Select
 
                             ' An "E" door refuses when apbdf is "D" (shown as already inside). An
                             ' "S" door refuses when apbdf is "F" (shown as already outside).
-                            If sentido_puerta = "E" And APBDF_4 = "D" Then
+                            If puerta_actual_fichaje = "E" And APBDF_4 = "D" Then
                                 Dim linea1 As String = StringLen20("USTED YA ESTA DENTRO")
                                 Dim linea2 As String = StringLen20("  DEBE SALIR ANTES  ")
                                 Dim resultado As Byte
@@ -253,7 +253,7 @@ Partial Public Class form1
                                 CodeSearch4 = False
                                 b2enprocesoa4 = True
 
-                            ElseIf sentido_puerta = "S" And APBDF_4 = "F" Then
+                            ElseIf puerta_actual_fichaje = "S" And APBDF_4 = "F" Then
 
 
                                 Dim linea1 As String = StringLen20(" USTED YA ESTA FUERA")
@@ -266,7 +266,7 @@ Partial Public Class form1
                                 CodeSearch4 = False
                                 b2enprocesoa4 = True
 
-                            ElseIf (My.Settings.aforo_max <> 0) And (Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max) And sentido_puerta = "E" Then
+                            ElseIf (My.Settings.aforo_max <> 0) And (Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max) And puerta_actual_fichaje = "E" Then
 
                                 Dim linea1 As String = StringLen20("  ACCESO DENEGADO   ")
                                 Dim linea2 As String = StringLen20("AFORO MAX. ALCANZADO")

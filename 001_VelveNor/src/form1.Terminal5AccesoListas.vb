@@ -48,7 +48,7 @@ Partial Public Class form1
             opper.Parameters.AddWithValue("@id", xSearch)
             opper.CommandType = CommandType.Text
             Dim datas4 As IDataReader
-            Dim dias_gracia As Integer
+            Dim dias_fuera_fecha As Integer
             Try
                 datas4 = opper.ExecuteReader()
             Catch ex As Exception
@@ -75,12 +75,12 @@ Partial Public Class form1
                     imagen_u_t_5 = Nothing
                 End Try
                 Try
-                    dias_gracia = datas4("pases_fuera_fecha")
+                    dias_fuera_fecha = datas4("pases_fuera_fecha")
 
                     ' pases_fuera_fecha pushes the cut-off forward by that many days. With a limit
-                    ' three days ago and 5 dias_gracia, the user is still accepted for two more
+                    ' three days ago and 5 dias_fuera_fecha, the user is still accepted for two more
                     ' days. If the column is missing or unreadable, the limit stays as read.
-                    fecha_limite5 = fecha_limite5.AddDays(dias_gracia)
+                    fecha_limite5 = fecha_limite5.AddDays(dias_fuera_fecha)
                 Catch ex As Exception
 
                 End Try

@@ -68,7 +68,7 @@ Partial Public Class form1
                 GoTo saltalo
             End Try
 
-            Dim dias_gracia As Integer
+            Dim dias_fuera_fecha As Integer
             ' With no matching row nothing is shown on the reader and the result stays False.
             Do While reader.Read()
 
@@ -110,10 +110,10 @@ Partial Public Class form1
                 Try
 
                     ' Grace days extend the end date, so this read must come after fecha_limite8.
-                    ' Example: end date the 10th with dias_gracia = 3 admits through the 13th and refuses
+                    ' Example: end date the 10th with dias_fuera_fecha = 3 admits through the 13th and refuses
                     ' from the 14th. If the column can't be read, the date is not extended.
-                    dias_gracia = reader("pases_fuera_fecha")
-                    fecha_limite8 = fecha_limite8.AddDays(dias_gracia)
+                    dias_fuera_fecha = reader("pases_fuera_fecha")
+                    fecha_limite8 = fecha_limite8.AddDays(dias_fuera_fecha)
                 Catch ex As Exception
 
                 End Try
@@ -254,65 +254,65 @@ Partial Public Class form1
                         'activamos el comprobar antipassback
                         If My.Settings.act_antipassback = "1" Then
 
-                            Dim sentido_puerta As String
-                            sentido_puerta = ""
+                            Dim puerta_actual_fichaje As String
+                            puerta_actual_fichaje = ""
 
                             ' Door "0" skips the sequence and capacity checks. A door outside 1 to
-                            ' 15 leaves sentido_puerta empty, so none of the tests below match and access
+                            ' 15 leaves puerta_actual_fichaje empty, so none of the tests below match and access
                             ' is granted.
                             If Not puerta8 = "0" And Not puerta8 = 0 Then
                                 Select Case puerta8
                                     Case "1"
-                                        sentido_puerta = es1.Text
+                                        puerta_actual_fichaje = es1.Text
 
                                     Case "2"
-                                        sentido_puerta = es2.Text
+                                        puerta_actual_fichaje = es2.Text
 
                                     Case "3"
-                                        sentido_puerta = es3.Text
+                                        puerta_actual_fichaje = es3.Text
 
                                     Case "4"
-                                        sentido_puerta = es4.Text
+                                        puerta_actual_fichaje = es4.Text
 
                                     Case "5"
-                                        sentido_puerta = es5.Text
+                                        puerta_actual_fichaje = es5.Text
 
                                     Case "6"
-                                        sentido_puerta = es6.Text
+                                        puerta_actual_fichaje = es6.Text
 
                                     Case "7"
-                                        sentido_puerta = es7.Text
+                                        puerta_actual_fichaje = es7.Text
 
                                     Case "8"
-                                        sentido_puerta = es8.Text
+                                        puerta_actual_fichaje = es8.Text
 
                                     Case "9"
-                                        sentido_puerta = es9.Text
+                                        puerta_actual_fichaje = es9.Text
 
                                     Case "10"
-                                        sentido_puerta = es10.Text
+                                        puerta_actual_fichaje = es10.Text
 
                                     Case "11"
-                                        sentido_puerta = es11.Text
+                                        puerta_actual_fichaje = es11.Text
 
                                     Case "12"
-                                        sentido_puerta = es12.Text
+                                        puerta_actual_fichaje = es12.Text
 
                                     Case "13"
-                                        sentido_puerta = es13.Text
+                                        puerta_actual_fichaje = es13.Text
 
                                     Case "14"
-                                        sentido_puerta = es14.Text
+                                        puerta_actual_fichaje = es14.Text
 
                                     Case "15"
-                                        sentido_puerta = es15.Text
+                                        puerta_actual_fichaje = es15.Text
 
                                 End Select
 
                                 ' The door's es box against the user's apbdf value decides the
                                 ' sequence: "E" with "D" is refused as already inside, and "S"
                                 ' with "F" as already outside.
-                                If sentido_puerta = "E" And APBDF_8 = "D" Then
+                                If puerta_actual_fichaje = "E" And APBDF_8 = "D" Then
                                     Dim linea As String
                                     Dim texto_display As String
 
@@ -330,7 +330,7 @@ Partial Public Class form1
                                     ToolStripStatusLabel1.Text = "Usuario DENTRO intentando ENTRAR DE NUEVO: " & nom_usu_term8 & " a las " & Now.TimeOfDay.ToString
                                     CodeSearch8 = False
                                     b2enprocesoa8 = True
-                                ElseIf sentido_puerta = "S" And APBDF_8 = "F" Then
+                                ElseIf puerta_actual_fichaje = "S" And APBDF_8 = "F" Then
 
                                     Dim linea As String
                                     Dim texto_display As String
@@ -350,7 +350,7 @@ Partial Public Class form1
                                     ToolStripStatusLabel1.Text = "Usuario FUERA intentando SALIR DE NUEVO: " & nom_usu_term8 & " a las " & Now.TimeOfDay.ToString
                                     CodeSearch8 = False
                                     b2enprocesoa8 = True
-                                ElseIf Not My.Settings.aforo_max = 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And sentido_puerta = "E" Then
+                                ElseIf Not My.Settings.aforo_max = 0 And Int(ult_Acceso.af_act.Text) >= My.Settings.aforo_max And puerta_actual_fichaje = "E" Then
 
                                     Dim linea As String
                                     Dim texto_display As String

@@ -30,7 +30,7 @@ Partial Public Class form1
             nom_usu_term9 = "Usuario No Identificado"
         Else
 
-            Dim dias_gracia As Integer
+            Dim dias_fuera_fecha As Integer
 
             ' Opening an already open connection throws, so it is closed first.
             If Not dbCon Is Nothing Then
@@ -72,11 +72,11 @@ Partial Public Class form1
                 End Try
 
                 Try
-                    dias_gracia = CInt(reader("pases_fuera_fecha"))
+                    dias_fuera_fecha = CInt(reader("pases_fuera_fecha"))
                     ' Grace days extend the end date. For example, an end date of the 10th with 3
                     ' grace days becomes the 13th, so the user is refused from the 14th. If the
                     ' read fails, the date is left unchanged.
-                    fecha_limite9 = fecha_limite9.AddDays(dias_gracia)
+                    fecha_limite9 = fecha_limite9.AddDays(dias_fuera_fecha)
                 Catch exb As Exception
 
                 End Try
@@ -181,64 +181,64 @@ Partial Public Class form1
 
                     'cuando la aplicacion exige antipassback
                     If My.Settings.act_antipassback = "1" Then
-                        Dim sentido_puerta As String = ""
+                        Dim puerta_actual_fichaje As String = ""
 
                         ' Door "0" skips the passback and occupancy checks.
                         If ((puerta9 <> "0") And (puerta9 <> 0)) Then
                             ' Doors 1 to 15 read their direction from es1 to es15. Any other value
-                            ' leaves sentido_puerta empty, so neither the passback nor the occupancy
+                            ' leaves puerta_actual_fichaje empty, so neither the passback nor the occupancy
                             ' refusal can match and access is granted.
                             Select Case puerta9
 
                                 Case "1"
-                                    sentido_puerta = es1.Text
+                                    puerta_actual_fichaje = es1.Text
 
                                 Case "2"
-                                    sentido_puerta = es2.Text
+                                    puerta_actual_fichaje = es2.Text
 
                                 Case "3"
-                                    sentido_puerta = es3.Text
+                                    puerta_actual_fichaje = es3.Text
 
                                 Case "4"
-                                    sentido_puerta = es4.Text
+                                    puerta_actual_fichaje = es4.Text
 
                                 Case "5"
-                                    sentido_puerta = es5.Text
+                                    puerta_actual_fichaje = es5.Text
 
                                 Case "6"
-                                    sentido_puerta = es6.Text
+                                    puerta_actual_fichaje = es6.Text
 
                                 Case "7"
-                                    sentido_puerta = es7.Text
+                                    puerta_actual_fichaje = es7.Text
 
                                 Case "8"
-                                    sentido_puerta = es8.Text
+                                    puerta_actual_fichaje = es8.Text
 
                                 Case "9"
-                                    sentido_puerta = es9.Text
+                                    puerta_actual_fichaje = es9.Text
 
                                 Case "10"
-                                    sentido_puerta = es10.Text
+                                    puerta_actual_fichaje = es10.Text
 
                                 Case "11"
-                                    sentido_puerta = es11.Text
+                                    puerta_actual_fichaje = es11.Text
 
                                 Case "12"
-                                    sentido_puerta = es12.Text
+                                    puerta_actual_fichaje = es12.Text
 
                                 Case "13"
-                                    sentido_puerta = es13.Text
+                                    puerta_actual_fichaje = es13.Text
 
                                 Case "14"
-                                    sentido_puerta = es14.Text
+                                    puerta_actual_fichaje = es14.Text
 
                                 Case "15"
-                                    sentido_puerta = es15.Text
+                                    puerta_actual_fichaje = es15.Text
                             End Select
 
                             ' On an entry door, a user marked "D" (already inside) is refused. On
                             ' an exit door, a user marked "F" (already outside) is refused.
-                            If sentido_puerta = "E" And APBDF_9 = "D" Then
+                            If puerta_actual_fichaje = "E" And APBDF_9 = "D" Then
 
                                 Dim st1, st2 As String
                                 Dim resultado As Byte
@@ -250,7 +250,7 @@ Partial Public Class form1
                                 CodeSearch9 = False
                                 b2enprocesoa9 = True
 
-                            ElseIf sentido_puerta = "S" And APBDF_9 = "F" Then
+                            ElseIf puerta_actual_fichaje = "S" And APBDF_9 = "F" Then
 
                                 Dim st1, st2 As String
                                 Dim resultado As Byte
@@ -262,7 +262,7 @@ Partial Public Class form1
                                 CodeSearch9 = False
                                 b2enprocesoa9 = True
 
-                            ElseIf (My.Settings.aforo_max <> 0) And (Int(CObj(ult_Acceso.af_act.Text)) >= My.Settings.aforo_max) And (sentido_puerta = "E") Then
+                            ElseIf (My.Settings.aforo_max <> 0) And (Int(CObj(ult_Acceso.af_act.Text)) >= My.Settings.aforo_max) And (puerta_actual_fichaje = "E") Then
                                 Dim st1, st2 As String
                                 Dim resultado As Byte
                                 st1 = StringLen20("  ACCESO DENEGADO   ")
