@@ -592,29 +592,29 @@ Partial Public Class form1
 
         End If
 
-        Dim longitud_trama As Integer
-        longitud_trama = Len(Track)
+        Dim largo As Integer
+        largo = Len(Track)
         Dim numero_tarjeta As String
         ' Only the four reader prefixes are removed. A frame with no prefix is used whole as the
         ' card number.
         If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
-            numero_tarjeta = Mid(Track, 2, longitud_trama - 1)
+            numero_tarjeta = Mid(Track, 2, largo - 1)
         Else
             numero_tarjeta = Track
         End If
 
-        longitud_trama = Len(numero_tarjeta)
+        largo = Len(numero_tarjeta)
         ' Only an 11-character number is cut to 10. With mod_Es empty the first character is
         ' dropped, so "01234567890" becomes "1234567890". With mod_Es = "1" the last one is
         ' dropped, giving "0123456789". Any other length, or any other mod_Es value, passes
         ' through unchanged.
         If My.Settings.mod_Es = "" Then
             If Len(numero_tarjeta) = 11 Then
-                numero_tarjeta = Mid(numero_tarjeta, 2, longitud_trama - 1)
+                numero_tarjeta = Mid(numero_tarjeta, 2, largo - 1)
             End If
         ElseIf My.Settings.mod_Es = "1" Then
             If Len(numero_tarjeta) = 11 Then
-                numero_tarjeta = Mid(numero_tarjeta, 1, longitud_trama - 1)
+                numero_tarjeta = Mid(numero_tarjeta, 1, largo - 1)
             End If
         End If
 

@@ -17,7 +17,7 @@ Partial Public Class form1
 
         ' Stays False unless a door slot matched the reader, and then puerta14 is later defaulted
         ' to "14" in modes 1 and 2.
-        Dim puerta_asignada As Boolean
+        Dim puerta_encontrada As Boolean
         Dim cod_lector As String
 
         If control_lectores = True Then
@@ -29,7 +29,7 @@ Partial Public Class form1
             insertar_notificacion("Terminal 14 Recibio trama OnTrack Lector : " + cod_lector, "0")
 
             ' Each prefix looks for its own l value: "$" for "1", "&" for "2", "*" for "3" and "#"
-            ' for "4". Any other character matches nothing, so puerta_asignada stays False and puerta14 is not
+            ' for "4". Any other character matches nothing, so puerta_encontrada stays False and puerta14 is not
             ' changed here.
             Select Case cod_lector
                 Case "$"
@@ -41,153 +41,153 @@ Partial Public Class form1
                     If ipp1.Text = "14" And l1 = "1" Then
 
                         puerta14 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp2.Text = "14" And l2 = "1" Then
 
                         puerta14 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp3.Text = "14" And l3 = "1" Then
 
                         puerta14 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp4.Text = "14" And l4 = "1" Then
 
                         puerta14 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp5.Text = "14" And l5 = "1" Then
 
                         puerta14 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp6.Text = "14" And l6 = "1" Then
 
                         puerta14 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp7.Text = "14" And l7 = "1" Then
 
                         puerta14 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp8.Text = "14" And l8 = "1" Then
 
                         puerta14 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp9.Text = "14" And l9 = "1" Then
 
                         puerta14 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp10.Text = "14" And l10 = "1" Then
 
                         puerta14 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp11.Text = "14" And l11 = "1" Then
 
                         puerta14 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp12.Text = "14" And l12 = "1" Then
 
                         puerta14 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp13.Text = "14" And l13 = "1" Then
 
                         puerta14 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp14.Text = "14" And l14 = "1" Then
 
                         puerta14 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp15.Text = "14" And l15 = "1" Then
 
                         puerta14 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                         '/**************************//
                     ElseIf ipp1.Text = "14" And l1 = "0" Then
 
                         puerta14 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp2.Text = "14" And l2 = "0" Then
 
                         puerta14 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp3.Text = "14" And l3 = "0" Then
 
                         puerta14 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp4.Text = "14" And l4 = "0" Then
 
                         puerta14 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp5.Text = "14" And l5 = "0" Then
 
                         puerta14 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp6.Text = "14" And l6 = "0" Then
 
                         puerta14 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp7.Text = "14" And l7 = "0" Then
 
                         puerta14 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp8.Text = "14" And l8 = "0" Then
 
                         puerta14 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp9.Text = "14" And l9 = "0" Then
 
                         puerta14 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp10.Text = "14" And l10 = "0" Then
 
                         puerta14 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp11.Text = "14" And l11 = "0" Then
 
                         puerta14 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp12.Text = "14" And l12 = "0" Then
 
                         puerta14 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp13.Text = "14" And l13 = "0" Then
 
                         puerta14 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp14.Text = "14" And l14 = "0" Then
 
                         puerta14 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp15.Text = "14" And l15 = "0" Then
 
                         puerta14 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     End If
 
@@ -197,155 +197,155 @@ Partial Public Class form1
                     If ipp1.Text = "14" And l1 = "2" Then
 
                         puerta14 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp2.Text = "14" And l2 = "2" Then
 
                         puerta14 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp3.Text = "14" And l3 = "2" Then
 
                         puerta14 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp4.Text = "14" And l4 = "2" Then
 
                         puerta14 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp5.Text = "14" And l5 = "2" Then
 
                         puerta14 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp6.Text = "14" And l6 = "2" Then
 
                         puerta14 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp7.Text = "14" And l7 = "2" Then
 
                         puerta14 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp8.Text = "14" And l8 = "2" Then
 
                         puerta14 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp9.Text = "14" And l9 = "2" Then
 
                         puerta14 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp10.Text = "14" And l10 = "2" Then
 
                         puerta14 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp11.Text = "14" And l11 = "2" Then
 
                         puerta14 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp12.Text = "14" And l12 = "2" Then
 
                         puerta14 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp13.Text = "14" And l13 = "2" Then
 
                         puerta14 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp14.Text = "14" And l14 = "2" Then
 
                         puerta14 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp15.Text = "14" And l15 = "2" Then
 
                         puerta14 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                         '/**************************//
 
                     ElseIf ipp1.Text = "14" And l1 = "0" Then
 
                         puerta14 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     Else
 
                         If ipp2.Text = "14" And l2 = "0" Then
                             puerta14 = "2"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp3.Text = "14" And l3 = "0" Then
 
                             puerta14 = "3"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp4.Text = "14" And l4 = "0" Then
 
                             puerta14 = "4"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp5.Text = "14" And l5 = "0" Then
 
                             puerta14 = "5"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp6.Text = "14" And l6 = "0" Then
 
                             puerta14 = "6"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp7.Text = "14" And l7 = "0" Then
 
                             puerta14 = "7"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp8.Text = "14" And l8 = "0" Then
 
                             puerta14 = "8"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp9.Text = "14" And l9 = "0" Then
 
                             puerta14 = "9"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp10.Text = "14" And l10 = "0" Then
 
                             puerta14 = "10"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp11.Text = "14" And l11 = "0" Then
 
                             puerta14 = "11"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp12.Text = "14" And l12 = "0" Then
 
                             puerta14 = "12"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp13.Text = "14" And l13 = "0" Then
 
                             puerta14 = "13"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp14.Text = "14" And l14 = "0" Then
 
                             puerta14 = "14"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         ElseIf ipp15.Text = "14" And l15 = "0" Then
 
                             puerta14 = "15"
-                            puerta_asignada = True
+                            puerta_encontrada = True
 
                         End If
 
@@ -357,153 +357,153 @@ Partial Public Class form1
                     If ipp1.Text = "14" And l1 = "3" Then
 
                         puerta14 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp2.Text = "14" And l2 = "3" Then
 
                         puerta14 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp3.Text = "14" And l3 = "3" Then
 
                         puerta14 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp4.Text = "14" And l4 = "3" Then
 
                         puerta14 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp5.Text = "14" And l5 = "3" Then
 
                         puerta14 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp6.Text = "14" And l6 = "3" Then
 
                         puerta14 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp7.Text = "14" And l7 = "3" Then
 
                         puerta14 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp8.Text = "14" And l8 = "3" Then
 
                         puerta14 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp9.Text = "14" And l9 = "3" Then
 
                         puerta14 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp10.Text = "14" And l10 = "3" Then
 
                         puerta14 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp11.Text = "14" And l11 = "3" Then
 
                         puerta14 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp12.Text = "14" And l12 = "3" Then
 
                         puerta14 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp13.Text = "14" And l13 = "3" Then
 
                         puerta14 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp14.Text = "14" And l14 = "3" Then
 
                         puerta14 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp15.Text = "14" And l15 = "3" Then
 
                         puerta14 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                         '/***************************************//
                     ElseIf ipp1.Text = "14" And l1 = "0" Then
 
                         puerta14 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp2.Text = "14" And l2 = "0" Then
 
                         puerta14 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp3.Text = "14" And l3 = "0" Then
 
                         puerta14 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp4.Text = "14" And l4 = "0" Then
 
                         puerta14 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp5.Text = "14" And l5 = "0" Then
 
                         puerta14 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp6.Text = "14" And l6 = "0" Then
 
                         puerta14 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp7.Text = "14" And l7 = "0" Then
 
                         puerta14 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp8.Text = "14" And l8 = "0" Then
 
                         puerta14 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp9.Text = "14" And l9 = "0" Then
 
                         puerta14 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp10.Text = "14" And l10 = "0" Then
 
                         puerta14 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp11.Text = "14" And l11 = "0" Then
 
                         puerta14 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp12.Text = "14" And l12 = "0" Then
 
                         puerta14 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp13.Text = "14" And l13 = "0" Then
 
                         puerta14 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp14.Text = "14" And l14 = "0" Then
 
                         puerta14 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp15.Text = "14" And l15 = "0" Then
 
                         puerta14 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     End If
 
@@ -513,153 +513,153 @@ Partial Public Class form1
                     If ipp1.Text = "14" And l1 = "4" Then
 
                         puerta14 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp2.Text = "14" And l2 = "4" Then
 
                         puerta14 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp3.Text = "14" And l3 = "4" Then
 
                         puerta14 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp4.Text = "14" And l4 = "4" Then
 
                         puerta14 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp5.Text = "14" And l5 = "4" Then
 
                         puerta14 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp6.Text = "14" And l6 = "4" Then
 
                         puerta14 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp7.Text = "14" And l7 = "4" Then
 
                         puerta14 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp8.Text = "14" And l8 = "4" Then
 
                         puerta14 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp9.Text = "14" And l9 = "4" Then
 
                         puerta14 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp10.Text = "14" And l10 = "4" Then
 
                         puerta14 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp11.Text = "14" And l11 = "4" Then
 
                         puerta14 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp12.Text = "14" And l12 = "4" Then
 
                         puerta14 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp13.Text = "14" And l13 = "4" Then
 
                         puerta14 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp14.Text = "14" And l14 = "4" Then
 
                         puerta14 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp15.Text = "14" And l15 = "4" Then
 
                         puerta14 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                         '/**************************************************************************//
                     ElseIf ipp1.Text = "14" And l1 = "0" Then
 
                         puerta14 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp2.Text = "14" And l2 = "0" Then
 
                         puerta14 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp3.Text = "14" And l3 = "0" Then
 
                         puerta14 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp4.Text = "14" And l4 = "0" Then
 
                         puerta14 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp5.Text = "14" And l5 = "0" Then
 
                         puerta14 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp6.Text = "14" And l6 = "0" Then
 
                         puerta14 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp7.Text = "14" And l7 = "0" Then
 
                         puerta14 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp8.Text = "14" And l8 = "0" Then
 
                         puerta14 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp9.Text = "14" And l9 = "0" Then
 
                         puerta14 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp10.Text = "14" And l10 = "0" Then
 
                         puerta14 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp11.Text = "14" And l11 = "0" Then
 
                         puerta14 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp12.Text = "14" And l12 = "0" Then
 
                         puerta14 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp13.Text = "14" And l13 = "0" Then
 
                         puerta14 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp14.Text = "14" And l14 = "0" Then
 
                         puerta14 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     ElseIf ipp15.Text = "14" And l15 = "0" Then
 
                         puerta14 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
 
                     End If
 
@@ -697,7 +697,7 @@ Partial Public Class form1
 
         End If
 
-        Dim longitud_trama As Integer = Len(Track)
+        Dim largo As Integer = Len(Track)
 
         Dim numero_tarjeta As String
 
@@ -705,14 +705,14 @@ Partial Public Class form1
         ' used whole as the card number.
         If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
             ' When Track is empty, this branch is not taken and numero_tarjeta becomes the empty string.
-            numero_tarjeta = Mid(Track, 2, longitud_trama - 1)
+            numero_tarjeta = Mid(Track, 2, largo - 1)
         Else
             numero_tarjeta = Track
         End If
 
         ' The length is measured again because numero_tarjeta is one character shorter than Track once the
         ' prefix is removed.
-        longitud_trama = Len(numero_tarjeta)
+        largo = Len(numero_tarjeta)
 
         ' Only 11-character numbers are trimmed to 10, and the setting decides which end is
         ' dropped. Any other length, or any mod_Es value other than "" and "1", leaves numero_tarjeta as it
@@ -724,7 +724,7 @@ Partial Public Class form1
             ' digits.
             If Len(numero_tarjeta) = 11 Then
 
-                numero_tarjeta = Mid(numero_tarjeta, 2, longitud_trama - 1)
+                numero_tarjeta = Mid(numero_tarjeta, 2, largo - 1)
             End If
 
         ElseIf My.Settings.mod_Es = "1" Then
@@ -733,7 +733,7 @@ Partial Public Class form1
 
                 ' Under the "1" setting the last character is dropped: "01234567890" becomes
                 ' "0123456789".
-                numero_tarjeta = Mid(numero_tarjeta, 1, longitud_trama - 1)
+                numero_tarjeta = Mid(numero_tarjeta, 1, largo - 1)
 
             End If
 
@@ -747,7 +747,7 @@ Partial Public Class form1
             num_menu_term_14 = "0,1,2"
 
             ' Without a reader match, the read counts as door "14".
-            If puerta_asignada = False Then
+            If puerta_encontrada = False Then
 
                 puerta14 = "14"
 
@@ -763,7 +763,7 @@ Partial Public Class form1
             ' UserIdentifytarjeta14 sets acc_14_ok during the first one.
             acc_14_ok = False
 
-            If puerta_asignada = False Then
+            If puerta_encontrada = False Then
 
                 puerta14 = "14"
 

@@ -23,18 +23,18 @@ Partial Public Class form1
         ' exactly as the terminal sent it. The later messages use "0".
         insertar_notificacion("Terminal 15 Recibio trama OnTrack: " & Track, "1")
 
-        ' puerta_asignada starts False on every call and is set only when a slot mapping matches. The mode
+        ' puerta_encontrada starts False on every call and is set only when a slot mapping matches. The mode
         ' branches below rely on that to decide whether to default puerta15.
-        Dim puerta_asignada As Boolean
+        Dim puerta_encontrada As Boolean
         Dim cod_lector As String
-        Dim longitud_trama As Integer
+        Dim largo As Integer
         Dim numero_tarjeta As String
 
-        ' When reader control is off, no slot lookup runs and puerta_asignada stays False.
+        ' When reader control is off, no slot lookup runs and puerta_encontrada stays False.
         If control_lectores = True Then
             insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
             ' The first character of the frame names the reader. On an empty frame Mid returns "",
-            ' no Case matches, and puerta_asignada stays False.
+            ' no Case matches, and puerta_encontrada stays False.
             cod_lector = Mid(Track, 1, 1)
             insertar_notificacion("Terminal 15 Recibio trama OnTrack Lector : " & cod_lector, "0")
             If cod_lector = "$" Or cod_lector = "&" Or cod_lector = "*" Or cod_lector = "#" Then
@@ -52,94 +52,94 @@ Partial Public Class form1
 
                     If ipp1.Text = "15" And l1 = "1" Then
                         puerta15 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "15" And l2 = "1" Then
                         puerta15 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "15" And l3 = "1" Then
                         puerta15 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "15" And l4 = "1" Then
                         puerta15 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "15" And l5 = "1" Then
                         puerta15 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "15" And l6 = "1" Then
                         puerta15 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "15" And l7 = "1" Then
                         puerta15 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "15" And l8 = "1" Then
                         puerta15 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "15" And l9 = "1" Then
                         puerta15 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "15" And l10 = "1" Then
                         puerta15 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "15" And l11 = "1" Then
                         puerta15 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "15" And l12 = "1" Then
                         puerta15 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "15" And l13 = "1" Then
                         puerta15 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "15" And l14 = "1" Then
                         puerta15 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "15" And l15 = "1" Then
                         puerta15 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp1.Text = "15" And l1 = "0" Then
                         puerta15 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "15" And l2 = "0" Then
                         puerta15 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "15" And l3 = "0" Then
                         puerta15 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "15" And l4 = "0" Then
                         puerta15 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "15" And l5 = "0" Then
                         puerta15 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "15" And l6 = "0" Then
                         puerta15 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "15" And l7 = "0" Then
                         puerta15 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "15" And l8 = "0" Then
                         puerta15 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "15" And l9 = "0" Then
                         puerta15 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "15" And l10 = "0" Then
                         puerta15 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "15" And l11 = "0" Then
                         puerta15 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "15" And l12 = "0" Then
                         puerta15 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "15" And l13 = "0" Then
                         puerta15 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "15" And l14 = "0" Then
                         puerta15 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "15" And l15 = "0" Then
                         puerta15 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     Else
 
                     End If
@@ -147,95 +147,95 @@ Partial Public Class form1
 
                     If ipp1.Text = "15" And l1 = "2" Then
                         puerta15 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "15" And l2 = "2" Then
                         puerta15 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "15" And l3 = "2" Then
                         puerta15 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "15" And l4 = "2" Then
                         puerta15 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "15" And l5 = "2" Then
                         puerta15 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "15" And l6 = "2" Then
                         puerta15 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "15" And l7 = "2" Then
                         puerta15 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "15" And l8 = "2" Then
                         puerta15 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "15" And l9 = "2" Then
                         puerta15 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "15" And l10 = "2" Then
                         puerta15 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "15" And l11 = "2" Then
                         puerta15 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "15" And l12 = "2" Then
                         puerta15 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "15" And l13 = "2" Then
                         puerta15 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "15" And l14 = "2" Then
                         puerta15 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "15" And l15 = "2" Then
                         puerta15 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp1.Text = "15" And l1 = "0" Then
                         puerta15 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     Else
                         If ipp2.Text = "15" And l2 = "0" Then
                             puerta15 = "2"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp3.Text = "15" And l3 = "0" Then
                             puerta15 = "3"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp4.Text = "15" And l4 = "0" Then
                             puerta15 = "4"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp5.Text = "15" And l5 = "0" Then
                             puerta15 = "5"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp6.Text = "15" And l6 = "0" Then
                             puerta15 = "6"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp7.Text = "15" And l7 = "0" Then
                             puerta15 = "7"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp8.Text = "15" And l8 = "0" Then
                             puerta15 = "8"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp9.Text = "15" And l9 = "0" Then
                             puerta15 = "9"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp10.Text = "15" And l10 = "0" Then
                             puerta15 = "10"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp11.Text = "15" And l11 = "0" Then
                             puerta15 = "11"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp12.Text = "15" And l12 = "0" Then
                             puerta15 = "12"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp13.Text = "15" And l13 = "0" Then
                             puerta15 = "13"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp14.Text = "15" And l14 = "0" Then
                             puerta15 = "14"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         ElseIf ipp15.Text = "15" And l15 = "0" Then
                             puerta15 = "15"
-                            puerta_asignada = True
+                            puerta_encontrada = True
                         Else
 
                         End If
@@ -243,188 +243,188 @@ Partial Public Class form1
                 Case "*"
                     If ipp1.Text = "15" And l1 = "3" Then
                         puerta15 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "15" And l2 = "3" Then
                         puerta15 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "15" And l3 = "3" Then
                         puerta15 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "15" And l4 = "3" Then
                         puerta15 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "15" And l5 = "3" Then
                         puerta15 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "15" And l6 = "3" Then
                         puerta15 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "15" And l7 = "3" Then
                         puerta15 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "15" And l8 = "3" Then
                         puerta15 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "15" And l9 = "3" Then
                         puerta15 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "15" And l10 = "3" Then
                         puerta15 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "15" And l11 = "3" Then
                         puerta15 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "15" And l12 = "3" Then
                         puerta15 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "15" And l13 = "3" Then
                         puerta15 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "15" And l14 = "3" Then
                         puerta15 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "15" And l15 = "3" Then
                         puerta15 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp1.Text = "15" And l1 = "0" Then
                         puerta15 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "15" And l2 = "0" Then
                         puerta15 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "15" And l3 = "0" Then
                         puerta15 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "15" And l4 = "0" Then
                         puerta15 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "15" And l5 = "0" Then
                         puerta15 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "15" And l6 = "0" Then
                         puerta15 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "15" And l7 = "0" Then
                         puerta15 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "15" And l8 = "0" Then
                         puerta15 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "15" And l9 = "0" Then
                         puerta15 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "15" And l10 = "0" Then
                         puerta15 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "15" And l11 = "0" Then
                         puerta15 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "15" And l12 = "0" Then
                         puerta15 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "15" And l13 = "0" Then
                         puerta15 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "15" And l14 = "0" Then
                         puerta15 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "15" And l15 = "0" Then
                         puerta15 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     Else
 
                     End If
                 Case "#"
                     If ipp1.Text = "15" And l1 = "4" Then
                         puerta15 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "15" And l2 = "4" Then
                         puerta15 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "15" And l3 = "4" Then
                         puerta15 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "15" And l4 = "4" Then
                         puerta15 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "15" And l5 = "4" Then
                         puerta15 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "15" And l6 = "4" Then
                         puerta15 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "15" And l7 = "4" Then
                         puerta15 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "15" And l8 = "4" Then
                         puerta15 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "15" And l9 = "4" Then
                         puerta15 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "15" And l10 = "4" Then
                         puerta15 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "15" And l11 = "4" Then
                         puerta15 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "15" And l12 = "4" Then
                         puerta15 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "15" And l13 = "4" Then
                         puerta15 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "15" And l14 = "4" Then
                         puerta15 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "15" And l15 = "4" Then
                         puerta15 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp1.Text = "15" And l1 = "0" Then
                         puerta15 = "1"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp2.Text = "15" And l2 = "0" Then
                         puerta15 = "2"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp3.Text = "15" And l3 = "0" Then
                         puerta15 = "3"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp4.Text = "15" And l4 = "0" Then
                         puerta15 = "4"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp5.Text = "15" And l5 = "0" Then
                         puerta15 = "5"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp6.Text = "15" And l6 = "0" Then
                         puerta15 = "6"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp7.Text = "15" And l7 = "0" Then
                         puerta15 = "7"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp8.Text = "15" And l8 = "0" Then
                         puerta15 = "8"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp9.Text = "15" And l9 = "0" Then
                         puerta15 = "9"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp10.Text = "15" And l10 = "0" Then
                         puerta15 = "10"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp11.Text = "15" And l11 = "0" Then
                         puerta15 = "11"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp12.Text = "15" And l12 = "0" Then
                         puerta15 = "12"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp13.Text = "15" And l13 = "0" Then
                         puerta15 = "13"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp14.Text = "15" And l14 = "0" Then
                         puerta15 = "14"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     ElseIf ipp15.Text = "15" And l15 = "0" Then
                         puerta15 = "15"
-                        puerta_asignada = True
+                        puerta_encontrada = True
                     Else
 
                     End If
@@ -455,12 +455,12 @@ Partial Public Class form1
         Else
 
         End If
-        longitud_trama = Len(Track)
+        largo = Len(Track)
         ' Only these four prefixes are stripped, so a frame without one is used whole as the card
         ' number. For example, "$0123456789" yields "0123456789".
         If Mid(Track, 1, 1) = "&" Or Mid(Track, 1, 1) = "$" Or Mid(Track, 1, 1) = "#" Or Mid(Track, 1, 1) = "*" Then
 
-            numero_tarjeta = Mid(Track, 2, longitud_trama - 1)
+            numero_tarjeta = Mid(Track, 2, largo - 1)
 
         Else
             numero_tarjeta = Track
@@ -468,7 +468,7 @@ Partial Public Class form1
         End If
         ' The length is recounted after the prefix is removed, because the mod_Es trimming below
         ' compares against the bare card number.
-        longitud_trama = Len(numero_tarjeta)
+        largo = Len(numero_tarjeta)
 
 
         ' The mod_Es setting only trims numbers that are exactly 11 characters long. With "" the
@@ -476,23 +476,23 @@ Partial Public Class form1
         ' "1234567890". Other lengths and other settings pass through unchanged.
         If My.Settings.mod_Es = "" Then
             If Len(numero_tarjeta) = 11 Then
-                numero_tarjeta = Mid(numero_tarjeta, 2, longitud_trama - 1)
+                numero_tarjeta = Mid(numero_tarjeta, 2, largo - 1)
             Else
             End If
         ElseIf My.Settings.mod_Es = "1" Then
             If Len(numero_tarjeta) = 11 Then
-                numero_tarjeta = Mid(numero_tarjeta, 1, longitud_trama - 1)
+                numero_tarjeta = Mid(numero_tarjeta, 1, largo - 1)
             Else
             End If
 
         End If
 
 
-        ' Mode "1" runs one identification. puerta_asignada is False whenever no slot matched or reader
+        ' Mode "1" runs one identification. puerta_encontrada is False whenever no slot matched or reader
         ' control is off, so puerta15 then falls back to "15".
         If tt15.Text = "1" Then
             num_menu_term_15 = "0,1,2"
-            If puerta_asignada = False Then
+            If puerta_encontrada = False Then
                 puerta15 = "15"
             End If
 
@@ -500,7 +500,7 @@ Partial Public Class form1
         ElseIf tt15.Text = "2" Then
             num_menu_term_15 = "0,1,2"
             acc_15_ok = False
-            If puerta_asignada = False Then
+            If puerta_encontrada = False Then
                 puerta15 = "15"
             End If
 

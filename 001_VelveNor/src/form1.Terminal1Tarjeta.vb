@@ -39,14 +39,14 @@ Partial Public Class form1
                 ' The first character of the track is the reader prefix. Only "$", "&", "*" and
                 ' "#" are recognised. Any other character leaves puerta unchanged and
                 ' puerta_encontrada False.
-                Dim prefijo As String = Mid(Track, 1, 1)
-                insertar_notificacion("Terminal 1 Recibio trama OnTrack Lector : " & prefijo, "0")
+                Dim cod_lector As String = Mid(Track, 1, 1)
+                insertar_notificacion("Terminal 1 Recibio trama OnTrack Lector : " & cod_lector, "0")
                 ' Each prefix maps to a reader code: "$"=1, "&"=2, "*"=3, "#"=4. The first pass
                 ' takes the lowest-numbered door whose ippN is "1" and whose lN equals that code.
                 ' Only if no door matches does a second pass take the lowest-numbered enabled door
                 ' with lN "0". So an exact match on door 9 beats a "0" door 1. Keep both passes in
                 ' this order when adding doors or readers.
-                Select Case prefijo
+                Select Case cod_lector
                     Case "$"
                         If ipp1.Text = "1" And l1 = "1" Then
                             puerta = "1"

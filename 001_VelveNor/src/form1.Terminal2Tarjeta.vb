@@ -40,14 +40,14 @@ Partial Public Class form1
                 insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
 
                 'inicio
-                Dim prefijo As String
+                Dim cod_lector As String
                 ' An empty Track gives an empty prefix, which matches no case below.
-                prefijo = Mid(Track, 1, 1)
-                insertar_notificacion("Terminal 2 Recibio trama OnTrack Lector : " & prefijo, "0")
+                cod_lector = Mid(Track, 1, 1)
+                insertar_notificacion("Terminal 2 Recibio trama OnTrack Lector : " & cod_lector, "0")
                 ' Neither branch does anything. The Select Case below alone decides whether the
                 ' prefix is a door frame.
-                If prefijo = "$" Or prefijo = "&" _
-                Or prefijo = "*" Or prefijo = "#" Then
+                If cod_lector = "$" Or cod_lector = "&" _
+                Or cod_lector = "*" Or cod_lector = "#" Then
                     'EXCELENTE ES UNA TRAMA DE PUERTA....
                 Else
                     ' es tag
@@ -60,7 +60,7 @@ Partial Public Class form1
                 ' way a dedicated door always beats a free-access door, and among equals the
                 ' lowest-numbered door wins. Any other prefix, including a plain tag, leaves
                 ' puerta2 untouched and puerta_encontrada False.
-                Select Case prefijo
+                Select Case cod_lector
                     Case "$" ' Entrada o salida
 
                         If ipp1.Text = "2" And l1 = "1" Then

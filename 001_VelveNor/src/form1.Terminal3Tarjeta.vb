@@ -44,13 +44,13 @@ Partial Public Class form1
                 ' control_lectores is logged here and again on the disabled path, so the log
                 ' records which path handled each read.
                 insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
-                Dim prefijo As String
+                Dim cod_lector As String
 
                 ' The first character of the track is taken as the reader prefix. An empty track
                 ' gives "", which matches no case, so the door is not resolved.
-                prefijo = Mid(Track, 1, 1)
-                insertar_notificacion("Terminal 3 Recibio trama OnTrack Lector : " & prefijo, "0")
-                If prefijo = "$" Or prefijo = "&" Or prefijo = "*" Or prefijo = "#" Then
+                cod_lector = Mid(Track, 1, 1)
+                insertar_notificacion("Terminal 3 Recibio trama OnTrack Lector : " & cod_lector, "0")
+                If cod_lector = "$" Or cod_lector = "&" Or cod_lector = "*" Or cod_lector = "#" Then
                 Else
 
                 End If
@@ -61,7 +61,7 @@ Partial Public Class form1
                 ' text is "3" and whose l value matches. The lowest-numbered slot wins. If none
                 ' matches, the first slot on "3" with l = "0" is used. If that also fails, puerta3
                 ' keeps its previous value and puerta_encontrada stays False.
-                Select Case prefijo
+                Select Case cod_lector
                     Case "$"
                         If ipp1.Text = "3" And l1 = "1" Then
                             puerta3 = "1"

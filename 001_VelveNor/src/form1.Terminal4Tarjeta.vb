@@ -48,11 +48,11 @@ Partial Public Class form1
                 insertar_notificacion("Parametro ( Control LEctores ) activado " & control_lectores, "0")
                 ' The first character is taken as the reader type whether or not it is a prefix.
                 ' For an empty Track it is "".
-                Dim prefijo = Mid(Track, 1, 1)
+                Dim cod_lector = Mid(Track, 1, 1)
 
-                insertar_notificacion("Terminal 4 Recibio trama OnTrack Lector : " & prefijo, "0")
+                insertar_notificacion("Terminal 4 Recibio trama OnTrack Lector : " & cod_lector, "0")
 
-                If prefijo = "$" Or prefijo = "&" Or prefijo = "*" Or prefijo = "#" Then
+                If cod_lector = "$" Or cod_lector = "&" Or cod_lector = "*" Or cod_lector = "#" Then
                 Else
 
                 End If
@@ -62,7 +62,7 @@ Partial Public Class form1
                 ' equals the reader value wins. Only if none matches does a door with l = "0"
                 ' qualify, again lowest number first. Reordering the branches changes which door
                 ' is chosen when several are configured for terminal 4.
-                Select Case prefijo
+                Select Case cod_lector
 
                     Case "$"
                         If ipp1.Text = "4" And l1 = "1" Then

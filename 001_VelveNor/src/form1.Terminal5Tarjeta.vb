@@ -33,9 +33,9 @@ Partial Public Class form1
 
             If control_lectores = True Then
                 insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
-                Dim prefijo = Mid(Track, 1, 1)
-                insertar_notificacion("Terminal 5 Recibio trama OnTrack Lector : " & prefijo, "0")
-                If prefijo = "$" Or prefijo = "&" Or prefijo = "*" Or prefijo = "#" Then
+                Dim cod_lector = Mid(Track, 1, 1)
+                insertar_notificacion("Terminal 5 Recibio trama OnTrack Lector : " & cod_lector, "0")
+                If cod_lector = "$" Or cod_lector = "&" Or cod_lector = "*" Or cod_lector = "#" Then
                 Else
                 End If
                 ' The prefix picks a reader code: $ is 1, & is 2, * is 3, # is 4. Each case scans
@@ -44,7 +44,7 @@ Partial Public Class form1
                 ' 5 with lN = "0". An exact match on a high door therefore beats a "0" door with a
                 ' lower number. Example: with l2 = "0" and l7 = "3", both on terminal 5, a "*"
                 ' frame gives puerta5 = "7".
-                Select Case prefijo
+                Select Case cod_lector
                     Case "$"
                         If ipp1.Text = "5" And l1 = "1" Then
                             puerta5 = "1"

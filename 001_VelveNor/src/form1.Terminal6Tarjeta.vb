@@ -47,9 +47,9 @@ Partial Public Class form1
         If control_lectores = True Then
             insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
 
-            Dim prefijo As String = Mid(Track, 1, 1)
+            Dim cod_lector As String = Mid(Track, 1, 1)
 
-            insertar_notificacion("Terminal 6 Recibio trama OnTrack Lector : " & prefijo, "0")
+            insertar_notificacion("Terminal 6 Recibio trama OnTrack Lector : " & cod_lector, "0")
 
             ' Each prefix maps to one reader code: "$" to "1", "&" to "2", "*" to "3", "#" to "4".
             ' A door i from 1 to 15 is chosen when ippi holds "6" and li holds that code, and the
@@ -57,7 +57,7 @@ Partial Public Class form1
             ' door whose ippi is "6" and li is "0". So an exact reader match on door 9 beats a "0"
             ' entry on door 2. Any other prefix, or no match at all, leaves puerta6 untouched and
             ' puerta_encontrada False.
-            Select Case prefijo
+            Select Case cod_lector
 
                 Case "$"
                     If ipp1.Text = "6" And l1 = "1" Then

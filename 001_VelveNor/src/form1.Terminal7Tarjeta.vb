@@ -30,7 +30,7 @@ Partial Public Class form1
         Else
             ' Reset on every read that goes through identification. It is not reset in file mode.
             timeout_t7 = 0
-            Dim prefijo As String
+            Dim cod_lector As String
             insertar_notificacion("Terminal 7 Recibio trama OnTrack: " & Track, "1")
             ' Starts False. It becomes True only when a slot mapping below assigns puerta7.
             Dim puerta_encontrada As Boolean
@@ -44,10 +44,10 @@ Partial Public Class form1
                 ' The first character of the track is the reader prefix. "$", "&", "*" and "#" map
                 ' to reader values "1" to "4". Any other character matches no Case, so puerta_encontrada
                 ' stays False.
-                prefijo = Mid(Track, 1, 1)
-                insertar_notificacion("Terminal 7 Recibio trama OnTrack Lector : " & prefijo, "0")
+                cod_lector = Mid(Track, 1, 1)
+                insertar_notificacion("Terminal 7 Recibio trama OnTrack Lector : " & cod_lector, "0")
 
-                Select Case prefijo
+                Select Case cod_lector
 
                     ' Slots 1 to 15 are searched in two passes for the first one whose ipp text is
                     ' "7". The first pass needs that slot's reader value to equal this prefix's

@@ -23,7 +23,7 @@ Partial Public Class form1
         ' A local Boolean starts as False on every call. It stays False unless a door slot below
         ' matches.
         Dim puerta_encontrada As Boolean
-        Dim prefijo As String
+        Dim cod_lector As String
         Dim numero_tarjeta As String
         Dim largo As Integer
 
@@ -33,9 +33,9 @@ Partial Public Class form1
             insertar_notificacion("Parametro ( Control Lectores ) activado " & control_lectores, "0")
             ' The first character marks which reader on the terminal sent the frame. An empty
             ' Track gives "", which matches no case, so no door is chosen.
-            prefijo = Mid(Track, 1, 1)
-            insertar_notificacion("Terminal 8 Recibio trama OnTrack Lector : " & prefijo, "0")
-            If prefijo = "$" Or prefijo = "&" Or prefijo = "*" Or prefijo = "#" Then
+            cod_lector = Mid(Track, 1, 1)
+            insertar_notificacion("Terminal 8 Recibio trama OnTrack Lector : " & cod_lector, "0")
+            If cod_lector = "$" Or cod_lector = "&" Or cod_lector = "*" Or cod_lector = "#" Then
 
             Else
 
@@ -45,7 +45,7 @@ Partial Public Class form1
             ' scanned in order. A slot whose ipp is "8" and whose l value equals the reader code
             ' wins first. Only if none of the 15 does, the first slot with ipp "8" and l "0" is
             ' used. Any other first character leaves puerta8 and puerta_encontrada unchanged.
-            Select Case prefijo
+            Select Case cod_lector
                 Case "$"
                     ' Because this is one ElseIf chain, an exact reader match in any slot beats an
                     ' l = "0" slot with a lower number. Putting the "0" checks earlier would let a

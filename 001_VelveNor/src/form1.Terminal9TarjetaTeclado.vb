@@ -25,7 +25,7 @@ Partial Public Class form1
         timeout_t4 = 0
         insertar_notificacion("Terminal 9 Recibio trama OnTrack: " & Track, "1")
         Dim puerta_encontrada As Boolean
-        Dim prefijo As String
+        Dim cod_lector As String
 
         ' With reader control off, no door is resolved here. puerta_encontrada stays False, so modes 1
         ' and 2 fall back to door 9, and any other mode keeps whatever puerta9 held before.
@@ -34,10 +34,10 @@ Partial Public Class form1
             ' The first character of the frame identifies the physical reader: $ is reader 1, & is
             ' 2, * is 3 and # is 4. Any other character matches no case and leaves puerta_encontrada
             ' False.
-            prefijo = Mid(Track, 1, 1)
-            insertar_notificacion("Terminal 9 Recibio trama OnTrack Lector : " & prefijo, "0")
+            cod_lector = Mid(Track, 1, 1)
+            insertar_notificacion("Terminal 9 Recibio trama OnTrack Lector : " & cod_lector, "0")
 
-            Select Case prefijo
+            Select Case cod_lector
                 Case "$"
                     ' Slots are tried 1 to 15 and the first match wins. Only slots whose ipp text
                     ' is "9" belong to this terminal. The first pass wants l equal to this
