@@ -11,7 +11,7 @@ Public Class Nhorario
     End Sub
 
     ' An hour left empty is saved as 00:00, as the tramo editor does: the readers compare each hour
-    ' of the day as a time (Form1.53.vb), and "00:00" stands for a shift that is not used.
+    ' of the day as a time (form1.Terminal1Fichaje.vb), and "00:00" stands for a shift that is not used.
     Friend Shared Sub horas_vacias_a_cero(ByVal f As Form)
         For Each n As String In {"hentr1_", "hsal1_", "hentr2_", "hsal2_"}
             For i As Integer = 0 To 6

@@ -6,8 +6,8 @@ Public Class Asistencia
     Private Function Empleado() As String
         Sql("DELETE FROM camareros WHERE usuario = 'g4'")
         Sql("INSERT INTO camareros(usuario, nombre, apellidos, activo, encargado, gestion, password, filename, usuarios, configuracion, vendedores, departamentos, fichajes, incidencias, accesos, horarios, codigos, familias, ofertas, reservas, ventas, locales, configuracion_tpv) VALUES('g4', 'G', 'Cuatro', '1', '1', '1', '', '', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)")
-        F1().MenuStrip1.Enabled = True ' as the end of the start leaves it (form1.7.vb:404)
-        If F1().KBIOMAXctl1 Is Nothing Then F1().KBIOMAXctl1 = New KNet.BioNet ' as the start makes it (form1.7.vb:28)
+        F1().MenuStrip1.Enabled = True ' as the end of the start leaves it (form1.ArranqueConfiguracion.vb:417)
+        If F1().KBIOMAXctl1 Is Nothing Then F1().KBIOMAXctl1 = New KNet.BioNet ' as the start makes it (form1.ArranqueConfiguracion.vb:28)
         F1().identificacion_usuario("g4")
         For Each t As String In {"fichajes", "incidencias", "accesos", "eventos_especiales", "monitorizacion", "monitorizacion_ent"}
             Sql("DELETE FROM " & t & " WHERE codusuario = 901")

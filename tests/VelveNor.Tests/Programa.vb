@@ -74,7 +74,7 @@ Friend Module Programa
             f.password.Text = VelveNor.My.MySettings.Default.password
             f.KBIOMAXctl1 = New KNet.BioNet
             f.Conexion()
-            NSDK.NSDK_Ini() ' the fingerprint SDK, as the start opens it (form1.7.vb)
+            NSDK.NSDK_Ini() ' the fingerprint SDK, as the start opens it (form1.ArranqueConfiguracion.vb)
             f.MenuStrip1.Enabled = True
             ' No tray balloons: Mono's NotifyIcon balloon can crash the test domain's unload.
             VelveNor.My.MySettings.Default.no_globos = "1"

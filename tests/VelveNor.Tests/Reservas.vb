@@ -547,7 +547,7 @@ Public Class ReservasYKiosko
         d.Hide()
     End Sub
 
-    ' A new install: the start puts My.Settings.maximas_sanciones in Opciones (form1.7.vb) and
+    ' A new install: the start puts My.Settings.maximas_sanciones in Opciones (form1.ArranqueConfiguracion.vb) and
     ' Comprobar Disponibilidad compares the member's sanctions with it.
     <Fact>
     Public Sub V17_MaquinaSeReservaConLosAjustesDeUnaInstalacionNueva()

@@ -39,7 +39,7 @@ Public Class Terminales
     Public Sub New(ByVal oT As Terminal)
         m_oT = oT
         f = F1()
-        ' What the start reads from CONFIGURACION 27, 12, 16, 5 (form1.7.vb): access mode, door 1 on terminal 1, relay 1, 3 s.
+        ' What the start reads from CONFIGURACION 27, 12, 16, 5 (form1.ArranqueConfiguracion.vb): access mode, door 1 on terminal 1, relay 1, 3 s.
         f.tipo = "Fichaje"
         f.tt1.Text = "1" : f.ipp1.Text = "1" : f.rp1.Text = "1" : f.segaper.Text = "3"
         f.tt9.Text = "1" : f.ipp9.Text = "9" : f.rp9.Text = "2" : f.segaper9.Text = "2"
