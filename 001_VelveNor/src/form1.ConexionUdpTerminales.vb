@@ -26,7 +26,7 @@ Partial Public Class form1
     ''' return value and no exception on a nonzero result, so callers carry on with setup and
     ''' activation even when the open failed.
     ''' </summary>
-    Private Sub cmdOpenUDP_Click(ByVal ip As String, ByVal disp As Integer, ByVal puerto As String)
+    Private Sub abrir_puerto_udp_lector(ByVal ip As String, ByVal disp As Integer, ByVal puerto As String)
         Dim nRet As Byte
         Select Case disp
             Case 1
@@ -178,123 +178,123 @@ Partial Public Class form1
                         ' The open comes only after this pause following the reset. Removing or
                         ' shortening it changes how soon the reset terminal is contacted.
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip1.Text, i, Puerto_T_1.Text)
+                        abrir_puerto_udp_lector(ip1.Text, i, Puerto_T_1.Text)
                         ' Setup and activation always follow the open for this terminal, even if
                         ' the open returned nonzero.
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 2
                     If ip2.Text <> "" Then
                         nRet = KBIOMAXctl2.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip2.Text, i, Puerto_T_2.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip2.Text, i, Puerto_T_2.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 3
                     If ip3.Text <> "" Then
                         nRet = KBIOMAXctl3.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip3.Text, i, Puerto_T_3.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip3.Text, i, Puerto_T_3.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 4
                     If ip4.Text <> "" Then
                         nRet = KBIOMAXctl4.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip4.Text, i, Puerto_T_4.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip4.Text, i, Puerto_T_4.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 5
                     If ip5.Text <> "" Then
                         nRet = KBIOMAXctl5.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip5.Text, i, Puerto_T_5.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip5.Text, i, Puerto_T_5.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 6
                     If ip6.Text <> "" Then
                         nRet = KBIOMAXctl6.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip6.Text, i, Puerto_T_6.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip6.Text, i, Puerto_T_6.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 7
                     If ip7.Text <> "" Then
                         nRet = KBIOMAXctl7.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip7.Text, i, Puerto_T_7.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip7.Text, i, Puerto_T_7.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 8
                     If ip8.Text <> "" Then
                         nRet = KBIOMAXctl8.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip8.Text, i, Puerto_T_8.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip8.Text, i, Puerto_T_8.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 9
                     If ip9.Text <> "" Then
                         nRet = KBIOMAXctl9.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip9.Text, i, Puerto_T_9.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip9.Text, i, Puerto_T_9.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 10
                     If ip10.Text <> "" Then
                         nRet = KBIOMAXctl10.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip10.Text, i, Puerto_T_10.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip10.Text, i, Puerto_T_10.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 11
                     If ip11.Text <> "" Then
                         nRet = KBIOMAXctl11.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip11.Text, i, Puerto_T_11.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip11.Text, i, Puerto_T_11.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 12
                     If ip12.Text <> "" Then
                         nRet = KBIOMAXctl12.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip12.Text, i, Puerto_T_12.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip12.Text, i, Puerto_T_12.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 13
                     If ip13.Text <> "" Then
                         nRet = KBIOMAXctl13.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip13.Text, i, Puerto_T_13.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip13.Text, i, Puerto_T_13.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 14
                     If ip14.Text <> "" Then
                         nRet = KBIOMAXctl14.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip14.Text, i, Puerto_T_14.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip14.Text, i, Puerto_T_14.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
                 Case 15
                     If ip15.Text <> "" Then
                         nRet = KBIOMAXctl15.HotReset()
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip15.Text, i, Puerto_T_15.Text)
-                        cmdSetUpBioMax2_Click(i)
-                        cmdActivate3_Click(i)
+                        abrir_puerto_udp_lector(ip15.Text, i, Puerto_T_15.Text)
+                        configurar_lector_biomax(i)
+                        pitido_lector(i)
                     End If
             End Select
 
@@ -316,100 +316,100 @@ Partial Public Class form1
         Select Case i
             Case 1
                 If ip1.Text <> "" Then
-                    cmdOpenUDP_Click(ip1.Text, i, Puerto_T_1.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip1.Text, i, Puerto_T_1.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 2
                 If ip2.Text <> "" Then
 
-                    cmdOpenUDP_Click(ip2.Text, i, Puerto_T_2.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip2.Text, i, Puerto_T_2.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 3
                 If ip3.Text <> "" Then
-                    cmdOpenUDP_Click(ip3.Text, i, Puerto_T_3.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip3.Text, i, Puerto_T_3.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 4
                 If ip4.Text <> "" Then
-                    cmdOpenUDP_Click(ip4.Text, i, Puerto_T_4.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip4.Text, i, Puerto_T_4.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 5
                 If ip5.Text <> "" Then
-                    cmdOpenUDP_Click(ip5.Text, i, Puerto_T_5.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip5.Text, i, Puerto_T_5.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 6
                 If ip6.Text <> "" Then
-                    cmdOpenUDP_Click(ip6.Text, i, Puerto_T_6.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip6.Text, i, Puerto_T_6.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 7
                 If ip7.Text <> "" Then
 
-                    cmdOpenUDP_Click(ip7.Text, i, Puerto_T_7.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip7.Text, i, Puerto_T_7.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 8
                 If ip8.Text <> "" Then
-                    cmdOpenUDP_Click(ip8.Text, i, Puerto_T_8.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip8.Text, i, Puerto_T_8.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 9
                 If ip9.Text <> "" Then
-                    cmdOpenUDP_Click(ip9.Text, i, Puerto_T_9.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip9.Text, i, Puerto_T_9.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 10
                 If ip10.Text <> "" Then
 
-                    cmdOpenUDP_Click(ip10.Text, i, Puerto_T_10.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip10.Text, i, Puerto_T_10.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 11
                 If ip11.Text <> "" Then
-                    cmdOpenUDP_Click(ip11.Text, i, Puerto_T_11.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip11.Text, i, Puerto_T_11.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 12
                 If ip12.Text <> "" Then
 
                     ' The literal 12 equals i in this Case, so terminal 12 behaves like the
                     ' others.
-                    cmdOpenUDP_Click(ip12.Text, 12, Puerto_T_12.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip12.Text, 12, Puerto_T_12.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 13
                 If ip13.Text <> "" Then
-                    cmdOpenUDP_Click(ip13.Text, i, Puerto_T_13.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip13.Text, i, Puerto_T_13.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 14
                 If ip14.Text <> "" Then
-                    cmdOpenUDP_Click(ip14.Text, i, Puerto_T_14.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip14.Text, i, Puerto_T_14.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
             Case 15
                 If ip15.Text <> "" Then
 
-                    cmdOpenUDP_Click(ip15.Text, i, Puerto_T_15.Text)
-                    cmdSetUpBioMax2_Click(i)
-                    cmdActivate3_Click(i)
+                    abrir_puerto_udp_lector(ip15.Text, i, Puerto_T_15.Text)
+                    configurar_lector_biomax(i)
+                    pitido_lector(i)
                 End If
         End Select
 

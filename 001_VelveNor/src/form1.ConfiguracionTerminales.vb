@@ -113,13 +113,13 @@ Partial Public Class form1
                                     ' The UDP socket is opened with the row's ip and the port from
                                     ' Puerto_T_1, then setup and activation are called with the
                                     ' slot number.
-                                    cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_1.Text)
+                                    abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_1.Text)
                                     ' Each slot has its own timer. Slot 1 uses Timer2, slots 2 to
                                     ' 5 use Timer3 to Timer6, and slots 6 to 15 use Timer12 to
                                     ' Timer21.
                                     Timer2.Enabled = True
-                                    cmdSetUpBioMax2_Click(x)
-                                    cmdActivate3_Click(x)
+                                    configurar_lector_biomax(x)
+                                    pitido_lector(x)
                                     ' The notification adds the ip to the description, so
                                     ' activations can be told apart in the log.
                                     insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
@@ -189,10 +189,10 @@ Partial Public Class form1
                             Else
 
                                 If T_T_2.Text <> "1" Then
-                                    cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_2.Text)
+                                    abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_2.Text)
                                     Timer3.Enabled = True
-                                    cmdSetUpBioMax2_Click(x)
-                                    cmdActivate3_Click(x)
+                                    configurar_lector_biomax(x)
+                                    pitido_lector(x)
                                     insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
                                 Else
                                     conectar_syris(ip2.Text, Puerto_T_2.Text, "2")
@@ -248,10 +248,10 @@ Partial Public Class form1
                                 e_p3.BackColor = Color.White
                             Else
                                 If T_T_3.Text <> "1" Then
-                                    cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_3.Text)
+                                    abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_3.Text)
                                     Timer4.Enabled = True
-                                    cmdSetUpBioMax2_Click(x)
-                                    cmdActivate3_Click(x)
+                                    configurar_lector_biomax(x)
+                                    pitido_lector(x)
                                     insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
                                 Else
                                     conectar_syris(ip3.Text, Puerto_T_3.Text, "3")
@@ -306,10 +306,10 @@ Partial Public Class form1
                             Else
 
                                 If T_T_4.Text <> "1" Then
-                                    cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_4.Text)
+                                    abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_4.Text)
                                     Timer5.Enabled = True
-                                    cmdSetUpBioMax2_Click(x)
-                                    cmdActivate3_Click(x)
+                                    configurar_lector_biomax(x)
+                                    pitido_lector(x)
                                     insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
                                 Else
                                     conectar_syris(ip4.Text, Puerto_T_4.Text, "4")
@@ -364,10 +364,10 @@ Partial Public Class form1
                             Else
 
                                 If T_T_5.Text <> "1" Then
-                                    cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_5.Text)
+                                    abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_5.Text)
                                     Timer6.Enabled = True
-                                    cmdSetUpBioMax2_Click(x)
-                                    cmdActivate3_Click(x)
+                                    configurar_lector_biomax(x)
+                                    pitido_lector(x)
                                     insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
                                 Else
                                     conectar_syris(ip5.Text, Puerto_T_5.Text, "5")
@@ -423,10 +423,10 @@ Partial Public Class form1
 
 
                                 If T_T_6.Text <> "1" Then
-                                    cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_6.Text)
+                                    abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_6.Text)
                                     Timer12.Enabled = True
-                                    cmdSetUpBioMax2_Click(x)
-                                    cmdActivate3_Click(x)
+                                    configurar_lector_biomax(x)
+                                    pitido_lector(x)
                                     insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
                                 Else
                                     conectar_syris(ip6.Text, Puerto_T_6.Text, "6")
@@ -466,12 +466,12 @@ Partial Public Class form1
 
                             ' In these slots the UDP connection is opened before dat is shown and
                             ' before the activation is logged.
-                            cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_7.Text)
+                            abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_7.Text)
                             dat.Show()
                             dat.ListBox1.Items.Add("Activando Dispositivo " & reader2("descripcion"))
                             insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
-                            cmdSetUpBioMax2_Click(x)
-                            cmdActivate3_Click(x)
+                            configurar_lector_biomax(x)
+                            pitido_lector(x)
                             Timer13.Enabled = True
                             Timer27.Enabled = True
                             usando_t7 = True
@@ -503,12 +503,12 @@ Partial Public Class form1
                         If ip8.Text <> "" Then
                             desc8.Text = reader2("descripcion")
                             ventcontrol.np8.Text = desc8.Text
-                            cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_8.Text)
+                            abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_8.Text)
                             dat.Show()
                             dat.ListBox1.Items.Add("Activando Dispositivo " & reader2("descripcion"))
                             insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
-                            cmdSetUpBioMax2_Click(x)
-                            cmdActivate3_Click(x)
+                            configurar_lector_biomax(x)
+                            pitido_lector(x)
                             Timer14.Enabled = True
                             Timer27.Enabled = True
                             usando_t8 = True
@@ -539,12 +539,12 @@ Partial Public Class form1
                         If ip9.Text <> "" Then
                             desc9.Text = reader2("descripcion")
                             ventcontrol.np9.Text = desc9.Text
-                            cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_9.Text)
+                            abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_9.Text)
                             dat.Show()
                             dat.ListBox1.Items.Add("Activando Dispositivo " & reader2("descripcion"))
                             insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
-                            cmdSetUpBioMax2_Click(x)
-                            cmdActivate3_Click(x)
+                            configurar_lector_biomax(x)
+                            pitido_lector(x)
                             Timer15.Enabled = True
                             Timer27.Enabled = True
                             usando_t9 = True
@@ -575,12 +575,12 @@ Partial Public Class form1
                         If ip10.Text <> "" Then
                             desc10.Text = reader2("descripcion")
                             ventcontrol.np10.Text = desc10.Text
-                            cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_10.Text)
+                            abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_10.Text)
                             dat.Show()
                             dat.ListBox1.Items.Add("Activando Dispositivo " & reader2("descripcion"))
                             insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
-                            cmdSetUpBioMax2_Click(x)
-                            cmdActivate3_Click(x)
+                            configurar_lector_biomax(x)
+                            pitido_lector(x)
                             Timer16.Enabled = True
                             Timer27.Enabled = True
                             usando_t10 = True
@@ -611,12 +611,12 @@ Partial Public Class form1
                         If ip11.Text <> "" Then
                             desc11.Text = reader2("descripcion")
                             ventcontrol.np11.Text = desc11.Text
-                            cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_11.Text)
+                            abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_11.Text)
                             dat.Show()
                             dat.ListBox1.Items.Add("Activando Dispositivo " & reader2("descripcion"))
                             insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
-                            cmdSetUpBioMax2_Click(x)
-                            cmdActivate3_Click(x)
+                            configurar_lector_biomax(x)
+                            pitido_lector(x)
                             Timer17.Enabled = True
                             Timer27.Enabled = True
                             usando_t11 = True
@@ -647,12 +647,12 @@ Partial Public Class form1
                         If ip12.Text <> "" Then
                             desc12.Text = reader2("descripcion")
                             ventcontrol.np12.Text = desc12.Text
-                            cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_12.Text)
+                            abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_12.Text)
                             dat.Show()
                             dat.ListBox1.Items.Add("Activando Dispositivo " & reader2("descripcion"))
                             insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
-                            cmdSetUpBioMax2_Click(x)
-                            cmdActivate3_Click(x)
+                            configurar_lector_biomax(x)
+                            pitido_lector(x)
                             Timer18.Enabled = True
                             Timer27.Enabled = True
                             usando_t12 = True
@@ -682,12 +682,12 @@ Partial Public Class form1
                         If ip13.Text <> "" Then
                             desc13.Text = reader2("descripcion")
                             ventcontrol.np13.Text = desc13.Text
-                            cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_13.Text)
+                            abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_13.Text)
                             dat.Show()
                             dat.ListBox1.Items.Add("Activando Dispositivo " & reader2("descripcion"))
                             insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
-                            cmdSetUpBioMax2_Click(x)
-                            cmdActivate3_Click(x)
+                            configurar_lector_biomax(x)
+                            pitido_lector(x)
                             Timer19.Enabled = True
                             Timer27.Enabled = True
                             usando_t13 = True
@@ -717,12 +717,12 @@ Partial Public Class form1
                         If ip14.Text <> "" Then
                             desc14.Text = reader2("descripcion")
                             ventcontrol.np14.Text = desc14.Text
-                            cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_14.Text)
+                            abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_14.Text)
                             dat.Show()
                             dat.ListBox1.Items.Add("Activando Dispositivo " & reader2("descripcion"))
                             insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
-                            cmdSetUpBioMax2_Click(x)
-                            cmdActivate3_Click(x)
+                            configurar_lector_biomax(x)
+                            pitido_lector(x)
                             Timer20.Enabled = True
                             Timer27.Enabled = True
                             usando_t14 = True
@@ -751,12 +751,12 @@ Partial Public Class form1
                         If ip15.Text <> "" Then
                             desc15.Text = reader2("descripcion")
                             ventcontrol.np15.Text = desc15.Text
-                            cmdOpenUDP_Click(reader2("ip"), x, Puerto_T_15.Text)
+                            abrir_puerto_udp_lector(reader2("ip"), x, Puerto_T_15.Text)
                             dat.Show()
                             dat.ListBox1.Items.Add("Activando Dispositivo " & reader2("descripcion"))
                             insertar_notificacion("Activando Dispositivo " & reader2("descripcion") & " " & reader2("ip"), "0")
-                            cmdSetUpBioMax2_Click(x)
-                            cmdActivate3_Click(x)
+                            configurar_lector_biomax(x)
+                            pitido_lector(x)
                             Timer21.Enabled = True
                             Timer27.Enabled = True
                             usando_t15 = True

@@ -8,7 +8,7 @@ Partial Public Class form1
     ''' </summary>
     Public tvalor As String
     ''' <summary>
-    ''' Holds "BIOMAX2" or "KBIO2-ON", as set by cmdSetUpBioMax2_Click.
+    ''' Holds "BIOMAX2" or "KBIO2-ON", as set by configurar_lector_biomax.
     ''' </summary>
     Private sTipHard As String
 
@@ -315,7 +315,7 @@ Partial Public Class form1
 
     ' INICIO BM2
 
-    Private Sub cmdSetUpBioMax2_Click(ByVal zt As Integer)
+    Private Sub configurar_lector_biomax(ByVal zt As Integer)
         ' zt is the reader slot from 1 to 15 and chooses the matching KBIOMAXctl control. Any
         ' other value does nothing and leaves sTipHard unchanged.
         Select Case zt
@@ -464,7 +464,7 @@ Partial Public Class form1
     ''' Sends the same output call to the reader in slot zt, from 1 to 15. Other values do nothing
     ''' and leave the status text as it was.
     ''' </summary>
-    Private Sub cmdActivate3_Click(ByVal zt As Integer)
+    Private Sub pitido_lector(ByVal zt As Integer)
         Select Case zt
 
             Case 1

@@ -52,9 +52,9 @@ Partial Public Class form1
 
                         ' Open, then set up, then activate, all with the same terminal number.
                         ' Setup and activation act on the link this call opens.
-                        cmdOpenUDP_Click(ip1.Text, 1, Puerto_T_1.Text)
-                        cmdSetUpBioMax2_Click(1)
-                        cmdActivate3_Click(1)
+                        abrir_puerto_udp_lector(ip1.Text, 1, Puerto_T_1.Text)
+                        configurar_lector_biomax(1)
+                        pitido_lector(1)
                     Else
                     End If
                 End If
@@ -104,9 +104,9 @@ Partial Public Class form1
                         val_Comb = KBIOMAXctl2.HotReset
 
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip2.Text, 2, Puerto_T_2.Text)
-                        cmdSetUpBioMax2_Click(2)
-                        cmdActivate3_Click(2)
+                        abrir_puerto_udp_lector(ip2.Text, 2, Puerto_T_2.Text)
+                        configurar_lector_biomax(2)
+                        pitido_lector(2)
                     Else
                     End If
                 End If
@@ -150,9 +150,9 @@ Partial Public Class form1
                         val_Comb = KBIOMAXctl3.HotReset
 
                         WaitSeconds(5)
-                        cmdOpenUDP_Click(ip3.Text, 3, Puerto_T_3.Text)
-                        cmdSetUpBioMax2_Click(3)
-                        cmdActivate3_Click(3)
+                        abrir_puerto_udp_lector(ip3.Text, 3, Puerto_T_3.Text)
+                        configurar_lector_biomax(3)
+                        pitido_lector(3)
 
                     Else
 
@@ -198,9 +198,9 @@ Partial Public Class form1
 
                         WaitSeconds(5)
 
-                        cmdOpenUDP_Click(ip4.Text, 4, Puerto_T_4.Text)
-                        cmdSetUpBioMax2_Click(4)
-                        cmdActivate3_Click(4)
+                        abrir_puerto_udp_lector(ip4.Text, 4, Puerto_T_4.Text)
+                        configurar_lector_biomax(4)
+                        pitido_lector(4)
                     Else
 
                     End If
@@ -246,9 +246,9 @@ Partial Public Class form1
                     insertar_notificacion("Reactivando Dispositivo " & desc5.Text & " " & ip5.Text, "0")
 
                     If T_T_5.Text <> "1" Then
-                        cmdOpenUDP_Click(ip5.Text, 5, Puerto_T_5.Text)
-                        cmdSetUpBioMax2_Click(5)
-                        cmdActivate3_Click(5)
+                        abrir_puerto_udp_lector(ip5.Text, 5, Puerto_T_5.Text)
+                        configurar_lector_biomax(5)
+                        pitido_lector(5)
                     Else
 
                         ' For terminals 5 and 6, a T_T value of "1" opens the link through
@@ -299,10 +299,10 @@ Partial Public Class form1
 
                     If T_T_6.Text <> "1" Then
 
-                        cmdOpenUDP_Click(ip6.Text, 6, Puerto_T_6.Text)
+                        abrir_puerto_udp_lector(ip6.Text, 6, Puerto_T_6.Text)
 
-                        cmdSetUpBioMax2_Click(6)
-                        cmdActivate3_Click(6)
+                        configurar_lector_biomax(6)
+                        pitido_lector(6)
                     Else
 
 
@@ -347,11 +347,11 @@ Partial Public Class form1
                     val_Comb = KBIOMAXctl7.HotReset()
                     WaitSeconds(5)
 
-                    cmdOpenUDP_Click(ip7.Text, 7, Puerto_T_7.Text)
+                    abrir_puerto_udp_lector(ip7.Text, 7, Puerto_T_7.Text)
                     dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc7.Text)
                     insertar_notificacion("Reactivando Dispositivo " & desc7.Text & " " & ip7.Text, "0")
-                    cmdSetUpBioMax2_Click(7)
-                    cmdActivate3_Click(7)
+                    configurar_lector_biomax(7)
+                    pitido_lector(7)
 
                 End If
 
@@ -387,11 +387,11 @@ Partial Public Class form1
                     ' Perform soft reset
                     val_Comb = KBIOMAXctl8.HotReset()
                     WaitSeconds(5)
-                    cmdOpenUDP_Click(ip8.Text, 8, Puerto_T_8.Text)
+                    abrir_puerto_udp_lector(ip8.Text, 8, Puerto_T_8.Text)
                     dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc8.Text)
                     insertar_notificacion("Reactivando Dispositivo " & desc8.Text & " " & ip8.Text, "0")
-                    cmdSetUpBioMax2_Click(8)
-                    cmdActivate3_Click(8)
+                    configurar_lector_biomax(8)
+                    pitido_lector(8)
                 End If
 
                 desconex_t8 = False
@@ -427,11 +427,11 @@ Partial Public Class form1
                     val_Comb = KBIOMAXctl9.HotReset()
                     WaitSeconds(5)
 
-                    cmdOpenUDP_Click(ip9.Text, 9, Puerto_T_9.Text)
+                    abrir_puerto_udp_lector(ip9.Text, 9, Puerto_T_9.Text)
                     dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc9.Text)
                     insertar_notificacion("Reactivando Dispositivo " & desc9.Text & " " & ip9.Text, "0")
-                    cmdSetUpBioMax2_Click(9)
-                    cmdActivate3_Click(9)
+                    configurar_lector_biomax(9)
+                    pitido_lector(9)
                 End If
 
                 desconex_t9 = False
@@ -467,11 +467,11 @@ Partial Public Class form1
                     val_Comb = KBIOMAXctl10.HotReset()
                     WaitSeconds(5)
 
-                    cmdOpenUDP_Click(ip10.Text, 10, Puerto_T_10.Text)
+                    abrir_puerto_udp_lector(ip10.Text, 10, Puerto_T_10.Text)
                     dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc10.Text)
                     insertar_notificacion("Reactivando Dispositivo " & desc10.Text & " " & ip10.Text, "0")
-                    cmdSetUpBioMax2_Click(10)
-                    cmdActivate3_Click(10)
+                    configurar_lector_biomax(10)
+                    pitido_lector(10)
                 End If
 
                 desconex_t10 = False
@@ -507,11 +507,11 @@ Partial Public Class form1
                     val_Comb = KBIOMAXctl11.HotReset()
                     WaitSeconds(5)
 
-                    cmdOpenUDP_Click(ip11.Text, 11, Puerto_T_11.Text)
+                    abrir_puerto_udp_lector(ip11.Text, 11, Puerto_T_11.Text)
                     dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc11.Text)
                     insertar_notificacion("Reactivando Dispositivo " & desc11.Text & " " & ip11.Text, "0")
-                    cmdSetUpBioMax2_Click(11)
-                    cmdActivate3_Click(11)
+                    configurar_lector_biomax(11)
+                    pitido_lector(11)
                 End If
 
                 desconex_t11 = False
@@ -547,11 +547,11 @@ Partial Public Class form1
                     val_Comb = KBIOMAXctl12.HotReset()
                     WaitSeconds(5)
 
-                    cmdOpenUDP_Click(ip12.Text, 12, Puerto_T_12.Text)
+                    abrir_puerto_udp_lector(ip12.Text, 12, Puerto_T_12.Text)
                     dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc12.Text)
                     insertar_notificacion("Reactivando Dispositivo " & desc12.Text & " " & ip12.Text, "0")
-                    cmdSetUpBioMax2_Click(12)
-                    cmdActivate3_Click(12)
+                    configurar_lector_biomax(12)
+                    pitido_lector(12)
                 End If
 
                 desconex_t12 = False
@@ -587,11 +587,11 @@ Partial Public Class form1
                     val_Comb = KBIOMAXctl13.HotReset()
                     WaitSeconds(5)
 
-                    cmdOpenUDP_Click(ip13.Text, 13, Puerto_T_13.Text)
+                    abrir_puerto_udp_lector(ip13.Text, 13, Puerto_T_13.Text)
                     dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc13.Text)
                     insertar_notificacion("Reactivando Dispositivo " & desc13.Text & " " & ip13.Text, "0")
-                    cmdSetUpBioMax2_Click(13)
-                    cmdActivate3_Click(13)
+                    configurar_lector_biomax(13)
+                    pitido_lector(13)
                 End If
 
                 desconex_t13 = False
@@ -627,11 +627,11 @@ Partial Public Class form1
                     val_Comb = KBIOMAXctl14.HotReset()
                     WaitSeconds(5)
 
-                    cmdOpenUDP_Click(ip14.Text, 14, Puerto_T_14.Text)
+                    abrir_puerto_udp_lector(ip14.Text, 14, Puerto_T_14.Text)
                     dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc14.Text)
                     insertar_notificacion("Reactivando Dispositivo " & desc14.Text & " " & ip14.Text, "0")
-                    cmdSetUpBioMax2_Click(14)
-                    cmdActivate3_Click(14)
+                    configurar_lector_biomax(14)
+                    pitido_lector(14)
                 End If
 
                 desconex_t14 = False
@@ -668,11 +668,11 @@ Partial Public Class form1
                     val_Comb = KBIOMAXctl15.HotReset()
                     WaitSeconds(5)
 
-                    cmdOpenUDP_Click(ip15.Text, 15, Puerto_T_15.Text)
+                    abrir_puerto_udp_lector(ip15.Text, 15, Puerto_T_15.Text)
                     dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc15.Text)
                     insertar_notificacion("Reactivando Dispositivo " & desc15.Text & " " & ip15.Text, "0")
-                    cmdSetUpBioMax2_Click(15)
-                    cmdActivate3_Click(15)
+                    configurar_lector_biomax(15)
+                    pitido_lector(15)
                 End If
 
                 desconex_t15 = False

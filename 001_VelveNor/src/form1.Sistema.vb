@@ -180,7 +180,7 @@ Partial Public Class form1
     '###############################################
 
     ' Terminal Syris (tipo "1") n = "1".."6": enlace TCP socketCliente .. socketCliente_6 con la ip
-    ' y el puerto de confiterminales ("" o "0" deja el de ClaseClienteSocket, como cmdOpenUDP_Click).
+    ' y el puerto de confiterminales ("" o "0" deja el de ClaseClienteSocket, como abrir_puerto_udp_lector).
     Public Sub conectar_syris(ByVal ip As String, ByVal puerto As String, ByVal n As String)
         Dim socket As ClaseClienteSocket = socketCliente
         Select Case n
