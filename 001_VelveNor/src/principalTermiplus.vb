@@ -78,7 +78,7 @@ Public Class principalTermiplus
 
       cmd.Connection = form1.dbCon4
       cmd.CommandText = "SELECT * FROM tickets_temp"
-      cmd.CommandType = 1
+      cmd.CommandType = CommandType.Text
 
       If form1.dbCon2 IsNot Nothing Then
          form1.dbCon2.Close()
@@ -111,7 +111,7 @@ Public Class principalTermiplus
          sql = "INSERT INTO tickets (N_ticket,local,tpv,sesion,vendedor,cliente,f_pago,fecha,hora,importe_entregado_fp1,importe_entregado_fp2,importe_devuelto,importe_total,tipo,comedor,mesa) values( @N_ticket,@local,@tpv,@sesion,@vendedor,@cliente,@f_pago,@fecha,@hora,@importe_entregado_fp1,@importe_entregado_fp2,'0',@importe_total,@tipo,@comedor,@mesa)"
          cmd1 = New MySqlCommand
          cmd1.CommandText = sql
-         cmd1.CommandType = 1
+         cmd1.CommandType = CommandType.Text
          cmd1.Connection = form1.dbCon2
          ' The main server gets numero_mio as the ticket number, not the backup number. num_ga
          ' keeps the backup number only to find this ticket's lines, and the lines get the same
@@ -147,7 +147,7 @@ Public Class principalTermiplus
          cmd1 = New MySqlCommand
          cmd.Connection = form1.dbCon5
          cmd.CommandText = "SELECT * FROM l_tickets_temp where N_ticket = @N_ticket;"
-         cmd.CommandType = 1
+         cmd.CommandType = CommandType.Text
          ' Lines are looked up by the ticket number as it was on the backup.
          cmd.Parameters.AddWithValue("@N_ticket", num_ga)
 
@@ -178,7 +178,7 @@ Public Class principalTermiplus
             ' takes the backup's precio_sIva value.
             cmd1 = New MySqlCommand
             cmd1.CommandText = sql
-            cmd1.CommandType = 1
+            cmd1.CommandType = CommandType.Text
             cmd1.Connection = form1.dbCon3
             cmd1.Parameters.AddWithValue("@N_ticket", numero_mio & "")
             cmd1.Parameters.AddWithValue("@cod_art", reader2("cod_Art"))
@@ -230,7 +230,7 @@ Public Class principalTermiplus
          sql = "truncate table l_tickets_temp"
          cmd1 = New MySqlCommand
          cmd1.CommandText = sql
-         cmd1.CommandType = 1
+         cmd1.CommandType = CommandType.Text
          cmd1.Connection = form1.dbCon4
          Try
             cmd1.ExecuteNonQuery()
@@ -241,7 +241,7 @@ Public Class principalTermiplus
          sql = "truncate table tickets_temp"
          cmd1 = New MySqlCommand
          cmd1.CommandText = sql
-         cmd1.CommandType = 1
+         cmd1.CommandType = CommandType.Text
          cmd1.Connection = form1.dbCon4
          Try
             cmd1.ExecuteNonQuery()
