@@ -42,8 +42,8 @@ Public Class analisis_Saldos
                 Try
                     form1.dbCon.Open()
                 Catch ex As MySqlException
-                    MsgBox(ex.Message.ToString)
-                    form1.gestion_de_error(ex.Message.ToString)
+                    MsgBox(ex.Message)
+                    form1.gestion_de_error(ex.Message)
                     consultaBienRealizada = False
                 End Try
 
@@ -112,8 +112,8 @@ Public Class analisis_Saldos
         Try
             form1.dbCon.Open()
         Catch ex As MySqlException
-            MsgBox(ex.Message.ToString)
-            form1.gestion_de_error(ex.Message.ToString)
+            MsgBox(ex.Message)
+            form1.gestion_de_error(ex.Message)
             consultaBienRealizada = False
         End Try
 

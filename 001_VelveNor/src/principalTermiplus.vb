@@ -62,9 +62,9 @@ Public Class principalTermiplus
             form1.dbCon4.Open()
 
          Catch myerror As MySqlException
-            form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message.ToString, "0")
-            MsgBox(myerror.Message.ToString)
-            form1.gestion_de_error(myerror.Message.ToString)
+            form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message, "0")
+            MsgBox(myerror.Message)
+            form1.gestion_de_error(myerror.Message)
             noerror = False
             If form1.dbCon5 IsNot Nothing Then
                form1.dbCon5.Close()
@@ -88,9 +88,9 @@ Public Class principalTermiplus
       Try
          reader = cmd.ExecuteReader
       Catch myerror As MySqlException
-         form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message.ToString, "0")
-         MsgBox(myerror.Message.ToString)
-         form1.gestion_de_error(myerror.Message.ToString)
+         form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message, "0")
+         MsgBox(myerror.Message)
+         form1.gestion_de_error(myerror.Message)
          form1.dbCon4.Close()
          form1.dbCon2.Close()
          form1.dbCon5.Close()
@@ -136,8 +136,8 @@ Public Class principalTermiplus
             actualizada = True
          Catch myerror As MySqlException
             form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.ToString, "0")
-            MsgBox(myerror.Message.ToString)
-            form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            form1.gestion_de_error(myerror.Message)
             actualizada = False
             noerror = False
             copiado = False
@@ -161,9 +161,9 @@ Public Class principalTermiplus
             reader2 = cmd.ExecuteReader
             actualizada = True
          Catch myerror As MySqlException
-            form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message.ToString, "0")
-            MsgBox(myerror.Message.ToString)
-            form1.gestion_de_error(myerror.Message.ToString)
+            form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message, "0")
+            MsgBox(myerror.Message)
+            form1.gestion_de_error(myerror.Message)
             actualizada = False
             noerror = False
             copiado = False
@@ -197,9 +197,9 @@ Public Class principalTermiplus
                cmd1.ExecuteNonQuery()
                actualizada = True
             Catch myerror As MySqlException
-               form1.insertar_notificacion("Actualizar Cambios servidor - Error " & myerror.Message.ToString, "0")
-               MsgBox(myerror.Message.ToString)
-               form1.gestion_de_error(myerror.Message.ToString)
+               form1.insertar_notificacion("Actualizar Cambios servidor - Error " & myerror.Message, "0")
+               MsgBox(myerror.Message)
+               form1.gestion_de_error(myerror.Message)
                actualizada = False
                noerror = False
                copiado = False
@@ -223,7 +223,7 @@ Public Class principalTermiplus
             Try
                cmd1.ExecuteNonQuery()
             Catch myerror As MySqlException
-               form1.gestion_de_error(myerror.Message.ToString)
+               form1.gestion_de_error(myerror.Message)
             End Try
          Next
       Else
@@ -235,7 +235,7 @@ Public Class principalTermiplus
          Try
             cmd1.ExecuteNonQuery()
          Catch myerror As MySqlException
-            form1.gestion_de_error(myerror.Message.ToString)
+            form1.gestion_de_error(myerror.Message)
          End Try
 
          sql = "truncate table tickets_temp"
@@ -246,7 +246,7 @@ Public Class principalTermiplus
          Try
             cmd1.ExecuteNonQuery()
          Catch myerror As MySqlException
-            form1.gestion_de_error(myerror.Message.ToString)
+            form1.gestion_de_error(myerror.Message)
          End Try
       End If
 
