@@ -258,10 +258,8 @@ Public Class principalTermiplus
    End Sub
 
    Private Sub conn_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles conn.TextChanged
-      Dim valor As String
-      valor = conn.Text
       ' Any other text leaves the status line as it was.
-      Select Case valor
+      Select Case conn.Text
          Case "1"
             serv_num.Text = "Servidor Principal"
             serv_num.ForeColor = Color.Green
