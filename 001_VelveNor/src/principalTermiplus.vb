@@ -105,7 +105,7 @@ Public Class principalTermiplus
          num_ga = reader("n_Ticket")
          copiado = True
          ' The date is sent as yyyy/MM/dd text, and MySQL accepts that form for a date.
-         Dim codigo_barras As String = Format(reader("fecha"), "yyyy/MM/dd")
+         Dim fecha_ticket As String = Format(reader("fecha"), "yyyy/MM/dd")
 
          ' importe_devuelto is always written as '0' and is not copied from the backup.
          sql = "INSERT INTO tickets (N_ticket,local,tpv,sesion,vendedor,cliente,f_pago,fecha,hora,importe_entregado_fp1,importe_entregado_fp2,importe_devuelto,importe_total,tipo,comedor,mesa) values( @N_ticket,@local,@tpv,@sesion,@vendedor,@cliente,@f_pago,@fecha,@hora,@importe_entregado_fp1,@importe_entregado_fp2,'0',@importe_total,@tipo,@comedor,@mesa)"
@@ -123,7 +123,7 @@ Public Class principalTermiplus
          cmd1.Parameters.AddWithValue("@vendedor", reader("vendedor"))
          cmd1.Parameters.AddWithValue("@cliente", reader("cliente"))
          cmd1.Parameters.AddWithValue("@f_pago", reader("f_pago"))
-         cmd1.Parameters.AddWithValue("@fecha", codigo_barras)
+         cmd1.Parameters.AddWithValue("@fecha", fecha_ticket)
          cmd1.Parameters.AddWithValue("@hora", reader("hora"))
          cmd1.Parameters.AddWithValue("@importe_entregado_fp1", reader("importe_entregado_fp1"))
          cmd1.Parameters.AddWithValue("@importe_entregado_fp2", reader("importe_entregado_fp2"))
@@ -169,7 +169,7 @@ Public Class principalTermiplus
             copiado = False
          End Try
          While reader2 IsNot Nothing AndAlso reader2.Read
-            Dim codigo_barras_l As String = Format(reader2("fecha"), "yyyy/MM/dd")
+            Dim fecha_linea As String = Format(reader2("fecha"), "yyyy/MM/dd")
 
             'insert linea de ticket con cunato servidor, y mysql local (terminal que este conectandose) 
 
@@ -186,7 +186,7 @@ Public Class principalTermiplus
             cmd1.Parameters.AddWithValue("@num_Art", reader2("num_art"))
             cmd1.Parameters.AddWithValue("@Cod_cliente", reader2("cod_cliente"))
             cmd1.Parameters.AddWithValue("@Nombre_cliente", reader2("nombre_cliente"))
-            cmd1.Parameters.AddWithValue("@fecha", codigo_barras_l)
+            cmd1.Parameters.AddWithValue("@fecha", fecha_linea)
             cmd1.Parameters.AddWithValue("@hora", reader2("hora"))
             cmd1.Parameters.AddWithValue("@Cod_Camarero", reader2("cod_camarero"))
             cmd1.Parameters.AddWithValue("@Nombre_camarero", reader2("nombre_camarero"))
