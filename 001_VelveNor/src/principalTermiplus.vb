@@ -45,17 +45,17 @@ Public Class principalTermiplus
       ElseIf form1.server2.Text = "" Then
          Exit Sub
       Else
-         Dim server2 As String
+         Dim cadena_conexion As String
          Try
             ' The schema name comes from the bd label on this form, so that label must hold it
             ' before this runs.
-            server2 = "server=" & form1.server2.Text & ";port=" & form1.port_bd2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & bd.Text
+            cadena_conexion = "server=" & form1.server2.Text & ";port=" & form1.port_bd2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & bd.Text
 
             ' Two connections to the backup are needed because the tickets_temp reader stays open
             ' on dbCon4 while each ticket's lines are read on dbCon5. A MySQL connection can only
             ' have one open reader at a time.
-            form1.dbCon4 = New MySqlConnection(server2)
-            form1.dbCon5 = New MySqlConnection(server2)
+            form1.dbCon4 = New MySqlConnection(cadena_conexion)
+            form1.dbCon5 = New MySqlConnection(cadena_conexion)
 
 
             form1.dbCon5.Open()
