@@ -31,8 +31,8 @@ Public Class principalTermiplus
       Dim reader As IDataReader
       Dim reader2 As IDataReader
 
-      Dim numero As String
-      Dim num_ga As String
+      Dim numero_sesion As String
+      Dim numero_copia As String
       Dim actualizada As Boolean = False
       Dim copiados As New List(Of String)
       Dim copiado As Boolean
@@ -97,12 +97,12 @@ Public Class principalTermiplus
          Exit Sub
       End Try
 
-      Dim numero_mio As String = form1.ultticket()
-      numero = form1.ultsesion()
+      Dim numero_ticket As String = form1.ultticket()
+      numero_sesion = form1.ultsesion()
 
       While reader.Read
 
-         num_ga = reader("n_Ticket")
+         numero_copia = reader("n_Ticket")
          copiado = True
          ' The date is sent as yyyy/MM/dd text, and MySQL accepts that form for a date.
          Dim fecha_ticket As String = Format(reader("fecha"), "yyyy/MM/dd")
@@ -113,13 +113,13 @@ Public Class principalTermiplus
          cmd1.CommandText = sql
          cmd1.CommandType = CommandType.Text
          cmd1.Connection = form1.dbCon2
-         ' The main server gets numero_mio as the ticket number, not the backup number. num_ga
-         ' keeps the backup number only to find this ticket's lines, and the lines get the same
-         ' numero_mio so they stay tied to the new ticket.
-         cmd1.Parameters.AddWithValue("@N_ticket", numero_mio & "")
+         ' The main server gets numero_ticket as the ticket number, not the backup number.
+         ' numero_copia keeps the backup number only to find this ticket's lines, and the lines get
+         ' the same numero_ticket so they stay tied to the new ticket.
+         cmd1.Parameters.AddWithValue("@N_ticket", numero_ticket & "")
          cmd1.Parameters.AddWithValue("@local", reader("local"))
          cmd1.Parameters.AddWithValue("@tpv", reader("tpv"))
-         cmd1.Parameters.AddWithValue("@sesion", numero & "")
+         cmd1.Parameters.AddWithValue("@sesion", numero_sesion & "")
          cmd1.Parameters.AddWithValue("@vendedor", reader("vendedor"))
          cmd1.Parameters.AddWithValue("@cliente", reader("cliente"))
          cmd1.Parameters.AddWithValue("@f_pago", reader("f_pago"))
@@ -149,7 +149,7 @@ Public Class principalTermiplus
          cmd.CommandText = "SELECT * FROM l_tickets_temp where N_ticket = @N_ticket;"
          cmd.CommandType = CommandType.Text
          ' Lines are looked up by the ticket number as it was on the backup.
-         cmd.Parameters.AddWithValue("@N_ticket", num_ga)
+         cmd.Parameters.AddWithValue("@N_ticket", numero_copia)
 
          If form1.dbCon3 IsNot Nothing Then
             form1.dbCon3.Close()
@@ -180,7 +180,7 @@ Public Class principalTermiplus
             cmd1.CommandText = sql
             cmd1.CommandType = CommandType.Text
             cmd1.Connection = form1.dbCon3
-            cmd1.Parameters.AddWithValue("@N_ticket", numero_mio & "")
+            cmd1.Parameters.AddWithValue("@N_ticket", numero_ticket & "")
             cmd1.Parameters.AddWithValue("@cod_art", reader2("cod_Art"))
             cmd1.Parameters.AddWithValue("@desc_Art", reader2("desc_Art"))
             cmd1.Parameters.AddWithValue("@num_Art", reader2("num_art"))
@@ -208,9 +208,9 @@ Public Class principalTermiplus
          If reader2 IsNot Nothing Then
             reader2.Close()
          End If
-         If copiado Then copiados.Add(num_ga)
+         If copiado Then copiados.Add(numero_copia)
          ' Val reads the leading number, so "41" becomes 42 for the next ticket copied.
-         numero_mio = Val(numero_mio) + 1
+         numero_ticket = Val(numero_ticket) + 1
       End While
       reader.Close()
       ' actualizada is overwritten by every insert and read; noerror stays False once any fails. An
