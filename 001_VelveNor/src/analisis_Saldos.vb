@@ -26,8 +26,8 @@ Public Class analisis_Saldos
             pb1.Maximum = CInt(numtickets)
             pb1.Visible = True
 
-            Dim importedeposito As Double
-            Dim importeconsumo As Double
+            Dim importe_consumido As Double
+            Dim importe_recargado As Double
 
             For i = 0 To CInt(numtickets) - 1
 
@@ -69,17 +69,17 @@ Public Class analisis_Saldos
 
 
                         Case "Tarjeta"
-                            importedeposito += CDbl(reader("importe_entregado_fp1"))
+                            importe_consumido += CDbl(reader("importe_entregado_fp1"))
 
                         Case "Huella"
-                            importedeposito += CDbl(reader("importe_entregado_fp1"))
+                            importe_consumido += CDbl(reader("importe_entregado_fp1"))
 
                     End Select
 
                     Select Case reader("tipo")
 
                         Case "Recarga"
-                            importeconsumo += CDbl(reader("importe_total"))
+                            importe_recargado += CDbl(reader("importe_total"))
 
                     End Select
 
@@ -88,8 +88,8 @@ Public Class analisis_Saldos
             Next
 
             ' The card and fingerprint sum is shown as consumed, and the top-up sum as recharged.
-            impcom.Text = importedeposito
-            impre.Text = importeconsumo
+            impcom.Text = importe_consumido
+            impre.Text = importe_recargado
 
             form1.dbCon.Close()
 
