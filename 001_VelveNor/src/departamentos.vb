@@ -21,12 +21,10 @@ Public Class departamentos
 
     Private Sub DataGrid2_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellClick
         Dim DataID As Object
-        Dim Correct As Boolean
         ' Header clicks arrive with RowIndex -1, so only real rows go on to load a department.
         If e.RowIndex < 0 Then Exit Sub
         ' The first column of the grid is taken as the department ID.
         DataID = DataGrid2.Rows(e.RowIndex).Cells(0).Value
-        Correct = True
         ' The shared connection is closed first so that Open below never finds it already open.
         If Not form1.dbCon Is Nothing Then
             form1.dbCon.Close()
@@ -80,10 +78,8 @@ Public Class departamentos
     ''' </summary>
     Private Sub DataGrid2_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellContentClick
         Dim DataID As Object
-        Dim Correct As Boolean
         If e.RowIndex < 0 Then Exit Sub
         DataID = DataGrid2.Rows(e.RowIndex).Cells(0).Value
-        Correct = True
         If Not form1.dbCon Is Nothing Then
             form1.dbCon.Close()
         End If
@@ -121,10 +117,8 @@ Public Class departamentos
 
     Private Sub DataGrid2_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellContentDoubleClick
         Dim DataID As Object
-        Dim Correct As Boolean
         If e.RowIndex < 0 Then Exit Sub
         DataID = DataGrid2.Rows(e.RowIndex).Cells(0).Value
-        Correct = True
         If Not form1.dbCon Is Nothing Then
             form1.dbCon.Close()
         End If
@@ -169,10 +163,8 @@ Public Class departamentos
 
     Private Sub DataGrid2_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellDoubleClick
         Dim DataID As Object
-        Dim Correct As Boolean
         If e.RowIndex < 0 Then Exit Sub
         DataID = DataGrid2.Rows(e.RowIndex).Cells(0).Value
-        Correct = True
         If Not form1.dbCon Is Nothing Then
             form1.dbCon.Close()
         End If
