@@ -56,7 +56,7 @@ Public Class datcon
         Me.Hide()
     End Sub
 
-    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles passl.TextChanged
+    Private Sub passl_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles passl.TextChanged
 
     End Sub
 
