@@ -54,20 +54,20 @@ Partial Public Class form1
 
         ElseIf num_menu_term_13 = "0,1,2,si" Then '-----------accesos
             ' parte de los accesos
-            Dim estp4 As String
+            Dim puerta As String
 
             ' Picks the door for this event. If puerta13 is "0" it is replaced by "13" and the
             ' loop runs a second time, so it never makes more than two passes. For example "0"
             ' becomes "13" and "7" stays "7". The replacement is written back into puerta13, so
             ' the log, the status bar and the overlay all show "13" afterwards.
             Do
-                estp4 = puerta13
-                If estp4 <> "0" Then Exit Do
+                puerta = puerta13
+                If puerta <> "0" Then Exit Do
                 puerta13 = "13" '------------si la puerta esta en cero se toma la puerta 13
             Loop
             ' Door numbers are compared as text, so only "1" to "15" written exactly open a door.
             ' For example "01" or " 1" fall through to the Puerta Erronea branch.
-            If estp4 = "1" Then
+            If puerta = "1" Then
 
                 If estinip1.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 1 uses slot 1 of every per-door control: estinip1, Timer1, usu1, img1,
@@ -191,7 +191,7 @@ Partial Public Class form1
                     '---------------antipassback-------------------
                     If My.Settings.act_antipassback = "1" Then
 
-                        ' At this point puerta13 equals estp4, because the loop above copied it.
+                        ' At this point puerta13 equals puerta, because the loop above copied it.
                         ' This lookup therefore always reads es1, the state of this same door.
                         Dim sestadoay1 As String
                         Select Case puerta13
@@ -244,7 +244,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "2" Then
+            ElseIf puerta = "2" Then
                 If estinip2.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 2 uses slot 2 of every per-door control, including its own segaper2.
                     ' Apart from that the steps match door 1.
@@ -389,7 +389,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "3" Then
+            ElseIf puerta = "3" Then
                 If estinip3.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 3 uses estinip3, Timer3, usu3, img3, ipp3, rp3, segaper3 and es3; the
                     ' order of steps is the same as for door 1.
@@ -537,7 +537,7 @@ Partial Public Class form1
                 End If
 
 
-            ElseIf estp4 = "4" Then
+            ElseIf puerta = "4" Then
                 If estinip4.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 4 runs the same steps as door 1, using slot 4 of every per-door
                     ' control.
@@ -684,7 +684,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "5" Then
+            ElseIf puerta = "5" Then
                 If estinip5.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 5 follows door 1's steps, using estinip5, Timer5, usu5, img5, ipp5,
                     ' rp5, segaper5 and es5.
@@ -832,7 +832,7 @@ Partial Public Class form1
                 End If
 
 
-            ElseIf estp4 = "6" Then
+            ElseIf puerta = "6" Then
                 If estinip6.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 6 uses slot 6 of every per-door control, in the same order as door 1.
                     ventcontrol.Timer6.Enabled = True
@@ -981,7 +981,7 @@ Partial Public Class form1
                 End If
 
 
-            ElseIf estp4 = "7" Then
+            ElseIf puerta = "7" Then
                 If estinip7.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 7 uses estinip7, Timer7, usu7, img7, ipp7, rp7, segaper7 and es7; the
                     ' steps are the same as for door 1.
@@ -1126,7 +1126,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "8" Then
+            ElseIf puerta = "8" Then
                 If estinip8.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 8 follows door 1's steps, using slot 8 of every per-door control.
                     ventcontrol.Timer8.Enabled = True
@@ -1271,7 +1271,7 @@ Partial Public Class form1
                 Else
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
-            ElseIf estp4 = "9" Then
+            ElseIf puerta = "9" Then
                 If estinip9.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 9 uses estinip9, Timer9, usu9, img9, ipp9, rp9, segaper9 and es9, in
                     ' the same order as door 1.
@@ -1420,7 +1420,7 @@ Partial Public Class form1
                 End If
 
 
-            ElseIf estp4 = "10" Then
+            ElseIf puerta = "10" Then
                 If estinip10.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 10 uses slot 10 of every per-door control, with the same steps as door
                     ' 1.
@@ -1569,7 +1569,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "11" Then
+            ElseIf puerta = "11" Then
                 If estinip11.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 11 follows door 1's steps, using estinip11, Timer11, usu11, img11,
                     ' ipp11, rp11, segaper11 and es11.
@@ -1719,7 +1719,7 @@ Partial Public Class form1
                 End If
 
 
-            ElseIf estp4 = "12" Then
+            ElseIf puerta = "12" Then
                 If estinip12.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 12 uses slot 12 of every per-door control, in the same order as door 1.
                     ventcontrol.Timer12.Enabled = True
@@ -1866,7 +1866,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "13" Then
+            ElseIf puerta = "13" Then
                 If estinip13.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 13 is also where a puerta13 of "0" ends up, through the loop above. It
                     ' uses slot 13 of every per-door control.
@@ -2011,7 +2011,7 @@ Partial Public Class form1
                 Else
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
-            ElseIf estp4 = "14" Then
+            ElseIf puerta = "14" Then
                 If estinip14.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 14 follows door 1's steps, using estinip14, Timer14, usu14, img14,
                     ' ipp14, rp14, segaper14 and es14.
@@ -2157,7 +2157,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "15" Then
+            ElseIf puerta = "15" Then
                 If estinip15.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 15 uses slot 15 of every per-door control, with the same steps as door
                     ' 1.
