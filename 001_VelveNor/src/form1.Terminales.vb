@@ -193,44 +193,44 @@ Partial Public Class form1
 
                         ' At this point puerta13 equals puerta, because the loop above copied it.
                         ' This lookup therefore always reads es1, the state of this same door.
-                        Dim sestadoay1 As String
+                        Dim estadoPuerta1 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay1 = es1.Text
+                                estadoPuerta1 = es1.Text
                             Case "2"
-                                sestadoay1 = es2.Text
+                                estadoPuerta1 = es2.Text
                             Case "3"
-                                sestadoay1 = es3.Text
+                                estadoPuerta1 = es3.Text
                             Case "4"
-                                sestadoay1 = es4.Text
+                                estadoPuerta1 = es4.Text
                             Case "5"
-                                sestadoay1 = es5.Text
+                                estadoPuerta1 = es5.Text
                             Case "6"
-                                sestadoay1 = es6.Text
+                                estadoPuerta1 = es6.Text
                             Case "7"
-                                sestadoay1 = es7.Text
+                                estadoPuerta1 = es7.Text
                             Case "8"
-                                sestadoay1 = es8.Text
+                                estadoPuerta1 = es8.Text
                             Case "9"
-                                sestadoay1 = es9.Text
+                                estadoPuerta1 = es9.Text
                             Case "10"
-                                sestadoay1 = es10.Text
+                                estadoPuerta1 = es10.Text
                             Case "11"
-                                sestadoay1 = es11.Text
+                                estadoPuerta1 = es11.Text
                             Case "12"
-                                sestadoay1 = es12.Text
+                                estadoPuerta1 = es12.Text
                             Case "13"
-                                sestadoay1 = es13.Text
+                                estadoPuerta1 = es13.Text
                             Case "14"
-                                sestadoay1 = es14.Text
+                                estadoPuerta1 = es14.Text
                             Case "15"
-                                sestadoay1 = es15.Text
+                                estadoPuerta1 = es15.Text
                         End Select
                         ' "S" sets the user's anti-passback state to "F", and "E" sets it to "D".
                         ' Any other value in esN, including empty, leaves the user's state
                         ' unchanged. This step runs only when act_antipassback is exactly "1", and
                         ' only on the granted path.
-                        Select Case sestadoay1
+                        Select Case estadoPuerta1
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
                             Case "E"
@@ -344,40 +344,40 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' puerta13 is "2" here, so the lookup always lands on es2.
-                        Dim sestadoay2 As String
+                        Dim estadoPuerta2 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay2 = es1.Text
+                                estadoPuerta2 = es1.Text
                             Case "2"
-                                sestadoay2 = es2.Text
+                                estadoPuerta2 = es2.Text
                             Case "3"
-                                sestadoay2 = es3.Text
+                                estadoPuerta2 = es3.Text
                             Case "4"
-                                sestadoay2 = es4.Text
+                                estadoPuerta2 = es4.Text
                             Case "5"
-                                sestadoay2 = es5.Text
+                                estadoPuerta2 = es5.Text
                             Case "6"
-                                sestadoay2 = es6.Text
+                                estadoPuerta2 = es6.Text
                             Case "7"
-                                sestadoay2 = es7.Text
+                                estadoPuerta2 = es7.Text
                             Case "8"
-                                sestadoay2 = es8.Text
+                                estadoPuerta2 = es8.Text
                             Case "9"
-                                sestadoay2 = es9.Text
+                                estadoPuerta2 = es9.Text
                             Case "10"
-                                sestadoay2 = es10.Text
+                                estadoPuerta2 = es10.Text
                             Case "11"
-                                sestadoay2 = es11.Text
+                                estadoPuerta2 = es11.Text
                             Case "12"
-                                sestadoay2 = es12.Text
+                                estadoPuerta2 = es12.Text
                             Case "13"
-                                sestadoay2 = es13.Text
+                                estadoPuerta2 = es13.Text
                             Case "14"
-                                sestadoay2 = es14.Text
+                                estadoPuerta2 = es14.Text
                             Case "15"
-                                sestadoay2 = es15.Text
+                                estadoPuerta2 = es15.Text
                         End Select
-                        Select Case sestadoay2
+                        Select Case estadoPuerta2
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
                             Case "E"
@@ -489,40 +489,40 @@ Partial Public Class form1
 
                         ' Because puerta13 equals "3" in this branch, es3 is the only state this
                         ' lookup can read.
-                        Dim sestadoay3 As String
+                        Dim estadoPuerta3 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay3 = es1.Text
+                                estadoPuerta3 = es1.Text
                             Case "2"
-                                sestadoay3 = es2.Text
+                                estadoPuerta3 = es2.Text
                             Case "3"
-                                sestadoay3 = es3.Text
+                                estadoPuerta3 = es3.Text
                             Case "4"
-                                sestadoay3 = es4.Text
+                                estadoPuerta3 = es4.Text
                             Case "5"
-                                sestadoay3 = es5.Text
+                                estadoPuerta3 = es5.Text
                             Case "6"
-                                sestadoay3 = es6.Text
+                                estadoPuerta3 = es6.Text
                             Case "7"
-                                sestadoay3 = es7.Text
+                                estadoPuerta3 = es7.Text
                             Case "8"
-                                sestadoay3 = es8.Text
+                                estadoPuerta3 = es8.Text
                             Case "9"
-                                sestadoay3 = es9.Text
+                                estadoPuerta3 = es9.Text
                             Case "10"
-                                sestadoay3 = es10.Text
+                                estadoPuerta3 = es10.Text
                             Case "11"
-                                sestadoay3 = es11.Text
+                                estadoPuerta3 = es11.Text
                             Case "12"
-                                sestadoay3 = es12.Text
+                                estadoPuerta3 = es12.Text
                             Case "13"
-                                sestadoay3 = es13.Text
+                                estadoPuerta3 = es13.Text
                             Case "14"
-                                sestadoay3 = es14.Text
+                                estadoPuerta3 = es14.Text
                             Case "15"
-                                sestadoay3 = es15.Text
+                                estadoPuerta3 = es15.Text
                         End Select
-                        Select Case sestadoay3
+                        Select Case estadoPuerta3
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
                             Case "E"
@@ -636,41 +636,41 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' puerta13 equals "4" here, so es4 decides the anti-passback change.
-                        Dim sestadoay4 As String
+                        Dim estadoPuerta4 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay4 = es1.Text
+                                estadoPuerta4 = es1.Text
                             Case "2"
-                                sestadoay4 = es2.Text
+                                estadoPuerta4 = es2.Text
                             Case "3"
-                                sestadoay4 = es3.Text
+                                estadoPuerta4 = es3.Text
                             Case "4"
-                                sestadoay4 = es4.Text
+                                estadoPuerta4 = es4.Text
                             Case "5"
-                                sestadoay4 = es5.Text
+                                estadoPuerta4 = es5.Text
                             Case "6"
-                                sestadoay4 = es6.Text
+                                estadoPuerta4 = es6.Text
                             Case "7"
-                                sestadoay4 = es7.Text
+                                estadoPuerta4 = es7.Text
                             Case "8"
-                                sestadoay4 = es8.Text
+                                estadoPuerta4 = es8.Text
                             Case "9"
-                                sestadoay4 = es9.Text
+                                estadoPuerta4 = es9.Text
                             Case "10"
-                                sestadoay4 = es10.Text
+                                estadoPuerta4 = es10.Text
                             Case "11"
-                                sestadoay4 = es11.Text
+                                estadoPuerta4 = es11.Text
                             Case "12"
-                                sestadoay4 = es12.Text
+                                estadoPuerta4 = es12.Text
                             Case "13"
-                                sestadoay4 = es13.Text
+                                estadoPuerta4 = es13.Text
                             Case "14"
-                                sestadoay4 = es14.Text
+                                estadoPuerta4 = es14.Text
                             Case "15"
-                                sestadoay4 = es15.Text
+                                estadoPuerta4 = es15.Text
 
                         End Select
-                        Select Case sestadoay4
+                        Select Case estadoPuerta4
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -783,41 +783,41 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' The lookup reads es5, since puerta13 equals "5" in this branch.
-                        Dim sestadoay5 As String
+                        Dim estadoPuerta5 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay5 = es1.Text
+                                estadoPuerta5 = es1.Text
                             Case "2"
-                                sestadoay5 = es2.Text
+                                estadoPuerta5 = es2.Text
                             Case "3"
-                                sestadoay5 = es3.Text
+                                estadoPuerta5 = es3.Text
                             Case "4"
-                                sestadoay5 = es4.Text
+                                estadoPuerta5 = es4.Text
                             Case "5"
-                                sestadoay5 = es5.Text
+                                estadoPuerta5 = es5.Text
                             Case "6"
-                                sestadoay5 = es6.Text
+                                estadoPuerta5 = es6.Text
                             Case "7"
-                                sestadoay5 = es7.Text
+                                estadoPuerta5 = es7.Text
                             Case "8"
-                                sestadoay5 = es8.Text
+                                estadoPuerta5 = es8.Text
                             Case "9"
-                                sestadoay5 = es9.Text
+                                estadoPuerta5 = es9.Text
                             Case "10"
-                                sestadoay5 = es10.Text
+                                estadoPuerta5 = es10.Text
                             Case "11"
-                                sestadoay5 = es11.Text
+                                estadoPuerta5 = es11.Text
                             Case "12"
-                                sestadoay5 = es12.Text
+                                estadoPuerta5 = es12.Text
                             Case "13"
-                                sestadoay5 = es13.Text
+                                estadoPuerta5 = es13.Text
                             Case "14"
-                                sestadoay5 = es14.Text
+                                estadoPuerta5 = es14.Text
                             Case "15"
-                                sestadoay5 = es15.Text
+                                estadoPuerta5 = es15.Text
 
                         End Select
-                        Select Case sestadoay5
+                        Select Case estadoPuerta5
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -931,41 +931,41 @@ Partial Public Class form1
 
                         ' puerta13 is "6" here, so es6 decides whether the user goes to "F" or
                         ' "D".
-                        Dim sestadoay6 As String
+                        Dim estadoPuerta6 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay6 = es1.Text
+                                estadoPuerta6 = es1.Text
                             Case "2"
-                                sestadoay6 = es2.Text
+                                estadoPuerta6 = es2.Text
                             Case "3"
-                                sestadoay6 = es3.Text
+                                estadoPuerta6 = es3.Text
                             Case "4"
-                                sestadoay6 = es4.Text
+                                estadoPuerta6 = es4.Text
                             Case "5"
-                                sestadoay6 = es5.Text
+                                estadoPuerta6 = es5.Text
                             Case "6"
-                                sestadoay6 = es6.Text
+                                estadoPuerta6 = es6.Text
                             Case "7"
-                                sestadoay6 = es7.Text
+                                estadoPuerta6 = es7.Text
                             Case "8"
-                                sestadoay6 = es8.Text
+                                estadoPuerta6 = es8.Text
                             Case "9"
-                                sestadoay6 = es9.Text
+                                estadoPuerta6 = es9.Text
                             Case "10"
-                                sestadoay6 = es10.Text
+                                estadoPuerta6 = es10.Text
                             Case "11"
-                                sestadoay6 = es11.Text
+                                estadoPuerta6 = es11.Text
                             Case "12"
-                                sestadoay6 = es12.Text
+                                estadoPuerta6 = es12.Text
                             Case "13"
-                                sestadoay6 = es13.Text
+                                estadoPuerta6 = es13.Text
                             Case "14"
-                                sestadoay6 = es14.Text
+                                estadoPuerta6 = es14.Text
                             Case "15"
-                                sestadoay6 = es15.Text
+                                estadoPuerta6 = es15.Text
 
                         End Select
-                        Select Case sestadoay6
+                        Select Case estadoPuerta6
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1079,40 +1079,40 @@ Partial Public Class form1
 
                         ' This lookup always reads es7, because puerta13 equals "7" in this
                         ' branch.
-                        Dim sestadoay7 As String
+                        Dim estadoPuerta7 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay7 = es1.Text
+                                estadoPuerta7 = es1.Text
                             Case "2"
-                                sestadoay7 = es2.Text
+                                estadoPuerta7 = es2.Text
                             Case "3"
-                                sestadoay7 = es3.Text
+                                estadoPuerta7 = es3.Text
                             Case "4"
-                                sestadoay7 = es4.Text
+                                estadoPuerta7 = es4.Text
                             Case "5"
-                                sestadoay7 = es5.Text
+                                estadoPuerta7 = es5.Text
                             Case "6"
-                                sestadoay7 = es6.Text
+                                estadoPuerta7 = es6.Text
                             Case "7"
-                                sestadoay7 = es7.Text
+                                estadoPuerta7 = es7.Text
                             Case "8"
-                                sestadoay7 = es8.Text
+                                estadoPuerta7 = es8.Text
                             Case "9"
-                                sestadoay7 = es9.Text
+                                estadoPuerta7 = es9.Text
                             Case "10"
-                                sestadoay7 = es10.Text
+                                estadoPuerta7 = es10.Text
                             Case "11"
-                                sestadoay7 = es11.Text
+                                estadoPuerta7 = es11.Text
                             Case "12"
-                                sestadoay7 = es12.Text
+                                estadoPuerta7 = es12.Text
                             Case "13"
-                                sestadoay7 = es13.Text
+                                estadoPuerta7 = es13.Text
                             Case "14"
-                                sestadoay7 = es14.Text
+                                estadoPuerta7 = es14.Text
                             Case "15"
-                                sestadoay7 = es15.Text
+                                estadoPuerta7 = es15.Text
                         End Select
-                        Select Case sestadoay7
+                        Select Case estadoPuerta7
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1223,41 +1223,41 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' puerta13 is "8" here, so es8 is the state that is read.
-                        Dim sestadoay8 As String
+                        Dim estadoPuerta8 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay8 = es1.Text
+                                estadoPuerta8 = es1.Text
                             Case "2"
-                                sestadoay8 = es2.Text
+                                estadoPuerta8 = es2.Text
                             Case "3"
-                                sestadoay8 = es3.Text
+                                estadoPuerta8 = es3.Text
                             Case "4"
-                                sestadoay8 = es4.Text
+                                estadoPuerta8 = es4.Text
                             Case "5"
-                                sestadoay8 = es5.Text
+                                estadoPuerta8 = es5.Text
                             Case "6"
-                                sestadoay8 = es6.Text
+                                estadoPuerta8 = es6.Text
                             Case "7"
-                                sestadoay8 = es7.Text
+                                estadoPuerta8 = es7.Text
                             Case "8"
-                                sestadoay8 = es8.Text
+                                estadoPuerta8 = es8.Text
                             Case "9"
-                                sestadoay8 = es9.Text
+                                estadoPuerta8 = es9.Text
                             Case "10"
-                                sestadoay8 = es10.Text
+                                estadoPuerta8 = es10.Text
                             Case "11"
-                                sestadoay8 = es11.Text
+                                estadoPuerta8 = es11.Text
                             Case "12"
-                                sestadoay8 = es12.Text
+                                estadoPuerta8 = es12.Text
                             Case "13"
-                                sestadoay8 = es13.Text
+                                estadoPuerta8 = es13.Text
                             Case "14"
-                                sestadoay8 = es14.Text
+                                estadoPuerta8 = es14.Text
                             Case "15"
-                                sestadoay8 = es15.Text
+                                estadoPuerta8 = es15.Text
 
                         End Select
-                        Select Case sestadoay8
+                        Select Case estadoPuerta8
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1370,41 +1370,41 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' Because puerta13 equals "9" here, the lookup lands on es9.
-                        Dim sestadoay9 As String
+                        Dim estadoPuerta9 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay9 = es1.Text
+                                estadoPuerta9 = es1.Text
                             Case "2"
-                                sestadoay9 = es2.Text
+                                estadoPuerta9 = es2.Text
                             Case "3"
-                                sestadoay9 = es3.Text
+                                estadoPuerta9 = es3.Text
                             Case "4"
-                                sestadoay9 = es4.Text
+                                estadoPuerta9 = es4.Text
                             Case "5"
-                                sestadoay9 = es5.Text
+                                estadoPuerta9 = es5.Text
                             Case "6"
-                                sestadoay9 = es6.Text
+                                estadoPuerta9 = es6.Text
                             Case "7"
-                                sestadoay9 = es7.Text
+                                estadoPuerta9 = es7.Text
                             Case "8"
-                                sestadoay9 = es8.Text
+                                estadoPuerta9 = es8.Text
                             Case "9"
-                                sestadoay9 = es9.Text
+                                estadoPuerta9 = es9.Text
                             Case "10"
-                                sestadoay9 = es10.Text
+                                estadoPuerta9 = es10.Text
                             Case "11"
-                                sestadoay9 = es11.Text
+                                estadoPuerta9 = es11.Text
                             Case "12"
-                                sestadoay9 = es12.Text
+                                estadoPuerta9 = es12.Text
                             Case "13"
-                                sestadoay9 = es13.Text
+                                estadoPuerta9 = es13.Text
                             Case "14"
-                                sestadoay9 = es14.Text
+                                estadoPuerta9 = es14.Text
                             Case "15"
-                                sestadoay9 = es15.Text
+                                estadoPuerta9 = es15.Text
 
                         End Select
-                        Select Case sestadoay9
+                        Select Case estadoPuerta9
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1520,41 +1520,41 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' puerta13 equals "10" in this branch, so es10 is read.
-                        Dim sestadoay10 As String
+                        Dim estadoPuerta10 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay10 = es1.Text
+                                estadoPuerta10 = es1.Text
                             Case "2"
-                                sestadoay10 = es2.Text
+                                estadoPuerta10 = es2.Text
                             Case "3"
-                                sestadoay10 = es3.Text
+                                estadoPuerta10 = es3.Text
                             Case "4"
-                                sestadoay10 = es4.Text
+                                estadoPuerta10 = es4.Text
                             Case "5"
-                                sestadoay10 = es5.Text
+                                estadoPuerta10 = es5.Text
                             Case "6"
-                                sestadoay10 = es6.Text
+                                estadoPuerta10 = es6.Text
                             Case "7"
-                                sestadoay10 = es7.Text
+                                estadoPuerta10 = es7.Text
                             Case "8"
-                                sestadoay10 = es8.Text
+                                estadoPuerta10 = es8.Text
                             Case "9"
-                                sestadoay10 = es9.Text
+                                estadoPuerta10 = es9.Text
                             Case "10"
-                                sestadoay10 = es10.Text
+                                estadoPuerta10 = es10.Text
                             Case "11"
-                                sestadoay10 = es11.Text
+                                estadoPuerta10 = es11.Text
                             Case "12"
-                                sestadoay10 = es12.Text
+                                estadoPuerta10 = es12.Text
                             Case "13"
-                                sestadoay10 = es13.Text
+                                estadoPuerta10 = es13.Text
                             Case "14"
-                                sestadoay10 = es14.Text
+                                estadoPuerta10 = es14.Text
                             Case "15"
-                                sestadoay10 = es15.Text
+                                estadoPuerta10 = es15.Text
 
                         End Select
-                        Select Case sestadoay10
+                        Select Case estadoPuerta10
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1669,41 +1669,41 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' The lookup reads es11, since puerta13 is "11" here.
-                        Dim sestadoay11 As String
+                        Dim estadoPuerta11 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay11 = es1.Text
+                                estadoPuerta11 = es1.Text
                             Case "2"
-                                sestadoay11 = es2.Text
+                                estadoPuerta11 = es2.Text
                             Case "3"
-                                sestadoay11 = es3.Text
+                                estadoPuerta11 = es3.Text
                             Case "4"
-                                sestadoay11 = es4.Text
+                                estadoPuerta11 = es4.Text
                             Case "5"
-                                sestadoay11 = es5.Text
+                                estadoPuerta11 = es5.Text
                             Case "6"
-                                sestadoay11 = es6.Text
+                                estadoPuerta11 = es6.Text
                             Case "7"
-                                sestadoay11 = es7.Text
+                                estadoPuerta11 = es7.Text
                             Case "8"
-                                sestadoay11 = es8.Text
+                                estadoPuerta11 = es8.Text
                             Case "9"
-                                sestadoay11 = es9.Text
+                                estadoPuerta11 = es9.Text
                             Case "10"
-                                sestadoay11 = es10.Text
+                                estadoPuerta11 = es10.Text
                             Case "11"
-                                sestadoay11 = es11.Text
+                                estadoPuerta11 = es11.Text
                             Case "12"
-                                sestadoay11 = es12.Text
+                                estadoPuerta11 = es12.Text
                             Case "13"
-                                sestadoay11 = es13.Text
+                                estadoPuerta11 = es13.Text
                             Case "14"
-                                sestadoay11 = es14.Text
+                                estadoPuerta11 = es14.Text
                             Case "15"
-                                sestadoay11 = es15.Text
+                                estadoPuerta11 = es15.Text
                         End Select
 
-                        Select Case sestadoay11
+                        Select Case estadoPuerta11
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1818,41 +1818,41 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' puerta13 equals "12" here, so es12 decides the anti-passback change.
-                        Dim sestadoay12 As String
+                        Dim estadoPuerta12 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay12 = es1.Text
+                                estadoPuerta12 = es1.Text
                             Case "2"
-                                sestadoay12 = es2.Text
+                                estadoPuerta12 = es2.Text
                             Case "3"
-                                sestadoay12 = es3.Text
+                                estadoPuerta12 = es3.Text
                             Case "4"
-                                sestadoay12 = es4.Text
+                                estadoPuerta12 = es4.Text
                             Case "5"
-                                sestadoay12 = es5.Text
+                                estadoPuerta12 = es5.Text
                             Case "6"
-                                sestadoay12 = es6.Text
+                                estadoPuerta12 = es6.Text
                             Case "7"
-                                sestadoay12 = es7.Text
+                                estadoPuerta12 = es7.Text
                             Case "8"
-                                sestadoay12 = es8.Text
+                                estadoPuerta12 = es8.Text
                             Case "9"
-                                sestadoay12 = es9.Text
+                                estadoPuerta12 = es9.Text
                             Case "10"
-                                sestadoay12 = es10.Text
+                                estadoPuerta12 = es10.Text
                             Case "11"
-                                sestadoay12 = es11.Text
+                                estadoPuerta12 = es11.Text
                             Case "12"
-                                sestadoay12 = es12.Text
+                                estadoPuerta12 = es12.Text
                             Case "13"
-                                sestadoay12 = es13.Text
+                                estadoPuerta12 = es13.Text
                             Case "14"
-                                sestadoay12 = es14.Text
+                                estadoPuerta12 = es14.Text
                             Case "15"
-                                sestadoay12 = es15.Text
+                                estadoPuerta12 = es15.Text
                         End Select
 
-                        Select Case sestadoay12
+                        Select Case estadoPuerta12
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1966,40 +1966,40 @@ Partial Public Class form1
 
                         ' puerta13 is "13" here, including when it started as "0", so es13 is
                         ' read.
-                        Dim sestadoay13 As String
+                        Dim estadoPuerta13 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay13 = es1.Text
+                                estadoPuerta13 = es1.Text
                             Case "2"
-                                sestadoay13 = es2.Text
+                                estadoPuerta13 = es2.Text
                             Case "3"
-                                sestadoay13 = es3.Text
+                                estadoPuerta13 = es3.Text
                             Case "4"
-                                sestadoay13 = es4.Text
+                                estadoPuerta13 = es4.Text
                             Case "5"
-                                sestadoay13 = es5.Text
+                                estadoPuerta13 = es5.Text
                             Case "6"
-                                sestadoay13 = es6.Text
+                                estadoPuerta13 = es6.Text
                             Case "7"
-                                sestadoay13 = es7.Text
+                                estadoPuerta13 = es7.Text
                             Case "8"
-                                sestadoay13 = es8.Text
+                                estadoPuerta13 = es8.Text
                             Case "9"
-                                sestadoay13 = es9.Text
+                                estadoPuerta13 = es9.Text
                             Case "10"
-                                sestadoay13 = es10.Text
+                                estadoPuerta13 = es10.Text
                             Case "11"
-                                sestadoay13 = es11.Text
+                                estadoPuerta13 = es11.Text
                             Case "12"
-                                sestadoay13 = es12.Text
+                                estadoPuerta13 = es12.Text
                             Case "13"
-                                sestadoay13 = es13.Text
+                                estadoPuerta13 = es13.Text
                             Case "14"
-                                sestadoay13 = es14.Text
+                                estadoPuerta13 = es14.Text
                             Case "15"
-                                sestadoay13 = es15.Text
+                                estadoPuerta13 = es15.Text
                         End Select
-                        Select Case sestadoay13
+                        Select Case estadoPuerta13
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
                             Case "E"
@@ -2110,40 +2110,40 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' Because puerta13 equals "14" in this branch, the lookup lands on es14.
-                        Dim sestadoay14 As String
+                        Dim estadoPuerta14 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay14 = es1.Text
+                                estadoPuerta14 = es1.Text
                             Case "2"
-                                sestadoay14 = es2.Text
+                                estadoPuerta14 = es2.Text
                             Case "3"
-                                sestadoay14 = es3.Text
+                                estadoPuerta14 = es3.Text
                             Case "4"
-                                sestadoay14 = es4.Text
+                                estadoPuerta14 = es4.Text
                             Case "5"
-                                sestadoay14 = es5.Text
+                                estadoPuerta14 = es5.Text
                             Case "6"
-                                sestadoay14 = es6.Text
+                                estadoPuerta14 = es6.Text
                             Case "7"
-                                sestadoay14 = es7.Text
+                                estadoPuerta14 = es7.Text
                             Case "8"
-                                sestadoay14 = es8.Text
+                                estadoPuerta14 = es8.Text
                             Case "9"
-                                sestadoay14 = es9.Text
+                                estadoPuerta14 = es9.Text
                             Case "10"
-                                sestadoay14 = es10.Text
+                                estadoPuerta14 = es10.Text
                             Case "11"
-                                sestadoay14 = es11.Text
+                                estadoPuerta14 = es11.Text
                             Case "12"
-                                sestadoay14 = es12.Text
+                                estadoPuerta14 = es12.Text
                             Case "13"
-                                sestadoay14 = es13.Text
+                                estadoPuerta14 = es13.Text
                             Case "14"
-                                sestadoay14 = es14.Text
+                                estadoPuerta14 = es14.Text
                             Case "15"
-                                sestadoay14 = es15.Text
+                                estadoPuerta14 = es15.Text
                         End Select
-                        Select Case sestadoay14
+                        Select Case estadoPuerta14
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
                             Case "E"
@@ -2255,41 +2255,41 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' puerta13 is "15" here, so es15 is the state that is read.
-                        Dim sestadoay15 As String
+                        Dim estadoPuerta15 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay15 = es1.Text
+                                estadoPuerta15 = es1.Text
                             Case "2"
-                                sestadoay15 = es2.Text
+                                estadoPuerta15 = es2.Text
                             Case "3"
-                                sestadoay15 = es3.Text
+                                estadoPuerta15 = es3.Text
                             Case "4"
-                                sestadoay15 = es4.Text
+                                estadoPuerta15 = es4.Text
                             Case "5"
-                                sestadoay15 = es5.Text
+                                estadoPuerta15 = es5.Text
                             Case "6"
-                                sestadoay15 = es6.Text
+                                estadoPuerta15 = es6.Text
                             Case "7"
-                                sestadoay15 = es7.Text
+                                estadoPuerta15 = es7.Text
                             Case "8"
-                                sestadoay15 = es8.Text
+                                estadoPuerta15 = es8.Text
                             Case "9"
-                                sestadoay15 = es9.Text
+                                estadoPuerta15 = es9.Text
                             Case "10"
-                                sestadoay15 = es10.Text
+                                estadoPuerta15 = es10.Text
                             Case "11"
-                                sestadoay15 = es11.Text
+                                estadoPuerta15 = es11.Text
                             Case "12"
-                                sestadoay15 = es12.Text
+                                estadoPuerta15 = es12.Text
                             Case "13"
-                                sestadoay15 = es13.Text
+                                estadoPuerta15 = es13.Text
                             Case "14"
-                                sestadoay15 = es14.Text
+                                estadoPuerta15 = es14.Text
                             Case "15"
-                                sestadoay15 = es15.Text
+                                estadoPuerta15 = es15.Text
                         End Select
 
-                        Select Case sestadoay15
+                        Select Case estadoPuerta15
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
