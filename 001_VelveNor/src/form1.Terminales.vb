@@ -105,87 +105,58 @@ Partial Public Class form1
                         ' and CType then throws OverflowException before any relay is pulsed. Val
                         ' stops at the first character that is not numeric, and it always uses "."
                         ' as the decimal point.
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
                         ' The opening time is sent as ten times the entered value, so "3" gives 30
                         ' and "2.5" gives 25. The largest value that fits a Byte is 25.5, which
                         ' gives 255. "26" gives 260 and throws OverflowException. CType rounds
                         ' halves to the even number, so "0.25" gives 2, not 3. An empty field
                         ' gives 0.
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        ' m and n are only worked out inside the block that matches. A bad rp1 or
-                        ' segaper value therefore throws only when ipp1 names a terminal.
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        ' The relay index and the time are only worked out inside the block that
+                        ' matches. A bad rp1 or segaper value therefore throws only when ipp1 names a
+                        ' terminal.
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
 
                     End If
                     If ipp1.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -263,80 +234,50 @@ Partial Public Class form1
                     ' ipp2 chooses the terminal control in the same way as ipp1. rp2 must hold 1
                     ' to 256, and segaper2 must hold 0 to 25.5 so that ten times it fits a Byte.
                     If ipp2.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
 
                     End If
                     If ipp2.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
 
 
@@ -408,80 +349,50 @@ Partial Public Class form1
                     ' ipp3 selects the terminal control. For example rp3 "2" with segaper3 "4"
                     ' sends relay 1 with a time of 40.
                     If ipp3.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
 
                     End If
                     If ipp3.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -556,80 +467,50 @@ Partial Public Class form1
                     ' Any ipp4 value outside "1" to "15" pulses no relay, while the granted
                     ' message and anti-passback still apply.
                     If ipp4.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
 
                     End If
                     If ipp4.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -703,80 +584,50 @@ Partial Public Class form1
                     ' rp5 and segaper5 are only converted in the block that ipp5 selects; outside
                     ' 1 to 256 and 0 to 25.5 they throw OverflowException.
                     If ipp5.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
 
                     End If
                     If ipp5.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -850,80 +701,50 @@ Partial Public Class form1
                     ' ipp6 "6" pulses the relay through KBIOMAXctl6, while for example "1" routes
                     ' the same door through KBIOMAXctl1.
                     If ipp6.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
 
                     End If
                     If ipp6.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -998,80 +819,50 @@ Partial Public Class form1
                     mensaje_m = "Apertura Concedida, " & nom_usu_term13
                     ' For example segaper7 "1.5" sends 15 and rp7 "3" sends relay index 2.
                     If ipp7.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
 
                     End If
                     If ipp7.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -1143,80 +934,50 @@ Partial Public Class form1
                     mensaje_m = "Apertura Concedida, " & nom_usu_term13
                     ' Only the block whose number equals ipp8 runs its conversions and relay call.
                     If ipp8.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
 
                     End If
                     If ipp8.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -1290,80 +1051,50 @@ Partial Public Class form1
                     ' rp9 counts relays from 1 and is sent counting from 0; segaper9 is sent
                     ' multiplied by ten.
                     If ipp9.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
 
                     End If
                     If ipp9.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -1439,80 +1170,50 @@ Partial Public Class form1
                     ' The match is exact text, so ipp10 "10" selects KBIOMAXctl10, while "1" or
                     ' "0" do not.
                     If ipp10.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
 
                     End If
                     If ipp10.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
 
 
@@ -1588,80 +1289,50 @@ Partial Public Class form1
                     ' rp11 must hold 1 to 256 and segaper11 must hold 0 to 25.5, or the matching
                     ' block throws OverflowException.
                     If ipp11.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
 
                     End If
                     If ipp11.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
 
 
@@ -1737,80 +1408,50 @@ Partial Public Class form1
                     ' ipp12 picks the terminal control that fires the relay. An empty ipp12 fires
                     ' nothing, and the message still reads granted.
                     If ipp12.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
 
                     End If
                     If ipp12.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
 
 
@@ -1885,80 +1526,50 @@ Partial Public Class form1
                     ' For example ipp13 "13" with rp13 "1" and segaper13 "5" pulses relay 0 on
                     ' KBIOMAXctl13 with a time of 50.
                     If ipp13.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
 
                     End If
                     If ipp13.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -2030,80 +1641,50 @@ Partial Public Class form1
                     ' rp14 and segaper14 are converted only in the block that ipp14 selects, and
                     ' the same Byte ranges apply as for the other doors.
                     If ipp14.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
 
                     End If
                     If ipp14.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -2176,80 +1757,50 @@ Partial Public Class form1
                     ' ipp15 selects KBIOMAXctl1 to KBIOMAXctl15 by exact text; any other value
                     ' pulses no relay.
                     If ipp15.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
 
                     End If
                     If ipp15.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     '---------------antipassback-------------------
                     If My.Settings.act_antipassback = "1" Then
