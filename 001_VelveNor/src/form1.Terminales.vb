@@ -1918,7 +1918,7 @@ Partial Public Class form1
             Dim fecha_denegado As String = Format(ahora.Date, "yyyy/MM/dd")
             ' This is the same 20-character cut as for door events; "ACCESO DENEGADO,    " is
             ' exactly 20 characters, so the name is left out.
-            Dim resultado_denegado As String = Mid(mensaje_m, 1, 20)
+            Dim resultado_acceso As String = Mid(mensaje_m, 1, 20)
             ' As above, closing first keeps Open from being called on a connection that is already
             ' open.
             If Not dbCon Is Nothing Then dbCon.Close()
@@ -1934,7 +1934,7 @@ Partial Public Class form1
                     .Parameters.AddWithValue("@fecha", fecha_denegado)
                     .Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString())
                     .Parameters.AddWithValue("@puerta", puerta13)
-                    .Parameters.AddWithValue("@resultado", resultado_denegado)
+                    .Parameters.AddWithValue("@resultado", resultado_acceso)
                 End With
                 cmd_denegado.CommandType = CommandType.Text
                 cmd_denegado.Connection = dbCon
