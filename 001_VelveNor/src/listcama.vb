@@ -39,7 +39,7 @@ Public Class listcama
         Try
             form1.dbCon.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             prev = False
             Exit Sub
         End Try
@@ -124,7 +124,7 @@ Public Class listcama
         Try
             form1.dbCon.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             prev = False
             Exit Sub
         End Try
@@ -210,7 +210,7 @@ Public Class listcama
         Try
             form1.dbCon.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             prev = False
             Exit Sub
         End Try
@@ -280,7 +280,7 @@ Public Class listcama
         Try
             form1.dbCon.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             prev = False
             Exit Sub
         End Try
@@ -391,7 +391,7 @@ Public Class listcama
         Try
             form1.dbCon.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             prev = False
             Exit Sub
         End Try
