@@ -507,13 +507,13 @@ Public Class listcama
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim bja As String
+        Dim incluir_bajas As String
         If Vendedores.CheckBox1.Checked = True Then
-            bja = "1"
+            incluir_bajas = "1"
         Else
-            bja = "0"
+            incluir_bajas = "0"
         End If
-        form1.showgridbus_vend(Vendedores.que.Text, bja)
+        form1.showgridbus_vend(Vendedores.que.Text, incluir_bajas)
         Me.Hide()
 
 
