@@ -12,19 +12,19 @@ Public Class altacama
         If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
             Return
         End If
-        Dim b As Integer
+        Dim largo As Integer
         Try
             PictureBox1.Load(OpenFileDialog1.FileName)
             PictureBox1.Width = 45
             PictureBox1.Height = 45
             imagenred.Image = form1.resizeImage(OpenFileDialog1.FileName)
             Label1.Text = OpenFileDialog1.FileName
-            b = Len(Label1.Text)
+            largo = Len(Label1.Text)
             ' Inserts "mini" before the last four characters, which assumes a dot and a
             ' three-letter extension. For example, "C:\fotos\ana.jpg" (16 characters) becomes
             ' "C:\fotos\anamini.jpg". A path shorter than four characters throws, and the Catch
             ' below handles it.
-            nom2.Text = Mid(Label1.Text, 1, b - 4) & "mini" & Mid(Label1.Text, b - 3, b)
+            nom2.Text = Mid(Label1.Text, 1, largo - 4) & "mini" & Mid(Label1.Text, largo - 3, largo)
             imagenred.Image.Save(nom2.Text)
             PictureBox1.Load(nom2.Text)
 
