@@ -61,11 +61,9 @@ Public Class termi_configuracion
 
   
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim x As String = comando.Text
-
         ' Commands must match exactly, including case. Any other text, empty included, only shows
         ' the unknown-command message and changes no setting.
-        Select Case x
+        Select Case comando.Text
             Case "hazteuntermiplus"
                 My.Settings.es_Term = True
                 My.Settings.es_kiosko = False
