@@ -56,7 +56,7 @@ Partial Public Class opciones
     Friend WithEvents ruta_anexo As System.Windows.Forms.Label
     Friend WithEvents CheckBox23 As System.Windows.Forms.CheckBox
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Check1.CheckedChanged
+    Private Sub Check1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Check1.CheckedChanged
         Dim valor As String
         ' Flags are kept as the strings "1" and "0", not Booleans. Code reading impr_ticket_auto
         ' must compare against those strings.
