@@ -41,7 +41,7 @@ Public Class Alta_tipo_de_codigo_de_Acceso_temporal
 
     End Sub
 
-    Private Sub ComboBox1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tipo_limitacion.KeyPress
+    Private Sub tipo_limitacion_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tipo_limitacion.KeyPress
 
         ' Swallowing every keystroke means the limit type can only change by picking from the
         ' list, so it stays one of the three options.
@@ -49,7 +49,7 @@ Public Class Alta_tipo_de_codigo_de_Acceso_temporal
 
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tipo_limitacion.SelectedIndexChanged
+    Private Sub tipo_limitacion_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tipo_limitacion.SelectedIndexChanged
 
         ' Index 2 is "Pases y Dias", the only option that uses the additional day value.
         If tipo_limitacion.SelectedIndex = 2 Then
