@@ -227,7 +227,7 @@ Public Class ult_Acceso
         Me.Refresh()
     End Sub
 
-    Private Sub Label3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles af_max.Click
+    Private Sub af_max_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles af_max.Click
     End Sub
 
     Private Sub PictureBox7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
