@@ -56,7 +56,7 @@ Public Class ult_Acceso
     '========================================================================================  
     'PROCEDIMIENTO PARA DETERMINAR EN COLORES VERDE Y ROJO EL COLOR DE ALARMA DE AFORO       
     '========================================================================================  
-    Private Sub ult_Acceso_1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ult_Acceso_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         af_act.Text = form1.numero_empleadosdentro()
 
