@@ -60,9 +60,7 @@ Dim existe_cod As Integer
         ' Looks up the calendar only for a full four-character code that is not the default
         ' "0000". Anything else resets the combo prompt.
         If Len(cod_Calendario_az1.Text) = 4 And Not cod_Calendario_az1.Text = "0000" Then
-            Dim calend As String
-            calend = cod_Calendario_az1.Text
-            form1.busqu_calendario_calendario_crear_codigos_az1(calend)
+            form1.busqu_calendario_calendario_crear_codigos_az1(cod_Calendario_az1.Text)
         Else
             Calendario_az1.Text = "Seleccione Calendario"
         End If
