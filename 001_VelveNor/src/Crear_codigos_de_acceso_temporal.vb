@@ -227,13 +227,12 @@ Dim existe_cod As Integer
         Dim ux_print_cb As Boolean = True
         Dim topMargin As Single
         Dim fontHeight_p As Single
-        Dim leftMargin As Integer
+        Dim yPos As Integer
         Dim newFont_p, newFont_titulo_cb, newFont_peq As Font
-        ' Despite its name, leftMargin holds the running vertical position. Every DrawString
-        ' passes it as y, with x fixed at 10 or 5. topMargin is summed alongside it, but nothing
-        ' is drawn at it.
+        ' yPos holds the running vertical position. Every DrawString passes it as y, with x
+        ' fixed at 10 or 5. topMargin is summed alongside it, but nothing is drawn at it.
         topMargin = e.MarginBounds.Top
-        leftMargin = e.MarginBounds.Left
+        yPos = e.MarginBounds.Left
         Dim newFont_texto As New Font("Arial", 8, FontStyle.Regular)
         Dim newFont_titulo As New Font("Arial", 26, FontStyle.Bold)
         Dim newFont_barras As New Font("Arial", 6, FontStyle.Regular)
@@ -254,98 +253,98 @@ Dim existe_cod As Integer
             End If
 
             ' Text starts 20 below the logo's drawn height of 100, at 120.
-            leftMargin = eje + 20
+            yPos = eje + 20
 
         Else
             ' With no logo, text starts near the top of the page at 10.
-            leftMargin = 10
+            yPos = 10
         End If
         newFont_p = newFont_texto
         fontHeight_p = newFont_p.GetHeight(e.Graphics)
         newFont_titulo_cb = New Font("Arial", 9, FontStyle.Bold)
         newFont_peq = New Font("Arial", 5, FontStyle.Regular)
-        e.Graphics.DrawString("Cod. de Acceso Temporal / Pase / Entrada", newFont_titulo_cb, Brushes.Black, 10, leftMargin)
+        e.Graphics.DrawString("Cod. de Acceso Temporal / Pase / Entrada", newFont_titulo_cb, Brushes.Black, 10, yPos)
         topMargin = topMargin + newFont_titulo_cb.GetHeight(e.Graphics)
-        leftMargin += 15
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString(form1.Nlocal.Text & " - " & tpv.Ntpv.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString(form1.Nlocal.Text & " - " & tpv.Ntpv.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString(Now.ToString, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString(Now.ToString, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString(tpv.nempresa.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString(tpv.nempresa.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("NIF: " & tpv.nif.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString("NIF: " & tpv.nif.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString(tpv.direccion.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString(tpv.direccion.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("TFNO: " & tpv.telefono.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 25
+        e.Graphics.DrawString("TFNO: " & tpv.telefono.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 25
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("Valido para: " & valor_limitacion.Text & " " & tipo_limitacion.Text, newFont_titulo_cb, Brushes.Black, 10, leftMargin)
+        e.Graphics.DrawString("Valido para: " & valor_limitacion.Text & " " & tipo_limitacion.Text, newFont_titulo_cb, Brushes.Black, 10, yPos)
         ' The note about days counting from first use is printed only for the exact spellings
         ' "Dias" and "dias".
         If tipo_limitacion.Text = "Dias" Or tipo_limitacion.Text = "dias" Then
-            leftMargin += 15
+            yPos += 15
             topMargin = topMargin + fontHeight_p
-            e.Graphics.DrawString("Los dias comienzan a contar tras su primer uso.", newFont_peq, Brushes.Black, 10, leftMargin)
+            e.Graphics.DrawString("Los dias comienzan a contar tras su primer uso.", newFont_peq, Brushes.Black, 10, yPos)
         End If
-        leftMargin += 25
+        yPos += 25
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("Codigo N:", newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString("Codigo N:", newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString(el_codigo, newFont_titulo, Brushes.Black, 10, leftMargin)
-        leftMargin += 45
+        e.Graphics.DrawString(el_codigo, newFont_titulo, Brushes.Black, 10, yPos)
+        yPos += 45
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("Pasar el codigo de barras por el lector.", newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 5
-        leftMargin += 15
+        e.Graphics.DrawString("Pasar el codigo de barras por el lector.", newFont_p, Brushes.Black, 10, yPos)
+        yPos += 5
+        yPos += 15
         ' Footer lines tp1 to tp8 come from settings. Empty ones are skipped and take no space,
         ' and each printed line takes 15.
         If My.Settings.tp1 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp1, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp1, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp2 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp2, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp2, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp3 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp3, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp3, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp4 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp4, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp4, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp5 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp5, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp5, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp6 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp6, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp6, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp7 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp7, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp7, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp8 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp8, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp8, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
-        e.Graphics.DrawString("GarriNo PRO 2  v." & form1.ver.Text, newFont_peq, Brushes.Black, 10, leftMargin)
-        leftMargin += 10
+        e.Graphics.DrawString("GarriNo PRO 2  v." & form1.ver.Text, newFont_peq, Brushes.Black, 10, yPos)
+        yPos += 10
         If My.Settings.impr_ticket_enri = False Then
             ' With the barcode off, the page is extended by 150 and a single dot is printed at the
             ' new position.
-            leftMargin += 150
-            e.Graphics.DrawString(".", newFont_peq, Brushes.Black, 100, leftMargin)
+            yPos += 150
+            e.Graphics.DrawString(".", newFont_peq, Brushes.Black, 100, yPos)
         ElseIf My.Settings.impr_ticket_enri = ux_print_cb Then
             Dim btcB As New BarCode128
             btcB.GenerarBarrasImpresora(el_codigo, BarCode128.eTipoDeCódigo128.cC128_B, -1, -1, 10, 250, False, "System", 4)
@@ -358,7 +357,7 @@ Dim existe_cod As Integer
             Dim am As Pen
             l_tot_lin = 50
             an_lin_hor = 1
-            Y_hor = leftMargin + 5
+            Y_hor = yPos + 5
 
             'dibujo lineas
             an_lin = 20
@@ -381,11 +380,11 @@ Dim existe_cod As Integer
                 Next
             Next
             al.Dispose() : am.Dispose()
-            leftMargin += 65
-            e.Graphics.DrawString(el_codigo, newFont_peq, Brushes.Black, 100, leftMargin)
+            yPos += 65
+            e.Graphics.DrawString(el_codigo, newFont_peq, Brushes.Black, 100, yPos)
 
         End If
-        leftMargin += 10
+        yPos += 10
 
         newFont_texto.Dispose() : newFont_titulo.Dispose() : newFont_barras.Dispose()
         newFont_titulo_cb.Dispose() : newFont_peq.Dispose()
@@ -399,10 +398,10 @@ Dim existe_cod As Integer
         Dim ux_print_cb As Boolean = True
         Dim topMargin As Single
         Dim fontHeight_p As Single
-        Dim leftMargin As Integer
+        Dim yPos As Integer
         Dim newFont_p, newFont_titulo_cb, newFont_titulo_e, newFont_peq As Font
         topMargin = e.MarginBounds.Top
-        leftMargin = e.MarginBounds.Left
+        yPos = e.MarginBounds.Left
         Dim newFont_texto As New Font("Arial", 8, FontStyle.Regular)
         Dim newFont_titulo As New Font("Arial", 26, FontStyle.Bold)
         Dim newFont_barras As New Font("Arial", 6, FontStyle.Regular)
@@ -421,9 +420,9 @@ Dim existe_cod As Integer
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_100, 10, 100, 100)
             End If
 
-            leftMargin = eje + 20
+            yPos = eje + 20
         Else
-            leftMargin = 10
+            yPos = 10
         End If
         newFont_p = newFont_texto
         fontHeight_p = newFont_p.GetHeight(e.Graphics)
@@ -444,37 +443,37 @@ Dim existe_cod As Integer
         ' The last ticket number is stored before anything is drawn, so the next call to
         ' nuevo_num_entrada moves on even if printing fails later on this page.
         form1.UPDATE_nume_ult_entrada(num, cod_Calendario_az1.Text)
-        e.Graphics.DrawString("Entrada        Nº:" & num_autorizacion, newFont_titulo_cb, Brushes.Black, 10, leftMargin)
+        e.Graphics.DrawString("Entrada        Nº:" & num_autorizacion, newFont_titulo_cb, Brushes.Black, 10, yPos)
         topMargin = topMargin + newFont_titulo_cb.GetHeight(e.Graphics)
 
-        leftMargin += 25
+        yPos += 25
         ' Ticket header uses empresa.nempresa, while the pass tickets print tpv.nempresa.
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString(empresa.nempresa.Text, newFont_titulo_e, Brushes.Black, 10, leftMargin)
-        leftMargin += 35
+        e.Graphics.DrawString(empresa.nempresa.Text, newFont_titulo_e, Brushes.Black, 10, yPos)
+        yPos += 35
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString(desc_evento.Text, newFont_titulo_e, Brushes.Black, 10, leftMargin)
-        leftMargin += 25
+        e.Graphics.DrawString(desc_evento.Text, newFont_titulo_e, Brushes.Black, 10, yPos)
+        yPos += 25
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("Competición: " & comp_Event.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString("Competición: " & comp_Event.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("Categoria: " & descripcion.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString("Categoria: " & descripcion.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("Fecha: " & fech_Evento.Text & "     Hora: " & hora_event.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString("Fecha: " & fech_Evento.Text & "     Hora: " & hora_event.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("Importe: " & Precio.Text & " €    IVA Incluido", newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 45
+        e.Graphics.DrawString("Importe: " & Precio.Text & " €    IVA Incluido", newFont_p, Brushes.Black, 10, yPos)
+        yPos += 45
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("Pasar el codigo de barras por el lector.", newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString("Pasar el codigo de barras por el lector.", newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         ' The barcode comes before the footer lines here, while the pass tickets print it after
         ' them.
         If My.Settings.impr_ticket_enri = False Then
-            leftMargin += 150
-            e.Graphics.DrawString(".", newFont_peq, Brushes.Black, 100, leftMargin)
+            yPos += 150
+            e.Graphics.DrawString(".", newFont_peq, Brushes.Black, 100, yPos)
         ElseIf My.Settings.impr_ticket_enri = ux_print_cb Then
             Dim btcB As New BarCode128
             btcB.GenerarBarrasImpresora(el_codigo, BarCode128.eTipoDeCódigo128.cC128_B, -1, -1, 10, 250, False, "System", 4)
@@ -487,7 +486,7 @@ Dim existe_cod As Integer
             Dim am As Pen
             l_tot_lin = 60
             an_lin_hor = 1
-            Y_hor = leftMargin + 5
+            Y_hor = yPos + 5
 
             'dibujo lineas
             an_lin = 20
@@ -507,54 +506,54 @@ Dim existe_cod As Integer
                 Next
             Next
             al.Dispose() : am.Dispose()
-            leftMargin += 75
-            e.Graphics.DrawString(el_codigo, newFont_peq, Brushes.Black, 100, leftMargin)
+            yPos += 75
+            e.Graphics.DrawString(el_codigo, newFont_peq, Brushes.Black, 100, yPos)
 
         End If
-        leftMargin += 10
+        yPos += 10
 
-        leftMargin += 15
+        yPos += 15
         If My.Settings.tp1 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp1, newFont_texto, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp1, newFont_texto, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp2 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp2, newFont_texto, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp2, newFont_texto, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp3 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp3, newFont_texto, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp3, newFont_texto, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp4 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp4, newFont_texto, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp4, newFont_texto, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp5 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp5, newFont_texto, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp5, newFont_texto, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp6 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp6, newFont_texto, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp6, newFont_texto, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp7 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp7, newFont_texto, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp7, newFont_texto, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp8 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp8, newFont_texto, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp8, newFont_texto, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
 
-        leftMargin += 10
-        e.Graphics.DrawString("GarriNo PRO 2  v." & form1.ver.Text, newFont_peq, Brushes.Black, 10, leftMargin)
-        leftMargin += 10
+        yPos += 10
+        e.Graphics.DrawString("GarriNo PRO 2  v." & form1.ver.Text, newFont_peq, Brushes.Black, 10, yPos)
+        yPos += 10
 
         topMargin = topMargin + fontHeight_p
         ' Issue time is printed last, in the small font.
-        e.Graphics.DrawString(Now.ToString, newFont_peq, Brushes.Black, 10, leftMargin)
-        leftMargin += 10
+        e.Graphics.DrawString(Now.ToString, newFont_peq, Brushes.Black, 10, yPos)
+        yPos += 10
 
         newFont_texto.Dispose() : newFont_titulo.Dispose() : newFont_barras.Dispose()
         newFont_titulo_cb.Dispose() : newFont_titulo_e.Dispose() : newFont_peq.Dispose()
@@ -565,10 +564,10 @@ Dim existe_cod As Integer
         Dim ux_print_cb As Boolean = True
         Dim topMargin As Single
         Dim fontHeight_p As Single
-        Dim leftMargin As Integer
+        Dim yPos As Integer
         Dim newFont_p, newFont_titulo_cb, newFont_peq As Font
         topMargin = e.MarginBounds.Top
-        leftMargin = e.MarginBounds.Left
+        yPos = e.MarginBounds.Left
         Dim newFont_texto As New Font("Arial", 8, FontStyle.Regular)
         Dim newFont_titulo As New Font("Arial", 26, FontStyle.Bold)
         Dim newFont_barras As New Font("Arial", 6, FontStyle.Regular)
@@ -586,98 +585,98 @@ Dim existe_cod As Integer
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, an_image_100, 10, 100, 100)
             End If
 
-            leftMargin = eje + 20
+            yPos = eje + 20
 
         Else
-            leftMargin = 10
+            yPos = 10
         End If
         newFont_p = newFont_texto
         fontHeight_p = newFont_p.GetHeight(e.Graphics)
         newFont_titulo_cb = New Font("Arial", 9, FontStyle.Bold)
         newFont_peq = New Font("Arial", 5, FontStyle.Regular)
-        e.Graphics.DrawString("Codigo de Acceso Temporal", newFont_titulo_cb, Brushes.Black, 10, leftMargin)
+        e.Graphics.DrawString("Codigo de Acceso Temporal", newFont_titulo_cb, Brushes.Black, 10, yPos)
         topMargin = topMargin + newFont_titulo_cb.GetHeight(e.Graphics)
-        leftMargin += 15
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString(form1.Nlocal.Text & " - " & tpv.Ntpv.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString(form1.Nlocal.Text & " - " & tpv.Ntpv.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString(Now.ToString, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString(Now.ToString, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString(tpv.nempresa.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString(tpv.nempresa.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("NIF: " & tpv.nif.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString("NIF: " & tpv.nif.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString(tpv.direccion.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString(tpv.direccion.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("TFNO: " & tpv.telefono.Text, newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 25
+        e.Graphics.DrawString("TFNO: " & tpv.telefono.Text, newFont_p, Brushes.Black, 10, yPos)
+        yPos += 25
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("Valido para: " & valor_limitacion.Text & " " & tipo_limitacion.Text, newFont_titulo_cb, Brushes.Black, 10, leftMargin)
+        e.Graphics.DrawString("Valido para: " & valor_limitacion.Text & " " & tipo_limitacion.Text, newFont_titulo_cb, Brushes.Black, 10, yPos)
         If tipo_limitacion.Text = "Dias" Or tipo_limitacion.Text = "dias" Then
-            leftMargin += 15
+            yPos += 15
             topMargin = topMargin + fontHeight_p
-            e.Graphics.DrawString("Los dias comienzan a contar tras su primer uso.", newFont_peq, Brushes.Black, 10, leftMargin)
+            e.Graphics.DrawString("Los dias comienzan a contar tras su primer uso.", newFont_peq, Brushes.Black, 10, yPos)
         End If
-        leftMargin += 25
+        yPos += 25
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("Codigo N:", newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString("Codigo N:", newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString(el_codigo, newFont_titulo, Brushes.Black, 10, leftMargin)
-        leftMargin += 45
+        e.Graphics.DrawString(el_codigo, newFont_titulo, Brushes.Black, 10, yPos)
+        yPos += 45
         topMargin = topMargin + fontHeight_p
         ' This ticket gives keypad entry steps for the terminal instead of barcode-reader text.
-        e.Graphics.DrawString("1º Presionar la Tecla 'Enter' del Terminal.", newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString("1º Presionar la Tecla 'Enter' del Terminal.", newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("2º Introducir el codigo.", newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 15
+        e.Graphics.DrawString("2º Introducir el codigo.", newFont_p, Brushes.Black, 10, yPos)
+        yPos += 15
         topMargin = topMargin + fontHeight_p
-        e.Graphics.DrawString("3º Presionar la tecla Verde.", newFont_p, Brushes.Black, 10, leftMargin)
-        leftMargin += 5
-        leftMargin += 15
+        e.Graphics.DrawString("3º Presionar la tecla Verde.", newFont_p, Brushes.Black, 10, yPos)
+        yPos += 5
+        yPos += 15
         If My.Settings.tp1 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp1, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp1, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp2 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp2, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp2, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp3 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp3, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp3, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp4 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp4, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp4, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp5 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp5, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp5, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp6 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp6, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp6, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp7 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp7, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp7, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
         If My.Settings.tp8 <> "" Then
-            e.Graphics.DrawString(My.Settings.tp8, newFont_p, Brushes.Black, 5, leftMargin)
-            leftMargin += 15
+            e.Graphics.DrawString(My.Settings.tp8, newFont_p, Brushes.Black, 5, yPos)
+            yPos += 15
         End If
-        e.Graphics.DrawString("GarriNo PRO 2  v." & form1.ver.Text, newFont_peq, Brushes.Black, 10, leftMargin)
-        leftMargin += 10
+        e.Graphics.DrawString("GarriNo PRO 2  v." & form1.ver.Text, newFont_peq, Brushes.Black, 10, yPos)
+        yPos += 10
         If My.Settings.impr_ticket_enri = False Then
-            leftMargin += 150
-            e.Graphics.DrawString(".", newFont_peq, Brushes.Black, 100, leftMargin)
+            yPos += 150
+            e.Graphics.DrawString(".", newFont_peq, Brushes.Black, 100, yPos)
         ElseIf My.Settings.impr_ticket_enri = ux_print_cb Then
             Dim btcB As New BarCode128
             btcB.GenerarBarrasImpresora(el_codigo, BarCode128.eTipoDeCódigo128.cC128_B, -1, -1, 10, 250, False, "System", 4)
@@ -691,7 +690,7 @@ Dim existe_cod As Integer
             ' Shortest bars of the three layouts, 25 high.
             l_tot_lin = 25
             an_lin_hor = 1
-            Y_hor = leftMargin + 5
+            Y_hor = yPos + 5
 
             'dibujo lineas
             an_lin = 20
@@ -713,11 +712,11 @@ Dim existe_cod As Integer
             al.Dispose() : am.Dispose()
             ' Leaves 40 below the bar top for the bars and then prints the code text in small
             ' type.
-            leftMargin += 40
-            e.Graphics.DrawString(el_codigo, newFont_peq, Brushes.Black, 100, leftMargin)
+            yPos += 40
+            e.Graphics.DrawString(el_codigo, newFont_peq, Brushes.Black, 100, yPos)
 
         End If
-        leftMargin += 10
+        yPos += 10
 
         newFont_texto.Dispose() : newFont_titulo.Dispose() : newFont_barras.Dispose()
         newFont_titulo_cb.Dispose() : newFont_peq.Dispose()
