@@ -349,37 +349,37 @@ Dim existe_cod As Integer
             Dim btcB As New BarCode128
             btcB.GenerarBarrasImpresora(el_codigo, BarCode128.eTipoDeCódigo128.cC128_B, -1, -1, 10, 250, False, "System", 4)
 
-            Dim af As Short
-            Dim ag As Short
+            Dim barra As Short
+            Dim linea As Short
             Dim l_tot_lin, Y_hor, an_lin_hor As Integer
             Dim an_lin As Single
-            Dim al As Pen
-            Dim am As Pen
+            Dim penwhite As Pen
+            Dim penblack As Pen
             l_tot_lin = 50
             an_lin_hor = 1
             Y_hor = yPos + 5
 
             'dibujo lineas
             an_lin = 20
-            al = New Pen(Color.White, 2)
-            am = New Pen(Color.Black, 2)
+            penwhite = New Pen(Color.White, 2)
+            penblack = New Pen(Color.Black, 2)
             ' Each character of etiquetas.tomate is read as a digit giving a run of 1-unit steps.
             ' Runs at odd positions are drawn black and runs at even positions white, with 2-wide
             ' pens starting at x = 20. A non-digit character gives Val 0 and draws nothing.
-            For af = 1 To Len(etiquetas.tomate)
-                For ag = 1 To Val(Mid(etiquetas.tomate, af, 1))
+            For barra = 1 To Len(etiquetas.tomate)
+                For linea = 1 To Val(Mid(etiquetas.tomate, barra, 1))
 
-                    If af Mod 2 = 0 Then
-                        e.Graphics.DrawLine(al, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
+                    If barra Mod 2 = 0 Then
+                        e.Graphics.DrawLine(penwhite, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
                     Else
-                        e.Graphics.DrawLine(am, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
+                        e.Graphics.DrawLine(penblack, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
                     End If
 
                     an_lin = an_lin + an_lin_hor
 
                 Next
             Next
-            al.Dispose() : am.Dispose()
+            penwhite.Dispose() : penblack.Dispose()
             yPos += 65
             e.Graphics.DrawString(el_codigo, newFont_peq, Brushes.Black, 100, yPos)
 
@@ -478,34 +478,34 @@ Dim existe_cod As Integer
             Dim btcB As New BarCode128
             btcB.GenerarBarrasImpresora(el_codigo, BarCode128.eTipoDeCódigo128.cC128_B, -1, -1, 10, 250, False, "System", 4)
 
-            Dim af As Short
-            Dim ag As Short
+            Dim barra As Short
+            Dim linea As Short
             Dim l_tot_lin, Y_hor, an_lin_hor As Integer
             Dim an_lin As Single
-            Dim al As Pen
-            Dim am As Pen
+            Dim penwhite As Pen
+            Dim penblack As Pen
             l_tot_lin = 60
             an_lin_hor = 1
             Y_hor = yPos + 5
 
             'dibujo lineas
             an_lin = 20
-            al = New Pen(Color.White, 2)
-            am = New Pen(Color.Black, 2)
-            For af = 1 To Len(etiquetas.tomate)
-                For ag = 1 To Val(Mid(etiquetas.tomate, af, 1))
+            penwhite = New Pen(Color.White, 2)
+            penblack = New Pen(Color.Black, 2)
+            For barra = 1 To Len(etiquetas.tomate)
+                For linea = 1 To Val(Mid(etiquetas.tomate, barra, 1))
 
-                    If af Mod 2 = 0 Then
-                        e.Graphics.DrawLine(al, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
+                    If barra Mod 2 = 0 Then
+                        e.Graphics.DrawLine(penwhite, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
                     Else
-                        e.Graphics.DrawLine(am, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
+                        e.Graphics.DrawLine(penblack, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
                     End If
 
                     an_lin = an_lin + an_lin_hor
 
                 Next
             Next
-            al.Dispose() : am.Dispose()
+            penwhite.Dispose() : penblack.Dispose()
             yPos += 75
             e.Graphics.DrawString(el_codigo, newFont_peq, Brushes.Black, 100, yPos)
 
@@ -681,12 +681,12 @@ Dim existe_cod As Integer
             Dim btcB As New BarCode128
             btcB.GenerarBarrasImpresora(el_codigo, BarCode128.eTipoDeCódigo128.cC128_B, -1, -1, 10, 250, False, "System", 4)
 
-            Dim af As Short
-            Dim ag As Short
+            Dim barra As Short
+            Dim linea As Short
             Dim l_tot_lin, Y_hor, an_lin_hor As Integer
             Dim an_lin As Single
-            Dim al As Pen
-            Dim am As Pen
+            Dim penwhite As Pen
+            Dim penblack As Pen
             ' Shortest bars of the three layouts, 25 high.
             l_tot_lin = 25
             an_lin_hor = 1
@@ -694,22 +694,22 @@ Dim existe_cod As Integer
 
             'dibujo lineas
             an_lin = 20
-            al = New Pen(Color.White, 2)
-            am = New Pen(Color.Black, 2)
-            For af = 1 To Len(etiquetas.tomate)
-                For ag = 1 To Val(Mid(etiquetas.tomate, af, 1))
+            penwhite = New Pen(Color.White, 2)
+            penblack = New Pen(Color.Black, 2)
+            For barra = 1 To Len(etiquetas.tomate)
+                For linea = 1 To Val(Mid(etiquetas.tomate, barra, 1))
 
-                    If af Mod 2 = 0 Then
-                        e.Graphics.DrawLine(al, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
+                    If barra Mod 2 = 0 Then
+                        e.Graphics.DrawLine(penwhite, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
                     Else
-                        e.Graphics.DrawLine(am, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
+                        e.Graphics.DrawLine(penblack, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
                     End If
 
                     an_lin = an_lin + an_lin_hor
 
                 Next
             Next
-            al.Dispose() : am.Dispose()
+            penwhite.Dispose() : penblack.Dispose()
             ' Leaves 40 below the bar top for the bars and then prints the code text in small
             ' type.
             yPos += 40
