@@ -307,9 +307,9 @@ Public Class Vale_x_importe
             BarWidth = 1
             Y = yPos + 5
             X = 10
-            Dim gris, blanco As Pen
-            gris = New Pen(Color.White, 2)
-            blanco = New Pen(Color.Black, 2)
+            Dim penwhite, penblack As Pen
+            penwhite = New Pen(Color.White, 2)
+            penblack = New Pen(Color.Black, 2)
 
 
             ' Each digit sets how many 1-unit lines make one bar. Odd positions use the black pen,
@@ -318,9 +318,9 @@ Public Class Vale_x_importe
 
                 For j As Short = 1 To CShort(Val(Mid(etiquetas.tomate, I, 1)))
                     If (I Mod 2 = 0) Then ' Hay que pintar blanco
-                        e.Graphics.DrawLine(gris, X, Y, X, Y + BarHeight)
+                        e.Graphics.DrawLine(penwhite, X, Y, X, Y + BarHeight)
                     Else
-                        e.Graphics.DrawLine(blanco, X, Y, X, Y + BarHeight)
+                        e.Graphics.DrawLine(penblack, X, Y, X, Y + BarHeight)
 
                     End If
                     X = X + BarWidth
