@@ -295,9 +295,9 @@ Public Class Vale_x_importe
                 Total = "0" & Total
             End While
 
-            Dim Miclase As New BarCode128
+            Dim generador As New BarCode128
 
-            Miclase.GenerarBarrasImpresora(Local & terminal & sesio & Numero & Total, BarCode128.eTipoDeCódigo128.CODIGO_AUTOMATICO, -1, 2, 10, 250, False, "System", 4)
+            generador.GenerarBarrasImpresora(Local & terminal & sesio & Numero & Total, BarCode128.eTipoDeCódigo128.CODIGO_AUTOMATICO, -1, 2, 10, 250, False, "System", 4)
 
             Dim BarWidth As Integer
             Dim BarHeight As Integer
