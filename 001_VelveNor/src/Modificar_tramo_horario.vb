@@ -38,13 +38,13 @@ Public Class Modificar_tramo_horario
         End If
         form1.dbCon.Open()
 
-        Dim rh As String
+        Dim laborable As String
         ' LABORABLE is stored as the text "1" or "0". When it is unchecked, access is denied
         ' during this slot.
         If labo_0.Checked Then
-            rh = "1"
+            laborable = "1"
         Else
-            rh = "0"
+            laborable = "0"
         End If
         Dim qry As String = "update TRAMO_HORARIO set ALIAS=@alias,HE1=@he1, HS1 = @hs1,HE2=@he2, HS2 = @hs2, LABORABLE =@laborable where id = @id"
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand()
@@ -55,7 +55,7 @@ Public Class Modificar_tramo_horario
         cmd.Parameters.AddWithValue("@hs1", hsal1_0.Text)
         cmd.Parameters.AddWithValue("@he2", hentr2_0.Text)
         cmd.Parameters.AddWithValue("@hs2", hsal2_0.Text)
-        cmd.Parameters.AddWithValue("@laborable", rh)
+        cmd.Parameters.AddWithValue("@laborable", laborable)
         ' The slot number shown in the label is used as the row id, so the caller must set it
         ' before showing the form.
         cmd.Parameters.AddWithValue("@id", Numnhorario.Text)
