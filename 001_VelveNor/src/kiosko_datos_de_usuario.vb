@@ -95,16 +95,16 @@ Public Class kiosko_datos_de_usuario
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ' ID.Text must hold a number here, since Int() cannot convert an empty or non-numeric
         ' value.
-        Dim IDEMF As Integer = Int(ID.Text)
-        Dim HuellaFIR As String = NSDK.NSDK_GetUserFIR()
+        Dim usuario_ID As Integer = Int(ID.Text)
+        Dim fir_usuario As String = NSDK.NSDK_GetUserFIR()
         ' Cleared before each capture so that a cancelled or refused capture never leaves an
         ' earlier finger for Guardar to store.
         NUEVA_HUELLA_FIR = ""
-        If HuellaFIR <> "" Then
+        If fir_usuario <> "" Then
             ' Only a return of 0 from NSDK_AddFIR keeps the new template; any other result leaves
             ' NUEVA_HUELLA_FIR empty.
-            If NSDK.NSDK_AddFIR(HuellaFIR, IDEMF) = 0 Then
-                NUEVA_HUELLA_FIR = HuellaFIR
+            If NSDK.NSDK_AddFIR(fir_usuario, usuario_ID) = 0 Then
+                NUEVA_HUELLA_FIR = fir_usuario
 
             End If
         End If
