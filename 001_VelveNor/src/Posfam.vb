@@ -147,7 +147,7 @@ Public Class Posfam
         Try
             form1.dbCon.Open()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
             ret = False
         End Try
         If Not ret Then Exit Sub
