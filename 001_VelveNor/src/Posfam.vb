@@ -29,7 +29,7 @@ Public Class Posfam
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pos.TextChanged
+    Private Sub pos_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pos.TextChanged
 
     End Sub
 
