@@ -2,7 +2,7 @@ Public Class Vale_x_importe
     Dim importetot As Double
 
 
-    Private Sub TextBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles importe_vale.Click
+    Private Sub importe_vale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles importe_vale.Click
 
         entrdat.modo_numeros = True
 
@@ -16,7 +16,7 @@ Public Class Vale_x_importe
 
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles importe_vale.TextChanged
+    Private Sub importe_vale_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles importe_vale.TextChanged
 
     End Sub
 
