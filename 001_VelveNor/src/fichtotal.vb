@@ -87,7 +87,7 @@ Public Class fichtotal
     form1.Exportar(DataGrid4)
   End Sub
 
-  Private Sub fichemp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub fichtotal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
   End Sub
 
