@@ -185,13 +185,9 @@ Public Class confiterminal
 
 
     Private Sub DataGrid2_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellClick
-        Dim selectedRowCount As Integer
         Dim idc As Object
         If e.RowIndex < 0 Then Return
         idc = DataGrid2.Rows(e.RowIndex).Cells(0).Value()
-        selectedRowCount = 1
-        Dim boolValue As Boolean
-        boolValue = True
         Dim cb As MySqlCommand
         Dim tar_pass As String = ""
 
@@ -296,13 +292,9 @@ Public Class confiterminal
     ''' row loads twice. Keep the four grid handlers in step.
     ''' </summary>
     Private Sub DataGrid2_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellContentClick
-        Dim selectedRowCount As Integer
         Dim idc As Object
         If e.RowIndex < 0 Then Return
         idc = DataGrid2.Rows(e.RowIndex).Cells(0).Value()
-        selectedRowCount = 1
-        Dim boolValue As Boolean
-        boolValue = True
         Dim cb As MySqlCommand
         Dim tar_pass As String = ""
 
@@ -424,13 +416,9 @@ Public Class confiterminal
     ''' effect on the result.
     ''' </summary>
     Private Sub DataGrid2_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellContentDoubleClick
-        Dim selectedRowCount As Integer
         Dim idc As Object
         If e.RowIndex < 0 Then Return
         idc = DataGrid2.Rows(e.RowIndex).Cells(0).Value()
-        selectedRowCount = 1
-        Dim boolValue As Boolean
-        boolValue = True
         Dim cb As MySqlCommand
         Dim tar_pass As String = ""
 
@@ -521,13 +509,9 @@ Public Class confiterminal
     ''' Same load as CellClick, raised on a double click anywhere in a cell.
     ''' </summary>
     Private Sub DataGrid2_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellDoubleClick
-        Dim selectedRowCount As Integer
         Dim idc As Object
         If e.RowIndex < 0 Then Return
         idc = DataGrid2.Rows(e.RowIndex).Cells(0).Value()
-        selectedRowCount = 1
-        Dim boolValue As Boolean
-        boolValue = True
         Dim cb As MySqlCommand
         Dim tar_pass As String = ""
 
