@@ -661,8 +661,7 @@ Public Class confiterminal
         Try
             ' The locator is started from the Resources folder under form1.AppPath. Shell returns
             ' without waiting for it to finish.
-            Dim path As String = form1.AppPath + "\Resources\" + "Ksearch.exe"
-            Shell(path, AppWinStyle.MinimizedFocus)
+            Shell(form1.AppPath + "\Resources\" + "Ksearch.exe", AppWinStyle.MinimizedFocus)
         Catch ex As Exception
             MsgBox("Error " + ex.ToString())
             form1.insertar_notificacion("Error " + ex.ToString(), "0")
