@@ -31,12 +31,12 @@ Public Class Kiosko_Comprar_Codigo_Acceso_Temporal
     Private Sub prt_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim linePosition As Single = e.MarginBounds.Top
         Dim lineLeft As Single = e.MarginBounds.Left
-        Dim font10 As New Font("Arial", 8, FontStyle.Regular)
-        Dim font16 As New Font("Arial", 26, FontStyle.Bold)
+        Dim font8 As New Font("Arial", 8, FontStyle.Regular)
+        Dim font26 As New Font("Arial", 26, FontStyle.Bold)
         Dim font6 As New Font("Arial", 6, FontStyle.Regular)
         Dim lineHeight As Single
         Dim ofont As Font
-        Dim font12 As Font
+        Dim font9 As Font
         Dim font5 As Font
         Dim Y1 As Integer
         Dim alto_registro As Integer
@@ -62,13 +62,13 @@ Public Class Kiosko_Comprar_Codigo_Acceso_Temporal
             alto_registro = 10
         End If
 
-        ofont = font10
+        ofont = font8
         lineHeight = ofont.GetHeight(e.Graphics)
-        font12 = New Font("Arial", 9, FontStyle.Bold)
+        font9 = New Font("Arial", 9, FontStyle.Bold)
         font5 = New Font("Arial", 5, FontStyle.Regular)
 
-        e.Graphics.DrawString("Codigo de Acceso Temporal", font12, Brushes.Black, 10, alto_registro)
-        linePosition += font12.GetHeight(e.Graphics)
+        e.Graphics.DrawString("Codigo de Acceso Temporal", font9, Brushes.Black, 10, alto_registro)
+        linePosition += font9.GetHeight(e.Graphics)
         alto_registro += 15
         linePosition += lineHeight
 
@@ -98,7 +98,7 @@ Public Class Kiosko_Comprar_Codigo_Acceso_Temporal
         linePosition += lineHeight
 
 
-        e.Graphics.DrawString("Valido para: " + valor_limitacion.Text + " " + tipo_limitacion.Text, font12, Brushes.Black, 10, alto_registro)
+        e.Graphics.DrawString("Valido para: " + valor_limitacion.Text + " " + tipo_limitacion.Text, font9, Brushes.Black, 10, alto_registro)
 
         If (tipo_limitacion.Text = "Dias" Or tipo_limitacion.Text = "dias") Then
             alto_registro += 15
@@ -111,7 +111,7 @@ Public Class Kiosko_Comprar_Codigo_Acceso_Temporal
         e.Graphics.DrawString("Codigo N:", ofont, Brushes.Black, 10, alto_registro)
         alto_registro += 15
         linePosition += lineHeight
-        e.Graphics.DrawString(el_codigo, font16, Brushes.Black, 10, alto_registro)
+        e.Graphics.DrawString(el_codigo, font26, Brushes.Black, 10, alto_registro)
 
 
         'Imprime leyenda.
@@ -210,10 +210,10 @@ Public Class Kiosko_Comprar_Codigo_Acceso_Temporal
 
         alto_registro += 10
         e.HasMorePages = False
-        font10.Dispose()
-        font16.Dispose()
+        font8.Dispose()
+        font26.Dispose()
         font6.Dispose()
-        font12.Dispose()
+        font9.Dispose()
         font5.Dispose()
     End Sub
     Private Sub descripcion_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles descripcion.KeyPress
