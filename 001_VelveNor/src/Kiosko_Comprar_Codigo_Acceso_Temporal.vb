@@ -297,10 +297,10 @@ Public Class Kiosko_Comprar_Codigo_Acceso_Temporal
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         Dim tipo_de_pase As String = Nothing
         Dim J As Integer
-        Dim charork As String
+        Dim letra_un As String
         For J = 1 To Len(ListBox1.SelectedItem.ToString)
-            charork = Mid(ListBox1.SelectedItem.ToString, J, 1)
-            If charork = " " Then
+            letra_un = Mid(ListBox1.SelectedItem.ToString, J, 1)
+            If letra_un = " " Then
                 tipo_de_pase = Mid(ListBox1.SelectedItem.ToString, 1, J - 1)
                 Exit For
             End If
