@@ -34,8 +34,7 @@ Public Class Apuntar_usuario_acurso
         dataaux = fechalistados1.Text
         Dim fecha_mas_d As Date
         fecha_mas_d = dataaux.AddDays(dias.Text)
-        Dim f As String = Format(fecha_mas_d, "yyyy-MM-dd")
-        fechalistados2.Text = f
+        fechalistados2.Text = Format(fecha_mas_d, "yyyy-MM-dd")
     End Sub
     Private Sub MC2_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles pagad.DateChanged
         ' Picking an end date here overrides the end date derived from the start and dias.
