@@ -113,14 +113,14 @@ Public Class Apuntar_usuario_acurso
             MsgBox(ex.Message.ToString)
         End Try
         Dim fecha2_puesta As Date
-        Dim cmam As MySql.Data.MySqlClient.MySqlCommand
-        cmam = New MySql.Data.MySqlClient.MySqlCommand
-        cmam.Connection = form1.dbCon
+        Dim selectcmd As MySql.Data.MySqlClient.MySqlCommand
+        selectcmd = New MySql.Data.MySqlClient.MySqlCommand
+        selectcmd.Connection = form1.dbCon
 
-        cmam.CommandText = "SELECT * FROM `usuarios` WHERE `ID`=@id;"
-        cmam.Parameters.AddWithValue("@id", id_usu)
-        cmam.CommandType = CommandType.Text
-        myReader = cmam.ExecuteReader()
+        selectcmd.CommandText = "SELECT * FROM `usuarios` WHERE `ID`=@id;"
+        selectcmd.Parameters.AddWithValue("@id", id_usu)
+        selectcmd.CommandType = CommandType.Text
+        myReader = selectcmd.ExecuteReader()
         Do While myReader.Read()
             fecha_baja = CDate(myReader("fecha_limite"))
         Loop
