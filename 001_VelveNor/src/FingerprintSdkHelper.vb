@@ -25,28 +25,28 @@ Module NSDK
 
         Dim resultado As String
 
-        Dim NSDK As New NBioBSPCOMLib.NBioBSPClass, dev As NBioBSPCOMLib.IDevice
+        Dim bsp As New NBioBSPCOMLib.NBioBSPClass, dev As NBioBSPCOMLib.IDevice
         Dim ext As NBioBSPCOMLib.IExtraction, Matcher As NBioBSPCOMLib.IMatching
 
         Dim fp As NBioBSPCOMLib.IFPData
 
 
         form1.insertar_notificacion("NSDK_ ini inicio", "0")
-        NSDK = New NBioBSPCOMLib.NBioBSPClass
+        bsp = New NBioBSPCOMLib.NBioBSPClass
 
         'inicializamos el objeto DataBase, para comprobar que el documento no se encuentre ya en el sistema
         form1.insertar_notificacion("NSDK_ ini P1", "0")
         ' All interfaces come from the NBioBSP instance created just above.
-        NSearch = CType(NSDK.NSearch, NBioBSPCOMLib.INSearch)
+        NSearch = CType(bsp.NSearch, NBioBSPCOMLib.INSearch)
         NSearch.InitializeEngine()
         form1.insertar_notificacion("NSDK_ ini P2", "0")
-        dev = CType(NSDK.Device, NBioBSPCOMLib.IDevice)
+        dev = CType(bsp.Device, NBioBSPCOMLib.IDevice)
         form1.insertar_notificacion("NSDK_ ini P3", "0")
-        ext = CType(NSDK.Extraction, NBioBSPCOMLib.IExtraction)
+        ext = CType(bsp.Extraction, NBioBSPCOMLib.IExtraction)
         form1.insertar_notificacion("NSDK_ ini P4", "0")
-        Matcher = CType(NSDK.Matching, NBioBSPCOMLib.IMatching)
+        Matcher = CType(bsp.Matching, NBioBSPCOMLib.IMatching)
         form1.insertar_notificacion("NSDK_ ini P5", "0")
-        fp = CType(NSDK.FPData, NBioBSPCOMLib.IFPData)
+        fp = CType(bsp.FPData, NBioBSPCOMLib.IFPData)
 
         'Posibles soluciones
 
