@@ -145,8 +145,7 @@ Public Class Reservas_maquinas
             letra_un = Microsoft.VisualBasic.Mid(ComboBox2.SelectedItem.ToString, i, 1)
 
             If letra_un = " " Then
-                Dim l As Integer = i - 1
-                tipo_maquina = Microsoft.VisualBasic.Mid(ComboBox2.SelectedItem.ToString, 1, l)
+                tipo_maquina = Microsoft.VisualBasic.Mid(ComboBox2.SelectedItem.ToString, 1, i - 1)
                 Exit For
             End If
 
@@ -236,8 +235,7 @@ Public Class Reservas_maquinas
             letra_un = Microsoft.VisualBasic.Mid(ComboBox3.SelectedItem.ToString, i, 1)
 
             If letra_un = " " Then
-                Dim l As Integer = i - 1
-                id_maquina = Microsoft.VisualBasic.Mid(ComboBox3.SelectedItem.ToString, 1, l)
+                id_maquina = Microsoft.VisualBasic.Mid(ComboBox3.SelectedItem.ToString, 1, i - 1)
                 Exit For
             End If
 
