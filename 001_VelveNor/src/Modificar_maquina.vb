@@ -6,10 +6,10 @@ Public Class Modificar_maquina
         Timer1.Enabled = False
     End Sub
 
-    Public Sub cargar_datos(ByVal id_usu As String)
+    Public Sub cargar_datos(ByVal id_maquina As String)
 
-        If id_usu = "" Then Exit Sub
-        ' id_usu keeps its value although cod is cleared here. Fields reset first, so an unmatched
+        If id_maquina = "" Then Exit Sub
+        ' id_maquina keeps its value although cod is cleared here. Fields reset first, so an unmatched
         ' ID leaves the defaults.
         cod.Text = ""
         descripcion.Text = ""
@@ -29,7 +29,7 @@ Public Class Modificar_maquina
         MyCommand = New MySql.Data.MySqlClient.MySqlCommand
         MyCommand.Connection = form1.dbCon3
         MyCommand.CommandText = "SELECT * FROM `maquinas` WHERE `ID`=@id;"
-        MyCommand.Parameters.AddWithValue("@id", id_usu)
+        MyCommand.Parameters.AddWithValue("@id", id_maquina)
         MyCommand.CommandType = CommandType.Text
         Dim dbReader As IDataReader
         dbReader = MyCommand.ExecuteReader
