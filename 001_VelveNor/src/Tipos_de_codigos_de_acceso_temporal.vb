@@ -44,13 +44,13 @@ Public Class Tipos_de_codigos_de_acceso_temporal
     ''' two values, so any click on a row selects it for Modificar and Eliminar.
     ''' </summary>
     Private Sub DataGrid4_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellClick
-        Dim vscan As Object
+        Dim valor As Object
         Dim vcodigo As Object
         If e.RowIndex < 0 Then Exit Sub
 
-        vscan = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        valor = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         ' A DBNull cell turns into "" here, so such rows leave the previous selection unchanged.
-        If vscan Is Nothing OrElse vscan.ToString = "" Then Exit Sub
+        If valor Is Nothing OrElse valor.ToString = "" Then Exit Sub
 
         vcodigo = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         ' Str reserves a leading space for the sign of a positive number, so Str(12) gives " 12"
@@ -64,12 +64,12 @@ Public Class Tipos_de_codigos_de_acceso_temporal
     End Sub
 
     Private Sub DataGrid4_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellContentClick
-        Dim vscan As Object
+        Dim valor As Object
         Dim vcodigo As Object
         If e.RowIndex < 0 Then Exit Sub
 
-        vscan = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If vscan Is Nothing OrElse vscan.ToString = "" Then Exit Sub
+        valor = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        If valor Is Nothing OrElse valor.ToString = "" Then Exit Sub
 
         vcodigo = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         a_modificar = Str(vcodigo)
@@ -100,12 +100,12 @@ Public Class Tipos_de_codigos_de_acceso_temporal
     End Sub
 
     Private Sub DataGrid4_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellContentDoubleClick
-        Dim vscan As Object
+        Dim valor As Object
         Dim vcodigo As Object
         If e.RowIndex < 0 Then Exit Sub
 
-        vscan = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If vscan Is Nothing OrElse vscan.ToString = "" Then Exit Sub
+        valor = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        If valor Is Nothing OrElse valor.ToString = "" Then Exit Sub
 
         vcodigo = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         a_modificar = Str(vcodigo)
@@ -115,12 +115,12 @@ Public Class Tipos_de_codigos_de_acceso_temporal
     End Sub
 
     Private Sub DataGrid4_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellDoubleClick
-        Dim vscan As Object
+        Dim valor As Object
         Dim vcodigo As Object
         If e.RowIndex < 0 Then Exit Sub
 
-        vscan = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If vscan Is Nothing OrElse vscan.ToString = "" Then Exit Sub
+        valor = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        If valor Is Nothing OrElse valor.ToString = "" Then Exit Sub
 
         vcodigo = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         a_modificar = Str(vcodigo)
