@@ -175,10 +175,10 @@ Public Class Usuarios
             ' An id cell holding DBNull gives "" here, so the click is ignored and a_modificar
             ' keeps the previously selected user.
             If valor.ToString = "" Then Exit Sub
-            Dim valor2 = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+            Dim vcodigo = DataGrid4.Rows(e.RowIndex).Cells(0).Value
             ' Str puts a leading space before a non-negative number, so Trim is needed. For
             ' example, Str(17) gives " 17", and Trim turns it into "17".
-            a_modificar = Str(valor2)
+            a_modificar = Str(vcodigo)
             a_modificar = a_modificar.Trim
             ' Cells(1) is read from the same row as the id, so the name and id shown in the
             ' confirmation always match.
@@ -194,8 +194,8 @@ Public Class Usuarios
         If e.RowIndex >= 0 Then
             Dim valor = DataGrid4.Rows(e.RowIndex).Cells(0).Value
             If valor.ToString = "" Then Exit Sub
-            Dim valor2 = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-            a_modificar = Str(valor2)
+            Dim vcodigo = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+            a_modificar = Str(vcodigo)
             a_modificar = a_modificar.Trim
             desc_a_modificar = Convert.ToString(DataGrid4.Rows(e.RowIndex).Cells(1).Value)
             desc_a_modificar = desc_a_modificar.Trim
