@@ -209,50 +209,50 @@ Public Class Usuarios
     ''' filter code, so any change to the codes must be made in all three places.
     ''' </summary>
     Private Sub que_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles que.TextChanged
-        Dim tipo_border As String
+        Dim filtro_inactivos As String
         If CheckBox1.Checked = True Then
-            tipo_border = "1"
+            filtro_inactivos = "1"
         Else
-            tipo_border = "0"
+            filtro_inactivos = "0"
         End If
         ' CheckBox3 is tested last, so it overrides CheckBox1. Neither checked gives "0", only
         ' CheckBox1 gives "1", and CheckBox3 gives "2" whatever CheckBox1 is.
         If CheckBox3.Checked = True Then
-            tipo_border = "2"
+            filtro_inactivos = "2"
         Else
         End If
-        form1.showgridbus_usu(que.Text, tipo_border)
+        form1.showgridbus_usu(que.Text, filtro_inactivos)
     End Sub
     ''' <summary>
     ''' This is public so that other forms can rerun the search with the current text and checkbox
     ''' state.
     ''' </summary>
     Public Sub realizar_busqueda()
-        Dim tipo_border As String
+        Dim filtro_inactivos As String
         If CheckBox1.Checked = True Then
-            tipo_border = "1"
+            filtro_inactivos = "1"
         Else
-            tipo_border = "0"
+            filtro_inactivos = "0"
         End If
         If CheckBox3.Checked = True Then
-            tipo_border = "2"
+            filtro_inactivos = "2"
         Else
         End If
-        form1.showgridbus_usu(que.Text, tipo_border)
+        form1.showgridbus_usu(que.Text, filtro_inactivos)
     End Sub
 
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
-        Dim tipo_border As String
+        Dim filtro_inactivos As String
         If CheckBox1.Checked = True Then
-            tipo_border = "1"
+            filtro_inactivos = "1"
         Else
-            tipo_border = "0"
+            filtro_inactivos = "0"
         End If
         If CheckBox3.Checked = True Then
-            tipo_border = "2"
+            filtro_inactivos = "2"
         Else
         End If
-        form1.showgridbus_usu(que.Text, tipo_border)
+        form1.showgridbus_usu(que.Text, filtro_inactivos)
     End Sub
 
     ''' <summary>
