@@ -91,7 +91,7 @@ Public Class Apuntar_usuario_acurso
 
             End If
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -110,7 +110,7 @@ Public Class Apuntar_usuario_acurso
 
         Try
         Catch ex As MySql.Data.MySqlClient.MySqlException
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         Dim fecha2_puesta As Date
         Dim selectcmd As MySql.Data.MySqlClient.MySqlCommand
@@ -149,7 +149,7 @@ Public Class Apuntar_usuario_acurso
 
             End If
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
 
 

@@ -38,7 +38,7 @@ Public Class locales
             form1.dbCon.Open()
         Catch myerror As Exception
 
-            MsgBox(myerror.Message.ToString())
+            MsgBox(myerror.Message)
             successful = False
         End Try
         If Not successful Then Exit Sub
@@ -99,7 +99,7 @@ Public Class locales
             form1.dbCon.Open()
         Catch myerror As Exception
 
-            MsgBox(myerror.Message.ToString())
+            MsgBox(myerror.Message)
             successful = False
         End Try
         If Not successful Then Exit Sub
@@ -167,7 +167,7 @@ Public Class locales
             form1.dbCon.Open()
         Catch myerror As Exception
 
-            MsgBox(myerror.Message.ToString())
+            MsgBox(myerror.Message)
             successful = False
         End Try
         If Not successful Then Exit Sub
