@@ -79,7 +79,7 @@ Public Class Modtick
         ident.Text = ""
     End Sub
 
-    Private Sub ID_Ticket_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Modtick_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ident.Text = ""
     End Sub
 
@@ -267,7 +267,7 @@ Public Class Modtick
         End If
     End Sub
 
-    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ident.KeyPress
+    Private Sub ident_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ident.KeyPress
         e.KeyChar = ""
     End Sub
 
@@ -333,7 +333,7 @@ Public Class Modtick
         Me.Close()
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ident.TextChanged
+    Private Sub ident_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ident.TextChanged
 
     End Sub
 End Class
