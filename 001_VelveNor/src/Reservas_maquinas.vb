@@ -33,11 +33,11 @@ Public Class Reservas_maquinas
         ' yyyy-MM-dd form.
         e.KeyChar = ""
     End Sub
-    Private Sub MonthCalendar1_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles mc2.DateChanged
+    Private Sub mc2_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles mc2.DateChanged
         fechareservas.Text = e.Start.ToString("yyyy-MM-dd")
 
     End Sub
-    Private Sub MonthCalendar1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mc2.LostFocus
+    Private Sub mc2_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mc2.LostFocus
         mc2.Visible = False
 
     End Sub
@@ -158,7 +158,7 @@ Public Class Reservas_maquinas
 
     End Sub
 
-    Private Sub MonthCalendar1_DateChanged_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles MC1.DateChanged
+    Private Sub MC1_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles MC1.DateChanged
         fecha_n_reserva.Text = e.Start.ToString("yyyy-MM-dd")
 
     End Sub
