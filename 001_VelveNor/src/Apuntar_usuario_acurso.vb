@@ -36,11 +36,11 @@ Public Class Apuntar_usuario_acurso
         fecha_mas_d = dataaux.AddDays(dias.Text)
         fechalistados2.Text = Format(fecha_mas_d, "yyyy-MM-dd")
     End Sub
-    Private Sub MC2_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles pagad.DateChanged
+    Private Sub pagad_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles pagad.DateChanged
         ' Picking an end date here overrides the end date derived from the start and dias.
         fechalistados2.Text = e.Start.ToString("yyyy-MM-dd")
     End Sub
-    Private Sub MC2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles pagad.LostFocus
+    Private Sub pagad_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles pagad.LostFocus
         pagad.Visible = False
     End Sub
     Private Sub MC1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MC1.LostFocus
