@@ -207,7 +207,7 @@ Public Class locales
         Me.Hide()
     End Sub
 
-    Private Sub coddepartamento_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod.TextChanged
+    Private Sub cod_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod.TextChanged
 
     End Sub
 
