@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Code 128 encoder. GenerarBarrasImpresora leaves the module widths of the symbol (start, data,
-''' check and stop, bar first) in etiquetas.tomate, which the print routines draw.
+''' check and stop, bar first) in etiquetas.patron_barras, which the print routines draw.
 ''' </summary>
 Public Class BarCode128
     Public Enum eTipoDeCódigo128
@@ -50,7 +50,7 @@ Public Class BarCode128
         For Each v As Short In valores
             barras &= CType(tabla(v + 1), C128).Patrón
         Next
-        etiquetas.tomate = barras
+        etiquetas.patron_barras = barras
         Return barras
     End Function
 End Class

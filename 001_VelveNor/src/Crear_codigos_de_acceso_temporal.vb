@@ -363,11 +363,11 @@ Dim existe_cod As Integer
             an_lin = 20
             penwhite = New Pen(Color.White, 2)
             penblack = New Pen(Color.Black, 2)
-            ' Each character of etiquetas.tomate is read as a digit giving a run of 1-unit steps.
+            ' Each character of etiquetas.patron_barras is read as a digit giving a run of 1-unit steps.
             ' Runs at odd positions are drawn black and runs at even positions white, with 2-wide
             ' pens starting at x = 20. A non-digit character gives Val 0 and draws nothing.
-            For barra = 1 To Len(etiquetas.tomate)
-                For linea = 1 To Val(Mid(etiquetas.tomate, barra, 1))
+            For barra = 1 To Len(etiquetas.patron_barras)
+                For linea = 1 To Val(Mid(etiquetas.patron_barras, barra, 1))
 
                     If barra Mod 2 = 0 Then
                         e.Graphics.DrawLine(penwhite, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
@@ -492,8 +492,8 @@ Dim existe_cod As Integer
             an_lin = 20
             penwhite = New Pen(Color.White, 2)
             penblack = New Pen(Color.Black, 2)
-            For barra = 1 To Len(etiquetas.tomate)
-                For linea = 1 To Val(Mid(etiquetas.tomate, barra, 1))
+            For barra = 1 To Len(etiquetas.patron_barras)
+                For linea = 1 To Val(Mid(etiquetas.patron_barras, barra, 1))
 
                     If barra Mod 2 = 0 Then
                         e.Graphics.DrawLine(penwhite, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)
@@ -696,8 +696,8 @@ Dim existe_cod As Integer
             an_lin = 20
             penwhite = New Pen(Color.White, 2)
             penblack = New Pen(Color.Black, 2)
-            For barra = 1 To Len(etiquetas.tomate)
-                For linea = 1 To Val(Mid(etiquetas.tomate, barra, 1))
+            For barra = 1 To Len(etiquetas.patron_barras)
+                For linea = 1 To Val(Mid(etiquetas.patron_barras, barra, 1))
 
                     If barra Mod 2 = 0 Then
                         e.Graphics.DrawLine(penwhite, an_lin, Y_hor, an_lin, Y_hor + l_tot_lin)

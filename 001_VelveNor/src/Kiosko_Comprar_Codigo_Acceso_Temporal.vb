@@ -191,8 +191,8 @@ Public Class Kiosko_Comprar_Codigo_Acceso_Temporal
             penwhite = New Pen(Color.White, 2)
             Dim penblack As System.Drawing.Pen
             penblack = New Pen(Color.Black, 2)
-            For Word = 1 To Len(etiquetas.tomate)
-                For k2 = 1 To Val(Mid(etiquetas.tomate, Word, 1))
+            For Word = 1 To Len(etiquetas.patron_barras)
+                For k2 = 1 To Val(Mid(etiquetas.patron_barras, Word, 1))
                     If Word Mod 2 = 0 Then
                         e.Graphics.DrawLine(penwhite, X_par, K, X_par, K + x)
                     Else

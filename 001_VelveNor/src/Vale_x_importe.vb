@@ -314,9 +314,9 @@ Public Class Vale_x_importe
 
             ' Each digit sets how many 1-unit lines make one bar. Odd positions use the black pen,
             ' even positions the white one.
-            For I As Short = 1 To Len(etiquetas.tomate)
+            For I As Short = 1 To Len(etiquetas.patron_barras)
 
-                For j As Short = 1 To CShort(Val(Mid(etiquetas.tomate, I, 1)))
+                For j As Short = 1 To CShort(Val(Mid(etiquetas.patron_barras, I, 1)))
                     If (I Mod 2 = 0) Then ' Hay que pintar blanco
                         e.Graphics.DrawLine(penwhite, X, Y, X, Y + BarHeight)
                     Else

@@ -230,7 +230,7 @@ Partial Public Class altausuario
             'barra
             Dim codigoDeBarras128 As BarCode128
             codigoDeBarras128 = New BarCode128
-            ' The bar pattern drawn below comes from etiquetas.tomate, not from this call's return
+            ' The bar pattern drawn below comes from etiquetas.patron_barras, not from this call's return
             ' value.
             codigoDeBarras128.GenerarBarrasImpresora(Ntarjeta.Text, Nothing, -1, 2, 10, 250, False, "System", 4)
 
@@ -251,13 +251,13 @@ Partial Public Class altausuario
 
             Dim myPen As Pen = New Pen(Drawing.Color.White, 1)
             Dim myPen2 As Pen = New Pen(Drawing.Color.Black, 1)
-            ' Each character of etiquetas.tomate is read as a digit giving a module width, with
+            ' Each character of etiquetas.patron_barras is read as a digit giving a module width, with
             ' odd positions drawn black and even positions white, one unit wide per module and 32
             ' units tall. For example, "213" draws black lines at X and X+1, white at X+2, then
             ' black at X+3 to X+5. A character that Val reads as 0 draws nothing but still flips
             ' the colour for the next position.
-            For codigo = 1 To Len(etiquetas.tomate)
-                For numero = 1 To Val(Mid(etiquetas.tomate, codigo, 1))
+            For codigo = 1 To Len(etiquetas.patron_barras)
+                For numero = 1 To Val(Mid(etiquetas.patron_barras, codigo, 1))
                     If codigo Mod 2 = 0 Then
                         e.Graphics.DrawLine(myPen, X2, Bmp, X2, Bmp + Alto)
                     Else

@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class etiquetas
     ' Bar widths of the last code made by BarCode128.GenerarBarrasImpresora.
-    Public tomate As String = ""
+    Public patron_barras As String = ""
 
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         form1.showgrid_art_fam_eti()

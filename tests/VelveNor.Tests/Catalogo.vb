@@ -231,7 +231,7 @@ Public Class Catalogo
         ' 1234 in set C: start C (105) + 12x1 + 34x2 = 185; 185 mod 103 = 82.
         Dim b As String = New BarCode128().GenerarBarrasImpresora("1234", BarCode128.eTipoDeCódigo128.CODIGO_AUTOMATICO, -1, -1, 10, 250, False, "System", 4)
         Assert.Equal("211232" & "112232" & "131123" & "121241" & "2331112", b)
-        Assert.Equal(b, Formularios.etiquetas.tomate)
+        Assert.Equal(b, Formularios.etiquetas.patron_barras)
     End Sub
 
     <Fact>
