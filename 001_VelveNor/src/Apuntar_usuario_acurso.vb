@@ -34,14 +34,13 @@ Public Class Apuntar_usuario_acurso
         dataaux = fechalistados1.Text
         Dim fecha_mas_d As Date
         fecha_mas_d = dataaux.AddDays(dias.Text)
-        Dim f As String = Format(fecha_mas_d, "yyyy-MM-dd")
-        fechalistados2.Text = f
+        fechalistados2.Text = Format(fecha_mas_d, "yyyy-MM-dd")
     End Sub
-    Private Sub MC2_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles pagad.DateChanged
+    Private Sub pagad_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles pagad.DateChanged
         ' Picking an end date here overrides the end date derived from the start and dias.
         fechalistados2.Text = e.Start.ToString("yyyy-MM-dd")
     End Sub
-    Private Sub MC2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles pagad.LostFocus
+    Private Sub pagad_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles pagad.LostFocus
         pagad.Visible = False
     End Sub
     Private Sub MC1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MC1.LostFocus
@@ -92,7 +91,7 @@ Public Class Apuntar_usuario_acurso
 
             End If
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -111,17 +110,17 @@ Public Class Apuntar_usuario_acurso
 
         Try
         Catch ex As MySql.Data.MySqlClient.MySqlException
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         Dim fecha2_puesta As Date
-        Dim cmam As MySql.Data.MySqlClient.MySqlCommand
-        cmam = New MySql.Data.MySqlClient.MySqlCommand
-        cmam.Connection = form1.dbCon
+        Dim selectcmd As MySql.Data.MySqlClient.MySqlCommand
+        selectcmd = New MySql.Data.MySqlClient.MySqlCommand
+        selectcmd.Connection = form1.dbCon
 
-        cmam.CommandText = "SELECT * FROM `usuarios` WHERE `ID`=@id;"
-        cmam.Parameters.AddWithValue("@id", id_usu)
-        cmam.CommandType = CommandType.Text
-        myReader = cmam.ExecuteReader()
+        selectcmd.CommandText = "SELECT * FROM `usuarios` WHERE `ID`=@id;"
+        selectcmd.Parameters.AddWithValue("@id", id_usu)
+        selectcmd.CommandType = CommandType.Text
+        myReader = selectcmd.ExecuteReader()
         Do While myReader.Read()
             fecha_baja = CDate(myReader("fecha_limite"))
         Loop
@@ -150,7 +149,7 @@ Public Class Apuntar_usuario_acurso
 
             End If
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
 
 

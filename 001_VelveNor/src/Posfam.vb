@@ -29,7 +29,7 @@ Public Class Posfam
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pos.TextChanged
+    Private Sub pos_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pos.TextChanged
 
     End Sub
 
@@ -147,7 +147,7 @@ Public Class Posfam
         Try
             form1.dbCon.Open()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
             ret = False
         End Try
         If Not ret Then Exit Sub

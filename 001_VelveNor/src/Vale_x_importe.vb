@@ -2,7 +2,7 @@ Public Class Vale_x_importe
     Dim importetot As Double
 
 
-    Private Sub TextBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles importe_vale.Click
+    Private Sub importe_vale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles importe_vale.Click
 
         entrdat.modo_numeros = True
 
@@ -16,7 +16,7 @@ Public Class Vale_x_importe
 
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles importe_vale.TextChanged
+    Private Sub importe_vale_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles importe_vale.TextChanged
 
     End Sub
 
@@ -295,9 +295,9 @@ Public Class Vale_x_importe
                 Total = "0" & Total
             End While
 
-            Dim Miclase As New BarCode128
+            Dim generador As New BarCode128
 
-            Miclase.GenerarBarrasImpresora(Local & terminal & sesio & Numero & Total, BarCode128.eTipoDeCódigo128.CODIGO_AUTOMATICO, -1, 2, 10, 250, False, "System", 4)
+            generador.GenerarBarrasImpresora(Local & terminal & sesio & Numero & Total, BarCode128.eTipoDeCódigo128.CODIGO_AUTOMATICO, -1, 2, 10, 250, False, "System", 4)
 
             Dim BarWidth As Integer
             Dim BarHeight As Integer
@@ -307,20 +307,20 @@ Public Class Vale_x_importe
             BarWidth = 1
             Y = yPos + 5
             X = 10
-            Dim gris, blanco As Pen
-            gris = New Pen(Color.White, 2)
-            blanco = New Pen(Color.Black, 2)
+            Dim penwhite, penblack As Pen
+            penwhite = New Pen(Color.White, 2)
+            penblack = New Pen(Color.Black, 2)
 
 
             ' Each digit sets how many 1-unit lines make one bar. Odd positions use the black pen,
             ' even positions the white one.
-            For I As Short = 1 To Len(etiquetas.tomate)
+            For I As Short = 1 To Len(etiquetas.patron_barras)
 
-                For j As Short = 1 To CShort(Val(Mid(etiquetas.tomate, I, 1)))
+                For j As Short = 1 To CShort(Val(Mid(etiquetas.patron_barras, I, 1)))
                     If (I Mod 2 = 0) Then ' Hay que pintar blanco
-                        e.Graphics.DrawLine(gris, X, Y, X, Y + BarHeight)
+                        e.Graphics.DrawLine(penwhite, X, Y, X, Y + BarHeight)
                     Else
-                        e.Graphics.DrawLine(blanco, X, Y, X, Y + BarHeight)
+                        e.Graphics.DrawLine(penblack, X, Y, X, Y + BarHeight)
 
                     End If
                     X = X + BarWidth

@@ -54,20 +54,20 @@ Partial Public Class form1
 
         ElseIf num_menu_term_13 = "0,1,2,si" Then '-----------accesos
             ' parte de los accesos
-            Dim estp4 As String
+            Dim puerta As String
 
             ' Picks the door for this event. If puerta13 is "0" it is replaced by "13" and the
             ' loop runs a second time, so it never makes more than two passes. For example "0"
             ' becomes "13" and "7" stays "7". The replacement is written back into puerta13, so
             ' the log, the status bar and the overlay all show "13" afterwards.
             Do
-                estp4 = puerta13
-                If estp4 <> "0" Then Exit Do
+                puerta = puerta13
+                If puerta <> "0" Then Exit Do
                 puerta13 = "13" '------------si la puerta esta en cero se toma la puerta 13
             Loop
             ' Door numbers are compared as text, so only "1" to "15" written exactly open a door.
             ' For example "01" or " 1" fall through to the Puerta Erronea branch.
-            If estp4 = "1" Then
+            If puerta = "1" Then
 
                 If estinip1.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 1 uses slot 1 of every per-door control: estinip1, Timer1, usu1, img1,
@@ -105,132 +105,103 @@ Partial Public Class form1
                         ' and CType then throws OverflowException before any relay is pulsed. Val
                         ' stops at the first character that is not numeric, and it always uses "."
                         ' as the decimal point.
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
                         ' The opening time is sent as ten times the entered value, so "3" gives 30
                         ' and "2.5" gives 25. The largest value that fits a Byte is 25.5, which
                         ' gives 255. "26" gives 260 and throws OverflowException. CType rounds
                         ' halves to the even number, so "0.25" gives 2, not 3. An empty field
                         ' gives 0.
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        ' m and n are only worked out inside the block that matches. A bad rp1 or
-                        ' segaper value therefore throws only when ipp1 names a terminal.
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        ' The relay index and the time are only worked out inside the block that
+                        ' matches. A bad rp1 or segaper value therefore throws only when ipp1 names a
+                        ' terminal.
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
 
                     End If
                     If ipp1.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
                     If ipp1.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp1.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp1.Text) - 1, Byte), CType(Val(segaper.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
                     If My.Settings.act_antipassback = "1" Then
 
-                        ' At this point puerta13 equals estp4, because the loop above copied it.
+                        ' At this point puerta13 equals puerta, because the loop above copied it.
                         ' This lookup therefore always reads es1, the state of this same door.
-                        Dim sestadoay1 As String
+                        Dim estadoPuerta1 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay1 = es1.Text
+                                estadoPuerta1 = es1.Text
                             Case "2"
-                                sestadoay1 = es2.Text
+                                estadoPuerta1 = es2.Text
                             Case "3"
-                                sestadoay1 = es3.Text
+                                estadoPuerta1 = es3.Text
                             Case "4"
-                                sestadoay1 = es4.Text
+                                estadoPuerta1 = es4.Text
                             Case "5"
-                                sestadoay1 = es5.Text
+                                estadoPuerta1 = es5.Text
                             Case "6"
-                                sestadoay1 = es6.Text
+                                estadoPuerta1 = es6.Text
                             Case "7"
-                                sestadoay1 = es7.Text
+                                estadoPuerta1 = es7.Text
                             Case "8"
-                                sestadoay1 = es8.Text
+                                estadoPuerta1 = es8.Text
                             Case "9"
-                                sestadoay1 = es9.Text
+                                estadoPuerta1 = es9.Text
                             Case "10"
-                                sestadoay1 = es10.Text
+                                estadoPuerta1 = es10.Text
                             Case "11"
-                                sestadoay1 = es11.Text
+                                estadoPuerta1 = es11.Text
                             Case "12"
-                                sestadoay1 = es12.Text
+                                estadoPuerta1 = es12.Text
                             Case "13"
-                                sestadoay1 = es13.Text
+                                estadoPuerta1 = es13.Text
                             Case "14"
-                                sestadoay1 = es14.Text
+                                estadoPuerta1 = es14.Text
                             Case "15"
-                                sestadoay1 = es15.Text
+                                estadoPuerta1 = es15.Text
                         End Select
                         ' "S" sets the user's anti-passback state to "F", and "E" sets it to "D".
                         ' Any other value in esN, including empty, leaves the user's state
                         ' unchanged. This step runs only when act_antipassback is exactly "1", and
                         ' only on the granted path.
-                        Select Case sestadoay1
+                        Select Case estadoPuerta1
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
                             Case "E"
@@ -244,7 +215,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "2" Then
+            ElseIf puerta = "2" Then
                 If estinip2.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 2 uses slot 2 of every per-door control, including its own segaper2.
                     ' Apart from that the steps match door 1.
@@ -263,80 +234,50 @@ Partial Public Class form1
                     ' ipp2 chooses the terminal control in the same way as ipp1. rp2 must hold 1
                     ' to 256, and segaper2 must hold 0 to 25.5 so that ten times it fits a Byte.
                     If ipp2.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
 
                     End If
                     If ipp2.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
                     If ipp2.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp2.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper2.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp2.Text) - 1, Byte), CType(Val(segaper2.Text) * 10, Byte))
                     End If
 
 
@@ -344,40 +285,40 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' puerta13 is "2" here, so the lookup always lands on es2.
-                        Dim sestadoay2 As String
+                        Dim estadoPuerta2 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay2 = es1.Text
+                                estadoPuerta2 = es1.Text
                             Case "2"
-                                sestadoay2 = es2.Text
+                                estadoPuerta2 = es2.Text
                             Case "3"
-                                sestadoay2 = es3.Text
+                                estadoPuerta2 = es3.Text
                             Case "4"
-                                sestadoay2 = es4.Text
+                                estadoPuerta2 = es4.Text
                             Case "5"
-                                sestadoay2 = es5.Text
+                                estadoPuerta2 = es5.Text
                             Case "6"
-                                sestadoay2 = es6.Text
+                                estadoPuerta2 = es6.Text
                             Case "7"
-                                sestadoay2 = es7.Text
+                                estadoPuerta2 = es7.Text
                             Case "8"
-                                sestadoay2 = es8.Text
+                                estadoPuerta2 = es8.Text
                             Case "9"
-                                sestadoay2 = es9.Text
+                                estadoPuerta2 = es9.Text
                             Case "10"
-                                sestadoay2 = es10.Text
+                                estadoPuerta2 = es10.Text
                             Case "11"
-                                sestadoay2 = es11.Text
+                                estadoPuerta2 = es11.Text
                             Case "12"
-                                sestadoay2 = es12.Text
+                                estadoPuerta2 = es12.Text
                             Case "13"
-                                sestadoay2 = es13.Text
+                                estadoPuerta2 = es13.Text
                             Case "14"
-                                sestadoay2 = es14.Text
+                                estadoPuerta2 = es14.Text
                             Case "15"
-                                sestadoay2 = es15.Text
+                                estadoPuerta2 = es15.Text
                         End Select
-                        Select Case sestadoay2
+                        Select Case estadoPuerta2
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
                             Case "E"
@@ -389,7 +330,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "3" Then
+            ElseIf puerta = "3" Then
                 If estinip3.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 3 uses estinip3, Timer3, usu3, img3, ipp3, rp3, segaper3 and es3; the
                     ' order of steps is the same as for door 1.
@@ -408,80 +349,50 @@ Partial Public Class form1
                     ' ipp3 selects the terminal control. For example rp3 "2" with segaper3 "4"
                     ' sends relay 1 with a time of 40.
                     If ipp3.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
 
                     End If
                     If ipp3.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
                     If ipp3.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp3.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper3.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp3.Text) - 1, Byte), CType(Val(segaper3.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -489,40 +400,40 @@ Partial Public Class form1
 
                         ' Because puerta13 equals "3" in this branch, es3 is the only state this
                         ' lookup can read.
-                        Dim sestadoay3 As String
+                        Dim estadoPuerta3 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay3 = es1.Text
+                                estadoPuerta3 = es1.Text
                             Case "2"
-                                sestadoay3 = es2.Text
+                                estadoPuerta3 = es2.Text
                             Case "3"
-                                sestadoay3 = es3.Text
+                                estadoPuerta3 = es3.Text
                             Case "4"
-                                sestadoay3 = es4.Text
+                                estadoPuerta3 = es4.Text
                             Case "5"
-                                sestadoay3 = es5.Text
+                                estadoPuerta3 = es5.Text
                             Case "6"
-                                sestadoay3 = es6.Text
+                                estadoPuerta3 = es6.Text
                             Case "7"
-                                sestadoay3 = es7.Text
+                                estadoPuerta3 = es7.Text
                             Case "8"
-                                sestadoay3 = es8.Text
+                                estadoPuerta3 = es8.Text
                             Case "9"
-                                sestadoay3 = es9.Text
+                                estadoPuerta3 = es9.Text
                             Case "10"
-                                sestadoay3 = es10.Text
+                                estadoPuerta3 = es10.Text
                             Case "11"
-                                sestadoay3 = es11.Text
+                                estadoPuerta3 = es11.Text
                             Case "12"
-                                sestadoay3 = es12.Text
+                                estadoPuerta3 = es12.Text
                             Case "13"
-                                sestadoay3 = es13.Text
+                                estadoPuerta3 = es13.Text
                             Case "14"
-                                sestadoay3 = es14.Text
+                                estadoPuerta3 = es14.Text
                             Case "15"
-                                sestadoay3 = es15.Text
+                                estadoPuerta3 = es15.Text
                         End Select
-                        Select Case sestadoay3
+                        Select Case estadoPuerta3
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
                             Case "E"
@@ -537,7 +448,7 @@ Partial Public Class form1
                 End If
 
 
-            ElseIf estp4 = "4" Then
+            ElseIf puerta = "4" Then
                 If estinip4.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 4 runs the same steps as door 1, using slot 4 of every per-door
                     ' control.
@@ -556,121 +467,91 @@ Partial Public Class form1
                     ' Any ipp4 value outside "1" to "15" pulses no relay, while the granted
                     ' message and anti-passback still apply.
                     If ipp4.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
 
                     End If
                     If ipp4.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
                     If ipp4.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp4.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper4.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp4.Text) - 1, Byte), CType(Val(segaper4.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
                     If My.Settings.act_antipassback = "1" Then
 
                         ' puerta13 equals "4" here, so es4 decides the anti-passback change.
-                        Dim sestadoay4 As String
+                        Dim estadoPuerta4 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay4 = es1.Text
+                                estadoPuerta4 = es1.Text
                             Case "2"
-                                sestadoay4 = es2.Text
+                                estadoPuerta4 = es2.Text
                             Case "3"
-                                sestadoay4 = es3.Text
+                                estadoPuerta4 = es3.Text
                             Case "4"
-                                sestadoay4 = es4.Text
+                                estadoPuerta4 = es4.Text
                             Case "5"
-                                sestadoay4 = es5.Text
+                                estadoPuerta4 = es5.Text
                             Case "6"
-                                sestadoay4 = es6.Text
+                                estadoPuerta4 = es6.Text
                             Case "7"
-                                sestadoay4 = es7.Text
+                                estadoPuerta4 = es7.Text
                             Case "8"
-                                sestadoay4 = es8.Text
+                                estadoPuerta4 = es8.Text
                             Case "9"
-                                sestadoay4 = es9.Text
+                                estadoPuerta4 = es9.Text
                             Case "10"
-                                sestadoay4 = es10.Text
+                                estadoPuerta4 = es10.Text
                             Case "11"
-                                sestadoay4 = es11.Text
+                                estadoPuerta4 = es11.Text
                             Case "12"
-                                sestadoay4 = es12.Text
+                                estadoPuerta4 = es12.Text
                             Case "13"
-                                sestadoay4 = es13.Text
+                                estadoPuerta4 = es13.Text
                             Case "14"
-                                sestadoay4 = es14.Text
+                                estadoPuerta4 = es14.Text
                             Case "15"
-                                sestadoay4 = es15.Text
+                                estadoPuerta4 = es15.Text
 
                         End Select
-                        Select Case sestadoay4
+                        Select Case estadoPuerta4
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -684,7 +565,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "5" Then
+            ElseIf puerta = "5" Then
                 If estinip5.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 5 follows door 1's steps, using estinip5, Timer5, usu5, img5, ipp5,
                     ' rp5, segaper5 and es5.
@@ -703,121 +584,91 @@ Partial Public Class form1
                     ' rp5 and segaper5 are only converted in the block that ipp5 selects; outside
                     ' 1 to 256 and 0 to 25.5 they throw OverflowException.
                     If ipp5.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
 
                     End If
                     If ipp5.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
                     If ipp5.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp5.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper5.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp5.Text) - 1, Byte), CType(Val(segaper5.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
                     If My.Settings.act_antipassback = "1" Then
 
                         ' The lookup reads es5, since puerta13 equals "5" in this branch.
-                        Dim sestadoay5 As String
+                        Dim estadoPuerta5 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay5 = es1.Text
+                                estadoPuerta5 = es1.Text
                             Case "2"
-                                sestadoay5 = es2.Text
+                                estadoPuerta5 = es2.Text
                             Case "3"
-                                sestadoay5 = es3.Text
+                                estadoPuerta5 = es3.Text
                             Case "4"
-                                sestadoay5 = es4.Text
+                                estadoPuerta5 = es4.Text
                             Case "5"
-                                sestadoay5 = es5.Text
+                                estadoPuerta5 = es5.Text
                             Case "6"
-                                sestadoay5 = es6.Text
+                                estadoPuerta5 = es6.Text
                             Case "7"
-                                sestadoay5 = es7.Text
+                                estadoPuerta5 = es7.Text
                             Case "8"
-                                sestadoay5 = es8.Text
+                                estadoPuerta5 = es8.Text
                             Case "9"
-                                sestadoay5 = es9.Text
+                                estadoPuerta5 = es9.Text
                             Case "10"
-                                sestadoay5 = es10.Text
+                                estadoPuerta5 = es10.Text
                             Case "11"
-                                sestadoay5 = es11.Text
+                                estadoPuerta5 = es11.Text
                             Case "12"
-                                sestadoay5 = es12.Text
+                                estadoPuerta5 = es12.Text
                             Case "13"
-                                sestadoay5 = es13.Text
+                                estadoPuerta5 = es13.Text
                             Case "14"
-                                sestadoay5 = es14.Text
+                                estadoPuerta5 = es14.Text
                             Case "15"
-                                sestadoay5 = es15.Text
+                                estadoPuerta5 = es15.Text
 
                         End Select
-                        Select Case sestadoay5
+                        Select Case estadoPuerta5
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -832,7 +683,7 @@ Partial Public Class form1
                 End If
 
 
-            ElseIf estp4 = "6" Then
+            ElseIf puerta = "6" Then
                 If estinip6.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 6 uses slot 6 of every per-door control, in the same order as door 1.
                     ventcontrol.Timer6.Enabled = True
@@ -850,80 +701,50 @@ Partial Public Class form1
                     ' ipp6 "6" pulses the relay through KBIOMAXctl6, while for example "1" routes
                     ' the same door through KBIOMAXctl1.
                     If ipp6.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
 
                     End If
                     If ipp6.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
                     If ipp6.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp6.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper6.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp6.Text) - 1, Byte), CType(Val(segaper6.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -931,41 +752,41 @@ Partial Public Class form1
 
                         ' puerta13 is "6" here, so es6 decides whether the user goes to "F" or
                         ' "D".
-                        Dim sestadoay6 As String
+                        Dim estadoPuerta6 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay6 = es1.Text
+                                estadoPuerta6 = es1.Text
                             Case "2"
-                                sestadoay6 = es2.Text
+                                estadoPuerta6 = es2.Text
                             Case "3"
-                                sestadoay6 = es3.Text
+                                estadoPuerta6 = es3.Text
                             Case "4"
-                                sestadoay6 = es4.Text
+                                estadoPuerta6 = es4.Text
                             Case "5"
-                                sestadoay6 = es5.Text
+                                estadoPuerta6 = es5.Text
                             Case "6"
-                                sestadoay6 = es6.Text
+                                estadoPuerta6 = es6.Text
                             Case "7"
-                                sestadoay6 = es7.Text
+                                estadoPuerta6 = es7.Text
                             Case "8"
-                                sestadoay6 = es8.Text
+                                estadoPuerta6 = es8.Text
                             Case "9"
-                                sestadoay6 = es9.Text
+                                estadoPuerta6 = es9.Text
                             Case "10"
-                                sestadoay6 = es10.Text
+                                estadoPuerta6 = es10.Text
                             Case "11"
-                                sestadoay6 = es11.Text
+                                estadoPuerta6 = es11.Text
                             Case "12"
-                                sestadoay6 = es12.Text
+                                estadoPuerta6 = es12.Text
                             Case "13"
-                                sestadoay6 = es13.Text
+                                estadoPuerta6 = es13.Text
                             Case "14"
-                                sestadoay6 = es14.Text
+                                estadoPuerta6 = es14.Text
                             Case "15"
-                                sestadoay6 = es15.Text
+                                estadoPuerta6 = es15.Text
 
                         End Select
-                        Select Case sestadoay6
+                        Select Case estadoPuerta6
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -981,7 +802,7 @@ Partial Public Class form1
                 End If
 
 
-            ElseIf estp4 = "7" Then
+            ElseIf puerta = "7" Then
                 If estinip7.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 7 uses estinip7, Timer7, usu7, img7, ipp7, rp7, segaper7 and es7; the
                     ' steps are the same as for door 1.
@@ -998,80 +819,50 @@ Partial Public Class form1
                     mensaje_m = "Apertura Concedida, " & nom_usu_term13
                     ' For example segaper7 "1.5" sends 15 and rp7 "3" sends relay index 2.
                     If ipp7.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
 
                     End If
                     If ipp7.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
                     If ipp7.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp7.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper7.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp7.Text) - 1, Byte), CType(Val(segaper7.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -1079,40 +870,40 @@ Partial Public Class form1
 
                         ' This lookup always reads es7, because puerta13 equals "7" in this
                         ' branch.
-                        Dim sestadoay7 As String
+                        Dim estadoPuerta7 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay7 = es1.Text
+                                estadoPuerta7 = es1.Text
                             Case "2"
-                                sestadoay7 = es2.Text
+                                estadoPuerta7 = es2.Text
                             Case "3"
-                                sestadoay7 = es3.Text
+                                estadoPuerta7 = es3.Text
                             Case "4"
-                                sestadoay7 = es4.Text
+                                estadoPuerta7 = es4.Text
                             Case "5"
-                                sestadoay7 = es5.Text
+                                estadoPuerta7 = es5.Text
                             Case "6"
-                                sestadoay7 = es6.Text
+                                estadoPuerta7 = es6.Text
                             Case "7"
-                                sestadoay7 = es7.Text
+                                estadoPuerta7 = es7.Text
                             Case "8"
-                                sestadoay7 = es8.Text
+                                estadoPuerta7 = es8.Text
                             Case "9"
-                                sestadoay7 = es9.Text
+                                estadoPuerta7 = es9.Text
                             Case "10"
-                                sestadoay7 = es10.Text
+                                estadoPuerta7 = es10.Text
                             Case "11"
-                                sestadoay7 = es11.Text
+                                estadoPuerta7 = es11.Text
                             Case "12"
-                                sestadoay7 = es12.Text
+                                estadoPuerta7 = es12.Text
                             Case "13"
-                                sestadoay7 = es13.Text
+                                estadoPuerta7 = es13.Text
                             Case "14"
-                                sestadoay7 = es14.Text
+                                estadoPuerta7 = es14.Text
                             Case "15"
-                                sestadoay7 = es15.Text
+                                estadoPuerta7 = es15.Text
                         End Select
-                        Select Case sestadoay7
+                        Select Case estadoPuerta7
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1126,7 +917,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "8" Then
+            ElseIf puerta = "8" Then
                 If estinip8.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 8 follows door 1's steps, using slot 8 of every per-door control.
                     ventcontrol.Timer8.Enabled = True
@@ -1143,121 +934,91 @@ Partial Public Class form1
                     mensaje_m = "Apertura Concedida, " & nom_usu_term13
                     ' Only the block whose number equals ipp8 runs its conversions and relay call.
                     If ipp8.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
 
                     End If
                     If ipp8.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
                     If ipp8.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp8.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper8.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp8.Text) - 1, Byte), CType(Val(segaper8.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
                     If My.Settings.act_antipassback = "1" Then
 
                         ' puerta13 is "8" here, so es8 is the state that is read.
-                        Dim sestadoay8 As String
+                        Dim estadoPuerta8 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay8 = es1.Text
+                                estadoPuerta8 = es1.Text
                             Case "2"
-                                sestadoay8 = es2.Text
+                                estadoPuerta8 = es2.Text
                             Case "3"
-                                sestadoay8 = es3.Text
+                                estadoPuerta8 = es3.Text
                             Case "4"
-                                sestadoay8 = es4.Text
+                                estadoPuerta8 = es4.Text
                             Case "5"
-                                sestadoay8 = es5.Text
+                                estadoPuerta8 = es5.Text
                             Case "6"
-                                sestadoay8 = es6.Text
+                                estadoPuerta8 = es6.Text
                             Case "7"
-                                sestadoay8 = es7.Text
+                                estadoPuerta8 = es7.Text
                             Case "8"
-                                sestadoay8 = es8.Text
+                                estadoPuerta8 = es8.Text
                             Case "9"
-                                sestadoay8 = es9.Text
+                                estadoPuerta8 = es9.Text
                             Case "10"
-                                sestadoay8 = es10.Text
+                                estadoPuerta8 = es10.Text
                             Case "11"
-                                sestadoay8 = es11.Text
+                                estadoPuerta8 = es11.Text
                             Case "12"
-                                sestadoay8 = es12.Text
+                                estadoPuerta8 = es12.Text
                             Case "13"
-                                sestadoay8 = es13.Text
+                                estadoPuerta8 = es13.Text
                             Case "14"
-                                sestadoay8 = es14.Text
+                                estadoPuerta8 = es14.Text
                             Case "15"
-                                sestadoay8 = es15.Text
+                                estadoPuerta8 = es15.Text
 
                         End Select
-                        Select Case sestadoay8
+                        Select Case estadoPuerta8
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1271,7 +1032,7 @@ Partial Public Class form1
                 Else
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
-            ElseIf estp4 = "9" Then
+            ElseIf puerta = "9" Then
                 If estinip9.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 9 uses estinip9, Timer9, usu9, img9, ipp9, rp9, segaper9 and es9, in
                     ' the same order as door 1.
@@ -1290,121 +1051,91 @@ Partial Public Class form1
                     ' rp9 counts relays from 1 and is sent counting from 0; segaper9 is sent
                     ' multiplied by ten.
                     If ipp9.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
 
                     End If
                     If ipp9.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
                     If ipp9.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp9.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper9.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp9.Text) - 1, Byte), CType(Val(segaper9.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
                     If My.Settings.act_antipassback = "1" Then
 
                         ' Because puerta13 equals "9" here, the lookup lands on es9.
-                        Dim sestadoay9 As String
+                        Dim estadoPuerta9 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay9 = es1.Text
+                                estadoPuerta9 = es1.Text
                             Case "2"
-                                sestadoay9 = es2.Text
+                                estadoPuerta9 = es2.Text
                             Case "3"
-                                sestadoay9 = es3.Text
+                                estadoPuerta9 = es3.Text
                             Case "4"
-                                sestadoay9 = es4.Text
+                                estadoPuerta9 = es4.Text
                             Case "5"
-                                sestadoay9 = es5.Text
+                                estadoPuerta9 = es5.Text
                             Case "6"
-                                sestadoay9 = es6.Text
+                                estadoPuerta9 = es6.Text
                             Case "7"
-                                sestadoay9 = es7.Text
+                                estadoPuerta9 = es7.Text
                             Case "8"
-                                sestadoay9 = es8.Text
+                                estadoPuerta9 = es8.Text
                             Case "9"
-                                sestadoay9 = es9.Text
+                                estadoPuerta9 = es9.Text
                             Case "10"
-                                sestadoay9 = es10.Text
+                                estadoPuerta9 = es10.Text
                             Case "11"
-                                sestadoay9 = es11.Text
+                                estadoPuerta9 = es11.Text
                             Case "12"
-                                sestadoay9 = es12.Text
+                                estadoPuerta9 = es12.Text
                             Case "13"
-                                sestadoay9 = es13.Text
+                                estadoPuerta9 = es13.Text
                             Case "14"
-                                sestadoay9 = es14.Text
+                                estadoPuerta9 = es14.Text
                             Case "15"
-                                sestadoay9 = es15.Text
+                                estadoPuerta9 = es15.Text
 
                         End Select
-                        Select Case sestadoay9
+                        Select Case estadoPuerta9
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1420,7 +1151,7 @@ Partial Public Class form1
                 End If
 
 
-            ElseIf estp4 = "10" Then
+            ElseIf puerta = "10" Then
                 If estinip10.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 10 uses slot 10 of every per-door control, with the same steps as door
                     ' 1.
@@ -1439,80 +1170,50 @@ Partial Public Class form1
                     ' The match is exact text, so ipp10 "10" selects KBIOMAXctl10, while "1" or
                     ' "0" do not.
                     If ipp10.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
 
                     End If
                     If ipp10.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
                     If ipp10.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp10.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper10.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp10.Text) - 1, Byte), CType(Val(segaper10.Text) * 10, Byte))
                     End If
 
 
@@ -1520,41 +1221,41 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' puerta13 equals "10" in this branch, so es10 is read.
-                        Dim sestadoay10 As String
+                        Dim estadoPuerta10 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay10 = es1.Text
+                                estadoPuerta10 = es1.Text
                             Case "2"
-                                sestadoay10 = es2.Text
+                                estadoPuerta10 = es2.Text
                             Case "3"
-                                sestadoay10 = es3.Text
+                                estadoPuerta10 = es3.Text
                             Case "4"
-                                sestadoay10 = es4.Text
+                                estadoPuerta10 = es4.Text
                             Case "5"
-                                sestadoay10 = es5.Text
+                                estadoPuerta10 = es5.Text
                             Case "6"
-                                sestadoay10 = es6.Text
+                                estadoPuerta10 = es6.Text
                             Case "7"
-                                sestadoay10 = es7.Text
+                                estadoPuerta10 = es7.Text
                             Case "8"
-                                sestadoay10 = es8.Text
+                                estadoPuerta10 = es8.Text
                             Case "9"
-                                sestadoay10 = es9.Text
+                                estadoPuerta10 = es9.Text
                             Case "10"
-                                sestadoay10 = es10.Text
+                                estadoPuerta10 = es10.Text
                             Case "11"
-                                sestadoay10 = es11.Text
+                                estadoPuerta10 = es11.Text
                             Case "12"
-                                sestadoay10 = es12.Text
+                                estadoPuerta10 = es12.Text
                             Case "13"
-                                sestadoay10 = es13.Text
+                                estadoPuerta10 = es13.Text
                             Case "14"
-                                sestadoay10 = es14.Text
+                                estadoPuerta10 = es14.Text
                             Case "15"
-                                sestadoay10 = es15.Text
+                                estadoPuerta10 = es15.Text
 
                         End Select
-                        Select Case sestadoay10
+                        Select Case estadoPuerta10
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1569,7 +1270,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "11" Then
+            ElseIf puerta = "11" Then
                 If estinip11.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 11 follows door 1's steps, using estinip11, Timer11, usu11, img11,
                     ' ipp11, rp11, segaper11 and es11.
@@ -1588,80 +1289,50 @@ Partial Public Class form1
                     ' rp11 must hold 1 to 256 and segaper11 must hold 0 to 25.5, or the matching
                     ' block throws OverflowException.
                     If ipp11.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
 
                     End If
                     If ipp11.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
                     If ipp11.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp11.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper11.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp11.Text) - 1, Byte), CType(Val(segaper11.Text) * 10, Byte))
                     End If
 
 
@@ -1669,41 +1340,41 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' The lookup reads es11, since puerta13 is "11" here.
-                        Dim sestadoay11 As String
+                        Dim estadoPuerta11 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay11 = es1.Text
+                                estadoPuerta11 = es1.Text
                             Case "2"
-                                sestadoay11 = es2.Text
+                                estadoPuerta11 = es2.Text
                             Case "3"
-                                sestadoay11 = es3.Text
+                                estadoPuerta11 = es3.Text
                             Case "4"
-                                sestadoay11 = es4.Text
+                                estadoPuerta11 = es4.Text
                             Case "5"
-                                sestadoay11 = es5.Text
+                                estadoPuerta11 = es5.Text
                             Case "6"
-                                sestadoay11 = es6.Text
+                                estadoPuerta11 = es6.Text
                             Case "7"
-                                sestadoay11 = es7.Text
+                                estadoPuerta11 = es7.Text
                             Case "8"
-                                sestadoay11 = es8.Text
+                                estadoPuerta11 = es8.Text
                             Case "9"
-                                sestadoay11 = es9.Text
+                                estadoPuerta11 = es9.Text
                             Case "10"
-                                sestadoay11 = es10.Text
+                                estadoPuerta11 = es10.Text
                             Case "11"
-                                sestadoay11 = es11.Text
+                                estadoPuerta11 = es11.Text
                             Case "12"
-                                sestadoay11 = es12.Text
+                                estadoPuerta11 = es12.Text
                             Case "13"
-                                sestadoay11 = es13.Text
+                                estadoPuerta11 = es13.Text
                             Case "14"
-                                sestadoay11 = es14.Text
+                                estadoPuerta11 = es14.Text
                             Case "15"
-                                sestadoay11 = es15.Text
+                                estadoPuerta11 = es15.Text
                         End Select
 
-                        Select Case sestadoay11
+                        Select Case estadoPuerta11
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1719,7 +1390,7 @@ Partial Public Class form1
                 End If
 
 
-            ElseIf estp4 = "12" Then
+            ElseIf puerta = "12" Then
                 If estinip12.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 12 uses slot 12 of every per-door control, in the same order as door 1.
                     ventcontrol.Timer12.Enabled = True
@@ -1737,80 +1408,50 @@ Partial Public Class form1
                     ' ipp12 picks the terminal control that fires the relay. An empty ipp12 fires
                     ' nothing, and the message still reads granted.
                     If ipp12.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
 
                     End If
                     If ipp12.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
                     If ipp12.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp12.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper12.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp12.Text) - 1, Byte), CType(Val(segaper12.Text) * 10, Byte))
                     End If
 
 
@@ -1818,41 +1459,41 @@ Partial Public Class form1
                     If My.Settings.act_antipassback = "1" Then
 
                         ' puerta13 equals "12" here, so es12 decides the anti-passback change.
-                        Dim sestadoay12 As String
+                        Dim estadoPuerta12 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay12 = es1.Text
+                                estadoPuerta12 = es1.Text
                             Case "2"
-                                sestadoay12 = es2.Text
+                                estadoPuerta12 = es2.Text
                             Case "3"
-                                sestadoay12 = es3.Text
+                                estadoPuerta12 = es3.Text
                             Case "4"
-                                sestadoay12 = es4.Text
+                                estadoPuerta12 = es4.Text
                             Case "5"
-                                sestadoay12 = es5.Text
+                                estadoPuerta12 = es5.Text
                             Case "6"
-                                sestadoay12 = es6.Text
+                                estadoPuerta12 = es6.Text
                             Case "7"
-                                sestadoay12 = es7.Text
+                                estadoPuerta12 = es7.Text
                             Case "8"
-                                sestadoay12 = es8.Text
+                                estadoPuerta12 = es8.Text
                             Case "9"
-                                sestadoay12 = es9.Text
+                                estadoPuerta12 = es9.Text
                             Case "10"
-                                sestadoay12 = es10.Text
+                                estadoPuerta12 = es10.Text
                             Case "11"
-                                sestadoay12 = es11.Text
+                                estadoPuerta12 = es11.Text
                             Case "12"
-                                sestadoay12 = es12.Text
+                                estadoPuerta12 = es12.Text
                             Case "13"
-                                sestadoay12 = es13.Text
+                                estadoPuerta12 = es13.Text
                             Case "14"
-                                sestadoay12 = es14.Text
+                                estadoPuerta12 = es14.Text
                             Case "15"
-                                sestadoay12 = es15.Text
+                                estadoPuerta12 = es15.Text
                         End Select
 
-                        Select Case sestadoay12
+                        Select Case estadoPuerta12
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -1866,7 +1507,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "13" Then
+            ElseIf puerta = "13" Then
                 If estinip13.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 13 is also where a puerta13 of "0" ends up, through the loop above. It
                     ' uses slot 13 of every per-door control.
@@ -1885,80 +1526,50 @@ Partial Public Class form1
                     ' For example ipp13 "13" with rp13 "1" and segaper13 "5" pulses relay 0 on
                     ' KBIOMAXctl13 with a time of 50.
                     If ipp13.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
 
                     End If
                     If ipp13.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
                     If ipp13.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp13.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper13.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp13.Text) - 1, Byte), CType(Val(segaper13.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
@@ -1966,40 +1577,40 @@ Partial Public Class form1
 
                         ' puerta13 is "13" here, including when it started as "0", so es13 is
                         ' read.
-                        Dim sestadoay13 As String
+                        Dim estadoPuerta13 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay13 = es1.Text
+                                estadoPuerta13 = es1.Text
                             Case "2"
-                                sestadoay13 = es2.Text
+                                estadoPuerta13 = es2.Text
                             Case "3"
-                                sestadoay13 = es3.Text
+                                estadoPuerta13 = es3.Text
                             Case "4"
-                                sestadoay13 = es4.Text
+                                estadoPuerta13 = es4.Text
                             Case "5"
-                                sestadoay13 = es5.Text
+                                estadoPuerta13 = es5.Text
                             Case "6"
-                                sestadoay13 = es6.Text
+                                estadoPuerta13 = es6.Text
                             Case "7"
-                                sestadoay13 = es7.Text
+                                estadoPuerta13 = es7.Text
                             Case "8"
-                                sestadoay13 = es8.Text
+                                estadoPuerta13 = es8.Text
                             Case "9"
-                                sestadoay13 = es9.Text
+                                estadoPuerta13 = es9.Text
                             Case "10"
-                                sestadoay13 = es10.Text
+                                estadoPuerta13 = es10.Text
                             Case "11"
-                                sestadoay13 = es11.Text
+                                estadoPuerta13 = es11.Text
                             Case "12"
-                                sestadoay13 = es12.Text
+                                estadoPuerta13 = es12.Text
                             Case "13"
-                                sestadoay13 = es13.Text
+                                estadoPuerta13 = es13.Text
                             Case "14"
-                                sestadoay13 = es14.Text
+                                estadoPuerta13 = es14.Text
                             Case "15"
-                                sestadoay13 = es15.Text
+                                estadoPuerta13 = es15.Text
                         End Select
-                        Select Case sestadoay13
+                        Select Case estadoPuerta13
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
                             Case "E"
@@ -2011,7 +1622,7 @@ Partial Public Class form1
                 Else
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
-            ElseIf estp4 = "14" Then
+            ElseIf puerta = "14" Then
                 If estinip14.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 14 follows door 1's steps, using estinip14, Timer14, usu14, img14,
                     ' ipp14, rp14, segaper14 and es14.
@@ -2030,120 +1641,90 @@ Partial Public Class form1
                     ' rp14 and segaper14 are converted only in the block that ipp14 selects, and
                     ' the same Byte ranges apply as for the other doors.
                     If ipp14.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
 
                     End If
                     If ipp14.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
                     If ipp14.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp14.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper14.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp14.Text) - 1, Byte), CType(Val(segaper14.Text) * 10, Byte))
                     End If
 
                     '---------------antipassback-------------------
                     If My.Settings.act_antipassback = "1" Then
 
                         ' Because puerta13 equals "14" in this branch, the lookup lands on es14.
-                        Dim sestadoay14 As String
+                        Dim estadoPuerta14 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay14 = es1.Text
+                                estadoPuerta14 = es1.Text
                             Case "2"
-                                sestadoay14 = es2.Text
+                                estadoPuerta14 = es2.Text
                             Case "3"
-                                sestadoay14 = es3.Text
+                                estadoPuerta14 = es3.Text
                             Case "4"
-                                sestadoay14 = es4.Text
+                                estadoPuerta14 = es4.Text
                             Case "5"
-                                sestadoay14 = es5.Text
+                                estadoPuerta14 = es5.Text
                             Case "6"
-                                sestadoay14 = es6.Text
+                                estadoPuerta14 = es6.Text
                             Case "7"
-                                sestadoay14 = es7.Text
+                                estadoPuerta14 = es7.Text
                             Case "8"
-                                sestadoay14 = es8.Text
+                                estadoPuerta14 = es8.Text
                             Case "9"
-                                sestadoay14 = es9.Text
+                                estadoPuerta14 = es9.Text
                             Case "10"
-                                sestadoay14 = es10.Text
+                                estadoPuerta14 = es10.Text
                             Case "11"
-                                sestadoay14 = es11.Text
+                                estadoPuerta14 = es11.Text
                             Case "12"
-                                sestadoay14 = es12.Text
+                                estadoPuerta14 = es12.Text
                             Case "13"
-                                sestadoay14 = es13.Text
+                                estadoPuerta14 = es13.Text
                             Case "14"
-                                sestadoay14 = es14.Text
+                                estadoPuerta14 = es14.Text
                             Case "15"
-                                sestadoay14 = es15.Text
+                                estadoPuerta14 = es15.Text
                         End Select
-                        Select Case sestadoay14
+                        Select Case estadoPuerta14
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
                             Case "E"
@@ -2157,7 +1738,7 @@ Partial Public Class form1
                     mensaje_m = "Puerta Bloqueada,   " & nom_usu_term13
                 End If
 
-            ElseIf estp4 = "15" Then
+            ElseIf puerta = "15" Then
                 If estinip15.Text <> "1" Then ' si el estado de la puerta no esta en uso se activa el timer
                     ' Door 15 uses slot 15 of every per-door control, with the same steps as door
                     ' 1.
@@ -2176,120 +1757,90 @@ Partial Public Class form1
                     ' ipp15 selects KBIOMAXctl1 to KBIOMAXctl15 by exact text; any other value
                     ' pulses no relay.
                     If ipp15.Text = "1" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl1.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl1.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
 
                     End If
                     If ipp15.Text = "2" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl2.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl2.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "3" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl3.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl3.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "4" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl4.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl4.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "5" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl5.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl5.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "6" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl6.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl6.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "7" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl7.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl7.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "8" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl8.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl8.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "9" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl9.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl9.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "10" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl10.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl10.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "11" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl11.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl11.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "12" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl12.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl12.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "13" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl13.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl13.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "14" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl14.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl14.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     If ipp15.Text = "15" Then
-                        Dim m As Byte = CType(Val(rp15.Text) - 1, Byte)
-                        Dim n As Byte = CType(Val(segaper15.Text) * 10, Byte)
-                        resultado13 = KBIOMAXctl15.ActivateRelay(m, n)
+                        resultado13 = KBIOMAXctl15.ActivateRelay(CType(Val(rp15.Text) - 1, Byte), CType(Val(segaper15.Text) * 10, Byte))
                     End If
                     '---------------antipassback-------------------
                     If My.Settings.act_antipassback = "1" Then
 
                         ' puerta13 is "15" here, so es15 is the state that is read.
-                        Dim sestadoay15 As String
+                        Dim estadoPuerta15 As String
                         Select Case puerta13
                             Case "1"
-                                sestadoay15 = es1.Text
+                                estadoPuerta15 = es1.Text
                             Case "2"
-                                sestadoay15 = es2.Text
+                                estadoPuerta15 = es2.Text
                             Case "3"
-                                sestadoay15 = es3.Text
+                                estadoPuerta15 = es3.Text
                             Case "4"
-                                sestadoay15 = es4.Text
+                                estadoPuerta15 = es4.Text
                             Case "5"
-                                sestadoay15 = es5.Text
+                                estadoPuerta15 = es5.Text
                             Case "6"
-                                sestadoay15 = es6.Text
+                                estadoPuerta15 = es6.Text
                             Case "7"
-                                sestadoay15 = es7.Text
+                                estadoPuerta15 = es7.Text
                             Case "8"
-                                sestadoay15 = es8.Text
+                                estadoPuerta15 = es8.Text
                             Case "9"
-                                sestadoay15 = es9.Text
+                                estadoPuerta15 = es9.Text
                             Case "10"
-                                sestadoay15 = es10.Text
+                                estadoPuerta15 = es10.Text
                             Case "11"
-                                sestadoay15 = es11.Text
+                                estadoPuerta15 = es11.Text
                             Case "12"
-                                sestadoay15 = es12.Text
+                                estadoPuerta15 = es12.Text
                             Case "13"
-                                sestadoay15 = es13.Text
+                                estadoPuerta15 = es13.Text
                             Case "14"
-                                sestadoay15 = es14.Text
+                                estadoPuerta15 = es14.Text
                             Case "15"
-                                sestadoay15 = es15.Text
+                                estadoPuerta15 = es15.Text
                         End Select
 
-                        Select Case sestadoay15
+                        Select Case estadoPuerta15
                             Case "S"
                                 CAMBIAR_eSTADO_USUARIOS_ANTIPASSBACK(id_usu_term13, "F")
 
@@ -2367,7 +1918,7 @@ Partial Public Class form1
             Dim fecha_denegado As String = Format(ahora.Date, "yyyy/MM/dd")
             ' This is the same 20-character cut as for door events; "ACCESO DENEGADO,    " is
             ' exactly 20 characters, so the name is left out.
-            Dim resultado_denegado As String = Mid(mensaje_m, 1, 20)
+            Dim resultado_acceso As String = Mid(mensaje_m, 1, 20)
             ' As above, closing first keeps Open from being called on a connection that is already
             ' open.
             If Not dbCon Is Nothing Then dbCon.Close()
@@ -2383,7 +1934,7 @@ Partial Public Class form1
                     .Parameters.AddWithValue("@fecha", fecha_denegado)
                     .Parameters.AddWithValue("@hora", ahora.TimeOfDay.ToString())
                     .Parameters.AddWithValue("@puerta", puerta13)
-                    .Parameters.AddWithValue("@resultado", resultado_denegado)
+                    .Parameters.AddWithValue("@resultado", resultado_acceso)
                 End With
                 cmd_denegado.CommandType = CommandType.Text
                 cmd_denegado.Connection = dbCon

@@ -31,8 +31,8 @@ Public Class principalTermiplus
       Dim reader As IDataReader
       Dim reader2 As IDataReader
 
-      Dim numero As String
-      Dim num_ga As String
+      Dim numero_sesion As String
+      Dim numero_copia As String
       Dim actualizada As Boolean = False
       Dim copiados As New List(Of String)
       Dim copiado As Boolean
@@ -45,26 +45,26 @@ Public Class principalTermiplus
       ElseIf form1.server2.Text = "" Then
          Exit Sub
       Else
-         Dim server2 As String
+         Dim cadena_conexion As String
          Try
             ' The schema name comes from the bd label on this form, so that label must hold it
             ' before this runs.
-            server2 = "server=" & form1.server2.Text & ";port=" & form1.port_bd2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & bd.Text
+            cadena_conexion = "server=" & form1.server2.Text & ";port=" & form1.port_bd2.Text & ";uid=root;password=" & form1.password2.Text & ";database=" & bd.Text
 
             ' Two connections to the backup are needed because the tickets_temp reader stays open
             ' on dbCon4 while each ticket's lines are read on dbCon5. A MySQL connection can only
             ' have one open reader at a time.
-            form1.dbCon4 = New MySqlConnection(server2)
-            form1.dbCon5 = New MySqlConnection(server2)
+            form1.dbCon4 = New MySqlConnection(cadena_conexion)
+            form1.dbCon5 = New MySqlConnection(cadena_conexion)
 
 
             form1.dbCon5.Open()
             form1.dbCon4.Open()
 
          Catch myerror As MySqlException
-            form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message.ToString, "0")
-            MsgBox(myerror.Message.ToString)
-            form1.gestion_de_error(myerror.Message.ToString)
+            form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message, "0")
+            MsgBox(myerror.Message)
+            form1.gestion_de_error(myerror.Message)
             noerror = False
             If form1.dbCon5 IsNot Nothing Then
                form1.dbCon5.Close()
@@ -78,7 +78,7 @@ Public Class principalTermiplus
 
       cmd.Connection = form1.dbCon4
       cmd.CommandText = "SELECT * FROM tickets_temp"
-      cmd.CommandType = 1
+      cmd.CommandType = CommandType.Text
 
       If form1.dbCon2 IsNot Nothing Then
          form1.dbCon2.Close()
@@ -88,42 +88,42 @@ Public Class principalTermiplus
       Try
          reader = cmd.ExecuteReader
       Catch myerror As MySqlException
-         form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message.ToString, "0")
-         MsgBox(myerror.Message.ToString)
-         form1.gestion_de_error(myerror.Message.ToString)
+         form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message, "0")
+         MsgBox(myerror.Message)
+         form1.gestion_de_error(myerror.Message)
          form1.dbCon4.Close()
          form1.dbCon2.Close()
          form1.dbCon5.Close()
          Exit Sub
       End Try
 
-      Dim numero_mio As String = form1.ultticket()
-      numero = form1.ultsesion()
+      Dim numero_ticket As String = form1.ultticket()
+      numero_sesion = form1.ultsesion()
 
       While reader.Read
 
-         num_ga = reader("n_Ticket")
+         numero_copia = reader("n_Ticket")
          copiado = True
          ' The date is sent as yyyy/MM/dd text, and MySQL accepts that form for a date.
-         Dim codigo_barras As String = Format(reader("fecha"), "yyyy/MM/dd")
+         Dim fecha_ticket As String = Format(reader("fecha"), "yyyy/MM/dd")
 
          ' importe_devuelto is always written as '0' and is not copied from the backup.
          sql = "INSERT INTO tickets (N_ticket,local,tpv,sesion,vendedor,cliente,f_pago,fecha,hora,importe_entregado_fp1,importe_entregado_fp2,importe_devuelto,importe_total,tipo,comedor,mesa) values( @N_ticket,@local,@tpv,@sesion,@vendedor,@cliente,@f_pago,@fecha,@hora,@importe_entregado_fp1,@importe_entregado_fp2,'0',@importe_total,@tipo,@comedor,@mesa)"
          cmd1 = New MySqlCommand
          cmd1.CommandText = sql
-         cmd1.CommandType = 1
+         cmd1.CommandType = CommandType.Text
          cmd1.Connection = form1.dbCon2
-         ' The main server gets numero_mio as the ticket number, not the backup number. num_ga
-         ' keeps the backup number only to find this ticket's lines, and the lines get the same
-         ' numero_mio so they stay tied to the new ticket.
-         cmd1.Parameters.AddWithValue("@N_ticket", numero_mio & "")
+         ' The main server gets numero_ticket as the ticket number, not the backup number.
+         ' numero_copia keeps the backup number only to find this ticket's lines, and the lines get
+         ' the same numero_ticket so they stay tied to the new ticket.
+         cmd1.Parameters.AddWithValue("@N_ticket", numero_ticket & "")
          cmd1.Parameters.AddWithValue("@local", reader("local"))
          cmd1.Parameters.AddWithValue("@tpv", reader("tpv"))
-         cmd1.Parameters.AddWithValue("@sesion", numero & "")
+         cmd1.Parameters.AddWithValue("@sesion", numero_sesion & "")
          cmd1.Parameters.AddWithValue("@vendedor", reader("vendedor"))
          cmd1.Parameters.AddWithValue("@cliente", reader("cliente"))
          cmd1.Parameters.AddWithValue("@f_pago", reader("f_pago"))
-         cmd1.Parameters.AddWithValue("@fecha", codigo_barras)
+         cmd1.Parameters.AddWithValue("@fecha", fecha_ticket)
          cmd1.Parameters.AddWithValue("@hora", reader("hora"))
          cmd1.Parameters.AddWithValue("@importe_entregado_fp1", reader("importe_entregado_fp1"))
          cmd1.Parameters.AddWithValue("@importe_entregado_fp2", reader("importe_entregado_fp2"))
@@ -136,8 +136,8 @@ Public Class principalTermiplus
             actualizada = True
          Catch myerror As MySqlException
             form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.ToString, "0")
-            MsgBox(myerror.Message.ToString)
-            form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            form1.gestion_de_error(myerror.Message)
             actualizada = False
             noerror = False
             copiado = False
@@ -147,9 +147,9 @@ Public Class principalTermiplus
          cmd1 = New MySqlCommand
          cmd.Connection = form1.dbCon5
          cmd.CommandText = "SELECT * FROM l_tickets_temp where N_ticket = @N_ticket;"
-         cmd.CommandType = 1
+         cmd.CommandType = CommandType.Text
          ' Lines are looked up by the ticket number as it was on the backup.
-         cmd.Parameters.AddWithValue("@N_ticket", num_ga)
+         cmd.Parameters.AddWithValue("@N_ticket", numero_copia)
 
          If form1.dbCon3 IsNot Nothing Then
             form1.dbCon3.Close()
@@ -161,15 +161,15 @@ Public Class principalTermiplus
             reader2 = cmd.ExecuteReader
             actualizada = True
          Catch myerror As MySqlException
-            form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message.ToString, "0")
-            MsgBox(myerror.Message.ToString)
-            form1.gestion_de_error(myerror.Message.ToString)
+            form1.insertar_notificacion("Actualizar Cambios Servidor - Error " & myerror.Message, "0")
+            MsgBox(myerror.Message)
+            form1.gestion_de_error(myerror.Message)
             actualizada = False
             noerror = False
             copiado = False
          End Try
          While reader2 IsNot Nothing AndAlso reader2.Read
-            Dim codigo_barras_l As String = Format(reader2("fecha"), "yyyy/MM/dd")
+            Dim fecha_linea As String = Format(reader2("fecha"), "yyyy/MM/dd")
 
             'insert linea de ticket con cunato servidor, y mysql local (terminal que este conectandose) 
 
@@ -178,15 +178,15 @@ Public Class principalTermiplus
             ' takes the backup's precio_sIva value.
             cmd1 = New MySqlCommand
             cmd1.CommandText = sql
-            cmd1.CommandType = 1
+            cmd1.CommandType = CommandType.Text
             cmd1.Connection = form1.dbCon3
-            cmd1.Parameters.AddWithValue("@N_ticket", numero_mio & "")
+            cmd1.Parameters.AddWithValue("@N_ticket", numero_ticket & "")
             cmd1.Parameters.AddWithValue("@cod_art", reader2("cod_Art"))
             cmd1.Parameters.AddWithValue("@desc_Art", reader2("desc_Art"))
             cmd1.Parameters.AddWithValue("@num_Art", reader2("num_art"))
             cmd1.Parameters.AddWithValue("@Cod_cliente", reader2("cod_cliente"))
             cmd1.Parameters.AddWithValue("@Nombre_cliente", reader2("nombre_cliente"))
-            cmd1.Parameters.AddWithValue("@fecha", codigo_barras_l)
+            cmd1.Parameters.AddWithValue("@fecha", fecha_linea)
             cmd1.Parameters.AddWithValue("@hora", reader2("hora"))
             cmd1.Parameters.AddWithValue("@Cod_Camarero", reader2("cod_camarero"))
             cmd1.Parameters.AddWithValue("@Nombre_camarero", reader2("nombre_camarero"))
@@ -197,9 +197,9 @@ Public Class principalTermiplus
                cmd1.ExecuteNonQuery()
                actualizada = True
             Catch myerror As MySqlException
-               form1.insertar_notificacion("Actualizar Cambios servidor - Error " & myerror.Message.ToString, "0")
-               MsgBox(myerror.Message.ToString)
-               form1.gestion_de_error(myerror.Message.ToString)
+               form1.insertar_notificacion("Actualizar Cambios servidor - Error " & myerror.Message, "0")
+               MsgBox(myerror.Message)
+               form1.gestion_de_error(myerror.Message)
                actualizada = False
                noerror = False
                copiado = False
@@ -208,9 +208,9 @@ Public Class principalTermiplus
          If reader2 IsNot Nothing Then
             reader2.Close()
          End If
-         If copiado Then copiados.Add(num_ga)
+         If copiado Then copiados.Add(numero_copia)
          ' Val reads the leading number, so "41" becomes 42 for the next ticket copied.
-         numero_mio = Val(numero_mio) + 1
+         numero_ticket = Val(numero_ticket) + 1
       End While
       reader.Close()
       ' actualizada is overwritten by every insert and read; noerror stays False once any fails. An
@@ -223,30 +223,30 @@ Public Class principalTermiplus
             Try
                cmd1.ExecuteNonQuery()
             Catch myerror As MySqlException
-               form1.gestion_de_error(myerror.Message.ToString)
+               form1.gestion_de_error(myerror.Message)
             End Try
          Next
       Else
          sql = "truncate table l_tickets_temp"
          cmd1 = New MySqlCommand
          cmd1.CommandText = sql
-         cmd1.CommandType = 1
+         cmd1.CommandType = CommandType.Text
          cmd1.Connection = form1.dbCon4
          Try
             cmd1.ExecuteNonQuery()
          Catch myerror As MySqlException
-            form1.gestion_de_error(myerror.Message.ToString)
+            form1.gestion_de_error(myerror.Message)
          End Try
 
          sql = "truncate table tickets_temp"
          cmd1 = New MySqlCommand
          cmd1.CommandText = sql
-         cmd1.CommandType = 1
+         cmd1.CommandType = CommandType.Text
          cmd1.Connection = form1.dbCon4
          Try
             cmd1.ExecuteNonQuery()
          Catch myerror As MySqlException
-            form1.gestion_de_error(myerror.Message.ToString)
+            form1.gestion_de_error(myerror.Message)
          End Try
       End If
 
@@ -258,10 +258,8 @@ Public Class principalTermiplus
    End Sub
 
    Private Sub conn_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles conn.TextChanged
-      Dim valor As String
-      valor = conn.Text
       ' Any other text leaves the status line as it was.
-      Select Case valor
+      Select Case conn.Text
          Case "1"
             serv_num.Text = "Servidor Principal"
             serv_num.ForeColor = Color.Green

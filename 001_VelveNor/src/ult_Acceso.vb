@@ -56,7 +56,7 @@ Public Class ult_Acceso
     '========================================================================================  
     'PROCEDIMIENTO PARA DETERMINAR EN COLORES VERDE Y ROJO EL COLOR DE ALARMA DE AFORO       
     '========================================================================================  
-    Private Sub ult_Acceso_1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ult_Acceso_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         af_act.Text = form1.numero_empleadosdentro()
 
@@ -227,7 +227,7 @@ Public Class ult_Acceso
         Me.Refresh()
     End Sub
 
-    Private Sub Label3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles af_max.Click
+    Private Sub af_max_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles af_max.Click
     End Sub
 
     Private Sub PictureBox7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
