@@ -10,7 +10,7 @@ Partial Public Class Calendario_Laboral_2
     Public Sub guardar_nuevo_calendario_en_listados(ByVal nombre As String, ByVal codigo As String, ByVal año As String)
 
 
-        ' Schema used by the month inserts of 2013 to 2016. It is spliced into the statement text,
+        ' Schema used by the list insert and the month inserts. It is spliced into the statement text,
         ' so it has to be a bare schema name.
         Dim n_bd As String
 
@@ -34,13 +34,12 @@ Partial Public Class Calendario_Laboral_2
             ' A non-empty setting replaces the default schema.
             n_bd = My.Settings.n_bd
         Else
-            ' An empty setting falls back to BS_PRO2, the same schema the list insert and the 2011
-            ' and 2012 rows name directly.
+            ' An empty setting falls back to BS_PRO2.
             n_bd = "BS_PRO2"
         End If
-        ' The list row always goes to BS_PRO2, whatever n_bd holds. It is written before any month
-        ' row.
-        Dim QUERY_grabar_modo = "INSERT INTO BS_PRO2.LISTADO_calendarioS(ANO,CODIGO_CALENDARIO,NOMBRE_CALENDARIO) values( @ano,@codigo,@nombre)"
+        ' The list row goes to the n_bd schema, as the month rows do. It is written before any
+        ' month row.
+        Dim QUERY_grabar_modo = "INSERT INTO " & n_bd & ".LISTADO_calendarioS(ANO,CODIGO_CALENDARIO,NOMBRE_CALENDARIO) values( @ano,@codigo,@nombre)"
         Dim komando_grabar_modo As New MySql.Data.MySqlClient.MySqlCommand
 
         komando_grabar_modo.CommandText = QUERY_grabar_modo
@@ -78,7 +77,7 @@ Partial Public Class Calendario_Laboral_2
             Select Case año
 
                 ' For 2011 rows, ANO comes from año, which equals "2011" inside this Case, and the
-                ' table is BS_PRO2. Monday to Friday carry H2, Saturday H1 and Sunday H0.
+                ' table is in n_bd. Monday to Friday carry H2, Saturday H1 and Sunday H0.
                 Case "2011"
 
                     ' Grid shared by every month row: 88 columns, four key fields then 42 cells of
@@ -87,7 +86,7 @@ Partial Public Class Calendario_Laboral_2
                     ' order. Blank cells before day 1 fix its weekday, and blank cells after the
                     ' last day fill the grid to 42. ENERO 2011 has 5 blanks, so day 1 sits in
                     ' S___1, then days 1 to 31, then 6 blanks: 5 + 31 + 6 = 42.
-                    Dim query_de_2011 = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2011 = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                     & "values( '" & año & "','ENERO',@codigo,@nombre,' ','H '," _
                     & "' ','H '," _
                     & "' ','H '," _
@@ -149,7 +148,7 @@ Partial Public Class Calendario_Laboral_2
 
                     ' FEBRERO 2011 has one blank, so day 1 is in M___1, then 28 days and 13
                     ' blanks: 1 + 28 + 13 = 42.
-                    Dim query_de_2011_F = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2011_F = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                     & "values( '" & año & "','FEBRERO',@codigo,@nombre,' ','H '," _
                     & "'1','H2'," _
                     & "'2','H2'," _
@@ -206,7 +205,7 @@ Partial Public Class Calendario_Laboral_2
 
 
                     ' MARZO 2011 has one blank, day 1 in M___1, and 31 days.
-                    Dim query_de_2011_M = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2011_M = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                     & "values( '" & año & "','MARZO',@codigo,@nombre,' ','H '," _
                     & "'1','H2'," _
                     & "'2','H2'," _
@@ -263,7 +262,7 @@ Partial Public Class Calendario_Laboral_2
 
 
                     ' ABRIL 2011 has four blanks, day 1 in V___1, and 30 days.
-                    Dim query_de_2011_A = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2011_A = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                     & "values( '" & año & "','ABRIL',@codigo,@nombre,' ','H '," _
                     & "' ','H '," _
                     & "' ','H '," _
@@ -319,7 +318,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2011_A.ExecuteNonQuery()
 
                     ' MAYO 2011 has six blanks, day 1 in D___1, and 31 days.
-                    Dim query_de_2011_MY = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2011_MY = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                     & "values( '" & año & "','MAYO',@codigo,@nombre,' ','H '," _
                     & "' ','H '," _
                     & "' ','H '," _
@@ -375,7 +374,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2011_MY.ExecuteNonQuery()
 
                     ' JUNIO 2011 has two blanks, day 1 in X___1, and 30 days.
-                    Dim query_de_2011_J = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2011_J = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                     & "values( '" & año & "','JUNIO',@codigo,@nombre,' ','H '," _
                     & "' ','H '," _
                     & "'1','H2'," _
@@ -430,7 +429,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2011_J.ExecuteNonQuery()
 
                     ' JULIO 2011 has four blanks, day 1 in V___1, and 31 days.
-                    Dim query_de_2011_JL = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2011_JL = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                     & "values( '" & año & "','JULIO',@codigo,@nombre,' ','H '," _
                     & "' ','H '," _
                     & "' ','H '," _
@@ -485,7 +484,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2011_JL.ExecuteNonQuery()
 
                     ' AGOSTO 2011 has no leading blank, day 1 in L___1, and 31 days.
-                    Dim query_de_2011_AG = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2011_AG = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                     & "values( '" & año & "','AGOSTO',@codigo,@nombre,'1','H2'," _
                     & "'2','H2'," _
                     & "'3','H2'," _
@@ -540,7 +539,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2011_AG.ExecuteNonQuery()
 
                     ' SEPTIEMBRE 2011 has three blanks, day 1 in J___1, and 30 days.
-                    Dim query_de_2011_SP = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2011_SP = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                     & "values( '" & año & "','SEPTIEMBRE',@codigo,@nombre,' ','H '," _
                     & "' ','H '," _
                     & "' ','H '," _
@@ -595,7 +594,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2011_SP.ExecuteNonQuery()
 
                     ' OCTUBRE 2011 has five blanks, day 1 in S___1, and 31 days.
-                    Dim query_de_2011_OC = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2011_OC = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                     & "values( '" & año & "','OCTUBRE',@codigo,@nombre,' ','H '," _
                     & "' ','H '," _
                     & "' ','H '," _
@@ -650,7 +649,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2011_OC.ExecuteNonQuery()
 
                     ' NOVIEMBRE 2011 has one blank, day 1 in M___1, and 30 days.
-                    Dim query_de_2011_NV = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2011_NV = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                     & "values( '" & año & "','NOVIEMBRE',@codigo,@nombre,' ','H '," _
                     & "'1','H2'," _
                     & "'2','H2'," _
@@ -705,7 +704,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2011_NV.ExecuteNonQuery()
 
                     ' DICIEMBRE 2011 has three blanks, day 1 in J___1, and 31 days.
-                    Dim query_de_2011_DC = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2011_DC = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                     & "values( '" & año & "','DICIEMBRE',@codigo,@nombre,' ','H '," _
                     & "' ','H '," _
                     & "' ','H '," _
@@ -760,13 +759,13 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2011_DC.ExecuteNonQuery()
 
 
-                ' 2012 rows write ANO as the literal '2012' and still name BS_PRO2. From this year
+                ' 2012 rows write ANO as the literal '2012'. From this year
                 ' on, Monday to Friday carry H1, Saturday H2 and Sunday H0.
                 Case "2012"
 
                     ' The year literal in each row must match this Case value. ENERO 2012 has six
                     ' blanks, day 1 in D___1, and 31 days.
-                    Dim query_de_2012 = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2012 = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                         & "values( '2012','ENERO',@codigo,@nombre,' ','H '," _
                         & "' ','H '," _
                         & "' ','H '," _
@@ -822,7 +821,7 @@ Partial Public Class Calendario_Laboral_2
 
                     ' FEBRERO 2012 has two blank cells, day 1 in X___1, then 29 days and 11
                     ' blanks: 2 + 29 + 11 = 42.
-                    Dim query_de_2012_F = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2012_F = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                         & "values( '2012','FEBRERO',@codigo,@nombre,' ','H '," _
                         & "' ','H1'," _
                         & "'1','H1'," _
@@ -878,7 +877,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2012_F.ExecuteNonQuery()
 
                     ' MARZO 2012 has three blanks, day 1 in J___1, and 31 days.
-                    Dim query_de_2012_M = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2012_M = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                         & "values( '2012','MARZO',@codigo,@nombre,' ','H '," _
                         & "' ','H '," _
                         & "' ','H '," _
@@ -935,7 +934,7 @@ Partial Public Class Calendario_Laboral_2
 
 
                     ' ABRIL 2012 has six blanks, day 1 in D___1, and 30 days.
-                    Dim query_de_2012_A = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2012_A = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                         & "values( '2012','ABRIL',@codigo,@nombre,' ','H '," _
                         & "' ','H '," _
                         & "' ','H '," _
@@ -990,7 +989,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2012_A.ExecuteNonQuery()
 
                     ' MAYO 2012 has one blank, day 1 in M___1, and 31 days.
-                    Dim query_de_2012_My = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2012_My = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                         & "values( '2012','MAYO',@codigo,@nombre,' ','H '," _
                         & "'1','H1'," _
                         & "'2','H1'," _
@@ -1045,7 +1044,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2012_My.ExecuteNonQuery()
 
                     ' JUNIO 2012 has four blanks, day 1 in V___1, and 30 days.
-                    Dim query_de_2012_J = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2012_J = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                         & "values( '2012','JUNIO',@codigo,@nombre,' ','H '," _
                         & "' ','H '," _
                         & "' ','H '," _
@@ -1100,7 +1099,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2012_J.ExecuteNonQuery()
 
                     ' JULIO 2012 has six blanks, day 1 in D___1, and 31 days.
-                    Dim query_de_2012_JL = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2012_JL = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                         & "values( '2012','JULIO',@codigo,@nombre,' ','H '," _
                         & "' ','H '," _
                         & "' ','H '," _
@@ -1155,7 +1154,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2012_JL.ExecuteNonQuery()
 
                     ' AGOSTO 2012 has two blanks, day 1 in X___1, and 31 days.
-                    Dim query_de_2012_AG = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2012_AG = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                         & "values( '2012','AGOSTO',@codigo,@nombre,' ','H '," _
                         & "' ','H '," _
                         & "'1','H1'," _
@@ -1210,7 +1209,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2012_AG.ExecuteNonQuery()
 
                     ' SEPTIEMBRE 2012 has five blanks, day 1 in S___1, and 30 days.
-                    Dim query_de_2012_SP = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2012_SP = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                         & "values( '2012','SEPTIEMBRE',@codigo,@nombre,' ','H '," _
                         & "' ','H '," _
                         & "' ','H '," _
@@ -1265,7 +1264,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2012_SP.ExecuteNonQuery()
 
                     ' OCTUBRE 2012 has no leading blank, day 1 in L___1, and 31 days.
-                    Dim query_de_2012_OC = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2012_OC = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                         & "values( '2012','OCTUBRE',@codigo,@nombre,'1','H1'," _
                         & "'2','H1'," _
                         & "'3','H1'," _
@@ -1320,7 +1319,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2012_OC.ExecuteNonQuery()
 
                     ' NOVIEMBRE 2012 has three blanks, day 1 in J___1, and 30 days.
-                    Dim query_de_2012_NV = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2012_NV = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                         & "values( '2012','NOVIEMBRE',@codigo,@nombre,' ','H '," _
                         & "' ','H '," _
                         & "' ','H '," _
@@ -1375,7 +1374,7 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2012_NV.ExecuteNonQuery()
 
                     ' DICIEMBRE 2012 has five blanks, day 1 in S___1, and 31 days.
-                    Dim query_de_2012_DC = "INSERT INTO BS_PRO2.calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
+                    Dim query_de_2012_DC = "INSERT INTO " & n_bd & ".calendario(ANO,MES,CODIGO_CALENDARIO,NOMBRE_CALENDARIO,L___1,LN___1,M___1,MN___1,X___1,XN___1,J___1,JN___1,V___1,VN___1,S___1,SN___1,D___1,DN___1,L___2,LN___2,M___2,MN___2,X___2,XN___2,J___2,JN___2,V___2,VN___2,S___2,SN___2,D___2,DN___2,L___3,LN___3,M___3,MN___3,X___3,XN___3,J___3,JN___3,V___3,VN___3,S___3,SN___3,D___3,DN___3,L___4,LN___4,M___4,MN___4,X___4,XN___4,J___4,JN___4,V___4,VN___4,S___4,SN___4,D___4,DN___4,L___5,LN___5,M___5,MN___5,X___5,XN___5,J___5,JN___5,V___5,VN___5,S___5,SN___5,D___5,DN___5,L___6,LN___6,M___6,MN___6,X___6,XN___6,J___6,JN___6,V___6,VN___6,S___6,SN___6,D___6,DN___6) " _
                         & "values( '2012','DICIEMBRE',@codigo,@nombre,' ','H '," _
                         & "' ','H '," _
                         & "' ','H '," _
@@ -1429,8 +1428,6 @@ Partial Public Class Calendario_Laboral_2
                     komando_de_2012_DC.Parameters.AddWithValue("@nombre", nombre)
                     komando_de_2012_DC.ExecuteNonQuery()
 
-                ' From 2013 on, the table name takes n_bd. These rows land in the configured
-                ' schema, while the list row above still goes to BS_PRO2.
                 Case "2013"
 
                     ' ENERO 2013 has one blank, day 1 in M___1, and 31 days. Day 1, a Tuesday,

@@ -58,6 +58,23 @@ Public Class Calendarios
             String.Join(" OR ", Enumerable.Range(1, 6).Select(Function(k) "(D___" & k & " <> ' ' AND DN___" & k & " <> 'H0')")) & ")", Codigo("Domingos V12"))))
     End Sub
 
+    ' Con el nombre de la base de datos (n_bd) en otra base, copia de BS_PRO2 y conectada como al
+    ' arrancar, el calendario nuevo queda en el listado de esa base junto con sus meses.
+    <Fact>
+    Public Sub V12_CalendarioNuevoVaALaBaseDeDatosConfigurada()
+        Sql("DROP DATABASE IF EXISTS BS_OTRA")
+        Sql("CREATE DATABASE BS_OTRA")
+        For Each t As String In CStr(Valor("SET SESSION group_concat_max_len = 65536; SELECT GROUP_CONCAT(table_name) FROM information_schema.tables WHERE table_schema = DATABASE()")).Split(","c)
+            Sql("CREATE TABLE BS_OTRA.`" & t & "` LIKE `" & t & "`")
+            Sql("INSERT INTO BS_OTRA.`" & t & "` SELECT * FROM `" & t & "`")
+        Next
+        VelveNor.My.MySettings.Default.n_bd = "BS_OTRA"
+        F1().Conexion()
+        Editor(Sub(c) NuevoCalendario(c, "Otra Base V12"))
+        Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM BS_OTRA.listado_calendarios WHERE nombre_Calendario = 'Otra Base V12'")))
+        Assert.Equal(CLng(12), CLng(Valor("SELECT COUNT(*) FROM BS_OTRA.calendario WHERE nombre_Calendario = 'Otra Base V12' AND ANO = '2016'")))
+    End Sub
+
     <Fact>
     Public Sub V12_NombreRepetidoNoCreaOtroCalendario()
         Dim vistos As List(Of String) = Nothing
