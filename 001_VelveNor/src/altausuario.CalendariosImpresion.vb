@@ -364,7 +364,7 @@ Partial Public Class altausuario
 
     ''' <summary>
     ''' Prints the registration sheet, then the conditions document whose path is in
-    ''' opciones.ruta_anexo, when one is set.
+    ''' opciones.ruta_anexo, when one is set and the file is there.
     ''' </summary>
     Public Sub imprimir()
 
@@ -373,18 +373,19 @@ Partial Public Class altausuario
         ' The registration sheet goes to the printer first. Then the conditions file is printed
         ' through its associated application with the shell "print" verb.
         prt.Print()
-        If opciones.ruta_anexo.Text = "" Then Exit Sub
+        If opciones.ruta_anexo.Text = "" OrElse Not IO.File.Exists(opciones.ruta_anexo.Text) Then Exit Sub
         Dim p As New Process
         p.StartInfo.Verb = "print"
         p.StartInfo.CreateNoWindow = True
         p.StartInfo.FileName = opciones.ruta_anexo.Text
-        p.Start()
-
-        ' Waits at most 10 seconds (10000 ms) for that application to finish. After that it asks
-        ' the application's main window to close and releases the handle. Nothing here catches a
-        ' failure to start it.
-        p.WaitForExit(10000)
-        p.CloseMainWindow()
+        ' Start returns False when the shell hands the file to an application already running:
+        ' then there is no process to wait for.
+        If p.Start() Then
+            ' Waits at most 10 seconds (10000 ms) for that application to finish. After that it
+            ' asks the application's main window to close.
+            p.WaitForExit(10000)
+            p.CloseMainWindow()
+        End If
         p.Close()
         p = Nothing
 

@@ -194,6 +194,43 @@ Public Class Impresion
         Assert.Equal(hoja + 1, UltimoTrabajo())
     End Sub
 
+    ' "Imprimir Hoja de Alta" with a conditions file set that is no longer there: the sheet is
+    ' printed and nothing fails after it.
+    <Fact>
+    Public Sub V4_HojaDeAltaConCondicionesQueYaNoEstanSeImprime()
+        F1()
+        Sql("INSERT INTO usuarios (nombre, apellidos, dni, activo, fechaalta, fecha_limite, departamento, seccion, horario) VALUES ('Ana', 'Anexo', '34343434A', 1, CURDATE(), CURDATE(), '0', '0', '0')")
+        VelveNor.My.MySettings.Default.impresora = "PDF"
+        Formularios.opciones.ruta_anexo.Text = IO.Path.Combine(IO.Path.GetTempPath(), "condiciones_borradas.pdf")
+        Dim u As Usuarios = Formularios.Usuarios
+        Dim l As listusu = Formularios.listusu
+        Dim antes As Integer
+        Dim vistos As New List(Of String)
+        Try
+            Responder(Sub() F1.AltaUsuariosToolStripMenuItem.PerformClick(),
+                      Sub(d)
+                          If d IsNot u Then Exit Sub
+                          u.CheckBox1.Checked = False : u.CheckBox3.Checked = False
+                          u.que.Text = "Ana"
+                          Pulsar(u.DataGrid4, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+                          Responder(Sub() u.Modificar.PerformClick(),
+                                    Sub(v)
+                                        If v IsNot l Then Exit Sub
+                                        Dim fin As Date = Now.AddSeconds(5)
+                                        While l.nombre.Text <> "Ana" AndAlso Now < fin
+                                            Application.DoEvents()
+                                        End While
+                                        antes = UltimoTrabajo()
+                                        vistos.AddRange(Responder(Sub() l.Button10.PerformClick()))
+                                    End Sub)
+                      End Sub)
+        Finally
+            Formularios.opciones.ruta_anexo.Text = ""
+        End Try
+        Assert.Empty(vistos)
+        Assert.Contains("Ana Anexo con DNI 34343434A", Impreso(antes))
+    End Sub
+
     ' Member nombre (expiry today) enrolled from the till (Apuntase_a_curso, on a Spanish desk) in a
     ' new 30-day course type costing 40; returns the member's id and the course type.
     Private Shared Function ApuntarseDesdeLaTpv(ByVal nombre As String, ByVal curso As String) As String()
