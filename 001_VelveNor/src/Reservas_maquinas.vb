@@ -19,6 +19,7 @@ Public Class Reservas_maquinas
         aviso2.Visible = False
         ComboBox2.SelectedItem = 0
         ComboBox2.SelectedItem = 0
+        Button9.Enabled = False
         hora.Text = "0800"
         id_usu.Text = "-"
         usu.Text = "-"
@@ -533,7 +534,7 @@ Public Class Reservas_maquinas
     End Sub
 
     ''' <summary>
-    ''' This only enables Button9; the reset paths in Button3 and Button10 disable it again.
+    ''' This only enables Button9; the reset paths in Button1, Button3 and Button10 disable it again.
     ''' </summary>
     Private Sub id_usu_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles id_usu.TextChanged
         If id_usu.Text <> "-" Then

@@ -256,6 +256,39 @@ Public Class ReservasYKiosko
         Assert.Contains("sobrepaso las sanciones", ReservarMaquina(tipo, "Sancho", "2200", "1"))
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM reservas_maquinas WHERE cod_cliente = @p0", id)))
     End Sub
+
+    ' A member chosen, then Reservas (the list panel) and Nueva Reserva again: the chosen member is
+    ' cleared, so the availability check stays off and no booking without a member is saved.
+    <Fact>
+    Public Sub V17_VolverDeLaListaSinSocioNoReserva()
+        F1()
+        Formularios.opciones.max_sanciones.Text = "3"
+        Dim tipo As String = Maquina("Step", "2")
+        Socio("Olga")
+        Dim r As Reservas_maquinas = Formularios.Reservas_maquinas
+        Responder(Sub() F1.ToolStripMenuItem5.PerformClick(),
+                  Sub(d)
+                      If TypeOf d Is Reservas_maquinas Then
+                          r.Button2.PerformClick()
+                          r.ComboBox2.SelectedIndex = r.ComboBox2.FindString(tipo & " ")
+                          r.ComboBox3.SelectedIndex = 1
+                          r.hora.Text = "2330"
+                          r.Personas.Text = "1"
+                          r.Button7.PerformClick()
+                          r.Button1.PerformClick()
+                          r.Button2.PerformClick()
+                          r.Button9.PerformClick()
+                          r.Button10.PerformClick()
+                      ElseIf TypeOf d Is busqu_cli Then
+                          Dim b As busqu_cli = d
+                          b.que.Text = "Olga"
+                          b.Button4.PerformClick()
+                          b.DataGrid1.CurrentCell = b.DataGrid1.Rows(0).Cells(0)
+                          b.Button1.PerformClick()
+                      End If
+                  End Sub)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM reservas_maquinas WHERE Tipo_maquina = @p0", tipo)))
+    End Sub
     ' Course type made through its menu (tipos_de_cursos); returns its id.
     Private Function TipoCurso(ByVal desc As String, ByVal precio As String, ByVal dias As String) As String
         Responder(Sub() F1.NuevoCursosToolStripMenuItem.PerformClick(),
