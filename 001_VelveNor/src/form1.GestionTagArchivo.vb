@@ -51,7 +51,7 @@ Partial Public Class form1
             sreader.Close()
 
             reg_RSSI = Mid(reg_num, 25, 1)
-            reg_T = Mid(reg_num, 26, 1)
+            reg_T = Mid(reg_num, 26, 2)
             letra_A = Mid(reg_num, 1, 1)
             leido = Mid(reg_num, 2, 20)
         Catch ex As Exception

@@ -436,6 +436,27 @@ Public Class Terminales
         End Try
     End Sub
 
+    ' A tag read kept as a file by terminal 10's RFID reader (zone, tag and RSSI, battery, inside or
+    ' outside, then the terminal's number), as the import (Timer30) hands it over: terminal 10's relay opens.
+    <Fact>
+    Public Sub V28_ArchivoDeTagDelTerminal10AbreSuRele()
+        Sql("UPDATE confiterminales SET descripcion = 'Puerta 10', ip = '127.0.0.1', tipo = '', puerto = '' WHERE id = 10")
+        Dim sCarpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "g47_tags")
+        IO.Directory.CreateDirectory(sCarpeta)
+        IO.File.WriteAllText(IO.Path.Combine(sCarpeta, "0101202600000120000.dp"), "AE2003412B80201177F0000F110")
+        Try
+            f.recuperar_confiterminales()
+            Formularios.tipo_term.r_rfid_10.Checked = True
+            Formularios.tipo_term.n_r_rfid_10.SelectedIndex = 0
+            Formularios.tipo_term.s_r_rfid_10.Text = "2"
+            f.gestion_lectura_tag_Archivo(sCarpeta & "\0101202600000120000.dp")
+            Dim s As String = Esperar(Function(x) x.Contains("RELAY"))
+            Assert.Contains("[T10] RELAY 0 pulse 2.0 s", s)
+        Finally
+            Sql("UPDATE confiterminales SET descripcion = '', ip = '', tipo = '' WHERE id = 10")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub V28_TerminalSyrisPorSocket()
         Sql("UPDATE confiterminales SET descripcion = 'Syris', ip = '127.0.0.1', tipo = '1' WHERE id = 2")
