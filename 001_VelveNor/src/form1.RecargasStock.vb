@@ -221,7 +221,7 @@ tomarnumero:
         cm.Parameters.AddWithValue("@Cod_Camarero", If(id_cama, ""))
         cm.Parameters.AddWithValue("@Nombre_camarero", If(n_cama, ""))
         cm.Parameters.AddWithValue("@tarifa", tpv.ntarifa.Text)
-        cm.Parameters.AddWithValue("@cant", If(cant, ""))
+        cm.Parameters.AddWithValue("@cant", CDbl(If(cant, "0")))
         cm.ExecuteNonQuery()
 
         Dim reader As MySqlDataReader
@@ -250,7 +250,7 @@ tomarnumero:
         cm.CommandText = sql3
         cm.CommandType = CommandType.Text
         cm.Connection = dbCon
-        cm.Parameters.AddWithValue("@saldo", s_actual_cli)
+        cm.Parameters.AddWithValue("@saldo", CDbl(s_actual_cli))
         cm.Parameters.AddWithValue("@id", id_cli)
         cm.ExecuteNonQuery()
 
@@ -287,7 +287,7 @@ tomarnumero:
         cm.Parameters.AddWithValue("@cliente", If(id_cli, ""))
         cm.Parameters.AddWithValue("@fecha", ahora)
         cm.Parameters.AddWithValue("@hora", horaactual)
-        cm.Parameters.AddWithValue("@cant", cant)
+        cm.Parameters.AddWithValue("@cant", CDbl(cant))
         cm.ExecuteNonQuery()
 
         dbCon.Close()

@@ -158,6 +158,22 @@ Public Class Facturacion
         Assert.Equal("¡¡ Perfecto !!", a.como.Text)
     End Sub
 
+    ' A top-up of 12.5 typed at the till on a machine with comma decimals: the member's balance and
+    ' the top-up ticket keep the cents.
+    <Fact>
+    Public Sub V20_RecargaConDecimalesGuardaLosCentimos()
+        Tienda()
+        Sql("DELETE FROM usuarios")
+        Sql("INSERT INTO usuarios (id, nombre, saldo) VALUES (7, 'Ana', 0)")
+        EnLaTpv(Sub(t)
+                    t.codcli.Text = "7" : t.ncli.Text = "Ana"
+                    t.cantidad.Text = "12.5"
+                    t.cont_rec()
+                End Sub)
+        Assert.Equal(12.5, CDbl(Valor("SELECT saldo FROM usuarios WHERE id = 7")))
+        Assert.Equal(12.5, CDbl(Valor("SELECT importe_total FROM tickets WHERE tipo = 'Recarga'")))
+    End Sub
+
     ' Balances that don't add up to what was recharged less what was consumed are flagged.
     <Fact>
     Public Sub V20_AnalisisDeSaldosSenalaLoQueNoCuadra()
