@@ -73,7 +73,7 @@ Partial Public Class form1
             Try
                 fecha_limite10 = xReader("fecha_limite")
             Catch ex As Exception
-                fecha_limite10 = Nothing 'para que no de error, si tiene valor lo guardaremos allí
+                fecha_limite10 = Date.MaxValue 'para que no de error, si tiene valor lo guardaremos allí
             End Try
 
             'aqui almaceno el numero maximo de accesos al dia/mes que puede hacer un usuario 

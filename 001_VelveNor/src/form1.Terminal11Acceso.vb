@@ -61,12 +61,11 @@ Partial Public Class form1
             While ret.Read()
 
                 Try
-                    ' A null or unreadable fecha_limite leaves Nothing, which is
-                    ' Date.MinValue. Adding grace days keeps it in the past, so the expiry
-                    ' check below refuses that user.
+                    ' A NULL fecha_limite (no end date) becomes Date.MaxValue, so the expiry
+                    ' check below never refuses that user.
                     fecha_limite11 = ret("fecha_limite")
                 Catch ex As Exception
-                    fecha_limite11 = Nothing
+                    fecha_limite11 = Date.MaxValue
                 End Try
                 Try
                     imagen_u_t_11 = ret("imagen")

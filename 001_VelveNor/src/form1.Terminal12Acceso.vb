@@ -58,10 +58,9 @@ Partial Public Class form1
                 Try
                     fecha_limite12 = CDate(lector("fecha_limite"))
                 Catch ex As Exception
-                    ' An unreadable limit date becomes Date.MinValue, which is always before
-                    ' today, so the user is later rejected as expired even if pases_fuera_fecha
-                    ' adds days.
-                    fecha_limite12 = Nothing
+                    ' A NULL limit date (no end date) becomes Date.MaxValue, which is never
+                    ' before today, so the user is not rejected as expired.
+                    fecha_limite12 = Date.MaxValue
                 End Try
                 ' If the column cannot be converted, the field is set to 0, which means no
                 ' limit.

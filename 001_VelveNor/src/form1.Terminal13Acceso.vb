@@ -63,11 +63,11 @@ Partial Public Class form1
         While selectReader3.Read
 
             Try
-                ' A null or unreadable limit becomes the minimum Date, so the expiry check below
-                ' treats that user as expired.
+                ' A NULL limit (no end date) becomes the maximum Date, so the expiry check below
+                ' never treats that user as expired.
                 Me.fecha_limite13 = selectReader3("fecha_limite")
             Catch ex5 As Exception
-                Me.fecha_limite13 = Nothing
+                Me.fecha_limite13 = Date.MaxValue
             End Try
 
             Try

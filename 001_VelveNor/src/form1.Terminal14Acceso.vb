@@ -57,11 +57,11 @@ Partial Public Class form1
 
             While reader.Read()
                 Try
-                    ' A NULL or unreadable limit becomes the minimum Date. After the grace days
-                    ' below it is still in the past, so such a user is refused as expired.
+                    ' A NULL limit (no end date) becomes the maximum Date, so such a user is
+                    ' never refused as expired.
                     fecha_limite14 = (CDate(reader("fecha_limite")))
                 Catch ex As Exception
-                    fecha_limite14 = Nothing
+                    fecha_limite14 = Date.MaxValue
                 End Try
                 Try
                     ' On failure the limit is set to 0, which means no limit.

@@ -76,12 +76,11 @@ Partial Public Class form1
             While lector.Read()
 
                 Try
-                    ' A NULL or unreadable fecha_limite becomes Nothing, which is
-                    ' DateTime.MinValue. That is always before today, so such a member is refused
-                    ' as expired.
+                    ' A NULL fecha_limite (no end date) becomes Date.MaxValue. That is never
+                    ' before today, so such a member is not refused as expired.
                     fecha_limite15 = CDate(lector.Item("fecha_limite"))
                 Catch ex As Exception
-                    fecha_limite15 = Nothing
+                    fecha_limite15 = Date.MaxValue
                 End Try
 
                 Try

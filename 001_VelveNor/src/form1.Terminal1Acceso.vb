@@ -61,7 +61,7 @@ Partial Public Class form1
                 Try
                     fecha_limite1 = CDate(DBR.Item("fecha_limite"))
                 Catch ex1 As Exception
-                    fecha_limite1 = Nothing
+                    fecha_limite1 = Date.MaxValue
                 End Try
 
                 Try

@@ -108,9 +108,9 @@ Partial Public Class form1
             Try
                 fecha_limite2 = CType(dr.Item("fecha_limite"), Date)
             Catch ex As Exception
-                ' Nothing for a Date is 01/01/0001, so a user with no readable limit date is later
+                ' A NULL limit date (no leave date) becomes Date.MaxValue, so that user is never
                 ' refused as past the leave date.
-                fecha_limite2 = Nothing
+                fecha_limite2 = Date.MaxValue
             End Try
 
             Try

@@ -50,7 +50,7 @@ Partial Public Class form1
                 Try
                     fecha_limite3 = oDtr.Item("fecha_limite")
                 Catch ex As Exception
-                    fecha_limite3 = Nothing
+                    fecha_limite3 = Date.MaxValue
                 End Try
 
                 Try

@@ -66,11 +66,11 @@ Partial Public Class form1
         While lector.Read
 
             Try
-                ' A null or unreadable end date becomes Date.MinValue, which is earlier than
-                ' today, so the end-date check below refuses the person.
+                ' A null end date (none set) becomes Date.MaxValue, which is never earlier than
+                ' today, so the end-date check below does not refuse the person.
                 fecha_limite4 = lector.Item("fecha_limite")
             Catch ex As Exception
-                fecha_limite4 = Nothing
+                fecha_limite4 = Date.MaxValue
             End Try
 
             Try

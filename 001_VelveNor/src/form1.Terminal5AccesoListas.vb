@@ -61,12 +61,12 @@ Partial Public Class form1
             ' returns False.
             While datas4.Read
 
-                ' A missing or unreadable fecha_limite leaves fecha_limite5 as Nothing, and that
-                ' value still goes through the expiry check below.
+                ' A NULL fecha_limite (no end date) sets fecha_limite5 to Date.MaxValue, which
+                ' passes the expiry check below.
                 Try
                     fecha_limite5 = datas4("fecha_limite")
                 Catch ex As Exception
-                    fecha_limite5 = Nothing
+                    fecha_limite5 = Date.MaxValue
                 End Try
 
                 Try

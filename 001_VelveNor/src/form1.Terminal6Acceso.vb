@@ -54,11 +54,11 @@ Partial Public Class form1
 
             Do While rd.Read
                 Try
-                    ' A null end date falls into the catch and becomes Nothing, which is
-                    ' Date.MinValue, so that user is later rejected as past the end date.
+                    ' A null end date (none set) falls into the catch and becomes Date.MaxValue,
+                    ' so that user is never rejected as past the end date.
                     fecha_limite6 = rd("fecha_limite")
                 Catch ex As Exception
-                    fecha_limite6 = Nothing
+                    fecha_limite6 = Date.MaxValue
                 End Try
 
                 Try

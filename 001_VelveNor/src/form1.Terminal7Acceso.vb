@@ -67,9 +67,9 @@ Partial Public Class form1
                 Try
                     fecha_limite7 = reader.Item("fecha_limite")
                 Catch ex0 As Exception
-                    ' A missing or null date becomes DateTime.MinValue, so the leave-date check
-                    ' below refuses the user unless they are already refused as inactive.
-                    fecha_limite7 = Nothing
+                    ' A null date (no leave date) becomes Date.MaxValue, so the leave-date check
+                    ' below never refuses the user.
+                    fecha_limite7 = Date.MaxValue
                 End Try
                 Try
                     imagen_u_t_7 = reader.Item("imagen")

@@ -80,9 +80,9 @@ Partial Public Class form1
 
                     fecha_limite8 = reader("fecha_limite")
                 Catch ex As Exception
-                    ' A missing or null end date becomes DateTime.MinValue, which is before today,
-                    ' so such a user is refused as past their end date.
-                    fecha_limite8 = Nothing
+                    ' A null end date (none set) becomes Date.MaxValue, which is never before today,
+                    ' so such a user is not refused as past their end date.
+                    fecha_limite8 = Date.MaxValue
 
                 End Try
 

@@ -55,12 +55,11 @@ Partial Public Class form1
             ' If no row matches, nothing is shown on the reader and the result stays False.
             While reader.Read()
                 Try
-                    ' An unreadable end date becomes DateTime.MinValue, which is before today.
-                    ' Such a user is refused as past the end date, even after any grace days are
-                    ' added.
+                    ' A null end date (none set) becomes Date.MaxValue, which is never before
+                    ' today, so such a user is not refused as past the end date.
                     fecha_limite9 = CDate(reader("fecha_limite"))
                 Catch exa As Exception
-                    fecha_limite9 = New DateTime
+                    fecha_limite9 = Date.MaxValue
                 End Try
 
                 Try

@@ -184,6 +184,16 @@ Public Class Terminales
         Assert.Contains("FECHA DE BAJA", s)
     End Sub
 
+    ' A member with no leave date (fecha_limite NULL, as listusu saves an empty "Valido Hasta") has
+    ' no limit: the card opens the door, grace days or not.
+    <Fact>
+    Public Sub SocioSinFechaDeBajaAbre()
+        Sql("UPDATE usuarios SET fecha_limite = NULL, pases_fuera_fecha = '2'")
+        Dim s As String = Tarjeta(1, "$1234567890")
+        Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+        Assert.DoesNotContain("FECHA DE BAJA", s)
+    End Sub
+
     <Fact>
     Public Sub AntipassbackNoDejaEntrarAQuienYaEstaDentro()
         Sql("UPDATE usuarios SET APBDF = 'D'")
