@@ -487,7 +487,7 @@ Partial Public Class form1
                             End If
 
 
-                        Case "kiosko"
+                        Case "Kiosko"
                             Kiosko_identificacion_huella.Panel1.Visible = True
                             Kiosko_identificacion_huella.resp.Text = "Error en la identificacion por huella"
                         Case Else

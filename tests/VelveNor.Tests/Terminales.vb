@@ -282,6 +282,29 @@ Public Class Terminales
         End Try
     End Sub
 
+    ' A member who logged into the kiosk with a finger on the USB reader then shows a card at
+    ' terminal 1 (antipassback off): the kiosk's login leaves its mark in tipo, and the card must
+    ' still open the door and be recorded.
+    <Fact>
+    Public Sub TarjetaTrasEntrarEnElKioskoConHuellaAbreLaPuerta()
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("0123456789ABCDEF", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sFichero, sPlantilla)
+        Presentar("usb @" & sFichero)
+        Esperar(Function(x) x.Contains("[USB]"))
+        Try
+            Formularios.Kiosko_identificacion_huella.Show()
+            Formularios.Kiosko_identificacion_huella.Button1.PerformClick()
+            Formularios.kiosko_datos_de_usuario.Hide()
+            Dim s As String = Tarjeta(1, "$1234567890")
+            Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+            Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
+        Finally
+            NSDK.NSDK_DelUser(1)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub V8_IdYPasswordEnElTecladoAbreLaPuerta()
         f.num_menu_term_1 = "0"
