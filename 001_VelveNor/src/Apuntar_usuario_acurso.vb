@@ -99,7 +99,8 @@ Public Class Apuntar_usuario_acurso
 
     ''' <summary>
     ''' This overwrites fecha_baja with the stored expiry. With several matching rows, the last row
-    ''' read wins. With none, the previous value stays.
+    ''' read wins. With none, the previous value stays. A member with no expiry (NULL) gets
+    ''' Date.MaxValue, so a course never sets one.
     ''' </summary>
     Sub revisar_fecha_baja_auto(ByVal fecha_hasta As String, ByVal id_usu As String)
         If form1.dbCon IsNot Nothing Then
@@ -122,7 +123,7 @@ Public Class Apuntar_usuario_acurso
         selectcmd.CommandType = CommandType.Text
         myReader = selectcmd.ExecuteReader()
         Do While myReader.Read()
-            fecha_baja = CDate(myReader("fecha_limite"))
+            fecha_baja = If(IsDBNull(myReader("fecha_limite")), Date.MaxValue, CDate(myReader("fecha_limite")))
         Loop
         form1.dbCon.Close()
         Try

@@ -13,7 +13,7 @@ Public Class comprobacion_tarjeta
         Try
             Dim r As MySqlDataReader = cmd.ExecuteReader()
             While r.Read()
-                Label2.Text = r("id") & " - " & r("nombre") & " " & r("apellidos") & IIf(CStr(r("activo")) = "1", "  (Activo", "  (Inactivo") & ", hasta " & CStr(r("fecha_limite")) & ")"
+                Label2.Text = r("id") & " - " & r("nombre") & " " & r("apellidos") & IIf(CStr(r("activo")) = "1", "  (Activo", "  (Inactivo") & ", hasta " & IIf(IsDBNull(r("fecha_limite")), "", r("fecha_limite")) & ")"
             End While
             r.Close()
         Catch ex As Exception

@@ -17,9 +17,10 @@ Partial Public Class listusu
         Apuntar_usuario_acurso.cod.Text = cod.Text
         Apuntar_usuario_acurso.nombre.Text = nombre.Text
         Apuntar_usuario_acurso.apellidos.Text = apellidos.Text
-        ' CDate throws if the end-date box is empty or not a date, stopping the click after the
-        ' course types are loaded and before the dialog opens.
-        Apuntar_usuario_acurso.fecha_baja = CDate(fecha_hasta.Text)
+        ' An empty end-date box (a member with no end date) gives Date.MaxValue, so a course never
+        ' sets one. CDate throws if the box is not a date, stopping the click after the course
+        ' types are loaded and before the dialog opens.
+        Apuntar_usuario_acurso.fecha_baja = If(fecha_hasta.Text = "", Date.MaxValue, CDate(fecha_hasta.Text))
         form1.iniciar_basico_de_la_tpv()
         form1.insertar_notificacion("Apuntando a curso al usuario.", "0")
         ' ShowDialog blocks, so the ticket closes and this window hides only after the dialog is

@@ -362,6 +362,38 @@ Public Class ReservasYKiosko
         Assert.Equal(Today.AddDays(10), CDate(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", corto)))
         Assert.Equal(Today.AddYears(1), CDate(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", largo)))
     End Sub
+
+    <Fact>
+    Public Sub V18_SocioSinFechaDeBajaSeApuntaYSigueSinElla()
+        F1()
+        VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja = "1"
+        Dim tipo As String = TipoCurso("Yoga", "20", "10")
+        Dim sin As String = Socio("Sara")
+        Sql("UPDATE usuarios SET fecha_limite = NULL WHERE id = @p0", sin)
+        Apuntar(sin, tipo)
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM cursos WHERE id_usuario = @p0", sin)))
+        Assert.IsType(Of DBNull)(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", sin))
+    End Sub
+
+    <Fact>
+    Public Sub V18_SocioSinFechaDeBajaSeApuntaEnLaTpvYSigueSinElla()
+        F1()
+        VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja = "1"
+        Dim tipo As String = TipoCurso("Zumba", "20", "10")
+        Dim sin As String = Socio("Tania")
+        Sql("UPDATE usuarios SET fecha_limite = NULL WHERE id = @p0", sin)
+        Responder(Sub() Pulsar(Formularios.tpv.Button20),
+                  Sub(d)
+                      If TypeOf d Is Apuntase_a_curso Then
+                          Dim a As Apuntase_a_curso = d
+                          a.cod.Text = sin
+                          a.CURSO.SelectedIndex = a.CURSO.FindString(tipo & " ")
+                          a.Button1.PerformClick()
+                      End If
+                  End Sub)
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM cursos WHERE id_usuario = @p0", sin)))
+        Assert.IsType(Of DBNull)(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", sin))
+    End Sub
     ' Waits (running the program's timers) until hecho holds or 10 s pass.
     Private Function Esperar(ByVal hecho As Func(Of Boolean)) As Boolean
         Dim fin As Date = Now.AddSeconds(10)

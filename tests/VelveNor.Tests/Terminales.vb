@@ -264,6 +264,20 @@ Public Class Terminales
     End Sub
 
     <Fact>
+    Public Sub V5_ComprobacionDeTarjetaDeSocioSinFechaDeBaja()
+        Sql("UPDATE usuarios SET fecha_limite = NULL WHERE id = 1")
+        Dim sResultado As String = ""
+        Responder(Sub() f.ComprobacionDeTarjetasToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim c As comprobacion_tarjeta = dlg
+                      c.TextBox1.Text = "1234567890"
+                      c.Button1.PerformClick()
+                      sResultado = c.Label2.Text
+                  End Sub)
+        Assert.StartsWith("1 - Juan Prueba  (Activo", sResultado)
+    End Sub
+
+    <Fact>
     Public Sub V5_ComprobacionDeHuellaEnElLectorUSB()
         ' The member's finger is in the search base, as enrolment leaves it; the same finger is put on the USB reader.
         Dim sPlantilla As String = String.Concat(Enumerable.Repeat("0123456789ABCDEF", 51)).Substring(0, 808)
