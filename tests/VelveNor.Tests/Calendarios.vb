@@ -59,9 +59,8 @@ Public Class Calendarios
     End Sub
 
     ' Con el nombre de la base de datos (n_bd) en otra base, copia de BS_PRO2 y conectada como al
-    ' arrancar, el calendario nuevo queda en el listado de esa base junto con sus meses.
-    <Fact>
-    Public Sub V12_CalendarioNuevoVaALaBaseDeDatosConfigurada()
+    ' arrancar, se hace el alta; despues vuelve a BS_PRO2.
+    Private Shared Sub EnOtraBase(ByVal alta As Action)
         Sql("DROP DATABASE IF EXISTS BS_OTRA")
         Sql("CREATE DATABASE BS_OTRA")
         For Each t As String In CStr(Valor("SET SESSION group_concat_max_len = 65536; SELECT GROUP_CONCAT(table_name) FROM information_schema.tables WHERE table_schema = DATABASE()")).Split(","c)
@@ -69,10 +68,36 @@ Public Class Calendarios
             Sql("INSERT INTO BS_OTRA.`" & t & "` SELECT * FROM `" & t & "`")
         Next
         VelveNor.My.MySettings.Default.n_bd = "BS_OTRA"
-        F1().Conexion()
-        Editor(Sub(c) NuevoCalendario(c, "Otra Base V12"))
+        Try
+            F1().Conexion()
+            alta()
+        Finally
+            VelveNor.My.MySettings.Default.n_bd = ""
+            F1().Conexion()
+        End Try
+    End Sub
+
+    ' El calendario nuevo queda en el listado de la base configurada junto con sus meses.
+    <Fact>
+    Public Sub V12_CalendarioNuevoVaALaBaseDeDatosConfigurada()
+        EnOtraBase(Sub() Editor(Sub(c) NuevoCalendario(c, "Otra Base V12")))
         Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM BS_OTRA.listado_calendarios WHERE nombre_Calendario = 'Otra Base V12'")))
         Assert.Equal(CLng(12), CLng(Valor("SELECT COUNT(*) FROM BS_OTRA.calendario WHERE nombre_Calendario = 'Otra Base V12' AND ANO = '2016'")))
+    End Sub
+
+    ' Y el horario nuevo, dado de alta desde el listado de horarios.
+    <Fact>
+    Public Sub V12_HorarioNuevoVaALaBaseDeDatosConfigurada()
+        F1().MenuStrip1.Enabled = True
+        F1().HorariosToolStripMenuItem1.Enabled = True
+        EnOtraBase(Sub() Responder(Sub() F1().ListadoDeHorariosToolStripMenuItem1.PerformClick(), Sub(l)
+                                                                                                   Responder(Sub() Formularios.listhorarios.Button1.PerformClick(), Sub(n)
+                                                                                                                                                                        Formularios.Nhorario.ali.Text = "Otra Base V12"
+                                                                                                                                                                        Formularios.Nhorario.hentr1_0.Text = "09:00"
+                                                                                                                                                                        Formularios.Nhorario.Button1.PerformClick()
+                                                                                                                                                                    End Sub)
+                                                                                               End Sub))
+        Assert.Equal(CLng(1), CLng(Valor("SELECT COUNT(*) FROM BS_OTRA.horarios WHERE alias = 'Otra Base V12'")))
     End Sub
 
     <Fact>
