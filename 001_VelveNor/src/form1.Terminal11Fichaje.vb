@@ -364,7 +364,7 @@ Partial Public Class form1
                             Exit Sub
                         End If
                     End If
-                    diaSemanaAcc = CStr(Now.DayOfWeek)
+                    diaSemanaAcc = CStr(Weekday(Now, FirstDayOfWeek.Monday))
                     If My.Settings.Usar_calendario Then
                         accNumMes = Now.Month
                         accDia = Now.Day
