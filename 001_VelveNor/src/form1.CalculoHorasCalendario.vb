@@ -189,9 +189,9 @@ Partial Public Class form1
                         dbCon2.Close()
                         ' Only the second character of the shift code picks the time slot. Digits
                         ' 0 to 9 stand for themselves and lowercase a to r stand for 10 to 27, so
-                        ' one character covers 28 slots. A code shorter than two characters leaves
-                        ' an empty string here, and the day then adds nothing.
-                        tramo = Mid(tramo, 2, 1)
+                        ' one character covers 28 slots. A code shorter than two characters, or an
+                        ' uncoloured day's "H ", leaves an empty string, and the day adds nothing.
+                        tramo = Trim(Mid(tramo, 2, 1))
                         If tramo = "a" Then
                             tramo = "10"
                         ElseIf tramo = "b" Then
@@ -387,7 +387,7 @@ Partial Public Class form1
                         tr_.Close()
                         tr_ = Nothing
                         dbCon2.Close()
-                        tramo = Mid(tramo, 2, 1)
+                        tramo = Trim(Mid(tramo, 2, 1))
                         If tramo = "a" Then
                             tramo = "10"
                         ElseIf tramo = "b" Then
@@ -563,7 +563,7 @@ Partial Public Class form1
                         tr_.Close()
                         tr_ = Nothing
                         dbCon2.Close()
-                        tramo = Mid(tramo, 2, 1)
+                        tramo = Trim(Mid(tramo, 2, 1))
                         If tramo = "a" Then
                             tramo = "10"
                         ElseIf tramo = "b" Then
@@ -740,7 +740,7 @@ Partial Public Class form1
                         tr_.Close()
                         tr_ = Nothing
                         dbCon2.Close()
-                        tramo = Mid(tramo, 2, 1)
+                        tramo = Trim(Mid(tramo, 2, 1))
                         If tramo = "a" Then
                             tramo = "10"
                         ElseIf tramo = "b" Then

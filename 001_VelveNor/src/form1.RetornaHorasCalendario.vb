@@ -198,9 +198,9 @@ Partial Public Class form1
                         dbCon2.Close()
                         ' Only the second character of the cell's code picks the schedule. It is
                         ' either a digit 0 to 9 or a lowercase letter a to r, and the chain below
-                        ' turns the letters into 10 to 27. A code shorter than two characters
-                        ' yields an empty string, and the day then adds nothing.
-                        tramo_horario_id = Mid(tramo_horario_id, 2, 1)
+                        ' turns the letters into 10 to 27. A code shorter than two characters, or
+                        ' an uncoloured day's "H ", yields an empty string: the day adds nothing.
+                        tramo_horario_id = Trim(Mid(tramo_horario_id, 2, 1))
                         ' Only the lowercase letters a to r are mapped here. A digit passes
                         ' through unchanged and is used as the number itself.
                         If tramo_horario_id = "a" Then
@@ -240,7 +240,7 @@ Partial Public Class form1
                         ElseIf tramo_horario_id = "r" Then
                             tramo_horario_id = "27"
                         End If
-                        ' An empty code means this day has no schedule cell. The day adds nothing,
+                        ' An empty code means this day has no schedule slot. The day adds nothing,
                         ' and no TRAMO_HORARIO query is made.
                         If tramo_horario_id = "" Then
 
@@ -408,7 +408,7 @@ Partial Public Class form1
                         Reader2.Close()
                         Reader2 = Nothing
                         dbCon2.Close()
-                        tramo_horario_id = Mid(tramo_horario_id, 2, 1)
+                        tramo_horario_id = Trim(Mid(tramo_horario_id, 2, 1))
                         If tramo_horario_id = "a" Then
                             tramo_horario_id = "10"
                         ElseIf tramo_horario_id = "b" Then
@@ -591,7 +591,7 @@ Partial Public Class form1
                         Reader2.Close()
                         Reader2 = Nothing
                         dbCon2.Close()
-                        tramo_horario_id = Mid(tramo_horario_id, 2, 1)
+                        tramo_horario_id = Trim(Mid(tramo_horario_id, 2, 1))
                         If tramo_horario_id = "a" Then
                             tramo_horario_id = "10"
                         ElseIf tramo_horario_id = "b" Then
@@ -773,7 +773,7 @@ Partial Public Class form1
                         Reader2.Close()
                         Reader2 = Nothing
                         dbCon2.Close()
-                        tramo_horario_id = Mid(tramo_horario_id, 2, 1)
+                        tramo_horario_id = Trim(Mid(tramo_horario_id, 2, 1))
                         If tramo_horario_id = "a" Then
                             tramo_horario_id = "10"
                         ElseIf tramo_horario_id = "b" Then

@@ -472,7 +472,7 @@ Partial Public Class form1
                 ' 5, so the IDs reached run from 1 to 28. Any other character or an upper-case
                 ' letter cannot pass through Int below; with no cell for today there is no slot,
                 ' and no lateness is stored.
-                tramo10 = Mid(tramo10, 2, 1)
+                tramo10 = Trim(Mid(tramo10, 2, 1))
                 If tramo10 = "a" Then
                     tramo10 = "10"
                 ElseIf tramo10 = "b" Then
@@ -1122,7 +1122,7 @@ Partial Public Class form1
                 ' Same mapping as for tramo10: the second character "0" to "9" or "a" to "r" gives
                 ' 0 to 27, and the ID looked up is one more. With no cell for today no row is read,
                 ' and the pass is refused as a non-working day.
-                tramo11 = Mid(tramo11, 2, 1)
+                tramo11 = Trim(Mid(tramo11, 2, 1))
                 If tramo11 = "a" Then
                     tramo11 = "10"
                 ElseIf tramo11 = "b" Then

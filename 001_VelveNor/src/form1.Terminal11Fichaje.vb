@@ -506,9 +506,9 @@ Partial Public Class form1
                         ' Only the second character of the calendar cell is used. The letters
                         ' "a" to "r" stand for 10 to 27, so one character covers 0 to 27;
                         ' digits pass through unchanged. Any other character reaches Int
-                        ' unchanged and does not convert to a number. An empty value (no cell
-                        ' for today) reads no row, and access is refused.
-                        accTramo = Mid(accTramo, 2, 1)
+                        ' unchanged and does not convert to a number. An empty value (no cell,
+                        ' or an uncoloured "H " one, for today) reads no row, and access is refused.
+                        accTramo = Trim(Mid(accTramo, 2, 1))
                         If accTramo = "a" Then
                             accTramo = "10"
                         ElseIf accTramo = "b" Then
@@ -1027,7 +1027,7 @@ Partial Public Class form1
                         ' The same conversion as for accTramo: take the second character, map
                         ' "a" to "r" to 10 to 27, then add one to get the TRAMO_HORARIO id. With
                         ' no cell for today there is no slot, and no lateness is stored.
-                        tramo = Mid(tramo, 2, 1)
+                        tramo = Trim(Mid(tramo, 2, 1))
                         If tramo = "a" Then
                             tramo = "10"
                         ElseIf tramo = "b" Then

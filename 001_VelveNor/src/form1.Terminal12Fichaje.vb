@@ -547,7 +547,7 @@ Partial Public Class form1
 
                         ' Only the second character of the day code is used. Digits pass through
                         ' unchanged, and the letters a to r stand for 10 to 27.
-                        Lab_cas_des = Mid(Lab_cas_des, 2, 1)
+                        Lab_cas_des = Trim(Mid(Lab_cas_des, 2, 1))
                         Select Case Lab_cas_des
                             Case "a" : Lab_cas_des = "10"
                             Case "b" : Lab_cas_des = "11"
@@ -1225,7 +1225,7 @@ Partial Public Class form1
                             ent_cada_term5 = Nothing
                             dbCon.Close()
 
-                            Lab_cas_des = Mid(Lab_cas_des, 2, 1)
+                            Lab_cas_des = Trim(Mid(Lab_cas_des, 2, 1))
                             Select Case Lab_cas_des
                                 Case "a" : Lab_cas_des = "10"
                                 Case "b" : Lab_cas_des = "11"

@@ -472,7 +472,7 @@ Partial Public Class form1
                         ' letters a..r extend the digits past 9, so "c" means 12. The +1 then
                         ' turns the slot into the TRAMO_HORARIO ID: "c" gives ID 13 and "4" gives
                         ' ID 5. With no cell for today there is no slot, and no lateness is stored.
-                        Tramo_de_ho = Mid(Tramo_de_ho, 2, 1)
+                        Tramo_de_ho = Trim(Mid(Tramo_de_ho, 2, 1))
 
                         If Tramo_de_ho = "a" Then
                             Tramo_de_ho = "10"
@@ -1146,7 +1146,7 @@ Partial Public Class form1
                         ' Every day of the month must be found in the calendar row. If none
                         ' matches, Tramo_de_ho is still empty here, no row is read and the pass
                         ' is rejected.
-                        Tramo_de_ho = Mid(Tramo_de_ho, 2, 1)
+                        Tramo_de_ho = Trim(Mid(Tramo_de_ho, 2, 1))
 
                         If Tramo_de_ho = "a" Then
                             Tramo_de_ho = "10"

@@ -534,7 +534,7 @@ Partial Public Class form1
                 ' Adding one gives the TRAMO_HORARIO id: "c" gives 12 and id 13, "4" gives id
                 ' 5. If no cell matched today, access is refused. A character outside that
                 ' set makes Int throw.
-                diatem = Mid(diatem, 2, 1)
+                diatem = Trim(Mid(diatem, 2, 1))
                 If diatem = "" Then
                     b14enprocesoa = False
                     b14enprocesoa3 = True
@@ -1215,7 +1215,7 @@ Partial Public Class form1
                 dbCon.Close()
                 ' Same decoding as in the access branch: the second character maps to 0 to 27,
                 ' plus one gives the TRAMO_HORARIO id.
-                diatem = Mid(diatem, 2, 1)
+                diatem = Trim(Mid(diatem, 2, 1))
 
                 If diatem = "a" Then
                     diatem = "10"

@@ -546,7 +546,7 @@ Partial Public Class form1
                             ' gives 28. If no calendar cell matched there is no slot, and no
                             ' lateness is stored. If the character is anything else (upper case
                             ' included), Int gets a string it cannot convert and the call throws.
-                            el_tramo_horario = Mid(el_tramo_horario, 2, 1)
+                            el_tramo_horario = Trim(Mid(el_tramo_horario, 2, 1))
                             Select Case el_tramo_horario
                                 Case "a"
                                     el_tramo_horario = "10"
@@ -1206,7 +1206,7 @@ Partial Public Class form1
                         ' Same slot-code rule as in the clock path: the second character, a to r
                         ' as 10 to 27, plus 1 (for example "c" gives ID 13). With no cell for
                         ' today, access is refused.
-                        el_tramo_horario = Mid(el_tramo_horario, 2, 1)
+                        el_tramo_horario = Trim(Mid(el_tramo_horario, 2, 1))
                         If el_tramo_horario = "" Then
                             b15enprocesoa = False
                             b15enprocesoa3 = True

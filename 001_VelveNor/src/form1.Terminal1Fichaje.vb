@@ -666,7 +666,7 @@ Partial Public Class form1
                 ' Same slot decoding as the access path: take the second character, map a to r
                 ' onto 10 to 27, then add 1. For example, "b" becomes 11 and looks up
                 ' TRAMO_HORARIO ID 12.
-                tramohorariod = Mid(tramohorariod, 2, 1)
+                tramohorariod = Trim(Mid(tramohorariod, 2, 1))
                 If tramohorariod = "a" Then
                     tramohorariod = "10"
                 ElseIf tramohorariod = "b" Then
@@ -1532,9 +1532,9 @@ Partial Public Class form1
             ' Only the second character of the calendar cell is used as the slot code. Digits pass
             ' through and the letters a to r become 10 to 27. The +1 below then gives the
             ' TRAMO_HORARIO ID. For example, a second character "7" gives ID 8 and "c" gives 12,
-            ' then ID 13. If no cell matched today, or the cell has fewer than two characters,
-            ' this yields an empty string, and no slot ID is formed.
-            tramohorario = Mid(tramohorario, 2, 1)
+            ' then ID 13. If no cell matched today, or its second character is missing or blank (a
+            ' day left uncoloured is saved as "H "), this yields "" and no slot ID is formed.
+            tramohorario = Trim(Mid(tramohorario, 2, 1))
 
             If tramohorario = "a" Then
                 tramohorario = "10"

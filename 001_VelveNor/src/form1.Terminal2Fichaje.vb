@@ -572,7 +572,7 @@ Partial Public Class form1
 
                         ' Only the second character of the matched day code is used. The rest of
                         ' the code plays no part in choosing the time band.
-                        l = Mid(l, 2, 1)
+                        l = Trim(Mid(l, 2, 1))
 
                         Select Case l
                             Case "a"
@@ -1178,7 +1178,7 @@ Partial Public Class form1
                             lec_mes = Nothing
                             dbCon.Close()
 
-                            l = Mid(l, 2, 1)
+                            l = Trim(Mid(l, 2, 1))
 
                             Select Case l
                                 Case "a"

@@ -541,7 +541,7 @@ Partial Public Class form1
                     ' to get the TRAMO_HORARIO ID. A second character "b" gives 11 + 1 = ID 12,
                     ' and "0" gives ID 1. Any other character, upper-case letters included, makes
                     ' Int fail. With no cell for today no row is read, and access is refused.
-                    jor = Mid(jor, 2, 1)
+                    jor = Trim(Mid(jor, 2, 1))
 
                     If (jor = "a") Then
                         jor = "10"
@@ -1251,7 +1251,7 @@ Partial Public Class form1
                     ' This uses the same slot-code mapping as the door branch: second character, a
                     ' to r as 10 to 27, then plus one. With no cell for today there is no slot, and
                     ' no lateness is stored.
-                    jor = Mid(jor, 2, 1)
+                    jor = Trim(Mid(jor, 2, 1))
 
                     If (jor = "a") Then
                         jor = "10"

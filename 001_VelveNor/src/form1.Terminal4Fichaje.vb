@@ -505,7 +505,7 @@ Partial Public Class form1
                         ' then ID 13. If no calendar cell matched today, semana is Nothing, Mid
                         ' returns "", and there is no slot: no lateness is stored. Any other
                         ' character makes Int below throw.
-                        semana = Mid(semana, 2, 1)
+                        semana = Trim(Mid(semana, 2, 1))
                         If semana = "a" Then
                             semana = "10"
                         ElseIf semana = "b" Then
@@ -1138,7 +1138,7 @@ Partial Public Class form1
                         ' This is the same decoding as on the clocking path: the second character,
                         ' a to r as 10 to 27, then plus 1 for the TRAMO_HORARIO ID. With no cell
                         ' for today no row is read, and access is denied below.
-                        semana_en_x = Mid(semana_en_x, 2, 1)
+                        semana_en_x = Trim(Mid(semana_en_x, 2, 1))
                         If semana_en_x = "a" Then
                             semana_en_x = "10"
                         ElseIf semana_en_x = "b" Then

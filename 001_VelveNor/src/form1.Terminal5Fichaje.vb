@@ -499,7 +499,7 @@ Partial Public Class form1
                     ' gives "5" and ID 6, code "xc" gives "12" and ID 13, and the full range is
                     ' IDs 1 to 28. With no cell for today there is no slot, and no lateness is
                     ' stored.
-                    diasemana = Mid(diasemana, 2, 1)
+                    diasemana = Trim(Mid(diasemana, 2, 1))
                     Select Case diasemana
                         Case "a"
                             diasemana = "10"
@@ -1140,7 +1140,7 @@ Partial Public Class form1
                     ' Same derivation as the clock-in path: the second character becomes 0 to 27,
                     ' and adding one gives TRAMO_HORARIO IDs 1 to 28. A second character "a" gives
                     ' ID 11. With no cell for today no row is read, and access is denied.
-                    diasemana = Mid(diasemana, 2, 1)
+                    diasemana = Trim(Mid(diasemana, 2, 1))
                     Select Case diasemana
                         Case "a"
                             diasemana = "10"

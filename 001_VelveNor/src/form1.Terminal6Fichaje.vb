@@ -542,11 +542,12 @@ Partial Public Class form1
                     dbCon.Close()
 
                     ' Datos de Horario
-                    Lista1_16 = Mid(Lista1_16, 2, 1)
+                    Lista1_16 = Trim(Mid(Lista1_16, 2, 1))
                     ' The second character of the calendar day code selects the time slot. "0"
                     ' to "9" stay as they are, and lowercase "a" to "r" become 10 to 27.
                     ' Uppercase letters and other characters are not mapped. An empty code,
-                    ' left when no day matched, finds no slot, and the pass is refused.
+                    ' left when no day matched or the day was left uncoloured ("H "), finds
+                    ' no slot, and the pass is refused.
                     If Lista1_16 = "a" Then
                         Lista1_16 = "10"
                     ElseIf Lista1_16 = "b" Then
@@ -1193,7 +1194,7 @@ Partial Public Class form1
                     dbCon.Close()
 
                     ' Datos de Horario
-                    Lista1_6 = Mid(Lista1_6, 2, 1)
+                    Lista1_6 = Trim(Mid(Lista1_6, 2, 1))
                     ' This uses the same second-character mapping as the door branch: digits
                     ' stay, and "a" to "r" become 10 to 27.
                     If Lista1_6 = "a" Then

@@ -436,7 +436,7 @@ Partial Public Class form1
                 SQLreaderCalenda = Nothing
                 dbCon.Close()
 
-                codi_calend = Mid(codi_calend, 2, 1)
+                codi_calend = Trim(Mid(codi_calend, 2, 1))
 
                 If codi_calend = "a" Then
                     codi_calend = "10"
@@ -1033,7 +1033,7 @@ Partial Public Class form1
                 SQLreaderCalenda = Nothing
                 dbCon.Close()
 
-                codi_calend = Mid(codi_calend, 2, 1)
+                codi_calend = Trim(Mid(codi_calend, 2, 1))
                 If codi_calend = "" Then
                     b7enprocesoa = False
                     b7enprocesoa3 = True

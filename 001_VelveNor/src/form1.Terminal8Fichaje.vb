@@ -576,7 +576,7 @@ Partial Public Class form1
                     ' "5" reads ID 6. If no calendar cell matched today, reg_acc8 is empty, no row
                     ' is read and access is refused. Any character other than a digit or a..r
                     ' reaches Int unconverted, and Int throws.
-                    reg_acc8 = Mid(reg_acc8, 2, 1)
+                    reg_acc8 = Trim(Mid(reg_acc8, 2, 1))
                     Select Case reg_acc8
                         Case "a"
                             reg_acc8 = "10"
@@ -1168,7 +1168,7 @@ Partial Public Class form1
                     ' Decoded the same way as for door access: digit or a..r gives 0..27, then +1
                     ' gives the TRAMO_HORARIO ID. An unmapped character makes Int throw; with no
                     ' cell for today there is no slot, and no lateness is stored.
-                    reg8 = Mid(reg8, 2, 1)
+                    reg8 = Trim(Mid(reg8, 2, 1))
                     Select Case reg8
                         Case "a"
                             reg8 = "10"

@@ -567,7 +567,7 @@ Partial Public Class form1
 
             ' Only the second character of the day's value is used. Digits 0 to 9 stand for
             ' themselves and letters a to r for 10 to 27. Example: "_7" gives 7 and "_c" gives 12.
-            horario2987 = Mid(horario2987, 2, 1)
+            horario2987 = Trim(Mid(horario2987, 2, 1))
 
 
             If horario2987 = "a" Then
@@ -1322,7 +1322,7 @@ After:
             dbCon.Close()
 
 
-            horario2987 = Mid(horario2987, 2, 1)
+            horario2987 = Trim(Mid(horario2987, 2, 1))
 
 
             If horario2987 = "a" Then

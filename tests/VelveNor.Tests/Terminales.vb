@@ -251,6 +251,22 @@ Public Class Terminales
     End Sub
 
     <Fact>
+    Public Sub DiaSinColorEnElCalendarioNoAbreYLoDiceEnElDisplay()
+        ' The calendar editor stores a day left uncoloured as "H " (H and a space): no slot that day.
+        Dim sMes As String = {"ENERO", "FEBRERO", "MARZO", "ABRIL", "MAYO", "JUNIO", "JULIO", "AGOSTO", "SEPTIEMBRE", "OCTUBRE", "NOVIEMBRE", "DICIEMBRE"}(Now.Month - 1)
+        Sql("DELETE FROM CALENDARIO")
+        Sql("INSERT INTO CALENDARIO (CODIGO_CALENDARIO, MES, ANO, L___1, LN___1) VALUES ('1', @p0, @p1, @p2, 'H ')", sMes, CStr(Now.Year), CStr(Now.Day))
+        VelveNor.My.MySettings.Default.Usar_calendario = True
+        Try
+            Dim s As String = Tarjeta(1, "$1234567890")
+            Assert.DoesNotContain("RELAY", s)
+            Assert.Contains("ACCESO DENEGADO", s)
+        Finally
+            VelveNor.My.MySettings.Default.Usar_calendario = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub V5_ComprobacionDeTarjetaDiceDeQuienEs()
         Dim sResultado As String = ""
         Responder(Sub() f.ComprobacionDeTarjetasToolStripMenuItem.PerformClick(),
