@@ -240,7 +240,7 @@ Partial Public Class form1
                 dbCon_monitorizacion2.Close()
                 ' Only the second character of the cell is used. A digit is kept, and the letters
                 ' a to r become 10 to 27.
-                dia = Mid(dia, 2, 1)
+                dia = Trim(Mid(dia, 2, 1))
                 If String.IsNullOrEmpty(dia) Then Continue While
                 Select Case dia
                     Case "a"

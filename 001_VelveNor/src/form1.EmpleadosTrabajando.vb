@@ -217,7 +217,7 @@ Partial Public Class form1
                 dbCon_monitorizacion2.Close()
                 ' The second character of the day code selects the time slot. Mid is 1-based, so
                 ' position 2 is that second character.
-                diasemanan = Mid(diasemanan, 2, 1)
+                diasemanan = Trim(Mid(diasemanan, 2, 1))
                 If diasemanan = "" Then Continue While
                 ' Letters a to r stand for 10 to 27. Digits pass through unchanged. Any other
                 ' character makes Int below fail.

@@ -214,7 +214,7 @@ Partial Public Class form1
                         ' anything after it is dropped. A code shorter than two characters gives
                         ' "". A Nothing or empty result compares equal to "" in the check below,
                         ' so that day adds no hours.
-                        codigo_dia_semana = Mid(codigo_dia_semana, 2, 1)
+                        codigo_dia_semana = Trim(Mid(codigo_dia_semana, 2, 1))
 
                         ' The letters a to r stand for 10 to 27 and the digits 0 to 9 stand for
                         ' themselves, so one character can select 28 values. A character that no
@@ -451,7 +451,7 @@ Partial Public Class form1
                         r2 = Nothing
                         dbCon2.Close()
 
-                        codigo_dia_semana = Mid(codigo_dia_semana, 2, 1)
+                        codigo_dia_semana = Trim(Mid(codigo_dia_semana, 2, 1))
 
                         If codigo_dia_semana = "a" Then
                             codigo_dia_semana = "10"
@@ -654,7 +654,7 @@ Partial Public Class form1
                         r2 = Nothing
                         dbCon2.Close()
 
-                        codigo_dia_semana = Mid(codigo_dia_semana, 2, 1)
+                        codigo_dia_semana = Trim(Mid(codigo_dia_semana, 2, 1))
 
                         If codigo_dia_semana = "a" Then
                             codigo_dia_semana = "10"
@@ -858,7 +858,7 @@ Partial Public Class form1
                         r2 = Nothing
                         dbCon2.Close()
 
-                        codigo_dia_semana = Mid(codigo_dia_semana, 2, 1)
+                        codigo_dia_semana = Trim(Mid(codigo_dia_semana, 2, 1))
 
                         If codigo_dia_semana = "a" Then
                             codigo_dia_semana = "10"

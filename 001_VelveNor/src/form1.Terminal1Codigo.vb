@@ -320,8 +320,9 @@ Partial Public Class form1
             ' Only the second character of the day code selects the time band. A digit stays as it
             ' is, and letters a to r stand for 10 to 27, so that character must be a digit or one
             ' of a to r for the Int conversion below.
-            dias_tecla_term_1 = Mid(dias_tecla_term_1, 2, 1)
-            ' No calendar cell matched today, so there is no time band and the code is refused.
+            dias_tecla_term_1 = Trim(Mid(dias_tecla_term_1, 2, 1))
+            ' No calendar cell matched today, or today's cell is uncoloured, so there is no time band
+            ' and the code is refused.
             If dias_tecla_term_1 = "" Then
                 Exit Sub
             End If

@@ -300,7 +300,7 @@ Partial Public Class form1
             myReader_c = Nothing
             dbCon.Close()
             ' Only the second character of the slot code is used.
-            horas_c = Mid(horas_c, 2, 1)
+            horas_c = Trim(Mid(horas_c, 2, 1))
             If horas_c = "" Then
                 Exit Sub
             End If
