@@ -362,11 +362,11 @@ Partial Public Class form1
                 ' Only the "Syltek" type sends a request. Any other type leaves recibido unset and
                 ' ends in the denied branch.
                 If My.Settings.tipo_sist_web_link = "Syltek" Then
-                    ' Terminal 3 falls back to idTerminal "1", not "3".
+                    ' Terminal 3 falls back to idTerminal "3".
                     If id_w_t_web_link_array(3) <> "" Then
                         id_w_t = id_w_t_web_link_array(3)
                     Else
-                        id_w_t = "1"
+                        id_w_t = "3"
                     End If
                     Try
                         ' cardCode is the truncated four-character id, not the full reader value.

@@ -95,11 +95,11 @@ Partial Public Class form1
                 Case "Syltek"
                     Dim id_tr_puerta As String
                     ' The terminal number indexes id_w_t_web_link_array. An empty entry falls back
-                    ' to service terminal id "2".
+                    ' to service terminal id "6".
                     If id_w_t_web_link_array(6) <> "" Then
                         id_tr_puerta = id_w_t_web_link_array(6)
                     Else
-                        id_tr_puerta = "2"
+                        id_tr_puerta = "6"
                     End If
                     Try
                         ' The base setting is joined directly to "validateterminal", so it must

@@ -158,6 +158,77 @@ Public Class Terminales
         End Try
     End Sub
 
+    ''' <summary>A stand-in for the web link's service (Syltek) on 127.0.0.1:5598, with the link turned on: each query gets
+    ''' the body sRespuesta(its query string). FinEnlaceWeb turns it off again.</summary>
+    Private Function EnlaceWeb(ByVal sRespuesta As Func(Of Collections.Specialized.NameValueCollection, String)) As Net.HttpListener
+        Dim oServicio As New Net.HttpListener
+        oServicio.Prefixes.Add("http://127.0.0.1:5598/")
+        oServicio.Start()
+        Dim oHilo As New Thread(Sub()
+                                    Try
+                                        Do
+                                            Dim c As Net.HttpListenerContext = oServicio.GetContext()
+                                            Dim b() As Byte = Text.Encoding.UTF8.GetBytes(sRespuesta(c.Request.QueryString))
+                                            c.Response.ContentLength64 = b.Length
+                                            c.Response.OutputStream.Write(b, 0, b.Length)
+                                            c.Response.Close()
+                                        Loop
+                                    Catch ex As Exception
+                                    End Try
+                                End Sub) With {.IsBackground = True}
+        oHilo.Start()
+        With VelveNor.My.MySettings.Default
+            .sist_web_link = "1" : .tipo_sist_web_link = "Syltek" : .ruta_web_link = "http://127.0.0.1:5598/"
+        End With
+        Return oServicio
+    End Function
+
+    Private Sub FinEnlaceWeb(ByVal oServicio As Net.HttpListener)
+        With VelveNor.My.MySettings.Default
+            .sist_web_link = "" : .tipo_sist_web_link = "" : .ruta_web_link = ""
+        End With
+        oServicio.Stop()
+    End Sub
+
+    ''' <summary>Configures terminal N (confiterminales, no web link id of its own) and opens it as the start does,
+    ''' in the program's synchronization context, which its link keeps for the events it hands over.</summary>
+    Private Sub AbrirTerminal(ByVal N As Integer)
+        Sql("UPDATE confiterminales SET descripcion = @p0, ip = '127.0.0.1', tipo = '', puerto = '', ID_T_web_lin = '' WHERE id = @p1", "Puerta " & N, N)
+        Dim oContexto As SynchronizationContext = SynchronizationContext.Current
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
+        Try
+            f.recuperar_confiterminales()
+        Finally
+            SynchronizationContext.SetSynchronizationContext(oContexto)
+        End Try
+    End Sub
+
+    ' Web link on, terminal 3 with no service terminal id of its own (confiterminales.ID_T_web_lin
+    ' empty): a member's finger at terminal 3 is asked about as terminal 3.
+    <Fact>
+    Public Sub EnlaceWebSinIdDelTerminal3PreguntaPorElTerminal3()
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("2468ACE013579BDF", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sFichero, sPlantilla)
+        Dim sTerminal As String = ""
+        Dim oServicio As Net.HttpListener = EnlaceWeb(Function(q)
+                                                          sTerminal = q("idTerminal")
+                                                          Return "0"
+                                                      End Function)
+        Try
+            AbrirTerminal(3)
+            Presentar("finger 3 @" & sFichero)
+            Esperar(Function(x) x.Contains("ACCESO DENEGADO"))
+            Assert.Equal("3", sTerminal)
+        Finally
+            FinEnlaceWeb(oServicio)
+            f.KBIOMAXctl3.ClosePort()
+            Sql("UPDATE confiterminales SET descripcion = '', ip = '' WHERE id = 3")
+            NSDK.NSDK_DelUser(1)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SocioInactivoNoAbre()
         Sql("UPDATE usuarios SET activo = 0")
