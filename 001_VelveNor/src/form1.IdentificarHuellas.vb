@@ -15,8 +15,7 @@ Partial Public Class form1
     ''' <summary>
     ''' Runs when terminal 1 returns a fingerprint. The screen message depends on id_usu_term1 as
     ''' UserIdentify leaves it, not on UserIdentify's return value. "----" means no user. If the
-    ''' search returns non-zero, nothing is shown, reset or logged, and the terminal keeps its
-    ''' current state.
+    ''' search returns non-zero, the miss is logged and the terminal 1 state is reset.
     ''' </summary>
     Private Sub identificar_huella_term1(ByVal sUserFP As String)
         sUserFIRb = ""
@@ -38,24 +37,22 @@ Partial Public Class form1
                     ShowNoUser()
                 End If
 
-            Else
-                ' This branch runs only when sist_web_link is "1", even though the search returned
-                ' 0.
-                insertar_notificacion("UserIdentifyBiomax 2 - NDSK_BioMaxFP2NSearchFP <> 0 (Usuario NO identificado)", "0")
-                tipo = "Fichaje"
-                puerta = "0"
-                ' The terminal 1 state is reset and Timer2 restarted only when seg_fich is not
-                ' "1". Otherwise menu, user and access code stay as they are.
-                If seg_fich <> "1" Then
-                    Timer2.Enabled = True
-                    num_menu_term_1 = "0"
-                    id_usu_term1 = "----"
-                    cod_acc_term_1 = ""
-                Else
-                End If
-
-
             End If
+        Else
+            insertar_notificacion("UserIdentifyBiomax 2 - NDSK_BioMaxFP2NSearchFP <> 0 (Usuario NO identificado)", "0")
+            tipo = "Fichaje"
+            puerta = "0"
+            ' The terminal 1 state is reset and Timer2 restarted only when seg_fich is not
+            ' "1". Otherwise menu, user and access code stay as they are.
+            If seg_fich <> "1" Then
+                Timer2.Enabled = True
+                num_menu_term_1 = "0"
+                id_usu_term1 = "----"
+                cod_acc_term_1 = ""
+            Else
+            End If
+
+
         End If
 
     End Sub

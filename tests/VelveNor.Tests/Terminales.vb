@@ -229,6 +229,29 @@ Public Class Terminales
         End Try
     End Sub
 
+    ' Web link on door 1: a member's finger at terminal 1 is found, the service lets the member in,
+    ' and the log does not call the finger not identified.
+    <Fact>
+    Public Sub EnlaceWebHuellaEncontradaEnElTerminal1NoSeAnotaComoNoIdentificada()
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("0F1E2D3C4B5A6978", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sFichero, sPlantilla)
+        Sql("DELETE FROM notificaciones")
+        Dim oServicio As Net.HttpListener = EnlaceWeb(Function(q) "1")
+        Try
+            f.num_menu_term_1 = "0"
+            Presentar("key 1 A")
+            Esperar(Function(x) x.Contains("FIM16"))
+            Presentar("finger 1 @" & sFichero)
+            Assert.Contains("[T1] RELAY 0 pulse 3.0 s", Esperar(Function(x) x.Contains("RELAY")))
+            Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM notificaciones WHERE notificacion LIKE '%Usuario NO identificado%'")))
+        Finally
+            FinEnlaceWeb(oServicio)
+            NSDK.NSDK_DelUser(1)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SocioInactivoNoAbre()
         Sql("UPDATE usuarios SET activo = 0")
