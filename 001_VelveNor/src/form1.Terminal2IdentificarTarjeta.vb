@@ -170,7 +170,7 @@ Partial Public Class form1
                         ' so segaper "3" becomes 30. Val returns 0 for an empty or non-numeric
                         ' field, which gives index -1 and time 0.
                         bResult = KBIOMAXctl1.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         ' The literal is exactly 20 characters long; it is joined after the name
                         ' line to form the display text.
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -184,7 +184,7 @@ Partial Public Class form1
                     ' with a different string, so at most one of them runs per call.
                     If ipp1.Text = "2" Then
                         bResult = KBIOMAXctl2.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -194,7 +194,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "3" Then
                         bResult = KBIOMAXctl3.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -205,7 +205,7 @@ Partial Public Class form1
 
                     If ipp1.Text = "4" Then
                         bResult = KBIOMAXctl4.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -215,7 +215,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "5" Then
                         bResult = KBIOMAXctl5.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -225,7 +225,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "6" Then
                         bResult = KBIOMAXctl6.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -235,7 +235,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "7" Then
                         bResult = KBIOMAXctl7.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -245,7 +245,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "8" Then
                         bResult = KBIOMAXctl8.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -255,7 +255,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "9" Then
                         bResult = KBIOMAXctl9.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -265,7 +265,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "10" Then
                         bResult = KBIOMAXctl10.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -275,7 +275,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "11" Then
                         bResult = KBIOMAXctl11.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -285,7 +285,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "12" Then
                         bResult = KBIOMAXctl12.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -295,7 +295,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "13" Then
                         bResult = KBIOMAXctl13.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -305,7 +305,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "14" Then
                         bResult = KBIOMAXctl14.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -315,7 +315,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "15" Then
                         bResult = KBIOMAXctl15.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -329,7 +329,7 @@ Partial Public Class form1
                         ' Door 2 repeats the terminal selection above, using rp2 and segaper2 in
                         ' place of rp1 and segaper.
                         bResult = KBIOMAXctl1.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -339,7 +339,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "2" Then
                         bResult = KBIOMAXctl2.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -349,7 +349,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "3" Then
                         bResult = KBIOMAXctl3.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -360,7 +360,7 @@ Partial Public Class form1
 
                     If ipp1.Text = "4" Then
                         bResult = KBIOMAXctl4.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -370,7 +370,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "5" Then
                         bResult = KBIOMAXctl5.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -380,7 +380,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "6" Then
                         bResult = KBIOMAXctl6.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -390,7 +390,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "7" Then
                         bResult = KBIOMAXctl7.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -400,7 +400,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "8" Then
                         bResult = KBIOMAXctl8.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -410,7 +410,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "9" Then
                         bResult = KBIOMAXctl9.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -420,7 +420,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "10" Then
                         bResult = KBIOMAXctl10.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -430,7 +430,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "11" Then
                         bResult = KBIOMAXctl11.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -440,7 +440,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "12" Then
                         bResult = KBIOMAXctl12.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -450,7 +450,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "13" Then
                         bResult = KBIOMAXctl13.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -460,7 +460,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "14" Then
                         bResult = KBIOMAXctl14.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -470,7 +470,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "15" Then
                         bResult = KBIOMAXctl15.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -483,7 +483,7 @@ Partial Public Class form1
                     If ipp1.Text = "1" Then
                         ' Door 3 follows the same pattern with rp3 and segaper3.
                         bResult = KBIOMAXctl1.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -493,7 +493,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "2" Then
                         bResult = KBIOMAXctl2.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -503,7 +503,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "3" Then
                         bResult = KBIOMAXctl3.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -514,7 +514,7 @@ Partial Public Class form1
 
                     If ipp1.Text = "4" Then
                         bResult = KBIOMAXctl4.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -524,7 +524,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "5" Then
                         bResult = KBIOMAXctl5.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -534,7 +534,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "6" Then
                         bResult = KBIOMAXctl6.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -544,7 +544,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "7" Then
                         bResult = KBIOMAXctl7.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -554,7 +554,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "8" Then
                         bResult = KBIOMAXctl8.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -564,7 +564,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "9" Then
                         bResult = KBIOMAXctl9.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -574,7 +574,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "10" Then
                         bResult = KBIOMAXctl10.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -584,7 +584,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "11" Then
                         bResult = KBIOMAXctl11.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -594,7 +594,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "12" Then
                         bResult = KBIOMAXctl12.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -604,7 +604,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "13" Then
                         bResult = KBIOMAXctl13.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -614,7 +614,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "14" Then
                         bResult = KBIOMAXctl14.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -624,7 +624,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "15" Then
                         bResult = KBIOMAXctl15.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -638,7 +638,7 @@ Partial Public Class form1
                     If ipp1.Text = "1" Then
                         ' Door 4 follows the same pattern with rp4 and segaper4.
                         bResult = KBIOMAXctl1.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -648,7 +648,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "2" Then
                         bResult = KBIOMAXctl2.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -658,7 +658,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "3" Then
                         bResult = KBIOMAXctl3.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -669,7 +669,7 @@ Partial Public Class form1
 
                     If ipp1.Text = "4" Then
                         bResult = KBIOMAXctl4.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -679,7 +679,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "5" Then
                         bResult = KBIOMAXctl5.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -689,7 +689,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "6" Then
                         bResult = KBIOMAXctl6.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -699,7 +699,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "7" Then
                         bResult = KBIOMAXctl7.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -709,7 +709,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "8" Then
                         bResult = KBIOMAXctl8.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -719,7 +719,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "9" Then
                         bResult = KBIOMAXctl9.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -729,7 +729,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "10" Then
                         bResult = KBIOMAXctl10.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -739,7 +739,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "11" Then
                         bResult = KBIOMAXctl11.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -749,7 +749,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "12" Then
                         bResult = KBIOMAXctl12.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -759,7 +759,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "13" Then
                         bResult = KBIOMAXctl13.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -769,7 +769,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "14" Then
                         bResult = KBIOMAXctl14.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -779,7 +779,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "15" Then
                         bResult = KBIOMAXctl15.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD

@@ -252,6 +252,26 @@ Public Class Terminales
         End Try
     End Sub
 
+    ' Web link on, door 2 on terminal 2: the service lets in a member's card read at terminal 2, and
+    ' the display greets that member.
+    <Fact>
+    Public Sub EnlaceWebTarjetaEnElTerminal2SaludaAlSocioDeLaTarjeta()
+        Sql("INSERT INTO usuarios (id, nombre, apellidos, tarjeta, activo, fecha_limite, password, horario, APBDF) VALUES (2, 'Ana', 'Segunda', '2222222222', 1, @p0, '2222', 1, 'F')", Now.Date.AddDays(30))
+        Dim sAntes() As String = {f.tt2.Text, f.ipp2.Text, f.rp2.Text, f.segaper2.Text}
+        f.tt2.Text = "1" : f.ipp2.Text = "2" : f.rp2.Text = "1" : f.segaper2.Text = "3"
+        Dim oServicio As Net.HttpListener = EnlaceWeb(Function(q) If(q("cardCode") = "2222222222", "1", "0"))
+        Try
+            AbrirTerminal(2)
+            Presentar("card 2 $2222222222")
+            Assert.Contains("Ana Segunda", Esperar(Function(x) x.Contains("ACCESO PERMITIDO")))
+        Finally
+            FinEnlaceWeb(oServicio)
+            f.KBIOMAXctl2.ClosePort()
+            f.tt2.Text = sAntes(0) : f.ipp2.Text = sAntes(1) : f.rp2.Text = sAntes(2) : f.segaper2.Text = sAntes(3)
+            Sql("UPDATE confiterminales SET descripcion = '', ip = '' WHERE id = 2")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SocioInactivoNoAbre()
         Sql("UPDATE usuarios SET activo = 0")
