@@ -208,7 +208,7 @@ Partial Public Class form1
             ' whether the card was found locally; when no row matched, the name shown is empty.
             If visitLog = "1" Then
                 ' puerta picks which relay-number and opening-time boxes are used (rp1/segaper for
-                ' door 1, rp2/segaper2 for door 2, and so on). For every door, ipp1.Text picks
+                ' door 1, rp2/segaper2 for door 2, and so on), and the door's ipp box (ipp1, ipp2, ...) picks
                 ' which of the fifteen KBIOMAXctl controls receives the commands. A puerta value
                 ' outside 1 to 4 matches no case, so nothing is activated, yet the grant is still
                 ' logged below.
@@ -375,9 +375,9 @@ Partial Public Class form1
 
                         End If
 
-                    ' Door 2 repeats the door 1 blocks, using rp2 and segaper2.
+                    ' Door 2 repeats the door 1 blocks, using ipp2, rp2 and segaper2.
                     Case "2"
-                        If ipp1.Text = "1" Then
+                        If ipp2.Text = "1" Then
 
                             rele = KBIOMAXctl1.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -387,7 +387,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "2" Then
+                        If ipp2.Text = "2" Then
 
                             rele = KBIOMAXctl2.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -397,7 +397,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "3" Then
+                        If ipp2.Text = "3" Then
 
                             rele = KBIOMAXctl3.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -407,7 +407,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "4" Then
+                        If ipp2.Text = "4" Then
 
                             rele = KBIOMAXctl4.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -417,7 +417,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "5" Then
+                        If ipp2.Text = "5" Then
 
                             rele = KBIOMAXctl5.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -427,7 +427,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "6" Then
+                        If ipp2.Text = "6" Then
 
                             rele = KBIOMAXctl6.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -437,7 +437,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "7" Then
+                        If ipp2.Text = "7" Then
 
                             rele = KBIOMAXctl7.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -447,7 +447,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "8" Then
+                        If ipp2.Text = "8" Then
 
                             rele = KBIOMAXctl8.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -457,7 +457,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "9" Then
+                        If ipp2.Text = "9" Then
 
                             rele = KBIOMAXctl9.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -467,7 +467,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "10" Then
+                        If ipp2.Text = "10" Then
 
                             rele = KBIOMAXctl10.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -477,7 +477,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "11" Then
+                        If ipp2.Text = "11" Then
 
                             rele = KBIOMAXctl11.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -487,7 +487,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "12" Then
+                        If ipp2.Text = "12" Then
 
                             rele = KBIOMAXctl12.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -497,7 +497,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "13" Then
+                        If ipp2.Text = "13" Then
 
                             rele = KBIOMAXctl13.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -507,7 +507,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "14" Then
+                        If ipp2.Text = "14" Then
 
                             rele = KBIOMAXctl14.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -517,7 +517,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "15" Then
+                        If ipp2.Text = "15" Then
 
                             rele = KBIOMAXctl15.ActivateRelay(Val(rp2.Text) - 1, Val(segaper2.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -529,7 +529,7 @@ Partial Public Class form1
 
                     ' Door 3 repeats the door 1 blocks, using rp3 and segaper3.
                     Case "3"
-                        If ipp1.Text = "1" Then
+                        If ipp3.Text = "1" Then
 
                             rele = KBIOMAXctl1.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -539,7 +539,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "2" Then
+                        If ipp3.Text = "2" Then
 
                             rele = KBIOMAXctl2.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -549,7 +549,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "3" Then
+                        If ipp3.Text = "3" Then
 
                             rele = KBIOMAXctl3.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -559,7 +559,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "4" Then
+                        If ipp3.Text = "4" Then
 
                             rele = KBIOMAXctl4.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -569,7 +569,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "5" Then
+                        If ipp3.Text = "5" Then
 
                             rele = KBIOMAXctl5.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -579,7 +579,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "6" Then
+                        If ipp3.Text = "6" Then
 
                             rele = KBIOMAXctl6.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -589,7 +589,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "7" Then
+                        If ipp3.Text = "7" Then
 
                             rele = KBIOMAXctl7.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -599,7 +599,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "8" Then
+                        If ipp3.Text = "8" Then
 
                             rele = KBIOMAXctl8.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -609,7 +609,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "9" Then
+                        If ipp3.Text = "9" Then
 
                             rele = KBIOMAXctl9.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -619,7 +619,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "10" Then
+                        If ipp3.Text = "10" Then
 
                             rele = KBIOMAXctl10.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -629,7 +629,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "11" Then
+                        If ipp3.Text = "11" Then
 
                             rele = KBIOMAXctl11.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -639,7 +639,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "12" Then
+                        If ipp3.Text = "12" Then
 
                             rele = KBIOMAXctl12.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -649,7 +649,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "13" Then
+                        If ipp3.Text = "13" Then
 
                             rele = KBIOMAXctl13.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -659,7 +659,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "14" Then
+                        If ipp3.Text = "14" Then
 
                             rele = KBIOMAXctl14.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -669,7 +669,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "15" Then
+                        If ipp3.Text = "15" Then
 
                             rele = KBIOMAXctl15.ActivateRelay(Val(rp3.Text) - 1, Val(segaper3.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -681,7 +681,7 @@ Partial Public Class form1
 
                     ' Door 4 repeats the door 1 blocks, using rp4 and segaper4.
                     Case "4"
-                        If ipp1.Text = "1" Then
+                        If ipp4.Text = "1" Then
 
                             rele = KBIOMAXctl1.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -691,7 +691,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "2" Then
+                        If ipp4.Text = "2" Then
 
                             rele = KBIOMAXctl2.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -701,7 +701,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "3" Then
+                        If ipp4.Text = "3" Then
 
                             rele = KBIOMAXctl3.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -711,7 +711,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "4" Then
+                        If ipp4.Text = "4" Then
 
                             rele = KBIOMAXctl4.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -721,7 +721,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "5" Then
+                        If ipp4.Text = "5" Then
 
                             rele = KBIOMAXctl5.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -731,7 +731,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "6" Then
+                        If ipp4.Text = "6" Then
 
                             rele = KBIOMAXctl6.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -741,7 +741,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "7" Then
+                        If ipp4.Text = "7" Then
 
                             rele = KBIOMAXctl7.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp As String = StringLen20(nom_usu_term1)
@@ -751,7 +751,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "8" Then
+                        If ipp4.Text = "8" Then
 
                             rele = KBIOMAXctl8.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -761,7 +761,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "9" Then
+                        If ipp4.Text = "9" Then
 
                             rele = KBIOMAXctl9.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -771,7 +771,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "10" Then
+                        If ipp4.Text = "10" Then
 
                             rele = KBIOMAXctl10.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -781,7 +781,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "11" Then
+                        If ipp4.Text = "11" Then
 
                             rele = KBIOMAXctl11.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -791,7 +791,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "12" Then
+                        If ipp4.Text = "12" Then
 
                             rele = KBIOMAXctl12.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -801,7 +801,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "13" Then
+                        If ipp4.Text = "13" Then
 
                             rele = KBIOMAXctl13.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -811,7 +811,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "14" Then
+                        If ipp4.Text = "14" Then
 
                             rele = KBIOMAXctl14.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -821,7 +821,7 @@ Partial Public Class form1
 
                         End If
 
-                        If ipp1.Text = "15" Then
+                        If ipp4.Text = "15" Then
 
                             rele = KBIOMAXctl15.ActivateRelay(Val(rp4.Text) - 1, Val(segaper4.Text) * 10)
                             Dim nom_usu_term1_temp2 As String = StringLen20(nom_usu_term1)
@@ -832,8 +832,8 @@ Partial Public Class form1
                         End If
                 End Select
 
-                ' This is logged on every grant, including when no controller block matched ipp1
-                ' or puerta.
+                ' This is logged on every grant, including when no controller block matched the
+                ' door's ipp box or puerta.
                 insertar_notificacion("Syltek - Acceso Permitido", "0")
             Else
                 ' A denial is written to the KBIOMAXctl picked by ipp1, or KBIOMAXctl1 for any other

@@ -158,9 +158,9 @@ Partial Public Class form1
             ' denial branch, so the door stays shut whenever the service cannot be asked.
             If respon = "1" Then
                 ' puerta2 chooses the door, and with it the relay field rpN and the open-time
-                ' field (segaper for door 1, segaper2 to segaper4 for the others). ipp1.Text then
+                ' field (segaper for door 1, segaper2 to segaper4 for the others). The door's ipp box then
                 ' chooses which of the fifteen KBIOMAXctl terminals receives the commands. A
-                ' puerta2 outside "1" to "4" or an ipp1 outside "1" to "15" activates no relay,
+                ' puerta2 outside "1" to "4" or an ipp box outside "1" to "15" activates no relay,
                 ' yet the grant is still logged after the End If.
                 If puerta2 = "1" Then
 
@@ -325,9 +325,9 @@ Partial Public Class form1
                     End If
                 ElseIf puerta2 = "2" Then
 
-                    If ipp1.Text = "1" Then
-                        ' Door 2 repeats the terminal selection above, using rp2 and segaper2 in
-                        ' place of rp1 and segaper.
+                    If ipp2.Text = "1" Then
+                        ' Door 2 repeats the terminal selection above, using ipp2, rp2 and segaper2
+                        ' in place of ipp1, rp1 and segaper.
                         bResult = KBIOMAXctl1.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -337,7 +337,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl1.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "2" Then
+                    If ipp2.Text = "2" Then
                         bResult = KBIOMAXctl2.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -347,7 +347,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl2.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "3" Then
+                    If ipp2.Text = "3" Then
                         bResult = KBIOMAXctl3.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -358,7 +358,7 @@ Partial Public Class form1
                         'fin lcd
                     End If
 
-                    If ipp1.Text = "4" Then
+                    If ipp2.Text = "4" Then
                         bResult = KBIOMAXctl4.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -368,7 +368,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl4.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "5" Then
+                    If ipp2.Text = "5" Then
                         bResult = KBIOMAXctl5.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -378,7 +378,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl5.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "6" Then
+                    If ipp2.Text = "6" Then
                         bResult = KBIOMAXctl6.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -388,7 +388,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl6.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "7" Then
+                    If ipp2.Text = "7" Then
                         bResult = KBIOMAXctl7.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -398,7 +398,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl7.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "8" Then
+                    If ipp2.Text = "8" Then
                         bResult = KBIOMAXctl8.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -408,7 +408,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl8.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "9" Then
+                    If ipp2.Text = "9" Then
                         bResult = KBIOMAXctl9.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -418,7 +418,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl9.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "10" Then
+                    If ipp2.Text = "10" Then
                         bResult = KBIOMAXctl10.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -428,7 +428,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl10.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "11" Then
+                    If ipp2.Text = "11" Then
                         bResult = KBIOMAXctl11.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -438,7 +438,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl11.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "12" Then
+                    If ipp2.Text = "12" Then
                         bResult = KBIOMAXctl12.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -448,7 +448,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl12.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "13" Then
+                    If ipp2.Text = "13" Then
                         bResult = KBIOMAXctl13.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -458,7 +458,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl13.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "14" Then
+                    If ipp2.Text = "14" Then
                         bResult = KBIOMAXctl14.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -468,7 +468,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl14.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "15" Then
+                    If ipp2.Text = "15" Then
                         bResult = KBIOMAXctl15.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -480,7 +480,7 @@ Partial Public Class form1
                     End If
                 ElseIf puerta2 = "3" Then
 
-                    If ipp1.Text = "1" Then
+                    If ipp3.Text = "1" Then
                         ' Door 3 follows the same pattern with rp3 and segaper3.
                         bResult = KBIOMAXctl1.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
@@ -491,7 +491,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl1.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "2" Then
+                    If ipp3.Text = "2" Then
                         bResult = KBIOMAXctl2.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -501,7 +501,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl2.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "3" Then
+                    If ipp3.Text = "3" Then
                         bResult = KBIOMAXctl3.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -512,7 +512,7 @@ Partial Public Class form1
                         'fin lcd
                     End If
 
-                    If ipp1.Text = "4" Then
+                    If ipp3.Text = "4" Then
                         bResult = KBIOMAXctl4.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -522,7 +522,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl4.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "5" Then
+                    If ipp3.Text = "5" Then
                         bResult = KBIOMAXctl5.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -532,7 +532,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl5.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "6" Then
+                    If ipp3.Text = "6" Then
                         bResult = KBIOMAXctl6.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -542,7 +542,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl6.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "7" Then
+                    If ipp3.Text = "7" Then
                         bResult = KBIOMAXctl7.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -552,7 +552,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl7.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "8" Then
+                    If ipp3.Text = "8" Then
                         bResult = KBIOMAXctl8.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -562,7 +562,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl8.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "9" Then
+                    If ipp3.Text = "9" Then
                         bResult = KBIOMAXctl9.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -572,7 +572,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl9.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "10" Then
+                    If ipp3.Text = "10" Then
                         bResult = KBIOMAXctl10.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -582,7 +582,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl10.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "11" Then
+                    If ipp3.Text = "11" Then
                         bResult = KBIOMAXctl11.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -592,7 +592,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl11.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "12" Then
+                    If ipp3.Text = "12" Then
                         bResult = KBIOMAXctl12.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -602,7 +602,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl12.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "13" Then
+                    If ipp3.Text = "13" Then
                         bResult = KBIOMAXctl13.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -612,7 +612,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl13.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "14" Then
+                    If ipp3.Text = "14" Then
                         bResult = KBIOMAXctl14.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -622,7 +622,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl14.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "15" Then
+                    If ipp3.Text = "15" Then
                         bResult = KBIOMAXctl15.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -635,7 +635,7 @@ Partial Public Class form1
 
                 ElseIf puerta2 = "4" Then
 
-                    If ipp1.Text = "1" Then
+                    If ipp4.Text = "1" Then
                         ' Door 4 follows the same pattern with rp4 and segaper4.
                         bResult = KBIOMAXctl1.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
@@ -646,7 +646,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl1.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "2" Then
+                    If ipp4.Text = "2" Then
                         bResult = KBIOMAXctl2.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -656,7 +656,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl2.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "3" Then
+                    If ipp4.Text = "3" Then
                         bResult = KBIOMAXctl3.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -667,7 +667,7 @@ Partial Public Class form1
                         'fin lcd
                     End If
 
-                    If ipp1.Text = "4" Then
+                    If ipp4.Text = "4" Then
                         bResult = KBIOMAXctl4.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -677,7 +677,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl4.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "5" Then
+                    If ipp4.Text = "5" Then
                         bResult = KBIOMAXctl5.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -687,7 +687,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl5.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "6" Then
+                    If ipp4.Text = "6" Then
                         bResult = KBIOMAXctl6.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -697,7 +697,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl6.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "7" Then
+                    If ipp4.Text = "7" Then
                         bResult = KBIOMAXctl7.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -707,7 +707,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl7.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "8" Then
+                    If ipp4.Text = "8" Then
                         bResult = KBIOMAXctl8.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -717,7 +717,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl8.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "9" Then
+                    If ipp4.Text = "9" Then
                         bResult = KBIOMAXctl9.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -727,7 +727,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl9.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "10" Then
+                    If ipp4.Text = "10" Then
                         bResult = KBIOMAXctl10.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -737,7 +737,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl10.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "11" Then
+                    If ipp4.Text = "11" Then
                         bResult = KBIOMAXctl11.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -747,7 +747,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl11.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "12" Then
+                    If ipp4.Text = "12" Then
                         bResult = KBIOMAXctl12.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -757,7 +757,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl12.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "13" Then
+                    If ipp4.Text = "13" Then
                         bResult = KBIOMAXctl13.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -767,7 +767,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl13.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "14" Then
+                    If ipp4.Text = "14" Then
                         bResult = KBIOMAXctl14.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -777,7 +777,7 @@ Partial Public Class form1
                         bResult = KBIOMAXctl14.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "15" Then
+                    If ipp4.Text = "15" Then
                         bResult = KBIOMAXctl15.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
                         linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "

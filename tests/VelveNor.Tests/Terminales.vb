@@ -255,7 +255,7 @@ Public Class Terminales
     ' Web link on, door 2 on terminal 2: the service lets in a member's card read at terminal 2, and
     ' the display greets that member.
     <Fact>
-    Public Sub EnlaceWebTarjetaEnElTerminal2SaludaAlSocioDeLaTarjeta()
+    Public Sub EnlaceWebTarjetaEnElTerminal2AbreSuPuertaYSaludaAlSocio()
         Sql("INSERT INTO usuarios (id, nombre, apellidos, tarjeta, activo, fecha_limite, password, horario, APBDF) VALUES (2, 'Ana', 'Segunda', '2222222222', 1, @p0, '2222', 1, 'F')", Now.Date.AddDays(30))
         Dim sAntes() As String = {f.tt2.Text, f.ipp2.Text, f.rp2.Text, f.segaper2.Text}
         f.tt2.Text = "1" : f.ipp2.Text = "2" : f.rp2.Text = "1" : f.segaper2.Text = "3"
@@ -263,7 +263,9 @@ Public Class Terminales
         Try
             AbrirTerminal(2)
             Presentar("card 2 $2222222222")
-            Assert.Contains("Ana Segunda", Esperar(Function(x) x.Contains("ACCESO PERMITIDO")))
+            Dim s As String = Esperar(Function(x) x.Contains("ACCESO PERMITIDO"))
+            Assert.Contains("Ana Segunda", s)
+            Assert.Contains("[T2] RELAY 0 pulse 3.0 s", s)
         Finally
             FinEnlaceWeb(oServicio)
             f.KBIOMAXctl2.ClosePort()
