@@ -367,7 +367,7 @@ Public Class ReservasYKiosko
     Public Sub V18_SocioSinFechaDeBajaSeApuntaYSigueSinElla()
         F1()
         VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja = "1"
-        Dim tipo As String = TipoCurso("Yoga", "20", "10")
+        Dim tipo As String = TipoCurso("Aquagym", "20", "10")
         Dim sin As String = Socio("Sara")
         Sql("UPDATE usuarios SET fecha_limite = NULL WHERE id = @p0", sin)
         Apuntar(sin, tipo)
@@ -379,7 +379,7 @@ Public Class ReservasYKiosko
     Public Sub V18_SocioSinFechaDeBajaSeApuntaEnLaTpvYSigueSinElla()
         F1()
         VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja = "1"
-        Dim tipo As String = TipoCurso("Zumba", "20", "10")
+        Dim tipo As String = TipoCurso("Boxeo", "20", "10")
         Dim sin As String = Socio("Tania")
         Sql("UPDATE usuarios SET fecha_limite = NULL WHERE id = @p0", sin)
         Responder(Sub() Pulsar(Formularios.tpv.Button20),
@@ -391,6 +391,10 @@ Public Class ReservasYKiosko
                           a.Button1.PerformClick()
                       End If
                   End Sub)
+        ' Mono leaves the forms open under the hidden dialog disabled (the kiosk's among them).
+        For Each o As Form In Application.OpenForms
+            o.Enabled = True
+        Next
         Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM cursos WHERE id_usuario = @p0", sin)))
         Assert.IsType(Of DBNull)(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", sin))
     End Sub
