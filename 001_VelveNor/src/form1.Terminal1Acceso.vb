@@ -61,7 +61,7 @@ Partial Public Class form1
                 Try
                     fecha_limite1 = CDate(DBR.Item("fecha_limite"))
                 Catch ex1 As Exception
-                    fecha_limite1 = Nothing
+                    fecha_limite1 = Date.MaxValue
                 End Try
 
                 Try
@@ -487,7 +487,7 @@ Partial Public Class form1
                             End If
 
 
-                        Case "kiosko"
+                        Case "Kiosko"
                             Kiosko_identificacion_huella.Panel1.Visible = True
                             Kiosko_identificacion_huella.resp.Text = "Error en la identificacion por huella"
                         Case Else

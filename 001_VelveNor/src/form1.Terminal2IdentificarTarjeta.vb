@@ -158,9 +158,9 @@ Partial Public Class form1
             ' denial branch, so the door stays shut whenever the service cannot be asked.
             If respon = "1" Then
                 ' puerta2 chooses the door, and with it the relay field rpN and the open-time
-                ' field (segaper for door 1, segaper2 to segaper4 for the others). ipp1.Text then
+                ' field (segaper for door 1, segaper2 to segaper4 for the others). The door's ipp box then
                 ' chooses which of the fifteen KBIOMAXctl terminals receives the commands. A
-                ' puerta2 outside "1" to "4" or an ipp1 outside "1" to "15" activates no relay,
+                ' puerta2 outside "1" to "4" or an ipp box outside "1" to "15" activates no relay,
                 ' yet the grant is still logged after the End If.
                 If puerta2 = "1" Then
 
@@ -170,7 +170,7 @@ Partial Public Class form1
                         ' so segaper "3" becomes 30. Val returns 0 for an empty or non-numeric
                         ' field, which gives index -1 and time 0.
                         bResult = KBIOMAXctl1.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         ' The literal is exactly 20 characters long; it is joined after the name
                         ' line to form the display text.
                         Dim linea3 = "  ACCESO PERMITIDO  "
@@ -184,7 +184,7 @@ Partial Public Class form1
                     ' with a different string, so at most one of them runs per call.
                     If ipp1.Text = "2" Then
                         bResult = KBIOMAXctl2.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -194,7 +194,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "3" Then
                         bResult = KBIOMAXctl3.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -205,7 +205,7 @@ Partial Public Class form1
 
                     If ipp1.Text = "4" Then
                         bResult = KBIOMAXctl4.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -215,7 +215,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "5" Then
                         bResult = KBIOMAXctl5.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -225,7 +225,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "6" Then
                         bResult = KBIOMAXctl6.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -235,7 +235,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "7" Then
                         bResult = KBIOMAXctl7.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -245,7 +245,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "8" Then
                         bResult = KBIOMAXctl8.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -255,7 +255,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "9" Then
                         bResult = KBIOMAXctl9.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -265,7 +265,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "10" Then
                         bResult = KBIOMAXctl10.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -275,7 +275,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "11" Then
                         bResult = KBIOMAXctl11.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -285,7 +285,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "12" Then
                         bResult = KBIOMAXctl12.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -295,7 +295,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "13" Then
                         bResult = KBIOMAXctl13.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -305,7 +305,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "14" Then
                         bResult = KBIOMAXctl14.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -315,7 +315,7 @@ Partial Public Class form1
                     End If
                     If ipp1.Text = "15" Then
                         bResult = KBIOMAXctl15.ActivateRelay(Val(rp1.Text) - 1, (Val(segaper.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -325,11 +325,11 @@ Partial Public Class form1
                     End If
                 ElseIf puerta2 = "2" Then
 
-                    If ipp1.Text = "1" Then
-                        ' Door 2 repeats the terminal selection above, using rp2 and segaper2 in
-                        ' place of rp1 and segaper.
+                    If ipp2.Text = "1" Then
+                        ' Door 2 repeats the terminal selection above, using ipp2, rp2 and segaper2
+                        ' in place of ipp1, rp1 and segaper.
                         bResult = KBIOMAXctl1.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -337,9 +337,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl1.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "2" Then
+                    If ipp2.Text = "2" Then
                         bResult = KBIOMAXctl2.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -347,9 +347,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl2.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "3" Then
+                    If ipp2.Text = "3" Then
                         bResult = KBIOMAXctl3.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -358,9 +358,9 @@ Partial Public Class form1
                         'fin lcd
                     End If
 
-                    If ipp1.Text = "4" Then
+                    If ipp2.Text = "4" Then
                         bResult = KBIOMAXctl4.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -368,9 +368,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl4.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "5" Then
+                    If ipp2.Text = "5" Then
                         bResult = KBIOMAXctl5.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -378,9 +378,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl5.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "6" Then
+                    If ipp2.Text = "6" Then
                         bResult = KBIOMAXctl6.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -388,9 +388,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl6.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "7" Then
+                    If ipp2.Text = "7" Then
                         bResult = KBIOMAXctl7.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -398,9 +398,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl7.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "8" Then
+                    If ipp2.Text = "8" Then
                         bResult = KBIOMAXctl8.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -408,9 +408,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl8.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "9" Then
+                    If ipp2.Text = "9" Then
                         bResult = KBIOMAXctl9.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -418,9 +418,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl9.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "10" Then
+                    If ipp2.Text = "10" Then
                         bResult = KBIOMAXctl10.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -428,9 +428,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl10.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "11" Then
+                    If ipp2.Text = "11" Then
                         bResult = KBIOMAXctl11.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -438,9 +438,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl11.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "12" Then
+                    If ipp2.Text = "12" Then
                         bResult = KBIOMAXctl12.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -448,9 +448,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl12.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "13" Then
+                    If ipp2.Text = "13" Then
                         bResult = KBIOMAXctl13.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -458,9 +458,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl13.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "14" Then
+                    If ipp2.Text = "14" Then
                         bResult = KBIOMAXctl14.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -468,9 +468,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl14.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "15" Then
+                    If ipp2.Text = "15" Then
                         bResult = KBIOMAXctl15.ActivateRelay(Val(rp2.Text) - 1, (Val(segaper2.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -480,10 +480,10 @@ Partial Public Class form1
                     End If
                 ElseIf puerta2 = "3" Then
 
-                    If ipp1.Text = "1" Then
+                    If ipp3.Text = "1" Then
                         ' Door 3 follows the same pattern with rp3 and segaper3.
                         bResult = KBIOMAXctl1.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -491,9 +491,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl1.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "2" Then
+                    If ipp3.Text = "2" Then
                         bResult = KBIOMAXctl2.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -501,9 +501,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl2.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "3" Then
+                    If ipp3.Text = "3" Then
                         bResult = KBIOMAXctl3.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -512,9 +512,9 @@ Partial Public Class form1
                         'fin lcd
                     End If
 
-                    If ipp1.Text = "4" Then
+                    If ipp3.Text = "4" Then
                         bResult = KBIOMAXctl4.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -522,9 +522,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl4.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "5" Then
+                    If ipp3.Text = "5" Then
                         bResult = KBIOMAXctl5.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -532,9 +532,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl5.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "6" Then
+                    If ipp3.Text = "6" Then
                         bResult = KBIOMAXctl6.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -542,9 +542,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl6.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "7" Then
+                    If ipp3.Text = "7" Then
                         bResult = KBIOMAXctl7.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -552,9 +552,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl7.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "8" Then
+                    If ipp3.Text = "8" Then
                         bResult = KBIOMAXctl8.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -562,9 +562,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl8.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "9" Then
+                    If ipp3.Text = "9" Then
                         bResult = KBIOMAXctl9.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -572,9 +572,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl9.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "10" Then
+                    If ipp3.Text = "10" Then
                         bResult = KBIOMAXctl10.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -582,9 +582,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl10.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "11" Then
+                    If ipp3.Text = "11" Then
                         bResult = KBIOMAXctl11.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -592,9 +592,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl11.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "12" Then
+                    If ipp3.Text = "12" Then
                         bResult = KBIOMAXctl12.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -602,9 +602,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl12.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "13" Then
+                    If ipp3.Text = "13" Then
                         bResult = KBIOMAXctl13.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -612,9 +612,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl13.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "14" Then
+                    If ipp3.Text = "14" Then
                         bResult = KBIOMAXctl14.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -622,9 +622,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl14.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "15" Then
+                    If ipp3.Text = "15" Then
                         bResult = KBIOMAXctl15.ActivateRelay(Val(rp3.Text) - 1, (Val(segaper3.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -635,10 +635,10 @@ Partial Public Class form1
 
                 ElseIf puerta2 = "4" Then
 
-                    If ipp1.Text = "1" Then
+                    If ipp4.Text = "1" Then
                         ' Door 4 follows the same pattern with rp4 and segaper4.
                         bResult = KBIOMAXctl1.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -646,9 +646,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl1.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "2" Then
+                    If ipp4.Text = "2" Then
                         bResult = KBIOMAXctl2.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -656,9 +656,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl2.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "3" Then
+                    If ipp4.Text = "3" Then
                         bResult = KBIOMAXctl3.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -667,9 +667,9 @@ Partial Public Class form1
                         'fin lcd
                     End If
 
-                    If ipp1.Text = "4" Then
+                    If ipp4.Text = "4" Then
                         bResult = KBIOMAXctl4.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -677,9 +677,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl4.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "5" Then
+                    If ipp4.Text = "5" Then
                         bResult = KBIOMAXctl5.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -687,9 +687,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl5.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "6" Then
+                    If ipp4.Text = "6" Then
                         bResult = KBIOMAXctl6.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -697,9 +697,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl6.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "7" Then
+                    If ipp4.Text = "7" Then
                         bResult = KBIOMAXctl7.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -707,9 +707,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl7.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "8" Then
+                    If ipp4.Text = "8" Then
                         bResult = KBIOMAXctl8.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -717,9 +717,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl8.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "9" Then
+                    If ipp4.Text = "9" Then
                         bResult = KBIOMAXctl9.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -727,9 +727,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl9.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "10" Then
+                    If ipp4.Text = "10" Then
                         bResult = KBIOMAXctl10.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -737,9 +737,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl10.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "11" Then
+                    If ipp4.Text = "11" Then
                         bResult = KBIOMAXctl11.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -747,9 +747,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl11.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "12" Then
+                    If ipp4.Text = "12" Then
                         bResult = KBIOMAXctl12.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -757,9 +757,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl12.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "13" Then
+                    If ipp4.Text = "13" Then
                         bResult = KBIOMAXctl13.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -767,9 +767,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl13.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "14" Then
+                    If ipp4.Text = "14" Then
                         bResult = KBIOMAXctl14.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD
@@ -777,9 +777,9 @@ Partial Public Class form1
                         bResult = KBIOMAXctl14.WriteDisplay(linea2 & linea3)
                         'fin lcd
                     End If
-                    If ipp1.Text = "15" Then
+                    If ipp4.Text = "15" Then
                         bResult = KBIOMAXctl15.ActivateRelay(Val(rp4.Text) - 1, (Val(segaper4.Text) * 10))
-                        linea2 = StringLen20(nom_usu_term1)
+                        linea2 = StringLen20(nom_usu_term2)
                         Dim linea3 = "  ACCESO PERMITIDO  "
                         linea3 = StringLen20(linea3)
                         'LCD

@@ -256,6 +256,39 @@ Public Class ReservasYKiosko
         Assert.Contains("sobrepaso las sanciones", ReservarMaquina(tipo, "Sancho", "2200", "1"))
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM reservas_maquinas WHERE cod_cliente = @p0", id)))
     End Sub
+
+    ' A member chosen, then Reservas (the list panel) and Nueva Reserva again: the chosen member is
+    ' cleared, so the availability check stays off and no booking without a member is saved.
+    <Fact>
+    Public Sub V17_VolverDeLaListaSinSocioNoReserva()
+        F1()
+        Formularios.opciones.max_sanciones.Text = "3"
+        Dim tipo As String = Maquina("Step", "2")
+        Socio("Olga")
+        Dim r As Reservas_maquinas = Formularios.Reservas_maquinas
+        Responder(Sub() F1.ToolStripMenuItem5.PerformClick(),
+                  Sub(d)
+                      If TypeOf d Is Reservas_maquinas Then
+                          r.Button2.PerformClick()
+                          r.ComboBox2.SelectedIndex = r.ComboBox2.FindString(tipo & " ")
+                          r.ComboBox3.SelectedIndex = 1
+                          r.hora.Text = "2330"
+                          r.Personas.Text = "1"
+                          r.Button7.PerformClick()
+                          r.Button1.PerformClick()
+                          r.Button2.PerformClick()
+                          r.Button9.PerformClick()
+                          r.Button10.PerformClick()
+                      ElseIf TypeOf d Is busqu_cli Then
+                          Dim b As busqu_cli = d
+                          b.que.Text = "Olga"
+                          b.Button4.PerformClick()
+                          b.DataGrid1.CurrentCell = b.DataGrid1.Rows(0).Cells(0)
+                          b.Button1.PerformClick()
+                      End If
+                  End Sub)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM reservas_maquinas WHERE Tipo_maquina = @p0", tipo)))
+    End Sub
     ' Course type made through its menu (tipos_de_cursos); returns its id.
     Private Function TipoCurso(ByVal desc As String, ByVal precio As String, ByVal dias As String) As String
         Responder(Sub() F1.NuevoCursosToolStripMenuItem.PerformClick(),
@@ -328,6 +361,42 @@ Public Class ReservasYKiosko
         Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM cursos WHERE id_usuario = @p0 AND Fecha_desde = CURDATE() AND FECHA_HASTA = CURDATE() + INTERVAL 10 DAY", corto)))
         Assert.Equal(Today.AddDays(10), CDate(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", corto)))
         Assert.Equal(Today.AddYears(1), CDate(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", largo)))
+    End Sub
+
+    <Fact>
+    Public Sub V18_SocioSinFechaDeBajaSeApuntaYSigueSinElla()
+        F1()
+        VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja = "1"
+        Dim tipo As String = TipoCurso("Aquagym", "20", "10")
+        Dim sin As String = Socio("Sara")
+        Sql("UPDATE usuarios SET fecha_limite = NULL WHERE id = @p0", sin)
+        Apuntar(sin, tipo)
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM cursos WHERE id_usuario = @p0", sin)))
+        Assert.IsType(Of DBNull)(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", sin))
+    End Sub
+
+    <Fact>
+    Public Sub V18_SocioSinFechaDeBajaSeApuntaEnLaTpvYSigueSinElla()
+        F1()
+        VelveNor.My.MySettings.Default.auto_actualizar_fecha_baja = "1"
+        Dim tipo As String = TipoCurso("Boxeo", "20", "10")
+        Dim sin As String = Socio("Tania")
+        Sql("UPDATE usuarios SET fecha_limite = NULL WHERE id = @p0", sin)
+        Responder(Sub() Pulsar(Formularios.tpv.Button20),
+                  Sub(d)
+                      If TypeOf d Is Apuntase_a_curso Then
+                          Dim a As Apuntase_a_curso = d
+                          a.cod.Text = sin
+                          a.CURSO.SelectedIndex = a.CURSO.FindString(tipo & " ")
+                          a.Button1.PerformClick()
+                      End If
+                  End Sub)
+        ' Mono leaves the forms open under the hidden dialog disabled (the kiosk's among them).
+        For Each o As Form In Application.OpenForms
+            o.Enabled = True
+        Next
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM cursos WHERE id_usuario = @p0", sin)))
+        Assert.IsType(Of DBNull)(Valor("SELECT fecha_limite FROM usuarios WHERE id = @p0", sin))
     End Sub
     ' Waits (running the program's timers) until hecho holds or 10 s pass.
     Private Function Esperar(ByVal hecho As Func(Of Boolean)) As Boolean

@@ -158,6 +158,122 @@ Public Class Terminales
         End Try
     End Sub
 
+    ''' <summary>A stand-in for the web link's service (Syltek) on 127.0.0.1:5598, with the link turned on: each query gets
+    ''' the body sRespuesta(its query string). FinEnlaceWeb turns it off again.</summary>
+    Private Function EnlaceWeb(ByVal sRespuesta As Func(Of Collections.Specialized.NameValueCollection, String)) As Net.HttpListener
+        Dim oServicio As New Net.HttpListener
+        oServicio.Prefixes.Add("http://127.0.0.1:5598/")
+        oServicio.Start()
+        Dim oHilo As New Thread(Sub()
+                                    Try
+                                        Do
+                                            Dim c As Net.HttpListenerContext = oServicio.GetContext()
+                                            Dim b() As Byte = Text.Encoding.UTF8.GetBytes(sRespuesta(c.Request.QueryString))
+                                            c.Response.ContentLength64 = b.Length
+                                            c.Response.OutputStream.Write(b, 0, b.Length)
+                                            c.Response.Close()
+                                        Loop
+                                    Catch ex As Exception
+                                    End Try
+                                End Sub) With {.IsBackground = True}
+        oHilo.Start()
+        With VelveNor.My.MySettings.Default
+            .sist_web_link = "1" : .tipo_sist_web_link = "Syltek" : .ruta_web_link = "http://127.0.0.1:5598/"
+        End With
+        Return oServicio
+    End Function
+
+    Private Sub FinEnlaceWeb(ByVal oServicio As Net.HttpListener)
+        With VelveNor.My.MySettings.Default
+            .sist_web_link = "" : .tipo_sist_web_link = "" : .ruta_web_link = ""
+        End With
+        oServicio.Stop()
+    End Sub
+
+    ''' <summary>Configures terminal N (confiterminales, no web link id of its own) and opens it as the start does,
+    ''' in the program's synchronization context, which its link keeps for the events it hands over.</summary>
+    Private Sub AbrirTerminal(ByVal N As Integer)
+        Sql("UPDATE confiterminales SET descripcion = @p0, ip = '127.0.0.1', tipo = '', puerto = '', ID_T_web_lin = '' WHERE id = @p1", "Puerta " & N, N)
+        Dim oContexto As SynchronizationContext = SynchronizationContext.Current
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
+        Try
+            f.recuperar_confiterminales()
+        Finally
+            SynchronizationContext.SetSynchronizationContext(oContexto)
+        End Try
+    End Sub
+
+    ' Web link on, terminal 3 with no service terminal id of its own (confiterminales.ID_T_web_lin
+    ' empty): a member's finger at terminal 3 is asked about as terminal 3.
+    <Fact>
+    Public Sub EnlaceWebSinIdDelTerminal3PreguntaPorElTerminal3()
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("2468ACE013579BDF", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sFichero, sPlantilla)
+        Dim sTerminal As String = ""
+        Dim oServicio As Net.HttpListener = EnlaceWeb(Function(q)
+                                                          sTerminal = q("idTerminal")
+                                                          Return "0"
+                                                      End Function)
+        Try
+            AbrirTerminal(3)
+            Presentar("finger 3 @" & sFichero)
+            Esperar(Function(x) x.Contains("ACCESO DENEGADO"))
+            Assert.Equal("3", sTerminal)
+        Finally
+            FinEnlaceWeb(oServicio)
+            f.KBIOMAXctl3.ClosePort()
+            Sql("UPDATE confiterminales SET descripcion = '', ip = '' WHERE id = 3")
+            NSDK.NSDK_DelUser(1)
+        End Try
+    End Sub
+
+    ' Web link on door 1: a member's finger at terminal 1 is found, the service lets the member in,
+    ' and the log does not call the finger not identified.
+    <Fact>
+    Public Sub EnlaceWebHuellaEncontradaEnElTerminal1NoSeAnotaComoNoIdentificada()
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("0F1E2D3C4B5A6978", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sFichero, sPlantilla)
+        Sql("DELETE FROM notificaciones")
+        Dim oServicio As Net.HttpListener = EnlaceWeb(Function(q) "1")
+        Try
+            f.num_menu_term_1 = "0"
+            Presentar("key 1 A")
+            Esperar(Function(x) x.Contains("FIM16"))
+            Presentar("finger 1 @" & sFichero)
+            Assert.Contains("[T1] RELAY 0 pulse 3.0 s", Esperar(Function(x) x.Contains("RELAY")))
+            Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM notificaciones WHERE notificacion LIKE '%Usuario NO identificado%'")))
+        Finally
+            FinEnlaceWeb(oServicio)
+            NSDK.NSDK_DelUser(1)
+        End Try
+    End Sub
+
+    ' Web link on, door 2 on terminal 2: the service lets in a member's card read at terminal 2, and
+    ' the display greets that member.
+    <Fact>
+    Public Sub EnlaceWebTarjetaEnElTerminal2AbreSuPuertaYSaludaAlSocio()
+        Sql("INSERT INTO usuarios (id, nombre, apellidos, tarjeta, activo, fecha_limite, password, horario, APBDF) VALUES (2, 'Ana', 'Segunda', '2222222222', 1, @p0, '2222', 1, 'F')", Now.Date.AddDays(30))
+        Dim sAntes() As String = {f.tt2.Text, f.ipp2.Text, f.rp2.Text, f.segaper2.Text}
+        f.tt2.Text = "1" : f.ipp2.Text = "2" : f.rp2.Text = "1" : f.segaper2.Text = "3"
+        Dim oServicio As Net.HttpListener = EnlaceWeb(Function(q) If(q("cardCode") = "2222222222", "1", "0"))
+        Try
+            AbrirTerminal(2)
+            Presentar("card 2 $2222222222")
+            Dim s As String = Esperar(Function(x) x.Contains("ACCESO PERMITIDO"))
+            Assert.Contains("Ana Segunda", s)
+            Assert.Contains("[T2] RELAY 0 pulse 3.0 s", s)
+        Finally
+            FinEnlaceWeb(oServicio)
+            f.KBIOMAXctl2.ClosePort()
+            f.tt2.Text = sAntes(0) : f.ipp2.Text = sAntes(1) : f.rp2.Text = sAntes(2) : f.segaper2.Text = sAntes(3)
+            Sql("UPDATE confiterminales SET descripcion = '', ip = '' WHERE id = 2")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SocioInactivoNoAbre()
         Sql("UPDATE usuarios SET activo = 0")
@@ -182,6 +298,16 @@ Public Class Terminales
         Dim s As String = Tarjeta(1, "$1234567890")
         Assert.DoesNotContain("RELAY", s)
         Assert.Contains("FECHA DE BAJA", s)
+    End Sub
+
+    ' A member with no leave date (fecha_limite NULL, as listusu saves an empty "Valido Hasta") has
+    ' no limit: the card opens the door, grace days or not.
+    <Fact>
+    Public Sub SocioSinFechaDeBajaAbre()
+        Sql("UPDATE usuarios SET fecha_limite = NULL, pases_fuera_fecha = '2'")
+        Dim s As String = Tarjeta(1, "$1234567890")
+        Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+        Assert.DoesNotContain("FECHA DE BAJA", s)
     End Sub
 
     <Fact>
@@ -241,7 +367,37 @@ Public Class Terminales
     End Sub
 
     <Fact>
+    Public Sub DiaSinColorEnElCalendarioNoAbreYLoDiceEnElDisplay()
+        ' The calendar editor stores a day left uncoloured as "H " (H and a space): no slot that day.
+        Dim sMes As String = {"ENERO", "FEBRERO", "MARZO", "ABRIL", "MAYO", "JUNIO", "JULIO", "AGOSTO", "SEPTIEMBRE", "OCTUBRE", "NOVIEMBRE", "DICIEMBRE"}(Now.Month - 1)
+        Sql("DELETE FROM CALENDARIO")
+        Sql("INSERT INTO CALENDARIO (CODIGO_CALENDARIO, MES, ANO, L___1, LN___1) VALUES ('1', @p0, @p1, @p2, 'H ')", sMes, CStr(Now.Year), CStr(Now.Day))
+        VelveNor.My.MySettings.Default.Usar_calendario = True
+        Try
+            Dim s As String = Tarjeta(1, "$1234567890")
+            Assert.DoesNotContain("RELAY", s)
+            Assert.Contains("ACCESO DENEGADO", s)
+        Finally
+            VelveNor.My.MySettings.Default.Usar_calendario = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub V5_ComprobacionDeTarjetaDiceDeQuienEs()
+        Dim sResultado As String = ""
+        Responder(Sub() f.ComprobacionDeTarjetasToolStripMenuItem.PerformClick(),
+                  Sub(dlg)
+                      Dim c As comprobacion_tarjeta = dlg
+                      c.TextBox1.Text = "1234567890"
+                      c.Button1.PerformClick()
+                      sResultado = c.Label2.Text
+                  End Sub)
+        Assert.StartsWith("1 - Juan Prueba  (Activo", sResultado)
+    End Sub
+
+    <Fact>
+    Public Sub V5_ComprobacionDeTarjetaDeSocioSinFechaDeBaja()
+        Sql("UPDATE usuarios SET fecha_limite = NULL WHERE id = 1")
         Dim sResultado As String = ""
         Responder(Sub() f.ComprobacionDeTarjetasToolStripMenuItem.PerformClick(),
                   Sub(dlg)
@@ -267,6 +423,29 @@ Public Class Terminales
             Assert.Equal("1", f.textcompro.Text)
             Assert.Equal("Juan Prueba", f.textcompro2.Text)
             Assert.Equal(CLng(0), CLng(Valor("SELECT COUNT(*) FROM accesos")))
+        Finally
+            NSDK.NSDK_DelUser(1)
+        End Try
+    End Sub
+
+    ' A member who logged into the kiosk with a finger on the USB reader then shows a card at
+    ' terminal 1 (antipassback off): the kiosk's login leaves its mark in tipo, and the card must
+    ' still open the door and be recorded.
+    <Fact>
+    Public Sub TarjetaTrasEntrarEnElKioskoConHuellaAbreLaPuerta()
+        Dim sPlantilla As String = String.Concat(Enumerable.Repeat("0123456789ABCDEF", 51)).Substring(0, 808)
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sFichero, sPlantilla)
+        Presentar("usb @" & sFichero)
+        Esperar(Function(x) x.Contains("[USB]"))
+        Try
+            Formularios.Kiosko_identificacion_huella.Show()
+            Formularios.Kiosko_identificacion_huella.Button1.PerformClick()
+            Formularios.kiosko_datos_de_usuario.Hide()
+            Dim s As String = Tarjeta(1, "$1234567890")
+            Assert.Contains("[T1] RELAY 0 pulse 3.0 s", s)
+            Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
         Finally
             NSDK.NSDK_DelUser(1)
         End Try
@@ -433,6 +612,27 @@ Public Class Terminales
         Finally
             f.Timer31.Enabled = False
             VelveNor.My.MySettings.Default.Modo_Archivo_RFID_normal = ""
+        End Try
+    End Sub
+
+    ' A tag read kept as a file by terminal 10's RFID reader (zone, tag and RSSI, battery, inside or
+    ' outside, then the terminal's number), as the import (Timer30) hands it over: terminal 10's relay opens.
+    <Fact>
+    Public Sub V28_ArchivoDeTagDelTerminal10AbreSuRele()
+        Sql("UPDATE confiterminales SET descripcion = 'Puerta 10', ip = '127.0.0.1', tipo = '', puerto = '' WHERE id = 10")
+        Dim sCarpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "g47_tags")
+        IO.Directory.CreateDirectory(sCarpeta)
+        IO.File.WriteAllText(IO.Path.Combine(sCarpeta, "0101202600000120000.dp"), "AE2003412B80201177F0000F110")
+        Try
+            f.recuperar_confiterminales()
+            Formularios.tipo_term.r_rfid_10.Checked = True
+            Formularios.tipo_term.n_r_rfid_10.SelectedIndex = 0
+            Formularios.tipo_term.s_r_rfid_10.Text = "2"
+            f.gestion_lectura_tag_Archivo(sCarpeta & "\0101202600000120000.dp")
+            Dim s As String = Esperar(Function(x) x.Contains("RELAY"))
+            Assert.Contains("[T10] RELAY 0 pulse 2.0 s", s)
+        Finally
+            Sql("UPDATE confiterminales SET descripcion = '', ip = '', tipo = '' WHERE id = 10")
         End Try
     End Sub
 
