@@ -120,28 +120,7 @@ Public Class Terminales
     ' card with "1"; after two empty answers the member's card still gets its answer and opens the door.
     <Fact>
     Public Sub EnlaceWebTrasDosRespuestasVaciasAbreAlSocio()
-        Dim oServicio As New Net.HttpListener
-        oServicio.Prefixes.Add("http://127.0.0.1:5598/")
-        oServicio.Start()
-        Dim oHilo As New Thread(Sub()
-                                    Try
-                                        Do
-                                            Dim c As Net.HttpListenerContext = oServicio.GetContext()
-                                            If c.Request.QueryString("cardCode") = "1234567890" Then
-                                                c.Response.ContentLength64 = 1
-                                                c.Response.OutputStream.Write({49}, 0, 1)
-                                            Else
-                                                c.Response.ContentLength64 = 0
-                                            End If
-                                            c.Response.Close()
-                                        Loop
-                                    Catch ex As Exception
-                                    End Try
-                                End Sub) With {.IsBackground = True}
-        oHilo.Start()
-        With VelveNor.My.MySettings.Default
-            .sist_web_link = "1" : .tipo_sist_web_link = "Syltek" : .ruta_web_link = "http://127.0.0.1:5598/"
-        End With
+        Dim oServicio As Net.HttpListener = EnlaceWeb(Function(q) If(q("cardCode") = "1234567890", "1", ""))
         Try
             For Each sOtra As String In {"$9999999991", "$9999999992"}
                 Tarjeta(1, sOtra)
@@ -151,10 +130,7 @@ Public Class Terminales
             Next
             Assert.Contains("[T1] RELAY 0 pulse 3.0 s", Tarjeta(1, "$1234567890"))
         Finally
-            With VelveNor.My.MySettings.Default
-                .sist_web_link = "" : .tipo_sist_web_link = "" : .ruta_web_link = ""
-            End With
-            oServicio.Stop()
+            FinEnlaceWeb(oServicio)
         End Try
     End Sub
 
@@ -382,31 +358,28 @@ Public Class Terminales
         End Try
     End Sub
 
-    <Fact>
-    Public Sub V5_ComprobacionDeTarjetaDiceDeQuienEs()
+    ''' <summary>Usuarios > Comprobacion de Tarjetas with sTarjeta; returns the answer shown.</summary>
+    Private Function ComprobarTarjeta(ByVal sTarjeta As String) As String
         Dim sResultado As String = ""
         Responder(Sub() f.ComprobacionDeTarjetasToolStripMenuItem.PerformClick(),
                   Sub(dlg)
                       Dim c As comprobacion_tarjeta = dlg
-                      c.TextBox1.Text = "1234567890"
+                      c.TextBox1.Text = sTarjeta
                       c.Button1.PerformClick()
                       sResultado = c.Label2.Text
                   End Sub)
-        Assert.StartsWith("1 - Juan Prueba  (Activo", sResultado)
+        Return sResultado
+    End Function
+
+    <Fact>
+    Public Sub V5_ComprobacionDeTarjetaDiceDeQuienEs()
+        Assert.StartsWith("1 - Juan Prueba  (Activo", ComprobarTarjeta("1234567890"))
     End Sub
 
     <Fact>
     Public Sub V5_ComprobacionDeTarjetaDeSocioSinFechaDeBaja()
         Sql("UPDATE usuarios SET fecha_limite = NULL WHERE id = 1")
-        Dim sResultado As String = ""
-        Responder(Sub() f.ComprobacionDeTarjetasToolStripMenuItem.PerformClick(),
-                  Sub(dlg)
-                      Dim c As comprobacion_tarjeta = dlg
-                      c.TextBox1.Text = "1234567890"
-                      c.Button1.PerformClick()
-                      sResultado = c.Label2.Text
-                  End Sub)
-        Assert.StartsWith("1 - Juan Prueba  (Activo", sResultado)
+        Assert.StartsWith("1 - Juan Prueba  (Activo", ComprobarTarjeta("1234567890"))
     End Sub
 
     <Fact>
