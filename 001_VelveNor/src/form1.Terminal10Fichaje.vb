@@ -162,6 +162,7 @@ Partial Public Class form1
             ShowWelcome10(nom_usu_term10)
         ElseIf num_menu_term_10 = "0,0b,2" Then
             tiemp_inci_term10 = sacar_tiempo_inci_temp(inci_term10)
+            dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
             ' horaits carries the full date and time. hora_final gets its time only, like
             ' hora_inicio, while List_inc_temp.hora is stored with the date included.
             horaits = Now.AddMinutes(tiemp_inci_term10)

@@ -178,6 +178,7 @@ Partial Public Class form1
                     ' current culture, so the value must be a plain number. Example: 15 gives
                     ' an end time 15 minutes from now.
                     tiemp_inci_term11 = sacar_tiempo_inci_temp(inci_term11)
+                    dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                     horaFinal = Now.AddMinutes(CDbl(tiemp_inci_term11))
                     cmdIncAuto = New MySqlCommand()
                     ' Automatic incidents are stored already finished and with an "A" before

@@ -198,6 +198,7 @@ Partial Public Class form1
                     '3) insertar registro en fichaje
 
                     tiemp_inci_term12 = sacar_tiempo_inci_temp(inci_term12)
+                    dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                     ' The base is Now, not time2; only its time of day is stored below.
                     Dim hora_ff_inci As DateTime = Now.AddMinutes(tiemp_inci_term12)
 

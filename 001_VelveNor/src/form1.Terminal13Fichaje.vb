@@ -157,6 +157,7 @@ Partial Public Class form1
                     ' number of minutes ahead. For example, starting at 10:00 with 15 minutes
                     ' gives a hora_final of 10:15. Its code is stored with an "A" prefix.
                     tiemp_inci_term13 = sacar_tiempo_inci_temp(inci_term13)
+                    dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                     Dim inci_tf7 As Date = Now.AddMinutes(tiemp_inci_term13)
 
                     Dim cmd2 As New MySqlCommand

@@ -182,6 +182,7 @@ Partial Public Class form1
             ' Only its time goes into hora_final, as into hora_inicio. The code is stored
             ' with an "A" prefix, and a List_inc_temp row keeps the same end time.
             tiemp_inci_term14 = sacar_tiempo_inci_temp(inci_term14)
+            dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
 
             Dim horafu As Date = Now.AddMinutes(tiemp_inci_term14)
             Dim MySqlCommand4 As New MySqlCommand

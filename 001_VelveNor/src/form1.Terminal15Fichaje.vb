@@ -173,6 +173,7 @@ Partial Public Class form1
 
 
                 tiemp_inci_term15 = sacar_tiempo_inci_temp(inci_term15)
+                dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                 Dim fecha_actual2 As DateTime
 
                 ' The end time is now plus the minutes sacar_tiempo_inci_temp returns for the

@@ -221,6 +221,7 @@ Partial Public Class form1
 
                     Case "0,0b,2"
                         tiemp_inci_term1 = sacar_tiempo_inci_temp(inci_term1)
+                        dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
 
                         ' Automatic incidences are stored already finished. The end time is the
                         ' start plus the configured minutes, so 30 minutes at 10:00 gives an end

@@ -188,6 +188,7 @@ Partial Public Class form1
                     ' time, while the List_inc_temp row gets CStr(tireinci), which also carries
                     ' the date.
                     tiemp_inci_term2 = sacar_tiempo_inci_temp(inci_term2)
+                    dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                     tireinci = Now.AddMinutes(tiemp_inci_term2)
 
                     Dim cmd_anotar_inci_sal As New MySqlCommand

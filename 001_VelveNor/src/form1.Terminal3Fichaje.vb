@@ -159,6 +159,7 @@ Partial Public Class form1
                 If (True) Then
                     ' Ha marcado incidencia automatica
                     tiemp_inci_term3 = sacar_tiempo_inci_temp(inci_term3)
+                    dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                     ' The end time is now plus the minutes from sacar_tiempo_inci_temp, converted
                     ' with CDbl, so a non-numeric result throws. A value of 15 gives an end 15
                     ' minutes ahead. hfin keeps today's date; hora_final gets only its time, as

@@ -152,6 +152,7 @@ Partial Public Class form1
                     ' sacar_tiempo_inci_temp gives the length of the automatic incident in
                     ' minutes, used both for finhora and for the status text.
                     tiemp_inci_term4 = sacar_tiempo_inci_temp(inci_term4)
+                    dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                     Dim finhora As DateTime = Now.AddMinutes(tiemp_inci_term4)
                     Dim cmd4 As New MySqlCommand
                     ' An automatic incident is written already Finalizada, with both ends known up

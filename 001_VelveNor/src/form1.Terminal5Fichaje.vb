@@ -169,6 +169,7 @@ Partial Public Class form1
                 ' end time of 09:30. hor_f2 keeps its date: hora_final gets only its time, like
                 ' hora, while List_inc_temp gets both.
                 tiemp_inci_term5 = sacar_tiempo_inci_temp(inci_term5)
+                dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                 Dim hor_f As DateTime
                 hor_f = Now()
                 Dim hor_f2 As DateTime

@@ -166,6 +166,7 @@ Partial Public Class form1
                 ' Incidencia automática: se anota la incidencia con su tiempo
 
                 tiemp_inci_term6 = sacar_tiempo_inci_temp(inci_term6)
+                dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                 ' The automatic incident is stored as already finished, with its end the
                 ' configured number of minutes ahead. Example: at 10:15 with 30 minutes, the
                 ' end is 10:45 of the same day. Only its time of day goes into hora_final, as

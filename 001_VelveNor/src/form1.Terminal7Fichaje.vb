@@ -138,6 +138,7 @@ Partial Public Class form1
         ElseIf num_menu_term_7 = "0,0b,2" Then
             'sacar tiempo de la ultima incidencia
             tiemp_inci_term7 = sacar_tiempo_inci_temp(inci_term7)
+            dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
             Dim hora_hora_inciden_despues As Date
             fecha_y_hora = Now
             hora_hora_inciden_despues = fecha_y_hora.AddMinutes(tiemp_inci_term7)

@@ -216,6 +216,7 @@ Partial Public Class form1
             ' List_inc_temp row gets CStr(fm), which includes the date.
             Case "0,0b,2"
                 tiemp_inci_term8 = sacar_tiempo_inci_temp(inci_term8)        'SACAR TIEMPO DE INSIDENCIA AUTOMATICAS TEMPORALES
+                dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                 Dim fm As Date
                 fm = Now.AddMinutes(tiemp_inci_term8)
 

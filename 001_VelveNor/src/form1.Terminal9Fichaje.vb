@@ -182,6 +182,7 @@ Partial Public Class form1
             Case "0,0b,2"
                 'incidencia automatica y fichaje
                 tiemp_inci_term9 = sacar_tiempo_inci_temp(inci_term9)
+                dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
 
 
                 ' Example: 15 minutes at 10:00 gives 10:15 today. horafin4 keeps its date, so

@@ -505,6 +505,23 @@ Public Class Terminales
         End Try
     End Sub
 
+    ' Terminal 1 in attendance mode, menu 2 (timed incident 5, 15 minutes) and the member's card: the
+    ' incident is stored already finished.
+    <Fact>
+    Public Sub V8_IncidenciaTemporizadaEnElTerminal1SeAnota()
+        Sql("DELETE FROM incidencias") : Sql("UPDATE tipos_incidencia_temp SET tiempo = '15' WHERE id = 5")
+        f.tt1.Text = "0" : f.num_menu_term_1 = "0"
+        Try
+            Presentar("key 1 1DA5")
+            Esperar(Function(x) x.Contains("Incidencia T. N. 5"))
+            Presentar("card 1 $1234567890")
+            Esperar(Function(x) CLng(Valor("SELECT COUNT(*) FROM incidencias")) > 0)
+            Assert.Equal("A5 Finalizada", CStr(Valor("SELECT CONCAT(incidencia, ' ', estado) FROM incidencias WHERE codusuario = '1'")))
+        Finally
+            f.tt1.Text = "1"
+        End Try
+    End Sub
+
     <Fact>
     Public Sub V8_HuellaEnElTerminalAbreLaPuerta()
         Dim sPlantilla As String = String.Concat(Enumerable.Repeat("FEDCBA9876543210", 51)).Substring(0, 808)
