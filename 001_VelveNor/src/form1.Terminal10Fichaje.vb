@@ -57,7 +57,7 @@ Partial Public Class form1
             '/////////////////// consultamos ultima inci 
             Dim cmd5 As New MySqlCommand
             cmd5.Connection = dbCon
-            cmd5.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+            cmd5.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
             cmd5.CommandType = CommandType.Text
             Dim myReader5 As IDataReader
 

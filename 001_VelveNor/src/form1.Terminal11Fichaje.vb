@@ -75,7 +75,7 @@ Partial Public Class form1
                 Case "0,0,2"
                     cmdIncidencias = New MySqlCommand()
                     cmdIncidencias.Connection = dbCon
-                    cmdIncidencias.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario ORDER BY id"
+                    cmdIncidencias.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario AND estado = 'Iniciada' ORDER BY id"
                     cmdIncidencias.Parameters.AddWithValue("@codusuario", idUsuario)
                     cmdIncidencias.CommandType = CommandType.Text
                     Try
@@ -89,8 +89,8 @@ Partial Public Class form1
                     idi_ult_inci_term11 = ""
                     inci_act_term11 = ""
                     estadoinc11 = ""
-                    ' The query has no ORDER BY, so the last row the server returns is treated
-                    ' as the user's current incident. A field that fails to convert is skipped
+                    ' Only open incidents are read, ordered by id, so the last row is the
+                    ' user's current incident. A field that fails to convert is skipped
                     ' by the empty Catch, so the kept values can mix two rows.
                     While drIncidencias.Read()
                         Try

@@ -66,7 +66,7 @@ Partial Public Class form1
 
                     Dim cmd_incid_abierta3 As New MySqlCommand
                     cmd_incid_abierta3.Connection = dbCon
-                    cmd_incid_abierta3.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+                    cmd_incid_abierta3.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                     cmd_incid_abierta3.CommandType = CommandType.Text
                     Dim r_incid_abierta3 As IDataReader
                     Try
@@ -78,7 +78,7 @@ Partial Public Class form1
 
                     ' Cleared first so that a user with no incident rows falls to the Else branch
                     ' and gets a new incident. After the loop the variables hold the id, number
-                    ' and state of the last row the reader returned, the newest by id.
+                    ' and state of the last row the reader returned, the newest open one by id.
                     idi_ult_inci_term12 = ""
                     inci_act_term12 = ""
                     estadoinc12 = ""

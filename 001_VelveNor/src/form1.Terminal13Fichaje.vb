@@ -40,7 +40,7 @@ Partial Public Class form1
                     Dim rdreaderex_1 As IDataReader
                     Dim cmdexist_1 As New MySqlCommand
                     cmdexist_1.Connection = dbCon
-                    cmdexist_1.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+                    cmdexist_1.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                     cmdexist_1.CommandType = CommandType.Text
 
                     Try
@@ -54,7 +54,7 @@ Partial Public Class form1
                     inci_act_term13 = ""
                     estadoinc13 = ""
 
-                    ' The loop keeps the values of the last row read, the newest by id. A field
+                    ' The loop keeps the values of the last row read, the newest open one by id. A field
                     ' that fails to read skips the rest of that row, so the three
                     ' values can come from different rows. With no rows, all three stay empty and
                     ' a new incidence is started.

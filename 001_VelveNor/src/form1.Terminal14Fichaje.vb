@@ -50,7 +50,7 @@ Partial Public Class form1
         If tipo14 = "Comprobando" Then Return
 
         If num_menu_term_14 = "0,0,2" Then
-            Dim consu2 = "SELECT * FROM incidencias where codusuario = @codusuario ORDER BY id"
+            Dim consu2 = "SELECT * FROM incidencias where codusuario = @codusuario AND estado = 'Iniciada' ORDER BY id"
 
 
             Dim MySqlCommand3 As New MySqlCommand
@@ -73,8 +73,8 @@ Partial Public Class form1
             idi_ult_inci_term14 = ""
             inci_act_term14 = ""
             estadoinc14 = ""
-            ' The query has no ORDER BY, so the state kept is that of the last row the server
-            ' returns. With no rows all three values stay empty, and a new incidence is
+            ' Only open incidences are read, ordered by id, so the state kept is that of the
+            ' newest open one. With no rows all three values stay empty, and a new incidence is
             ' started.
             Do While dr_datos2.Read()
 

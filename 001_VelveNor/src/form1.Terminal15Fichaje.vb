@@ -42,7 +42,7 @@ Partial Public Class form1
             Dim misql As New MySqlCommand
             misql.Connection = dbCon
 
-            misql.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+            misql.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
             misql.CommandType = CommandType.Text
 
             Dim DR As IDataReader
@@ -62,8 +62,8 @@ Partial Public Class form1
             estadoinc15 = ""
 
 
-            ' The query orders by id. The id, code and state kept are those of the newest row
-            ' for this user.
+            ' The query reads open incidents only, ordered by id. The id, code and state kept
+            ' are those of the newest open one for this user.
             Do While DR.Read()
 
 

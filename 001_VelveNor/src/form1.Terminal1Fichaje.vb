@@ -94,7 +94,7 @@ Partial Public Class form1
                         dbCon.Open()
                         Dim comando3 As MySqlCommand = New MySqlCommand
                         comando3.Connection = dbCon
-                        comando3.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario ORDER BY id"
+                        comando3.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario AND estado = 'Iniciada' ORDER BY id"
                         comando3.Parameters.AddWithValue("@codusuario", x)
                         comando3.CommandType = CommandType.Text
                         Dim dr3 As IDataReader

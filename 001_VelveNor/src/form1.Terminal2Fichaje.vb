@@ -78,7 +78,7 @@ Partial Public Class form1
                 Case "0,0,2"
                     Dim cmd_anotar_inci As New MySqlCommand
                     cmd_anotar_inci.Connection = dbCon
-                    cmd_anotar_inci.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+                    cmd_anotar_inci.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                     cmd_anotar_inci.CommandType = CommandType.Text
                     Try
                         r_inser_usu_temp = cmd_anotar_inci.ExecuteReader()
@@ -94,7 +94,7 @@ Partial Public Class form1
                     estadoinc2 = ""
 
                     ' Each row overwrites the previous one, so what remains is the last row the
-                    ' reader returns, the newest by id. A row with a null or
+                    ' reader returns, the newest open one by id. A row with a null or
                     ' unconvertible field throws inside the Try and is skipped. This can leave the
                     ' three fields taken from different rows.
                     While r_inser_usu_temp.Read

@@ -37,7 +37,7 @@ Partial Public Class form1
                     ' Vamos a ver si es inicio o final
                     Dim bdcmd3 As New MySqlCommand
                     bdcmd3.Connection = dbCon
-                    bdcmd3.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario ORDER BY id"
+                    bdcmd3.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario AND estado = 'Iniciada' ORDER BY id"
                     bdcmd3.Parameters.AddWithValue("@codusuario", x)
                     bdcmd3.CommandType = CommandType.Text
                     Try
@@ -53,8 +53,8 @@ Partial Public Class form1
                     idi_ult_inci_term3 = ""
                     inci_act_term3 = ""
                     estadoinc3 = ""
-                    ' Only the last row read survives the loop. The query orders by id, so that
-                    ' is the user's latest incident.
+                    ' Only the last row read survives the loop. The query reads open incidents
+                    ' only, ordered by id, so that is the user's latest open incident.
                     While Dr.Read()
                         ' A failed conversion, such as a NULL column, is swallowed mid-row. Fields
                         ' read before the failure take this row's values, and the rest keep the

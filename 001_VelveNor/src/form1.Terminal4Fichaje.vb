@@ -39,7 +39,7 @@ Partial Public Class form1
                     cmd.Connection = dbCon
                     ' x is an Integer, so only its digits, and a minus sign if negative, reach the
                     ' SQL text.
-                    cmd.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+                    cmd.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                     cmd.CommandType = CommandType.Text
                     Dim rdr As MySqlDataReader
                     Try
@@ -54,7 +54,7 @@ Partial Public Class form1
                     inci_act_term4 = ""
                     estadoinc4 = ""
                     ' Each row overwrites the three fields, so the values kept are those of the
-                    ' last row returned, the newest by id. CStr of a null
+                    ' last row returned, the newest open one by id. CStr of a null
                     ' column throws inside the Try, which leaves that
                     ' row's earlier fields updated and the later ones from the previous row.
                     While rdr.Read()

@@ -47,10 +47,10 @@ Partial Public Class form1
 
                 cmd5 = New MySqlCommand
                 cmd5.Connection = dbCon
-                ' All of the user's incidents are read, and the loop keeps the last row the reader
+                ' The user's open incidents are read, and the loop keeps the last row the reader
                 ' returns, the newest by id. With no rows, the three fields stay "" and a new
                 ' incident is started.
-                cmd5.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+                cmd5.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                 cmd5.CommandType = CommandType.Text
                 Try
                     dbReader5 = cmd5.ExecuteReader

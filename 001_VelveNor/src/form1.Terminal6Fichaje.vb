@@ -46,7 +46,7 @@ Partial Public Class form1
                 ' Inicio de Jornada Incidencia automatica
                 cmdconsularegistros = New MySqlCommand()
                 cmdconsularegistros.Connection = dbCon
-                cmdconsularegistros.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario ORDER BY id"
+                cmdconsularegistros.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario AND estado = 'Iniciada' ORDER BY id"
                 cmdconsularegistros.Parameters.AddWithValue("@codusuario", x)
                 cmdconsularegistros.CommandType = CommandType.Text
                 Try
@@ -62,7 +62,7 @@ Partial Public Class form1
                 inci_act_term6 = ""
                 estadoinc6 = ""
                 ' Each row overwrites the three fields, so afterwards they hold the last row
-                ' returned. The query orders by id, so that is the newest incident. When a field of a row fails to convert, the rest of that row is
+                ' returned. The query reads open incidents only, ordered by id, so that is the newest open one. When a field of a row fails to convert, the rest of that row is
                 ' skipped and the earlier values stay.
                 While readerconsulta.Read
                     Try

@@ -41,7 +41,7 @@ Partial Public Class form1
 
             Dim cmdte As New MySqlCommand
             cmdte.Connection = dbCon
-            cmdte.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+            cmdte.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
             cmdte.CommandType = CommandType.Text
             Try
                 SQLreader = cmdte.ExecuteReader()

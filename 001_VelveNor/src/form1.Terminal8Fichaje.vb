@@ -85,7 +85,7 @@ Partial Public Class form1
                 'ESCOGE UNA INCIDENCIA COMPRUEBA SI ESTA EN FINALIZADA O INICIADA
                 cmd8 = New MySqlCommand
                 cmd8.Connection = dbCon
-                cmd8.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+                cmd8.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                 cmd8.CommandType = CommandType.Text
                 Try
                     rs8 = cmd8.ExecuteReader
@@ -100,8 +100,8 @@ Partial Public Class form1
                 inci_act_term8 = ""
                 estadoinc8 = ""
 
-                ' Only the last row the reader returns is kept. The query orders by id, so that
-                ' row is the most recent incident.
+                ' Only the last row the reader returns is kept. The query reads open incidents
+                ' only, ordered by id, so that row is the most recent open incident.
                 While rs8.Read
                     ' Reading a row stops at the first field that fails to convert, such as a
                     ' NULL. The catch keeps the fields of that row already assigned.

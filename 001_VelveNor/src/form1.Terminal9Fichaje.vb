@@ -50,7 +50,7 @@ Partial Public Class form1
             Case "0,0,2"
                 Dim mycon3 As New MySqlCommand
                 mycon3.Connection = dbCon
-                mycon3.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+                mycon3.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                 mycon3.CommandType = CommandType.Text
                 Dim lector43 As IDataReader
                 Try
@@ -67,7 +67,7 @@ Partial Public Class form1
                 estadoinc9 = ""
 
                 ' Each row overwrites the three fields, so the values left are those of the last
-                ' row returned, and the query sets no order. A NULL column throws on CStr, and the
+                ' row returned, the newest open one by id. A NULL column throws on CStr, and the
                 ' empty Catch skips the rest of that row.
                 Do While lector43.Read()
                     Try
