@@ -65,8 +65,8 @@ Partial Public Class form1
     Dim b3enproceso As Boolean
 
     ''' <summary>
-    ''' All fifteen terminals share this one field. Every incidenciaN writes it, so it holds the
-    ''' number keyed last on any terminal.
+    ''' Terminal 1's incidence number, written by incidencia and read by anotar_fichaje. The
+    ''' other terminals keep theirs in inci_term2 .. inci_term15.
     ''' </summary>
     Public inci As Integer
     Dim enproceso2 As Boolean
@@ -133,8 +133,8 @@ ErrorTecla:
     End Sub
 
     ''' <summary>
-    ''' Same steps as incidencia, for terminal 2, using b2enproceso, b2enproceso2 and tipo2. Cancel
-    ''' and error start Timer3.
+    ''' Same steps as incidencia, for terminal 2, using b2enproceso, b2enproceso2, tipo2 and
+    ''' inci_term2. Cancel and error start Timer3.
     ''' </summary>
     Public Sub incidencia2(ByVal tecla As String)
         Dim ret As Byte
@@ -147,7 +147,7 @@ ErrorTecla:
             If b2enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term2 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl2.WriteDisplay2(texto, 35, 2)
                     tipo2 = "Incidencia"
@@ -188,7 +188,7 @@ ErrorTecla:
             If b3enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term3 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl3.WriteDisplay2(texto, 35, 2)
                     tipo3 = "Incidencia"
@@ -230,7 +230,7 @@ ErrorTecla:
             If b4enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term4 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl4.WriteDisplay2(texto, 35, 2)
                     tipo4 = "Incidencia"
@@ -272,7 +272,7 @@ ErrorTecla:
             If b5enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term5 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl5.WriteDisplay2(texto, 35, 2)
                     tipo5 = "Incidencia"
@@ -316,7 +316,7 @@ ErrorTecla:
             If b6enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term6 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl6.WriteDisplay2(texto, 35, 2)
                     tipo6 = "Incidencia"
@@ -359,7 +359,7 @@ ErrorTecla:
             If b7enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term7 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl7.WriteDisplay2(texto, 35, 2)
                     tipo7 = "Incidencia"
@@ -402,7 +402,7 @@ ErrorTecla:
             If b8enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term8 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl8.WriteDisplay2(texto, 35, 2)
                     tipo8 = "Incidencia"
@@ -445,7 +445,7 @@ ErrorTecla:
             If b9enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term9 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl9.WriteDisplay2(texto, 35, 2)
                     tipo9 = "Incidencia"
@@ -488,7 +488,7 @@ ErrorTecla:
             If b10enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term10 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl10.WriteDisplay2(texto, 35, 2)
                     tipo10 = "Incidencia"
@@ -531,7 +531,7 @@ ErrorTecla:
             If b11enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term11 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl11.WriteDisplay2(texto, 35, 2)
                     tipo11 = "Incidencia"
@@ -574,7 +574,7 @@ ErrorTecla:
             If b12enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term12 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl12.WriteDisplay2(texto, 35, 2)
                     tipo12 = "Incidencia"
@@ -617,7 +617,7 @@ ErrorTecla:
             If b13enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term13 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl13.WriteDisplay2(texto, 35, 2)
                     tipo13 = "Incidencia"
@@ -660,7 +660,7 @@ ErrorTecla:
             If b14enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term14 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl14.WriteDisplay2(texto, 35, 2)
                     tipo14 = "Incidencia"
@@ -703,7 +703,7 @@ ErrorTecla:
             If b15enproceso2 = False Then
                 If tecla <> "B" Then
                     On Error GoTo ErrorTecla
-                    inci = tecla
+                    inci_term15 = CInt(tecla)
                     texto = "Incidencia N: " + tecla + "     Ponga su huella"
                     ret = KBIOMAXctl15.WriteDisplay2(texto, 35, 2)
                     tipo15 = "Incidencia"

@@ -790,4 +790,16 @@ Public Class Terminales
             Sql("UPDATE configuracion SET valor = '0' WHERE id = 28")
         End Try
     End Sub
+
+    ' Terminal 1 keys incident 3 and then terminal 9 keys incident 5 (incidencia, incidencia9, one key a
+    ' call: the prompt, then the number); member 1's card at terminal 1 records incident 3.
+    <Fact>
+    Public Sub IncidenciaDelTerminal9NoCambiaLaDelTerminal1()
+        Sql("DELETE FROM incidencias")
+        f.incidencia("") : f.incidencia("3")
+        f.incidencia9("") : f.incidencia9("5")
+        Presentar("card 1 $1234567890")
+        Esperar(Function(x) CLng(Valor("SELECT COUNT(*) FROM incidencias")) > 0)
+        Assert.Equal("3", CStr(Valor("SELECT incidencia FROM incidencias WHERE codusuario = '1'")))
+    End Sub
 End Class
