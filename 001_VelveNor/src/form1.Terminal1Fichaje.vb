@@ -69,7 +69,7 @@ Partial Public Class form1
                         dbCon2.Open()
                         comando2.Connection = dbCon2
                         comando2.CommandText = "SELECT * FROM Tipos_Incidencia where id = @id;"
-                        comando2.Parameters.AddWithValue("@id", CStr(inci))
+                        comando2.Parameters.AddWithValue("@id", CStr(inci_term1))
                         comando2.CommandType = CommandType.Text
                         Dim dr As IDataReader
                         Try

@@ -523,10 +523,11 @@ Public Class Terminales
     End Sub
 
     ' Terminal 1, menu 1 (manual incident): the member's open incident 5 is followed by a finished timed
-    ' one (A5); keying 5 again and presenting the card ends the open one and opens no other.
+    ' one (A5); keying 5 again and presenting the card ends the open one, with its type's name, and opens
+    ' no other.
     <Fact>
     Public Sub IncidenciaAbiertaTrasUnaTemporizadaSeFinaliza()
-        Sql("DELETE FROM incidencias")
+        Sql("DELETE FROM incidencias") : Sql("UPDATE tipos_incidencia SET descripcion = 'Recado' WHERE id = 5")
         Sql("INSERT INTO incidencias(codusuario, usuario, fecha, hora_inicio, incidencia, estado) VALUES(1, 'Juan Prueba', '2024-03-05', '09:00:00', '5', 'Iniciada')")
         Sql("INSERT INTO incidencias(codusuario, usuario, fecha, hora_inicio, hora_final, incidencia, estado) VALUES(1, 'Juan Prueba', '2024-03-05', '10:00:00', '10:15:00', 'A5', 'Finalizada')")
         f.tt1.Text = "0" : f.num_menu_term_1 = "0"
@@ -535,7 +536,7 @@ Public Class Terminales
             Esperar(Function(x) x.Contains("Ponga huella"))
             Presentar("card 1 $1234567890")
             Esperar(Function(x) CLng(Valor("SELECT COUNT(*) FROM incidencias WHERE estado = 'Iniciada'")) <> 1)
-            Assert.Equal("5 Finalizada 1", CStr(Valor("SELECT CONCAT(incidencia, ' ', estado, ' ', hora_final <> '') FROM incidencias ORDER BY id LIMIT 1")))
+            Assert.Equal("5 Recado Finalizada 1", CStr(Valor("SELECT CONCAT(incidencia, ' ', Nombre_incidencia, ' ', estado, ' ', hora_final <> '') FROM incidencias ORDER BY id LIMIT 1")))
             Assert.Equal(CLng(2), CLng(Valor("SELECT COUNT(*) FROM incidencias")))
         Finally
             f.tt1.Text = "1" : f.num_menu_term_1 = "0"
