@@ -40,7 +40,7 @@ Partial Public Class form1
                     Dim rdreaderex_1 As IDataReader
                     Dim cmdexist_1 As New MySqlCommand
                     cmdexist_1.Connection = dbCon
-                    cmdexist_1.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+                    cmdexist_1.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                     cmdexist_1.CommandType = CommandType.Text
 
                     Try
@@ -54,7 +54,7 @@ Partial Public Class form1
                     inci_act_term13 = ""
                     estadoinc13 = ""
 
-                    ' The loop keeps the values of the last row read, the newest by id. A field
+                    ' The loop keeps the values of the last row read, the newest open one by id. A field
                     ' that fails to read skips the rest of that row, so the three
                     ' values can come from different rows. With no rows, all three stay empty and
                     ' a new incidence is started.
@@ -157,6 +157,7 @@ Partial Public Class form1
                     ' number of minutes ahead. For example, starting at 10:00 with 15 minutes
                     ' gives a hora_final of 10:15. Its code is stored with an "A" prefix.
                     tiemp_inci_term13 = sacar_tiempo_inci_temp(inci_term13)
+                    dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                     Dim inci_tf7 As Date = Now.AddMinutes(tiemp_inci_term13)
 
                     Dim cmd2 As New MySqlCommand

@@ -50,7 +50,7 @@ Partial Public Class form1
         If tipo14 = "Comprobando" Then Return
 
         If num_menu_term_14 = "0,0,2" Then
-            Dim consu2 = "SELECT * FROM incidencias where codusuario = @codusuario ORDER BY id"
+            Dim consu2 = "SELECT * FROM incidencias where codusuario = @codusuario AND estado = 'Iniciada' ORDER BY id"
 
 
             Dim MySqlCommand3 As New MySqlCommand
@@ -73,8 +73,8 @@ Partial Public Class form1
             idi_ult_inci_term14 = ""
             inci_act_term14 = ""
             estadoinc14 = ""
-            ' The query has no ORDER BY, so the state kept is that of the last row the server
-            ' returns. With no rows all three values stay empty, and a new incidence is
+            ' Only open incidences are read, ordered by id, so the state kept is that of the
+            ' newest open one. With no rows all three values stay empty, and a new incidence is
             ' started.
             Do While dr_datos2.Read()
 
@@ -182,6 +182,7 @@ Partial Public Class form1
             ' Only its time goes into hora_final, as into hora_inicio. The code is stored
             ' with an "A" prefix, and a List_inc_temp row keeps the same end time.
             tiemp_inci_term14 = sacar_tiempo_inci_temp(inci_term14)
+            dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
 
             Dim horafu As Date = Now.AddMinutes(tiemp_inci_term14)
             Dim MySqlCommand4 As New MySqlCommand

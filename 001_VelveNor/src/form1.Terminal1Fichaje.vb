@@ -69,7 +69,7 @@ Partial Public Class form1
                         dbCon2.Open()
                         comando2.Connection = dbCon2
                         comando2.CommandText = "SELECT * FROM Tipos_Incidencia where id = @id;"
-                        comando2.Parameters.AddWithValue("@id", CStr(inci))
+                        comando2.Parameters.AddWithValue("@id", CStr(inci_term1))
                         comando2.CommandType = CommandType.Text
                         Dim dr As IDataReader
                         Try
@@ -94,7 +94,7 @@ Partial Public Class form1
                         dbCon.Open()
                         Dim comando3 As MySqlCommand = New MySqlCommand
                         comando3.Connection = dbCon
-                        comando3.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario ORDER BY id"
+                        comando3.CommandText = "SELECT * FROM incidencias where codusuario = @codusuario AND estado = 'Iniciada' ORDER BY id"
                         comando3.Parameters.AddWithValue("@codusuario", x)
                         comando3.CommandType = CommandType.Text
                         Dim dr3 As IDataReader
@@ -221,6 +221,7 @@ Partial Public Class form1
 
                     Case "0,0b,2"
                         tiemp_inci_term1 = sacar_tiempo_inci_temp(inci_term1)
+                        dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
 
                         ' Automatic incidences are stored already finished. The end time is the
                         ' start plus the configured minutes, so 30 minutes at 10:00 gives an end

@@ -78,7 +78,7 @@ Partial Public Class form1
                 Case "0,0,2"
                     Dim cmd_anotar_inci As New MySqlCommand
                     cmd_anotar_inci.Connection = dbCon
-                    cmd_anotar_inci.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+                    cmd_anotar_inci.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                     cmd_anotar_inci.CommandType = CommandType.Text
                     Try
                         r_inser_usu_temp = cmd_anotar_inci.ExecuteReader()
@@ -94,7 +94,7 @@ Partial Public Class form1
                     estadoinc2 = ""
 
                     ' Each row overwrites the previous one, so what remains is the last row the
-                    ' reader returns, the newest by id. A row with a null or
+                    ' reader returns, the newest open one by id. A row with a null or
                     ' unconvertible field throws inside the Try and is skipped. This can leave the
                     ' three fields taken from different rows.
                     While r_inser_usu_temp.Read
@@ -188,6 +188,7 @@ Partial Public Class form1
                     ' time, while the List_inc_temp row gets CStr(tireinci), which also carries
                     ' the date.
                     tiemp_inci_term2 = sacar_tiempo_inci_temp(inci_term2)
+                    dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                     tireinci = Now.AddMinutes(tiemp_inci_term2)
 
                     Dim cmd_anotar_inci_sal As New MySqlCommand

@@ -39,7 +39,7 @@ Partial Public Class form1
                     cmd.Connection = dbCon
                     ' x is an Integer, so only its digits, and a minus sign if negative, reach the
                     ' SQL text.
-                    cmd.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+                    cmd.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                     cmd.CommandType = CommandType.Text
                     Dim rdr As MySqlDataReader
                     Try
@@ -54,7 +54,7 @@ Partial Public Class form1
                     inci_act_term4 = ""
                     estadoinc4 = ""
                     ' Each row overwrites the three fields, so the values kept are those of the
-                    ' last row returned, the newest by id. CStr of a null
+                    ' last row returned, the newest open one by id. CStr of a null
                     ' column throws inside the Try, which leaves that
                     ' row's earlier fields updated and the later ones from the previous row.
                     While rdr.Read()
@@ -152,6 +152,7 @@ Partial Public Class form1
                     ' sacar_tiempo_inci_temp gives the length of the automatic incident in
                     ' minutes, used both for finhora and for the status text.
                     tiemp_inci_term4 = sacar_tiempo_inci_temp(inci_term4)
+                    dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                     Dim finhora As DateTime = Now.AddMinutes(tiemp_inci_term4)
                     Dim cmd4 As New MySqlCommand
                     ' An automatic incident is written already Finalizada, with both ends known up

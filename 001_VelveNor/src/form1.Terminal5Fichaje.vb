@@ -47,10 +47,10 @@ Partial Public Class form1
 
                 cmd5 = New MySqlCommand
                 cmd5.Connection = dbCon
-                ' All of the user's incidents are read, and the loop keeps the last row the reader
+                ' The user's open incidents are read, and the loop keeps the last row the reader
                 ' returns, the newest by id. With no rows, the three fields stay "" and a new
                 ' incident is started.
-                cmd5.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " ORDER BY id"
+                cmd5.CommandText = "SELECT * FROM incidencias where codusuario = " & x & " AND estado = 'Iniciada' ORDER BY id"
                 cmd5.CommandType = CommandType.Text
                 Try
                     dbReader5 = cmd5.ExecuteReader
@@ -169,6 +169,7 @@ Partial Public Class form1
                 ' end time of 09:30. hor_f2 keeps its date: hora_final gets only its time, like
                 ' hora, while List_inc_temp gets both.
                 tiemp_inci_term5 = sacar_tiempo_inci_temp(inci_term5)
+                dbCon.Open() ' sacar_tiempo_inci_temp closes it after its read
                 Dim hor_f As DateTime
                 hor_f = Now()
                 Dim hor_f2 As DateTime

@@ -505,6 +505,45 @@ Public Class Terminales
         End Try
     End Sub
 
+    ' Terminal 1 in attendance mode, menu 2 (timed incident 5, 15 minutes) and the member's card: the
+    ' incident is stored already finished.
+    <Fact>
+    Public Sub V8_IncidenciaTemporizadaEnElTerminal1SeAnota()
+        Sql("DELETE FROM incidencias") : Sql("UPDATE tipos_incidencia_temp SET tiempo = '15' WHERE id = 5")
+        f.tt1.Text = "0" : f.num_menu_term_1 = "0"
+        Try
+            Presentar("key 1 1DA5")
+            Esperar(Function(x) x.Contains("Incidencia T. N. 5"))
+            Presentar("card 1 $1234567890")
+            Esperar(Function(x) CLng(Valor("SELECT COUNT(*) FROM incidencias")) > 0)
+            Assert.Equal("A5 Finalizada", CStr(Valor("SELECT CONCAT(incidencia, ' ', estado) FROM incidencias WHERE codusuario = '1'")))
+        Finally
+            f.tt1.Text = "1"
+        End Try
+    End Sub
+
+    ' Terminal 1, menu 1 (manual incident): the member's open incident 5 is followed by a finished timed
+    ' one (A5); keying 5 again and presenting the card ends the open one, with its type's name, and opens
+    ' no other.
+    <Fact>
+    Public Sub IncidenciaAbiertaTrasUnaTemporizadaSeFinaliza()
+        Sql("DELETE FROM incidencias") : Sql("UPDATE tipos_incidencia SET descripcion = 'Recado' WHERE id = 5")
+        Sql("INSERT INTO incidencias(codusuario, usuario, fecha, hora_inicio, incidencia, estado) VALUES(1, 'Juan Prueba', '2024-03-05', '09:00:00', '5', 'Iniciada')")
+        Sql("INSERT INTO incidencias(codusuario, usuario, fecha, hora_inicio, hora_final, incidencia, estado) VALUES(1, 'Juan Prueba', '2024-03-05', '10:00:00', '10:15:00', 'A5', 'Finalizada')")
+        f.tt1.Text = "0" : f.num_menu_term_1 = "0"
+        Try
+            Presentar("key 1 1A5")
+            Esperar(Function(x) x.Contains("Ponga huella"))
+            Presentar("card 1 $1234567890")
+            Esperar(Function(x) CLng(Valor("SELECT COUNT(*) FROM incidencias WHERE estado = 'Iniciada'")) <> 1)
+            Assert.Equal("5 Recado Finalizada 1", CStr(Valor("SELECT CONCAT(incidencia, ' ', Nombre_incidencia, ' ', estado, ' ', hora_final <> '') FROM incidencias ORDER BY id LIMIT 1")))
+            Assert.Equal(CLng(2), CLng(Valor("SELECT COUNT(*) FROM incidencias")))
+        Finally
+            f.tt1.Text = "1" : f.num_menu_term_1 = "0"
+            Sql("DELETE FROM incidencias")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub V8_HuellaEnElTerminalAbreLaPuerta()
         Dim sPlantilla As String = String.Concat(Enumerable.Repeat("FEDCBA9876543210", 51)).Substring(0, 808)
@@ -751,5 +790,17 @@ Public Class Terminales
         Finally
             Sql("UPDATE configuracion SET valor = '0' WHERE id = 28")
         End Try
+    End Sub
+
+    ' Terminal 1 keys incident 3 and then terminal 9 keys incident 5 (incidencia, incidencia9, one key a
+    ' call: the prompt, then the number); member 1's card at terminal 1 records incident 3.
+    <Fact>
+    Public Sub IncidenciaDelTerminal9NoCambiaLaDelTerminal1()
+        Sql("DELETE FROM incidencias")
+        f.incidencia("") : f.incidencia("3")
+        f.incidencia9("") : f.incidencia9("5")
+        Presentar("card 1 $1234567890")
+        Esperar(Function(x) CLng(Valor("SELECT COUNT(*) FROM incidencias")) > 0)
+        Assert.Equal("3", CStr(Valor("SELECT incidencia FROM incidencias WHERE codusuario = '1'")))
     End Sub
 End Class
