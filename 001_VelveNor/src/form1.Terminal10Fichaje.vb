@@ -621,10 +621,12 @@ Partial Public Class form1
             ' second while it is before hs2. Lateness goes to retraso and earliness to anticipo.
             ' For a Salida the split point is he2, and leaving early goes to retraso while leaving
             ' late goes to anticipo. Outside every case, or with no slot for today (the hours then
-            ' stay unset), retraso and anticipo are stored as 00:00. A time exactly equal to he1
-            ' or he2 falls into the "Pronto" branch.
+            ' stay unset), retraso and anticipo are stored as 00:00 and the display shows the
+            ' current date and time. A time exactly equal to he1 or he2 falls into the "Pronto"
+            ' branch.
             retraso = CDate("00:00")
             anticipo = CDate("00:00")
+            tiempo_fichaje_term10 = Now.ToString
             Select Case If(hora_s1_term10 Is Nothing, "", Estado10)
                 Case "Entrada"
                     If Date.Compare(fecha_hora, CDate(hora_s1_term10)) < 0 Then

@@ -1146,12 +1146,13 @@ Partial Public Class form1
                     End If
                     ' An entry is measured against he1 while the time is before hs1, otherwise
                     ' against he2 while it is before hs2. At or after hs2, or with no slot for
-                    ' today (the hours then stay unset), both are stored as 00:00. Example: with
-                    ' he1 08:00 and hs1 14:00, a clock-in at 08:12 takes the late branch with
-                    ' sTiempo(08:00, 08:12). At 07:50 it takes the early branch with
-                    ' sTiempo(07:50, 08:00).
+                    ' today (the hours then stay unset), both are stored as 00:00 and the display
+                    ' shows the current date and time. Example: with he1 08:00 and hs1 14:00, a
+                    ' clock-in at 08:12 takes the late branch with sTiempo(08:00, 08:12). At 07:50
+                    ' it takes the early branch with sTiempo(07:50, 08:00).
                     retraso = CDate("00:00")
                     anticipo = CDate("00:00")
+                    tiempo_fichaje_term11 = Now.ToString
                     Select Case If(hs1 Is Nothing, "", Estado11)
                         Case "Entrada"
                             If hora < CDate(hs1) Then

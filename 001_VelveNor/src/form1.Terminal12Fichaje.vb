@@ -1347,9 +1347,11 @@ Partial Public Class form1
                         ' tramo1_inicial. After the start it is late and the lateness goes to
                         ' retraso. Before the start it is early and the gap goes to anticipo. The
                         ' other field is set to "00:00". With no slot for today, or no case
-                        ' matching, both are stored as "00:00".
+                        ' matching, both are stored as "00:00" and the display shows the current
+                        ' date and time.
                         retraso = "00:00"
                         anticipo = "00:00"
+                        tiempo_fichaje_term12 = Now.ToString()
                         If tramo1_final Is Nothing Then
                         ElseIf Estado12 = "Entrada" Then
 

@@ -641,6 +641,7 @@ Partial Public Class form1
 
                     retraso = CDate("00:00")
                     anticipo = CDate("00:00")
+                    tiempo_fichaje_term13 = Now.ToString
                     Select Case If(hora2 Is Nothing, "", Estado13)
 
                         Case "Entrada"
@@ -649,7 +650,8 @@ Partial Public Class form1
                             ' pass before hora4 is measured against hora3. For example, with hora1
                             ' 08:00 and a clock-in at 08:12, the 08:00→08:12 difference goes to
                             ' retraso and anticipo is zeroed. After hora4, or with no slot for
-                            ' today, both are stored as 00:00.
+                            ' today, both are stored as 00:00 and the display shows the current date
+                            ' and time.
                             If hora_act < hora2 Then
                                 If hora_act > hora1 Then
                                     Tiempo_p7 = sTiempo(CDate(hora1), hora_act)

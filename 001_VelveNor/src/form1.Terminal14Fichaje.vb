@@ -1359,9 +1359,11 @@ Partial Public Class form1
             ' hora_salida, and otherwise against the second slot. sTiempo always gets the
             ' earlier time first. For example, with hora_llegada 08:00 an entry at 08:12 takes
             ' the late branch, timed from 08:00 to 08:12. When neither slot applies, or
-            ' Estado14 is neither value, retraso and anticipo are both inserted as 00:00.
+            ' Estado14 is neither value, retraso and anticipo are both inserted as 00:00,
+            ' and the display shows the current date and time.
             retraso = CDate("00:00")
             anticipo = CDate("00:00")
+            tiempo_fichaje_term14 = Now.ToString
             ' With no slot found for today the hours stay unset, and no case applies.
             Select Case If(hora_salida Is Nothing, "", Estado14)
                 Case "Entrada"

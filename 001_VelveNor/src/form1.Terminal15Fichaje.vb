@@ -688,9 +688,11 @@ Partial Public Class form1
                         ' anticipo and tiempo_fichaje_term15 are not local. A path that assigns
                         ' none of them is an entry at or after hs2, an exit exactly at he2, an
                         ' Estado15 other than these two, or a day with no slot (the hours then
-                        ' stay unset). On such a path the fichajes row gets 00:00 in both.
+                        ' stay unset). On such a path the fichajes row gets 00:00 in both, and
+                        ' the display shows the current date and time.
                         retraso = "00:00"
                         anticipo = "00:00"
+                        tiempo_fichaje_term15 = DateAndTime.Now.ToString
                         Select Case If(hs1 Is Nothing, "", Estado15)
                             Case "Entrada"
                                 If hora_actual < CDate(hs1) Then

@@ -824,8 +824,10 @@ Partial Public Class form1
             ' window, arriving after the start is late and arriving at or before it is early.
             ' After hs2, neither branch runs, and retraso and anticipo are both stored as 00:00,
             ' as they are when no slot was found for today (the hours then stay unset).
+            ' In both cases the display shows the current date and time.
             retraso = CDate("00:00")
             anticipo = CDate("00:00")
+            tiempo_fichaje_term1 = Now().ToString
             Select Case If(hs1d Is Nothing, "", Estado)
                 Case "Entrada"
 

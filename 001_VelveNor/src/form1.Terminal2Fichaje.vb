@@ -1321,9 +1321,11 @@ Partial Public Class form1
                         End If
                         ' retraso and anticipo are fields, not locals. A time that falls in no
                         ' branch below, such as an Entrada after hs2, or a day with no slot (the
-                        ' hours then stay unset), stores both as 00:00.
+                        ' hours then stay unset), stores both as 00:00, and the display shows the
+                        ' current date and time.
                         retraso = "00:00"
                         anticipo = "00:00"
+                        tiempo_fichaje_term2 = Now.ToString
                         Select Case If(hora2 Is Nothing, "", Estado2)
                             Case "Entrada"
                                 ' An Entrada before hs1 is measured against he1; otherwise it is

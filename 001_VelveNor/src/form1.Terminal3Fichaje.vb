@@ -1408,9 +1408,11 @@ Partial Public Class form1
                 ' For an Entrada before ss1, arriving after se1 fills retraso and arriving at or
                 ' before se1 fills anticipo. From ss1 up to ss2 the second slot is used the same
                 ' way. At or after ss2 neither branch runs, or with no slot for today (the hours then
-                ' stay unset), and retraso and anticipo are stored as 00:00.
+                ' stay unset), and retraso and anticipo are stored as 00:00 and the display
+                ' shows the current date and time.
                 retraso = CDate("00:00")
                 anticipo = CDate("00:00")
+                tiempo_fichaje_term3 = Now.ToString
                 Select Case If(ss1 Is Nothing, "", Estado3)
                     ' Anotacion Entrada o salida
                     Case "Entrada"

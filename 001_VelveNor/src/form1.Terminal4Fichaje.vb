@@ -652,6 +652,7 @@ Partial Public Class form1
                     End If
                     retraso = "00:00"
                     anticipo = "00:00"
+                    tiempo_fichaje_term4 = (Now).ToString
                     Select Case If(fhs1_re_x Is Nothing, "", Estado4)
 
                         Case "Entrada"
@@ -662,7 +663,8 @@ Partial Public Class form1
                             ' nothing in this method catches it. An entry before hs1 is measured
                             ' against he1, for example he1 08:00 and a clocking at 08:12 is late.
                             ' One before hs2 is measured against he2. After hs2 no branch runs, so
-                            ' retraso and anticipo are inserted as 00:00.
+                            ' retraso and anticipo are inserted as 00:00 and the display shows the
+                            ' current date and time.
                             If sHoraActual < fhs1_re_x Then
                                 If sHoraActual > fhe1_re_x Then
 

@@ -651,6 +651,7 @@ Partial Public Class form1
 
                 retraso = "00:00"
                 anticipo = "00:00"
+                tiempo_fichaje_term5 = Now().ToString
                 Select Case If(hs1 Is Nothing, "", Estado5)
                     Case "Entrada"
                         ' Entry rule. Before hs1 the punch is measured against he1, and otherwise,

@@ -1342,9 +1342,11 @@ Partial Public Class form1
                 Dim tiempo6 As Date
                 ' Every sTiempo call below passes the earlier time first and the later time
                 ' second. When no branch matches, or no slot was found for today (the hours
-                ' then stay unset), retraso and anticipo are both inserted as 00:00.
+                ' then stay unset), retraso and anticipo are both inserted as 00:00 and the
+                ' display shows the current date and time.
                 retraso = CDate("00:00")
                 anticipo = CDate("00:00")
+                tiempo_fichaje_term6 = Now.ToString
                 Select Case If(hora_fich_Fin_dom6 Is Nothing, "", Estado6)
                     Case "Entrada"
                         ' An Entrada before the end of the first shift is measured against the
@@ -1380,7 +1382,7 @@ Partial Public Class form1
                             End If
                         Else
                             ' An Entrada at or after the end of the second shift falls through
-                            ' with retraso and anticipo at 00:00 and tiempo_fichaje_term6 unset.
+                            ' with retraso and anticipo at 00:00, the display showing date and time.
                             If hora_actual < hora_fich_Fin_ma_Inicio6 Then
                                 If hora_actual > Hora_fich_Ini_ma_inicio6 Then
                                     horaref6 = Hora_fich_Ini_ma_inicio6

@@ -584,6 +584,7 @@ Partial Public Class form1
 
             retraso = "00:00"
             anticipo = "00:00"
+            tiempo_fichaje_term7 = Now.ToString
             Select Case If(hora_hs1 Is Nothing, "", Estado7)
                 Case "Entrada"
                     If hora_hora < hora_hs1 Then

@@ -1304,9 +1304,11 @@ Partial Public Class form1
                 End If
                 '*******************************#############****************************
                 ' Ahora viene la comparación con las horas programadas para calcular retraso o anticipo.
-                ' With no slot for today, or no branch matching, both are stored as 00:00.
+                ' With no slot for today, or no branch matching, both are stored as 00:00 and
+                ' the display shows the current date and time.
                 retraso = CDate("00:00")
                 anticipo = CDate("00:00")
+                tiempo_fichaje_term8 = Now.ToString
                 Select Case If(hora2S_c8 Is Nothing, "", Estado8)
                     Case "Entrada"
                         If hora < CDate(hora2S_c8) Then
@@ -1333,7 +1335,7 @@ Partial Public Class form1
                             End If
                         Else
                             ' An entry at or after hs2 matches neither branch: retraso and anticipo
-                            ' are stored as 00:00, and tiempo_fichaje_term8 keeps its text.
+                            ' are stored as 00:00, and tiempo_fichaje_term8 shows the date and time.
                             If hora < CDate(hora2_c8) Then
                                 If hora > CDate(hora1S_C8) Then
                                     horaprog = CDate(hora1S_C8)

@@ -739,9 +739,11 @@ Partial Public Class form1
         ' For an entry, a punch before hs11 is measured against he11, and a punch from hs11 up to
         ' hs12 against he12. Example with spans 09:00-14:00 and 16:00-19:00: an entry at 09:12 is
         ' late from 09:00, and one at 15:30 is early to 16:00. An entry at or after hs12, or a day
-        ' with no slot (the spans then stay unset), stores both retraso and anticipo as 00:00.
+        ' with no slot (the spans then stay unset), stores both retraso and anticipo as 00:00,
+        ' and the display shows the current date and time.
         retraso = "00:00"
         anticipo = "00:00"
+        tiempo_fichaje_term9 = Now.ToString
         Select Case If(hs11 Is Nothing, "", Estado9)
 
             Case "Entrada"

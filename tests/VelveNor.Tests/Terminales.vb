@@ -803,4 +803,28 @@ Public Class Terminales
         Esperar(Function(x) CLng(Valor("SELECT COUNT(*) FROM incidencias")) > 0)
         Assert.Equal("3", CStr(Valor("SELECT incidencia FROM incidencias WHERE codusuario = '1'")))
     End Sub
+
+    ' Terminal 9 in attendance mode with the late/early text on: member 1 clocks in late, then member 2,
+    ' whose schedule 2 has every hour at 00:00 (any clock-in is at or after the end of the second
+    ' shift); member 2's line shows no "Llega" text, neither member 1's nor one of its own. Member 1's
+    ' card in access mode first leaves terminal 9 idle, whatever an earlier case left it in.
+    <Fact>
+    Public Sub FichajeTrasElSegundoTurnoNoMuestraElRetrasoDelAnterior()
+        Sql("DELETE FROM incidencias")
+        Sql("INSERT INTO horarios (id, " & String.Join(", ", "lmxjvsd".Select(Function(d) d & "he1, " & d & "hs1, " & d & "he2, " & d & "hs2, " & d & "l")) & ") VALUES (2, " &
+            String.Join(", ", Enumerable.Repeat("'00:00:00', '00:00:00', '00:00:00', '00:00:00', 1", 7)) & ")")
+        Socio(2, "2234567890")
+        Sql("UPDATE usuarios SET df = 'f'") : Sql("UPDATE usuarios SET horario = 2, nombre = 'Ana' WHERE id = 2")
+        Tarjeta(9, "$1234567890")
+        Dim sLlt As String = VelveNor.My.MySettings.Default.mostrar_llt_sp
+        f.tt9.Text = "0" : VelveNor.My.MySettings.Default.mostrar_llt_sp = "1"
+        Try
+            Presentar("card 9 $1234567890")
+            Dim s As String = Esperar(Function(x) x.Contains("Llega"))
+            Presentar("card 9 $2234567890")
+            Assert.DoesNotContain("Llega", Esperar(Function(x) x.Contains("Ana Prueba")).Substring(s.Length))
+        Finally
+            f.tt9.Text = "1" : VelveNor.My.MySettings.Default.mostrar_llt_sp = sLlt
+        End Try
+    End Sub
 End Class
