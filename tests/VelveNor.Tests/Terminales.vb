@@ -94,10 +94,15 @@ Public Class Terminales
         Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
     End Sub
 
-    ''' <summary>Presents a card at terminal N and returns what the terminal printed once the display was written.</summary>
+    ''' <summary>Waits until terminal N is back at its rest screen after sTras, so that the screen does not fall into the next case.</summary>
+    Private Sub Reposo(ByVal N As Integer, ByVal sTras As String)
+        Esperar(Function(x) x.Contains(sTras) AndAlso x.Substring(x.IndexOf(sTras)).Contains("|Puerta " & N))
+    End Sub
+
+    ''' <summary>Presents a card at terminal N and returns what the terminals printed once N's display was written.</summary>
     Private Function Tarjeta(ByVal N As Integer, ByVal sTrack As String) As String
         Presentar("card " & N & " " & sTrack)
-        Return Esperar(Function(x) x.Contains("DISPLAY"))
+        Return Esperar(Function(x) x.Contains("[T" & N & "] DISPLAY"))
     End Function
 
     <Fact>
@@ -517,6 +522,7 @@ Public Class Terminales
             Presentar("card 1 $1234567890")
             Esperar(Function(x) CLng(Valor("SELECT COUNT(*) FROM incidencias")) > 0)
             Assert.Equal("A5 Finalizada", CStr(Valor("SELECT CONCAT(incidencia, ' ', estado) FROM incidencias WHERE codusuario = '1'")))
+            Reposo(1, "OnTrack")
         Finally
             f.tt1.Text = "1"
         End Try
@@ -538,6 +544,7 @@ Public Class Terminales
             Esperar(Function(x) CLng(Valor("SELECT COUNT(*) FROM incidencias WHERE estado = 'Iniciada'")) <> 1)
             Assert.Equal("5 Recado Finalizada 1", CStr(Valor("SELECT CONCAT(incidencia, ' ', Nombre_incidencia, ' ', estado, ' ', hora_final <> '') FROM incidencias ORDER BY id LIMIT 1")))
             Assert.Equal(CLng(2), CLng(Valor("SELECT COUNT(*) FROM incidencias")))
+            Reposo(1, "OnTrack")
         Finally
             f.tt1.Text = "1" : f.num_menu_term_1 = "0"
             Sql("DELETE FROM incidencias")
@@ -802,6 +809,7 @@ Public Class Terminales
         Presentar("card 1 $1234567890")
         Esperar(Function(x) CLng(Valor("SELECT COUNT(*) FROM incidencias")) > 0)
         Assert.Equal("3", CStr(Valor("SELECT incidencia FROM incidencias WHERE codusuario = '1'")))
+        Reposo(1, "OnTrack")
     End Sub
 
     ' Terminal 9 in attendance mode with the late/early text on: member 1 clocks in late, then member 2,
@@ -823,6 +831,7 @@ Public Class Terminales
             Dim s As String = Esperar(Function(x) x.Contains("Llega"))
             Presentar("card 9 $2234567890")
             Assert.DoesNotContain("Llega", Esperar(Function(x) x.Contains("Ana Prueba")).Substring(s.Length))
+            Reposo(9, "Ana Prueba")
         Finally
             f.tt9.Text = "1" : VelveNor.My.MySettings.Default.mostrar_llt_sp = sLlt
         End Try
