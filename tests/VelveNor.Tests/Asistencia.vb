@@ -103,27 +103,12 @@ Public Class Asistencia
         Fichaje("2024-03-05", "17:30:00", "Salida")
         Fichaje("2024-03-05", "9:00:00", "Entrada")
         Sql("UPDATE usuarios SET fechaalta = '2024-01-01', fecha_limite = '2030-12-31' WHERE id = 901") ' the member's sheet shows them
-        Dim u As Usuarios = Formularios.Usuarios
-        Dim l As listusu = Formularios.listusu
-        Responder(Sub() F1().AltaUsuariosToolStripMenuItem.PerformClick(),
-                  Sub(d)
-                      If d IsNot u Then Exit Sub
-                      u.CheckBox1.Checked = False : u.CheckBox3.Checked = False
-                      u.que.Text = "Ruiz"
-                      Pulsar(u.DataGrid4, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
-                      Responder(Sub() u.Modificar.PerformClick(),
-                                Sub(v)
-                                    If v IsNot l Then Exit Sub
-                                    Dim fin As Date = Now.AddSeconds(5)
-                                    While l.nombre.Text <> "Ana" AndAlso Now < fin
-                                        Application.DoEvents()
-                                    End While
-                                    l.TabControl1.SelectedTab = l.TabPage5
-                                    l.fechalistadosemp1.Text = "2024-03-01"
-                                    l.fechalistadosemp2.Text = "2024-03-31"
-                                    l.Button18.PerformClick()
-                                End Sub)
-                  End Sub)
+        EnLaFichaDelSocio("Ruiz", "Ana", Sub(l)
+                                             l.TabControl1.SelectedTab = l.TabPage5
+                                             l.fechalistadosemp1.Text = "2024-03-01"
+                                             l.fechalistadosemp2.Text = "2024-03-31"
+                                             l.Button18.PerformClick()
+                                         End Sub)
         Assert.Equal("8:30:00", Valor("SELECT GROUP_CONCAT(Horas_Trabajadas) FROM temporal WHERE codusuario = '901'"))
     End Sub
 

@@ -163,29 +163,14 @@ Public Class Impresion
             .visi_nom = True : .t_fuen_nom = "Arial" : .tama_fuen_nom = "12" : .nom_x = "10" : .nom_y = "10"
         End With
         Formularios.opciones.ruta_anexo.Text = ""
-        Dim u As Usuarios = Formularios.Usuarios
-        Dim l As listusu = Formularios.listusu
         Dim antes, hoja As Integer
         Dim vistos As New List(Of String)
-        Responder(Sub() F1.AltaUsuariosToolStripMenuItem.PerformClick(),
-                  Sub(d)
-                      If d IsNot u Then Exit Sub
-                      u.CheckBox1.Checked = False : u.CheckBox3.Checked = False
-                      u.que.Text = "Nora"
-                      Pulsar(u.DataGrid4, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
-                      Responder(Sub() u.Modificar.PerformClick(),
-                                Sub(v)
-                                    If v IsNot l Then Exit Sub
-                                    Dim fin As Date = Now.AddSeconds(5)
-                                    While l.nombre.Text <> "Nora" AndAlso Now < fin
-                                        Application.DoEvents()
-                                    End While
-                                    antes = UltimoTrabajo()
-                                    vistos.AddRange(Responder(Sub() l.Button10.PerformClick()))
-                                    hoja = UltimoTrabajo()
-                                    vistos.AddRange(Responder(Sub() l.boton.PerformClick()))
-                                End Sub)
-                  End Sub)
+        EnLaFichaDelSocio("Nora", "Nora", Sub(l)
+                                              antes = UltimoTrabajo()
+                                              vistos.AddRange(Responder(Sub() l.Button10.PerformClick()))
+                                              hoja = UltimoTrabajo()
+                                              vistos.AddRange(Responder(Sub() l.boton.PerformClick()))
+                                          End Sub)
         Assert.Empty(vistos)
         Assert.Equal(antes + 1, hoja)
         Dim hojas As String = Impreso(antes)
@@ -202,28 +187,13 @@ Public Class Impresion
         Sql("INSERT INTO usuarios (nombre, apellidos, dni, activo, fechaalta, fecha_limite, departamento, seccion, horario) VALUES ('Ana', 'Anexo', '34343434A', 1, CURDATE(), CURDATE(), '0', '0', '0')")
         VelveNor.My.MySettings.Default.impresora = "PDF"
         Formularios.opciones.ruta_anexo.Text = IO.Path.Combine(IO.Path.GetTempPath(), "condiciones_borradas.pdf")
-        Dim u As Usuarios = Formularios.Usuarios
-        Dim l As listusu = Formularios.listusu
         Dim antes As Integer
         Dim vistos As New List(Of String)
         Try
-            Responder(Sub() F1.AltaUsuariosToolStripMenuItem.PerformClick(),
-                      Sub(d)
-                          If d IsNot u Then Exit Sub
-                          u.CheckBox1.Checked = False : u.CheckBox3.Checked = False
-                          u.que.Text = "Ana"
-                          Pulsar(u.DataGrid4, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
-                          Responder(Sub() u.Modificar.PerformClick(),
-                                    Sub(v)
-                                        If v IsNot l Then Exit Sub
-                                        Dim fin As Date = Now.AddSeconds(5)
-                                        While l.nombre.Text <> "Ana" AndAlso Now < fin
-                                            Application.DoEvents()
-                                        End While
-                                        antes = UltimoTrabajo()
-                                        vistos.AddRange(Responder(Sub() l.Button10.PerformClick()))
-                                    End Sub)
-                      End Sub)
+            EnLaFichaDelSocio("Ana", "Ana", Sub(l)
+                                                antes = UltimoTrabajo()
+                                                vistos.AddRange(Responder(Sub() l.Button10.PerformClick()))
+                                            End Sub)
         Finally
             Formularios.opciones.ruta_anexo.Text = ""
         End Try

@@ -216,6 +216,29 @@ Friend Module Programa
         boton.PerformClick()
     End Sub
 
+    ' Usuarios, the member found by sBuscar, Modificar: once the card (listusu) shows sNombre, runs
+    ' accion on it.
+    Public Sub EnLaFichaDelSocio(ByVal sBuscar As String, ByVal sNombre As String, ByVal accion As Action(Of listusu))
+        Dim u As Usuarios = Formularios.Usuarios
+        Dim l As listusu = Formularios.listusu
+        Responder(Sub() F1.AltaUsuariosToolStripMenuItem.PerformClick(),
+                  Sub(d)
+                      If d IsNot u Then Exit Sub
+                      u.CheckBox1.Checked = False : u.CheckBox3.Checked = False
+                      u.que.Text = sBuscar
+                      Pulsar(u.DataGrid4, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+                      Responder(Sub() u.Modificar.PerformClick(),
+                                Sub(v)
+                                    If v IsNot l Then Exit Sub
+                                    Dim fin As Date = Now.AddSeconds(5)
+                                    While l.nombre.Text <> sNombre AndAlso Now < fin
+                                        Application.DoEvents()
+                                    End While
+                                    accion(l)
+                                End Sub)
+                  End Sub)
+    End Sub
+
     ' The last job id on the queue PDF (0 if none yet).
     Public Function UltimoTrabajo() As Integer
         Return Ejecutar("lpstat", "-W all -o PDF").Split(CChar(vbLf)).Where(Function(l) l.StartsWith("PDF-")).Select(Function(l) CInt(l.Split(" "c)(0).Substring(4))).DefaultIfEmpty(0).Max()

@@ -94,6 +94,15 @@ Public Class Terminales
         Assert.Equal("Juan Prueba", CStr(Valor("SELECT usuario FROM accesos WHERE codusuario = '1'")))
     End Sub
 
+    ''' <summary>Member 1's finger sPlantilla put in the search base, as enrolment leaves it; returns a file holding
+    ''' the finger as a reader gives it: sLeida, or the same template.</summary>
+    Private Function Dedo(ByVal sPlantilla As String, Optional ByVal sLeida As String = Nothing) As String
+        NSDK.NSDK_AddFIR(sPlantilla, 1)
+        Dim sFichero As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sFichero, If(sLeida, sPlantilla))
+        Return sFichero
+    End Function
+
     ''' <summary>Waits until terminal N is back at its rest screen after sTras, so that the screen does not fall into the next case.</summary>
     Private Sub Reposo(ByVal N As Integer, ByVal sTras As String)
         Esperar(Function(x) x.Contains(sTras) AndAlso x.Substring(x.IndexOf(sTras)).Contains("|Puerta " & N))
@@ -189,9 +198,7 @@ Public Class Terminales
     <Fact>
     Public Sub EnlaceWebSinIdDelTerminal3PreguntaPorElTerminal3()
         Dim sPlantilla As String = String.Concat(Enumerable.Repeat("2468ACE013579BDF", 51)).Substring(0, 808)
-        NSDK.NSDK_AddFIR(sPlantilla, 1)
-        Dim sFichero As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(sFichero, sPlantilla)
+        Dim sFichero As String = Dedo(sPlantilla)
         Dim sTerminal As String = ""
         Dim oServicio As Net.HttpListener = EnlaceWeb(Function(q)
                                                           sTerminal = q("idTerminal")
@@ -215,9 +222,7 @@ Public Class Terminales
     <Fact>
     Public Sub EnlaceWebHuellaEncontradaEnElTerminal1NoSeAnotaComoNoIdentificada()
         Dim sPlantilla As String = String.Concat(Enumerable.Repeat("0F1E2D3C4B5A6978", 51)).Substring(0, 808)
-        NSDK.NSDK_AddFIR(sPlantilla, 1)
-        Dim sFichero As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(sFichero, sPlantilla)
+        Dim sFichero As String = Dedo(sPlantilla)
         Sql("DELETE FROM notificaciones")
         Dim oServicio As Net.HttpListener = EnlaceWeb(Function(q) "1")
         Try
@@ -330,37 +335,34 @@ Public Class Terminales
         Assert.Contains("ACCESO DENEGADO", s)
     End Sub
 
-    <Fact>
-    Public Sub DiaNoLaborableEnElCalendarioNoAbre()
-        ' Calendar 1 (the member's hz1) marks today with slot code 5, i.e. TRAMO_HORARIO 6, a non-working day.
+    ''' <summary>Calendar mode, calendar 1 (the member's hz1) giving today the code sCodigo: what terminal 1 answers to the member's card.</summary>
+    Private Function TarjetaConCalendario(ByVal sCodigo As String) As String
         Dim sMes As String = {"ENERO", "FEBRERO", "MARZO", "ABRIL", "MAYO", "JUNIO", "JULIO", "AGOSTO", "SEPTIEMBRE", "OCTUBRE", "NOVIEMBRE", "DICIEMBRE"}(Now.Month - 1)
         Sql("DELETE FROM CALENDARIO")
-        Sql("INSERT INTO CALENDARIO (CODIGO_CALENDARIO, MES, ANO, L___1, LN___1) VALUES ('1', @p0, @p1, @p2, 'c5')", sMes, CStr(Now.Year), CStr(Now.Day))
-        Sql("UPDATE TRAMO_HORARIO SET he1 = '00:00:01', hs1 = '23:59:59', he2 = '00:00:00', hs2 = '00:00:00', lABORABLE = '0' WHERE ID = 6")
+        Sql("INSERT INTO CALENDARIO (CODIGO_CALENDARIO, MES, ANO, L___1, LN___1) VALUES ('1', @p0, @p1, @p2, @p3)", sMes, CStr(Now.Year), CStr(Now.Day), sCodigo)
         VelveNor.My.MySettings.Default.Usar_calendario = True
         Try
-            Dim s As String = Tarjeta(1, "$1234567890")
-            Assert.DoesNotContain("RELAY", s)
-            Assert.Contains("ACCESO DENEGADO", s)
+            Return Tarjeta(1, "$1234567890")
         Finally
             VelveNor.My.MySettings.Default.Usar_calendario = False
         End Try
+    End Function
+
+    <Fact>
+    Public Sub DiaNoLaborableEnElCalendarioNoAbre()
+        ' Slot code 5, i.e. TRAMO_HORARIO 6, a non-working day.
+        Sql("UPDATE TRAMO_HORARIO SET he1 = '00:00:01', hs1 = '23:59:59', he2 = '00:00:00', hs2 = '00:00:00', lABORABLE = '0' WHERE ID = 6")
+        Dim s As String = TarjetaConCalendario("c5")
+        Assert.DoesNotContain("RELAY", s)
+        Assert.Contains("ACCESO DENEGADO", s)
     End Sub
 
     <Fact>
     Public Sub DiaSinColorEnElCalendarioNoAbreYLoDiceEnElDisplay()
         ' The calendar editor stores a day left uncoloured as "H " (H and a space): no slot that day.
-        Dim sMes As String = {"ENERO", "FEBRERO", "MARZO", "ABRIL", "MAYO", "JUNIO", "JULIO", "AGOSTO", "SEPTIEMBRE", "OCTUBRE", "NOVIEMBRE", "DICIEMBRE"}(Now.Month - 1)
-        Sql("DELETE FROM CALENDARIO")
-        Sql("INSERT INTO CALENDARIO (CODIGO_CALENDARIO, MES, ANO, L___1, LN___1) VALUES ('1', @p0, @p1, @p2, 'H ')", sMes, CStr(Now.Year), CStr(Now.Day))
-        VelveNor.My.MySettings.Default.Usar_calendario = True
-        Try
-            Dim s As String = Tarjeta(1, "$1234567890")
-            Assert.DoesNotContain("RELAY", s)
-            Assert.Contains("ACCESO DENEGADO", s)
-        Finally
-            VelveNor.My.MySettings.Default.Usar_calendario = False
-        End Try
+        Dim s As String = TarjetaConCalendario("H ")
+        Assert.DoesNotContain("RELAY", s)
+        Assert.Contains("ACCESO DENEGADO", s)
     End Sub
 
     ''' <summary>Usuarios > Comprobacion de Tarjetas with sTarjeta; returns the answer shown.</summary>
@@ -391,9 +393,7 @@ Public Class Terminales
     Public Sub V5_ComprobacionDeHuellaEnElLectorUSB()
         ' The member's finger is in the search base, as enrolment leaves it; the same finger is put on the USB reader.
         Dim sPlantilla As String = String.Concat(Enumerable.Repeat("0123456789ABCDEF", 51)).Substring(0, 808)
-        NSDK.NSDK_AddFIR(sPlantilla, 1)
-        Dim sFichero As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(sFichero, sPlantilla)
+        Dim sFichero As String = Dedo(sPlantilla)
         Presentar("usb @" & sFichero)
         Esperar(Function(x) x.Contains("[USB]"))
         Try
@@ -412,9 +412,7 @@ Public Class Terminales
     <Fact>
     Public Sub TarjetaTrasEntrarEnElKioskoConHuellaAbreLaPuerta()
         Dim sPlantilla As String = String.Concat(Enumerable.Repeat("0123456789ABCDEF", 51)).Substring(0, 808)
-        NSDK.NSDK_AddFIR(sPlantilla, 1)
-        Dim sFichero As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(sFichero, sPlantilla)
+        Dim sFichero As String = Dedo(sPlantilla)
         Presentar("usb @" & sFichero)
         Esperar(Function(x) x.Contains("[USB]"))
         Try
@@ -444,9 +442,7 @@ Public Class Terminales
     <Fact>
     Public Sub V8_HuellaEnElTerminal9DesdeSuTecladoAbreLaPuerta()
         Dim sPlantilla As String = String.Concat(Enumerable.Repeat("13579BDF02468ACE", 51)).Substring(0, 808)
-        NSDK.NSDK_AddFIR(sPlantilla, 1)
-        Dim sFichero As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(sFichero, "FFFFFFFF" & sPlantilla.Substring(8))
+        Dim sFichero As String = Dedo(sPlantilla, "FFFFFFFF" & sPlantilla.Substring(8))
         Try
             Presentar("key 9 A")
             Esperar(Function(x) x.Contains("FIM16"))
@@ -554,9 +550,7 @@ Public Class Terminales
     <Fact>
     Public Sub V8_HuellaEnElTerminalAbreLaPuerta()
         Dim sPlantilla As String = String.Concat(Enumerable.Repeat("FEDCBA9876543210", 51)).Substring(0, 808)
-        NSDK.NSDK_AddFIR(sPlantilla, 1)
-        Dim sFichero As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(sFichero, sPlantilla)
+        Dim sFichero As String = Dedo(sPlantilla)
         Try
             f.num_menu_term_1 = "0"
             Presentar("key 1 A")
@@ -701,10 +695,8 @@ Public Class Terminales
     <Fact>
     Public Sub V28_BucleDelLectorUSBFichaCadaHuella()
         Dim sPlantilla As String = String.Concat(Enumerable.Repeat("00112233445566778899", 41)).Substring(0, 808)
-        NSDK.NSDK_AddFIR(sPlantilla, 1)
         f.num_menu_term_1 = "0" ' the terminal at rest: a finger is a clock-in
-        Dim sFichero As String = IO.Path.GetTempFileName(), sDedo As String = IO.Path.Combine(IO.Path.GetTempPath(), "NBioBSP.finger")
-        IO.File.WriteAllText(sFichero, sPlantilla)
+        Dim sFichero As String = Dedo(sPlantilla), sDedo As String = IO.Path.Combine(IO.Path.GetTempPath(), "NBioBSP.finger")
         ' Nothing in the program ends the loop (CancelCapture, checked once a finger is on the reader):
         ' once the clock-in is written the test sets it and lays a finger that the debounce (Timer29) leaves alone.
         Dim dFin As Date = Now.AddSeconds(20), t As New System.Windows.Forms.Timer With {.Interval = 200}
