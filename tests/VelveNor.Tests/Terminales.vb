@@ -103,9 +103,15 @@ Public Class Terminales
         Return sFichero
     End Function
 
-    ''' <summary>Waits until terminal N is back at its rest screen after sTras, so that the screen does not fall into the next case.</summary>
+    ''' <summary>Waits until terminal N is back at its rest screen after sTras and the terminals have been quiet
+    ''' for a second (the same round redraws the others), so that no such screen falls into the next case.</summary>
     Private Sub Reposo(ByVal N As Integer, ByVal sTras As String)
         Esperar(Function(x) x.Contains(sTras) AndAlso x.Substring(x.IndexOf(sTras)).Contains("|Puerta " & N))
+        Dim iLargo As Integer = -1, dCambio As Date = Now
+        Esperar(Function(x)
+                    If x.Length <> iLargo Then iLargo = x.Length : dCambio = Now
+                    Return Now > dCambio.AddSeconds(1)
+                End Function)
     End Sub
 
     ''' <summary>Presents a card at terminal N and returns what the terminals printed once N's display was written.</summary>
